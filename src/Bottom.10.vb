@@ -1,0 +1,293 @@
+Imports Rhino
+Imports Rhino.Geometry
+
+Partial Public Class Bottom
+    ''' <summary>
+    ''' Applies up to four slot operations to this part when the held part's kind is one of four
+    ''' slot kinds. Two other kinds return the same result without changing anything. Any other
+    ''' kind returns False.
+    ''' </summary>
+    Friend Function TryApplyMorphSlots(doc As RhinoDoc, applyAll As Boolean) As Boolean
+        Dim result As Boolean
+        ' The shape kind is read from the part held in the shared holder, not from Me. The
+        ' slot operations below still run on Me, so the kind test and the edited part can be
+        ' different objects.
+        Dim target As Bottom = SingletonHolder535.tfs(SingletonHolder455.szo())
+        ' Or does not short-circuit, so all four comparisons run and CurveKind.tja is called
+        ' once for each. The kind is compared to table values with exact equality, so it must
+        ' match a stored table value exactly.
+        Dim isSlotKind As Boolean = CurveKind.tja(target) = DataTables.GetDouble(13) Or CurveKind.tja(target) = DataTables.GetDouble(21) Or CurveKind.tja(target) = DataTables.GetDouble(1) Or CurveKind.tja(target) = DataTables.GetDouble(58)
+        If isSlotKind Then
+            ' applyAll is turned into 1 or 0 and compared with a table integer. On a match,
+            ' each operation runs only if its key string matches the part's kind name.
+            ' Otherwise all four run in a fixed order.
+            If If(applyAll, 1, 0) = DataTables.GetInt(0) Then
+                ' The four tests are independent and each one reads the kind name again. More
+                ' than one operation may run if several keys match.
+                If KeyMatcher.wzm(ObjectKindResolver.wwy(SingletonHolder476.tbe(SingletonHolder455.szo())), StringTable.sus(80543)) Then SingletonHolder002.bafr(Me, doc)
+                If KeyMatcher.wzm(ObjectKindResolver.wwy(SingletonHolder476.tbe(SingletonHolder455.szo())), StringTable.sus(80622)) Then SingletonHolder003.baft(Me, doc)
+                If KeyMatcher.wzm(ObjectKindResolver.wwy(SingletonHolder476.tbe(SingletonHolder455.szo())), StringTable.sus(80634)) Then SingletonHolder004.bafv(Me, doc)
+                If KeyMatcher.wzm(ObjectKindResolver.wwy(SingletonHolder476.tbe(SingletonHolder455.szo())), StringTable.sus(80631)) Then SingletonHolder005.bafx(Me, doc)
+            Else
+                SingletonHolder002.bafr(Me, doc)
+                SingletonHolder003.baft(Me, doc)
+                SingletonHolder004.bafv(Me, doc)
+                SingletonHolder005.bafx(Me, doc)
+            End If
+            ' Both accepted branches return the same table-driven flag. A kind that reaches
+            ' neither branch keeps the Boolean default of False.
+            result = DataTables.GetInt(2) <> 0
+        ElseIf CurveKind.tja(target) = DataTables.GetDouble(24) Or CurveKind.tja(target) = DataTables.GetDouble(9) Then
+            result = DataTables.GetInt(2) <> 0
+        End If
+        Return result
+    End Function
+
+    ''' <summary>
+    ''' Builds this part's dimension arrows, guide lines and angle annotations, each with a
+    ''' rounded label. Some are built for every part and some only for certain object kinds.
+    ''' </summary>
+    Friend Function BuildDrawingGeometry(doc As RhinoDoc) As Boolean
+        Dim result As Boolean
+        ' lastPart comes from the same shared source used by TryApplyMorphSlots. Every arrow
+        ' offset below is scaled by SingletonHolder468.tao(lastPart).
+        Dim lastPart As Last = SingletonHolder456.szq(SingletonHolder455.szo())
+        Dim basePlane As Plane = PlaneFactory2.ulr()
+        Dim normal As Vector3d = FrameVectorCalc.ufd(basePlane)
+        Dim xAxis As Vector3d = PlaneAxisGetter.xfi(basePlane)
+        Dim yAxis As Vector3d = NormalCalc.wjc(basePlane)
+        Dim arrowDir As Vector3d = DefaultPlaneFactory.upf()
+        ' arrowDir and upDir get the same transform with the same negated angle about normal,
+        ' so the two directions stay consistent with each other.
+        VectorMath.wkk(arrowDir, -AngleConverter.wms(lastPart), normal)
+        Dim upDir As Vector3d = UnitVectorProvider.tki()
+        VectorMath.wkk(upDir, -AngleConverter.wms(lastPart), normal)
+        Dim tiltDir, tiltDir2 As Vector3d
+        Dim midPoint, anchorPoint, xPoint, yPoint, startPoint, endPoint, curveMid, basePoint As Point3d
+
+        If ObjectTypeReaderAlt.ayux(Me) = DataTables.GetDouble(13) Then
+            ' X and Y are taken from the last part's point. Z is replaced by a table value so
+            ' the arrow start lies at that fixed height.
+            startPoint = New Point3d(PointXReader2.tjk(PointReader.uqj(CurveOwnerLookup.tjg(lastPart))), PointYReader2.tjm(PointReader.uqj(CurveOwnerLookup.tjg(lastPart))), DataTables.GetDouble(13))
+            endPoint = PointReader.uqj(plm.azsp(Me))
+            ' The offset argument is the scale from lastPart times a table factor. Its sign
+            ' picks the side of the measured span, so paired arrows elsewhere use opposite
+            ' signs.
+            SingletonHolder006.bafz(Me, ArrowGeometryFactory.aezy(startPoint, endPoint, normal, SingletonHolder468.tao(lastPart) * DataTables.GetDouble(83), arrowDir))
+            ' Every label is rounded by SingletonHolder464.tag to the same table precision
+            ' before formatting. A change there changes all labels together.
+            DrawingAttributeSetter.afaa(SingletonHolder007.bagb(Me), NumberFormatter.ufj(SingletonHolder464.tag(pje.aznz(Me), DataTables.GetInt(2))))
+            SingletonHolder009.bagf(Me, ArrowGeometryFactory.aezy(PointReader.uqj(plm.azsp(Me)), PointReader.uqj(SingletonHolder008.bagd(Me)), normal, pak.aywl(Me) / DataTables.GetDouble(1) + SingletonHolder468.tao(lastPart) * DataTables.GetDouble(33), arrowDir))
+            DrawingAttributeSetter.afaa(SingletonHolder010.bagh(Me), NumberFormatter.ufj(SingletonHolder464.tag(paj.aywj(Me), DataTables.GetInt(2))))
+        ElseIf ObjectTypeReaderAlt.ayux(Me) = DataTables.GetDouble(21) Then
+            curveMid = CurveParameterPoint.ubd(plq.azsx(Me), CurveLengthCalculator.ubb(plq.azsx(Me)) / DataTables.GetDouble(1))
+            basePoint = New Point3d(PointXReader2.tjk(PointReader.uqj(CurveOwnerLookup.tjg(lastPart))), PointYReader2.tjm(PointReader.uqj(CurveOwnerLookup.tjg(lastPart))), DataTables.GetDouble(13))
+            SingletonHolder006.bafz(Me, ArrowGeometryFactory.aezy(curveMid, basePoint, normal, SingletonHolder468.tao(lastPart) * DataTables.GetDouble(15), arrowDir))
+            DrawingAttributeSetter.afaa(SingletonHolder007.bagb(Me), NumberFormatter.ufj(SingletonHolder464.tag(pje.aznz(Me), DataTables.GetInt(2))))
+            SingletonHolder009.bagf(Me, ArrowGeometryFactory.aezy(CurveParameterPoint.ubd(plq.azsx(Me), CurveLengthCalculator.ubb(plq.azsx(Me)) / DataTables.GetDouble(1)), PointReader.uqj(SingletonHolder008.bagd(Me)), normal, -(pak.aywl(Me) / DataTables.GetDouble(1) + SingletonHolder468.tao(lastPart) * DataTables.GetDouble(83)), arrowDir))
+            DrawingAttributeSetter.afaa(SingletonHolder010.bagh(Me), NumberFormatter.ufj(SingletonHolder464.tag(paj.aywj(Me), DataTables.GetInt(2))))
+            SingletonHolder011.bagj(Me, ArrowGeometryFactory.aezy(AnchorPointReader.tji(plm.azsp(Me)), CurveParameterPoint.ubd(plq.azsx(Me), CurveLengthCalculator.ubb(plq.azsx(Me)) / DataTables.GetDouble(1)), normal, -SingletonHolder468.tao(lastPart) * DataTables.GetDouble(10), arrowDir))
+            DrawingAttributeSetter.afaa(SingletonHolder012.bagl(Me), NumberFormatter.ufj(SingletonHolder464.tag(pbf.ayyb(Me), DataTables.GetInt(2))))
+            SingletonHolder013.bagn(Me, ArrowGeometryFactory.aezy(CurveParameterPoint.ubd(plq.azsx(Me), CurveLengthCalculator.ubb(plq.azsx(Me)) / DataTables.GetDouble(1)), AnchorPointReader.tji(plm.azsp(Me)), normal, -SingletonHolder468.tao(lastPart) * DataTables.GetDouble(33), upDir))
+            DrawingAttributeSetter.afaa(SingletonHolder014.bagp(Me), NumberFormatter.ufj(SingletonHolder464.tag(pbg.ayyd(Me), DataTables.GetInt(2))))
+            SingletonHolder015.bagr(Me, ArrowGeometryFactory.aezy(AnchorPointReader.tji(pln.azsr(Me)), CurveParameterPoint.ubd(plq.azsx(Me), CurveLengthCalculator.ubb(plq.azsx(Me)) / DataTables.GetDouble(1)), normal, SingletonHolder468.tao(lastPart) * DataTables.GetDouble(10), arrowDir))
+            DrawingAttributeSetter.afaa(SingletonHolder016.bagt(Me), NumberFormatter.ufj(SingletonHolder464.tag(pbi.ayyh(Me), DataTables.GetInt(2))))
+            SingletonHolder017.bagv(Me, ArrowGeometryFactory.aezy(CurveParameterPoint.ubd(plq.azsx(Me), CurveLengthCalculator.ubb(plq.azsx(Me)) / DataTables.GetDouble(1)), AnchorPointReader.tji(pln.azsr(Me)), normal, -SingletonHolder468.tao(lastPart) * DataTables.GetDouble(33), upDir))
+            DrawingAttributeSetter.afaa(SingletonHolder018.bagx(Me), NumberFormatter.ufj(SingletonHolder464.tag(pbj.ayyj(Me), DataTables.GetInt(2))))
+        End If
+
+        Dim offsetStart, offsetEnd As Point3d
+        ' And binds tighter than Or. The flag check therefore applies only to the second kind,
+        ' and the first kind enters whatever the flag is.
+        If BottomKinds.ayuv(Me) = DataTables.GetDouble(1) Or BottomKinds.ayuv(Me) = DataTables.GetDouble(58) And ObjectFlagChecker.azwv(Me) Then
+            offsetStart = pod.azxx(Me)
+            offsetEnd = New Point3d(PointXReader2.tjk(pod.azxx(Me)) + pkg.azqd(Me), PointYReader2.tjm(pod.azxx(Me)), CoordinateZ.tjo(pod.azxx(Me)))
+            SingletonHolder019.bagz(Me, ArrowGeometryFactory.aezy(offsetStart, offsetEnd, normal, SingletonHolder468.tao(lastPart) * DataTables.GetDouble(83), DefaultPlaneFactory.upf()))
+            DrawingAttributeSetter.afaa(SingletonHolder020.bahb(Me), NumberFormatter.ufj(SingletonHolder464.tag(pkg.azqd(Me), DataTables.GetInt(2))))
+        End If
+
+        SingletonHolder021.bahd(Me, ArrowGeometryFactory.aezy(PointReader.uqj(SingletonHolder008.bagd(Me)), AnchorPointReader.tji(SingletonHolder008.bagd(Me)), normal, SingletonHolder468.tao(lastPart) * DataTables.GetDouble(33), upDir))
+        DrawingAttributeSetter.afaa(SingletonHolder022.bahf(Me), NumberFormatter.ufj(SingletonHolder464.tag(pak.aywl(Me), DataTables.GetInt(2))))
+        tiltDir = DefaultPlaneFactory.upf()
+        VectorMath.wkk(tiltDir, -AngleConverter.wms(lastPart), NullVectorSource.tjs())
+        tiltDir2 = New Vector3d(tiltDir)
+        VectorMath.wkk(tiltDir2, DataTables.GetDouble(48), NullVectorSource.tjs())
+        ' One midpoint between the two ends of pls.aztb is shared by the four arrows below.
+        ' Each pair runs from the midpoint to an anchor and back with opposite directions.
+        midPoint = yg.utd(PointReader.uqj(pls.aztb(Me)), AnchorPointReader.tji(pls.aztb(Me)))
+        SingletonHolder023.bahh(Me, ArrowGeometryFactory.aezy(midPoint, AnchorPointReader.tji(pmc.aztv(Me)), normal, -SingletonHolder468.tao(lastPart) * DataTables.GetDouble(49), tiltDir))
+        DrawingAttributeSetter.afaa(SingletonHolder024.bahj(Me), NumberFormatter.ufj(SingletonHolder464.tag(pkj.azqj(Me), DataTables.GetInt(2))))
+        SingletonHolder025.bahl(Me, ArrowGeometryFactory.aezy(AnchorPointReader.tji(pmc.aztv(Me)), midPoint, normal, -SingletonHolder468.tao(lastPart) * DataTables.GetDouble(13), tiltDir2))
+        DrawingAttributeSetter.afaa(SingletonHolder026.bahn(Me), NumberFormatter.ufj(SingletonHolder464.tag(pkk.azql(Me), DataTables.GetInt(2))))
+        SingletonHolder027.bahp(Me, ArrowGeometryFactory.aezy(midPoint, AnchorPointReader.tji(pmf.azub(Me)), normal, SingletonHolder468.tao(lastPart) * DataTables.GetDouble(49), tiltDir))
+        DrawingAttributeSetter.afaa(SingletonHolder028.bahr(Me), NumberFormatter.ufj(SingletonHolder464.tag(pkl.azqn(Me), DataTables.GetInt(2))))
+        SingletonHolder029.baht(Me, ArrowGeometryFactory.aezy(AnchorPointReader.tji(pmf.azub(Me)), midPoint, normal, -SingletonHolder468.tao(lastPart) * DataTables.GetDouble(13), tiltDir2))
+        DrawingAttributeSetter.afaa(SingletonHolder030.bahv(Me), NumberFormatter.ufj(SingletonHolder464.tag(pkm.azqp(Me), DataTables.GetInt(2))))
+
+        If ObjectTypeReaderAlt.ayux(Me) = DataTables.GetDouble(13) Then
+            ' Each control-point group draws two arrows, one between points 2 and 0 and one
+            ' between points 4 and 1. Each arrow's direction comes from the same two points.
+            ' Guide lines then join 0-2, 2-4 and 4-1.
+            SingletonHolder031.bahx(Me, ArrowGeometryFactory.aezy(
+                ControlPointReader2.vou(ControlPointFinder2.agzi(ControlPointSelector.wna(plm.azsp(Me)), DataTables.GetInt(2))),
+                ControlPointReader2.vou(ControlPointFinder2.agzi(ControlPointSelector.wna(plm.azsp(Me)), DataTables.GetInt(0))),
+                normal,
+                -SingletonHolder468.tao(lastPart) * DataTables.GetDouble(83),
+                CurveFactory2.ucb(ControlPointReader2.vou(ControlPointFinder2.agzi(ControlPointSelector.wna(plm.azsp(Me)), DataTables.GetInt(2))),
+                                  ControlPointReader2.vou(ControlPointFinder2.agzi(ControlPointSelector.wna(plm.azsp(Me)), DataTables.GetInt(0))))))
+            ' The rounded number has the text at StringTable.sus(80415) appended. All
+            ' control-point labels in this method use that same text.
+            DrawingAttributeSetter.afaa(SingletonHolder032.bahz(Me), TextFormatter3.uvn(NumberFormatter.ufj(SingletonHolder464.tag(pcf.azab(Me), DataTables.GetInt(2))), StringTable.sus(80415)))
+            SingletonHolder033.baib(Me, ArrowGeometryFactory.aezy(
+                ControlPointReader2.vou(ControlPointFinder2.agzi(ControlPointSelector.wna(plm.azsp(Me)), DataTables.GetInt(4))),
+                ControlPointReader2.vou(ControlPointFinder2.agzi(ControlPointSelector.wna(plm.azsp(Me)), DataTables.GetInt(1))),
+                normal,
+                SingletonHolder468.tao(lastPart) * DataTables.GetDouble(83),
+                CurveFactory2.ucb(ControlPointReader2.vou(ControlPointFinder2.agzi(ControlPointSelector.wna(plm.azsp(Me)), DataTables.GetInt(4))),
+                                  ControlPointReader2.vou(ControlPointFinder2.agzi(ControlPointSelector.wna(plm.azsp(Me)), DataTables.GetInt(1))))))
+            DrawingAttributeSetter.afaa(SingletonHolder034.baid(Me), TextFormatter3.uvn(NumberFormatter.ufj(SingletonHolder464.tag(pcg.azad(Me), DataTables.GetInt(2))), StringTable.sus(80415)))
+            SingletonHolder035.baif(Me, CurveConverter2.tkc(New Line(
+                ControlPointReader2.vou(ControlPointFinder2.agzi(ControlPointSelector.wna(plm.azsp(Me)), DataTables.GetInt(0))),
+                ControlPointReader2.vou(ControlPointFinder2.agzi(ControlPointSelector.wna(plm.azsp(Me)), DataTables.GetInt(2))))))
+            SingletonHolder036.baih(Me, CurveConverter2.tkc(New Line(
+                ControlPointReader2.vou(ControlPointFinder2.agzi(ControlPointSelector.wna(plm.azsp(Me)), DataTables.GetInt(2))),
+                ControlPointReader2.vou(ControlPointFinder2.agzi(ControlPointSelector.wna(plm.azsp(Me)), DataTables.GetInt(4))))))
+            SingletonHolder037.baij(Me, CurveConverter2.tkc(New Line(
+                ControlPointReader2.vou(ControlPointFinder2.agzi(ControlPointSelector.wna(plm.azsp(Me)), DataTables.GetInt(4))),
+                ControlPointReader2.vou(ControlPointFinder2.agzi(ControlPointSelector.wna(plm.azsp(Me)), DataTables.GetInt(1))))))
+            ' The pln group repeats the plm pattern with the offset signs swapped: positive
+            ' then negative instead of negative then positive.
+            SingletonHolder038.bail(Me, ArrowGeometryFactory.aezy(
+                ControlPointReader2.vou(ControlPointFinder2.agzi(ControlPointSelector.wna(pln.azsr(Me)), DataTables.GetInt(2))),
+                ControlPointReader2.vou(ControlPointFinder2.agzi(ControlPointSelector.wna(pln.azsr(Me)), DataTables.GetInt(0))),
+                normal,
+                SingletonHolder468.tao(lastPart) * DataTables.GetDouble(83),
+                CurveFactory2.ucb(ControlPointReader2.vou(ControlPointFinder2.agzi(ControlPointSelector.wna(pln.azsr(Me)), DataTables.GetInt(2))),
+                                  ControlPointReader2.vou(ControlPointFinder2.agzi(ControlPointSelector.wna(pln.azsr(Me)), DataTables.GetInt(0))))))
+            DrawingAttributeSetter.afaa(SingletonHolder039.bain(Me), TextFormatter3.uvn(NumberFormatter.ufj(SingletonHolder464.tag(pch.azaf(Me), DataTables.GetInt(2))), StringTable.sus(80415)))
+            SingletonHolder040.baip(Me, ArrowGeometryFactory.aezy(
+                ControlPointReader2.vou(ControlPointFinder2.agzi(ControlPointSelector.wna(pln.azsr(Me)), DataTables.GetInt(4))),
+                ControlPointReader2.vou(ControlPointFinder2.agzi(ControlPointSelector.wna(pln.azsr(Me)), DataTables.GetInt(1))),
+                normal,
+                -SingletonHolder468.tao(lastPart) * DataTables.GetDouble(83),
+                CurveFactory2.ucb(ControlPointReader2.vou(ControlPointFinder2.agzi(ControlPointSelector.wna(pln.azsr(Me)), DataTables.GetInt(4))),
+                                  ControlPointReader2.vou(ControlPointFinder2.agzi(ControlPointSelector.wna(pln.azsr(Me)), DataTables.GetInt(1))))))
+            DrawingAttributeSetter.afaa(SingletonHolder041.bair(Me), TextFormatter3.uvn(NumberFormatter.ufj(SingletonHolder464.tag(pci.azah(Me), DataTables.GetInt(2))), StringTable.sus(80415)))
+            SingletonHolder042.bait(Me, CurveConverter2.tkc(New Line(
+                ControlPointReader2.vou(ControlPointFinder2.agzi(ControlPointSelector.wna(pln.azsr(Me)), DataTables.GetInt(0))),
+                ControlPointReader2.vou(ControlPointFinder2.agzi(ControlPointSelector.wna(pln.azsr(Me)), DataTables.GetInt(2))))))
+            SingletonHolder043.baiv(Me, CurveConverter2.tkc(New Line(
+                ControlPointReader2.vou(ControlPointFinder2.agzi(ControlPointSelector.wna(pln.azsr(Me)), DataTables.GetInt(2))),
+                ControlPointReader2.vou(ControlPointFinder2.agzi(ControlPointSelector.wna(pln.azsr(Me)), DataTables.GetInt(4))))))
+            SingletonHolder044.baix(Me, CurveConverter2.tkc(New Line(
+                ControlPointReader2.vou(ControlPointFinder2.agzi(ControlPointSelector.wna(pln.azsr(Me)), DataTables.GetInt(4))),
+                ControlPointReader2.vou(ControlPointFinder2.agzi(ControlPointSelector.wna(pln.azsr(Me)), DataTables.GetInt(1))))))
+        End If
+
+        ' These groups are built for every kind. The pmh group uses negative then positive
+        ' offsets and the pmi group below mirrors it.
+        SingletonHolder045.baiz(Me, ArrowGeometryFactory.aezy(
+            ControlPointReader2.vou(ControlPointFinder2.agzi(ControlPointSelector.wna(pmh.azuf(Me)), DataTables.GetInt(2))),
+            ControlPointReader2.vou(ControlPointFinder2.agzi(ControlPointSelector.wna(pmh.azuf(Me)), DataTables.GetInt(0))),
+            normal,
+            -SingletonHolder468.tao(lastPart) * DataTables.GetDouble(83),
+            CurveFactory2.ucb(ControlPointReader2.vou(ControlPointFinder2.agzi(ControlPointSelector.wna(pmh.azuf(Me)), DataTables.GetInt(2))),
+                              ControlPointReader2.vou(ControlPointFinder2.agzi(ControlPointSelector.wna(pmh.azuf(Me)), DataTables.GetInt(0))))))
+        DrawingAttributeSetter.afaa(SingletonHolder046.bajb(Me), TextFormatter3.uvn(NumberFormatter.ufj(SingletonHolder464.tag(pcn.azar(Me), DataTables.GetInt(2))), StringTable.sus(80415)))
+        SingletonHolder047.bajd(Me, ArrowGeometryFactory.aezy(
+            ControlPointReader2.vou(ControlPointFinder2.agzi(ControlPointSelector.wna(pmh.azuf(Me)), DataTables.GetInt(4))),
+            ControlPointReader2.vou(ControlPointFinder2.agzi(ControlPointSelector.wna(pmh.azuf(Me)), DataTables.GetInt(1))),
+            normal,
+            SingletonHolder468.tao(lastPart) * DataTables.GetDouble(83),
+            CurveFactory2.ucb(ControlPointReader2.vou(ControlPointFinder2.agzi(ControlPointSelector.wna(pmh.azuf(Me)), DataTables.GetInt(4))),
+                              ControlPointReader2.vou(ControlPointFinder2.agzi(ControlPointSelector.wna(pmh.azuf(Me)), DataTables.GetInt(1))))))
+        DrawingAttributeSetter.afaa(SingletonHolder048.bajf(Me), TextFormatter3.uvn(NumberFormatter.ufj(SingletonHolder464.tag(pco.azat(Me), DataTables.GetInt(2))), StringTable.sus(80415)))
+        SingletonHolder049.bajh(Me, CurveConverter2.tkc(New Line(
+            ControlPointReader2.vou(ControlPointFinder2.agzi(ControlPointSelector.wna(pmh.azuf(Me)), DataTables.GetInt(0))),
+            ControlPointReader2.vou(ControlPointFinder2.agzi(ControlPointSelector.wna(pmh.azuf(Me)), DataTables.GetInt(2))))))
+        SingletonHolder050.bajj(Me, CurveConverter2.tkc(New Line(
+            ControlPointReader2.vou(ControlPointFinder2.agzi(ControlPointSelector.wna(pmh.azuf(Me)), DataTables.GetInt(2))),
+            ControlPointReader2.vou(ControlPointFinder2.agzi(ControlPointSelector.wna(pmh.azuf(Me)), DataTables.GetInt(4))))))
+        SingletonHolder051.bajl(Me, CurveConverter2.tkc(New Line(
+            ControlPointReader2.vou(ControlPointFinder2.agzi(ControlPointSelector.wna(pmh.azuf(Me)), DataTables.GetInt(4))),
+            ControlPointReader2.vou(ControlPointFinder2.agzi(ControlPointSelector.wna(pmh.azuf(Me)), DataTables.GetInt(1))))))
+        SingletonHolder052.bajn(Me, ArrowGeometryFactory.aezy(
+            ControlPointReader2.vou(ControlPointFinder2.agzi(ControlPointSelector.wna(pmi.azuh(Me)), DataTables.GetInt(2))),
+            ControlPointReader2.vou(ControlPointFinder2.agzi(ControlPointSelector.wna(pmi.azuh(Me)), DataTables.GetInt(0))),
+            normal,
+            SingletonHolder468.tao(lastPart) * DataTables.GetDouble(83),
+            CurveFactory2.ucb(ControlPointReader2.vou(ControlPointFinder2.agzi(ControlPointSelector.wna(pmi.azuh(Me)), DataTables.GetInt(2))),
+                              ControlPointReader2.vou(ControlPointFinder2.agzi(ControlPointSelector.wna(pmi.azuh(Me)), DataTables.GetInt(0))))))
+        DrawingAttributeSetter.afaa(SingletonHolder053.bajp(Me), TextFormatter3.uvn(NumberFormatter.ufj(SingletonHolder464.tag(pcp.azav(Me), DataTables.GetInt(2))), StringTable.sus(80415)))
+        SingletonHolder054.bajr(Me, ArrowGeometryFactory.aezy(
+            ControlPointReader2.vou(ControlPointFinder2.agzi(ControlPointSelector.wna(pmi.azuh(Me)), DataTables.GetInt(4))),
+            ControlPointReader2.vou(ControlPointFinder2.agzi(ControlPointSelector.wna(pmi.azuh(Me)), DataTables.GetInt(1))),
+            normal,
+            -SingletonHolder468.tao(lastPart) * DataTables.GetDouble(83),
+            CurveFactory2.ucb(ControlPointReader2.vou(ControlPointFinder2.agzi(ControlPointSelector.wna(pmi.azuh(Me)), DataTables.GetInt(4))),
+                              ControlPointReader2.vou(ControlPointFinder2.agzi(ControlPointSelector.wna(pmi.azuh(Me)), DataTables.GetInt(1))))))
+        DrawingAttributeSetter.afaa(SingletonHolder055.bajt(Me), TextFormatter3.uvn(NumberFormatter.ufj(SingletonHolder464.tag(pcq.azax(Me), DataTables.GetInt(2))), StringTable.sus(80415)))
+        SingletonHolder056.bajv(Me, CurveConverter2.tkc(New Line(
+            ControlPointReader2.vou(ControlPointFinder2.agzi(ControlPointSelector.wna(pmi.azuh(Me)), DataTables.GetInt(0))),
+            ControlPointReader2.vou(ControlPointFinder2.agzi(ControlPointSelector.wna(pmi.azuh(Me)), DataTables.GetInt(2))))))
+        SingletonHolder057.bajx(Me, CurveConverter2.tkc(New Line(
+            ControlPointReader2.vou(ControlPointFinder2.agzi(ControlPointSelector.wna(pmi.azuh(Me)), DataTables.GetInt(2))),
+            ControlPointReader2.vou(ControlPointFinder2.agzi(ControlPointSelector.wna(pmi.azuh(Me)), DataTables.GetInt(4))))))
+        SingletonHolder058.bajz(Me, CurveConverter2.tkc(New Line(
+            ControlPointReader2.vou(ControlPointFinder2.agzi(ControlPointSelector.wna(pmi.azuh(Me)), DataTables.GetInt(4))),
+            ControlPointReader2.vou(ControlPointFinder2.agzi(ControlPointSelector.wna(pmi.azuh(Me)), DataTables.GetInt(1))))))
+
+        ' Angle annotations for the plm and pln anchors are made only for this kind. They use
+        ' the same table integer and basePlane as the annotations that follow.
+        If ObjectTypeReaderAlt.ayux(Me) = DataTables.GetDouble(21) Then
+            anchorPoint = AnchorPointReader.tji(plm.azsp(Me))
+            xPoint = MidpointCalculator.ubz(AnchorPointReader.tji(plm.azsp(Me)), NormalCalc.wjc(basePlane))
+            yPoint = MidpointCalculator.ubz(AnchorPointReader.tji(plm.azsp(Me)), PlaneAxisGetter.xfi(basePlane))
+            SingletonHolder059.bakb(Me, AnnotationFactory.agxs(AnnotationDocumentWrapper.agxq(AnnotationDocumentFactory.agxo(doc)), DataTables.GetInt(5), basePlane, anchorPoint, xPoint, yPoint))
+            DrawingAttributeSetter.afaa(SingletonHolder060.bakd(Me), NumberFormatter.ufj(SingletonHolder464.tag(pbh.ayyf(Me), DataTables.GetInt(2))))
+            anchorPoint = AnchorPointReader.tji(pln.azsr(Me))
+            xPoint = MidpointCalculator.ubz(AnchorPointReader.tji(pln.azsr(Me)), NormalCalc.wjc(basePlane))
+            yPoint = MidpointCalculator.ubz(AnchorPointReader.tji(pln.azsr(Me)), PlaneAxisGetter.xfi(basePlane))
+            SingletonHolder061.bakf(Me, AnnotationFactory.agxs(AnnotationDocumentWrapper.agxq(AnnotationDocumentFactory.agxo(doc)), DataTables.GetInt(5), basePlane, anchorPoint, xPoint, yPoint))
+            DrawingAttributeSetter.afaa(SingletonHolder062.bakh(Me), NumberFormatter.ufj(SingletonHolder464.tag(pbk.ayyl(Me), DataTables.GetInt(2))))
+        End If
+
+        If pjz.azpp(Me) = DataTables.GetDouble(13) Then pid.azlx(Me, DataTables.GetDouble(16))
+        anchorPoint = ply.aztn(Me)
+        xPoint = MidpointCalculator.ubz(ply.aztn(Me), NormalCalc.wjc(basePlane))
+        yPoint = MidpointCalculator.ubz(ply.aztn(Me), PlaneAxisGetter.xfi(basePlane))
+        SingletonHolder063.bakj(Me, AnnotationFactory.agxs(AnnotationDocumentWrapper.agxq(AnnotationDocumentFactory.agxo(doc)), DataTables.GetInt(5), basePlane, anchorPoint, xPoint, yPoint))
+        If pjz.azpp(Me) = DataTables.GetDouble(16) Then
+            DrawingAttributeSetter.afaa(SingletonHolder064.bakl(Me), IntFormatter.uvl(DataTables.GetInt(0)))
+        Else
+            ' Otherwise the value is scaled by the ratio of two table values and then rounded
+            ' like the other labels.
+            DrawingAttributeSetter.afaa(SingletonHolder064.bakl(Me), NumberFormatter.ufj(SingletonHolder464.tag(pjz.azpp(Me) * DataTables.GetDouble(32) / DataTables.GetDouble(31), DataTables.GetInt(2))))
+        End If
+
+        If pjy.azpn(Me) = DataTables.GetDouble(13) Then pic.azlv(Me, DataTables.GetDouble(16))
+        ' This annotation is anchored on a point of the last part, not of this part.
+        anchorPoint = PointReader.uqj(fui.agkw(lastPart))
+        xPoint = MidpointCalculator.ubz(PointReader.uqj(fui.agkw(lastPart)), NormalCalc.wjc(basePlane))
+        yPoint = MidpointCalculator.ubz(PointReader.uqj(fui.agkw(lastPart)), PlaneAxisGetter.xfi(basePlane))
+        SingletonHolder065.bakn(Me, AnnotationFactory.agxs(AnnotationDocumentWrapper.agxq(AnnotationDocumentFactory.agxo(doc)), DataTables.GetInt(5), basePlane, anchorPoint, xPoint, yPoint))
+        If pjy.azpn(Me) = DataTables.GetDouble(16) Then
+            DrawingAttributeSetter.afaa(SingletonHolder066.bakp(Me), IntFormatter.uvl(DataTables.GetInt(0)))
+        Else
+            DrawingAttributeSetter.afaa(SingletonHolder066.bakp(Me), NumberFormatter.ufj(SingletonHolder464.tag(pjy.azpn(Me) * DataTables.GetDouble(32) / DataTables.GetDouble(31), DataTables.GetInt(2))))
+        End If
+
+        If pjx.azpl(Me) = DataTables.GetDouble(13) Then pib.azlt(Me, DataTables.GetDouble(16))
+        anchorPoint = plx.aztl(Me)
+        xPoint = MidpointCalculator.ubz(plx.aztl(Me), NormalCalc.wjc(basePlane))
+        yPoint = MidpointCalculator.ubz(plx.aztl(Me), PlaneAxisGetter.xfi(basePlane))
+        SingletonHolder067.bakr(Me, AnnotationFactory.agxs(AnnotationDocumentWrapper.agxq(AnnotationDocumentFactory.agxo(doc)), DataTables.GetInt(5), basePlane, anchorPoint, xPoint, yPoint))
+        If pjx.azpl(Me) = DataTables.GetDouble(16) Then
+            DrawingAttributeSetter.afaa(SingletonHolder068.bakt(Me), IntFormatter.uvl(DataTables.GetInt(0)))
+        Else
+            DrawingAttributeSetter.afaa(SingletonHolder068.bakt(Me), NumberFormatter.ufj(SingletonHolder464.tag(pjx.azpl(Me) * DataTables.GetDouble(32) / DataTables.GetDouble(31), DataTables.GetInt(2))))
+        End If
+        Return result
+    End Function
+
+End Class

@@ -1,0 +1,44 @@
+Option Explicit
+Imports System.Runtime.InteropServices
+
+Namespace BrariRex
+''' <summary>
+''' Each construction overwrites the shared reference, so Instance returns the most recently created
+''' command object.
+''' </summary>
+<System.Runtime.InteropServices.Guid("6dfd0a20-d7d6-4b93-b44d-af5e51244848")> _
+ Public Class GetObjectIDName
+    Inherits Rhino.Commands.Command
+    Private Shared m_this As GetObjectIDName
+    Public Sub New()
+        m_this = Me
+    End Sub
+    Public Shared ReadOnly Property Instance As GetObjectIDName
+        Get
+            Return m_this
+        End Get
+    End Property
+    Public Overrides ReadOnly Property EnglishName As String
+        Get
+            Return "GetObjectIDName"
+        End Get
+    End Property
+    Protected Overrides Function RunCommand(ByVal doc As Rhino.RhinoDoc, ByVal mode As Rhino.Commands.RunMode) As Rhino.Commands.Result
+        If BrariRexPlugIn.Instance.IsLicensed = False Then
+            BrariRexPlugIn.Instance.ShowLicenseMessage()
+            Return Rhino.Commands.Result.Cancel
+        End If
+        ' Mirror mode is switched off and its button disabled before the pick, as in every command
+        ' here.
+        BrariRexPlugIn.Instance.MirrorMode = False
+        BrariRexPlugIn.Instance.m_UserControl.MirrorButton.Enabled = False
+        Dim ObjectRef As Rhino.DocObjects.ObjRef
+        ObjectPicker.SelectObject("Select Object", False, Rhino.DocObjects.ObjectType.AnyObject, ObjectRef)
+        ' Shows the picked object's id as text.
+        MsgBox(ObjectRef.ObjectId.ToString())
+        MsgBox("")
+        MsgBox("")
+        Return Rhino.Commands.Result.Success
+    End Function
+End Class
+End Namespace
