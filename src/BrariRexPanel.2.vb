@@ -1,4 +1,5 @@
 Imports Rhino
+Imports BrariRex.BrariRex
 
 Partial Public Class BrariRexPanel
     Inherits System.Windows.Forms.UserControl
@@ -8,15 +9,15 @@ Partial Public Class BrariRexPanel
     ''' btnDisplayMode again and resets the panel.
     ''' </summary>
     Private Sub ApplyMorphLayerState(sender As Object, e As EventArgs)
-        BrariRexPlugIn.Instance.MorphModeActive = False
+        BrariRexPlugIn.Instance.IsLocked = False
         btnDisplayMode.Enabled = True
-        ResetPanel()
+        UpdateClippingPlanes()
     End Sub
 
     Private Sub ResetMorphLayerState(sender As Object, e As EventArgs)
-        BrariRexPlugIn.Instance.MorphModeActive = False
+        BrariRexPlugIn.Instance.IsLocked = False
         btnDisplayMode.Enabled = True
-        ResetPanel()
+        UpdateClippingPlanes()
     End Sub
 
     Public Sub UpdateLayerVisibility()
@@ -25,55 +26,55 @@ Partial Public Class BrariRexPanel
         Dim componentHidden As Boolean
         Dim lastHidden As Boolean
         ' With no preview, the method leaves every layer and conduit value as it was.
-        If BrariRexPlugIn.Instance.ShoePreview Is Nothing Then Exit Sub
+        If BrariRexPlugIn.Instance.CurrentDocumentSettings Is Nothing Then Exit Sub
         ' Any exception here stops the remaining layers and skips the redraw, and the caller is
         ' not told.
         Try
             'Full Last
-            BrariRexPlugIn.Instance.ShoePreview.FullLastTransparency = DataTables.GetDouble(21) - trkTransparencyFullLast.Value / DataTables.GetDouble(0)
+            BrariRexPlugIn.Instance.CurrentDocumentSettings.FootTransparency = DataTables.GetDouble(21) - trkTransparencyFullLast.Value / DataTables.GetDouble(0)
             ' The layer is hidden only when the slider term adds nothing, so the computed value
             ' equals DataTables.GetDouble(21). A slider at 0 always hides the layer.
-            fullLastHidden = BrariRexPlugIn.Instance.ShoePreview.FullLastTransparency = DataTables.GetDouble(21)
+            fullLastHidden = BrariRexPlugIn.Instance.CurrentDocumentSettings.FootTransparency = DataTables.GetDouble(21)
             If fullLastHidden Then
-                BrariRexPlugIn.Instance.ShoePreview.FullLastLayer.Visible = False
+                BrariRexPlugIn.Instance.CurrentDocumentSettings.LayerFoot.IsVisible = False
             Else
-                BrariRexPlugIn.Instance.ShoePreview.FullLastLayer.Visible = True
+                BrariRexPlugIn.Instance.CurrentDocumentSettings.LayerFoot.IsVisible = True
             End If
 
             'Insert
-            BrariRexPlugIn.Instance.ShoePreview.InsertTransparency = DataTables.GetDouble(21) - trkTransparencyInsert.Value / DataTables.GetDouble(0)
+            BrariRexPlugIn.Instance.CurrentDocumentSettings.InsertTransparency = DataTables.GetDouble(21) - trkTransparencyInsert.Value / DataTables.GetDouble(0)
             ' Unlike the full last, the insert, component and last transparencies are also copied
             ' to PreviewConduit.
-            PreviewModule.PreviewConduit.TransparencyInsert = BrariRexPlugIn.Instance.ShoePreview.InsertTransparency
-            insertHidden = BrariRexPlugIn.Instance.ShoePreview.InsertTransparency = DataTables.GetDouble(21)
+            PreviewModule.PreviewConduit.TransparencyInsert = BrariRexPlugIn.Instance.CurrentDocumentSettings.InsertTransparency
+            insertHidden = BrariRexPlugIn.Instance.CurrentDocumentSettings.InsertTransparency = DataTables.GetDouble(21)
             If insertHidden Then
-                BrariRexPlugIn.Instance.ShoePreview.InsertLayer.Visible = False
+                BrariRexPlugIn.Instance.CurrentDocumentSettings.LayerInsert.IsVisible = False
             Else
-                BrariRexPlugIn.Instance.ShoePreview.InsertLayer.Visible = True
+                BrariRexPlugIn.Instance.CurrentDocumentSettings.LayerInsert.IsVisible = True
             End If
 
             'Component
-            BrariRexPlugIn.Instance.ShoePreview.ComponentTransparency = DataTables.GetDouble(21) - trkTransparencyComponent.Value / DataTables.GetDouble(0)
-            PreviewModule.PreviewConduit.TransparencyComponent = BrariRexPlugIn.Instance.ShoePreview.ComponentTransparency
-            componentHidden = BrariRexPlugIn.Instance.ShoePreview.ComponentTransparency = DataTables.GetDouble(21)
+            BrariRexPlugIn.Instance.CurrentDocumentSettings.ComponentTransparency = DataTables.GetDouble(21) - trkTransparencyComponent.Value / DataTables.GetDouble(0)
+            PreviewModule.PreviewConduit.TransparencyComponent = BrariRexPlugIn.Instance.CurrentDocumentSettings.ComponentTransparency
+            componentHidden = BrariRexPlugIn.Instance.CurrentDocumentSettings.ComponentTransparency = DataTables.GetDouble(21)
             If componentHidden Then
-                BrariRexPlugIn.Instance.ShoePreview.ComponentLayer.Visible = False
+                BrariRexPlugIn.Instance.CurrentDocumentSettings.LayerBottom.IsVisible = False
             Else
-                BrariRexPlugIn.Instance.ShoePreview.ComponentLayer.Visible = True
+                BrariRexPlugIn.Instance.CurrentDocumentSettings.LayerBottom.IsVisible = True
             End If
 
             'Last
-            BrariRexPlugIn.Instance.ShoePreview.LastTransparency = DataTables.GetDouble(21) - trkTransparencyLast.Value / DataTables.GetDouble(0)
-            PreviewModule.PreviewConduit.TransparencyLast = BrariRexPlugIn.Instance.ShoePreview.LastTransparency
-            lastHidden = BrariRexPlugIn.Instance.ShoePreview.LastTransparency = DataTables.GetDouble(21)
+            BrariRexPlugIn.Instance.CurrentDocumentSettings.LastTransparency = DataTables.GetDouble(21) - trkTransparencyLast.Value / DataTables.GetDouble(0)
+            PreviewModule.PreviewConduit.TransparencyLast = BrariRexPlugIn.Instance.CurrentDocumentSettings.LastTransparency
+            lastHidden = BrariRexPlugIn.Instance.CurrentDocumentSettings.LastTransparency = DataTables.GetDouble(21)
             If lastHidden Then
-                BrariRexPlugIn.Instance.ShoePreview.LastLayer.Visible = False
+                BrariRexPlugIn.Instance.CurrentDocumentSettings.LayerLast.IsVisible = False
             Else
-                BrariRexPlugIn.Instance.ShoePreview.LastLayer.Visible = True
+                BrariRexPlugIn.Instance.CurrentDocumentSettings.LayerLast.IsVisible = True
             End If
 
             ' The preview is redrawn once, after all four layers are set.
-            BrariRexPlugIn.Instance.RedrawPreview(False)
+            BrariRexPlugIn.Instance.Doc.Views.Redraw()
         Catch ex As Exception
         End Try
     End Sub
@@ -83,13 +84,13 @@ Partial Public Class BrariRexPanel
     ''' script returns.
     ''' </summary>
     Private Sub ApplyDisplayMode(sender As Object, e As EventArgs)
-        MorphModule.Active = True
+        PreviewModule.PreviewConduit.Enabled = True
         chkDisplayMode.Checked = True
-        BrariRexPlugIn.Instance.EditModeActive = False
+        BrariRexPlugIn.Instance.CurrentDocumentSettings.CurrentlyEditing = False
         ' The second argument is False here, so this script is not echoed, unlike the other panel
         ' commands.
         RhinoApp.RunScript(StringTable.sus(88669), False)
-        BrariRexPlugIn.Instance.MorphModeActive = True
+        BrariRexPlugIn.Instance.IsLocked = True
         ' The button stays disabled until ApplyMorphLayerState or ResetMorphLayerState enables it
         ' again.
         btnDisplayMode.Enabled = False
@@ -137,7 +138,7 @@ Partial Public Class BrariRexPanel
 
     Private Sub ShutdownPreviewTools(sender As Object, e As EventArgs)
         ' The morph tools are closed before the script runs.
-        MorphModule.CloseTools()
+        PreviewModule.PreviewConduit.ClearPreview()
         RhinoApp.RunScript(StringTable.sus(88554), True)
     End Sub
 
@@ -155,7 +156,7 @@ Partial Public Class BrariRexPanel
 
     Private Sub ApplyMorphSettings(sender As Object, e As EventArgs)
         ' The morph tools are closed before the script runs.
-        MorphModule.CloseTools()
+        PreviewModule.PreviewConduit.ClearPreview()
         RhinoApp.RunScript(StringTable.sus(88431), True)
     End Sub
 
@@ -172,23 +173,23 @@ Partial Public Class BrariRexPanel
     End Sub
 
     Private Sub ResetPanelState(sender As Object, e As EventArgs)
-        ResetPanel()
+        UpdateClippingPlanes()
     End Sub
 
     Private Sub SyncPanelStateA(sender As Object, e As EventArgs)
-        SynchronizePanel()
+        UpdateLayerVisibility()
     End Sub
 
     Private Sub SyncPanelStateB(sender As Object, e As EventArgs)
-        SynchronizePanel()
+        UpdateLayerVisibility()
     End Sub
 
     Private Sub SyncPanelStateC(sender As Object, e As EventArgs)
-        SynchronizePanel()
+        UpdateLayerVisibility()
     End Sub
 
     Private Sub SyncPanelStateD(sender As Object, e As EventArgs)
-        SynchronizePanel()
+        UpdateLayerVisibility()
     End Sub
 
     Private Sub ApplyPreviewFlag(sender As Object, e As EventArgs)
@@ -197,9 +198,9 @@ Partial Public Class BrariRexPanel
             ' applied.
             Dim isChecked As Boolean = chkPreviewFlag.Checked
             If isChecked Then
-                BrariRexPlugIn.Instance.ShoePreview.PreviewFlag = True
+                BrariRexPlugIn.Instance.CurrentDocumentSettings.UsingConduits = True
             Else
-                BrariRexPlugIn.Instance.ShoePreview.PreviewFlag = False
+                BrariRexPlugIn.Instance.CurrentDocumentSettings.UsingConduits = False
             End If
         Catch ex As Exception
         End Try

@@ -159,4 +159,138 @@ Partial Class BrariRexPanel
     Friend WithEvents BackgroundJob As System.ComponentModel.BackgroundWorker
     Friend WithEvents OptionCheck10 As CheckBox
     Friend WithEvents OptionCheck11 As CheckBox
+
+    'Controls the code reads by name, and the panel's layout
+    Friend WithEvents updimb As CheckBox
+    Friend WithEvents ReverseOnCheckBox As CheckBox
+    Friend WithEvents ReverseOffCheckBox As CheckBox
+    Friend WithEvents chkDisplayMode As CheckBox
+    Friend WithEvents chkPreviewFlag As CheckBox
+    Friend WithEvents TransitionPlanesCheckBox As CheckBox
+    Friend WithEvents GridModeFavoritesCheckBox As CheckBox
+    Friend WithEvents chkBrowser As CheckBox
+    Friend WithEvents cbLayerFullLast1_Favorites As CheckBox
+    Friend WithEvents cbLayerComponent_Favorites As CheckBox
+    Friend WithEvents cbLayerInsert_Favorites As CheckBox
+    Friend WithEvents cbLayerLastFavorites As CheckBox
+    Friend WithEvents ClippingTrackBar As TrackBar
+    Friend WithEvents trkTransparencyFullLast As TrackBar
+    Friend WithEvents trkTransparencyInsert As TrackBar
+    Friend WithEvents trkTransparencyComponent As TrackBar
+    Friend WithEvents trkTransparencyLast As TrackBar
+    Friend WithEvents OpenPanelButton As Button
+    Friend WithEvents SettingsValue As Button
+    Friend WithEvents btnDisplayMode As Button
+    Friend WithEvents btnShoemaker As Button
+    Friend WithEvents btnScan As Button
+    Friend WithEvents btnInsert As Button
+    Friend WithEvents btnShoemakerLayer As Button
+    Friend WithEvents btnDefaultShoeMaker As Button
+    Friend WithEvents btnScanLayer As Button
+    Friend WithEvents btnInsertLayer As Button
+    Friend WithEvents ComponentLayerButton As Button
+    Friend WithEvents btnTransferLastdeltaX As Button
+    Friend WithEvents btnTransferLastToInsert As Button
+    Friend WithEvents btnLengthShoe As Button
+    Friend WithEvents btnSectionMode As Button
+    Friend WithEvents btnToggleBrowser As Button
+    Friend WithEvents SelectPointsButton As Button
+    Friend WithEvents btnResetMorph As Button
+    Friend WithEvents SettingsHost As ContextMenuStrip
+    Friend WithEvents favoriteListLabel As Label
+    Friend WithEvents favoriteListComboBox As ComboBox
+    Friend WithEvents GroupSelectFavorites As GroupBox
+    Private WithEvents CommandLayout As FlowLayoutPanel
+
+    <System.Diagnostics.DebuggerStepThrough()>
+    Private Sub InitializeComponent()
+        _components = New System.ComponentModel.Container()
+        updimb = New CheckBox()
+        ReverseOnCheckBox = New CheckBox()
+        ReverseOffCheckBox = New CheckBox()
+        chkDisplayMode = New CheckBox()
+        chkPreviewFlag = New CheckBox()
+        TransitionPlanesCheckBox = New CheckBox()
+        GridModeFavoritesCheckBox = New CheckBox()
+        chkBrowser = New CheckBox()
+        cbLayerFullLast1_Favorites = New CheckBox()
+        cbLayerComponent_Favorites = New CheckBox()
+        cbLayerInsert_Favorites = New CheckBox()
+        cbLayerLastFavorites = New CheckBox()
+        ClippingTrackBar = New TrackBar()
+        trkTransparencyFullLast = New TrackBar()
+        trkTransparencyInsert = New TrackBar()
+        trkTransparencyComponent = New TrackBar()
+        trkTransparencyLast = New TrackBar()
+        OpenPanelButton = New Button()
+        SettingsValue = New Button()
+        btnDisplayMode = New Button()
+        btnShoemaker = New Button()
+        btnScan = New Button()
+        btnInsert = New Button()
+        btnShoemakerLayer = New Button()
+        btnDefaultShoeMaker = New Button()
+        btnScanLayer = New Button()
+        btnInsertLayer = New Button()
+        ComponentLayerButton = New Button()
+        btnTransferLastdeltaX = New Button()
+        btnTransferLastToInsert = New Button()
+        btnLengthShoe = New Button()
+        btnSectionMode = New Button()
+        btnToggleBrowser = New Button()
+        SelectPointsButton = New Button()
+        btnResetMorph = New Button()
+        SettingsHost = New ContextMenuStrip()
+        favoriteListLabel = New Label()
+        favoriteListComboBox = New ComboBox()
+        GroupSelectFavorites = New GroupBox()
+        ActionButton2 = New Button()
+        ActionButton3 = New Button()
+        ContextMenu1 = New ContextMenuStrip()
+        ContextMenu2 = New ContextMenuStrip()
+        OptionCheck1 = New CheckBox()
+        OptionCheck2 = New CheckBox()
+        OptionCheck3 = New CheckBox()
+        OptionCheck4 = New CheckBox()
+        OptionCheck5 = New CheckBox()
+        OptionCheck6 = New CheckBox()
+        OptionCheck7 = New CheckBox()
+        OptionCheck8 = New CheckBox()
+        OptionCheck9 = New CheckBox()
+        OptionCheck10 = New CheckBox()
+        OptionCheck11 = New CheckBox()
+        CommandLayout = New FlowLayoutPanel() With {.Dock = DockStyle.Fill, .AutoScroll = True}
+        CommandLayout.Controls.AddRange(New Control() {updimb, ReverseOnCheckBox, ReverseOffCheckBox, chkDisplayMode, chkPreviewFlag, TransitionPlanesCheckBox, GridModeFavoritesCheckBox, chkBrowser, cbLayerFullLast1_Favorites, cbLayerComponent_Favorites, cbLayerInsert_Favorites, cbLayerLastFavorites, ClippingTrackBar, trkTransparencyFullLast, trkTransparencyInsert, trkTransparencyComponent, trkTransparencyLast, OpenPanelButton, SettingsValue, btnDisplayMode, btnShoemaker, btnScan, btnInsert, btnShoemakerLayer, btnDefaultShoeMaker, btnScanLayer, btnInsertLayer, ComponentLayerButton, btnTransferLastdeltaX, btnTransferLastToInsert, btnLengthShoe, btnSectionMode, btnToggleBrowser, SelectPointsButton, btnResetMorph, favoriteListLabel, favoriteListComboBox, GroupSelectFavorites, ActionButton2, ActionButton3, OptionCheck1, OptionCheck2, OptionCheck3, OptionCheck4, OptionCheck5, OptionCheck6, OptionCheck7, OptionCheck8, OptionCheck9, OptionCheck10, OptionCheck11})
+        ' Each remaining click handler gets a button of its own, labelled with the handler's name.
+        For Each handler As EventHandler In New EventHandler() {AddressOf cmbEditCurve_Click, AddressOf OnPointCommandClick, AddressOf OnLineCommandClick, AddressOf OnArcCommandClick, AddressOf OnCircleCommandClick, AddressOf OnSplineCommandClick, AddressOf OnSettingsCommandClick, AddressOf OnMeshCommandClick, AddressOf OnSurfaceCommandClick, AddressOf OnSolidCommandClick, AddressOf OnTextCommandClick, AddressOf OnDimensionCommandClick, AddressOf OnLayerCommandClick, AddressOf OnViewCommandClick, AddressOf OnBlockCommandClick, AddressOf OnExportCommandClick, AddressOf OnImportCommandClick, AddressOf OnPrintCommandClick, AddressOf OnCloseCommandClick, AddressOf ApplyMorphLayerState, AddressOf ShutdownPreviewTools, AddressOf RaiseNotificationOne, AddressOf RaiseNotificationTwo, AddressOf RaiseNotificationThree, AddressOf ApplyMorphSettings, AddressOf RaiseNotificationFour, AddressOf RaiseNotificationFive, AddressOf RaiseNotificationSix, AddressOf ResetPanelState, AddressOf ToggleShoemakerPanelAlt, AddressOf RunFirstCommand, AddressOf RunSecondCommand, AddressOf RunThirdCommand, AddressOf RunFourthCommand, AddressOf RunFifthCommand, AddressOf RunSixthCommand, AddressOf RunSeventhCommand, AddressOf ShowFirstNotice, AddressOf ShowSecondNotice, AddressOf ValidateAndNotify, AddressOf ShowThirdNotice, AddressOf ShowFourthNotice, AddressOf ShowFifthNotice, AddressOf ShowSixthNotice, AddressOf OnNoOpClick}
+            Dim commandButton As New Button() With {.Text = handler.Method.Name, .AutoSize = True}
+            AddHandler commandButton.Click, handler
+            CommandLayout.Controls.Add(commandButton)
+        Next
+        AddHandler btnShoemaker.Click, AddressOf ToggleShoemakerPanel
+        AddHandler btnDisplayMode.Click, AddressOf ApplyDisplayMode
+        AddHandler btnResetMorph.Click, AddressOf ResetMorphLayerState
+        AddHandler trkTransparencyFullLast.Scroll, AddressOf SyncPanelStateA
+        AddHandler trkTransparencyInsert.Scroll, AddressOf SyncPanelStateB
+        AddHandler trkTransparencyComponent.Scroll, AddressOf SyncPanelStateC
+        AddHandler trkTransparencyLast.Scroll, AddressOf SyncPanelStateD
+        AddHandler chkPreviewFlag.CheckedChanged, AddressOf ApplyPreviewFlag
+        AddHandler ClippingTrackBar.Scroll, AddressOf UpdateClippingPlanes
+        AddHandler updimb.CheckedChanged, AddressOf UpdateClippingPlanes
+        AddHandler ReverseOnCheckBox.CheckedChanged, AddressOf UpdateClippingPlanes
+        AddHandler ReverseOffCheckBox.CheckedChanged, AddressOf UpdateClippingPlanes
+        AddHandler ActionButton2.Click, AddressOf ShowOptionsDialog
+        AddHandler ActionButton3.Click, AddressOf ShowPrintDialog
+        AddHandler OptionCheck1.CheckedChanged, AddressOf RunMorphCommandOne
+        AddHandler OptionCheck2.CheckedChanged, AddressOf RunMorphCommandTwo
+        AddHandler OptionCheck3.CheckedChanged, AddressOf RunMorphCommandThree
+        AddHandler OptionCheck4.CheckedChanged, AddressOf RunMorphCommandFour
+        AddHandler OptionCheck5.CheckedChanged, AddressOf RunMorphCommandFive
+        AddHandler OptionCheck6.CheckedChanged, AddressOf RunMorphCommandSix
+        AddHandler OptionCheck8.Click, AddressOf CreateFirstLayer
+        AddHandler OptionCheck9.Click, AddressOf CreateSecondLayer
+        AddHandler OptionCheck10.Click, AddressOf CreateThirdLayer
+        AddHandler OptionCheck11.Click, AddressOf ValidateLayerSelection
+        Controls.Add(CommandLayout)
+    End Sub
 End Class

@@ -26,7 +26,7 @@ Partial Public Class BrariRexPanel
         Me.InitializeComponent()
         ' Registers this instance as the panel other code reaches through the holder. The
         ' Disposed handler below clears it again, so only a live panel stays registered.
-        SingletonHolder455.Instance.PanelControl = Me
+        SingletonHolder455.Instance.UserControl = Me
         ' OnCommandRan is called after every host command ends. Command.EndCommand is a shared
         ' event, so the handler stays attached regardless of which document ran the command.
         AddHandler Command.EndCommand, AddressOf Me.OnCommandRan
@@ -36,7 +36,7 @@ Partial Public Class BrariRexPanel
     End Sub
 
     Private Sub OnActiveViewChanged(sender As Object, e As EventArgs)
-        SingletonHolder455.Instance.PanelControl = Nothing
+        SingletonHolder455.Instance.UserControl = Nothing
     End Sub
 
     ''' <summary>Identifies the UI panel.</summary>
@@ -58,7 +58,7 @@ Partial Public Class BrariRexPanel
         ' The script runs first, echoed to the command history. gencom only runs after
         ' RunScript returns.
         RhinoApp.RunScript(StringTable.GetString(82280), True)
-        Surfacer_UI.SurfacerCommands.gencom(ActiveDoc)
+        Surfacer_UI.SurfacerCommands.gencom(RhinoDoc.ActiveDoc)
     End Sub
 
     Private Sub OnPointCommandClick(sender As Object, e As EventArgs)
@@ -137,55 +137,55 @@ Partial Public Class BrariRexPanel
     Public Sub UpdateClippingPlanes()
         Try
             If updimb.Checked Then
-                SingletonHolder455.Instance.ShowClippingPlane = False
+                SingletonHolder455.Instance.ClippingPlaneEnabled = False
             Else
-                SingletonHolder455.Instance.ShowClippingPlane = True
+                SingletonHolder455.Instance.ClippingPlaneEnabled = True
             End If
             ' If both boxes are checked, the later line wins and ReverseClipping ends up
             ' False. If neither is checked, the previous value is kept.
-            If ReverseOnCheckBox.Checked Then SingletonHolder455.Instance.ReverseClipping = True
-            If ReverseOffCheckBox.Checked Then SingletonHolder455.Instance.ReverseClipping = False
-            If SingletonHolder455.Instance.ClippingView.Name = StringTable.GetString(88878) Then
+            If ReverseOnCheckBox.Checked Then SingletonHolder455.Instance.PositiveClippingPlane = True
+            If ReverseOffCheckBox.Checked Then SingletonHolder455.Instance.PositiveClippingPlane = False
+            If SingletonHolder455.Instance.CurrentDocumentSettings.ClippingPlaneName = StringTable.GetString(88878) Then
                 ' The range is the model's extent on one axis, widened on each side by Margin
                 ' times a table factor. GetBoundingBox(False) asks for a quick box rather than
                 ' a tight one. CInt rounds to the nearest integer, for example Min.X -12.4
                 ' with Margin 5 and factor 2 gives CInt(-22.4) = -22. CInt throws on values
                 ' outside Int32, and the Catch below handles that.
-                ClippingTrackBar.Minimum = CInt(SingletonHolder455.Instance.TargetModel.Geometry.GetBoundingBox(False).Min.X - SingletonHolder455.Instance.TargetModel.Margin * DataTables.GetDouble(14))
-                ClippingTrackBar.Maximum = CInt(SingletonHolder455.Instance.TargetModel.Geometry.GetBoundingBox(False).Max.X + SingletonHolder455.Instance.TargetModel.Margin * DataTables.GetDouble(14))
+                ClippingTrackBar.Minimum = CInt(SingletonHolder455.Instance.LastActive.BLS.GetBoundingBox(False).Min.X - SingletonHolder455.Instance.LastActive.Length * DataTables.GetDouble(14))
+                ClippingTrackBar.Maximum = CInt(SingletonHolder455.Instance.LastActive.BLS.GetBoundingBox(False).Max.X + SingletonHolder455.Instance.LastActive.Length * DataTables.GetDouble(14))
             End If
-            If SingletonHolder455.Instance.ClippingView.Name = StringTable.GetString(88883) Then
-                ClippingTrackBar.Minimum = CInt(SingletonHolder455.Instance.TargetModel.Geometry.GetBoundingBox(False).Min.X - SingletonHolder455.Instance.TargetModel.Margin * DataTables.GetDouble(14))
-                ClippingTrackBar.Maximum = CInt(SingletonHolder455.Instance.TargetModel.Geometry.GetBoundingBox(False).Max.X + SingletonHolder455.Instance.TargetModel.Margin * DataTables.GetDouble(14))
+            If SingletonHolder455.Instance.CurrentDocumentSettings.ClippingPlaneName = StringTable.GetString(88883) Then
+                ClippingTrackBar.Minimum = CInt(SingletonHolder455.Instance.LastActive.BLS.GetBoundingBox(False).Min.X - SingletonHolder455.Instance.LastActive.Length * DataTables.GetDouble(14))
+                ClippingTrackBar.Maximum = CInt(SingletonHolder455.Instance.LastActive.BLS.GetBoundingBox(False).Max.X + SingletonHolder455.Instance.LastActive.Length * DataTables.GetDouble(14))
             End If
-            If SingletonHolder455.Instance.ClippingView.Name = StringTable.GetString(88848) Then
-                ClippingTrackBar.Minimum = CInt(SingletonHolder455.Instance.TargetModel.Geometry.GetBoundingBox(False).Min.X - SingletonHolder455.Instance.TargetModel.Margin * DataTables.GetDouble(14))
-                ClippingTrackBar.Maximum = CInt(SingletonHolder455.Instance.TargetModel.Geometry.GetBoundingBox(False).Max.X + SingletonHolder455.Instance.TargetModel.Margin * DataTables.GetDouble(14))
+            If SingletonHolder455.Instance.CurrentDocumentSettings.ClippingPlaneName = StringTable.GetString(88848) Then
+                ClippingTrackBar.Minimum = CInt(SingletonHolder455.Instance.LastActive.BLS.GetBoundingBox(False).Min.X - SingletonHolder455.Instance.LastActive.Length * DataTables.GetDouble(14))
+                ClippingTrackBar.Maximum = CInt(SingletonHolder455.Instance.LastActive.BLS.GetBoundingBox(False).Max.X + SingletonHolder455.Instance.LastActive.Length * DataTables.GetDouble(14))
             End If
-            If SingletonHolder455.Instance.ClippingView.Name = StringTable.GetString(88905) Then
-                ClippingTrackBar.Minimum = CInt(SingletonHolder455.Instance.TargetModel.Geometry.GetBoundingBox(False).Min.Y - SingletonHolder455.Instance.TargetModel.Margin * DataTables.GetDouble(83))
-                ClippingTrackBar.Maximum = CInt(SingletonHolder455.Instance.TargetModel.Geometry.GetBoundingBox(False).Max.Y + SingletonHolder455.Instance.TargetModel.Margin * DataTables.GetDouble(83))
+            If SingletonHolder455.Instance.CurrentDocumentSettings.ClippingPlaneName = StringTable.GetString(88905) Then
+                ClippingTrackBar.Minimum = CInt(SingletonHolder455.Instance.LastActive.BLS.GetBoundingBox(False).Min.Y - SingletonHolder455.Instance.LastActive.Length * DataTables.GetDouble(83))
+                ClippingTrackBar.Maximum = CInt(SingletonHolder455.Instance.LastActive.BLS.GetBoundingBox(False).Max.Y + SingletonHolder455.Instance.LastActive.Length * DataTables.GetDouble(83))
             End If
-            If SingletonHolder455.Instance.ClippingView.Name = StringTable.GetString(88707) Then
-                ClippingTrackBar.Minimum = CInt(SingletonHolder455.Instance.TargetModel.Geometry.GetBoundingBox(False).Min.Y - SingletonHolder455.Instance.TargetModel.Margin * DataTables.GetDouble(83))
-                ClippingTrackBar.Maximum = CInt(SingletonHolder455.Instance.TargetModel.Geometry.GetBoundingBox(False).Max.Y + SingletonHolder455.Instance.TargetModel.Margin * DataTables.GetDouble(83))
+            If SingletonHolder455.Instance.CurrentDocumentSettings.ClippingPlaneName = StringTable.GetString(88707) Then
+                ClippingTrackBar.Minimum = CInt(SingletonHolder455.Instance.LastActive.BLS.GetBoundingBox(False).Min.Y - SingletonHolder455.Instance.LastActive.Length * DataTables.GetDouble(83))
+                ClippingTrackBar.Maximum = CInt(SingletonHolder455.Instance.LastActive.BLS.GetBoundingBox(False).Max.Y + SingletonHolder455.Instance.LastActive.Length * DataTables.GetDouble(83))
             End If
-            If SingletonHolder455.Instance.ClippingView.Name = StringTable.GetString(88732) Then
-                ClippingTrackBar.Minimum = CInt(SingletonHolder455.Instance.TargetModel.Geometry.GetBoundingBox(False).Min.Z - SingletonHolder455.Instance.TargetModel.Margin * DataTables.GetDouble(92))
-                ClippingTrackBar.Maximum = CInt(SingletonHolder455.Instance.TargetModel.Geometry.GetBoundingBox(False).Max.Z + SingletonHolder455.Instance.TargetModel.Margin * DataTables.GetDouble(92))
+            If SingletonHolder455.Instance.CurrentDocumentSettings.ClippingPlaneName = StringTable.GetString(88732) Then
+                ClippingTrackBar.Minimum = CInt(SingletonHolder455.Instance.LastActive.BLS.GetBoundingBox(False).Min.Z - SingletonHolder455.Instance.LastActive.Length * DataTables.GetDouble(92))
+                ClippingTrackBar.Maximum = CInt(SingletonHolder455.Instance.LastActive.BLS.GetBoundingBox(False).Max.Z + SingletonHolder455.Instance.LastActive.Length * DataTables.GetDouble(92))
             End If
-            If SingletonHolder455.Instance.ClippingView.Name = StringTable.GetString(88806) Then
-                ClippingTrackBar.Minimum = CInt(SingletonHolder455.Instance.TargetModel.Geometry.GetBoundingBox(False).Min.Z - SingletonHolder455.Instance.TargetModel.Margin * DataTables.GetDouble(92))
-                ClippingTrackBar.Maximum = CInt(SingletonHolder455.Instance.TargetModel.Geometry.GetBoundingBox(False).Max.Z + SingletonHolder455.Instance.TargetModel.Margin * DataTables.GetDouble(92))
+            If SingletonHolder455.Instance.CurrentDocumentSettings.ClippingPlaneName = StringTable.GetString(88806) Then
+                ClippingTrackBar.Minimum = CInt(SingletonHolder455.Instance.LastActive.BLS.GetBoundingBox(False).Min.Z - SingletonHolder455.Instance.LastActive.Length * DataTables.GetDouble(92))
+                ClippingTrackBar.Maximum = CInt(SingletonHolder455.Instance.LastActive.BLS.GetBoundingBox(False).Max.Z + SingletonHolder455.Instance.LastActive.Length * DataTables.GetDouble(92))
             End If
-            If SingletonHolder455.Instance.ClippingView.Name = StringTable.GetString(88822) Then
-                ClippingTrackBar.Minimum = CInt(SingletonHolder455.Instance.TargetModel.Geometry.GetBoundingBox(False).Min.Z - SingletonHolder455.Instance.TargetModel.Margin * DataTables.GetDouble(49))
-                ClippingTrackBar.Maximum = CInt(SingletonHolder455.Instance.TargetModel.Geometry.GetBoundingBox(False).Max.Z + SingletonHolder455.Instance.TargetModel.Margin * DataTables.GetDouble(92))
+            If SingletonHolder455.Instance.CurrentDocumentSettings.ClippingPlaneName = StringTable.GetString(88822) Then
+                ClippingTrackBar.Minimum = CInt(SingletonHolder455.Instance.LastActive.BLS.GetBoundingBox(False).Min.Z - SingletonHolder455.Instance.LastActive.Length * DataTables.GetDouble(49))
+                ClippingTrackBar.Maximum = CInt(SingletonHolder455.Instance.LastActive.BLS.GetBoundingBox(False).Max.Z + SingletonHolder455.Instance.LastActive.Length * DataTables.GetDouble(92))
             End If
             ' The value is read after the range update. The TrackBar has already pulled Value
             ' inside the new Minimum..Maximum, so the offset always lies within the current
             ' range.
-            SingletonHolder455.Instance.ClippingOffset = ClippingTrackBar.Value
+            SingletonHolder455.Instance.TrackBarClippingPlaneValue = ClippingTrackBar.Value
             ' Echo is off, so this refresh does not show up in the command history on every
             ' slider update.
             RhinoApp.RunScript(StringTable.GetString(88768), False)
@@ -199,9 +199,9 @@ Partial Public Class BrariRexPanel
     Private Sub OnCloseCommandClick(sender As Object, e As EventArgs)
         ' Marks the panel closed before resetting it, and re-enables the open button so it can
         ' be reopened.
-        SingletonHolder455.Instance.IsPanelOpen = False
+        SingletonHolder455.Instance.IsPreviewing = False
         Me.OpenPanelButton.Enabled = True
-        Me.ResetPanel()
+        Me.UpdateClippingPlanes()
     End Sub
 
 #End Region

@@ -100,7 +100,7 @@ Inherits UserControl
 
     Private Sub ValidateAndNotify(sender As Object, e As EventArgs)
         ' Validation runs before the command is sent.
-        NoticeValidator.Validate()
+        Me.Validate()
         CommandPrompt2.Run(StringTable.GetString(86426), True)
     End Sub
 

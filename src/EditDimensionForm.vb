@@ -1,4 +1,16 @@
 Public Class EditDimensionForm
+    ' The plug-in's dimension editor reuses the one default instance.
+    Public Shared ReadOnly Property GetInstance As EditDimensionForm
+        Get
+            Return My.Forms.EditDimensionForm
+        End Get
+    End Property
+
+    ' The text box takes the first family of the loaded font list.
+    Public Sub FontsLoadList(ByVal families As FontFamily())
+        If families IsNot Nothing AndAlso families.Length > 0 Then DimensionTextBox.Font = New Font(families(0), DimensionTextBox.Font.Size)
+    End Sub
+
     ' SỰ KIỆN KHI BẮT ĐẦU HIỂN THỊ DIALOG
     Private Sub EditDimensionForm_Load() Handles MyBase.Load
         DimensionTextBox.Select()

@@ -47,7 +47,7 @@ Partial Public Class Foot
                 formatter = New BinaryFormatter()
                 FootObject = CType(formatter.Deserialize(stream), Foot)
                 If FootObject IsNot Nothing Then
-                    Me.Assign(FootObject)
+                    Me.Create(FootObject)
                 End If
 
                 readOK = archive.ReadErrorOccured = False

@@ -8,8 +8,6 @@ Partial Public Class Insert
     ''' Constructor
     ''' </summary>
     Public Sub New()
-        GeometricConstructor()
-        MaterialProperties = New List(Of MaterialProperty)
     End Sub
 
     ''' <summary>
@@ -18,7 +16,7 @@ Partial Public Class Insert
     ''' <returns>Clone of this Insert</returns>
     Public Function Clone() As Insert
         ' MemberwiseClone makes a shallow copy, so reference members such as the
-        ' MaterialProperties list are shared between the clone and this insert.
+        ' curve and brep fields are shared between the clone and this insert.
         Return MemberwiseClone()
     End Function
 

@@ -25,6 +25,8 @@ Partial Public Class Last
     ''' Each Guid property from here on only records which annotation on the model carries this
     ''' measurement. Setting it checks neither that such an object exists nor that it has the
     ''' expected dimension type.
+    ''' The dimension ids are plain Guids that stay as stored. Deleting or replacing a dimension
+    ''' object does not clear its id here.
     ''' </summary>
     Public Property DFunctionalLengthID() As Guid
         Get

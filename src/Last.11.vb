@@ -19,10 +19,7 @@ Partial Public Class Last
     ''' same order, so a change to one block usually needs the matching change in the others.
     ''' </summary>
     Public Property DWaistGirthConcaveAngleLateralID As Guid
-    Public Property DWaistGirthConcaveAngleMedialID As Guid
-    Public Property DWGCmQzRatioID As Guid
     Public Property WGCmQzRatioC1CmId As Guid
-    Public Property DWGClQzRatioID As Guid
     Public Property WGClQzRatioC1ClId As Guid
     Public Property WGCdmsCPiId As Guid
     Public Property WGCdmsCPsId As Guid
@@ -54,23 +51,12 @@ Partial Public Class Last
     Public Property WGCdls1Id As Guid
     Public Property WGCdls2Id As Guid
     Public Property WGCdls3Id As Guid
-    Public Property DWGConcaveOffsetLateralID As Guid
-    Public Property DWGConcaveOffsetMedialID As Guid
-    Public Property DWGConcaveOffsetLateralVerticalID As Guid
-    Public Property DWGConcaveOffsetMedialVerticalID As Guid
-    Public Property DWGConcaveOffsetLateralLineID As Guid
-    Public Property DWGConcaveOffsetMedialLineID As Guid
-    Public Property DAWGmBottomID As Guid
-    Public Property DAWGlBottomID As Guid
     ''' <summary>
     ''' This block mirrors the waist girth block above it one for one, with every name prefixed W2
     ''' in place of W.
     ''' </summary>
     Public Property DWaist2GirthConcaveAngleLateralID As Guid
-    Public Property DWaist2GirthConcaveAngleMedialID As Guid
-    Public Property DW2GCmQzRatioID As Guid
     Public Property W2GCmQzRatioC1CmId As Guid
-    Public Property DW2GClQzRatioID As Guid
     Public Property W2GClQzRatioC1ClId As Guid
     Public Property W2GCdmsCPiId As Guid
     Public Property W2GCdmsCPsId As Guid
@@ -98,23 +84,12 @@ Partial Public Class Last
     Public Property W2GCdls1Id As Guid
     Public Property W2GCdls2Id As Guid
     Public Property W2GCdls3Id As Guid
-    Public Property DW2GConcaveOffsetLateralID As Guid
-    Public Property DW2GConcaveOffsetMedialID As Guid
-    Public Property DW2GConcaveOffsetLateralVerticalID As Guid
-    Public Property DW2GConcaveOffsetMedialVerticalID As Guid
-    Public Property DW2GConcaveOffsetLateralLineID As Guid
-    Public Property DW2GConcaveOffsetMedialLineID As Guid
-    Public Property DAW2GmBottomID As Guid
-    Public Property DAW2GlBottomID As Guid
-    Public Property DHeelGirthConcaveAngleLateralID As Guid
-    Public Property DHeelGirthConcaveAngleMedialID As Guid
     ''' <summary>
     ''' Unlike the other blocks, this name has no leading D and ends in Id rather than ID. A search
     ''' on the D...QzRatioID pattern will miss it.
     ''' </summary>
     Public Property HGCmQzRatioId As Guid
     Public Property HGCmQzRatioC1CmId As Guid
-    Public Property DHGClQzRatioID As Guid
     Public Property HGClQzRatioC1ClId As Guid
     Public Property HGCdmsCPiId As Guid
     Public Property HGCdmsCPsId As Guid
@@ -141,24 +116,12 @@ Partial Public Class Last
     Public Property HGCdls1Id As Guid
     Public Property HGCdls2Id As Guid
     Public Property HGCdls3Id As Guid
-    Public Property DHGConcaveOffsetLateralID As Guid
-    Public Property DHGConcaveOffsetMedialID As Guid
-    Public Property DHGConcaveOffsetLateralVerticalID As Guid
-    Public Property DHGConcaveOffsetMedialVerticalID As Guid
-    Public Property DHGConcaveOffsetLateralLineID As Guid
-    Public Property DHGConcaveOffsetMedialLineID As Guid
-    Public Property DAHGmBottomID As Guid
-    Public Property DAHGlBottomID As Guid
     ''' <summary>
     ''' Only the heel block (here) and the A1 block (170) have a cap height identifier. The W, W2
     ''' and A2 blocks have no counterpart.
     ''' </summary>
     Public Property DCHCapHeightID As Guid
-    Public Property DArch1GirthConcaveAngleLateralID As Guid
-    Public Property DArch1GirthConcaveAngleMedialID As Guid
-    Public Property DA1GCmQzRatioID As Guid
     Public Property A1GCmQzRatioC1CmId As Guid
-    Public Property DA1GClQzRatioID As Guid
     Public Property A1GClQzRatioC1ClId As Guid
     Public Property A1GCdmsCPiId As Guid
     Public Property A1GCdmsCPsId As Guid
@@ -188,20 +151,7 @@ Partial Public Class Last
     Public Property A1GCdls1Id As Guid
     Public Property A1GCdls2Id As Guid
     Public Property A1GCdls3Id As Guid
-    Public Property DA1GConcaveOffsetLateralID As Guid
-    Public Property DA1GConcaveOffsetMedialID As Guid
-    Public Property DA1GConcaveOffsetLateralVerticalID As Guid
-    Public Property DA1GConcaveOffsetMedialVerticalID As Guid
-    Public Property DA1GConcaveOffsetLateralLineID As Guid
-    Public Property DA1GConcaveOffsetMedialLineID As Guid
-    Public Property DAA1GmBottomID As Guid
-    Public Property DAA1GlBottomID As Guid
-    Public Property DCACapHeightID As Guid
-    Public Property DArch2GirthConcaveAngleLateralID As Guid
-    Public Property DArch2GirthConcaveAngleMedialID As Guid
-    Public Property DA2GCmQzRatioID As Guid
     Public Property A2GCmQzRatioC1CmId As Guid
-    Public Property DA2GClQzRatioID As Guid
     Public Property A2GClQzRatioC1ClId As Guid
     Public Property A2GCdmsCPiId As Guid
     Public Property A2GCdmsCPsId As Guid
@@ -229,36 +179,16 @@ Partial Public Class Last
     Public Property A2GCdls1Id As Guid
     Public Property A2GCdls2Id As Guid
     Public Property A2GCdls3Id As Guid
-    Public Property DA2GConcaveOffsetLateralID As Guid
-    Public Property DA2GConcaveOffsetMedialID As Guid
-    Public Property DA2GConcaveOffsetLateralVerticalID As Guid
-    Public Property DA2GConcaveOffsetMedialVerticalID As Guid
-    Public Property DA2GConcaveOffsetLateralLineID As Guid
-    Public Property DA2GConcaveOffsetMedialLineID As Guid
-    Public Property DAA2GmBottomID As Guid
-    Public Property DAA2GlBottomID As Guid
     ''' <summary>
     ''' From here on, each identifier belongs to a single feature rather than to a per-girth block.
     ''' There are no medial/lateral counterparts to keep in step.
     ''' </summary>
     Public Property DHCQRatioID As Guid
-    Public Property DHCQRatioC1CmID As Guid
-    Public Property DHCQRatioC1ClID As Guid
-    Public Property DLastBackHeightID As Guid
-    Public Property DSOID As Guid
-    Public Property DSOC1CsID As Guid
     Public Property AKcOOpId As Guid
-    Public Property DAHeelBackTopID As Guid
-    Public Property DAHeelBackBottomID As Guid
     Public Property CHpsCPiId As Guid
     Public Property CHpsCPsId As Guid
     Public Property CHps1Id As Guid
     Public Property CHps2Id As Guid
     Public Property CHps3Id As Guid
-    Public Property DToeThicknessID As Guid
-    Public Property DAToeSpringExitID As Guid
-    Public Property DBallBreakPointAngleID As Guid
-    Public Property DToeExpansionAngleID As Guid
-    Public Property DToeFilletRadID As Guid
 
 End Class

@@ -563,6 +563,9 @@ Partial Public Class Last
         End Set
     End Property
 
+    ''' <summary>
+    ''' AA1GmBottom and AA1GlBottom are plain Doubles without Mult partners.
+    ''' </summary>
     Public Property AA1GmBottom As Double
         Get
             Return _AA1GmBottom
@@ -873,6 +876,10 @@ Partial Public Class Last
 #End Region
 
 #Region "Heel Cap Properties"
+    ''' <summary>
+    ''' HCQz and HCQ are separate: one is a Double and the other a Point3d. Moving HCQ does not
+    ''' change HCQz.
+    ''' </summary>
     Public Property HCQz As Double
         Get
             Return _HCQz
@@ -1131,6 +1138,9 @@ Partial Public Class Last
         End Set
     End Property
 
+    ''' <summary>
+    ''' AHmCBottom and AHlCBottom have no Mult partners, while the Top angles do.
+    ''' </summary>
     Public Property AHmCBottom As Double
         Get
             Return _AHmCBottom
@@ -1217,6 +1227,10 @@ Partial Public Class Last
         End Set
     End Property
 
+    ''' <summary>
+    ''' CHmCapCPs differs from DCHmCapCPS in letter case only. The D prefix keeps them distinct, and
+    ''' VB's case-insensitive lookup applies to each.
+    ''' </summary>
     Public Property CHmCapCPs As Double
         Get
             Return _CHmCapCPs
@@ -1730,6 +1744,10 @@ Partial Public Class Last
         End Set
     End Property
 
+    ''' <summary>
+    ''' TmCSTheta, TmCSR and TmCSRadius are independent numbers. The fillet curves are not rebuilt
+    ''' when they change.
+    ''' </summary>
     Public Property TmCSTheta As Double
         Get
             Return _TmCSTheta
@@ -1964,6 +1982,9 @@ Partial Public Class Last
         End Set
     End Property
 
+    ''' <summary>
+    ''' TaCSsLineAngle has a Mult partner, while the Tm and Tl line angles do not.
+    ''' </summary>
     Public Property TaCSsLineAngle As Double
         Get
             Return _TaCSsLineAngle
@@ -2054,6 +2075,10 @@ Partial Public Class Last
         End Set
     End Property
 
+    ''' <summary>
+    ''' ATCSFmStart and ATCSFlstart differ in letter case of their endings. Case-insensitive names
+    ''' make either spelling reach the same member.
+    ''' </summary>
     Public Property ATCSFmStart As Double
         Get
             Return _ATCSFmStart
@@ -2148,6 +2173,9 @@ Partial Public Class Last
         End Set
     End Property
 
+    ''' <summary>
+    ''' The start and end angles are stored separately from Theta and R, with no range check.
+    ''' </summary>
     Public Property MmCSstartAngle As Double
         Get
             Return _MmCSstartAngle
@@ -2292,6 +2320,9 @@ Partial Public Class Last
         End Set
     End Property
 
+    ''' <summary>
+    ''' The anterior z and y angles are plain Doubles without Mult partners.
+    ''' </summary>
     Public Property A1CAnteriorMedialz As Double
         Get
             Return _A1CAnteriorMedialz
@@ -2328,6 +2359,10 @@ Partial Public Class Last
         End Set
     End Property
 
+    ''' <summary>
+    ''' Each pointed toe angle and its Mult value are independent. The Yaw and Pitch angles have no
+    ''' Mult.
+    ''' </summary>
     Public Property CLTWPointedToeMedialExitAngle As Double
         Get
             Return _CLTWPointedToeMedialExitAngle
@@ -2487,6 +2522,8 @@ Partial Public Class Last
     ''' duplicate. Editing the curve's points or knots through the caller's variable or through the
     ''' returned object changes what this Last holds. Two Lasts given the same curve share one
     ''' object.
+    ''' The FootCurve and InsertCurve sets are independent references. Replacing a FootCurve does
+    ''' not change the InsertCurve of the same name.
     ''' </summary>
     Public Property FootCurveCLbxy As NurbsCurve
         Get
@@ -2600,6 +2637,10 @@ Partial Public Class Last
     End Property
 
     Private _FootCurveCH As NurbsCurve
+    ''' <summary>
+    ''' FootCurveCH and FootCurveCA each hold their own reference, and each is Nothing until
+    ''' assigned.
+    ''' </summary>
     Public Property FootCurveCH As NurbsCurve
         Get
             Return _FootCurveCH

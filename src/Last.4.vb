@@ -22,174 +22,22 @@ Partial Public Class Last
     ''' this object.
     ''' </summary>
     Public Property MakeCreditUsed As Boolean
-    Public Property MorphCreditUsed As Boolean
-    Public Property BuildCreditUsed As Boolean
-    Public Property TrackingCreditUsed As Boolean
-    Public Property HasBeenScultped As Boolean
-    Public Property FeatherEdgeType As Double
-    Public Property TrimLastByInsertSurface As Boolean
+    Public Property CreateLatexMask As Boolean
+    Public Property RoundVampToe As Boolean
+    Public Property RoundToe As Boolean
+    Public Property SharpToe As Boolean
 
-    Public Property MakeSubD As Boolean
-    Public Property PrePartitionLast As Boolean
-    Public Property TwistLastForefootWhenTwistingOrthotic As Boolean
-    Public Property ConstrainLastBottomFromTwist As Boolean
-    Public Property IncludeAnkleSection As Boolean
-    Public Property IncludeShapeFactorAnkleSection As Boolean
-    Public Property IncludeChopToe As Boolean
 
-    Public Property GradeToeBoxHeightWithBallGirthHeight As Boolean
-    Public Property ManualLastTopLength As Boolean
-    Public Property ManualVampCSShape As Boolean
-    Public Property ManualWaistGirth As Boolean
-    Public Property AutoDorsalAngleAtIp As Boolean
-    Public Property ManualArchGirth As Boolean
-    Public Property AutoHoodDesign As Boolean
-
-    Public Property ManualToeWallCurveExitAngles As Boolean
-    Public Property ManualBallBreakPointAngle As Boolean
-    Public Property ToeWallParametersRelativeToToeSpring As Boolean
-    Public Property Established As Boolean
-    Public Property ManualEstablishSelection As Boolean
-    Public Property NoConeSurfacing As Boolean
     ''' <summary>
     ''' ColorGenderAge and the other String settings are not numeric, so they never appear in the
     ''' style table.
     ''' </summary>
     Public Property ColorGenderAge As String
-    Public Property IsToeSeed As Boolean
-    Public Property IsBodySeed As Boolean
-    Public Property ManualWedgeAngle As Boolean
-    Public Property IsLeft As Boolean
 
-    Public Property BLISurfaceDirectionsSwapped As Boolean
-    Public Property BLVSurfaceDirectionsSwapped As Boolean
-    Public Property BLHSurfaceDirectionsSwapped As Boolean
-    Public Property BLTCSurfaceDirectionsSwapped As Boolean
-
-    Public Property IncludeThongSlot As Boolean
-    Public Property SubDScripted As Boolean
-    Public Property SubDEdgeLength As Double
-    Public Property ManualFootPositioning As Boolean
-
-
-    ''' <summary>
-    ''' PatchingUSpans is an Integer and, like QuadMeshCount, is not part of the style table.
-    ''' </summary>
-    Public Property PatchingUSpans As Integer
-
-    Public Property IncludeSandal As Boolean
-    Public Property LastWallsFlatteningApproach As String
-    Public Property LastBottomsFlatteningApproach As String
-    Public Property AlsoFlattenLayouts As Boolean
-
-    Public Property AddFormMesh As Boolean
-    Public Property FlattenGirthCurves As Boolean
-    Public Property Creating3DUpperForm As Boolean
-    Public Property MakedFlattenedFormsAndLayoutsSolid As Boolean
-
-
-    Public Property QuadMeshCount As Integer
-
-
-    Public Property AdditionalLayerToFlatten As String
-
-    Public Property AdditionalLayerToMorph As String
-
-    Public Property PatternCurveLayerToMorph As String
-
-    Public Property ComponentLayerToMorph As String
-
-    Public Property IncludeHangerPullHole As Boolean
-
-    Public Property OrientFor3DPrinting As Boolean
-    Public Property MirrorLeftRightForPrinting As Boolean
 
 #End Region
 
 #Region "Doubles"
-
-    Public Property NoThimble As Double
-    Public Property ThymbolDiameter As Double
-    Public Property ThymbolDepth As Double
-    Public Property ThymbolHeadDiameter As Double
-    Public Property ThymbolHeadDepth As Double
-    Public Property ThymbolFixingScrewHoleDiameter As Double
-    Public Property ThymbolFixingScrewHoleDepth As Double
-    Public Property PercentDistanceFromBackOfLast As Double
-    Public Property DetachableJoint As Boolean
-    Public Property RailGuideEdgeLengthCommonForAllSizes As Double
-    Public Property UpperWasherCavityRadius As Double
-    Public Property UpperWasherCavityHeight As Double
-    Public Property RailGuideLengthReduction As Double
-    Public Property PercentAlongDorsalProfileOfCutPosition As Double
-    Public Property PercentAlongLastBottomWidthOfCutPosition As Double
-    Public Property TiltOfCutFromInstepGirthPlane As Double
-    Public Property RailGuideClearance As Double
-    Public Property MovingScrewHoleRadius As Double
-    Public Property StationaryScrewHoleRadius As Double
-    Public Property ThicknessAboveFasteners As Double
-    Public Property ExtraGrooveDepthForScrewCavities As Double
-    Public Property ExtraGrooveDepthForSquareWasher As Double
-    Public Property LowerWasherCavityWidth As Double
-    Public Property LowerWasherCavityHeight As Double
-    Public Property NutCavityWidth As Double
-    Public Property MovingScrewHoleSetBack As Double
-    Public Property FilletRadMultiplier As Double
-    Public Property MaxRGSF As Double
-    Public Property MaxRGLSF As Double
-    Public Property RGSFBackOff As Double
-    Public Property LockingScrewSpaceWithoutContact As Double
-    Public Property LockGrooveWidth As Double
-    Public Property LockGrooveDepth As Double
-    Public Property DistFromArrowCorner As Double
-    Public Property LockScrewHeadHoleDiamter As Double
-    Public Property LockScrewNeckHoleDiamter As Double
-    Public Property LockScrewNeckLength As Double
-    Public Property MaterialWidthBeyondLockGrooveStop As Double
-    Public Property MaterialWidthBeyondLockGrooveStart As Double
-    Public Property RailRecess As Double
-
-    Public Property NonArticulatingLast As Boolean
-    Public Property MetalSpring As Double
-    Public Property PercentAlongDorsalProfileOfAlphaCutPosition As Double
-    Public Property MinThimbleClearance As Double
-    Public Property TiltFromInstepGirthPlaneDegrees As Double
-    Public Property TiltFromInstepGirthPlane As Double
-    Public Property TiltFromWedgeAngleDegrees As Double
-    Public Property TiltFromWedgeAnglePerp As Double
-    Public Property AlphaCutTiltFromMainPlaneDegrees As Double
-    Public Property AlphaCutTiltFromMainPlane As Double
-    Public Property PercentDistanceOfRotationCenterFromBottom As Double
-    Public Property DistanceOfRotationCenterFromBottom As Double
-    Public Property DiscRadius As Double
-    Public Property DistanceBetweenDiscs As Double
-    Public Property LateralOffsetToSpringCenter As Double
-    Public Property DiscWidth As Double
-    Public Property DiscWiggleRoom As Double
-    Public Property SpringPathRotationDegrees As Double
-    Public Property SpringPathRotation As Double
-    Public Property SpringPathRotationFromWedgeAngle As Double
-    Public Property SpringPathOffset As Double
-    Public Property SpringPinHoleSpacing As Double
-    Public Property SpringPinHoleDiameter As Double
-    Public Property SpringChannelExtraLengthPerSide As Double
-    Public Property SpringChannelHeight As Double
-    Public Property SpringChannelExtraHeight As Double
-    Public Property SpringChannelWidth As Double
-
-    Public Property JointSlippageCompensation As Double
-
-
-    Public Property EllipseLength As Double
-    Public Property EllipseHeight As Double
-    Public Property EllipseOffset As Double
-
-    Public Property SpringStretch As Double
-
-
-
-
-    Public Property SpringHoleDiameter As Double
 
 
     ''' <summary>
@@ -203,38 +51,7 @@ Partial Public Class Last
     ''' created here, so each stays Nothing until assigned.
     ''' </summary>
     Public Property CASt As NurbsCurve
-    Public Property CAStm As NurbsCurve
-    Public Property CAStl As NurbsCurve
 
-    Public Property CASTCmp As NurbsCurve
-    Public Property CASTCma As NurbsCurve
-    Public Property CASTClp As NurbsCurve
-    Public Property CASTCla As NurbsCurve
-
-    Public Property CHmA As NurbsCurve
-    Public Property CHlA As NurbsCurve
-    Public Property CAmA As NurbsCurve
-    Public Property CAlA As NurbsCurve
-    Public Property CLb As NurbsCurve
-    Public Property CLbm As NurbsCurve
-    Public Property CLbl As NurbsCurve
-    Public Property CLbf As NurbsCurve
-    Public Property CLt As NurbsCurve
-    Public Property CLtOriginal As NurbsCurve
-    Public Property CLtm As NurbsCurve
-    Public Property CLtl As NurbsCurve
-    Public Property CLTCmp As NurbsCurve
-    Public Property CLTCma As NurbsCurve
-    Public Property CLTClp As NurbsCurve
-    Public Property CLTCla As NurbsCurve
-    Public Property CDp As NurbsCurve
-    Public Property CDpExtension As NurbsCurve
-    Public Property CDpForSurfacing As NurbsCurve
-    Public Property CDpExtended As NurbsCurve
-    Public Property CDpB As NurbsCurve
-    Public Property CHb As NurbsCurve
-    Public Property CHp As NurbsCurve
-    Public Property CHm As NurbsCurve
 
 #End Region
 

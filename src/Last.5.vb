@@ -59,6 +59,10 @@ Partial Public Class Last
         End Set
     End Property
     Private _CHmExtended As NurbsCurve
+    ''' <summary>
+    ''' An Extension and its Extended curve are separate properties. Replacing the extension does
+    ''' not rejoin or rebuild the extended curve.
+    ''' </summary>
     Public Property CHmExtended() As NurbsCurve
         Get
             Return _CHmExtended
@@ -260,6 +264,10 @@ Partial Public Class Last
     ''' as it was.
     ''' </summary>
     Private _CAJoined As NurbsCurve
+    ''' <summary>
+    ''' CAJoined and CAExtensionJoined follow the same rule as the heel joins. They are not rebuilt
+    ''' when CAm or CAl changes.
+    ''' </summary>
     Public Property CAJoined() As NurbsCurve
         Get
             Return _CAJoined
@@ -384,6 +392,8 @@ Partial Public Class Last
     ''' Before it is set it holds 0.0, so a bulge that was never measured and one measured at 0.0
     ''' cannot be told apart. Writing this value does not update DCBallRollBulge, and changing that
     ''' dimension does not change this number.
+    ''' BallRollBulge is a number, and DCBallRollBulge with its curves is separate geometry.
+    ''' Changing the number does not move the dimension or its helper curves.
     ''' </summary>
     Public Property BallRollBulge() As Double
         Get
@@ -414,6 +424,10 @@ Partial Public Class Last
     ''' is assigned, the ID holds Guid.Empty.
     ''' </summary>
     Private _DCBallRollBulgeID As Guid
+    ''' <summary>
+    ''' The Guid properties are not derived from the objects beside them. Replacing DCBallRollBulge
+    ''' leaves DCBallRollBulgeID holding whatever was stored before.
+    ''' </summary>
     Public Property DCBallRollBulgeID() As Guid
         Get
             Return _DCBallRollBulgeID
@@ -472,6 +486,8 @@ Partial Public Class Last
     ''' <summary>
     ''' This value is separate from BallRollBulge, and setting one never changes the other. It
     ''' follows the same rules: no range check, and 0.0 until it is assigned.
+    ''' The lateral bulge set mirrors the medial set in shape but shares no storage with it. Setting
+    ''' one side does not set the other.
     ''' </summary>
     Public Property BallRollBulgeLat() As Double
         Get
@@ -731,6 +747,10 @@ Partial Public Class Last
     ''' (0,0,0) until set, and moving InstepGuideLateralDistalShell does not move it.
     ''' </summary>
     Private _CIGldssArcCenter As Point3d
+    ''' <summary>
+    ''' This arc center follows the same Point3d rules as the medial one: it defaults to the origin
+    ''' and cannot be modified in place through the property.
+    ''' </summary>
     Public Property CIGldssArcCenter() As Point3d
         Get
             Return _CIGldssArcCenter
@@ -1418,6 +1438,10 @@ Partial Public Class Last
     End Property
 
     Private _CLTWPointToeArcLateral As NurbsCurve
+    ''' <summary>
+    ''' These toe arc curves are stored independently of the Arc structures further down. Changing
+    ''' an Arc value does not rebuild the matching NurbsCurve.
+    ''' </summary>
     Public Property CLTWPointToeArcLateral() As NurbsCurve
         Get
             Return _CLTWPointToeArcLateral
@@ -1856,6 +1880,9 @@ Partial Public Class Last
     End Property
 
     Private _CHeelBlending As NurbsCurve
+    ''' <summary>
+    ''' CHeelBlending is a plain reference. It is not rebuilt when the heel or side curves change.
+    ''' </summary>
     Public Property CHeelBlending() As NurbsCurve
         Get
             Return _CHeelBlending

@@ -219,11 +219,6 @@ Partial Public Class Last
 	''' </summary>
 	Public Property HeelLateralSideCenterPointSide As LinearDimension
 
-	''' -------------------------------------------------
-	''' <summary>
-	''' Height of the inside curve on the medial side near the toe
-	''' </summary>
-	Public Property DCHmCapCPi As LinearDimension
 
 	''' -------------------------------------------------
 	''' <summary>
@@ -758,11 +753,6 @@ Partial Public Class Last
 	''' </summary>
 	Public Property DCACapHeight As LinearDimension
 
-	''' -------------------------------------------------
-	''' <summary>
-	''' Dimension for최대굴곡내회전 각도
-	''' </summary>
-	Public Property DTmCSTheta As AngularDimension
 
 	''' -------------------------------------------------
 	''' <summary>

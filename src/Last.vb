@@ -5,7 +5,6 @@ Imports System.Collections.Generic
 <Serializable>
 Partial Public Class Last
     '######################################################################## Make Credit  ########################################################################
-    Public Property MakeCreditUsed As Boolean
     '######################################################################## Morph Credit ########################################################################
     Public Property MorphCreditUsed As Boolean
     '######################################################################## Build Credit  ########################################################################
@@ -92,7 +91,6 @@ Partial Public Class Last
     ''' </summary>
     Public Property NoConeSurfacing As Boolean
     '######################################################################## ColorGenderAge   ########################################################################
-    Public Property ColorGenderAge As String
 
     ''' <summary>
     ''' IsToeSeed and IsBodySeed are separate Booleans, so both True and both False are
@@ -135,6 +133,7 @@ Partial Public Class Last
     ''' <summary>
     ''' PatchingUSpans is an Integer that starts at 0. Code that builds a surface from it gets zero
     ''' spans on a new instance unless a value is assigned first.
+    ''' PatchingUSpans is an Integer and, like QuadMeshCount, is not part of the style table.
     ''' </summary>
     Public Property PatchingUSpans As Integer
     Public Property IncludeSandal As Boolean
@@ -303,10 +302,8 @@ Partial Public Class Last
     ''' </summary>
     Public Property SpringHoleDiameter As Double
     '######################################################################## Curve Variables ########################################################################
-    Public Property ExtremCurves As List(Of NurbsCurve)
 
     '######################################################################## CASt Curves ########################################################################
-    Public Property CASt As NurbsCurve
     ''' <summary>
     ''' Curve properties hold references, not copies. If the same NurbsCurve instance is assigned to
     ''' two properties, such as CASt and CAStm, an in-place Transform through one also changes the
@@ -378,23 +375,10 @@ Partial Public Class Last
     Public Property CHmi As NurbsCurve
     Public Property CHms As NurbsCurve
     Public Property CHl As NurbsCurve
-    Public Property CHpExtension As NurbsCurve
-    Public Property CHmExtension As NurbsCurve
-    ''' <summary>
-    ''' An Extension and its Extended curve are separate properties. Replacing the extension does
-    ''' not rejoin or rebuild the extended curve.
-    ''' </summary>
-    Public Property CHmExtended As NurbsCurve
-    Public Property CHmsExtended As NurbsCurve
-    Public Property CHlExtension As NurbsCurve
-    Public Property CHlExtended As NurbsCurve
-    Public Property CHlsExtended As NurbsCurve
     ''' <summary>
     ''' CHJoined is stored apart from the curves it joins. Replacing CHm or CHl does not rejoin it,
     ''' so it can describe the older parts until it is rebuilt.
     ''' </summary>
-    Public Property CHJoined As NurbsCurve
-    Public Property CHExtensionJoined As NurbsCurve
     Public Property CHli As NurbsCurve
     Public Property CHls As NurbsCurve
 
@@ -407,20 +391,7 @@ Partial Public Class Last
     Public Property CAli As NurbsCurve
     Public Property CAls As NurbsCurve
 
-    Public Property CAmExtension As NurbsCurve
-    Public Property CAmExtended As NurbsCurve
-    Public Property CAmsExtended As NurbsCurve
 
-    Public Property CAlExtension As NurbsCurve
-    Public Property CAlExtended As NurbsCurve
-    Public Property CAlsExtended As NurbsCurve
-
-    ''' <summary>
-    ''' CAJoined and CAExtensionJoined follow the same rule as the heel joins. They are not rebuilt
-    ''' when CAm or CAl changes.
-    ''' </summary>
-    Public Property CAJoined As NurbsCurve
-    Public Property CAExtensionJoined As NurbsCurve
     '######################################################################## Ball Girth Curves ########################################################################
 
     Public Property CBG As NurbsCurve
@@ -437,34 +408,6 @@ Partial Public Class Last
     Public Property CBGdls As NurbsCurve
     Public Property CBGp As NurbsCurve
 
-
-    ''' <summary>
-    ''' BallRollBulge is a number, and DCBallRollBulge with its curves is separate geometry.
-    ''' Changing the number does not move the dimension or its helper curves.
-    ''' </summary>
-    Public Property BallRollBulge As Double
-    Public Property DCBallRollBulge As LinearDimension
-    ''' <summary>
-    ''' The Guid properties are not derived from the objects beside them. Replacing DCBallRollBulge
-    ''' leaves DCBallRollBulgeID holding whatever was stored before.
-    ''' </summary>
-    Public Property DCBallRollBulgeID As Guid
-    Public Property DCBallRollBulge1 As Curve
-    Public Property DCBallRollBulge2 As Curve
-    Public Property DCBallRollBulge1ID As Guid
-    Public Property DCBallRollBulge2ID As Guid
-
-    ''' <summary>
-    ''' The lateral bulge set mirrors the medial set in shape but shares no storage with it. Setting
-    ''' one side does not set the other.
-    ''' </summary>
-    Public Property BallRollBulgeLat As Double
-    Public Property DCBallRollBulgeLat As LinearDimension
-    Public Property DCBallRollBulgeLatID As Guid
-    Public Property DCBallRollBulgeLat1 As Curve
-    Public Property DCBallRollBulgeLat2 As Curve
-    Public Property DCBallRollBulgeLat1ID As Guid
-    Public Property DCBallRollBulgeLat2ID As Guid
 
     '######################################################################## Instep Girth Curves ########################################################################
     Public Property CLHG As NurbsCurve
@@ -489,16 +432,8 @@ Partial Public Class Last
     ''' Nothing. Assigning to one coordinate through the property does not compile; copy the point,
     ''' change it, then assign it back.
     ''' </summary>
-    Public Property CIGmdssArcCenter As Point3d
 
-    Public Property CIGldi As NurbsCurve
     Public Property CIGlds As NurbsCurve
-    ''' <summary>
-    ''' This arc center follows the same Point3d rules as the medial one: it defaults to the origin
-    ''' and cannot be modified in place through the property.
-    ''' </summary>
-    Public Property CIGldssArcCenter As Point3d
-    Public Property CIGldsi As NurbsCurve
 
     '######################################################################## Waist Girth Curves ########################################################################
     Public Property CWG As NurbsCurve
@@ -515,12 +450,10 @@ Partial Public Class Last
     ''' Geometry.Point3d is the same type as Point3d. The structure copy rule applies, so changes to
     ''' a component must be written back through the setter.
     ''' </summary>
-    Public Property CWGmdssArcCenter As Geometry.Point3d
     Public Property CWGmdsi As NurbsCurve
 
     Public Property CWGldi As NurbsCurve
     Public Property CWGldss As NurbsCurve
-    Public Property CWGldssArcCenter As Point3d
     Public Property CWGldsi As NurbsCurve
 
     '######################################################################## Waist 2 Girth Curves ########################################################################
@@ -534,28 +467,21 @@ Partial Public Class Last
 
     Public Property CW2Gmdi As NurbsCurve
     Public Property CW2Gmdss As NurbsCurve
-    Public Property CW2GmdssArcCenter As Point3d
     Public Property CW2Gmdsi As NurbsCurve
 
-    Public Property CW2Gldi As NurbsCurve
     Public Property CW2Gldss As NurbsCurve
-    Public Property CW2GldssArcCenter As Point3d
-    Public Property CW2Gldsi As NurbsCurve
 
     '######################################################################## Heel Girth Curves ########################################################################
     Public Property CHG As NurbsCurve
     ''' <summary>
     ''' CHGSculpted is stored separately from CHG. Replacing either leaves the other unchanged.
     ''' </summary>
-    Public Property CHGSculpted As NurbsCurve
     Public Property CHGp As NurbsCurve
     Public Property CHGmdi As NurbsCurve
     Public Property CHGmdss As NurbsCurve
     Public Property CHGmdsi As NurbsCurve
 
-    Public Property CHGldi As NurbsCurve
     Public Property CHGldss As NurbsCurve
-    Public Property CHGldsi As NurbsCurve
 
     '######################################################################## Arch 1 Girth Curves ########################################################################
     Public Property CA1G As NurbsCurve
@@ -563,20 +489,15 @@ Partial Public Class Last
     Public Property CA1Gmdi As NurbsCurve
     Public Property CA1Gmdss As NurbsCurve
     Public Property CA1Gmdsi As NurbsCurve
-    Public Property CA1Gldi As NurbsCurve
     Public Property CA1Gldss As NurbsCurve
 
-    Public Property CA1Gldsi As NurbsCurve
 
     '######################################################################## Arch 2 Girth Curves ########################################################################
 
-    Public Property CA2GSculpted As NurbsCurve
     ''' <summary>
     ''' CArchG, CArchGAlt and CA2G are three separate references. Aligning or replacing CArchG does
     ''' not alter CA2G.
     ''' </summary>
-    Public Property CArchGAlt As NurbsCurve
-    Public Property CArchG As NurbsCurve '= curve to align, first point above mpj1 last point lateral side of waist
     Public Property CA2G As NurbsCurve
 
     Public Property CA2Gp As NurbsCurve
@@ -588,15 +509,11 @@ Partial Public Class Last
     ''' The arch 2 arc centers are Point3d structures that default to the origin. A center that was
     ''' never computed cannot be told apart from one that really sits at the origin.
     ''' </summary>
-    Public Property CA2GmdssArcCenter As Point3d
 
 
     Public Property CA2Gmdsi As NurbsCurve
-    Public Property CA2Gldi As NurbsCurve
     Public Property CA2Gldss As NurbsCurve
-    Public Property CA2GldssArcCenter As Point3d
 
-    Public Property CA2Gldsi As NurbsCurve
 
     '######################################################################## C1C Curves ########################################################################
 
@@ -607,8 +524,6 @@ Partial Public Class Last
     ''' does not split it again into the quarter curves.
     ''' </summary>
     Public Property CLBW As NurbsCurve
-    Public Property CLBWMedial As NurbsCurve
-    Public Property CLBWLateral As NurbsCurve
     Public Property CLTW As NurbsCurve
 
     Public Property C1Cm As NurbsCurve
@@ -620,18 +535,6 @@ Partial Public Class Last
 
 
     ''' <summary>
-    ''' These toe arc curves are stored independently of the Arc structures further down. Changing
-    ''' an Arc value does not rebuild the matching NurbsCurve.
-    ''' </summary>
-    Public Property CLTWPointToeArcLateral As NurbsCurve
-    Public Property CLTWPointToeArcMedial As NurbsCurve
-
-    Public Property CLBWMedialPosterior As NurbsCurve
-    Public Property CLBWMedialAnterior As NurbsCurve
-    Public Property CLBWLateralPosterior As NurbsCurve
-    Public Property CLBWLateralAnterior As NurbsCurve
-
-    ''' <summary>
     ''' C2C through C5C and their quarter curves each hold their own reference. Each one is Nothing
     ''' until built.
     ''' </summary>
@@ -639,19 +542,11 @@ Partial Public Class Last
     Public Property C2Cm As NurbsCurve
     Public Property C2Cl As NurbsCurve
 
-    Public Property C2CMedialPosterior As NurbsCurve
-    Public Property C2CMedialAnterior As NurbsCurve
-    Public Property C2CLateralPosterior As NurbsCurve
-    Public Property C2CLateralAnterior As NurbsCurve
 
     Public Property C3C As NurbsCurve
     Public Property C3Cm As NurbsCurve
     Public Property C3Cl As NurbsCurve
 
-    Public Property C3CMedialPosterior As NurbsCurve
-    Public Property C3CMedialAnterior As NurbsCurve
-    Public Property C3CLateralPosterior As NurbsCurve
-    Public Property C3CLateralAnterior As NurbsCurve
 
     ''' <summary>
     ''' Unlike C2C and C3C, C4C and C5C have no separate m and l curves here. Code treating all
@@ -659,17 +554,9 @@ Partial Public Class Last
     ''' </summary>
     Public Property C4C As NurbsCurve
 
-    Public Property C4CMedialPosterior As NurbsCurve
-    Public Property C4CMedialAnterior As NurbsCurve
-    Public Property C4CLateralPosterior As NurbsCurve
-    Public Property C4CLateralAnterior As NurbsCurve
 
     Public Property C5C As NurbsCurve
 
-    Public Property C5CMedialPosterior As NurbsCurve
-    Public Property C5CMedialAnterior As NurbsCurve
-    Public Property C5CLateralPosterior As NurbsCurve
-    Public Property C5CLateralAnterior As NurbsCurve
 
     '######################################################################## Toe Spring Curves ########################################################################
 
@@ -694,10 +581,6 @@ Partial Public Class Last
     Public Property CTSCl As NurbsCurve
     Public Property BCm As NurbsCurve
     Public Property BCl As NurbsCurve
-    ''' <summary>
-    ''' CHeelBlending is a plain reference. It is not rebuilt when the heel or side curves change.
-    ''' </summary>
-    Public Property CHeelBlending As NurbsCurve
 
     '######################################################################## TmCSMoved Curve ########################################################################
     Public Property TCSFms As NurbsCurve
@@ -709,36 +592,25 @@ Partial Public Class Last
     Public Property CHpi As NurbsCurve
     Public Property CHmxy As NurbsCurve
     Public Property CHlxy As NurbsCurve
-    Public Property CAmpxy As NurbsCurve
-    Public Property CAmaxy As NurbsCurve
     Public Property CAlpxy As NurbsCurve
-    Public Property CAlaxy As NurbsCurve
     Public Property CTmxy As NurbsCurve
     Public Property CTlxy As NurbsCurve
-    Public Property CTmxyAnterior As NurbsCurve
-    Public Property CTlxyAnterior As NurbsCurve
 
     '######################################################################## North Curves ########################################################################
     Public Property TmCSi As NurbsCurve
     Public Property TmCSs As NurbsCurve
-    Public Property TmCSFillet As NurbsCurve
     ''' <summary>
     ''' TmCSFilletArc is an Arc structure, so reading it returns a copy. Calling a mutating method
     ''' such as Transform on the property result changes only that copy; assign the result back to
     ''' keep it.
     ''' </summary>
-    Public Property TmCSFilletArc As Geometry.Arc
     Public Property TlCSi As NurbsCurve
     Public Property TlCSs As NurbsCurve
-    Public Property TlCSFillet As NurbsCurve
     ''' <summary>
     ''' Each fillet Arc and its fillet NurbsCurve are stored separately. Updating the Arc does not
     ''' rebuild TlCSFillet.
     ''' </summary>
-    Public Property TlCSFilletArc As Geometry.Arc
     Public Property TaCSi As NurbsCurve
-    Public Property TaCSFillet As NurbsCurve
-    Public Property TaCSFilletArc As Geometry.Arc
     '######################################################################## West Curves ########################################################################
     Public Property TCSFmi As NurbsCurve
     Public Property TCSFli As NurbsCurve
@@ -762,7 +634,6 @@ Partial Public Class Last
     Public Property CBGm As NurbsCurve
     Public Property CBGl As NurbsCurve
     '######################################################################## Xz Plane Lines And Polylines ########################################################################
-    Public Property HeelSeatLinexz As NurbsCurve
 
     '######################################################################## Final Planar Layout Curves xz ########################################################################
     Public Property CApxz As NurbsCurve
@@ -772,7 +643,6 @@ Partial Public Class Last
     ''' CApxzOrig keeps its shape only if it holds its own instance. If it holds the same object as
     ''' CApxz, in-place changes to CApxz alter it as well.
     ''' </summary>
-    Public Property CApxzOrig As Geometry.NurbsCurve
     Public Property CTsxz As NurbsCurve
 
     '######################################################################## Plantar Standard Result ########################################################################
@@ -781,17 +651,12 @@ Partial Public Class Last
 
 
     '######################################################################## Xy Planar Variable ########################################################################
-    Public Property MmxyArcCurve As NurbsCurve
     ''' <summary>
     ''' The xy layout curves and fillets are separate references. Changing a radius number such as
     ''' MmxyArcRad does not rebuild MmxyArcCurve.
     ''' </summary>
     Public Property CTmmxy As NurbsCurve
-    Public Property TmxyCornerFilletCurve As NurbsCurve
-    Public Property CTmaxy As NurbsCurve
-    Public Property MlxyArcCurve As NurbsCurve
     Public Property CTlmxy As NurbsCurve
-    Public Property TlxyCornerFilletCurve As NurbsCurve
     Public Property CTlaxy As NurbsCurve
     Public Property TmaxyArcCurve As NurbsCurve
     Public Property TlaxyArcCurve As NurbsCurve
@@ -1457,19 +1322,19 @@ Partial Public Class Last
     Public Property DIGCdls2 As Curve
     Public Property DIGCdls3 As Curve
     Public Property DIGCdls4 As Curve
-    Public Property DIGConcaveOffsetLateral As LinearDimension
-    Public Property DIGConcaveOffsetMedial As LinearDimension
-    Public Property DIGConcaveOffsetLateralVertical As LinearDimension
-    Public Property DIGConcaveOffsetMedialVertical As LinearDimension
-    Public Property DIGConcaveOffsetLateralLine As LinearDimension
-    Public Property DIGConcaveOffsetMedialLine As LinearDimension
-    Public Property DAIGmBottom As AngularDimension
-    Public Property DAIGlBottom As AngularDimension
-    Public Property DWaistGirthConcaveAngleLateral As AngularDimension
-    Public Property DWaistGirthConcaveAngleMedial As AngularDimension
+    Private _DIGConcaveOffsetLateral As LinearDimension
+    Private _DIGConcaveOffsetMedial As LinearDimension
+    Private _DIGConcaveOffsetLateralVertical As LinearDimension
+    Private _DIGConcaveOffsetMedialVertical As LinearDimension
+    Private _DIGConcaveOffsetLateralLine As LinearDimension
+    Private _DIGConcaveOffsetMedialLine As LinearDimension
+    Private _DAIGmBottom As AngularDimension
+    Private _DAIGlBottom As AngularDimension
+    Private _DWaistGirthConcaveAngleLateral As AngularDimension
+    Private _DWaistGirthConcaveAngleMedial As AngularDimension
     Public Property DWGCmQzRatio As LinearDimension
     Public Property DWGCmQzRatioC1Cm As LinearDimension
-    Public Property DWGClQzRatio As LinearDimension
+    Private _DWGClQzRatio As LinearDimension
     Public Property DWGClQzRatioC1Cl As LinearDimension
     Public Property DWGCdmsCPi As LinearDimension
     Public Property DWGCdmsCPs As LinearDimension
@@ -1491,19 +1356,19 @@ Partial Public Class Last
     Public Property DWGCdls2 As Curve
     Public Property DWGCdls3 As Curve
     Public Property DWGCdls4 As Curve
-    Public Property DWGConcaveOffsetLateral As LinearDimension
-    Public Property DWGConcaveOffsetMedial As LinearDimension
-    Public Property DWGConcaveOffsetLateralVertical As LinearDimension
-    Public Property DWGConcaveOffsetMedialVertical As LinearDimension
-    Public Property DWGConcaveOffsetLateralLine As LinearDimension
-    Public Property DWGConcaveOffsetMedialLine As LinearDimension
-    Public Property DAWGmBottom As AngularDimension
-    Public Property DAWGlBottom As AngularDimension
-    Public Property DWaist2GirthConcaveAngleLateral As AngularDimension
-    Public Property DWaist2GirthConcaveAngleMedial As AngularDimension
-    Public Property DW2GCmQzRatio As LinearDimension
+    Private _DWGConcaveOffsetLateral As LinearDimension
+    Private _DWGConcaveOffsetMedial As LinearDimension
+    Private _DWGConcaveOffsetLateralVertical As LinearDimension
+    Private _DWGConcaveOffsetMedialVertical As LinearDimension
+    Private _DWGConcaveOffsetLateralLine As LinearDimension
+    Private _DWGConcaveOffsetMedialLine As LinearDimension
+    Private _DAWGmBottom As AngularDimension
+    Private _DAWGlBottom As AngularDimension
+    Private _DWaist2GirthConcaveAngleLateral As AngularDimension
+    Private _DWaist2GirthConcaveAngleMedial As AngularDimension
+    Private _DW2GCmQzRatio As LinearDimension
     Public Property DW2GCmQzRatioC1Cm As LinearDimension
-    Public Property DW2GClQzRatio As LinearDimension
+    Private _DW2GClQzRatio As LinearDimension
     Public Property DW2GClQzRatioC1Cl As LinearDimension
     Public Property DW2GCdmsCPi As LinearDimension
     Public Property DW2GCdmsCPs As LinearDimension
@@ -1525,16 +1390,16 @@ Partial Public Class Last
     Public Property DW2GCdls2 As Curve
     Public Property DW2GCdls3 As Curve
     Public Property DW2GCdls4 As Curve
-    Public Property DW2GConcaveOffsetLateral As LinearDimension
-    Public Property DW2GConcaveOffsetMedial As LinearDimension
-    Public Property DW2GConcaveOffsetLateralVertical As LinearDimension
-    Public Property DW2GConcaveOffsetMedialVertical As LinearDimension
-    Public Property DW2GConcaveOffsetLateralLine As LinearDimension
-    Public Property DW2GConcaveOffsetMedialLine As LinearDimension
-    Public Property DAW2GmBottom As AngularDimension
-    Public Property DAW2GlBottom As AngularDimension
-    Public Property DHeelGirthConcaveAngleLateral As AngularDimension
-    Public Property DHeelGirthConcaveAngleMedial As AngularDimension
+    Private _DW2GConcaveOffsetLateral As LinearDimension
+    Private _DW2GConcaveOffsetMedial As LinearDimension
+    Private _DW2GConcaveOffsetLateralVertical As LinearDimension
+    Private _DW2GConcaveOffsetMedialVertical As LinearDimension
+    Private _DW2GConcaveOffsetLateralLine As LinearDimension
+    Private _DW2GConcaveOffsetMedialLine As LinearDimension
+    Private _DAW2GmBottom As AngularDimension
+    Private _DAW2GlBottom As AngularDimension
+    Private _DHeelGirthConcaveAngleLateral As AngularDimension
+    Private _DHeelGirthConcaveAngleMedial As AngularDimension
     Public Property DHGCmQzRatio As LinearDimension
     Public Property DHGCmQzRatioC1Cm As LinearDimension
     Public Property DHGClQzRatio As LinearDimension
@@ -1565,19 +1430,19 @@ Partial Public Class Last
     Public Property DHGCdls1 As Curve
     Public Property DHGCdls2 As Curve
     Public Property DHGCdls3 As Curve
-    Public Property DHGConcaveOffsetLateral As LinearDimension
-    Public Property DHGConcaveOffsetMedial As LinearDimension
-    Public Property DHGConcaveOffsetLateralVertical As LinearDimension
-    Public Property DHGConcaveOffsetMedialVertical As LinearDimension
-    Public Property DHGConcaveOffsetLateralLine As LinearDimension
-    Public Property DHGConcaveOffsetMedialLine As LinearDimension
-    Public Property DAHGmBottom As AngularDimension
-    Public Property DAHGlBottom As AngularDimension
-    Public Property DArch1GirthConcaveAngleLateral As AngularDimension
-    Public Property DArch1GirthConcaveAngleMedial As AngularDimension
-    Public Property DA1GCmQzRatio As LinearDimension
+    Private _DHGConcaveOffsetLateral As LinearDimension
+    Private _DHGConcaveOffsetMedial As LinearDimension
+    Private _DHGConcaveOffsetLateralVertical As LinearDimension
+    Private _DHGConcaveOffsetMedialVertical As LinearDimension
+    Private _DHGConcaveOffsetLateralLine As LinearDimension
+    Private _DHGConcaveOffsetMedialLine As LinearDimension
+    Private _DAHGmBottom As AngularDimension
+    Private _DAHGlBottom As AngularDimension
+    Private _DArch1GirthConcaveAngleLateral As AngularDimension
+    Private _DArch1GirthConcaveAngleMedial As AngularDimension
+    Private _DA1GCmQzRatio As LinearDimension
     Public Property DA1GCmQzRatioC1Cm As LinearDimension
-    Public Property DA1GClQzRatio As LinearDimension
+    Private _DA1GClQzRatio As LinearDimension
     Public Property DA1GClQzRatioC1Cl As LinearDimension
     Public Property DA1GCdmsCPi As LinearDimension
     Public Property DA1GCdmsCPs As LinearDimension
@@ -1607,19 +1472,19 @@ Partial Public Class Last
     Public Property DA1GCdls1 As Curve
     Public Property DA1GCdls2 As Curve
     Public Property DA1GCdls3 As Curve
-    Public Property DA1GConcaveOffsetLateral As LinearDimension
-    Public Property DA1GConcaveOffsetMedial As LinearDimension
-    Public Property DA1GConcaveOffsetLateralVertical As LinearDimension
-    Public Property DA1GConcaveOffsetMedialVertical As LinearDimension
-    Public Property DA1GConcaveOffsetLateralLine As LinearDimension
-    Public Property DA1GConcaveOffsetMedialLine As LinearDimension
-    Public Property DAA1GmBottom As AngularDimension
-    Public Property DAA1GlBottom As AngularDimension
-    Public Property DArch2GirthConcaveAngleLateral As AngularDimension
-    Public Property DArch2GirthConcaveAngleMedial As AngularDimension
-    Public Property DA2GCmQzRatio As LinearDimension
+    Private _DA1GConcaveOffsetLateral As LinearDimension
+    Private _DA1GConcaveOffsetMedial As LinearDimension
+    Private _DA1GConcaveOffsetLateralVertical As LinearDimension
+    Private _DA1GConcaveOffsetMedialVertical As LinearDimension
+    Private _DA1GConcaveOffsetLateralLine As LinearDimension
+    Private _DA1GConcaveOffsetMedialLine As LinearDimension
+    Private _DAA1GmBottom As AngularDimension
+    Private _DAA1GlBottom As AngularDimension
+    Private _DArch2GirthConcaveAngleLateral As AngularDimension
+    Private _DArch2GirthConcaveAngleMedial As AngularDimension
+    Private _DA2GCmQzRatio As LinearDimension
     Public Property DA2GCmQzRatioC1Cm As LinearDimension
-    Public Property DA2GClQzRatio As LinearDimension
+    Private _DA2GClQzRatio As LinearDimension
     Public Property DA2GClQzRatioC1Cl As LinearDimension
     Public Property DA2GCdmsCPi As LinearDimension
     Public Property DA2GCdmsCPs As LinearDimension
@@ -1641,48 +1506,29 @@ Partial Public Class Last
     Public Property DA2GCdls2 As Curve
     Public Property DA2GCdls3 As Curve
     Public Property DA2GCdls4 As Curve
-    Public Property DA2GConcaveOffsetLateral As LinearDimension
-    Public Property DA2GConcaveOffsetMedial As LinearDimension
-    Public Property DA2GConcaveOffsetLateralVertical As LinearDimension
-    Public Property DA2GConcaveOffsetMedialVertical As LinearDimension
-    Public Property DA2GConcaveOffsetLateralLine As LinearDimension
-    Public Property DA2GConcaveOffsetMedialLine As LinearDimension
-    Public Property DAA2GmBottom As AngularDimension
-    Public Property DAA2GlBottom As AngularDimension
-    Public Property DHCQRatio As LinearDimension
-    Public Property DHCQRatioC1Cm As LinearDimension
-    Public Property DHCQRatioC1Cl As LinearDimension
-    Public Property DLastBackHeight As LinearDimension
+    Private _DA2GConcaveOffsetLateral As LinearDimension
+    Private _DA2GConcaveOffsetMedial As LinearDimension
+    Private _DA2GConcaveOffsetLateralVertical As LinearDimension
+    Private _DA2GConcaveOffsetMedialVertical As LinearDimension
+    Private _DA2GConcaveOffsetLateralLine As LinearDimension
+    Private _DA2GConcaveOffsetMedialLine As LinearDimension
+    Private _DAA2GmBottom As AngularDimension
+    Private _DAA2GlBottom As AngularDimension
+    Private _DHCQRatio As LinearDimension
+    Private _DHCQRatioC1Cm As LinearDimension
     Public Property DSO As LinearDimension
-    Public Property DSOC1Cs As LinearDimension
     Public Property DAKcOOp As AngularDimension
-    Public Property DAHeelBackTop As AngularDimension
-    Public Property DAHeelBackBottom As AngularDimension
     Public Property DCHpsCPi As LinearDimension
     Public Property DCHpsCPs As LinearDimension
     Public Property DCHps1 As Curve
     Public Property DCHps2 As Curve
     Public Property DCHps3 As Curve
-    Public Property DToeThickness As LinearDimension
-    Public Property DAToeSpringExit As AngularDimension
-    Public Property DBallBreakPointAngle As AngularDimension
-    Public Property DToeExpansionAngle As AngularDimension
-    Public Property DToeFilletRad As RadialDimension
-    Public Property DToeFrontAdditionalAngle As AngularDimension
     Public Property DSP As LinearDimension
     Public Property DCVCPp As LinearDimension
     Public Property DCVCPa As LinearDimension
     Public Property DCV1 As Curve
     Public Property DCV2 As Curve
     Public Property DCV3 As Curve
-    Public Property DHQmQzRatio As LinearDimension
-    Public Property DHQmQzRatioC1Cm As LinearDimension
-    Public Property DHQlQzRatio As LinearDimension
-    Public Property DHQlQzRatioC1Cl As LinearDimension
-    Public Property DAHmCTop As AngularDimension
-    Public Property DAHmCBottom As AngularDimension
-    Public Property DAHlCTop As AngularDimension
-    Public Property DAHlCBottom As AngularDimension
     ''' <summary>
     ''' DCHmsCPI and DCHmsCPS differ from other names only in letter case. Because VB ignores case,
     ''' adding a DCHmsCPi property beside them would clash.
@@ -1694,28 +1540,19 @@ Partial Public Class Last
     ''' <summary>
     ''' DCHmCapCPS and DCHmCapCPi are both valid names under case-insensitive lookup. Any spelling
     ''' of them in code reaches these same members.
+    ''' Height of the inside curve on the medial side near the toe
     ''' </summary>
     Public Property DCHmCapCPi As LinearDimension
-    Public Property DCHmCapCPS As LinearDimension
-    Public Property DCHlCapCPi As LinearDimension
-    Public Property DCHlCapCPs As LinearDimension
     Public Property DSHm As LinearDimension
     Public Property DSHmC1Cs As LinearDimension
     Public Property DSHl As LinearDimension
     Public Property DSHlC1Cs As LinearDimension
-    Public Property DCHmCap1 As Curve
-    Public Property DCHmCap2 As Curve
-    Public Property DCHmCap3 As Curve
-    Public Property DCHlCap1 As Curve
-    Public Property DCHlCap2 As Curve
-    Public Property DCHlCap3 As Curve
     Public Property DHCms1 As Curve
     Public Property DHCms2 As Curve
     Public Property DHCms3 As Curve
     Public Property DHCls1 As Curve
     Public Property DHCls2 As Curve
     Public Property DHCls3 As Curve
-    Public Property DCHCapHeight As LinearDimension
     Public Property DCHmACPi As LinearDimension
     Public Property DCHmACPs As LinearDimension
     Public Property DCHlACPi As LinearDimension
@@ -1724,10 +1561,6 @@ Partial Public Class Last
     Public Property DCAmACPs As LinearDimension
     Public Property DCAlACPi As LinearDimension
     Public Property DCAlACPs As LinearDimension
-    Public Property DCDpExtensionCPi As LinearDimension
-    Public Property DCDpExtensionCPs As LinearDimension
-    Public Property DCHpExtensionCPi As LinearDimension
-    Public Property DCHpExtensionCPs As LinearDimension
     Public Property DCHmA1 As Curve
     Public Property DCHmA2 As Curve
     Public Property DCHmA3 As Curve
@@ -1740,81 +1573,35 @@ Partial Public Class Last
     Public Property DCAlA1 As Curve
     Public Property DCAlA2 As Curve
     Public Property DCAlA3 As Curve
-    Public Property DCDpExtension1 As Curve
-    Public Property DCDpExtension2 As Curve
-    Public Property DCDpExtension3 As Curve
-    Public Property DCHpExtension1 As Curve
-    Public Property DCHpExtension2 As Curve
-    Public Property DCHpExtension3 As Curve
-    Public Property DACHmATop As AngularDimension
-    Public Property DACHlATop As AngularDimension
-    Public Property DACAmATop As AngularDimension
-    Public Property DACAlATop As AngularDimension
-    Public Property DACDpExtensionTop As AngularDimension
-    Public Property DACHpExtensionTop As AngularDimension
-    Public Property DAQmQzRatio As LinearDimension
-    Public Property DAQmQzRatioC1Cm As LinearDimension
-    Public Property DAQlQzRatio As LinearDimension
-    Public Property DAQlQzRatioC1Cl As LinearDimension
-    Public Property DAAmCTop As AngularDimension
-    Public Property DAAmCBottom As AngularDimension
-    Public Property DAAlCTop As AngularDimension
-    Public Property DAAlCBottom As AngularDimension
     Public Property DCAmsCPi As LinearDimension
     Public Property DCAmsCPs As LinearDimension
     Public Property DCAlsCPi As LinearDimension
     Public Property DCAlsCPs As LinearDimension
-    Public Property DCAmCapCPi As LinearDimension
-    Public Property DCAmCapCPS As LinearDimension
-    Public Property DCAlCapCPi As LinearDimension
-    Public Property DCAlCapCPs As LinearDimension
     Public Property DSAm As LinearDimension
     Public Property DSAmC1Cs As LinearDimension
     Public Property DSAl As LinearDimension
     Public Property DSAlC1Cs As LinearDimension
-    Public Property DCAmCap1 As Curve
-    Public Property DCAmCap2 As Curve
-    Public Property DCAmCap3 As Curve
-    Public Property DCAlCap1 As Curve
-    Public Property DCAlCap2 As Curve
-    Public Property DCAlCap3 As Curve
     Public Property DACms1 As Curve
     Public Property DACms2 As Curve
     Public Property DACms3 As Curve
     Public Property DACls1 As Curve
     Public Property DACls2 As Curve
     Public Property DACls3 As Curve
-    Public Property DCACapHeight As LinearDimension
     ''' <summary>
     ''' DTmCSTheta is an AngularDimension, while DTmCSThetaC1Cs is a RadialDimension. The two are
     ''' stored separately and have different types.
+    ''' Dimension for최대굴곡내회전 각도
     ''' </summary>
     Public Property DTmCSTheta As AngularDimension
-    Public Property DTmCSThetaC1Cs As RadialDimension
     Public Property DTmCSR As LinearDimension
     Public Property DTmCSRC1Cm As LinearDimension
-    Public Property DTmCSsLineAngle As AngularDimension
-    Public Property DTmFilletRadLabel As RadialDimension
-    Public Property DTmCSRadius As RadialDimension
-    Public Property DTmCSExitAngle As AngularDimension
     Public Property DSTm As LinearDimension
-    Public Property DTlCSTheta As AngularDimension
-    Public Property DTlCSThetaC1Cs As RadialDimension
     Public Property DTlCSR As LinearDimension
     Public Property DTlCSRC1Cl As LinearDimension
-    Public Property DTlCSsLineAngle As AngularDimension
-    Public Property DTlFilletRadLabel As RadialDimension
-    Public Property DTlCSRadius As RadialDimension
-    Public Property DTlCSExitAngle As AngularDimension
     Public Property DSTl As LinearDimension
-    Public Property DTaCSTheta As AngularDimension
-    Public Property DTaCSThetaC1Cs As RadialDimension
     Public Property DTaCSR As LinearDimension
     Public Property DTaCSRC1Cm As LinearDimension
     Public Property DTaCSRC1Cl As LinearDimension
-    Public Property DTaCSsLineAngle As AngularDimension
-    Public Property DTaFilletRadLabel As RadialDimension
-    Public Property DTaCSRadius As RadialDimension
     Public Property DSTa As LinearDimension
     Public Property DTCSFmsCPi As LinearDimension
     Public Property DTCSFmsCPs As LinearDimension
@@ -1832,14 +1619,8 @@ Partial Public Class Last
     Public Property DSMl As LinearDimension
     Public Property DSMmC1Cs As LinearDimension
     Public Property DSMlC1Cs As LinearDimension
-    Public Property DMmCSTheta As AngularDimension
-    Public Property DMmCSThetaC1Cs As RadialDimension
     Public Property DMmCSR As LinearDimension
     Public Property DMmCSRC1Cm As LinearDimension
-    Public Property DMmCSstartAngle As AngularDimension
-    Public Property DMmCSendAngle As AngularDimension
-    Public Property DMlCSTheta As AngularDimension
-    Public Property DMlCSThetaC1Cs As RadialDimension
     Public Property DMlCSR As LinearDimension
     Public Property DMlCSRC1Cl As LinearDimension
     Public Property DC1CmpCPp As LinearDimension
@@ -1862,269 +1643,10 @@ Partial Public Class Last
     Public Property DC1Cla1 As Curve
     Public Property DC1Cla2 As Curve
     Public Property DC1Cla3 As Curve
-    Public Property DCLTWPointedToeMedialExitAngle As AngularDimension
-    Public Property DCLTWPointedToeLateralExitAngle As AngularDimension
-    Public Property DCLTWPointedToeArcPlaneTiltAngleLateral As AngularDimension
-    Public Property DCLTWPointedToeArcPlaneTiltAngleMedial As AngularDimension
-    Public Property DCLTWPointedToeLateralStartYawAngle As AngularDimension
-    Public Property DCLTWPointedToeLateralStartPitchAngle As AngularDimension
-    Public Property DCLTWPointedToeMedialStartYawAngle As AngularDimension
-    Public Property DCLTWPointedToeMedialStartPitchAngle As AngularDimension
-    Public Property DCLTWRound2ToeArcPlaneTiltAngleLateral As AngularDimension
-    Public Property DCLTWRound2ToeArcPlaneTiltAngleMedial As AngularDimension
-    Public Property DA1CAnteriorMedialz As AngularDimension
-    Public Property DA1CAnteriorMedialy As AngularDimension
-    Public Property DA1CAnteriorLateralz As AngularDimension
-    Public Property DA1CAnteriorLateraly As AngularDimension
-    ''' <summary>
-    ''' The dimension ids are plain Guids that stay as stored. Deleting or replacing a dimension
-    ''' object does not clear its id here.
-    ''' </summary>
-    Public Property DFunctionalLengthID As Guid
-    Public Property DSizeIndexID As Guid
-    Public Property DWidthIndexID As Guid
-    Public Property DLengthID As Guid
-    Public Property DBallGirthID As Guid
-    Public Property DInstepGirthID As Guid
-    Public Property DWaistGirthID As Guid
-    Public Property DArchGirthID As Guid
-    Public Property DHeelWidthID As Guid
-    Public Property DCAStLengthID As Guid
-    Public Property DCAStWidthID As Guid
-    Public Property DCAStHeightID As Guid
-    Public Property DCAStForwardOffsetID As Guid
-    Public Property DCAStMedialOffsetID As Guid
-    Public Property DAnkleTopGirthID As Guid
-    Public Property DLastTopGirthID As Guid
-    Public Property DChopToeDistanceID As Guid
-    Public Property DChopToeAngleID As Guid
-    Public Property DHeelHeightID As Guid
-    Public Property DThongGrooveWidthID As Guid
-    Public Property DFrontalDistanceFromCentralAxisID As Guid
-    Public Property DSagittalDistanceFromMPJ1SID As Guid
     ''' <summary>
     ''' DAllowanceLengthStyleID is a Guid with no dimension property of the same stem in this class.
     ''' Its value comes only from whatever sets it.
     ''' </summary>
-    Public Property DAllowanceLengthStyleID As Guid
-    Public Property DWedgeAngleID As Guid
-    Public Property DHeelSeatlengthID As Guid
-    Public Property DToeSpringID As Guid
-    Public Property DOHcID As Guid
-    Public Property DOTcID As Guid
-    Public Property DOIcID As Guid
-    Public Property DArchLengthID As Guid
-    Public Property DInstepLengthID As Guid
-    Public Property DHeelSeatDropID As Guid
-    Public Property DCApxzCPpID As Guid
-    Public Property DCApxzCPaID As Guid
-    Public Property DCApmCPpID As Guid
-    Public Property DCApmCPaID As Guid
-    Public Property DCAplCPpID As Guid
-    Public Property DCAplCPaID As Guid
-    Public Property DCApxz1ID As Guid
-    Public Property DCApxz2ID As Guid
-    Public Property DCApxz3ID As Guid
-    Public Property DCApl1ID As Guid
-    Public Property DCApl2ID As Guid
-    Public Property DCApl3ID As Guid
-    Public Property DCApm1ID As Guid
-    Public Property DCApm2ID As Guid
-    Public Property DCApm3ID As Guid
-    Public Property DHmHfID As Guid
-    Public Property DHlHfID As Guid
-    Public Property DMlMlcID As Guid
-    Public Property DMmMmcID As Guid
-    Public Property DBallWidthID As Guid
-    Public Property DTlTlcID As Guid
-    Public Property DTmTmcID As Guid
-    Public Property DIlIcID As Guid
-    Public Property DImIcID As Guid
-    Public Property DAPMcMmID As Guid
-    Public Property DAPOMfID As Guid
-    Public Property DHcHfID As Guid
-    Public Property DAPTcTmID As Guid
-    Public Property DPoffsetID As Guid
-    Public Property DAHmID As Guid
-    Public Property DAHlID As Guid
-    Public Property DAImID As Guid
-    Public Property DAIlID As Guid
-    Public Property DAMmID As Guid
-    Public Property DAMlID As Guid
-    Public Property DATmID As Guid
-    Public Property DATlID As Guid
-    Public Property DAQlID As Guid
-    Public Property DAQmID As Guid
-    Public Property DCHMxyCPpID As Guid
-    Public Property DCHMxyCPaID As Guid
-    Public Property DCHlxyCPpID As Guid
-    Public Property DCHlxyCPaID As Guid
-    Public Property DCAmpxyCPpID As Guid
-    Public Property DCAmpxyCPaID As Guid
-    Public Property DCAmaxyCPpID As Guid
-    Public Property DCAmaxyCpaID As Guid
-    Public Property DCAlpxyCPpID As Guid
-    Public Property DCAlpxyCPaID As Guid
-    Public Property DCAlaxyCPpID As Guid
-    Public Property DCAlaxyCpaID As Guid
-    Public Property DCTmxyCPpID As Guid
-    Public Property DCTmxyCPaID As Guid
-    Public Property DCTlxyCPpID As Guid
-    Public Property DCTlxyCPaID As Guid
-    Public Property DCTmaxyCPpID As Guid
-    Public Property DCTmaxyCPaID As Guid
-    Public Property DCTlaxyCPpID As Guid
-    Public Property DCTlaxyCPaID As Guid
-    Public Property DCHMxy1ID As Guid
-    Public Property DCHMxy2ID As Guid
-    Public Property DCHMxy3ID As Guid
-    Public Property DCHLxy1ID As Guid
-    Public Property DCHLxy2ID As Guid
-    Public Property DCHLxy3ID As Guid
-    Public Property DCAmpxy1ID As Guid
-    Public Property DCAmpxy2ID As Guid
-    Public Property DCAmpxy3ID As Guid
-    Public Property DCAmaxy1ID As Guid
-    Public Property DCAmaxy2ID As Guid
-    Public Property DCAmaxy3ID As Guid
-    Public Property DCAlpxy1ID As Guid
-    Public Property DCAlpxy2ID As Guid
-    Public Property DCAlpxy3ID As Guid
-    Public Property DCAlaxy1ID As Guid
-    Public Property DCAlaxy2ID As Guid
-    Public Property DCAlaxy3ID As Guid
-    Public Property DCTmxy1ID As Guid
-    Public Property DCTmxy2ID As Guid
-    Public Property DCTmxy3ID As Guid
-    Public Property DCTlxy1ID As Guid
-    Public Property DCTlxy2ID As Guid
-    Public Property DCTlxy3ID As Guid
-    Public Property DCTmaxy1ID As Guid
-    Public Property DCTmaxy2ID As Guid
-    Public Property DCTmaxy3ID As Guid
-    Public Property DCTlaxy1ID As Guid
-    Public Property DCTlaxy2ID As Guid
-    Public Property DCTlaxy3ID As Guid
-    Public Property DTmxyCornerXID As Guid
-    Public Property DTmxyCornerYID As Guid
-    Public Property DTlxyCornerXID As Guid
-    Public Property DTlxyCornerYID As Guid
-    Public Property DMmxyArcRadID As Guid
-    Public Property DTmxyCornerFilletRadID As Guid
-    Public Property DAMm2ID As Guid
-    Public Property DATmEndID As Guid
-    Public Property DMlxyArcRadID As Guid
-    Public Property DTlxyCornerFilletRadID As Guid
-    Public Property DAMl2ID As Guid
-    Public Property DATlEndID As Guid
-    Public Property DCLTWmCornerXID As Guid
-    Public Property DCLTWmCornerYID As Guid
-    Public Property DCLTWlCornerXID As Guid
-    Public Property DCLTWlCornerYID As Guid
-    Public Property DTmaxyArcCurveRadID As Guid
-    Public Property DCLTWPointedToeRadID As Guid
-    Public Property DCLTWSquareToeMedialRadID As Guid
-    Public Property DCLTWSquareToeLateralRadID As Guid
-    Public Property DLastTopSwingAngleID As Guid
-    Public Property DLastTopLengthID As Guid
-    Public Property DDorsalAngleAtIPID As Guid
-    Public Property DToeWallCurveExitAngleVlID As Guid
-    Public Property DToeWallCurveExitAngleHlID As Guid
-    Public Property DToeWallCurveExitAngleVmID As Guid
-    Public Property DToeWallCurveExitAngleHmID As Guid
-    Public Property DLastTopOffsetID As Guid
-    Public Property DLastTopWidthID As Guid
-    Public Property DLastTopTransitionRatioID As Guid
-    Public Property DLastTopLateralOffsetID As Guid
-    Public Property DCLTCmpCPpID As Guid
-    Public Property DCLTCmpCPaID As Guid
-    Public Property DCLTCmaCPpID As Guid
-    Public Property DCLTCmaCPaID As Guid
-    Public Property DCLTClpCPpID As Guid
-    Public Property DCLTClpCPaID As Guid
-    Public Property DCLTClaCPpID As Guid
-    Public Property DCLTClaCPaID As Guid
-    Public Property DCLTCmp1ID As Guid
-    Public Property DCLTCmp2ID As Guid
-    Public Property DCLTCmp3ID As Guid
-    Public Property DCLTCma1ID As Guid
-    Public Property DCLTCma2ID As Guid
-    Public Property DCLTCma3ID As Guid
-    Public Property DCLTClp1ID As Guid
-    Public Property DCLTClp2ID As Guid
-    Public Property DCLTClp3ID As Guid
-    Public Property DCLTCla1ID As Guid
-    Public Property DCLTCla2ID As Guid
-    Public Property DCLTCla3ID As Guid
-    Public Property DCASTCmpCPpID As Guid
-    Public Property DCASTCmpCPaID As Guid
-    Public Property DCASTCmaCPpID As Guid
-    Public Property DCASTCmaCPaID As Guid
-    Public Property DCASTClpCPpID As Guid
-    Public Property DCASTClpCPaID As Guid
-    Public Property DCASTClaCPpID As Guid
-    Public Property DCASTClaCPaID As Guid
-    Public Property DCASTCmp1ID As Guid
-    Public Property DCASTCmp2ID As Guid
-    Public Property DCASTCmp3ID As Guid
-    Public Property DCASTCma1ID As Guid
-    Public Property DCASTCma2ID As Guid
-    Public Property DCASTCma3ID As Guid
-    Public Property DCASTClp1ID As Guid
-    Public Property DCASTClp2ID As Guid
-    Public Property DCASTClp3ID As Guid
-    Public Property DCASTCla1ID As Guid
-    Public Property DCASTCla2ID As Guid
-    Public Property DCASTCla3ID As Guid
-    Public Property DMmRollHeightID As Guid
-    Public Property DMlRollHeightID As Guid
-    Public Property DBGCdmsCPiID As Guid
-    Public Property DBGCdmsCPsID As Guid
-    Public Property DBGCdlsCPiID As Guid
-    Public Property DBGCdlsCPsID As Guid
-    Public Property DBGCdms1ID As Guid
-    Public Property DBGCdms2ID As Guid
-    Public Property DBGCdms3ID As Guid
-    Public Property DBGCdls1ID As Guid
-    Public Property DBGCdls2ID As Guid
-    Public Property DBGCdls3ID As Guid
-    Public Property DInstepGirthConcaveAngleLateralID As Guid
-    Public Property DInstepGirthConcaveAngleMedialID As Guid
-    Public Property DAW3cIcIpID As Guid
-    Public Property DIGCmQzRatioID As Guid
-    Public Property DIGCmQzRatioC1CmID As Guid
-    Public Property DIGClQzRatioID As Guid
-    Public Property DIGClQzRatioC1ClID As Guid
-    Public Property DIGHeightID As Guid
-    Public Property DIGCdmsCPiID As Guid
-    Public Property DIGCdmsCPsID As Guid
-    Public Property DIGCdmsACPtID As Guid
-    Public Property DIGCdmsACPnID As Guid
-    Public Property DIGCdlsCPiID As Guid
-    Public Property DIGCdlsCPsID As Guid
-    Public Property DIGCdlsACPtID As Guid
-    Public Property DIGCdlsACPnID As Guid
-    Public Property DSImID As Guid
-    Public Property DSImC1CsID As Guid
-    Public Property DSIlID As Guid
-    Public Property DSIlC1CsID As Guid
-    Public Property DIGCdms1ID As Guid
-    Public Property DIGCdms2ID As Guid
-    Public Property DIGCdms3ID As Guid
-    Public Property DIGCdms4ID As Guid
-    Public Property DIGCdls1ID As Guid
-    Public Property DIGCdls2ID As Guid
-    Public Property DIGCdls3ID As Guid
-    Public Property DIGCdls4ID As Guid
-    Public Property DIGConcaveOffsetLateralID As Guid
-    Public Property DIGConcaveOffsetMedialID As Guid
-    Public Property DIGConcaveOffsetLateralVerticalID As Guid
-    Public Property DIGConcaveOffsetMedialVerticalID As Guid
-    Public Property DIGConcaveOffsetLateralLineID As Guid
-    Public Property DIGConcaveOffsetMedialLineID As Guid
-    Public Property DAIGmBottomID As Guid
-    Public Property DAIGlBottomID As Guid
-    Public Property DWaistGirthConcaveAngleLateralID As Guid
     Public Property DWaistGirthConcaveAngleMedialID As Guid
     Public Property DWGCmQzRatioID As Guid
     Public Property DWGCmQzRatioC1CmID As Guid
@@ -2164,7 +1686,6 @@ Partial Public Class Last
     Public Property DWGConcaveOffsetMedialLineID As Guid
     Public Property DAWGmBottomID As Guid
     Public Property DAWGlBottomID As Guid
-    Public Property DWaist2GirthConcaveAngleLateralID As Guid
     Public Property DWaist2GirthConcaveAngleMedialID As Guid
     Public Property DW2GCmQzRatioID As Guid
     Public Property DW2GCmQzRatioC1CmID As Guid
@@ -2238,7 +1759,6 @@ Partial Public Class Last
     Public Property DHGConcaveOffsetMedialLineID As Guid
     Public Property DAHGmBottomID As Guid
     Public Property DAHGlBottomID As Guid
-    Public Property DCHCapHeightID As Guid
     Public Property DArch1GirthConcaveAngleLateralID As Guid
     Public Property DArch1GirthConcaveAngleMedialID As Guid
     Public Property DA1GCmQzRatioID As Guid
@@ -2318,7 +1838,6 @@ Partial Public Class Last
     Public Property DA2GConcaveOffsetMedialLineID As Guid
     Public Property DAA2GmBottomID As Guid
     Public Property DAA2GlBottomID As Guid
-    Public Property DHCQRatioID As Guid
     Public Property DHCQRatioC1CmID As Guid
     Public Property DHCQRatioC1ClID As Guid
     Public Property DLastBackHeightID As Guid
@@ -2610,7 +2129,6 @@ Partial Public Class Last
 
     Public Property FirstContourIGCm As Point3d
     Public Property FirstContourIGCl As Point3d
-    Public Property FirstContourWGCm As Point3d
     Public Property FirstContourWGCl As Point3d
     Public Property FirstContourW2GCm As Point3d
     Public Property FirstContourW2GCl As Point3d
@@ -2676,6 +2194,11 @@ Partial Public Class Last
     ''' Plane is a structure whose default has a zero origin and all-zero axes, so an unset plane is
     ''' not a usable plane. Mutating calls such as Rotate on the property change only a copy; assign
     ''' the result back.
+    ''' Plane is a RhinoCommon structure, so reading this or any other Plane property returns a
+    ''' copy. Calling a mutating method such as Transform on that copy leaves the stored plane
+    ''' unchanged, so assign the changed plane back. A Plane property that was never assigned holds
+    ''' the zero-filled structure, whose axes are zero vectors. That is not a valid plane, and it is
+    ''' not Plane.Unset either.
     ''' </summary>
     Public Property CAStLocalPlane As Plane
     Public Property TCSFLocalPlane As Plane
@@ -2707,6 +2230,9 @@ Partial Public Class Last
     ''' <summary>
     ''' The LocalString properties are stored apart from the planes beside them. Setting a plane
     ''' does not refresh its string.
+    ''' These strings hold Nothing until assigned, not an empty string. VB's = operator treats
+    ''' Nothing as equal to "", but calling a String method on Nothing throws a
+    ''' NullReferenceException.
     ''' </summary>
     Public Property Arch2GirthLocalString As String
     Public Property ArchLocalString As String
@@ -2757,6 +2283,8 @@ Partial Public Class Last
     ''' <summary>
     ''' Mirrored and Positioned record state only. Setting them does not mirror or move any
     ''' geometry.
+    ''' Both flags start as False and change only when assigned; no property here sets them as a
+    ''' side effect.
     ''' </summary>
     Public Property Mirrored As Boolean
     Public Property Positioned As Boolean
@@ -2777,7 +2305,6 @@ Partial Public Class Last
     Public Property IntendedSockThickness As Double
 
     '######################################################################## Actual Last Dimension ########################################################################
-    Public Property AllowanceLength As Double
     Public Property AllowanceLengthSock As Double
     Public Property AllowanceLengthAnteriorSpace As Double
     Public Property AllowanceHeelWidth As Double
@@ -2820,6 +2347,8 @@ Partial Public Class Last
     ''' <summary>
     ''' SockType and LastStyle are free Strings with no list of allowed values here. An unset one is
     ''' Nothing.
+    ''' SockType, LastStyle and SizingSystem also start as Nothing. They accept any text, with no
+    ''' check against a fixed list.
     ''' </summary>
     Public Property SockType As String
     Public Property LastStyle As String
@@ -2841,6 +2370,7 @@ Partial Public Class Last
     ''' <summary>
     ''' SizeIndex and WidthIndex are Integers. Assigning a Double rounds to the nearest even on
     ''' halves, so 7.5 stores 8 and 8.5 also stores 8.
+    ''' SizeIndex and WidthIndex default to 0 and accept any Integer, negative values included.
     ''' </summary>
     Public Property SizeIndex As Integer
     Public Property WidthIndex As Integer
@@ -2849,7 +2379,6 @@ Partial Public Class Last
     ''' setting LengthMult leaves Length unchanged.
     ''' </summary>
     Public Property Length As Double
-    Public Property LengthMult As Double
     ''' <summary>
     ''' OverallLastLength is stored apart from Length and FunctionalLength. Each is set on its own.
     ''' </summary>
@@ -2994,7 +2523,6 @@ Partial Public Class Last
     Public Property CAplCPa As Double
 
     Public Property HmHf As Double
-    Public Property HmHfMult As Double
     Public Property HlHf As Double
     Public Property HlHfMult As Double
     Public Property MlMlc As Double
@@ -3326,325 +2854,12 @@ Partial Public Class Last
     ''' </summary>
     Public Property AHGmBottom As Double
     Public Property AHGlBottom As Double
-    Public Property HeelGirthPlaneAngle As Double
-    Public Property Arch1GirthConcaveAngleLateral As Double
-    Public Property Arch1GirthConcaveAngleMedial As Double
-    Public Property A1GCmQz As Double
-    Public Property A1GCmQzMult As Double
-    Public Property A1GClQz As Double
-    Public Property A1GClQzMult As Double
-    Public Property A1GCdmsCPi As Double
-    Public Property A1GCdmsCPs As Double
-    Public Property A1GCdmsACPt As Double
-    Public Property A1GCdmsACPn As Double
-    Public Property A1GCdlsCPi As Double
-    Public Property A1GCdlsCPs As Double
-    Public Property A1GCdlsACPt As Double
-    Public Property A1GCdlsACPn As Double
-    Public Property SA1m As Double
-    Public Property SA1mMult As Double
-    Public Property SA1l As Double
-    Public Property SA1lMult As Double
-    Public Property A1GConcaveOffsetLateral As Double
-    Public Property A1GConcaveOffsetLateralMult As Double
-    Public Property A1GConcaveOffsetMedial As Double
-    Public Property A1GConcaveOffsetMedialMult As Double
-    Public Property A1GConcaveOffsetLateralVertical As Double
-    Public Property A1GConcaveOffsetLateralVerticalMult As Double
-    Public Property A1GConcaveOffsetMedialVertical As Double
-    Public Property A1GConcaveOffsetMedialVerticalMult As Double
-    ''' <summary>
-    ''' AA1GmBottom and AA1GlBottom are plain Doubles without Mult partners.
-    ''' </summary>
-    Public Property AA1GmBottom As Double
-    Public Property AA1GlBottom As Double
-    Public Property Arch1GirthPlaneAngle As Double
-    Public Property Arch2GirthConcaveAngleLateral As Double
-    Public Property Arch2GirthConcaveAngleLateralMult As Double
-    Public Property Arch2GirthConcaveAngleMedial As Double
-    Public Property Arch2GirthConcaveAngleMedialMult As Double
-    Public Property A2GCmQz As Double
-    Public Property A2GCmQzMult As Double
-    Public Property A2GClQz As Double
-    Public Property A2GClQzMult As Double
-    Public Property A2GCdmsCPi As Double
-    Public Property A2GCdmsCPs As Double
-    Public Property A2GCdmsACPt As Double
-    Public Property A2GCdmsACPn As Double
-    Public Property A2GCdlsCPi As Double
-    Public Property A2GCdlsCPs As Double
-    Public Property A2GCdlsACPt As Double
-    Public Property A2GCdlsACPn As Double
-    Public Property SA2m As Double
-    Public Property SA2mMult As Double
-    Public Property SA2l As Double
-    Public Property SA2lMult As Double
-    Public Property A2GConcaveOffsetLateral As Double
-    Public Property A2GConcaveOffsetLateralMult As Double
-    Public Property A2GConcaveOffsetMedial As Double
-    Public Property A2GConcaveOffsetMedialMult As Double
-    Public Property A2GConcaveOffsetLateralVertical As Double
-    Public Property A2GConcaveOffsetLateralVerticalMult As Double
-    Public Property A2GConcaveOffsetMedialVertical As Double
-    Public Property A2GConcaveOffsetMedialVerticalMult As Double
-    Public Property AA2GmBottom As Double
-    Public Property AA2GlBottom As Double
-    Public Property Arch2GirthPlaneAngle As Double
-    ''' <summary>
-    ''' HCQz and HCQ are separate: one is a Double and the other a Point3d. Moving HCQ does not
-    ''' change HCQz.
-    ''' </summary>
-    Public Property HCQz As Double
-    Public Property HCQzMult As Double
-    Public Property LastBackHeight As Double
-    Public Property LastBackHeightMult As Double
-    Public Property SO As Double
-    Public Property SOMult As Double
-    Public Property AKcOOp As Double
-    Public Property AKcOOpMult As Double
-    Public Property AHeelBackTop As Double
-    Public Property AHeelBackTopMult As Double
-    Public Property AHeelBackBottom As Double
-    Public Property CHpsCPi As Double
-    Public Property CHpsCPs As Double
-    Public Property AToeSpringExit As Double
-    Public Property AToeSpringExitMult As Double
-    Public Property BallBreakPointAngle As Double
-    Public Property BallBreakPointAngleMult As Double
-    Public Property ToeExpansionAngle As Double
-    Public Property ToeFilletRad As Double
-    Public Property ToeFilletRadMult As Double
-    Public Property CVCPp As Double
-    Public Property CVCPa As Double
-    Public Property HQmQz As Double
-    Public Property HQmQzMult As Double
-    Public Property HQlQz As Double
-    Public Property HQlQzMult As Double
-    Public Property AHmCTop As Double
-    Public Property AHmCTopMult As Double
-    ''' <summary>
-    ''' AHmCBottom and AHlCBottom have no Mult partners, while the Top angles do.
-    ''' </summary>
-    Public Property AHmCBottom As Double
-    Public Property AHlCTop As Double
-    Public Property AHlCTopMult As Double
-    Public Property AHlCBottom As Double
-    Public Property CHmsCPI As Double
-    Public Property CHmsCPS As Double
-    Public Property CHlsCPI As Double
-    Public Property CHlsCPS As Double
-    Public Property CHmCapCPi As Double
-    ''' <summary>
-    ''' CHmCapCPs differs from DCHmCapCPS in letter case only. The D prefix keeps them distinct, and
-    ''' VB's case-insensitive lookup applies to each.
-    ''' </summary>
-    Public Property CHmCapCPs As Double
-    Public Property CHlCapCPi As Double
-    Public Property CHlCapCPs As Double
-    Public Property SHm As Double
-    Public Property SHmMult As Double
-    Public Property SHl As Double
-    Public Property SHlMult As Double
-    Public Property CHCapHeight As Double
-    Public Property CHCapHeightMult As Double
-    Public Property CHmACPi As Double
-    Public Property CHmACPs As Double
-    Public Property CHlACPi As Double
-    Public Property CHlACPs As Double
-    Public Property CAmACPi As Double
-    Public Property CAmACPs As Double
-    Public Property CAlACPi As Double
-    Public Property CAlACPs As Double
-    Public Property CDpExtensionCPi As Double
-    Public Property CDpExtensionCPs As Double
-    Public Property CHpExtensionCPi As Double
-    Public Property CHpExtensionCPs As Double
-    Public Property ACHmATop As Double
-    Public Property ACHmATopMult As Double
-    Public Property ACHlATop As Double
-    Public Property ACHlATopMult As Double
-    Public Property ACAmATop As Double
-    Public Property ACAmATopMult As Double
-    Public Property ACAlATop As Double
-    Public Property ACAlATopMult As Double
-    Public Property ACHpExtensionTop As Double
-    Public Property ACHpExtensionTopMult As Double
-    Public Property ACDpExtensionTop As Double
-    Public Property ACDpExtensionTopMult As Double
-
-    Public Property AQmQz As Double
-    Public Property AQmQzMult As Double
-    Public Property AQlQz As Double
-    Public Property AQlQzMult As Double
-    Public Property AAmCTop As Double
-    Public Property AAmCTopMult As Double
-    Public Property AAmCBottom As Double
-    Public Property AAlCTop As Double
-    Public Property AAlCTopMult As Double
-    Public Property AAlCBottom As Double
-    Public Property CAmsCPi As Double
-    Public Property CAmsCPs As Double
-    Public Property CAlsCPi As Double
-    Public Property CAlsCPs As Double
-    Public Property CAmCapCPi As Double
-    Public Property CAmCapCPs As Double
-    Public Property CAlCapCPi As Double
-    Public Property CAlCapCPs As Double
-    Public Property SAm As Double
-    Public Property SAmMult As Double
-    Public Property SAl As Double
-    Public Property SAlMult As Double
-    Public Property CACapHeight As Double
-    Public Property CACapHeightMult As Double
-    ''' <summary>
-    ''' TmCSTheta, TmCSR and TmCSRadius are independent numbers. The fillet curves are not rebuilt
-    ''' when they change.
-    ''' </summary>
-    Public Property TmCSTheta As Double
-    Public Property TmCSThetaMult As Double
-    Public Property TmCSR As Double
-    Public Property TmCSRMult As Double
-    Public Property TmCSsLineAngle As Double
-
-    Public Property TmCSRadius As Double
-    Public Property TmCSRadiusMult As Double
-    Public Property TmCSExitAngle As Double
-    Public Property TmCSExitAngleMult As Double
-    Public Property STm As Double
-    Public Property STmMult As Double
-
-    Public Property TlCSTheta As Double
-    Public Property TlCSThetaMult As Double
-    Public Property TlCSR As Double
-    Public Property TlCSRMult As Double
-
-    Public Property TlCSsLineAngle As Double
-
-    Public Property TlCSRadius As Double
-    Public Property TlCSRadiusMult As Double
-    Public Property TlCSExitAngle As Double
-    Public Property TlCSExitAngleMult As Double
-    Public Property STl As Double
-    Public Property STlMult As Double
 
 
-
-
-    Public Property TaCSTheta As Double
-    Public Property TaCSThetaMult As Double
-    Public Property TaCSR As Double
-    Public Property TaCSRMult As Double
-    ''' <summary>
-    ''' TaCSsLineAngle has a Mult partner, while the Tm and Tl line angles do not.
-    ''' </summary>
-    Public Property TaCSsLineAngle As Double
-    Public Property TaCSsLineAngleMult As Double
-    Public Property TaCSRadius As Double
-    Public Property TaCSRadiusMult As Double
-    Public Property STa As Double
-    Public Property STaMult As Double
-    Public Property TCSFmsCPi As Double
-    Public Property TCSFmsCPs As Double
-    Public Property TCSFlsCPi As Double
-    Public Property TCSFlsCPs As Double
-    ''' <summary>
-    ''' ATCSFmStart and ATCSFlstart differ in letter case of their endings. Case-insensitive names
-    ''' make either spelling reach the same member.
-    ''' </summary>
-    Public Property ATCSFmStart As Double
-    Public Property ATCSFlstart As Double
-
-    Public Property SMm As Double
-    Public Property SMmMult As Double
-    Public Property SMl As Double
-    Public Property SMlMult As Double
-    Public Property MmCSTheta As Double
-    Public Property MmCSThetaMult As Double
-    Public Property MmCSR As Double
-    Public Property MmCSRMult As Double
-    ''' <summary>
-    ''' The start and end angles are stored separately from Theta and R, with no range check.
-    ''' </summary>
-    Public Property MmCSstartAngle As Double
-    Public Property MmCSendAngle As Double
-    Public Property MlCSTheta As Double
-    Public Property MlCSThetaMult As Double
-    Public Property MlCSR As Double
-    Public Property MlCSRMult As Double
-    Public Property MlCSstartAngle As Double
-    Public Property MlCSendAngle As Double
-    Public Property C1CmpCPp As Double
-    Public Property C1CmpCPa As Double
-    Public Property C1ClpCPp As Double
-    Public Property C1ClpCPa As Double
-    Public Property C1CmaCPp As Double
-    Public Property C1CmaCPa As Double
-    Public Property C1ClaCPp As Double
-    Public Property C1ClaCPa As Double
-    ''' <summary>
-    ''' The anterior z and y angles are plain Doubles without Mult partners.
-    ''' </summary>
-    Public Property A1CAnteriorMedialz As Double
-    Public Property A1CAnteriorMedialy As Double
-    Public Property A1CAnteriorLateralz As Double
-    Public Property A1CAnteriorLateraly As Double
-    ''' <summary>
-    ''' Each pointed toe angle and its Mult value are independent. The Yaw and Pitch angles have no
-    ''' Mult.
-    ''' </summary>
-    Public Property CLTWPointedToeMedialExitAngle As Double
-    Public Property CLTWPointedToeMedialExitAngleMult As Double
-    Public Property CLTWPointedToeLateralExitAngle As Double
-    Public Property CLTWPointedToeLateralExitAngleMult As Double
-    Public Property CLTWPointedToeArcPlaneTiltAngleMedial As Double
-    Public Property CLTWPointedToeArcPlaneTiltAngleMedialMult As Double
-    Public Property CLTWPointedToeArcPlaneTiltAngleLateral As Double
-    Public Property CLTWPointedToeArcPlaneTiltAngleLateralMult As Double
-    Public Property CLTWPointedToeLateralStartYawAngle As Double
-    Public Property CLTWPointedToeLateralStartPitchAngle As Double
-    Public Property CLTWPointedToeMedialStartYawAngle As Double
-    Public Property CLTWPointedToeMedialStartPitchAngle As Double
-    Public Property CLTWRound2ToeArcPlaneTiltAngleMedial As Double
-    Public Property CLTWRound2ToeArcPlaneTiltAngleMedialMult As Double
-    Public Property CLTWRound2ToeArcPlaneTiltAngleLateral As Double
-    Public Property CLTWRound2ToeArcPlaneTiltAngleLateralMult As Double
-    ''' <summary>
-    ''' The FootCurve and InsertCurve sets are independent references. Replacing a FootCurve does
-    ''' not change the InsertCurve of the same name.
-    ''' </summary>
-    Public Property FootCurveCLbxy As Geometry.NurbsCurve
-    Public Property FootCurveProfile As Geometry.NurbsCurve
-
-
-    Public Property FootCurveC1C As Geometry.NurbsCurve
-    Public Property FootCurveCLt As Geometry.NurbsCurve
-    Public Property FootCurveCIG As Geometry.NurbsCurve
-    Public Property FootCurveCWG As Geometry.NurbsCurve
-    Public Property FootCurveCW2G As Geometry.NurbsCurve
-    Public Property FootCurveCHG As Geometry.NurbsCurve
-
-
-    Public Property FootCurveCA1G As Geometry.NurbsCurve
-    Public Property FootCurveCA2G As Geometry.NurbsCurve
-    Public Property FootCurveCBG As Geometry.NurbsCurve
-    ''' <summary>
-    ''' FootCurveCH and FootCurveCA each hold their own reference, and each is Nothing until
-    ''' assigned.
-    ''' </summary>
-    Public Property FootCurveCH As Geometry.NurbsCurve
-    Public Property FootCurveCA As Geometry.NurbsCurve
-    Public Property FootCurveTmCS As Geometry.NurbsCurve
-    Public Property FootCurveTlCS As Geometry.NurbsCurve
-    Public Property FootCurveMmCS As Geometry.NurbsCurve
-    Public Property FootCurveMlCS As Geometry.NurbsCurve
-    Public Property FootCurveTCSF As Geometry.NurbsCurve
-    Public Property FootCurveCASt As Geometry.NurbsCurve
     ''' <summary>
     ''' The CLTW and CLBW foot curves, including the s variants, have no InsertCurve counterparts in
     ''' this class.
     ''' </summary>
-    Public Property FootCurveCLTWl As Geometry.NurbsCurve
-    Public Property FootCurveCLTWm As Geometry.NurbsCurve
     Public Property FootCurveCLTWs As Geometry.NurbsCurve
     Public Property FootCurveCLBWm As Geometry.NurbsCurve
     Public Property FootCurveCLBWl As Geometry.NurbsCurve

@@ -80,6 +80,26 @@ Public Module PreviewModule
         End Function
 
         ''' <summary>
+        ''' The colour of the document layer kept for the given layer type; grey when there is none.
+        ''' </summary>
+        Private Function GetLayerColor(ByVal layerType As String) As Color
+            Dim settings As DocumentSettings = BrariRex.BrariRexPlugIn.Instance.CurrentDocumentSettings
+            Dim layer As Rhino.DocObjects.Layer = Nothing
+            If settings IsNot Nothing Then
+                Select Case layerType
+                    Case "LAST"
+                        layer = settings.LayerLast
+                    Case "COMPONENT"
+                        layer = settings.LayerBottom
+                    Case "INSERT"
+                        layer = settings.LayerInsert
+                End Select
+            End If
+            If layer Is Nothing Then Return Color.Gray
+            Return layer.Color
+        End Function
+
+        ''' <summary>
         ''' Override the PostDrawObjects function
         ''' </summary>
         Protected Overrides Sub PostDrawObjects(e As DrawEventArgs)

@@ -31,8 +31,8 @@ Public Class SnapCurves
         Dim divisionPoints As Point3d() = Nothing
         Dim splitParam As Double
 
-        If Not BrariRexPlugIn.Instance.IsActivated Then
-            BrariRexPlugIn.Instance.DoLic()
+        If Not BrariRexPlugIn.Instance.CheckLicense() Then
+            BrariRexPlugIn.Instance.Preview()
             Return Result.Failure
         Else
             BrariRexPlugIn.Instance.IsTrial = False

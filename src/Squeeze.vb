@@ -33,8 +33,8 @@ Public Class Squeeze
 
         ' An unactivated plug-in starts the licence flow and fails the command. Only after
         ' activation is the trial flag cleared and the command panel enabled.
-        If Not BrariRexPlugIn.Instance.IsActivated Then
-            BrariRexPlugIn.Instance.DoLic()
+        If Not BrariRexPlugIn.Instance.CheckLicense() Then
+            BrariRexPlugIn.Instance.Preview()
             Return Result.Failure
         Else
             BrariRexPlugIn.Instance.IsTrial = False

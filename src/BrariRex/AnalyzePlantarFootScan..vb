@@ -32,16 +32,16 @@ Namespace BrariRex
         Protected Overrides Function RunCommand(ByVal doc As RhinoDoc, ByVal mode As RunMode) As Rhino.Commands.Result
 
             'Precheck
-            If Not BrariRexPlugIn.Instance.Initialized Then
+            If Not BrariRexPlugIn.Instance.CheckLicense() Then
                 ' The first run only initialises and returns Failure, so the command must be run
                 ' again.
-                BrariRexPlugIn.Instance.Initialize()
+                BrariRexPlugIn.Instance.Preview()
                 Return Result.Failure
             End If
-            BrariRexPlugIn.Instance.Solutioning = False
-            BrariRexPlugIn.Instance.m_UserControl.Overlay.Enabled = True
+            BrariRexPlugIn.Instance.IsSuspended = False
+            BrariRexPlugIn.Instance.m_UserControl.Parent.Enabled = True
 
-            If BrariRexPlugIn.Instance.License.IsExpired Then
+            If BrariRexPlugIn.Instance.CurrentDocumentSettings.CurrentlyEditing Then
                 MsgBox("The license is not valid.", MsgBoxStyle.OkOnly, Nothing)
                 Return Result.Failure
             End If

@@ -32,17 +32,17 @@ Namespace BrariRex
 
         Protected Overrides Function RunCommand(ByVal doc As Rhino.RhinoDoc, ByVal mode As RunMode) As Rhino.Commands.Result
 
-            If Not BrariRexPlugIn.Instance.Initialized Then
-                BrariRexPlugIn.Instance.Initialize()
+            If Not BrariRexPlugIn.Instance.CheckLicense() Then
+                BrariRexPlugIn.Instance.Preview()
                 Return Result.Failure
             End If
 
             ' Both settings are made before the licence check, so they hold even when the command
             ' stops there.
-            BrariRexPlugIn.Instance.Solutioning = False
-            BrariRexPlugIn.Instance.m_UserControl.Overlay.Enabled = True
+            BrariRexPlugIn.Instance.IsSuspended = False
+            BrariRexPlugIn.Instance.m_UserControl.Parent.Enabled = True
 
-            Dim isExpired As Boolean = BrariRexPlugIn.Instance.License.IsExpired
+            Dim isExpired As Boolean = BrariRexPlugIn.Instance.CurrentDocumentSettings.CurrentlyEditing
             If isExpired Then
                 MsgBox("The license is not valid.", MsgBoxStyle.OkOnly, "BrariRex")
                 Return Result.Failure

@@ -345,13 +345,5 @@ Partial Public Class BrariRexPlugIn
 
     End Sub
 
-    Private Enum PanelMode As Integer
-        Off = 0
-        [On] = 1
-        Auto = 2
-        Manual = 3
-        Custom = 4
-    End Enum
-
 End Class
 End Namespace

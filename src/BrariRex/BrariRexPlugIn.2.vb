@@ -123,10 +123,32 @@ Partial Public Class BrariRexPlugIn
       ' Assigning to the function name sets the return value.
       DetectbravoTorEdition = license IsNot Nothing
    End Function
+
+   ''' <summary>
+   ''' The licence check of every command. A licence once activated holds for the session.
+   ''' </summary>
+   Public Function CheckLicense() As Boolean
+      If Not IsLicenseValid Then IsLicenseValid = DetectbravoTorEdition()
+      Return IsLicenseValid
+   End Function
+
+   ''' <summary>
+   ''' What a command shows when the licence check fails.
+   ''' </summary>
+   Public Sub Preview()
+      NotValidatedMessage()
+   End Sub
+
+   Friend Const PanelName As String = "BrariRex"
+   Public Property LicenceType As String
 #Region "Deploy"
 
    Public Sub NotValidatedMessage()
       RhinoApp.WriteLine(NotValidatedLicenseText)
+   End Sub
+
+   Public Sub New()
+      Instance = Me
    End Sub
 
    Public Shared Property Instance As BrariRexPlugIn
@@ -220,6 +242,17 @@ Partial Public Class BrariRexPlugIn
          Return
       End If
    End Sub
+
+   Private Enum PanelMode As Integer
+        Off = 0
+        [On] = 1
+        Auto = 2
+        Manual = 3
+        Custom = 4
+        Created = 5
+        Opened = 6
+        Closed = 7
+    End Enum
 
 End Class
 End Namespace

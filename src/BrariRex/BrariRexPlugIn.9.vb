@@ -18,6 +18,55 @@ Namespace BrariRex
 Partial Public Class BrariRexPlugIn
     Inherits Rhino.PlugIns.PlugIn
 
+    Public Shadows Property Settings As New PlugInSettings()
+    Public Property ModelDimensions As ModelInfo
+    Public Property ModelDimensionsBackup As ModelInfo
+    Public Property ModelDimensionsCopy As ModelInfo
+    Public Property ModelDimensionsDefault As ModelInfo
+    Public Property ItemDimensions As ItemInfo
+    Public Property ItemDimensionsBackup As ItemInfo
+    Public Property ItemDimensionsCopy As ItemInfo
+    Public Property ItemDimensionsDefault As ItemInfo
+    Public Property ProjectDimensions As ProjectInfo
+    Public Property ProjectDimensionsCopy As ProjectInfo
+    Public Property ProjectDimensionsBackup As ProjectInfo
+    Public Property ProjectDimensionsDefault As ProjectInfo
+    Public Property CurrentViewInfo As ViewInfo
+    Public Property SavedViewInfo As ViewInfo
+    Public miDimensionEdit As Integer
+    Public DimensionText As String
+
+    Public ReadOnly Property ActiveDoc As RhinoDoc
+        Get
+            Return RhinoDoc.ActiveDoc
+        End Get
+    End Property
+
+    Public ReadOnly Property MainView As RhinoView
+        Get
+            Return ActiveDoc.Views.ActiveView
+        End Get
+    End Property
+
+    Public Function IsRunningV5OrHigher(doc As RhinoDoc) As Boolean
+        Return RhinoApp.ExeVersion >= 5
+    End Function
+
+    Public Function IsRunningMac(doc As RhinoDoc) As Boolean
+        Return Rhino.Runtime.HostUtils.RunningOnOSX
+    End Function
+
+    ''' <summary>
+    ''' The font families installed on this machine, for the dimension editor's list.
+    ''' </summary>
+    Public Shared Function TrueFont() As FontFamily()
+        Return FontFamily.Families
+    End Function
+
+    Public Function Form_Font() As Font
+        Return SystemFonts.DialogFont
+    End Function
+
     Public Function SetRendering()
         Dim Ption As RhinoView
         Dim Tisp As RhinoView
@@ -263,6 +312,7 @@ Partial Public Class BrariRexPlugIn
                                         dimFrm.StartPosition = FormStartPosition.Manual
                                         dimFrm.FontsLoadList(BrariRexPlugIn.TrueFont())
                                         dimFrm.Font = Form_Font()
+                                        dimFrm.ShowDialog()
 
                                         linearDimension.Text = DimensionInput.Text & unit
 
@@ -316,6 +366,7 @@ Partial Public Class BrariRexPlugIn
                                         dimFrm.StartPosition = FormStartPosition.Manual
                                         dimFrm.FontsLoadList(BrariRexPlugIn.TrueFont())
                                         dimFrm.Font = Form_Font()
+                                        dimFrm.ShowDialog()
 
                                         angularDimension.Text = DimensionInput.Text & unit
 
@@ -360,6 +411,7 @@ Partial Public Class BrariRexPlugIn
                                         dimFrm.StartPosition = FormStartPosition.Manual
                                         dimFrm.FontsLoadList(BrariRexPlugIn.TrueFont())
                                         dimFrm.Font = Form_Font()
+                                        dimFrm.ShowDialog()
 
                                         radialDimension.Text = DimensionInput.Text & unit
 

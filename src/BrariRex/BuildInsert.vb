@@ -30,15 +30,15 @@ Namespace BrariRex
         ''' </summary>
         Protected Overrides Function RunCommand(ByVal doc As RhinoDoc, ByVal mode As RunMode) As Rhino.Commands.Result
 
-            If Not BrariRexPlugIn.Instance.Initialized Then
-                BrariRexPlugIn.Instance.Initialize()
+            If Not BrariRexPlugIn.Instance.CheckLicense() Then
+                BrariRexPlugIn.Instance.Preview()
                 Return Result.Failure
             End If
 
-            BrariRexPlugIn.Instance.Solutioning = False
-            BrariRexPlugIn.Instance.m_UserControl.Overlay.Enabled = True
+            BrariRexPlugIn.Instance.IsSuspended = False
+            BrariRexPlugIn.Instance.m_UserControl.Parent.Enabled = True
 
-            Dim isExpired As Boolean = BrariRexPlugIn.Instance.License.IsExpired
+            Dim isExpired As Boolean = BrariRexPlugIn.Instance.CurrentDocumentSettings.CurrentlyEditing
             If isExpired Then
                 MsgBox("The license is not valid.", MsgBoxStyle.OkOnly, "BrariRex")
                 Return Result.Failure

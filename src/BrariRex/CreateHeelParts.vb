@@ -43,8 +43,8 @@ Namespace BrariRex
         ''' </summary>
         Protected Overrides Function RunCommand(ByVal doc As RhinoDoc, ByVal mode As RunMode) As Result
 
-            If Not BrariRexPlugIn.Instance.IfBrariRexLoginBtnClicked Then
-                BrariRexPlugIn.Instance.ShowLoginMessage()
+            If Not BrariRexPlugIn.Instance.CheckLicense() Then
+                BrariRexPlugIn.Instance.Preview()
                 Return Result.Failure
             End If
 
@@ -56,11 +56,11 @@ Namespace BrariRex
 
             ' The edit flag and the Edit button are reset before the pending check, so they change
             ' even when the command then fails.
-            BrariRexPlugIn.Instance.ifEditStarted = False
+            BrariRexPlugIn.Instance.IsSuspended = False
 
-            BrariRexPlugIn.Instance.m_UserControl.EditButton.Enabled = True
+            BrariRexPlugIn.Instance.m_UserControl.Parent.Enabled = True
 
-            Dim MetPadPending As Boolean = BrariRexPlugIn.Instance.MetPadSettings.IsDeletePending
+            Dim MetPadPending As Boolean = BrariRexPlugIn.Instance.CurrentDocumentSettings.CurrentlyEditing
             If MetPadPending Then
                 MsgBox("The previous operation has not been completed.")
                 Return Result.Failure

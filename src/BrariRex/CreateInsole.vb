@@ -44,16 +44,16 @@ Namespace BrariRex
         ''' </summary>
         Protected Overrides Function RunCommand(ByVal doc As RhinoDoc, ByVal mode As RunMode) As Result
 
-            If Not BrariRexPlugIn.Instance.IfBrariRexLoginBtnClicked Then
-                BrariRexPlugIn.Instance.ShowLoginMessage()
+            If Not BrariRexPlugIn.Instance.CheckLicense() Then
+                BrariRexPlugIn.Instance.Preview()
                 Return Result.Failure
             End If
 
-            BrariRexPlugIn.Instance.ifEditStarted = False
+            BrariRexPlugIn.Instance.IsSuspended = False
 
-            BrariRexPlugIn.Instance.m_UserControl.EditButton.Enabled = True
+            BrariRexPlugIn.Instance.m_UserControl.Parent.Enabled = True
 
-            If BrariRexPlugIn.Instance.MetPadSettings.IsDeletePending Then
+            If BrariRexPlugIn.Instance.CurrentDocumentSettings.CurrentlyEditing Then
                 MsgBox("メタパッドの削除/消去が完了していません。")
                 Return Result.Failure
             End If

@@ -33,7 +33,7 @@ Public Class OpenPanel
         End If
 
     ' Toggle the display of the panel.
-        Dim panelId As Guid = PointsPanelControl.PanelId
+        Dim panelId As Guid = BrariRexPanel.PanelId
         ' Each run flips the panel's visibility, so running the command twice restores the
         ' original state.
         Dim visible As Boolean = Rhino.UI.Panels.IsPanelVisible(panelId)

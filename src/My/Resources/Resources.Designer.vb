@@ -45,5 +45,33 @@ Namespace My.Resources
                 resourceCulture = value
             End Set
         End Property
+        
+        '''<summary>
+        '''  Looks up a localized resource of type System.Drawing.Icon.
+        '''</summary>
+        Friend ReadOnly Property POCAD() As System.Drawing.Icon
+            Get
+                Dim obj As Object = ResourceManager.GetObject("POCAD", resourceCulture)
+                Return CType(obj,System.Drawing.Icon)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property TDActive() As String
+            Get
+                Return ResourceManager.GetString("TDActive", resourceCulture)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property [On]() As String
+            Get
+                Return ResourceManager.GetString("On", resourceCulture)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property SpecialSymbolsInDocSettingsAreForbidden() As String
+            Get
+                Return ResourceManager.GetString("SpecialSymbolsInDocSettingsAreForbidden", resourceCulture)
+            End Get
+        End Property
     End Module
 End Namespace

@@ -1,0 +1,5 @@
+Friend NotInheritable Class BernsteinBasis
+    Friend Shared Function vng(x As Double, y As Double) As Double
+        Return Math.Pow(x, y)
+    End Function
+End Class

@@ -1,0 +1,8 @@
+Friend NotInheritable Class BrepAccess
+    Friend Shared Function Faces(brep As Rhino.Geometry.Brep) As Rhino.Geometry.Collections.BrepFaceList
+        Return brep.Faces
+    End Function
+    Friend Shared Function GetFaces(brep As Rhino.Geometry.Brep) As Rhino.Geometry.Collections.BrepFaceList
+        Return brep.Faces
+    End Function
+End Class

@@ -1,0 +1,20 @@
+Friend NotInheritable Class BrepConverter
+    Friend Shared Function Convert(o As Insert) As Rhino.Geometry.Brep
+        Return o.InsertTop
+    End Function
+    Friend Shared Function GetBrep(o As Insert) As Rhino.Geometry.Brep
+        Return o.InsertTop
+    End Function
+    Friend Shared Function GetInsertBrep(o As Insert) As Rhino.Geometry.Brep
+        Return o.InsertTop
+    End Function
+    Friend Shared Function Invoke(o As Insert) As Rhino.Geometry.Brep
+        Return o.InsertTop
+    End Function
+    Friend Shared Function ToBrep(o As Insert) As Rhino.Geometry.Brep
+        Return o.InsertTop
+    End Function
+    Friend Shared Function ukn(o As Insert) As Rhino.Geometry.Brep
+        Return o.InsertTop
+    End Function
+End Class

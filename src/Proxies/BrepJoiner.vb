@@ -1,0 +1,16 @@
+Friend NotInheritable Class BrepJoiner
+    Friend Shared Function wes(breps As IEnumerable(Of Rhino.Geometry.Brep), tolerance As Double) As Rhino.Geometry.Brep()
+        Return Rhino.Geometry.Brep.JoinBreps(breps, tolerance)
+    End Function
+    Friend Shared Function Join(breps As IEnumerable(Of Rhino.Geometry.Brep), tolerance As Double) As Rhino.Geometry.Brep()
+        Return Rhino.Geometry.Brep.JoinBreps(breps, tolerance)
+    End Function
+End Class
+Friend NotInheritable Class BrepJoiner2
+    Friend Shared Function Join(breps As Rhino.Geometry.Brep(), tolerance As Double) As Rhino.Geometry.Brep()
+        Return Rhino.Geometry.Brep.JoinBreps(breps, tolerance)
+    End Function
+    Friend Shared Function JoinBreps(breps As Rhino.Geometry.Brep(), tolerance As Double) As Rhino.Geometry.Brep()
+        Return Rhino.Geometry.Brep.JoinBreps(breps, tolerance)
+    End Function
+End Class

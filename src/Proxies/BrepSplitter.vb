@@ -1,0 +1,8 @@
+Friend NotInheritable Class BrepSplitter
+    Friend Shared Function ujv(brep As Rhino.Geometry.Brep, cutter As Rhino.Geometry.Brep, tolerance As Double) As Rhino.Geometry.Brep()
+        Return brep.Split(cutter, tolerance)
+    End Function
+    Friend Shared Function Split(brep As Rhino.Geometry.Brep, cutter As Rhino.Geometry.Brep, tolerance As Double) As Rhino.Geometry.Brep()
+        Return brep.Split(cutter, tolerance)
+    End Function
+End Class

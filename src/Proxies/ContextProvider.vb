@@ -1,0 +1,5 @@
+Friend NotInheritable Class ContextProvider
+    Friend Shared Function GetContext(o As Insert) As Rhino.Geometry.Plane
+        Return o.HLocalPlane
+    End Function
+End Class

@@ -1,0 +1,5 @@
+Friend NotInheritable Class CountReader
+    Friend Shared Function Read(items As List(Of String)) As Integer
+        Return items.Count
+    End Function
+End Class

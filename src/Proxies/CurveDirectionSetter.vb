@@ -1,0 +1,5 @@
+Friend NotInheritable Class CurveDirectionSetter
+    Friend Shared Function MakeClosed(curve As Rhino.Geometry.Curve, tolerance As Double) As Boolean
+        Return curve.MakeClosed(tolerance)
+    End Function
+End Class

@@ -1,0 +1,14 @@
+Friend NotInheritable Class DefaultPlaneFactory
+    Friend Shared Function Create() As Rhino.Geometry.Vector3d
+        Return Rhino.Geometry.Vector3d.XAxis
+    End Function
+    Friend Shared Function upf() As Rhino.Geometry.Vector3d
+        Return Rhino.Geometry.Vector3d.XAxis
+    End Function
+    Friend Shared Function GetVector() As Rhino.Geometry.Vector3d
+        Return Rhino.Geometry.Vector3d.XAxis
+    End Function
+    Friend Shared Function GetDefault() As Rhino.Geometry.Vector3d
+        Return Rhino.Geometry.Vector3d.XAxis
+    End Function
+End Class

@@ -1,0 +1,5 @@
+Friend NotInheritable Class DimStyleSetterD
+    Friend Shared Sub Apply(style As Rhino.DocObjects.DimensionStyle, value As Double)
+        style.ExtensionLineExtension = value
+    End Sub
+End Class

@@ -1,0 +1,11 @@
+Friend NotInheritable Class DocumentObjectLookup
+    Friend Shared Function GetMostRecent(objects As Rhino.DocObjects.Tables.ObjectTable) As Rhino.DocObjects.RhinoObject
+        Return objects.MostRecentObject()
+    End Function
+    Friend Shared Function MostRecentObject(objects As Rhino.DocObjects.Tables.ObjectTable) As Rhino.DocObjects.RhinoObject
+        Return objects.MostRecentObject()
+    End Function
+    Friend Shared Function ujf(objects As Rhino.DocObjects.Tables.ObjectTable) As Rhino.DocObjects.RhinoObject
+        Return objects.MostRecentObject()
+    End Function
+End Class

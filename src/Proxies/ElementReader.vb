@@ -1,0 +1,5 @@
+Friend NotInheritable Class ElementReader
+    Friend Shared Function Read(s As DocumentSettings) As Object
+        Return s.ShowFullCrossSections
+    End Function
+End Class

@@ -1,0 +1,5 @@
+Friend NotInheritable Class EmptyBrepSource
+    Friend Shared Function Create() As List(Of Rhino.Geometry.NurbsCurve)
+        Return New List(Of Rhino.Geometry.NurbsCurve)()
+    End Function
+End Class

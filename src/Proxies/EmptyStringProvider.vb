@@ -1,0 +1,5 @@
+Friend NotInheritable Class EmptyStringProvider
+    Friend Shared Function GetValue() As String
+        Return System.Environment.NewLine
+    End Function
+End Class

@@ -1,0 +1,15 @@
+Friend NotInheritable Class EnabledSetter
+    Friend Shared Sub Apply(c As Object, value As Boolean)
+        c.Checked = value
+    End Sub
+    Friend Shared Sub SetChecked(c As Object, value As Boolean)
+        c.Checked = value
+    End Sub
+    Friend Shared Sub SetEnabled(c As Object, value As Boolean)
+        c.Checked = value
+    End Sub
+    Friend Shared Sub twj(c As Object, value As Boolean)
+        c.Checked = value
+    End Sub
+End Class
+

@@ -1,0 +1,5 @@
+Friend NotInheritable Class FormNameReader
+    Friend Shared Function GetOwner(o As Object) As System.Type
+        Return o.GetType()
+    End Function
+End Class

@@ -1,0 +1,5 @@
+Friend NotInheritable Class GeometryExtractor
+    Friend Shared Function aazw(objref As Rhino.DocObjects.ObjRef) As Rhino.Geometry.GeometryBase
+        Return objref.Geometry()
+    End Function
+End Class

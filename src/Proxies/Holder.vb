@@ -1,0 +1,15 @@
+Friend NotInheritable Class Holder118
+    Friend Shared Function ancc(points As IEnumerable(Of Rhino.Geometry.Point3d)) As Rhino.Geometry.Curve
+        Return Rhino.Geometry.Curve.CreateControlPointCurve(points)
+    End Function
+End Class
+Friend NotInheritable Class Holder143
+    Friend Shared Function DivideParameters(curve As Rhino.Geometry.Curve, segmentCount As Integer, includeEnds As Boolean) As Double()
+        Return curve.DivideByCount(segmentCount, includeEnds)
+    End Function
+End Class
+Friend NotInheritable Class Holder151
+    Friend Shared Function Evaluate(a As Rhino.Geometry.Vector3d, b As Rhino.Geometry.Vector3d) As Double
+        Return Rhino.Geometry.Vector3d.Multiply(a, b)
+    End Function
+End Class

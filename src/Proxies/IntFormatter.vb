@@ -1,0 +1,15 @@
+Friend NotInheritable Class IntFormatter
+    Friend Shared Function Format(value As Object) As Integer
+        Return CInt(value)
+    End Function
+    Friend Shared Function ToInteger(value As Object) As Integer
+        Return CInt(value)
+    End Function
+    Friend Shared Function ToText(value As Object) As Integer
+        Return CInt(value)
+    End Function
+    Friend Shared Function uvl(value As Object) As Integer
+        Return CInt(value)
+    End Function
+End Class
+

@@ -1,0 +1,11 @@
+Friend NotInheritable Class IntersectionPointReader
+    Friend Shared Function GetPointA(intersectionEvent As Rhino.Geometry.Intersect.IntersectionEvent) As Rhino.Geometry.Point3d
+        Return intersectionEvent.PointA
+    End Function
+    Friend Shared Function GetPoint(e As Rhino.Geometry.Intersect.IntersectionEvent) As Rhino.Geometry.Point3d
+        Return e.PointA
+    End Function
+    Friend Shared Function upn(e As Rhino.Geometry.Intersect.IntersectionEvent) As Rhino.Geometry.Point3d
+        Return e.PointA
+    End Function
+End Class

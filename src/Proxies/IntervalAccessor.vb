@@ -1,0 +1,5 @@
+Friend NotInheritable Class IntervalAccessor
+    Friend Shared Function Item(domain As Rhino.Geometry.Interval, index As Integer) As Double
+        Return domain(index)
+    End Function
+End Class

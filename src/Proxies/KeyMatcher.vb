@@ -1,0 +1,5 @@
+Friend NotInheritable Class KeyMatcher
+    Friend Shared Function Matches(items As List(Of String), item As String) As Boolean
+        Return items.Contains(item)
+    End Function
+End Class

@@ -1,0 +1,14 @@
+Friend NotInheritable Class LayerNameMapperA
+    Friend Shared Function GetItem(s As DocumentSettings) As Rhino.DocObjects.Layer
+        Return s.LayerFoot
+    End Function
+    Friend Shared Function GetLayer(s As DocumentSettings) As Rhino.DocObjects.Layer
+        Return s.LayerFoot
+    End Function
+    Friend Shared Function [Select](s As DocumentSettings) As Rhino.DocObjects.Layer
+        Return s.LayerFoot
+    End Function
+    Friend Shared Function MapLayerNames(s As DocumentSettings) As Rhino.DocObjects.Layer
+        Return s.LayerFoot
+    End Function
+End Class

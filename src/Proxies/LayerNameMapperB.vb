@@ -1,0 +1,14 @@
+Friend NotInheritable Class LayerNameMapperB
+    Friend Shared Function GetItem(s As DocumentSettings) As Rhino.DocObjects.Layer
+        Return s.LayerFootCurves
+    End Function
+    Friend Shared Function GetLayer(s As DocumentSettings) As Rhino.DocObjects.Layer
+        Return s.LayerFootCurves
+    End Function
+    Friend Shared Function [Select](s As DocumentSettings) As Rhino.DocObjects.Layer
+        Return s.LayerFootCurves
+    End Function
+    Friend Shared Function MapLayerNames(s As DocumentSettings) As Rhino.DocObjects.Layer
+        Return s.LayerFootCurves
+    End Function
+End Class

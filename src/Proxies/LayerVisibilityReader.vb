@@ -1,0 +1,5 @@
+Friend NotInheritable Class LayerVisibilityReader
+    Friend Shared Function IsVisible(layer As Rhino.DocObjects.Layer) As Boolean
+        Return layer.IsVisible
+    End Function
+End Class

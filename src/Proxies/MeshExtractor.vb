@@ -1,0 +1,5 @@
+Friend NotInheritable Class MeshExtractor
+    Friend Shared Function Extract(o As Object) As System.Type
+        Return o.GetType()
+    End Function
+End Class

@@ -1,0 +1,5 @@
+Friend NotInheritable Class MeshFactory
+    Friend Shared Function CreateFromBrep(brep As Rhino.Geometry.Brep) As Rhino.Geometry.Mesh()
+        Return Rhino.Geometry.Mesh.CreateFromBrep(brep)
+    End Function
+End Class

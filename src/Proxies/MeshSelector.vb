@@ -1,0 +1,11 @@
+Friend NotInheritable Class MeshSelector
+    Friend Shared Function GetItem(s As DocumentSettings) As Rhino.DocObjects.Layer
+        Return s.LayerHeelCurves
+    End Function
+    Friend Shared Function GetLayer(s As DocumentSettings) As Rhino.DocObjects.Layer
+        Return s.LayerHeelCurves
+    End Function
+    Friend Shared Function [Select](s As DocumentSettings) As Rhino.DocObjects.Layer
+        Return s.LayerHeelCurves
+    End Function
+End Class

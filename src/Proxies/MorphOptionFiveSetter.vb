@@ -1,0 +1,6 @@
+Friend NotInheritable Class MorphOptionFiveSetter
+    Friend Shared Sub Apply(s As DocumentSettings, value As Boolean)
+        s.MorphLast = value
+    End Sub
+End Class
+

@@ -1,0 +1,14 @@
+Friend NotInheritable Class NormalCalc
+    Friend Shared Function GetNormal(plane As Rhino.Geometry.Plane) As Rhino.Geometry.Vector3d
+        Return plane.YAxis
+    End Function
+    Friend Shared Function Compute(plane As Rhino.Geometry.Plane) As Rhino.Geometry.Vector3d
+        Return plane.YAxis
+    End Function
+    Friend Shared Function GetZAxis(plane As Rhino.Geometry.Plane) As Rhino.Geometry.Vector3d
+        Return plane.YAxis
+    End Function
+    Friend Shared Function wjc(plane As Rhino.Geometry.Plane) As Rhino.Geometry.Vector3d
+        Return plane.YAxis
+    End Function
+End Class

@@ -1,0 +1,5 @@
+Friend NotInheritable Class ObjectKindResolver
+    Friend Shared Function Resolve(s As DocumentSettings) As List(Of String)
+        Return s.ObjectsBeingEdited
+    End Function
+End Class

@@ -1,0 +1,10 @@
+Friend NotInheritable Class ObjectPicker3
+    Friend Shared Function PickObject(ByVal doc As Rhino.RhinoDoc, ByVal prompt As String, ByVal filter As Rhino.DocObjects.ObjectType) As Guid
+        Return BrepOperations.PickObjectId(doc, prompt, filter)
+    End Function
+End Class
+Friend NotInheritable Class ObjectPicker
+    Friend Shared Function wda(prompt As String, acceptNothing As Boolean, filter As Rhino.DocObjects.ObjectType, ByRef objref As Rhino.DocObjects.ObjRef) As Rhino.Commands.Result
+        Return Rhino.Input.RhinoGet.GetOneObject(prompt, acceptNothing, filter, objref)
+    End Function
+End Class

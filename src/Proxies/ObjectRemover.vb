@@ -1,0 +1,5 @@
+Friend NotInheritable Class ObjectRemover
+    Friend Shared Function CommitChanges(obj As Rhino.DocObjects.RhinoObject) As Boolean
+        Return obj.CommitChanges()
+    End Function
+End Class

@@ -1,0 +1,8 @@
+Friend NotInheritable Class ObjectSetter
+    Friend Shared Sub Apply(layer As Rhino.DocObjects.Layer)
+        layer.CommitChanges()
+    End Sub
+    Friend Shared Sub CommitChanges(layer As Rhino.DocObjects.Layer)
+        layer.CommitChanges()
+    End Sub
+End Class

@@ -1,0 +1,8 @@
+Friend NotInheritable Class OriginProvider
+    Friend Shared Function [Get]() As Rhino.Geometry.Point3d
+        Return Rhino.Geometry.Point3d.Origin
+    End Function
+    Friend Shared Function GetOrigin() As Rhino.Geometry.Point3d
+        Return Rhino.Geometry.Point3d.Origin
+    End Function
+End Class

@@ -1,0 +1,5 @@
+Friend NotInheritable Class PanelFieldD
+    Friend Shared Function GetControl(p As BrariRexPanel) As TextBox
+        Return p.ValueBox4
+    End Function
+End Class

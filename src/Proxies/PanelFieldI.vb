@@ -1,0 +1,5 @@
+Friend NotInheritable Class PanelFieldI
+    Friend Shared Function GetControl(p As BrariRexPanel) As TextBox
+        Return p.ValueBox9
+    End Function
+End Class

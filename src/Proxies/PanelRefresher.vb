@@ -1,0 +1,5 @@
+Friend NotInheritable Class PanelRefresher
+    Friend Shared Sub Refresh(p As BrariRex.BrariRexPlugIn)
+        p.m_UserControl.UpdateLayerVisibility()
+    End Sub
+End Class

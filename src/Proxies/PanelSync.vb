@@ -1,0 +1,5 @@
+Friend NotInheritable Class PanelSync
+    Friend Shared Sub Update()
+        Application.DoEvents()
+    End Sub
+End Class

@@ -1,0 +1,5 @@
+Friend NotInheritable Class PlaneSurfaceFactory
+    Friend Shared Function ToBrep(surface As Rhino.Geometry.Surface) As Rhino.Geometry.Brep
+        Return Rhino.Geometry.Brep.CreateFromSurface(surface)
+    End Function
+End Class

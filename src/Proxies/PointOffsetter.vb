@@ -1,0 +1,5 @@
+Friend NotInheritable Class PointOffsetter
+    Friend Shared Sub ycw(ByRef point As Rhino.Geometry.Point3d, z As Double)
+        point.Z = z
+    End Sub
+End Class

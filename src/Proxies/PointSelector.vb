@@ -1,0 +1,14 @@
+Friend NotInheritable Class PointSelector
+    Friend Shared Function GetItem(s As DocumentSettings) As Rhino.DocObjects.Layer
+        Return s.LayerInsert
+    End Function
+    Friend Shared Function GetLayer(s As DocumentSettings) As Rhino.DocObjects.Layer
+        Return s.LayerInsert
+    End Function
+    Friend Shared Function [Select](s As DocumentSettings) As Rhino.DocObjects.Layer
+        Return s.LayerInsert
+    End Function
+    Friend Shared Function SelectPoints(s As DocumentSettings) As Rhino.DocObjects.Layer
+        Return s.LayerInsert
+    End Function
+End Class

@@ -1,0 +1,17 @@
+Friend NotInheritable Class PointXReader2
+    Friend Shared Function GetX(ByVal point As Rhino.Geometry.Point3d) As Double
+        Return point.X
+    End Function
+    Friend Shared Function tjk(ByVal point As Rhino.Geometry.Point3d) As Double
+        Return point.X
+    End Function
+    Friend Shared Function X(ByVal point As Rhino.Geometry.Point3d) As Double
+        Return point.X
+    End Function
+    Friend Shared Function Read(ByVal point As Rhino.Geometry.Point3d) As Double
+        Return point.X
+    End Function
+    Friend Shared Function GetValue(ByVal point As Rhino.Geometry.Point3d) As Double
+        Return point.X
+    End Function
+End Class

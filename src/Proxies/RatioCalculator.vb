@@ -1,0 +1,5 @@
+Friend NotInheritable Class RatioCalculator
+    Friend Shared Function GetRatio(o As Last) As Double
+        Return o.HmHf
+    End Function
+End Class

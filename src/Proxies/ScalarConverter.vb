@@ -1,0 +1,12 @@
+Friend NotInheritable Class ScalarConverter
+    Friend Shared Function Convert(c As Control) As Integer
+        Return c.Height
+    End Function
+    Friend Shared Function GetHeight(c As Control) As Integer
+        Return c.Height
+    End Function
+    Friend Shared Function GetWidth(c As Control) As Integer
+        Return c.Height
+    End Function
+End Class
+

@@ -1,0 +1,18 @@
+Friend NotInheritable Class ScaleCalculator
+    Friend Shared Function Calculate(foot As Foot) As Double
+        Return foot.Length
+    End Function
+    Friend Shared Function GetLength(foot As Foot) As Double
+        Return foot.Length
+    End Function
+    Friend Shared Function GetScale(foot As Foot) As Double
+        Return foot.Length
+    End Function
+    Friend Shared Function GetValue(foot As Foot) As Double
+        Return foot.Length
+    End Function
+    Friend Shared Function uyh(foot As Foot) As Double
+        Return foot.Length
+    End Function
+End Class
+

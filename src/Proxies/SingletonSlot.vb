@@ -1,0 +1,39 @@
+Friend NotInheritable Class SingletonSlot020
+    Friend Shared Function ahta(objects As Rhino.DocObjects.Tables.ObjectTable, surface As Rhino.Geometry.Surface, attributes As Rhino.DocObjects.ObjectAttributes) As Guid
+        Return objects.AddSurface(surface, attributes)
+    End Function
+End Class
+Friend NotInheritable Class SingletonSlot057
+    Friend Shared Function Convert(value As Double) As Double
+        Return Math.Round(value)
+    End Function
+    Friend Shared Function GetValue(value As Double) As Double
+        Return Math.Round(value)
+    End Function
+    Friend Shared Function Invoke(value As Double) As Double
+        Return Math.Round(value)
+    End Function
+    Friend Shared Function ToText(value As Double) As Double
+        Return Math.Round(value)
+    End Function
+    Friend Shared Function ToValue(value As Double) As Double
+        Return Math.Round(value)
+    End Function
+End Class
+Friend NotInheritable Class SingletonSlot069
+    Friend Shared Function Combine(value As Double, digits As Integer) As Double
+        Return Math.Round(value, digits)
+    End Function
+    Friend Shared Function Convert(value As Double, digits As Integer) As Double
+        Return Math.Round(value, digits)
+    End Function
+    Friend Shared Function GetValue(value As Double, digits As Integer) As Double
+        Return Math.Round(value, digits)
+    End Function
+    Friend Shared Function Invoke(value As Double, digits As Integer) As Double
+        Return Math.Round(value, digits)
+    End Function
+    Friend Shared Function ToValue(value As Double, digits As Integer) As Double
+        Return Math.Round(value, digits)
+    End Function
+End Class

@@ -1,0 +1,5 @@
+Friend NotInheritable Class SubDLastIdWriterFlagged
+    Friend Shared Sub Apply(o As Last, id As Guid)
+        o.BLTrimmedByOrthoticSubDID = id
+    End Sub
+End Class

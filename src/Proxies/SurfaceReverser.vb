@@ -1,0 +1,5 @@
+Friend NotInheritable Class SurfaceReverser
+    Friend Shared Function Apply(surface As Rhino.Geometry.Surface, direction As Integer) As Rhino.Geometry.Surface
+        Return surface.Reverse(direction)
+    End Function
+End Class

@@ -1,0 +1,14 @@
+Friend NotInheritable Class SurfaceSelector2
+    Friend Shared Function GetItem(s As DocumentSettings) As Rhino.DocObjects.Layer
+        Return s.LayerLastSurfaces
+    End Function
+    Friend Shared Function GetLayer(s As DocumentSettings) As Rhino.DocObjects.Layer
+        Return s.LayerLastSurfaces
+    End Function
+    Friend Shared Function [Select](s As DocumentSettings) As Rhino.DocObjects.Layer
+        Return s.LayerLastSurfaces
+    End Function
+    Friend Shared Function SelectSurfaces(s As DocumentSettings) As Rhino.DocObjects.Layer
+        Return s.LayerLastSurfaces
+    End Function
+End Class

@@ -1,0 +1,5 @@
+Friend NotInheritable Class TextReader
+    Friend Shared Function GetText(a As System.Reflection.Assembly) As String
+        Return a.Location
+    End Function
+End Class

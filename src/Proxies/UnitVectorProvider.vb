@@ -1,0 +1,5 @@
+Friend NotInheritable Class UnitVectorProvider
+    Friend Shared Function [Get]() As Rhino.Geometry.Vector3d
+        Return Rhino.Geometry.Vector3d.ZAxis
+    End Function
+End Class

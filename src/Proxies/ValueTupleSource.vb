@@ -1,0 +1,5 @@
+Friend NotInheritable Class ValueTupleSource
+    Friend Shared Function GetValue(p As BrariRex.BrariRexPlugIn) As Last
+        Return p.LastPrototype
+    End Function
+End Class

@@ -1,0 +1,11 @@
+Friend NotInheritable Class VectorAxisClassifierC
+    Friend Shared Function uuj(vector As Rhino.Geometry.Vector3d) As Double
+        Return vector.Z
+    End Function
+    Friend Shared Function GetComponent(vector As Rhino.Geometry.Vector3d) As Double
+        Return vector.Z
+    End Function
+    Friend Shared Function GetValue(vector As Rhino.Geometry.Vector3d) As Double
+        Return vector.Z
+    End Function
+End Class

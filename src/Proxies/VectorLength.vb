@@ -1,0 +1,5 @@
+Friend NotInheritable Class VectorLength
+    Friend Shared Function [Get](ByVal vector As Rhino.Geometry.Vector3d) As Double
+        Return vector.Length
+    End Function
+End Class

@@ -1,0 +1,19 @@
+Friend NotInheritable Class VectorNormalizer
+    Friend Shared Function Normalize(ByRef vector As Rhino.Geometry.Vector3d) As Boolean
+        Return vector.Unitize()
+    End Function
+    Friend Shared Function Unitize(ByRef vector As Rhino.Geometry.Vector3d) As Boolean
+        Return vector.Unitize()
+    End Function
+    Friend Shared Function van(ByRef vector As Rhino.Geometry.Vector3d) As Boolean
+        Return vector.Unitize()
+    End Function
+    Friend Shared Function Apply(ByRef vector As Rhino.Geometry.Vector3d) As Boolean
+        Return vector.Unitize()
+    End Function
+End Class
+Friend NotInheritable Class VectorNormalizer2
+    Friend Shared Function aylz(vector As Rhino.Geometry.Vector3f) As Rhino.Geometry.Vector3d
+        Return New Rhino.Geometry.Vector3d(vector)
+    End Function
+End Class

@@ -1,0 +1,5 @@
+Friend NotInheritable Class ViewRefresher2
+    Friend Shared Function SaveDoc(ByVal doc As Rhino.RhinoDoc) As Boolean
+        Return doc.Save()
+    End Function
+End Class

@@ -1,0 +1,6 @@
+Friend NotInheritable Class il
+    Friend Shared Function toa(objects As Rhino.DocObjects.Tables.ObjectTable, includeLights As Boolean, includeGrips As Boolean) As IEnumerable(Of Rhino.DocObjects.RhinoObject)
+        Return objects.GetSelectedObjects(includeLights, includeGrips)
+    End Function
+End Class
+

@@ -1,0 +1,5 @@
+Friend NotInheritable Class ovw
+    Friend Shared Sub aynj()
+        Rhino.RhinoApp.ClearCommandHistoryWindow()
+    End Sub
+End Class

@@ -1,0 +1,76 @@
+Imports System.IO
+Imports System.Runtime.Serialization.Formatters.Binary
+Imports Rhino.Geometry
+
+Public Class LastTests
+
+    ' The style table a last's toe settings are copied into (Last.4).
+    <Fact>
+    Public Sub ToeStyleTableHoldsFlagsAsMinusOneAndNumbersAsTheyAre()
+        Dim l As New Last With {.ManualFootPositioning = True, .NoThimble = 2.5, .SharpToe = False}
+        Dim table As New Dictionary(Of String, Double)
+        l.CollectLastToeStyleParameters(table)
+        Assert.Equal(-1.0, table("ManualFootPositioning"))
+        Assert.Equal(0.0, table("SharpToe"))
+        Assert.Equal(2.5, table("NoThimble"))
+    End Sub
+
+    <Fact>
+    Public Sub ToeStyleTableRefusesATableThatAlreadyHoldsTheKeys()
+        Dim l As New Last
+        Dim table As New Dictionary(Of String, Double)
+        l.CollectLastToeStyleParameters(table)
+        Assert.Throws(Of ArgumentException)(Sub() l.CollectLastToeStyleParameters(table))
+    End Sub
+
+    ' The parameter list a last writes out (Last.2).
+    <Fact>
+    Public Sub ParameterListNamesEachTextNumberAndFlag()
+        Dim l As New Last With {.LastWallsFlatteningApproach = "Mould", .PatchingUSpans = 7, .FeatherEdgeType = 1.5, .IsLeft = True}
+        Dim lines As New List(Of String)
+        l.CollectLastParameters(lines)
+        Assert.Contains("LastWallsFlatteningApproach=Mould", lines)
+        Assert.Contains("PatchingUSpans=7", lines)
+        Assert.Contains("FeatherEdgeType=" & 1.5.ToString(), lines)
+        Assert.Contains("IsLeft=True", lines)
+        Assert.DoesNotContain(lines, Function(s) s.StartsWith("BLBPatched="))
+    End Sub
+
+    <Fact>
+    Public Sub CreateCopiesEveryPropertyAndCloneSharesReferences()
+        Dim curve As NurbsCurve = New Line(New Point3d(0, 0, 0), New Point3d(10, 0, 0)).ToNurbsCurve()
+        Dim src As New Last With {.FeatherEdgeType = 3, .HeelMedialInner = curve, .ColorGenderAge = "Red"}
+        Dim copy As New Last
+        copy.Create(src)
+        Assert.Equal(3.0, copy.FeatherEdgeType)
+        Assert.Equal("Red", copy.ColorGenderAge)
+        Assert.Same(curve, copy.HeelMedialInner)
+        Assert.Same(curve, src.Clone().HeelMedialInner)
+    End Sub
+
+    ' One value, two names: the Last.8 properties read the fields of the Last.vb ones.
+    <Fact>
+    Public Sub DigitContourNamesReadTheSameCurves()
+        Dim curve As NurbsCurve = New Line(New Point3d(0, 0, 0), New Point3d(0, 5, 0)).ToNurbsCurve()
+        Dim l As New Last With {.DIGCdls2 = curve}
+        Assert.Same(curve, l.DigitContourLateral2)
+        Dim d As New LinearDimension
+        l.DIGConcaveOffsetLateral = d
+        Assert.Same(d, l.DIGConcaveOffsetLateral)
+    End Sub
+
+    <Fact>
+    Public Sub SavedLastReadsBackItsSettings()
+        Dim l As New Last With {.FeatherEdgeType = 4, .IsLeft = True, .ColorGenderAge = "Blue", .HeelGirthPlaneAngle = 12}
+        Dim f As New BinaryFormatter
+        Using ms As New MemoryStream
+            f.Serialize(ms, l)
+            ms.Position = 0
+            Dim back As Last = DirectCast(f.Deserialize(ms), Last)
+            Assert.Equal(4.0, back.FeatherEdgeType)
+            Assert.True(back.IsLeft)
+            Assert.Equal("Blue", back.ColorGenderAge)
+            Assert.Equal(12.0, back.HeelGirthPlaneAngle)
+        End Using
+    End Sub
+End Class

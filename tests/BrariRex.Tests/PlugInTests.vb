@@ -1,0 +1,31 @@
+Imports BrariRex.BrariRex
+Imports Rhino.Commands
+
+' The start: the host loads the plug-in, registers its panel and creates its commands; a command
+' run from the start stops at the licence check, which the licence stand-in always refuses.
+<Collection("UI")>
+Public Class PlugInTests
+
+    Private Shared Function Session() As HostSession
+        Return HostSession.Load(GetType(BrariRexPlugIn).Assembly.Location)
+    End Function
+
+    <Fact>
+    Public Sub PlugInLoadsThroughTheHostAndRegistersItsPanelAndCommands()
+        Dim s As HostSession = Session()
+        Assert.Equal(Rhino.PlugIns.LoadReturnCode.Success, s.LoadResult)
+        Assert.Same(s.PlugIn, BrariRexPlugIn.Instance)
+        Assert.Contains(BrariRexPanel.PanelId, Rhino.UI.Panels.GetRegisteredPanelIds())
+        Assert.Contains(s.Commands, Function(c) TypeOf c Is SampleVBPanel.OpenPanel)
+    End Sub
+
+    <Fact>
+    Public Sub CommandRunFromTheStartStopsAtTheRefusedLicence()
+        Dim s As HostSession = Session()
+        Assert.Equal(Result.Failure, s.Run("OpenPanel", New String() {}))
+        Assert.False(Rhino.UI.Panels.IsPanelVisible(BrariRexPanel.PanelId))
+        Assert.False(BrariRexPlugIn.Instance.CheckLicense())
+        Assert.False(BrariRexPlugIn.Instance.IsLicenseValid)
+    End Sub
+
+End Class
