@@ -17,6 +17,7 @@ Public Class PlugInTests
         Assert.Same(s.PlugIn, BrariRexPlugIn.Instance)
         Assert.Contains(BrariRexPanel.PanelId, Rhino.UI.Panels.GetRegisteredPanelIds())
         Assert.Contains(s.Commands, Function(c) TypeOf c Is SampleVBPanel.OpenPanel)
+        Assert.Contains(s.Commands, Function(c) TypeOf c Is CreateUpperBodies)
     End Sub
 
     <Fact>
