@@ -1,3 +1,4 @@
+Imports BrariRex.BrariRex
 Imports System.IO
 Imports Rhino
 Imports Rhino.Display

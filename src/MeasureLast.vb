@@ -46,11 +46,11 @@ Public Class MeasureLast
             Return Rhino.Commands.Result.Failure
         End If
 
-        BrariRexPlugIn.Instance.Preview(False)
-        BrariRexPlugIn.Instance.m_UserControl.Panel.Enabled = True
+        BrariRexPlugIn.Instance.IsSuspended = False
+        BrariRexPlugIn.Instance.m_UserControl.Parent.Enabled = True
 
-        ' Stops before any selection is asked for when the settings are empty.
-        If BrariRexPlugIn.Instance.Settings.IsEmpty() Then
+        ' Stops before any selection is asked for while an edit is in progress.
+        If BrariRexPlugIn.Instance.CurrentDocumentSettings.CurrentlyEditing Then
             MsgBox("", MsgBoxStyle.OkOnly)
             Return Rhino.Commands.Result.Failure
         End If

@@ -35,11 +35,11 @@ Public Class SnapCurves
             BrariRexPlugIn.Instance.Preview()
             Return Result.Failure
         Else
-            BrariRexPlugIn.Instance.IsTrial = False
-            BrariRexPlugIn.Instance.m_UserControl.CommandPanel.Enabled = True
+            BrariRexPlugIn.Instance.IsSuspended = False
+            BrariRexPlugIn.Instance.m_UserControl.Parent.Enabled = True
         End If
 
-        If BrariRexPlugIn.Instance.License.IsBlocked Then
+        If BrariRexPlugIn.Instance.CurrentDocumentSettings.CurrentlyEditing Then
             MsgBox(StringTable.GetString(63417), MsgBoxStyle.OkOnly, Nothing)
             Return Result.Failure
         End If

@@ -32,18 +32,18 @@ Public Class Squeeze
 
 
         ' An unactivated plug-in starts the licence flow and fails the command. Only after
-        ' activation is the trial flag cleared and the command panel enabled.
+        ' activation is the suspended flag cleared and the command panel enabled.
         If Not BrariRexPlugIn.Instance.CheckLicense() Then
             BrariRexPlugIn.Instance.Preview()
             Return Result.Failure
         Else
-            BrariRexPlugIn.Instance.IsTrial = False
-            BrariRexPlugIn.Instance.m_UserControl.CommandPanel.Enabled = True
+            BrariRexPlugIn.Instance.IsSuspended = False
+            BrariRexPlugIn.Instance.m_UserControl.Parent.Enabled = True
         End If
 
-        ' Even an activated licence can be blocked. This command does nothing beyond these two
-        ' checks and succeeds if both pass.
-        Dim IsBlocked As Boolean = BrariRexPlugIn.Instance.License.IsBlocked
+        ' Even with an activated licence, an edit in progress blocks it. This command does
+        ' nothing beyond these two checks and succeeds if both pass.
+        Dim IsBlocked As Boolean = BrariRexPlugIn.Instance.CurrentDocumentSettings.CurrentlyEditing
 
         If IsBlocked Then
             MsgBox(StringTable.GetString(63970), MsgBoxStyle.OkOnly, Nothing)

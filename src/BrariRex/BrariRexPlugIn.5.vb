@@ -7,10 +7,22 @@ Partial Public Class BrariRexPlugIn
 
     Inherits Rhino.PlugIns.PlugIn
 
+    Public m_DocumentData As New DocumentData()
+
+    ''' <summary>
+    ''' The plug-in's command that is running now, or Nothing when none is.
+    ''' </summary>
+    Public ReadOnly Property Command As Rhino.Commands.Command
+        Get
+            Dim running As Guid() = Rhino.Commands.Command.GetCommandStack()
+            Return GetCommands().FirstOrDefault(Function(c) running.Contains(c.Id))
+        End Get
+    End Property
+
     Protected Overrides Sub ReadDocument(doc As RhinoDoc, archive As BinaryArchiveReader, options As FileReadOptions)
         ' Data is read only when the plug-in is ready and either no archive import is running or
         ' no command is active.
-        If BrariRexPlugIn.Instance.IsReady And (Not BrariRexPlugIn.Instance.ImportArchive Or BrariRexPlugIn.Instance.Command Is Nothing) Then
+        If BrariRexPlugIn.Instance.IsInitialized And (Not BrariRexPlugIn.Instance.ImportingParameters Or BrariRexPlugIn.Instance.Command Is Nothing) Then
             Dim versionMajor As Integer, versionMinor As Integer
             archive.Read3dmChunkVersion(versionMajor, versionMinor)
             If archive.AtEnd() Then
@@ -18,7 +30,7 @@ Partial Public Class BrariRexPlugIn
             End If
 
             Dim readMode As String = "toCurrentVersion"
-            MainPlugIn = Me
+            Instance = Me
 
             ' Minor version 1 is rejected, minor 2 or above is read as stored, and anything older
             ' goes through conversion.
@@ -33,48 +45,48 @@ Partial Public Class BrariRexPlugIn
                 readMode = "toCurrentVersion"
             End If
 
-            Dim isEditMode As Boolean = IsEditing
+            Dim isEditMode As Boolean = CurrentDocumentSettings.CurrentlyEditing
 
             ' Modules are read one after another from the same archive, so this order must match
             ' the order they were written; edit mode reads its own set without document settings.
             Dim CommandObjects As Object() = If(Not isEditMode, New Object() {
-                (m_set_Last, "LastSettings"),
-                (m_opt_Last, "Last"),
-                (m_set_Insert, "Insert"),
-                (m_opt_Insert, "InsertOption"),
-                (m_set_Bottom, "Bottom"),
-                (m_opt_Bottom, "BottomOption"),
-                (m_set_Foot, "Foot"),
-                (m_DocumentSetting, "DocumentSettings")
+                (LastActive, "LastSettings"),
+                (LastPrototype, "Last"),
+                (InsertActive, "Insert"),
+                (InsertPrototype, "InsertOption"),
+                (BottomActive, "Bottom"),
+                (BottomPrototype, "BottomOption"),
+                (ForefootActive, "Foot"),
+                (CurrentDocumentSettings, "DocumentSettings")
             }, New Object() {
-                (m_edit_Last, "EditLast"),
-                (m_edit_opt_Last, "EditLastOption"),
-                (m_edit_Insert, "EditInsert"),
-                (m_edit_opt_Insert, "EditInsertOption"),
-                (m_edit_Bottom, "EditBottom"),
-                (m_edit_opt_Bottom, "EditBottomOption"),
-                (m_edit_Foot, "EditFoot")
+                (LastActiveBackup, "EditLast"),
+                (LastBlank, "EditLastOption"),
+                (InsertActiveBackup, "EditInsert"),
+                (InsertBlank, "EditInsertOption"),
+                (SupportActiveBackup, "EditBottom"),
+                (SupportBlank, "EditBottomOption"),
+                (ForefootPrototype, "EditFoot")
             })
 
             'Read Modules and Settings
             Dim succeeded As Boolean = True
             For Each CommandObject As Object In CommandObjects
                 If readMode = "fromVersionToVersion" Then
-                    succeeded = ReadModule(CommandObject.Variable, archive)
+                    succeeded = ReadJsonApproach(CommandObject.Item1, archive)
                 Else
-                    succeeded = ReadConvertedModule(archive, CommandObject.Variable)
+                    succeeded = ReadOldApproachHelper(archive, CommandObject.Item1)
                 End If
 
                 If readMode = "fromVersionToVersion" Then
-                    RhinoApp.WriteLine(If(succeeded, "Read document data: " & CommandObject.Variable, "Could not read document data: " & CommandObject.Variable))
+                    RhinoApp.WriteLine(If(succeeded, "Read document data: " & CommandObject.Item2, "Could not read document data: " & CommandObject.Item2))
                 Else
-                    RhinoApp.WriteLine(If(succeeded, "Converted document data: " & CommandObject.Variable, "Could not convert document data: " & CommandObject.Variable))
+                    RhinoApp.WriteLine(If(succeeded, "Converted document data: " & CommandObject.Item2, "Could not convert document data: " & CommandObject.Item2))
                 End If
                 ' The first failure stops all reading: later modules, the settings and insert
                 ' links, and the preview update are skipped.
                 If Not succeeded Then
-                    BrariRexPlugIn.Instance.DocumentReadFailed = True
-                    If BrariRexPlugIn.Instance.m_UserControl IsNot Nothing Then BrariRexPlugIn.Instance.m_UserControl.MergeOptions.SetIsMerge(False)
+                    BrariRexPlugIn.Instance.IsSuspended = True
+                    If BrariRexPlugIn.Instance.m_UserControl IsNot Nothing Then BrariRexPlugIn.Instance.m_UserControl.Parent.Enabled = False
                     Return
                 End If
             Next
@@ -83,8 +95,8 @@ Partial Public Class BrariRexPlugIn
             ' step.
             If readMode = "fromVersionToVersion" Then
                 Try
-                    ClearModules()
-                    ApplyImportedVersion(doc)
+                    GetGeometryFromStoredString()
+                    GetIDFromDocObjectName(doc)
                 Catch ex As Exception
                 End Try
             End If
@@ -117,9 +129,9 @@ Partial Public Class BrariRexPlugIn
                 BrariRexPlugIn.Instance.m_DocumentData.InitialInsertCode(foundObject.Id)
             End If
 
-            If isEditMode Then ExpandBrariRexSetting(False)
+            If isEditMode Then BrariRexPanel.SidePanelButtonEnableStatusChange(False)
 
-            PreviewModule.PreviewConduit.Update()
+            PreviewModule.PreviewConduit.ClearPreview()
         End If
 
     End Sub

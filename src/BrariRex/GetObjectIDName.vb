@@ -24,14 +24,14 @@ Namespace BrariRex
         End Get
     End Property
     Protected Overrides Function RunCommand(ByVal doc As Rhino.RhinoDoc, ByVal mode As Rhino.Commands.RunMode) As Rhino.Commands.Result
-        If BrariRexPlugIn.Instance.IsLicensed = False Then
-            BrariRexPlugIn.Instance.ShowLicenseMessage()
+        If BrariRexPlugIn.Instance.CheckLicense() = False Then
+            BrariRexPlugIn.Instance.Preview()
             Return Rhino.Commands.Result.Cancel
         End If
         ' Mirror mode is switched off and its button disabled before the pick, as in every command
         ' here.
-        BrariRexPlugIn.Instance.MirrorMode = False
-        BrariRexPlugIn.Instance.m_UserControl.MirrorButton.Enabled = False
+        BrariRexPlugIn.Instance.IsSuspended = False
+        BrariRexPlugIn.Instance.m_UserControl.Parent.Enabled = False
         Dim ObjectRef As Rhino.DocObjects.ObjRef
         ObjectPicker.SelectObject("Select Object", False, Rhino.DocObjects.ObjectType.AnyObject, ObjectRef)
         ' Shows the picked object's id as text.

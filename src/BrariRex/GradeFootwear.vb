@@ -23,14 +23,14 @@ Public Class GradeFootwear
         End Get
     End Property
     Protected Overrides Function RunCommand(ByVal doc As Rhino.RhinoDoc, ByVal mode As Rhino.Commands.RunMode) As Rhino.Commands.Result
-        If BrariRexPlugIn.Instance.IsLicensed = False Then
-            BrariRexPlugIn.Instance.ShowLicenseMessage()
+        If BrariRexPlugIn.Instance.CheckLicense() = False Then
+            BrariRexPlugIn.Instance.Preview()
             Return Rhino.Commands.Result.Cancel
         End If
         Dim RestrictedLicense As Boolean
-        BrariRexPlugIn.Instance.MirrorMode = False
-        BrariRexPlugIn.Instance.m_UserControl.MirrorButton.Enabled = False
-        RestrictedLicense = BrariRexPlugIn.Instance.LicenseInfo.IsRestricted
+        BrariRexPlugIn.Instance.IsSuspended = False
+        BrariRexPlugIn.Instance.m_UserControl.Parent.Enabled = False
+        RestrictedLicense = BrariRexPlugIn.Instance.CurrentDocumentSettings.CurrentlyEditing
         If RestrictedLicense = True Then
             MsgBox("Feature not available for your license", MsgBoxStyle.OkOnly)
             Return Rhino.Commands.Result.Cancel

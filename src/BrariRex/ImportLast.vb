@@ -4,7 +4,7 @@ Imports Rhino
 Namespace BrariRex
 
 ''' <summary>
-''' Only checks the current last's side and restores the last. It imports no geometry.
+''' Only runs the licence and editing checks and resumes the panel. It imports no geometry.
 ''' </summary>
 <System.Runtime.InteropServices.Guid("16f4a7db-7c06-4eef-aefd-f31d4ef0f89f")> _
 Public Class ImportLast
@@ -36,20 +36,20 @@ Public Class ImportLast
           ByVal mode As Commands.RunMode _
           ) As Result
 
-        ' When the initialization state matches the table value, the last is regenerated and the
+        ' When the licence check matches the table value, the licence preview runs and the
         ' command ends.
-        Dim FIRST_Check As Boolean = If(IsLastInitialized(LoadLast), 1, 0) = DataTables.GetInt(0)
+        Dim FIRST_Check As Boolean = If(BrariRexPlugIn.Instance.CheckLicense(), 1, 0) = DataTables.GetInt(0)
         If FIRST_Check Then
-            RegenerateLast(LoadLast)
+            BrariRexPlugIn.Instance.Preview()
             Return CType(DataTables.GetInt(1), Result)
         End If
 
-        ' The side is read before RestoreLast, so the message reflects the last as it was before
-        ' restoring.
-        Dim DocumentSpace As Boolean = LastLeftorRight(GetLast(LoadLast))
+        ' The editing flag is read before the plug-in is resumed, so the message reflects the state
+        ' as it was before.
+        Dim DocumentSpace As Boolean = BrariRexPlugIn.Instance.CurrentDocumentSettings.CurrentlyEditing
 
-        RestoreLast(LoadLast, DataTables.GetInt(0) <> 0)
-        UserInterfaceInitializer(GetInterfaceSettings(LoadLast.m_UserControl), DataTables.GetInt(2) <> 0)
+        BrariRexPlugIn.Instance.IsSuspended = DataTables.GetInt(0) <> 0
+        BrariRexPlugIn.Instance.m_UserControl.Parent.Enabled = DataTables.GetInt(2) <> 0
 
         If DocumentSpace Then
             MsgBox(StringTable.Language(612), CType(DataTables.GetInt(0), MsgBoxStyle), StringTable.Language(266))

@@ -32,19 +32,19 @@ Public Class IncludeInsert
 
     Protected Overloads Overrides Function RunCommand(doc As RhinoDoc, mode As RunMode) As Result
 
-        If BrariRexPlugIn.Instance.IsLicensed = False Then
-            BrariRexPlugIn.Instance.ShowLicenseForm()
+        If BrariRexPlugIn.Instance.CheckLicense() = False Then
+            BrariRexPlugIn.Instance.Preview()
             Return Result.Cancel
         End If
 
-        ' In any other work mode the command returns Success without a message or any change.
-        If BrariRexPlugIn.Instance.WorkMode <> "" Then
+        ' With any other licence type the command returns Success without a message or any change.
+        If BrariRexPlugIn.Instance.LicenceType <> "" Then
             Return Result.Success
         End If
 
-        BrariRexPlugIn.Instance.SetToolMode(False)
-        BrariRexPlugIn.Instance.m_UserControl.ToolPanel.Enabled = True
-        Dim modelIsEmpty As Boolean = BrariRexPlugIn.Instance.Model.IsEmpty
+        BrariRexPlugIn.Instance.IsSuspended = False
+        BrariRexPlugIn.Instance.m_UserControl.Parent.Enabled = True
+        Dim modelIsEmpty As Boolean = BrariRexPlugIn.Instance.CurrentDocumentSettings.CurrentlyEditing
         If modelIsEmpty Then
             MsgBox("", MsgBoxStyle.OkOnly)
             Return Result.Cancel
@@ -55,12 +55,12 @@ Public Class IncludeInsert
         Dim includeChoice As Boolean
         RhinoGet.GetBool("", False, "", "", includeChoice)
         Dim includeIt As Boolean = includeChoice
-        ' Both branches call SetIncluded, so the stored state is always replaced by the prompt
+        ' Both branches set IncludeInsert, so the stored state is always replaced by the prompt
         ' result.
         If includeIt Then
-            BrariRexPlugIn.Instance.Insert.SetIncluded(True)
+            BrariRexPlugIn.Instance.InsertActive.IncludeInsert = True
         Else
-            BrariRexPlugIn.Instance.Insert.SetIncluded(False)
+            BrariRexPlugIn.Instance.InsertActive.IncludeInsert = False
         End If
 
         Return Result.Success

@@ -127,7 +127,7 @@ Partial Public Class Morph
         Return
     End Sub
 
-    Function FFD(Meshes As List(Of Mesh), P(,,) As Point3d, BoundingBox As BoundingBox) As List(Of Mesh)
+    Overloads Function FFD(Meshes As List(Of Mesh), P(,,) As Point3d, BoundingBox As BoundingBox) As List(Of Mesh)
         Dim NewMesh As New Mesh
         Dim Result As New List(Of Mesh)
         Dim u As Double

@@ -12,7 +12,7 @@ Namespace BrariRex
     ''' rebuilt as a weighted sum of the lattice P. A box with zero extent on any axis gives a zero
     ''' divisor.
     ''' </summary>
-    Public Function FFD(NurbsSurface As NurbsSurface, P(,,) As Point3d, BoundingBox As BoundingBox) As NurbsSurface
+    Public Overloads Function FFD(NurbsSurface As NurbsSurface, P(,,) As Point3d, BoundingBox As BoundingBox) As NurbsSurface
 
       Dim u, v, w As Double
       Dim Pl As Point3d

@@ -7,3 +7,9 @@ Friend NotInheritable Class DocumentObjects
     End Function
 End Class
 
+
+Friend NotInheritable Class DocumentObjects2
+    Friend Shared Function GetDictionary() As Dictionary(Of Guid, Rhino.DocObjects.RhinoObject)
+        Return New Dictionary(Of Guid, Rhino.DocObjects.RhinoObject)()
+    End Function
+End Class

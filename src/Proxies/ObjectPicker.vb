@@ -7,4 +7,10 @@ Friend NotInheritable Class ObjectPicker
     Friend Shared Function wda(prompt As String, acceptNothing As Boolean, filter As Rhino.DocObjects.ObjectType, ByRef objref As Rhino.DocObjects.ObjRef) As Rhino.Commands.Result
         Return Rhino.Input.RhinoGet.GetOneObject(prompt, acceptNothing, filter, objref)
     End Function
+    Friend Shared Function SelectObject(prompt As String, acceptNothing As Boolean, filter As Rhino.DocObjects.ObjectType, ByRef objref As Rhino.DocObjects.ObjRef) As Rhino.Commands.Result
+        Return Rhino.Input.RhinoGet.GetOneObject(prompt, acceptNothing, filter, objref)
+    End Function
+    Friend Shared Function Pick(prompt As String, acceptNothing As Boolean, filter As Rhino.DocObjects.ObjectType, ByRef objref As Rhino.DocObjects.ObjRef) As Rhino.Commands.Result
+        Return Rhino.Input.RhinoGet.GetOneObject(prompt, acceptNothing, filter, objref)
+    End Function
 End Class

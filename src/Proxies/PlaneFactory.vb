@@ -6,3 +6,9 @@ Friend NotInheritable Class PlaneFactory2
         Return Rhino.Geometry.Plane.WorldXY
     End Function
 End Class
+
+Friend NotInheritable Class PlaneFactory
+    Friend Shared Function Scale(plane As Rhino.Geometry.Plane, xScaleFactor As Double, yScaleFactor As Double, zScaleFactor As Double) As Rhino.Geometry.Transform
+        Return Rhino.Geometry.Transform.Scale(plane, xScaleFactor, yScaleFactor, zScaleFactor)
+    End Function
+End Class

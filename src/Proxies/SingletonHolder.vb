@@ -781,6 +781,9 @@ Friend NotInheritable Class SingletonHolder535
     Friend Shared Function tfs(p As BrariRex.BrariRexPlugIn) As Bottom
         Return p.BottomActive
     End Function
+    Friend Shared Function GetValue(p As BrariRex.BrariRexPlugIn) As Bottom
+        Return p.BottomActive
+    End Function
 End Class
 Friend NotInheritable Class SingletonHolder465
     Friend Shared Function Round(value As Double) As Double
@@ -836,6 +839,12 @@ Friend NotInheritable Class SingletonHolder529
     Friend Shared Sub Export(p As BrariRex.BrariRexPlugIn, doc As Rhino.RhinoDoc)
         p.Doc = doc
     End Sub
+    Friend Shared Sub Run(p As BrariRex.BrariRexPlugIn, doc As Rhino.RhinoDoc)
+        p.Doc = doc
+    End Sub
+    Friend Shared Sub Prepare(p As BrariRex.BrariRexPlugIn, doc As Rhino.RhinoDoc)
+        p.Doc = doc
+    End Sub
 End Class
 Friend NotInheritable Class SingletonHolder530
     Friend Shared Sub LoadSettings(p As BrariRex.BrariRexPlugIn)
@@ -844,9 +853,21 @@ Friend NotInheritable Class SingletonHolder530
     Friend Shared Sub Finish(p As BrariRex.BrariRexPlugIn)
         p.PopulatePerspectiveView()
     End Sub
+    Friend Shared Sub Run(p As BrariRex.BrariRexPlugIn)
+        p.PopulatePerspectiveView()
+    End Sub
+    Friend Shared Sub Refresh(p As BrariRex.BrariRexPlugIn)
+        p.PopulatePerspectiveView()
+    End Sub
 End Class
 Friend NotInheritable Class SingletonHolder532
     Friend Shared Function GetConduit(p As BrariRex.BrariRexPlugIn) As Rhino.Display.RhinoView
+        Return p.PerspectiveView
+    End Function
+    Friend Shared Function GetValue(p As BrariRex.BrariRexPlugIn) As Rhino.Display.RhinoView
+        Return p.PerspectiveView
+    End Function
+    Friend Shared Function Resolve(p As BrariRex.BrariRexPlugIn) As Rhino.Display.RhinoView
         Return p.PerspectiveView
     End Function
 End Class
@@ -854,9 +875,18 @@ Friend NotInheritable Class SingletonHolder533
     Friend Shared Sub AttachConduit(views As Rhino.DocObjects.Tables.ViewTable, view As Rhino.Display.RhinoView)
         views.ActiveView = view
     End Sub
+    Friend Shared Sub Apply(views As Rhino.DocObjects.Tables.ViewTable, view As Rhino.Display.RhinoView)
+        views.ActiveView = view
+    End Sub
 End Class
 Friend NotInheritable Class SingletonHolder534
     Friend Shared Sub SetInitialized(p As BrariRex.BrariRexPlugIn, value As Boolean)
+        p.IsInitialized = value
+    End Sub
+    Friend Shared Sub SetState(p As BrariRex.BrariRexPlugIn, value As Boolean)
+        p.IsInitialized = value
+    End Sub
+    Friend Shared Sub Apply(p As BrariRex.BrariRexPlugIn, value As Boolean)
         p.IsInitialized = value
     End Sub
 End Class

@@ -107,7 +107,13 @@ Namespace Rhino.Commands
 
         ''' <summary>Runs the command as the host does: RunCommand, then EndCommand.</summary>
         Public Function Execute(doc As RhinoDoc, mode As RunMode) As Result
-            Dim r As Result = RunCommand(doc, mode)
+            Dim r As Result
+            _running.Add(Id)
+            Try
+                r = RunCommand(doc, mode)
+            Finally
+                _running.RemoveAt(_running.Count - 1)
+            End Try
             RaiseEvent EndCommand(Me, New CommandEventArgs(Me, r, doc))
             Return r
         End Function

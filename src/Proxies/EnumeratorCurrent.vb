@@ -1,0 +1,5 @@
+Friend NotInheritable Class EnumeratorCurrent
+    Friend Shared Function GetCurrent(Of TKey, TValue)(ByRef enumerator As Dictionary(Of TKey, TValue).Enumerator) As KeyValuePair(Of TKey, TValue)
+        Return enumerator.Current
+    End Function
+End Class

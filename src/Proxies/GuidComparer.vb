@@ -1,0 +1,5 @@
+Friend NotInheritable Class GuidComparer
+    Friend Shared Function AreEqual(a As Guid, b As Guid) As Boolean
+        Return a = b
+    End Function
+End Class

@@ -1,0 +1,5 @@
+Friend NotInheritable Class ParameterWriter
+    Friend Shared Sub Write(l As Last, value As Boolean)
+        l.IncludeThongSlot = value
+    End Sub
+End Class

@@ -1,0 +1,97 @@
+Imports System.IO
+Imports BrariRex.BrariRex
+Imports Rhino.FileIO
+
+' The document-read job: the plug-in's data, written module by module as WriteDocument writes it,
+' is read back by ReadDocument; a rejected version reads nothing; the first failing module stops
+' the reading.
+<Collection("UI")>
+Public Class DocumentIOTests
+
+    Private Shared Function Setup() As HostSession
+        Dim s As HostSession = HostSession.Load(GetType(BrariRexPlugIn).Assembly.Location)
+        Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+        p.IsInitialized = True
+        p.IsSuspended = False
+        p.LastActive = New Last()
+        p.LastPrototype = New Last()
+        p.InsertActive = New Insert()
+        p.InsertPrototype = New Insert()
+        p.BottomActive = New Bottom()
+        p.BottomPrototype = New Bottom()
+        p.ForefootActive = New Foot()
+        p.CurrentDocumentSettings = New DocumentSettings()
+        p.m_DocumentData = New DocumentData()
+        Return s
+    End Function
+
+    ''' <summary>The modules in WriteDocument's order, each written by the plug-in's own writer.</summary>
+    Private Shared Function Archive(minor As Integer, ParamArray modules As Object()) As MemoryStream
+        Dim ms As New MemoryStream()
+        Dim w As New BinaryArchiveWriter(ms)
+        w.Write3dmChunkVersion(1, minor)
+        For Each m As Object In modules
+            Assert.True(BrariRexPlugIn.Instance.WriteSimplePropertiesSorted(m, w))
+        Next
+        ms.Position = 0
+        Return ms
+    End Function
+
+    Private Shared Sub Read(s As HostSession, ms As MemoryStream)
+        s.PlugIn.LoadDocumentData(s.Doc, New BinaryArchiveReader(ms), New FileReadOptions())
+    End Sub
+
+    <Fact>
+    Public Sub DocumentWrittenModuleByModuleIsReadBackIntoThePlugInsData()
+        Dim s As HostSession = Setup()
+        Dim insertId As Guid = s.Doc.Objects.AddPoint(New Rhino.Geometry.Point3d(1, 2, 3), New Rhino.DocObjects.ObjectAttributes With {.Name = "BrariRexInsert"})
+        Dim ms As MemoryStream = Archive(2,
+            New Last With {.FeatherEdgeType = 3.5, .ColorGenderAge = "Red"}, New Last With {.NoThimble = 2},
+            New Insert(), New Insert(), New Bottom(), New Bottom(), New Foot(),
+            New DocumentSettings With {.FootModelType = "Scan", .CommandProgress = 0.75})
+        Read(s, ms)
+        Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+        Assert.Equal(3.5, p.LastActive.FeatherEdgeType)
+        Assert.Equal("Red", p.LastActive.ColorGenderAge)
+        Assert.Equal(2.0, p.LastPrototype.NoThimble)
+        Assert.Equal("Scan", p.CurrentDocumentSettings.FootModelType)
+        Assert.Equal(0.75, p.CurrentDocumentSettings.CommandProgress)
+        Assert.False(p.IsSuspended)
+        Assert.Equal(insertId, p.m_DocumentData.InsertObjectId)
+    End Sub
+
+    <Fact>
+    Public Sub FirstModuleThatCannotBeReadStopsTheReading()
+        Dim s As HostSession = Setup()
+        s.Doc.Objects.AddPoint(New Rhino.Geometry.Point3d(0, 0, 0), New Rhino.DocObjects.ObjectAttributes With {.Name = "BrariRexInsert"})
+        Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+        ' No option last to read into: the second module fails.
+        p.LastPrototype = Nothing
+        Dim ms As MemoryStream = Archive(2,
+            New Last With {.FeatherEdgeType = 4}, New Last(), New Insert(), New Insert(),
+            New Bottom(), New Bottom(), New Foot(), New DocumentSettings With {.FootModelType = "Scan"})
+        Read(s, ms)
+        Assert.Equal(4.0, p.LastActive.FeatherEdgeType)
+        Assert.True(p.IsSuspended)
+        Assert.Null(p.CurrentDocumentSettings.FootModelType)
+        Assert.Equal(Guid.Empty, p.m_DocumentData.InsertObjectId)
+    End Sub
+
+    <Fact>
+    Public Sub VersionWithMinorOneIsRejectedAndNothingIsRead()
+        Dim s As HostSession = Setup()
+        Dim ms As MemoryStream = Archive(1, New Last With {.FeatherEdgeType = 5})
+        ' The rejection is told in a message box; close it when it shows.
+        Dim t As New System.Windows.Forms.Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               For Each f As System.Windows.Forms.Form In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().ToList()
+                                   f.Close()
+                               Next
+                           End Sub
+        t.Start()
+        Read(s, ms)
+        t.Stop()
+        Assert.Equal(0.0, BrariRexPlugIn.Instance.LastActive.FeatherEdgeType)
+    End Sub
+
+End Class
