@@ -34,10 +34,10 @@ Public Class ChangeClippingPlane
             Return Rhino.Commands.Result.Failure
         End If
 
-        BrariRexPlugIn.Instance.Preview(False)
-        BrariRexPlugIn.Instance.m_UserControl.Panel.Enabled = True
+        BrariRexPlugIn.Instance.IsSuspended = False
+        BrariRexPlugIn.Instance.m_UserControl.Parent.Enabled = True
 
-        Dim docSettings As DocumentSettings = BrariRexPlugIn.Instance.Settings
+        Dim docSettings As DocumentSettings = BrariRexPlugIn.Instance.CurrentDocumentSettings
         Dim opzioni As String() = {"", "", "", "", "", "", "", "", ""}
         docSettings.ReportError(Join(opzioni, ""))
 

@@ -1,6 +1,9 @@
 Imports BrariRex.BrariRex
 Imports Rhino.Commands
 
+' The tests share one loaded plug-in and its document, so they run one at a time.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ' The start: the host loads the plug-in, registers its panel and creates its commands; a command
 ' run from the start stops at the licence check, which the licence stand-in always refuses.
 <Collection("UI")>
