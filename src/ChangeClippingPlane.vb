@@ -42,10 +42,10 @@ Public Class ChangeClippingPlane
         docSettings.ReportError(Join(opzioni, ""))
 
         ' In VB, comparing a String with = Nothing is also True for an empty name.
-        Dim check As Boolean = (BrariRexPlugIn.Instance.Settings.DocumentName = Nothing)
+        Dim check As Boolean = (BrariRexPlugIn.Instance.CurrentDocumentSettings.ClippingPlaneName = Nothing)
 
         If check Then
-            BrariRexPlugIn.Instance.Settings.ReportError("")
+            BrariRexPlugIn.Instance.CurrentDocumentSettings.ReportError("")
         End If
 
         ' A RunScript call inside a command works only because the class has the ScriptRunner

@@ -267,6 +267,13 @@ Public Class DocumentSettings
     End Sub
 
     ''' <summary>
+    ''' Writes the message to the command line.
+    ''' </summary>
+    Public Sub ReportError(ByVal message As String)
+        RhinoApp.WriteLine(message)
+    End Sub
+
+    ''' <summary>
     ''' Create copies these too, even though they are declared after it. Position in the class has
     ''' no effect on GetProperties.
     ''' </summary>
