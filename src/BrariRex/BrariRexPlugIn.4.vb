@@ -111,17 +111,16 @@ Partial Public Class BrariRexPlugIn
             End If
         End If
         ' Unlike the geometry slots, the nine settings are written on every call with no Nothing
-        ' check, each as the ToString form of its current value. A reader that restores them has
-        ' to parse that same text form.
-        SettingString1.SetValue(LastSettingsSource.Get(Me), SettingValue1.GetValue(LastSettingsSource.Get(Me)).ToString)
-        SettingString2.SetValue(LastSettingsSource.Get(Me), SettingValue2.GetValue(LastSettingsSource.Get(Me)).ToString)
-        SettingString3.SetValue(LastSettingsSource.Get(Me), SettingValue3.GetValue(LastSettingsSource.Get(Me)).ToString)
-        SettingString4.SetValue(LastSettingsSource.Get(Me), SettingValue4.GetValue(LastSettingsSource.Get(Me)).ToString)
-        SettingString5.SetValue(LastSettingsSource.Get(Me), SettingValue5.GetValue(LastSettingsSource.Get(Me)).ToString)
-        SettingString6.SetValue(LastSettingsSource.Get(Me), SettingValue6.GetValue(LastSettingsSource.Get(Me)).ToString)
-        SettingString7.SetValue(LastSettingsSource.Get(Me), SettingValue7.GetValue(LastSettingsSource.Get(Me)).ToString)
-        SettingString8.SetValue(LastSettingsSource.Get(Me), SettingValue8.GetValue(LastSettingsSource.Get(Me)).ToString)
-        SettingString9.SetValue(LastSettingsSource.Get(Me), SettingValue9.GetValue(LastSettingsSource.Get(Me)).ToString)
+        ' check, each as the JSON form of its current value, which the reader parses back.
+        SettingString1.SetValue(LastSettingsSource.Get(Me), JsonConvert.SerializeObject(SettingValue1.GetValue(LastSettingsSource.Get(Me))))
+        SettingString2.SetValue(LastSettingsSource.Get(Me), JsonConvert.SerializeObject(SettingValue2.GetValue(LastSettingsSource.Get(Me))))
+        SettingString3.SetValue(LastSettingsSource.Get(Me), JsonConvert.SerializeObject(SettingValue3.GetValue(LastSettingsSource.Get(Me))))
+        SettingString4.SetValue(LastSettingsSource.Get(Me), JsonConvert.SerializeObject(SettingValue4.GetValue(LastSettingsSource.Get(Me))))
+        SettingString5.SetValue(LastSettingsSource.Get(Me), JsonConvert.SerializeObject(SettingValue5.GetValue(LastSettingsSource.Get(Me))))
+        SettingString6.SetValue(LastSettingsSource.Get(Me), JsonConvert.SerializeObject(SettingValue6.GetValue(LastSettingsSource.Get(Me))))
+        SettingString7.SetValue(LastSettingsSource.Get(Me), JsonConvert.SerializeObject(SettingValue7.GetValue(LastSettingsSource.Get(Me))))
+        SettingString8.SetValue(LastSettingsSource.Get(Me), JsonConvert.SerializeObject(SettingValue8.GetValue(LastSettingsSource.Get(Me))))
+        SettingString9.SetValue(LastSettingsSource.Get(Me), JsonConvert.SerializeObject(SettingValue9.GetValue(LastSettingsSource.Get(Me))))
         ' As with the brep array, the collector runs twice, once for the check and once for the
         ' value that is stored.
         If CurveCollector.Collect(LastSettingsSource.Get(Me)) IsNot Nothing Then
