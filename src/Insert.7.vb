@@ -276,7 +276,7 @@ Partial Public Class Insert
         End If
     End Sub
     ''' <summary>
-    ''' Clears the point, text, text style and hatch layers, adds InsertObjects, then returns all
+    ''' Clears the point, text, text style and hatch layers, deletes InsertObjects, then returns all
     ''' five layers to the lock and visibility they had on entry. The restore runs only at the end,
     ''' so if a step before it throws, the layers are left unlocked and visible.
     ''' </summary>
@@ -324,8 +324,8 @@ Partial Public Class Insert
                 doc.Objects.Delete(obj, True)
             End If
         Next
-        ' Runs after the clearing loop so the re-added objects are not deleted by it. Runs before
-        ' the restore so they go onto layers that are still unlocked and visible.
+        ' Runs before the restore, so the InsertObjects object is deleted while its layer is still
+        ' unlocked and visible.
         ObjectAddOperator.AddObjects(doc.Objects, Me.InsertObjects, True)
 
         ' A lock is reapplied only to layers that were locked on entry. The others are already

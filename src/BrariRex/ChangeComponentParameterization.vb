@@ -52,8 +52,8 @@ Namespace BrariRex
             Dim style As Integer = DataTables.GetInt(2)
             Dim value As Double = style
             ParameterPrompt.wgg(StringTable.sus(25425), DataTables.GetInt(0) <> 0, value, DataTables.GetDouble(43), DataTables.GetDouble(29))
-            ' Fix truncates toward zero whatever tai returns, so 2.7 becomes 2 and -1.9 becomes -1
-            ' before the check below.
+            ' tai rounds to the nearest whole number (half to even), so 2.7 becomes 3 and -1.2
+            ' becomes -1 before the check below.
             style = CInt(Fix(SingletonHolder465.tai(value)))
 
             ' VB And does not short-circuit, so every comparison runs. The accepted values are -1

@@ -2,6 +2,9 @@ Friend NotInheritable Class ObjectAddOperator
     Friend Shared Function Delete(objects As Rhino.DocObjects.Tables.ObjectTable, objectId As Guid, quiet As Boolean) As Boolean
         Return objects.Delete(objectId, quiet)
     End Function
+    Friend Shared Function AddObjects(objects As Rhino.DocObjects.Tables.ObjectTable, objectId As Guid, quiet As Boolean) As Boolean
+        Return objects.Delete(objectId, quiet)
+    End Function
     Friend Shared Function tyr(objects As Rhino.DocObjects.Tables.ObjectTable, objectId As Guid, quiet As Boolean) As Boolean
         Return objects.Delete(objectId, quiet)
     End Function

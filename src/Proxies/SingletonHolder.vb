@@ -811,6 +811,9 @@ Friend NotInheritable Class SingletonHolder459
     Friend Shared Function GetNumber(prompt As String, acceptNothing As Boolean, ByRef value As Double) As Rhino.Commands.Result
         Return Rhino.Input.RhinoGet.GetNumber(prompt, acceptNothing, value)
     End Function
+    Friend Shared Function szw(prompt As String, acceptNothing As Boolean, ByRef value As Double) As Rhino.Commands.Result
+        Return Rhino.Input.RhinoGet.GetNumber(prompt, acceptNothing, value)
+    End Function
 End Class
 Friend NotInheritable Class SingletonHolder486
     Friend Shared Function GetValue(o As Last) As Double

@@ -1,0 +1,5 @@
+Friend NotInheritable Class CurveKind
+    Friend Shared Function tja(o As Bottom) As Double
+        Return o.BottomTypeByNumber
+    End Function
+End Class
