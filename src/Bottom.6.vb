@@ -12,28 +12,28 @@ Partial Public Class Bottom
         Dim gotLotTuNgayVisible As Boolean = LayerVisibilityReader.IsVisible(GotLotTuNgayLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())))
         Dim gotLienLotVisible As Boolean = LayerVisibilityReader.IsVisible(GotLienLotLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())))
         Dim songSongVisible As Boolean = LayerVisibilityReader.IsVisible(SongSongLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())))
-        Dim noiGotLotBuLocked As Boolean = InstanceHolder080.IsLocked(NoiGotLotBuLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())))
-        Dim copTenLocked As Boolean = InstanceHolder080.IsLocked(CopTenLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())))
-        Dim gotLotTuNgayLocked As Boolean = InstanceHolder080.IsLocked(GotLotTuNgayLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())))
-        Dim gotLienLotLocked As Boolean = InstanceHolder080.IsLocked(GotLienLotLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())))
-        Dim songSongLocked As Boolean = InstanceHolder080.IsLocked(SongSongLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())))
+        Dim noiGotLotBuLocked As Boolean = NoiGotLotBuLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())).IsLocked
+        Dim copTenLocked As Boolean = CopTenLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())).IsLocked
+        Dim gotLotTuNgayLocked As Boolean = GotLotTuNgayLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())).IsLocked
+        Dim gotLienLotLocked As Boolean = GotLienLotLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())).IsLocked
+        Dim songSongLocked As Boolean = SongSongLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())).IsLocked
 
         ' All five layers end up hidden and locked here, including NoiGotLotBu, even though it is
         ' not part of the selection or deletion below.
         FlagSetter.SetVisible(NoiGotLotBuLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())), False)
-        ObjectFlagWriter.SetLocked(NoiGotLotBuLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())), True)
+        NoiGotLotBuLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())).IsLocked = True
         ObjectSetter.CommitChanges(NoiGotLotBuLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())))
         FlagSetter.SetVisible(GotLotTuNgayLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())), False)
-        ObjectFlagWriter.SetLocked(GotLotTuNgayLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())), True)
+        GotLotTuNgayLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())).IsLocked = True
         ObjectSetter.CommitChanges(GotLotTuNgayLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())))
         FlagSetter.SetVisible(CopTenLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())), False)
-        ObjectFlagWriter.SetLocked(CopTenLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())), True)
+        CopTenLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())).IsLocked = True
         ObjectSetter.CommitChanges(CopTenLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())))
         FlagSetter.SetVisible(SongSongLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())), False)
-        ObjectFlagWriter.SetLocked(SongSongLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())), True)
+        SongSongLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())).IsLocked = True
         ObjectSetter.CommitChanges(SongSongLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())))
         FlagSetter.SetVisible(GotLienLotLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())), False)
-        ObjectFlagWriter.SetLocked(GotLienLotLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())), True)
+        GotLienLotLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())).IsLocked = True
         ObjectSetter.CommitChanges(GotLienLotLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())))
 
         ' This loop reads from the active document but selects through Doc's object table.
@@ -85,38 +85,38 @@ Partial Public Class Bottom
         ' is the one that unlocks a layer that was unlocked at the start; removing it would leave
         ' that layer locked.
         If noiGotLotBuLocked Then
-            ObjectFlagWriter.SetLocked(NoiGotLotBuLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())), True)
+            NoiGotLotBuLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())).IsLocked = True
             ObjectSetter.CommitChanges(NoiGotLotBuLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())))
         Else
-            ObjectFlagWriter.SetLocked(NoiGotLotBuLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())), False)
+            NoiGotLotBuLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())).IsLocked = False
             ObjectSetter.CommitChanges(NoiGotLotBuLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())))
         End If
         If copTenLocked Then
-            ObjectFlagWriter.SetLocked(CopTenLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())), True)
+            CopTenLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())).IsLocked = True
             ObjectSetter.CommitChanges(CopTenLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())))
         Else
-            ObjectFlagWriter.SetLocked(CopTenLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())), False)
+            CopTenLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())).IsLocked = False
             ObjectSetter.CommitChanges(CopTenLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())))
         End If
         If gotLotTuNgayLocked Then
-            ObjectFlagWriter.SetLocked(GotLotTuNgayLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())), True)
+            GotLotTuNgayLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())).IsLocked = True
             ObjectSetter.CommitChanges(GotLotTuNgayLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())))
         Else
-            ObjectFlagWriter.SetLocked(GotLotTuNgayLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())), False)
+            GotLotTuNgayLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())).IsLocked = False
             ObjectSetter.CommitChanges(GotLotTuNgayLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())))
         End If
         If gotLienLotLocked Then
-            ObjectFlagWriter.SetLocked(GotLienLotLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())), True)
+            GotLienLotLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())).IsLocked = True
             ObjectSetter.CommitChanges(GotLienLotLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())))
         Else
-            ObjectFlagWriter.SetLocked(GotLienLotLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())), False)
+            GotLienLotLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())).IsLocked = False
             ObjectSetter.CommitChanges(GotLienLotLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())))
         End If
         If songSongLocked Then
-            ObjectFlagWriter.SetLocked(SongSongLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())), True)
+            SongSongLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())).IsLocked = True
             ObjectSetter.CommitChanges(SongSongLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())))
         Else
-            ObjectFlagWriter.SetLocked(SongSongLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())), False)
+            SongSongLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())).IsLocked = False
             ObjectSetter.CommitChanges(SongSongLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())))
         End If
     End Function

@@ -99,7 +99,7 @@ Partial Module BrepOperations
     End Function
 
     Function TransformPointAlongLine(ByVal jherf As Point3d, ByVal trrf As Transform) As Geometry.Point3d
-        Dim l2inf As Boolean = PointComparer.AreEqual(jherf, OriginProvider.Get())
+        Dim l2inf As Boolean = jherf = OriginProvider.Get()
         Dim l1 As Rhino.Geometry.NurbsCurve
         Dim p2 As Rhino.Geometry.Point3d
         Dim l1f As Rhino.Geometry.NurbsCurve

@@ -5,9 +5,6 @@ Friend NotInheritable Class InstanceHolder080
     Friend Shared Function IsActive(layer As Rhino.DocObjects.Layer) As Boolean
         Return layer.IsVisible
     End Function
-    Friend Shared Function IsLocked(layer As Rhino.DocObjects.Layer) As Boolean
-        Return layer.IsVisible
-    End Function
     Friend Shared Function IsVisible(layer As Rhino.DocObjects.Layer) As Boolean
         Return layer.IsVisible
     End Function

@@ -1,7 +1,4 @@
 Friend NotInheritable Class ObjectFlagWriter
-    Friend Shared Sub SetLocked(layer As Rhino.DocObjects.Layer, value As Boolean)
-        layer.IsVisible = value
-    End Sub
     Friend Shared Sub SetVisible(layer As Rhino.DocObjects.Layer, value As Boolean)
         layer.IsVisible = value
     End Sub
