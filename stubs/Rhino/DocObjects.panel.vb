@@ -2,8 +2,9 @@
 Namespace Rhino.DocObjects.Tables
 
     Public Partial Class ObjectTable
-        ''' <summary>The sphere is kept as the stand-in's Brep of it.</summary>
+        ''' <summary>The sphere is kept as the stand-in's Brep of it; like the host, an invalid sphere adds nothing.</summary>
         Public Function AddSphere(sphere As Rhino.Geometry.Sphere) As Guid
+            If Not sphere.IsValid Then Return Guid.Empty
             Return Add(sphere.ToBrep(), Nothing)
         End Function
     End Class

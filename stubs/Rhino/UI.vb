@@ -47,7 +47,11 @@ Namespace Rhino.UI
 
         Public Shared Sub ClosePanel(panelId As Guid)
             Dim window As Form = Nothing
-            If _windows.TryGetValue(panelId, window) Then window.Close()
+            If _windows.TryGetValue(panelId, window) Then
+                ' Mono ignores Close on a disabled window; the host closes a panel whatever its state.
+                window.Enabled = True
+                window.Close()
+            End If
         End Sub
 
         Public Shared Function IsPanelVisible(panelId As Guid) As Boolean

@@ -1,70 +1,185 @@
 Imports System.Windows.Forms
 Imports BrariRex.BrariRex
 Imports Rhino.Commands
+Imports Rhino.Geometry
+Imports Rhino.UI
 
-' Commands N to Z, each created by the host and run from the start: the licence stand-in always
-' refuses, so each licensed command stops at its check, before any prompt, state change or edit.
+' Commands O to T and the folder watcher: the work each does behind its licence check, run
+' through the host session.
 <Collection("UI")>
 Public Class CommandsB2Tests
 
-    Private Shared Function Session() As HostSession
-        Return HostSession.Load(GetType(BrariRexPlugIn).Assembly.Location)
-    End Function
-
-    Private Shared Function StopsAtTheLicence(name As String) As HostSession
-        Dim s As HostSession = Session()
-        Assert.NotNull(s.FindCommand(name))
-        Rhino.Input.InputScript.Load(New String() {"1", "2"})
-        s.Run(name)
-        Assert.Null(s.LastException)
-        Assert.Equal(2, Rhino.Input.InputScript.Count)
-        Assert.Equal(0, s.Doc.Objects.Count)
-        Assert.False(BrariRexPlugIn.Instance.CheckLicense())
-        Return s
+    Private Shared Function Editing(value As Boolean) As BrariRexPlugIn
+        Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+        p.CurrentDocumentSettings = New DocumentSettings With {.CurrentlyEditing = value}
+        Return p
     End Function
 
     <Fact>
-    Public Sub OptionsStopAtTheLicenceWithoutResettingOrOpeningTheDialog()
-        BrariRexPlugIn.Instance.IsInitialized = True
-        StopsAtTheLicence("openbravotoroptions")
-        Assert.True(BrariRexPlugIn.Instance.IsInitialized)
-        Assert.DoesNotContain(Application.OpenForms.Cast(Of Form)(), Function(f) TypeOf f Is OptionsForm)
-        BrariRexPlugIn.Instance.IsInitialized = False
+    Public Sub OptionsResetThePluginAndOpenTheOptionsDialog()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+                Dim panel As BrariRexPanel = OpenedPanel()
+                Try
+                    p.IsInitialized = True
+                    p.IsSuspended = True
+                    panel.Parent.Enabled = False
+                    p.ModelDimensions = Nothing
+                    Dim r As Result
+                    Dim shown As List(Of Shown) = Closing(Sub() r = s.Run("openbravotoroptions", New String() {}))
+                    Assert.Equal(Result.Success, r)
+                    Assert.Equal({GetType(OptionsForm)}, shown.Select(Function(w) w.Kind).ToArray())
+                    Assert.False(p.IsInitialized)
+                    Assert.False(p.IsSuspended)
+                    Assert.True(panel.Parent.Enabled)
+                    Assert.NotNull(p.ModelDimensions)
+                    Assert.Same(s.Doc, p.Doc)
+                Finally
+                    Panels.ClosePanel(BrariRexPanel.PanelId)
+                End Try
+            End Sub)
+    End Sub
+
+    ' Not yet initialized, a message tells so first; without the panel its state cannot be set,
+    ' and that error is discarded: the dialog opens all the same.
+    <Fact>
+    Public Sub OptionsWithoutThePanelOrInitializationStillOpenAfterAMessage()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+                Panels.ClosePanel(BrariRexPanel.PanelId)
+                p.IsInitialized = False
+                Dim r As Result
+                Dim shown As List(Of Shown) = Closing(Sub() r = s.Run("openbravotoroptions", New String() {}))
+                Assert.Equal(Result.Success, r)
+                Assert.Equal(2, shown.Count)
+                Assert.Equal("MessageBoxForm", shown(0).Kind.Name)
+                Assert.Equal(GetType(OptionsForm), shown(1).Kind)
+            End Sub)
+    End Sub
+
+    ' The answer to the question is never the table's value, so the slot is written as excluded.
+    <Fact>
+    Public Sub ToggleThongSlotInclusionWritesTheAnswerOntoTheLast()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = Editing(False)
+                p.LicenceType = ""
+                p.LastActive = New Last With {.IncludeThongSlot = True}
+                p.IsInitialized = True
+                Dim panel As BrariRexPanel = OpenedPanel()
+                Try
+                    p.IsSuspended = True
+                    Dim r As Result
+                    Dim shown As List(Of Shown) = Closing(Sub() r = s.Run("ToggleThongSlotInclusion", New String() {}))
+                    Assert.Equal(Result.Success, r)
+                    Assert.Single(MessageBoxes(shown))
+                    Assert.False(p.LastActive.IncludeThongSlot)
+                    Assert.False(p.IsSuspended)
+                    Assert.False(panel.Parent.Enabled)
+                    Assert.False(p.IsInitialized)
+                Finally
+                    Panels.ClosePanel(BrariRexPanel.PanelId)
+                End Try
+            End Sub)
     End Sub
 
     <Fact>
-    Public Sub ToggleThongSlotInclusionLeavesTheLastUnchangedWithoutALicence()
-        Dim last As New Last()
-        last.IncludeThongSlot = True
-        BrariRexPlugIn.Instance.LastActive = last
-        StopsAtTheLicence("ToggleThongSlotInclusion")
-        Assert.True(last.IncludeThongSlot)
+    Public Sub ToggleThongSlotInclusionWithAnotherLicenceTypeLeavesAllAsItWas()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = Editing(False)
+                p.LicenceType = "trial"
+                p.LastActive = New Last With {.IncludeThongSlot = True}
+                p.IsSuspended = True
+                Try
+                    Dim r As Result
+                    Dim shown As List(Of Shown) = Closing(Sub() r = s.Run("ToggleThongSlotInclusion", New String() {}))
+                    Assert.Equal(Result.Success, r)
+                    Assert.Empty(shown)
+                    Assert.True(p.LastActive.IncludeThongSlot)
+                    Assert.True(p.IsSuspended)
+                Finally
+                    p.LicenceType = Nothing
+                    p.IsSuspended = False
+                End Try
+            End Sub)
     End Sub
 
     <Fact>
-    Public Sub NameObjectsInDocStopsAtTheLicenceBeforeThePick()
-        Dim s As HostSession = Session()
-        Dim id As Guid = s.Doc.Objects.AddPoint(New Rhino.Geometry.Point3d(1, 2, 3))
-        Rhino.Input.InputScript.Load(New String() {id.ToString()})
-        s.Run("nameobjectsindoc")
-        Assert.Null(s.LastException)
-        Assert.Equal(1, Rhino.Input.InputScript.Count)
-        Assert.True(String.IsNullOrEmpty(s.Doc.Objects.FindId(id).Attributes.Name))
+    Public Sub ToggleThongSlotInclusionWhileEditingOnlyTellsSo()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = Editing(True)
+                p.LicenceType = ""
+                p.LastActive = New Last With {.IncludeThongSlot = True}
+                p.IsInitialized = True
+                OpenedPanel()
+                Try
+                    Dim r As Result
+                    Dim shown As List(Of Shown) = Closing(Sub() r = s.Run("ToggleThongSlotInclusion", New String() {}))
+                    Assert.Equal(Result.Success, r)
+                    Assert.Single(MessageBoxes(shown))
+                    Assert.True(p.LastActive.IncludeThongSlot)
+                    Assert.True(p.IsInitialized)
+                Finally
+                    Panels.ClosePanel(BrariRexPanel.PanelId)
+                End Try
+            End Sub)
     End Sub
 
+    ' The settings' properties are read late-bound with the call type from the hidden table (0),
+    ' which the call refuses: the picked object is never named.
     <Fact>
-    Public Sub OpenFolderWatcherOpensTheWatcherWithoutALicenceAndFailsWhereItsFolderIsMissing()
-        Dim s As HostSession = Session()
-        Dim before As Integer = Application.OpenForms.OfType(Of FolderWatcher)().Count()
-        ' The watcher starts on a fixed folder as it is shown; on a machine without that folder
-        ' the watcher refuses it, after the window has opened.
-        Dim r As Result = s.Run("OpenFolderWatcher", New String() {})
-        Dim opened As List(Of FolderWatcher) = Application.OpenForms.OfType(Of FolderWatcher)().ToList()
-        Assert.Equal(before + 1, opened.Count)
-        If r <> Result.Success Then Assert.IsType(Of ArgumentException)(s.LastException)
-        For Each w As FolderWatcher In opened
-            w.Close()
-        Next
+    Public Sub NameObjectsInDocPicksAnObjectAndStopsAtTheLateBoundRead()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+                Dim id As Guid = s.Doc.Objects.AddPoint(New Point3d(1, 2, 3))
+                p.LastActive = New Last()
+                p.IsRefreshing = True
+                Dim panel As BrariRexPanel = OpenedPanel()
+                Try
+                    panel.Parent.Enabled = False
+                    Dim r As Result = s.Run("nameobjectsindoc", New String() {id.ToString()})
+                    Assert.Equal(Result.Failure, r)
+                    Assert.IsType(Of ArgumentException)(s.LastException)
+                    Assert.Equal(0, Rhino.Input.InputScript.Count)
+                    Assert.True(String.IsNullOrEmpty(s.Doc.Objects.FindId(id).Attributes.Name))
+                    Assert.False(p.IsRefreshing)
+                    Assert.True(panel.Parent.Enabled)
+                Finally
+                    Panels.ClosePanel(BrariRexPanel.PanelId)
+                End Try
+            End Sub)
+    End Sub
+
+    ' Each run opens a new modeless watcher (the fixed folder it starts on decides the result).
+    <Fact>
+    Public Sub OpenFolderWatcherOpensANewWatcherOnEveryRun()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim before As List(Of FolderWatcher) = Application.OpenForms.OfType(Of FolderWatcher)().ToList()
+                s.Run("OpenFolderWatcher", New String() {})
+                s.Run("OpenFolderWatcher", New String() {})
+                Dim opened As List(Of FolderWatcher) = Application.OpenForms.OfType(Of FolderWatcher)().Except(before).ToList()
+                Try
+                    Assert.Equal(2, opened.Count)
+                    Assert.All(opened, Sub(w) Assert.False(w.Modal))
+                Finally
+                    For Each w As FolderWatcher In opened
+                        w.Close()
+                    Next
+                End Try
+            End Sub)
     End Sub
 
 End Class

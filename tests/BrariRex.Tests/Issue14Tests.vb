@@ -2,51 +2,48 @@ Imports BrariRex.BrariRex
 Imports Rhino
 Imports Rhino.Commands
 Imports Rhino.Geometry
+Imports Rhino.UI
 
-' ChangeClippingPlane (stops at its licence check), Testing (no licence check: its prompt, then the
-' cage mesh) and Last.BuildMesh, the cage mesh's rule.
+' ChangeClippingPlane behind its licence check, Testing (no licence check) and Last.BuildMesh, the
+' cage mesh's rule.
 <Collection("UI")>
 Public Class Issue14Tests
 
-    Private Shared Function Session() As HostSession
-        Return HostSession.Load(GetType(BrariRexPlugIn).Assembly.Location)
-    End Function
-
+    ' With no clipping plane named, the command reports its settings line and then the missing
+    ' name (both hidden texts, so two empty lines), resumes the plug-in and succeeds; its script is
+    ' a hidden text too, so it runs nothing.
     <Fact>
-    Public Sub ChangeClippingPlaneStopsAtTheLicenceAndLeavesTheClippingPlaneAlone()
-        Dim s As HostSession = Session()
-        Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
-        Dim earlier As DocumentSettings = p.CurrentDocumentSettings
-        p.CurrentDocumentSettings = New DocumentSettings() With {.ClippingPlaneName = "X"}
-        Try
-            Assert.NotNull(s.FindCommand("SolnetiaChangeClippingPlane"))
-            Rhino.Input.InputScript.Load(New String() {"1"})
-            Assert.Equal(Result.Failure, s.Run("SolnetiaChangeClippingPlane"))
-            Assert.Null(s.LastException)
-            Assert.Equal("X", p.CurrentDocumentSettings.ClippingPlaneName)
-            Assert.Equal(1, Rhino.Input.InputScript.Count)
-            Assert.Equal(0, s.Doc.Objects.Count)
-        Finally
-            p.CurrentDocumentSettings = earlier
-        End Try
-    End Sub
-
-    <Fact>
-    Public Sub ReportErrorWritesTheMessageToTheCommandLine()
-        Dim earlier As IO.TextWriter = Console.Out
-        Dim w As New IO.StringWriter()
-        Console.SetOut(w)
-        Try
-            Call New DocumentSettings().ReportError("no clipping plane")
-        Finally
-            Console.SetOut(earlier)
-        End Try
-        Assert.Equal("no clipping plane", w.ToString().Trim())
+    Public Sub ChangeClippingPlaneReportsTheMissingClippingPlaneAndResumesThePlugIn()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+                p.CurrentDocumentSettings = New DocumentSettings()
+                Panels.ClosePanel(BrariRexPanel.PanelId)
+                Panels.OpenPanel(BrariRexPanel.PanelId)
+                Dim earlier As IO.TextWriter = Console.Out
+                Dim w As New IO.StringWriter()
+                Try
+                    p.IsSuspended = True
+                    p.m_UserControl.Parent.Enabled = False
+                    Console.SetOut(w)
+                    Assert.Equal(Result.Success, s.Run("ChangeClippingPlane", New String() {}))
+                    Console.SetOut(earlier)
+                    Assert.Equal(Environment.NewLine & Environment.NewLine, w.ToString())
+                    Assert.False(p.IsSuspended)
+                    Assert.True(p.m_UserControl.Parent.Enabled)
+                    Assert.Null(p.CurrentDocumentSettings.ClippingPlaneName)
+                    Assert.Equal(0, s.Doc.Objects.Count)
+                Finally
+                    Console.SetOut(earlier)
+                    Panels.ClosePanel(BrariRexPanel.PanelId)
+                End Try
+            End Sub)
     End Sub
 
     <Fact>
     Public Sub TestingTakesOnePickAndBuildsTheCageBeforeTouchingTheDocument()
-        Dim s As HostSession = Session()
+        Dim s As HostSession = BehindTheLicence.Session()
         Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
         Dim earlier As Last = p.LastActive
         p.LastActive = New Last()
@@ -54,8 +51,7 @@ Public Class Issue14Tests
             Dim attributes As New DocObjects.ObjectAttributes()
             attributes.Name = "target"
             Dim id As Guid = s.Doc.Objects.AddPoint(New Point3d(1, 2, 3), attributes)
-            Rhino.Input.InputScript.Load(New String() {"target", "left over"})
-            s.Run("Testing")
+            s.Run("Testing", New String() {"target", "left over"})
             ' One answer is taken. The cage mesh is built from the active last; the slot array after
             ' it is sized by the hidden number table, whose stand-in gives no slots, so the command
             ' stops there, before the cage edit adds anything or the document is saved.

@@ -1,47 +1,134 @@
 Imports BrariRex.BrariRex
 Imports Rhino
 Imports Rhino.Commands
+Imports Rhino.DocObjects
 Imports Rhino.Geometry
+Imports Rhino.UI
 
-' The small commands, each created by the host and run from the start: the licence stand-in always
-' refuses, so each stops at its licence check, before any prompt, state change or document edit.
+' The small commands: the work each does behind its licence check, run through the host session,
+' and the rules of the measurement sheet (Program.vb).
 <Collection("UI")>
 Public Class SmallCommandsTests
 
-    Private Shared Function Session() As HostSession
-        Return HostSession.Load(GetType(BrariRexPlugIn).Assembly.Location)
+    ' The plug-in's panel, which the commands switch on and off; closed by the caller.
+    Private Shared Function OpenedPanel() As BrariRexPanel
+        Panels.ClosePanel(BrariRexPanel.PanelId)
+        Panels.OpenPanel(BrariRexPanel.PanelId)
+        Return BrariRexPlugIn.Instance.m_UserControl
     End Function
 
-    Private Shared Sub StopsAtTheLicence(name As String, Optional refused As Result = Result.Failure)
-        Dim s As HostSession = Session()
-        Assert.NotNull(s.FindCommand(name))
-        Rhino.Input.InputScript.Load(New String() {"1", "2"})
-        Assert.Equal(refused, s.Run(name))
-        Assert.Null(s.LastException)
-        Assert.Equal(2, Rhino.Input.InputScript.Count)
-        Assert.Equal(0, s.Doc.Objects.Count)
-        Assert.False(BrariRexPlugIn.Instance.CheckLicense())
+    Private Shared Function Named(name As String) As ObjectAttributes
+        Return New ObjectAttributes() With {.Name = name}
+    End Function
+
+    ' The outline crosses the section plane Y = 0 at (50,0,0) and (-50,0,0); both crossings are
+    ' marked. The section of the picked surface is modelling only the CAD system does (the
+    ' stand-in gives none), so the command ends reading its first section curve.
+    <Fact>
+    Public Sub MeasureLastMarksWhereTheOutlineCrossesTheSectionPlane()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+                p.CurrentDocumentSettings = New DocumentSettings()
+                Dim panel As BrariRexPanel = OpenedPanel()
+                Try
+                    p.IsSuspended = True
+                    panel.Parent.Enabled = False
+                    s.Doc.Objects.AddCurve(New PolylineCurve(New Point3d() {New Point3d(-50, -20, 0), New Point3d(50, -20, 0), New Point3d(50, 20, 0), New Point3d(-50, 20, 0), New Point3d(-50, -20, 0)}), Named("outline"))
+                    s.Doc.Objects.AddBrep(Brep.CreateFromBox(New BoundingBox(New Point3d(-60, -30, -10), New Point3d(60, 30, 0))), Named("skeleton"))
+                    s.Run("MeasureLast", New String() {"outline", "skeleton"})
+                    Assert.IsType(Of IndexOutOfRangeException)(s.LastException)
+                    Assert.False(p.IsSuspended)
+                    Assert.True(panel.Parent.Enabled)
+                    Dim marks As List(Of Point3d) = s.Doc.Objects.Where(Function(o) TypeOf o.Geometry Is Point).Select(Function(o) DirectCast(o.Geometry, Point).Location).ToList()
+                    Assert.Equal(2, marks.Count)
+                    Assert.Contains(marks, Function(m) m.DistanceTo(New Point3d(50, 0, 0)) < 0.001)
+                    Assert.Contains(marks, Function(m) m.DistanceTo(New Point3d(-50, 0, 0)) < 0.001)
+                Finally
+                    Panels.ClosePanel(BrariRexPanel.PanelId)
+                End Try
+            End Sub)
     End Sub
 
+    ' Squeeze's work is the resume: the plug-in leaves suspension and the panel is enabled.
     <Fact>
-    Public Sub MeasureLastStopsAtTheLicence()
-        StopsAtTheLicence("SolnetiaMeasureLast")
+    Public Sub SqueezeResumesThePlugInAndEnablesThePanel()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+                p.CurrentDocumentSettings = New DocumentSettings()
+                Dim panel As BrariRexPanel = OpenedPanel()
+                Try
+                    p.IsSuspended = True
+                    panel.Parent.Enabled = False
+                    Assert.Equal(Result.Success, s.Run("Squeeze", New String() {}))
+                    Assert.False(p.IsSuspended)
+                    Assert.True(panel.Parent.Enabled)
+                    Assert.Equal(0, s.Doc.Objects.Count)
+                Finally
+                    Panels.ClosePanel(BrariRexPanel.PanelId)
+                End Try
+            End Sub)
     End Sub
 
+    ' Both snap modes are hidden-table texts (""), so any chosen mode reads as "none chosen" and the
+    ' command ends as a success after its option prompt, before the gap prompt and any snap.
     <Fact>
-    Public Sub SqueezeStopsAtTheLicence()
-        StopsAtTheLicence("Squeeze")
+    Public Sub SnapCurvesTakesBothCurvesAndItsModeThenLeavesThemUnchanged()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+                p.CurrentDocumentSettings = New DocumentSettings()
+                Dim panel As BrariRexPanel = OpenedPanel()
+                Try
+                    p.IsSuspended = True
+                    Dim a As Guid = s.Doc.Objects.AddCurve(New LineCurve(New Point3d(0, 0, 0), New Point3d(10, 0, 0)), Named("a"))
+                    Dim b As Guid = s.Doc.Objects.AddCurve(New LineCurve(New Point3d(5, 1, 0), New Point3d(5, 10, 0)), Named("b"))
+                    Assert.Equal(Result.Success, s.Run("SnapCurves", New String() {"a", "b", "#1", "7"}))
+                    Assert.Null(s.LastException)
+                    Assert.Equal(1, Rhino.Input.InputScript.Count)
+                    Assert.False(p.IsSuspended)
+                    Assert.Equal(New Guid() {a, b}, s.Doc.Objects.Select(Function(o) o.Id).ToArray())
+                    Assert.Equal(New Point3d(10, 0, 0), DirectCast(s.Doc.Objects.Find(a).Geometry, Curve).PointAtEnd)
+                Finally
+                    Rhino.Input.InputScript.Load(Nothing)
+                    Panels.ClosePanel(BrariRexPanel.PanelId)
+                End Try
+            End Sub)
     End Sub
 
+    ' BatchGrade resumes the plug-in and sets the panel's enabled state from the hidden number
+    ' table (off), then takes the model and its eleven grading answers. The log line of each size
+    ' is sized by the same table, whose stand-in gives no slots, so the first size ends there,
+    ' before any graded copy is added.
     <Fact>
-    Public Sub SnapCurvesStopsAtTheLicence()
-        StopsAtTheLicence("SnapCurves")
-    End Sub
-
-    <Fact>
-    Public Sub BatchGradeStopsAtTheLicence()
-        ' BatchGrade returns its refusal from the hidden number table.
-        StopsAtTheLicence("BatchGrade", CType(DataTables.GetInt(1), Result))
+    Public Sub BatchGradeTakesTheModelAndTheGradingAnswersAndStopsAtTheFirstSizesLog()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+                p.CurrentDocumentSettings = New DocumentSettings()
+                Dim panel As BrariRexPanel = OpenedPanel()
+                Try
+                    p.IsSuspended = True
+                    panel.Parent.Enabled = True
+                    Dim box As New BoundingBox(New Point3d(10, 5, 0), New Point3d(100, 50, 30))
+                    Dim id As Guid = s.Doc.Objects.AddBrep(Brep.CreateFromBox(box))
+                    s.Run("BatchGrade", New String() {id.ToString(), "40", "42", "40", "1", "100", "50", "30", "2", "1", "1", "W", "left over"})
+                    Assert.IsType(Of IndexOutOfRangeException)(s.LastException)
+                    Assert.Equal(1, Rhino.Input.InputScript.Count)
+                    Assert.False(p.IsSuspended)
+                    Assert.False(panel.Parent.Enabled)
+                    Assert.Equal(1, s.Doc.Objects.Count)
+                    Assert.Equal(box.Max, s.Doc.Objects.Find(id).Geometry.GetBoundingBox(True).Max)
+                Finally
+                    Rhino.Input.InputScript.Load(Nothing)
+                    Panels.ClosePanel(BrariRexPanel.PanelId)
+                End Try
+            End Sub)
     End Sub
 
     ' The measurement sheet of a last (Program.vb): DrawSheet fills the members and returns Nothing.
