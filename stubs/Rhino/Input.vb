@@ -104,7 +104,7 @@ Namespace Rhino.Input
             Return False
         End Function
 
-        ''' <summary>The objects an answer names: ids, names or "selected", filtered by type.</summary>
+        ''' <summary>The objects an answer names: ids, names or "selected", filtered by type (a filter of 0, like the host's, lets any object through).</summary>
         Friend Shared Function ParseObjects(s As String, filter As ObjectType) As List(Of ObjRef)
             Dim refs As New List(Of ObjRef)
             Dim doc As RhinoDoc = RhinoDoc.ActiveDoc
@@ -121,7 +121,7 @@ Namespace Rhino.Input
                     found = doc.Objects.Where(Function(o) String.Equals(o.Name, word, StringComparison.OrdinalIgnoreCase))
                 End If
                 For Each o As RhinoObject In found
-                    If filter = ObjectType.AnyObject OrElse (o.ObjectType And filter) <> 0 Then refs.Add(New ObjRef(o))
+                    If filter = ObjectType.AnyObject OrElse filter = 0 OrElse (o.ObjectType And filter) <> 0 Then refs.Add(New ObjRef(o))
                 Next
             Next
             Return refs

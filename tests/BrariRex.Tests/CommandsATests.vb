@@ -90,18 +90,25 @@ Public Class CommandsATests
         Assert.Equal(0, s.Doc.Objects.Count)
     End Sub
 
-    ' The selection filter comes from the hidden table (0: no object type), so neither prompt
-    ' takes the surface and the command fails on the missing selection before the point prompt.
+    ' The selection filter is a hidden-table entry (0: any object, as in the host), so both picks
+    ' take the surface. The point lies near its south edge, so the curves run across v and are
+    ' reversed to end on that edge (domain 0..1 becomes -1..0). The table's divisor is 0, so
+    ' every sample parameter is 0/0 or c/0: each of the 11 passes adds an iso-curve and its
+    ' trimmed copy, all of undefined points.
     <Fact>
-    Public Sub BlendSurfaceToSurfaceGetsNoSurfaceThroughTheHiddenFilterAndFails()
+    Public Sub BlendSurfaceToSurfaceAddsReversedIsoCurvesAtTheTablesUndefinedParameters()
         Dim s As HostSession = Setup()
-        Dim id As Guid = s.Doc.Objects.AddBrep(Brep.CreateFromBox(New BoundingBox(New Point3d(0, 0, 0), New Point3d(10, 10, 1))))
-        Assert.Equal(Result.Failure, RunBehind(s, "podoblendsurfacetosurface", id.ToString(), id.ToString(), "5,5,1"))
-        Assert.IsType(Of NullReferenceException)(s.LastException)
-        Assert.Equal(1, InputScript.Count)
-        Assert.Equal(1, s.Doc.Objects.Count)
+        Dim id As Guid = s.Doc.Objects.AddSurface(New PlaneSurface(Plane.WorldXY, New Interval(0, 10), New Interval(0, 10)))
+        Assert.Equal(Result.Success, RunBehind(s, "podoblendsurfacetosurface", id.ToString(), id.ToString(), "5,0.5,0"))
+        Assert.Equal(0, InputScript.Count)
+        Assert.NotNull(s.Doc.Objects.FindId(id))
+        Dim curves As List(Of Curve) = s.Doc.Objects.Select(Function(o) TryCast(o.Geometry, Curve)).Where(Function(c) c IsNot Nothing).ToList()
+        Assert.Equal(22, curves.Count)
+        Assert.Equal(11, curves.Where(Function(c) c.Domain.T0 = -1 AndAlso c.Domain.T1 = 0).Count())
+        Assert.All(curves, Sub(c) Assert.False(c.PointAtStart.IsValid))
         Assert.False(BrariRexPlugIn.Instance.IsSuspended)
         Assert.True(PanelEnabled)
+        Assert.Empty(Shown)
     End Sub
 
     ''' <summary>A flat scan 5 above the plane z = 2 of the picks below.</summary>

@@ -102,10 +102,11 @@ Public Class CommandsB1Tests
             End Sub)
     End Sub
 
-    ' The grip filter of both picks is a hidden-table entry (0, no object type), so the stand-in's
-    ' picker offers nothing and the command ends at its second pick, before any grip moves.
+    ' The grip filter of both picks is a hidden-table entry (0: any object, as in the host), so
+    ' both take the point. It is no grip (the stand-in makes none), so the command moves nothing,
+    ' selects no owner, redraws and succeeds.
     <Fact>
-    Public Sub MoveObjectGripsResumesThePanelAndEndsAtThePicks()
+    Public Sub MoveObjectGripsResumesThePanelAndLeavesPickedObjectsThatAreNoGrips()
         Dim s As HostSession = BehindTheLicence.Session()
         BehindTheLicence.Run(
             Sub()
@@ -116,10 +117,13 @@ Public Class CommandsB1Tests
                     panel.Parent.Enabled = False
                     Dim id As Guid = s.Doc.Objects.AddPoint(New Point3d(1, 2, 10))
                     Dim r As Result = s.Run("moveobjectgrips", New String() {id.ToString(), id.ToString()})
-                    Assert.Equal(Result.Cancel, r)
+                    Assert.Equal(Result.Success, r)
                     Assert.Equal(0, Rhino.Input.InputScript.Count)
                     Assert.False(p.IsSuspended)
                     Assert.True(panel.Parent.Enabled)
+                    Dim o As Rhino.DocObjects.RhinoObject = Assert.Single(s.Doc.Objects)
+                    Assert.Equal(New Point3d(1, 2, 10), DirectCast(o.Geometry, Rhino.Geometry.Point).Location)
+                    Assert.Equal(0, o.IsSelected(False))
                 Finally
                     Panels.ClosePanel(BrariRexPanel.PanelId)
                 End Try
