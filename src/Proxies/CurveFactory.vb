@@ -31,4 +31,7 @@ Friend NotInheritable Class CurveFactory
     Friend Shared Function Project(curve As Rhino.Geometry.Curve, plane As Rhino.Geometry.Plane) As Rhino.Geometry.Curve
         Return Rhino.Geometry.Curve.ProjectToPlane(curve, plane)
     End Function
+    Friend Shared Function ProjectToPlane(curve As Rhino.Geometry.Curve, plane As Rhino.Geometry.Plane) As Rhino.Geometry.Curve
+        Return Rhino.Geometry.Curve.ProjectToPlane(curve, plane)
+    End Function
 End Class

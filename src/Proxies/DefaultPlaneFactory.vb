@@ -11,4 +11,7 @@ Friend NotInheritable Class DefaultPlaneFactory
     Friend Shared Function GetDefault() As Rhino.Geometry.Vector3d
         Return Rhino.Geometry.Vector3d.XAxis
     End Function
+    Friend Shared Function GetTangent() As Rhino.Geometry.Vector3d
+        Return Rhino.Geometry.Vector3d.XAxis
+    End Function
 End Class

@@ -8,4 +8,7 @@ Friend NotInheritable Class ParameterSetter
     Friend Shared Function SetSeam(curve As Rhino.Geometry.Curve, t As Double) As Boolean
         Return curve.ChangeClosedCurveSeam(t)
     End Function
+    Friend Shared Function ChangeSeam(curve As Rhino.Geometry.Curve, t As Double) As Boolean
+        Return curve.ChangeClosedCurveSeam(t)
+    End Function
 End Class

@@ -22,4 +22,7 @@ Friend NotInheritable Class TextFormatter2
     Friend Shared Function ujn(a As String, b As String, c As String) As String
         Return String.Concat(a, b, c)
     End Function
+    Friend Shared Function Join(a As String, b As String, c As String) As String
+        Return String.Concat(a, b, c)
+    End Function
 End Class

@@ -17,4 +17,7 @@ Friend NotInheritable Class VectorAxisClassifierA
     Friend Shared Function GetValue(vector As Rhino.Geometry.Vector3d) As Double
         Return vector.X
     End Function
+    Friend Shared Function GetX(vector As Rhino.Geometry.Vector3d) As Double
+        Return vector.X
+    End Function
 End Class

@@ -8,4 +8,7 @@ Friend NotInheritable Class VectorAxisClassifierC
     Friend Shared Function GetValue(vector As Rhino.Geometry.Vector3d) As Double
         Return vector.Z
     End Function
+    Friend Shared Function GetZ(vector As Rhino.Geometry.Vector3d) As Double
+        Return vector.Z
+    End Function
 End Class

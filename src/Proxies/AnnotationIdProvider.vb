@@ -1,0 +1,5 @@
+Friend NotInheritable Class AnnotationIdProvider
+    Friend Shared Function GetValue(o As Insert) As Rhino.Geometry.NurbsCurve
+        Return o.SandalBottomProfile
+    End Function
+End Class
