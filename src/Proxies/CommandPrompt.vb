@@ -25,3 +25,8 @@ Friend NotInheritable Class CommandPrompt2
     End Function
 End Class
 
+Friend NotInheritable Class CommandPrompt
+    Friend Shared Function GetPoint(prompt As String, acceptNothing As Boolean, ByRef point As Rhino.Geometry.Point3d) As Rhino.Commands.Result
+        Return Rhino.Input.RhinoGet.GetPoint(prompt, acceptNothing, point)
+    End Function
+End Class

@@ -36,3 +36,20 @@ Friend NotInheritable Class CurveConverter4
     End Function
 End Class
 
+Friend NotInheritable Class CurveConverter3
+    Friend Shared Function Duplicate(curve As Rhino.Geometry.Curve) As Rhino.Geometry.Curve
+        Return curve.DuplicateCurve()
+    End Function
+    Friend Shared Function tmk(curve As Rhino.Geometry.Curve) As Rhino.Geometry.Curve
+        Return curve.DuplicateCurve()
+    End Function
+    Friend Shared Function ToCurve(curve As Rhino.Geometry.Curve) As Rhino.Geometry.Curve
+        Return curve.DuplicateCurve()
+    End Function
+    Friend Shared Function ToNurbs(curve As Rhino.Geometry.Curve) As Rhino.Geometry.Curve
+        Return curve.DuplicateCurve()
+    End Function
+    Friend Shared Function ToNurbsCurve(curve As Rhino.Geometry.Curve) As Rhino.Geometry.Curve
+        Return curve.DuplicateCurve()
+    End Function
+End Class

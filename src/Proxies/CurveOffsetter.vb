@@ -6,3 +6,14 @@ Friend NotInheritable Class CurveOffsetter
         Return curve.Rebuild(pointCount, degree, preserveTangents)
     End Function
 End Class
+Friend NotInheritable Class CurveOffsetter2
+    Friend Shared Function Offset(surface As Rhino.Geometry.Surface, distance As Double, tolerance As Double) As Rhino.Geometry.Surface
+        Return surface.Offset(distance, tolerance)
+    End Function
+    Friend Shared Function Invoke(surface As Rhino.Geometry.Surface, distance As Double, tolerance As Double) As Rhino.Geometry.Surface
+        Return surface.Offset(distance, tolerance)
+    End Function
+    Friend Shared Function umt(surface As Rhino.Geometry.Surface, distance As Double, tolerance As Double) As Rhino.Geometry.Surface
+        Return surface.Offset(distance, tolerance)
+    End Function
+End Class

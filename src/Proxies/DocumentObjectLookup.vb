@@ -1,4 +1,7 @@
 Friend NotInheritable Class DocumentObjectLookup
+    Friend Shared Function GetLast(objects As Rhino.DocObjects.Tables.ObjectTable) As Rhino.DocObjects.RhinoObject
+        Return objects.MostRecentObject()
+    End Function
     Friend Shared Function GetMostRecent(objects As Rhino.DocObjects.Tables.ObjectTable) As Rhino.DocObjects.RhinoObject
         Return objects.MostRecentObject()
     End Function

@@ -1,4 +1,7 @@
 Friend NotInheritable Class ObjectAddOperator
+    Friend Shared Function Update(objects As Rhino.DocObjects.Tables.ObjectTable, objectId As Guid, quiet As Boolean) As Boolean
+        Return objects.Delete(objectId, quiet)
+    End Function
     Friend Shared Function Delete(objects As Rhino.DocObjects.Tables.ObjectTable, objectId As Guid, quiet As Boolean) As Boolean
         Return objects.Delete(objectId, quiet)
     End Function

@@ -1,4 +1,7 @@
 Friend NotInheritable Class ParameterSetter
+    Friend Shared Function Apply(curve As Rhino.Geometry.Curve, t As Double) As Boolean
+        Return curve.ChangeClosedCurveSeam(t)
+    End Function
     Friend Shared Function ChangeClosedCurveSeam(curve As Rhino.Geometry.NurbsCurve, t As Double) As Boolean
         Return curve.ChangeClosedCurveSeam(t)
     End Function

@@ -2,4 +2,7 @@ Friend NotInheritable Class ParameterWriter
     Friend Shared Sub Write(l As Last, value As Boolean)
         l.IncludeThongSlot = value
     End Sub
+    Friend Shared Sub vvw(l As Last, value As Boolean)
+        l.IncludeThongSlot = value
+    End Sub
 End Class

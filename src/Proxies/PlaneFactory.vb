@@ -1,4 +1,7 @@
 Friend NotInheritable Class PlaneFactory2
+    Friend Shared Function GetWorldXY() As Rhino.Geometry.Plane
+        Return Rhino.Geometry.Plane.WorldXY
+    End Function
     Friend Shared Function Create() As Rhino.Geometry.Plane
         Return Rhino.Geometry.Plane.WorldXY
     End Function

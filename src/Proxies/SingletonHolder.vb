@@ -836,6 +836,9 @@ Friend NotInheritable Class SingletonHolder518
     End Function
 End Class
 Friend NotInheritable Class SingletonHolder529
+    Friend Shared Sub AddInformationIntoRhinoDoc(p As BrariRex.BrariRexPlugIn, doc As Rhino.RhinoDoc)
+        p.Doc = doc
+    End Sub
     Friend Shared Sub SetDocument(p As BrariRex.BrariRexPlugIn, doc As Rhino.RhinoDoc)
         p.Doc = doc
     End Sub
@@ -850,6 +853,12 @@ Friend NotInheritable Class SingletonHolder529
     End Sub
 End Class
 Friend NotInheritable Class SingletonHolder530
+    Friend Shared Sub GetLastSetProperties(p As BrariRex.BrariRexPlugIn)
+        p.PopulatePerspectiveView()
+    End Sub
+    Friend Shared Sub Initialize(p As BrariRex.BrariRexPlugIn)
+        p.PopulatePerspectiveView()
+    End Sub
     Friend Shared Sub LoadSettings(p As BrariRex.BrariRexPlugIn)
         p.PopulatePerspectiveView()
     End Sub
@@ -864,6 +873,9 @@ Friend NotInheritable Class SingletonHolder530
     End Sub
 End Class
 Friend NotInheritable Class SingletonHolder532
+    Friend Shared Function GetView(p As BrariRex.BrariRexPlugIn) As Rhino.Display.RhinoView
+        Return p.PerspectiveView
+    End Function
     Friend Shared Function GetConduit(p As BrariRex.BrariRexPlugIn) As Rhino.Display.RhinoView
         Return p.PerspectiveView
     End Function
@@ -875,6 +887,9 @@ Friend NotInheritable Class SingletonHolder532
     End Function
 End Class
 Friend NotInheritable Class SingletonHolder533
+    Friend Shared Sub SetActiveView(views As Rhino.DocObjects.Tables.ViewTable, view As Rhino.Display.RhinoView)
+        views.ActiveView = view
+    End Sub
     Friend Shared Sub AttachConduit(views As Rhino.DocObjects.Tables.ViewTable, view As Rhino.Display.RhinoView)
         views.ActiveView = view
     End Sub
@@ -883,6 +898,12 @@ Friend NotInheritable Class SingletonHolder533
     End Sub
 End Class
 Friend NotInheritable Class SingletonHolder534
+    Friend Shared Sub SetHideAlert(p As BrariRex.BrariRexPlugIn, value As Boolean)
+        p.IsInitialized = value
+    End Sub
+    Friend Shared Sub SetMode(p As BrariRex.BrariRexPlugIn, value As Boolean)
+        p.IsInitialized = value
+    End Sub
     Friend Shared Sub SetInitialized(p As BrariRex.BrariRexPlugIn, value As Boolean)
         p.IsInitialized = value
     End Sub

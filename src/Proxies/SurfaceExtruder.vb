@@ -1,4 +1,7 @@
 Friend NotInheritable Class SurfaceExtruder
+    Friend Shared Function CreateExtrusion(profile As Rhino.Geometry.Curve, direction As Rhino.Geometry.Vector3d) As Rhino.Geometry.Surface
+        Return Rhino.Geometry.Surface.CreateExtrusion(profile, direction)
+    End Function
     Friend Shared Function Extrude(profile As Rhino.Geometry.Curve, direction As Rhino.Geometry.Vector3d) As Rhino.Geometry.Surface
         Return Rhino.Geometry.Surface.CreateExtrusion(profile, direction)
     End Function

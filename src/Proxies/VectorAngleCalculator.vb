@@ -1,4 +1,7 @@
 Friend NotInheritable Class VectorAngleCalculator
+    Friend Shared Function GetAngle(a As Rhino.Geometry.Vector3d, b As Rhino.Geometry.Vector3d) As Double
+        Return Rhino.Geometry.Vector3d.VectorAngle(a, b)
+    End Function
     Friend Shared Function Angle(a As Rhino.Geometry.Vector3d, b As Rhino.Geometry.Vector3d) As Double
         Return Rhino.Geometry.Vector3d.VectorAngle(a, b)
     End Function

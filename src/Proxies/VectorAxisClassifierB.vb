@@ -1,4 +1,7 @@
 Friend NotInheritable Class VectorAxisClassifierB
+    Friend Shared Function GetComponent(vector As Rhino.Geometry.Vector3d) As Double
+        Return vector.Y
+    End Function
     Friend Shared Function [Get](vector As Rhino.Geometry.Vector3d) As Double
         Return vector.Y
     End Function

@@ -100,6 +100,10 @@ Namespace Rhino.Geometry
         Public Overridable Function Offset(distance As Double, tolerance As Double) As Surface
             Return Nothing
         End Function
+        ''' <summary>Surface extension needs the CAD system: none here.</summary>
+        Public Function Extend(edge As IsoStatus, extensionLength As Double, smooth As Boolean) As Surface
+            Return Nothing
+        End Function
         Public Function ToBrep() As Brep
             Return Brep.CreateFromSurface(Me)
         End Function

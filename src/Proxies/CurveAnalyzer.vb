@@ -1,0 +1,5 @@
+Friend NotInheritable Class CurveAnalyzer
+    Friend Shared Function IsClockwise(last As Last) As Boolean
+        Return last.IsLeft
+    End Function
+End Class

@@ -1,0 +1,5 @@
+Friend NotInheritable Class DocumentReader
+    Friend Shared Function Read(doc As Rhino.RhinoDoc) As Rhino.DocObjects.Tables.NamedViewTable
+        Return doc.NamedViews
+    End Function
+End Class

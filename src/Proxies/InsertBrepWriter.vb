@@ -1,0 +1,5 @@
+Friend NotInheritable Class InsertBrepWriter
+    Friend Shared Sub SetBrep(o As Insert, value As Rhino.Geometry.Brep)
+        o.InsertBody = value
+    End Sub
+End Class

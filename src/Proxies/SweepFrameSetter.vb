@@ -1,0 +1,5 @@
+Friend NotInheritable Class SweepFrameSetter
+    Friend Shared Sub Apply(sweep As Rhino.Geometry.SweepOneRail)
+        sweep.SetToRoadlikeTop()
+    End Sub
+End Class

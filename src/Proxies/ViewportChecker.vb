@@ -1,0 +1,5 @@
+Friend NotInheritable Class ViewportChecker
+    Friend Shared Function IsChecked(viewport As Rhino.Display.RhinoViewport) As Boolean
+        Return viewport.IsPerspectiveProjection
+    End Function
+End Class

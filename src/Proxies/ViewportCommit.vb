@@ -1,0 +1,5 @@
+Friend NotInheritable Class ViewportCommit
+    Friend Shared Function Commit(viewport As Rhino.Display.RhinoViewport, symmetricFrustum As Boolean) As Boolean
+        Return viewport.ChangeToParallelProjection(symmetricFrustum)
+    End Function
+End Class

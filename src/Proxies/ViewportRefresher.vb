@@ -1,0 +1,5 @@
+Friend NotInheritable Class ViewportRefresher
+    Friend Shared Function Refresh(viewport As Rhino.Display.RhinoViewport) As Boolean
+        Return viewport.ZoomExtents()
+    End Function
+End Class

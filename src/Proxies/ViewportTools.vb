@@ -1,0 +1,8 @@
+Friend NotInheritable Class ViewportTools
+    Friend Shared Function GetName(view As Rhino.Display.RhinoView) As Guid
+        Return view.ActiveViewportID
+    End Function
+    Friend Shared Function GetViewportName(view As Rhino.Display.RhinoView) As Guid
+        Return view.ActiveViewportID
+    End Function
+End Class

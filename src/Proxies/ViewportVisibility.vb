@@ -1,0 +1,5 @@
+Friend NotInheritable Class ViewportVisibility
+    Friend Shared Function IsVisible(viewport As Rhino.Display.RhinoViewport) As Boolean
+        Return viewport.IsParallelProjection
+    End Function
+End Class

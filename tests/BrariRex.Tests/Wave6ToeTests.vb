@@ -1,0 +1,81 @@
+Imports BrariRex.BrariRex
+Imports Rhino.Commands
+Imports Rhino.Geometry
+Imports Rhino.UI
+
+' Toe commands: the work each does behind its licence check, run through the host session.
+<Collection("UI")>
+Public Class Wave6ToeTests
+
+    ' The crest sets up the plug-in's view, reads the drawn line back as the newest object and
+    ' deletes it before projecting it onto the insert. The stand-in projects nothing, so the
+    ' empty projection fails the index, as a line that misses the insert would. The hidden
+    ' tables give 0, so every switch the command sets is set off.
+    <Fact>
+    Public Sub ToeCrestDeletesTheDrawnLineBeforeItsProjectionOntoTheInsertFails()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+                p.CurrentDocumentSettings = New DocumentSettings With {.CurrentlyEditing = False}
+                Dim panel As BrariRexPanel = OpenedPanel()
+                Try
+                    p.InsertActive = New Insert()
+                    p.Settings.ViewNames = New String() {"Top"}
+                    p.IsSuspended = True
+                    p.IsInitialized = True
+                    panel.Parent.Enabled = True
+                    s.Doc.Views.Find("Top", False).Maximized = True
+                    Dim id As Guid = s.Doc.Objects.AddCurve(New LineCurve(New Point3d(0, 0, 0), New Point3d(10, 0, 0)))
+                    Assert.Equal(Result.Failure, s.Run("CreateToeCrest", New String() {}))
+                    Assert.IsType(Of IndexOutOfRangeException)(s.LastException)
+                    Assert.Null(s.Doc.Objects.Find(id))
+                    Assert.Same(s.Doc, p.Doc)
+                    Assert.Same(s.Doc.Views.Find("Top", False), s.Doc.Views.ActiveView)
+                    Assert.False(s.Doc.Views.ActiveView.Maximized)
+                    Assert.False(s.Doc.Views.RedrawEnabled)
+                    Assert.False(p.IsSuspended)
+                    Assert.False(p.IsInitialized)
+                    Assert.False(panel.Parent.Enabled)
+                Finally
+                    p.Settings.ViewNames = Nothing
+                    s.Doc.Views.RedrawEnabled = True
+                    s.Doc.Views.Find("Top", False).Maximized = False
+                    Panels.ClosePanel(BrariRexPanel.PanelId)
+                End Try
+            End Sub)
+    End Sub
+
+    ' The ridge takes its rail from the insert's top edges, reads the two picks and the depth,
+    ' and builds its profiles in arrays sized by the hidden tables. Sized 0, the first profile
+    ' fails the index, before the insert's body or its document object are touched.
+    <Fact>
+    Public Sub ToeRidgeStopsAtItsProfilesAndKeepsTheInsertBody()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+                p.CurrentDocumentSettings = New DocumentSettings With {.CurrentlyEditing = False}
+                Dim panel As BrariRexPanel = OpenedPanel()
+                Try
+                    Dim body As Brep = Brep.CreateFromBox(New BoundingBox(0, 0, 0, 100, 40, 5))
+                    p.InsertActive = New Insert With {.InsertTop = Brep.CreateFromBox(New BoundingBox(0, 0, 0, 100, 40, 5)), .InsertBody = body}
+                    p.LastActive = New Last With {.CHp = NurbsCurve.CreateFromLine(New Line(New Point3d(0, 0, 5), New Point3d(100, 0, 5)))}
+                    p.ForefootActive = New Foot With {.Length = 250}
+                    p.Settings.ViewNames = New String() {"Top"}
+                    Dim id As Guid = s.Doc.Objects.AddBrep(body)
+                    p.InsertActive.InsertBodyID = id
+                    Assert.Equal(Result.Failure, s.Run("CreateToeRidge", New String() {"10,0,5", "80,0,5", "3"}))
+                    Assert.IsType(Of IndexOutOfRangeException)(s.LastException)
+                    Assert.NotNull(s.Doc.Objects.Find(id))
+                    Assert.Equal(id, p.InsertActive.InsertBodyID)
+                    Assert.Same(body, p.InsertActive.InsertBody)
+                    Assert.Same(s.Doc, p.Doc)
+                    Assert.Same(s.Doc.Views.Find("Top", False), s.Doc.Views.ActiveView)
+                Finally
+                    p.Settings.ViewNames = Nothing
+                    Panels.ClosePanel(BrariRexPanel.PanelId)
+                End Try
+            End Sub)
+    End Sub
+End Class
