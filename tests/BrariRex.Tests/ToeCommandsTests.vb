@@ -5,7 +5,7 @@ Imports Rhino.UI
 
 ' Toe commands: the work each does behind its licence check, run through the host session.
 <Collection("UI")>
-Public Class Wave6ToeTests
+Public Class ToeCommandsTests
 
     ' The crest sets up the plug-in's view, reads the drawn line back as the newest object and
     ' deletes it before projecting it onto the insert. The stand-in projects nothing, so the

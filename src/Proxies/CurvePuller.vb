@@ -1,0 +1,9 @@
+Friend NotInheritable Class CurvePuller
+    Friend Shared Function Pull(curve As Rhino.Geometry.Curve, face As Rhino.Geometry.BrepFace, tolerance As Double) As Rhino.Geometry.Curve()
+        Return curve.PullToBrepFace(face, tolerance)
+    End Function
+
+    Friend Shared Function PullToFace(curve As Rhino.Geometry.Curve, face As Rhino.Geometry.BrepFace, tolerance As Double) As Rhino.Geometry.Curve()
+        Return Pull(curve, face, tolerance)
+    End Function
+End Class
