@@ -131,8 +131,8 @@ Public Class CreateThongHole
         Def = PlanarCapper.CapPlanarHoles(BrepSelector2.ToBrep(Icu), IntTable.GetDouble(16))
 
 
-        ' The reference point is the scale setting divided by a table factor, placed on the foot
-        ' plane's X axis and mapped into world coordinates by that plane.
+        ' The reference point is the scale setting divided by a table factor, placed on the X axis
+        ' and moved to the closest point on the foot brep.
         CenterPoint2 = New Point3d(ScaleCalculator.GetValue(SingletonHolder479.GetScaleSettings(SingletonHolder455.GetInstance())) / IntTable.GetDouble(56), IntTable.GetDouble(13), IntTable.GetDouble(13))
         CenterPoint2 = PlanePointMapper.PointAt(FootPlaneReader.GetPlane(SingletonHolder457.GetFoot(SingletonHolder455.GetInstance())), CenterPoint2)
 

@@ -78,4 +78,40 @@ Public Class ToeCommandsTests
                 End Try
             End Sub)
     End Sub
+
+    ' The thong hole reads its centre and two radii, extrudes and caps the ellipse and cuts it
+    ' from the insert's body. The stand-in's difference gives no result, so taking its first
+    ' piece throws before the insert's body, its id or its document object change.
+    <Fact>
+    Public Sub ThongHoleKeepsTheInsertBodyWhenTheCutGivesNothing()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+                p.CurrentDocumentSettings = New DocumentSettings With {.CurrentlyEditing = False}
+                Dim panel As BrariRexPanel = OpenedPanel()
+                Try
+                    Dim body As Brep = Brep.CreateFromBox(New BoundingBox(0, 0, 0, 100, 40, 5))
+                    p.InsertActive = New Insert With {.InsertBody = body}
+                    p.LastActive = Nothing
+                    p.ForefootActive = New Foot With {.Length = 250}
+                    p.Settings.ViewNames = New String() {"Top"}
+                    p.IsInitialized = True
+                    Dim id As Guid = s.Doc.Objects.AddBrep(body)
+                    p.InsertActive.InsertBodyID = id
+                    Assert.Equal(Result.Failure, s.Run("CreateThongHole", New String() {"50,20,5", "4", "3"}))
+                    Assert.IsType(Of NullReferenceException)(s.LastException)
+                    Assert.NotNull(s.Doc.Objects.Find(id))
+                    Assert.Equal(id, p.InsertActive.InsertBodyID)
+                    Assert.Same(body, p.InsertActive.InsertBody)
+                    Assert.Same(s.Doc, p.Doc)
+                    Assert.False(p.IsInitialized)
+                    Assert.False(s.Doc.Views.RedrawEnabled)
+                Finally
+                    p.Settings.ViewNames = Nothing
+                    s.Doc.Views.RedrawEnabled = True
+                    Panels.ClosePanel(BrariRexPanel.PanelId)
+                End Try
+            End Sub)
+    End Sub
 End Class

@@ -1,0 +1,5 @@
+Friend NotInheritable Class PlanarCapper
+    Friend Shared Function CapPlanarHoles(brep As Rhino.Geometry.Brep, tolerance As Double) As Rhino.Geometry.Brep
+        Return brep.CapPlanarHoles(tolerance)
+    End Function
+End Class
