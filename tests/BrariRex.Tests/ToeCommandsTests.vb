@@ -3,7 +3,8 @@ Imports Rhino.Commands
 Imports Rhino.Geometry
 Imports Rhino.UI
 
-' Toe commands: the work each does behind its licence check, run through the host session.
+' The insert's toe and thong commands: the work each does behind its licence check, run through the
+' host session.
 <Collection("UI")>
 Public Class ToeCommandsTests
 
