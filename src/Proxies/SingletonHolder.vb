@@ -831,8 +831,10 @@ Friend NotInheritable Class SingletonHolder502
     End Function
 End Class
 Friend NotInheritable Class SingletonHolder518
+    ' The ball width: Insert.9 splits a line of this length medial/lateral across the ball, and
+    ' MainForm.4/.6 relate it to the perpendicular ball width through the ball angle's sine.
     Friend Shared Function GetValue(o As Last) As Double
-        Return o.Length
+        Return o.BallWidth
     End Function
 End Class
 Friend NotInheritable Class SingletonHolder529
