@@ -822,7 +822,7 @@ Friend NotInheritable Class SingletonHolder486
 End Class
 Friend NotInheritable Class SingletonHolder500
     Friend Shared Function GetValue(o As Last) As Double
-        Return o.BallWidth
+        Return o.InstepGirth
     End Function
 End Class
 Friend NotInheritable Class SingletonHolder502
