@@ -182,4 +182,53 @@ Public Class CommandsB2Tests
             End Sub)
     End Sub
 
+    ' The slices are taken across the last's bottom centre line, on a copy of it: the copy is
+    ' reversed, the last's own curve is not. The stand-in cuts nothing from the last's brep, so
+    ' every slice is empty and nothing is added.
+    <Fact>
+    Public Sub RenderComponentsSlicesTheLastAlongACopyOfItsCentreLine()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = Editing(False)
+                Dim centre As NurbsCurve = New LineCurve(New Point3d(0, 0, 0), New Point3d(250, 0, 20)).ToNurbsCurve()
+                p.LastActive = New Last With {.CLbcxz = centre, .BL = Brep.CreateFromBox(New BoundingBox(0, -40, 0, 250, 40, 60))}
+                Dim panel As BrariRexPanel = OpenedPanel()
+                Try
+                    p.IsSuspended = True
+                    panel.Parent.Enabled = False
+                    Dim count As Integer = s.Doc.Objects.Count
+                    Assert.Equal(Result.Success, s.Run("RenderComponents", New String() {}))
+                    Assert.Equal(count, s.Doc.Objects.Count)
+                    Assert.Equal(New Point3d(0, 0, 0), p.LastActive.CLbcxz.PointAtStart)
+                    Assert.False(p.IsSuspended)
+                    Assert.True(panel.Parent.Enabled)
+                Finally
+                    Panels.ClosePanel(BrariRexPanel.PanelId)
+                End Try
+            End Sub)
+    End Sub
+
+    ' The orthotic count is checked before the last is read: with none to read, the command
+    ' only tells so.
+    <Fact>
+    Public Sub RenderComponentsWithAnInvalidOrthoticCountStopsBeforeTheLast()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = Editing(True)
+                p.LastActive = Nothing
+                OpenedPanel()
+                Try
+                    Dim r As Result
+                    Dim shown As List(Of Shown) = Closing(Sub() r = s.Run("RenderComponents", New String() {}))
+                    Assert.Equal(Result.Failure, r)
+                    Assert.Single(MessageBoxes(shown))
+                    Assert.Null(s.LastException)
+                Finally
+                    Panels.ClosePanel(BrariRexPanel.PanelId)
+                End Try
+            End Sub)
+    End Sub
+
 End Class
