@@ -1,8 +1,8 @@
 Friend NotInheritable Class AngleCalculator
     Friend Shared Function GetAngle(o As Last) As Double
-        Return o.WedgeAngle
+        Return o.HeelWidth
     End Function
     Friend Shared Function Calculate(o As Last) As Double
-        Return o.WedgeAngle
+        Return o.HeelWidth
     End Function
 End Class

@@ -817,7 +817,7 @@ Friend NotInheritable Class SingletonHolder459
 End Class
 Friend NotInheritable Class SingletonHolder486
     Friend Shared Function GetValue(o As Last) As Double
-        Return o.HeelWidth
+        Return o.ArchLength
     End Function
 End Class
 Friend NotInheritable Class SingletonHolder500
