@@ -11,4 +11,7 @@ Friend NotInheritable Class BoundingBoxCurveReader
     Friend Shared Function GetPoint(box As Rhino.Geometry.BoundingBox) As Rhino.Geometry.Point3d
         Return box.Max
     End Function
+    Friend Shared Function GetCenter(box As Rhino.Geometry.BoundingBox) As Rhino.Geometry.Point3d
+        Return box.Max
+    End Function
 End Class

@@ -2,4 +2,7 @@ Friend NotInheritable Class LayerFinder
     Friend Shared Function GetObjectId(o As Insert) As Guid
         Return o.InsertBodyID
     End Function
+    Friend Shared Function Find(layers As Rhino.DocObjects.Tables.LayerTable, name As String) As Rhino.DocObjects.Layer
+        Return layers.FindName(name)
+    End Function
 End Class

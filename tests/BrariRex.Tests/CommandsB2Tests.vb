@@ -4,7 +4,7 @@ Imports Rhino.Commands
 Imports Rhino.Geometry
 Imports Rhino.UI
 
-' Commands O to T and the folder watcher: the work each does behind its licence check, run
+' Commands M to T and the folder watcher: the work each does behind its licence check, run
 ' through the host session.
 <Collection("UI")>
 Public Class CommandsB2Tests
@@ -228,6 +228,62 @@ Public Class CommandsB2Tests
                 Finally
                     Panels.ClosePanel(BrariRexPanel.PanelId)
                 End Try
+            End Sub)
+    End Sub
+
+    ' The support plate is drawn from the curve named as the shoe's shank: without one the command
+    ' only tells so; with one it goes on to offset the plate's outline, which the stand-in cannot
+    ' do, so it fails there and nothing is added.
+    <Fact>
+    Public Sub MakeComponentBuildsOnTheNamedShankCurveOnly()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = Editing(False)
+                p.LicenceType = "Shoemaker"
+                p.Doc = s.Doc
+                p.LastActive = New Last()
+                p.BottomActive = New Bottom With {.SupportPlateBoundaryOffset = 2, .SupportPlateGap = 1, .SupportPlateThickness = 3}
+                Dim panel As BrariRexPanel = OpenedPanel()
+                Try
+                    p.IsSuspended = True
+                    Dim shank As NurbsCurve = New LineCurve(New Point3d(0, 0, 0), New Point3d(100, 10, 0)).ToNurbsCurve()
+                    s.Doc.Objects.AddCurve(shank)
+                    Dim count As Integer = s.Doc.Objects.Count
+                    Dim r As Result
+                    Dim shown As List(Of Shown) = Closing(Sub() r = s.Run("MakeComponent", New String() {}))
+                    Assert.Equal(Result.Success, r)
+                    Assert.Single(MessageBoxes(shown))
+                    Assert.False(p.IsSuspended)
+                    Assert.True(panel.Parent.Enabled)
+
+                    s.Doc.Objects.AddCurve(shank, New Rhino.DocObjects.ObjectAttributes With {.Name = "ShoeShanksUV"})
+                    shown = Closing(Sub() r = s.Run("MakeComponent", New String() {}))
+                    Assert.Equal(Result.Failure, r)
+                    Assert.Empty(MessageBoxes(shown))
+                    Assert.IsType(Of NullReferenceException)(s.LastException)
+                    Assert.Equal(count + 1, s.Doc.Objects.Count)
+                Finally
+                    Panels.ClosePanel(BrariRexPanel.PanelId)
+                End Try
+            End Sub)
+    End Sub
+
+    ' The default login with a last stops the command before anything is set.
+    <Fact>
+    Public Sub MakeComponentWithTheDefaultLoginAndALastStopsAtOnce()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = Editing(False)
+                p.LicenceType = ""
+                p.LastActive = New Last()
+                p.IsSuspended = True
+                Dim r As Result
+                Dim shown As List(Of Shown) = Closing(Sub() r = s.Run("MakeComponent", New String() {}))
+                Assert.Equal(Result.Success, r)
+                Assert.Empty(shown)
+                Assert.True(p.IsSuspended)
             End Sub)
     End Sub
 

@@ -1,0 +1,5 @@
+Friend NotInheritable Class ObjectFilterSetter
+    Friend Shared Sub SetFilter(settings As Rhino.DocObjects.ObjectEnumeratorSettings, name As String)
+        settings.NameFilter = name
+    End Sub
+End Class
