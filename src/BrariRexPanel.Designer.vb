@@ -259,8 +259,24 @@ Partial Class BrariRexPanel
         OptionCheck9 = New CheckBox()
         OptionCheck10 = New CheckBox()
         OptionCheck11 = New CheckBox()
+        StatusLabel1 = New Label()
+        ValueBox1 = New TextBox()
+        ValueBox2 = New TextBox()
+        ValueBox3 = New TextBox()
+        ValueBox4 = New TextBox()
+        ValueBox5 = New TextBox()
+        ValueBox6 = New TextBox()
+        ValueBox7 = New TextBox()
+        ValueBox8 = New TextBox()
+        ValueBox9 = New TextBox()
+        ValueBox10 = New TextBox()
+        ValueBox11 = New TextBox()
+        ValueBox12 = New TextBox()
+        ValueBox13 = New TextBox()
+        ValueBox14 = New TextBox()
+        ValueBox15 = New TextBox()
         CommandLayout = New FlowLayoutPanel() With {.Dock = DockStyle.Fill, .AutoScroll = True}
-        CommandLayout.Controls.AddRange(New Control() {updimb, ReverseOnCheckBox, ReverseOffCheckBox, chkDisplayMode, chkPreviewFlag, TransitionPlanesCheckBox, GridModeFavoritesCheckBox, chkBrowser, cbLayerFullLast1_Favorites, cbLayerComponent_Favorites, cbLayerInsert_Favorites, cbLayerLastFavorites, ClippingTrackBar, trkTransparencyFullLast, trkTransparencyInsert, trkTransparencyComponent, trkTransparencyLast, OpenPanelButton, SettingsValue, btnDisplayMode, btnShoemaker, btnScan, btnInsert, btnShoemakerLayer, btnDefaultShoeMaker, btnScanLayer, btnInsertLayer, ComponentLayerButton, btnTransferLastdeltaX, btnTransferLastToInsert, btnLengthShoe, btnSectionMode, btnToggleBrowser, SelectPointsButton, btnResetMorph, favoriteListLabel, favoriteListComboBox, GroupSelectFavorites, ActionButton2, ActionButton3, OptionCheck1, OptionCheck2, OptionCheck3, OptionCheck4, OptionCheck5, OptionCheck6, OptionCheck7, OptionCheck8, OptionCheck9, OptionCheck10, OptionCheck11})
+        CommandLayout.Controls.AddRange(New Control() {updimb, ReverseOnCheckBox, ReverseOffCheckBox, chkDisplayMode, chkPreviewFlag, TransitionPlanesCheckBox, GridModeFavoritesCheckBox, chkBrowser, cbLayerFullLast1_Favorites, cbLayerComponent_Favorites, cbLayerInsert_Favorites, cbLayerLastFavorites, ClippingTrackBar, trkTransparencyFullLast, trkTransparencyInsert, trkTransparencyComponent, trkTransparencyLast, OpenPanelButton, SettingsValue, btnDisplayMode, btnShoemaker, btnScan, btnInsert, btnShoemakerLayer, btnDefaultShoeMaker, btnScanLayer, btnInsertLayer, ComponentLayerButton, btnTransferLastdeltaX, btnTransferLastToInsert, btnLengthShoe, btnSectionMode, btnToggleBrowser, SelectPointsButton, btnResetMorph, favoriteListLabel, favoriteListComboBox, GroupSelectFavorites, ActionButton2, ActionButton3, OptionCheck1, OptionCheck2, OptionCheck3, OptionCheck4, OptionCheck5, OptionCheck6, OptionCheck7, OptionCheck8, OptionCheck9, OptionCheck10, OptionCheck11, StatusLabel1, ValueBox1, ValueBox2, ValueBox3, ValueBox4, ValueBox5, ValueBox6, ValueBox7, ValueBox8, ValueBox9, ValueBox10, ValueBox11, ValueBox12, ValueBox13, ValueBox14, ValueBox15})
         ' Each remaining click handler gets a button of its own, labelled with the handler's name.
         For Each handler As EventHandler In New EventHandler() {AddressOf cmbEditCurve_Click, AddressOf OnPointCommandClick, AddressOf OnLineCommandClick, AddressOf OnArcCommandClick, AddressOf OnCircleCommandClick, AddressOf OnSplineCommandClick, AddressOf OnSettingsCommandClick, AddressOf OnMeshCommandClick, AddressOf OnSurfaceCommandClick, AddressOf OnSolidCommandClick, AddressOf OnTextCommandClick, AddressOf OnDimensionCommandClick, AddressOf OnLayerCommandClick, AddressOf OnViewCommandClick, AddressOf OnBlockCommandClick, AddressOf OnExportCommandClick, AddressOf OnImportCommandClick, AddressOf OnPrintCommandClick, AddressOf OnCloseCommandClick, AddressOf ApplyMorphLayerState, AddressOf ShutdownPreviewTools, AddressOf RaiseNotificationOne, AddressOf RaiseNotificationTwo, AddressOf RaiseNotificationThree, AddressOf ApplyMorphSettings, AddressOf RaiseNotificationFour, AddressOf RaiseNotificationFive, AddressOf RaiseNotificationSix, AddressOf ResetPanelState, AddressOf ToggleShoemakerPanelAlt, AddressOf RunFirstCommand, AddressOf RunSecondCommand, AddressOf RunThirdCommand, AddressOf RunFourthCommand, AddressOf RunFifthCommand, AddressOf RunSixthCommand, AddressOf RunSeventhCommand, AddressOf ShowFirstNotice, AddressOf ShowSecondNotice, AddressOf ValidateAndNotify, AddressOf ShowThirdNotice, AddressOf ShowFourthNotice, AddressOf ShowFifthNotice, AddressOf ShowSixthNotice, AddressOf OnNoOpClick}
             Dim commandButton As New Button() With {.Text = handler.Method.Name, .AutoSize = True}

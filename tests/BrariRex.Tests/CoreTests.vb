@@ -190,4 +190,24 @@ Public Class CoreTests
         Assert.Equal(New Point3d(100, 40, 90), b.Max)
     End Sub
 
+    <Fact>
+    Public Sub InitializeShowsTheLastsValuesInThePanel()
+        Dim panel As BrariRexPanel = OpenedPanel()
+        Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+        Try
+            p.LastActive.OverallLastLength = 271
+            ' A licence type other than the hidden table's text, as an activation leaves it, and
+            ' the document's layers, as the document read leaves them.
+            p.LicenceType = "Trial"
+            For Each layerSetting In GetType(DocumentSettings).GetProperties().Where(Function(s) s.PropertyType Is GetType(Layer))
+                layerSetting.SetValue(p.CurrentDocumentSettings, New Layer())
+            Next
+            BehindTheLicence.Run(Sub() p.Initialize(p.Doc, False, False, False))
+            Assert.Equal("271", panel.ValueBox1.Text)
+        Finally
+            p.LicenceType = Nothing
+            Panels.ClosePanel(BrariRexPanel.PanelId)
+        End Try
+    End Sub
+
 End Class
