@@ -5,8 +5,9 @@ Imports Rhino
 
 Namespace BrariRex
 ''' <summary>
-''' Adds a flattened copy of the insert outline to the document, names it and selects it. Depending
-''' on the last, this is either a single line or an offset curve plus a base line.
+''' Adds a flattened copy of the insert outline to the document, names it, runs a script and
+''' removes it again. Depending on the last, this is either a single line or an offset curve plus a
+''' base line.
 ''' </summary>
 <System.Runtime.InteropServices.Guid("8f377f47-1584-49bc-b4a8-8d09df453166")> _
 <CommandStyle(Style.ScriptRunner)> _
@@ -91,7 +92,7 @@ Public Class FlattenInsert
       Dim lineId As Guid = ObjectFactory.AddCurve(DocumentAccess2.GetObjects(doc), CurveConverter2.ToCurve(baseLine), curveAttributes)
       CommandPrompt2.Write(StringTable.GetString(103), IntTable.GetInt(0) <> 0)
       ObjectAddOperator.Select(DocumentAccess2.GetObjects(doc), lineId, IntTable.GetInt(2) <> 0)
-      ' Both the base line and the offset curve end up selected.
+      ' Both the base line and the offset curve are removed again.
       ObjectAddOperator.Select(DocumentAccess2.GetObjects(doc), curveId, IntTable.GetInt(2) <> 0)
     End If
 

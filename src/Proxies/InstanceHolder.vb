@@ -1,3 +1,8 @@
+Friend NotInheritable Class InstanceHolder088
+    Friend Shared Function adzq(objects As Rhino.DocObjects.Tables.ObjectTable, filter As Rhino.DocObjects.ObjectType) As IEnumerable(Of Rhino.DocObjects.RhinoObject)
+        Return objects.GetObjectList(filter)
+    End Function
+End Class
 Friend NotInheritable Class InstanceHolder080
     Friend Shared Function GetFlag(layer As Rhino.DocObjects.Layer) As Boolean
         Return layer.IsVisible

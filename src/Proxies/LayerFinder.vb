@@ -5,4 +5,7 @@ Friend NotInheritable Class LayerFinder
     Friend Shared Function Find(layers As Rhino.DocObjects.Tables.LayerTable, name As String) As Rhino.DocObjects.Layer
         Return layers.FindName(name)
     End Function
+    Friend Shared Function wpi(o As Insert) As Guid
+        Return o.InsertBodyID
+    End Function
 End Class

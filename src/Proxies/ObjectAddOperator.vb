@@ -11,4 +11,9 @@ Friend NotInheritable Class ObjectAddOperator
     Friend Shared Function tyr(objects As Rhino.DocObjects.Tables.ObjectTable, objectId As Guid, quiet As Boolean) As Boolean
         Return objects.Delete(objectId, quiet)
     End Function
+    ' Called Select by FlattenInsert and FlattenLast on the helper objects they add; the class is
+    ' ObjectTable.Delete (Foot.6's pick-again loops, Bottom.13's temporary objects).
+    Friend Shared Function [Select](objects As Rhino.DocObjects.Tables.ObjectTable, objectId As Guid, quiet As Boolean) As Boolean
+        Return objects.Delete(objectId, quiet)
+    End Function
 End Class

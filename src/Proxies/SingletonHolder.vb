@@ -853,6 +853,9 @@ Friend NotInheritable Class SingletonHolder529
     Friend Shared Sub Prepare(p As BrariRex.BrariRexPlugIn, doc As Rhino.RhinoDoc)
         p.Doc = doc
     End Sub
+    Friend Shared Sub Apply(p As BrariRex.BrariRexPlugIn, doc As Rhino.RhinoDoc)
+        p.Doc = doc
+    End Sub
 End Class
 Friend NotInheritable Class SingletonHolder530
     Friend Shared Sub GetLastSetProperties(p As BrariRex.BrariRexPlugIn)
@@ -913,6 +916,9 @@ Friend NotInheritable Class SingletonHolder534
         p.IsInitialized = value
     End Sub
     Friend Shared Sub Apply(p As BrariRex.BrariRexPlugIn, value As Boolean)
+        p.IsInitialized = value
+    End Sub
+    Friend Shared Sub SetFlag(p As BrariRex.BrariRexPlugIn, value As Boolean)
         p.IsInitialized = value
     End Sub
 End Class

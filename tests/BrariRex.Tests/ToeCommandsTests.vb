@@ -3,7 +3,7 @@ Imports Rhino.Commands
 Imports Rhino.Geometry
 Imports Rhino.UI
 
-' The insert's toe and thong commands: the work each does behind its licence check, run through the
+' The insert's toe, thong and flatten commands: the work each does behind its licence check, run through the
 ' host session.
 <Collection("UI")>
 Public Class ToeCommandsTests
@@ -111,6 +111,44 @@ Public Class ToeCommandsTests
                 Finally
                     p.Settings.ViewNames = Nothing
                     s.Doc.Views.RedrawEnabled = True
+                    Panels.ClosePanel(BrariRexPanel.PanelId)
+                End Try
+            End Sub)
+    End Sub
+
+    ' Flattening the insert first looks for the insert's body or top among the document's objects.
+    ' The hidden tables give 0 for the found flag too, so even with the body there the test fails:
+    ' the command tells so, after resuming the plug-in and switching the panel by the table, and
+    ' before it takes the document or adds its helper lines.
+    <Fact>
+    Public Sub FlattenInsertStopsAtItsDocumentTestBeforeAddingAnything()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+                p.CurrentDocumentSettings = New DocumentSettings With {.CurrentlyEditing = False}
+                Dim panel As BrariRexPanel = OpenedPanel()
+                Try
+                    Dim body As Brep = Brep.CreateFromBox(New BoundingBox(0, 0, 0, 100, 40, 5))
+                    p.InsertActive = New Insert With {.InsertBody = body, .CLbcxz = NurbsCurve.CreateFromLine(New Line(New Point3d(0, 20, 5), New Point3d(100, 20, 5)))}
+                    p.LastActive = New Last()
+                    p.InsertActive.InsertBodyID = s.Doc.Objects.AddBrep(body)
+                    p.Doc = Nothing
+                    p.IsSuspended = True
+                    panel.Parent.Enabled = True
+                    Dim count As Integer = s.Doc.Objects.Count
+                    s.Doc.Modified = False
+                    Dim r As Result
+                    Dim shown As List(Of Shown) = Closing(Sub() r = s.Run("FlattenInsert", New String() {}))
+                    Assert.Equal(Result.Failure, r)
+                    Assert.Single(MessageBoxes(shown))
+                    Assert.Null(s.LastException)
+                    Assert.Equal(count, s.Doc.Objects.Count)
+                    Assert.False(s.Doc.Modified)
+                    Assert.Null(p.Doc)
+                    Assert.False(p.IsSuspended)
+                    Assert.False(panel.Parent.Enabled)
+                Finally
                     Panels.ClosePanel(BrariRexPanel.PanelId)
                 End Try
             End Sub)
