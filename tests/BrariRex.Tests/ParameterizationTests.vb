@@ -51,4 +51,31 @@ Public Class ParameterizationTests
         Assert.True(p.LastActive.IsToeSeed)
     End Sub
 
+    ' ChangeInsertParameterization asks whether the insert is included and, only when it is, for the
+    ' insert's two arch options; then for the last's trim by the insert surface.
+    <Fact>
+    Public Sub ChangeInsertParameterizationStoresEachAnswer()
+        Dim s As HostSession = CommandsATests.Setup()
+        Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+        Assert.Equal(Result.Success, CommandsATests.RunBehind(s, "ChangeInsertParameterization", "True", "True", "False", "True"))
+        Assert.Equal(0, InputScript.Count)
+        Assert.True(p.InsertActive.IncludeInsert)
+        Assert.True(p.InsertActive.ArchHeightAsRatioOfArchLength)
+        Assert.False(p.InsertActive.FivePointMedialArchCurves)
+        Assert.True(p.LastActive.TrimLastByInsertSurface)
+        Assert.True(CommandsATests.PanelEnabled)
+    End Sub
+
+    <Fact>
+    Public Sub ChangeInsertParameterizationStopsWhenTheInsertIsLeftOut()
+        Dim s As HostSession = CommandsATests.Setup()
+        Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+        p.InsertActive.IncludeInsert = True
+        Assert.Equal(Result.Success, CommandsATests.RunBehind(s, "ChangeInsertParameterization", "False", "True", "True", "True"))
+        Assert.Equal(3, InputScript.Count)
+        Assert.False(p.InsertActive.IncludeInsert)
+        Assert.False(p.InsertActive.ArchHeightAsRatioOfArchLength)
+        Assert.False(p.LastActive.TrimLastByInsertSurface)
+    End Sub
+
 End Class
