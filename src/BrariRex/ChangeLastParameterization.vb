@@ -35,7 +35,7 @@ Namespace BrariRex
             End If
 
             SingletonHolder473.tay(SingletonHolder455.szo(), DataTables.GetInt(0) <> 0)
-            Dim userButton As System.Windows.Forms.Button = SingletonHolder474.tba(SingletonHolder455.szo().m_UserControl)
+            Dim userButton As System.Windows.Forms.Control = SingletonHolder474.tba(SingletonHolder455.szo().m_UserControl)
             SingletonHolder475.tbc(userButton, DataTables.GetInt(2) <> 0)
             If SingletonHolder477.tbg(SingletonHolder476.tbe(SingletonHolder455.szo())) Then
                 SingletonHolder478.tbi(StringTable.sus(24755), CType(DataTables.GetInt(0), MsgBoxStyle), StringTable.sus(24769))

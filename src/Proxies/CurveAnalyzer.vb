@@ -2,4 +2,7 @@ Friend NotInheritable Class CurveAnalyzer
     Friend Shared Function IsClockwise(last As Last) As Boolean
         Return last.IsLeft
     End Function
+    Friend Shared Function uzd(last As Last) As Boolean
+        Return last.IsLeft
+    End Function
 End Class

@@ -7,3 +7,8 @@ Friend NotInheritable Class CurveExtender
     End Function
 End Class
 
+Friend NotInheritable Class CurveExtender2
+    Friend Shared Sub who(l As Last, value As Boolean)
+        l.IncludeAnkleSection = value
+    End Sub
+End Class

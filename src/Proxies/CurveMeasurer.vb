@@ -1,0 +1,5 @@
+Friend NotInheritable Class CurveMeasurer
+    Friend Shared Function whk(l As Last) As Boolean
+        Return l.IncludeChopToe
+    End Function
+End Class

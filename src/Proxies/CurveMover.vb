@@ -1,0 +1,5 @@
+Friend NotInheritable Class CurveMover
+    Friend Shared Sub whm(l As Last, value As Boolean)
+        l.IncludeChopToe = value
+    End Sub
+End Class

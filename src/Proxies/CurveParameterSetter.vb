@@ -1,0 +1,5 @@
+Friend NotInheritable Class CurveParameterSetter
+    Friend Shared Sub wgm(l As Last, value As Double)
+        l.ToeStyleNumber = value
+    End Sub
+End Class

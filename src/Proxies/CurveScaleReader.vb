@@ -1,0 +1,5 @@
+Friend NotInheritable Class CurveScaleReader
+    Friend Shared Function uyr(l As Last) As Double
+        Return l.BallWidthPerp
+    End Function
+End Class

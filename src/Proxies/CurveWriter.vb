@@ -1,0 +1,5 @@
+Friend NotInheritable Class CurveWriter
+    Friend Shared Sub whs(l As Last, value As Boolean)
+        l.IncludeShapeFactorAnkleSection = value
+    End Sub
+End Class
