@@ -1,11 +1,13 @@
+' The world Y axis under each call-site name: its obfuscated call (tki, Bottom.10) is not
+' NullVectorSource's Z axis (tjs), and the sheet's vertical marker (Program.vb) runs along it.
 Friend NotInheritable Class UnitVectorProvider
     Friend Shared Function GetZAxis() As Rhino.Geometry.Vector3d
-        Return Rhino.Geometry.Vector3d.ZAxis
+        Return Rhino.Geometry.Vector3d.YAxis
     End Function
     Friend Shared Function GetVector() As Rhino.Geometry.Vector3d
-        Return Rhino.Geometry.Vector3d.ZAxis
+        Return Rhino.Geometry.Vector3d.YAxis
     End Function
     Friend Shared Function [Get]() As Rhino.Geometry.Vector3d
-        Return Rhino.Geometry.Vector3d.ZAxis
+        Return Rhino.Geometry.Vector3d.YAxis
     End Function
 End Class

@@ -157,6 +157,15 @@ Public Class SmallCommandsTests
         Assert.NotNull(last.Dimension1)
     End Sub
 
+    ' The marker's arrow spans the marker length in Y, and its dimension plane runs along Y.
+    <Fact>
+    Public Sub DrawSheetLaysTheMarkerDimensionAlongY()
+        Dim last As Last = SheetLast()
+        last.ShowMarker = True
+        last.DrawSheet(RhinoDoc.Create(""))
+        Assert.Equal(Vector3d.YAxis, last.Dimension33.Plane.XAxis)
+    End Sub
+
     <Fact>
     Public Sub DrawSheetOfAnUnknownTypeKeepsTheTypeDimensionsOfAnEarlierCall()
         Dim last As Last = SheetLast()
