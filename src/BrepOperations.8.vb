@@ -81,8 +81,7 @@ Partial Module BrepOperations
         Dim tangent As Vector3d = NumberConverter.Convert(curve, curveParam)
         SurfaceClosestPointSetter.Apply(surface, basePoint, surfaceU, surfaceV)
         Dim normal As Vector3d = VectorOps.NormalAt(surface, surfaceU, surfaceV)
-        ' The sign test only decides whether the extra normalizer call runs. Otherwise the normal
-        ' is used as evaluated.
+        ' A normal pointing down is reversed; otherwise it is used as evaluated.
         Dim isReversed As Boolean = Holder151.Evaluate(NullVectorSource.Get(), normal) < 0
         If isReversed Then
             VectorNormalizer.Apply(normal)

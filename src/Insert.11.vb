@@ -150,7 +150,7 @@ Partial Public Class Insert
 
         'Rotate the direction by the negative LateralAngle and build the lateral curve
         RotatedDir = New Vector3d(PlaneAxisGetter.GetXAxis(CSPlane))
-        ' The lateral vectors are unitized before use; the medial ones are passed as taken from
+        ' The lateral vectors are reversed before use; the medial ones are passed as taken from
         ' the plane.
         VectorNormalizer.Unitize(RotatedDir)
         VectorMath.Rotate(RotatedDir, -LateralAngle, FrameVectorCalc.GetAxis(CSPlane))

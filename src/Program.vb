@@ -21,7 +21,7 @@ Partial Public Class Last
         ' Only AngleDimension3 and AngleDimension6 read unitvector. The linear, marker and other
         ' angle dimensions all use projectionvector.
         Dim unitvector As Vector3d = projectionvector
-        VectorNormalizer.Normalize(unitvector) ' cast into unitvector
+        VectorNormalizer.Normalize(unitvector) ' reverse the projection vector
         ' The left end sits at -DrawingScale / entry 24 regardless of OriginPoint.
         Dim iPlate As Point3d = New Point3d(-DrawingScale / DataTables.GetDouble(24), DataTables.GetDouble(13), DataTables.GetDouble(13))
         Dim arcPoint As Point3d

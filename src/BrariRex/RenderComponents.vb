@@ -74,7 +74,7 @@ Namespace BrariRex
             binormal = CrossProductCalculator.Cross(normal, tangent)
             slicePlane = New Plane(startPoint, normal, binormal)
             planeNormal = PlaneAxisGetter.GetZAxis(slicePlane)
-            ' The axis is unitized so that the offset length is exactly the table value.
+            ' The axis is reversed, so the offset runs against the plane's normal.
             VectorNormalizer.Normalize(planeNormal)
             offset = VectorScaler3.Scale(IntTable.GetDouble(159), planeNormal)
             offsetPoint = MidpointCalculator.Offset(startPoint, offset)

@@ -1,5 +1,5 @@
 Friend NotInheritable Class BernsteinCoefficient
     Friend Shared Function vne(x As Double) As Double
-        Return Math.Exp(x)
+        Return BrepOperations.ScaledDeviation(x)
     End Function
 End Class

@@ -1,5 +1,5 @@
 Friend NotInheritable Class LastFlagSetter
     Friend Shared Sub SetValid(o As Last, value As Boolean)
-        o.MakeSubD = value
+        o.TrimLastByInsertSurface = value
     End Sub
 End Class

@@ -1,15 +1,15 @@
 Friend NotInheritable Class VectorNormalizer
     Friend Shared Function Normalize(ByRef vector As Rhino.Geometry.Vector3d) As Boolean
-        Return vector.Unitize()
+        Return vector.Reverse()
     End Function
     Friend Shared Function Unitize(ByRef vector As Rhino.Geometry.Vector3d) As Boolean
-        Return vector.Unitize()
+        Return vector.Reverse()
     End Function
     Friend Shared Function van(ByRef vector As Rhino.Geometry.Vector3d) As Boolean
-        Return vector.Unitize()
+        Return vector.Reverse()
     End Function
     Friend Shared Function Apply(ByRef vector As Rhino.Geometry.Vector3d) As Boolean
-        Return vector.Unitize()
+        Return vector.Reverse()
     End Function
 End Class
 Friend NotInheritable Class VectorNormalizer2

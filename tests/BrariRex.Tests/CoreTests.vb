@@ -210,4 +210,27 @@ Public Class CoreTests
         End Try
     End Sub
 
+    ' A last that cannot be turned into its SubD (none is stored) gives up the trim by the insert
+    ' surface, and keeps its SubD option.
+    <Fact>
+    Public Sub InitializeDropsTheTrimByTheInsertWhenTheLastsSubDFails()
+        OpenedPanel()
+        Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+        Try
+            p.LastActive.MakeSubD = True
+            p.LastActive.TrimLastByInsertSurface = True
+            p.LicenceType = "Trial"
+            For Each layerSetting In GetType(DocumentSettings).GetProperties().Where(Function(s) s.PropertyType Is GetType(Layer))
+                layerSetting.SetValue(p.CurrentDocumentSettings, New Layer())
+            Next
+            BehindTheLicence.Run(Sub() p.Initialize(p.Doc, False, False, False))
+            Assert.False(p.LastActive.TrimLastByInsertSurface)
+            Assert.True(p.LastActive.MakeSubD)
+        Finally
+            p.LastActive.MakeSubD = False
+            p.LicenceType = Nothing
+            Panels.ClosePanel(BrariRexPanel.PanelId)
+        End Try
+    End Sub
+
 End Class
