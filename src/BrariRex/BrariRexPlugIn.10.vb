@@ -307,8 +307,8 @@ Partial Public Class BrariRexPlugIn
         SettingWriterO.SetValue(DocumentSettings, IntTable.GetDouble(13))
         SettingWriterP.SetValue(DocumentSettings, IntTable.GetDouble(13))
         SettingWriterQ.SetValue(DocumentSettings, IntTable.GetDouble(13))
-        ' The message is stored in the document settings alongside the flags and numbers around
-        ' it.
+        ' The message goes to the command line through the document settings, between the flags
+        ' and numbers around it.
         ErrorReporter.SetMessage(DocumentSettings, StringTable.GetString(89238))
         SettingWriterR.SetValue(DocumentSettings, IntTable.GetInt(2) <> 0)
         SettingWriterS.SetValue(DocumentSettings, IntTable.GetInt(0) <> 0)

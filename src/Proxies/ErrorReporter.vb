@@ -1,12 +1,12 @@
 Friend NotInheritable Class ErrorReporter
     Friend Shared Sub Report(s As DocumentSettings, text As String)
-        s.LastGeometryType = text
+        s.ReportError(text)
     End Sub
     Friend Shared Sub SetMessage(s As DocumentSettings, text As String)
-        s.LastGeometryType = text
+        s.ReportError(text)
     End Sub
     Friend Shared Sub aakq(s As DocumentSettings, text As String)
-        s.LastGeometryType = text
+        s.ReportError(text)
     End Sub
 End Class
 

@@ -196,6 +196,8 @@ Public Class CoreTests
         Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
         Try
             p.LastActive.OverallLastLength = 271
+            ' The messages Initialize reports go to the command line, not into a setting.
+            p.CurrentDocumentSettings.LastGeometryType = "Brep"
             ' A licence type other than the hidden table's text, as an activation leaves it, and
             ' the document's layers, as the document read leaves them.
             p.LicenceType = "Trial"
@@ -204,6 +206,7 @@ Public Class CoreTests
             Next
             BehindTheLicence.Run(Sub() p.Initialize(p.Doc, False, False, False))
             Assert.Equal("271", panel.ValueBox1.Text)
+            Assert.Equal("Brep", p.CurrentDocumentSettings.LastGeometryType)
         Finally
             p.LicenceType = Nothing
             Panels.ClosePanel(BrariRexPanel.PanelId)
