@@ -90,8 +90,8 @@ Public Class CreateThongHole
         Dim CameraTarget As Point3d = PointFactory2.GetOrigin(BasePlane)
         Dim CameraDirection As New Vector3d(IntTable.GetDouble(9), IntTable.GetDouble(13), IntTable.GetDouble(13))
         BasePlane = PlaneFactory2.GetWorldXY()
-        ' The camera aims at the world origin along CameraDirection, with the world XY normal as
-        ' the up direction.
+        ' The view is set to the plan view of the plane through the world origin spanned by
+        ' CameraDirection and the world Y axis.
         ViewportConfigurator.SetCamera(ViewPort, CameraTarget, CameraDirection, NormalCalc.GetNormal(BasePlane), IntTable.GetInt(2) <> 0)
         ViewportRefresher.Refresh(ViewHandleResolver.GetViewport(ActiveViewGetter.GetActiveView(SingletonHolder531.GetViews(doc))))
 

@@ -82,8 +82,8 @@ Public Class CreateToeCrest
     Dim cameraTarget As Point3d = PointFactory2.GetOrigin(basePlane)
     Dim cameraDirection As New Vector3d(DataTables.GetDouble(9), DataTables.GetDouble(13), DataTables.GetDouble(13))
     basePlane = PlaneFactory2.GetWorldXY()
-    ' The camera looks at the world origin along a direction built from table values, with world Z
-    ' as up.
+    ' The view is set to the plan view of the plane through the world origin spanned by a direction
+    ' built from table values and the world Y axis.
     ViewportConfigurator.SetCamera(viewport, cameraTarget, cameraDirection, NormalCalc.GetNormal(basePlane), DataTables.GetInt(2) <> 0)
     ViewportRefresher.Refresh(ViewHandleResolver.GetViewport(ActiveViewGetter.GetActiveView(SingletonHolder531.GetViews(doc))))
 

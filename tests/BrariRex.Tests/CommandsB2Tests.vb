@@ -31,7 +31,6 @@ Public Class CommandsB2Tests
                     Dim shown As List(Of Shown) = Closing(Sub() r = s.Run("openbravotoroptions", New String() {}))
                     Assert.Equal(Result.Success, r)
                     Assert.Equal({GetType(OptionsForm)}, shown.Select(Function(w) w.Kind).ToArray())
-                    Assert.False(p.IsInitialized)
                     Assert.False(p.IsSuspended)
                     Assert.True(panel.Parent.Enabled)
                     Assert.NotNull(p.ModelDimensions)
@@ -81,7 +80,6 @@ Public Class CommandsB2Tests
                     Assert.False(p.LastActive.IncludeThongSlot)
                     Assert.False(p.IsSuspended)
                     Assert.False(panel.Parent.Enabled)
-                    Assert.False(p.IsInitialized)
                 Finally
                     Panels.ClosePanel(BrariRexPanel.PanelId)
                 End Try

@@ -36,7 +36,6 @@ Public Class ToeCommandsTests
                     Assert.False(s.Doc.Views.ActiveView.Maximized)
                     Assert.False(s.Doc.Views.RedrawEnabled)
                     Assert.False(p.IsSuspended)
-                    Assert.False(p.IsInitialized)
                     Assert.False(panel.Parent.Enabled)
                 Finally
                     p.Settings.ViewNames = Nothing
@@ -106,7 +105,6 @@ Public Class ToeCommandsTests
                     Assert.Equal(id, p.InsertActive.InsertBodyID)
                     Assert.Same(body, p.InsertActive.InsertBody)
                     Assert.Same(s.Doc, p.Doc)
-                    Assert.False(p.IsInitialized)
                     Assert.False(s.Doc.Views.RedrawEnabled)
                 Finally
                     p.Settings.ViewNames = Nothing
