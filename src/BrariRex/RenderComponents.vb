@@ -73,7 +73,7 @@ Namespace BrariRex
             ' direction of the offset below.
             binormal = CrossProductCalculator.Cross(normal, tangent)
             slicePlane = New Plane(startPoint, normal, binormal)
-            planeNormal = PlaneAxisGetter.GetZAxis(slicePlane)
+            planeNormal = FrameVectorCalc.GetAxis(slicePlane)
             ' The axis is reversed, so the offset runs against the plane's normal.
             VectorNormalizer.Normalize(planeNormal)
             offset = VectorScaler3.Scale(IntTable.GetDouble(159), planeNormal)

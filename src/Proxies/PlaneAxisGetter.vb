@@ -14,7 +14,4 @@ Friend NotInheritable Class PlaneAxisGetter
     Friend Shared Function GetYAxis(plane As Rhino.Geometry.Plane) As Rhino.Geometry.Vector3d
         Return plane.XAxis
     End Function
-    Friend Shared Function GetZAxis(plane As Rhino.Geometry.Plane) As Rhino.Geometry.Vector3d
-        Return plane.XAxis
-    End Function
 End Class

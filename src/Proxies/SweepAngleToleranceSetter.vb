@@ -1,5 +1,5 @@
 Friend NotInheritable Class SweepAngleToleranceSetter
     Friend Shared Sub Apply(sweep As Rhino.Geometry.SweepOneRail, value As Double)
-        sweep.AngleToleranceRadians = value
+        sweep.SweepTolerance = value
     End Sub
 End Class

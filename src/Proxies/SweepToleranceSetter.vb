@@ -1,5 +1,5 @@
 Friend NotInheritable Class SweepToleranceSetter
     Friend Shared Sub Apply(sweep As Rhino.Geometry.SweepOneRail, value As Double)
-        sweep.SweepTolerance = value
+        sweep.AngleToleranceRadians = value
     End Sub
 End Class
