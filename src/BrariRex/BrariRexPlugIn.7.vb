@@ -252,7 +252,7 @@ Partial Public Class BrariRexPlugIn
 
             If ReceiveExportSettings IsNot Nothing Then
                 ' Pass the deserialized settings on to the object being read
-                Instance.CopyFrom(ReceiveExportSettings)
+                Instance.Create(ReceiveExportSettings)
             End If
 
             readResult = Not archive.ReadErrorOccured

@@ -358,6 +358,7 @@ Namespace Rhino.DocObjects
         Public Property ReferenceObjects As Boolean
     End Class
 
+    <Serializable>
     Public Partial Class Layer
         Public Sub New()
         End Sub

@@ -77,6 +77,29 @@ Public Class DocumentIOTests
         Assert.Equal(Guid.Empty, p.m_DocumentData.InsertObjectId)
     End Sub
 
+    ' A document of the old format (minor version 0) holds each module as a serialized object in
+    ' its own chunk; reading converts each into the plug-in's module.
+    <Fact>
+    Public Sub DocumentOfTheOldFormatIsConvertedIntoThePlugInsData()
+        Dim s As HostSession = Setup()
+        Dim ms As New MemoryStream()
+        Dim w As New BinaryArchiveWriter(ms)
+        w.Write3dmChunkVersion(1, 0)
+        For Each m As Object In New Object() {New Last With {.FeatherEdgeType = 6}, New Last(), New Insert(), New Insert(),
+                                              New Bottom(), New Bottom(), New Foot(), New DocumentSettings With {.FootModelType = "Scan"}}
+            Dim bytes As New MemoryStream()
+            Call New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter().Serialize(bytes, m)
+            w.Write3dmChunkVersion(1, 0)
+            w.WriteByteArray(bytes.ToArray())
+        Next
+        ms.Position = 0
+        Read(s, ms)
+        Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+        Assert.Equal(6.0, p.LastActive.FeatherEdgeType)
+        Assert.Equal("Scan", p.CurrentDocumentSettings.FootModelType)
+        Assert.False(p.IsSuspended)
+    End Sub
+
     <Fact>
     Public Sub VersionWithMinorOneIsRejectedAndNothingIsRead()
         Dim s As HostSession = Setup()
