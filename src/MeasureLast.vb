@@ -162,7 +162,7 @@ Public Class MeasureLast
         Dim dislivello As Double = curvaBase.PointAtStart.Z - pos_Fronte.Z
 
         ' Punto frontale proiettato sulla superficie
-        Dim angoloBase As Double = DataTables.GetDouble(133) * dislivello + DataTables.GetDouble(718)
+        Dim angoloBase As Double = (DataTables.GetDouble(133) * dislivello + DataTables.GetDouble(718)) * Math.PI / 180
         ' The angle is measured from +Z toward +X. The first projection hit is taken, so at least
         ' one hit is required.
         Dim vettoreBase As Vector3d = New Vector3d(Math.Sin(angoloBase), 0, Math.Cos(angoloBase))
