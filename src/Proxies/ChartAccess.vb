@@ -1,6 +1,5 @@
 Friend NotInheritable Class ChartAccess
-    Friend Shared Function GetChart(p As BrariRexPanel) As TextBox
-        Return p.ValueBox1
+    Friend Shared Function GetChart(p As BrariRexPanel) As Label
+        Return p.StatusLabel1
     End Function
 End Class
-
