@@ -129,8 +129,8 @@ Inherits UserControl
             Return
         End If
 
-        ' When no target is found, the user is told and the handler stops before the stored value
-        ' is looked at.
+        ' When the last's credit is already used, the user is told, the box stays ticked and the
+        ' handler stops before the stored value is looked at.
         If ObjectTypeChecks.IsMissing(SingletonHolder456.GetTarget(SingletonHolder455.GetInstance())) Then
             SingletonHolder478.Show(StringTable.GetString(86189), MsgBoxStyle.OkOnly, StringTable.GetString(86364))
             EnabledSetter.SetChecked(PanelReader.GetToggle(Me), True)

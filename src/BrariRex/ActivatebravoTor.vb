@@ -68,7 +68,7 @@ Namespace BrariRex
             API_Admin = InputBox("Enter IOM API Key", StringTable.GetString(32353))
             ' The key is saved before activation, so it stays in settings even if activation gives
             ' an unusable licence type.
-            CType(BrariRexPlugIn.Instance, PlugIns.PlugIn).Settings.SetString("API_Key", API_Admin)
+            BrariRexPlugIn.Instance.Settings.SetString("API_Key", API_Admin)
             BrariRexPlugIn.Instance.CheckLicense()
             ' The licence type after activation decides between posting the registration and only
             ' printing the type.

@@ -45,8 +45,7 @@ Partial Public Class BrariRexPlugIn
             ControlEnabler.SetEnabled(PanelLabelReader.GetLabel(SingletonHolder455.GetPlugIn().m_UserControl), IntTable.GetInt(2) <> 0)
             ChartBinder.SetText(PanelLabelReader.GetLabel(SingletonHolder455.GetPlugIn().m_UserControl), IntFormatter.Format(IntParser.Parse(StringTable.GetString(89761))))
 
-            ' This reads the validity flag before the surface step below can change it, so it
-            ' reflects the state left by earlier work, not by this call.
+            ' The box is ticked when the last's morph credit has been used.
             If If(ObjectTypeChecks.IsLastValid(SingletonHolder456.GetLast(SingletonHolder455.GetPlugIn())), 1, 0) = IntTable.GetInt(0) Then
                 EnabledSetter.SetEnabled(PanelReader.GetControlPanel(SingletonHolder455.GetPlugIn().m_UserControl), IntTable.GetInt(0) <> 0)
             Else

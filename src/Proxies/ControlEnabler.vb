@@ -1,5 +1,5 @@
 Friend NotInheritable Class ControlEnabler
     Friend Shared Sub SetEnabled(c As Control, value As Boolean)
-        c.Enabled = value
+        c.Visible = value
     End Sub
 End Class

@@ -1,27 +1,27 @@
 Friend NotInheritable Class CurveFactory2
-    Friend Shared Function Create(ByVal fromPoint As Rhino.Geometry.Point3d, ByVal toPoint As Rhino.Geometry.Point3d) As Rhino.Geometry.Vector3d
-        Return toPoint - fromPoint
+    Friend Shared Function Create(ByVal a As Rhino.Geometry.Point3d, ByVal b As Rhino.Geometry.Point3d) As Rhino.Geometry.Vector3d
+        Return a - b
     End Function
-    Friend Shared Function ucb(ByVal fromPoint As Rhino.Geometry.Point3d, ByVal toPoint As Rhino.Geometry.Point3d) As Rhino.Geometry.Vector3d
-        Return toPoint - fromPoint
+    Friend Shared Function ucb(ByVal a As Rhino.Geometry.Point3d, ByVal b As Rhino.Geometry.Point3d) As Rhino.Geometry.Vector3d
+        Return a - b
     End Function
-    Friend Shared Function Between(ByVal fromPoint As Rhino.Geometry.Point3d, ByVal toPoint As Rhino.Geometry.Point3d) As Rhino.Geometry.Vector3d
-        Return toPoint - fromPoint
+    Friend Shared Function Between(ByVal a As Rhino.Geometry.Point3d, ByVal b As Rhino.Geometry.Point3d) As Rhino.Geometry.Vector3d
+        Return a - b
     End Function
-    Friend Shared Function CreateLine(ByVal fromPoint As Rhino.Geometry.Point3d, ByVal toPoint As Rhino.Geometry.Point3d) As Rhino.Geometry.Vector3d
-        Return toPoint - fromPoint
+    Friend Shared Function CreateLine(ByVal a As Rhino.Geometry.Point3d, ByVal b As Rhino.Geometry.Point3d) As Rhino.Geometry.Vector3d
+        Return a - b
     End Function
-    Friend Shared Function Difference(ByVal fromPoint As Rhino.Geometry.Point3d, ByVal toPoint As Rhino.Geometry.Point3d) As Rhino.Geometry.Vector3d
-        Return toPoint - fromPoint
+    Friend Shared Function Difference(ByVal a As Rhino.Geometry.Point3d, ByVal b As Rhino.Geometry.Point3d) As Rhino.Geometry.Vector3d
+        Return a - b
     End Function
-    Friend Shared Function Direction(ByVal fromPoint As Rhino.Geometry.Point3d, ByVal toPoint As Rhino.Geometry.Point3d) As Rhino.Geometry.Vector3d
-        Return toPoint - fromPoint
+    Friend Shared Function Direction(ByVal a As Rhino.Geometry.Point3d, ByVal b As Rhino.Geometry.Point3d) As Rhino.Geometry.Vector3d
+        Return a - b
     End Function
-    Friend Shared Function GetDirection(ByVal fromPoint As Rhino.Geometry.Point3d, ByVal toPoint As Rhino.Geometry.Point3d) As Rhino.Geometry.Vector3d
-        Return toPoint - fromPoint
+    Friend Shared Function GetDirection(ByVal a As Rhino.Geometry.Point3d, ByVal b As Rhino.Geometry.Point3d) As Rhino.Geometry.Vector3d
+        Return a - b
     End Function
-    Friend Shared Function VectorBetween(ByVal fromPoint As Rhino.Geometry.Point3d, ByVal toPoint As Rhino.Geometry.Point3d) As Rhino.Geometry.Vector3d
-        Return toPoint - fromPoint
+    Friend Shared Function VectorBetween(ByVal a As Rhino.Geometry.Point3d, ByVal b As Rhino.Geometry.Point3d) As Rhino.Geometry.Vector3d
+        Return a - b
     End Function
 End Class
 Friend NotInheritable Class CurveFactory

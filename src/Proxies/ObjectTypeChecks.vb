@@ -1,36 +1,36 @@
 Friend NotInheritable Class ObjectTypeChecks
-    Friend Shared Function Check(value As Object) As Boolean
-        Return IsNothing(value)
+    Friend Shared Function Check(last As Last) As Boolean
+        Return last.MorphCreditUsed
     End Function
-    Friend Shared Function HasObject(value As Object) As Boolean
-        Return IsNothing(value)
+    Friend Shared Function HasObject(last As Last) As Boolean
+        Return last.MorphCreditUsed
     End Function
-    Friend Shared Function HasTemplate(value As Object) As Boolean
-        Return IsNothing(value)
+    Friend Shared Function HasTemplate(last As Last) As Boolean
+        Return last.MorphCreditUsed
     End Function
-    Friend Shared Function Invoke(value As Object) As Boolean
-        Return IsNothing(value)
+    Friend Shared Function Invoke(last As Last) As Boolean
+        Return last.MorphCreditUsed
     End Function
-    Friend Shared Function IsEmpty(value As Object) As Boolean
-        Return IsNothing(value)
+    Friend Shared Function IsEmpty(last As Last) As Boolean
+        Return last.MorphCreditUsed
     End Function
-    Friend Shared Function IsLastValid(value As Object) As Boolean
-        Return IsNothing(value)
+    Friend Shared Function IsLastValid(last As Last) As Boolean
+        Return last.MorphCreditUsed
     End Function
-    Friend Shared Function IsMissing(value As Object) As Boolean
-        Return IsNothing(value)
+    Friend Shared Function IsMissing(last As Last) As Boolean
+        Return last.MorphCreditUsed
     End Function
-    Friend Shared Function IsSet(value As Object) As Boolean
-        Return IsNothing(value)
+    Friend Shared Function IsSet(last As Last) As Boolean
+        Return last.MorphCreditUsed
     End Function
-    Friend Shared Function IsSupported(value As Object) As Boolean
-        Return IsNothing(value)
+    Friend Shared Function IsSupported(last As Last) As Boolean
+        Return last.MorphCreditUsed
     End Function
-    Friend Shared Function IsValid(value As Object) As Boolean
-        Return IsNothing(value)
+    Friend Shared Function IsValid(last As Last) As Boolean
+        Return last.MorphCreditUsed
     End Function
-    Friend Shared Function tiu(value As Object) As Boolean
-        Return IsNothing(value)
+    Friend Shared Function tiu(last As Last) As Boolean
+        Return last.MorphCreditUsed
     End Function
 End Class
 

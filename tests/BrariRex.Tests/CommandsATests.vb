@@ -234,7 +234,7 @@ Public Class CommandsATests
         Dim s As HostSession = Setup()
         Assert.Equal(Result.Failure, s.Run("ActivatebravoTor", New String() {}))
         Assert.True(TypeOf s.LastException Is UnauthorizedAccessException OrElse TypeOf s.LastException Is System.IO.IOException)
-        Assert.Equal("none", s.PlugIn.Settings.GetString("API_Key", "none"))
+        Assert.Equal("none", BrariRexPlugIn.Instance.Settings.GetString("API_Key", "none"))
         Assert.False(BrariRexPlugIn.Instance.IsLicenseValid)
     End Sub
 

@@ -285,4 +285,23 @@ Public Class CommandsB2Tests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub MakeComponentWithTheDefaultLoginGoesOnOnceTheCreditIsUsed()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = Editing(False)
+                p.LicenceType = ""
+                p.LastActive = New Last() With {.MorphCreditUsed = True}
+                Dim panel As BrariRexPanel = OpenedPanel()
+                Try
+                    p.IsSuspended = True
+                    Closing(Sub() s.Run("MakeComponent", New String() {}))
+                    Assert.False(p.IsSuspended)
+                Finally
+                    Panels.ClosePanel(BrariRexPanel.PanelId)
+                End Try
+            End Sub)
+    End Sub
+
 End Class

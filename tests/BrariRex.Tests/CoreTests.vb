@@ -236,4 +236,22 @@ Public Class CoreTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub InitializeWithAnotherLicenceTypeHidesTheCreditBoxAndItsLabel()
+        Dim panel As BrariRexPanel = OpenedPanel()
+        Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+        Try
+            p.LicenceType = "Trial"
+            For Each layerSetting In GetType(DocumentSettings).GetProperties().Where(Function(s) s.PropertyType Is GetType(Layer))
+                layerSetting.SetValue(p.CurrentDocumentSettings, New Layer())
+            Next
+            BehindTheLicence.Run(Sub() p.Initialize(p.Doc, False, False, False))
+            Assert.False(panel.StatusLabel1.Visible)
+            Assert.False(panel.OptionCheck11.Enabled)
+        Finally
+            p.LicenceType = Nothing
+            Panels.ClosePanel(BrariRexPanel.PanelId)
+        End Try
+    End Sub
+
 End Class

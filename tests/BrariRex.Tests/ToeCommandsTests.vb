@@ -93,7 +93,7 @@ Public Class ToeCommandsTests
                 Try
                     Dim body As Brep = Brep.CreateFromBox(New BoundingBox(0, 0, 0, 100, 40, 5))
                     p.InsertActive = New Insert With {.InsertBody = body}
-                    p.LastActive = Nothing
+                    p.LastActive = New Last With {.MorphCreditUsed = True}
                     p.ForefootActive = New Foot With {.Length = 250}
                     p.Settings.ViewNames = New String() {"Top"}
                     p.IsInitialized = True

@@ -229,6 +229,13 @@ Namespace Rhino.Geometry
         Public Function DuplicateCurve() As Curve
             Return DirectCast(Duplicate(), Curve)
         End Function
+        ''' <summary>A clamped curve of the given degree on pointCount points spread evenly along this one.</summary>
+        Public Function Rebuild(pointCount As Integer, degree As Integer, preserveTangents As Boolean) As NurbsCurve
+            Dim pts() As Point3d = Nothing
+            If pointCount < 2 OrElse DivideByCount(pointCount - 1, True, pts) Is Nothing Then Return Nothing
+            If IsClosed Then pts = pts.Concat({pts(0)}).ToArray()
+            Return New NurbsCurve(degree, pts) With {.Domain = Domain}
+        End Function
         ''' <summary>The curve as a NURBS curve through its samples (exact for lines and polylines).</summary>
         Public Overridable Function ToNurbsCurve() As NurbsCurve
             Return New NurbsCurve(1, Samples(), SampleParameters())

@@ -154,13 +154,6 @@ Namespace Rhino.Geometry
         Public Overrides Function ToNurbsCurve() As NurbsCurve
             Return DirectCast(Duplicate(), NurbsCurve)
         End Function
-        ''' <summary>A clamped curve of the given degree on pointCount points spread evenly along this one.</summary>
-        Public Function Rebuild(pointCount As Integer, degree As Integer, preserveTangents As Boolean) As NurbsCurve
-            Dim pts() As Point3d = Nothing
-            If pointCount < 2 OrElse DivideByCount(pointCount - 1, True, pts) Is Nothing Then Return Nothing
-            If IsClosed Then pts = pts.Concat({pts(0)}).ToArray()
-            Return New NurbsCurve(degree, pts) With {.Domain = Domain}
-        End Function
         Public Overrides Function ChangeClosedCurveSeam(t As Double) As Boolean
             Dim pts As Polyline = SeamPoints(t)
             If pts Is Nothing Then Return False
