@@ -77,6 +77,17 @@ Public Class DocumentIOTests
         Assert.Equal(Guid.Empty, p.m_DocumentData.InsertObjectId)
     End Sub
 
+    ' The modules are linked to their objects by name; a name that two objects carry links none.
+    <Fact>
+    Public Sub ANameThatTwoObjectsCarryLinksNoObject()
+        Dim s As HostSession = Setup()
+        Dim named As New Rhino.DocObjects.ObjectAttributes With {.Name = "EstheticSmile.userdataId"}
+        s.Doc.Objects.AddPoint(New Rhino.Geometry.Point3d(1, 0, 0), named)
+        s.Doc.Objects.AddPoint(New Rhino.Geometry.Point3d(2, 0, 0), named)
+        BrariRexPlugIn.Instance.GetIDFromDocObjectName(s.Doc)
+        Assert.Equal(Guid.Empty, BrariRexPlugIn.Instance.LastActive.BLID)
+    End Sub
+
     ' A document of the old format (minor version 0) holds each module as a serialized object in
     ' its own chunk; reading converts each into the plug-in's module.
     <Fact>
