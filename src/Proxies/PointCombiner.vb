@@ -1,5 +1,5 @@
 Friend NotInheritable Class PointCombiner
     Friend Shared Function Combine(a As Rhino.Geometry.Point3d, b As Rhino.Geometry.Point3d) As Rhino.Geometry.Point3d
-        Return (a + b) / 2
+        Return BrepOperations.LineMidpoint(a, b)
     End Function
 End Class
