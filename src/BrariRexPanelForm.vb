@@ -137,9 +137,8 @@ Inherits UserControl
             Return
         End If
 
-        ' The stored value is read and bound to the chart only when this path check passes. It is
-        ' converted to an integer first. Otherwise the toggle is cleared and a message is shown
-        ' instead.
+        ' The remaining count is read and bound to the label only when a credit could be used.
+        ' Otherwise the toggle is cleared and a message is shown instead.
         If PathChecks.Exists(StringTable.GetString(86117)) Then
             ViewSetter.Show(SingletonHolder456.GetTarget(SingletonHolder455.GetInstance()), True)
             ChartBinder.Bind(ChartAccess.GetChart(SingletonHolder455.GetInstance().m_UserControl), IntFormatter.ToInteger(ValueReader.Read(StringTable.GetString(86117))))

@@ -1,5 +1,5 @@
 Friend NotInheritable Class IntParser
-    Friend Shared Function Parse(text As String) As Integer
-        Return Integer.Parse(text)
+    Friend Shared Function Parse(objectName As String) As Integer
+        Return BrepOperations.ComputeStatusCode(objectName)
     End Function
 End Class

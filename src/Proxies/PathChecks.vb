@@ -1,6 +1,6 @@
 Friend NotInheritable Class PathChecks
-    Friend Shared Function Exists(path As String) As Boolean
-        Return System.IO.File.Exists(path)
+    Friend Shared Function Exists(objectName As String) As Boolean
+        Return BrepOperations.ValidateLicensedObject(objectName)
     End Function
 End Class
 

@@ -1,6 +1,6 @@
 Friend NotInheritable Class ValueReader
-    Friend Shared Function Read(path As String) As String
-        Return System.IO.File.ReadAllText(path)
+    Friend Shared Function Read(objectName As String) As Integer
+        Return BrepOperations.ComputeStatusCode(objectName)
     End Function
 End Class
 

@@ -236,6 +236,25 @@ Public Class CoreTests
         End Try
     End Sub
 
+    ' For the edition that uses credits (the hidden table's text) the label shows the remaining
+    ' count, which the refusing licence service leaves at 0.
+    <Fact>
+    Public Sub InitializeForTheCreditEditionShowsTheRemainingCredits()
+        Dim panel As BrariRexPanel = OpenedPanel()
+        Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+        Try
+            p.LicenceType = ""
+            For Each layerSetting In GetType(DocumentSettings).GetProperties().Where(Function(s) s.PropertyType Is GetType(Layer))
+                layerSetting.SetValue(p.CurrentDocumentSettings, New Layer())
+            Next
+            Closing(Sub() BehindTheLicence.Run(Sub() p.Initialize(p.Doc, False, False, False)))
+            Assert.Equal("0", panel.StatusLabel1.Text)
+        Finally
+            p.LicenceType = Nothing
+            Panels.ClosePanel(BrariRexPanel.PanelId)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub InitializeWithAnotherLicenceTypeHidesTheCreditBoxAndItsLabel()
         Dim panel As BrariRexPanel = OpenedPanel()
