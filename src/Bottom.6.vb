@@ -1,7 +1,7 @@
 Partial Public Class Bottom
     ''' <summary>
-    ''' Hides and locks five support layers, selects objects on four of them, deletes objects whose
-    ''' attribute text matches a fixed list, then puts back each layer's earlier shown and locked
+    ''' Unlocks and shows five support layers, selects objects on four of them, deletes objects whose
+    ''' attribute text matches a fixed list, then puts back each layer's earlier locked and shown
     ''' state.
     ''' </summary>
     Friend Function ApplySupportLayers(Doc As Rhino.RhinoDoc)
@@ -12,28 +12,28 @@ Partial Public Class Bottom
         Dim gotLotTuNgayVisible As Boolean = LayerVisibilityReader.IsVisible(GotLotTuNgayLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())))
         Dim gotLienLotVisible As Boolean = LayerVisibilityReader.IsVisible(GotLienLotLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())))
         Dim songSongVisible As Boolean = LayerVisibilityReader.IsVisible(SongSongLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())))
-        Dim noiGotLotBuLocked As Boolean = NoiGotLotBuLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())).IsLocked
-        Dim copTenLocked As Boolean = CopTenLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())).IsLocked
-        Dim gotLotTuNgayLocked As Boolean = GotLotTuNgayLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())).IsLocked
-        Dim gotLienLotLocked As Boolean = GotLienLotLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())).IsLocked
-        Dim songSongLocked As Boolean = SongSongLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())).IsLocked
+        Dim noiGotLotBuLocked As Boolean = InstanceHolder080.IsLocked(NoiGotLotBuLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())))
+        Dim copTenLocked As Boolean = InstanceHolder080.IsLocked(CopTenLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())))
+        Dim gotLotTuNgayLocked As Boolean = InstanceHolder080.IsLocked(GotLotTuNgayLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())))
+        Dim gotLienLotLocked As Boolean = InstanceHolder080.IsLocked(GotLienLotLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())))
+        Dim songSongLocked As Boolean = InstanceHolder080.IsLocked(SongSongLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())))
 
-        ' All five layers end up hidden and locked here, including NoiGotLotBu, even though it is
+        ' All five layers end up unlocked and shown here, including NoiGotLotBu, even though it is
         ' not part of the selection or deletion below.
         FlagSetter.SetVisible(NoiGotLotBuLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())), False)
-        NoiGotLotBuLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())).IsLocked = True
+        ObjectFlagWriter.SetLocked(NoiGotLotBuLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())), True)
         ObjectSetter.CommitChanges(NoiGotLotBuLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())))
         FlagSetter.SetVisible(GotLotTuNgayLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())), False)
-        GotLotTuNgayLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())).IsLocked = True
+        ObjectFlagWriter.SetLocked(GotLotTuNgayLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())), True)
         ObjectSetter.CommitChanges(GotLotTuNgayLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())))
         FlagSetter.SetVisible(CopTenLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())), False)
-        CopTenLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())).IsLocked = True
+        ObjectFlagWriter.SetLocked(CopTenLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())), True)
         ObjectSetter.CommitChanges(CopTenLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())))
         FlagSetter.SetVisible(SongSongLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())), False)
-        SongSongLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())).IsLocked = True
+        ObjectFlagWriter.SetLocked(SongSongLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())), True)
         ObjectSetter.CommitChanges(SongSongLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())))
         FlagSetter.SetVisible(GotLienLotLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())), False)
-        GotLienLotLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())).IsLocked = True
+        ObjectFlagWriter.SetLocked(GotLienLotLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())), True)
         ObjectSetter.CommitChanges(GotLienLotLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())))
 
         ' This loop reads from the active document but selects through Doc's object table.
@@ -58,8 +58,8 @@ Partial Public Class Bottom
             Next
         Next
 
-        ' Every layer is hidden at this point, so visibility only needs setting back for layers
-        ' that were shown at the start. Layers that were hidden stay hidden without another write.
+        ' Every layer is unlocked at this point, so the lock only needs setting back for layers
+        ' that were locked at the start. Layers that were unlocked stay so without another write.
         If noiGotLotBuVisible Then
             FlagSetter.SetVisible(NoiGotLotBuLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())), True)
             ObjectSetter.CommitChanges(NoiGotLotBuLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())))
@@ -81,42 +81,42 @@ Partial Public Class Bottom
             ObjectSetter.CommitChanges(SongSongLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())))
         End If
 
-        ' Every layer is locked at this point, yet both branches write the flag. The False branch
-        ' is the one that unlocks a layer that was unlocked at the start; removing it would leave
-        ' that layer locked.
+        ' Every layer is shown at this point, yet both branches write the flag. The False branch
+        ' is the one that hides a layer that was hidden at the start; removing it would leave
+        ' that layer shown.
         If noiGotLotBuLocked Then
-            NoiGotLotBuLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())).IsLocked = True
+            ObjectFlagWriter.SetLocked(NoiGotLotBuLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())), True)
             ObjectSetter.CommitChanges(NoiGotLotBuLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())))
         Else
-            NoiGotLotBuLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())).IsLocked = False
+            ObjectFlagWriter.SetLocked(NoiGotLotBuLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())), False)
             ObjectSetter.CommitChanges(NoiGotLotBuLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())))
         End If
         If copTenLocked Then
-            CopTenLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())).IsLocked = True
+            ObjectFlagWriter.SetLocked(CopTenLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())), True)
             ObjectSetter.CommitChanges(CopTenLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())))
         Else
-            CopTenLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())).IsLocked = False
+            ObjectFlagWriter.SetLocked(CopTenLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())), False)
             ObjectSetter.CommitChanges(CopTenLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())))
         End If
         If gotLotTuNgayLocked Then
-            GotLotTuNgayLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())).IsLocked = True
+            ObjectFlagWriter.SetLocked(GotLotTuNgayLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())), True)
             ObjectSetter.CommitChanges(GotLotTuNgayLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())))
         Else
-            GotLotTuNgayLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())).IsLocked = False
+            ObjectFlagWriter.SetLocked(GotLotTuNgayLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())), False)
             ObjectSetter.CommitChanges(GotLotTuNgayLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())))
         End If
         If gotLienLotLocked Then
-            GotLienLotLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())).IsLocked = True
+            ObjectFlagWriter.SetLocked(GotLienLotLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())), True)
             ObjectSetter.CommitChanges(GotLienLotLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())))
         Else
-            GotLienLotLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())).IsLocked = False
+            ObjectFlagWriter.SetLocked(GotLienLotLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())), False)
             ObjectSetter.CommitChanges(GotLienLotLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())))
         End If
         If songSongLocked Then
-            SongSongLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())).IsLocked = True
+            ObjectFlagWriter.SetLocked(SongSongLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())), True)
             ObjectSetter.CommitChanges(SongSongLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())))
         Else
-            SongSongLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())).IsLocked = False
+            ObjectFlagWriter.SetLocked(SongSongLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())), False)
             ObjectSetter.CommitChanges(SongSongLayerAccessor.GetLayer(SingletonHolder476.GetLayers(SingletonHolder455.GetInstance())))
         End If
     End Function

@@ -192,11 +192,11 @@ Partial Public Class Last
                 DrawingAttributeSetter.SetText(AngleDimension2, TextFormatter3.Concat(NumberFormatter.Format(SingletonHolder464.Round(Angle2 * DataTables.GetDouble(32) / DataTables.GetDouble(31), DataTables.GetInt(2))), StringTable.GetText(78209)))
             End If
             ' The return value is not checked, so the arc used below is whatever arcA holds after
-            ' the call. arcPoint is derived from the arc's start point and the start-to-end
+            ' the call. arcPoint is derived from the arc's start point and the centre-to-start
             ' vector.
             ArcReader.TryGetArc(Curve9, arcA)
             arcPoint = MidpointCalculator.Calculate(ArcStartPointReader.Read(arcA), CurveFactory2.Create(ArcStartPointReader.Read(arcA), ArcEndPointReader.Read(arcA)))
-            ' The end point is passed before the start point, with arcPoint last. All five radius
+            ' The centre is passed before the start point, with arcPoint last. All five radius
             ' dimensions use this order and the same centerpoint plane.
             RadiusDimension1 = AnnotationFactory.Create(AnnotationDocumentWrapper.Wrap(AnnotationDocumentFactory.Create(doc)), CType(DataTables.GetInt(5), AnnotationType), centerpoint, ArcEndPointReader.Read(arcA), ArcStartPointReader.Read(arcA), arcPoint)
             DrawingAttributeSetter.SetText(RadiusDimension1, NumberFormatter.Format(SingletonHolder464.Round(Radius1, DataTables.GetInt(2))))

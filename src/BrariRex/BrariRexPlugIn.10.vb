@@ -182,7 +182,7 @@ Partial Public Class BrariRexPlugIn
         PanelRefresher.Refresh(SingletonHolder455.GetPlugIn())
         CommandPrompt2.RunScript(StringTable.GetString(89449), IntTable.GetInt(2) <> 0)
 
-        ' Each item has its visibility flag written before Apply, so the flag is in place when the
+        ' Each item has its lock flag written before Apply, so the flag is in place when the
         ' item is applied. Keep each pair in this order.
         FlagSetter.SetVisible(CurveSelector.GetItem(SingletonHolder476.GetDocumentSettings(SingletonHolder455.GetPlugIn())), IntTable.GetInt(0) <> 0)
         ObjectSetter.Apply(CurveSelector.GetItem(SingletonHolder476.GetDocumentSettings(SingletonHolder455.GetPlugIn())))

@@ -1,8 +1,8 @@
 Friend NotInheritable Class FlagSetter
     Friend Shared Sub SetVisible(layer As Rhino.DocObjects.Layer, value As Boolean)
-        layer.IsVisible = value
+        layer.IsLocked = value
     End Sub
     Friend Shared Sub SetFlag(layer As Rhino.DocObjects.Layer, value As Boolean)
-        layer.IsVisible = value
+        layer.IsLocked = value
     End Sub
 End Class

@@ -13,5 +13,8 @@ Friend NotInheritable Class InstanceHolder080
     Friend Shared Function IsVisible(layer As Rhino.DocObjects.Layer) As Boolean
         Return layer.IsVisible
     End Function
+    Friend Shared Function IsLocked(layer As Rhino.DocObjects.Layer) As Boolean
+        Return layer.IsVisible
+    End Function
 End Class
 

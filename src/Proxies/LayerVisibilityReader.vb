@@ -1,5 +1,5 @@
 Friend NotInheritable Class LayerVisibilityReader
     Friend Shared Function IsVisible(layer As Rhino.DocObjects.Layer) As Boolean
-        Return layer.IsVisible
+        Return layer.IsLocked
     End Function
 End Class

@@ -8,5 +8,8 @@ Friend NotInheritable Class ObjectFlagWriter
     Friend Shared Sub WriteFlag(layer As Rhino.DocObjects.Layer, value As Boolean)
         layer.IsVisible = value
     End Sub
+    Friend Shared Sub SetLocked(layer As Rhino.DocObjects.Layer, value As Boolean)
+        layer.IsVisible = value
+    End Sub
 End Class
 

@@ -255,18 +255,23 @@ Public Class CoreTests
         End Try
     End Sub
 
+    ' Initialize unlocks each model layer before it rebuilds the objects; the layers stay shown.
     <Fact>
-    Public Sub InitializeWithAnotherLicenceTypeHidesTheCreditBoxAndItsLabel()
+    Public Sub InitializeWithAnotherLicenceTypeHidesTheCreditBoxAndUnlocksTheModelLayers()
         Dim panel As BrariRexPanel = OpenedPanel()
         Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
         Try
             p.LicenceType = "Trial"
+            Dim layers As New List(Of Layer)
             For Each layerSetting In GetType(DocumentSettings).GetProperties().Where(Function(s) s.PropertyType Is GetType(Layer))
-                layerSetting.SetValue(p.CurrentDocumentSettings, New Layer())
+                layers.Add(New Layer() With {.IsLocked = True})
+                layerSetting.SetValue(p.CurrentDocumentSettings, layers.Last())
             Next
             BehindTheLicence.Run(Sub() p.Initialize(p.Doc, False, False, False))
             Assert.False(panel.StatusLabel1.Visible)
             Assert.False(panel.OptionCheck11.Enabled)
+            Assert.All(layers, Sub(l) Assert.True(l.IsVisible))
+            Assert.Contains(layers, Function(l) Not l.IsLocked)
         Finally
             p.LicenceType = Nothing
             Panels.ClosePanel(BrariRexPanel.PanelId)

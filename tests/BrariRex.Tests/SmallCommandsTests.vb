@@ -177,11 +177,13 @@ Public Class SmallCommandsTests
         Assert.Null(last.AngleDimension1)
     End Sub
 
+    ' A radius dimension runs from the arc's centre to a point on it: a half circle of radius 10.
     <Fact>
-    Public Sub DrawSheetNeverLeavesTheRadiusDimensionsEmpty()
+    Public Sub DrawSheetMeasuresTheRadiusFromTheArcsCentre()
         Dim last As Last = SheetLast()
+        last.Curve16 = New Arc(New Point3d(10, 0, 0), New Point3d(0, 10, 0), New Point3d(-10, 0, 0)).ToNurbsCurve()
         last.DrawSheet(RhinoDoc.Create(""))
-        Assert.NotNull(last.RadiusDimension4)
+        Assert.Equal(10, last.RadiusDimension4.NumericValue, 6)
         Assert.NotNull(last.RadiusDimension5)
     End Sub
 
