@@ -34,7 +34,7 @@ Public Class BrepTests
         Assert.Equal(Point3d.Origin, Ops.LineMidpoint(New Point3d(1, 1, 1), New Point3d(1, 1, 1)))
         Assert.Equal(32.0, Ops.DotProduct(New Vector3d(1, 2, 3), New Vector3d(4, 5, 6)))
         Dim p As Point3d = Ops.ProjectPointOnCurve(New Point3d(1, 0, 0), Point3d.Origin, Vector3d.ZAxis, Math.PI / 2)
-        Assert.True(p.DistanceTo(New Point3d(0, 1, 0)) < 0.000001)
+        Assert.True(p.IsValid AndAlso p.DistanceTo(New Point3d(0, 1, 0)) < 0.000001)
     End Sub
 
     <Fact>

@@ -93,8 +93,8 @@ Public Class CommandsATests
     ' The selection filter is a hidden-table entry (0: any object, as in the host), so both picks
     ' take the surface. The point lies near its south edge, so the curves run across v and are
     ' reversed to end on that edge (domain 0..1 becomes -1..0). The table's divisor is 0, so
-    ' every sample parameter is 0/0 or c/0: each of the 11 passes adds an iso-curve and its
-    ' trimmed copy, all of undefined points.
+    ' every sample parameter is 0/0 or c/0: each of the 11 passes adds an iso-curve of undefined
+    ' points, whose length is 0, so its trimmed copy fails and is not added.
     <Fact>
     Public Sub BlendSurfaceToSurfaceAddsReversedIsoCurvesAtTheTablesUndefinedParameters()
         Dim s As HostSession = Setup()
@@ -103,7 +103,7 @@ Public Class CommandsATests
         Assert.Equal(0, InputScript.Count)
         Assert.NotNull(s.Doc.Objects.FindId(id))
         Dim curves As List(Of Curve) = s.Doc.Objects.Select(Function(o) TryCast(o.Geometry, Curve)).Where(Function(c) c IsNot Nothing).ToList()
-        Assert.Equal(22, curves.Count)
+        Assert.Equal(11, curves.Count)
         Assert.Equal(11, curves.Where(Function(c) c.Domain.T0 = -1 AndAlso c.Domain.T1 = 0).Count())
         Assert.All(curves, Sub(c) Assert.False(c.PointAtStart.IsValid))
         Assert.False(BrariRexPlugIn.Instance.IsSuspended)
@@ -127,9 +127,9 @@ Public Class CommandsATests
     End Function
 
     ' Toe (5,105,2), E (-35,5,2), inside (5,5,2): the scan is moved so the inside point is the
-    ' origin, the toe lies on +X and the scan faces +Z. The table fractions are 0/0, so the
-    ' measuring points fall on E, and the probe (table length 0) hits nothing: both lengths are
-    ' the inside-to-E distance, 40.
+    ' origin, the toe lies on +X and the scan faces +Z. The table fractions are 0/0, no length
+    ' on the axis, so the measuring points are unset and both lengths read 0; only E's own
+    ' marker lies on E.
     <Fact>
     Public Sub AnalyzePlantarFootScanMovesTheScanOntoItsPicksAndMeasures()
         Dim s As HostSession = Setup()
@@ -140,25 +140,26 @@ Public Class CommandsATests
         Assert.Equal(5.0, box.Min.Z, 6)
         Assert.Equal(5.0, box.Max.Z, 6)
         Dim pts As List(Of Point3d) = Points(s)
-        Assert.Contains(pts, Function(p) p.DistanceTo(New Point3d(100, 0, 0)) < 0.000001)
-        Assert.Contains(pts, Function(p) p.DistanceTo(New Point3d(0, 40, 0)) < 0.000001)
+        Assert.Contains(pts, Function(p) p.IsValid AndAlso p.DistanceTo(New Point3d(100, 0, 0)) < 0.000001)
+        Assert.Single(pts, Function(p) p.IsValid AndAlso p.DistanceTo(New Point3d(0, 40, 0)) < 0.000001)
         Assert.Equal(10, s.Doc.Objects.Count)
-        Assert.Equal(New String() {"足弓指数|郭长度  40", "足弓指数|足长 40"}, Shown)
+        Assert.Equal(New String() {"足弓指数|郭长度  0", "足弓指数|足长 0"}, Shown)
         Assert.False(BrariRexPlugIn.Instance.IsSuspended)
         Assert.True(PanelEnabled)
     End Sub
 
     ' The TE toggle swaps toe and E in the plane, so the scan ends up facing -Z with E on +X; the
-    ' outside pick (20,60,2) lands at (-15,55,0) and adds the arch height line up to E (77.8).
+    ' outside pick (20,60,2) lands at (-15,55,0) and adds the arch height line, up to the unset
+    ' measuring point (0).
     <Fact>
     Public Sub AnalyzePlantarFootScanTurnedOverAndWithTheOutsidePickAddsTheArchHeight()
         Dim s As HostSession = Setup()
         Dim scan As Guid = AddScan(s)
         Assert.Equal(Result.Success, RunBehind(s, "SolnetiaAnalyzePlantarFootScan", "TE", "", scan.ToString(), "5,105,2", "-35,5,2", "5,5,2", "20,60,2"))
         Assert.Equal(-5.0, s.Doc.Objects.FindId(scan).Geometry.GetBoundingBox(True).Max.Z, 6)
-        Assert.Contains(Points(s), Function(p) p.DistanceTo(New Point3d(-15, 55, 0)) < 0.000001)
+        Assert.Contains(Points(s), Function(p) p.IsValid AndAlso p.DistanceTo(New Point3d(-15, 55, 0)) < 0.000001)
         Assert.Equal(12, s.Doc.Objects.Count)
-        Assert.Equal(New String() {"足弓指数|郭长度  40", "足弓指数|足长 40", "足弓指数|内侧足弓高 77.8"}, Shown)
+        Assert.Equal(New String() {"足弓指数|郭长度  0", "足弓指数|足长 0", "足弓指数|内侧足弓高 0"}, Shown)
     End Sub
 
     <Fact>

@@ -43,8 +43,8 @@ Public Class SmallCommandsTests
                     Assert.True(panel.Parent.Enabled)
                     Dim marks As List(Of Point3d) = s.Doc.Objects.Where(Function(o) TypeOf o.Geometry Is Point).Select(Function(o) DirectCast(o.Geometry, Point).Location).ToList()
                     Assert.Equal(2, marks.Count)
-                    Assert.Contains(marks, Function(m) m.DistanceTo(New Point3d(50, 0, 0)) < 0.001)
-                    Assert.Contains(marks, Function(m) m.DistanceTo(New Point3d(-50, 0, 0)) < 0.001)
+                    Assert.Contains(marks, Function(m) m.IsValid AndAlso m.DistanceTo(New Point3d(50, 0, 0)) < 0.001)
+                    Assert.Contains(marks, Function(m) m.IsValid AndAlso m.DistanceTo(New Point3d(-50, 0, 0)) < 0.001)
                 Finally
                     Panels.ClosePanel(BrariRexPanel.PanelId)
                 End Try

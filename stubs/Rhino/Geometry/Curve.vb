@@ -154,8 +154,7 @@ Namespace Rhino.Geometry
         End Function
         Public Function PointAtLength(length As Double) As Point3d
             Dim t As Double
-            LengthParameter(length, t)
-            Return PointAt(t)
+            Return If(LengthParameter(length, t), PointAt(t), Point3d.Unset)
         End Function
         ''' <summary>Parameters of segmentCount equal-length pieces.</summary>
         Public Function DivideByCount(segmentCount As Integer, includeEnds As Boolean) As Double()

@@ -43,6 +43,7 @@ Namespace Rhino.Geometry
             Return Math.Sqrt(DistanceToSquared(other))
         End Function
         Public Function DistanceToSquared(other As Point3d) As Double
+            If Not IsValid OrElse Not other.IsValid Then Return 0
             Return (X - other.X) ^ 2 + (Y - other.Y) ^ 2 + (Z - other.Z) ^ 2
         End Function
         Public Sub Transform(xform As Transform)
