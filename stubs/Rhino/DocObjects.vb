@@ -754,9 +754,12 @@ Namespace Rhino.DocObjects.Tables
         Public Function GetObjectList(settings As ObjectEnumeratorSettings) As IEnumerable(Of RhinoObject)
             Dim r As New List(Of RhinoObject)
             For Each o As RhinoObject In _objects
-                If Not o.Visible AndAlso Not settings.HiddenObjects Then Continue For
-                If o._locked AndAlso Not settings.LockedObjects Then Continue For
-                If o.Visible AndAlso Not o._locked AndAlso Not settings.NormalObjects Then Continue For
+                Dim l As Layer = _doc.Layers.FindIndex(o.Attributes.LayerIndex)
+                Dim hidden As Boolean = Not o.Visible OrElse (l IsNot Nothing AndAlso Not l.IsVisible)
+                Dim locked As Boolean = o._locked OrElse (l IsNot Nothing AndAlso l.IsLocked)
+                If hidden AndAlso Not settings.HiddenObjects Then Continue For
+                If locked AndAlso Not settings.LockedObjects Then Continue For
+                If Not hidden AndAlso Not locked AndAlso Not settings.NormalObjects Then Continue For
                 If (o.ObjectType And settings.ObjectTypeFilter) = 0 AndAlso settings.ObjectTypeFilter <> ObjectType.AnyObject Then Continue For
                 If Not String.IsNullOrEmpty(settings.NameFilter) AndAlso Not (o.Name Like settings.NameFilter) Then Continue For
                 r.Add(o)
