@@ -1,8 +1,8 @@
 Friend NotInheritable Class DialogHost
-    Friend Shared Function Show(ByVal dialog As Form, ByVal owner As IWin32Window) As DialogResult
-        Return dialog.ShowDialog(owner)
-    End Function
-    Friend Shared Function ShowDialog(ByVal dialog As Form, ByVal owner As IWin32Window) As DialogResult
-        Return dialog.ShowDialog(owner)
-    End Function
+    Friend Shared Sub Show(ByVal dialog As Form, ByVal owner As IWin32Window)
+        dialog.Show(owner)
+    End Sub
+    Friend Shared Sub ShowDialog(ByVal dialog As Form, ByVal owner As IWin32Window)
+        dialog.Show(owner)
+    End Sub
 End Class

@@ -15,6 +15,7 @@ Public Class CommandsB2Tests
         Return p
     End Function
 
+    ' The dialog opens modeless, as the program opens its other forms, and the command returns.
     <Fact>
     Public Sub OptionsResetThePluginAndOpenTheOptionsDialog()
         Dim s As HostSession = BehindTheLicence.Session()
@@ -30,12 +31,16 @@ Public Class CommandsB2Tests
                     Dim r As Result
                     Dim shown As List(Of Shown) = Closing(Sub() r = s.Run("openbravotoroptions", New String() {}))
                     Assert.Equal(Result.Success, r)
-                    Assert.Equal({GetType(OptionsForm)}, shown.Select(Function(w) w.Kind).ToArray())
+                    Assert.Empty(shown)
+                    Assert.Single(Application.OpenForms.OfType(Of OptionsForm)().ToList())
                     Assert.False(p.IsSuspended)
                     Assert.True(panel.Parent.Enabled)
                     Assert.NotNull(p.ModelDimensions)
                     Assert.Same(s.Doc, p.Doc)
                 Finally
+                    For Each f As OptionsForm In Application.OpenForms.OfType(Of OptionsForm)().ToList()
+                        f.Close()
+                    Next
                     Panels.ClosePanel(BrariRexPanel.PanelId)
                 End Try
             End Sub)
@@ -54,9 +59,12 @@ Public Class CommandsB2Tests
                 Dim r As Result
                 Dim shown As List(Of Shown) = Closing(Sub() r = s.Run("openbravotoroptions", New String() {}))
                 Assert.Equal(Result.Success, r)
-                Assert.Equal(2, shown.Count)
+                Assert.Equal(1, shown.Count)
                 Assert.Equal("MessageBoxForm", shown(0).Kind.Name)
-                Assert.Equal(GetType(OptionsForm), shown(1).Kind)
+                Assert.Single(Application.OpenForms.OfType(Of OptionsForm)().ToList())
+                For Each f As OptionsForm In Application.OpenForms.OfType(Of OptionsForm)().ToList()
+                    f.Close()
+                Next
             End Sub)
     End Sub
 
