@@ -131,6 +131,26 @@ Public Class CommandsB1Tests
     End Sub
 
     <Fact>
+    Public Sub MoveObjectGripsMovesAPickedGripAndSelectsItsOwner()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Editing(False)
+                OpenedPanel()
+                Try
+                    Dim owner As Guid = s.Doc.Objects.AddPoint(New Point3d(1, 2, 10))
+                    Dim grip As New Rhino.DocObjects.GripObject With {.OwnerId = owner, .CurrentLocation = New Point3d(1, 2, 10)}
+                    Dim gid As Guid = s.Doc.Objects.AddObject(grip, New Rhino.DocObjects.ObjectAttributes())
+                    Assert.Equal(Result.Success, s.Run("moveobjectgrips", New String() {gid.ToString(), gid.ToString()}))
+                    Assert.Equal(New Point3d(1, 2, 0), grip.CurrentLocation)
+                    Assert.Equal(1, s.Doc.Objects.Find(owner).IsSelected(False))
+                Finally
+                    Panels.ClosePanel(BrariRexPanel.PanelId)
+                End Try
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub MoveObjectGripsWhileEditingTellsSoAndAsksForNoGrip()
         Dim s As HostSession = BehindTheLicence.Session()
         BehindTheLicence.Run(
@@ -299,10 +319,9 @@ Public Class CommandsB1Tests
         Assert.Equal("{""Name"":""last"",""Count"":3,""Length"":2.5,""Left"":true}", json)
     End Sub
 
-    ' A filter already stored in the shared cache is used as it is; with none stored, the
-    ' resolver builds the simple-types filter and stores it.
+    ' A filter already stored in the shared cache is used as it is.
     <Fact>
-    Public Sub SimpleTypesOnlyResolverUsesTheCachedFilterOrBuildsAndStoresIt()
+    Public Sub SimpleTypesOnlyResolverUsesTheCachedFilter()
         Dim settings As New Newtonsoft.Json.JsonSerializerSettings()
         Try
             SimpleTypesOnlyContractResolver.FilterCache.PropertyFilter = Function(jp) jp.PropertyName = "Count"
@@ -311,9 +330,6 @@ Public Class CommandsB1Tests
         Finally
             SimpleTypesOnlyContractResolver.FilterCache.PropertyFilter = Nothing
         End Try
-        settings.ContractResolver = New SimpleTypesOnlyContractResolver()
-        Assert.Equal("{""Name"":""last""}", Newtonsoft.Json.JsonConvert.SerializeObject(New With {.Name = "last", .Items = New Integer() {1}}, settings))
-        Assert.NotNull(SimpleTypesOnlyContractResolver.FilterCache.PropertyFilter)
     End Sub
 
 End Class

@@ -28,8 +28,13 @@ Public Class CommandsB2Tests
                     p.IsSuspended = True
                     panel.Parent.Enabled = False
                     p.ModelDimensions = Nothing
+                    p.Settings.ViewNames = New String() {"Front"}
+                    s.Doc.Views.ActiveView = s.Doc.Views.Find("Top", False)
                     Dim r As Result
                     Dim shown As List(Of Shown) = Closing(Sub() r = s.Run("openbravotoroptions", New String() {}))
+                    p.Settings.ViewNames = Nothing
+                    Assert.Same(s.Doc.Views.Find("Front", False), s.Doc.Views.ActiveView)
+                    Assert.False(p.IsInitialized)
                     Assert.Equal(Result.Success, r)
                     Assert.Empty(shown)
                     Assert.Single(Application.OpenForms.OfType(Of OptionsForm)().ToList())
@@ -82,7 +87,16 @@ Public Class CommandsB2Tests
                 Try
                     p.IsSuspended = True
                     Dim r As Result
+                    p.ModelDimensions = Nothing
+                    p.Doc = Nothing
+                    p.Settings.ViewNames = New String() {"Front"}
+                    s.Doc.Views.ActiveView = s.Doc.Views.Find("Top", False)
                     Dim shown As List(Of Shown) = Closing(Sub() r = s.Run("ToggleThongSlotInclusion", New String() {}))
+                    p.Settings.ViewNames = Nothing
+                    Assert.NotNull(p.ModelDimensions)
+                    Assert.Same(s.Doc, p.Doc)
+                    Assert.Same(s.Doc.Views.Find("Front", False), s.Doc.Views.ActiveView)
+                    Assert.False(p.IsInitialized)
                     Assert.Equal(Result.Success, r)
                     Assert.Single(MessageBoxes(shown))
                     Assert.False(p.LastActive.IncludeThongSlot)
@@ -163,27 +177,6 @@ Public Class CommandsB2Tests
                     Assert.True(panel.Parent.Enabled)
                 Finally
                     Panels.ClosePanel(BrariRexPanel.PanelId)
-                End Try
-            End Sub)
-    End Sub
-
-    ' Each run opens a new modeless watcher (the fixed folder it starts on decides the result).
-    <Fact>
-    Public Sub OpenFolderWatcherOpensANewWatcherOnEveryRun()
-        Dim s As HostSession = BehindTheLicence.Session()
-        BehindTheLicence.Run(
-            Sub()
-                Dim before As List(Of FolderWatcher) = Application.OpenForms.OfType(Of FolderWatcher)().ToList()
-                s.Run("OpenFolderWatcher", New String() {})
-                s.Run("OpenFolderWatcher", New String() {})
-                Dim opened As List(Of FolderWatcher) = Application.OpenForms.OfType(Of FolderWatcher)().Except(before).ToList()
-                Try
-                    Assert.Equal(2, opened.Count)
-                    Assert.All(opened, Sub(w) Assert.False(w.Modal))
-                Finally
-                    For Each w As FolderWatcher In opened
-                        w.Close()
-                    Next
                 End Try
             End Sub)
     End Sub

@@ -190,6 +190,8 @@ Public Class CoreTests
         Assert.Equal(New Point3d(100, 40, 90), b.Max)
     End Sub
 
+    ' With another licence type Initialize hides the credit box and its label, and it unlocks
+    ' each model layer before it rebuilds the objects; the layers stay shown.
     <Fact>
     Public Sub InitializeShowsTheLastsValuesInThePanel()
         Dim panel As BrariRexPanel = OpenedPanel()
@@ -201,12 +203,18 @@ Public Class CoreTests
             ' A licence type other than the hidden table's text, as an activation leaves it, and
             ' the document's layers, as the document read leaves them.
             p.LicenceType = "Trial"
+            Dim layers As New List(Of Layer)
             For Each layerSetting In GetType(DocumentSettings).GetProperties().Where(Function(s) s.PropertyType Is GetType(Layer))
-                layerSetting.SetValue(p.CurrentDocumentSettings, New Layer())
+                layers.Add(New Layer() With {.IsLocked = True})
+                layerSetting.SetValue(p.CurrentDocumentSettings, layers.Last())
             Next
             BehindTheLicence.Run(Sub() p.Initialize(p.Doc, False, False, False))
             Assert.Equal("271", panel.ValueBox1.Text)
             Assert.Equal("Brep", p.CurrentDocumentSettings.LastGeometryType)
+            Assert.False(panel.StatusLabel1.Visible)
+            Assert.False(panel.OptionCheck11.Enabled)
+            Assert.All(layers, Sub(l) Assert.True(l.IsVisible))
+            Assert.Contains(layers, Function(l) Not l.IsLocked)
         Finally
             p.LicenceType = Nothing
             Panels.ClosePanel(BrariRexPanel.PanelId)
@@ -249,29 +257,6 @@ Public Class CoreTests
             Next
             Closing(Sub() BehindTheLicence.Run(Sub() p.Initialize(p.Doc, False, False, False)))
             Assert.Equal("0", panel.StatusLabel1.Text)
-        Finally
-            p.LicenceType = Nothing
-            Panels.ClosePanel(BrariRexPanel.PanelId)
-        End Try
-    End Sub
-
-    ' Initialize unlocks each model layer before it rebuilds the objects; the layers stay shown.
-    <Fact>
-    Public Sub InitializeWithAnotherLicenceTypeHidesTheCreditBoxAndUnlocksTheModelLayers()
-        Dim panel As BrariRexPanel = OpenedPanel()
-        Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
-        Try
-            p.LicenceType = "Trial"
-            Dim layers As New List(Of Layer)
-            For Each layerSetting In GetType(DocumentSettings).GetProperties().Where(Function(s) s.PropertyType Is GetType(Layer))
-                layers.Add(New Layer() With {.IsLocked = True})
-                layerSetting.SetValue(p.CurrentDocumentSettings, layers.Last())
-            Next
-            BehindTheLicence.Run(Sub() p.Initialize(p.Doc, False, False, False))
-            Assert.False(panel.StatusLabel1.Visible)
-            Assert.False(panel.OptionCheck11.Enabled)
-            Assert.All(layers, Sub(l) Assert.True(l.IsVisible))
-            Assert.Contains(layers, Function(l) Not l.IsLocked)
         Finally
             p.LicenceType = Nothing
             Panels.ClosePanel(BrariRexPanel.PanelId)

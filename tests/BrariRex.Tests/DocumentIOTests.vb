@@ -45,8 +45,11 @@ Public Class DocumentIOTests
     Public Sub DocumentWrittenModuleByModuleIsReadBackIntoThePlugInsData()
         Dim s As HostSession = Setup()
         Dim insertId As Guid = s.Doc.Objects.AddPoint(New Rhino.Geometry.Point3d(1, 2, 3), New Rhino.DocObjects.ObjectAttributes With {.Name = "BrariRexInsert"})
+        Dim settingId As Guid = s.Doc.Objects.AddPoint(New Rhino.Geometry.Point3d(0, 0, 0), New Rhino.DocObjects.ObjectAttributes With {.Name = "BrariRexSetting"})
+        PreviewModule.PreviewConduit.AddPreviewObject(Rhino.Geometry.Brep.CreateFromBox(New Rhino.Geometry.BoundingBox(0, 0, 0, 1, 1, 1)), "LAST")
+        Dim blv As String = Rhino.Geometry.Brep.CreateFromBox(New Rhino.Geometry.BoundingBox(0, 0, 0, 1, 1, 1)).ToJSON(New Rhino.FileIO.SerializationOptions())
         Dim ms As MemoryStream = Archive(2,
-            New Last With {.FeatherEdgeType = 3.5, .ColorGenderAge = "Red"}, New Last With {.NoThimble = 2},
+            New Last With {.FeatherEdgeType = 3.5, .ColorGenderAge = "Red", .BLVString = blv}, New Last With {.NoThimble = 2},
             New Insert(), New Insert(), New Bottom(), New Bottom(), New Foot(),
             New DocumentSettings With {.FootModelType = "Scan", .CommandProgress = 0.75})
         Read(s, ms)
@@ -58,6 +61,9 @@ Public Class DocumentIOTests
         Assert.Equal(0.75, p.CurrentDocumentSettings.CommandProgress)
         Assert.False(p.IsSuspended)
         Assert.Equal(insertId, p.m_DocumentData.InsertObjectId)
+        Assert.Equal(settingId, p.m_DocumentData.SettingObjectId)
+        Assert.Empty(PreviewModule.PreviewConduit.PreviewObjects)
+        Assert.NotNull(p.LastActive.BLV)
     End Sub
 
     <Fact>
@@ -84,6 +90,7 @@ Public Class DocumentIOTests
         Dim named As New Rhino.DocObjects.ObjectAttributes With {.Name = "EstheticSmile.userdataId"}
         s.Doc.Objects.AddPoint(New Rhino.Geometry.Point3d(1, 0, 0), named)
         s.Doc.Objects.AddPoint(New Rhino.Geometry.Point3d(2, 0, 0), named)
+        BrariRexPlugIn.Instance.LastActive.BLID = Guid.NewGuid()
         BrariRexPlugIn.Instance.GetIDFromDocObjectName(s.Doc)
         Assert.Equal(Guid.Empty, BrariRexPlugIn.Instance.LastActive.BLID)
     End Sub

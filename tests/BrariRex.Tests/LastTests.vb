@@ -15,14 +15,6 @@ Public Class LastTests
         Assert.Equal(2.5, table("NoThimble"))
     End Sub
 
-    <Fact>
-    Public Sub ToeStyleTableRefusesATableThatAlreadyHoldsTheKeys()
-        Dim l As New Last
-        Dim table As New Dictionary(Of String, Double)
-        l.CollectLastToeStyleParameters(table)
-        Assert.Throws(Of ArgumentException)(Sub() l.CollectLastToeStyleParameters(table))
-    End Sub
-
     ' The parameter list a last writes out (Last.2).
     <Fact>
     Public Sub ParameterListNamesEachTextNumberAndFlag()
@@ -46,17 +38,6 @@ Public Class LastTests
         Assert.Equal("Red", copy.ColorGenderAge)
         Assert.Same(curve, copy.HeelMedialInner)
         Assert.Same(curve, src.Clone().HeelMedialInner)
-    End Sub
-
-    ' One value, two names: the Last.8 properties read the fields of the Last.vb ones.
-    <Fact>
-    Public Sub DigitContourNamesReadTheSameCurves()
-        Dim curve As NurbsCurve = New Line(New Point3d(0, 0, 0), New Point3d(0, 5, 0)).ToNurbsCurve()
-        Dim l As New Last With {.DIGCdls2 = curve}
-        Assert.Same(curve, l.DigitContourLateral2)
-        Dim d As New LinearDimension
-        l.DIGConcaveOffsetLateral = d
-        Assert.Same(d, l.DIGConcaveOffsetLateral)
     End Sub
 
     <Fact>

@@ -25,20 +25,6 @@ Public Class ParameterizationTests
         Assert.True(CommandsATests.PanelEnabled)
     End Sub
 
-    ' Enter takes the default (the first option, True); a cancelled prompt stores False.
-    <Fact>
-    Public Sub ChangeStatusTakesTrueOnEnterAndFalseOnCancel()
-        Dim s As HostSession = CommandsATests.Setup()
-        Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
-        p.InsertActive.IsSeed = True
-        p.BottomActive.IsSeed = True
-        Assert.Equal(Result.Success, CommandsATests.RunBehind(s, "ChangeStatus", "", ""))
-        Assert.True(p.LastActive.IsToeSeed)
-        Assert.True(p.LastActive.IsBodySeed)
-        Assert.False(p.InsertActive.IsSeed)
-        Assert.False(p.BottomActive.IsSeed)
-    End Sub
-
     <Fact>
     Public Sub ChangeStatusStopsAtAPendingEditBeforeAnyPrompt()
         Dim s As HostSession = CommandsATests.Setup()

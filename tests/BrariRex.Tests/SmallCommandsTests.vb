@@ -145,10 +145,14 @@ Public Class SmallCommandsTests
         Return last
     End Function
 
+    ' A radius dimension runs from the arc's centre to a point on it: a half circle of radius 10.
     <Fact>
-    Public Sub DrawSheetFillsTheGuideCurvesFromTheirPointsAndReturnsNothing()
+    Public Sub DrawSheetFillsTheGuideCurvesAndTheRadiusDimensionsAndReturnsNothing()
         Dim last As Last = SheetLast()
+        last.Curve16 = New Arc(New Point3d(10, 0, 0), New Point3d(0, 10, 0), New Point3d(-10, 0, 0)).ToNurbsCurve()
         Assert.Null(last.DrawSheet(RhinoDoc.Create("")))
+        Assert.Equal(10, last.RadiusDimension4.NumericValue, 6)
+        Assert.NotNull(last.RadiusDimension5)
         Assert.Equal(New Point3d(1, 2, 0), last.GuideCurve1.PointAtStart)
         Assert.Equal(New Point3d(7, 2, 0), last.GuideCurve1.PointAtEnd)
         Assert.Equal(New Point3d(3, 9, 0), last.GuideCurve2.PointAtStart)
@@ -175,16 +179,6 @@ Public Class SmallCommandsTests
         last.DrawSheet(RhinoDoc.Create(""))
         Assert.Same(earlier, last.Dimension21)
         Assert.Null(last.AngleDimension1)
-    End Sub
-
-    ' A radius dimension runs from the arc's centre to a point on it: a half circle of radius 10.
-    <Fact>
-    Public Sub DrawSheetMeasuresTheRadiusFromTheArcsCentre()
-        Dim last As Last = SheetLast()
-        last.Curve16 = New Arc(New Point3d(10, 0, 0), New Point3d(0, 10, 0), New Point3d(-10, 0, 0)).ToNurbsCurve()
-        last.DrawSheet(RhinoDoc.Create(""))
-        Assert.Equal(10, last.RadiusDimension4.NumericValue, 6)
-        Assert.NotNull(last.RadiusDimension5)
     End Sub
 
 End Class

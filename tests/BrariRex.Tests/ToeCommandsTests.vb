@@ -31,6 +31,7 @@ Public Class ToeCommandsTests
                     Assert.Equal(Result.Failure, s.Run("CreateToeCrest", New String() {}))
                     Assert.IsType(Of IndexOutOfRangeException)(s.LastException)
                     Assert.Null(s.Doc.Objects.Find(id))
+                    Assert.False(p.IsInitialized)
                     Assert.Same(s.Doc, p.Doc)
                     Assert.Same(s.Doc.Views.Find("Top", False), s.Doc.Views.ActiveView)
                     Assert.False(s.Doc.Views.ActiveView.Maximized)
@@ -66,6 +67,7 @@ Public Class ToeCommandsTests
                     Dim id As Guid = s.Doc.Objects.AddBrep(body)
                     p.InsertActive.InsertBodyID = id
                     Assert.Equal(Result.Failure, s.Run("CreateToeRidge", New String() {"10,0,5", "80,0,5", "3"}))
+                    Assert.Equal(0, Rhino.Input.InputScript.Count)
                     Assert.IsType(Of IndexOutOfRangeException)(s.LastException)
                     Assert.NotNull(s.Doc.Objects.Find(id))
                     Assert.Equal(id, p.InsertActive.InsertBodyID)
@@ -100,8 +102,10 @@ Public Class ToeCommandsTests
                     Dim id As Guid = s.Doc.Objects.AddBrep(body)
                     p.InsertActive.InsertBodyID = id
                     Assert.Equal(Result.Failure, s.Run("CreateThongHole", New String() {"50,20,5", "4", "3"}))
+                    Assert.Equal(0, Rhino.Input.InputScript.Count)
                     Assert.IsType(Of NullReferenceException)(s.LastException)
                     Assert.NotNull(s.Doc.Objects.Find(id))
+                    Assert.False(p.IsInitialized)
                     Assert.Equal(id, p.InsertActive.InsertBodyID)
                     Assert.Same(body, p.InsertActive.InsertBody)
                     Assert.Same(s.Doc, p.Doc)
