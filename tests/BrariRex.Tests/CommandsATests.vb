@@ -94,7 +94,8 @@ Public Class CommandsATests
     ' take the surface. The point lies near its south edge, so the curves run across v and are
     ' reversed to end on that edge (domain 0..1 becomes -1..0). The table's divisor is 0, so
     ' every sample parameter is 0/0 or c/0: each of the 11 passes adds an iso-curve of undefined
-    ' points, whose length is 0, so its trimmed copy fails and is not added.
+    ' points and then its trimmed copy. The table's end is 0 (CurveEnd.None), so no end is cut
+    ' and the copy keeps the whole curve: 22 curves.
     <Fact>
     Public Sub BlendSurfaceToSurfaceAddsReversedIsoCurvesAtTheTablesUndefinedParameters()
         Dim s As HostSession = Setup()
@@ -103,8 +104,8 @@ Public Class CommandsATests
         Assert.Equal(0, InputScript.Count)
         Assert.NotNull(s.Doc.Objects.FindId(id))
         Dim curves As List(Of Curve) = s.Doc.Objects.Select(Function(o) TryCast(o.Geometry, Curve)).Where(Function(c) c IsNot Nothing).ToList()
-        Assert.Equal(11, curves.Count)
-        Assert.Equal(11, curves.Where(Function(c) c.Domain.T0 = -1 AndAlso c.Domain.T1 = 0).Count())
+        Assert.Equal(22, curves.Count)
+        Assert.Equal(22, curves.Where(Function(c) c.Domain.T0 = -1 AndAlso c.Domain.T1 = 0).Count())
         Assert.All(curves, Sub(c) Assert.False(c.PointAtStart.IsValid))
         Assert.False(BrariRexPlugIn.Instance.IsSuspended)
         Assert.True(PanelEnabled)

@@ -83,16 +83,20 @@ Public Class DocumentIOTests
         Assert.Equal(Guid.Empty, p.m_DocumentData.InsertObjectId)
     End Sub
 
-    ' The modules are linked to their objects by name; a name that two objects carry links none.
+    ' After the read the modules are linked to their objects by name (WriteDocument stores the
+    ' geometries as text first); a name that two objects carry links none.
     <Fact>
-    Public Sub ANameThatTwoObjectsCarryLinksNoObject()
+    Public Sub DocumentReadLinksTheModulesToTheirObjectsAndANameTwoObjectsCarryToNone()
         Dim s As HostSession = Setup()
+        Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
         Dim named As New Rhino.DocObjects.ObjectAttributes With {.Name = "EstheticSmile.userdataId"}
         s.Doc.Objects.AddPoint(New Rhino.Geometry.Point3d(1, 0, 0), named)
         s.Doc.Objects.AddPoint(New Rhino.Geometry.Point3d(2, 0, 0), named)
-        BrariRexPlugIn.Instance.LastActive.BLID = Guid.NewGuid()
-        BrariRexPlugIn.Instance.GetIDFromDocObjectName(s.Doc)
-        Assert.Equal(Guid.Empty, BrariRexPlugIn.Instance.LastActive.BLID)
+        p.LastActive.BLID = Guid.NewGuid()
+        p.StoreGeometriesAsJsonStrings()
+        Read(s, Archive(2, p.LastActive, p.LastPrototype, p.InsertActive, p.InsertPrototype,
+                        p.BottomActive, p.BottomPrototype, p.ForefootActive, p.CurrentDocumentSettings))
+        Assert.Equal(Guid.Empty, p.LastActive.BLID)
     End Sub
 
     ' A document of the old format (minor version 0) holds each module as a serialized object in

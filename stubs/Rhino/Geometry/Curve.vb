@@ -239,10 +239,12 @@ Namespace Rhino.Geometry
         Public Overridable Function ToNurbsCurve() As NurbsCurve
             Return New NurbsCurve(1, Samples(), SampleParameters())
         End Function
-        ''' <summary>The part between t0 and t1, keeping the parameters (through the samples for curved kinds).</summary>
+        ''' <summary>The part between t0 and t1, keeping the parameters (through the samples for curved kinds); a decreasing interval: the part across the seam of a closed curve, none of an open one.</summary>
         Public Overridable Function Trim(t0 As Double, t1 As Double) As Curve
             If t0 = t1 Then Return Nothing
-            Dim a As Double = Math.Min(t0, t1), b As Double = Math.Max(t0, t1)
+            Dim d As Interval = Domain
+            If t0 > t1 Then Return If(IsClosed, JoinCurves({Trim(Math.Min(t0, d.Max), d.Max), Trim(d.Min, Math.Max(t1, d.Min))}).FirstOrDefault(), Nothing)
+            Dim a As Double = t0, b As Double = t1
             Dim ts As New List(Of Double) From {a}
             ts.AddRange(SampleParameters().Where(Function(s) s > a AndAlso s < b))
             ts.Add(b)
@@ -250,6 +252,13 @@ Namespace Rhino.Geometry
         End Function
         Public Function Trim(domain As Interval) As Curve
             Return Trim(domain.T0, domain.T1)
+        End Function
+        ''' <summary>Shortens the curve by length (along the curve) at the given end(s); None cuts nothing.</summary>
+        Public Function Trim(side As CurveEnd, length As Double) As Curve
+            Dim t0 As Double = Domain.T0, t1 As Double = Domain.T1
+            If (side = CurveEnd.Start OrElse side = CurveEnd.Both) AndAlso Not LengthParameter(length, t0) Then Return Nothing
+            If (side = CurveEnd.End OrElse side = CurveEnd.Both) AndAlso Not LengthParameter(GetLength() - length, t1) Then Return Nothing
+            Return If(t0 < t1, Trim(t0, t1), Nothing)
         End Function
         Public Function Split(t As Double) As Curve()
             Dim d As Interval = Domain
