@@ -61,12 +61,23 @@ Public Class CoreTests
         Dim plane As New Plane(New Point3d(1, 2, 3), New Vector3d(0, 1, 0))
         p.LastActive.BLV = Brep.CreateFromBox(TheBox)
         p.LastActive.Arch2GirthLocalPlane = plane
+        ' Each stored curve comes back under its own name: curve i is i long (the ankle section's
+        ' curves are stored only with the ankle section).
+        p.LastActive.IncludeAnkleSection = True
+        Dim curves = GetType(Last).GetProperties().Where(Function(q) (q.PropertyType Is GetType(Curve) OrElse q.PropertyType Is GetType(NurbsCurve)) AndAlso GetType(Last).GetProperty(q.Name & "String") IsNot Nothing).ToList()
+        For i = 0 To curves.Count - 1
+            Dim c As Curve = New LineCurve(Point3d.Origin, New Point3d(i + 1, 0, 0))
+            curves(i).SetValue(p.LastActive, If(curves(i).PropertyType Is GetType(NurbsCurve), c.ToNurbsCurve(), c))
+        Next
         p.StoreGeometriesAsJsonStrings()
         p.LastActive.BLV = Nothing
         p.LastActive.Arch2GirthLocalPlane = Plane.WorldXY
+        curves.ForEach(Sub(q) q.SetValue(p.LastActive, Nothing))
         p.GetGeometryFromStoredString()
         Assert.Equal(TheBox.Max, p.LastActive.BLV.GetBoundingBox(True).Max)
         Assert.True(plane = p.LastActive.Arch2GirthLocalPlane)
+        Assert.Equal(Enumerable.Range(1, curves.Count).Select(Function(i) i.ToString() & " " & curves(i - 1).Name),
+                     curves.Select(Function(q) If(q.GetValue(p.LastActive) Is Nothing, "-", CType(q.GetValue(p.LastActive), Curve).GetLength().ToString()) & " " & q.Name))
     End Sub
 
     Private Shared Function OpenedPanel() As BrariRexPanel
@@ -190,6 +201,28 @@ Public Class CoreTests
         Assert.Equal(New Point3d(100, 40, 90), b.Max)
     End Sub
 
+    ' Each morph option box on the panel writes its own morph setting, on when ticked and off
+    ' again when cleared.
+    <Fact>
+    Public Sub MorphOptionBoxesWriteTheirOwnMorphSettings()
+        Dim panel As BrariRexPanel = OpenedPanel()
+        Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+        Try
+            Dim s As New DocumentSettings()
+            p.CurrentDocumentSettings = s
+            Dim boxes As System.Windows.Forms.CheckBox() = {panel.OptionCheck1, panel.OptionCheck2, panel.OptionCheck3, panel.OptionCheck4, panel.OptionCheck5, panel.OptionCheck6}
+            Dim flags As Func(Of Boolean()) = Function() {s.MorphSourceIsLeft, s.MorphTargetIsLeft, s.PullCurvesToTargetLast, s.PullSubDAndMeshesToTargetLast, s.MorphLast, s.MorphComponent}
+            For i = 0 To 5
+                boxes(i).Checked = True
+                Assert.Equal(Enumerable.Range(0, 6).Select(Function(k) k <= i), flags())
+            Next
+            boxes(2).Checked = False
+            Assert.Equal({True, True, False, True, True, True}, flags())
+        Finally
+            Panels.ClosePanel(BrariRexPanel.PanelId)
+        End Try
+    End Sub
+
     ' With another licence type Initialize hides the credit box and its label, and it unlocks
     ' each model layer before it rebuilds the objects; the layers stay shown.
     <Fact>
@@ -198,6 +231,11 @@ Public Class CoreTests
         Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
         Try
             p.LastActive.OverallLastLength = 271
+            With p.LastActive
+                .ArchLength = 181 : .BallWidth = 96 : .HeelWidth = 62 : .HeelHeight = 25.4 : .OverallBallWidth = 98 : .BallGirth = 232
+                .HmHf = 3 : .InstepGirth = 240 : .WaistGirth = 228 : .ToeSpring = 12
+                .CLb = New LineCurve(Point3d.Origin, New Point3d(263, 0, 0)).ToNurbsCurve()
+            End With
             ' The messages Initialize reports go to the command line, not into a setting.
             p.CurrentDocumentSettings.LastGeometryType = "Brep"
             ' A licence type other than the hidden table's text, as an activation leaves it, and
@@ -208,14 +246,52 @@ Public Class CoreTests
                 layers.Add(New Layer() With {.IsLocked = True})
                 layerSetting.SetValue(p.CurrentDocumentSettings, layers.Last())
             Next
+            ' Initialize resets these settings whatever they held before.
+            Dim resets As String() = ("Direction Amount RadiusSculpt RadiusSmooth SmoothingMode EdgesConstrained TopAndBottomConstrained PullToFoot " &
+                "DesiredUpperThickness SourceUpperThickness UpdateInsert UpdateComponentBody UpdateGirths ForceForPullingToFoot OffsetForPullingToFoot " &
+                "ForceForPullingToLast OffsetForPullingToLast PlantarScan BuildBespoke DorsalScan ReduceFootMesh CompensateForSockThickness FootModelScale " &
+                "GroundPlaneIsAlreadyOnXYPlane Landmarking3D CurrentlyEditing PreviousIsLayerLastVisible PreviousIsLayerLastSurfacesVisible " &
+                "PreviousIsLayerLastCurvesVisible PreviousIsLayerLastDimensionsVisible PreviousIsLayerLastDimensionLinesVisible PreviousIsLayerInsertVisible " &
+                "PreviousIsLayerInsertSurfacesVisible PreviousIsLayerInsertCurvesVisible PreviousIsLayerInsertDimensionsVisible " &
+                "PreviousIsLayerInsertDimensionLinesVisible PreviousIsLayerFootVisible PreviousIsLayerFootSurfacesVisible PreviousIsLayerFootCurvesVisible " &
+                "PreviousIsLayerFootSurfacesOrigVisible").Split(" "c)
+            Dim settings As DocumentSettings = p.CurrentDocumentSettings
+            For Each name In resets
+                Dim q = GetType(DocumentSettings).GetProperty(name)
+                q.SetValue(settings, If(q.PropertyType Is GetType(Boolean), CObj(True), CObj(7.0)))
+            Next
+            panel.btnShoemaker.Enabled = True
+            p.IsSuspended = True
+            Rhino.Input.InputScript.Load({"4", "5", "6"})
+            p.Settings.ViewNames = New String() {"Front"}
             BehindTheLicence.Run(Sub() p.Initialize(p.Doc, False, False, False))
+            For Each name In resets
+                Dim q = GetType(DocumentSettings).GetProperty(name)
+                Assert.True(If(q.PropertyType Is GetType(Boolean), CObj(False), CObj(0.0)).Equals(q.GetValue(settings)), name)
+            Next
+            Assert.False(p.IsSuspended)
+            Assert.Equal({4.0, 5.0, 6.0, -1, -1}, {p.LastActive.InsertDepth, p.LastActive.InsertDepthAtHeel, p.LastActive.InsertDepthAtToe, p.LastActive.SizeIndex, p.LastActive.WidthIndex})
             Assert.Equal("271", panel.ValueBox1.Text)
+            Assert.Equal("181 96 62 25 98 232 3 240 240 263 228 12", String.Join(" ", {panel.ValueBox2, panel.ValueBox3, panel.ValueBox4, panel.ValueBox5,
+                panel.ValueBox6, panel.ValueBox7, panel.ValueBox8, panel.ValueBox9, panel.ValueBox10, panel.ValueBox11, panel.ValueBox12, panel.ValueBox13}.Select(Function(b) b.Text)))
+            Assert.False(panel.Parent.Enabled)
+            panel.Parent.Enabled = True
+            Assert.False(panel.btnShoemaker.Enabled)
             Assert.Equal("Brep", p.CurrentDocumentSettings.LastGeometryType)
             Assert.False(panel.StatusLabel1.Visible)
             Assert.False(panel.OptionCheck11.Enabled)
             Assert.All(layers, Sub(l) Assert.True(l.IsVisible))
             Assert.Contains(layers, Function(l) Not l.IsLocked)
+            Assert.Equal("LayerBottom LayerFoot LayerFootCurves LayerFootSurfaces LayerFootSurfacesOrig LayerHeelCurves LayerHeelDimensions LayerHeelSurfaces " &
+                         "LayerInsert LayerInsertCurves LayerInsertDimensionLines LayerInsertDimensions LayerInsertSurfaces LayerLast LayerLastCurves " &
+                         "LayerLastDimensionLines LayerLastDimensions LayerLastSurfaces",
+                         String.Join(" ", GetType(DocumentSettings).GetProperties().Where(Function(q) q.PropertyType Is GetType(Layer) AndAlso
+                             Not CType(q.GetValue(p.CurrentDocumentSettings), Layer).IsLocked).Select(Function(q) q.Name).OrderBy(Function(n) n, StringComparer.Ordinal)))
+            Assert.Equal({False, False}, {p.Doc.Views.ActiveView.ActiveViewport.ConstructionGridVisible, p.Doc.Views.ActiveView.ActiveViewport.ConstructionAxesVisible})
+            Assert.Same(p.Doc.Views.Find("Front", False), p.Doc.Views.ActiveView)
         Finally
+            p.Settings.ViewNames = Nothing
+            p.Doc.Views.ActiveView = p.Doc.Views.Find("Perspective", False)
             p.LicenceType = Nothing
             Panels.ClosePanel(BrariRexPanel.PanelId)
         End Try
@@ -255,8 +331,10 @@ Public Class CoreTests
             For Each layerSetting In GetType(DocumentSettings).GetProperties().Where(Function(s) s.PropertyType Is GetType(Layer))
                 layerSetting.SetValue(p.CurrentDocumentSettings, New Layer())
             Next
+            panel.OptionCheck11.Checked = True
             Closing(Sub() BehindTheLicence.Run(Sub() p.Initialize(p.Doc, False, False, False)))
             Assert.Equal("0", panel.StatusLabel1.Text)
+            Assert.False(panel.OptionCheck11.Checked)
         Finally
             p.LicenceType = Nothing
             Panels.ClosePanel(BrariRexPanel.PanelId)

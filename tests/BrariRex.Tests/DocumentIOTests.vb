@@ -49,7 +49,7 @@ Public Class DocumentIOTests
         PreviewModule.PreviewConduit.AddPreviewObject(Rhino.Geometry.Brep.CreateFromBox(New Rhino.Geometry.BoundingBox(0, 0, 0, 1, 1, 1)), "LAST")
         Dim blv As String = Rhino.Geometry.Brep.CreateFromBox(New Rhino.Geometry.BoundingBox(0, 0, 0, 1, 1, 1)).ToJSON(New Rhino.FileIO.SerializationOptions())
         Dim ms As MemoryStream = Archive(2,
-            New Last With {.FeatherEdgeType = 3.5, .ColorGenderAge = "Red", .BLVString = blv}, New Last With {.NoThimble = 2},
+            New Last With {.FeatherEdgeType = 3.5, .ColorGenderAge = "Red", .BLVString = blv, .IncludeAnkleSection = True, .BLString = blv, .BLIAString = blv}, New Last With {.NoThimble = 2},
             New Insert(), New Insert(), New Bottom(), New Bottom(), New Foot(),
             New DocumentSettings With {.FootModelType = "Scan", .CommandProgress = 0.75})
         Read(s, ms)
@@ -64,6 +64,9 @@ Public Class DocumentIOTests
         Assert.Equal(settingId, p.m_DocumentData.SettingObjectId)
         Assert.Empty(PreviewModule.PreviewConduit.PreviewObjects)
         Assert.NotNull(p.LastActive.BLV)
+        ' The ankle section picks the ankle slot of the last's body, not the plain one.
+        Assert.Null(p.LastActive.BL)
+        Assert.NotNull(p.LastActive.BLIA)
     End Sub
 
     <Fact>

@@ -43,6 +43,7 @@ Public Class ParameterizationTests
     Public Sub ChangeInsertParameterizationStoresEachAnswer()
         Dim s As HostSession = CommandsATests.Setup()
         Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+        p.InsertActive.FivePointMedialArchCurves = True
         Assert.Equal(Result.Success, CommandsATests.RunBehind(s, "ChangeInsertParameterization", "True", "True", "False", "True"))
         Assert.Equal(0, InputScript.Count)
         Assert.True(p.InsertActive.IncludeInsert)

@@ -28,7 +28,9 @@ Public Class ToeCommandsTests
                     panel.Parent.Enabled = True
                     s.Doc.Views.Find("Top", False).Maximized = True
                     Dim id As Guid = s.Doc.Objects.AddCurve(New LineCurve(New Point3d(0, 0, 0), New Point3d(10, 0, 0)))
+                    Rhino.ApplicationSettings.ModelAidSettings.OsnapModes = Rhino.ApplicationSettings.OsnapModes.Near
                     Assert.Equal(Result.Failure, s.Run("CreateToeCrest", New String() {}))
+                    Assert.Equal(Rhino.ApplicationSettings.OsnapModes.None, Rhino.ApplicationSettings.ModelAidSettings.OsnapModes)
                     Assert.IsType(Of IndexOutOfRangeException)(s.LastException)
                     Assert.Null(s.Doc.Objects.Find(id))
                     Assert.False(p.IsInitialized)
@@ -101,7 +103,14 @@ Public Class ToeCommandsTests
                     p.IsInitialized = True
                     Dim id As Guid = s.Doc.Objects.AddBrep(body)
                     p.InsertActive.InsertBodyID = id
+                    p.IsSuspended = True
+                    Rhino.ApplicationSettings.ModelAidSettings.OsnapModes = Rhino.ApplicationSettings.OsnapModes.Near
+                    s.Doc.Views.Find("Top", False).Maximized = True
                     Assert.Equal(Result.Failure, s.Run("CreateThongHole", New String() {"50,20,5", "4", "3"}))
+                    Assert.False(p.IsSuspended)
+                    Assert.False(panel.Parent.Enabled)
+                    Assert.Equal(Rhino.ApplicationSettings.OsnapModes.None, Rhino.ApplicationSettings.ModelAidSettings.OsnapModes)
+                    Assert.False(s.Doc.Views.Find("Top", False).Maximized)
                     Assert.Equal(0, Rhino.Input.InputScript.Count)
                     Assert.IsType(Of NullReferenceException)(s.LastException)
                     Assert.NotNull(s.Doc.Objects.Find(id))
@@ -113,6 +122,7 @@ Public Class ToeCommandsTests
                 Finally
                     p.Settings.ViewNames = Nothing
                     s.Doc.Views.RedrawEnabled = True
+                    s.Doc.Views.Find("Top", False).Maximized = False
                     Panels.ClosePanel(BrariRexPanel.PanelId)
                 End Try
             End Sub)
