@@ -213,8 +213,9 @@ Public Class CoreTests
             Dim boxes As System.Windows.Forms.CheckBox() = {panel.OptionCheck1, panel.OptionCheck2, panel.OptionCheck3, panel.OptionCheck4, panel.OptionCheck5, panel.OptionCheck6}
             Dim flags As Func(Of Boolean()) = Function() {s.MorphSourceIsLeft, s.MorphTargetIsLeft, s.PullCurvesToTargetLast, s.PullSubDAndMeshesToTargetLast, s.MorphLast, s.MorphComponent}
             For i = 0 To 5
+                Dim ticked As Integer = i
                 boxes(i).Checked = True
-                Assert.Equal(Enumerable.Range(0, 6).Select(Function(k) k <= i), flags())
+                Assert.Equal(Enumerable.Range(0, 6).Select(Function(k) k <= ticked), flags())
             Next
             boxes(2).Checked = False
             Assert.Equal({True, True, False, True, True, True}, flags())
