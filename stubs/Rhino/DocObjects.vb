@@ -595,6 +595,8 @@ Namespace Rhino.DocObjects.Tables
         Public Function Delete(objectId As Guid, quiet As Boolean) As Boolean
             Dim o As RhinoObject = FindId(objectId)
             If o Is Nothing Then Return False
+            Dim l As Layer = _doc.Layers.FindIndex(o.Attributes.LayerIndex)
+            If o._locked OrElse Not o.Visible OrElse (l IsNot Nothing AndAlso (l.IsLocked OrElse Not l.IsVisible)) Then Return False
             _objects.Remove(o)
             o._deleted = True
             o._selected = False
@@ -652,6 +654,8 @@ Namespace Rhino.DocObjects.Tables
         Public Function Transform(objectId As Guid, xform As Rhino.Geometry.Transform, deleteOriginal As Boolean) As Guid
             Dim o As RhinoObject = FindId(objectId)
             If o Is Nothing OrElse o.Geometry Is Nothing Then Return Guid.Empty
+            Dim l As Layer = _doc.Layers.FindIndex(o.Attributes.LayerIndex)
+            If o._locked OrElse (l IsNot Nothing AndAlso l.IsLocked) Then Return Guid.Empty
             Dim g As GeometryBase = o.Geometry.Duplicate()
             If Not g.Transform(xform) Then Return Guid.Empty
             If deleteOriginal Then

@@ -99,7 +99,7 @@ Namespace Rhino.Geometry
         End Function
         Public Overrides ReadOnly Property NumericValue As Double
             Get
-                Return CenterPoint.DistanceTo(RadiusPoint)
+                Return CenterPoint.DistanceTo(RadiusPoint) * If(AnnotationType = AnnotationType.Diameter, 2, 1)
             End Get
         End Property
         Friend Overrides Function BoundingPoints() As IEnumerable(Of Point3d)

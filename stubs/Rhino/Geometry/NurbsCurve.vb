@@ -51,6 +51,7 @@ Namespace Rhino.Geometry
         End Function
         ''' <summary>The exact rational quadratic form of an arc, at most a quarter turn per span.</summary>
         Friend Shared Function FromArc(arc As Arc) As NurbsCurve
+            If Not arc.IsValid Then Return Nothing
             Dim spans As Integer = Math.Max(1, CInt(Math.Ceiling(Math.Abs(arc.Angle) / (Math.PI / 2) - 0.000000001)))
             Dim dt As Double = arc.Angle / spans, w As Double = Math.Cos(dt / 2)
             Dim nc As New NurbsCurve(2, New Point3d() {})
@@ -147,6 +148,7 @@ Namespace Rhino.Geometry
         End Function
         Public Overrides Function MakeClosed(tolerance As Double) As Boolean
             If IsClosed Then Return True
+            If m_cv.Count <= 3 Then Return False
             If tolerance > 0 AndAlso PointAtStart.DistanceTo(PointAtEnd) > tolerance Then Return False
             m_cv(m_cv.Count - 1) = New ControlPoint(m_cv(0).Location, m_cv(0).Weight)
             Return True
