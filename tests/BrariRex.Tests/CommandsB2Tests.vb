@@ -37,7 +37,9 @@ Public Class CommandsB2Tests
                     Assert.False(p.IsInitialized)
                     Assert.Equal(Result.Success, r)
                     Assert.Empty(shown)
-                    Assert.Single(Application.OpenForms.OfType(Of OptionsForm)().ToList())
+                    Dim form As OptionsForm = Assert.Single(Application.OpenForms.OfType(Of OptionsForm)().ToList())
+                    Assert.Equal(5, form.TabControl1.TabPages.Count)
+                    Assert.Same(form.TabPage1, form.GrdLine_cbox.Parent)
                     Assert.False(p.IsSuspended)
                     Assert.True(panel.Parent.Enabled)
                     Assert.NotNull(p.ModelDimensions)
@@ -167,6 +169,7 @@ Public Class CommandsB2Tests
                 p.IsRefreshing = True
                 Dim panel As BrariRexPanel = OpenedPanel()
                 Try
+                    p.IsSuspended = True
                     panel.Parent.Enabled = False
                     Dim r As Result = s.Run("nameobjectsindoc", New String() {id.ToString()})
                     Assert.Equal(Result.Failure, r)
@@ -174,6 +177,7 @@ Public Class CommandsB2Tests
                     Assert.Equal(0, Rhino.Input.InputScript.Count)
                     Assert.True(String.IsNullOrEmpty(s.Doc.Objects.FindId(id).Attributes.Name))
                     Assert.False(p.IsRefreshing)
+                    Assert.False(p.IsSuspended)
                     Assert.True(panel.Parent.Enabled)
                 Finally
                     Panels.ClosePanel(BrariRexPanel.PanelId)

@@ -85,12 +85,14 @@ Public Class SmallCommandsTests
                 Dim panel As BrariRexPanel = OpenedPanel()
                 Try
                     p.IsSuspended = True
+                    panel.Parent.Enabled = False
                     Dim a As Guid = s.Doc.Objects.AddCurve(New LineCurve(New Point3d(0, 0, 0), New Point3d(10, 0, 0)), Named("a"))
                     Dim b As Guid = s.Doc.Objects.AddCurve(New LineCurve(New Point3d(5, 1, 0), New Point3d(5, 10, 0)), Named("b"))
                     Assert.Equal(Result.Success, s.Run("SnapCurves", New String() {"a", "b", "#1", "7"}))
                     Assert.Null(s.LastException)
                     Assert.Equal(1, Rhino.Input.InputScript.Count)
                     Assert.False(p.IsSuspended)
+                    Assert.True(panel.Parent.Enabled)
                     Assert.Equal(New Guid() {a, b}, s.Doc.Objects.Select(Function(o) o.Id).ToArray())
                     Assert.Equal(New Point3d(10, 0, 0), DirectCast(s.Doc.Objects.Find(a).Geometry, Curve).PointAtEnd)
                 Finally

@@ -32,31 +32,34 @@ End Class
 
 <Collection("WinForms")>
 Public Class TermsDialogTests
+    ' The terms show read-only; Confirm accepts them, and closing the window any other way declines.
     <Fact>
-    Public Sub ShowsTheTermsReadOnlyWithConfirmAndDecline()
-        Using dialog As New TermsDialog("terms text")
-            Dim box As RichTextBox = dialog.Controls.OfType(Of RichTextBox)().Single()
-            Assert.True(box.ReadOnly)
-            Assert.Equal("terms text", box.Text)
-            Assert.Equal(DialogResult.OK, DirectCast(dialog.AcceptButton, Button).DialogResult)
-            Assert.Equal(DialogResult.Cancel, DirectCast(dialog.CancelButton, Button).DialogResult)
-        End Using
+    Public Sub ShowAndAcceptIsTrueOnlyWhenConfirmed()
+        Dim box As RichTextBox = Nothing
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               For Each d As TermsDialog In Application.OpenForms.OfType(Of TermsDialog)().ToList()
+                                   box = d.Controls.OfType(Of RichTextBox)().Single()
+                                   DirectCast(d.AcceptButton, Button).PerformClick()
+                                   If d.DialogResult = DialogResult.None Then d.Close()
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            Assert.True(TermsDialog.ShowAndAccept("terms text"))
+        Finally
+            t.Dispose()
+        End Try
+        Assert.True(box.ReadOnly)
+        Assert.Equal("terms text", box.Text)
+        Dim accepted As Boolean = True
+        ShownWindows.Closing(Sub() accepted = TermsDialog.ShowAndAccept("terms text"))
+        Assert.False(accepted)
     End Sub
 End Class
 
 <Collection("WinForms")>
-Public Class OptionsAndMainFormTests
-    <Fact>
-    Public Sub OptionsFormOpensWithItsPagesAndKeepsItsFlags()
-        Using form As New OptionsForm()
-            Assert.Equal(5, form.TabControl1.TabPages.Count)
-            Assert.Same(form.TabPage1, form.GrdLine_cbox.Parent)
-            Assert.False(form.IncludeBottomWasTrue)
-            form.IncludeBottomWasTrue = True
-            Assert.True(form.IncludeBottomWasTrue)
-        End Using
-    End Sub
-
+Public Class MainFormTests
     <Fact>
     Public Sub MainFormGroupsItsOptionButtonsInPanels()
         Using form As New MainForm()
@@ -80,11 +83,35 @@ Public Class InteractiveCageTests
         Assert.Equal(0, doc.Objects.Count)
     End Sub
 
+    ' Where the document's cage points stand at each redraw.
+    Private Class CageProbe
+        Inherits Rhino.Display.DisplayConduit
+        Public ReadOnly Seen As New List(Of Point3d())
+        Protected Overrides Sub PostDrawObjects(e As Rhino.Display.DrawEventArgs)
+            Seen.Add(e.RhinoDoc.Objects.Where(Function(o) o.Name = "ControlCage").Select(Function(o) DirectCast(o.Geometry, Point).Location).ToArray())
+        End Sub
+    End Class
+
+    ' The cage points are added, the first is dragged to (1,0,0) and the points go on cancel. The
+    ' drag works on the module's own copies: the caller's points and mesh stay as they were.
     <Fact>
     Public Sub EditLoopEndsOnCancelAndRemovesTheCagePoints()
         Dim doc As RhinoDoc = RhinoDoc.Create("")
+        Dim points As Point3d() = CagePoints()
+        Dim cage As New Mesh()
+        cage.Vertices.Add(0, 0, 0)
+        Dim probe As New CageProbe With {.Enabled = True}
         InputScript.Load({"ControlCage", "1,0,0"})
-        Assert.True(InteractiveCageModule.StartInteractiveCageEdit(doc, New Mesh(), Guid.Empty, CagePoints()))
+        Try
+            Assert.True(InteractiveCageModule.StartInteractiveCageEdit(doc, cage, Guid.Empty, points))
+        Finally
+            probe.Enabled = False
+        End Try
+        Dim moved As Point3d() = CagePoints()
+        moved(0) = New Point3d(1, 0, 0)
+        Assert.Equal({CagePoints(), moved, New Point3d() {}}, probe.Seen)
         Assert.Equal(0, doc.Objects.Count)
+        Assert.Equal(CagePoints(), points)
+        Assert.Equal(Point3d.Origin, CType(cage.Vertices(0), Point3d))
     End Sub
 End Class
