@@ -70,7 +70,7 @@ Namespace Rhino.FileIO
                 Return read()
             Catch ex As IOException
                 ReadErrorOccured = True
-                Return fallback
+                Throw
             End Try
         End Function
 
