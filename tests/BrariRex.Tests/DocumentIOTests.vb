@@ -13,6 +13,7 @@ Public Class DocumentIOTests
         Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
         p.IsInitialized = True
         p.IsSuspended = False
+        p.ImportingParameters = False
         p.LastActive = New Last()
         p.LastPrototype = New Last()
         p.InsertActive = New Insert()
@@ -44,19 +45,32 @@ Public Class DocumentIOTests
     <Fact>
     Public Sub DocumentWrittenModuleByModuleIsReadBackIntoThePlugInsData()
         Dim s As HostSession = Setup()
-        Dim insertId As Guid = s.Doc.Objects.AddPoint(New Rhino.Geometry.Point3d(1, 2, 3), New Rhino.DocObjects.ObjectAttributes With {.Name = "BrariRexInsert"})
+        ' The insert is linked even on a hidden, locked layer; the first object of each name counts.
+        Dim hidden As Integer = s.Doc.Layers.Add(New Rhino.DocObjects.Layer With {.Name = "HiddenLocked", .IsVisible = False, .IsLocked = True})
+        Dim insertId As Guid = s.Doc.Objects.AddPoint(New Rhino.Geometry.Point3d(1, 2, 3), New Rhino.DocObjects.ObjectAttributes With {.Name = "BrariRexInsert", .LayerIndex = hidden})
+        s.Doc.Objects.AddPoint(New Rhino.Geometry.Point3d(1, 2, 3), New Rhino.DocObjects.ObjectAttributes With {.Name = "BrariRexInsert"})
         Dim settingId As Guid = s.Doc.Objects.AddPoint(New Rhino.Geometry.Point3d(0, 0, 0), New Rhino.DocObjects.ObjectAttributes With {.Name = "BrariRexSetting"})
+        s.Doc.Objects.AddPoint(New Rhino.Geometry.Point3d(0, 0, 0), New Rhino.DocObjects.ObjectAttributes With {.Name = "BrariRexSetting"})
+        ' An import with no command running still reads.
+        BrariRexPlugIn.Instance.ImportingParameters = True
         PreviewModule.PreviewConduit.AddPreviewObject(Rhino.Geometry.Brep.CreateFromBox(New Rhino.Geometry.BoundingBox(0, 0, 0, 1, 1, 1)), "LAST")
         Dim blv As String = Rhino.Geometry.Brep.CreateFromBox(New Rhino.Geometry.BoundingBox(0, 0, 0, 1, 1, 1)).ToJSON(New Rhino.FileIO.SerializationOptions())
         Dim ms As MemoryStream = Archive(2,
-            New Last With {.FeatherEdgeType = 3.5, .ColorGenderAge = "Red", .BLVString = blv, .IncludeAnkleSection = True, .BLString = blv, .BLIAString = blv}, New Last With {.NoThimble = 2},
-            New Insert(), New Insert(), New Bottom(), New Bottom(), New Foot(),
+            New Last With {.FeatherEdgeType = 3.5, .ColorGenderAge = "Red", .PatchingUSpans = 7, .BLVString = blv, .IncludeAnkleSection = True, .BLString = blv, .BLIAString = blv}, New Last With {.NoThimble = 2},
+            New Insert(), New Insert With {.SubDEdgeLength = 1.5}, New Bottom(), New Bottom With {.SupportPlateGap = 2.5},
+            New With {.RetiredSetting = "Old", .MinXPosition = 1.5},
             New DocumentSettings With {.FootModelType = "Scan", .CommandProgress = 0.75})
         Read(s, ms)
         Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
         Assert.Equal(3.5, p.LastActive.FeatherEdgeType)
         Assert.Equal("Red", p.LastActive.ColorGenderAge)
+        Assert.Equal(7, p.LastActive.PatchingUSpans)
         Assert.Equal(2.0, p.LastPrototype.NoThimble)
+        Assert.Equal("", p.LastPrototype.ColorGenderAge)
+        Assert.Equal(1.5, p.InsertPrototype.SubDEdgeLength)
+        Assert.Equal(2.5, p.BottomPrototype.SupportPlateGap)
+        ' A setting this version lacks is passed over.
+        Assert.Equal(1.5, p.ForefootActive.MinXPosition)
         Assert.Equal("Scan", p.CurrentDocumentSettings.FootModelType)
         Assert.Equal(0.75, p.CurrentDocumentSettings.CommandProgress)
         Assert.False(p.IsSuspended)
@@ -96,10 +110,23 @@ Public Class DocumentIOTests
         s.Doc.Objects.AddPoint(New Rhino.Geometry.Point3d(1, 0, 0), named)
         s.Doc.Objects.AddPoint(New Rhino.Geometry.Point3d(2, 0, 0), named)
         p.LastActive.BLID = Guid.NewGuid()
+        ' The insert, the bottom and a foot in session are linked too (tray and jig both for LRRECT).
+        p.InsertActive.IncludeInsert = True
+        p.InsertActive.InsertTopID = Guid.NewGuid()
+        p.BottomActive.IncludeBottom = True
+        p.BottomActive.BodyMainID = Guid.NewGuid()
+        p.CurrentDocumentSettings.IsFootInSession = True
+        p.CurrentDocumentSettings.FootModelType = "LRRECT"
+        p.ForefootActive.FootID = Guid.NewGuid()
+        p.ForefootActive.Foot2DID = Guid.NewGuid()
         p.StoreGeometriesAsJsonStrings()
         Read(s, Archive(2, p.LastActive, p.LastPrototype, p.InsertActive, p.InsertPrototype,
                         p.BottomActive, p.BottomPrototype, p.ForefootActive, p.CurrentDocumentSettings))
         Assert.Equal(Guid.Empty, p.LastActive.BLID)
+        Assert.Equal(Guid.Empty, p.InsertActive.InsertTopID)
+        Assert.Equal(Guid.Empty, p.BottomActive.BodyMainID)
+        Assert.Equal(Guid.Empty, p.ForefootActive.FootID)
+        Assert.Equal(Guid.Empty, p.ForefootActive.Foot2DID)
     End Sub
 
     ' A document of the old format (minor version 0) holds each module as a serialized object in
@@ -110,8 +137,8 @@ Public Class DocumentIOTests
         Dim ms As New MemoryStream()
         Dim w As New BinaryArchiveWriter(ms)
         w.Write3dmChunkVersion(1, 0)
-        For Each m As Object In New Object() {New Last With {.FeatherEdgeType = 6}, New Last(), New Insert(), New Insert(),
-                                              New Bottom(), New Bottom(), New Foot(), New DocumentSettings With {.FootModelType = "Scan"}}
+        For Each m As Object In New Object() {New Last With {.FeatherEdgeType = 6}, New Last(), New Insert With {.HasBeenSculpted = True}, New Insert(),
+                                              New Bottom With {.BuildBottomBody = True}, New Bottom(), New Foot With {.MinXPosition = 2}, New DocumentSettings With {.FootModelType = "Scan"}}
             Dim bytes As New MemoryStream()
             Call New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter().Serialize(bytes, m)
             w.Write3dmChunkVersion(1, 0)
@@ -121,8 +148,39 @@ Public Class DocumentIOTests
         Read(s, ms)
         Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
         Assert.Equal(6.0, p.LastActive.FeatherEdgeType)
+        Assert.True(p.InsertActive.HasBeenSculpted)
+        Assert.True(p.BottomActive.BuildBottomBody)
+        Assert.Equal(2.0, p.ForefootActive.MinXPosition)
         Assert.Equal("Scan", p.CurrentDocumentSettings.FootModelType)
         Assert.False(p.IsSuspended)
+    End Sub
+
+    ' A module of the old format that cannot be converted stops the reading.
+    <Fact>
+    Public Sub OldFormatModuleThatCannotBeConvertedStopsTheReading()
+        Dim s As HostSession = Setup()
+        Dim ms As New MemoryStream()
+        Dim w As New BinaryArchiveWriter(ms)
+        w.Write3dmChunkVersion(1, 0)
+        w.Write3dmChunkVersion(1, 0)
+        w.WriteByteArray(New Byte() {1, 2, 3})
+        ms.Position = 0
+        Read(s, ms)
+        Assert.True(BrariRexPlugIn.Instance.IsSuspended)
+    End Sub
+
+    ' Nothing is read before the plug-in is ready, nor from data that holds only its version.
+    <Fact>
+    Public Sub NothingIsReadBeforeThePlugInIsReadyOrFromAVersionAlone()
+        Dim s As HostSession = Setup()
+        Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+        p.IsInitialized = False
+        Read(s, Archive(2, New Last With {.FeatherEdgeType = 5}))
+        Assert.Equal(0.0, p.LastActive.FeatherEdgeType)
+        p.IsInitialized = True
+        s.Doc.Objects.AddPoint(New Rhino.Geometry.Point3d(0, 0, 0), New Rhino.DocObjects.ObjectAttributes With {.Name = "BrariRexSetting"})
+        Read(s, Archive(2))
+        Assert.Equal(Guid.Empty, p.m_DocumentData.SettingObjectId)
     End Sub
 
     <Fact>

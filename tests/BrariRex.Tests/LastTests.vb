@@ -13,6 +13,15 @@ Public Class LastTests
         Assert.Equal(-1.0, table("ManualFootPositioning"))
         Assert.Equal(0.0, table("SharpToe"))
         Assert.Equal(2.5, table("NoThimble"))
+        ' Each key carries its own property: set alone, it is the only entry that is not 0.
+        For Each key As String In table.Keys
+            Dim one As New Last
+            Dim prop As Reflection.PropertyInfo = GetType(Last).GetProperty(key)
+            prop.SetValue(one, If(prop.PropertyType Is GetType(Boolean), CObj(True), CObj(7.5)))
+            Dim t As New Dictionary(Of String, Double)
+            one.CollectLastToeStyleParameters(t)
+            Assert.Equal(key, t.Single(Function(e) e.Value <> 0).Key)
+        Next
     End Sub
 
     ' The parameter list a last writes out (Last.2).
@@ -31,12 +40,14 @@ Public Class LastTests
     <Fact>
     Public Sub CreateCopiesEveryPropertyAndCloneSharesReferences()
         Dim curve As NurbsCurve = New Line(New Point3d(0, 0, 0), New Point3d(10, 0, 0)).ToNurbsCurve()
-        Dim src As New Last With {.FeatherEdgeType = 3, .HeelMedialInner = curve, .ColorGenderAge = "Red"}
+        Dim angle As New AngularDimension()
+        Dim src As New Last With {.FeatherEdgeType = 3, .HeelMedialInner = curve, .ColorGenderAge = "Red", .DA1CAnteriorLateraly = angle}
         Dim copy As New Last
         copy.Create(src)
         Assert.Equal(3.0, copy.FeatherEdgeType)
         Assert.Equal("Red", copy.ColorGenderAge)
         Assert.Same(curve, copy.HeelMedialInner)
+        Assert.Same(angle, copy.DA1CAnteriorLateraly)
         Assert.Same(curve, src.Clone().HeelMedialInner)
     End Sub
 
