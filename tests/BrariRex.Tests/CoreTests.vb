@@ -112,6 +112,11 @@ Public Class CoreTests
             Assert.Equal(10, panel.ClippingTrackBar.Minimum)
             Assert.Equal(60, panel.ClippingTrackBar.Maximum)
             Assert.Equal(CDbl(panel.ClippingTrackBar.Value), p.TrackBarClippingPlaneValue)
+            ' Both reverse boxes ticked: the later one wins. The clipping box cleared turns it on.
+            panel.ReverseOffCheckBox.Checked = True
+            panel.updimb.Checked = False
+            Assert.False(p.PositiveClippingPlane)
+            Assert.True(p.ClippingPlaneEnabled)
         Finally
             Panels.ClosePanel(BrariRexPanel.PanelId)
         End Try
@@ -128,10 +133,50 @@ Public Class CoreTests
             Assert.False(panel.btnDisplayMode.Enabled)
             Assert.False(p.CurrentDocumentSettings.CurrentlyEditing)
             Assert.True(PreviewConduit.Enabled)
+            Assert.True(panel.chkDisplayMode.Checked)
+            p.ClippingPlaneEnabled = False
             panel.btnResetMorph.PerformClick()
             Assert.False(p.IsLocked)
             Assert.True(panel.btnDisplayMode.Enabled)
+            ' The reset applies the panel's clipping state again (its clipping box is clear).
+            Assert.True(p.ClippingPlaneEnabled)
         Finally
+            Panels.ClosePanel(BrariRexPanel.PanelId)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub PreviewBoxSwitchesTheConduitsOnAndOff()
+        Dim panel As BrariRexPanel = OpenedPanel()
+        Dim s As DocumentSettings = BrariRexPlugIn.Instance.CurrentDocumentSettings
+        Try
+            panel.chkPreviewFlag.Checked = True
+            Assert.True(s.UsingConduits)
+            panel.chkPreviewFlag.Checked = False
+            Assert.False(s.UsingConduits)
+        Finally
+            Panels.ClosePanel(BrariRexPanel.PanelId)
+        End Try
+    End Sub
+
+    ' The shoemaker button: refused by the licence check it only reports that; behind it, it
+    ' resumes the plug-in and tells so in a message box.
+    <Fact>
+    Public Sub ShoemakerButtonResumesThePlugInBehindTheLicence()
+        Dim panel As BrariRexPanel = OpenedPanel()
+        Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+        Try
+            p.IsInitialized = True
+            p.IsSuspended = True
+            Assert.Empty(Closing(Sub() panel.btnShoemaker.PerformClick()))
+            Assert.True(p.IsSuspended)
+            Dim shown As List(Of ShownWindows.Shown) = Nothing
+            BehindTheLicence.Run(Sub() shown = Closing(Sub() panel.btnShoemaker.PerformClick()))
+            Assert.False(p.IsSuspended)
+            Assert.True(panel.Parent.Enabled)
+            Assert.Single(MessageBoxes(shown))
+        Finally
+            p.IsInitialized = False
             Panels.ClosePanel(BrariRexPanel.PanelId)
         End Try
     End Sub
@@ -141,13 +186,16 @@ Public Class CoreTests
         Dim panel As BrariRexPanel = OpenedPanel()
         Dim s As DocumentSettings = BrariRexPlugIn.Instance.CurrentDocumentSettings
         Try
-            s.LayerInsert.IsVisible = False
-            s.LayerLast.IsVisible = False
+            Dim layers As Layer() = {s.LayerFoot, s.LayerInsert, s.LayerBottom, s.LayerLast}
+            Array.ForEach(layers, Sub(l) l.IsVisible = False)
             panel.trkTransparencyInsert.Value = 5
             panel.UpdateLayerVisibility()
-            Assert.True(s.LayerInsert.IsVisible)
-            Assert.True(s.LayerLast.IsVisible)
+            Assert.All(layers, Sub(l) Assert.True(l.IsVisible))
+            ' Only the insert's slider was moved: its transparency alone differs from the others'.
+            Assert.Equal({s.LastTransparency, s.LastTransparency}, {s.FootTransparency, s.ComponentTransparency})
+            Assert.NotEqual(s.LastTransparency, s.InsertTransparency)
             Assert.Equal(s.InsertTransparency, PreviewConduit.TransparencyInsert)
+            Assert.Equal(s.ComponentTransparency, PreviewConduit.TransparencyComponent)
             Assert.Equal(s.LastTransparency, PreviewConduit.TransparencyLast)
         Finally
             Panels.ClosePanel(BrariRexPanel.PanelId)
@@ -219,6 +267,8 @@ Public Class CoreTests
             Next
             boxes(2).Checked = False
             Assert.Equal({True, True, False, True, True, True}, flags())
+            Array.ForEach(boxes, Sub(b) b.Checked = False)
+            Assert.DoesNotContain(True, flags())
         Finally
             Panels.ClosePanel(BrariRexPanel.PanelId)
         End Try
@@ -277,7 +327,15 @@ Public Class CoreTests
                 panel.ValueBox6, panel.ValueBox7, panel.ValueBox8, panel.ValueBox9, panel.ValueBox10, panel.ValueBox11, panel.ValueBox12, panel.ValueBox13}.Select(Function(b) b.Text)))
             Assert.False(panel.Parent.Enabled)
             panel.Parent.Enabled = True
-            Assert.False(panel.btnShoemaker.Enabled)
+            ' The side panel's buttons are switched off; the display mode button is not one of them.
+            Assert.All(New System.Windows.Forms.Control() {panel.btnShoemaker, panel.btnScan, panel.btnInsert, panel.TransitionPlanesCheckBox, panel.GridModeFavoritesCheckBox,
+                panel.btnShoemakerLayer, panel.btnDefaultShoeMaker, panel.btnScanLayer, panel.btnInsertLayer, panel.ComponentLayerButton,
+                panel.btnTransferLastdeltaX, panel.btnTransferLastToInsert, panel.btnLengthShoe, panel.chkDisplayMode, panel.btnSectionMode,
+                panel.btnToggleBrowser, panel.chkBrowser, panel.favoriteListLabel, panel.favoriteListComboBox, panel.chkPreviewFlag,
+                panel.cbLayerFullLast1_Favorites, panel.cbLayerComponent_Favorites, panel.cbLayerInsert_Favorites, panel.GroupSelectFavorites,
+                panel.cbLayerLastFavorites, panel.SelectPointsButton, panel.btnResetMorph, panel.trkTransparencyLast, panel.trkTransparencyComponent,
+                panel.trkTransparencyInsert, panel.trkTransparencyFullLast}, Sub(c) Assert.False(c.Enabled))
+            Assert.True(panel.btnDisplayMode.Enabled)
             Assert.Equal("Brep", p.CurrentDocumentSettings.LastGeometryType)
             Assert.False(panel.StatusLabel1.Visible)
             Assert.False(panel.OptionCheck11.Enabled)
