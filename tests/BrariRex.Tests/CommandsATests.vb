@@ -91,21 +91,23 @@ Public Class CommandsATests
     End Sub
 
     ' The selection filter is a hidden-table entry (0: any object, as in the host), so both picks
-    ' take the surface. The point lies near its south edge, so the curves run across v and are
-    ' reversed to end on that edge (domain 0..1 becomes -1..0). The table's divisor is 0, so
-    ' every sample parameter is 0/0 or c/0: each of the 11 passes adds an iso-curve of undefined
-    ' points and then its trimmed copy. The table's end is 0 (CurveEnd.None), so no end is cut
-    ' and the copy keeps the whole curve: 22 curves.
-    <Fact>
-    Public Sub BlendSurfaceToSurfaceAddsReversedIsoCurvesAtTheTablesUndefinedParameters()
+    ' take the surface. Near the south edge the curves run across v and are reversed to end on
+    ' that edge (domain 0..1 becomes -1..0); near the east edge they run across u and already end
+    ' on it. The table's divisor is 0, so every sample parameter is 0/0 or c/0: each of the 11
+    ' passes adds an iso-curve of undefined points and then its trimmed copy. The table's end is 0
+    ' (CurveEnd.None), so no end is cut and the copy keeps the whole curve: 22 curves.
+    <Theory>
+    <InlineData("5,0.5,0", -1.0)>
+    <InlineData("9.5,5,0", 0.0)>
+    Public Sub BlendSurfaceToSurfaceAddsIsoCurvesEndingOnThePickedEdge(pick As String, start As Double)
         Dim s As HostSession = Setup()
         Dim id As Guid = s.Doc.Objects.AddSurface(New PlaneSurface(Plane.WorldXY, New Interval(0, 10), New Interval(0, 10)))
-        Assert.Equal(Result.Success, RunBehind(s, "podoblendsurfacetosurface", id.ToString(), id.ToString(), "5,0.5,0"))
+        Assert.Equal(Result.Success, RunBehind(s, "podoblendsurfacetosurface", id.ToString(), id.ToString(), pick))
         Assert.Equal(0, InputScript.Count)
         Assert.NotNull(s.Doc.Objects.FindId(id))
         Dim curves As List(Of Curve) = s.Doc.Objects.Select(Function(o) TryCast(o.Geometry, Curve)).Where(Function(c) c IsNot Nothing).ToList()
         Assert.Equal(22, curves.Count)
-        Assert.Equal(22, curves.Where(Function(c) c.Domain.T0 = -1 AndAlso c.Domain.T1 = 0).Count())
+        Assert.Equal(22, curves.Where(Function(c) c.Domain.T0 = start AndAlso c.Domain.T1 = start + 1).Count())
         Assert.All(curves, Sub(c) Assert.False(c.PointAtStart.IsValid))
         Assert.False(BrariRexPlugIn.Instance.IsSuspended)
         Assert.True(PanelEnabled)
@@ -143,6 +145,8 @@ Public Class CommandsATests
         Dim pts As List(Of Point3d) = Points(s)
         Assert.Contains(pts, Function(p) p.IsValid AndAlso p.DistanceTo(New Point3d(100, 0, 0)) < 0.000001)
         Assert.Single(pts, Function(p) p.IsValid AndAlso p.DistanceTo(New Point3d(0, 40, 0)) < 0.000001)
+        ' The foot axis runs from the toe to E.
+        Assert.Contains(s.Doc.Objects.Select(Function(o) TryCast(o.Geometry, LineCurve)), Function(c) c IsNot Nothing AndAlso c.PointAtStart.IsValid AndAlso c.PointAtStart.DistanceTo(New Point3d(100, 0, 0)) < 0.000001 AndAlso c.PointAtEnd.DistanceTo(New Point3d(0, 40, 0)) < 0.000001)
         Assert.Equal(10, s.Doc.Objects.Count)
         Assert.Equal(New String() {"足弓指数|郭长度  0", "足弓指数|足长 0"}, Shown)
         Assert.False(BrariRexPlugIn.Instance.IsSuspended)

@@ -10,7 +10,8 @@ Public Class LastParameterizationTests
 
     ' Switching the thong slot on (no licence type) resets its three multipliers from the hidden
     ' table (0) and rebuilds the three sizes from them: width and sagittal distance by the length,
-    ' frontal distance by the perpendicular ball width.
+    ' frontal distance by the perpendicular ball width. The plug-in is resumed and the panel's
+    ' state is set from the table too (0: disabled), so the run starts with it enabled.
     <Fact>
     Public Sub StoresEachAnswerAndRebuildsTheThongSlotWhenItIsSwitchedOn()
         Dim s As HostSession = CommandsATests.Setup()
@@ -19,8 +20,10 @@ Public Class LastParameterizationTests
         l.ThongGrooveWidthMult = 0.02 : l.ThongGrooveWidth = 5
         l.FrontalDistanceFromCentralAxisMult = 0.1 : l.FrontalDistanceFromCentralAxis = 9
         l.SagittalDistanceFromMPJ1SMult = 0.1 : l.SagittalDistanceFromMPJ1S = 25
-        Assert.Equal(Result.Success, CommandsATests.RunBehind(s, "ChangeLastParameterization", "-1", "True", "True", "True", "True", "True", "Pump"))
+        Assert.Equal(Result.Success, CommandsATests.RunBehindFrom(s, True, "ChangeLastParameterization", "-1", "True", "True", "True", "True", "True", "Pump"))
         Assert.Equal(0, InputScript.Count)
+        Assert.False(BrariRexPlugIn.Instance.IsSuspended)
+        Assert.False(CommandsATests.PanelEnabled)
         Assert.Equal(-1.0, l.ToeStyleNumber)
         Assert.True(l.IsLeft)
         Assert.True(l.IncludeThongSlot)
@@ -34,14 +37,14 @@ Public Class LastParameterizationTests
         Assert.Equal(0.0, l.SagittalDistanceFromMPJ1S)
     End Sub
 
-    ' A slot already on is left as it is, and with the ankle section off its shape factor is not
-    ' asked.
+    ' A slot already on is left as it is, with the ankle section off its shape factor is not
+    ' asked, and an empty style answer keeps the style the prompt starts from.
     <Fact>
     Public Sub KeepsAnOpenThongSlotAndSkipsTheShapeFactorWithoutTheAnkleSection()
         Dim s As HostSession = CommandsATests.Setup()
         Dim l As Last = BrariRexPlugIn.Instance.LastActive
-        l.IncludeThongSlot = True : l.ThongGrooveWidth = 5 : l.IncludeShapeFactorAnkleSection = True
-        Assert.Equal(Result.Success, CommandsATests.RunBehind(s, "ChangeLastParameterization", "0", "False", "True", "False", "False", "Boot"))
+        l.IncludeThongSlot = True : l.ThongGrooveWidth = 5 : l.IncludeShapeFactorAnkleSection = True : l.LastStyle = "Boot"
+        Assert.Equal(Result.Success, CommandsATests.RunBehind(s, "ChangeLastParameterization", "0", "False", "True", "False", "False", ""))
         Assert.Equal(0, InputScript.Count)
         Assert.Equal(5.0, l.ThongGrooveWidth)
         Assert.False(l.IncludeAnkleSection)

@@ -50,6 +50,7 @@ Public Class ParameterizationTests
         Assert.True(p.InsertActive.ArchHeightAsRatioOfArchLength)
         Assert.False(p.InsertActive.FivePointMedialArchCurves)
         Assert.True(p.LastActive.TrimLastByInsertSurface)
+        Assert.False(p.IsSuspended)
         Assert.True(CommandsATests.PanelEnabled)
     End Sub
 

@@ -176,7 +176,8 @@ Public Class PlugInCommandsTests
     <Fact>
     Public Sub AddMetpadStopsWhereTheProjectionOntoTheInsertIsEmpty()
         Behind(Sub(s, p)
-                   OpenedPanelWindow()
+                   Dim window As Control = OpenedPanelWindow()
+                   p.IsSuspended = True
                    Dim top As Brep = Brep.CreateFromBox(New BoundingBox(New Point3d(0, -40, 0), New Point3d(250, 40, 5)))
                    p.LastActive = New Last With {.CLbm = New Line(New Point3d(180, -40, 10), New Point3d(180, 40, 10)).ToNurbsCurve(),
                                                  .CLbl = New Line(New Point3d(170, 40, 10), New Point3d(170, -40, 10)).ToNurbsCurve()}
@@ -189,6 +190,8 @@ Public Class PlugInCommandsTests
                    Assert.Equal(1, s.Doc.Objects.Count)
                    ' Redraw was turned off before the pad and is not turned on again.
                    Assert.False(s.Doc.Views.RedrawEnabled)
+                   Assert.False(p.IsSuspended)
+                   Assert.False(window.Enabled)
                End Sub)
     End Sub
 

@@ -26,7 +26,15 @@ Public Class PlugInTests
     <Fact>
     Public Sub CommandRunFromTheStartStopsAtTheRefusedLicence()
         Dim s As HostSession = Session()
-        Assert.Equal(Result.Failure, s.Run("OpenPanel", New String() {}))
+        Dim was As IO.TextWriter = Console.Out
+        Dim out As New IO.StringWriter()
+        Console.SetOut(out)
+        Try
+            Assert.Equal(Result.Failure, s.Run("OpenPanel", New String() {}))
+        Finally
+            Console.SetOut(was)
+        End Try
+        Assert.Contains(PrivatebravoTorFunctionality.NotValidatedLicenseText, out.ToString())
         Assert.False(Rhino.UI.Panels.IsPanelVisible(BrariRexPanel.PanelId))
         Assert.False(BrariRexPlugIn.Instance.CheckLicense())
         Assert.False(BrariRexPlugIn.Instance.IsLicenseValid)

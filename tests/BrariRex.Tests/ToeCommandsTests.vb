@@ -49,9 +49,10 @@ Public Class ToeCommandsTests
             End Sub)
     End Sub
 
-    ' The ridge takes its rail from the insert's top edges, reads the two picks and the depth,
-    ' and builds its profiles in arrays sized by the hidden tables. Sized 0, the first profile
-    ' fails the index, before the insert's body or its document object are touched.
+    ' The ridge resumes the plug-in and switches the panel by the table (off), takes its rail from
+    ' the insert's top edges, reads the two picks and the depth, and builds its profiles in arrays
+    ' sized by the hidden tables. Sized 0, the first profile fails the index, before the insert's
+    ' body or its document object are touched.
     <Fact>
     Public Sub ToeRidgeStopsAtItsProfilesAndKeepsTheInsertBody()
         Dim s As HostSession = BehindTheLicence.Session()
@@ -68,8 +69,12 @@ Public Class ToeCommandsTests
                     p.Settings.ViewNames = New String() {"Top"}
                     Dim id As Guid = s.Doc.Objects.AddBrep(body)
                     p.InsertActive.InsertBodyID = id
+                    p.IsSuspended = True
+                    panel.Parent.Enabled = True
                     Assert.Equal(Result.Failure, s.Run("CreateToeRidge", New String() {"10,0,5", "80,0,5", "3"}))
                     Assert.Equal(0, Rhino.Input.InputScript.Count)
+                    Assert.False(p.IsSuspended)
+                    Assert.False(panel.Parent.Enabled)
                     Assert.IsType(Of IndexOutOfRangeException)(s.LastException)
                     Assert.NotNull(s.Doc.Objects.Find(id))
                     Assert.Equal(id, p.InsertActive.InsertBodyID)
@@ -125,6 +130,26 @@ Public Class ToeCommandsTests
                     s.Doc.Views.Find("Top", False).Maximized = False
                     Panels.ClosePanel(BrariRexPanel.PanelId)
                 End Try
+            End Sub)
+    End Sub
+
+    ' With the licence type of the table's entry ("") and no morph credit used on the last, the
+    ' thong hole stops at once with Success: no answer is read and the plug-in stays suspended.
+    <Fact>
+    Public Sub ThongHoleWithoutTheMorphCreditStopsBeforeAnyPrompt()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+                p.CurrentDocumentSettings = New DocumentSettings With {.CurrentlyEditing = False}
+                p.LicenceType = Nothing
+                p.LastActive = New Last With {.MorphCreditUsed = False}
+                p.IsSuspended = True
+                Assert.Equal(Result.Success, s.Run("CreateThongHole", New String() {"50,20,5", "4", "3"}))
+                Assert.Null(s.LastException)
+                Assert.Equal(3, Rhino.Input.InputScript.Count)
+                Assert.True(p.IsSuspended)
+                p.IsSuspended = False
             End Sub)
     End Sub
 
