@@ -37,7 +37,7 @@ Namespace BrariRex
                 Return Result.Failure
             End If
 
-            ' Both settings are made before the licence check, so they hold even when the command
+            ' Both settings are made before the pending-edit check, so they hold even when the command
             ' stops there.
             BrariRexPlugIn.Instance.IsSuspended = False
             BrariRexPlugIn.Instance.m_UserControl.Parent.Enabled = True
