@@ -6,7 +6,7 @@ Partial Public Class BrariRexPanel
 
     ''' <summary>
     ''' This does the same work as ResetMorphLayerState. It clears the morph flag, enables
-    ''' btnDisplayMode again and resets the panel.
+    ''' btnDisplayMode again and updates the clipping planes.
     ''' </summary>
     Private Sub ApplyMorphLayerState(sender As Object, e As EventArgs)
         BrariRexPlugIn.Instance.IsLocked = False
@@ -25,7 +25,7 @@ Partial Public Class BrariRexPanel
         Dim insertHidden As Boolean
         Dim componentHidden As Boolean
         Dim lastHidden As Boolean
-        ' With no preview, the method leaves every layer and conduit value as it was.
+        ' With no document settings, the method leaves every layer and conduit value as it was.
         If BrariRexPlugIn.Instance.CurrentDocumentSettings Is Nothing Then Exit Sub
         ' Any exception here stops the remaining layers and skips the redraw, and the caller is
         ' not told.
@@ -137,7 +137,7 @@ Partial Public Class BrariRexPanel
     End Sub
 
     Private Sub ShutdownPreviewTools(sender As Object, e As EventArgs)
-        ' The morph tools are closed before the script runs.
+        ' The preview is cleared before the script runs.
         PreviewModule.PreviewConduit.ClearPreview()
         RhinoApp.RunScript(StringTable.sus(88554), True)
     End Sub
@@ -155,7 +155,7 @@ Partial Public Class BrariRexPanel
     End Sub
 
     Private Sub ApplyMorphSettings(sender As Object, e As EventArgs)
-        ' The morph tools are closed before the script runs.
+        ' The preview is cleared before the script runs.
         PreviewModule.PreviewConduit.ClearPreview()
         RhinoApp.RunScript(StringTable.sus(88431), True)
     End Sub
@@ -194,8 +194,8 @@ Partial Public Class BrariRexPanel
 
     Private Sub ApplyPreviewFlag(sender As Object, e As EventArgs)
         Try
-            ' If ShoePreview is Nothing, the exception is swallowed and the checkbox state is not
-            ' applied.
+            ' If CurrentDocumentSettings is Nothing, the exception is swallowed and the checkbox
+            ' state is not applied.
             Dim isChecked As Boolean = chkPreviewFlag.Checked
             If isChecked Then
                 BrariRexPlugIn.Instance.CurrentDocumentSettings.UsingConduits = True

@@ -141,15 +141,15 @@ Partial Public Class BrariRexPanel
             Else
                 SingletonHolder455.Instance.ClippingPlaneEnabled = True
             End If
-            ' If both boxes are checked, the later line wins and ReverseClipping ends up
+            ' If both boxes are checked, the later line wins and PositiveClippingPlane ends up
             ' False. If neither is checked, the previous value is kept.
             If ReverseOnCheckBox.Checked Then SingletonHolder455.Instance.PositiveClippingPlane = True
             If ReverseOffCheckBox.Checked Then SingletonHolder455.Instance.PositiveClippingPlane = False
             If SingletonHolder455.Instance.CurrentDocumentSettings.ClippingPlaneName = StringTable.GetString(88878) Then
-                ' The range is the model's extent on one axis, widened on each side by Margin
+                ' The range is the last's extent on one axis, widened on each side by its Length
                 ' times a table factor. GetBoundingBox(False) asks for a quick box rather than
                 ' a tight one. CInt rounds to the nearest integer, for example Min.X -12.4
-                ' with Margin 5 and factor 2 gives CInt(-22.4) = -22. CInt throws on values
+                ' with Length 5 and factor 2 gives CInt(-22.4) = -22. CInt throws on values
                 ' outside Int32, and the Catch below handles that.
                 ClippingTrackBar.Minimum = CInt(SingletonHolder455.Instance.LastActive.BLS.GetBoundingBox(False).Min.X - SingletonHolder455.Instance.LastActive.Length * DataTables.GetDouble(14))
                 ClippingTrackBar.Maximum = CInt(SingletonHolder455.Instance.LastActive.BLS.GetBoundingBox(False).Max.X + SingletonHolder455.Instance.LastActive.Length * DataTables.GetDouble(14))
@@ -190,15 +190,15 @@ Partial Public Class BrariRexPanel
             ' slider update.
             RhinoApp.RunScript(StringTable.GetString(88768), False)
         Catch er As Exception
-            ' Any failure, such as a missing clipping view or target model, is written to the
+            ' Any failure, such as missing document settings or active last, is written to the
             ' command line instead of escaping the UI handler.
             RhinoApp.WriteLine(er.Message)
         End Try
     End Sub
 
     Private Sub OnCloseCommandClick(sender As Object, e As EventArgs)
-        ' Marks the panel closed before resetting it, and re-enables the open button so it can
-        ' be reopened.
+        ' Clears the preview flag before updating the clipping planes, and re-enables the open
+        ' button so it can be reopened.
         SingletonHolder455.Instance.IsPreviewing = False
         Me.OpenPanelButton.Enabled = True
         Me.UpdateClippingPlanes()

@@ -103,8 +103,8 @@ Partial Module BrepOperations
         Dim p2 As Rhino.Geometry.Point3d
         Dim l1f As Rhino.Geometry.NurbsCurve
         Dim l1dbf As Rhino.Geometry.Line
-        ' The branches differ only in the line's start: a table-driven X offset when the comparer
-        ' matches, otherwise (0,0,0). Only the line is transformed, so jherf itself is unchanged.
+        ' The branches differ only in the line's start: a table-driven X offset when jherf is the
+        ' origin, otherwise (0,0,0). Only the line is transformed, so jherf itself is unchanged.
         If l2inf Then
             l1dbf = New Rhino.Geometry.Line(New Rhino.Geometry.Point3d(DataTables.GetDouble(21), 0, 0), jherf)
             l1f = CurveConverter2.FromLine(l1dbf)

@@ -252,6 +252,10 @@ Partial Public Class Last
     End Property
     'エッヂスペース 「1024
     Private _DAllowanceLengthStyleID As Guid
+    ''' <summary>
+    ''' DAllowanceLengthStyleID is a Guid with no dimension property of the same stem in this class.
+    ''' Its value comes only from whatever sets it.
+    ''' </summary>
     Public Property DAllowanceLengthStyleID() As Guid
         Get
             Return Me._DAllowanceLengthStyleID

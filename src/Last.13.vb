@@ -23,10 +23,6 @@ Partial Public Class Last
     Public Property LengthMult As Double
 
 
-    ''' <summary>
-    ''' The index properties are plain Integers with no range check and a default of 0. Nothing here
-    ''' ties them to the point count of any curve, so a caller must bound them before indexing.
-    ''' </summary>
 
 
     Public Property OuterHeightCorrection As Double

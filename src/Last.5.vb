@@ -110,6 +110,8 @@ Partial Public Class Last
     ''' <summary>
     ''' CHJoined is a field of its own. Assigning CHmExtended, CHlExtended or any other CH curve
     ''' does not rebuild it, so it stays as last assigned until it is set again.
+    ''' CHJoined is stored apart from the curves it joins. Replacing CHm or CHl does not rejoin it,
+    ''' so it can describe the older parts until it is rebuilt.
     ''' </summary>
     Private _CHJoined As NurbsCurve
     Public Property CHJoined() As NurbsCurve
@@ -713,6 +715,9 @@ Partial Public Class Last
     ''' Point3d.Unset, so a centre at the origin and one that was never set look the same. The
     ''' centre is not tied to InstepGuideMedialDistalShell: moving that curve leaves this point
     ''' where it was.
+    ''' CIGmdssArcCenter is a Point3d structure, so an unset value reads as the origin rather than
+    ''' Nothing. Assigning to one coordinate through the property does not compile; copy the point,
+    ''' change it, then assign it back.
     ''' </summary>
     Private _CIGmdssArcCenter As Point3d
     Public Property CIGmdssArcCenter() As Point3d
@@ -828,6 +833,8 @@ Partial Public Class Last
     ''' <summary>
     ''' A copied Point3d that reads as (0,0,0) until set. Replacing WaistGuideMedialDistalShell
     ''' leaves this centre unchanged.
+    ''' Geometry.Point3d is the same type as Point3d. The structure copy rule applies, so changes to
+    ''' a component must be written back through the setter.
     ''' </summary>
     Private _CWGmdssArcCenter As Point3d
     Public Property CWGmdssArcCenter() As Point3d
@@ -1021,6 +1028,9 @@ Partial Public Class Last
         End Set
     End Property
     Private _CHGSculpted As NurbsCurve
+    ''' <summary>
+    ''' CHGSculpted is stored separately from CHG. Replacing either leaves the other unchanged.
+    ''' </summary>
     Public Property CHGSculpted() As NurbsCurve
         Get
             Return _CHGSculpted
@@ -1256,6 +1266,8 @@ Partial Public Class Last
     ''' <summary>
     ''' A copied Point3d that reads as (0,0,0) until set. Replacing SecondArchGuideMedialDistalShell
     ''' leaves this centre unchanged.
+    ''' The arch 2 arc centers are Point3d structures that default to the origin. A center that was
+    ''' never computed cannot be told apart from one that really sits at the origin.
     ''' </summary>
     Private _CA2GmdssArcCenter As Point3d
     Public Property CA2GmdssArcCenter() As Point3d
@@ -2075,6 +2087,9 @@ Partial Public Class Last
     ''' on that copy leaves the stored arc untouched; only assigning a whole new Arc changes it. An
     ''' unset arc is the default value with radius 0, so it reports IsValid as False. This arc is
     ''' also separate from TmCSFillet: replacing one never regenerates the other.
+    ''' TmCSFilletArc is an Arc structure, so reading it returns a copy. Calling a mutating method
+    ''' such as Transform on the property result changes only that copy; assign the result back to
+    ''' keep it.
     ''' </summary>
     Private _TmCSFilletArc As Arc
     Public Property TmCSFilletArc() As Arc
@@ -2120,6 +2135,8 @@ Partial Public Class Last
     ''' <summary>
     ''' A structure, like TmCSFilletArc: the getter returns a copy, and an unset value has radius 0
     ''' and reports IsValid as False.
+    ''' Each fillet Arc and its fillet NurbsCurve are stored separately. Updating the Arc does not
+    ''' rebuild TlCSFillet.
     ''' </summary>
     Private _TlCSFilletArc As Arc
     Public Property TlCSFilletArc() As Arc
@@ -2364,6 +2381,8 @@ Partial Public Class Last
     ''' <summary>
     ''' This field is kept apart from ArchProfileXZ. Assigning ArchProfileXZ leaves this curve
     ''' exactly as it was.
+    ''' CApxzOrig keeps its shape only if it holds its own instance. If it holds the same object as
+    ''' CApxz, in-place changes to CApxz alter it as well.
     ''' </summary>
     Private _CApxzOrig As NurbsCurve
     Public Property CApxzOrig() As NurbsCurve

@@ -375,10 +375,6 @@ Partial Public Class Last
     Public Property CHmi As NurbsCurve
     Public Property CHms As NurbsCurve
     Public Property CHl As NurbsCurve
-    ''' <summary>
-    ''' CHJoined is stored apart from the curves it joins. Replacing CHm or CHl does not rejoin it,
-    ''' so it can describe the older parts until it is rebuilt.
-    ''' </summary>
     Public Property CHli As NurbsCurve
     Public Property CHls As NurbsCurve
 
@@ -427,11 +423,6 @@ Partial Public Class Last
     Public Property CIGmdi As NurbsCurve
     Public Property CIGmdsi As NurbsCurve
     Public Property CIGmds As NurbsCurve
-    ''' <summary>
-    ''' CIGmdssArcCenter is a Point3d structure, so an unset value reads as the origin rather than
-    ''' Nothing. Assigning to one coordinate through the property does not compile; copy the point,
-    ''' change it, then assign it back.
-    ''' </summary>
 
     Public Property CIGlds As NurbsCurve
 
@@ -446,10 +437,6 @@ Partial Public Class Last
     ''' </summary>
     Public Property CWGmdi As Geometry.NurbsCurve
     Public Property CWGmdss As Geometry.NurbsCurve
-    ''' <summary>
-    ''' Geometry.Point3d is the same type as Point3d. The structure copy rule applies, so changes to
-    ''' a component must be written back through the setter.
-    ''' </summary>
     Public Property CWGmdsi As NurbsCurve
 
     Public Property CWGldi As NurbsCurve
@@ -473,9 +460,6 @@ Partial Public Class Last
 
     '######################################################################## Heel Girth Curves ########################################################################
     Public Property CHG As NurbsCurve
-    ''' <summary>
-    ''' CHGSculpted is stored separately from CHG. Replacing either leaves the other unchanged.
-    ''' </summary>
     Public Property CHGp As NurbsCurve
     Public Property CHGmdi As NurbsCurve
     Public Property CHGmdss As NurbsCurve
@@ -505,10 +489,6 @@ Partial Public Class Last
     Public Property CA2Gmdi As NurbsCurve
 
     Public Property CA2Gmdss As NurbsCurve
-    ''' <summary>
-    ''' The arch 2 arc centers are Point3d structures that default to the origin. A center that was
-    ''' never computed cannot be told apart from one that really sits at the origin.
-    ''' </summary>
 
 
     Public Property CA2Gmdsi As NurbsCurve
@@ -599,17 +579,8 @@ Partial Public Class Last
     '######################################################################## North Curves ########################################################################
     Public Property TmCSi As NurbsCurve
     Public Property TmCSs As NurbsCurve
-    ''' <summary>
-    ''' TmCSFilletArc is an Arc structure, so reading it returns a copy. Calling a mutating method
-    ''' such as Transform on the property result changes only that copy; assign the result back to
-    ''' keep it.
-    ''' </summary>
     Public Property TlCSi As NurbsCurve
     Public Property TlCSs As NurbsCurve
-    ''' <summary>
-    ''' Each fillet Arc and its fillet NurbsCurve are stored separately. Updating the Arc does not
-    ''' rebuild TlCSFillet.
-    ''' </summary>
     Public Property TaCSi As NurbsCurve
     '######################################################################## West Curves ########################################################################
     Public Property TCSFmi As NurbsCurve
@@ -639,10 +610,6 @@ Partial Public Class Last
     Public Property CApxz As NurbsCurve
     Public Property CApl As NurbsCurve
     Public Property CApm As NurbsCurve
-    ''' <summary>
-    ''' CApxzOrig keeps its shape only if it holds its own instance. If it holds the same object as
-    ''' CApxz, in-place changes to CApxz alter it as well.
-    ''' </summary>
     Public Property CTsxz As NurbsCurve
 
     '######################################################################## Plantar Standard Result ########################################################################
@@ -1643,10 +1610,6 @@ Partial Public Class Last
     Public Property DC1Cla1 As Curve
     Public Property DC1Cla2 As Curve
     Public Property DC1Cla3 As Curve
-    ''' <summary>
-    ''' DAllowanceLengthStyleID is a Guid with no dimension property of the same stem in this class.
-    ''' Its value comes only from whatever sets it.
-    ''' </summary>
     Public Property DWaistGirthConcaveAngleMedialID As Guid
     Public Property DWGCmQzRatioID As Guid
     Public Property DWGCmQzRatioC1CmID As Guid
@@ -2458,6 +2421,8 @@ Partial Public Class Last
     ''' These PointIndexToMove values are Integers starting at 0. If they are used as zero-based
     ''' indexes, an unset value points at the first item and cannot be told apart from a chosen
     ''' first point.
+    ''' The index properties are plain Integers with no range check and a default of 0. Nothing here
+    ''' ties them to the point count of any curve, so a caller must bound them before indexing.
     ''' </summary>
     Public Property MedialSurfacingCurvePointIndexToMove As Integer
     ''' <summary>

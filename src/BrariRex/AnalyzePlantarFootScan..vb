@@ -33,8 +33,7 @@ Namespace BrariRex
 
             'Precheck
             If Not BrariRexPlugIn.Instance.CheckLicense() Then
-                ' The first run only initialises and returns Failure, so the command must be run
-                ' again.
+                ' A refused licence check shows its message and returns Failure.
                 BrariRexPlugIn.Instance.Preview()
                 Return Result.Failure
             End If

@@ -83,7 +83,7 @@ Partial Public Class BrariRexPlugIn
                     RhinoApp.WriteLine(If(succeeded, "Converted document data: " & CommandObject.Item2, "Could not convert document data: " & CommandObject.Item2))
                 End If
                 ' The first failure stops all reading: later modules, the settings and insert
-                ' links, and the preview update are skipped.
+                ' links, and the preview clearing are skipped.
                 If Not succeeded Then
                     BrariRexPlugIn.Instance.IsSuspended = True
                     If BrariRexPlugIn.Instance.m_UserControl IsNot Nothing Then BrariRexPlugIn.Instance.m_UserControl.Parent.Enabled = False

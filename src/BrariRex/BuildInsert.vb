@@ -26,7 +26,7 @@ Namespace BrariRex
         End Property
 
         ''' <summary>
-        ''' Runs only the initialisation and licence checks and does nothing else.
+        ''' Runs only the licence and pending-edit checks and does nothing else.
         ''' </summary>
         Protected Overrides Function RunCommand(ByVal doc As RhinoDoc, ByVal mode As RunMode) As Rhino.Commands.Result
 

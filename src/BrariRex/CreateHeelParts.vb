@@ -38,8 +38,8 @@ Namespace BrariRex
         End Property
 
         ''' <summary>
-        ''' Only checks preconditions and builds nothing. Every exit is Success unless the login
-        ''' check or the pending-deletion check fails.
+        ''' Only checks preconditions and builds nothing. Every exit is Success unless the licence
+        ''' check or the pending-edit check fails.
         ''' </summary>
         Protected Overrides Function RunCommand(ByVal doc As RhinoDoc, ByVal mode As RunMode) As Result
 
@@ -49,13 +49,13 @@ Namespace BrariRex
             End If
 
             ' Any login other than "admin" stops here with Success, so only the admin login
-            ' reaches the pending-deletion check.
+            ' reaches the pending-edit check.
             If Util.GetBrariRexLoginID(BrariRexPlugIn.Instance) <> "admin" Then
                 Return Result.Success
             End If
 
-            ' The edit flag and the Edit button are reset before the pending check, so they change
-            ' even when the command then fails.
+            ' The suspended flag and the panel's parent are reset before the pending check, so they
+            ' change even when the command then fails.
             BrariRexPlugIn.Instance.IsSuspended = False
 
             BrariRexPlugIn.Instance.m_UserControl.Parent.Enabled = True

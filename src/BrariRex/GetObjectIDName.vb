@@ -28,8 +28,7 @@ Namespace BrariRex
             BrariRexPlugIn.Instance.Preview()
             Return Rhino.Commands.Result.Cancel
         End If
-        ' Mirror mode is switched off and its button disabled before the pick, as in every command
-        ' here.
+        ' The suspended flag is cleared and the panel's parent disabled before the pick.
         BrariRexPlugIn.Instance.IsSuspended = False
         BrariRexPlugIn.Instance.m_UserControl.Parent.Enabled = False
         Dim ObjectRef As Rhino.DocObjects.ObjRef
