@@ -25,9 +25,14 @@ Public Class CoreTests
         Return p
     End Function
 
+    ' The preview holds the object and shows it; the ground plane is hidden.
     Private Shared Sub Preview()
-        PreviewConduit.AddPreviewObject(Brep.CreateFromBox(TheBox), "LAST")
+        Dim b As Brep = Brep.CreateFromBox(TheBox)
+        RhinoDoc.ActiveDoc.RenderSettings.GroundPlane.Enabled = True
+        PreviewConduit.AddPreviewObject(b, "LAST")
         Assert.True(PreviewConduit.Enabled)
+        Assert.Contains(PreviewConduit.PreviewObjects, Function(o) o.Geometry Is b AndAlso o.LayerType = "LAST")
+        Assert.False(RhinoDoc.ActiveDoc.RenderSettings.GroundPlane.Enabled)
     End Sub
 
     <Fact>
@@ -39,20 +44,27 @@ Public Class CoreTests
         Assert.Empty(PreviewConduit.PreviewObjects)
     End Sub
 
+    ' The panel is switched off with the plug-in.
     <Fact>
     Public Sub ClosedDocumentSuspendsThePlugInAndRemovesThePreview()
-        Dim p As BrariRexPlugIn = Setup()
-        p.IsInitialized = True
-        p.CurrentDocumentSettings.CurrentlyEditing = True
-        p.CurrentDocumentSettings.UsingConduits = True
-        Preview()
-        RhinoDoc.ActiveDoc.Close()
-        Assert.False(p.IsInitialized)
-        Assert.True(p.IsSuspended)
-        Assert.False(p.CurrentDocumentSettings.CurrentlyEditing)
-        Assert.False(p.CurrentDocumentSettings.UsingConduits)
-        Assert.False(PreviewConduit.Enabled)
-        Assert.Empty(PreviewConduit.PreviewObjects)
+        Dim panel As BrariRexPanel = OpenedPanel()
+        Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+        Try
+            p.IsInitialized = True
+            p.CurrentDocumentSettings.CurrentlyEditing = True
+            p.CurrentDocumentSettings.UsingConduits = True
+            Preview()
+            RhinoDoc.ActiveDoc.Close()
+            Assert.False(p.IsInitialized)
+            Assert.True(p.IsSuspended)
+            Assert.False(panel.Parent.Enabled)
+            Assert.False(p.CurrentDocumentSettings.CurrentlyEditing)
+            Assert.False(p.CurrentDocumentSettings.UsingConduits)
+            Assert.False(PreviewConduit.Enabled)
+            Assert.Empty(PreviewConduit.PreviewObjects)
+        Finally
+            Panels.ClosePanel(BrariRexPanel.PanelId)
+        End Try
     End Sub
 
     <Fact>
@@ -212,12 +224,14 @@ Public Class CoreTests
             Dim respo = LicenseKeyActivation.ActivatebravoTorLicense(PrivatebravoTorFunctionality.Token, BrariRexValidation.ProductID, PrivatebravoTorFunctionality.GetHardwareFingerPrint())
             Assert.Null(LicenseKeyActivation.CheckActivatedLicense(BrariRexValidation.licenseKey, respo))
             Assert.False(p.CheckLicense())
+            Assert.False(p.CheckLicense())
             p.Preview()
         Finally
             Console.SetOut(was)
         End Try
         Assert.False(p.IsLicenseValid)
-        Assert.Contains("Activation:", out.ToString())
+        ' Each check writes the log and starts a new one: the activation above, then one a check.
+        Assert.Equal(3, out.ToString().Split({"Activation:"}, StringSplitOptions.None).Length - 1)
         Assert.Contains(PrivatebravoTorFunctionality.NotValidatedLicenseText, out.ToString())
     End Sub
 
@@ -312,6 +326,8 @@ Public Class CoreTests
                 q.SetValue(settings, If(q.PropertyType Is GetType(Boolean), CObj(True), CObj(7.0)))
             Next
             panel.btnShoemaker.Enabled = True
+            panel.ValueBox14.Text = "7"
+            panel.ValueBox15.Text = "7"
             p.IsSuspended = True
             Rhino.Input.InputScript.Load({"4", "5", "6"})
             p.Settings.ViewNames = New String() {"Front"}
@@ -325,6 +341,8 @@ Public Class CoreTests
             Assert.Equal("271", panel.ValueBox1.Text)
             Assert.Equal("181 96 62 25 98 232 3 240 240 263 228 12", String.Join(" ", {panel.ValueBox2, panel.ValueBox3, panel.ValueBox4, panel.ValueBox5,
                 panel.ValueBox6, panel.ValueBox7, panel.ValueBox8, panel.ValueBox9, panel.ValueBox10, panel.ValueBox11, panel.ValueBox12, panel.ValueBox13}.Select(Function(b) b.Text)))
+            ' A last that is not trimmed by the insert surface clears the last two fields.
+            Assert.Equal({"", ""}, {panel.ValueBox14.Text, panel.ValueBox15.Text})
             Assert.False(panel.Parent.Enabled)
             panel.Parent.Enabled = True
             ' The side panel's buttons are switched off; the display mode button is not one of them.
@@ -357,11 +375,14 @@ Public Class CoreTests
     End Sub
 
     ' A last that cannot be turned into its SubD (none is stored) gives up the trim by the insert
-    ' surface, and keeps its SubD option.
+    ' surface, and keeps its SubD option. Behind the licence Initialize reports no refusal, and
+    ' without DeleteObjects the document keeps its objects.
     <Fact>
     Public Sub InitializeDropsTheTrimByTheInsertWhenTheLastsSubDFails()
         OpenedPanel()
         Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+        Dim was As TextWriter = Console.Out
+        Dim out As New StringWriter()
         Try
             p.LastActive.MakeSubD = True
             p.LastActive.TrimLastByInsertSurface = True
@@ -369,10 +390,22 @@ Public Class CoreTests
             For Each layerSetting In GetType(DocumentSettings).GetProperties().Where(Function(s) s.PropertyType Is GetType(Layer))
                 layerSetting.SetValue(p.CurrentDocumentSettings, New Layer())
             Next
-            BehindTheLicence.Run(Sub() p.Initialize(p.Doc, False, False, False))
+            Dim doc As RhinoDoc = p.Doc
+            Dim kept As Guid = doc.Objects.AddBrep(Brep.CreateFromBox(TheBox))
+            ' Only a size index and a width index that both hold the table value are cleared.
+            p.LastActive.WidthIndex = 2
+            p.Doc = Nothing
+            Console.SetOut(out)
+            BehindTheLicence.Run(Sub() p.Initialize(doc, False, False, False))
+            Console.SetOut(was)
             Assert.False(p.LastActive.TrimLastByInsertSurface)
             Assert.True(p.LastActive.MakeSubD)
+            Assert.Equal({0, 2}, {p.LastActive.SizeIndex, p.LastActive.WidthIndex})
+            Assert.Same(doc, p.Doc)
+            Assert.NotNull(doc.Objects.Find(kept))
+            Assert.DoesNotContain(PrivatebravoTorFunctionality.NotValidatedLicenseText, out.ToString())
         Finally
+            Console.SetOut(was)
             p.LastActive.MakeSubD = False
             p.LicenceType = Nothing
             Panels.ClosePanel(BrariRexPanel.PanelId)
