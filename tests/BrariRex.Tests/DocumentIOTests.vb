@@ -138,7 +138,8 @@ Public Class DocumentIOTests
         Dim w As New BinaryArchiveWriter(ms)
         w.Write3dmChunkVersion(1, 0)
         For Each m As Object In New Object() {New Last With {.FeatherEdgeType = 6}, New Last(), New Insert With {.HasBeenSculpted = True}, New Insert(),
-                                              New Bottom With {.BuildBottomBody = True}, New Bottom(), New Foot With {.MinXPosition = 2}, New DocumentSettings With {.FootModelType = "Scan"}}
+                                              New Bottom With {.BuildBottomBody = True}, New Bottom(), New Foot With {.MinXPosition = 2, .Tag = "T"},
+                                              New DocumentSettings With {.FootModelType = "Scan", .UsingConduits = True, .ShowSurfacesWhenUpdating = True}}
             Dim bytes As New MemoryStream()
             Call New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter().Serialize(bytes, m)
             w.Write3dmChunkVersion(1, 0)
@@ -151,7 +152,9 @@ Public Class DocumentIOTests
         Assert.True(p.InsertActive.HasBeenSculpted)
         Assert.True(p.BottomActive.BuildBottomBody)
         Assert.Equal(2.0, p.ForefootActive.MinXPosition)
+        Assert.Equal("T", p.ForefootActive.Tag)
         Assert.Equal("Scan", p.CurrentDocumentSettings.FootModelType)
+        Assert.Equal({True, True}, {p.CurrentDocumentSettings.UsingConduits, p.CurrentDocumentSettings.ShowSurfacesWhenUpdating})
         Assert.False(p.IsSuspended)
     End Sub
 
