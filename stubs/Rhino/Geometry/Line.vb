@@ -13,7 +13,7 @@ Namespace Rhino.Geometry
         End Sub
         Public Sub New(start As Point3d, direction As Vector3d, length As Double)
             Dim d As Vector3d = direction
-            d.Unitize()
+            If Not d.Unitize() Then d = Vector3d.ZAxis
             From = start : [To] = start + d * length
         End Sub
         Public Sub New(x0 As Double, y0 As Double, z0 As Double, x1 As Double, y1 As Double, z1 As Double)

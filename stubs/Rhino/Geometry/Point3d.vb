@@ -248,14 +248,14 @@ Namespace Rhino.Geometry
                 If az > ay Then
                     i = 2 : j = 1 : k = 0 : a = other.Z : b = -other.Y
                 ElseIf az >= ax Then
-                    i = 1 : j = 2 : k = 0 : a = -other.Y : b = other.Z
+                    i = 1 : j = 2 : k = 0 : a = other.Y : b = -other.Z
                 Else
                     i = 1 : j = 0 : k = 2 : a = other.Y : b = -other.X
                 End If
             ElseIf az > ax Then
                 i = 2 : j = 0 : k = 1 : a = other.Z : b = -other.X
             ElseIf az > ay Then
-                i = 0 : j = 2 : k = 1 : a = -other.X : b = other.Z
+                i = 0 : j = 2 : k = 1 : a = other.X : b = -other.Z
             Else
                 i = 0 : j = 1 : k = 2 : a = other.X : b = -other.Y
             End If
