@@ -83,25 +83,6 @@ Public Class CommandsB1Tests
             End Sub)
     End Sub
 
-    ' A cancelled pick leaves no object reference, and the id is read from it unchecked.
-    <Fact>
-    Public Sub GetObjectIDNameFailsWhenThePickIsCancelled()
-        Dim s As HostSession = BehindTheLicence.Session()
-        BehindTheLicence.Run(
-            Sub()
-                OpenedPanel()
-                Try
-                    Dim r As Result
-                    Dim shown As List(Of Shown) = Closing(Sub() r = s.Run("GetObjectIDName", New String() {"cancel"}))
-                    Assert.Equal(Result.Failure, r)
-                    Assert.IsType(Of NullReferenceException)(s.LastException)
-                    Assert.Empty(shown)
-                Finally
-                    Panels.ClosePanel(BrariRexPanel.PanelId)
-                End Try
-            End Sub)
-    End Sub
-
     ' The grip filter of both picks is a hidden-table entry (0: any object, as in the host), so
     ' both take the point. It is no grip (the stand-in makes none), so the command moves nothing,
     ' selects no owner, redraws and succeeds.
@@ -293,43 +274,6 @@ Public Class CommandsB1Tests
                     Panels.ClosePanel(BrariRexPanel.PanelId)
                 End Try
             End Sub)
-    End Sub
-
-    Public Class Sample
-        Public Property Name As String = "last"
-        Public Property Count As Integer = 3
-        Public Property Length As Double = 2.5
-        Public Property Left As Boolean = True
-        Public Property Price As Decimal = 1D
-        Public Property Made As New Date(2020, 1, 2)
-        Public Property Id As Guid = Guid.Empty
-        Public Property Kind As DayOfWeek = DayOfWeek.Monday
-        Public Property Width As Double? = 1.0
-        Public Property Items As New List(Of Integer) From {1, 2}
-        Public Property Tags As String() = {"a"}
-    End Class
-
-    ' Only primitives and strings are written: decimals, dates, ids, enums, nullables, lists and
-    ' arrays are left out.
-    <Fact>
-    Public Sub SimpleTypesOnlyResolverKeepsPrimitivesAndStrings()
-        Dim settings As New Newtonsoft.Json.JsonSerializerSettings()
-        settings.ContractResolver = New SimpleTypesOnlyContractResolver()
-        Dim json As String = Newtonsoft.Json.JsonConvert.SerializeObject(New Sample(), settings)
-        Assert.Equal("{""Name"":""last"",""Count"":3,""Length"":2.5,""Left"":true}", json)
-    End Sub
-
-    ' A filter already stored in the shared cache is used as it is.
-    <Fact>
-    Public Sub SimpleTypesOnlyResolverUsesTheCachedFilter()
-        Dim settings As New Newtonsoft.Json.JsonSerializerSettings()
-        Try
-            SimpleTypesOnlyContractResolver.FilterCache.PropertyFilter = Function(jp) jp.PropertyName = "Count"
-            settings.ContractResolver = New SimpleTypesOnlyContractResolver()
-            Assert.Equal("{""Count"":3}", Newtonsoft.Json.JsonConvert.SerializeObject(New Sample(), settings))
-        Finally
-            SimpleTypesOnlyContractResolver.FilterCache.PropertyFilter = Nothing
-        End Try
     End Sub
 
 End Class

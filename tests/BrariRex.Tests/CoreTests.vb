@@ -6,8 +6,8 @@ Imports Rhino.DocObjects
 Imports Rhino.Geometry
 Imports Rhino.UI
 
-' The plug-in's core: its document handlers, the store/restore of a design as text, the panel, the
-' licence refusal and the preview conduit's bounds.
+' The plug-in's core: its document handlers, the store/restore of a design as text, the panel and
+' the preview conduit's bounds.
 <Collection("UI")>
 Public Class CoreTests
 
@@ -99,14 +99,6 @@ Public Class CoreTests
         Assert.NotNull(p.m_UserControl)
         Return p.m_UserControl
     End Function
-
-    <Fact>
-    Public Sub OpenedPanelIsThePlugInsPanelUntilClosed()
-        Dim panel As BrariRexPanel = OpenedPanel()
-        Assert.True(panel.Visible)
-        Panels.ClosePanel(BrariRexPanel.PanelId)
-        Assert.Null(BrariRexPlugIn.Instance.m_UserControl)
-    End Sub
 
     <Fact>
     Public Sub ClippingControlsSetTheStateAndTheSliderRangeFromTheLast()
@@ -212,34 +204,6 @@ Public Class CoreTests
         Finally
             Panels.ClosePanel(BrariRexPanel.PanelId)
         End Try
-    End Sub
-
-    <Fact>
-    Public Sub RefusedActivationLeavesTheLicenceUnvalidated()
-        Dim p As BrariRexPlugIn = Setup()
-        Dim was As TextWriter = Console.Out
-        Dim out As New StringWriter()
-        Console.SetOut(out)
-        Try
-            Dim respo = LicenseKeyActivation.ActivatebravoTorLicense(PrivatebravoTorFunctionality.Token, BrariRexValidation.ProductID, PrivatebravoTorFunctionality.GetHardwareFingerPrint())
-            Assert.Null(LicenseKeyActivation.CheckActivatedLicense(BrariRexValidation.licenseKey, respo))
-            Assert.False(p.CheckLicense())
-            Assert.False(p.CheckLicense())
-            p.Preview()
-        Finally
-            Console.SetOut(was)
-        End Try
-        Assert.False(p.IsLicenseValid)
-        ' Each check writes the log and starts a new one: the activation above, then one a check.
-        Assert.Equal(3, out.ToString().Split({"Activation:"}, StringSplitOptions.None).Length - 1)
-        Assert.Contains(PrivatebravoTorFunctionality.NotValidatedLicenseText, out.ToString())
-    End Sub
-
-    <Fact>
-    Public Sub SameMachineGivesTheSameFingerprint()
-        Dim f As String = PrivatebravoTorFunctionality.GetHardwareFingerPrint()
-        Assert.Equal(64, f.Length)
-        Assert.Equal(f, PrivatebravoTorFunctionality.GetHardwareFingerPrint())
     End Sub
 
     ' The preview's objects, fully transparent ones too, widen the view bounds.

@@ -190,16 +190,9 @@ Public Class DocumentIOTests
     Public Sub VersionWithMinorOneIsRejectedAndNothingIsRead()
         Dim s As HostSession = Setup()
         Dim ms As MemoryStream = Archive(1, New Last With {.FeatherEdgeType = 5})
-        ' The rejection is told in a message box; close it when it shows.
-        Dim t As New System.Windows.Forms.Timer With {.Interval = 200}
-        AddHandler t.Tick, Sub()
-                               For Each f As System.Windows.Forms.Form In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().ToList()
-                                   f.Close()
-                               Next
-                           End Sub
-        t.Start()
-        Read(s, ms)
-        t.Stop()
+        ' The rejection is told in a message box.
+        Dim shown As ShownWindows.Shown = Assert.Single(MessageBoxes(Closing(Sub() Read(s, ms))))
+        Assert.Contains("The BrariRex data in this document cannot be read by this version.", shown.Texts)
         Assert.Equal(0.0, BrariRexPlugIn.Instance.LastActive.FeatherEdgeType)
     End Sub
 

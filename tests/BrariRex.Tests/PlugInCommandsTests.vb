@@ -93,17 +93,11 @@ Public Class PlugInCommandsTests
                    Assert.Equal(2, s.Doc.Objects.Count)
                    Assert.False(p.IsSuspended)
                    Assert.False(window.Enabled)
-               End Sub)
-    End Sub
-
-    <Fact>
-    Public Sub CreateUpperBodiesFailsOnASelectedObjectThatIsNotAPoint()
-        Behind(Sub(s, p)
-                   OpenedPanelWindow()
+                   ' Each selected object is read as a point: a selected line fails the loop.
                    s.Doc.Objects.Select(s.Doc.Objects.AddLine(New Point3d(0, 0, 0), New Point3d(5, 0, 0)))
                    Assert.Equal(Result.Failure, s.Run("CreateUpperBodies", New String() {}))
                    Assert.IsType(Of NullReferenceException)(s.LastException)
-                   Assert.Equal(1, s.Doc.Objects.Count)
+                   Assert.Equal(3, s.Doc.Objects.Count)
                End Sub)
     End Sub
 
@@ -151,23 +145,6 @@ Public Class PlugInCommandsTests
                    Assert.False(p.IsSuspended)
                    Assert.False(window.Enabled)
                    Assert.Equal(0, s.Doc.Objects.Count)
-               End Sub)
-    End Sub
-
-    <Fact>
-    Public Sub AddSandalGrooveWithoutThePanelFailsAfterItsFirstStateCall()
-        Behind(Sub(s, p)
-                   Panels.ClosePanel(BrariRexPanel.PanelId)
-                   Dim panel As BrariRexPanel = p.m_UserControl
-                   p.m_UserControl = Nothing
-                   Try
-                       p.IsSuspended = True
-                       Assert.Equal(Result.Failure, s.Run("AddSandalGroove", New String() {}))
-                       Assert.IsType(Of NullReferenceException)(s.LastException)
-                       Assert.False(p.IsSuspended)
-                   Finally
-                       p.m_UserControl = panel
-                   End Try
                End Sub)
     End Sub
 

@@ -31,13 +31,15 @@ Public Class PlugInTests
         Console.SetOut(out)
         Try
             Assert.Equal(Result.Failure, s.Run("OpenPanel", New String() {}))
+            Assert.False(BrariRexPlugIn.Instance.CheckLicense())
         Finally
             Console.SetOut(was)
         End Try
         Assert.Contains(PrivatebravoTorFunctionality.NotValidatedLicenseText, out.ToString())
         Assert.False(Rhino.UI.Panels.IsPanelVisible(BrariRexPanel.PanelId))
-        Assert.False(BrariRexPlugIn.Instance.CheckLicense())
         Assert.False(BrariRexPlugIn.Instance.IsLicenseValid)
+        ' Each check asks the licence service again and writes its log, then starts a new one.
+        Assert.Equal(2, out.ToString().Split({"Activation:"}, StringSplitOptions.None).Length - 1)
     End Sub
 
 End Class

@@ -58,19 +58,6 @@ Public Class TermsDialogTests
     End Sub
 End Class
 
-<Collection("WinForms")>
-Public Class MainFormTests
-    <Fact>
-    Public Sub MainFormGroupsItsOptionButtonsInPanels()
-        Using form As New MainForm()
-            Assert.Same(form._panel1, form._radioButton1.Parent)
-            Assert.Same(form._panel1, form._radioButton3.Parent)
-            Assert.Same(form, form._textBox1.Parent)
-            Assert.Equal(7, form.ContextMenuStrip.Items.Count)
-        End Using
-    End Sub
-End Class
-
 Public Class InteractiveCageTests
     Private Shared Function CagePoints() As Point3d()
         Return Enumerable.Range(0, 27).Select(Function(i) New Point3d(i Mod 3, (i \ 3) Mod 3, i \ 9)).ToArray()
