@@ -92,6 +92,16 @@ Public Class CoreTests
                      curves.Select(Function(q) If(q.GetValue(p.LastActive) Is Nothing, "-", CType(q.GetValue(p.LastActive), Curve).GetLength().ToString()) & " " & q.Name))
     End Sub
 
+    ' Raises a control's event as the user's action does: a click, a slider's scroll.
+    Private Shared Sub Raise(c As System.Windows.Forms.Control, method As String)
+        c.GetType().GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+    End Sub
+
+    ' The button the panel gives each remaining click handler, labelled with the handler's name.
+    Private Shared Function HandlerButton(panel As BrariRexPanel, name As String) As System.Windows.Forms.Button
+        Return panel.Controls(0).Controls.OfType(Of System.Windows.Forms.Button)().Single(Function(b) b.Text = name)
+    End Function
+
     Private Shared Function OpenedPanel() As BrariRexPanel
         Dim p As BrariRexPlugIn = Setup()
         Panels.ClosePanel(BrariRexPanel.PanelId)
@@ -185,16 +195,107 @@ Public Class CoreTests
         End Try
     End Sub
 
+    ' The seven run buttons and the shoemaker's second button, each as the shoemaker button:
+    ' refused by the licence check it only reports that; behind it, it resumes the plug-in and
+    ' tells so in a message box.
+    <Fact>
+    Public Sub RunButtonsResumeThePlugInBehindTheLicence()
+        Dim panel As BrariRexPanel = OpenedPanel()
+        Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+        Try
+            p.IsInitialized = True
+            For Each name In "RunFirstCommand RunSecondCommand RunThirdCommand RunFourthCommand RunFifthCommand RunSixthCommand RunSeventhCommand ToggleShoemakerPanelAlt".Split(" "c)
+                p.IsSuspended = True
+                Assert.Empty(Closing(Sub() HandlerButton(panel, name).PerformClick()))
+                Assert.True(p.IsSuspended, name)
+                Dim shown As List(Of ShownWindows.Shown) = Nothing
+                BehindTheLicence.Run(Sub() shown = Closing(Sub() HandlerButton(panel, name).PerformClick()))
+                Assert.False(p.IsSuspended, name)
+                Assert.Single(MessageBoxes(shown))
+            Next
+        Finally
+            p.IsInitialized = False
+            Panels.ClosePanel(BrariRexPanel.PanelId)
+        End Try
+    End Sub
+
+    ' The panel's state buttons apply its clipping state again (its clipping box is clear): the
+    ' morph one unlocks the panel, the close one ends the preview and lets the panel be opened
+    ' again. The two preview tools clear the preview; the options, print and settings buttons open
+    ' their menus.
+    <Fact>
+    Public Sub StateButtonsResetThePanelAndMenuButtonsOpenTheirMenus()
+        Dim panel As BrariRexPanel = OpenedPanel()
+        Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+        Try
+            p.IsLocked = True
+            panel.btnDisplayMode.Enabled = False
+            p.IsPreviewing = True
+            panel.OpenPanelButton.Enabled = False
+            For Each name In {"ApplyMorphLayerState", "OnCloseCommandClick", "ResetPanelState"}
+                p.ClippingPlaneEnabled = False
+                HandlerButton(panel, name).PerformClick()
+                Assert.True(p.ClippingPlaneEnabled, name)
+            Next
+            Assert.False(p.IsLocked)
+            Assert.True(panel.btnDisplayMode.Enabled)
+            Assert.False(p.IsPreviewing)
+            Assert.True(panel.OpenPanelButton.Enabled)
+            For Each name In {"ShutdownPreviewTools", "ApplyMorphSettings"}
+                Preview()
+                HandlerButton(panel, name).PerformClick()
+                Assert.False(PreviewConduit.Enabled, name)
+                Assert.Empty(PreviewConduit.PreviewObjects)
+            Next
+            panel.ActionButton2.PerformClick()
+            Assert.True(panel.ContextMenu1.Visible)
+            panel.ActionButton3.PerformClick()
+            Assert.True(panel.ContextMenu2.Visible)
+            HandlerButton(panel, "OnSettingsCommandClick").PerformClick()
+            Assert.True(panel.SettingsHost.Visible)
+        Finally
+            panel.ContextMenu1.Close()
+            panel.ContextMenu2.Close()
+            panel.SettingsHost.Close()
+            Panels.ClosePanel(BrariRexPanel.PanelId)
+        End Try
+    End Sub
+
+    ' The three layer boxes: a click first brings a plug-in that is not ready into its ready state
+    ' (the start resumes it); a ready one is left as it is.
+    <Fact>
+    Public Sub LayerBoxesInitializeAPlugInThatIsNotReady()
+        Dim panel As BrariRexPanel = OpenedPanel()
+        Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+        Try
+            For Each box In {panel.OptionCheck8, panel.OptionCheck9, panel.OptionCheck10}
+                p.IsInitialized = True
+                p.IsSuspended = True
+                Raise(box, "OnClick")
+                Assert.True(p.IsSuspended)
+                p.IsInitialized = False
+                Closing(Sub() Raise(box, "OnClick"))
+                Assert.False(p.IsSuspended)
+            Next
+        Finally
+            p.IsInitialized = False
+            Panels.ClosePanel(BrariRexPanel.PanelId)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub LayerVisibilityShowsTheLayersAndPassesTransparenciesToThePreview()
         Dim panel As BrariRexPanel = OpenedPanel()
         Dim s As DocumentSettings = BrariRexPlugIn.Instance.CurrentDocumentSettings
         Try
             Dim layers As Layer() = {s.LayerFoot, s.LayerInsert, s.LayerBottom, s.LayerLast}
-            Array.ForEach(layers, Sub(l) l.IsVisible = False)
             panel.trkTransparencyInsert.Value = 5
-            panel.UpdateLayerVisibility()
-            Assert.All(layers, Sub(l) Assert.True(l.IsVisible))
+            ' Each slider, scrolled, shows the layers again.
+            For Each slider In {panel.trkTransparencyFullLast, panel.trkTransparencyInsert, panel.trkTransparencyComponent, panel.trkTransparencyLast}
+                Array.ForEach(layers, Sub(l) l.IsVisible = False)
+                Raise(slider, "OnScroll")
+                Assert.All(layers, Sub(l) Assert.True(l.IsVisible))
+            Next
             ' Only the insert's slider was moved: its transparency alone differs from the others'.
             Assert.Equal({s.LastTransparency, s.LastTransparency}, {s.FootTransparency, s.ComponentTransparency})
             Assert.NotEqual(s.LastTransparency, s.InsertTransparency)

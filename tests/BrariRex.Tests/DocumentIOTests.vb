@@ -93,11 +93,41 @@ Public Class DocumentIOTests
         Dim ms As MemoryStream = Archive(2,
             New Last With {.FeatherEdgeType = 4}, New Last(), New Insert(), New Insert(),
             New Bottom(), New Bottom(), New Foot(), New DocumentSettings With {.FootModelType = "Scan"})
-        Read(s, ms)
+        ' An open panel's window is switched off.
+        Dim window As System.Windows.Forms.Control = OpenedPanel().Parent
+        Try
+            Read(s, ms)
+            Assert.False(window.Enabled)
+        Finally
+            Rhino.UI.Panels.ClosePanel(BrariRexPanel.PanelId)
+        End Try
         Assert.Equal(4.0, p.LastActive.FeatherEdgeType)
         Assert.True(p.IsSuspended)
         Assert.Null(p.CurrentDocumentSettings.FootModelType)
         Assert.Equal(Guid.Empty, p.m_DocumentData.InsertObjectId)
+    End Sub
+
+    ' While a build is being edited, the modules are read into the edit copies (the document
+    ' settings are not read) and the panel's buttons are switched off.
+    <Fact>
+    Public Sub DocumentReadWhileEditingFillsTheEditCopiesAndSwitchesThePanelOff()
+        Dim s As HostSession = Setup()
+        Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+        p.CurrentDocumentSettings.CurrentlyEditing = True
+        p.LastActiveBackup = New Last() : p.LastBlank = New Last() : p.InsertActiveBackup = New Insert() : p.InsertBlank = New Insert()
+        p.SupportActiveBackup = New Bottom() : p.SupportBlank = New Bottom() : p.ForefootPrototype = New Foot()
+        Dim panel As BrariRexPanel = OpenedPanel()
+        Try
+            Read(s, Archive(2, New Last With {.FeatherEdgeType = 8}, New Last With {.NoThimble = 2}, New Insert With {.SubDEdgeLength = 1},
+                            New Insert With {.SubDEdgeLength = 1.5}, New Bottom With {.SupportPlateGap = 2}, New Bottom With {.SupportPlateGap = 2.5}, New Foot With {.MinXPosition = 3}))
+            Assert.False(panel.btnShoemaker.Enabled)
+        Finally
+            Rhino.UI.Panels.ClosePanel(BrariRexPanel.PanelId)
+        End Try
+        Assert.Equal({8.0, 2.0, 1.0, 1.5, 2.0, 2.5, 3.0}, {p.LastActiveBackup.FeatherEdgeType, p.LastBlank.NoThimble, p.InsertActiveBackup.SubDEdgeLength,
+                     p.InsertBlank.SubDEdgeLength, p.SupportActiveBackup.SupportPlateGap, p.SupportBlank.SupportPlateGap, p.ForefootPrototype.MinXPosition})
+        Assert.Equal(0.0, p.LastActive.FeatherEdgeType)
+        Assert.False(p.IsSuspended)
     End Sub
 
     ' After the read the modules are linked to their objects by name (WriteDocument stores the

@@ -141,10 +141,18 @@ Public Class PlugInCommandsTests
         Behind(Sub(s, p)
                    Dim window As Control = OpenedPanelWindow()
                    p.IsSuspended = True
-                   Assert.Equal(Result.Success, s.Run("AddSandalGroove", New String() {}))
+                   Dim r As Result
+                   Assert.Equal(0, RunClosingMessages(s, "AddSandalGroove", r))
+                   Assert.Equal(Result.Success, r)
                    Assert.False(p.IsSuspended)
                    Assert.False(window.Enabled)
                    Assert.Equal(0, s.Doc.Objects.Count)
+                   ' While editing it is busy: it says so after the state calls.
+                   p.CurrentDocumentSettings.CurrentlyEditing = True
+                   p.IsSuspended = True
+                   Assert.Equal(1, RunClosingMessages(s, "AddSandalGroove", r))
+                   Assert.Equal(Result.Success, r)
+                   Assert.False(p.IsSuspended)
                End Sub)
     End Sub
 
