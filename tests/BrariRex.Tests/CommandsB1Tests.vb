@@ -276,4 +276,41 @@ Public Class CommandsB1Tests
             End Sub)
     End Sub
 
+    Public Class Sample
+        Public Property Name As String = "last"
+        Public Property Count As Integer = 3
+        Public Property Length As Double = 2.5
+        Public Property Left As Boolean = True
+        Public Property Price As Decimal = 1D
+        Public Property Made As New Date(2020, 1, 2)
+        Public Property Id As Guid = Guid.Empty
+        Public Property Kind As DayOfWeek = DayOfWeek.Monday
+        Public Property Width As Double? = 1.0
+        Public Property Items As New List(Of Integer) From {1, 2}
+        Public Property Tags As String() = {"a"}
+    End Class
+
+    ' Only primitives and strings are written: decimals, dates, ids, enums, nullables, lists and
+    ' arrays are left out.
+    <Fact>
+    Public Sub SimpleTypesOnlyResolverKeepsPrimitivesAndStrings()
+        Dim settings As New Newtonsoft.Json.JsonSerializerSettings()
+        settings.ContractResolver = New SimpleTypesOnlyContractResolver()
+        Dim json As String = Newtonsoft.Json.JsonConvert.SerializeObject(New Sample(), settings)
+        Assert.Equal("{""Name"":""last"",""Count"":3,""Length"":2.5,""Left"":true}", json)
+    End Sub
+
+    ' A filter already stored in the shared cache is used as it is.
+    <Fact>
+    Public Sub SimpleTypesOnlyResolverUsesTheCachedFilter()
+        Dim settings As New Newtonsoft.Json.JsonSerializerSettings()
+        Try
+            SimpleTypesOnlyContractResolver.FilterCache.PropertyFilter = Function(jp) jp.PropertyName = "Count"
+            settings.ContractResolver = New SimpleTypesOnlyContractResolver()
+            Assert.Equal("{""Count"":3}", Newtonsoft.Json.JsonConvert.SerializeObject(New Sample(), settings))
+        Finally
+            SimpleTypesOnlyContractResolver.FilterCache.PropertyFilter = Nothing
+        End Try
+    End Sub
+
 End Class
