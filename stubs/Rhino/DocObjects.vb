@@ -790,7 +790,7 @@ Namespace Rhino.DocObjects.Tables
 
         Default Public ReadOnly Property Item(index As Integer) As Layer
             Get
-                Return _layers(index)
+                Return If(index >= 0 AndAlso index < _layers.Count, _layers(index), CurrentLayer)
             End Get
         End Property
 

@@ -183,11 +183,11 @@ Namespace Rhino.ApplicationSettings
         Vertex = &H40
         Knot = &H80
         Quadrant = &H200
-        Midpoint = &H400
-        Intersection = &H800
+        Midpoint = &H800
+        Intersection = &H2000
         [End] = &H20000
-        Perpendicular = &H40000
-        Tangent = &H80000
+        Perpendicular = &H80000
+        Tangent = &H200000
         Point = &H8000000
     End Enum
 

@@ -147,7 +147,12 @@ Namespace Rhino.Geometry
             Return True
         End Function
         Public Overrides Function Transform(xform As Transform) As Boolean
-            Return m_plane.Transform(xform)
+            Dim p As Point3d = xform * PointAt(m_x.T0, m_y.T0), q As Point3d = xform * PointAt(m_x.T1, m_y.T1), x0, y0, x1, y1 As Double
+            Dim det As Double = (xform * Vector3d.XAxis) * Vector3d.CrossProduct(xform * Vector3d.YAxis, xform * Vector3d.ZAxis)
+            If Not m_plane.Transform(xform) OrElse Math.Abs(Math.Abs(det) - 1) <= 0.00000001 Then Return m_plane.IsValid
+            m_plane.ClosestParameter(p, x0, y0) : m_plane.ClosestParameter(q, x1, y1)
+            m_x = New Interval(x0, x1) : m_y = New Interval(y0, y1)
+            Return True
         End Function
         Public Overrides Function Reverse(direction As Integer) As Surface
             If direction = 0 Then Return New PlaneSurface(New Plane(m_plane.Origin, -m_plane.XAxis, m_plane.YAxis), New Interval(-m_x.T1, -m_x.T0), m_y)
@@ -242,10 +247,10 @@ Namespace Rhino.Geometry
             Next
             Return s
         End Function
-        ''' <summary>Which side of the domain a parameter lies on, within tolerance.</summary>
+        ''' <summary>The side nearest, in 3D distance, to the surface's point at (u, v).</summary>
         Public Function ClosestSide(u As Double, v As Double) As IsoStatus
-            Dim du As Interval = Domain(0), dv As Interval = Domain(1)
-            Dim d() As Double = {u - du.Min, v - dv.Min, du.Max - u, dv.Max - v}
+            Dim du As Interval = Domain(0), dv As Interval = Domain(1), p As Point3d = PointAt(u, v)
+            Dim d() As Double = {IsoCurve(1, du.Min), IsoCurve(0, dv.Min), IsoCurve(1, du.Max), IsoCurve(0, dv.Max)}.Select(Function(c) c.Samples().ClosestPoint(p).DistanceTo(p)).ToArray()
             Dim sides() As IsoStatus = {IsoStatus.West, IsoStatus.South, IsoStatus.East, IsoStatus.North}
             Return sides(Array.IndexOf(d, d.Min()))
         End Function
@@ -390,6 +395,8 @@ Namespace Rhino.Geometry
             If surface Is Nothing Then Return Nothing
             Dim b As New Brep
             b.m_faces.Add(New BrepFace(DirectCast(surface.Duplicate(), Surface)))
+            Dim du As Interval = surface.Domain(0), dv As Interval = surface.Domain(1)
+            b.m_edges.AddRange({surface.IsoCurve(0, dv.Min), surface.IsoCurve(1, du.Max), surface.IsoCurve(0, dv.Max), surface.IsoCurve(1, du.Min)}.Select(Function(c) New BrepEdge(c)))
             Return b
         End Function
         Public Shared Function CreateFromBox(box As BoundingBox) As Brep

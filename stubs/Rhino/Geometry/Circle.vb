@@ -24,7 +24,7 @@ Namespace Rhino.Geometry
             Dim nn As Double = n * n
             If nn = 0 Then Return
             Dim c As Point3d = point1 + (Vector3d.CrossProduct(n, a) * (b * b) + Vector3d.CrossProduct(b, n) * (a * a)) / (2 * nn)
-            Plane = New Plane(c, point1 - c, point2 - c)
+            Plane = New Plane(c, point1 - c, Vector3d.CrossProduct(n, point1 - c))
             Radius = c.DistanceTo(point1)
         End Sub
         Public Property Center As Point3d

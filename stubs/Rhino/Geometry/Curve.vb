@@ -282,7 +282,7 @@ Namespace Rhino.Geometry
         End Function
         Public Function Split(t As IEnumerable(Of Double)) As Curve()
             Dim d As Interval = Domain
-            Dim cuts As List(Of Double) = t.Where(Function(s) s > d.Min AndAlso s < d.Max).OrderBy(Function(s) s).ToList()
+            Dim cuts As List(Of Double) = t.Where(Function(s) s > d.Min AndAlso s < d.Max).Distinct().OrderBy(Function(s) s).ToList()
             cuts.Insert(0, d.Min) : cuts.Add(d.Max)
             Return Enumerable.Range(0, cuts.Count - 1).Select(Function(i) Trim(cuts(i), cuts(i + 1))).ToArray()
         End Function
@@ -492,7 +492,7 @@ Namespace Rhino.Geometry
         Public Overrides Function ChangeClosedCurveSeam(t As Double) As Boolean
             Dim pts As Polyline = SeamPoints(t)
             If pts Is Nothing Then Return False
-            m_points = pts
+            m_points = pts : m_domain = New Interval(t, t + m_domain.Length)
             Return True
         End Function
         Friend Overrides Function MorphPoints(f As Func(Of Point3d, Point3d)) As Boolean

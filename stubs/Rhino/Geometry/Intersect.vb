@@ -33,7 +33,7 @@ Namespace Rhino.Geometry.Intersect
             If curve Is Nothing Then Return res
             Dim ts() As Double = curve.SampleParameters()
             Dim dist As Func(Of Double, Double) = Function(t) plane.DistanceTo(curve.PointAt(t))
-            For i As Integer = 0 To ts.Length - 1
+            For i As Integer = 0 To ts.Length - If(curve.IsClosed, 2, 1)
                 Dim d0 As Double = dist(ts(i))
                 Dim t As Double = Double.NaN
                 If Math.Abs(d0) <= tolerance Then
@@ -101,7 +101,7 @@ Namespace Rhino.Geometry.Intersect
                 Dim q As Vector3d = Vector3d.CrossProduct(s, e1)
                 Dim v As Double = (d * q) / a
                 Dim t As Double = (e2 * q) / a
-                If u < 0 OrElse v < 0 OrElse u + v > 1 OrElse t < 0 OrElse t > 1 Then Continue For
+                If u < 0 OrElse v < 0 OrElse u + v > 1 OrElse t < 0 OrElse t > 1 OrElse (ids.Count > 0 AndAlso ids(ids.Count - 1) = tri(3)) Then Continue For
                 pts.Add(line.PointAt(t)) : ids.Add(tri(3))
             Next
             faceIds = ids.ToArray()

@@ -159,7 +159,7 @@ Namespace Rhino.Geometry
         Public Overrides Function ChangeClosedCurveSeam(t As Double) As Boolean
             Dim pts As Polyline = SeamPoints(t)
             If pts Is Nothing Then Return False
-            Dim nc As New NurbsCurve(1, pts) With {.Domain = Domain}
+            Dim nc As New NurbsCurve(1, pts) With {.Domain = New Interval(t, t + Domain.Length)}
             m_degree = 1 : m_cv = nc.m_cv : m_knots = nc.m_knots
             Return True
         End Function
@@ -189,7 +189,7 @@ Namespace Rhino.Geometry.Collections
             End Set
         End Property
         Public Function SetPoint(index As Integer, point As Point3d) As Boolean
-            m_owner.m_cv(index) = New ControlPoint(point, m_owner.m_cv(index).Weight)
+            m_owner.m_cv(index) = New ControlPoint(point)
             Return True
         End Function
         Public Function SetPoint(index As Integer, point As Point3d, weight As Double) As Boolean

@@ -207,7 +207,7 @@ Namespace Rhino.Geometry
         End Property
         Public ReadOnly Property Length As Double
             Get
-                Return Math.Sqrt(X * X + Y * Y + Z * Z)
+                Return If(IsValid, Math.Sqrt(X * X + Y * Y + Z * Z), 0.0)
             End Get
         End Property
         Public ReadOnly Property IsValid As Boolean
@@ -227,6 +227,7 @@ Namespace Rhino.Geometry
             Return True
         End Function
         Public Function Reverse() As Boolean
+            If Not IsValid Then Return False
             X = -X : Y = -Y : Z = -Z
             Return True
         End Function
