@@ -202,7 +202,7 @@ Public Class AddMetpad
         extendedCurve = CurveConverter4.uef(CurveExtender.uyj(metpadCurve, CType(IntTable.suw(1), CurveEnd), IntTable.suz(0), CType(IntTable.suw(0), CurveExtensionStyle)))
         ' Only the first projected curve is used. An empty projection result makes this index
         ' fail.
-        projectedCurve = aax.uyl(metpadCurve, BrepConverter.ukn(SingletonHolder457.szs(SingletonHolder455.szo())), NullVectorSource.tjs(), IntTable.suz(16))(IntTable.suw(0))
+        projectedCurve = aax.uyl(extendedCurve, BrepConverter.ukn(SingletonHolder457.szs(SingletonHolder455.szo())), NullVectorSource.tjs(), IntTable.suz(16))(IntTable.suw(0))
         ' This point is used only in the prompt message below.
         midPoint = CurveParameterPoint.ubd(projectedCurve, CurveLengthCalculator.ubb(projectedCurve) / IntTable.suz(1))
         metpadAttributes = DynamicValueHelper.tpg(AttributeBuilder.tyf(SingletonHolder476.tbe(SingletonHolder455.szo())))
