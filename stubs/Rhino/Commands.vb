@@ -68,10 +68,10 @@ Namespace Rhino.Commands
             End Get
         End Property
 
-        ''' <summary>The command's Guid attribute, as the host reads it.</summary>
+        ''' <summary>The command's Guid attribute, as the host reads it; without one, an id made from the class name (Mono gives Guid.Empty).</summary>
         Public ReadOnly Property Id As Guid
             Get
-                Return Me.GetType().GUID
+                Return If(Me.GetType().GUID <> Guid.Empty, Me.GetType().GUID, New Guid(System.Security.Cryptography.MD5.Create().ComputeHash(System.Text.Encoding.UTF8.GetBytes(Me.GetType().FullName))))
             End Get
         End Property
 
