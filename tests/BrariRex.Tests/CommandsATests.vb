@@ -239,7 +239,7 @@ Public Class CommandsATests
     Public Sub ActivatebravoTorStopsOnTheUnreadableTermsBeforeAskingForAKey()
         Dim s As HostSession = Setup()
         Assert.Equal(Result.Failure, s.Run("ActivatebravoTor", New String() {}))
-        Assert.True(TypeOf s.LastException Is UnauthorizedAccessException OrElse TypeOf s.LastException Is System.IO.IOException)
+        Assert.IsType(Of UnauthorizedAccessException)(s.LastException)
         Assert.Equal("none", BrariRexPlugIn.Instance.Settings.GetString("API_Key", "none"))
         Assert.False(BrariRexPlugIn.Instance.IsLicenseValid)
     End Sub

@@ -72,7 +72,9 @@ Public Class CoreTests
         Dim p As BrariRexPlugIn = Setup()
         Dim plane As New Plane(New Point3d(1, 2, 3), New Vector3d(0, 1, 0))
         p.LastActive.BLV = Brep.CreateFromBox(TheBox)
-        p.LastActive.Arch2GirthLocalPlane = plane
+        ' Each stored plane (XPlane beside its XString) comes back too.
+        Dim planes = GetType(Last).GetProperties().Where(Function(q) q.PropertyType Is GetType(Plane) AndAlso GetType(Last).GetProperty(q.Name.Substring(0, q.Name.Length - 5) & "String") IsNot Nothing).ToList()
+        planes.ForEach(Sub(q) q.SetValue(p.LastActive, plane))
         ' Each stored curve comes back under its own name: curve i is i long (the ankle section's
         ' curves are stored only with the ankle section).
         p.LastActive.IncludeAnkleSection = True
@@ -83,11 +85,11 @@ Public Class CoreTests
         Next
         p.StoreGeometriesAsJsonStrings()
         p.LastActive.BLV = Nothing
-        p.LastActive.Arch2GirthLocalPlane = Plane.WorldXY
+        planes.ForEach(Sub(q) q.SetValue(p.LastActive, Plane.WorldXY))
         curves.ForEach(Sub(q) q.SetValue(p.LastActive, Nothing))
         p.GetGeometryFromStoredString()
         Assert.Equal(TheBox.Max, p.LastActive.BLV.GetBoundingBox(True).Max)
-        Assert.True(plane = p.LastActive.Arch2GirthLocalPlane)
+        Assert.All(planes, Sub(q) Assert.True(plane = CType(q.GetValue(p.LastActive), Plane), q.Name))
         Assert.Equal(Enumerable.Range(1, curves.Count).Select(Function(i) i.ToString() & " " & curves(i - 1).Name),
                      curves.Select(Function(q) If(q.GetValue(p.LastActive) Is Nothing, "-", CType(q.GetValue(p.LastActive), Curve).GetLength().ToString()) & " " & q.Name))
     End Sub
@@ -277,6 +279,27 @@ Public Class CoreTests
                 Closing(Sub() Raise(box, "OnClick"))
                 Assert.False(p.IsSuspended)
             Next
+        Finally
+            p.IsInitialized = False
+            Panels.ClosePanel(BrariRexPanel.PanelId)
+        End Try
+    End Sub
+
+    ' The credit box only tells why no credit can be used: a plug-in that is not ready clears it,
+    ' a last whose credit is already used keeps it ticked.
+    <Fact>
+    Public Sub CreditBoxTellsWhyNoCreditIsUsed()
+        Dim panel As BrariRexPanel = OpenedPanel()
+        Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+        Try
+            p.IsInitialized = False
+            Assert.Single(MessageBoxes(Closing(Sub() Raise(panel.OptionCheck11, "OnClick"))))
+            Assert.False(panel.OptionCheck11.Checked)
+            p.IsInitialized = True
+            p.LastActive.MorphCreditUsed = True
+            panel.OptionCheck11.Checked = True
+            Assert.Single(MessageBoxes(Closing(Sub() Raise(panel.OptionCheck11, "OnClick"))))
+            Assert.True(panel.OptionCheck11.Checked)
         Finally
             p.IsInitialized = False
             Panels.ClosePanel(BrariRexPanel.PanelId)
