@@ -10,7 +10,7 @@ Imports Rhino.Geometry
 ''' itself be serializable.
 ''' </summary>
 <Serializable()>
-Public Class DocumentSettings
+Partial Public Class DocumentSettings
     Public Property UsingConduits As Boolean
     Public Property IsMale As Boolean
     Public Property FootModelType As String
