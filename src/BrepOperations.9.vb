@@ -154,9 +154,9 @@ Partial Module BrepOperations
     ''' set the flag back.
     ''' </summary>
     Public Function HasPreviewableSelection(doc As RhinoDoc) As Boolean
-        Dim insertPart As BrariRex.Insert = SingletonHolder457.szs(SingletonHolder455.szo())
-        Dim bottomPart As BrariRex.Bottom = SingletonHolder535.tfs(SingletonHolder455.szo())
-        Dim lastPart As BrariRex.Last = SingletonHolder456.szq(SingletonHolder455.szo())
+        Dim insertPart As Global.BrariRex.Insert = SingletonHolder457.szs(SingletonHolder455.szo())
+        Dim bottomPart As Global.BrariRex.Bottom = SingletonHolder535.tfs(SingletonHolder455.szo())
+        Dim lastPart As Global.BrariRex.Last = SingletonHolder456.szq(SingletonHolder455.szo())
         Dim found As Boolean = DataTables.GetInt(0) <> 0
 
         For Each obj As RhinoObject In InstanceHolder088.adzq(DocumentAccess2.tle(doc), ObjectType.AnyObject)
@@ -193,7 +193,7 @@ Partial Module BrepOperations
             ' The conduit's preview objects are counted only when neither the Last part test nor
             ' the string comparison holds. Or evaluates both operands before that decision.
             If Not (ObjectTypeChecks.tiu(lastPart) Or SingletonHolder574.tis(SingletonHolder573.tiq(SingletonHolder455.szo()), StringTable.sus(76625), DataTables.GetInt(0) <> 0) <> DataTables.GetInt(0)) Then
-                If oub.ayjv(BrariRex.PreviewModule.PreviewConduit.PreviewObjects) <> DataTables.GetInt(0) Then
+                If oub.ayjv(Global.BrariRex.PreviewModule.PreviewConduit.PreviewObjects) <> DataTables.GetInt(0) Then
                     found = DataTables.GetInt(2) <> 0
                 End If
             End If

@@ -168,3 +168,18 @@ Friend NotInheritable Class ShellHolder013
         Return geometry.Duplicate()
     End Function
 End Class
+Friend NotInheritable Class ShellHolder007
+    Friend Shared Function vdi(o As Last) As Guid
+        Return o.CHlAID
+    End Function
+End Class
+Friend NotInheritable Class ShellHolder003
+    Friend Shared Function vda(o As Last) As Guid
+        Return o.CLtID
+    End Function
+End Class
+Friend NotInheritable Class ShellHolder001
+    Friend Shared Function vcw(o As Last) As Guid
+        Return o.CDpID
+    End Function
+End Class

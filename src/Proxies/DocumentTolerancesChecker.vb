@@ -1,0 +1,12 @@
+Friend NotInheritable Class DocumentTolerancesChecker
+    ' The document holds a previewable body of the design: BrepOperations' third selection test.
+    Friend Shared Function Check(doc As Rhino.RhinoDoc) As Boolean
+        Return BrepOperations.HasPreviewableSelection(doc)
+    End Function
+    Friend Shared Function twb(doc As Rhino.RhinoDoc) As Boolean
+        Return BrepOperations.HasPreviewableSelection(doc)
+    End Function
+    Friend Shared Function IsValid(doc As Rhino.RhinoDoc) As Boolean
+        Return BrepOperations.HasPreviewableSelection(doc)
+    End Function
+End Class

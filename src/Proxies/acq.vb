@@ -1,0 +1,5 @@
+Friend NotInheritable Class acq
+    Friend Shared Function vby(o As Last) As Guid
+        Return o.CLblID
+    End Function
+End Class

@@ -1,0 +1,5 @@
+Friend NotInheritable Class acw
+    Friend Shared Function vck(o As Last) As Guid
+        Return o.CHpID
+    End Function
+End Class

@@ -1,0 +1,5 @@
+Friend NotInheritable Class osg
+    Friend Shared Function aygf(o As Last) As Guid
+        Return o.CHpExtensionID
+    End Function
+End Class

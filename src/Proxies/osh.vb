@@ -1,0 +1,5 @@
+Friend NotInheritable Class osh
+    Friend Shared Function aygh(o As Last) As Guid
+        Return o.CDpExtensionID
+    End Function
+End Class

@@ -1,0 +1,5 @@
+Friend NotInheritable Class osj
+    Friend Shared Function aygl(o As Last) As Guid
+        Return o.CAlExtensionID
+    End Function
+End Class

@@ -1,0 +1,5 @@
+Friend NotInheritable Class osk
+    Friend Shared Function aygn(o As Last) As Guid
+        Return o.CLbID
+    End Function
+End Class

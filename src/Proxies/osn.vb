@@ -1,0 +1,5 @@
+Friend NotInheritable Class osn
+    Friend Shared Function aygt(o As Last) As Guid
+        Return o.CHJoinedID
+    End Function
+End Class

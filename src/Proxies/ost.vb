@@ -1,0 +1,5 @@
+Friend NotInheritable Class ost
+    Friend Shared Function ayhf(o As Last) As Guid
+        Return o.CAID
+    End Function
+End Class
