@@ -37,7 +37,8 @@ Namespace Rhino.UI
             Dim panel As Control = DirectCast(Activator.CreateInstance(t), Control)
             Dim window As New Form()
             window.Text = _captions(panelId)
-            window.ClientSize = If(panel.Size.IsEmpty, New Size(300, 600), panel.Size)
+            ' A panel left at a control's default size gets the room the host gives a docked panel: a side bar as tall as its main window.
+            window.ClientSize = If(panel.Size.IsEmpty OrElse panel.Size = New UserControl().Size, New Size(300, Screen.PrimaryScreen.WorkingArea.Height), panel.Size)
             panel.Dock = DockStyle.Fill
             window.Controls.Add(panel)
             AddHandler window.FormClosed, Sub() _windows.Remove(panelId)
