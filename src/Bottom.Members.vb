@@ -4,4 +4,15 @@ Imports Rhino.Geometry
 Imports Rhino.DocObjects
 
 Partial Public Class Bottom
+    ' Part #36 (new build)
+    ''' <summary>
+    ''' The bottom's number parameters by name, for RunBrariRexBuild and ApplyPodSettings, which set
+    ''' them back by name (the twin of Last.CollectLastToeStyleParameters and
+    ''' Insert.CollectInsertStyleParameters).
+    ''' </summary>
+    Public Sub CollectBottomStyleParameters(ByRef BottomStyleParameterDictionary As Dictionary(Of String, Double))
+        For Each prop As Reflection.PropertyInfo In GetType(Bottom).GetProperties()
+            If prop.PropertyType Is GetType(Double) AndAlso prop.CanWrite Then BottomStyleParameterDictionary(prop.Name) = CDbl(prop.GetValue(Me))
+        Next
+    End Sub
 End Class

@@ -4,4 +4,13 @@ Imports Rhino.Geometry
 Imports Rhino.DocObjects
 
 Partial Public Class Insert
+    ' Part #36 (new build)
+    ''' <summary>
+    ''' Brings back the insert's values from the copy the plug-in keeps (InsertActiveBackup, cloned when
+    ''' a new build starts) unless keepCurrent: RunBrariRexBuild reloads the stored data of a part it
+    ''' rebuilds when the caller does not keep the values.
+    ''' </summary>
+    Friend Sub LoadStoredData(keepCurrent As Boolean)
+        If Not keepCurrent Then Create(BrariRex.BrariRexPlugIn.Instance.InsertActiveBackup)
+    End Sub
 End Class

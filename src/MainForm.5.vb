@@ -14,28 +14,28 @@ Partial Friend NotInheritable Class MainForm
         ' This is paired with the SetRedraw at 280. No Try/Finally wraps the body, so an exception
         ' in between leaves this first redraw setting in place.
         DisplayRefresher.SetRedraw(SingletonHolder531.GetDocument(ShapeLookup.Lookup(SingletonHolder455.GetInstance())), DataTables.GetInt(0) <> 0)
-        Dim lastModel As BrariRex.Last = SingletonHolder456.GetLast(SingletonHolder455.GetInstance())
-        Dim insertModel As BrariRex.Insert = SingletonHolder457.GetInsert(SingletonHolder455.GetInstance())
-        Dim bottomModel As BrariRex.Bottom = SingletonHolder535.GetBottom(SingletonHolder455.GetInstance())
-        Dim footModel As BrariRex.Foot = SingletonHolder479.GetFoot(SingletonHolder455.GetInstance())
-        Dim masterLast As BrariRex.Last = MasterLastReader.GetMasterLast(SingletonHolder455.GetInstance())
-        Dim masterInsert As BrariRex.Insert = MasterInsertReader.GetMasterInsert(SingletonHolder455.GetInstance())
-        Dim masterBottom As BrariRex.Bottom = MasterBottomReader.GetMasterBottom(SingletonHolder455.GetInstance())
-        Dim masterFoot As BrariRex.Foot = MasterFootReader.GetMasterFoot(SingletonHolder455.GetInstance())
-        Dim settings As BrariRex.DocumentSettings = SingletonHolder476.GetSettings(SingletonHolder455.GetInstance())
+        Dim lastModel As Global.BrariRex.Last = SingletonHolder456.GetLast(SingletonHolder455.GetInstance())
+        Dim insertModel As Global.BrariRex.Insert = SingletonHolder457.GetInsert(SingletonHolder455.GetInstance())
+        Dim bottomModel As Global.BrariRex.Bottom = SingletonHolder535.GetBottom(SingletonHolder455.GetInstance())
+        Dim footModel As Global.BrariRex.Foot = SingletonHolder479.GetFoot(SingletonHolder455.GetInstance())
+        Dim masterLast As Global.BrariRex.Last = MasterLastReader.GetMasterLast(SingletonHolder455.GetInstance())
+        Dim masterInsert As Global.BrariRex.Insert = MasterInsertReader.GetMasterInsert(SingletonHolder455.GetInstance())
+        Dim masterBottom As Global.BrariRex.Bottom = MasterBottomReader.GetMasterBottom(SingletonHolder455.GetInstance())
+        Dim masterFoot As Global.BrariRex.Foot = MasterFootReader.GetMasterFoot(SingletonHolder455.GetInstance())
+        Dim settings As Global.BrariRex.DocumentSettings = SingletonHolder476.GetSettings(SingletonHolder455.GetInstance())
         SettingsApplier.Apply(settings, DataTables.GetInt(0) <> 0)
         SettingsUpdater.Update(settings, DataTables.GetInt(2) <> 0)
         SingletonHolder07.SetFlag(bottomModel, DataTables.GetInt(0) <> 0)
         ' lastModel is processed here, before the clamp and the imports. Mark and Update run again
         ' at 91 and 106 once values have changed.
-        EntityRemover.Remove(lastModel)
-        EntityHider.Hide(lastModel)
-        EntityMarker.Mark(lastModel)
-        SingletonHolder504.Update(lastModel)
+        ' Part #38: Last.SetDefaultLastToeStyleParameters (Last.17.vb) waits (not yet built): EntityRemover.Remove(lastModel)
+        ' Part #38: Last.SetDefaultLastGeneralStyleParameters (Last.18.vb) waits (not yet built): EntityHider.Hide(lastModel)
+        ' Part #38: Last.CalculateLinearMeasurementsFromMults (Last.19.vb) waits (not yet built): EntityMarker.Mark(lastModel)
+        ' Part #38: Last.CalculateTertiaryParameters (Last.19.vb) waits (not yet built): SingletonHolder504.Update(lastModel)
         SectionWriter.Write(insertModel)
-        InsertRefresher.Refresh(insertModel)
-        CurveWriter2.Write(bottomModel)
-        BottomRefresher.Refresh(bottomModel)
+        ' Part #41: Insert.CalculateLinearMeasurementsFromMults (Insert.8.vb) waits (not yet built): InsertRefresher.Refresh(insertModel)
+        ' Part #37: a Bottom member of the unbuilt Bottom.7-15 partials waits (not yet built): CurveWriter2.Write(bottomModel)
+        ' Part #37: Bottom.RecalculateSupportLinearMultipliers (Bottom.7.vb) waits (not yet built): BottomRefresher.Refresh(bottomModel)
 
         Dim buildOutline As Boolean
         Dim lx As Double
@@ -44,7 +44,7 @@ Partial Friend NotInheritable Class MainForm
         ' Only the X slot receives it; the Y and Z slots get the table-13 value.
         If SizeXReader.GetSizeX(masterLast) > DataTables.GetDouble(28) Then
             lx = DataTables.GetDouble(28) - SizeXReader.GetSizeX(masterLast)
-            ObjectScaler.Scale(masterLast, lx, SizeXReader.GetSizeX(masterLast), DataTables.GetDouble(13), SizeYReader.GetSizeY(masterLast), DataTables.GetDouble(13), SizeZReader.GetSizeZ(masterLast), DataTables.GetInt(2) <> 0)
+            ' Part #38: Last.UpdateDimensions (Last.54.vb) waits (not yet built): ObjectScaler.Scale(masterLast, lx, SizeXReader.GetSizeX(masterLast), DataTables.GetDouble(13), SizeYReader.GetSizeY(masterLast), DataTables.GetDouble(13), SizeZReader.GetSizeZ(masterLast), DataTables.GetInt(2) <> 0)
             SizeXWriter.SetSizeX(masterLast, DataTables.GetDouble(28))
         ElseIf SizeXReader.GetSizeX(masterLast) = DataTables.GetDouble(13) Then
             SizeXWriter.SetSizeX(masterLast, DataTables.GetDouble(28))
@@ -55,7 +55,7 @@ Partial Friend NotInheritable Class MainForm
         ' one. Reordering the axes changes what each Scale call receives.
         If SizeYReader.GetSizeY(masterLast) > DataTables.GetDouble(28) Then
             ly = DataTables.GetDouble(28) - SizeYReader.GetSizeY(masterLast)
-            ObjectScaler.Scale(masterLast, DataTables.GetDouble(13), SizeXReader.GetSizeX(masterLast), ly, SizeYReader.GetSizeY(masterLast), DataTables.GetDouble(13), SizeZReader.GetSizeZ(masterLast), DataTables.GetInt(2) <> 0)
+            ' Part #38: Last.UpdateDimensions (Last.54.vb) waits (not yet built): ObjectScaler.Scale(masterLast, DataTables.GetDouble(13), SizeXReader.GetSizeX(masterLast), ly, SizeYReader.GetSizeY(masterLast), DataTables.GetDouble(13), SizeZReader.GetSizeZ(masterLast), DataTables.GetInt(2) <> 0)
             SizeYWriter.SetSizeY(masterLast, DataTables.GetDouble(28))
         ElseIf SizeYReader.GetSizeY(masterLast) = DataTables.GetDouble(13) Then
             SizeYWriter.SetSizeY(masterLast, DataTables.GetDouble(28))
@@ -64,7 +64,7 @@ Partial Friend NotInheritable Class MainForm
         Dim lz As Double
         If SizeZReader.GetSizeZ(masterLast) > DataTables.GetDouble(28) Then
             lz = DataTables.GetDouble(28) - SizeZReader.GetSizeZ(masterLast)
-            ObjectScaler.Scale(masterLast, DataTables.GetDouble(13), SizeXReader.GetSizeX(masterLast), DataTables.GetDouble(13), SizeYReader.GetSizeY(masterLast), lz, SizeZReader.GetSizeZ(masterLast), DataTables.GetInt(2) <> 0)
+            ' Part #38: Last.UpdateDimensions (Last.54.vb) waits (not yet built): ObjectScaler.Scale(masterLast, DataTables.GetDouble(13), SizeXReader.GetSizeX(masterLast), DataTables.GetDouble(13), SizeYReader.GetSizeY(masterLast), lz, SizeZReader.GetSizeZ(masterLast), DataTables.GetInt(2) <> 0)
             SizeZWriter.SetSizeZ(masterLast, DataTables.GetDouble(28))
         ElseIf SizeZReader.GetSizeZ(masterLast) = DataTables.GetDouble(13) Then
             SizeZWriter.SetSizeZ(masterLast, DataTables.GetDouble(28))
@@ -80,7 +80,7 @@ Partial Friend NotInheritable Class MainForm
             DocumentResetter.Reset(SingletonHolder455.GetInstance(), DataTables.GetInt(2) <> 0)
             CommandPrompt2.Run(TextFormatter2.Concat(StringTable.GetString(69415), primaryFile, StringTable.GetString(69437)), DataTables.GetInt(2) <> 0)
             CurveSelectionHelper.SelectImported(masterFoot, masterLast, masterInsert)
-            SingletonHolder505.Update(masterLast)
+            ' Part #38: Last.RecalculateValues (Last.20.vb) waits (not yet built): SingletonHolder505.Update(masterLast)
             dims = DictionaryFactory.Create()
             DimensionCollector.Collect(masterLast, dims)
 
@@ -98,7 +98,7 @@ Partial Friend NotInheritable Class MainForm
             ' decides the result.
             If SingletonHolder574.CompareStrings(primaryFile, secondaryFile, DataTables.GetInt(0) <> 0) = DataTables.GetInt(0) Or reusePrimary Then
                 otherDims = DictionaryFactory.Create()
-                DocumentLookup.Fill(masterLast, otherDims)
+                ' Part #38: Last.CollectLastGeneralStyleParameters (Last.3.vb) waits (not yet built): DocumentLookup.Fill(masterLast, otherDims)
                 ' This pass runs after the DimensionCollector pass, so for a key present in both
                 ' dictionaries the DocumentLookup value is the one left on lastModel.
                 For Each entry As KeyValuePair(Of String, Double) In otherDims
@@ -109,7 +109,7 @@ Partial Friend NotInheritable Class MainForm
                     End If
                 Next
             End If
-            EntityMarker.Mark(lastModel)
+            ' Part #38: Last.CalculateLinearMeasurementsFromMults (Last.19.vb) waits (not yet built): EntityMarker.Mark(lastModel)
             ' VB's And does not short-circuit, so IndexResolver, CountResolver and
             ' DimensionValueReader are all called even when OptionReader1 is not set. Use AndAlso
             ' to skip them. The same holds at 97 and 100.
@@ -130,7 +130,7 @@ Partial Friend NotInheritable Class MainForm
                 ' NaN, which is then stored.
                 SingletonHolder11.SetValue(lastModel, SingletonHolder518.GetValue(lastModel) / SingletonHolder502.GetValue(lastModel))
             End If
-            SingletonHolder504.Update(lastModel)
+            ' Part #38: Last.CalculateTertiaryParameters (Last.19.vb) waits (not yet built): SingletonHolder504.Update(lastModel)
         Else
             SingletonHolder08.SetValue(lastModel, SingletonHolder468.GetValue(lastModel) * DimensionValueReader.Read(lastModel))
         End If
@@ -147,10 +147,10 @@ Partial Friend NotInheritable Class MainForm
                 CommandPrompt2.Run(TextFormatter2.Concat(StringTable.GetString(69415), primaryFile, StringTable.GetString(69437)), DataTables.GetInt(2) <> 0)
             End If
             CurveSelectionHelper.SelectImported(masterFoot, masterLast, masterInsert)
-            SingletonHolder505.Update(masterLast)
+            ' Part #38: Last.RecalculateValues (Last.20.vb) waits (not yet built): SingletonHolder505.Update(masterLast)
 
             blindDims = DictionaryFactory.Create()
-            DocumentLookup.Fill(masterLast, blindDims)
+            ' Part #38: Last.CollectLastGeneralStyleParameters (Last.3.vb) waits (not yet built): DocumentLookup.Fill(masterLast, blindDims)
             ' This pass runs after the primary import, so any key it shares with the primary pass
             ' overwrites what was set there.
             For Each entry As KeyValuePair(Of String, Double) In blindDims
@@ -160,7 +160,7 @@ Partial Friend NotInheritable Class MainForm
                     MemberInvoker.Invoke(lastModel, EntryKeyReader.GetKey(entry), CType(DataTables.GetInt(9), CallType), args)
                 End If
             Next
-            SingletonHolder504.Update(lastModel)
+            ' Part #38: Last.CalculateTertiaryParameters (Last.19.vb) waits (not yet built): SingletonHolder504.Update(lastModel)
 
         End If
 
@@ -234,7 +234,7 @@ Partial Friend NotInheritable Class MainForm
             CurveSelectionHelper.SelectImported(masterFoot, masterLast, masterInsert)
             ' This runs after the last's clamp and imports, so Fit receives masterLast in that
             ' adjusted state. Moving the insert block earlier changes what it fits to.
-            InsertFitter.Fit(masterInsert, masterLast)
+            ' Part #41: Insert.CalculateLinearMeasurementsFromDivisions (Insert.8.vb) waits (not yet built): InsertFitter.Fit(masterInsert, masterLast)
 
             insertDims = DictionaryFactory.Create()
             InsertDimensionCollector.Collect(masterInsert, insertDims)
@@ -245,7 +245,7 @@ Partial Friend NotInheritable Class MainForm
                     MemberInvoker.Invoke(insertModel, EntryKeyReader.GetKey(entry), CType(DataTables.GetInt(9), CallType), args)
                 End If
             Next
-            InsertRefresher.Refresh(insertModel)
+            ' Part #41: Insert.CalculateLinearMeasurementsFromMults (Insert.8.vb) waits (not yet built): InsertRefresher.Refresh(insertModel)
 
         Else
         End If
@@ -257,7 +257,7 @@ Partial Friend NotInheritable Class MainForm
             CommandPrompt2.Run(TextFormatter2.Concat(StringTable.GetString(69415), bottomFile, StringTable.GetString(69437)), DataTables.GetInt(2) <> 0)
             CurveSelectionHelper.SelectImported(masterFoot, masterLast, masterInsert)
             ' As with the insert, the conversion uses masterLast as left by the steps above.
-            CurveConverter.Convert(masterBottom, masterLast)
+            ' Part #37: Bottom.ApplyThicknessScaling (Bottom.7.vb) waits (not yet built): CurveConverter.Convert(masterBottom, masterLast)
 
             bottomDims = DictionaryFactory.Create()
             ResultFiller.Fill(masterBottom, bottomDims)
@@ -269,7 +269,7 @@ Partial Friend NotInheritable Class MainForm
                 End If
             Next
 
-            BottomRefresher.Refresh(bottomModel)
+            ' Part #37: Bottom.RecalculateSupportLinearMultipliers (Bottom.7.vb) waits (not yet built): BottomRefresher.Refresh(bottomModel)
         End If
         '-------------------------------------------------------------------------Layer 5 - Bottom
         If CurveKind.GetKind(SingletonHolder535.GetBottom(SingletonHolder455.GetInstance())) = DataTables.GetDouble(13) Then

@@ -60,9 +60,9 @@ Partial Friend NotInheritable Class MainForm
             If rebuildInsert Then InsertDataLoader.Load(play, DataTables.GetInt(0) <> 0)
         End If
 
-        SingletonHolder505.Clean(SingletonHolder456.GetLast(SingletonHolder455.GetInstance()))
-        InsertLinker.Link(SingletonHolder457.GetInsert(SingletonHolder455.GetInstance()), SingletonHolder456.GetLast(SingletonHolder455.GetInstance()))
-        CurveConverter.Convert(SingletonHolder535.GetBottom(SingletonHolder455.GetInstance()), SingletonHolder456.GetLast(SingletonHolder455.GetInstance()))
+        ' Part #38: Last.RecalculateValues (Last.20.vb) waits (not yet built): SingletonHolder505.Clean(SingletonHolder456.GetLast(SingletonHolder455.GetInstance()))
+        ' Part #41: Insert.CalculateLinearMeasurementsFromDivisions (Insert.8.vb) waits (not yet built): InsertLinker.Link(SingletonHolder457.GetInsert(SingletonHolder455.GetInstance()), SingletonHolder456.GetLast(SingletonHolder455.GetInstance()))
+        ' Part #37: Bottom.ApplyThicknessScaling (Bottom.7.vb) waits (not yet built): CurveConverter.Convert(SingletonHolder535.GetBottom(SingletonHolder455.GetInstance()), SingletonHolder456.GetLast(SingletonHolder455.GetInstance()))
 
         ' The snapshots must be taken before the remove, hide and write calls below, which reset
         ' these objects. The loops after them put the values back, so this collect, reset, reapply
@@ -70,16 +70,16 @@ Partial Friend NotInheritable Class MainForm
         Dim lastValues As Dictionary(Of String, Double) = DictionaryFactory.Create()
         DimensionCollector.Collect(passend, lastValues)
         Dim lastTexts As Dictionary(Of String, Double) = DictionaryFactory.Create()
-        DocumentLookup.Collect(passend, lastTexts)
+        ' Part #38: Last.CollectLastGeneralStyleParameters (Last.3.vb) waits (not yet built): DocumentLookup.Collect(passend, lastTexts)
         Dim insertValues As Dictionary(Of String, Double) = DictionaryFactory.Create()
         InsertValueCollector.Collect(play, insertValues)
         Dim bottomValues As Dictionary(Of String, Double) = DictionaryFactory.Create()
         ResultFiller.Fill(Unterboden, bottomValues)
 
-        EntityRemover.Remove(passend)
-        EntityHider.Hide(passend)
+        ' Part #38: Last.SetDefaultLastToeStyleParameters (Last.17.vb) waits (not yet built): EntityRemover.Remove(passend)
+        ' Part #38: Last.SetDefaultLastGeneralStyleParameters (Last.18.vb) waits (not yet built): EntityHider.Hide(passend)
         SectionWriter.Write(play)
-        CurveWriter2.Write(Unterboden)
+        ' Part #37: a Bottom member of the unbuilt Bottom.7-15 partials waits (not yet built): CurveWriter2.Write(Unterboden)
 
         ' Each snapshot entry is written back by using its key as a member name on the target
         ' object through a late-bound call. Keys must therefore match settable member names.
@@ -120,10 +120,10 @@ Partial Friend NotInheritable Class MainForm
             End If
         Next
 
-        EntityMarker.Mark(SingletonHolder456.GetLast(SingletonHolder455.GetInstance()))
-        SingletonHolder504.Refresh(SingletonHolder456.GetLast(SingletonHolder455.GetInstance()))
-        InsertRefresher.Refresh(SingletonHolder457.GetInsert(SingletonHolder455.GetInstance()))
-        BottomRefresher.Refresh(SingletonHolder535.GetBottom(SingletonHolder455.GetInstance()))
+        ' Part #38: Last.CalculateLinearMeasurementsFromMults (Last.19.vb) waits (not yet built): EntityMarker.Mark(SingletonHolder456.GetLast(SingletonHolder455.GetInstance()))
+        ' Part #38: Last.CalculateTertiaryParameters (Last.19.vb) waits (not yet built): SingletonHolder504.Refresh(SingletonHolder456.GetLast(SingletonHolder455.GetInstance()))
+        ' Part #41: Insert.CalculateLinearMeasurementsFromMults (Insert.8.vb) waits (not yet built): InsertRefresher.Refresh(SingletonHolder457.GetInsert(SingletonHolder455.GetInstance()))
+        ' Part #37: Bottom.RecalculateSupportLinearMultipliers (Bottom.7.vb) waits (not yet built): BottomRefresher.Refresh(SingletonHolder535.GetBottom(SingletonHolder455.GetInstance()))
 
         If FlagSettingsReader.IsEnabled(passend) Then SettingsFlagWriter.SetFlag(SingletonHolder476.GetSettings(SingletonHolder455.GetInstance()), DataTables.GetInt(2) <> 0)
 
@@ -202,10 +202,10 @@ Partial Friend NotInheritable Class MainForm
         ' The pending-check flag is cleared only after validation passes. A failed check aborts
         ' before any rebuild and stays pending for the next run.
         If SingletonHolder42.NeedsCheck(SingletonHolder456.GetLast(SingletonHolder455.GetInstance())) Then
-            If If(SingletonHolder43.Validate(passend, doc), 1, 0) = DataTables.GetInt(0) Then
-                SingletonHolder478.ShowMessage(StringTable.GetString(68713), CType(DataTables.GetInt(0), MsgBoxStyle), StringTable.GetString(68725))
-                Return DataTables.GetInt(0) <> 0
-            End If
+            ' Part #38: Last.RestoreFromDocument (Last.36.vb) waits (not yet built): If If(SingletonHolder43.Validate(passend, doc), 1, 0) = DataTables.GetInt(0) Then
+                ' SingletonHolder478.ShowMessage(StringTable.GetString(68713), CType(DataTables.GetInt(0), MsgBoxStyle), StringTable.GetString(68725))
+                ' Return DataTables.GetInt(0) <> 0
+            ' End If
             SingletonHolder44.SetNeedsCheck(SingletonHolder456.GetLast(SingletonHolder455.GetInstance()), DataTables.GetInt(0) <> 0)
         End If
 
@@ -216,10 +216,10 @@ Partial Friend NotInheritable Class MainForm
                 ' trace. Otherwise any exception ends the build with the failure result and no
                 ' message box. The same split is repeated for every rebuild step below.
                 If SingletonHolder45.IsDebugMode(SingletonHolder455.GetInstance()) Then
-                    SingletonHolder46.RebuildLast(passend, doc)
+                    ' Part #38: Last.BuildPrimaryGeometry (Last.22.vb) waits (not yet built): SingletonHolder46.RebuildLast(passend, doc)
                 Else
                     Try
-                        SingletonHolder46.RebuildLast(passend, doc)
+                        ' Part #38: Last.BuildPrimaryGeometry (Last.22.vb) waits (not yet built): SingletonHolder46.RebuildLast(passend, doc)
                     Catch ex As Exception
                         Return DataTables.GetInt(0) <> 0
                     End Try
@@ -228,14 +228,14 @@ Partial Friend NotInheritable Class MainForm
             If rebuildFlange Then
                 If SingletonHolder574.CompareStrings(SingletonHolder573.GetLanguage(SingletonHolder455.GetInstance()), StringTable.GetString(68671), DataTables.GetInt(0) <> 0) = DataTables.GetInt(0) Then ConsoleOutput.WriteLine(StringTable.GetString(68525))
                 If SingletonHolder45.IsDebugMode(SingletonHolder455.GetInstance()) Then
-                    SingletonHolder47.RebuildFlange(passend, doc, keepFlange)
+                    ' Part #38: Last.UpdateGeometry (Last.37.vb) waits (not yet built): SingletonHolder47.RebuildFlange(passend, doc, keepFlange)
                 Else
                     Try
-                        SingletonHolder47.RebuildFlange(passend, doc, keepFlange)
+                        ' Part #38: Last.UpdateGeometry (Last.37.vb) waits (not yet built): SingletonHolder47.RebuildFlange(passend, doc, keepFlange)
                     Catch ex As Exception
                         ' A flange failure is the only rebuild failure that commits the last
                         ' before returning. The commit's own result is ignored here.
-                        LastCommitter.Commit(passend, doc, DataTables.GetInt(0) <> 0)
+                        ' Part #38: Last.SaveDocumentObjects (Last.44.vb) waits (not yet built): LastCommitter.Commit(passend, doc, DataTables.GetInt(0) <> 0)
                         Return DataTables.GetInt(0) <> 0
                     End Try
                 End If
@@ -246,10 +246,10 @@ Partial Friend NotInheritable Class MainForm
         ' below runs only when updateBottom is set.
         If FlagChecker.NeedsCheck(SingletonHolder457.GetInsert(SingletonHolder455.GetInstance())) Then
             If SingletonHolder574.CompareStrings(SingletonHolder573.GetLanguage(SingletonHolder455.GetInstance()), StringTable.GetString(68671), DataTables.GetInt(0) <> 0) = DataTables.GetInt(0) Then ConsoleOutput.WriteLine(StringTable.GetString(68539))
-            If If(ConflictChecker.Validate(play, doc), 1, 0) = DataTables.GetInt(0) Then
-                SingletonHolder478.ShowMessage(StringTable.GetString(68487), CType(DataTables.GetInt(0), MsgBoxStyle), StringTable.GetString(68725))
-                Return DataTables.GetInt(0) <> 0
-            End If
+            ' Part #41: an Insert member of the unbuilt Insert.NN partials waits (not yet built): If If(ConflictChecker.Validate(play, doc), 1, 0) = DataTables.GetInt(0) Then
+                ' SingletonHolder478.ShowMessage(StringTable.GetString(68487), CType(DataTables.GetInt(0), MsgBoxStyle), StringTable.GetString(68725))
+                ' Return DataTables.GetInt(0) <> 0
+            ' End If
             ConflictResolver.SetNeedsCheck(SingletonHolder457.GetInsert(SingletonHolder455.GetInstance()), DataTables.GetInt(0) <> 0)
         End If
 
@@ -280,10 +280,10 @@ Partial Friend NotInheritable Class MainForm
             End If
             If SingletonHolder574.CompareStrings(SingletonHolder573.GetLanguage(SingletonHolder455.GetInstance()), StringTable.GetString(68671), DataTables.GetInt(0) <> 0) = DataTables.GetInt(0) Then ConsoleOutput.WriteLine(StringTable.GetString(68453))
             If SingletonHolder45.IsDebugMode(SingletonHolder455.GetInstance()) Then
-                InsertCutter.Cut(play, doc, combinedBrep)
+                ' Part #41: Insert.DesignCurves (Insert.9.vb) waits (not yet built): InsertCutter.Cut(play, doc, combinedBrep)
             Else
                 Try
-                    InsertCutter.Cut(play, doc, combinedBrep)
+                    ' Part #41: Insert.DesignCurves (Insert.9.vb) waits (not yet built): InsertCutter.Cut(play, doc, combinedBrep)
                 Catch ex As Exception
                     Return DataTables.GetInt(0) <> 0
                 End Try
@@ -294,12 +294,12 @@ Partial Friend NotInheritable Class MainForm
             If rebuildInsertSide And (SideFlagReader.IsSet(SingletonHolder476.GetSettings(SingletonHolder455.GetInstance())) Or SeamFlagReader.IsSet(SingletonHolder476.GetSettings(SingletonHolder455.GetInstance()))) Then
                 If SingletonHolder574.CompareStrings(SingletonHolder573.GetLanguage(SingletonHolder455.GetInstance()), StringTable.GetString(68671), DataTables.GetInt(0) <> 0) = DataTables.GetInt(0) Then ConsoleOutput.WriteLine(StringTable.GetString(68429))
                 If SingletonHolder45.IsDebugMode(SingletonHolder455.GetInstance()) Then
-                    SideBuilder.Build(play, doc)
-                    If FlagSettingsReader.IsEnabled(passend) Then SideOverlapBuilder.Build(play, doc)
+                    ' Part #41: Insert.DesignSurfaces (Insert.12.vb) waits (not yet built): SideBuilder.Build(play, doc)
+                    ' Part #41: Insert.DesignSandalCurves (Insert.15.vb) waits (not yet built): If FlagSettingsReader.IsEnabled(passend) Then SideOverlapBuilder.Build(play, doc)
                 Else
                     Try
-                        SideBuilder.Build(play, doc)
-                        If FlagSettingsReader.IsEnabled(passend) Then SideOverlapBuilder.Build(play, doc)
+                        ' Part #41: Insert.DesignSurfaces (Insert.12.vb) waits (not yet built): SideBuilder.Build(play, doc)
+                        ' Part #41: Insert.DesignSandalCurves (Insert.15.vb) waits (not yet built): If FlagSettingsReader.IsEnabled(passend) Then SideOverlapBuilder.Build(play, doc)
                     Catch ex As Exception
                         Return DataTables.GetInt(0) <> 0
                     End Try
@@ -310,10 +310,10 @@ Partial Friend NotInheritable Class MainForm
             If SideFlagReader.IsSet(SingletonHolder476.GetSettings(SingletonHolder455.GetInstance())) Then
                 If SingletonHolder574.CompareStrings(SingletonHolder573.GetLanguage(SingletonHolder455.GetInstance()), StringTable.GetString(68671), DataTables.GetInt(0) <> 0) = DataTables.GetInt(0) Then ConsoleOutput.WriteLine(StringTable.GetString(68429))
                 If SingletonHolder45.IsDebugMode(SingletonHolder455.GetInstance()) Then
-                    SingletonHolder50.BuildSide(play, doc, insertOption)
+                    ' Part #41: Insert.DesignSandalBody (Insert.16.vb) waits (not yet built): SingletonHolder50.BuildSide(play, doc, insertOption)
                 Else
                     Try
-                        SingletonHolder50.BuildSide(play, doc, insertOption)
+                        ' Part #41: Insert.DesignSandalBody (Insert.16.vb) waits (not yet built): SingletonHolder50.BuildSide(play, doc, insertOption)
                     Catch ex As Exception
                         Return DataTables.GetInt(0) <> 0
                     End Try
@@ -324,10 +324,10 @@ Partial Friend NotInheritable Class MainForm
         If updateBottom Then
             If SingletonHolder51.NeedsCheck(SingletonHolder535.GetBottom(SingletonHolder455.GetInstance())) Then
                 If SingletonHolder574.CompareStrings(SingletonHolder573.GetLanguage(SingletonHolder455.GetInstance()), StringTable.GetString(68671), DataTables.GetInt(0) <> 0) = DataTables.GetInt(0) Then ConsoleOutput.WriteLine(StringTable.GetString(68265))
-                If If(SingletonHolder52.Validate(Unterboden, doc), 1, 0) = DataTables.GetInt(0) Then
-                    SingletonHolder478.ShowMessage(StringTable.GetString(68283), CType(DataTables.GetInt(0), MsgBoxStyle), StringTable.GetString(68725))
-                    Return DataTables.GetInt(0) <> 0
-                End If
+                ' Part #37: a Bottom member of the unbuilt Bottom.7-15 partials waits (not yet built): If If(SingletonHolder52.Validate(Unterboden, doc), 1, 0) = DataTables.GetInt(0) Then
+                    ' SingletonHolder478.ShowMessage(StringTable.GetString(68283), CType(DataTables.GetInt(0), MsgBoxStyle), StringTable.GetString(68725))
+                    ' Return DataTables.GetInt(0) <> 0
+                ' End If
                 SingletonHolder53.SetNeedsCheck(SingletonHolder535.GetBottom(SingletonHolder455.GetInstance()), DataTables.GetInt(0) <> 0)
             End If
         End If
@@ -338,10 +338,10 @@ Partial Friend NotInheritable Class MainForm
             If updateBottom Then
                 If SingletonHolder574.CompareStrings(SingletonHolder573.GetLanguage(SingletonHolder455.GetInstance()), StringTable.GetString(68671), DataTables.GetInt(0) <> 0) = DataTables.GetInt(0) Then ConsoleOutput.WriteLine(StringTable.GetString(68329))
                 If SingletonHolder45.IsDebugMode(SingletonHolder455.GetInstance()) Then
-                    SingletonHolder54.RebuildBottom(Unterboden2, doc)
+                    ' Part #37: Bottom.DesignBodyForBottoms (Bottom.8.vb) waits (not yet built): SingletonHolder54.RebuildBottom(Unterboden2, doc)
                 Else
                     Try
-                        SingletonHolder54.RebuildBottom(Unterboden2, doc)
+                        ' Part #37: Bottom.DesignBodyForBottoms (Bottom.8.vb) waits (not yet built): SingletonHolder54.RebuildBottom(Unterboden2, doc)
                     Catch ex As Exception
                         Return DataTables.GetInt(0) <> 0
                     End Try
@@ -357,10 +357,10 @@ Partial Friend NotInheritable Class MainForm
                 If DocumentStateChecker.ToBoolean(ConditionBuilder.Build(If(reuseSettings, 1, 0) = DataTables.GetInt(0), ValueAdapter.Compare(BrepSelector.GetStoredState(SingletonHolder476.GetSettings(SingletonHolder455.GetInstance())), DataTables.GetInt(2) <> 0, DataTables.GetInt(0) <> 0))) Then
                     If BottomFlagReader.IsSet(SingletonHolder535.GetBottom(SingletonHolder455.GetInstance())) Then
                         If SingletonHolder45.IsDebugMode(SingletonHolder455.GetInstance()) Then
-                            SingletonHolder55.RebuildEdge(Unterboden2, doc)
+                            ' Part #37: Bottom.DesignCurves (Bottom.7.vb) waits (not yet built): SingletonHolder55.RebuildEdge(Unterboden2, doc)
                         Else
                             Try
-                                SingletonHolder55.RebuildEdge(Unterboden2, doc)
+                                ' Part #37: Bottom.DesignCurves (Bottom.7.vb) waits (not yet built): SingletonHolder55.RebuildEdge(Unterboden2, doc)
                             Catch ex As Exception
                                 Return DataTables.GetInt(0) <> 0
                             End Try
@@ -375,10 +375,10 @@ Partial Friend NotInheritable Class MainForm
         Dim showBase As Boolean = DataTables.GetInt(2) <> 0
         If reuseSettings Then showBase = DataTables.GetInt(0) <> 0
         If updateLast Then
-            If If(LastFinisher.Finish(passend, doc, showBase), 1, 0) = DataTables.GetInt(0) Then
-                SingletonHolder478.ShowMessage(StringTable.GetString(67747), CType(DataTables.GetInt(0), MsgBoxStyle), StringTable.GetString(68725))
-                Return DataTables.GetInt(0) <> 0
-            End If
+            ' Part #38: a Last member of the unbuilt Last.NN partials waits (not yet built): If If(LastFinisher.Finish(passend, doc, showBase), 1, 0) = DataTables.GetInt(0) Then
+                ' SingletonHolder478.ShowMessage(StringTable.GetString(67747), CType(DataTables.GetInt(0), MsgBoxStyle), StringTable.GetString(68725))
+                ' Return DataTables.GetInt(0) <> 0
+            ' End If
         End If
 
         If updateInsert Or updateInsertManual Then
@@ -387,10 +387,10 @@ Partial Friend NotInheritable Class MainForm
             ' A manual-only insert update skips finishing but is still validated and saved or
             ' committed below.
             If updateInsert Then
-                If If(InsertFinisher.Finish(play, doc, showBase), 1, 0) = DataTables.GetInt(0) Then
-                    SingletonHolder478.ShowMessage(StringTable.GetString(67717), CType(DataTables.GetInt(0), MsgBoxStyle), StringTable.GetString(68725))
-                    Return DataTables.GetInt(0) <> 0
-                End If
+                ' Part #41: Insert.ApplyOptions (Insert.16.vb) waits (not yet built): If If(InsertFinisher.Finish(play, doc, showBase), 1, 0) = DataTables.GetInt(0) Then
+                    ' SingletonHolder478.ShowMessage(StringTable.GetString(67717), CType(DataTables.GetInt(0), MsgBoxStyle), StringTable.GetString(68725))
+                    ' Return DataTables.GetInt(0) <> 0
+                ' End If
             End If
         End If
 
@@ -398,30 +398,30 @@ Partial Friend NotInheritable Class MainForm
             showBase = DataTables.GetInt(2) <> 0
             If reuseSettings Then showBase = DataTables.GetInt(0) <> 0
             If updateBottom Then
-                If If(BottomFinisher.Finish(Unterboden, doc, showBase), 1, 0) = DataTables.GetInt(0) Then
-                    SingletonHolder478.ShowMessage(StringTable.GetString(67837), CType(DataTables.GetInt(0), MsgBoxStyle), StringTable.GetString(68725))
-                    Return DataTables.GetInt(0) <> 0
-                End If
+                ' Part #37: a Bottom member of the unbuilt Bottom.7-15 partials waits (not yet built): If If(BottomFinisher.Finish(Unterboden, doc, showBase), 1, 0) = DataTables.GetInt(0) Then
+                    ' SingletonHolder478.ShowMessage(StringTable.GetString(67837), CType(DataTables.GetInt(0), MsgBoxStyle), StringTable.GetString(68725))
+                    ' Return DataTables.GetInt(0) <> 0
+                ' End If
             End If
         End If
 
         ' The last is always validated here, even when nothing was updated. The insert and bottom
         ' are validated only when they were updated, and all three failures show the same message.
-        If If(SingletonHolder43.Validate(passend, doc), 1, 0) = DataTables.GetInt(0) Then
-            SingletonHolder478.ShowMessage(StringTable.GetString(67799), CType(DataTables.GetInt(0), MsgBoxStyle), StringTable.GetString(68725))
-            Return DataTables.GetInt(0) <> 0
-        Else
+        ' Part #38: Last.RestoreFromDocument (Last.36.vb) waits (not yet built): If If(SingletonHolder43.Validate(passend, doc), 1, 0) = DataTables.GetInt(0) Then
+            ' SingletonHolder478.ShowMessage(StringTable.GetString(67799), CType(DataTables.GetInt(0), MsgBoxStyle), StringTable.GetString(68725))
+            ' Return DataTables.GetInt(0) <> 0
+        ' Else
             If updateInsert Then
-                If If(ConflictChecker.Validate(play, doc), 1, 0) = DataTables.GetInt(0) Then
-                    SingletonHolder478.ShowMessage(StringTable.GetString(67799), CType(DataTables.GetInt(0), MsgBoxStyle), StringTable.GetString(68725))
-                    Return DataTables.GetInt(0) <> 0
-                End If
+                ' Part #41: an Insert member of the unbuilt Insert.NN partials waits (not yet built): If If(ConflictChecker.Validate(play, doc), 1, 0) = DataTables.GetInt(0) Then
+                    ' SingletonHolder478.ShowMessage(StringTable.GetString(67799), CType(DataTables.GetInt(0), MsgBoxStyle), StringTable.GetString(68725))
+                    ' Return DataTables.GetInt(0) <> 0
+                ' End If
             End If
             If updateBottom Then
-                If If(SingletonHolder52.Validate(Unterboden, doc), 1, 0) = DataTables.GetInt(0) Then
-                    SingletonHolder478.ShowMessage(StringTable.GetString(67799), CType(DataTables.GetInt(0), MsgBoxStyle), StringTable.GetString(68725))
-                    Return DataTables.GetInt(0) <> 0
-                End If
+                ' Part #37: a Bottom member of the unbuilt Bottom.7-15 partials waits (not yet built): If If(SingletonHolder52.Validate(Unterboden, doc), 1, 0) = DataTables.GetInt(0) Then
+                    ' SingletonHolder478.ShowMessage(StringTable.GetString(67799), CType(DataTables.GetInt(0), MsgBoxStyle), StringTable.GetString(68725))
+                    ' Return DataTables.GetInt(0) <> 0
+                ' End If
             End If
 
             ' The foot is rebuilt only when settings are active and the foot state passes the
@@ -432,10 +432,10 @@ Partial Friend NotInheritable Class MainForm
                     If SingletonHolder574.CompareStrings(DocumentSettingsReader.GetShoeType(Schichtinfo), StringTable.GetString(68656), DataTables.GetInt(0) <> 0) = DataTables.GetInt(0) Or SingletonHolder574.CompareStrings(DocumentSettingsReader.GetShoeType(Schichtinfo), StringTable.GetString(68663), DataTables.GetInt(0) <> 0) = DataTables.GetInt(0) Then
                         If SingletonHolder574.CompareStrings(DocumentSettingsReader.GetShoeType(Schichtinfo), StringTable.GetString(68663), DataTables.GetInt(0) <> 0) = DataTables.GetInt(0) Then
                             Dim mirrored As Boolean = DataTables.GetInt(2) <> 0
-                            FootBuilder.Build(articel, mirrored, doc)
+                            ' Part #40: Foot.Position3DFoot (Foot.8.vb) waits (not yet built): FootBuilder.Build(articel, mirrored, doc)
                         Else
                             Dim notMirrored As Boolean = DataTables.GetInt(0) <> 0
-                            FootBuilder.Build(articel, notMirrored, doc)
+                            ' Part #40: Foot.Position3DFoot (Foot.8.vb) waits (not yet built): FootBuilder.Build(articel, notMirrored, doc)
                         End If
                     End If
                     If SingletonHolder574.CompareStrings(DocumentSettingsReader.GetShoeType(Schichtinfo), StringTable.GetString(67617), DataTables.GetInt(0) <> 0) = DataTables.GetInt(0) Then FootMaterialWriter.Apply(articel, ShapeLookup.GetLeatherName(SingletonHolder455.GetInstance()))
@@ -485,22 +485,22 @@ Partial Friend NotInheritable Class MainForm
             ' leaves earlier parts already written.
             If If(reuseSettings, 1, 0) = DataTables.GetInt(0) Then
                 If updateLast Then
-                    If If(LastCommitter.Commit(passend, doc, DataTables.GetInt(0) <> 0), 1, 0) = DataTables.GetInt(0) Then
-                        SingletonHolder478.ShowMessage(StringTable.GetString(67620), CType(DataTables.GetInt(0), MsgBoxStyle), StringTable.GetString(68725))
-                        Return DataTables.GetInt(0) <> 0
-                    End If
+                    ' Part #38: Last.SaveDocumentObjects (Last.44.vb) waits (not yet built): If If(LastCommitter.Commit(passend, doc, DataTables.GetInt(0) <> 0), 1, 0) = DataTables.GetInt(0) Then
+                        ' SingletonHolder478.ShowMessage(StringTable.GetString(67620), CType(DataTables.GetInt(0), MsgBoxStyle), StringTable.GetString(68725))
+                        ' Return DataTables.GetInt(0) <> 0
+                    ' End If
                 End If
                 If updateInsert Or updateInsertManual Then
-                    If If(InsertCommitter.Commit(play, doc, DataTables.GetInt(0) <> 0), 1, 0) = DataTables.GetInt(0) Then
-                        SingletonHolder478.ShowMessage(StringTable.GetString(67597), CType(DataTables.GetInt(0), MsgBoxStyle), StringTable.GetString(68725))
-                        Return DataTables.GetInt(0) <> 0
-                    End If
+                    ' Part #41/#37: Insert.AddDocumentObjects (Insert.25.vb) waits (not yet built): If If(InsertCommitter.Commit(play, doc, DataTables.GetInt(0) <> 0), 1, 0) = DataTables.GetInt(0) Then
+                        ' SingletonHolder478.ShowMessage(StringTable.GetString(67597), CType(DataTables.GetInt(0), MsgBoxStyle), StringTable.GetString(68725))
+                        ' Return DataTables.GetInt(0) <> 0
+                    ' End If
                 End If
                 If updateBottom Then
-                    If If(BottomCommitter.Commit(Unterboden, doc, DataTables.GetInt(0) <> 0), 1, 0) = DataTables.GetInt(0) Then
-                        SingletonHolder478.ShowMessage(StringTable.GetString(67688), CType(DataTables.GetInt(0), MsgBoxStyle), StringTable.GetString(68725))
-                        Return DataTables.GetInt(0) <> 0
-                    End If
+                    ' Part #37: Bottom.CommitObject (Bottom.14.vb) waits (not yet built): If If(BottomCommitter.Commit(Unterboden, doc, DataTables.GetInt(0) <> 0), 1, 0) = DataTables.GetInt(0) Then
+                        ' SingletonHolder478.ShowMessage(StringTable.GetString(67688), CType(DataTables.GetInt(0), MsgBoxStyle), StringTable.GetString(68725))
+                        ' Return DataTables.GetInt(0) <> 0
+                    ' End If
                 End If
                 If If(DocumentCheck.Verify(doc), 1, 0) = DataTables.GetInt(0) Then
                     SingletonHolder478.ShowMessage(StringTable.GetString(67697), CType(DataTables.GetInt(0), MsgBoxStyle), StringTable.GetString(68725))
@@ -508,28 +508,28 @@ Partial Friend NotInheritable Class MainForm
                 End If
             Else
                 If updateLast Then
-                    If If(LastSaver.Save(passend, doc), 1, 0) = DataTables.GetInt(0) Then
-                        SingletonHolder478.ShowMessage(StringTable.GetString(67673), CType(DataTables.GetInt(0), MsgBoxStyle), StringTable.GetString(68725))
-                        Return DataTables.GetInt(0) <> 0
-                    End If
+                    ' Part #38: Last.ApplyLayerSettings (Last.44.vb) waits (not yet built): If If(LastSaver.Save(passend, doc), 1, 0) = DataTables.GetInt(0) Then
+                        ' SingletonHolder478.ShowMessage(StringTable.GetString(67673), CType(DataTables.GetInt(0), MsgBoxStyle), StringTable.GetString(68725))
+                        ' Return DataTables.GetInt(0) <> 0
+                    ' End If
                 End If
                 If updateInsert Or updateInsertManual Then
-                    If If(InsertSaver.Save(play, doc), 1, 0) = DataTables.GetInt(0) Then
-                        SingletonHolder478.ShowMessage(StringTable.GetString(67517), CType(DataTables.GetInt(0), MsgBoxStyle), StringTable.GetString(68725))
-                        Return DataTables.GetInt(0) <> 0
-                    End If
+                    ' Part #41: Insert.PlaceObjects (Insert.23.vb) waits (not yet built): If If(InsertSaver.Save(play, doc), 1, 0) = DataTables.GetInt(0) Then
+                        ' SingletonHolder478.ShowMessage(StringTable.GetString(67517), CType(DataTables.GetInt(0), MsgBoxStyle), StringTable.GetString(68725))
+                        ' Return DataTables.GetInt(0) <> 0
+                    ' End If
                 End If
                 If updateBottom Then
-                    If If(BottomSaver.Save(Unterboden, doc), 1, 0) = DataTables.GetInt(0) Then
-                        SingletonHolder478.ShowMessage(StringTable.GetString(67478), CType(DataTables.GetInt(0), MsgBoxStyle), StringTable.GetString(68725))
-                        Return DataTables.GetInt(0) <> 0
-                    End If
+                    ' Part #37: Bottom.ProcessCommit (Bottom.14.vb) waits (not yet built): If If(BottomSaver.Save(Unterboden, doc), 1, 0) = DataTables.GetInt(0) Then
+                        ' SingletonHolder478.ShowMessage(StringTable.GetString(67478), CType(DataTables.GetInt(0), MsgBoxStyle), StringTable.GetString(68725))
+                        ' Return DataTables.GetInt(0) <> 0
+                    ' End If
                 End If
             End If
             ' This is the only return with DataTables.GetInt(2). Every other return uses the
             ' failure value.
             Return DataTables.GetInt(2) <> 0
-        End If
+        ' End If
     End Function
 
 End Class

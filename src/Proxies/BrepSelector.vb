@@ -8,4 +8,12 @@ Friend NotInheritable Class BrepSelector2
     Friend Shared Function ToBrep(surface As Rhino.Geometry.Surface) As Rhino.Geometry.Brep
         Return Rhino.Geometry.Brep.CreateFromSurface(surface)
     End Function
+    Friend Shared Function GetFirst(surface As Rhino.Geometry.Surface) As Rhino.Geometry.Brep
+        Return Rhino.Geometry.Brep.CreateFromSurface(surface)
+    End Function
+End Class
+Friend NotInheritable Class BrepSelector
+    Friend Shared Function GetStoredState(o As DocumentSettings) As Boolean
+        Return o.CurrentlyEditing
+    End Function
 End Class

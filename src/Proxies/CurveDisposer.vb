@@ -11,4 +11,7 @@ Friend NotInheritable Class CurveDisposer
     Friend Shared Function Apply(curve As Rhino.Geometry.Curve) As Boolean
         Return curve.Reverse()
     End Function
+    Friend Shared Function Handle(curve As Rhino.Geometry.Curve) As Boolean
+        Return curve.Reverse()
+    End Function
 End Class

@@ -3,3 +3,8 @@ Friend NotInheritable Class PointFactory2
         Return plane.Origin
     End Function
 End Class
+Friend NotInheritable Class PointFactory
+    Friend Shared Function GetLocation(c As Control) As System.Drawing.Point
+        Return c.Location
+    End Function
+End Class

@@ -756,6 +756,9 @@ Friend NotInheritable Class SingletonHolder14
     Friend Shared Function Apply(ByVal angle As Double) As Double
         Return Math.Cos(angle)
     End Function
+    Friend Shared Function Cosine(ByVal angle As Double) As Double
+        Return Math.Cos(angle)
+    End Function
 End Class
 Friend NotInheritable Class SingletonHolder464
     Friend Shared Function Round(ByVal value As Double, ByVal digits As Integer) As Double
@@ -770,6 +773,15 @@ Friend NotInheritable Class SingletonHolder464
 End Class
 Friend NotInheritable Class SingletonHolder520
     Friend Shared Function Apply(ByVal angle As Double) As Double
+        Return Math.Sin(angle)
+    End Function
+    Friend Shared Function GetValue(angle As Double) As Double
+        Return Math.Sin(angle)
+    End Function
+    Friend Shared Function Sine(ByVal angle As Double) As Double
+        Return Math.Sin(angle)
+    End Function
+    Friend Shared Function GetFactor(ByVal angle As Double) As Double
         Return Math.Sin(angle)
     End Function
 End Class
@@ -819,9 +831,15 @@ Friend NotInheritable Class SingletonHolder486
     Friend Shared Function GetValue(o As Last) As Double
         Return o.ArchLength
     End Function
+    Friend Shared Function GetBody(o As Last) As Double
+        Return o.ArchLength
+    End Function
 End Class
 Friend NotInheritable Class SingletonHolder500
     Friend Shared Function GetValue(o As Last) As Double
+        Return o.InstepGirth
+    End Function
+    Friend Shared Function GetScale(o As Last) As Double
         Return o.InstepGirth
     End Function
 End Class
@@ -829,11 +847,17 @@ Friend NotInheritable Class SingletonHolder502
     Friend Shared Function GetValue(o As Last) As Double
         Return o.BallGirth
     End Function
+    Friend Shared Function GetBodyX(o As Last) As Double
+        Return o.BallGirth
+    End Function
 End Class
 Friend NotInheritable Class SingletonHolder518
     ' The ball width: Insert.9 splits a line of this length medial/lateral across the ball, and
     ' MainForm.4/.6 relate it to the perpendicular ball width through the ball angle's sine.
     Friend Shared Function GetValue(o As Last) As Double
+        Return o.BallWidth
+    End Function
+    Friend Shared Function GetBodyY(o As Last) As Double
         Return o.BallWidth
     End Function
 End Class
@@ -876,6 +900,9 @@ Friend NotInheritable Class SingletonHolder530
     Friend Shared Sub Refresh(p As BrariRex.BrariRexPlugIn)
         p.PopulatePerspectiveView()
     End Sub
+    Friend Shared Sub Prepare(p As BrariRex.BrariRexPlugIn)
+        p.PopulatePerspectiveView()
+    End Sub
 End Class
 Friend NotInheritable Class SingletonHolder532
     Friend Shared Function GetView(p As BrariRex.BrariRexPlugIn) As Rhino.Display.RhinoView
@@ -901,6 +928,9 @@ Friend NotInheritable Class SingletonHolder533
     Friend Shared Sub Apply(views As Rhino.DocObjects.Tables.ViewTable, view As Rhino.Display.RhinoView)
         views.ActiveView = view
     End Sub
+    Friend Shared Sub SetView(views As Rhino.DocObjects.Tables.ViewTable, view As Rhino.Display.RhinoView)
+        views.ActiveView = view
+    End Sub
 End Class
 Friend NotInheritable Class SingletonHolder534
     Friend Shared Sub SetHideAlert(p As BrariRex.BrariRexPlugIn, value As Boolean)
@@ -921,6 +951,9 @@ Friend NotInheritable Class SingletonHolder534
     Friend Shared Sub SetFlag(p As BrariRex.BrariRexPlugIn, value As Boolean)
         p.IsInitialized = value
     End Sub
+    Friend Shared Sub SetValue(p As BrariRex.BrariRexPlugIn, value As Boolean)
+        p.IsInitialized = value
+    End Sub
 End Class
 Friend NotInheritable Class SingletonHolder453
     Friend Shared Function EulerPoly(ByVal geom As Last, ByVal ParamArray p() As Rhino.Geometry.Point3d) As Rhino.Geometry.Mesh
@@ -930,5 +963,279 @@ End Class
 Friend NotInheritable Class SingletonHolder468
     Friend Shared Function tao(l As Last) As Double
         Return l.Length
+    End Function
+    Friend Shared Function GetValue(o As Last) As Double
+        Return o.Length
+    End Function
+    Friend Shared Function GetBodyUpdate(o As Last) As Double
+        Return o.Length
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder519
+    Friend Shared Function GetValue(o As Last) As Double
+        Return o.AllowanceBallLineAngle
+    End Function
+    Friend Shared Function GetFactorKey(o As Last) As Double
+        Return o.AllowanceBallLineAngle
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder491
+    Friend Shared Sub SetValue(o As Last, value As Double)
+        o.InstepLength = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder503
+    Friend Shared Sub SetValue(o As Last, value As Double)
+        o.BallGirth = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder501
+    Friend Shared Sub SetValue(o As Last, value As Double)
+        o.InstepGirth = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder521
+    Friend Shared Sub SetValue(o As Last, value As Double)
+        o.BallWidth = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder480
+    Friend Shared Sub SetCommandPrompt(g As Rhino.Input.Custom.GetOption, prompt As String)
+        g.SetCommandPrompt(prompt)
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder481
+    Friend Shared Sub SetAcceptNothing(g As Rhino.Input.Custom.GetOption, value As Boolean)
+        g.AcceptNothing(value)
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder482
+    Friend Shared Function AddOptionDouble(g As Rhino.Input.Custom.GetOption, name As String, ByRef opt As Rhino.Input.Custom.OptionDouble) As Integer
+        Return g.AddOptionDouble(name, opt)
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder483
+    Friend Shared Function [Get](g As Rhino.Input.Custom.GetOption) As Rhino.Input.GetResult
+        Return g.Get()
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder484
+    Friend Shared Function CommandResult(g As Rhino.Input.Custom.GetOption) As Rhino.Commands.Result
+        Return g.CommandResult()
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder485
+    Friend Shared Function CurrentValue(opt As Rhino.Input.Custom.OptionDouble) As Double
+        Return opt.CurrentValue
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder07
+    Friend Shared Sub SetFlag(o As Bottom, value As Boolean)
+        o.Positioned = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder09
+    Friend Shared Function Read(o As Last) As Double
+        Return o.BallGirthMult
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder10
+    Friend Shared Function Read(o As Last) As Double
+        Return o.InstepGirthMult
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder11
+    Friend Shared Sub SetValue(o As Last, value As Double)
+        o.BallWidthMult = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder08
+    Friend Shared Sub SetValue(o As Last, value As Double)
+        o.OverallLastLength = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder12
+    Friend Shared Function GetValue(o As Last) As Double
+        Return o.HeelSeatDrop
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder13
+    Friend Shared Function GetAngle(o As Last) As Double
+        Return o.AMm
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder15
+    Friend Shared Function GetAngle(o As Last) As Double
+        Return o.AMl
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder16
+    Friend Shared Function GetAngle(o As Last) As Double
+        Return o.ATm
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder17
+    Friend Shared Sub SetValue(o As Last, value As Double)
+        o.OHc = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder18
+    Friend Shared Function GetValue(o As Last) As Double
+        Return o.OTc
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder19
+    Friend Shared Sub SetValue(o As Bottom, value As Double)
+        o.FlareRatio = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder20
+    Friend Shared Sub SetValue(o As Bottom, value As Double)
+        o.ComponentBodyBottomFlareAngle = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder21
+    Friend Shared Sub SetValue(o As Bottom, value As Double)
+        o.HeelTopLength = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder22
+    Friend Shared Sub SetValue(o As Bottom, value As Double)
+        o.ExtraSpaceUnderBallFromPlatform = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder23
+    Friend Shared Sub SetValue(o As Bottom, value As Double)
+        o.ExtraSpaceUnderToeFromPlatform = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder24
+    Friend Shared Sub SetValue(o As Bottom, value As Double)
+        o.TopPieceThickness = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder25
+    Friend Shared Sub SetValue(o As Bottom, value As Double)
+        o.WedgeFrontEdgeThickness = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder26
+    Friend Shared Sub SetValue(o As Bottom, value As Double)
+        o.SoleWallHeightOffset = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder27
+    Friend Shared Sub SetValue(o As Bottom, value As Double)
+        o.SoleWallThicknessOffset = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder28
+    Friend Shared Sub SetValue(o As Bottom, value As Double)
+        o.SoleThicknessUnderBall = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder29
+    Friend Shared Sub SetValue(o As Bottom, value As Double)
+        o.SoleThicknessUnderToe = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder30
+    Friend Shared Sub SetValue(o As Bottom, value As Double)
+        o.DroopAtHeel = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder32
+    Friend Shared Sub Show(message As String)
+        MessageBox.Show(message)
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder33
+    Friend Shared Function GetMaterialIndex(doc As Rhino.RhinoDoc) As Rhino.Render.RenderSettings
+        Return doc.RenderSettings
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder34
+    Friend Shared Function GetMaterial(settings As Rhino.Render.RenderSettings) As Rhino.Render.GroundPlane
+        Return settings.GroundPlane
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder35
+    Friend Shared Sub ChangeParent(plane As Rhino.Render.GroundPlane, context As Rhino.Render.RenderContent.ChangeContexts)
+        plane.BeginChange(context)
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder36
+    Friend Shared Sub Release(plane As Rhino.Render.GroundPlane)
+        plane.EndChange()
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder522
+    Friend Shared Sub SetBodyX(o As Last, value As Double)
+        o.BallWidthPerp = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder37
+    Friend Shared Function GetActions(o As DocumentSettings) As String
+        Return o.DataToMorph
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder39
+    Friend Shared Sub SetActions(o As DocumentSettings, value As String)
+        o.DataToMorph = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder38
+    Friend Shared Function GetLastKey(o As DocumentSettings) As String
+        Return o.LastGeometryType
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder40
+    Friend Shared Function GetInsertKey(o As DocumentSettings) As String
+        Return o.InsertTemplate
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder41
+    Friend Shared Function GetBottomKey(o As DocumentSettings) As String
+        Return o.BottomTemplate
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder42
+    Friend Shared Function NeedsCheck(o As Last) As Boolean
+        Return o.HasBeenScultped
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder44
+    Friend Shared Sub SetNeedsCheck(o As Last, value As Boolean)
+        o.HasBeenScultped = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder45
+    Friend Shared Function IsDebugMode(p As BrariRex.BrariRexPlugIn) As Boolean
+        Return p.IsRefreshing
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder51
+    Friend Shared Function NeedsCheck(o As Bottom) As Boolean
+        Return o.IsSeed
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder53
+    Friend Shared Sub SetNeedsCheck(o As Bottom, value As Boolean)
+        o.IsSeed = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder48
+    Friend Shared Sub SetCombined(o As Last, value As Rhino.Geometry.Brep)
+        o.BLJoinedWithBottom = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder49
+    Friend Shared Function GetCombined(o As Last) As Rhino.Geometry.Brep
+        Return o.BLJoinedWithBottom
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder56
+    Friend Shared Function GetControl(p As BrariRexPanel) As TextBox
+        Return p.ValueBox25
     End Function
 End Class

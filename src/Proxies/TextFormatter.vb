@@ -26,3 +26,8 @@ Friend NotInheritable Class TextFormatter2
         Return String.Concat(a, b, c)
     End Function
 End Class
+Friend NotInheritable Class TextFormatter
+    Friend Shared Function Format(value As Double) As String
+        Return value.ToString()
+    End Function
+End Class

@@ -1,0 +1,8 @@
+Friend NotInheritable Class ConditionCheck
+    Friend Shared Function Check(o As Last) As Boolean
+        Return o.IncludeThongSlot
+    End Function
+    Friend Shared Function IsManual(o As Last) As Boolean
+        Return o.IncludeThongSlot
+    End Function
+End Class

@@ -1,0 +1,5 @@
+Friend NotInheritable Class DocumentRedrawer
+    Friend Shared Sub Redraw(doc As Rhino.RhinoDoc)
+        doc.Views.Redraw()
+    End Sub
+End Class

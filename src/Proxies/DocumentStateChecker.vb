@@ -1,0 +1,5 @@
+Friend NotInheritable Class DocumentStateChecker
+    Friend Shared Function ToBoolean(value As Object) As Boolean
+        Return CBool(value)
+    End Function
+End Class

@@ -1,0 +1,5 @@
+Friend NotInheritable Class EntryKeyReader
+    Friend Shared Function GetKey(entry As KeyValuePair(Of String, Double)) As String
+        Return entry.Key
+    End Function
+End Class

@@ -1,0 +1,5 @@
+Friend NotInheritable Class EntryValueReader
+    Friend Shared Function GetValue(entry As KeyValuePair(Of String, Double)) As Double
+        Return entry.Value
+    End Function
+End Class

@@ -1,0 +1,5 @@
+Friend NotInheritable Class FootHeightLabel
+    Friend Shared Function GetControl(p As BrariRexPanel) As TextBox
+        Return p.ValueBox26
+    End Function
+End Class

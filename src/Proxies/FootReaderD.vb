@@ -1,0 +1,5 @@
+Friend NotInheritable Class FootReaderD
+    Friend Shared Function Read(o As Foot) As Double
+        Return o.BallGirth
+    End Function
+End Class

@@ -1,0 +1,5 @@
+Friend NotInheritable Class FootReaderE
+    Friend Shared Function Read(o As Foot) As Double
+        Return o.InstepGirth
+    End Function
+End Class

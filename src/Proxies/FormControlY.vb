@@ -1,0 +1,5 @@
+Friend NotInheritable Class FormControlY
+    Friend Shared Function GetControl(f As MainForm) As System.Windows.Forms.TextBox
+        Return f._textBox12
+    End Function
+End Class

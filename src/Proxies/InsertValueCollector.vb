@@ -1,0 +1,5 @@
+Friend NotInheritable Class InsertValueCollector
+    Friend Shared Sub Collect(o As Insert, ByRef values As Dictionary(Of String, Double))
+        o.CollectInsertStyleParameters(values)
+    End Sub
+End Class

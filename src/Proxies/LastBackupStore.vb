@@ -1,0 +1,5 @@
+Friend NotInheritable Class LastBackupStore
+    Friend Shared Sub SetValue(p As BrariRex.BrariRexPlugIn, value As Last)
+        p.LastActiveBackup = value
+    End Sub
+End Class

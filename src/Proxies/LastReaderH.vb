@@ -1,0 +1,5 @@
+Friend NotInheritable Class LastReaderH
+    Friend Shared Function GetValue(o As Last) As Double
+        Return o.AllowanceBallGirthSpace
+    End Function
+End Class

@@ -1,0 +1,5 @@
+Friend NotInheritable Class LastValueReader
+    Friend Shared Function Read(o As Last) As Double
+        Return o.OverallLastLength
+    End Function
+End Class

@@ -1,0 +1,5 @@
+Friend NotInheritable Class LengthAdder
+    Friend Shared Sub SetValue(o As Last, value As Double)
+        o.WaistGirth = value
+    End Sub
+End Class

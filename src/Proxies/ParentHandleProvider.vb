@@ -1,0 +1,5 @@
+Friend NotInheritable Class ParentHandleProvider
+    Friend Shared Function GetControl(f As MainForm) As System.Windows.Forms.TextBox
+        Return f._textBox21
+    End Function
+End Class

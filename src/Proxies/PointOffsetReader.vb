@@ -1,0 +1,5 @@
+Friend NotInheritable Class PointOffsetReader
+    Friend Shared Function Read(p As System.Drawing.Point) As Integer
+        Return p.Y
+    End Function
+End Class

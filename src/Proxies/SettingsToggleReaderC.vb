@@ -1,0 +1,5 @@
+Friend NotInheritable Class SettingsToggleReaderC
+    Friend Shared Function GetValue(o As DocumentSettings) As Boolean
+        Return o.LengthAdapt
+    End Function
+End Class

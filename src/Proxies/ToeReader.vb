@@ -1,0 +1,5 @@
+Friend NotInheritable Class ToeReader
+    Friend Shared Function GetToe(o As Foot) As Double
+        Return o.ToeSpring
+    End Function
+End Class

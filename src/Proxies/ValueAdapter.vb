@@ -1,0 +1,5 @@
+Friend NotInheritable Class ValueAdapter
+    Friend Shared Function Compare(a As Object, b As Object, textCompare As Boolean) As Object
+        Return CompilerServices.Operators.CompareObjectEqual(a, b, textCompare)
+    End Function
+End Class
