@@ -238,6 +238,24 @@ Partial Public Class BrariRexPlugIn
             Instance.SavedViewInfo = New ViewInfo()
         End If
 
+        ' The design's parts and the document settings are holders too: a new build and the document
+        ' read work on them, so they are created here when missing, as the holders above.
+        If Instance.ForefootActive Is Nothing Then Instance.ForefootActive = New Foot()
+        If Instance.ForefootPrototype Is Nothing Then Instance.ForefootPrototype = New Foot()
+        If Instance.LastActive Is Nothing Then Instance.LastActive = New Last()
+        If Instance.LastActiveBackup Is Nothing Then Instance.LastActiveBackup = New Last()
+        If Instance.LastBlank Is Nothing Then Instance.LastBlank = New Last()
+        If Instance.LastPrototype Is Nothing Then Instance.LastPrototype = New Last()
+        If Instance.InsertActive Is Nothing Then Instance.InsertActive = New Insert()
+        If Instance.InsertActiveBackup Is Nothing Then Instance.InsertActiveBackup = New Insert()
+        If Instance.InsertBlank Is Nothing Then Instance.InsertBlank = New Insert()
+        If Instance.InsertPrototype Is Nothing Then Instance.InsertPrototype = New Insert()
+        If Instance.BottomActive Is Nothing Then Instance.BottomActive = New Bottom()
+        If Instance.SupportActiveBackup Is Nothing Then Instance.SupportActiveBackup = New Bottom()
+        If Instance.SupportBlank Is Nothing Then Instance.SupportBlank = New Bottom()
+        If Instance.BottomPrototype Is Nothing Then Instance.BottomPrototype = New Bottom()
+        If Instance.CurrentDocumentSettings Is Nothing Then Instance.CurrentDocumentSettings = New DocumentSettings()
+
         ' Settings is created last; nothing above this line reads it, but SetRendering and the
         ' dimension editor do.
         If Instance.Settings Is Nothing Then
