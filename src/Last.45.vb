@@ -16,7 +16,7 @@ Partial Public Class Last
         ' The steps below call SingletonHolder476.GetSettings(SingletonHolder455.GetInstance())
         ' again each time instead of reading this local. If that pair starts returning a different
         ' settings object during the method, the later steps see the new one.
-        Dim settings As BrariRex.DocumentSettings = SingletonHolder476.GetSettings(SingletonHolder455.GetInstance())
+        Dim settings As DocumentSettings = SingletonHolder476.GetSettings(SingletonHolder455.GetInstance())
         ' The base objects come before the baseOnly return, so every call adds them in this order.
         ' Each one gets attributes from its own AttributeFactory.CreateAttributes call.
         LastIdSlot01.Store(Me, ObjectFactory.AddGeometry(DocumentAccess2.GetObjects(doc), Holder086.GetGeometry(Me), AttributeFactory.CreateAttributes(SingletonHolder476.GetSettings(SingletonHolder455.GetInstance()))))

@@ -13,3 +13,8 @@ Friend NotInheritable Class Holder151
         Return Rhino.Geometry.Vector3d.Multiply(a, b)
     End Function
 End Class
+Friend NotInheritable Class Holder086
+    Friend Shared Function GetGeometry(l As Last) As Rhino.Geometry.NurbsCurve
+        Return l.CLb
+    End Function
+End Class

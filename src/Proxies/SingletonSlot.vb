@@ -37,3 +37,28 @@ Friend NotInheritable Class SingletonSlot069
         Return Math.Round(value, digits)
     End Function
 End Class
+Friend NotInheritable Class SingletonSlot055
+    Friend Shared Function GetValue(settings As DocumentSettings) As Object
+        Return settings.ShowLinearDimensions
+    End Function
+End Class
+Friend NotInheritable Class SingletonSlot062
+    Friend Shared Function GetValue(settings As DocumentSettings) As Object
+        Return settings.ShowControlPointSpacingDimensions
+    End Function
+End Class
+Friend NotInheritable Class SingletonSlot067
+    Friend Shared Function GetValue(settings As DocumentSettings) As Object
+        Return settings.ShowAngularDimensions
+    End Function
+End Class
+Friend NotInheritable Class SingletonSlot071
+    Friend Shared Function GetValue(settings As DocumentSettings) As Object
+        Return settings.ShowRadialDimensions
+    End Function
+End Class
+Friend NotInheritable Class SingletonSlot213
+    Friend Shared Sub Apply(settings As DocumentSettings, plane As Rhino.Geometry.Plane)
+        settings.PlaneBeingEdited = plane
+    End Sub
+End Class

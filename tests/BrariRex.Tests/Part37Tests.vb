@@ -1,0 +1,85 @@
+Imports BrariRex.BrariRex
+Imports Rhino
+Imports Rhino.DocObjects
+Imports Rhino.Geometry
+Imports Rhino.UI
+
+' The panel's build buttons: behind the licence, a button pressed while the plug-in is not ready
+' runs Initialize with its add step, which puts the last's, the insert's and the bottom's objects
+' into the document and keeps their ids on the designs.
+<Collection("UI")>
+Public Class Part37Tests
+
+    Private Shared Function Curve(length As Double) As NurbsCurve
+        Return New LineCurve(Point3d.Origin, New Point3d(length, 0, 0)).ToNurbsCurve()
+    End Function
+
+    Private Shared Function Linear(length As Double) As LinearDimension
+        Return New LinearDimension(Plane.WorldXY, New Point2d(0, 0), New Point2d(length, 0), New Point2d(length / 2, 5))
+    End Function
+
+    Private Shared Function OpenedPanel() As BrariRexPanel
+        HostSession.Load(GetType(BrariRexPlugIn).Assembly.Location)
+        Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+        p.LastActive = New Last()
+        p.InsertActive = New Insert()
+        p.BottomActive = New Bottom()
+        p.ForefootActive = New Foot()
+        p.CurrentDocumentSettings = New DocumentSettings()
+        For Each layerSetting In GetType(DocumentSettings).GetProperties().Where(Function(s) s.PropertyType Is GetType(Layer))
+            layerSetting.SetValue(p.CurrentDocumentSettings, New Layer())
+        Next
+        p.Doc = RhinoDoc.ActiveDoc
+        p.LicenceType = "Trial"
+        p.IsInitialized = False
+        Panels.ClosePanel(BrariRexPanel.PanelId)
+        Panels.OpenPanel(BrariRexPanel.PanelId)
+        Return p.m_UserControl
+    End Function
+
+    ' Presses the panel's first layer button (its click handler), as the user does.
+    Private Shared Sub PressBuildButton(panel As BrariRexPanel)
+        GetType(System.Windows.Forms.Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(panel.OptionCheck8, {EventArgs.Empty})
+    End Sub
+
+    Private Shared Function GeometryOf(doc As RhinoDoc, id As Guid) As GeometryBase
+        Dim o As RhinoObject = doc.Objects.FindId(id)
+        Return If(o Is Nothing, Nothing, o.Geometry)
+    End Function
+
+    ' The last's profile curves, its centre line, a linear dimension, a control point spacing
+    ' curve and an angular and a radial dimension go into the document, each id kept on the last.
+    <Fact>
+    Public Sub BuildButtonAddsTheLastToTheDocument()
+        Dim panel As BrariRexPanel = OpenedPanel()
+        Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+        Try
+            Dim l As Last = p.LastActive
+            l.CLb = Curve(260) : l.CLt = Curve(90) : l.CDp = Curve(120) : l.CHp = Curve(70) : l.CCL = Curve(250)
+            l.DHeelHeight = Linear(25)
+            l.DCHMxy1 = Curve(12)
+            l.DAHm = New AngularDimension(New Arc(Plane.WorldXY, 10, Math.PI / 6), 2)
+            l.DCLTWSquareToeMedialRad = New RadialDimension()
+            l.CLbxyViewingPlane = New Plane(New Point3d(0, 0, 5), Vector3d.ZAxis)
+            BehindTheLicence.Run(Sub() PressBuildButton(panel))
+            Dim doc As RhinoDoc = p.Doc
+            Assert.Same(l.CLb, GeometryOf(doc, l.CLbID))
+            Assert.Same(l.CLt, GeometryOf(doc, l.CLtID))
+            Assert.Same(l.CDp, GeometryOf(doc, l.CDpID))
+            Assert.Same(l.CHp, GeometryOf(doc, l.CHpID))
+            Assert.Equal(250, CType(GeometryOf(doc, l.CCLID), Rhino.Geometry.Curve).GetLength(), 6)
+            Assert.Same(l.DHeelHeight, GeometryOf(doc, l.DHeelHeightID))
+            Assert.Same(l.DCHMxy1, GeometryOf(doc, l.DCHMxy1ID))
+            Assert.Same(l.DAHm, GeometryOf(doc, l.DAHmID))
+            ' The square toe's radii belong to one toe style; the table's style matches another.
+            Assert.Equal(Guid.Empty, l.DCLTWSquareToeMedialRadID)
+            ' The dimensions are drawn on the plane the last is viewed in from below.
+            Assert.Equal(l.CLbxyViewingPlane, p.CurrentDocumentSettings.PlaneBeingEdited)
+        Finally
+            Panels.ClosePanel(BrariRexPanel.PanelId)
+            p.LicenceType = Nothing
+            p.IsInitialized = False
+        End Try
+    End Sub
+
+End Class
