@@ -11,4 +11,7 @@ Friend NotInheritable Class AnnotationDocumentFactory
     Friend Shared Function GetFrom(ByVal doc As Rhino.RhinoDoc) As Rhino.DocObjects.Tables.DimStyleTable
         Return doc.DimStyles
     End Function
+    Friend Shared Function agxo(ByVal doc As Rhino.RhinoDoc) As Rhino.DocObjects.Tables.DimStyleTable
+        Return doc.DimStyles
+    End Function
 End Class

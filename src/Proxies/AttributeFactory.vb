@@ -7,4 +7,7 @@ Friend NotInheritable Class AttributeFactory2
     Friend Shared Function AddGeometry(objects As Rhino.DocObjects.Tables.ObjectTable, dimension As Rhino.Geometry.LinearDimension, attributes As Rhino.DocObjects.ObjectAttributes) As Guid
         Return objects.AddLinearDimension(dimension, attributes)
     End Function
+    Friend Shared Function AddObject(objects As Rhino.DocObjects.Tables.ObjectTable, dimension As Rhino.Geometry.LinearDimension, attributes As Rhino.DocObjects.ObjectAttributes) As Guid
+        Return objects.AddLinearDimension(dimension, attributes)
+    End Function
 End Class

@@ -1,7 +1,7 @@
 Friend NotInheritable Class BottomObjectWriter
-    ' Bottom.CommitObject stands in Bottom.14.vb, not yet in the build: the call is late-bound
-    ' until that file builds.
-    Friend Shared Sub AddToDocument(o As Object, doc As Rhino.RhinoDoc, cancel As Boolean)
-        o.CommitObject(doc, cancel)
+    ' The bottom's add step of this version is BakeObjects (Bottom.15.vb), the twin of the last's
+    ' AddToDocument; it has no partial mode, so the flag (always off here) is not passed on.
+    Friend Shared Sub AddToDocument(b As Bottom, doc As Rhino.RhinoDoc, cancel As Boolean)
+        b.BakeObjects(doc)
     End Sub
 End Class

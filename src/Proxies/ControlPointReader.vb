@@ -9,3 +9,11 @@ Friend NotInheritable Class ControlPointReader2
         Return point.Location
     End Function
 End Class
+Friend NotInheritable Class ControlPointReader3
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.Plane
+        Return b.HeelQuadrantLocalPlane
+    End Function
+    Friend Shared Function Read(b As Bottom) As Rhino.Geometry.Plane
+        Return b.HeelQuadrantLocalPlane
+    End Function
+End Class

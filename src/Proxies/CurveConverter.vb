@@ -17,6 +17,9 @@ Friend NotInheritable Class CurveConverter2
     Friend Shared Function ToNurbsCurve(ByVal line As Rhino.Geometry.Line) As Rhino.Geometry.NurbsCurve
         Return line.ToNurbsCurve()
     End Function
+    Friend Shared Function Create(ByVal line As Rhino.Geometry.Line) As Rhino.Geometry.NurbsCurve
+        Return line.ToNurbsCurve()
+    End Function
 End Class
 Friend NotInheritable Class CurveConverter4
     Friend Shared Function Convert(curve As Rhino.Geometry.Curve) As Rhino.Geometry.NurbsCurve

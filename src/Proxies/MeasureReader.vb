@@ -13,3 +13,48 @@ Friend NotInheritable Class MeasureReader04
         Return l.TlxyCornerY
     End Function
 End Class
+Friend NotInheritable Class MeasureReader0
+    Friend Shared Function Read(b As Bottom) As Double
+        Return b.HeelBottomWidth
+    End Function
+End Class
+Friend NotInheritable Class MeasureReader1
+    Friend Shared Function Read(b As Bottom) As Double
+        Return b.MedialQuadrantCurveCPi
+    End Function
+End Class
+Friend NotInheritable Class MeasureReader2
+    Friend Shared Function Read(b As Bottom) As Double
+        Return b.MedialQuadrantCurveCPs
+    End Function
+End Class
+Friend NotInheritable Class MeasureReader3
+    Friend Shared Function Read(b As Bottom) As Double
+        Return b.LateralQuadrantCurveCPi
+    End Function
+End Class
+Friend NotInheritable Class MeasureReader4
+    Friend Shared Function Read(b As Bottom) As Double
+        Return b.LateralQuadrantCurveCPs
+    End Function
+End Class
+Friend NotInheritable Class MeasureReader5
+    Friend Shared Function Read(b As Bottom) As Double
+        Return b.MedialMidwayCurveCPi
+    End Function
+End Class
+Friend NotInheritable Class MeasureReader6
+    Friend Shared Function Read(b As Bottom) As Double
+        Return b.MedialMidwayCurveCPs
+    End Function
+End Class
+Friend NotInheritable Class MeasureReader7
+    Friend Shared Function Read(b As Bottom) As Double
+        Return b.LateralMidwayCurveCPi
+    End Function
+End Class
+Friend NotInheritable Class MeasureReader8
+    Friend Shared Function Read(b As Bottom) As Double
+        Return b.LateralMidwayCurveCPs
+    End Function
+End Class

@@ -767,6 +767,9 @@ Friend NotInheritable Class SingletonHolder464
     Friend Shared Function tag(ByVal value As Double, ByVal digits As Integer) As Double
         Return Math.Round(value, digits)
     End Function
+    Friend Shared Function RoundValue(ByVal value As Double, ByVal digits As Integer) As Double
+        Return Math.Round(value, digits)
+    End Function
 End Class
 Friend NotInheritable Class SingletonHolder520
     Friend Shared Function Apply(ByVal angle As Double) As Double
@@ -931,4 +934,1947 @@ Friend NotInheritable Class SingletonHolder468
     Friend Shared Function tao(l As Last) As Double
         Return l.Length
     End Function
+    Friend Shared Function GetScale(l As Last) As Double
+        Return l.Length
+    End Function
+    Friend Shared Function GetValue(l As Last) As Double
+        Return l.Length
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder002
+    Friend Shared Function bafr(b As Bottom, doc As Rhino.RhinoDoc) As Boolean
+        Return b.BuildDrawingGeometry(doc)
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder003
+    Friend Shared Function baft(b As Bottom, doc As Rhino.RhinoDoc) As Boolean
+        Return b.CreateBottomDimensions(doc)
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder004
+    Friend Shared Function bafv(b As Bottom, doc As Rhino.RhinoDoc) As Boolean
+        Return b.BuildPrimaryGeometry(doc)
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder005
+    Friend Shared Function bafx(b As Bottom, doc As Rhino.RhinoDoc) As Boolean
+        Return b.BuildSecondaryGeometry(doc)
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder006
+    Friend Shared Sub bafz(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DHeelBottomLengthForHeelBottom = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder007
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DHeelBottomLengthForHeelBottom
+    End Function
+    Friend Shared Function bagb(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DHeelBottomLengthForHeelBottom
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder008
+    Friend Shared Function bagd(b As Bottom) As Rhino.Geometry.NurbsCurve
+        Return b.HeelBottomEndCurve
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder009
+    Friend Shared Sub bagf(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DHeelBottomForwardOffsetForHeelBottom = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder010
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DHeelBottomForwardOffsetForHeelBottom
+    End Function
+    Friend Shared Function bagh(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DHeelBottomForwardOffsetForHeelBottom
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder011
+    Friend Shared Sub bagj(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DSquareBottomMedialCornerX = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder012
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DSquareBottomMedialCornerX
+    End Function
+    Friend Shared Function bagl(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DSquareBottomMedialCornerX
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder013
+    Friend Shared Sub bagn(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DSquareBottomMedialCornerY = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder014
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DSquareBottomMedialCornerY
+    End Function
+    Friend Shared Function bagp(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DSquareBottomMedialCornerY
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder015
+    Friend Shared Sub bagr(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DSquareBottomLateralCornerX = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder016
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DSquareBottomLateralCornerX
+    End Function
+    Friend Shared Function bagt(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DSquareBottomLateralCornerX
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder017
+    Friend Shared Sub bagv(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DSquareBottomLateralCornerY = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder018
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DSquareBottomLateralCornerY
+    End Function
+    Friend Shared Function bagx(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DSquareBottomLateralCornerY
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder019
+    Friend Shared Sub bagz(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DScalpEndPointFromBallX = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder020
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DScalpEndPointFromBallX
+    End Function
+    Friend Shared Function bahb(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DScalpEndPointFromBallX
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder021
+    Friend Shared Sub bahd(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DHeelBottomWidthForHeelBottom = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder022
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DHeelBottomWidthForHeelBottom
+    End Function
+    Friend Shared Function bahf(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DHeelBottomWidthForHeelBottom
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder023
+    Friend Shared Sub bahh(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DSupportBottomBorderXYMedialVectorToMidPointX = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder024
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DSupportBottomBorderXYMedialVectorToMidPointX
+    End Function
+    Friend Shared Function bahj(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DSupportBottomBorderXYMedialVectorToMidPointX
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder025
+    Friend Shared Sub bahl(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DSupportBottomBorderXYMedialVectorToMidPointY = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder026
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DSupportBottomBorderXYMedialVectorToMidPointY
+    End Function
+    Friend Shared Function bahn(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DSupportBottomBorderXYMedialVectorToMidPointY
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder027
+    Friend Shared Sub bahp(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DSupportBottomBorderXYLateralVectorToMidPointX = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder028
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DSupportBottomBorderXYLateralVectorToMidPointX
+    End Function
+    Friend Shared Function bahr(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DSupportBottomBorderXYLateralVectorToMidPointX
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder029
+    Friend Shared Sub baht(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DSupportBottomBorderXYLateralVectorToMidPointY = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder030
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DSupportBottomBorderXYLateralVectorToMidPointY
+    End Function
+    Friend Shared Function bahv(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DSupportBottomBorderXYLateralVectorToMidPointY
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder031
+    Friend Shared Sub bahx(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DPosteriorMedialBorderCPp = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder032
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DPosteriorMedialBorderCPp
+    End Function
+    Friend Shared Function bahz(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DPosteriorMedialBorderCPp
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder033
+    Friend Shared Sub baib(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DPosteriorMedialBorderCPa = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder034
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DPosteriorMedialBorderCPa
+    End Function
+    Friend Shared Function baid(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DPosteriorMedialBorderCPa
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder035
+    Friend Shared Sub baif(b As Bottom, value As Rhino.Geometry.Curve)
+        b.DPosteriorMedialBorder1 = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder036
+    Friend Shared Sub baih(b As Bottom, value As Rhino.Geometry.Curve)
+        b.DPosteriorMedialBorder2 = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder037
+    Friend Shared Sub baij(b As Bottom, value As Rhino.Geometry.Curve)
+        b.DPosteriorMedialBorder3 = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder038
+    Friend Shared Sub bail(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DPosteriorLateralBorderCPp = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder039
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DPosteriorLateralBorderCPp
+    End Function
+    Friend Shared Function bain(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DPosteriorLateralBorderCPp
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder040
+    Friend Shared Sub baip(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DPosteriorLateralBorderCPa = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder041
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DPosteriorLateralBorderCPa
+    End Function
+    Friend Shared Function bair(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DPosteriorLateralBorderCPa
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder042
+    Friend Shared Sub bait(b As Bottom, value As Rhino.Geometry.Curve)
+        b.DPosteriorLateralBorder1 = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder043
+    Friend Shared Sub baiv(b As Bottom, value As Rhino.Geometry.Curve)
+        b.DPosteriorLateralBorder2 = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder044
+    Friend Shared Sub baix(b As Bottom, value As Rhino.Geometry.Curve)
+        b.DPosteriorLateralBorder3 = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder045
+    Friend Shared Sub baiz(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DSupportBottomBorderXYMedialPosteriorCPp = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder046
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DSupportBottomBorderXYMedialPosteriorCPp
+    End Function
+    Friend Shared Function bajb(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DSupportBottomBorderXYMedialPosteriorCPp
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder047
+    Friend Shared Sub bajd(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DSupportBottomBorderXYMedialPosteriorCPa = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder048
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DSupportBottomBorderXYMedialPosteriorCPa
+    End Function
+    Friend Shared Function bajf(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DSupportBottomBorderXYMedialPosteriorCPa
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder049
+    Friend Shared Sub bajh(b As Bottom, value As Rhino.Geometry.Curve)
+        b.DSupportBottomBorderXYMedialPosterior1 = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder050
+    Friend Shared Sub bajj(b As Bottom, value As Rhino.Geometry.Curve)
+        b.DSupportBottomBorderXYMedialPosterior2 = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder051
+    Friend Shared Sub bajl(b As Bottom, value As Rhino.Geometry.Curve)
+        b.DSupportBottomBorderXYMedialPosterior3 = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder052
+    Friend Shared Sub bajn(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DSupportBottomBorderXYLateralPosteriorCPp = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder053
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DSupportBottomBorderXYLateralPosteriorCPp
+    End Function
+    Friend Shared Function bajp(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DSupportBottomBorderXYLateralPosteriorCPp
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder054
+    Friend Shared Sub bajr(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DSupportBottomBorderXYLateralPosteriorCPa = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder055
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DSupportBottomBorderXYLateralPosteriorCPa
+    End Function
+    Friend Shared Function bajt(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DSupportBottomBorderXYLateralPosteriorCPa
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder056
+    Friend Shared Sub bajv(b As Bottom, value As Rhino.Geometry.Curve)
+        b.DSupportBottomBorderXYLateralPosterior1 = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder057
+    Friend Shared Sub bajx(b As Bottom, value As Rhino.Geometry.Curve)
+        b.DSupportBottomBorderXYLateralPosterior2 = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder058
+    Friend Shared Sub bajz(b As Bottom, value As Rhino.Geometry.Curve)
+        b.DSupportBottomBorderXYLateralPosterior3 = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder059
+    Friend Shared Sub bakb(b As Bottom, value As Rhino.Geometry.RadialDimension)
+        b.DSquareBottomMedialCornerFillet = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder060
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.RadialDimension
+        Return b.DSquareBottomMedialCornerFillet
+    End Function
+    Friend Shared Function bakd(b As Bottom) As Rhino.Geometry.RadialDimension
+        Return b.DSquareBottomMedialCornerFillet
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder061
+    Friend Shared Sub bakf(b As Bottom, value As Rhino.Geometry.RadialDimension)
+        b.DSquareBottomLateralCornerFillet = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder062
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.RadialDimension
+        Return b.DSquareBottomLateralCornerFillet
+    End Function
+    Friend Shared Function bakh(b As Bottom) As Rhino.Geometry.RadialDimension
+        Return b.DSquareBottomLateralCornerFillet
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder063
+    Friend Shared Sub bakj(b As Bottom, value As Rhino.Geometry.RadialDimension)
+        b.DSupportToeLateralAngle = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder064
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.RadialDimension
+        Return b.DSupportToeLateralAngle
+    End Function
+    Friend Shared Function bakl(b As Bottom) As Rhino.Geometry.RadialDimension
+        Return b.DSupportToeLateralAngle
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder065
+    Friend Shared Sub bakn(b As Bottom, value As Rhino.Geometry.RadialDimension)
+        b.DSupportToeAnteriorAngle = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder066
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.RadialDimension
+        Return b.DSupportToeAnteriorAngle
+    End Function
+    Friend Shared Function bakp(b As Bottom) As Rhino.Geometry.RadialDimension
+        Return b.DSupportToeAnteriorAngle
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder067
+    Friend Shared Sub bakr(b As Bottom, value As Rhino.Geometry.RadialDimension)
+        b.DSupportToeMedialAngle = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder068
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.RadialDimension
+        Return b.DSupportToeMedialAngle
+    End Function
+    Friend Shared Function bakt(b As Bottom) As Rhino.Geometry.RadialDimension
+        Return b.DSupportToeMedialAngle
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder069
+    Friend Shared Sub Assign(b As Bottom, value As Rhino.Geometry.RadialDimension)
+        b.DDroopAtHeel = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder070
+    Friend Shared Function Fetch(b As Bottom) As Rhino.Geometry.RadialDimension
+        Return b.DDroopAtHeel
+    End Function
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.RadialDimension
+        Return b.DDroopAtHeel
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder071
+    Friend Shared Sub Assign(b As Bottom, value As Rhino.Geometry.RadialDimension)
+        b.DDroopAtBall = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder072
+    Friend Shared Function Fetch(b As Bottom) As Rhino.Geometry.RadialDimension
+        Return b.DDroopAtBall
+    End Function
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.RadialDimension
+        Return b.DDroopAtBall
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder073
+    Friend Shared Sub Assign(b As Bottom, value As Rhino.Geometry.RadialDimension)
+        b.DDroopAtToe = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder074
+    Friend Shared Function Fetch(b As Bottom) As Rhino.Geometry.RadialDimension
+        Return b.DDroopAtToe
+    End Function
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.RadialDimension
+        Return b.DDroopAtToe
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder075
+    Friend Shared Function Fetch(b As Bottom) As Rhino.Geometry.NurbsCurve
+        Return b.FrontProfile
+    End Function
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.NurbsCurve
+        Return b.FrontProfile
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder076
+    Friend Shared Sub Assign(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DHeelGapTotal = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder077
+    Friend Shared Function Fetch(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DHeelGapTotal
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder078
+    Friend Shared Sub Assign(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DTopPieceThickness = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder079
+    Friend Shared Function Fetch(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DTopPieceThickness
+    End Function
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DTopPieceThickness
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder080
+    Friend Shared Sub Assign(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DHeelTopLength = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder081
+    Friend Shared Function Fetch(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DHeelTopLength
+    End Function
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DHeelTopLength
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder082
+    Friend Shared Sub Assign(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DBottomBodyThicknessUnderBall = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder083
+    Friend Shared Function Fetch(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DBottomBodyThicknessUnderBall
+    End Function
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DBottomBodyThicknessUnderBall
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder084
+    Friend Shared Sub Assign(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DBottomBodyThicknessUnderToe = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder085
+    Friend Shared Function Fetch(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DBottomBodyThicknessUnderToe
+    End Function
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DBottomBodyThicknessUnderToe
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder086
+    Friend Shared Sub Assign(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DHeelBottomForwardOffsetForHeelProfile = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder087
+    Friend Shared Function Fetch(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DHeelBottomForwardOffsetForHeelProfile
+    End Function
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DHeelBottomForwardOffsetForHeelProfile
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder088
+    Friend Shared Sub Assign(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DHeelFrontProfileInferiorCPi = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder089
+    Friend Shared Function Fetch(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DHeelFrontProfileInferiorCPi
+    End Function
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DHeelFrontProfileInferiorCPi
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder090
+    Friend Shared Sub Assign(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DHeelFrontProfileInferiorCPs = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder091
+    Friend Shared Function Fetch(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DHeelFrontProfileInferiorCPs
+    End Function
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DHeelFrontProfileInferiorCPs
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder092
+    Friend Shared Sub Assign(b As Bottom, value As Rhino.Geometry.Curve)
+        b.DHeelFrontProfileInferior1 = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder093
+    Friend Shared Sub Assign(b As Bottom, value As Rhino.Geometry.Curve)
+        b.DHeelFrontProfileInferior2 = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder094
+    Friend Shared Sub Assign(b As Bottom, value As Rhino.Geometry.Curve)
+        b.DHeelFrontProfileInferior3 = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder095
+    Friend Shared Sub Assign(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DHeelFrontProfileSuperiorCPi = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder096
+    Friend Shared Function Fetch(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DHeelFrontProfileSuperiorCPi
+    End Function
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DHeelFrontProfileSuperiorCPi
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder097
+    Friend Shared Sub Assign(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DHeelFrontProfileSuperiorCPs = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder098
+    Friend Shared Function Fetch(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DHeelFrontProfileSuperiorCPs
+    End Function
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DHeelFrontProfileSuperiorCPs
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder099
+    Friend Shared Sub Assign(b As Bottom, value As Rhino.Geometry.Curve)
+        b.DHeelFrontProfileSuperior1 = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder101
+    Friend Shared Sub Assign(b As Bottom, value As Rhino.Geometry.Curve)
+        b.DHeelFrontProfileSuperior3 = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder102
+    Friend Shared Sub Assign(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DPosteriorCurveInferiorCPi = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder103
+    Friend Shared Function Fetch(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DPosteriorCurveInferiorCPi
+    End Function
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DPosteriorCurveInferiorCPi
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder104
+    Friend Shared Sub Assign(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DPosteriorCurveInferiorCPs = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder105
+    Friend Shared Function Fetch(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DPosteriorCurveInferiorCPs
+    End Function
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DPosteriorCurveInferiorCPs
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder106
+    Friend Shared Sub Assign(b As Bottom, value As Rhino.Geometry.Curve)
+        b.DPosteriorCurveInferior1 = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder107
+    Friend Shared Sub Assign(b As Bottom, value As Rhino.Geometry.Curve)
+        b.DPosteriorCurveInferior2 = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder108
+    Friend Shared Sub Assign(b As Bottom, value As Rhino.Geometry.Curve)
+        b.DPosteriorCurveInferior3 = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder109
+    Friend Shared Sub Assign(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DPosteriorCurveSuperiorCPi = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder110
+    Friend Shared Function Fetch(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DPosteriorCurveSuperiorCPi
+    End Function
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DPosteriorCurveSuperiorCPi
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder111
+    Friend Shared Sub Assign(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DPosteriorCurveSuperiorCPs = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder112
+    Friend Shared Function Fetch(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DPosteriorCurveSuperiorCPs
+    End Function
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DPosteriorCurveSuperiorCPs
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder113
+    Friend Shared Sub Assign(b As Bottom, value As Rhino.Geometry.Curve)
+        b.DPosteriorCurveSuperior1 = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder114
+    Friend Shared Sub Assign(b As Bottom, value As Rhino.Geometry.Curve)
+        b.DPosteriorCurveSuperior2 = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder115
+    Friend Shared Sub Assign(b As Bottom, value As Rhino.Geometry.Curve)
+        b.DPosteriorCurveSuperior3 = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder116
+    Friend Shared Sub Assign(b As Bottom, value As Rhino.Geometry.AngularDimension)
+        b.DHeelFrontProfileAngleToInflectionPoint = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder117
+    Friend Shared Function Fetch(b As Bottom) As Rhino.Geometry.AngularDimension
+        Return b.DHeelFrontProfileAngleToInflectionPoint
+    End Function
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.AngularDimension
+        Return b.DHeelFrontProfileAngleToInflectionPoint
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder118
+    Friend Shared Sub Assign(b As Bottom, value As Rhino.Geometry.AngularDimension)
+        b.DHeelFrontProfileInferiorStartAngle = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder119
+    Friend Shared Function Fetch(b As Bottom) As Rhino.Geometry.AngularDimension
+        Return b.DHeelFrontProfileInferiorStartAngle
+    End Function
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.AngularDimension
+        Return b.DHeelFrontProfileInferiorStartAngle
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder120
+    Friend Shared Sub Assign(b As Bottom, value As Rhino.Geometry.AngularDimension)
+        b.DHeelFrontProfileInflectionAngle = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder121
+    Friend Shared Function Fetch(b As Bottom) As Rhino.Geometry.AngularDimension
+        Return b.DHeelFrontProfileInflectionAngle
+    End Function
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.AngularDimension
+        Return b.DHeelFrontProfileInflectionAngle
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder122
+    Friend Shared Sub Assign(b As Bottom, value As Rhino.Geometry.AngularDimension)
+        b.DHeelFrontProfileSuperiorEndAngle = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder123
+    Friend Shared Function Fetch(b As Bottom) As Rhino.Geometry.AngularDimension
+        Return b.DHeelFrontProfileSuperiorEndAngle
+    End Function
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.AngularDimension
+        Return b.DHeelFrontProfileSuperiorEndAngle
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder124
+    Friend Shared Sub Assign(b As Bottom, value As Rhino.Geometry.AngularDimension)
+        b.DPosteriorCurveInferiorStartAngle = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder125
+    Friend Shared Function Fetch(b As Bottom) As Rhino.Geometry.AngularDimension
+        Return b.DPosteriorCurveInferiorStartAngle
+    End Function
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.AngularDimension
+        Return b.DPosteriorCurveInferiorStartAngle
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder126
+    Friend Shared Sub Assign(b As Bottom, value As Rhino.Geometry.AngularDimension)
+        b.DPosteriorCurveInflectionAngle = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder127
+    Friend Shared Function Fetch(b As Bottom) As Rhino.Geometry.AngularDimension
+        Return b.DPosteriorCurveInflectionAngle
+    End Function
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.AngularDimension
+        Return b.DPosteriorCurveInflectionAngle
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder128
+    Friend Shared Sub Assign(b As Bottom, value As Rhino.Geometry.AngularDimension)
+        b.DPosteriorCurveSuperiorEndAngle = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder129
+    Friend Shared Function Fetch(b As Bottom) As Rhino.Geometry.AngularDimension
+        Return b.DPosteriorCurveSuperiorEndAngle
+    End Function
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.AngularDimension
+        Return b.DPosteriorCurveSuperiorEndAngle
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder130
+    Friend Shared Sub Assign(b As Bottom, value As Rhino.Geometry.AngularDimension)
+        b.DPosteriorCurveAngleToInflectionPoint = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder131
+    Friend Shared Function Fetch(b As Bottom) As Rhino.Geometry.AngularDimension
+        Return b.DPosteriorCurveAngleToInflectionPoint
+    End Function
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.AngularDimension
+        Return b.DPosteriorCurveAngleToInflectionPoint
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder132
+    Friend Shared Sub Assign(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DHeelBottomLengthForHeelProfile = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder133
+    Friend Shared Function Fetch(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DHeelBottomLengthForHeelProfile
+    End Function
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DHeelBottomLengthForHeelProfile
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder134
+    Friend Shared Sub Assign(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DHeelFrontProfileRadiusToInflectionPoint = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder135
+    Friend Shared Function Fetch(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DHeelFrontProfileRadiusToInflectionPoint
+    End Function
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DHeelFrontProfileRadiusToInflectionPoint
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder136
+    Friend Shared Sub Assign(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DScalppCPp = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder137
+    Friend Shared Function Fetch(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DScalppCPp
+    End Function
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DScalppCPp
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder138
+    Friend Shared Sub Assign(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DScalppCPa = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder139
+    Friend Shared Function Fetch(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DScalppCPa
+    End Function
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DScalppCPa
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder140
+    Friend Shared Sub Assign(b As Bottom, value As Rhino.Geometry.Curve)
+        b.DScalpp1 = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder141
+    Friend Shared Sub Assign(b As Bottom, value As Rhino.Geometry.Curve)
+        b.DScalpp2 = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder142
+    Friend Shared Sub Assign(b As Bottom, value As Rhino.Geometry.Curve)
+        b.DScalpp3 = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder143
+    Friend Shared Sub Assign(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DScalpaCPp = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder144
+    Friend Shared Function Fetch(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DScalpaCPp
+    End Function
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DScalpaCPp
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder145
+    Friend Shared Sub Assign(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DScalpaCPa = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder146
+    Friend Shared Function Fetch(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DScalpaCPa
+    End Function
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DScalpaCPa
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder147
+    Friend Shared Sub Assign(b As Bottom, value As Rhino.Geometry.Curve)
+        b.DScalpa1 = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder148
+    Friend Shared Sub Assign(b As Bottom, value As Rhino.Geometry.Curve)
+        b.DScalpa2 = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder149
+    Friend Shared Sub Assign(b As Bottom, value As Rhino.Geometry.Curve)
+        b.DScalpa3 = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder150
+    Friend Shared Sub Assign(b As Bottom, value As Rhino.Geometry.AngularDimension)
+        b.DScalpStartAngle = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder151
+    Friend Shared Function Fetch(b As Bottom) As Rhino.Geometry.AngularDimension
+        Return b.DScalpStartAngle
+    End Function
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.AngularDimension
+        Return b.DScalpStartAngle
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder152
+    Friend Shared Sub Assign(b As Bottom, value As Rhino.Geometry.RadialDimension)
+        b.DWedgeCutBehindBallLine = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder153
+    Friend Shared Function Fetch(b As Bottom) As Rhino.Geometry.RadialDimension
+        Return b.DWedgeCutBehindBallLine
+    End Function
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.RadialDimension
+        Return b.DWedgeCutBehindBallLine
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder154
+    Friend Shared Function Fetch(b As Bottom) As Rhino.Geometry.NurbsCurve
+        Return b.PosteriorCurveArc
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder155
+    Friend Shared Sub Assign(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DPosteriorCurveRadiusToInflectionPoint = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder156
+    Friend Shared Function Fetch(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DPosteriorCurveRadiusToInflectionPoint
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder157
+    Friend Shared Sub Assign(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DScalpQuadrantHeight = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder158
+    Friend Shared Function Fetch(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DScalpQuadrantHeight
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder159
+    Friend Shared Sub Assign(b As Bottom, value As Rhino.Geometry.AngularDimension)
+        b.DScalpEndAngle = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder160
+    Friend Shared Function Fetch(b As Bottom) As Rhino.Geometry.AngularDimension
+        Return b.DScalpEndAngle
+    End Function
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.AngularDimension
+        Return b.DScalpEndAngle
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder161
+    Friend Shared Sub Assign(b As Bottom, value As Rhino.Geometry.RadialDimension)
+        b.DExtraSpaceUnderBallFromPlatform = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder162
+    Friend Shared Function Fetch(b As Bottom) As Rhino.Geometry.RadialDimension
+        Return b.DExtraSpaceUnderBallFromPlatform
+    End Function
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.RadialDimension
+        Return b.DExtraSpaceUnderBallFromPlatform
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder163
+    Friend Shared Sub Assign(b As Bottom, value As Rhino.Geometry.RadialDimension)
+        b.DExtraSpaceUnderToeFromPlatform = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder164
+    Friend Shared Function Fetch(b As Bottom) As Rhino.Geometry.RadialDimension
+        Return b.DExtraSpaceUnderToeFromPlatform
+    End Function
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.RadialDimension
+        Return b.DExtraSpaceUnderToeFromPlatform
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder165
+    Friend Shared Sub Assign(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DScalpQuadrantLength = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder166
+    Friend Shared Function Fetch(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DScalpQuadrantLength
+    End Function
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DScalpQuadrantLength
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder167
+    Friend Shared Sub Assign(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DScalpEndPointFromBallZ = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder168
+    Friend Shared Function Fetch(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DScalpEndPointFromBallZ
+    End Function
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DScalpEndPointFromBallZ
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder169
+    Friend Shared Sub Assign(b As Bottom, value As Rhino.Geometry.AngularDimension)
+        b.DPlatformToeExitAngle = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder170
+    Friend Shared Function Fetch(b As Bottom) As Rhino.Geometry.AngularDimension
+        Return b.DPlatformToeExitAngle
+    End Function
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.AngularDimension
+        Return b.DPlatformToeExitAngle
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder171
+    Friend Shared Sub SetValue(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DHeelBottomWidthForHeelQuadrant = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder172
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DHeelBottomWidthForHeelQuadrant
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder173
+    Friend Shared Sub SetValue(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DMedialQuadrantCurveCPi = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder174
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DMedialQuadrantCurveCPi
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder175
+    Friend Shared Sub SetValue(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DMedialQuadrantCurveCPs = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder176
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DMedialQuadrantCurveCPs
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder177
+    Friend Shared Sub SetValue(b As Bottom, value As Rhino.Geometry.Curve)
+        b.DMedialQuadrantCurve1 = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder178
+    Friend Shared Sub SetValue(b As Bottom, value As Rhino.Geometry.Curve)
+        b.DMedialQuadrantCurve2 = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder179
+    Friend Shared Sub SetValue(b As Bottom, value As Rhino.Geometry.Curve)
+        b.DMedialQuadrantCurve3 = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder180
+    Friend Shared Sub SetValue(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DLateralQuadrantCurveCPi = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder181
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DLateralQuadrantCurveCPi
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder182
+    Friend Shared Sub SetValue(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DLateralQuadrantCurveCPs = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder183
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DLateralQuadrantCurveCPs
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder184
+    Friend Shared Sub SetValue(b As Bottom, value As Rhino.Geometry.Curve)
+        b.DLateralQuadrantCurve1 = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder185
+    Friend Shared Sub SetValue(b As Bottom, value As Rhino.Geometry.Curve)
+        b.DLateralQuadrantCurve2 = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder186
+    Friend Shared Sub SetValue(b As Bottom, value As Rhino.Geometry.Curve)
+        b.DLateralQuadrantCurve3 = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder187
+    Friend Shared Sub SetValue(b As Bottom, value As Rhino.Geometry.AngularDimension)
+        b.DMedialQuadrantCurveStartAngle = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder188
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.AngularDimension
+        Return b.DMedialQuadrantCurveStartAngle
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder189
+    Friend Shared Sub SetValue(b As Bottom, value As Rhino.Geometry.AngularDimension)
+        b.DMedialQuadrantCurveEndAngle = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder190
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.AngularDimension
+        Return b.DMedialQuadrantCurveEndAngle
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder191
+    Friend Shared Sub SetValue(b As Bottom, value As Rhino.Geometry.AngularDimension)
+        b.DLateralQuadrantCurveStartAngle = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder192
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.AngularDimension
+        Return b.DLateralQuadrantCurveStartAngle
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder193
+    Friend Shared Sub SetValue(b As Bottom, value As Rhino.Geometry.AngularDimension)
+        b.DLateralQuadrantCurveEndAngle = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder194
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.AngularDimension
+        Return b.DLateralQuadrantCurveEndAngle
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder195
+    Friend Shared Sub SetValue(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DMedialMidwayCurveCPi = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder196
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DMedialMidwayCurveCPi
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder197
+    Friend Shared Sub SetValue(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DMedialMidwayCurveCPs = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder198
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DMedialMidwayCurveCPs
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder199
+    Friend Shared Sub SetValue(b As Bottom, value As Rhino.Geometry.Curve)
+        b.DMedialMidwayCurve1 = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder200
+    Friend Shared Sub SetValue(b As Bottom, value As Rhino.Geometry.Curve)
+        b.DMedialMidwayCurve2 = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder201
+    Friend Shared Sub SetValue(b As Bottom, value As Rhino.Geometry.Curve)
+        b.DMedialMidwayCurve3 = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder202
+    Friend Shared Sub SetValue(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DLateralMidwayCurveCPi = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder203
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DLateralMidwayCurveCPi
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder204
+    Friend Shared Sub SetValue(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DLateralMidwayCurveCPs = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder205
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DLateralMidwayCurveCPs
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder206
+    Friend Shared Sub SetValue(b As Bottom, value As Rhino.Geometry.Curve)
+        b.DLateralMidwayCurve1 = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder207
+    Friend Shared Sub SetValue(b As Bottom, value As Rhino.Geometry.Curve)
+        b.DLateralMidwayCurve2 = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder208
+    Friend Shared Sub SetValue(b As Bottom, value As Rhino.Geometry.Curve)
+        b.DLateralMidwayCurve3 = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder209
+    Friend Shared Sub SetValue(b As Bottom, value As Rhino.Geometry.AngularDimension)
+        b.DMedialMidwayCurveStartAngle = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder210
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.AngularDimension
+        Return b.DMedialMidwayCurveStartAngle
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder211
+    Friend Shared Sub SetValue(b As Bottom, value As Rhino.Geometry.AngularDimension)
+        b.DMedialMidwayCurveEndAngle = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder212
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.AngularDimension
+        Return b.DMedialMidwayCurveEndAngle
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder213
+    Friend Shared Sub SetValue(b As Bottom, value As Rhino.Geometry.AngularDimension)
+        b.DLateralMidwayCurveStartAngle = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder214
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.AngularDimension
+        Return b.DLateralMidwayCurveStartAngle
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder215
+    Friend Shared Sub SetValue(b As Bottom, value As Rhino.Geometry.AngularDimension)
+        b.DLateralMidwayCurveEndAngle = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder216
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.AngularDimension
+        Return b.DLateralMidwayCurveEndAngle
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder303
+    Friend Shared Sub SetValue(b As Bottom, id As Guid)
+        b.CSBID = id
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder304
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.NurbsCurve
+        Return b.Profile
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder305
+    Friend Shared Sub SetValue(b As Bottom, id As Guid)
+        b.ProfileID = id
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder308
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.NurbsCurve
+        Return b.MidwayCurve
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder309
+    Friend Shared Sub SetValue(b As Bottom, id As Guid)
+        b.MidwayCurveID = id
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder324
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.NurbsCurve
+        Return b.ScalpEndEdge
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder325
+    Friend Shared Sub SetValue(b As Bottom, id As Guid)
+        b.ScalpEndEdgeID = id
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder326
+    Friend Shared Sub SetValue(b As Bottom, id As Guid)
+        b.DHeelBottomLengthForHeelBottomID = id
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder327
+    Friend Shared Sub SetValue(b As Bottom, id As Guid)
+        b.DHeelBottomForwardOffsetForHeelBottomID = id
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder328
+    Friend Shared Sub SetValue(b As Bottom, id As Guid)
+        b.DHeelBottomWidthForHeelBottomID = id
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder329
+    Friend Shared Sub SetValue(b As Bottom, id As Guid)
+        b.DSupportBottomBorderXYMedialVectorToMidPointXID = id
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder330
+    Friend Shared Sub SetValue(b As Bottom, id As Guid)
+        b.DSupportBottomBorderXYMedialVectorToMidPointYID = id
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder331
+    Friend Shared Sub SetValue(b As Bottom, id As Guid)
+        b.DSupportBottomBorderXYLateralVectorToMidPointXID = id
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder332
+    Friend Shared Sub SetValue(b As Bottom, id As Guid)
+        b.DSupportBottomBorderXYLateralVectorToMidPointYID = id
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder333
+    Friend Shared Sub SetValue(b As Bottom, id As Guid)
+        b.DSquareBottomMedialCornerXID = id
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder334
+    Friend Shared Sub SetValue(b As Bottom, id As Guid)
+        b.DSquareBottomMedialCornerYID = id
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder335
+    Friend Shared Sub SetValue(b As Bottom, id As Guid)
+        b.DSquareBottomLateralCornerXID = id
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder336
+    Friend Shared Sub SetValue(b As Bottom, id As Guid)
+        b.DSquareBottomLateralCornerYID = id
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder337
+    Friend Shared Sub SetValue(b As Bottom, id As Guid)
+        b.DScalpEndPointFromBallXID = id
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder338
+    Friend Shared Sub SetValue(b As Bottom, id As Guid)
+        b.DPosteriorMedialBorderCPpID = id
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder339
+    Friend Shared Sub SetValue(b As Bottom, id As Guid)
+        b.DPosteriorMedialBorderCPaID = id
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder340
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.Curve
+        Return b.DPosteriorMedialBorder1
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder341
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.Curve
+        Return b.DPosteriorMedialBorder2
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder342
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.Curve
+        Return b.DPosteriorMedialBorder3
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder343
+    Friend Shared Sub SetValue(b As Bottom, id As Guid)
+        b.DPosteriorLateralBorderCPpID = id
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder344
+    Friend Shared Sub SetValue(b As Bottom, id As Guid)
+        b.DPosteriorLateralBorderCPaID = id
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder345
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.Curve
+        Return b.DPosteriorLateralBorder1
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder346
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.Curve
+        Return b.DPosteriorLateralBorder2
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder347
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.Curve
+        Return b.DPosteriorLateralBorder3
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder348
+    Friend Shared Sub SetValue(b As Bottom, id As Guid)
+        b.DSupportBottomBorderXYMedialPosteriorCPpID = id
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder349
+    Friend Shared Sub SetValue(b As Bottom, id As Guid)
+        b.DSupportBottomBorderXYMedialPosteriorCPaID = id
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder350
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.Curve
+        Return b.DSupportBottomBorderXYMedialPosterior1
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder351
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.Curve
+        Return b.DSupportBottomBorderXYMedialPosterior2
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder352
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.Curve
+        Return b.DSupportBottomBorderXYMedialPosterior3
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder353
+    Friend Shared Sub SetValue(b As Bottom, id As Guid)
+        b.DSupportBottomBorderXYLateralPosteriorCPpID = id
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder354
+    Friend Shared Sub SetValue(b As Bottom, id As Guid)
+        b.DSupportBottomBorderXYLateralPosteriorCPaID = id
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder355
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.Curve
+        Return b.DSupportBottomBorderXYLateralPosterior1
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder356
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.Curve
+        Return b.DSupportBottomBorderXYLateralPosterior2
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder357
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.Curve
+        Return b.DSupportBottomBorderXYLateralPosterior3
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder358
+    Friend Shared Sub SetValue(b As Bottom, id As Guid)
+        b.DSupportToeLateralAngleID = id
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder359
+    Friend Shared Sub SetValue(b As Bottom, id As Guid)
+        b.DSupportToeAnteriorAngleID = id
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder360
+    Friend Shared Sub SetValue(b As Bottom, id As Guid)
+        b.DSupportToeMedialAngleID = id
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder361
+    Friend Shared Sub SetValue(b As Bottom, id As Guid)
+        b.DSquareBottomMedialCornerFilletID = id
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder362
+    Friend Shared Sub SetValue(b As Bottom, id As Guid)
+        b.DSquareBottomLateralCornerFilletID = id
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder363
+    Friend Shared Sub SetValue(b As Bottom, id As Guid)
+        b.DTopPieceThicknessID = id
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder364
+    Friend Shared Sub SetValue(b As Bottom, id As Guid)
+        b.DHeelTopLengthID = id
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder365
+    Friend Shared Sub SetValue(b As Bottom, id As Guid)
+        b.DBottomBodyThicknessUnderBallID = id
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder366
+    Friend Shared Sub SetValue(b As Bottom, id As Guid)
+        b.DBottomBodyThicknessUnderToeID = id
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder367
+    Friend Shared Sub SetValue(b As Bottom, id As Guid)
+        b.DHeelBottomForwardOffsetForHeelProfileID = id
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder368
+    Friend Shared Sub SetValue(b As Bottom, id As Guid)
+        b.DHeelBottomLengthForHeelProfileID = id
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder369
+    Friend Shared Sub SetValue(b As Bottom, id As Guid)
+        b.DHeelFrontProfileRadiusToInflectionPointID = id
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder370
+    Friend Shared Sub SetValue(b As Bottom, id As Guid)
+        b.DScalpQuadrantLengthID = id
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder371
+    Friend Shared Sub SetValue(b As Bottom, id As Guid)
+        b.DScalpEndPointFromBallZID = id
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder372
+    Friend Shared Sub SetValue(b As Bottom, id As Guid)
+        b.DHeelFrontProfileInferiorCPiID = id
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder373
+    Friend Shared Sub SetValue(b As Bottom, id As Guid)
+        b.DHeelFrontProfileInferiorCPsID = id
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder374
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.Curve
+        Return b.DHeelFrontProfileInferior1
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder375
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.Curve
+        Return b.DHeelFrontProfileInferior2
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder376
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.Curve
+        Return b.DHeelFrontProfileInferior3
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder377
+    Friend Shared Sub SetValue(b As Bottom, id As Guid)
+        b.DHeelFrontProfileSuperiorCPiID = id
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder378
+    Friend Shared Sub SetValue(b As Bottom, id As Guid)
+        b.DHeelFrontProfileSuperiorCPsID = id
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder379
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.Curve
+        Return b.DHeelFrontProfileSuperior1
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder380
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.Curve
+        Return b.DHeelFrontProfileSuperior2
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder381
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.Curve
+        Return b.DHeelFrontProfileSuperior3
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder382
+    Friend Shared Sub SetValue(b As Bottom, id As Guid)
+        b.DPosteriorCurveInferiorCPiID = id
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder383
+    Friend Shared Sub SetValue(b As Bottom, id As Guid)
+        b.DPosteriorCurveInferiorCPsID = id
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder384
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.Curve
+        Return b.DPosteriorCurveInferior1
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder385
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.Curve
+        Return b.DPosteriorCurveInferior2
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder386
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.Curve
+        Return b.DPosteriorCurveInferior3
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder387
+    Friend Shared Sub SetValue(b As Bottom, id As Guid)
+        b.DPosteriorCurveSuperiorCPiID = id
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder388
+    Friend Shared Sub SetValue(b As Bottom, id As Guid)
+        b.DPosteriorCurveSuperiorCPsID = id
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder389
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.Curve
+        Return b.DPosteriorCurveSuperior1
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder390
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.Curve
+        Return b.DPosteriorCurveSuperior2
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder391
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.Curve
+        Return b.DPosteriorCurveSuperior3
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder392
+    Friend Shared Sub SetValue(b As Bottom, id As Guid)
+        b.DScalppCPpID = id
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder393
+    Friend Shared Sub SetValue(b As Bottom, id As Guid)
+        b.DScalppCPaID = id
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder394
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.Curve
+        Return b.DScalpp1
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder395
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.Curve
+        Return b.DScalpp2
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder396
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.Curve
+        Return b.DScalpp3
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder397
+    Friend Shared Sub SetValue(b As Bottom, id As Guid)
+        b.DScalpaCPpID = id
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder398
+    Friend Shared Sub SetValue(b As Bottom, id As Guid)
+        b.DScalpaCPaID = id
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder399
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.Curve
+        Return b.DScalpa1
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder400
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.Curve
+        Return b.DScalpa2
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder401
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.Curve
+        Return b.DScalpa3
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder402
+    Friend Shared Sub SetValue(b As Bottom, id As Guid)
+        b.DHeelFrontProfileInferiorStartAngleID = id
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder403
+    Friend Shared Sub SetValue(b As Bottom, id As Guid)
+        b.DHeelFrontProfileInflectionAngleID = id
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder404
+    Friend Shared Sub SetValue(b As Bottom, id As Guid)
+        b.DHeelFrontProfileAngleToInflectionPointID = id
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder405
+    Friend Shared Sub SetValue(b As Bottom, id As Guid)
+        b.DHeelFrontProfileSuperiorEndAngleID = id
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder406
+    Friend Shared Sub SetValue(b As Bottom, id As Guid)
+        b.DPosteriorCurveInferiorStartAngleID = id
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder407
+    Friend Shared Sub SetValue(b As Bottom, id As Guid)
+        b.DPosteriorCurveInflectionAngleID = id
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder408
+    Friend Shared Sub SetValue(b As Bottom, id As Guid)
+        b.DPosteriorCurveSuperiorEndAngleID = id
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder409
+    Friend Shared Sub SetValue(b As Bottom, id As Guid)
+        b.DPosteriorCurveAngleToInflectionPointID = id
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder410
+    Friend Shared Sub SetValue(b As Bottom, id As Guid)
+        b.DScalpStartAngleID = id
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder411
+    Friend Shared Sub SetValue(b As Bottom, id As Guid)
+        b.DScalpEndAngleID = id
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder412
+    Friend Shared Sub SetValue(b As Bottom, id As Guid)
+        b.DPlatformToeExitAngleID = id
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder413
+    Friend Shared Sub SetValue(b As Bottom, id As Guid)
+        b.DWedgeCutBehindBallLineID = id
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder414
+    Friend Shared Sub SetValue(b As Bottom, id As Guid)
+        b.DExtraSpaceUnderBallFromPlatformID = id
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder415
+    Friend Shared Sub SetValue(b As Bottom, id As Guid)
+        b.DExtraSpaceUnderToeFromPlatformID = id
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder416
+    Friend Shared Sub SetValue(b As Bottom, id As Guid)
+        b.DDroopAtHeelID = id
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder417
+    Friend Shared Sub SetValue(b As Bottom, id As Guid)
+        b.DDroopAtBallID = id
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder418
+    Friend Shared Sub SetValue(b As Bottom, id As Guid)
+        b.DDroopAtToeID = id
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder419
+    Friend Shared Sub SetValue(b As Bottom, id As Guid)
+        b.MedialQuadrantCurveID = id
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder420
+    Friend Shared Sub SetValue(b As Bottom, id As Guid)
+        b.LateralQuadrantCurveID = id
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder421
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.NurbsCurve
+        Return b.QuadrantCurve
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder422
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.NurbsCurve
+        Return b.HeelQuadrantTop
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder423
+    Friend Shared Sub SetValue(b As Bottom, id As Guid)
+        b.DHeelBottomWidthForHeelQuadrantID = id
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder424
+    Friend Shared Sub SetValue(b As Bottom, id As Guid)
+        b.DMedialQuadrantCurveCPiID = id
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder425
+    Friend Shared Sub SetValue(b As Bottom, id As Guid)
+        b.DMedialQuadrantCurveCPsID = id
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder426
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.Curve
+        Return b.DMedialQuadrantCurve1
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder427
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.Curve
+        Return b.DMedialQuadrantCurve2
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder428
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.Curve
+        Return b.DMedialQuadrantCurve3
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder429
+    Friend Shared Sub SetValue(b As Bottom, id As Guid)
+        b.DLateralQuadrantCurveCPiID = id
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder430
+    Friend Shared Sub SetValue(b As Bottom, id As Guid)
+        b.DLateralQuadrantCurveCPsID = id
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder431
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.Curve
+        Return b.DLateralQuadrantCurve1
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder432
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.Curve
+        Return b.DLateralQuadrantCurve2
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder433
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.Curve
+        Return b.DLateralQuadrantCurve3
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder434
+    Friend Shared Sub SetValue(b As Bottom, id As Guid)
+        b.DMedialQuadrantCurveStartAngleID = id
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder435
+    Friend Shared Sub SetValue(b As Bottom, id As Guid)
+        b.DMedialQuadrantCurveEndAngleID = id
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder436
+    Friend Shared Sub SetValue(b As Bottom, id As Guid)
+        b.DLateralQuadrantCurveStartAngleID = id
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder437
+    Friend Shared Sub SetValue(b As Bottom, id As Guid)
+        b.DLateralQuadrantCurveEndAngleID = id
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder438
+    Friend Shared Sub SetValue(b As Bottom, id As Guid)
+        b.DMedialMidwayCurveCPiID = id
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder439
+    Friend Shared Sub SetValue(b As Bottom, id As Guid)
+        b.DMedialMidwayCurveCPsID = id
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder440
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.Curve
+        Return b.DMedialMidwayCurve1
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder441
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.Curve
+        Return b.DMedialMidwayCurve2
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder442
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.Curve
+        Return b.DMedialMidwayCurve3
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder443
+    Friend Shared Sub SetValue(b As Bottom, id As Guid)
+        b.DLateralMidwayCurveCPiID = id
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder444
+    Friend Shared Sub SetValue(b As Bottom, id As Guid)
+        b.DLateralMidwayCurveCPsID = id
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder445
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.Curve
+        Return b.DLateralMidwayCurve1
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder446
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.Curve
+        Return b.DLateralMidwayCurve2
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder447
+    Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.Curve
+        Return b.DLateralMidwayCurve3
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder448
+    Friend Shared Sub SetValue(b As Bottom, id As Guid)
+        b.DMedialMidwayCurveStartAngleID = id
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder449
+    Friend Shared Sub SetValue(b As Bottom, id As Guid)
+        b.DMedialMidwayCurveEndAngleID = id
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder450
+    Friend Shared Sub SetValue(b As Bottom, id As Guid)
+        b.DLateralMidwayCurveStartAngleID = id
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder451
+    Friend Shared Sub SetValue(b As Bottom, id As Guid)
+        b.DLateralMidwayCurveEndAngleID = id
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder452
+    Friend Shared Function Run(b As Bottom, doc As Rhino.RhinoDoc, applyAll As Boolean) As Boolean
+        Return b.TryApplyMorphSlots(doc, applyAll)
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder1002
+    Friend Shared Sub Assign(b As Bottom, value As Rhino.Geometry.Curve)
+        b.DHeelFrontProfileSuperior2 = value
+    End Sub
 End Class

@@ -61,4 +61,12 @@ Friend NotInheritable Class SingletonSlot213
     Friend Shared Sub Apply(settings As DocumentSettings, plane As Rhino.Geometry.Plane)
         settings.PlaneBeingEdited = plane
     End Sub
+    Friend Shared Sub SetValue(settings As DocumentSettings, plane As Rhino.Geometry.Plane)
+        settings.PlaneBeingEdited = plane
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot072
+    Friend Shared Function GetValue(settings As DocumentSettings) As Object
+        Return settings.ShowAnnotationDimensions
+    End Function
 End Class

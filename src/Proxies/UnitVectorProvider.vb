@@ -10,4 +10,10 @@ Friend NotInheritable Class UnitVectorProvider
     Friend Shared Function [Get]() As Rhino.Geometry.Vector3d
         Return Rhino.Geometry.Vector3d.YAxis
     End Function
+    Friend Shared Function GetValue() As Rhino.Geometry.Vector3d
+        Return Rhino.Geometry.Vector3d.YAxis
+    End Function
+    Friend Shared Function tki() As Rhino.Geometry.Vector3d
+        Return Rhino.Geometry.Vector3d.YAxis
+    End Function
 End Class

@@ -48,9 +48,11 @@ Public Class Part37Tests
     End Function
 
     ' The last's profile curves, its centre line, a linear dimension, a control point spacing
-    ' curve and an angular and a radial dimension go into the document, each id kept on the last.
+    ' curve and an angular and a radial dimension go into the document, each id kept on the last;
+    ' the bottom of the product type the document's code names adds its outline and its
+    ' dimensions, each id kept on the bottom (a marker curve's id is not kept).
     <Fact>
-    Public Sub BuildButtonAddsTheLastToTheDocument()
+    Public Sub BuildButtonAddsTheLastAndTheBottomToTheDocument()
         Dim panel As BrariRexPanel = OpenedPanel()
         Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
         Try
@@ -61,6 +63,14 @@ Public Class Part37Tests
             l.DAHm = New AngularDimension(New Arc(Plane.WorldXY, 10, Math.PI / 6), 2)
             l.DCLTWSquareToeMedialRad = New RadialDimension()
             l.CLbxyViewingPlane = New Plane(New Point3d(0, 0, 5), Vector3d.ZAxis)
+            Dim b As Bottom = p.BottomActive
+            b.IncludeBottom = True
+            b.CSB = Curve(240) : b.DHeelBottomLengthForHeelBottom = Linear(60) : b.DPosteriorMedialBorderCPp = Linear(8)
+            b.DPosteriorMedialBorder1 = Curve(4) : b.DSupportToeMedialAngle = New RadialDimension()
+            ' The code the product type is matched with, and the document's setting that keeps the
+            ' follow-up (the bottom's rebuild for its kind) from running.
+            p.CurrentDocumentSettings.ObjectsBeingEdited = New List(Of String) From {""}
+            p.CurrentDocumentSettings.ShowFullCrossSections = True
             BehindTheLicence.Run(Sub() PressBuildButton(panel))
             Dim doc As RhinoDoc = p.Doc
             Assert.Same(l.CLb, GeometryOf(doc, l.CLbID))
@@ -74,7 +84,14 @@ Public Class Part37Tests
             ' The square toe's radii belong to one toe style; the table's style matches another.
             Assert.Equal(Guid.Empty, l.DCLTWSquareToeMedialRadID)
             ' The dimensions are drawn on the plane the last is viewed in from below.
-            Assert.Equal(l.CLbxyViewingPlane, p.CurrentDocumentSettings.PlaneBeingEdited)
+            Assert.Same(b.CSB, GeometryOf(doc, b.CSBID))
+            Assert.Same(b.DHeelBottomLengthForHeelBottom, GeometryOf(doc, b.DHeelBottomLengthForHeelBottomID))
+            Assert.Same(b.DPosteriorMedialBorderCPp, GeometryOf(doc, b.DPosteriorMedialBorderCPpID))
+            Assert.Same(b.DSupportToeMedialAngle, GeometryOf(doc, b.DSupportToeMedialAngleId))
+            Assert.Contains(doc.Objects, Function(o) o.Geometry Is b.DPosteriorMedialBorder1)
+            ' The bottom's product type draws its dimensions on the world XY plane, after the
+            ' last's viewing plane.
+            Assert.Equal(Plane.WorldXY, p.CurrentDocumentSettings.PlaneBeingEdited)
         Finally
             Panels.ClosePanel(BrariRexPanel.PanelId)
             p.LicenceType = Nothing

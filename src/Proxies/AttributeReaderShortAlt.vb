@@ -1,0 +1,5 @@
+Friend NotInheritable Class AttributeReaderShortAlt
+    Friend Shared Function GetAttributes(settings As DocumentSettings) As Rhino.DocObjects.ObjectAttributes
+        Return CType(settings.SupportSurfaceAttributes, Rhino.DocObjects.ObjectAttributes)
+    End Function
+End Class

@@ -1,0 +1,5 @@
+Friend NotInheritable Class ConditionBuilder
+    Friend Shared Function Build(left As Object, right As Object) As Object
+        Return CompilerServices.Operators.AndObject(left, right)
+    End Function
+End Class

@@ -1,0 +1,5 @@
+Friend NotInheritable Class DocumentStateChecker
+    Friend Shared Function Check(value As Object) As Boolean
+        Return CompilerServices.Conversions.ToBoolean(value)
+    End Function
+End Class

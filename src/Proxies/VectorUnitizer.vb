@@ -1,0 +1,5 @@
+Friend NotInheritable Class VectorUnitizer
+    Friend Shared Function Unitize(ByVal vector As Rhino.Geometry.Vector3d) As Rhino.Geometry.Vector3d
+        Return If(vector.Unitize(), vector, vector)
+    End Function
+End Class
