@@ -4,4 +4,26 @@ Imports Rhino.Geometry
 Imports Rhino.DocObjects
 
 Partial Public Class BrariRexPanel
+    ' Part #38 (commands that change the last)
+    ' The panel's host window, which a command enables or shows after its licence check.
+    Public ReadOnly Property MirrorButton As Control
+        Get
+            Return Parent
+        End Get
+    End Property
+    Public ReadOnly Property MainPanel As Control
+        Get
+            Return Parent
+        End Get
+    End Property
+    Public ReadOnly Property ToolPanel As Control
+        Get
+            Return Parent
+        End Get
+    End Property
+    Public ReadOnly Property LastPanel As Control
+        Get
+            Return Parent
+        End Get
+    End Property
 End Class

@@ -4,4 +4,22 @@ Imports Rhino.Geometry
 Imports Rhino.DocObjects
 
 Partial Public Class Insert
+    ' Part #38 (commands that change the last)
+    ' ChangeInsertStyle: its two insert options are ChangeInsertParameterization's first two.
+    Public Property StyleOption1 As Boolean
+        Get
+            Return IncludeInsert
+        End Get
+        Set(value As Boolean)
+            IncludeInsert = value
+        End Set
+    End Property
+    Public Property StyleOption2 As Boolean
+        Get
+            Return ArchHeightAsRatioOfArchLength
+        End Get
+        Set(value As Boolean)
+            ArchHeightAsRatioOfArchLength = value
+        End Set
+    End Property
 End Class

@@ -4,4 +4,389 @@ Imports Rhino.Geometry
 Imports Rhino.DocObjects
 
 Partial Public Class Last
+    ' Part #38 (commands that change the last)
+    ' GirthCurveAveraging: the six girths' source, target, start, end, upper and lower values.
+    Public Property Girth1Source As Double
+    Public Property Girth1Target As Double
+    Public Property Girth1Start As Double
+    Public Property Girth1End As Double
+    Public Property Girth1Upper As Double
+    Public Property Girth1Lower As Double
+    Public Property Girth2Source As Double
+    Public Property Girth2Target As Double
+    Public Property Girth2Start As Double
+    Public Property Girth2End As Double
+    Public Property Girth2Upper As Double
+    Public Property Girth2Lower As Double
+    Public Property Girth3Source As Double
+    Public Property Girth3Target As Double
+    Public Property Girth3Start As Double
+    Public Property Girth3End As Double
+    Public Property Girth3Upper As Double
+    Public Property Girth3Lower As Double
+    Public Property Girth4Source As Double
+    Public Property Girth4Target As Double
+    Public Property Girth4Start As Double
+    Public Property Girth4End As Double
+    Public Property Girth4Upper As Double
+    Public Property Girth4Lower As Double
+    Public Property Girth5Source As Double
+    Public Property Girth5Target As Double
+    Public Property Girth5Start As Double
+    Public Property Girth5End As Double
+    Public Property Girth5Upper As Double
+    Public Property Girth5Lower As Double
+    Public Property Girth6Source As Double
+    Public Property Girth6Target As Double
+    Public Property Girth6Start As Double
+    Public Property Girth6End As Double
+    Public Property Girth6Upper As Double
+    Public Property Girth6Lower As Double
+
+    ' AdjustSurfacingCurveControlPointPosition: the first and second surfacing-curve control points
+    ' are the medial and lateral ones (their point index and how far it moves).
+    Public Property FirstControlPointIndex As Integer
+        Get
+            Return MedialSurfacingCurvePointIndexToMove
+        End Get
+        Set(value As Integer)
+            MedialSurfacingCurvePointIndexToMove = value
+        End Set
+    End Property
+    Public Property FirstControlPointOffset As Double
+        Get
+            Return MedialSurfacingCurveMaxPercentOfBallGirthToMove
+        End Get
+        Set(value As Double)
+            MedialSurfacingCurveMaxPercentOfBallGirthToMove = value
+        End Set
+    End Property
+    Public Property SecondControlPointIndex As Integer
+        Get
+            Return LateralSurfacingCurvePointIndexToMove
+        End Get
+        Set(value As Integer)
+            LateralSurfacingCurvePointIndexToMove = value
+        End Set
+    End Property
+    Public Property SecondControlPointOffset As Double
+        Get
+            Return LateralSurfacingCurveMaxPercentOfBallGirthToMove
+        End Get
+        Set(value As Double)
+            LateralSurfacingCurveMaxPercentOfBallGirthToMove = value
+        End Set
+    End Property
+
+    ' AdjustLastDepthForFootbeds: the depths at the start (heel), mid-point and crown (toe) are the
+    ' last's insert depths; MidPoint is where the mid-point depth is taken.
+    Public Property StartDepth As Double
+        Get
+            Return InsertDepthAtHeel
+        End Get
+        Set(value As Double)
+            InsertDepthAtHeel = value
+        End Set
+    End Property
+    Public Property MidDepth As Double
+        Get
+            Return InsertDepth
+        End Get
+        Set(value As Double)
+            InsertDepth = value
+        End Set
+    End Property
+    Public Property CrownDepth As Double
+        Get
+            Return InsertDepthAtToe
+        End Get
+        Set(value As Double)
+            InsertDepthAtToe = value
+        End Set
+    End Property
+    Public Property MidPoint As Double
+
+    ''' <summary>
+    ''' Sets the three depths to their old values plus their shifts and, when rotate is True, moves
+    ''' the last's solid down by the start shift and turns it about the Y axis at its heel end so
+    ''' that the toe end moves by the crown shift.
+    ''' </summary>
+    Public Sub AdjustDepth(startShift As Double, startOld As Double, midShift As Double, midOld As Double, crownShift As Double, crownOld As Double, rotate As Boolean)
+        StartDepth = startOld + startShift
+        MidDepth = midOld + midShift
+        CrownDepth = crownOld + crownShift
+        If Not rotate OrElse BLS Is Nothing Then Return
+        Dim box As BoundingBox = BLS.GetBoundingBox(False)
+        Dim heel As New Point3d(box.Min.X, 0, box.Min.Z)
+        Dim span As Double = box.Max.X - box.Min.X
+        Dim moved As Brep = BLS.DuplicateBrep()
+        moved.Transform(Transform.Translation(0, 0, -startShift))
+        If span > 0 Then moved.Transform(Transform.Rotation(Math.Atan2(crownShift - startShift, span), Vector3d.YAxis, heel - New Vector3d(0, 0, startShift)))
+        BLS = moved
+    End Sub
+
+    ' ChangeToeStyle: the toe style is the toe style number; the three toe options are the last's
+    ' first three toe flags; the toe text is its own.
+    Public Property ToeStyle As Double
+        Get
+            Return ToeStyleNumber
+        End Get
+        Set(value As Double)
+            ToeStyleNumber = value
+        End Set
+    End Property
+    Public Property ToeOption1 As Boolean
+        Get
+            Return IncludeChopToe
+        End Get
+        Set(value As Boolean)
+            IncludeChopToe = value
+        End Set
+    End Property
+    Public Property ToeOption2 As Boolean
+        Get
+            Return GradeToeBoxHeightWithBallGirthHeight
+        End Get
+        Set(value As Boolean)
+            GradeToeBoxHeightWithBallGirthHeight = value
+        End Set
+    End Property
+    Public Property ToeOption3 As Boolean
+        Get
+            Return ManualToeWallCurveExitAngles
+        End Get
+        Set(value As Boolean)
+            ManualToeWallCurveExitAngles = value
+        End Set
+    End Property
+    Public Property ToeText As String
+
+    ' ChangeInsertStyle: the last's insert option is its trim by the insert surface
+    ' (ChangeInsertParameterization's last option).
+    Public Property InsertStyleOption As Boolean
+        Get
+            Return TrimLastByInsertSurface
+        End Get
+        Set(value As Boolean)
+            TrimLastByInsertSurface = value
+        End Set
+    End Property
+
+    ' DrawClippingPlanes: the first and second curves along the last are its centre and bottom
+    ' lines, the start and end curves the heel axis and the bottom centre line in xz, the angles its
+    ' wedge and heel-axis angles and the positive brep its solid.
+    Public Property FirstCurve As NurbsCurve
+        Get
+            Return CCL
+        End Get
+        Set(value As NurbsCurve)
+            CCL = value
+        End Set
+    End Property
+    Public Property SecondCurve As NurbsCurve
+        Get
+            Return CBL
+        End Get
+        Set(value As NurbsCurve)
+            CBL = value
+        End Set
+    End Property
+    Public Property StartCurve As NurbsCurve
+        Get
+            Return CHA
+        End Get
+        Set(value As NurbsCurve)
+            CHA = value
+        End Set
+    End Property
+    Public Property EndCurve As NurbsCurve
+        Get
+            Return CLbcxz
+        End Get
+        Set(value As NurbsCurve)
+            CLbcxz = value
+        End Set
+    End Property
+    Public Property AngleY As Double
+        Get
+            Return WedgeAngle
+        End Get
+        Set(value As Double)
+            WedgeAngle = value
+        End Set
+    End Property
+    Public Property AngleZ As Double
+        Get
+            Return HeelAxisAngle
+        End Get
+        Set(value As Double)
+            HeelAxisAngle = value
+        End Set
+    End Property
+    Public Property PositiveBrep As Brep
+        Get
+            Return BLS
+        End Get
+        Set(value As Brep)
+            BLS = value
+        End Set
+    End Property
+
+    ' AddThongSlot: the last's width is its ball width, its base point its origin point Op, its
+    ' brep the solid BLS and its object id BLSID.
+    Public Property Width As Double
+        Get
+            Return BallWidth
+        End Get
+        Set(value As Double)
+            BallWidth = value
+        End Set
+    End Property
+    Public Property BasePoint As Point3d
+        Get
+            Return Op
+        End Get
+        Set(value As Point3d)
+            Op = value
+        End Set
+    End Property
+    Public Property Brep As Brep
+        Get
+            Return BLS
+        End Get
+        Set(value As Brep)
+            BLS = value
+        End Set
+    End Property
+    Public Property ObjectId As Guid
+        Get
+            Return BLSID
+        End Get
+        Set(value As Guid)
+            BLSID = value
+        End Set
+    End Property
+
+    ' Reestablish: as Establish (commands_rui.vb) does, the body goes into one of the four SubD
+    ' breps, chosen by side and by the ankle flag, and the six curves are the CLTt curves and the
+    ' dorsal profile, read back from their ids.
+    Public Property IsRight As Boolean
+        Get
+            Return Not IsLeft
+        End Get
+        Set(value As Boolean)
+            IsLeft = Not value
+        End Set
+    End Property
+    Public Property IsFlat As Boolean
+        Get
+            Return IncludeAnkleSection
+        End Get
+        Set(value As Boolean)
+            IncludeAnkleSection = value
+        End Set
+    End Property
+    Public Property BodyId As Guid
+        Get
+            Return BLSubDID
+        End Get
+        Set(value As Guid)
+            BLSubDID = value
+        End Set
+    End Property
+
+    ''' <summary>Marks the last as established or not before it is established again.</summary>
+    Public Sub Reset(value As Boolean)
+        Established = value
+    End Sub
+    Public Sub SetLeftBody(value As Brep)
+        BLSubDBrep = value
+    End Sub
+    Public Sub SetLeftFlatBody(value As Brep)
+        BLIASubDBrep = value
+    End Sub
+    Public Sub SetRightBody(value As Brep)
+        BLTrimmedByOrthoticSubDBrep = value
+    End Sub
+    Public Sub SetRightFlatBody(value As Brep)
+        BLIATrimmedByOrthoticSubDBrep = value
+    End Sub
+    Public Sub SetOutline(value As NurbsCurve)
+        CLb = value
+    End Sub
+    Public Property OutlineId As Guid
+        Get
+            Return CLbID
+        End Get
+        Set(value As Guid)
+            CLbID = value
+        End Set
+    End Property
+    Public Sub SetTopLine(value As NurbsCurve)
+        CLbm = value
+    End Sub
+    Public Property TopLineId As Guid
+        Get
+            Return CLbmID
+        End Get
+        Set(value As Guid)
+            CLbmID = value
+        End Set
+    End Property
+    Public Sub SetInsideLine(value As NurbsCurve)
+        CLbl = value
+    End Sub
+    Public Property InsideLineId As Guid
+        Get
+            Return CLblID
+        End Get
+        Set(value As Guid)
+            CLblID = value
+        End Set
+    End Property
+    Public Sub SetOutsideLine(value As NurbsCurve)
+        CLbf = value
+    End Sub
+    Public Property OutsideLineId As Guid
+        Get
+            Return CLbfID
+        End Get
+        Set(value As Guid)
+            CLbfID = value
+        End Set
+    End Property
+    Public Sub SetHeelCurve(value As NurbsCurve)
+        CLt = value
+    End Sub
+    Public Property HeelCurveId As Guid
+        Get
+            Return CLtID
+        End Get
+        Set(value As Guid)
+            CLtID = value
+        End Set
+    End Property
+    Public Sub SetToeCurve(value As NurbsCurve)
+        CDp = value
+    End Sub
+    Public Property ToeCurveId As Guid
+        Get
+            Return CDpID
+        End Get
+        Set(value As Guid)
+            CDpID = value
+        End Set
+    End Property
+    ''' <summary>The last's centre lines (Brep Centerlines), those that are set.</summary>
+    Public Function AxisCurves() As List(Of Curve)
+        Return New Curve() {CCL, CBL, CHA}.Where(Function(c) c IsNot Nothing).ToList()
+    End Function
+    Public Property ProfileCurve As NurbsCurve
+        Get
+            Return CLbf
+        End Get
+        Set(value As NurbsCurve)
+            CLbf = value
+        End Set
+    End Property
 End Class

@@ -29,6 +29,10 @@ Namespace BrariRex
         End Property
 
         Protected Overrides Function RunCommand(ByVal doc As RhinoDoc, ByVal mode As RunMode) As Rhino.Commands.Result
+            If Not BrariRexPlugIn.Instance.CheckLicense() Then
+                BrariRexPlugIn.Instance.Preview()
+                Return Result.Failure
+            End If
 
             Dim currentLast As Last = BrariRexPlugIn.Instance.CurrentLast
             Dim value As Double

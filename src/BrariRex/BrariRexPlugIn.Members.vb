@@ -5,5 +5,195 @@ Imports Rhino.DocObjects
 
 Namespace BrariRex
 Partial Public Class BrariRexPlugIn
+    ' Part #38 (commands that change the last)
+    ' The licence check and its message, under the names the other versions' commands use.
+    Public ReadOnly Property IsLicensed As Boolean
+        Get
+            Return CheckLicense()
+        End Get
+    End Property
+    Public Sub ShowLicenseMessage()
+        Preview()
+    End Sub
+    Public Sub ShowLicenceWarning()
+        Preview()
+    End Sub
+    Public Sub ShowLicenseForm()
+        Preview()
+    End Sub
+    Public Sub KeyActivate()
+        Preview()
+    End Sub
+
+    ' The suspension a command lifts after its licence check.
+    Public Property MirrorMode As Boolean
+        Get
+            Return IsSuspended
+        End Get
+        Set(value As Boolean)
+            IsSuspended = value
+        End Set
+    End Property
+    Public Property IsBusy As Boolean
+        Get
+            Return IsSuspended
+        End Get
+        Set(value As Boolean)
+            IsSuspended = value
+        End Set
+    End Property
+    Public Sub SetBusy(value As Boolean)
+        IsSuspended = value
+    End Sub
+    Public Sub SetToolMode(value As Boolean)
+        IsSuspended = value
+    End Sub
+
+    ' The work mode a command compares with its own is the licence type (as SingletonHolder573).
+    Public Property WorkMode As String
+        Get
+            Return LicenceType
+        End Get
+        Set(value As String)
+            LicenceType = value
+        End Set
+    End Property
+    Public Property ActiveTool As String
+        Get
+            Return LicenceType
+        End Get
+        Set(value As String)
+            LicenceType = value
+        End Set
+    End Property
+
+    ' The active parts and the document settings under the other versions' names.
+    Public Property CurrentLast As Last
+        Get
+            Return LastActive
+        End Get
+        Set(value As Last)
+            LastActive = value
+        End Set
+    End Property
+    Public Property Last As Last
+        Get
+            Return LastActive
+        End Get
+        Set(value As Last)
+            LastActive = value
+        End Set
+    End Property
+    Public Property LastData As Last
+        Get
+            Return LastActive
+        End Get
+        Set(value As Last)
+            LastActive = value
+        End Set
+    End Property
+    Public Property Insert As Insert
+        Get
+            Return InsertActive
+        End Get
+        Set(value As Insert)
+            InsertActive = value
+        End Set
+    End Property
+    Public Property Foot As Foot
+        Get
+            Return ForefootActive
+        End Get
+        Set(value As Foot)
+            ForefootActive = value
+        End Set
+    End Property
+    Public Property Bottom As Bottom
+        Get
+            Return BottomActive
+        End Get
+        Set(value As Bottom)
+            BottomActive = value
+        End Set
+    End Property
+    Public Property LicenseInfo As DocumentSettings
+        Get
+            Return CurrentDocumentSettings
+        End Get
+        Set(value As DocumentSettings)
+            CurrentDocumentSettings = value
+        End Set
+    End Property
+    Public Property Model As DocumentSettings
+        Get
+            Return CurrentDocumentSettings
+        End Get
+        Set(value As DocumentSettings)
+            CurrentDocumentSettings = value
+        End Set
+    End Property
+    Public Property DocSettings As DocumentSettings
+        Get
+            Return CurrentDocumentSettings
+        End Get
+        Set(value As DocumentSettings)
+            CurrentDocumentSettings = value
+        End Set
+    End Property
+    Public Property DocumentSettings As DocumentSettings
+        Get
+            Return CurrentDocumentSettings
+        End Get
+        Set(value As DocumentSettings)
+            CurrentDocumentSettings = value
+        End Set
+    End Property
+    Public Property LastFile As DocumentSettings
+        Get
+            Return CurrentDocumentSettings
+        End Get
+        Set(value As DocumentSettings)
+            CurrentDocumentSettings = value
+        End Set
+    End Property
+
+    ' DrawClippingPlanes: the panel's clipping-plane state.
+    Public Property SkipClippingPlanes As Boolean
+        Get
+            Return ClippingPlaneOnEdit
+        End Get
+        Set(value As Boolean)
+            ClippingPlaneOnEdit = value
+        End Set
+    End Property
+    Public Property ClippingPlanesOn As Boolean
+        Get
+            Return ClippingPlaneEnabled
+        End Get
+        Set(value As Boolean)
+            ClippingPlaneEnabled = value
+        End Set
+    End Property
+    Public Property InvertClippingPlane As Boolean
+        Get
+            Return PositiveClippingPlane
+        End Get
+        Set(value As Boolean)
+            PositiveClippingPlane = value
+        End Set
+    End Property
+    Public Property ClippingPosition As Double
+        Get
+            Return TrackBarClippingPlaneValue
+        End Get
+        Set(value As Double)
+            TrackBarClippingPlaneValue = value
+        End Set
+    End Property
+
+    ''' <summary>AddThongSlot's prompt for a number, the stored value its default.</summary>
+    Public Shared Function GetParameter(prompt As String, acceptNothing As Boolean, ByRef value As Double) As Rhino.Commands.Result
+        Return Rhino.Input.RhinoGet.GetNumber(prompt, acceptNothing, value)
+    End Function
 End Class
 End Namespace
