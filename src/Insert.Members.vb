@@ -22,4 +22,14 @@ Partial Public Class Insert
             ArchHeightAsRatioOfArchLength = value
         End Set
     End Property
+
+    ' GradeFootwearForm: the insole is the insert; its brep the insert's body.
+    Public Property Brep As Brep
+        Get
+            Return InsertBody
+        End Get
+        Set(value As Brep)
+            InsertBody = value
+        End Set
+    End Property
 End Class

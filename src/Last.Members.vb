@@ -389,4 +389,128 @@ Partial Public Class Last
             CLbf = value
         End Set
     End Property
+
+    ' GradeFootwearForm: the girth and instep curves it measures are the ball and instep girths, the
+    ' centre curve the centre line, the sole and outline curves the bottom line and its foot line,
+    ' the shell the solid without its top; the medial, lateral and ball points the met points, their
+    ' floor points the contact points, the pivot the heel centre.
+    Public Property GirthCurve As NurbsCurve
+        Get
+            Return CBG
+        End Get
+        Set(value As NurbsCurve)
+            CBG = value
+        End Set
+    End Property
+    Public Property CBGCurve As NurbsCurve
+        Get
+            Return CBG
+        End Get
+        Set(value As NurbsCurve)
+            CBG = value
+        End Set
+    End Property
+    Public Property InstepCurve As NurbsCurve
+        Get
+            Return CIG
+        End Get
+        Set(value As NurbsCurve)
+            CIG = value
+        End Set
+    End Property
+    Public Property CIGCurve As NurbsCurve
+        Get
+            Return CIG
+        End Get
+        Set(value As NurbsCurve)
+            CIG = value
+        End Set
+    End Property
+    Public Property CenterCurve As NurbsCurve
+        Get
+            Return CCL
+        End Get
+        Set(value As NurbsCurve)
+            CCL = value
+        End Set
+    End Property
+    Public Property SoleCurve As NurbsCurve
+        Get
+            Return CLb
+        End Get
+        Set(value As NurbsCurve)
+            CLb = value
+        End Set
+    End Property
+    Public Property OutlineCurve As NurbsCurve
+        Get
+            Return CLbf
+        End Get
+        Set(value As NurbsCurve)
+            CLbf = value
+        End Set
+    End Property
+    Public Property ShellBrep As Brep
+        Get
+            Return BLSNoTop
+        End Get
+        Set(value As Brep)
+            BLSNoTop = value
+        End Set
+    End Property
+    Public Property MedialPoint As Point3d
+        Get
+            Return Mm
+        End Get
+        Set(value As Point3d)
+            Mm = value
+        End Set
+    End Property
+    Public Property LateralPoint As Point3d
+        Get
+            Return Ml
+        End Get
+        Set(value As Point3d)
+            Ml = value
+        End Set
+    End Property
+    Public Property MedialFloorPoint As Point3d
+        Get
+            Return Mmcxy
+        End Get
+        Set(value As Point3d)
+            Mmcxy = value
+        End Set
+    End Property
+    Public Property LateralFloorPoint As Point3d
+        Get
+            Return Mlcxy
+        End Get
+        Set(value As Point3d)
+            Mlcxy = value
+        End Set
+    End Property
+    Public Property BallPoint As Point3d
+        Get
+            Return Mcxy
+        End Get
+        Set(value As Point3d)
+            Mcxy = value
+        End Set
+    End Property
+    Public Property PivotPoint As Point3d
+        Get
+            Return Hcxy
+        End Get
+        Set(value As Point3d)
+            Hcxy = value
+        End Set
+    End Property
+    Public Property WidthLine As Line
+    Public Property ScaleFactor As Double
+    Public Property MedialFloorHeight As Double
+    Public Property LateralFloorHeight As Double
+    Public Property BallAngle As Double
+    Public Property GradeColumn As Integer
+    Public Property GradeRow As Integer
 End Class

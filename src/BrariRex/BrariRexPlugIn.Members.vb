@@ -195,5 +195,64 @@ Partial Public Class BrariRexPlugIn
     Public Shared Function GetParameter(prompt As String, acceptNothing As Boolean, ByRef value As Double) As Rhino.Commands.Result
         Return Rhino.Input.RhinoGet.GetNumber(prompt, acceptNothing, value)
     End Function
+
+    ' GradeFootwearForm: the insole, its flattened lines and outline and their ids, the overall
+    ' dimensions' ids and attributes.
+    Public Property Insole As Insert
+        Get
+            Return InsertActive
+        End Get
+        Set(value As Insert)
+            InsertActive = value
+        End Set
+    End Property
+    Public Property BallLine As Line
+        Get
+            Return FlattenedBallLine
+        End Get
+        Set(value As Line)
+            FlattenedBallLine = value
+        End Set
+    End Property
+    Public Property LastOutlineFlattened As Curve
+        Get
+            Return LastCopyMeshUnrolledOutline
+        End Get
+        Set(value As Curve)
+            LastCopyMeshUnrolledOutline = value
+        End Set
+    End Property
+    Public Property FlattenedInsoleGuid As Guid
+        Get
+            Return FlattenedInsoleDupMirroredID
+        End Get
+        Set(value As Guid)
+            FlattenedInsoleDupMirroredID = value
+        End Set
+    End Property
+    Public Property LengthDimensionGuid As Guid
+        Get
+            Return DOverallLastLengthID
+        End Get
+        Set(value As Guid)
+            DOverallLastLengthID = value
+        End Set
+    End Property
+    Public Property WidthDimensionGuid As Guid
+        Get
+            Return DOverallBallWidthID
+        End Get
+        Set(value As Guid)
+            DOverallBallWidthID = value
+        End Set
+    End Property
+    Public Property DimensionAttributes As Object
+        Get
+            Return CurrentDocumentSettings.LastDimensionsAttributes
+        End Get
+        Set(value As Object)
+            CurrentDocumentSettings.LastDimensionsAttributes = value
+        End Set
+    End Property
 End Class
 End Namespace

@@ -7,6 +7,7 @@ Namespace BrariRex
     ''' command.
     ''' </summary>
     <System.Runtime.InteropServices.Guid("c03f27f0-b228-456b-8b51-0c78fdd5c84e")> _
+    <CommandStyle(Style.ScriptRunner)>
     Public Class GradeLast
         Inherits Rhino.Commands.Command
 
@@ -34,6 +35,19 @@ Namespace BrariRex
                 Return ("")
             End Get
         End Property
+
+        ''' <summary>
+        ''' Grading the last is GradeFootwear's job (its form grades the last and its insole), so
+        ''' behind the licence check this runs that command.
+        ''' </summary>
+        Protected Overrides Function RunCommand(ByVal doc As RhinoDoc, ByVal mode As RunMode) As Result
+            If BrariRexPlugIn.Instance.CheckLicense() = False Then
+                BrariRexPlugIn.Instance.Preview()
+                Return Result.Cancel
+            End If
+            If RhinoApp.RunScript(GradeFootwear.Instance.EnglishName, False) Then Return Result.Success
+            Return Result.Failure
+        End Function
 
     End Class
 
