@@ -26,4 +26,7 @@ Friend NotInheritable Class AnchorPointReader
     Friend Shared Function ReadPoint(ByVal curve As Rhino.Geometry.Curve) As Rhino.Geometry.Point3d
         Return curve.PointAtEnd
     End Function
+    Friend Shared Function Invoke(ByVal curve As Rhino.Geometry.Curve) As Rhino.Geometry.Point3d
+        Return curve.PointAtEnd
+    End Function
 End Class

@@ -14,4 +14,7 @@ Friend NotInheritable Class BoundingBoxCurveReader
     Friend Shared Function GetCenter(box As Rhino.Geometry.BoundingBox) As Rhino.Geometry.Point3d
         Return box.Max
     End Function
+    Friend Shared Function Invoke(box As Rhino.Geometry.BoundingBox) As Rhino.Geometry.Point3d
+        Return box.Max
+    End Function
 End Class

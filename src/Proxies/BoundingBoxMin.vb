@@ -8,4 +8,7 @@ Friend NotInheritable Class BoundingBoxMin
     Friend Shared Function GetPoint(box As Rhino.Geometry.BoundingBox) As Rhino.Geometry.Point3d
         Return box.Min
     End Function
+    Friend Shared Function Invoke(box As Rhino.Geometry.BoundingBox) As Rhino.Geometry.Point3d
+        Return box.Min
+    End Function
 End Class

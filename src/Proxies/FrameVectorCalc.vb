@@ -20,4 +20,7 @@ Friend NotInheritable Class FrameVectorCalc
     Friend Shared Function ufd(plane As Rhino.Geometry.Plane) As Rhino.Geometry.Vector3d
         Return plane.ZAxis
     End Function
+    Friend Shared Function Invoke(plane As Rhino.Geometry.Plane) As Rhino.Geometry.Vector3d
+        Return plane.ZAxis
+    End Function
 End Class

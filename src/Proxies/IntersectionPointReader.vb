@@ -8,4 +8,7 @@ Friend NotInheritable Class IntersectionPointReader
     Friend Shared Function upn(e As Rhino.Geometry.Intersect.IntersectionEvent) As Rhino.Geometry.Point3d
         Return e.PointA
     End Function
+    Friend Shared Function Invoke(intersectionEvent As Rhino.Geometry.Intersect.IntersectionEvent) As Rhino.Geometry.Point3d
+        Return intersectionEvent.PointA
+    End Function
 End Class

@@ -5,4 +5,7 @@ Friend NotInheritable Class OriginProvider
     Friend Shared Function GetOrigin() As Rhino.Geometry.Point3d
         Return Rhino.Geometry.Point3d.Origin
     End Function
+    Friend Shared Function Invoke() As Rhino.Geometry.Point3d
+        Return Rhino.Geometry.Point3d.Origin
+    End Function
 End Class

@@ -8,6 +8,9 @@ Friend NotInheritable Class PlaneFactory2
     Friend Shared Function GetPlane() As Rhino.Geometry.Plane
         Return Rhino.Geometry.Plane.WorldXY
     End Function
+    Friend Shared Function Invoke() As Rhino.Geometry.Plane
+        Return Rhino.Geometry.Plane.WorldXY
+    End Function
 End Class
 
 Friend NotInheritable Class PlaneFactory

@@ -14,4 +14,7 @@ Friend NotInheritable Class PointXReader2
     Friend Shared Function GetValue(ByVal point As Rhino.Geometry.Point3d) As Double
         Return point.X
     End Function
+    Friend Shared Function Invoke(ByVal point As Rhino.Geometry.Point3d) As Double
+        Return point.X
+    End Function
 End Class

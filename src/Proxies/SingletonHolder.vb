@@ -767,6 +767,9 @@ Friend NotInheritable Class SingletonHolder464
     Friend Shared Function tag(ByVal value As Double, ByVal digits As Integer) As Double
         Return Math.Round(value, digits)
     End Function
+    Friend Shared Function Invoke(ByVal value As Double, ByVal digits As Integer) As Double
+        Return Math.Round(value, digits)
+    End Function
 End Class
 Friend NotInheritable Class SingletonHolder520
     Friend Shared Function Apply(ByVal angle As Double) As Double
@@ -782,6 +785,9 @@ Friend NotInheritable Class SingletonHolder535
         Return p.BottomActive
     End Function
     Friend Shared Function GetValue(p As BrariRex.BrariRexPlugIn) As Bottom
+        Return p.BottomActive
+    End Function
+    Friend Shared Function Invoke(p As BrariRex.BrariRexPlugIn) As Bottom
         Return p.BottomActive
     End Function
 End Class
@@ -819,9 +825,15 @@ Friend NotInheritable Class SingletonHolder486
     Friend Shared Function GetValue(o As Last) As Double
         Return o.ArchLength
     End Function
+    Friend Shared Function Invoke(o As Last) As Double
+        Return o.ArchLength
+    End Function
 End Class
 Friend NotInheritable Class SingletonHolder500
     Friend Shared Function GetValue(o As Last) As Double
+        Return o.InstepGirth
+    End Function
+    Friend Shared Function Invoke(o As Last) As Double
         Return o.InstepGirth
     End Function
 End Class
@@ -829,11 +841,17 @@ Friend NotInheritable Class SingletonHolder502
     Friend Shared Function GetValue(o As Last) As Double
         Return o.BallGirth
     End Function
+    Friend Shared Function Invoke(o As Last) As Double
+        Return o.BallGirth
+    End Function
 End Class
 Friend NotInheritable Class SingletonHolder518
     ' The ball width: Insert.9 splits a line of this length medial/lateral across the ball, and
     ' MainForm.4/.6 relate it to the perpendicular ball width through the ball angle's sine.
     Friend Shared Function GetValue(o As Last) As Double
+        Return o.BallWidth
+    End Function
+    Friend Shared Function Invoke(o As Last) As Double
         Return o.BallWidth
     End Function
 End Class
@@ -930,5 +948,44 @@ End Class
 Friend NotInheritable Class SingletonHolder468
     Friend Shared Function tao(l As Last) As Double
         Return l.Length
+    End Function
+    Friend Shared Function Invoke(l As Last) As Double
+        Return l.Length
+    End Function
+End Class
+
+Friend NotInheritable Class SingletonHolder480
+    Friend Shared Sub Invoke(g As Rhino.Input.Custom.GetBaseClass, prompt As String)
+        g.SetCommandPrompt(prompt)
+    End Sub
+End Class
+
+Friend NotInheritable Class SingletonHolder481
+    Friend Shared Sub Invoke(g As Rhino.Input.Custom.GetBaseClass, enable As Boolean)
+        g.AcceptNothing(enable)
+    End Sub
+End Class
+
+Friend NotInheritable Class SingletonHolder482
+    Friend Shared Function Invoke(g As Rhino.Input.Custom.GetBaseClass, name As String, ByRef opt As Rhino.Input.Custom.OptionDouble) As Integer
+        Return g.AddOptionDouble(name, opt)
+    End Function
+End Class
+
+Friend NotInheritable Class SingletonHolder483
+    Friend Shared Function Invoke(g As Rhino.Input.Custom.GetOption) As Rhino.Input.GetResult
+        Return g.Get()
+    End Function
+End Class
+
+Friend NotInheritable Class SingletonHolder484
+    Friend Shared Function Invoke(g As Rhino.Input.Custom.GetBaseClass) As Rhino.Commands.Result
+        Return g.CommandResult()
+    End Function
+End Class
+
+Friend NotInheritable Class SingletonHolder485
+    Friend Shared Function Invoke(opt As Rhino.Input.Custom.OptionDouble) As Double
+        Return opt.CurrentValue
     End Function
 End Class

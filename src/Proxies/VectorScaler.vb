@@ -8,6 +8,9 @@ Friend NotInheritable Class VectorScaler3
     Friend Shared Function Multiply(factor As Double, vector As Rhino.Geometry.Vector3d) As Rhino.Geometry.Vector3d
         Return factor * vector
     End Function
+    Friend Shared Function Invoke(factor As Double, vector As Rhino.Geometry.Vector3d) As Rhino.Geometry.Vector3d
+        Return factor * vector
+    End Function
 End Class
 Friend NotInheritable Class VectorScaler
     Friend Shared Function vpa(vector As Rhino.Geometry.Vector3d, factor As Double) As Rhino.Geometry.Vector3d

@@ -26,7 +26,7 @@ Namespace Rhino.Geometry.Intersect
         Inherits ObjectModel.Collection(Of IntersectionEvent)
     End Class
 
-    Public NotInheritable Class Intersection
+    Partial Public NotInheritable Class Intersection
         ''' <summary>Where the curve crosses or touches the plane (sign changes of the distance, refined by bisection).</summary>
         Public Shared Function CurvePlane(curve As Curve, plane As Plane, tolerance As Double) As CurveIntersections
             Dim res As New CurveIntersections

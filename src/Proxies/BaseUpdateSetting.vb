@@ -1,0 +1,5 @@
+Friend NotInheritable Class BaseUpdateSetting
+    Friend Shared Function Invoke(s As DocumentSettings) As Boolean
+        Return s.UpdateComponentBody
+    End Function
+End Class

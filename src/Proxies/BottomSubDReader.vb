@@ -1,0 +1,5 @@
+Friend NotInheritable Class BottomSubDReader
+    Friend Shared Function Invoke(o As Bottom) As Rhino.Geometry.SubD
+        Return o.BodyMainSubD
+    End Function
+End Class

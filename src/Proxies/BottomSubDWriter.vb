@@ -1,0 +1,5 @@
+Friend NotInheritable Class BottomSubDWriter
+    Friend Shared Sub Invoke(o As Bottom, value As Rhino.Geometry.SubD)
+        o.BodyMainSubD = value
+    End Sub
+End Class

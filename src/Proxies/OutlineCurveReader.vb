@@ -1,0 +1,5 @@
+Friend NotInheritable Class OutlineCurveReader
+    Friend Shared Function Invoke(o As Last) As Rhino.Geometry.NurbsCurve
+        Return o.CLb
+    End Function
+End Class

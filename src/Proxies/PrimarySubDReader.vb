@@ -1,0 +1,5 @@
+Friend NotInheritable Class PrimarySubDReader
+    Friend Shared Function Invoke(o As Last) As Rhino.Geometry.SubD
+        Return o.BLSubD
+    End Function
+End Class

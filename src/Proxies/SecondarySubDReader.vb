@@ -1,0 +1,5 @@
+Friend NotInheritable Class SecondarySubDReader
+    Friend Shared Function Invoke(o As Last) As Rhino.Geometry.SubD
+        Return o.BLIASubD
+    End Function
+End Class

@@ -1,0 +1,5 @@
+Friend NotInheritable Class SubDBrepCaster
+    Friend Shared Function Invoke(subD As Rhino.Geometry.SubD) As Rhino.Geometry.Brep
+        Return subD.ToBrep()
+    End Function
+End Class

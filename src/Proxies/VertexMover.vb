@@ -1,0 +1,5 @@
+Friend NotInheritable Class VertexMover
+    Friend Shared Function Invoke(v As Rhino.Geometry.SubDVertex, point As Rhino.Geometry.Point3d, clearNeighborhoodCache As Boolean) As Boolean
+        Return v.SetControlNetPoint(point, clearNeighborhoodCache)
+    End Function
+End Class
