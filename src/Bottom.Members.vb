@@ -15,4 +15,30 @@ Partial Public Class Bottom
             If prop.PropertyType Is GetType(Double) AndAlso prop.CanWrite Then BottomStyleParameterDictionary(prop.Name) = CDbl(prop.GetValue(Me))
         Next
     End Sub
+    ' Part #38 (commands that change the last)
+    ' ChangeBottomStyle: the bottom's inclusion, its type number and its back-edge shape number.
+    Public Property IsActive As Boolean
+        Get
+            Return IncludeBottom
+        End Get
+        Set(value As Boolean)
+            IncludeBottom = value
+        End Set
+    End Property
+    Public Property StyleValue As Double
+        Get
+            Return BottomTypeByNumber
+        End Get
+        Set(value As Double)
+            BottomTypeByNumber = value
+        End Set
+    End Property
+    Public Property EdgeValue As Double
+        Get
+            Return BackEdgeShapeByNumber
+        End Get
+        Set(value As Double)
+            BackEdgeShapeByNumber = value
+        End Set
+    End Property
 End Class

@@ -13,4 +13,32 @@ Partial Public Class Insert
     Friend Sub LoadStoredData(keepCurrent As Boolean)
         If Not keepCurrent Then Create(BrariRex.BrariRexPlugIn.Instance.InsertActiveBackup)
     End Sub
+    ' Part #38 (commands that change the last)
+    ' ChangeInsertStyle: its two insert options are ChangeInsertParameterization's first two.
+    Public Property StyleOption1 As Boolean
+        Get
+            Return IncludeInsert
+        End Get
+        Set(value As Boolean)
+            IncludeInsert = value
+        End Set
+    End Property
+    Public Property StyleOption2 As Boolean
+        Get
+            Return ArchHeightAsRatioOfArchLength
+        End Get
+        Set(value As Boolean)
+            ArchHeightAsRatioOfArchLength = value
+        End Set
+    End Property
+
+    ' GradeFootwearForm: the insole is the insert; its brep the insert's body.
+    Public Property Brep As Brep
+        Get
+            Return InsertBody
+        End Get
+        Set(value As Brep)
+            InsertBody = value
+        End Set
+    End Property
 End Class

@@ -30,4 +30,7 @@ Friend NotInheritable Class TextFormatter
     Friend Shared Function Format(value As Double) As String
         Return value.ToString()
     End Function
+    Friend Shared Function Invoke(value As Double) As String
+        Return value.ToString()
+    End Function
 End Class
