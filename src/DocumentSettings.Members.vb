@@ -4,4 +4,251 @@ Imports Rhino.Geometry
 Imports Rhino.DocObjects
 
 Partial Public Class DocumentSettings
+    ' Part #39 (morph): NewMorph's Parameter1-18 and Value1-18 are the morph block in declaration order
+    ' (its 17 numbers, then MorphLast); a running operation and an open morph are the editing flag, as
+    ' the twin NewMorphScriptable and ChangeComponentParameterization read it (SingletonHolder477).
+    Friend ReadOnly Property IsRunning As Boolean
+        Get
+            Return CurrentlyEditing
+        End Get
+    End Property
+    Friend ReadOnly Property MorphActive As Boolean
+        Get
+            Return CurrentlyEditing
+        End Get
+    End Property
+    Friend Property Parameter1 As Integer
+        Get
+            Return P2PItterations
+        End Get
+        Set(value As Integer)
+            P2PItterations = value
+        End Set
+    End Property
+    Friend Property Parameter2 As Integer
+        Get
+            Return M2MItterations
+        End Get
+        Set(value As Integer)
+            M2MItterations = value
+        End Set
+    End Property
+    Friend Property Parameter3 As Double
+        Get
+            Return MorphMeshMinEdgeLength
+        End Get
+        Set(value As Double)
+            MorphMeshMinEdgeLength = value
+        End Set
+    End Property
+    Friend Property Parameter4 As Integer
+        Get
+            Return P2PCagePointsX
+        End Get
+        Set(value As Integer)
+            P2PCagePointsX = value
+        End Set
+    End Property
+    Friend Property Parameter5 As Integer
+        Get
+            Return P2PCagePointsY
+        End Get
+        Set(value As Integer)
+            P2PCagePointsY = value
+        End Set
+    End Property
+    Friend Property Parameter6 As Integer
+        Get
+            Return P2PCagePointsZ
+        End Get
+        Set(value As Integer)
+            P2PCagePointsZ = value
+        End Set
+    End Property
+    Friend Property Parameter7 As Integer
+        Get
+            Return M2MCagePointsX
+        End Get
+        Set(value As Integer)
+            M2MCagePointsX = value
+        End Set
+    End Property
+    Friend Property Parameter8 As Integer
+        Get
+            Return M2MCagePointsY
+        End Get
+        Set(value As Integer)
+            M2MCagePointsY = value
+        End Set
+    End Property
+    Friend Property Parameter9 As Integer
+        Get
+            Return M2MCagePointsZ
+        End Get
+        Set(value As Integer)
+            M2MCagePointsZ = value
+        End Set
+    End Property
+    Friend Property Parameter10 As Integer
+        Get
+            Return SecondP2PItterations
+        End Get
+        Set(value As Integer)
+            SecondP2PItterations = value
+        End Set
+    End Property
+    Friend Property Parameter11 As Integer
+        Get
+            Return SecondM2MItterations
+        End Get
+        Set(value As Integer)
+            SecondM2MItterations = value
+        End Set
+    End Property
+    Friend Property Parameter12 As Integer
+        Get
+            Return SecondP2PCagePointsX
+        End Get
+        Set(value As Integer)
+            SecondP2PCagePointsX = value
+        End Set
+    End Property
+    Friend Property Parameter13 As Integer
+        Get
+            Return SecondP2PCagePointsY
+        End Get
+        Set(value As Integer)
+            SecondP2PCagePointsY = value
+        End Set
+    End Property
+    Friend Property Parameter14 As Integer
+        Get
+            Return SecondP2PCagePointsZ
+        End Get
+        Set(value As Integer)
+            SecondP2PCagePointsZ = value
+        End Set
+    End Property
+    Friend Property Parameter15 As Integer
+        Get
+            Return SecondM2MCagePointsX
+        End Get
+        Set(value As Integer)
+            SecondM2MCagePointsX = value
+        End Set
+    End Property
+    Friend Property Parameter16 As Integer
+        Get
+            Return SecondM2MCagePointsY
+        End Get
+        Set(value As Integer)
+            SecondM2MCagePointsY = value
+        End Set
+    End Property
+    Friend Property Parameter17 As Integer
+        Get
+            Return SecondM2MCagePointsZ
+        End Get
+        Set(value As Integer)
+            SecondM2MCagePointsZ = value
+        End Set
+    End Property
+    Friend Property Parameter18 As Boolean
+        Get
+            Return MorphLast
+        End Get
+        Set(value As Boolean)
+            MorphLast = value
+        End Set
+    End Property
+    Friend ReadOnly Property Value1 As Integer
+        Get
+            Return P2PItterations
+        End Get
+    End Property
+    Friend ReadOnly Property Value2 As Integer
+        Get
+            Return M2MItterations
+        End Get
+    End Property
+    Friend ReadOnly Property Value3 As Double
+        Get
+            Return MorphMeshMinEdgeLength
+        End Get
+    End Property
+    Friend ReadOnly Property Value4 As Integer
+        Get
+            Return P2PCagePointsX
+        End Get
+    End Property
+    Friend ReadOnly Property Value5 As Integer
+        Get
+            Return P2PCagePointsY
+        End Get
+    End Property
+    Friend ReadOnly Property Value6 As Integer
+        Get
+            Return P2PCagePointsZ
+        End Get
+    End Property
+    Friend ReadOnly Property Value7 As Integer
+        Get
+            Return M2MCagePointsX
+        End Get
+    End Property
+    Friend ReadOnly Property Value8 As Integer
+        Get
+            Return M2MCagePointsY
+        End Get
+    End Property
+    Friend ReadOnly Property Value9 As Integer
+        Get
+            Return M2MCagePointsZ
+        End Get
+    End Property
+    Friend ReadOnly Property Value10 As Integer
+        Get
+            Return SecondP2PItterations
+        End Get
+    End Property
+    Friend ReadOnly Property Value11 As Integer
+        Get
+            Return SecondM2MItterations
+        End Get
+    End Property
+    Friend ReadOnly Property Value12 As Integer
+        Get
+            Return SecondP2PCagePointsX
+        End Get
+    End Property
+    Friend ReadOnly Property Value13 As Integer
+        Get
+            Return SecondP2PCagePointsY
+        End Get
+    End Property
+    Friend ReadOnly Property Value14 As Integer
+        Get
+            Return SecondP2PCagePointsZ
+        End Get
+    End Property
+    Friend ReadOnly Property Value15 As Integer
+        Get
+            Return SecondM2MCagePointsX
+        End Get
+    End Property
+    Friend ReadOnly Property Value16 As Integer
+        Get
+            Return SecondM2MCagePointsY
+        End Get
+    End Property
+    Friend ReadOnly Property Value17 As Integer
+        Get
+            Return SecondM2MCagePointsZ
+        End Get
+    End Property
+    Friend ReadOnly Property Value18 As Boolean
+        Get
+            Return MorphLast
+        End Get
+    End Property
 End Class

@@ -167,4 +167,7 @@ Friend NotInheritable Class ShellHolder013
     Friend Shared Function Duplicate(geometry As Rhino.Geometry.GeometryBase) As Rhino.Geometry.GeometryBase
         Return geometry.Duplicate()
     End Function
+    Friend Shared Function vdu(geometry As Rhino.Geometry.GeometryBase) As Rhino.Geometry.GeometryBase
+        Return geometry.Duplicate()
+    End Function
 End Class

@@ -3,3 +3,8 @@ Friend NotInheritable Class ValueConverter
         Return System.Convert.ChangeType(value, t)
     End Function
 End Class
+Friend NotInheritable Class ValueConverter2
+    Friend Shared Function abpi(text As String) As Double
+        Return CDbl(text)
+    End Function
+End Class

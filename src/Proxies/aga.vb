@@ -1,0 +1,5 @@
+Friend NotInheritable Class aga
+    Friend Shared Function viq(o As Last) As String
+        Return o.PatternCurveLayerToMorph
+    End Function
+End Class
