@@ -62,5 +62,12 @@ Partial Public Class BrariRexPlugIn
             Return ForefootActive
         End Get
     End Property
+    ''' <summary>As the twin NewMorphScriptable: the busy state is the suspension flag (SingletonHolder473), the document the plug-in's (SingletonHolder529).</summary>
+    Public Sub SetBusy(value As Boolean)
+        IsSuspended = value
+    End Sub
+    Public Sub UpdateFromDocument(doc As RhinoDoc)
+        Me.Doc = doc
+    End Sub
 End Class
 End Namespace

@@ -1,0 +1,5 @@
+Friend NotInheritable Class WidthReader
+    Friend Shared Function Read(s As DocumentSettings) As Integer
+        Return s.P2PCagePointsX
+    End Function
+End Class
