@@ -26,4 +26,10 @@ Partial Public Class BrariRexPanel
             Return Parent
         End Get
     End Property
+    ' Part #39 (morph): the host of the panel, which the commands enable (SingletonHolder474/475).
+    Public ReadOnly Property MainPanel As System.Windows.Forms.Control
+        Get
+            Return Parent
+        End Get
+    End Property
 End Class
