@@ -275,8 +275,23 @@ Partial Class BrariRexPanel
         ValueBox13 = New TextBox()
         ValueBox14 = New TextBox()
         ValueBox15 = New TextBox()
+        ValueBox16 = New TextBox()
+        ValueBox17 = New TextBox()
+        ValueBox18 = New TextBox()
+        ValueBox19 = New TextBox()
+        ValueBox20 = New TextBox()
+        ValueBox21 = New TextBox()
+        ValueBox22 = New TextBox()
+        ValueBox23 = New TextBox()
+        ValueBox24 = New TextBox()
+        ValueBox25 = New TextBox()
+        ValueBox26 = New TextBox()
+        ValueBox27 = New TextBox()
+        ValueBox28 = New TextBox()
         CommandLayout = New FlowLayoutPanel() With {.Dock = DockStyle.Fill, .AutoScroll = True}
         CommandLayout.Controls.AddRange(New Control() {updimb, ReverseOnCheckBox, ReverseOffCheckBox, chkDisplayMode, chkPreviewFlag, TransitionPlanesCheckBox, GridModeFavoritesCheckBox, chkBrowser, cbLayerFullLast1_Favorites, cbLayerComponent_Favorites, cbLayerInsert_Favorites, cbLayerLastFavorites, ClippingTrackBar, trkTransparencyFullLast, trkTransparencyInsert, trkTransparencyComponent, trkTransparencyLast, OpenPanelButton, SettingsValue, btnDisplayMode, btnShoemaker, btnScan, btnInsert, btnShoemakerLayer, btnDefaultShoeMaker, btnScanLayer, btnInsertLayer, ComponentLayerButton, btnTransferLastdeltaX, btnTransferLastToInsert, btnLengthShoe, btnSectionMode, btnToggleBrowser, SelectPointsButton, btnResetMorph, favoriteListLabel, favoriteListComboBox, GroupSelectFavorites, ActionButton2, ActionButton3, OptionCheck1, OptionCheck2, OptionCheck3, OptionCheck4, OptionCheck5, OptionCheck6, OptionCheck7, OptionCheck8, OptionCheck9, OptionCheck10, OptionCheck11, StatusLabel1, ValueBox1, ValueBox2, ValueBox3, ValueBox4, ValueBox5, ValueBox6, ValueBox7, ValueBox8, ValueBox9, ValueBox10, ValueBox11, ValueBox12, ValueBox13, ValueBox14, ValueBox15})
+        ' The foot's measures (ValueBox16-28), shown by the foot import and measurement steps.
+        CommandLayout.Controls.AddRange(New Control() {ValueBox16, ValueBox17, ValueBox18, ValueBox19, ValueBox20, ValueBox21, ValueBox22, ValueBox23, ValueBox24, ValueBox25, ValueBox26, ValueBox27, ValueBox28})
         ' Each remaining click handler gets a button of its own, labelled with the handler's name.
         For Each handler As EventHandler In New EventHandler() {AddressOf cmbEditCurve_Click, AddressOf OnPointCommandClick, AddressOf OnLineCommandClick, AddressOf OnArcCommandClick, AddressOf OnCircleCommandClick, AddressOf OnSplineCommandClick, AddressOf OnSettingsCommandClick, AddressOf OnMeshCommandClick, AddressOf OnSurfaceCommandClick, AddressOf OnSolidCommandClick, AddressOf OnTextCommandClick, AddressOf OnDimensionCommandClick, AddressOf OnLayerCommandClick, AddressOf OnViewCommandClick, AddressOf OnBlockCommandClick, AddressOf OnExportCommandClick, AddressOf OnImportCommandClick, AddressOf OnPrintCommandClick, AddressOf OnCloseCommandClick, AddressOf ApplyMorphLayerState, AddressOf ShutdownPreviewTools, AddressOf RaiseNotificationOne, AddressOf RaiseNotificationTwo, AddressOf RaiseNotificationThree, AddressOf ApplyMorphSettings, AddressOf RaiseNotificationFour, AddressOf RaiseNotificationFive, AddressOf RaiseNotificationSix, AddressOf ResetPanelState, AddressOf ToggleShoemakerPanelAlt, AddressOf RunFirstCommand, AddressOf RunSecondCommand, AddressOf RunThirdCommand, AddressOf RunFourthCommand, AddressOf RunFifthCommand, AddressOf RunSixthCommand, AddressOf RunSeventhCommand, AddressOf ShowFirstNotice, AddressOf ShowSecondNotice, AddressOf ValidateAndNotify, AddressOf ShowThirdNotice, AddressOf ShowFourthNotice, AddressOf ShowFifthNotice, AddressOf ShowSixthNotice, AddressOf OnNoOpClick}
             Dim commandButton As New Button() With {.Text = handler.Method.Name, .AutoSize = True}

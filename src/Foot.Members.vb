@@ -4,4 +4,116 @@ Imports Rhino.Geometry
 Imports Rhino.DocObjects
 
 Partial Public Class Foot
+    ' Part #40 (feet): the 2D foot's landmarks and measures (Foot.4, Foot.5).
+    Public Property FootLength As Double
+    Public Property MedialBallWidth As Double
+    Public Property LateralBallWidth As Double
+    Public Property BallLength As Double
+    Public Property BallAngle As Double
+    Public Property Direction As Double
+    Public Property BallCenter As Point3d
+    Public Property BallCenterStart As Point3d
+    Public Property BallCenterOriginal As Point3d
+    Public Property BallCenterX As Double
+    Public Property BallCenterId As Guid
+    Public Property InstepLength As Double
+    Public Property InstepStart As Point3d
+    Public Property InstepStartOriginal As Point3d
+    Public Property InstepEnd As Point3d
+    Public Property InstepEndOriginal As Point3d
+    Public Property ReferenceLength As Double
+    Public Property ReferenceLengthA As Double
+    Public Property ReferenceLengthB As Double
+    Public Property ReferenceLengthC As Double
+    Public Property ReferencePoint As Point3d
+    Public Property ReferencePointId As Guid
+    Public Property MeasureA As Double
+    Public Property MeasureB As Double
+    Public Property MeasureMean As Double
+    Public Property OffsetA As Double
+    Public Property OffsetB As Double
+    Public Property OffsetC As Double
+    Public Property ShiftA As Double
+    Public Property ShiftB As Double
+    Public Property ShiftC As Double
+    Public Property ShiftD As Double
+    Public Property ShiftLimit As Double
+    Public Property MedialBallPoint As Point3d
+    Public Property MedialBallPointOriginal As Point3d
+    Public Property MedialBallPointId As Guid
+    Public Property LateralBallPoint As Point3d
+    Public Property LateralBallPointOriginal As Point3d
+    Public Property LateralBallPointId As Guid
+    Public Property ArchPoint As Point3d
+    Public Property ArchPointOriginal As Point3d
+    Public Property ArchEndPoint As Point3d
+    Public Property ArchEndPointOriginal As Point3d
+    Public Property HeelPoint As Point3d
+    Public Property HeelPointOriginal As Point3d
+    Public Property HeelPointId As Guid
+    Public Property ToePoint As Point3d
+    Public Property ToePointOriginal As Point3d
+    Public Property ToePointId As Guid
+    Public Property ToeHeight As Double
+    Public Property AnklePoint As Point3d
+    Public Property AnklePointOriginal As Point3d
+    Public Property FootObjectId As Guid
+    Public Property ActiveFootId As Guid
+    Public Property OriginalFootId As Guid
+    Public Property FootGeometry As GeometryBase
+    ''' <summary>
+    ''' The numbers written into the script commands of the posture steps: the command line reads
+    ''' a point as a dot decimal, whatever the user's regional settings.
+    ''' </summary>
+    Public Property NumberFormat As System.Globalization.NumberFormatInfo = System.Globalization.NumberFormatInfo.InvariantInfo
+
+    ' Part #40 (feet): the 3D foot's mesh, reference points and posture targets (Foot.8).
+    Public Property FootRedMesh As Mesh
+    Public Property FootRedMeshID As Guid
+    Public Property FootSTLMesh As Mesh
+    Public Property Ankle0 As Point3d
+    Public Property Ankle0Saved As Point3d
+    Public Property Heel As Point3d
+    Public Property HeelSaved As Point3d
+    Public Property CenterLinePoint0 As Point3d
+    Public Property CenterLinePoint0Saved As Point3d
+    Public Property CenterLinePoint1 As Point3d
+    Public Property CenterLinePoint1Saved As Point3d
+    Public Property SevenPoint0 As Point3d
+    Public Property SevenPoint0Saved As Point3d
+    Public Property SevenPoint1 As Point3d
+    Public Property SevenPoint1Saved As Point3d
+    Public Property SevenPoint2 As Point3d
+    Public Property SevenPoint2Saved As Point3d
+    Public Property ForefootPoint As Point3d
+    Public Property LateralForefootPoint As Point3d
+    Public Property RearBottomPoint As Point3d
+    Public Property HeelBottomPoint As Point3d
+    Public Property HeelCenterPoint As Point3d
+    Public Property MedialPoint As Point3d
+    Public Property LateralPoint As Point3d
+    Public Property ForefootTargetHeight As Double
+    Public Property LateralTargetHeight As Double
+    Public Property ForefootLength As Double
+    Public Property DistanceButtomPointToGround As Double
+    Public Property ForefootRotation As Double
+    Public Property ForefootTwist As Double
+    Public Property MaxIterations As Integer
+
+    ''' <summary>
+    ''' Puts the centre-line points and the three seventh points in heel-to-toe order (rising X), so
+    ''' index 0 is the rearmost, as the posture step's rotation axes and cut planes take them.
+    ''' </summary>
+    Public Sub SortCenterlinePoints()
+        If CenterLinePoint1.X < CenterLinePoint0.X Then
+            Dim rearmost As Point3d = CenterLinePoint1
+            CenterLinePoint1 = CenterLinePoint0
+            CenterLinePoint0 = rearmost
+        End If
+        Dim sevenPoints As Point3d() = {SevenPoint0, SevenPoint1, SevenPoint2}
+        Array.Sort(sevenPoints, Function(a, b) a.X.CompareTo(b.X))
+        SevenPoint0 = sevenPoints(0)
+        SevenPoint1 = sevenPoints(1)
+        SevenPoint2 = sevenPoints(2)
+    End Sub
 End Class

@@ -4,4 +4,19 @@ Imports Rhino.Geometry
 Imports Rhino.DocObjects
 
 Partial Public Class Last
+    ' Part #40 (feet): where the foot is placed against the last (Foot.5, Foot.8).
+    Public Property HeelPoint As Point3d
+    Public Property BallPoint As Point3d
+    Public Property BackPoint As Rhino.Geometry.Point
+    Public Property FrontPoint As Rhino.Geometry.Point
+    Public Property OffsetDistance As Double
+    Public Property OffsetAngle As Double
+    Public Property Allowance As Double
+    Public Property Size As Double
+    ''' <summary>The last's Positioned flag, under the name the 3D foot's posture step reads.</summary>
+    Friend ReadOnly Property IsPositioned As Boolean
+        Get
+            Return Positioned
+        End Get
+    End Property
 End Class

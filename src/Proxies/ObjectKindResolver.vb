@@ -2,4 +2,7 @@ Friend NotInheritable Class ObjectKindResolver
     Friend Shared Function Resolve(s As DocumentSettings) As List(Of String)
         Return s.ObjectsBeingEdited
     End Function
+    Friend Shared Function wwy(s As DocumentSettings) As List(Of String)
+        Return s.ObjectsBeingEdited
+    End Function
 End Class

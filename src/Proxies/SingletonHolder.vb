@@ -932,3 +932,23 @@ Friend NotInheritable Class SingletonHolder468
         Return l.Length
     End Function
 End Class
+Friend NotInheritable Class SingletonHolder01
+    Friend Shared Sub adlg(foot As Foot, value As Double)
+        foot.BallGirth = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder02
+    Friend Shared Sub adli(foot As Foot, value As Double)
+        foot.BallWidth = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder03
+    Friend Shared Sub adlk(foot As Foot, value As Double)
+        foot.AverageMalleolusHeight = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder56
+    Friend Shared Function adpm(p As BrariRexPanel) As System.Windows.Forms.Control
+        Return p.ValueBox26
+    End Function
+End Class

@@ -1,0 +1,5 @@
+Friend NotInheritable Class TolerancePolicy
+    Friend Shared Function wmw(foot As Foot) As Double
+        Return foot.WaistGirth
+    End Function
+End Class

@@ -1,0 +1,5 @@
+Friend NotInheritable Class bpj
+    Friend Shared Function ybe(p As BrariRexPanel) As System.Windows.Forms.Control
+        Return p.ValueBox24
+    End Function
+End Class

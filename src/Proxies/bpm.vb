@@ -1,0 +1,5 @@
+Friend NotInheritable Class bpm
+    Friend Shared Function ybk(p As BrariRexPanel) As System.Windows.Forms.Control
+        Return p.ValueBox28
+    End Function
+End Class

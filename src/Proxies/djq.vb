@@ -1,0 +1,5 @@
+Friend NotInheritable Class djq
+    Friend Shared Sub abpq(foot As Foot, value As Double)
+        foot.ToeSpring = value
+    End Sub
+End Class

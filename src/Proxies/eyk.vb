@@ -1,0 +1,5 @@
+Friend NotInheritable Class eyk
+    Friend Shared Sub aetc(foot As Foot, value As Double)
+        foot.WaistGirth = value
+    End Sub
+End Class
