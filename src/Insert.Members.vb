@@ -71,4 +71,9 @@ Partial Public Class Insert
             InsertDepthAtToe = value
         End Set
     End Property
+    ' Part #40 (feet): what lies under the 3D foot when it is placed on the insert (Foot.8).
+    Public Property Enabled As Boolean
+    Public Property HasShell As Boolean
+    Public Property ShellCurve As Curve
+    Public Property Thickness As Double
 End Class

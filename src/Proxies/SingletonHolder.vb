@@ -1001,6 +1001,21 @@ Friend NotInheritable Class SingletonHolder468
         Return o.Length
     End Function
 End Class
+Friend NotInheritable Class SingletonHolder01
+    Friend Shared Sub adlg(foot As Foot, value As Double)
+        foot.BallGirth = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder02
+    Friend Shared Sub adli(foot As Foot, value As Double)
+        foot.BallWidth = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder03
+    Friend Shared Sub adlk(foot As Foot, value As Double)
+        foot.AverageMalleolusHeight = value
+    End Sub
+End Class
 Friend NotInheritable Class SingletonHolder002
     Friend Shared Function bafr(b As Bottom, doc As Rhino.RhinoDoc) As Boolean
         Return b.BuildDrawingGeometry(doc)
@@ -3222,5 +3237,8 @@ End Class
 Friend NotInheritable Class SingletonHolder56
     Friend Shared Function GetControl(p As BrariRexPanel) As TextBox
         Return p.ValueBox25
+    End Function
+    Friend Shared Function adpm(p As BrariRexPanel) As System.Windows.Forms.Control
+        Return p.ValueBox26
     End Function
 End Class
