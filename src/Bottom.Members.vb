@@ -4,4 +4,11 @@ Imports Rhino.Geometry
 Imports Rhino.DocObjects
 
 Partial Public Class Bottom
+    ' Part #41 (orthotics)
+    Public Property FlattenDepth As Double
+    Public Property LateralWall As String
+    ' The bottom is valid when its main body is a valid brep.
+    Public Function IsValid() As Boolean
+        Return BodyMain IsNot Nothing AndAlso BodyMain.IsValid
+    End Function
 End Class

@@ -4,4 +4,8 @@ Imports Rhino.Geometry
 Imports Rhino.DocObjects
 
 Partial Public Class Last
+    ' Part #41 (orthotics)
+    Public Property FlattenDepth As Double
+    Public Property MedialWall As String
+    Public Property LateralWall As String
 End Class

@@ -5,5 +5,26 @@ Imports Rhino.DocObjects
 
 Namespace BrariRex
 Partial Public Class BrariRexPlugIn
+   ' Part #41 (orthotics): the orthotic's pieces, the active ones
+   Public ReadOnly Property Last As Last
+      Get
+         Return LastActive
+      End Get
+   End Property
+   Public ReadOnly Property Bottom As Bottom
+      Get
+         Return BottomActive
+      End Get
+   End Property
+   Public ReadOnly Property Insert As Insert
+      Get
+         Return InsertActive
+      End Get
+   End Property
+   Public ReadOnly Property DocSettings As DocumentSettings
+      Get
+         Return CurrentDocumentSettings
+      End Get
+   End Property
 End Class
 End Namespace
