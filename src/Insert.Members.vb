@@ -4,4 +4,11 @@ Imports Rhino.Geometry
 Imports Rhino.DocObjects
 
 Partial Public Class Insert
+    ' Part #41 (orthotics)
+    Public Property SolidFoot As Brep
+    Public Property SolePlateInsole As Brep
+    ' The insole's thickness: the insert's shell.
+    Public Function Thickness() As Double
+        Return ShellThickness
+    End Function
 End Class

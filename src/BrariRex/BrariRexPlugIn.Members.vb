@@ -26,5 +26,17 @@ Partial Public Class BrariRexPlugIn
          Return CurrentDocumentSettings
       End Get
    End Property
+   ' The insole's data (CreateInsole): the active insert, which holds the solid foot, the sole
+   ' plate and the thickness.
+   Public ReadOnly Property rvtInstance As Insert
+      Get
+         Return InsertActive
+      End Get
+   End Property
+   Public ReadOnly Property InsoleSetting As Insert
+      Get
+         Return InsertActive
+      End Get
+   End Property
 End Class
 End Namespace

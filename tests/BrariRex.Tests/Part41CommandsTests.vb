@@ -1,0 +1,69 @@
+Imports BrariRex.BrariRex
+Imports Rhino
+Imports Rhino.Commands
+Imports Rhino.DocObjects
+Imports Rhino.Geometry
+Imports Rhino.UI
+
+' The orthotic, insole, sandal and flattening commands: the work each does behind its licence
+' check, run through the host session.
+<Collection("UI")>
+Public Class Part41CommandsTests
+
+    ' The plug-in with an active last, insert and bottom, and the document settings; editing or not.
+    Private Shared Function Ready(editing As Boolean) As BrariRexPlugIn
+        Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+        p.CurrentDocumentSettings = New DocumentSettings() With {.CurrentlyEditing = editing}
+        p.LastActive = New Last()
+        p.InsertActive = New Insert()
+        p.BottomActive = New Bottom()
+        Return p
+    End Function
+
+    Private Shared Function Box(x As Double, y As Double, z As Double) As Brep
+        Return Brep.CreateFromBox(New BoundingBox(New Point3d(0, 0, 0), New Point3d(x, y, z)))
+    End Function
+
+    ' CreateInsole resumes the plug-in and meshes the insert's solid foot for its top; the
+    ' stand-in meshes nothing, so the command ends there with nothing added.
+    <Fact>
+    Public Sub CreateInsoleResumesThePlugInAndMeshesTheSolidFoot()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = Ready(False)
+                p.InsertActive.SolidFoot = Box(250, 90, 60)
+                Dim panel As BrariRexPanel = ShownWindows.OpenedPanel()
+                Try
+                    p.IsSuspended = True
+                    panel.Parent.Enabled = False
+                    Assert.Equal(Result.Failure, s.Run("CreateInsole", New String() {}))
+                    Assert.IsType(Of IndexOutOfRangeException)(s.LastException)
+                    Assert.False(p.IsSuspended)
+                    Assert.True(panel.Parent.Enabled)
+                    Assert.Equal(0, s.Doc.Objects.Count)
+                Finally
+                    Panels.ClosePanel(BrariRexPanel.PanelId)
+                End Try
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub CreateInsoleWhileEditingTellsSoAndFails()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Ready(True)
+                ShownWindows.OpenedPanel()
+                Try
+                    Dim r As Result
+                    Dim shown As List(Of ShownWindows.Shown) = ShownWindows.Closing(Sub() r = s.Run("CreateInsole", New String() {}))
+                    Assert.Equal(Result.Failure, r)
+                    Assert.Single(ShownWindows.MessageBoxes(shown))
+                    Assert.Equal(0, s.Doc.Objects.Count)
+                Finally
+                    Panels.ClosePanel(BrariRexPanel.PanelId)
+                End Try
+            End Sub)
+    End Sub
+End Class
