@@ -66,4 +66,28 @@ Public Class Part41CommandsTests
                 End Try
             End Sub)
     End Sub
+
+    ' BuildSandal resumes the plug-in and enables the panel, then meshes the insert's top for the
+    ' sandal's patch; the stand-in meshes nothing, so the command ends there with nothing added.
+    <Fact>
+    Public Sub BuildSandalResumesThePlugInAndMeshesTheInsertTop()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = Ready(False)
+                p.InsertActive.InsertTop = Box(250, 90, 5)
+                Dim panel As BrariRexPanel = ShownWindows.OpenedPanel()
+                Try
+                    p.IsSuspended = True
+                    panel.Parent.Enabled = False
+                    Assert.Equal(Result.Failure, s.Run("BuildSandal", New String() {}))
+                    Assert.IsType(Of IndexOutOfRangeException)(s.LastException)
+                    Assert.False(p.IsSuspended)
+                    Assert.True(panel.Parent.Enabled)
+                    Assert.Equal(0, s.Doc.Objects.Count)
+                Finally
+                    Panels.ClosePanel(BrariRexPanel.PanelId)
+                End Try
+            End Sub)
+    End Sub
 End Class
