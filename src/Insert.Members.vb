@@ -11,4 +11,16 @@ Partial Public Class Insert
     Public Function Thickness() As Double
         Return ShellThickness
     End Function
+    ' The orthotic feature's size, place and display (AdjustOrthoticFeature), and its channel.
+    Public Property InsertWidth As Double
+    Public Property InsertLength As Double
+    Public Property InsertHeight As Double
+    Public Property InsertXDistance As Double
+    Public Property InsertZDistance As Double
+    Public Property InsertVisible As Boolean
+    Public Property ChannelVisible As Boolean
+    Public Property LeftFormFactor As Double
+    Public Property RightFormFactor As Double
+    Public Property ChannelDepth As Double
+    Public Property ChannelWidth As Double
 End Class

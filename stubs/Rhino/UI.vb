@@ -61,7 +61,7 @@ Namespace Rhino.UI
     End Class
 
     ''' <summary>The host's dialogs (none is called; the plug-in imports the class).</summary>
-    Public NotInheritable Class Dialogs
+    Public NotInheritable Partial Class Dialogs
         Private Sub New()
         End Sub
     End Class

@@ -90,4 +90,54 @@ Public Class Part41CommandsTests
                 End Try
             End Sub)
     End Sub
+
+    ' AdjustOrthoticFeature: the orthotic types are hidden-table texts (""), so the first, the
+    ' feature's size and place, is taken. An option pick writes every shown value back (the
+    ' visibility toggled on, the width as entered, the others as they were); Enter ends the loop.
+    <Fact>
+    Public Sub AdjustOrthoticFeatureWritesTheFeaturesValuesOnAnOptionPick()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = Ready(False)
+                p.InsertActive.IncludeInsert = True
+                p.LastActive.MakeSubD = True
+                p.InsertActive.InsertLength = 181.4
+                ShownWindows.OpenedPanel()
+                Try
+                    Assert.Equal(Result.Success, s.Run("AdjustOrthoticFeature", New String() {"", "#1", "#2=40", ""}))
+                    Assert.True(p.InsertActive.InsertVisible)
+                    Assert.Equal(40.0, p.InsertActive.InsertWidth)
+                    Assert.Equal(181.0, p.InsertActive.InsertLength)
+                    Assert.Equal(0, Rhino.Input.InputScript.Count)
+                Finally
+                    Panels.ClosePanel(BrariRexPanel.PanelId)
+                End Try
+            End Sub)
+    End Sub
+
+    ' An insert that is not included, or a last without SubD, gets its message and no prompt;
+    ' the command still reports success.
+    <Fact>
+    Public Sub AdjustOrthoticFeatureNeedsAnIncludedInsertAndASubDLast()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = Ready(False)
+                ShownWindows.OpenedPanel()
+                Try
+                    Dim r As Result
+                    Dim shown As List(Of ShownWindows.Shown) = ShownWindows.Closing(Sub() r = s.Run("AdjustOrthoticFeature", New String() {""}))
+                    Assert.Equal(Result.Success, r)
+                    Assert.Single(ShownWindows.MessageBoxes(shown))
+                    p.InsertActive.IncludeInsert = True
+                    shown = ShownWindows.Closing(Sub() r = s.Run("AdjustOrthoticFeature", New String() {""}))
+                    Assert.Equal(Result.Success, r)
+                    Assert.Single(ShownWindows.MessageBoxes(shown))
+                    Assert.Equal(1, Rhino.Input.InputScript.Count)
+                Finally
+                    Panels.ClosePanel(BrariRexPanel.PanelId)
+                End Try
+            End Sub)
+    End Sub
 End Class

@@ -1,0 +1,5 @@
+Friend NotInheritable Class InsertHeightReader
+    Friend Shared Function Read(o As Insert) As Double
+        Return o.InsertHeight
+    End Function
+End Class

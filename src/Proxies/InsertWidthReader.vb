@@ -1,0 +1,5 @@
+Friend NotInheritable Class InsertWidthReader
+    Friend Shared Function Read(o As Insert) As Double
+        Return o.InsertWidth
+    End Function
+End Class
