@@ -8,4 +8,7 @@ Friend NotInheritable Class FaceExtractor
     Friend Shared Function GetFace(faces As Rhino.Geometry.Collections.BrepFaceList, index As Integer) As Rhino.Geometry.BrepFace
         Return faces(index)
     End Function
+    Friend Shared Function Extract(faces As Rhino.Geometry.Collections.BrepFaceList, index As Integer) As Rhino.Geometry.BrepFace
+        Return faces(index)
+    End Function
 End Class

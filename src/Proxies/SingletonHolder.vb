@@ -819,6 +819,9 @@ Friend NotInheritable Class SingletonHolder486
     Friend Shared Function GetValue(o As Last) As Double
         Return o.ArchLength
     End Function
+    Friend Shared Function Read(o As Last) As Double
+        Return o.ArchLength
+    End Function
 End Class
 Friend NotInheritable Class SingletonHolder500
     Friend Shared Function GetValue(o As Last) As Double
@@ -930,5 +933,205 @@ End Class
 Friend NotInheritable Class SingletonHolder468
     Friend Shared Function tao(l As Last) As Double
         Return l.Length
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder536
+    Friend Shared Function Read(o As Insert) As Double
+        Return o.Segment2LengthB
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder537
+    Friend Shared Function Read(o As Insert) As Double
+        Return o.Segment2LengthA
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder538
+    Friend Shared Sub Write(o As Insert, value As Double)
+        o.Segment2Offset = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder539
+    Friend Shared Function Read(o As Insert) As Double
+        Return o.Segment2AngleB
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder540
+    Friend Shared Sub Write(o As Insert, value As Double)
+        o.Segment2AngleB = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder541
+    Friend Shared Function Read(o As Insert) As Double
+        Return o.Segment2AngleA
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder542
+    Friend Shared Sub Write(o As Insert, value As Double)
+        o.Segment2AngleA = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder543
+    Friend Shared Function Read(o As Insert) As Double
+        Return o.Segment3LengthB
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder544
+    Friend Shared Function Read(o As Insert) As Double
+        Return o.Segment3LengthA
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder545
+    Friend Shared Sub Write(o As Insert, value As Double)
+        o.Segment3Offset = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder546
+    Friend Shared Function Read(o As Insert) As Double
+        Return o.Segment3AngleB
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder547
+    Friend Shared Sub Write(o As Insert, value As Double)
+        o.Segment3AngleB = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder548
+    Friend Shared Function Read(o As Insert) As Double
+        Return o.Segment3AngleA
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder549
+    Friend Shared Sub Write(o As Insert, value As Double)
+        o.Segment3AngleA = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder550
+    Friend Shared Function Read(o As Insert) As Double
+        Return o.Segment4LengthB
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder551
+    Friend Shared Function Read(o As Insert) As Double
+        Return o.Segment4LengthA
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder552
+    Friend Shared Sub Write(o As Insert, value As Double)
+        o.Segment4Offset = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder553
+    Friend Shared Function Read(o As Insert) As Double
+        Return o.Segment4AngleB
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder554
+    Friend Shared Sub Write(o As Insert, value As Double)
+        o.Segment4AngleB = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder555
+    Friend Shared Function Read(o As Insert) As Double
+        Return o.Segment4AngleA
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder556
+    Friend Shared Sub Write(o As Insert, value As Double)
+        o.Segment4AngleA = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder557
+    Friend Shared Function Read(o As Insert) As Double
+        Return o.Segment5LengthB
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder558
+    Friend Shared Function Read(o As Insert) As Double
+        Return o.Segment5LengthA
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder559
+    Friend Shared Sub Write(o As Insert, value As Double)
+        o.Segment5Offset = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder560
+    Friend Shared Function Read(o As Insert) As Double
+        Return o.Segment5AngleB
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder561
+    Friend Shared Sub Write(o As Insert, value As Double)
+        o.Segment5AngleB = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder562
+    Friend Shared Function Read(o As Insert) As Double
+        Return o.Segment5AngleA
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder563
+    Friend Shared Sub Write(o As Insert, value As Double)
+        o.Segment5AngleA = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder564
+    Friend Shared Function Read(o As Insert) As Double
+        Return o.Segment6LengthB
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder565
+    Friend Shared Function Read(o As Insert) As Double
+        Return o.Segment6LengthA
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder566
+    Friend Shared Sub Write(o As Insert, value As Double)
+        o.Segment6Offset = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder567
+    Friend Shared Function Read(o As Insert) As Double
+        Return o.Segment6AngleB
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder568
+    Friend Shared Sub Write(o As Insert, value As Double)
+        o.Segment6AngleB = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder569
+    Friend Shared Function Read(o As Insert) As Double
+        Return o.Segment6AngleA
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder570
+    Friend Shared Sub Write(o As Insert, value As Double)
+        o.Segment6AngleA = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder470
+    Friend Shared Function Read(o As Insert) As Double
+        Return o.InsertHeight
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder480
+    Friend Shared Sub SetPrompt(g As Rhino.Input.Custom.GetBaseClass, prompt As String)
+        g.SetCommandPrompt(prompt)
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder482
+    Friend Shared Function AddOption(g As Rhino.Input.Custom.GetBaseClass, englishName As String, ByRef numberValue As Rhino.Input.Custom.OptionDouble) As Integer
+        Return g.AddOptionDouble(englishName, numberValue)
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder483
+    Friend Shared Function GetOption(g As Rhino.Input.Custom.GetOption) As Rhino.Input.GetResult
+        Return g.Get()
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder485
+    Friend Shared Function CurrentValue(o As Rhino.Input.Custom.OptionDouble) As Double
+        Return o.CurrentValue
     End Function
 End Class

@@ -140,4 +140,54 @@ Public Class Part41CommandsTests
                 End Try
             End Sub)
     End Sub
+
+    ' AdjustOrthoticArchHeightAndLength: an insert that is not included gets its message before any
+    ' prompt; in the shape mode (the answer no), a last without SubD gets its own. Both succeed.
+    <Fact>
+    Public Sub AdjustOrthoticArchHeightAndLengthNeedsAnIncludedInsertAndInShapeModeASubDLast()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = Ready(False)
+                ShownWindows.OpenedPanel()
+                Try
+                    Dim r As Result
+                    Dim shown As List(Of ShownWindows.Shown) = ShownWindows.Closing(Sub() r = s.Run("AdjustOrthoticArchHeightAndLength", New String() {"no"}))
+                    Assert.Equal(Result.Success, r)
+                    Assert.Single(ShownWindows.MessageBoxes(shown))
+                    Assert.Equal(1, Rhino.Input.InputScript.Count)
+                    p.InsertActive.IncludeInsert = True
+                    shown = ShownWindows.Closing(Sub() r = s.Run("AdjustOrthoticArchHeightAndLength", New String() {"no", "0"}))
+                    Assert.Equal(Result.Success, r)
+                    Assert.Single(ShownWindows.MessageBoxes(shown))
+                    Assert.Equal(1, Rhino.Input.InputScript.Count)
+                Finally
+                    Panels.ClosePanel(BrariRexPanel.PanelId)
+                End Try
+            End Sub)
+    End Sub
+
+    ' In the dimension mode the height, arch and option prompts are answered and every value is
+    ' rescaled. The factors divide by a hidden-table number (zero here), so the insert's height and
+    ' segment lengths become NaN: the writes happen, with no guard.
+    <Fact>
+    Public Sub AdjustOrthoticArchHeightAndLengthRescalesTheHeightAndSegments()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = Ready(False)
+                p.InsertActive.IncludeInsert = True
+                p.InsertActive.InsertHeight = 20
+                p.InsertActive.Segment3LengthA = 40
+                ShownWindows.OpenedPanel()
+                Try
+                    Assert.Equal(Result.Success, s.Run("AdjustOrthoticArchHeightAndLength", New String() {"yes", "0", "0", "", ""}))
+                    Assert.Equal(0, Rhino.Input.InputScript.Count)
+                    Assert.True(Double.IsNaN(p.InsertActive.InsertHeight))
+                    Assert.True(Double.IsNaN(p.InsertActive.Segment3LengthA))
+                Finally
+                    Panels.ClosePanel(BrariRexPanel.PanelId)
+                End Try
+            End Sub)
+    End Sub
 End Class

@@ -1,0 +1,5 @@
+Friend NotInheritable Class InsertOffsetReader
+    Friend Shared Function Read(o As Insert) As Double
+        Return o.WallOffset
+    End Function
+End Class

@@ -1,0 +1,5 @@
+Friend NotInheritable Class InsertSubDReader
+    Friend Shared Function Read(o As Insert) As Rhino.Geometry.SubD
+        Return o.InsertTopSubD
+    End Function
+End Class

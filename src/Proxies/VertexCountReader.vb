@@ -1,0 +1,5 @@
+Friend NotInheritable Class VertexCountReader
+    Friend Shared Function Read(vertices As Rhino.Geometry.Collections.SubDVertexList) As Integer
+        Return vertices.Count
+    End Function
+End Class

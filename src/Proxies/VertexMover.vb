@@ -1,0 +1,5 @@
+Friend NotInheritable Class VertexMover
+    Friend Shared Function Move(v As Rhino.Geometry.SubDVertex, position As Rhino.Geometry.Point3d, clearNeighborhoodCache As Boolean) As Boolean
+        Return v.SetControlNetPoint(position, clearNeighborhoodCache)
+    End Function
+End Class
