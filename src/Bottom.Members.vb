@@ -11,4 +11,16 @@ Partial Public Class Bottom
     Public Function IsValid() As Boolean
         Return BodyMain IsNot Nothing AndAlso BodyMain.IsValid
     End Function
+    Public Function SoleBrep() As Brep
+        Return SoleBottom
+    End Function
+    Public Function SideBrep() As Brep
+        Return BottomSideWall
+    End Function
+    Public Function BlandBrep() As Brep
+        Return BodyMain
+    End Function
+    Public Function OffsetDistance() As Double
+        Return SoleWallThicknessOffset
+    End Function
 End Class

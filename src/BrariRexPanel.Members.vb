@@ -4,4 +4,14 @@ Imports Rhino.Geometry
 Imports Rhino.DocObjects
 
 Partial Public Class BrariRexPanel
+    ' Part #41 (orthotics): the panel that commands lock and free (CommandEvents), as the other
+    ' commands enable the panel's window.
+    Public ReadOnly Property CommandPanel As BrariRexPanel
+        Get
+            Return Me
+        End Get
+    End Property
+    Public Sub CommandLock(enabled As Boolean)
+        Parent.Enabled = enabled
+    End Sub
 End Class

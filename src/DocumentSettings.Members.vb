@@ -4,4 +4,17 @@ Imports Rhino.Geometry
 Imports Rhino.DocObjects
 
 Partial Public Class DocumentSettings
+    ' Part #41 (orthotics): as the gaze and flatten commands (CommandEvents) name them.
+    Public Function CloseDocument() As Boolean
+        Return CurrentlyEditing
+    End Function
+    Public Function SettingsAttributes() As Object
+        Return LastAttributes
+    End Function
+    Public Function SettingsBottomAttribute() As Object
+        Return SupportAttributes
+    End Function
+    Public Function SettingsInsertAttributes() As Object
+        Return InsertAttributes
+    End Function
 End Class

@@ -62,4 +62,7 @@ Partial Public Class Insert
     Public Property Segment8AngleA As Double
     Public Property Segment8AngleB As Double
     Public Property Segment8Offset As Double
+    Public Function InsertBrep() As Brep
+        Return InsertBody
+    End Function
 End Class

@@ -38,5 +38,38 @@ Partial Public Class BrariRexPlugIn
          Return InsertActive
       End Get
    End Property
+   ' The licence check and its message, the suspension and the mode, as CommandEvents names them.
+   Public Function IsLicensed() As Boolean
+      Return CheckLicense()
+   End Function
+   Public Sub ShowLicenseMessage()
+      Preview()
+   End Sub
+   Public Sub SetActiveMode(value As Boolean)
+      IsSuspended = value
+   End Sub
+   Public Property CurrentMode As String
+   ' GazeAtLast hides or shows again the pieces it then adds as meshes and breps for its views:
+   ' the bottom's objects, the last's (the trees are made from it) and the document's meshes.
+   Public Sub ToggledBottom()
+      ToggleObjects(RhinoDoc.ActiveDoc, BottomActive)
+   End Sub
+   Public Sub ToggledTrees(doc As RhinoDoc)
+      ToggleObjects(doc, LastActive)
+   End Sub
+   Public Sub ToggledMeshes()
+      Dim doc As RhinoDoc = RhinoDoc.ActiveDoc
+      For Each obj As RhinoObject In doc.Objects.Where(Function(o) TypeOf o.Geometry Is Mesh).ToList()
+         If Not obj.Visible Then doc.Objects.Show(obj, True) Else doc.Objects.Hide(obj, True)
+      Next
+   End Sub
+   Private Shared Sub ToggleObjects(doc As RhinoDoc, owner As Object)
+      If owner Is Nothing Then Return
+      For Each prop As System.Reflection.PropertyInfo In owner.GetType().GetProperties().Where(Function(pi) pi.PropertyType Is GetType(Guid) AndAlso pi.GetIndexParameters().Length = 0)
+         Dim obj As RhinoObject = doc.Objects.FindId(CType(prop.GetValue(owner), Guid))
+         If obj Is Nothing Then Continue For
+         If Not obj.Visible Then doc.Objects.Show(obj, True) Else doc.Objects.Hide(obj, True)
+      Next
+   End Sub
 End Class
 End Namespace

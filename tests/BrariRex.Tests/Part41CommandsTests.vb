@@ -190,4 +190,107 @@ Public Class Part41CommandsTests
                 End Try
             End Sub)
     End Sub
+
+    ' FlattenSole: in the mode the hidden table names (empty, as the unset mode reads), a last
+    ' without geometry ends the command at once, with nothing flattened.
+    <Fact>
+    Public Sub FlattenSoleEndsAtOnceForALastWithoutGeometry()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = Ready(False)
+                p.BottomActive.SoleBottom = Box(250, 90, 10)
+                p.IsSuspended = True
+                Assert.Equal(Result.Success, s.Run("FlattenSole", New String() {}))
+                Assert.True(p.IsSuspended)
+                Assert.Equal(0, s.Doc.Objects.Count)
+            End Sub)
+    End Sub
+
+    ' With a last, the bottom's sole is added, taken back as the newest object, and projected onto
+    ' the world XY plane; only the flat sole stays. While editing, a message stops it first.
+    <Fact>
+    Public Sub FlattenSoleProjectsTheSoleOntoTheGround()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = Ready(True)
+                p.LastActive.BL = Box(260, 100, 120)
+                p.BottomActive.SoleBottom = Box(250, 90, 10)
+                Dim panel As BrariRexPanel = ShownWindows.OpenedPanel()
+                Try
+                    p.IsSuspended = True
+                    panel.Parent.Enabled = False
+                    Dim r As Result
+                    Dim shown As List(Of ShownWindows.Shown) = ShownWindows.Closing(Sub() r = s.Run("FlattenSole", New String() {}))
+                    Assert.Equal(Result.Failure, r)
+                    Assert.Single(ShownWindows.MessageBoxes(shown))
+                    Assert.False(p.IsSuspended)
+                    Assert.True(panel.Parent.Enabled)
+                    Assert.Equal(0, s.Doc.Objects.Count)
+                    p.CurrentDocumentSettings.CurrentlyEditing = False
+                    Assert.Equal(Result.Success, s.Run("FlattenSole", New String() {}))
+                    Dim sole As RhinoObject = Assert.Single(s.Doc.Objects)
+                    Dim box As BoundingBox = sole.Geometry.GetBoundingBox(True)
+                    Assert.Equal(0.0, box.Min.Z, 6)
+                    Assert.Equal(0.0, box.Max.Z, 6)
+                    Assert.Equal(250.0, box.Max.X, 6)
+                Finally
+                    Panels.ClosePanel(BrariRexPanel.PanelId)
+                End Try
+            End Sub)
+    End Sub
+
+    ' FlattenBottomSides adds the bottom's side and remeshes it; the stand-in remeshes nothing and
+    ' runs no offset script, so the side is the newest object, taken as the script's result and
+    ' deleted, and no mesh is there to take the outlines from.
+    <Fact>
+    Public Sub FlattenBottomSidesAddsTheSideAndRemeshesIt()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = Ready(False)
+                p.BottomActive.BottomSideWall = Box(250, 90, 30)
+                ShownWindows.OpenedPanel()
+                Try
+                    Assert.Equal(Result.Failure, s.Run("FlattenBottomSides", New String() {}))
+                    Assert.IsType(Of NullReferenceException)(s.LastException)
+                    Assert.Equal(0, s.Doc.Objects.Count)
+                Finally
+                    Panels.ClosePanel(BrariRexPanel.PanelId)
+                End Try
+            End Sub)
+    End Sub
+
+    ' GazeAtLast hides the bottom's and the last's objects and the meshes, turns the camera to the
+    ' three answered directions, and, answered no to the views, ends there.
+    <Fact>
+    Public Sub GazeAtLastTurnsTheCameraAndHidesThePieces()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = Ready(False)
+                Dim bottomId As Guid = s.Doc.Objects.AddBrep(Box(250, 90, 10))
+                Dim meshId As Guid = s.Doc.Objects.AddMesh(New Mesh())
+                Dim otherId As Guid = s.Doc.Objects.AddBrep(Box(5, 5, 5))
+                p.BottomActive.CSBID = bottomId
+                ShownWindows.OpenedPanel()
+                Try
+                    Assert.Equal(Result.Success, s.Run("GazeAtLast", New String() {"1", "2", "3", "no"}))
+                    Assert.Equal(0, Rhino.Input.InputScript.Count)
+                    Dim vp As Rhino.Display.RhinoViewport = s.Doc.Views.ActiveView.ActiveViewport
+                    Dim direction As Vector3d = vp.CameraTarget - vp.CameraLocation
+                    direction.Unitize()
+                    Dim expected As New Vector3d(1, 2, 3)
+                    expected.Unitize()
+                    Assert.True((direction - expected).Length < 0.000001)
+                    Assert.False(s.Doc.Objects.FindId(bottomId).Visible)
+                    Assert.False(s.Doc.Objects.FindId(meshId).Visible)
+                    Assert.True(s.Doc.Objects.FindId(otherId).Visible)
+                    Assert.Equal(3, s.Doc.Objects.Count)
+                Finally
+                    Panels.ClosePanel(BrariRexPanel.PanelId)
+                End Try
+            End Sub)
+    End Sub
 End Class

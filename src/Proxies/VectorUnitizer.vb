@@ -1,0 +1,8 @@
+Friend NotInheritable Class VectorUnitizer
+    Friend Shared Function Apply(v As Rhino.Geometry.Vector3d) As Rhino.Geometry.Vector3d
+        Return Rhino.Geometry.Vector3d.Negate(v)
+    End Function
+    Friend Shared Function Unitize(v As Rhino.Geometry.Vector3d) As Rhino.Geometry.Vector3d
+        Return Rhino.Geometry.Vector3d.Negate(v)
+    End Function
+End Class
