@@ -59,4 +59,23 @@ Partial Public Class Bottom
             IncludeBottom = value
         End Set
     End Property
+    ' Part #41 (orthotics)
+    Public Property FlattenDepth As Double
+    Public Property LateralWall As String
+    ' The bottom is valid when its main body is a valid brep.
+    Public Function IsValid() As Boolean
+        Return BodyMain IsNot Nothing AndAlso BodyMain.IsValid
+    End Function
+    Public Function SoleBrep() As Brep
+        Return SoleBottom
+    End Function
+    Public Function SideBrep() As Brep
+        Return BottomSideWall
+    End Function
+    Public Function BlandBrep() As Brep
+        Return BodyMain
+    End Function
+    Public Function OffsetDistance() As Double
+        Return SoleWallThicknessOffset
+    End Function
 End Class

@@ -337,4 +337,17 @@ Partial Public Class DocumentSettings
             Return BrariRex.BrariRexPlugIn.Instance.m_UserControl.chkPreviewFlag
         End Get
     End Property
+    ' Part #41 (orthotics): as the gaze and flatten commands (CommandEvents) name them.
+    Public Function CloseDocument() As Boolean
+        Return CurrentlyEditing
+    End Function
+    Public Function SettingsAttributes() As Object
+        Return LastAttributes
+    End Function
+    Public Function SettingsBottomAttribute() As Object
+        Return SupportAttributes
+    End Function
+    Public Function SettingsInsertAttributes() As Object
+        Return InsertAttributes
+    End Function
 End Class

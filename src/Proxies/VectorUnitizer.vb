@@ -5,4 +5,10 @@ Friend NotInheritable Class VectorUnitizer
     Friend Shared Function Invoke(ByVal vector As Rhino.Geometry.Vector3d) As Rhino.Geometry.Vector3d
         Return vector / vector.Length
     End Function
+    Friend Shared Function Apply(v As Rhino.Geometry.Vector3d) As Rhino.Geometry.Vector3d
+        Return Rhino.Geometry.Vector3d.Negate(v)
+    End Function
+    Friend Shared Function Unitize(v As Rhino.Geometry.Vector3d) As Rhino.Geometry.Vector3d
+        Return Rhino.Geometry.Vector3d.Negate(v)
+    End Function
 End Class
