@@ -4,4 +4,6 @@ Imports Rhino.Geometry
 Imports Rhino.DocObjects
 
 Partial Public Class Insert
+    ' Part #43 (material thicknesses): MaterialThicknesses saves its box 43 here
+    Public Property Thickness43 As Double
 End Class

@@ -4,4 +4,6 @@ Imports Rhino.Geometry
 Imports Rhino.DocObjects
 
 Partial Public Class Last
+    ' Part #43 (material thicknesses): MaterialThicknesses saves its box 45 here
+    Public Property Thickness45 As Double
 End Class

@@ -26,3 +26,9 @@ Friend NotInheritable Class TextFormatter2
         Return String.Concat(a, b, c)
     End Function
 End Class
+
+Friend NotInheritable Class TextFormatter
+    Friend Shared Function Format(ByVal value As Double) As String
+        Return value.ToString()
+    End Function
+End Class

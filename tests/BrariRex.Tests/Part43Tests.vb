@@ -1,0 +1,135 @@
+Imports System.Reflection
+Imports System.Runtime.Serialization
+Imports System.Windows.Forms
+Imports BrariRex.BrariRex
+Imports Rhino.Commands
+Imports Rhino.UI
+
+' Part #43: the material thicknesses, print preparation, exports and the options pages: the work
+' each does behind its licence check, run through the host session, and the rules their files hold.
+<Collection("UI")>
+Public Class Part43Tests
+
+    Private Shared Function Active() As BrariRexPlugIn
+        BehindTheLicence.Session()
+        Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+        p.CurrentDocumentSettings = New DocumentSettings()
+        p.LastActive = New Last()
+        p.InsertActive = New Insert()
+        p.BottomActive = New Bottom()
+        Return p
+    End Function
+
+    Private Shared Sub CloseAll(Of T As Form)()
+        For Each f As T In Application.OpenForms.OfType(Of T)().ToList()
+            f.Close()
+        Next
+    End Sub
+
+    ' The command runs to its dialog, reset and refreshed; the dialog's designer makes its label
+    ' fonts at the table's size, zero with the empty tables, and that throws before it shows.
+    <Fact>
+    Public Sub AdjustMaterialThicknessesRunsToItsDialog()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = Active()
+                Dim panel As BrariRexPanel = OpenedPanel()
+                Try
+                    p.IsInitialized = True
+                    p.IsSuspended = True
+                    p.ModelDimensions = Nothing
+                    s.Run("AdjustMaterialThicknesses", New String() {})
+                    Assert.IsType(Of ArgumentException)(s.LastException)
+                    Assert.Contains("Font", s.LastException.StackTrace)
+                    Assert.False(p.IsSuspended)
+                    Assert.False(p.IsInitialized)
+                    Assert.NotNull(p.ModelDimensions)
+                    Assert.Same(s.Doc, p.Doc)
+                    Assert.Empty(Application.OpenForms.OfType(Of MaterialThicknesses)().ToList())
+                Finally
+                    Panels.ClosePanel(BrariRexPanel.PanelId)
+                End Try
+            End Sub)
+    End Sub
+
+    ' While a design is being edited the command only tells so and opens no dialog.
+    <Fact>
+    Public Sub AdjustMaterialThicknessesRefusesWhileEditing()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = Active()
+                p.CurrentDocumentSettings.CurrentlyEditing = True
+                Dim panel As BrariRexPanel = OpenedPanel()
+                Try
+                    Dim r As Result
+                    Dim shown As List(Of Shown) = Closing(Sub() r = s.Run("AdjustMaterialThicknesses", New String() {}))
+                    Assert.Equal(Result.Success, r)
+                    Assert.Single(MessageBoxes(shown))
+                    Assert.Null(s.LastException)
+                Finally
+                    Panels.ClosePanel(BrariRexPanel.PanelId)
+                End Try
+            End Sub)
+    End Sub
+
+    ' The dialog's boxes without its designer (whose fonts the empty tables cannot make), each
+    ' box holding its number / 10; the save handler is run as the Save button runs it.
+    Private Shared Function Boxes() As MaterialThicknesses
+        Dim d As MaterialThicknesses = CType(FormatterServices.GetUninitializedObject(GetType(MaterialThicknesses)), MaterialThicknesses)
+        For Each f As FieldInfo In GetType(MaterialThicknesses).GetFields(BindingFlags.Instance Or BindingFlags.NonPublic).Where(Function(x) x.Name.StartsWith("_ThicknessBox"))
+            f.SetValue(d, New TextBox With {.Text = (CInt(f.Name.Substring("_ThicknessBox".Length)) / 10.0).ToString()})
+        Next
+        Return d
+    End Function
+
+    Private Shared Sub Save(d As MaterialThicknesses)
+        Try
+            GetType(MaterialThicknesses).GetMethod("Button1_Click", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(d, New Object() {Nothing, EventArgs.Empty})
+        Catch ex As TargetInvocationException
+            ' Only the closing of the designer-less dialog fails, after everything was stored.
+            Assert.Contains("Close", ex.InnerException.StackTrace)
+        End Try
+    End Sub
+
+    ' Save stores every box into the part it belongs to.
+    <Fact>
+    Public Sub SavingStoresEachBoxIntoItsPart()
+        Dim p As BrariRexPlugIn = Active()
+        Dim d As MaterialThicknesses = Boxes()
+        Save(d)
+        Assert.Equal(0.1, p.BottomActive.Thickness1, 6)
+        Assert.Equal(2.0, p.BottomActive.Thickness20, 6)
+        Assert.Equal(4.0, p.BottomActive.Thickness40, 6)
+        Assert.Equal(4.3, p.InsertActive.Thickness43, 6)
+        Assert.Equal(4.5, p.LastActive.Thickness45, 6)
+    End Sub
+
+    ' The first box that does not parse ends the save: those read before it stay stored, its own
+    ' value reads 0 and later ones keep their old values.
+    <Fact>
+    Public Sub AnUnreadableBoxStopsTheSave()
+        Dim p As BrariRexPlugIn = Active()
+        p.BottomActive.Thickness19 = 9
+        p.BottomActive.Thickness22 = 9
+        Dim d As MaterialThicknesses = Boxes()
+        d.ThicknessBox19.Text = "x"
+        Save(d)
+        Assert.Equal(1.4, p.BottomActive.Thickness14, 6)
+        Assert.Equal(0.0, p.BottomActive.Thickness19)
+        Assert.Equal(9.0, p.BottomActive.Thickness22)
+    End Sub
+
+    ' An insert thickness below the minimum is raised to it, with a message.
+    <Fact>
+    Public Sub AnInsertThicknessBelowTheMinimumIsRaisedToIt()
+        Dim p As BrariRexPlugIn = Active()
+        Dim d As MaterialThicknesses = Boxes()
+        d.ThicknessBox43.Text = (-1.5).ToString()
+        Dim shown As List(Of Shown) = Closing(Sub() Save(d))
+        Assert.Single(MessageBoxes(shown))
+        Assert.Equal(0.0, p.InsertActive.Thickness43)
+    End Sub
+
+End Class
