@@ -3,6 +3,7 @@ Imports System.Runtime.Serialization
 Imports System.Windows.Forms
 Imports BrariRex.BrariRex
 Imports Rhino.Commands
+Imports Rhino.Geometry
 Imports Rhino.UI
 
 ' Part #43: the material thicknesses, print preparation, exports and the options pages: the work
@@ -130,6 +131,71 @@ Public Class Part43Tests
         Dim shown As List(Of Shown) = Closing(Sub() Save(d))
         Assert.Single(MessageBoxes(shown))
         Assert.Equal(0.0, p.InsertActive.Thickness43)
+    End Sub
+
+    ' AdjustMaterial sets its passes and cage (7 passes over 4 x 4 x 1), takes the point the
+    ' scripted pick leaves, reloads the last's body and, after each pass, reads back every curve
+    ' it edits from the document, hidden; the pick marker is deleted.
+    <Fact>
+    Public Sub AdjustMaterialReadsBackTheLastsBodyAndCurvesAfterItsPasses()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = Active()
+                Dim l As Last = p.LastActive
+                Dim panel As BrariRexPanel = OpenedPanel()
+                Try
+                    p.IsSuspended = True
+                    panel.Parent.Enabled = False
+                    Dim body As Brep = Brep.CreateFromBox(New BoundingBox(New Point3d(0, 0, 0), New Point3d(100, 40, 30)))
+                    l.BLID = s.Doc.Objects.AddBrep(body)
+                    Dim names As String() = {"CHmA", "CLb", "CLbm", "CLbl", "CBG", "CBGm", "CBGl", "CIG", "CIGm", "CIGl", "CWG", "CWGm", "CWGl", "CW2G", "CW2Gm", "CW2Gl"}
+                    Dim ids As New List(Of Guid)
+                    For i As Integer = 0 To names.Length - 1
+                        Dim c As NurbsCurve = New LineCurve(New Point3d(i, 0, 0), New Point3d(i, 10, 0)).ToNurbsCurve()
+                        Dim id As Guid = s.Doc.Objects.AddCurve(c)
+                        GetType(Last).GetProperty(names(i) & "ID").SetValue(l, id)
+                        ids.Add(id)
+                    Next
+                    Dim marker As Guid = s.Doc.Objects.AddPoint(New Point3d(50, 20, 30))
+                    Assert.Equal(Result.Success, s.Run("AdjustMaterial", New String() {}))
+                    Dim settings As DocumentSettings = p.CurrentDocumentSettings
+                    Assert.Equal({7, 4, 4, 1}, {settings.P2PItterations, settings.P2PCagePointsX, settings.P2PCagePointsY, settings.P2PCagePointsZ})
+                    Assert.Null(s.Doc.Objects.Find(marker))
+                    Assert.Same(s.Doc.Objects.Find(l.BLID).Geometry, l.StdBridge)
+                    Assert.False(s.Doc.Objects.Find(l.BLID).Visible)
+                    For i As Integer = 0 To names.Length - 1
+                        Assert.Same(s.Doc.Objects.Find(ids(i)).Geometry, GetType(Last).GetProperty(names(i)).GetValue(l))
+                        Assert.False(s.Doc.Objects.Find(ids(i)).Visible)
+                    Next
+                    Assert.False(p.IsSuspended)
+                    Assert.True(panel.Parent.Enabled)
+                    Assert.True(s.Doc.Views.RedrawEnabled)
+                Finally
+                    Panels.ClosePanel(BrariRexPanel.PanelId)
+                End Try
+            End Sub)
+    End Sub
+
+    ' While a design is being edited AdjustMaterial tells so and stops before touching anything.
+    <Fact>
+    Public Sub AdjustMaterialRefusesWhileEditing()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = Active()
+                p.CurrentDocumentSettings.CurrentlyEditing = True
+                Dim panel As BrariRexPanel = OpenedPanel()
+                Try
+                    Dim r As Result
+                    Dim shown As List(Of Shown) = Closing(Sub() r = s.Run("AdjustMaterial", New String() {}))
+                    Assert.Equal(Result.Failure, r)
+                    Assert.Single(MessageBoxes(shown))
+                    Assert.Equal(0, p.CurrentDocumentSettings.P2PItterations)
+                Finally
+                    Panels.ClosePanel(BrariRexPanel.PanelId)
+                End Try
+            End Sub)
     End Sub
 
 End Class
