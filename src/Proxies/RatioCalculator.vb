@@ -2,4 +2,7 @@ Friend NotInheritable Class RatioCalculator
     Friend Shared Function GetRatio(o As Last) As Double
         Return o.HmHf
     End Function
+    Friend Shared Function Calculate(o As Last) As Double
+        Return o.HmHf
+    End Function
 End Class

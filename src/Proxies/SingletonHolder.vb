@@ -824,9 +824,15 @@ Friend NotInheritable Class SingletonHolder500
     Friend Shared Function GetValue(o As Last) As Double
         Return o.InstepGirth
     End Function
+    Friend Shared Function Read(o As Last) As Double
+        Return o.InstepGirth
+    End Function
 End Class
 Friend NotInheritable Class SingletonHolder502
     Friend Shared Function GetValue(o As Last) As Double
+        Return o.BallGirth
+    End Function
+    Friend Shared Function Read(o As Last) As Double
         Return o.BallGirth
     End Function
 End Class
@@ -834,6 +840,9 @@ Friend NotInheritable Class SingletonHolder518
     ' The ball width: Insert.9 splits a line of this length medial/lateral across the ball, and
     ' MainForm.4/.6 relate it to the perpendicular ball width through the ball angle's sine.
     Friend Shared Function GetValue(o As Last) As Double
+        Return o.BallWidth
+    End Function
+    Friend Shared Function Read(o As Last) As Double
         Return o.BallWidth
     End Function
 End Class
@@ -930,5 +939,24 @@ End Class
 Friend NotInheritable Class SingletonHolder468
     Friend Shared Function tao(l As Last) As Double
         Return l.Length
+    End Function
+    Friend Shared Function Read(l As Last) As Double
+        Return l.Length
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder492
+    ' The two parts of the heel gap that ExportMeasurementEquations totals into HeelGapTotal.
+    Friend Shared Function Read(ByVal l As Last) As Double
+        Return l.SockThickness
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder494
+    Friend Shared Function Read(ByVal l As Last) As Double
+        Return l.TotalMaterialThicknessOnHeelSides
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder519
+    Friend Shared Function Read(ByVal l As Last) As Double
+        Return l.HeelGapTotal
     End Function
 End Class

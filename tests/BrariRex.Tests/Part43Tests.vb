@@ -198,4 +198,48 @@ Public Class Part43Tests
             End Sub)
     End Sub
 
+    ' ExportMeasurementEquations runs only for the licence type the table names: any other one
+    ' ends the command at once, before the panel is touched. (With the empty tables its table
+    ' loops never end, so no test runs past its checks.)
+    <Fact>
+    Public Sub ExportMeasurementEquationsEndsAtOnceForAnotherLicenceType()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = Active()
+                Dim panel As BrariRexPanel = OpenedPanel()
+                Try
+                    p.LicenceType = "trial"
+                    p.IsSuspended = True
+                    Assert.Equal(Result.Success, s.Run("ExportMeasurementEquations", New String() {}))
+                    Assert.True(p.IsSuspended)
+                Finally
+                    p.LicenceType = Nothing
+                    Panels.ClosePanel(BrariRexPanel.PanelId)
+                End Try
+            End Sub)
+    End Sub
+
+    ' While a design is being edited it resumes the plug-in, tells so and fails.
+    <Fact>
+    Public Sub ExportMeasurementEquationsRefusesWhileEditing()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = Active()
+                p.CurrentDocumentSettings.CurrentlyEditing = True
+                Dim panel As BrariRexPanel = OpenedPanel()
+                Try
+                    p.IsSuspended = True
+                    Dim r As Result
+                    Dim shown As List(Of Shown) = Closing(Sub() r = s.Run("ExportMeasurementEquations", New String() {}))
+                    Assert.Equal(Result.Failure, r)
+                    Assert.Single(MessageBoxes(shown))
+                    Assert.False(p.IsSuspended)
+                Finally
+                    Panels.ClosePanel(BrariRexPanel.PanelId)
+                End Try
+            End Sub)
+    End Sub
+
 End Class

@@ -1,0 +1,5 @@
+Friend NotInheritable Class DocumentPropertySetter
+    Friend Shared Sub SetValue(ByVal l As Last, ByVal value As Double)
+        l.HeelGapTotal = value
+    End Sub
+End Class

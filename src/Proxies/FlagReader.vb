@@ -1,0 +1,5 @@
+Friend NotInheritable Class FlagReader
+    Friend Shared Function Read(ByVal l As Last) As Boolean
+        Return l.IncludeAnkleSection
+    End Function
+End Class

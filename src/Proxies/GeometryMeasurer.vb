@@ -1,0 +1,5 @@
+Friend NotInheritable Class GeometryMeasurer
+    Friend Shared Function Measure(ByVal value As Double) As Double
+        Return Math.Abs(value)
+    End Function
+End Class
