@@ -78,4 +78,23 @@ Partial Public Class Bottom
     Public Function OffsetDistance() As Double
         Return SoleWallThicknessOffset
     End Function
+    ' Part #43 (material thicknesses): the dialog MaterialThicknesses saves its boxes here, box N into ThicknessN
+    Public Property Thickness1 As Double
+    Public Property Thickness3 As Double
+    Public Property Thickness5 As Double
+    Public Property Thickness7 As Double
+    Public Property Thickness9 As Double
+    Public Property Thickness11 As Double
+    Public Property Thickness14 As Double
+    Public Property Thickness17 As Double
+    Public Property Thickness19 As Double
+    Public Property Thickness20 As Double
+    Public Property Thickness22 As Double
+    Public Property Thickness24 As Double
+    Public Property Thickness28 As Double
+    Public Property Thickness30 As Double
+    Public Property Thickness32 As Double
+    Public Property Thickness35 As Double
+    Public Property Thickness38 As Double
+    Public Property Thickness40 As Double
 End Class

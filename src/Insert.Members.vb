@@ -137,4 +137,6 @@ Partial Public Class Insert
     Public Function InsertBrep() As Brep
         Return InsertBody
     End Function
+    ' Part #43 (material thicknesses): MaterialThicknesses saves its box 43 here
+    Public Property Thickness43 As Double
 End Class

@@ -854,6 +854,9 @@ Friend NotInheritable Class SingletonHolder500
     Friend Shared Function GetValue(o As Last) As Double
         Return o.InstepGirth
     End Function
+    Friend Shared Function Read(o As Last) As Double
+        Return o.InstepGirth
+    End Function
     Friend Shared Function Invoke(o As Last) As Double
         Return o.InstepGirth
     End Function
@@ -863,6 +866,9 @@ Friend NotInheritable Class SingletonHolder500
 End Class
 Friend NotInheritable Class SingletonHolder502
     Friend Shared Function GetValue(o As Last) As Double
+        Return o.BallGirth
+    End Function
+    Friend Shared Function Read(o As Last) As Double
         Return o.BallGirth
     End Function
     Friend Shared Function Invoke(o As Last) As Double
@@ -876,6 +882,9 @@ Friend NotInheritable Class SingletonHolder518
     ' The ball width: Insert.9 splits a line of this length medial/lateral across the ball, and
     ' MainForm.4/.6 relate it to the perpendicular ball width through the ball angle's sine.
     Friend Shared Function GetValue(o As Last) As Double
+        Return o.BallWidth
+    End Function
+    Friend Shared Function Read(o As Last) As Double
         Return o.BallWidth
     End Function
     Friend Shared Function Invoke(o As Last) As Double
@@ -988,6 +997,9 @@ Friend NotInheritable Class SingletonHolder468
     Friend Shared Function tao(l As Last) As Double
         Return l.Length
     End Function
+    Friend Shared Function Read(l As Last) As Double
+        Return l.Length
+    End Function
     Friend Shared Function Invoke(l As Last) As Double
         Return l.Length
     End Function
@@ -1002,6 +1014,17 @@ Friend NotInheritable Class SingletonHolder468
     End Function
     Friend Shared Function GetBodyUpdate(o As Last) As Double
         Return o.Length
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder492
+    ' The two parts of the heel gap that ExportMeasurementEquations totals into HeelGapTotal.
+    Friend Shared Function Read(ByVal l As Last) As Double
+        Return l.SockThickness
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder494
+    Friend Shared Function Read(ByVal l As Last) As Double
+        Return l.TotalMaterialThicknessOnHeelSides
     End Function
 End Class
 Friend NotInheritable Class SingletonHolder536
@@ -3142,6 +3165,9 @@ Friend NotInheritable Class SingletonHolder519
     End Function
     Friend Shared Function GetFactorKey(o As Last) As Double
         Return o.AllowanceBallLineAngle
+    End Function
+    Friend Shared Function Read(ByVal l As Last) As Double
+        Return l.HeelGapTotal
     End Function
 End Class
 Friend NotInheritable Class SingletonHolder491
