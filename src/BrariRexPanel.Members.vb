@@ -27,11 +27,6 @@ Partial Public Class BrariRexPanel
         End Get
     End Property
     ' Part #39 (morph): the host of the panel, which the commands enable (SingletonHolder474/475).
-    Public ReadOnly Property MainPanel As System.Windows.Forms.Control
-        Get
-            Return Parent
-        End Get
-    End Property
     ' Part #41 (orthotics): the panel that commands lock and free (CommandEvents), as the other
     ' commands enable the panel's window.
     Public ReadOnly Property CommandPanel As BrariRexPanel

@@ -82,11 +82,6 @@ Partial Public Class DocumentSettings
             Return CurrentlyEditing
         End Get
     End Property
-    Friend ReadOnly Property MorphActive As Boolean
-        Get
-            Return CurrentlyEditing
-        End Get
-    End Property
     Friend Property Parameter1 As Integer
         Get
             Return P2PItterations

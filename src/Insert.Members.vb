@@ -75,14 +75,18 @@ Partial Public Class Insert
     Public Property Enabled As Boolean
     Public Property HasShell As Boolean
     Public Property ShellCurve As Curve
-    Public Property Thickness As Double
     ' Part #41 (orthotics)
     Public Property SolidFoot As Brep
     Public Property SolePlateInsole As Brep
     ' The insole's thickness: the insert's shell.
-    Public Function Thickness() As Double
-        Return ShellThickness
-    End Function
+    Public Property Thickness As Double
+        Get
+            Return ShellThickness
+        End Get
+        Set(value As Double)
+            ShellThickness = value
+        End Set
+    End Property
     ' The orthotic feature's size, place and display (AdjustOrthoticFeature), and its channel.
     Public Property InsertWidth As Double
     Public Property InsertLength As Double

@@ -542,7 +542,6 @@ Partial Public Class Last
     Public Property GradeRow As Integer
     ' Part #40 (feet): where the foot is placed against the last (Foot.5, Foot.8).
     Public Property HeelPoint As Point3d
-    Public Property BallPoint As Point3d
     Public Property BackPoint As Rhino.Geometry.Point
     Public Property FrontPoint As Rhino.Geometry.Point
     Public Property OffsetDistance As Double
@@ -599,7 +598,6 @@ Partial Public Class Last
     Public Function AllBrep() As Brep
         Return BLJoinedWithBottom
     End Function
-    Public Property IsFlat As Boolean
     Public Property IsSplitByVector As Boolean
     Public Property IsBackType As Boolean
     Public Property ArtStampEnabled As Boolean

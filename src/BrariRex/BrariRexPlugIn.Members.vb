@@ -67,11 +67,6 @@ Partial Public Class BrariRexPlugIn
             Return CurrentDocumentSettings
         End Get
     End Property
-    Public ReadOnly Property DocSettings As DocumentSettings
-        Get
-            Return CurrentDocumentSettings
-        End Get
-    End Property
    ' The insole's data (CreateInsole): the active insert, which holds the solid foot, the sole
    ' plate and the thickness.
    Public ReadOnly Property rvtInstance As Insert
@@ -85,29 +80,6 @@ Partial Public Class BrariRexPlugIn
       End Get
    End Property
    ' The licence check and its message, the suspension and the mode, as CommandEvents names them.
-   Public Function IsLicensed() As Boolean
-      Return CheckLicense()
-   End Function
-    Public ReadOnly Property Last As Last
-        Get
-            Return LastActive
-        End Get
-    End Property
-    Public ReadOnly Property Insert As Insert
-        Get
-            Return InsertActive
-        End Get
-    End Property
-    Public ReadOnly Property Bottom As Bottom
-        Get
-            Return BottomActive
-        End Get
-    End Property
-    Public ReadOnly Property Foot As Foot
-        Get
-            Return ForefootActive
-        End Get
-    End Property
     Public Sub ShowLicenseForm()
         Preview()
     End Sub

@@ -1009,9 +1009,6 @@ Friend NotInheritable Class SingletonHolder468
     Friend Shared Function GetValue(l As Last) As Double
         Return l.Length
     End Function
-    Friend Shared Function GetValue(o As Last) As Double
-        Return o.Length
-    End Function
     Friend Shared Function GetBodyUpdate(o As Last) As Double
         Return o.Length
     End Function
@@ -3245,9 +3242,6 @@ Friend NotInheritable Class SingletonHolder485
     End Function
     Friend Shared Function Invoke(opt As Rhino.Input.Custom.OptionDouble) As Double
         Return opt.CurrentValue
-    End Function
-    Friend Shared Function CurrentValue(o As Rhino.Input.Custom.OptionDouble) As Double
-        Return o.CurrentValue
     End Function
 End Class
 Friend NotInheritable Class SingletonHolder07

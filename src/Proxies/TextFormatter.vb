@@ -33,7 +33,4 @@ Friend NotInheritable Class TextFormatter
     Friend Shared Function Invoke(value As Double) As String
         Return value.ToString()
     End Function
-    Friend Shared Function Format(ByVal value As Double) As String
-        Return value.ToString()
-    End Function
 End Class

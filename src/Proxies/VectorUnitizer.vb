@@ -6,9 +6,6 @@ Friend NotInheritable Class VectorUnitizer
         Return vector / vector.Length
     End Function
     Friend Shared Function Apply(v As Rhino.Geometry.Vector3d) As Rhino.Geometry.Vector3d
-        Return Rhino.Geometry.Vector3d.Negate(v)
-    End Function
-    Friend Shared Function Unitize(v As Rhino.Geometry.Vector3d) As Rhino.Geometry.Vector3d
-        Return Rhino.Geometry.Vector3d.Negate(v)
+        Return If(v.Unitize(), v, v)
     End Function
 End Class

@@ -54,17 +54,6 @@ Namespace Rhino.Geometry
         End Function
     End Class
 
-    Partial Public Structure Point3d
-        ''' <summary>The points in order, leaving out each one within tolerance of a point already kept.</summary>
-        Public Shared Function CullDuplicates(points As IEnumerable(Of Point3d), tolerance As Double) As Point3d()
-            Dim kept As New List(Of Point3d)
-            For Each p As Point3d In points
-                If Not kept.Any(Function(k) k.DistanceTo(p) <= tolerance) Then kept.Add(p)
-            Next
-            Return kept.ToArray()
-        End Function
-    End Structure
-
     Partial Public Class Brep
         ''' <summary>A sphere's brep is surface modelling only the CAD system does: the stand-in gives none.</summary>
         Public Shared Function CreateFromSphere(sphere As Sphere) As Brep
