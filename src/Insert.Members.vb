@@ -13,4 +13,134 @@ Partial Public Class Insert
     Friend Sub LoadStoredData(keepCurrent As Boolean)
         If Not keepCurrent Then Create(BrariRex.BrariRexPlugIn.Instance.InsertActiveBackup)
     End Sub
+    ' Part #38 (commands that change the last)
+    ' ChangeInsertStyle: its two insert options are ChangeInsertParameterization's first two.
+    Public Property StyleOption1 As Boolean
+        Get
+            Return IncludeInsert
+        End Get
+        Set(value As Boolean)
+            IncludeInsert = value
+        End Set
+    End Property
+    Public Property StyleOption2 As Boolean
+        Get
+            Return ArchHeightAsRatioOfArchLength
+        End Get
+        Set(value As Boolean)
+            ArchHeightAsRatioOfArchLength = value
+        End Set
+    End Property
+
+    ' GradeFootwearForm: the insole is the insert; its brep the insert's body.
+    Public Property Brep As Brep
+        Get
+            Return InsertBody
+        End Get
+        Set(value As Brep)
+            InsertBody = value
+        End Set
+    End Property
+    ' Part #39 (morph): AdjustFootbedDepth's insert, valid while included, and its depths at heel, mid and toe.
+    Friend ReadOnly Property IsValid As Boolean
+        Get
+            Return IncludeInsert
+        End Get
+    End Property
+    Friend Property RearDepth As Double
+        Get
+            Return InsertDepthAtHeel
+        End Get
+        Set(value As Double)
+            InsertDepthAtHeel = value
+        End Set
+    End Property
+    Friend Property MidDepth As Double
+        Get
+            Return InsertDepth
+        End Get
+        Set(value As Double)
+            InsertDepth = value
+        End Set
+    End Property
+    Friend Property FrontDepth As Double
+        Get
+            Return InsertDepthAtToe
+        End Get
+        Set(value As Double)
+            InsertDepthAtToe = value
+        End Set
+    End Property
+    ' Part #40 (feet): what lies under the 3D foot when it is placed on the insert (Foot.8).
+    Public Property Enabled As Boolean
+    Public Property HasShell As Boolean
+    Public Property ShellCurve As Curve
+    ' Part #41 (orthotics)
+    Public Property SolidFoot As Brep
+    Public Property SolePlateInsole As Brep
+    ' The insole's thickness: the insert's shell.
+    Public Property Thickness As Double
+        Get
+            Return ShellThickness
+        End Get
+        Set(value As Double)
+            ShellThickness = value
+        End Set
+    End Property
+    ' The orthotic feature's size, place and display (AdjustOrthoticFeature), and its channel.
+    Public Property InsertWidth As Double
+    Public Property InsertLength As Double
+    Public Property InsertHeight As Double
+    Public Property InsertXDistance As Double
+    Public Property InsertZDistance As Double
+    Public Property InsertVisible As Boolean
+    Public Property ChannelVisible As Boolean
+    Public Property LeftFormFactor As Double
+    Public Property RightFormFactor As Double
+    Public Property ChannelDepth As Double
+    Public Property ChannelWidth As Double
+    ' The arch's segments (AdjustOrthoticArchHeightAndLength): segment 1 has one length and angle, segments 2 to 8 a
+    ' length and angle on each side (A, B) and an offset.
+    Public Property Segment1Length As Double
+    Public Property Segment1Angle As Double
+    Public Property Segment2LengthA As Double
+    Public Property Segment2LengthB As Double
+    Public Property Segment2AngleA As Double
+    Public Property Segment2AngleB As Double
+    Public Property Segment2Offset As Double
+    Public Property Segment3LengthA As Double
+    Public Property Segment3LengthB As Double
+    Public Property Segment3AngleA As Double
+    Public Property Segment3AngleB As Double
+    Public Property Segment3Offset As Double
+    Public Property Segment4LengthA As Double
+    Public Property Segment4LengthB As Double
+    Public Property Segment4AngleA As Double
+    Public Property Segment4AngleB As Double
+    Public Property Segment4Offset As Double
+    Public Property Segment5LengthA As Double
+    Public Property Segment5LengthB As Double
+    Public Property Segment5AngleA As Double
+    Public Property Segment5AngleB As Double
+    Public Property Segment5Offset As Double
+    Public Property Segment6LengthA As Double
+    Public Property Segment6LengthB As Double
+    Public Property Segment6AngleA As Double
+    Public Property Segment6AngleB As Double
+    Public Property Segment6Offset As Double
+    Public Property Segment7LengthA As Double
+    Public Property Segment7LengthB As Double
+    Public Property Segment7AngleA As Double
+    Public Property Segment7AngleB As Double
+    Public Property Segment7Offset As Double
+    Public Property Segment8LengthA As Double
+    Public Property Segment8LengthB As Double
+    Public Property Segment8AngleA As Double
+    Public Property Segment8AngleB As Double
+    Public Property Segment8Offset As Double
+    Public Function InsertBrep() As Brep
+        Return InsertBody
+    End Function
+    ' Part #43 (material thicknesses): MaterialThicknesses saves its box 43 here
+    Public Property Thickness43 As Double
 End Class

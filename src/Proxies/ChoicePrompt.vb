@@ -1,0 +1,8 @@
+Friend NotInheritable Class ChoicePrompt
+    Friend Shared Function Invoke(choices As String(), prompt As String, defaultChoice As String) As String
+        Return CStr(Rhino.UI.Dialogs.ShowListBox(prompt, prompt, choices, defaultChoice))
+    End Function
+    Friend Shared Function Choose(items As String(), message As String, title As String) As String
+        Return CStr(Rhino.UI.Dialogs.ShowListBox(title, message, items))
+    End Function
+End Class

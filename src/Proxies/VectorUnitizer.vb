@@ -1,0 +1,11 @@
+Friend NotInheritable Class VectorUnitizer
+    Friend Shared Function Unitize(ByVal vector As Rhino.Geometry.Vector3d) As Rhino.Geometry.Vector3d
+        Return If(vector.Unitize(), vector, vector)
+    End Function
+    Friend Shared Function Invoke(ByVal vector As Rhino.Geometry.Vector3d) As Rhino.Geometry.Vector3d
+        Return vector / vector.Length
+    End Function
+    Friend Shared Function Apply(v As Rhino.Geometry.Vector3d) As Rhino.Geometry.Vector3d
+        Return If(v.Unitize(), v, v)
+    End Function
+End Class
