@@ -338,10 +338,10 @@ Partial Friend NotInheritable Class MainForm
             If updateBottom Then
                 If SingletonHolder574.CompareStrings(SingletonHolder573.GetLanguage(SingletonHolder455.GetInstance()), StringTable.GetString(68671), DataTables.GetInt(0) <> 0) = DataTables.GetInt(0) Then ConsoleOutput.WriteLine(StringTable.GetString(68329))
                 If SingletonHolder45.IsDebugMode(SingletonHolder455.GetInstance()) Then
-                    ' Part #37: Bottom.DesignBodyForBottoms (Bottom.8.vb) waits (not yet built): SingletonHolder54.RebuildBottom(Unterboden2, doc)
+                    SingletonHolder54.RebuildBottom(Unterboden2, doc)
                 Else
                     Try
-                        ' Part #37: Bottom.DesignBodyForBottoms (Bottom.8.vb) waits (not yet built): SingletonHolder54.RebuildBottom(Unterboden2, doc)
+                        SingletonHolder54.RebuildBottom(Unterboden2, doc)
                     Catch ex As Exception
                         Return DataTables.GetInt(0) <> 0
                     End Try
@@ -357,10 +357,10 @@ Partial Friend NotInheritable Class MainForm
                 If DocumentStateChecker.ToBoolean(ConditionBuilder.Build(If(reuseSettings, 1, 0) = DataTables.GetInt(0), ValueAdapter.Compare(BrepSelector.GetStoredState(SingletonHolder476.GetSettings(SingletonHolder455.GetInstance())), DataTables.GetInt(2) <> 0, DataTables.GetInt(0) <> 0))) Then
                     If BottomFlagReader.IsSet(SingletonHolder535.GetBottom(SingletonHolder455.GetInstance())) Then
                         If SingletonHolder45.IsDebugMode(SingletonHolder455.GetInstance()) Then
-                            ' Part #37: Bottom.DesignCurves (Bottom.7.vb) waits (not yet built): SingletonHolder55.RebuildEdge(Unterboden2, doc)
+                            SingletonHolder55.RebuildEdge(Unterboden2, doc)
                         Else
                             Try
-                                ' Part #37: Bottom.DesignCurves (Bottom.7.vb) waits (not yet built): SingletonHolder55.RebuildEdge(Unterboden2, doc)
+                                SingletonHolder55.RebuildEdge(Unterboden2, doc)
                             Catch ex As Exception
                                 Return DataTables.GetInt(0) <> 0
                             End Try
@@ -398,10 +398,10 @@ Partial Friend NotInheritable Class MainForm
             showBase = DataTables.GetInt(2) <> 0
             If reuseSettings Then showBase = DataTables.GetInt(0) <> 0
             If updateBottom Then
-                ' Part #37: a Bottom member of the unbuilt Bottom.7-15 partials waits (not yet built): If If(BottomFinisher.Finish(Unterboden, doc, showBase), 1, 0) = DataTables.GetInt(0) Then
-                    ' SingletonHolder478.ShowMessage(StringTable.GetString(67837), CType(DataTables.GetInt(0), MsgBoxStyle), StringTable.GetString(68725))
-                    ' Return DataTables.GetInt(0) <> 0
-                ' End If
+                If If(BottomFinisher.Finish(Unterboden, doc, showBase), 1, 0) = DataTables.GetInt(0) Then
+                    SingletonHolder478.ShowMessage(StringTable.GetString(67837), CType(DataTables.GetInt(0), MsgBoxStyle), StringTable.GetString(68725))
+                    Return DataTables.GetInt(0) <> 0
+                End If
             End If
         End If
 
@@ -432,10 +432,10 @@ Partial Friend NotInheritable Class MainForm
                     If SingletonHolder574.CompareStrings(DocumentSettingsReader.GetShoeType(Schichtinfo), StringTable.GetString(68656), DataTables.GetInt(0) <> 0) = DataTables.GetInt(0) Or SingletonHolder574.CompareStrings(DocumentSettingsReader.GetShoeType(Schichtinfo), StringTable.GetString(68663), DataTables.GetInt(0) <> 0) = DataTables.GetInt(0) Then
                         If SingletonHolder574.CompareStrings(DocumentSettingsReader.GetShoeType(Schichtinfo), StringTable.GetString(68663), DataTables.GetInt(0) <> 0) = DataTables.GetInt(0) Then
                             Dim mirrored As Boolean = DataTables.GetInt(2) <> 0
-                            ' Part #40: Foot.Position3DFoot (Foot.8.vb) waits (not yet built): FootBuilder.Build(articel, mirrored, doc)
+                            FootBuilder.Build(articel, mirrored, doc)
                         Else
                             Dim notMirrored As Boolean = DataTables.GetInt(0) <> 0
-                            ' Part #40: Foot.Position3DFoot (Foot.8.vb) waits (not yet built): FootBuilder.Build(articel, notMirrored, doc)
+                            FootBuilder.Build(articel, notMirrored, doc)
                         End If
                     End If
                     If SingletonHolder574.CompareStrings(DocumentSettingsReader.GetShoeType(Schichtinfo), StringTable.GetString(67617), DataTables.GetInt(0) <> 0) = DataTables.GetInt(0) Then FootMaterialWriter.Apply(articel, ShapeLookup.GetLeatherName(SingletonHolder455.GetInstance()))

@@ -39,6 +39,20 @@ Namespace BrariRex
                 Return StringTable.GetString(6571)
             End Get
         End Property
+
+        ''' <summary>
+        ''' No file gives this command its work. PrintPrepOrthotic (the command with this Guid)
+        ''' already prepares the orthotic for printing, so after the licence check this runs it.
+        ''' </summary>
+        Protected Overrides Function RunCommand(ByVal doc As Rhino.RhinoDoc, ByVal mode As RunMode) As Result
+            If If(SingletonHolder471.IsLicensed(SingletonHolder455.GetInstance()), 1, 0) = DataTables.GetInt(0) Then
+                SingletonHolder472.ShowLicenseMessage(SingletonHolder455.GetInstance())
+                Return Result.Failure
+            End If
+            Dim name As String = Command.LookupCommandName(New Guid("435aaab2-4550-497e-992e-7d30ddf10901"), True)
+            If String.IsNullOrEmpty(name) OrElse Not RhinoApp.RunScript("_" & name, False) Then Return Result.Failure
+            Return Result.Success
+        End Function
     End Class
 
     <System.Runtime.InteropServices.Guid("ccb0c489-1af6-48aa-b33d-eb923fd2e39b"), CommandStyle(Style.ScriptRunner)>
@@ -170,14 +184,14 @@ Namespace BrariRex
                     ' document. Insert and bottom are stored through the Assign calls and read
                     ' back from the holder, not from the locals.
                     lastModel = LastCreator.Create(LastSourceReader.GetSource(SingletonHolder455.GetInstance()))
-                    LastPlacer.Place(lastModel, doc)
-                    LastRegistrar.Register(lastModel, doc)
+                    ' Part #38: Last.ApplyObjectFlags (Last.20.vb) waits (not yet built): LastPlacer.Place(lastModel, doc)
+                    ' Part #38: a Last member of the unbuilt Last.NN partials waits (not yet built): LastRegistrar.Register(lastModel, doc)
                     InsertAssigner.Assign(SingletonHolder455.GetInstance(), InsertCreator.Create(InsertSourceReader.GetSource(SingletonHolder455.GetInstance())))
                     InsertPlacer.Place(SingletonHolder457.GetInsert(SingletonHolder455.GetInstance()), doc)
-                    InsertRegistrar.Register(SingletonHolder457.GetInsert(SingletonHolder455.GetInstance()), doc)
+                    ' Part #41/#37: Insert.AddDocumentObjects (Insert.25.vb) waits (not yet built): InsertRegistrar.Register(SingletonHolder457.GetInsert(SingletonHolder455.GetInstance()), doc)
                     BottomAssigner.Assign(SingletonHolder455.GetInstance(), BottomCreator.Create(BottomSourceReader.GetSource(SingletonHolder455.GetInstance())))
                     BottomPlacer.Place(SingletonHolder535.GetBottom(SingletonHolder455.GetInstance()), doc)
-                    BottomRegistrar.Register(SingletonHolder535.GetBottom(SingletonHolder455.GetInstance()), doc)
+                    ' Part #37: Bottom.CommitObject (Bottom.14.vb) waits (not yet built): BottomRegistrar.Register(SingletonHolder535.GetBottom(SingletonHolder455.GetInstance()), doc)
                     ' The document is finished only after all three parts are registered.
                     DocumentFinalizer.Finish(doc)
                     DisplayRefresher.Refresh(SingletonHolder531.GetViews(doc), DataTables.GetInt(2) <> 0)

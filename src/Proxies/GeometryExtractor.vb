@@ -2,4 +2,7 @@ Friend NotInheritable Class GeometryExtractor
     Friend Shared Function aazw(objref As Rhino.DocObjects.ObjRef) As Rhino.Geometry.GeometryBase
         Return objref.Geometry()
     End Function
+    Friend Shared Function GetGeometry(objref As Rhino.DocObjects.ObjRef) As Rhino.Geometry.GeometryBase
+        Return objref.Geometry()
+    End Function
 End Class

@@ -11,4 +11,7 @@ Friend NotInheritable Class MeshBuilder
     Friend Shared Function Invoke(objects As Rhino.DocObjects.Tables.ObjectTable, brep As Rhino.Geometry.Brep, attributes As Rhino.DocObjects.ObjectAttributes) As Guid
         Return objects.AddBrep(brep, attributes)
     End Function
+    Friend Shared Function AddObject(objects As Rhino.DocObjects.Tables.ObjectTable, brep As Rhino.Geometry.Brep, attributes As Rhino.DocObjects.ObjectAttributes) As Guid
+        Return objects.AddBrep(brep, attributes)
+    End Function
 End Class

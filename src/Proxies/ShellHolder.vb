@@ -173,16 +173,19 @@ Friend NotInheritable Class ShellHolder013
 End Class
 Friend NotInheritable Class ShellHolder007
     Friend Shared Function vdi(o As Last) As Guid
-        Return o.CHlAID
+        Return o.CLbfID
+    End Function
+    Friend Shared Function GetId(o As Last) As Guid
+        Return o.CLbfID
     End Function
 End Class
 Friend NotInheritable Class ShellHolder003
     Friend Shared Function vda(o As Last) As Guid
-        Return o.CLtID
+        Return o.MmCSID
     End Function
 End Class
 Friend NotInheritable Class ShellHolder001
     Friend Shared Function vcw(o As Last) As Guid
-        Return o.CDpID
+        Return o.MlCSID
     End Function
 End Class

@@ -835,6 +835,9 @@ Friend NotInheritable Class SingletonHolder459
     Friend Shared Function szw(prompt As String, acceptNothing As Boolean, ByRef value As Double) As Rhino.Commands.Result
         Return Rhino.Input.RhinoGet.GetNumber(prompt, acceptNothing, value)
     End Function
+    Friend Shared Function EditNumber(prompt As String, acceptNothing As Boolean, ByRef value As Double) As Rhino.Commands.Result
+        Return Rhino.Input.RhinoGet.GetNumber(prompt, acceptNothing, value)
+    End Function
 End Class
 Friend NotInheritable Class SingletonHolder486
     Friend Shared Function GetValue(o As Last) As Double
@@ -913,6 +916,9 @@ Friend NotInheritable Class SingletonHolder529
     Friend Shared Sub Apply(p As BrariRex.BrariRexPlugIn, doc As Rhino.RhinoDoc)
         p.Doc = doc
     End Sub
+    Friend Shared Sub Attach(p As BrariRex.BrariRexPlugIn, doc As Rhino.RhinoDoc)
+        p.Doc = doc
+    End Sub
 End Class
 Friend NotInheritable Class SingletonHolder530
     Friend Shared Sub GetLastSetProperties(p As BrariRex.BrariRexPlugIn)
@@ -936,6 +942,9 @@ Friend NotInheritable Class SingletonHolder530
     Friend Shared Sub Prepare(p As BrariRex.BrariRexPlugIn)
         p.PopulatePerspectiveView()
     End Sub
+    Friend Shared Sub Reset(p As BrariRex.BrariRexPlugIn)
+        p.PopulatePerspectiveView()
+    End Sub
 End Class
 Friend NotInheritable Class SingletonHolder532
     Friend Shared Function GetView(p As BrariRex.BrariRexPlugIn) As Rhino.Display.RhinoView
@@ -948,6 +957,9 @@ Friend NotInheritable Class SingletonHolder532
         Return p.PerspectiveView
     End Function
     Friend Shared Function Resolve(p As BrariRex.BrariRexPlugIn) As Rhino.Display.RhinoView
+        Return p.PerspectiveView
+    End Function
+    Friend Shared Function GetSettings(p As BrariRex.BrariRexPlugIn) As Rhino.Display.RhinoView
         Return p.PerspectiveView
     End Function
 End Class
@@ -3456,4 +3468,14 @@ Friend NotInheritable Class SingletonHolder56
     Friend Shared Function adpm(p As BrariRexPanel) As System.Windows.Forms.Control
         Return p.ValueBox26
     End Function
+End Class
+Friend NotInheritable Class SingletonHolder54
+    Friend Shared Sub RebuildBottom(o As Bottom, doc As Rhino.RhinoDoc)
+        o.BuildPrimaryGeometry(doc)
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder55
+    Friend Shared Sub RebuildEdge(o As Bottom, doc As Rhino.RhinoDoc)
+        o.BuildSecondaryGeometry(doc)
+    End Sub
 End Class

@@ -1,5 +1,5 @@
 Friend NotInheritable Class ace
     Friend Shared Function vba(o As Last) As Guid
-        Return o.CAmAID
+        Return o.CHlAID
     End Function
 End Class

@@ -1,5 +1,5 @@
 Friend NotInheritable Class aci
     Friend Shared Function vbi(o As Last) As Guid
-        Return o.CBGmID
+        Return o.CLHGID
     End Function
 End Class

@@ -1,5 +1,5 @@
 Friend NotInheritable Class acm
     Friend Shared Function vbq(o As Last) As Guid
-        Return o.CHlExtensionID
+        Return o.CHmExtensionID
     End Function
 End Class

@@ -1,5 +1,5 @@
 Friend NotInheritable Class aco
     Friend Shared Function vbu(o As Last) As Guid
-        Return o.CLbfID
+        Return o.CHlID
     End Function
 End Class

@@ -1,5 +1,5 @@
 Friend NotInheritable Class acq
     Friend Shared Function vby(o As Last) As Guid
-        Return o.CLblID
+        Return o.CHmID
     End Function
 End Class

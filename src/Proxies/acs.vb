@@ -1,5 +1,5 @@
 Friend NotInheritable Class acs
     Friend Shared Function vcc(o As Last) As Guid
-        Return o.CAmExtensionID
+        Return o.CHlExtensionID
     End Function
 End Class

@@ -1,5 +1,5 @@
 Friend NotInheritable Class acu
     Friend Shared Function vcg(o As Last) As Guid
-        Return o.CHmID
+        Return o.CHID
     End Function
 End Class

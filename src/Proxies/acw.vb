@@ -1,5 +1,5 @@
 Friend NotInheritable Class acw
     Friend Shared Function vck(o As Last) As Guid
-        Return o.CHpID
+        Return o.CHJoinedID
     End Function
 End Class

@@ -1,5 +1,5 @@
 Friend NotInheritable Class osf
     Friend Shared Function aygd(o As Last) As Guid
-        Return o.CAlAID
+        Return o.CAmAID
     End Function
 End Class

@@ -1,5 +1,5 @@
 Friend NotInheritable Class osg
     Friend Shared Function aygf(o As Last) As Guid
-        Return o.CHpExtensionID
+        Return o.CAlAID
     End Function
 End Class

@@ -1,5 +1,5 @@
 Friend NotInheritable Class osh
     Friend Shared Function aygh(o As Last) As Guid
-        Return o.CDpExtensionID
+        Return o.CHpExtensionID
     End Function
 End Class

@@ -1,5 +1,5 @@
 Friend NotInheritable Class osi
     Friend Shared Function aygj(o As Last) As Guid
-        Return o.CHmExtensionID
+        Return o.CDpExtensionID
     End Function
 End Class

@@ -1,5 +1,5 @@
 Friend NotInheritable Class osj
     Friend Shared Function aygl(o As Last) As Guid
-        Return o.CAlExtensionID
+        Return o.CAmExtensionID
     End Function
 End Class

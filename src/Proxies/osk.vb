@@ -1,5 +1,5 @@
 Friend NotInheritable Class osk
     Friend Shared Function aygn(o As Last) As Guid
-        Return o.CLbID
+        Return o.CAlExtensionID
     End Function
 End Class

@@ -1,5 +1,5 @@
 Friend NotInheritable Class osl
     Friend Shared Function aygp(o As Last) As Guid
-        Return o.CLbmID
+        Return o.CHpID
     End Function
 End Class

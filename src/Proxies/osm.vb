@@ -1,5 +1,5 @@
 Friend NotInheritable Class osm
     Friend Shared Function aygr(o As Last) As Guid
-        Return o.CHlID
+        Return o.CHbID
     End Function
 End Class

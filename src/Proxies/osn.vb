@@ -1,5 +1,5 @@
 Friend NotInheritable Class osn
     Friend Shared Function aygt(o As Last) As Guid
-        Return o.CHJoinedID
+        Return o.CAmID
     End Function
 End Class

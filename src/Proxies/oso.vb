@@ -1,5 +1,5 @@
 Friend NotInheritable Class oso
     Friend Shared Function aygv(o As Last) As Guid
-        Return o.CHID
+        Return o.CAlID
     End Function
 End Class

@@ -1,5 +1,5 @@
 Friend NotInheritable Class osp
     Friend Shared Function aygx(o As Last) As Guid
-        Return o.CHbID
+        Return o.CAJoinedID
     End Function
 End Class

@@ -1,5 +1,5 @@
 Friend NotInheritable Class osq
     Friend Shared Function aygz(o As Last) As Guid
-        Return o.CAmID
+        Return o.CAID
     End Function
 End Class

@@ -1,5 +1,5 @@
 Friend NotInheritable Class osr
     Friend Shared Function ayhb(o As Last) As Guid
-        Return o.CAlID
+        Return o.CBGID
     End Function
 End Class

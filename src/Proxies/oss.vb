@@ -1,5 +1,5 @@
 Friend NotInheritable Class oss
     Friend Shared Function ayhd(o As Last) As Guid
-        Return o.CAJoinedID
+        Return o.CBGmID
     End Function
 End Class

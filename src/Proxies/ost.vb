@@ -1,5 +1,5 @@
 Friend NotInheritable Class ost
     Friend Shared Function ayhf(o As Last) As Guid
-        Return o.CAID
+        Return o.CBGlID
     End Function
 End Class

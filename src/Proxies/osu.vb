@@ -1,5 +1,5 @@
 Friend NotInheritable Class osu
     Friend Shared Function ayhh(o As Last) As Guid
-        Return o.CBGID
+        Return o.CBGpID
     End Function
 End Class

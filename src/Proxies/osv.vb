@@ -1,5 +1,5 @@
 Friend NotInheritable Class osv
     Friend Shared Function ayhj(o As Last) As Guid
-        Return o.CBGlID
+        Return o.CSHGID
     End Function
 End Class

@@ -1,0 +1,5 @@
+Friend NotInheritable Class SettingsModeWriter
+    Friend Shared Sub SetMode(o As DocumentSettings, value As Boolean)
+        o.SmoothingMode = value
+    End Sub
+End Class
