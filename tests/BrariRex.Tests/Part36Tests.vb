@@ -70,6 +70,7 @@ Public Class Part36Tests
     ' A plug-in that has already been initialized, with its holders, settings and layers.
     Private Shared Function Ready(s As HostSession) As BrariRexPlugIn
         Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+        p.LastActive = New Last()
         p.PopulateClasses()
         p.IsInitialized = True
         p.CurrentDocumentSettings = New DocumentSettings() With {.LastAttributes = New ObjectAttributes()}
