@@ -2,4 +2,7 @@ Friend NotInheritable Class ConditionBuilder
     Friend Shared Function Build(left As Object, right As Object) As Object
         Return CompilerServices.Operators.AndObject(left, right)
     End Function
+    Friend Shared Function Combine(left As Object, right As Object) As Object
+        Return CompilerServices.Operators.AndObject(left, right)
+    End Function
 End Class

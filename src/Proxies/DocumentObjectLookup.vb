@@ -11,4 +11,7 @@ Friend NotInheritable Class DocumentObjectLookup
     Friend Shared Function ujf(objects As Rhino.DocObjects.Tables.ObjectTable) As Rhino.DocObjects.RhinoObject
         Return objects.MostRecentObject()
     End Function
+    Friend Shared Function MostRecent(objects As Rhino.DocObjects.Tables.ObjectTable) As Rhino.DocObjects.RhinoObject
+        Return objects.MostRecentObject()
+    End Function
 End Class

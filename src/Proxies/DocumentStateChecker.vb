@@ -2,4 +2,7 @@ Friend NotInheritable Class DocumentStateChecker
     Friend Shared Function Check(value As Object) As Boolean
         Return CompilerServices.Conversions.ToBoolean(value)
     End Function
+    Friend Shared Function ToBoolean(value As Object) As Boolean
+        Return CompilerServices.Conversions.ToBoolean(value)
+    End Function
 End Class

@@ -2,4 +2,7 @@ Friend NotInheritable Class ExtendedFlagReader
     Friend Shared Function GetValue(s As DocumentSettings) As Object
         Return s.ShowExtremesCurves
     End Function
+    Friend Shared Function Read(s As DocumentSettings) As Object
+        Return s.ShowExtremesCurves
+    End Function
 End Class

@@ -11,4 +11,7 @@ Friend NotInheritable Class ObjectFactory
     Friend Shared Function AddObject(objects As Rhino.DocObjects.Tables.ObjectTable, curve As Rhino.Geometry.Curve, attributes As Rhino.DocObjects.ObjectAttributes) As Guid
         Return objects.AddCurve(curve, attributes)
     End Function
+    Friend Shared Function Add(objects As Rhino.DocObjects.Tables.ObjectTable, curve As Rhino.Geometry.Curve, attributes As Rhino.DocObjects.ObjectAttributes) As Guid
+        Return objects.AddCurve(curve, attributes)
+    End Function
 End Class

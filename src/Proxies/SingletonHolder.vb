@@ -2878,3 +2878,8 @@ Friend NotInheritable Class SingletonHolder1002
         b.DHeelFrontProfileSuperior2 = value
     End Sub
 End Class
+Friend NotInheritable Class SingletonHolder519
+    Friend Shared Function GetValue(l As Last) As Double
+        Return l.FeatherEdgeType
+    End Function
+End Class

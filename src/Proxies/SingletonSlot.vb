@@ -70,3 +70,133 @@ Friend NotInheritable Class SingletonSlot072
         Return settings.ShowAnnotationDimensions
     End Function
 End Class
+Friend NotInheritable Class SingletonSlot174
+    Friend Shared Sub Store(o As Insert, value As Guid)
+        o.TopEdgeID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot175
+    Friend Shared Sub Store(o As Insert, value As Guid)
+        o.HProfileCSID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot176
+    Friend Shared Sub Store(o As Insert, value As Guid)
+        o.HContactCSID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot177
+    Friend Shared Sub Store(o As Insert, value As Guid)
+        o.HCSID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot178
+    Friend Shared Sub Store(o As Insert, value As Guid)
+        o.A1CSID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot179
+    Friend Shared Sub Store(o As Insert, value As Guid)
+        o.A2CSID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot180
+    Friend Shared Sub Store(o As Insert, value As Guid)
+        o.A3CSID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot181
+    Friend Shared Sub Store(o As Insert, value As Guid)
+        o.MlCSID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot182
+    Friend Shared Sub Store(o As Insert, value As Guid)
+        o.MmCSID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot183
+    Friend Shared Sub Store(o As Insert, value As Guid)
+        o.TCSID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot184
+    Friend Shared Sub Store(o As Insert, value As Guid)
+        o.TProfileCSID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot185
+    Friend Shared Function [Get](o As Insert) As Rhino.Geometry.NurbsCurve
+        Return o.Spine
+    End Function
+End Class
+Friend NotInheritable Class SingletonSlot186
+    Friend Shared Sub Store(o As Insert, value As Guid)
+        o.SpineID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot187
+    Friend Shared Sub Store(o As Insert, value As Guid)
+        o.SandalBottomProfileID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot188
+    Friend Shared Function [Get](l As Last) As Double
+        Return l.ChopToeAngle
+    End Function
+End Class
+Friend NotInheritable Class SingletonSlot189
+    Friend Shared Sub Store(l As Last, value As Rhino.Geometry.Brep)
+        l.ChopToeBox = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot190
+    Friend Shared Function [Get](l As Last) As Rhino.Geometry.Brep
+        Return l.ChopToeBox
+    End Function
+End Class
+Friend NotInheritable Class SingletonSlot191
+    Friend Shared Sub Store(l As Last, value As Rhino.Geometry.Brep)
+        l.BLSubDBrep = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot192
+    Friend Shared Function [Get](l As Last) As Rhino.Geometry.Brep
+        Return l.BLSubDBrep
+    End Function
+End Class
+Friend NotInheritable Class SingletonSlot194
+    Friend Shared Sub Store(l As Last, value As Rhino.Geometry.Brep)
+        l.BLIASubDBrep = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot195
+    Friend Shared Function [Get](l As Last) As Rhino.Geometry.Brep
+        Return l.BLIASubDBrep
+    End Function
+End Class
+Friend NotInheritable Class SingletonSlot196
+    Friend Shared Sub Store(o As Insert, value As List(Of Guid))
+        o.InsertBodyModifiersIDs = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot197
+    Friend Shared Function [Get](o As Insert) As List(Of Guid)
+        Return o.InsertBodyModifiersIDs
+    End Function
+End Class
+Friend NotInheritable Class SingletonSlot198
+    Friend Shared Sub Store(o As Insert, value As Guid)
+        o.InsertTopID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot199
+    Friend Shared Sub Store(o As Insert, value As Guid)
+        o.InsertTopSubDID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot193
+    Friend Shared Sub Show(conduit As PreviewModule.PreviewConduitClass, geometry As Rhino.Geometry.GeometryBase, layerType As String, color As System.Drawing.Color)
+        conduit.AddPreviewObject(geometry, layerType, color)
+    End Sub
+End Class

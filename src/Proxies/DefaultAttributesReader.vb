@@ -1,0 +1,5 @@
+Friend NotInheritable Class DefaultAttributesReader
+    Friend Shared Function [Get](settings As DocumentSettings) As Object
+        Return settings.LastAttributes
+    End Function
+End Class

@@ -1,0 +1,5 @@
+Friend NotInheritable Class OuterCurveReader
+    Friend Shared Function [Get](l As Last) As Rhino.Geometry.NurbsCurve
+        Return l.CBL
+    End Function
+End Class

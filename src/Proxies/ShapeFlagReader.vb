@@ -1,0 +1,5 @@
+Friend NotInheritable Class ShapeFlagReader
+    Friend Shared Function IsSet(o As Insert) As Boolean
+        Return o.IncludeMetPad
+    End Function
+End Class
