@@ -2,4 +2,10 @@ Friend NotInheritable Class ConditionCheck
     Friend Shared Function IsMet(l As Last) As Boolean
         Return l.IncludeSandal
     End Function
+    Friend Shared Function Check(o As Last) As Boolean
+        Return o.IncludeThongSlot
+    End Function
+    Friend Shared Function IsManual(o As Last) As Boolean
+        Return o.IncludeThongSlot
+    End Function
 End Class

@@ -16,6 +16,12 @@ Friend NotInheritable Class ObjectAddOperator
     Friend Shared Function [Select](objects As Rhino.DocObjects.Tables.ObjectTable, objectId As Guid, quiet As Boolean) As Boolean
         Return objects.Delete(objectId, quiet)
     End Function
+    Friend Shared Function Apply(objects As Rhino.DocObjects.Tables.ObjectTable, objectId As Guid, quiet As Boolean) As Boolean
+        Return objects.Delete(objectId, quiet)
+    End Function
+    Friend Shared Function Invoke(objects As Rhino.DocObjects.Tables.ObjectTable, objectId As Guid, quiet As Boolean) As Boolean
+        Return objects.Delete(objectId, quiet)
+    End Function
     Friend Shared Function Run(objects As Rhino.DocObjects.Tables.ObjectTable, objectId As Guid, quiet As Boolean) As Boolean
         Return objects.Delete(objectId, quiet)
     End Function

@@ -1,3 +1,8 @@
+Friend NotInheritable Class OptionWriter
+    Friend Shared Sub Write(settings As Rhino.PersistentSettings, key As String, value As Boolean)
+        settings.SetBool(key, value)
+    End Sub
+End Class
 Friend NotInheritable Class OptionWriter1
     Friend Shared Sub Write(b As Bottom, value As Double)
         b.MedialQuadrantCurveStartAngle = value

@@ -756,6 +756,9 @@ Friend NotInheritable Class SingletonHolder14
     Friend Shared Function Apply(ByVal angle As Double) As Double
         Return Math.Cos(angle)
     End Function
+    Friend Shared Function Cosine(ByVal angle As Double) As Double
+        Return Math.Cos(angle)
+    End Function
 End Class
 Friend NotInheritable Class SingletonHolder464
     Friend Shared Function Round(ByVal value As Double, ByVal digits As Integer) As Double
@@ -767,12 +770,24 @@ Friend NotInheritable Class SingletonHolder464
     Friend Shared Function tag(ByVal value As Double, ByVal digits As Integer) As Double
         Return Math.Round(value, digits)
     End Function
+    Friend Shared Function Invoke(ByVal value As Double, ByVal digits As Integer) As Double
+        Return Math.Round(value, digits)
+    End Function
     Friend Shared Function RoundValue(ByVal value As Double, ByVal digits As Integer) As Double
         Return Math.Round(value, digits)
     End Function
 End Class
 Friend NotInheritable Class SingletonHolder520
     Friend Shared Function Apply(ByVal angle As Double) As Double
+        Return Math.Sin(angle)
+    End Function
+    Friend Shared Function GetValue(angle As Double) As Double
+        Return Math.Sin(angle)
+    End Function
+    Friend Shared Function Sine(ByVal angle As Double) As Double
+        Return Math.Sin(angle)
+    End Function
+    Friend Shared Function GetFactor(ByVal angle As Double) As Double
         Return Math.Sin(angle)
     End Function
 End Class
@@ -785,6 +800,9 @@ Friend NotInheritable Class SingletonHolder535
         Return p.BottomActive
     End Function
     Friend Shared Function GetValue(p As BrariRex.BrariRexPlugIn) As Bottom
+        Return p.BottomActive
+    End Function
+    Friend Shared Function Invoke(p As BrariRex.BrariRexPlugIn) As Bottom
         Return p.BottomActive
     End Function
 End Class
@@ -822,9 +840,27 @@ Friend NotInheritable Class SingletonHolder486
     Friend Shared Function GetValue(o As Last) As Double
         Return o.ArchLength
     End Function
+    Friend Shared Function Read(o As Last) As Double
+        Return o.ArchLength
+    End Function
+    Friend Shared Function Invoke(o As Last) As Double
+        Return o.ArchLength
+    End Function
+    Friend Shared Function GetBody(o As Last) As Double
+        Return o.ArchLength
+    End Function
 End Class
 Friend NotInheritable Class SingletonHolder500
     Friend Shared Function GetValue(o As Last) As Double
+        Return o.InstepGirth
+    End Function
+    Friend Shared Function Read(o As Last) As Double
+        Return o.InstepGirth
+    End Function
+    Friend Shared Function Invoke(o As Last) As Double
+        Return o.InstepGirth
+    End Function
+    Friend Shared Function GetScale(o As Last) As Double
         Return o.InstepGirth
     End Function
 End Class
@@ -832,11 +868,29 @@ Friend NotInheritable Class SingletonHolder502
     Friend Shared Function GetValue(o As Last) As Double
         Return o.BallGirth
     End Function
+    Friend Shared Function Read(o As Last) As Double
+        Return o.BallGirth
+    End Function
+    Friend Shared Function Invoke(o As Last) As Double
+        Return o.BallGirth
+    End Function
+    Friend Shared Function GetBodyX(o As Last) As Double
+        Return o.BallGirth
+    End Function
 End Class
 Friend NotInheritable Class SingletonHolder518
     ' The ball width: Insert.9 splits a line of this length medial/lateral across the ball, and
     ' MainForm.4/.6 relate it to the perpendicular ball width through the ball angle's sine.
     Friend Shared Function GetValue(o As Last) As Double
+        Return o.BallWidth
+    End Function
+    Friend Shared Function Read(o As Last) As Double
+        Return o.BallWidth
+    End Function
+    Friend Shared Function Invoke(o As Last) As Double
+        Return o.BallWidth
+    End Function
+    Friend Shared Function GetBodyY(o As Last) As Double
         Return o.BallWidth
     End Function
 End Class
@@ -879,6 +933,9 @@ Friend NotInheritable Class SingletonHolder530
     Friend Shared Sub Refresh(p As BrariRex.BrariRexPlugIn)
         p.PopulatePerspectiveView()
     End Sub
+    Friend Shared Sub Prepare(p As BrariRex.BrariRexPlugIn)
+        p.PopulatePerspectiveView()
+    End Sub
 End Class
 Friend NotInheritable Class SingletonHolder532
     Friend Shared Function GetView(p As BrariRex.BrariRexPlugIn) As Rhino.Display.RhinoView
@@ -904,6 +961,9 @@ Friend NotInheritable Class SingletonHolder533
     Friend Shared Sub Apply(views As Rhino.DocObjects.Tables.ViewTable, view As Rhino.Display.RhinoView)
         views.ActiveView = view
     End Sub
+    Friend Shared Sub SetView(views As Rhino.DocObjects.Tables.ViewTable, view As Rhino.Display.RhinoView)
+        views.ActiveView = view
+    End Sub
 End Class
 Friend NotInheritable Class SingletonHolder534
     Friend Shared Sub SetHideAlert(p As BrariRex.BrariRexPlugIn, value As Boolean)
@@ -924,6 +984,9 @@ Friend NotInheritable Class SingletonHolder534
     Friend Shared Sub SetFlag(p As BrariRex.BrariRexPlugIn, value As Boolean)
         p.IsInitialized = value
     End Sub
+    Friend Shared Sub SetValue(p As BrariRex.BrariRexPlugIn, value As Boolean)
+        p.IsInitialized = value
+    End Sub
 End Class
 Friend NotInheritable Class SingletonHolder453
     Friend Shared Function EulerPoly(ByVal geom As Last, ByVal ParamArray p() As Rhino.Geometry.Point3d) As Rhino.Geometry.Mesh
@@ -934,12 +997,227 @@ Friend NotInheritable Class SingletonHolder468
     Friend Shared Function tao(l As Last) As Double
         Return l.Length
     End Function
+    Friend Shared Function Read(l As Last) As Double
+        Return l.Length
+    End Function
+    Friend Shared Function Invoke(l As Last) As Double
+        Return l.Length
+    End Function
     Friend Shared Function GetScale(l As Last) As Double
         Return l.Length
     End Function
     Friend Shared Function GetValue(l As Last) As Double
         Return l.Length
     End Function
+    Friend Shared Function GetBodyUpdate(o As Last) As Double
+        Return o.Length
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder492
+    ' The two parts of the heel gap that ExportMeasurementEquations totals into HeelGapTotal.
+    Friend Shared Function Read(ByVal l As Last) As Double
+        Return l.SockThickness
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder494
+    Friend Shared Function Read(ByVal l As Last) As Double
+        Return l.TotalMaterialThicknessOnHeelSides
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder536
+    Friend Shared Function Read(o As Insert) As Double
+        Return o.Segment2LengthB
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder537
+    Friend Shared Function Read(o As Insert) As Double
+        Return o.Segment2LengthA
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder538
+    Friend Shared Sub Write(o As Insert, value As Double)
+        o.Segment2Offset = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder539
+    Friend Shared Function Read(o As Insert) As Double
+        Return o.Segment2AngleB
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder540
+    Friend Shared Sub Write(o As Insert, value As Double)
+        o.Segment2AngleB = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder541
+    Friend Shared Function Read(o As Insert) As Double
+        Return o.Segment2AngleA
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder542
+    Friend Shared Sub Write(o As Insert, value As Double)
+        o.Segment2AngleA = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder543
+    Friend Shared Function Read(o As Insert) As Double
+        Return o.Segment3LengthB
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder544
+    Friend Shared Function Read(o As Insert) As Double
+        Return o.Segment3LengthA
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder545
+    Friend Shared Sub Write(o As Insert, value As Double)
+        o.Segment3Offset = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder546
+    Friend Shared Function Read(o As Insert) As Double
+        Return o.Segment3AngleB
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder547
+    Friend Shared Sub Write(o As Insert, value As Double)
+        o.Segment3AngleB = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder548
+    Friend Shared Function Read(o As Insert) As Double
+        Return o.Segment3AngleA
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder549
+    Friend Shared Sub Write(o As Insert, value As Double)
+        o.Segment3AngleA = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder550
+    Friend Shared Function Read(o As Insert) As Double
+        Return o.Segment4LengthB
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder551
+    Friend Shared Function Read(o As Insert) As Double
+        Return o.Segment4LengthA
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder552
+    Friend Shared Sub Write(o As Insert, value As Double)
+        o.Segment4Offset = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder553
+    Friend Shared Function Read(o As Insert) As Double
+        Return o.Segment4AngleB
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder554
+    Friend Shared Sub Write(o As Insert, value As Double)
+        o.Segment4AngleB = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder555
+    Friend Shared Function Read(o As Insert) As Double
+        Return o.Segment4AngleA
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder556
+    Friend Shared Sub Write(o As Insert, value As Double)
+        o.Segment4AngleA = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder557
+    Friend Shared Function Read(o As Insert) As Double
+        Return o.Segment5LengthB
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder558
+    Friend Shared Function Read(o As Insert) As Double
+        Return o.Segment5LengthA
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder559
+    Friend Shared Sub Write(o As Insert, value As Double)
+        o.Segment5Offset = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder560
+    Friend Shared Function Read(o As Insert) As Double
+        Return o.Segment5AngleB
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder561
+    Friend Shared Sub Write(o As Insert, value As Double)
+        o.Segment5AngleB = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder562
+    Friend Shared Function Read(o As Insert) As Double
+        Return o.Segment5AngleA
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder563
+    Friend Shared Sub Write(o As Insert, value As Double)
+        o.Segment5AngleA = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder564
+    Friend Shared Function Read(o As Insert) As Double
+        Return o.Segment6LengthB
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder565
+    Friend Shared Function Read(o As Insert) As Double
+        Return o.Segment6LengthA
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder566
+    Friend Shared Sub Write(o As Insert, value As Double)
+        o.Segment6Offset = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder567
+    Friend Shared Function Read(o As Insert) As Double
+        Return o.Segment6AngleB
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder568
+    Friend Shared Sub Write(o As Insert, value As Double)
+        o.Segment6AngleB = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder569
+    Friend Shared Function Read(o As Insert) As Double
+        Return o.Segment6AngleA
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder570
+    Friend Shared Sub Write(o As Insert, value As Double)
+        o.Segment6AngleA = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder470
+    Friend Shared Function Read(o As Insert) As Double
+        Return o.InsertHeight
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder01
+    Friend Shared Sub adlg(foot As Foot, value As Double)
+        foot.BallGirth = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder02
+    Friend Shared Sub adli(foot As Foot, value As Double)
+        foot.BallWidth = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder03
+    Friend Shared Sub adlk(foot As Foot, value As Double)
+        foot.AverageMalleolusHeight = value
+    End Sub
 End Class
 Friend NotInheritable Class SingletonHolder002
     Friend Shared Function bafr(b As Bottom, doc As Rhino.RhinoDoc) As Boolean
@@ -2881,5 +3159,301 @@ End Class
 Friend NotInheritable Class SingletonHolder519
     Friend Shared Function GetValue(l As Last) As Double
         Return l.FeatherEdgeType
+    End Function
+    Friend Shared Function GetFactorKey(o As Last) As Double
+        Return o.AllowanceBallLineAngle
+    End Function
+    Friend Shared Function Read(ByVal l As Last) As Double
+        Return l.HeelGapTotal
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder491
+    Friend Shared Sub SetValue(o As Last, value As Double)
+        o.InstepLength = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder503
+    Friend Shared Sub SetValue(o As Last, value As Double)
+        o.BallGirth = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder501
+    Friend Shared Sub SetValue(o As Last, value As Double)
+        o.InstepGirth = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder521
+    Friend Shared Sub SetValue(o As Last, value As Double)
+        o.BallWidth = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder480
+    Friend Shared Sub SetCommandPrompt(g As Rhino.Input.Custom.GetOption, prompt As String)
+        g.SetCommandPrompt(prompt)
+    End Sub
+    Friend Shared Sub Invoke(g As Rhino.Input.Custom.GetBaseClass, prompt As String)
+        g.SetCommandPrompt(prompt)
+    End Sub
+    Friend Shared Sub SetPrompt(g As Rhino.Input.Custom.GetBaseClass, prompt As String)
+        g.SetCommandPrompt(prompt)
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder481
+    Friend Shared Sub SetAcceptNothing(g As Rhino.Input.Custom.GetOption, value As Boolean)
+        g.AcceptNothing(value)
+    End Sub
+    Friend Shared Sub Invoke(g As Rhino.Input.Custom.GetBaseClass, enable As Boolean)
+        g.AcceptNothing(enable)
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder482
+    Friend Shared Function AddOptionDouble(g As Rhino.Input.Custom.GetOption, name As String, ByRef opt As Rhino.Input.Custom.OptionDouble) As Integer
+        Return g.AddOptionDouble(name, opt)
+    End Function
+    Friend Shared Function Invoke(g As Rhino.Input.Custom.GetBaseClass, name As String, ByRef opt As Rhino.Input.Custom.OptionDouble) As Integer
+        Return g.AddOptionDouble(name, opt)
+    End Function
+    Friend Shared Function AddOption(g As Rhino.Input.Custom.GetBaseClass, englishName As String, ByRef numberValue As Rhino.Input.Custom.OptionDouble) As Integer
+        Return g.AddOptionDouble(englishName, numberValue)
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder483
+    Friend Shared Function [Get](g As Rhino.Input.Custom.GetOption) As Rhino.Input.GetResult
+        Return g.Get()
+    End Function
+    Friend Shared Function Invoke(g As Rhino.Input.Custom.GetOption) As Rhino.Input.GetResult
+        Return g.Get()
+    End Function
+    Friend Shared Function GetOption(g As Rhino.Input.Custom.GetOption) As Rhino.Input.GetResult
+        Return g.Get()
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder484
+    Friend Shared Function CommandResult(g As Rhino.Input.Custom.GetOption) As Rhino.Commands.Result
+        Return g.CommandResult()
+    End Function
+    Friend Shared Function Invoke(g As Rhino.Input.Custom.GetBaseClass) As Rhino.Commands.Result
+        Return g.CommandResult()
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder485
+    Friend Shared Function CurrentValue(opt As Rhino.Input.Custom.OptionDouble) As Double
+        Return opt.CurrentValue
+    End Function
+    Friend Shared Function Invoke(opt As Rhino.Input.Custom.OptionDouble) As Double
+        Return opt.CurrentValue
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder07
+    Friend Shared Sub SetFlag(o As Bottom, value As Boolean)
+        o.Positioned = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder09
+    Friend Shared Function Read(o As Last) As Double
+        Return o.BallGirthMult
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder10
+    Friend Shared Function Read(o As Last) As Double
+        Return o.InstepGirthMult
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder11
+    Friend Shared Sub SetValue(o As Last, value As Double)
+        o.BallWidthMult = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder08
+    Friend Shared Sub SetValue(o As Last, value As Double)
+        o.OverallLastLength = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder12
+    Friend Shared Function GetValue(o As Last) As Double
+        Return o.HeelSeatDrop
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder13
+    Friend Shared Function GetAngle(o As Last) As Double
+        Return o.AMm
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder15
+    Friend Shared Function GetAngle(o As Last) As Double
+        Return o.AMl
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder16
+    Friend Shared Function GetAngle(o As Last) As Double
+        Return o.ATm
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder17
+    Friend Shared Sub SetValue(o As Last, value As Double)
+        o.OHc = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder18
+    Friend Shared Function GetValue(o As Last) As Double
+        Return o.OTc
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder19
+    Friend Shared Sub SetValue(o As Bottom, value As Double)
+        o.FlareRatio = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder20
+    Friend Shared Sub SetValue(o As Bottom, value As Double)
+        o.ComponentBodyBottomFlareAngle = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder21
+    Friend Shared Sub SetValue(o As Bottom, value As Double)
+        o.HeelTopLength = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder22
+    Friend Shared Sub SetValue(o As Bottom, value As Double)
+        o.ExtraSpaceUnderBallFromPlatform = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder23
+    Friend Shared Sub SetValue(o As Bottom, value As Double)
+        o.ExtraSpaceUnderToeFromPlatform = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder24
+    Friend Shared Sub SetValue(o As Bottom, value As Double)
+        o.TopPieceThickness = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder25
+    Friend Shared Sub SetValue(o As Bottom, value As Double)
+        o.WedgeFrontEdgeThickness = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder26
+    Friend Shared Sub SetValue(o As Bottom, value As Double)
+        o.SoleWallHeightOffset = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder27
+    Friend Shared Sub SetValue(o As Bottom, value As Double)
+        o.SoleWallThicknessOffset = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder28
+    Friend Shared Sub SetValue(o As Bottom, value As Double)
+        o.SoleThicknessUnderBall = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder29
+    Friend Shared Sub SetValue(o As Bottom, value As Double)
+        o.SoleThicknessUnderToe = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder30
+    Friend Shared Sub SetValue(o As Bottom, value As Double)
+        o.DroopAtHeel = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder32
+    Friend Shared Sub Show(message As String)
+        MessageBox.Show(message)
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder33
+    Friend Shared Function GetMaterialIndex(doc As Rhino.RhinoDoc) As Rhino.Render.RenderSettings
+        Return doc.RenderSettings
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder34
+    Friend Shared Function GetMaterial(settings As Rhino.Render.RenderSettings) As Rhino.Render.GroundPlane
+        Return settings.GroundPlane
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder35
+    Friend Shared Sub ChangeParent(plane As Rhino.Render.GroundPlane, context As Rhino.Render.RenderContent.ChangeContexts)
+        plane.BeginChange(context)
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder36
+    Friend Shared Sub Release(plane As Rhino.Render.GroundPlane)
+        plane.EndChange()
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder522
+    Friend Shared Sub SetBodyX(o As Last, value As Double)
+        o.BallWidthPerp = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder37
+    Friend Shared Function GetActions(o As DocumentSettings) As String
+        Return o.DataToMorph
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder39
+    Friend Shared Sub SetActions(o As DocumentSettings, value As String)
+        o.DataToMorph = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder38
+    Friend Shared Function GetLastKey(o As DocumentSettings) As String
+        Return o.LastGeometryType
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder40
+    Friend Shared Function GetInsertKey(o As DocumentSettings) As String
+        Return o.InsertTemplate
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder41
+    Friend Shared Function GetBottomKey(o As DocumentSettings) As String
+        Return o.BottomTemplate
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder42
+    Friend Shared Function NeedsCheck(o As Last) As Boolean
+        Return o.HasBeenScultped
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder44
+    Friend Shared Sub SetNeedsCheck(o As Last, value As Boolean)
+        o.HasBeenScultped = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder45
+    Friend Shared Function IsDebugMode(p As BrariRex.BrariRexPlugIn) As Boolean
+        Return p.IsRefreshing
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder51
+    Friend Shared Function NeedsCheck(o As Bottom) As Boolean
+        Return o.IsSeed
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder53
+    Friend Shared Sub SetNeedsCheck(o As Bottom, value As Boolean)
+        o.IsSeed = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder48
+    Friend Shared Sub SetCombined(o As Last, value As Rhino.Geometry.Brep)
+        o.BLJoinedWithBottom = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder49
+    Friend Shared Function GetCombined(o As Last) As Rhino.Geometry.Brep
+        Return o.BLJoinedWithBottom
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder56
+    Friend Shared Function GetControl(p As BrariRexPanel) As TextBox
+        Return p.ValueBox25
+    End Function
+    Friend Shared Function adpm(p As BrariRexPanel) As System.Windows.Forms.Control
+        Return p.ValueBox26
     End Function
 End Class

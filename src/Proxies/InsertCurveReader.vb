@@ -1,0 +1,8 @@
+Friend NotInheritable Class InsertCurveReader
+    Friend Shared Function Invoke(o As Insert) As Rhino.Geometry.NurbsCurve
+        Return o.TopEdge
+    End Function
+    Friend Shared Function GetCurve(o As Insert) As Rhino.Geometry.NurbsCurve
+        Return o.SandalTopEdge
+    End Function
+End Class
