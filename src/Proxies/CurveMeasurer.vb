@@ -5,4 +5,7 @@ Friend NotInheritable Class CurveMeasurer
     Friend Shared Function HasValue(l As Last) As Boolean
         Return l.IncludeChopToe
     End Function
+    Friend Shared Function IsActive(l As Last) As Boolean
+        Return l.IncludeChopToe
+    End Function
 End Class

@@ -1,8 +1,11 @@
 Friend NotInheritable Class ExtendedFlagReader
-    Friend Shared Function GetFlag(o As DocumentSettings) As Boolean
-        Return o.UpdateComponentBody
-    End Function
     Friend Shared Function GetValue(s As DocumentSettings) As Object
         Return s.ShowExtremesCurves
+    End Function
+    Friend Shared Function Read(s As DocumentSettings) As Object
+        Return s.ShowExtremesCurves
+    End Function
+    Friend Shared Function GetFlag(o As DocumentSettings) As Boolean
+        Return o.UpdateComponentBody
     End Function
 End Class

@@ -3157,8 +3157,8 @@ Friend NotInheritable Class SingletonHolder1002
     End Sub
 End Class
 Friend NotInheritable Class SingletonHolder519
-    Friend Shared Function GetValue(o As Last) As Double
-        Return o.AllowanceBallLineAngle
+    Friend Shared Function GetValue(l As Last) As Double
+        Return l.FeatherEdgeType
     End Function
     Friend Shared Function GetFactorKey(o As Last) As Double
         Return o.AllowanceBallLineAngle
