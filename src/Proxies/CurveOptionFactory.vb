@@ -5,4 +5,7 @@ Friend NotInheritable Class CurveOptionFactory
     Friend Shared Function Create() As Rhino.Geometry.Plane
         Return Rhino.Geometry.Plane.WorldZX
     End Function
+    Friend Shared Function CreatePlane() As Rhino.Geometry.Plane
+        Return Rhino.Geometry.Plane.WorldZX
+    End Function
 End Class

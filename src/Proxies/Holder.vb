@@ -13,3 +13,15 @@ Friend NotInheritable Class Holder151
         Return Rhino.Geometry.Vector3d.Multiply(a, b)
     End Function
 End Class
+
+Friend NotInheritable Class Holder079
+    Friend Shared Function GetValue(o As Last) As Rhino.Geometry.NurbsCurve
+        Return o.CASTCmp
+    End Function
+End Class
+
+Friend NotInheritable Class Holder077
+    Friend Shared Function GetValue(o As Last) As Rhino.Geometry.NurbsCurve
+        Return o.CASTCma
+    End Function
+End Class

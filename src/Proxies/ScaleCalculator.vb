@@ -16,3 +16,8 @@ Friend NotInheritable Class ScaleCalculator
     End Function
 End Class
 
+Friend NotInheritable Class ScaleCalculator2
+    Friend Shared Function GetScale(o As Last) As Double
+        Return o.Length
+    End Function
+End Class
