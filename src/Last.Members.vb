@@ -513,6 +513,83 @@ Partial Public Class Last
     Public Property BallAngle As Double
     Public Property GradeColumn As Integer
     Public Property GradeRow As Integer
+    ' Part #40 (feet): where the foot is placed against the last (Foot.5, Foot.8).
+    Public Property HeelPoint As Point3d
+    Public Property BackPoint As Rhino.Geometry.Point
+    Public Property FrontPoint As Rhino.Geometry.Point
+    Public Property OffsetDistance As Double
+    Public Property OffsetAngle As Double
+    Public Property Allowance As Double
+    Public Property Size As Double
+    ''' <summary>The last's Positioned flag, under the name the 3D foot's posture step reads.</summary>
+    Friend ReadOnly Property IsPositioned As Boolean
+        Get
+            Return Positioned
+        End Get
+    End Property
+    ' Part #41 (orthotics)
+    Public Property FlattenDepth As Double
+    Public Property MedialWall As String
+    Public Property LateralWall As String
+    ' The last's pieces as the gaze and flatten commands (CommandEvents) name them.
+    Public Function HasGeometry() As Boolean
+        Return BL IsNot Nothing
+    End Function
+    Public Function QuadCount() As Integer
+        Return QuadMeshCount
+    End Function
+    Public Function TopBrep() As Brep
+        Return BLT
+    End Function
+    Public Function BottomBrep() As Brep
+        Return BLB
+    End Function
+    Public Function BlandBrep() As Brep
+        Return BL
+    End Function
+    Public Function SideBrep() As Brep
+        Return BLS
+    End Function
+    Public Function SideCBrep() As Brep
+        Return BLCm
+    End Function
+    Public Function SideLBrep() As Brep
+        Return BLCl
+    End Function
+    Public Function SplitTopBrep() As Brep
+        Return BLTW
+    End Function
+    Public Function SplitSideBrep() As Brep
+        Return BLSNoTop
+    End Function
+    Public Function InvertBottomBrep() As Brep
+        Return BLBPatched
+    End Function
+    Public Function BackBottomBrep() As Brep
+        Return BLBW
+    End Function
+    Public Function AllBrep() As Brep
+        Return BLJoinedWithBottom
+    End Function
+    Public Property IsSplitByVector As Boolean
+    Public Property IsBackType As Boolean
+    Public Property ArtStampEnabled As Boolean
+    Public Property TremorEnabled As Boolean
+    Public Property WavySurface As Surface
+    Public Property BackWavySurface As Surface
+    Public Property SplitWavySurface As Surface
+    Public Property SplitBackWavySurface As Surface
+    ' Part #43 (material thicknesses): MaterialThicknesses saves its box 45 here
+    Public Property Thickness45 As Double
+    ' Part #43 (AdjustMaterial): the last's body under the name AdjustMaterial reads it by
+    Public Property StdBridge As Brep
+        Get
+            Return BL
+        End Get
+        Set(value As Brep)
+            BL = value
+        End Set
+    End Property
 
     ' Part #38: the general style settings CollectLastGeneralStyleParameters (Last.3.vb) reads.
     Public Property LastSectionAxisMultiplier As Double
@@ -613,4 +690,31 @@ Partial Public Class Last
     Public Property LastSectionCuttingTypeDual As Double
     Public Property LastSectionCuttingTypeInverted As Double
     Public Property LastSectionCuttingTypeAngle As Double
+    ' Part #36 (new build)
+    ''' <summary>
+    ''' The last's measures from the foot's and the allowances (MainForm.RunDocumentCommand writes
+    ''' the allowance totals just before), with the insert's depths carried over: what
+    ''' MainForm, BuildDocument and the export commands call through CurveSelectionHelper.
+    ''' </summary>
+    Friend Sub FitToFoot(foot As Foot, insert As Insert)
+        Length = foot.Length + AllowanceLength
+        HeelWidth = foot.HeelWidth + AllowanceHeelWidth
+        BallWidthPerp = foot.BallWidthPerp + AllowanceBallWidthPerp
+        BallGirth = foot.BallGirth + AllowanceBallGirth
+        InstepGirth = foot.InstepGirth + AllowanceInstepGirth
+        WaistGirth = foot.WaistGirth + AllowanceWaistGirth
+        HeelHeight = foot.HeelHeight + AllowanceHeelHeight
+        ToeSpring = foot.ToeSpring + AllowanceToeSpring
+        InsertDepth = insert.InsertDepth
+        InsertDepthAtHeel = insert.InsertDepthAtHeel
+        InsertDepthAtToe = insert.InsertDepthAtToe
+    End Sub
+    ''' <summary>
+    ''' Brings back the last's values from the copy the plug-in keeps (LastActiveBackup, cloned when
+    ''' a new build starts) unless keepCurrent: RunBrariRexBuild reloads the stored data of a part it
+    ''' rebuilds when the caller does not keep the values.
+    ''' </summary>
+    Friend Sub LoadStoredData(keepCurrent As Boolean)
+        If Not keepCurrent Then Create(BrariRex.BrariRexPlugIn.Instance.LastActiveBackup)
+    End Sub
 End Class

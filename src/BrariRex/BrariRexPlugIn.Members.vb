@@ -12,12 +12,74 @@ Partial Public Class BrariRexPlugIn
             Return CheckLicense()
         End Get
     End Property
+    Public Sub ShowLicenseDialog()
+        Preview()
+    End Sub
     Public Sub ShowLicenseMessage()
         Preview()
     End Sub
+   Public Sub SetActiveMode(value As Boolean)
+      IsSuspended = value
+   End Sub
+   Public Property CurrentMode As String
+   ' GazeAtLast hides or shows again the pieces it then adds as meshes and breps for its views:
+   ' the bottom's objects, the last's (the trees are made from it) and the document's meshes.
+   Public Sub ToggledBottom()
+      ToggleObjects(RhinoDoc.ActiveDoc, BottomActive)
+   End Sub
+   Public Sub ToggledTrees(doc As RhinoDoc)
+      ToggleObjects(doc, LastActive)
+   End Sub
+   Public Sub ToggledMeshes()
+      Dim doc As RhinoDoc = RhinoDoc.ActiveDoc
+      For Each obj As RhinoObject In doc.Objects.Where(Function(o) TypeOf o.Geometry Is Mesh).ToList()
+         If Not obj.Visible Then doc.Objects.Show(obj, True) Else doc.Objects.Hide(obj, True)
+      Next
+   End Sub
+   Private Shared Sub ToggleObjects(doc As RhinoDoc, owner As Object)
+      If owner Is Nothing Then Return
+      For Each prop As System.Reflection.PropertyInfo In owner.GetType().GetProperties().Where(Function(pi) pi.PropertyType Is GetType(Guid) AndAlso pi.GetIndexParameters().Length = 0)
+         Dim obj As RhinoObject = doc.Objects.FindId(CType(prop.GetValue(owner), Guid))
+         If obj Is Nothing Then Continue For
+         If Not obj.Visible Then doc.Objects.Show(obj, True) Else doc.Objects.Hide(obj, True)
+      Next
+   End Sub
     Public Sub ShowLicenceWarning()
         Preview()
     End Sub
+    ''' <summary>The edition text, as the twin ChangeComponentParameterization compares it.</summary>
+    Public ReadOnly Property ActiveModule As String
+        Get
+            Return LicenceType
+        End Get
+    End Property
+    Public Property CommandCanceled As Boolean
+        Get
+            Return IsSuspended
+        End Get
+        Set(value As Boolean)
+            IsSuspended = value
+        End Set
+    End Property
+    ''' <summary>The settings whose editing flag tells an operation is running (SingletonHolder476/477).</summary>
+    Public ReadOnly Property ActiveOperation As DocumentSettings
+        Get
+            Return CurrentDocumentSettings
+        End Get
+    End Property
+   ' The insole's data (CreateInsole): the active insert, which holds the solid foot, the sole
+   ' plate and the thickness.
+   Public ReadOnly Property rvtInstance As Insert
+      Get
+         Return InsertActive
+      End Get
+   End Property
+   Public ReadOnly Property InsoleSetting As Insert
+      Get
+         Return InsertActive
+      End Get
+   End Property
+   ' The licence check and its message, the suspension and the mode, as CommandEvents names them.
     Public Sub ShowLicenseForm()
         Preview()
     End Sub
@@ -44,6 +106,9 @@ Partial Public Class BrariRexPlugIn
     End Property
     Public Sub SetBusy(value As Boolean)
         IsSuspended = value
+    End Sub
+    Public Sub UpdateFromDocument(doc As RhinoDoc)
+        Me.Doc = doc
     End Sub
     Public Sub SetToolMode(value As Boolean)
         IsSuspended = value

@@ -5,4 +5,7 @@ Friend NotInheritable Class CurveKind
     Friend Shared Function Invoke(o As Bottom) As Double
         Return o.BottomTypeByNumber
     End Function
+    Friend Shared Function GetKind(o As Bottom) As Double
+        Return o.BottomTypeByNumber
+    End Function
 End Class

@@ -1,0 +1,8 @@
+Friend NotInheritable Class DocumentStateChecker
+    Friend Shared Function ToBoolean(value As Object) As Boolean
+        Return CBool(value)
+    End Function
+    Friend Shared Function Check(value As Object) As Boolean
+        Return CompilerServices.Conversions.ToBoolean(value)
+    End Function
+End Class

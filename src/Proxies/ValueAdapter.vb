@@ -1,0 +1,8 @@
+Friend NotInheritable Class ValueAdapter
+    Friend Shared Function Compare(a As Object, b As Object, textCompare As Boolean) As Object
+        Return CompilerServices.Operators.CompareObjectEqual(a, b, textCompare)
+    End Function
+    Friend Shared Function Adapt(value As Object, flag As Object, textCompare As Boolean) As Object
+        Return CompilerServices.Operators.CompareObjectEqual(value, flag, textCompare)
+    End Function
+End Class
