@@ -98,7 +98,7 @@ Partial Friend NotInheritable Class MainForm
             ' decides the result.
             If SingletonHolder574.CompareStrings(primaryFile, secondaryFile, DataTables.GetInt(0) <> 0) = DataTables.GetInt(0) Or reusePrimary Then
                 otherDims = DictionaryFactory.Create()
-                ' Part #38: Last.CollectLastGeneralStyleParameters (Last.3.vb) waits (not yet built): DocumentLookup.Fill(masterLast, otherDims)
+                DocumentLookup.Fill(masterLast, otherDims)
                 ' This pass runs after the DimensionCollector pass, so for a key present in both
                 ' dictionaries the DocumentLookup value is the one left on lastModel.
                 For Each entry As KeyValuePair(Of String, Double) In otherDims
@@ -150,7 +150,7 @@ Partial Friend NotInheritable Class MainForm
             ' Part #38: Last.RecalculateValues (Last.20.vb) waits (not yet built): SingletonHolder505.Update(masterLast)
 
             blindDims = DictionaryFactory.Create()
-            ' Part #38: Last.CollectLastGeneralStyleParameters (Last.3.vb) waits (not yet built): DocumentLookup.Fill(masterLast, blindDims)
+            DocumentLookup.Fill(masterLast, blindDims)
             ' This pass runs after the primary import, so any key it shares with the primary pass
             ' overwrites what was set there.
             For Each entry As KeyValuePair(Of String, Double) In blindDims

@@ -70,7 +70,7 @@ Partial Friend NotInheritable Class MainForm
         Dim lastValues As Dictionary(Of String, Double) = DictionaryFactory.Create()
         DimensionCollector.Collect(passend, lastValues)
         Dim lastTexts As Dictionary(Of String, Double) = DictionaryFactory.Create()
-        ' Part #38: Last.CollectLastGeneralStyleParameters (Last.3.vb) waits (not yet built): DocumentLookup.Collect(passend, lastTexts)
+        DocumentLookup.Collect(passend, lastTexts)
         Dim insertValues As Dictionary(Of String, Double) = DictionaryFactory.Create()
         InsertValueCollector.Collect(play, insertValues)
         Dim bottomValues As Dictionary(Of String, Double) = DictionaryFactory.Create()
@@ -216,10 +216,10 @@ Partial Friend NotInheritable Class MainForm
                 ' trace. Otherwise any exception ends the build with the failure result and no
                 ' message box. The same split is repeated for every rebuild step below.
                 If SingletonHolder45.IsDebugMode(SingletonHolder455.GetInstance()) Then
-                    ' Part #38: Last.BuildPrimaryGeometry (Last.22.vb) waits (not yet built): SingletonHolder46.RebuildLast(passend, doc)
+                    SingletonHolder46.RebuildLast(passend, doc)
                 Else
                     Try
-                        ' Part #38: Last.BuildPrimaryGeometry (Last.22.vb) waits (not yet built): SingletonHolder46.RebuildLast(passend, doc)
+                        SingletonHolder46.RebuildLast(passend, doc)
                     Catch ex As Exception
                         Return DataTables.GetInt(0) <> 0
                     End Try

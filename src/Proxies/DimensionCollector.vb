@@ -1,5 +1,5 @@
 Friend NotInheritable Class DimensionCollector
-    Friend Shared Sub Collect(o As Last, values As Dictionary(Of String, Double))
-        o.CollectLastGeneralStyleParameters(values)
+    Friend Shared Sub Collect(o As Last, ByRef values As Dictionary(Of String, Double))
+        o.CollectLastToeStyleParameters(values)
     End Sub
 End Class

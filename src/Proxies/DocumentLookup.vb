@@ -1,8 +1,8 @@
 Friend NotInheritable Class DocumentLookup
-    Friend Shared Sub Collect(o As Last, values As Dictionary(Of String, Double))
-        o.CollectLastToeStyleParameters(values)
+    Friend Shared Sub Collect(o As Last, ByRef values As Dictionary(Of String, Double))
+        o.CollectLastGeneralStyleParameters(values)
     End Sub
-    Friend Shared Sub Fill(o As Last, values As Dictionary(Of String, Double))
-        o.CollectLastToeStyleParameters(values)
+    Friend Shared Sub Fill(o As Last, ByRef values As Dictionary(Of String, Double))
+        o.CollectLastGeneralStyleParameters(values)
     End Sub
 End Class

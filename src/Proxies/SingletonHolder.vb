@@ -3457,3 +3457,9 @@ Friend NotInheritable Class SingletonHolder56
         Return p.ValueBox26
     End Function
 End Class
+
+Friend NotInheritable Class SingletonHolder46
+    Friend Shared Function RebuildLast(o As Last, doc As Rhino.RhinoDoc) As Object
+        Return o.BuildPrimaryGeometry(doc)
+    End Function
+End Class
