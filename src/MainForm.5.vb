@@ -28,7 +28,7 @@ Partial Friend NotInheritable Class MainForm
         SingletonHolder07.SetFlag(bottomModel, DataTables.GetInt(0) <> 0)
         ' lastModel is processed here, before the clamp and the imports. Mark and Update run again
         ' at 91 and 106 once values have changed.
-        ' Part #38: Last.SetDefaultLastToeStyleParameters (Last.17.vb) waits (not yet built): EntityRemover.Remove(lastModel)
+        EntityRemover.Remove(lastModel)
         ' Part #38: Last.SetDefaultLastGeneralStyleParameters (Last.18.vb) waits (not yet built): EntityHider.Hide(lastModel)
         ' Part #38: Last.CalculateLinearMeasurementsFromMults (Last.19.vb) waits (not yet built): EntityMarker.Mark(lastModel)
         ' Part #38: Last.CalculateTertiaryParameters (Last.19.vb) waits (not yet built): SingletonHolder504.Update(lastModel)

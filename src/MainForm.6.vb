@@ -76,7 +76,7 @@ Partial Friend NotInheritable Class MainForm
         Dim bottomValues As Dictionary(Of String, Double) = DictionaryFactory.Create()
         ResultFiller.Fill(Unterboden, bottomValues)
 
-        ' Part #38: Last.SetDefaultLastToeStyleParameters (Last.17.vb) waits (not yet built): EntityRemover.Remove(passend)
+        EntityRemover.Remove(passend)
         ' Part #38: Last.SetDefaultLastGeneralStyleParameters (Last.18.vb) waits (not yet built): EntityHider.Hide(passend)
         SectionWriter.Write(play)
         ' Part #37: a Bottom member of the unbuilt Bottom.7-15 partials waits (not yet built): CurveWriter2.Write(Unterboden)
