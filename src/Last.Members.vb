@@ -717,4 +717,51 @@ Partial Public Class Last
     Friend Sub LoadStoredData(keepCurrent As Boolean)
         If Not keepCurrent Then Create(BrariRex.BrariRexPlugIn.Instance.LastActiveBackup)
     End Sub
+    ' Part #38: the drawing-type settings of SetDefaultLastGeneralStyleParameters (Last.18.vb).
+    Public Property LMarkDetailsMeasureElevationTextPosition As enumVerticalTextPosition
+    Public Property LMarkDetailsMeasureElevationTextPositionOffset As Double
+    Public Property LMarkDetailsMeasureElevationValueTextPosition As enumVerticalTextPosition
+    Public Property LMarkDetailsMeasureElevationValueTextPositionOffset As Double
+    Public Property LDimEditInteriorTextPosition As enumVerticalTextPosition
+    Public Property LDimEditInteriorTextPositionOffset As Double
+    Public Property LMarkLengthTextPosition As enumVerticalTextPosition
+    Public Property LMarkLengthTextPositionOffset As Double
+    Public Property LEnumWorksLandSuitChange As eEnumWorksLandSuitChange
+    Public Property LEnumSuitChangeSubType_DRCType As eEnumSuitChangeSubTypeDRCType
+    Public Property LEnumThreeView As eEnumSlipType_3Dview
+    Public Property LEnumThreeViewStyle As eEnumSlipType_3DviewStyle
+    Public Property LEnumNotatedComment As eEnumNotatedComment
+    Public Property LEnumShowInputDimension As eEnumSlipType_ShowInputDimension
+    Public Property LEnumNotatedShowDefault As eEnumSlipType_NotatedShowDefault
+    Public Property LEnumNotatedShowSecond As eEnumSlipType_NotatedShowSecond
+    Public Property LEnumNotatedUnit As eEnumSlipType_NotatedUnit
+    Public Property CurrentCADTitle As enumCADTitle
+
+    ''' <summary>The plug-in's settings, where the last used drawing type is kept.</summary>
+    Private ReadOnly Property MySet As My.MySettings
+        Get
+            Return My.Settings
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' Reads a drawing type by its name into CurrentCADTitle; a name that is no drawing type leaves
+    ''' it NONE. With remember, the name is kept as the last used one.
+    ''' </summary>
+    Public Sub DotSuitRead(title As String, remember As Boolean)
+        Dim read As enumCADTitle
+        If Not [Enum].TryParse(title, read) Then read = enumCADTitle.NONE
+        CurrentCADTitle = read
+        If remember Then MySet.LastCADTitle = title
+    End Sub
+
+    ''' <summary>The settings common to every drawing type: the current type becomes the last used one.</summary>
+    Public Sub Last_ForAllCADTitle()
+        DotSuitRead(CurrentCADTitle.ToString(), True)
+    End Sub
+
+    ''' <summary>As Last_ForAllCADTitle, for the ARCH drawing type.</summary>
+    Public Sub Last_ForAllCADTitle_ARCH()
+        DotSuitRead(enumCADTitle.ARCH.ToString(), True)
+    End Sub
 End Class

@@ -29,7 +29,7 @@ Partial Friend NotInheritable Class MainForm
         ' lastModel is processed here, before the clamp and the imports. Mark and Update run again
         ' at 91 and 106 once values have changed.
         EntityRemover.Remove(lastModel)
-        ' Part #38: Last.SetDefaultLastGeneralStyleParameters (Last.18.vb) waits (not yet built): EntityHider.Hide(lastModel)
+        EntityHider.Hide(lastModel)
         ' Part #38: Last.CalculateLinearMeasurementsFromMults (Last.19.vb) waits (not yet built): EntityMarker.Mark(lastModel)
         ' Part #38: Last.CalculateTertiaryParameters (Last.19.vb) waits (not yet built): SingletonHolder504.Update(lastModel)
         SectionWriter.Write(insertModel)

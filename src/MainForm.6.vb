@@ -77,7 +77,7 @@ Partial Friend NotInheritable Class MainForm
         ResultFiller.Fill(Unterboden, bottomValues)
 
         EntityRemover.Remove(passend)
-        ' Part #38: Last.SetDefaultLastGeneralStyleParameters (Last.18.vb) waits (not yet built): EntityHider.Hide(passend)
+        EntityHider.Hide(passend)
         SectionWriter.Write(play)
         ' Part #37: a Bottom member of the unbuilt Bottom.7-15 partials waits (not yet built): CurveWriter2.Write(Unterboden)
 

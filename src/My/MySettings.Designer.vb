@@ -29,6 +29,18 @@ Namespace My
                 Me("DimensionValue") = value
             End Set
         End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("")>  _
+        Public Property LastCADTitle() As String
+            Get
+                Return CType(Me("LastCADTitle"),String)
+            End Get
+            Set
+                Me("LastCADTitle") = value
+            End Set
+        End Property
     End Class
     
     <Global.Microsoft.VisualBasic.HideModuleNameAttribute(),  _

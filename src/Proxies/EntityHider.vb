@@ -1,0 +1,5 @@
+Friend NotInheritable Class EntityHider
+    Friend Shared Sub Hide(o As Last)
+        o.SetDefaultLastGeneralStyleParameters()
+    End Sub
+End Class
