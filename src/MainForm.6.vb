@@ -70,14 +70,14 @@ Partial Friend NotInheritable Class MainForm
         Dim lastValues As Dictionary(Of String, Double) = DictionaryFactory.Create()
         DimensionCollector.Collect(passend, lastValues)
         Dim lastTexts As Dictionary(Of String, Double) = DictionaryFactory.Create()
-        ' Part #38: Last.CollectLastGeneralStyleParameters (Last.3.vb) waits (not yet built): DocumentLookup.Collect(passend, lastTexts)
+        DocumentLookup.Collect(passend, lastTexts)
         Dim insertValues As Dictionary(Of String, Double) = DictionaryFactory.Create()
         InsertValueCollector.Collect(play, insertValues)
         Dim bottomValues As Dictionary(Of String, Double) = DictionaryFactory.Create()
         ResultFiller.Fill(Unterboden, bottomValues)
 
-        ' Part #38: Last.SetDefaultLastToeStyleParameters (Last.17.vb) waits (not yet built): EntityRemover.Remove(passend)
-        ' Part #38: Last.SetDefaultLastGeneralStyleParameters (Last.18.vb) waits (not yet built): EntityHider.Hide(passend)
+        EntityRemover.Remove(passend)
+        EntityHider.Hide(passend)
         SectionWriter.Write(play)
         ' Part #37: a Bottom member of the unbuilt Bottom.7-15 partials waits (not yet built): CurveWriter2.Write(Unterboden)
 
@@ -216,10 +216,10 @@ Partial Friend NotInheritable Class MainForm
                 ' trace. Otherwise any exception ends the build with the failure result and no
                 ' message box. The same split is repeated for every rebuild step below.
                 If SingletonHolder45.IsDebugMode(SingletonHolder455.GetInstance()) Then
-                    ' Part #38: Last.BuildPrimaryGeometry (Last.22.vb) waits (not yet built): SingletonHolder46.RebuildLast(passend, doc)
+                    SingletonHolder46.RebuildLast(passend, doc)
                 Else
                     Try
-                        ' Part #38: Last.BuildPrimaryGeometry (Last.22.vb) waits (not yet built): SingletonHolder46.RebuildLast(passend, doc)
+                        SingletonHolder46.RebuildLast(passend, doc)
                     Catch ex As Exception
                         Return DataTables.GetInt(0) <> 0
                     End Try
