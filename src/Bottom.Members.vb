@@ -4,6 +4,43 @@ Imports Rhino.Geometry
 Imports Rhino.DocObjects
 
 Partial Public Class Bottom
+    ' Part #36 (new build)
+    ''' <summary>
+    ''' The bottom's number parameters by name, for RunBrariRexBuild and ApplyPodSettings, which set
+    ''' them back by name (the twin of Last.CollectLastToeStyleParameters and
+    ''' Insert.CollectInsertStyleParameters).
+    ''' </summary>
+    Public Sub CollectBottomStyleParameters(ByRef BottomStyleParameterDictionary As Dictionary(Of String, Double))
+        For Each prop As Reflection.PropertyInfo In GetType(Bottom).GetProperties()
+            If prop.PropertyType Is GetType(Double) AndAlso prop.CanWrite Then BottomStyleParameterDictionary(prop.Name) = CDbl(prop.GetValue(Me))
+        Next
+    End Sub
+    ' Part #38 (commands that change the last)
+    ' ChangeBottomStyle: the bottom's inclusion, its type number and its back-edge shape number.
+    Public Property IsActive As Boolean
+        Get
+            Return IncludeBottom
+        End Get
+        Set(value As Boolean)
+            IncludeBottom = value
+        End Set
+    End Property
+    Public Property StyleValue As Double
+        Get
+            Return BottomTypeByNumber
+        End Get
+        Set(value As Double)
+            BottomTypeByNumber = value
+        End Set
+    End Property
+    Public Property EdgeValue As Double
+        Get
+            Return BackEdgeShapeByNumber
+        End Get
+        Set(value As Double)
+            BackEdgeShapeByNumber = value
+        End Set
+    End Property
     ' Part #39 (morph): AdjustBottomComponentParameterization's two settings, as its twin
     ' ChangeComponentParameterization writes them (the type by number, then the include flag).
     Friend Property Parameterization As Double
@@ -22,4 +59,42 @@ Partial Public Class Bottom
             IncludeBottom = value
         End Set
     End Property
+    ' Part #41 (orthotics)
+    Public Property FlattenDepth As Double
+    Public Property LateralWall As String
+    ' The bottom is valid when its main body is a valid brep.
+    Public Function IsValid() As Boolean
+        Return BodyMain IsNot Nothing AndAlso BodyMain.IsValid
+    End Function
+    Public Function SoleBrep() As Brep
+        Return SoleBottom
+    End Function
+    Public Function SideBrep() As Brep
+        Return BottomSideWall
+    End Function
+    Public Function BlandBrep() As Brep
+        Return BodyMain
+    End Function
+    Public Function OffsetDistance() As Double
+        Return SoleWallThicknessOffset
+    End Function
+    ' Part #43 (material thicknesses): the dialog MaterialThicknesses saves its boxes here, box N into ThicknessN
+    Public Property Thickness1 As Double
+    Public Property Thickness3 As Double
+    Public Property Thickness5 As Double
+    Public Property Thickness7 As Double
+    Public Property Thickness9 As Double
+    Public Property Thickness11 As Double
+    Public Property Thickness14 As Double
+    Public Property Thickness17 As Double
+    Public Property Thickness19 As Double
+    Public Property Thickness20 As Double
+    Public Property Thickness22 As Double
+    Public Property Thickness24 As Double
+    Public Property Thickness28 As Double
+    Public Property Thickness30 As Double
+    Public Property Thickness32 As Double
+    Public Property Thickness35 As Double
+    Public Property Thickness38 As Double
+    Public Property Thickness40 As Double
 End Class

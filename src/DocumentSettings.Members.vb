@@ -4,15 +4,80 @@ Imports Rhino.Geometry
 Imports Rhino.DocObjects
 
 Partial Public Class DocumentSettings
+    ' Part #38 (commands that change the last)
+    ' The state a command refuses to run in, under the names of the other versions (as
+    ' SingletonHolder477 reads it).
+    Public Property IsRestricted As Boolean
+        Get
+            Return CurrentlyEditing
+        End Get
+        Set(value As Boolean)
+            CurrentlyEditing = value
+        End Set
+    End Property
+    Public Property MorphActive As Boolean
+        Get
+            Return CurrentlyEditing
+        End Get
+        Set(value As Boolean)
+            CurrentlyEditing = value
+        End Set
+    End Property
+    Public Property IsLocked As Boolean
+        Get
+            Return CurrentlyEditing
+        End Get
+        Set(value As Boolean)
+            CurrentlyEditing = value
+        End Set
+    End Property
+    Public Property IsEmpty As Boolean
+        Get
+            Return CurrentlyEditing
+        End Get
+        Set(value As Boolean)
+            CurrentlyEditing = value
+        End Set
+    End Property
+    ' DrawClippingPlanes: its mode is the panel's clipping-plane name; its reference is the plane and
+    ' the objects being edited.
+    Public Property ClippingMode As String
+        Get
+            Return ClippingPlaneName
+        End Get
+        Set(value As String)
+            ClippingPlaneName = value
+        End Set
+    End Property
+    Public Property ReferenceObjects As List(Of String)
+        Get
+            Return ObjectsBeingEdited
+        End Get
+        Set(value As List(Of String))
+            ObjectsBeingEdited = value
+        End Set
+    End Property
+    Public Property ReferencePlane As Plane
+        Get
+            Return PlaneBeingEdited
+        End Get
+        Set(value As Plane)
+            PlaneBeingEdited = value
+        End Set
+    End Property
+    ' AddThongSlot: the attributes of the last's object it adds.
+    Public Property Attributes As Object
+        Get
+            Return LastAttributes
+        End Get
+        Set(value As Object)
+            LastAttributes = value
+        End Set
+    End Property
     ' Part #39 (morph): NewMorph's Parameter1-18 and Value1-18 are the morph block in declaration order
     ' (its 17 numbers, then MorphLast); a running operation and an open morph are the editing flag, as
     ' the twin NewMorphScriptable and ChangeComponentParameterization read it (SingletonHolder477).
     Friend ReadOnly Property IsRunning As Boolean
-        Get
-            Return CurrentlyEditing
-        End Get
-    End Property
-    Friend ReadOnly Property MorphActive As Boolean
         Get
             Return CurrentlyEditing
         End Get
@@ -251,4 +316,33 @@ Partial Public Class DocumentSettings
             Return MorphLast
         End Get
     End Property
+    ' Part #40 (feet): the foot's side and posture choices, the 2D foot's placing gaps, and the
+    ' panel controls the foot steps switch off while they run (the panel itself, and its preview box).
+    Public Property IsLeft As Boolean
+    Public Property PostureMode As Double
+    Public Property Offset As Double
+    Public Property Clearance As Double
+    Friend ReadOnly Property FootPanel As System.Windows.Forms.Control
+        Get
+            Return BrariRex.BrariRexPlugIn.Instance.m_UserControl
+        End Get
+    End Property
+    Friend ReadOnly Property Preview As System.Windows.Forms.Control
+        Get
+            Return BrariRex.BrariRexPlugIn.Instance.m_UserControl.chkPreviewFlag
+        End Get
+    End Property
+    ' Part #41 (orthotics): as the gaze and flatten commands (CommandEvents) name them.
+    Public Function CloseDocument() As Boolean
+        Return CurrentlyEditing
+    End Function
+    Public Function SettingsAttributes() As Object
+        Return LastAttributes
+    End Function
+    Public Function SettingsBottomAttribute() As Object
+        Return SupportAttributes
+    End Function
+    Public Function SettingsInsertAttributes() As Object
+        Return InsertAttributes
+    End Function
 End Class

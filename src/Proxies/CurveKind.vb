@@ -2,4 +2,10 @@ Friend NotInheritable Class CurveKind
     Friend Shared Function tja(o As Bottom) As Double
         Return o.BottomTypeByNumber
     End Function
+    Friend Shared Function Invoke(o As Bottom) As Double
+        Return o.BottomTypeByNumber
+    End Function
+    Friend Shared Function GetKind(o As Bottom) As Double
+        Return o.BottomTypeByNumber
+    End Function
 End Class
