@@ -617,4 +617,35 @@ Partial Public Class Last
             BL = value
         End Set
     End Property
+    ' Part #39 (morph): MorphFFD's landmark curves of the last (no member of the last holds them),
+    ' whether the optional one is set, and the body it remeshes (the last's body BL).
+    Friend Property LowArchLandmark As NurbsCurve
+    Friend Property ExternalMedialFixedPoint As NurbsCurve
+    Friend Property MonatomicSurfaceMedial As NurbsCurve
+    Friend Property AAnterior As NurbsCurve
+    Friend Property AAnteriorPointOnGingiva As NurbsCurve
+    Friend Property AAnteriorFortuitous As NurbsCurve
+    Friend Property BImmediateToEachSide1 As NurbsCurve
+    Friend Property BImmediateToEachSideOnGingiva1 As NurbsCurve
+    Friend Property BImmediateToEachSideFortuitous1 As NurbsCurve
+    Friend Property BisectorPoint As NurbsCurve
+    Friend Property BisectorPointOnGingiva As NurbsCurve
+    Friend Property Commisure1Point As NurbsCurve
+    Friend Property Commisure1PointOnGingiva As NurbsCurve
+    Friend Property Commisure1FortuitousPoint As NurbsCurve
+    Friend Property SSImmediateToEachSide As NurbsCurve
+    Friend Property BImmediateToEachSide2 As NurbsCurve
+    Friend Property BImmediateToEachSideOnGingiva2 As NurbsCurve
+    Friend Property BImmediateToEachSideFortuitous2 As NurbsCurve
+    Friend Property ExtraLandmark As NurbsCurve
+    Friend Property OptionalLandmark As NurbsCurve
+    Friend Property HasOptionalLandmark As Boolean
+    Friend Property LastBrep As Brep
+        Get
+            Return BL
+        End Get
+        Set(value As Brep)
+            BL = value
+        End Set
+    End Property
 End Class

@@ -319,5 +319,11 @@ Partial Public Class BrariRexPlugIn
             CurrentDocumentSettings.LastDimensionsAttributes = value
         End Set
     End Property
+    ''' <summary>MorphFFD's licence argument: the settings whose editing flag its twin AdjustMaterial checks there.</summary>
+    Public ReadOnly Property License As DocumentSettings
+        Get
+            Return CurrentDocumentSettings
+        End Get
+    End Property
 End Class
 End Namespace

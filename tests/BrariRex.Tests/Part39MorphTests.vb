@@ -263,4 +263,29 @@ Public Class Part39MorphTests
         p.IsLocked = False
     End Sub
 
+    ' MorphFFD ends the suspension and enables the panel, then a design being edited stops it with
+    ' its message; otherwise it takes the document and the view, remeshes the last's body (only the
+    ' CAD system does; the stand-in gives no mesh) and pairs its landmark curves by name: with no
+    ' pair in the document the run ends reading the first target's ends.
+    <Fact>
+    Public Sub MorphFFDStopsWhileEditingElseRemeshesTheLastsBody()
+        Dim s As HostSession = CommandsATests.Setup()
+        Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+        p.CurrentDocumentSettings.CurrentlyEditing = True
+        Assert.Equal(Result.Failure, CommandsATests.RunBehind(s, "MorphFFD"))
+        Assert.Single(CommandsATests.Shown)
+        Assert.False(p.IsSuspended)
+        Assert.True(CommandsATests.PanelEnabled)
+        Assert.Null(p.Doc)
+
+        p.CurrentDocumentSettings.CurrentlyEditing = False
+        p.LastActive.BL = Brep.CreateFromBox(New BoundingBox(New Point3d(0, 0, 0), New Point3d(1, 1, 1)))
+        p.IsInitialized = True
+        Assert.Equal(Result.Failure, CommandsATests.RunBehind(s, "MorphFFD"))
+        Assert.Empty(CommandsATests.Shown)
+        Assert.Same(s.Doc, p.Doc)
+        Assert.False(p.IsInitialized)
+        Assert.IsType(Of NullReferenceException)(s.LastException)
+    End Sub
+
 End Class
