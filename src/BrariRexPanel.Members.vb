@@ -37,4 +37,25 @@ Partial Public Class BrariRexPanel
     Public Sub CommandLock(enabled As Boolean)
         Parent.Enabled = enabled
     End Sub
+    ''' <summary>The panel is installed when it stands in its window.</summary>
+    Public ReadOnly Property isMenuInstalled As Boolean
+        Get
+            Return Parent IsNot Nothing
+        End Get
+    End Property
+    ''' <summary>Makes a form of the type and shows it, modal or not, on top or not.</summary>
+    Public Sub AddNewForm(formType As Type, modal As Boolean, topMost As Boolean)
+        Dim form As Form = CType(Activator.CreateInstance(formType), Form)
+        form.TopMost = topMost
+        If modal Then form.ShowDialog() Else form.Show()
+    End Sub
+    ' The shoe measures, the check distance, the last placed foot and insert and their depths of the placement.
+    Public Property widthSchuh As Double
+    Public Property lenghtSchuh As Double
+    Public Property heelschuh As Double
+    Public Property checkMinimumDistance As Double
+    Public Property lastFoot As BrariRex.docObj.Foot
+    Public Property lastInsert As BrariRex.docObj.Insert
+    Public Property latestAbsoluteDepth As Double
+    Public Property insertHeight As Double
 End Class

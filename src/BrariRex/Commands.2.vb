@@ -172,7 +172,7 @@ Namespace BrariRex
     ''' Rhino uses this Guid as the command's identity, so it must stay stable and differ from the
     ''' OpenFlattenForm Guid.
     ''' </summary>
-    <System.Runtime.InteropServices.Guid("74516b50-5c59-480a-b25e-c3c726d0c777"), CommandStyle(Style.ScriptRunner)>
+    <System.Runtime.InteropServices.Guid("74516b50-5c59-480a-b25e-c3c726d0c556"), CommandStyle(Style.ScriptRunner)>
     Public Class OpenMorphForm
         Inherits Rhino.Commands.Command
 

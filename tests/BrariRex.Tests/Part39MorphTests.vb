@@ -288,4 +288,29 @@ Public Class Part39MorphTests
         Assert.IsType(Of NullReferenceException)(s.LastException)
     End Sub
 
+    ' The placement commands start from the licensed state, else they cancel; they then read the
+    ' panel (with none open the run ends there); only the plug-in's own display modes go on (the
+    ' host's own, as here, end the run: OpenMorphForm asks for the render mode).
+    <Theory>
+    <InlineData("OpenFlattenForm", Result.Success, 0)>
+    <InlineData("OpenMorphForm", Result.Cancel, 1)>
+    <InlineData("AdjustInsertDepth", Result.Success, 0)>
+    <InlineData("AdjustLastDepthForInserts", Result.Success, 0)>
+    Public Sub PlacementCommandsNeedTheLicenceThePanelAndTheirDisplayMode(name As String, inShadedMode As Result, messages As Integer)
+        Dim s As HostSession = CommandsATests.Setup()
+        Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+        Panels.ClosePanel(BrariRexPanel.PanelId)
+        Assert.Equal(Result.Cancel, s.Run(name, New String() {}))
+        Dim r As Result
+        Dim shown As List(Of ShownWindows.Shown) = ShownWindows.Closing(Sub() BehindTheLicence.Run(Sub() r = s.Run(name, New String() {})))
+        Assert.Equal(Result.Failure, r)
+        Assert.IsType(Of NullReferenceException)(s.LastException)
+        Assert.Empty(shown)
+        s.Doc.Views.ActiveView.ActiveViewport.DisplayMode = Rhino.Display.DisplayModeDescription.FindByName("Shaded")
+        shown = RunShowing(s, name, r)
+        Assert.Equal(inShadedMode, r)
+        Assert.Equal(messages, ShownWindows.MessageBoxes(shown).Count)
+        Assert.Equal(0, s.Doc.Objects.Count)
+    End Sub
+
 End Class
