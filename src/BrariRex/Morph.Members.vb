@@ -136,11 +136,26 @@ Partial Public Class Morph
         Return FFD(NurbsSurface, P, BoundingBox)
     End Function
 
+    ''' <summary>
+    ''' A hidden number table held on Morph: the keys the state machines of Bottom.7, Last.19 and
+    ''' Last.42 start from. Like DataTables it holds no entries; every entry reads as zero.
+    ''' </summary>
+    Friend Shared Function ResolveStateKey(index As Integer) As Integer
+        Return 0
+    End Function
+
     ''' <summary>Each point's closest point on the mesh, in the points' order.</summary>
     Function BringOntoMesh(Mesh As Mesh, Points As List(Of Point3d)) As Point3d()
         Return Points.Select(Function(pt) Mesh.ClosestPoint(pt)).ToArray()
     End Function
 
+End Class
+
+Partial Public Class NewMorphScriptable
+    ''' <summary>A hidden number table held on NewMorphScriptable (Bottom.7's state codes): no entries, every entry reads as zero.</summary>
+    Friend Shared Function MapStateCode(index As Integer) As Integer
+        Return 0
+    End Function
 End Class
 
 ''' <summary>The shared helpers of the morph files: the Bernstein terms and the cage moves that take the command.</summary>
