@@ -9,4 +9,22 @@ Partial Public Class Insert
     Public Property HasShell As Boolean
     Public Property ShellCurve As Curve
     Public Property Thickness As Double
+    ' Part #40 (feet): the part's document objects as the edit-curve command draws, highlights,
+    ' selects, shows and hides them (PartDocumentObjects).
+    Friend Sub Draw(doc As RhinoDoc)
+        PartDocumentObjects.Draw(Me, doc)
+    End Sub
+    Friend Sub Highlight(doc As RhinoDoc)
+        PartDocumentObjects.Highlight(Me, doc)
+    End Sub
+    Friend Sub SelectObjects(doc As RhinoDoc, addToSelection As Boolean)
+        PartDocumentObjects.SelectObjects(Me, doc, addToSelection)
+    End Sub
+    Friend Sub SetObjectsVisible(doc As RhinoDoc, visible As Boolean)
+        PartDocumentObjects.SetVisible(PartDocumentObjects.DocumentObjects(Me, doc), doc, visible)
+    End Sub
+    ' The insert's outline: its curve objects.
+    Friend Sub SetOutlineVisible(doc As RhinoDoc, visible As Boolean)
+        PartDocumentObjects.SetVisible(PartDocumentObjects.DocumentObjects(Me, doc).Where(Function(o) TypeOf o.Geometry Is Rhino.Geometry.Curve), doc, visible)
+    End Sub
 End Class

@@ -11,4 +11,7 @@ Friend NotInheritable Class CurveSelector
     Friend Shared Function SelectCurves(s As DocumentSettings) As Rhino.DocObjects.Layer
         Return s.LayerLastCurves
     End Function
+    Friend Shared Function GetControl(s As DocumentSettings) As Rhino.DocObjects.Layer
+        Return s.LayerLastCurves
+    End Function
 End Class

@@ -2,4 +2,7 @@ Friend NotInheritable Class DocumentReader
     Friend Shared Function Read(doc As Rhino.RhinoDoc) As Rhino.DocObjects.Tables.NamedViewTable
         Return doc.NamedViews
     End Function
+    Friend Shared Function GetNamedViews(doc As Rhino.RhinoDoc) As Rhino.DocObjects.Tables.NamedViewTable
+        Return doc.NamedViews
+    End Function
 End Class

@@ -5,4 +5,7 @@ Friend NotInheritable Class FlagSetter
     Friend Shared Sub SetFlag(layer As Rhino.DocObjects.Layer, value As Boolean)
         layer.IsLocked = value
     End Sub
+    Friend Shared Sub SetEnabled(layer As Rhino.DocObjects.Layer, value As Boolean)
+        layer.IsLocked = value
+    End Sub
 End Class

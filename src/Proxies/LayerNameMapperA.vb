@@ -11,4 +11,7 @@ Friend NotInheritable Class LayerNameMapperA
     Friend Shared Function MapLayerNames(s As DocumentSettings) As Rhino.DocObjects.Layer
         Return s.LayerFoot
     End Function
+    Friend Shared Function GetControl(s As DocumentSettings) As Rhino.DocObjects.Layer
+        Return s.LayerFoot
+    End Function
 End Class

@@ -11,4 +11,7 @@ Friend NotInheritable Class LayerNameMapperB
     Friend Shared Function MapLayerNames(s As DocumentSettings) As Rhino.DocObjects.Layer
         Return s.LayerFootCurves
     End Function
+    Friend Shared Function GetControl(s As DocumentSettings) As Rhino.DocObjects.Layer
+        Return s.LayerFootCurves
+    End Function
 End Class

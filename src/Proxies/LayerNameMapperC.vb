@@ -11,4 +11,7 @@ Friend NotInheritable Class LayerNameMapperC
     Friend Shared Function MapLayerNames(s As DocumentSettings) As Rhino.DocObjects.Layer
         Return s.LayerFootSurfacesOrig
     End Function
+    Friend Shared Function GetControl(s As DocumentSettings) As Rhino.DocObjects.Layer
+        Return s.LayerFootSurfacesOrig
+    End Function
 End Class

@@ -8,4 +8,7 @@ Friend NotInheritable Class MeshSelector
     Friend Shared Function [Select](s As DocumentSettings) As Rhino.DocObjects.Layer
         Return s.LayerHeelCurves
     End Function
+    Friend Shared Function GetControl(s As DocumentSettings) As Rhino.DocObjects.Layer
+        Return s.LayerHeelCurves
+    End Function
 End Class

@@ -3,3 +3,8 @@ Friend NotInheritable Class ObjectIdReader2
         Return grip.OwnerId
     End Function
 End Class
+Friend NotInheritable Class ObjectIdReader
+    Friend Shared Function GetId(attributes As Rhino.DocObjects.ObjectAttributes) As Integer
+        Return attributes.LayerIndex
+    End Function
+End Class

@@ -5,4 +5,7 @@ Friend NotInheritable Class ObjectKindResolver
     Friend Shared Function wwy(s As DocumentSettings) As List(Of String)
         Return s.ObjectsBeingEdited
     End Function
+    Friend Shared Function GetCurveNames(s As DocumentSettings) As List(Of String)
+        Return s.ObjectsBeingEdited
+    End Function
 End Class

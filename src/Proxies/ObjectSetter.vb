@@ -5,4 +5,7 @@ Friend NotInheritable Class ObjectSetter
     Friend Shared Sub CommitChanges(layer As Rhino.DocObjects.Layer)
         layer.CommitChanges()
     End Sub
+    Friend Shared Sub Refresh(layer As Rhino.DocObjects.Layer)
+        layer.CommitChanges()
+    End Sub
 End Class

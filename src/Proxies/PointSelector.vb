@@ -11,4 +11,7 @@ Friend NotInheritable Class PointSelector
     Friend Shared Function SelectPoints(s As DocumentSettings) As Rhino.DocObjects.Layer
         Return s.LayerInsert
     End Function
+    Friend Shared Function GetControl(s As DocumentSettings) As Rhino.DocObjects.Layer
+        Return s.LayerInsert
+    End Function
 End Class

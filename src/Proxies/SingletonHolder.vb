@@ -856,6 +856,9 @@ Friend NotInheritable Class SingletonHolder529
     Friend Shared Sub Apply(p As BrariRex.BrariRexPlugIn, doc As Rhino.RhinoDoc)
         p.Doc = doc
     End Sub
+    Friend Shared Sub AttachDocument(p As BrariRex.BrariRexPlugIn, doc As Rhino.RhinoDoc)
+        p.Doc = doc
+    End Sub
 End Class
 Friend NotInheritable Class SingletonHolder530
     Friend Shared Sub GetLastSetProperties(p As BrariRex.BrariRexPlugIn)
@@ -874,6 +877,9 @@ Friend NotInheritable Class SingletonHolder530
         p.PopulatePerspectiveView()
     End Sub
     Friend Shared Sub Refresh(p As BrariRex.BrariRexPlugIn)
+        p.PopulatePerspectiveView()
+    End Sub
+    Friend Shared Sub LoadSavedData(p As BrariRex.BrariRexPlugIn)
         p.PopulatePerspectiveView()
     End Sub
 End Class
@@ -921,6 +927,9 @@ Friend NotInheritable Class SingletonHolder534
     Friend Shared Sub SetFlag(p As BrariRex.BrariRexPlugIn, value As Boolean)
         p.IsInitialized = value
     End Sub
+    Friend Shared Sub SetSuspended(p As BrariRex.BrariRexPlugIn, value As Boolean)
+        p.IsInitialized = value
+    End Sub
 End Class
 Friend NotInheritable Class SingletonHolder453
     Friend Shared Function EulerPoly(ByVal geom As Last, ByVal ParamArray p() As Rhino.Geometry.Point3d) As Rhino.Geometry.Mesh
@@ -929,6 +938,9 @@ Friend NotInheritable Class SingletonHolder453
 End Class
 Friend NotInheritable Class SingletonHolder468
     Friend Shared Function tao(l As Last) As Double
+        Return l.Length
+    End Function
+    Friend Shared Function GetLength(l As Last) As Double
         Return l.Length
     End Function
 End Class

@@ -11,4 +11,7 @@ Friend NotInheritable Class SolidSelector
     Friend Shared Function SelectSolids(s As DocumentSettings) As Rhino.DocObjects.Layer
         Return s.LayerLast
     End Function
+    Friend Shared Function GetControl(s As DocumentSettings) As Rhino.DocObjects.Layer
+        Return s.LayerLast
+    End Function
 End Class

@@ -11,4 +11,7 @@ Friend NotInheritable Class TextSelector
     Friend Shared Function SelectTexts(s As DocumentSettings) As Rhino.DocObjects.Layer
         Return s.LayerInsertSurfaces
     End Function
+    Friend Shared Function GetControl(s As DocumentSettings) As Rhino.DocObjects.Layer
+        Return s.LayerInsertSurfaces
+    End Function
 End Class

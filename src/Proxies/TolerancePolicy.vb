@@ -2,4 +2,7 @@ Friend NotInheritable Class TolerancePolicy
     Friend Shared Function wmw(foot As Foot) As Double
         Return foot.WaistGirth
     End Function
+    Friend Shared Function GetValue(foot As Foot) As Double
+        Return foot.WaistGirth
+    End Function
 End Class

@@ -10,4 +10,7 @@ Friend NotInheritable Class UnitVectorProvider
     Friend Shared Function [Get]() As Rhino.Geometry.Vector3d
         Return Rhino.Geometry.Vector3d.YAxis
     End Function
+    Friend Shared Function GetAxis() As Rhino.Geometry.Vector3d
+        Return Rhino.Geometry.Vector3d.YAxis
+    End Function
 End Class

@@ -11,4 +11,7 @@ Friend NotInheritable Class VectorAxisClassifierC
     Friend Shared Function GetZ(vector As Rhino.Geometry.Vector3d) As Double
         Return vector.Z
     End Function
+    Friend Shared Function GetAngle(vector As Rhino.Geometry.Vector3d) As Double
+        Return vector.Z
+    End Function
 End Class

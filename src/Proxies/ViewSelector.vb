@@ -11,4 +11,7 @@ Friend NotInheritable Class ViewSelector
     Friend Shared Function SelectViews(s As DocumentSettings) As Rhino.DocObjects.Layer
         Return s.LayerLastDimensionLines
     End Function
+    Friend Shared Function GetControl(s As DocumentSettings) As Rhino.DocObjects.Layer
+        Return s.LayerLastDimensionLines
+    End Function
 End Class

@@ -7,3 +7,12 @@ Namespace Rhino.Geometry
         End Function
     End Class
 End Namespace
+
+Namespace Rhino.Geometry
+    Partial Public Structure Transform
+        ''' <summary>Turns by roll about world X, then pitch about world Y, then yaw about world Z (radians).</summary>
+        Public Shared Function RotationZYX(yaw As Double, pitch As Double, roll As Double) As Transform
+            Return Rotation(yaw, Vector3d.ZAxis, Point3d.Origin) * Rotation(pitch, Vector3d.YAxis, Point3d.Origin) * Rotation(roll, Vector3d.XAxis, Point3d.Origin)
+        End Function
+    End Structure
+End Namespace

@@ -21,18 +21,19 @@ Public Class Part40Tests
     Private Shared Sub WithModel(test As Action(Of HostSession, Foot))
         Dim s As HostSession = BehindTheLicence.Session()
         Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
-        Dim last As Last = p.LastActive, insert As Insert = p.InsertActive, foot As Foot = p.ForefootActive
+        Dim last As Last = p.LastActive, insert As Insert = p.InsertActive, foot As Foot = p.ForefootActive, bottom As Bottom = p.BottomActive
         Dim settings As DocumentSettings = p.CurrentDocumentSettings, doc As RhinoDoc = p.Doc
         p.Doc = s.Doc
         p.CurrentDocumentSettings = New DocumentSettings()
         p.LastActive = New Last()
         p.InsertActive = New Insert()
+        p.BottomActive = New Bottom()
         p.ForefootActive = New Foot()
         Try
             BehindTheLicence.Run(Sub() test(s, p.ForefootActive))
         Finally
             Panels.ClosePanel(BrariRexPanel.PanelId)
-            p.LastActive = last : p.InsertActive = insert : p.ForefootActive = foot
+            p.LastActive = last : p.InsertActive = insert : p.ForefootActive = foot : p.BottomActive = bottom
             p.CurrentDocumentSettings = settings : p.Doc = doc
         End Try
     End Sub
@@ -101,4 +102,39 @@ Public Class Part40Tests
                       Assert.Equal(0.0, foot.AverageMalleolusHeight)
                   End Sub)
     End Sub
+    ' The settings' layers, each added to the document: Layer(name) gives it back.
+    Private Shared Function WithLayers(doc As RhinoDoc, settings As DocumentSettings) As Dictionary(Of String, Layer)
+        Dim layers As New Dictionary(Of String, Layer)
+        For Each name As String In {"LayerLast", "LayerLastSurfaces", "LayerLastCurves", "LayerLastDimensionLines", "LayerInsert", "LayerInsertSurfaces", "LayerInsertDimensionLines", "LayerBottom", "LayerHeelCurves", "LayerFoot", "LayerFootCurves", "LayerFootSurfacesOrig"}
+            Dim l As Layer = doc.Layers(doc.Layers.Add(name, System.Drawing.Color.Black))
+            CallByName(settings, name, CallType.Let, l)
+            layers(name) = l
+        Next
+        Return layers
+    End Function
+
+    ' EditCurve behind its licence check: the command attaches the document, backs the parts up and
+    ' starts a fresh list for the picked names; nothing picked ends it there. (With a pick, its loops
+    ' step by a hidden-table entry, zero here, and never end: no test runs them.)
+    <Fact>
+    Public Sub EditCurveWithNothingPickedBacksThePartsUpAndStartsAnEmptyNameList()
+        WithModel(Sub(s, foot)
+                      Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+                      WithLayers(s.Doc, p.CurrentDocumentSettings)
+                      Dim initialized As Boolean = p.IsInitialized, licenceType As String = p.LicenceType
+                      p.IsInitialized = True : p.LicenceType = "Full"
+                      OpenedPanel()
+                      Try
+                          Assert.Equal(Result.Success, s.Run("EditCurve", New String() {}))
+                      Finally
+                          p.IsInitialized = initialized : p.LicenceType = licenceType
+                      End Try
+                      Assert.Null(s.LastException)
+                      Assert.Empty(p.CurrentDocumentSettings.ObjectsBeingEdited)
+                      Assert.NotNull(p.LastActiveBackup)
+                      Assert.NotSame(p.LastActive, p.LastActiveBackup)
+                      Assert.Same(s.Doc, p.Doc)
+                  End Sub)
+    End Sub
+
 End Class

@@ -1,0 +1,5 @@
+Friend NotInheritable Class CacheClearer
+    Friend Shared Sub Clear()
+        Rhino.RhinoApp.ClearCommandHistoryWindow()
+    End Sub
+End Class

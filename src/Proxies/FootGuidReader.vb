@@ -1,0 +1,5 @@
+Friend NotInheritable Class FootGuidReader
+    Friend Shared Function GetId(foot As Foot) As Guid
+        Return foot.Foot2DID
+    End Function
+End Class

@@ -1,0 +1,5 @@
+Friend NotInheritable Class InsertBackupFactory
+    Friend Shared Function Create(source As Insert) As Insert
+        Return source.Clone()
+    End Function
+End Class

@@ -1,0 +1,40 @@
+' Stand-in of the host's API (RhinoCommon), part #40 (feet): the viewport members the edit-curve
+' command calls (construction plane, zoom to a screen window), the layout view type it tests for,
+' and the animated restore of a named view (restored at once: nothing is animated here).
+Imports System.Drawing
+Imports Rhino.Geometry
+
+Namespace Rhino.Display
+    Public Partial Class RhinoViewport
+        Private _constructionPlane As Plane = Plane.WorldXY
+
+        Public Sub SetConstructionPlane(plane As Plane)
+            _constructionPlane = plane
+        End Sub
+
+        Public Function ConstructionPlane() As Plane
+            Return _constructionPlane
+        End Function
+
+        ''' <summary>No screen is drawn here, so the camera stays; a window with no area is refused.</summary>
+        Public Function ZoomWindow(rect As Rectangle) As Boolean
+            Return rect.Width > 0 AndAlso rect.Height > 0
+        End Function
+    End Class
+
+    ''' <summary>A layout (page) view; the stand-in's documents open none.</summary>
+    Public Class RhinoPageView
+        Inherits RhinoView
+        Friend Sub New(doc As RhinoDoc, name As String)
+            MyBase.New(doc, name)
+        End Sub
+    End Class
+End Namespace
+
+Namespace Rhino.DocObjects.Tables
+    Partial Public Class NamedViewTable
+        Public Function RestoreAnimated(index As Integer, view As Display.RhinoView, backgroundAnimation As Boolean) As Boolean
+            Return Restore(index, view, backgroundAnimation)
+        End Function
+    End Class
+End Namespace
