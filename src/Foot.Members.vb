@@ -4,6 +4,9 @@ Imports Rhino.Geometry
 Imports Rhino.DocObjects
 
 Partial Public Class Foot
+    ' Part #36 (main form): the calf and knee girths the panel shows beside the foot's other girths.
+    Public Property CalfGirth As Double
+    Public Property KneeGirth As Double
     ' Part #40 (feet): the 2D foot's landmarks and measures (Foot.4, Foot.5).
     Public Property FootLength As Double
     Public Property MedialBallWidth As Double

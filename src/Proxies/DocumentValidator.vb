@@ -2,4 +2,7 @@ Friend NotInheritable Class DocumentValidator
     Friend Shared Function Validate(doc As Rhino.RhinoDoc) As Boolean
         Return TypeOf doc.Views.ActiveView Is Rhino.Display.RhinoPageView
     End Function
+    Friend Shared Function IsValid(doc As Rhino.RhinoDoc) As Boolean
+        Return BrepOperations.HasSelectedCurveObjects(doc)
+    End Function
 End Class
