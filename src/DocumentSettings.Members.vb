@@ -345,4 +345,42 @@ Partial Public Class DocumentSettings
     Public Function SettingsInsertAttributes() As Object
         Return InsertAttributes
     End Function
+    ' Part #40 (feet): the 2D foot import's choices (Foot.4) and the 3D foot's (Foot.7).
+    Public Property ImageMode As Boolean
+    Public Property CalibrateScale As Boolean
+    Public Property ReduceOutline As Boolean
+    Public Property OutlineReduction As Double
+    Public Property AddAllowance As Boolean
+    Public Property Allowance As Double
+    Public Property MirrorPoints As Boolean
+    Public Property ApplyCorrection As Boolean
+    Public Property EnableSimplifiedInchUnits As Boolean
+    Public Property CurveAttributes As Object
+    ''' <summary>The layer the scan is put on.</summary>
+    Friend ReadOnly Property ScanLayer As Object
+        Get
+            Return LayerFootSurfaces
+        End Get
+    End Property
+    ' The panel controls the 2D foot import reads and switches off while it runs.
+    Friend ReadOnly Property ScanLayerName As System.Windows.Forms.Control
+        Get
+            Return BrariRex.BrariRexPlugIn.Instance.m_UserControl.ValueBox29
+        End Get
+    End Property
+    Friend ReadOnly Property CurveSelector As System.Windows.Forms.CheckBox
+        Get
+            Return BrariRex.BrariRexPlugIn.Instance.m_UserControl.cbLayerLastFavorites
+        End Get
+    End Property
+    Friend ReadOnly Property GroupSelector As System.Windows.Forms.CheckBox
+        Get
+            Return BrariRex.BrariRexPlugIn.Instance.m_UserControl.cbLayerInsert_Favorites
+        End Get
+    End Property
+    Friend ReadOnly Property LayerSelector As System.Windows.Forms.CheckBox
+        Get
+            Return BrariRex.BrariRexPlugIn.Instance.m_UserControl.cbLayerFullLast1_Favorites
+        End Get
+    End Property
 End Class

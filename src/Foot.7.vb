@@ -1,3 +1,4 @@
+Imports BrariRex.BrariRex
 Imports Rhino
 Imports Rhino.DocObjects
 Imports Rhino.Geometry

@@ -119,4 +119,83 @@ Partial Public Class Foot
         SevenPoint1 = sevenPoints(1)
         SevenPoint2 = sevenPoints(2)
     End Sub
+
+    ' Part #40 (feet): the 2D foot's picked landmarks and their placed copies (Foot.4).
+    Public Property ScanId As Guid
+    Public Property ScanCopyId As Guid
+    Public Property MedialPointId As Guid
+    Public Property LateralPointId As Guid
+    Public Property AxisPointId As Guid
+    Public Property AxisPoint As Point3d
+    Public Property InstepPoint As Point3d
+    Public Property BallPoint As Point3d
+    Public Property ToeOffStartPoint As Point3d
+    Public Property ToeOffEndPoint As Point3d
+    Public Property OriginalMedialPoint As Point3d
+    Public Property OriginalLateralPoint As Point3d
+    Public Property OriginalInstepPoint As Point3d
+    Public Property OriginalHeelPoint As Point3d
+    Public Property OriginalBallPoint As Point3d
+    Public Property OriginalToeOffStartPoint As Point3d
+    Public Property OriginalToeOffEndPoint As Point3d
+    Public Property OriginalToePoint As Point3d
+    Public Property OriginalAxisPoint As Point3d
+    Public Property ToeOffAngle As Double
+
+    ''' <summary>
+    ''' Sets up the import's control parameters: the script commands' number format, and the
+    ''' optional axis pick cleared to the origin, which the import reads as "not picked" and derives
+    ''' from the medial and lateral points.
+    ''' </summary>
+    Public Sub ControlParameters()
+        NumberFormat = System.Globalization.NumberFormatInfo.InvariantInfo
+        AxisPoint = Point3d.Origin
+    End Sub
+
+    ' Part #40 (feet): the 3D foot's podology mesh, landmarks and measures (Foot.6, Foot.7).
+    Public Property PodologyMesh As Mesh
+    Public Property CBPoint As Point3d
+    Public Property BMPPoint As Point3d
+    Public Property MF1Point As Point3d
+    Public Property MF5Point As Point3d
+    Public Property MFC1Point As Point3d
+    Public Property MFC5Point As Point3d
+    Public Property HCRLPoint As Point3d
+    Public Property HCRBPoint As Point3d
+    Public Property FIP2Point As Point3d
+    Public Property HeelWidthCenter As Point3d
+    Public Property BallAxisPoint As Point3d
+    Public Property NodeFN1 As Point3d
+    Public Property NodeFN3 As Point3d
+    Public Property FLS As Double
+    Public Property DeltaX As Double
+    Public Property TraumaLength As Double
+    Public Property TraumDistance As Double
+    Public Property Traum3DDistance As Double
+    Public Property CBDistance As Double
+    Public Property BMPDistance As Double
+    Public Property AlphaAngle As Double
+    Public Property BallAxisDistance As Double
+    Public Property MidGirth As Double
+    Public Property HorizontalGirth As Double
+    ''' <summary>The foot's side as the girth planes read it: a foot that is not left is right.</summary>
+    Friend ReadOnly Property IsRightFoot As Boolean
+        Get
+            Return Not IsLeft
+        End Get
+    End Property
+
+    ' Part #40 (feet): the landmarks and their plan and side versions (Foot.9).
+    Public Property Landmark1 As Point3d
+    Public Property Landmark3 As Point3d
+    Public Property Landmark4 As Point3d
+    Public Property Landmark5 As Point3d
+    Public Property Landmark6 As Point3d
+    Public Property PointAtInsertion As Point3d
+    Public Property Landmark1XY As Point3d
+    Public Property Landmark3YZ As Point3d
+    Public Property Landmark4XY As Point3d
+    Public Property Landmark5XY As Point3d
+    Public Property Landmark6XY As Point3d
+    Public Property P_S_I_A As Point3d
 End Class

@@ -13,6 +13,33 @@ Friend NotInheritable Class PlugInState
     Public ReadOnly Property SectionTool As New ToolObjects()
     Public ReadOnly Property GuideObjects As New GuideObjectIds()
 
+    ' The plug-in's active model and design view, and the foot's side, as the 2D foot import reads them.
+    Public ReadOnly Property DocumentSettings As DocumentSettings
+        Get
+            Return BrariRex.BrariRexPlugIn.Instance.CurrentDocumentSettings
+        End Get
+    End Property
+    Public ReadOnly Property Last As Last
+        Get
+            Return BrariRex.BrariRexPlugIn.Instance.LastActive
+        End Get
+    End Property
+    Public ReadOnly Property DesignView As Rhino.Display.RhinoView
+        Get
+            Return BrariRex.BrariRexPlugIn.Instance.PerspectiveView
+        End Get
+    End Property
+    Public ReadOnly Property RightFoot As New FootSideChoice()
+
+    ''' <summary>The right-foot choice: checked when the active foot is not a left one.</summary>
+    Friend NotInheritable Class FootSideChoice
+        Public ReadOnly Property Checked As Boolean
+            Get
+                Return Not BrariRex.BrariRexPlugIn.Instance.ForefootActive.IsLeft
+            End Get
+        End Property
+    End Class
+
     ''' <summary>Ids of the objects one tool has added to the document.</summary>
     Friend NotInheritable Class ToolObjects
         Public ReadOnly Property Ids As New List(Of Guid)

@@ -319,5 +319,11 @@ Partial Public Class BrariRexPlugIn
             CurrentDocumentSettings.LastDimensionsAttributes = value
         End Set
     End Property
+    ' Part #40 (feet): the active model under the names the foot files read it by.
+    Friend ReadOnly Property FootSettings As Foot
+        Get
+            Return ForefootActive
+        End Get
+    End Property
 End Class
 End Namespace

@@ -14,3 +14,8 @@ Friend NotInheritable Class ObjectPicker
         Return Rhino.Input.RhinoGet.GetOneObject(prompt, acceptNothing, filter, objref)
     End Function
 End Class
+Friend NotInheritable Class ObjectPicker2
+    Friend Shared Function PickPoint(doc As Rhino.RhinoDoc, meshObjectId As Guid, prompt As String, acceptNothing As Boolean, ByRef point As Rhino.Geometry.Point3d) As Rhino.Commands.Result
+        Return Rhino.Input.RhinoGet.GetPointOnMesh(meshObjectId, prompt, acceptNothing, point)
+    End Function
+End Class

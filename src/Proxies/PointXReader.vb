@@ -18,3 +18,8 @@ Friend NotInheritable Class PointXReader2
         Return point.X
     End Function
 End Class
+Friend NotInheritable Class PointXReader
+    Friend Shared Function Read(vertex As Rhino.Geometry.Point3f) As Single
+        Return vertex.Y
+    End Function
+End Class

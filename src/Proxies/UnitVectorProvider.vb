@@ -22,4 +22,7 @@ Friend NotInheritable Class UnitVectorProvider
     Friend Shared Function GetAxis() As Rhino.Geometry.Vector3d
         Return Rhino.Geometry.Vector3d.YAxis
     End Function
+    Friend Shared Function GetXAxis() As Rhino.Geometry.Vector3d
+        Return Rhino.Geometry.Vector3d.YAxis
+    End Function
 End Class

@@ -8,4 +8,7 @@ Friend NotInheritable Class ViewportTools
     Friend Shared Function GetViewportId(view As Rhino.Display.RhinoView) As Guid
         Return view.ActiveViewportID
     End Function
+    Friend Shared Function GetViewport(view As Rhino.Display.RhinoView) As Guid
+        Return view.ActiveViewportID
+    End Function
 End Class

@@ -16,3 +16,12 @@ Namespace Rhino.Geometry
         End Function
     End Structure
 End Namespace
+
+Namespace Rhino.Geometry
+    Partial Public Class Mesh
+        ''' <summary>Splitting a mesh is modelling only the CAD system does: no pieces here.</summary>
+        Public Function Split(plane As Plane) As Mesh()
+            Return New Mesh() {}
+        End Function
+    End Class
+End Namespace

@@ -1,0 +1,5 @@
+Friend NotInheritable Class ColorSourceSetter
+    Friend Shared Sub SetColorSource(attributes As Rhino.DocObjects.ObjectAttributes, source As Rhino.DocObjects.ObjectColorSource)
+        attributes.ColorSource = source
+    End Sub
+End Class

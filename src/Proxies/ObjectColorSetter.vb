@@ -1,0 +1,5 @@
+Friend NotInheritable Class ObjectColorSetter
+    Friend Shared Sub SetColor(attributes As Rhino.DocObjects.ObjectAttributes, color As System.Drawing.Color)
+        attributes.ObjectColor = color
+    End Sub
+End Class

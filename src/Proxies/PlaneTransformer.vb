@@ -1,0 +1,5 @@
+Friend NotInheritable Class PlaneTransformer
+    Friend Shared Function Transform(ByRef plane As Rhino.Geometry.Plane, xform As Rhino.Geometry.Transform) As Boolean
+        Return plane.Transform(xform)
+    End Function
+End Class
