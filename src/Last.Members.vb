@@ -513,6 +513,10 @@ Partial Public Class Last
     Public Property BallAngle As Double
     Public Property GradeColumn As Integer
     Public Property GradeRow As Integer
+    ' Part #40 (feet): where the 2D foot is placed against the last (Foot.4).
+    Public Property ReferencePoint As Point3d
+    Public Property Position As Double
+    Public Property Correction As Double
     ' Part #40 (feet): where the foot is placed against the last (Foot.5, Foot.8).
     Public Property HeelPoint As Point3d
     Public Property BackPoint As Rhino.Geometry.Point
@@ -590,6 +594,20 @@ Partial Public Class Last
             BL = value
         End Set
     End Property
+    ' Part #40 (feet): the part's document objects as the edit-curve command draws, highlights,
+    ' selects, shows and hides them (PartDocumentObjects).
+    Friend Sub Draw(doc As RhinoDoc)
+        PartDocumentObjects.Draw(Me, doc)
+    End Sub
+    Friend Sub Highlight(doc As RhinoDoc)
+        PartDocumentObjects.Highlight(Me, doc)
+    End Sub
+    Friend Sub SelectObjects(doc As RhinoDoc, addToSelection As Boolean)
+        PartDocumentObjects.SelectObjects(Me, doc, addToSelection)
+    End Sub
+    Friend Sub SetObjectsVisible(doc As RhinoDoc, visible As Boolean)
+        PartDocumentObjects.SetVisible(PartDocumentObjects.DocumentObjects(Me, doc), doc, visible)
+    End Sub
     ' Part #39 (morph): MorphFFD's landmark curves of the last (no member of the last holds them),
     ' whether the optional one is set, and the body it remeshes (the last's body BL).
     Friend Property LowArchLandmark As NurbsCurve

@@ -319,6 +319,12 @@ Partial Public Class BrariRexPlugIn
             CurrentDocumentSettings.LastDimensionsAttributes = value
         End Set
     End Property
+    ' Part #40 (feet): the active model under the names the foot files read it by.
+    Friend ReadOnly Property FootSettings As Foot
+        Get
+            Return ForefootActive
+        End Get
+    End Property
     ''' <summary>MorphFFD's licence argument: the settings whose editing flag its twin AdjustMaterial checks there.</summary>
     Public ReadOnly Property License As DocumentSettings
         Get

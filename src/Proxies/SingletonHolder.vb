@@ -913,6 +913,9 @@ Friend NotInheritable Class SingletonHolder529
     Friend Shared Sub Apply(p As BrariRex.BrariRexPlugIn, doc As Rhino.RhinoDoc)
         p.Doc = doc
     End Sub
+    Friend Shared Sub AttachDocument(p As BrariRex.BrariRexPlugIn, doc As Rhino.RhinoDoc)
+        p.Doc = doc
+    End Sub
 End Class
 Friend NotInheritable Class SingletonHolder530
     Friend Shared Sub GetLastSetProperties(p As BrariRex.BrariRexPlugIn)
@@ -934,6 +937,9 @@ Friend NotInheritable Class SingletonHolder530
         p.PopulatePerspectiveView()
     End Sub
     Friend Shared Sub Prepare(p As BrariRex.BrariRexPlugIn)
+        p.PopulatePerspectiveView()
+    End Sub
+    Friend Shared Sub LoadSavedData(p As BrariRex.BrariRexPlugIn)
         p.PopulatePerspectiveView()
     End Sub
 End Class
@@ -987,6 +993,9 @@ Friend NotInheritable Class SingletonHolder534
     Friend Shared Sub SetValue(p As BrariRex.BrariRexPlugIn, value As Boolean)
         p.IsInitialized = value
     End Sub
+    Friend Shared Sub SetSuspended(p As BrariRex.BrariRexPlugIn, value As Boolean)
+        p.IsInitialized = value
+    End Sub
 End Class
 Friend NotInheritable Class SingletonHolder453
     Friend Shared Function EulerPoly(ByVal geom As Last, ByVal ParamArray p() As Rhino.Geometry.Point3d) As Rhino.Geometry.Mesh
@@ -1011,6 +1020,9 @@ Friend NotInheritable Class SingletonHolder468
     End Function
     Friend Shared Function GetBodyUpdate(o As Last) As Double
         Return o.Length
+    End Function
+    Friend Shared Function GetLength(l As Last) As Double
+        Return l.Length
     End Function
 End Class
 Friend NotInheritable Class SingletonHolder492
