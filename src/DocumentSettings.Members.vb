@@ -17,4 +17,7 @@ Partial Public Class DocumentSettings
     Public Function SettingsInsertAttributes() As Object
         Return InsertAttributes
     End Function
+    Public Property IsUpdating As Boolean
+    Public Property ManualMode As Boolean
+    Public Property ExportEnabled As Boolean
 End Class

@@ -65,4 +65,12 @@ Partial Public Class Insert
     Public Function InsertBrep() As Brep
         Return InsertBody
     End Function
+    ' The orthotic's build (MakeOrthotic): its scan, side, outline, base and option flags, its
+    ' parts.
+    Public Property HasScan As Boolean
+    Public Property HasSide As Boolean
+    Public Property HasOutline As Boolean
+    Public Property HasBase As Boolean
+    Public Property OptionEnabled As Boolean
+    Public Property Parts As Brep()
 End Class

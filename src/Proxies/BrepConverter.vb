@@ -17,4 +17,7 @@ Friend NotInheritable Class BrepConverter
     Friend Shared Function ukn(o As Insert) As Rhino.Geometry.Brep
         Return o.InsertTop
     End Function
+    Friend Shared Function ToBrep(subd As Rhino.Geometry.SubD) As Rhino.Geometry.Brep
+        Return subd.ToBrep()
+    End Function
 End Class

@@ -23,6 +23,9 @@ Friend NotInheritable Class CurveFactory2
     Friend Shared Function VectorBetween(ByVal a As Rhino.Geometry.Point3d, ByVal b As Rhino.Geometry.Point3d) As Rhino.Geometry.Vector3d
         Return a - b
     End Function
+    Friend Shared Function Subtract(ByVal a As Rhino.Geometry.Point3d, ByVal b As Rhino.Geometry.Point3d) As Rhino.Geometry.Vector3d
+        Return a - b
+    End Function
 End Class
 Friend NotInheritable Class CurveFactory
     Friend Shared Function Create(curve As Rhino.Geometry.Curve, plane As Rhino.Geometry.Plane) As Rhino.Geometry.Curve

@@ -784,6 +784,9 @@ Friend NotInheritable Class SingletonHolder535
     Friend Shared Function GetValue(p As BrariRex.BrariRexPlugIn) As Bottom
         Return p.BottomActive
     End Function
+    Friend Shared Function GetContext(p As BrariRex.BrariRexPlugIn) As Bottom
+        Return p.BottomActive
+    End Function
 End Class
 Friend NotInheritable Class SingletonHolder465
     Friend Shared Function Round(value As Double) As Double
@@ -837,6 +840,9 @@ Friend NotInheritable Class SingletonHolder518
     ' The ball width: Insert.9 splits a line of this length medial/lateral across the ball, and
     ' MainForm.4/.6 relate it to the perpendicular ball width through the ball angle's sine.
     Friend Shared Function GetValue(o As Last) As Double
+        Return o.BallWidth
+    End Function
+    Friend Shared Function GetWallWidth(o As Last) As Double
         Return o.BallWidth
     End Function
 End Class
@@ -932,6 +938,9 @@ Friend NotInheritable Class SingletonHolder453
 End Class
 Friend NotInheritable Class SingletonHolder468
     Friend Shared Function tao(l As Last) As Double
+        Return l.Length
+    End Function
+    Friend Shared Function GetSize(l As Last) As Double
         Return l.Length
     End Function
 End Class
@@ -1133,5 +1142,10 @@ End Class
 Friend NotInheritable Class SingletonHolder485
     Friend Shared Function CurrentValue(o As Rhino.Input.Custom.OptionDouble) As Double
         Return o.CurrentValue
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder519
+    Friend Shared Function GetAngle(o As Last) As Double
+        Return o.AllowanceBallLineAngle
     End Function
 End Class

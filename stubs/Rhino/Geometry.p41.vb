@@ -9,3 +9,42 @@ Namespace Rhino.Geometry
         End Function
     End Class
 End Namespace
+
+Namespace Rhino.Geometry
+    ' Meshing, solids and booleans need the CAD system: the stand-in makes none.
+    Public Class MeshingParameters
+        Public Sub New()
+        End Sub
+        Public Sub New(density As Double)
+            Me.RelativeTolerance = density
+        End Sub
+        Public Property RelativeTolerance As Double
+    End Class
+
+    Partial Public Class Mesh
+        Public Shared Function CreateFromSurface(surface As Surface, meshingParameters As MeshingParameters) As Mesh
+            Return Nothing
+        End Function
+    End Class
+
+    Partial Public Class Brep
+        Public Shared Function CreateFromSphere(sphere As Sphere) As Brep
+            Return Nothing
+        End Function
+        Public Shared Function CreateBooleanDifference(firstBrep As Brep, secondBrep As Brep, tolerance As Double, manifoldOnly As Boolean) As Brep()
+            Return New Brep() {}
+        End Function
+    End Class
+
+    Partial Public MustInherit Class Curve
+        ' Division by length: the curve's own division, then the points at those parameters,
+        ' reversed when asked.
+        Public Function DivideByLength(segmentLength As Double, includeEnds As Boolean, reverse As Boolean, ByRef points As Point3d()) As Double()
+            Dim t As Double() = DivideByLength(segmentLength, includeEnds)
+            If t Is Nothing Then points = Nothing : Return Nothing
+            If reverse Then Array.Reverse(t)
+            points = t.Select(Function(x) PointAt(x)).ToArray()
+            Return t
+        End Function
+    End Class
+End Namespace

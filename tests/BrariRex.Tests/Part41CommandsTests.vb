@@ -293,4 +293,76 @@ Public Class Part41CommandsTests
                 End Try
             End Sub)
     End Sub
+
+    ' MakeOrthotic: with the licence type the hidden table names (empty, as the unset type reads)
+    ' and no morph credit used on the last, the command ends at once, leaving the plug-in as it was.
+    <Fact>
+    Public Sub MakeOrthoticEndsAtOnceWithoutAUsedMorphCredit()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = Ready(False)
+                p.IsSuspended = True
+                Assert.Equal(Result.Success, s.Run("MakeOrthotic", New String() {}))
+                Assert.True(p.IsSuspended)
+                Assert.Equal(0, s.Doc.Objects.Count)
+            End Sub)
+    End Sub
+
+    ' An insert without a scan, or without a side on a last without SubD, gets its message and
+    ' nothing is built; both paths report success.
+    <Fact>
+    Public Sub MakeOrthoticNeedsAScanAndASideOrSubD()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = Ready(False)
+                p.LastActive.MorphCreditUsed = True
+                ShownWindows.OpenedPanel()
+                Try
+                    Dim r As Result
+                    Dim shown As List(Of ShownWindows.Shown) = ShownWindows.Closing(Sub() r = s.Run("MakeOrthotic", New String() {}))
+                    Assert.Equal(Result.Success, r)
+                    Assert.Single(ShownWindows.MessageBoxes(shown))
+                    p.InsertActive.HasScan = True
+                    shown = ShownWindows.Closing(Sub() r = s.Run("MakeOrthotic", New String() {}))
+                    Assert.Equal(Result.Success, r)
+                    Assert.Single(ShownWindows.MessageBoxes(shown))
+                    Assert.Equal(0, s.Doc.Objects.Count)
+                Finally
+                    Panels.ClosePanel(BrariRexPanel.PanelId)
+                End Try
+            End Sub)
+    End Sub
+
+    ' With a scan and a side, the last's and the insert's ten layers are set for the build (the
+    ' first nine by hidden-table flags, all off here, the insert's dimension lines by the manual
+    ' mode) with the updating flag raised and lowered around it; an insert without an outline
+    ' builds nothing and the command succeeds.
+    <Fact>
+    Public Sub MakeOrthoticSetsTheLayersAndBuildsNothingWithoutAnOutline()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = Ready(False)
+                p.LastActive.MorphCreditUsed = True
+                p.InsertActive.HasScan = True
+                p.InsertActive.HasSide = True
+                Dim settings As DocumentSettings = p.CurrentDocumentSettings
+                settings.LayerLast = New Layer() With {.IsVisible = True}
+                settings.LayerInsertDimensionLines = New Layer() With {.IsVisible = False}
+                settings.ManualMode = True
+                settings.IsUpdating = True
+                ShownWindows.OpenedPanel()
+                Try
+                    Assert.Equal(Result.Success, s.Run("MakeOrthotic", New String() {}))
+                    Assert.False(settings.LayerLast.IsVisible)
+                    Assert.True(settings.LayerInsertDimensionLines.IsVisible)
+                    Assert.False(settings.IsUpdating)
+                    Assert.Equal(0, s.Doc.Objects.Count)
+                Finally
+                    Panels.ClosePanel(BrariRexPanel.PanelId)
+                End Try
+            End Sub)
+    End Sub
 End Class

@@ -1,0 +1,5 @@
+Friend NotInheritable Class BrepMerger
+    Friend Shared Function Merge(doc As Rhino.RhinoDoc, a As Rhino.Geometry.Brep, b As Rhino.Geometry.Brep) As Rhino.Geometry.Brep
+        Return BrariRex.MakeOrthoticModule.UnionBreps(doc, a, b)
+    End Function
+End Class

@@ -1,0 +1,5 @@
+Friend NotInheritable Class LastOffsetReader
+    Friend Shared Function GetOffset(o As Last) As Double
+        Return o.LastTopOffset
+    End Function
+End Class

@@ -1,0 +1,8 @@
+Friend NotInheritable Class ObjectAdder
+    Friend Shared Function Add(a As Object, b As Object) As Object
+        Return CompilerServices.Operators.AddObject(a, b)
+    End Function
+    Friend Shared Function Add(objects As Rhino.DocObjects.Tables.ObjectTable, geometry As Rhino.Geometry.GeometryBase, attributes As Rhino.DocObjects.ObjectAttributes) As Guid
+        Return objects.Add(geometry, attributes)
+    End Function
+End Class
