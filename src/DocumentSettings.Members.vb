@@ -20,4 +20,6 @@ Partial Public Class DocumentSettings
     Public Property IsUpdating As Boolean
     Public Property ManualMode As Boolean
     Public Property ExportEnabled As Boolean
+    Public Property SplitUsingModel As Boolean
+    Public Property LayoutRotation As Double
 End Class

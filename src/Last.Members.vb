@@ -57,4 +57,10 @@ Partial Public Class Last
     Public Property BackWavySurface As Surface
     Public Property SplitWavySurface As Surface
     Public Property SplitBackWavySurface As Surface
+    ' The flattening (FlattenLast): the curves that open the hanger hole, and the layout's offset.
+    Public Property TopOpenCurve As Curve
+    Public Property FrontOpenCurve As Curve
+    Public Property RearOpenCurve As Curve
+    Public Property SideOpenCurve As Curve
+    Public Property LayoutOffset As Double
 End Class

@@ -5,4 +5,7 @@ Friend NotInheritable Class CurveAnalyzer
     Friend Shared Function uzd(last As Last) As Boolean
         Return last.IsLeft
     End Function
+    Friend Shared Function IsLeft(last As Last) As Boolean
+        Return last.IsLeft
+    End Function
 End Class

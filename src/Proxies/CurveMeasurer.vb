@@ -2,4 +2,7 @@ Friend NotInheritable Class CurveMeasurer
     Friend Shared Function whk(l As Last) As Boolean
         Return l.IncludeChopToe
     End Function
+    Friend Shared Function HasHeelCut(l As Last) As Boolean
+        Return l.IncludeChopToe
+    End Function
 End Class

@@ -14,4 +14,7 @@ Friend NotInheritable Class DefaultPlaneFactory
     Friend Shared Function GetTangent() As Rhino.Geometry.Vector3d
         Return Rhino.Geometry.Vector3d.XAxis
     End Function
+    Friend Shared Function GetNormal() As Rhino.Geometry.Vector3d
+        Return Rhino.Geometry.Vector3d.XAxis
+    End Function
 End Class

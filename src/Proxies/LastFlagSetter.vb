@@ -2,4 +2,7 @@ Friend NotInheritable Class LastFlagSetter
     Friend Shared Sub SetValid(o As Last, value As Boolean)
         o.TrimLastByInsertSurface = value
     End Sub
+    Friend Shared Sub SetLayoutReady(o As Last, value As Boolean)
+        o.TrimLastByInsertSurface = value
+    End Sub
 End Class

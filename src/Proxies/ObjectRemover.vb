@@ -5,4 +5,7 @@ Friend NotInheritable Class ObjectRemover
     Friend Shared Function Run(obj As Rhino.DocObjects.RhinoObject) As Boolean
         Return obj.CommitChanges()
     End Function
+    Friend Shared Function Commit(obj As Rhino.DocObjects.RhinoObject) As Boolean
+        Return obj.CommitChanges()
+    End Function
 End Class

@@ -168,3 +168,8 @@ Friend NotInheritable Class ShellHolder013
         Return geometry.Duplicate()
     End Function
 End Class
+Friend NotInheritable Class ShellHolder017
+    Friend Shared Function Mirror(plane As Rhino.Geometry.Plane) As Rhino.Geometry.Transform
+        Return Rhino.Geometry.Transform.Mirror(plane)
+    End Function
+End Class

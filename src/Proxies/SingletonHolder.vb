@@ -787,6 +787,9 @@ Friend NotInheritable Class SingletonHolder535
     Friend Shared Function GetContext(p As BrariRex.BrariRexPlugIn) As Bottom
         Return p.BottomActive
     End Function
+    Friend Shared Function GetModel(p As BrariRex.BrariRexPlugIn) As Bottom
+        Return p.BottomActive
+    End Function
 End Class
 Friend NotInheritable Class SingletonHolder465
     Friend Shared Function Round(value As Double) As Double
@@ -865,6 +868,9 @@ Friend NotInheritable Class SingletonHolder529
     Friend Shared Sub Apply(p As BrariRex.BrariRexPlugIn, doc As Rhino.RhinoDoc)
         p.Doc = doc
     End Sub
+    Friend Shared Sub ClearTempLayers(p As BrariRex.BrariRexPlugIn, doc As Rhino.RhinoDoc)
+        p.Doc = doc
+    End Sub
 End Class
 Friend NotInheritable Class SingletonHolder530
     Friend Shared Sub GetLastSetProperties(p As BrariRex.BrariRexPlugIn)
@@ -928,6 +934,9 @@ Friend NotInheritable Class SingletonHolder534
         p.IsInitialized = value
     End Sub
     Friend Shared Sub SetFlag(p As BrariRex.BrariRexPlugIn, value As Boolean)
+        p.IsInitialized = value
+    End Sub
+    Friend Shared Sub SetRedraw(p As BrariRex.BrariRexPlugIn, value As Boolean)
         p.IsInitialized = value
     End Sub
 End Class

@@ -14,4 +14,7 @@ Friend NotInheritable Class VectorAxisClassifierB
     Friend Shared Function Classify(vector As Rhino.Geometry.Vector3d) As Double
         Return vector.Y
     End Function
+    Friend Shared Function GetY(vector As Rhino.Geometry.Vector3d) As Double
+        Return vector.Y
+    End Function
 End Class

@@ -48,3 +48,57 @@ Namespace Rhino.Geometry
         End Function
     End Class
 End Namespace
+
+Namespace Rhino.Geometry
+    Public Class MeshBooleanOptions
+        Public Property Tolerance As Double
+    End Class
+
+    Partial Public Class Mesh
+        ' Mesh booleans need the CAD system: the stand-in makes none and answers Nothing.
+        Public Shared Function CreateBooleanDifference(firstSet As IEnumerable(Of Mesh), secondSet As IEnumerable(Of Mesh), options As MeshBooleanOptions, ByRef commandResult As Rhino.Commands.Result) As Mesh()
+            commandResult = Rhino.Commands.Result.Nothing
+            Return New Mesh() {}
+        End Function
+    End Class
+End Namespace
+
+Namespace Rhino.Geometry
+    Partial Public Class Brep
+        Public Shared Function CreateBooleanDifference(firstSet As IEnumerable(Of Brep), secondSet As IEnumerable(Of Brep), tolerance As Double, manifoldOnly As Boolean) As Brep()
+            Return New Brep() {}
+        End Function
+    End Class
+
+    Partial Public MustInherit Class Surface
+        ' Rebuilding a surface is surface modelling the CAD system does: none here.
+        Public Function Rebuild(uDegree As Integer, vDegree As Integer, uPointCount As Integer, vPointCount As Integer) As NurbsSurface
+            Return Nothing
+        End Function
+    End Class
+
+    Partial Public MustInherit Class Curve
+        ' The polyline through the curve's own sample points (the stand-in's approximation).
+        Public Function ToPolyline(tolerance As Double, angleTolerance As Double, minimumLength As Double, maximumLength As Double) As PolylineCurve
+            Return New PolylineCurve(SampleParameters().Select(Function(t) PointAt(t)))
+        End Function
+    End Class
+
+    Partial Public Class Mesh
+        ' The normal of the face the point lies on, from its first three corners.
+        Public Function NormalAt(meshPoint As MeshPoint) As Vector3d
+            Dim face As MeshFace = m_faces(meshPoint.FaceIndex)
+            Dim a As Point3d = m_vertices(face.A), b As Point3d = m_vertices(face.B), c As Point3d = m_vertices(face.C)
+            Dim n As Vector3d = Vector3d.CrossProduct(b - a, c - a)
+            n.Unitize()
+            Return n
+        End Function
+    End Class
+
+    Partial Public Class SubDEdge
+        ' The edge's limit curve needs the CAD system's SubD surface: none here.
+        Public Function ToNurbsCurve(clampEnds As Boolean) As NurbsCurve
+            Return Nothing
+        End Function
+    End Class
+End Namespace

@@ -1,0 +1,5 @@
+Friend NotInheritable Class BrepDuplicator
+    Friend Shared Function Duplicate(brep As Rhino.Geometry.Brep) As Rhino.Geometry.Brep
+        Return brep.DuplicateBrep()
+    End Function
+End Class

@@ -1,0 +1,5 @@
+Friend NotInheritable Class MeshAppender
+    Friend Shared Sub Append(mesh As Rhino.Geometry.Mesh, other As Rhino.Geometry.Mesh)
+        mesh.Append(other)
+    End Sub
+End Class
