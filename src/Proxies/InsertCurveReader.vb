@@ -1,4 +1,7 @@
 Friend NotInheritable Class InsertCurveReader
+    Friend Shared Function Invoke(o As Insert) As Rhino.Geometry.NurbsCurve
+        Return o.TopEdge
+    End Function
     Friend Shared Function GetCurve(o As Insert) As Rhino.Geometry.NurbsCurve
         Return o.SandalTopEdge
     End Function

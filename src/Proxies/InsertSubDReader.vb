@@ -1,4 +1,7 @@
 Friend NotInheritable Class InsertSubDReader
+    Friend Shared Function Invoke(o As Insert) As Rhino.Geometry.SubD
+        Return o.InsertTopSubD
+    End Function
     Friend Shared Function Read(o As Insert) As Rhino.Geometry.SubD
         Return o.InsertTopSubD
     End Function

@@ -28,9 +28,6 @@ Namespace Rhino.Geometry
     End Class
 
     Partial Public Class Brep
-        Public Shared Function CreateFromSphere(sphere As Sphere) As Brep
-            Return Nothing
-        End Function
         Public Shared Function CreateBooleanDifference(firstBrep As Brep, secondBrep As Brep, tolerance As Double, manifoldOnly As Boolean) As Brep()
             Return New Brep() {}
         End Function
@@ -85,14 +82,6 @@ Namespace Rhino.Geometry
     End Class
 
     Partial Public Class Mesh
-        ' The normal of the face the point lies on, from its first three corners.
-        Public Function NormalAt(meshPoint As MeshPoint) As Vector3d
-            Dim face As MeshFace = m_faces(meshPoint.FaceIndex)
-            Dim a As Point3d = m_vertices(face.A), b As Point3d = m_vertices(face.B), c As Point3d = m_vertices(face.C)
-            Dim n As Vector3d = Vector3d.CrossProduct(b - a, c - a)
-            n.Unitize()
-            Return n
-        End Function
     End Class
 
     Partial Public Class SubDEdge

@@ -302,6 +302,7 @@ Public Class Part41CommandsTests
         BehindTheLicence.Run(
             Sub()
                 Dim p As BrariRexPlugIn = Ready(False)
+                p.LicenceType = Nothing
                 p.IsSuspended = True
                 Assert.Equal(Result.Success, s.Run("MakeOrthotic", New String() {}))
                 Assert.True(p.IsSuspended)
