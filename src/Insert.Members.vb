@@ -76,6 +76,14 @@ Partial Public Class Insert
     End Function
     ' Part #43 (material thicknesses): MaterialThicknesses saves its box 43 here
     Public Property Thickness43 As Double
+    ' The orthotic's build (MakeOrthotic): its scan, side, outline, base and option flags, its
+    ' parts.
+    Public Property HasScan As Boolean
+    Public Property HasSide As Boolean
+    Public Property HasOutline As Boolean
+    Public Property HasBase As Boolean
+    Public Property OptionEnabled As Boolean
+    Public Property Parts As Brep()
     ' Part #40 (feet): the part's document objects as the edit-curve command draws, highlights,
     ' selects, shows and hides them (PartDocumentObjects).
     Friend Sub Draw(doc As RhinoDoc)

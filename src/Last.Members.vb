@@ -594,6 +594,12 @@ Partial Public Class Last
             BL = value
         End Set
     End Property
+    ' The flattening (FlattenLast): the curves that open the hanger hole, and the layout's offset.
+    Public Property TopOpenCurve As Curve
+    Public Property FrontOpenCurve As Curve
+    Public Property RearOpenCurve As Curve
+    Public Property SideOpenCurve As Curve
+    Public Property LayoutOffset As Double
     ' Part #40 (feet): the part's document objects as the edit-curve command draws, highlights,
     ' selects, shows and hides them (PartDocumentObjects).
     Friend Sub Draw(doc As RhinoDoc)

@@ -8,6 +8,9 @@ Friend NotInheritable Class CurveAnalyzer
     Friend Shared Function IsSet(last As Last) As Boolean
         Return last.IsLeft
     End Function
+    Friend Shared Function IsLeft(last As Last) As Boolean
+        Return last.IsLeft
+    End Function
     Friend Shared Function IsReversed(last As Last) As Boolean
         Return last.IsLeft
     End Function

@@ -17,6 +17,9 @@ Friend NotInheritable Class DefaultPlaneFactory
     Friend Shared Function Invoke() As Rhino.Geometry.Vector3d
         Return Rhino.Geometry.Vector3d.XAxis
     End Function
+    Friend Shared Function GetNormal() As Rhino.Geometry.Vector3d
+        Return Rhino.Geometry.Vector3d.XAxis
+    End Function
     Friend Shared Function GetXAxis() As Rhino.Geometry.Vector3d
         Return Rhino.Geometry.Vector3d.XAxis
     End Function

@@ -805,6 +805,12 @@ Friend NotInheritable Class SingletonHolder535
     Friend Shared Function Invoke(p As BrariRex.BrariRexPlugIn) As Bottom
         Return p.BottomActive
     End Function
+    Friend Shared Function GetContext(p As BrariRex.BrariRexPlugIn) As Bottom
+        Return p.BottomActive
+    End Function
+    Friend Shared Function GetModel(p As BrariRex.BrariRexPlugIn) As Bottom
+        Return p.BottomActive
+    End Function
 End Class
 Friend NotInheritable Class SingletonHolder465
     Friend Shared Function Round(value As Double) As Double
@@ -893,6 +899,9 @@ Friend NotInheritable Class SingletonHolder518
     Friend Shared Function GetBodyY(o As Last) As Double
         Return o.BallWidth
     End Function
+    Friend Shared Function GetWallWidth(o As Last) As Double
+        Return o.BallWidth
+    End Function
 End Class
 Friend NotInheritable Class SingletonHolder529
     Friend Shared Sub AddInformationIntoRhinoDoc(p As BrariRex.BrariRexPlugIn, doc As Rhino.RhinoDoc)
@@ -911,6 +920,9 @@ Friend NotInheritable Class SingletonHolder529
         p.Doc = doc
     End Sub
     Friend Shared Sub Apply(p As BrariRex.BrariRexPlugIn, doc As Rhino.RhinoDoc)
+        p.Doc = doc
+    End Sub
+    Friend Shared Sub ClearTempLayers(p As BrariRex.BrariRexPlugIn, doc As Rhino.RhinoDoc)
         p.Doc = doc
     End Sub
     Friend Shared Sub AttachDocument(p As BrariRex.BrariRexPlugIn, doc As Rhino.RhinoDoc)
@@ -993,6 +1005,9 @@ Friend NotInheritable Class SingletonHolder534
     Friend Shared Sub SetValue(p As BrariRex.BrariRexPlugIn, value As Boolean)
         p.IsInitialized = value
     End Sub
+    Friend Shared Sub SetRedraw(p As BrariRex.BrariRexPlugIn, value As Boolean)
+        p.IsInitialized = value
+    End Sub
     Friend Shared Sub SetSuspended(p As BrariRex.BrariRexPlugIn, value As Boolean)
         p.IsInitialized = value
     End Sub
@@ -1020,6 +1035,9 @@ Friend NotInheritable Class SingletonHolder468
     End Function
     Friend Shared Function GetBodyUpdate(o As Last) As Double
         Return o.Length
+    End Function
+    Friend Shared Function GetSize(l As Last) As Double
+        Return l.Length
     End Function
     Friend Shared Function GetLength(l As Last) As Double
         Return l.Length
@@ -3177,6 +3195,9 @@ Friend NotInheritable Class SingletonHolder519
     End Function
     Friend Shared Function Read(ByVal l As Last) As Double
         Return l.HeelGapTotal
+    End Function
+    Friend Shared Function GetAngle(o As Last) As Double
+        Return o.AllowanceBallLineAngle
     End Function
 End Class
 Friend NotInheritable Class SingletonHolder491

@@ -9,3 +9,85 @@ Namespace Rhino.Geometry
         End Function
     End Class
 End Namespace
+
+Namespace Rhino.Geometry
+    ' Meshing, solids and booleans need the CAD system: the stand-in makes none.
+    Public Class MeshingParameters
+        Public Sub New()
+        End Sub
+        Public Sub New(density As Double)
+            Me.RelativeTolerance = density
+        End Sub
+        Public Property RelativeTolerance As Double
+    End Class
+
+    Partial Public Class Mesh
+        Public Shared Function CreateFromSurface(surface As Surface, meshingParameters As MeshingParameters) As Mesh
+            Return Nothing
+        End Function
+    End Class
+
+    Partial Public Class Brep
+        Public Shared Function CreateBooleanDifference(firstBrep As Brep, secondBrep As Brep, tolerance As Double, manifoldOnly As Boolean) As Brep()
+            Return New Brep() {}
+        End Function
+    End Class
+
+    Partial Public MustInherit Class Curve
+        ' Division by length: the curve's own division, then the points at those parameters,
+        ' reversed when asked.
+        Public Function DivideByLength(segmentLength As Double, includeEnds As Boolean, reverse As Boolean, ByRef points As Point3d()) As Double()
+            Dim t As Double() = DivideByLength(segmentLength, includeEnds)
+            If t Is Nothing Then points = Nothing : Return Nothing
+            If reverse Then Array.Reverse(t)
+            points = t.Select(Function(x) PointAt(x)).ToArray()
+            Return t
+        End Function
+    End Class
+End Namespace
+
+Namespace Rhino.Geometry
+    Public Class MeshBooleanOptions
+        Public Property Tolerance As Double
+    End Class
+
+    Partial Public Class Mesh
+        ' Mesh booleans need the CAD system: the stand-in makes none and answers Nothing.
+        Public Shared Function CreateBooleanDifference(firstSet As IEnumerable(Of Mesh), secondSet As IEnumerable(Of Mesh), options As MeshBooleanOptions, ByRef commandResult As Rhino.Commands.Result) As Mesh()
+            commandResult = Rhino.Commands.Result.Nothing
+            Return New Mesh() {}
+        End Function
+    End Class
+End Namespace
+
+Namespace Rhino.Geometry
+    Partial Public Class Brep
+        Public Shared Function CreateBooleanDifference(firstSet As IEnumerable(Of Brep), secondSet As IEnumerable(Of Brep), tolerance As Double, manifoldOnly As Boolean) As Brep()
+            Return New Brep() {}
+        End Function
+    End Class
+
+    Partial Public MustInherit Class Surface
+        ' Rebuilding a surface is surface modelling the CAD system does: none here.
+        Public Function Rebuild(uDegree As Integer, vDegree As Integer, uPointCount As Integer, vPointCount As Integer) As NurbsSurface
+            Return Nothing
+        End Function
+    End Class
+
+    Partial Public MustInherit Class Curve
+        ' The polyline through the curve's own sample points (the stand-in's approximation).
+        Public Function ToPolyline(tolerance As Double, angleTolerance As Double, minimumLength As Double, maximumLength As Double) As PolylineCurve
+            Return New PolylineCurve(SampleParameters().Select(Function(t) PointAt(t)))
+        End Function
+    End Class
+
+    Partial Public Class Mesh
+    End Class
+
+    Partial Public Class SubDEdge
+        ' The edge's limit curve needs the CAD system's SubD surface: none here.
+        Public Function ToNurbsCurve(clampEnds As Boolean) As NurbsCurve
+            Return Nothing
+        End Function
+    End Class
+End Namespace
