@@ -4,4 +4,16 @@ Imports Rhino.Geometry
 Imports Rhino.DocObjects
 
 Partial Public Class DocumentSettings
+    ' Part #42 (joints, pins and the parts of a shoe)
+    ''' <summary>Whether the document is locked for editing (CurrentlyEditing).</summary>
+    Public Property IsLocked As Boolean
+        Get
+            Return CurrentlyEditing
+        End Get
+        Set(value As Boolean)
+            CurrentlyEditing = value
+        End Set
+    End Property
+
+    Public Property Attributes As ObjectAttributes = New ObjectAttributes()
 End Class

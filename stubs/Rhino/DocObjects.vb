@@ -57,6 +57,7 @@ Namespace Rhino.DocObjects
         LinetypeFromParent = 3
     End Enum
 
+    <Serializable>
     Public Partial Class ObjectAttributes
         Private _userStrings As New NameValueCollection()
 
