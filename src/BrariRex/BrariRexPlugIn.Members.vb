@@ -12,12 +12,60 @@ Partial Public Class BrariRexPlugIn
             Return LastActive
         End Get
     End Property
+    Public Property LastData As Last
+        Get
+            Return LastActive
+        End Get
+        Set(value As Last)
+            LastActive = value
+        End Set
+    End Property
 
     ''' <summary>The active insert.</summary>
     Public ReadOnly Property Insert As Insert
         Get
             Return InsertActive
         End Get
+    End Property
+    Public Property Foot As Foot
+        Get
+            Return ForefootActive
+        End Get
+        Set(value As Foot)
+            ForefootActive = value
+        End Set
+    End Property
+    Public Property Bottom As Bottom
+        Get
+            Return BottomActive
+        End Get
+        Set(value As Bottom)
+            BottomActive = value
+        End Set
+    End Property
+    Public Property LicenseInfo As DocumentSettings
+        Get
+            Return CurrentDocumentSettings
+        End Get
+        Set(value As DocumentSettings)
+            CurrentDocumentSettings = value
+        End Set
+    End Property
+    Public Property Model As DocumentSettings
+        Get
+            Return CurrentDocumentSettings
+        End Get
+        Set(value As DocumentSettings)
+            CurrentDocumentSettings = value
+        End Set
+    End Property
+    Public Property DocSettings As DocumentSettings
+        Get
+            Return CurrentDocumentSettings
+        End Get
+        Set(value As DocumentSettings)
+            CurrentDocumentSettings = value
+        End Set
     End Property
 
     ''' <summary>The settings of the current document.</summary>
@@ -26,16 +74,110 @@ Partial Public Class BrariRexPlugIn
             Return CurrentDocumentSettings
         End Get
     End Property
+    Public Property LastFile As DocumentSettings
+        Get
+            Return CurrentDocumentSettings
+        End Get
+        Set(value As DocumentSettings)
+            CurrentDocumentSettings = value
+        End Set
+    End Property
+
+    ' DrawClippingPlanes: the panel's clipping-plane state.
+    Public Property SkipClippingPlanes As Boolean
+        Get
+            Return ClippingPlaneOnEdit
+        End Get
+        Set(value As Boolean)
+            ClippingPlaneOnEdit = value
+        End Set
+    End Property
+    Public Property ClippingPlanesOn As Boolean
+        Get
+            Return ClippingPlaneEnabled
+        End Get
+        Set(value As Boolean)
+            ClippingPlaneEnabled = value
+        End Set
+    End Property
+    Public Property InvertClippingPlane As Boolean
+        Get
+            Return PositiveClippingPlane
+        End Get
+        Set(value As Boolean)
+            PositiveClippingPlane = value
+        End Set
+    End Property
+    Public Property ClippingPosition As Double
+        Get
+            Return TrackBarClippingPlaneValue
+        End Get
+        Set(value As Double)
+            TrackBarClippingPlaneValue = value
+        End Set
+    End Property
 
     ''' <summary>What a command does when the licence check fails: it shows the refusal.</summary>
     Public Sub KeyActivate()
         Preview()
     End Sub
 
+    ' The suspension a command lifts after its licence check.
+    Public Property MirrorMode As Boolean
+        Get
+            Return IsSuspended
+        End Get
+        Set(value As Boolean)
+            IsSuspended = value
+        End Set
+    End Property
+    Public Property IsBusy As Boolean
+        Get
+            Return IsSuspended
+        End Get
+        Set(value As Boolean)
+            IsSuspended = value
+        End Set
+    End Property
+
     ''' <summary>Sets or clears the plug-in's suspension while a command works.</summary>
     Public Sub SetBusy(value As Boolean)
         IsSuspended = value
     End Sub
+    Public Sub UpdateFromDocument(doc As RhinoDoc)
+        Me.Doc = doc
+    End Sub
+    Public Sub SetToolMode(value As Boolean)
+        IsSuspended = value
+    End Sub
+
+    ' The work mode a command compares with its own is the licence type (as SingletonHolder573).
+    Public Property WorkMode As String
+        Get
+            Return LicenceType
+        End Get
+        Set(value As String)
+            LicenceType = value
+        End Set
+    End Property
+    Public Property ActiveTool As String
+        Get
+            Return LicenceType
+        End Get
+        Set(value As String)
+            LicenceType = value
+        End Set
+    End Property
+
+    ' The active parts and the document settings under the other versions' names.
+    Public Property CurrentLast As Last
+        Get
+            Return LastActive
+        End Get
+        Set(value As Last)
+            LastActive = value
+        End Set
+    End Property
 
     ''' <summary>The gate a command passes before its work: a script run in its place.</summary>
     Public ReadOnly Property CommandGate As New CommandGate()
@@ -48,9 +190,146 @@ Partial Public Class BrariRexPlugIn
         Return Rhino.Input.RhinoGet.GetNumber(prompt, acceptNothing, value)
     End Function
 
+    ' GradeFootwearForm: the insole, its flattened lines and outline and their ids, the overall
+    ' dimensions' ids and attributes.
+    Public Property Insole As Insert
+        Get
+            Return InsertActive
+        End Get
+        Set(value As Insert)
+            InsertActive = value
+        End Set
+    End Property
+    Public Property BallLine As Line
+        Get
+            Return FlattenedBallLine
+        End Get
+        Set(value As Line)
+            FlattenedBallLine = value
+        End Set
+    End Property
+    Public Property LastOutlineFlattened As Curve
+        Get
+            Return LastCopyMeshUnrolledOutline
+        End Get
+        Set(value As Curve)
+            LastCopyMeshUnrolledOutline = value
+        End Set
+    End Property
+    Public Property FlattenedInsoleGuid As Guid
+        Get
+            Return FlattenedInsoleDupMirroredID
+        End Get
+        Set(value As Guid)
+            FlattenedInsoleDupMirroredID = value
+        End Set
+    End Property
+    Public Property LengthDimensionGuid As Guid
+        Get
+            Return DOverallLastLengthID
+        End Get
+        Set(value As Guid)
+            DOverallLastLengthID = value
+        End Set
+    End Property
+    Public Property WidthDimensionGuid As Guid
+        Get
+            Return DOverallBallWidthID
+        End Get
+        Set(value As Guid)
+            DOverallBallWidthID = value
+        End Set
+    End Property
+    Public Property DimensionAttributes As Object
+        Get
+            Return CurrentDocumentSettings.LastDimensionsAttributes
+        End Get
+        Set(value As Object)
+            CurrentDocumentSettings.LastDimensionsAttributes = value
+        End Set
+    End Property
+
     ''' <summary>Trims a Brep by the bounds of a cutter Brep (BrepOperations.TrimBrepByBounds).</summary>
     Public Shared Function TrimBrep(doc As RhinoDoc, b As Brep, blocks As Brep, extend As Boolean, shortCurve As Boolean) As Brep
         Return TrimBrepByBounds(doc, b, blocks, extend, shortCurve)
     End Function
+    ' Part #38 (commands that change the last)
+    ' The licence check and its message, under the names the other versions' commands use.
+    Public ReadOnly Property IsLicensed As Boolean
+        Get
+            Return CheckLicense()
+        End Get
+    End Property
+    Public Sub ShowLicenseDialog()
+        Preview()
+    End Sub
+    Public Sub ShowLicenseMessage()
+        Preview()
+    End Sub
+   Public Sub SetActiveMode(value As Boolean)
+      IsSuspended = value
+   End Sub
+   Public Property CurrentMode As String
+   ' GazeAtLast hides or shows again the pieces it then adds as meshes and breps for its views:
+   ' the bottom's objects, the last's (the trees are made from it) and the document's meshes.
+   Public Sub ToggledBottom()
+      ToggleObjects(RhinoDoc.ActiveDoc, BottomActive)
+   End Sub
+   Public Sub ToggledTrees(doc As RhinoDoc)
+      ToggleObjects(doc, LastActive)
+   End Sub
+   Public Sub ToggledMeshes()
+      Dim doc As RhinoDoc = RhinoDoc.ActiveDoc
+      For Each obj As RhinoObject In doc.Objects.Where(Function(o) TypeOf o.Geometry Is Mesh).ToList()
+         If Not obj.Visible Then doc.Objects.Show(obj, True) Else doc.Objects.Hide(obj, True)
+      Next
+   End Sub
+   Private Shared Sub ToggleObjects(doc As RhinoDoc, owner As Object)
+      If owner Is Nothing Then Return
+      For Each prop As System.Reflection.PropertyInfo In owner.GetType().GetProperties().Where(Function(pi) pi.PropertyType Is GetType(Guid) AndAlso pi.GetIndexParameters().Length = 0)
+         Dim obj As RhinoObject = doc.Objects.FindId(CType(prop.GetValue(owner), Guid))
+         If obj Is Nothing Then Continue For
+         If Not obj.Visible Then doc.Objects.Show(obj, True) Else doc.Objects.Hide(obj, True)
+      Next
+   End Sub
+    Public Sub ShowLicenceWarning()
+        Preview()
+    End Sub
+    ''' <summary>The edition text, as the twin ChangeComponentParameterization compares it.</summary>
+    Public ReadOnly Property ActiveModule As String
+        Get
+            Return LicenceType
+        End Get
+    End Property
+    Public Property CommandCanceled As Boolean
+        Get
+            Return IsSuspended
+        End Get
+        Set(value As Boolean)
+            IsSuspended = value
+        End Set
+    End Property
+    ''' <summary>The settings whose editing flag tells an operation is running (SingletonHolder476/477).</summary>
+    Public ReadOnly Property ActiveOperation As DocumentSettings
+        Get
+            Return CurrentDocumentSettings
+        End Get
+    End Property
+   ' The insole's data (CreateInsole): the active insert, which holds the solid foot, the sole
+   ' plate and the thickness.
+   Public ReadOnly Property rvtInstance As Insert
+      Get
+         Return InsertActive
+      End Get
+   End Property
+   Public ReadOnly Property InsoleSetting As Insert
+      Get
+         Return InsertActive
+      End Get
+   End Property
+   ' The licence check and its message, the suspension and the mode, as CommandEvents names them.
+    Public Sub ShowLicenseForm()
+        Preview()
+    End Sub
 End Class
 End Namespace

@@ -37,7 +37,8 @@ Namespace Rhino.UI
             Dim panel As Control = DirectCast(Activator.CreateInstance(t), Control)
             Dim window As New Form()
             window.Text = _captions(panelId)
-            window.ClientSize = If(panel.Size.IsEmpty, New Size(300, 600), panel.Size)
+            ' A panel left at a control's default size gets the room the host gives a docked panel: a side bar as tall as its main window.
+            window.ClientSize = If(panel.Size.IsEmpty OrElse panel.Size = New UserControl().Size, New Size(300, Screen.PrimaryScreen.WorkingArea.Height), panel.Size)
             panel.Dock = DockStyle.Fill
             window.Controls.Add(panel)
             AddHandler window.FormClosed, Sub() _windows.Remove(panelId)
@@ -60,7 +61,7 @@ Namespace Rhino.UI
     End Class
 
     ''' <summary>The host's dialogs (none is called; the plug-in imports the class).</summary>
-    Public NotInheritable Class Dialogs
+    Partial Public NotInheritable Class Dialogs
         Private Sub New()
         End Sub
     End Class
