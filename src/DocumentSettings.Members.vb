@@ -329,7 +329,6 @@ Partial Public Class DocumentSettings
         Return InsertAttributes
     End Function
 
-    Public Property Attributes As ObjectAttributes = New ObjectAttributes()
     ' Part #38 (commands that change the last)
     ' The state a command refuses to run in, under the names of the other versions (as
     ' SingletonHolder477 reads it).

@@ -23,7 +23,7 @@ Public Class Part42Tests
         BehindTheLicence.Run(
             Sub()
                 Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
-                p.CurrentDocumentSettings = New DocumentSettings()
+                p.CurrentDocumentSettings = New DocumentSettings() With {.LastAttributes = New ObjectAttributes()}
                 Dim l As New Last()
                 l.BL = Box(-10, -40, 0, 250, 40, 80)
                 l.CBL = New LineCurve(New Point3d(0, 0, 0), New Point3d(250, 0, 0)).ToNurbsCurve()
