@@ -4,6 +4,32 @@ Imports Rhino.Geometry
 Imports Rhino.DocObjects
 
 Partial Public Class Bottom
+    ' Part #42 (CreateTopPiece): the top piece's thickness, and where its cut lies along X (the heel
+    ' bottom's forward offset plus its width).
+    Public Property Thickness As Double
+        Get
+            Return TopPieceThickness
+        End Get
+        Set(value As Double)
+            TopPieceThickness = value
+        End Set
+    End Property
+    Public Property PositionX As Double
+        Get
+            Return HeelBottomForwardOffset
+        End Get
+        Set(value As Double)
+            HeelBottomForwardOffset = value
+        End Set
+    End Property
+    Public Property Width As Double
+        Get
+            Return HeelBottomWidth
+        End Get
+        Set(value As Double)
+            HeelBottomWidth = value
+        End Set
+    End Property
     ' Part #36 (new build)
     ''' <summary>
     ''' The bottom's number parameters by name, for RunBrariRexBuild and ApplyPodSettings, which set

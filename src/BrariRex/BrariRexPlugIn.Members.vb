@@ -5,6 +5,15 @@ Imports Rhino.DocObjects
 
 Namespace BrariRex
 Partial Public Class BrariRexPlugIn
+    ' Part #42: the top piece's data is the active bottom.
+    Public Property BottomData As Bottom
+        Get
+            Return BottomActive
+        End Get
+        Set(value As Bottom)
+            BottomActive = value
+        End Set
+    End Property
     ' Part #42 (joints, pins and the parts of a shoe)
     ''' <summary>The active last, as the commands of the shoe parts read it.</summary>
     Public ReadOnly Property Last As Last

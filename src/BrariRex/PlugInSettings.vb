@@ -12,5 +12,12 @@ Public Class PlugInSettings
     Public Property ModelDimensionAttributes As ObjectAttributes
     Public Property ProjectDimensionAttributes As ObjectAttributes
     Public Property ItemDimensionAttributes As ObjectAttributes
+
+    ''' <summary>Whether the document is locked for editing (its settings' CurrentlyEditing).</summary>
+    Public ReadOnly Property Locked As Boolean
+        Get
+            Return BrariRexPlugIn.Instance.CurrentDocumentSettings.CurrentlyEditing
+        End Get
+    End Property
 End Class
 End Namespace

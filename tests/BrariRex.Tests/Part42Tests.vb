@@ -63,4 +63,51 @@ Public Class Part42Tests
                 End Try
             End Sub)
     End Sub
+    ' A bottom with no top-piece thickness (the hidden table's zero) shows its message and ends
+    ' as a success before any cut.
+    <Fact>
+    Public Sub CreateTopPieceWithoutAThicknessOnlySaysSo()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+                p.CurrentDocumentSettings = New DocumentSettings()
+                p.BottomActive = New Bottom()
+                Dim panel As BrariRexPanel = OpenedPanel()
+                Try
+                    p.IsSuspended = True
+                    Dim r As Result
+                    Dim shown As List(Of Shown) = Closing(Sub() r = s.Run("CreateTopPiece", New String() {}))
+                    Assert.Equal(Result.Success, r)
+                    Assert.Single(MessageBoxes(shown))
+                    Assert.False(p.IsSuspended)
+                    Assert.True(panel.Parent.Enabled)
+                    Assert.Equal(0, s.Doc.Objects.Count)
+                Finally
+                    Panels.ClosePanel(BrariRexPanel.PanelId)
+                End Try
+            End Sub)
+    End Sub
+
+    ' With a thickness the sole is cut by a box swept along X. An edge counts as a bottom edge
+    ' only below the piece's lowest Z plus the table's tolerance (zero here), so none does and the
+    ' outline finds no first edge; the cut's helper objects are gone from the document.
+    <Fact>
+    Public Sub CreateTopPieceCutsTheSoleAndLooksForItsBottomEdges()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+                p.CurrentDocumentSettings = New DocumentSettings()
+                p.BottomActive = New Bottom() With {.TopPieceThickness = 6, .SoleBottom = Box(0, -30, -10, 80, 30, 0)}
+                OpenedPanel()
+                Try
+                    Assert.Equal(Result.Failure, s.Run("CreateTopPiece", New String() {}))
+                    Assert.IsType(Of ArgumentOutOfRangeException)(s.LastException)
+                    Assert.Equal(0, s.Doc.Objects.Count)
+                Finally
+                    Panels.ClosePanel(BrariRexPanel.PanelId)
+                End Try
+            End Sub)
+    End Sub
 End Class
