@@ -108,4 +108,30 @@ Partial Public Class Bottom
     Public Property Thickness35 As Double
     Public Property Thickness38 As Double
     Public Property Thickness40 As Double
+    ' Part #42 (CreateTopPiece): the top piece's thickness, and where its cut lies along X (the heel
+    ' bottom's forward offset plus its width).
+    Public Property Thickness As Double
+        Get
+            Return TopPieceThickness
+        End Get
+        Set(value As Double)
+            TopPieceThickness = value
+        End Set
+    End Property
+    Public Property PositionX As Double
+        Get
+            Return HeelBottomForwardOffset
+        End Get
+        Set(value As Double)
+            HeelBottomForwardOffset = value
+        End Set
+    End Property
+    Public Property Width As Double
+        Get
+            Return HeelBottomWidth
+        End Get
+        Set(value As Double)
+            HeelBottomWidth = value
+        End Set
+    End Property
 End Class

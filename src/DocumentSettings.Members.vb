@@ -4,6 +4,7 @@ Imports Rhino.Geometry
 Imports Rhino.DocObjects
 
 Partial Public Class DocumentSettings
+
     ' Part #38 (commands that change the last)
     ' The state a command refuses to run in, under the names of the other versions (as
     ' SingletonHolder477 reads it).
@@ -23,6 +24,8 @@ Partial Public Class DocumentSettings
             CurrentlyEditing = value
         End Set
     End Property
+    ' Part #42 (joints, pins and the parts of a shoe)
+    ''' <summary>Whether the document is locked for editing (CurrentlyEditing).</summary>
     Public Property IsLocked As Boolean
         Get
             Return CurrentlyEditing

@@ -250,12 +250,14 @@ Partial Public Class Last
             Op = value
         End Set
     End Property
+    ' Part #42 (joints, pins and the parts of a shoe)
+    ''' <summary>The last's Brep (BL).</summary>
     Public Property Brep As Brep
         Get
-            Return BLS
+            Return BL
         End Get
         Set(value As Brep)
-            BLS = value
+            BL = value
         End Set
     End Property
     Public Property ObjectId As Guid
@@ -426,12 +428,34 @@ Partial Public Class Last
             CIG = value
         End Set
     End Property
-    Public Property CenterCurve As NurbsCurve
+
+    ''' <summary>Whether the last is mirrored (Mirrored).</summary>
+    Public Property IsMirrored As Boolean
+        Get
+            Return Mirrored
+        End Get
+        Set(value As Boolean)
+            Mirrored = value
+        End Set
+    End Property
+
+    ''' <summary>The bottom centreline (CBL).</summary>
+    Public Property BottomCurve As Curve
+        Get
+            Return CBL
+        End Get
+        Set(value As Curve)
+            CBL = If(value Is Nothing, Nothing, value.ToNurbsCurve())
+        End Set
+    End Property
+
+    ''' <summary>The centreline (CCL).</summary>
+    Public Property CenterCurve As Curve
         Get
             Return CCL
         End Get
-        Set(value As NurbsCurve)
-            CCL = value
+        Set(value As Curve)
+            CCL = If(value Is Nothing, Nothing, value.ToNurbsCurve())
         End Set
     End Property
     Public Property SoleCurve As NurbsCurve
@@ -594,6 +618,11 @@ Partial Public Class Last
             BL = value
         End Set
     End Property
+
+    Public Property IsFlattened As Boolean
+    Public Property FlattenedBrep As Brep
+    Public Property MirroredBrep As Brep
+    Public Property MirroredFlattenedBrep As Brep
     ' The flattening (FlattenLast): the curves that open the hanger hole, and the layout's offset.
     Public Property TopOpenCurve As Curve
     Public Property FrontOpenCurve As Curve
