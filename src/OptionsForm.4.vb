@@ -447,7 +447,7 @@ Partial Public Class OptionsForm
                 Exit Sub
             End If
 
-            ScaleYSetter.Apply(SingletonHolder476.GetSettings(SingletonHolder455.GetActiveDocument()), scaleValue2)
+            SingletonHolder476.GetSettings(SingletonHolder455.GetActiveDocument()).InsertTransparency = scaleValue3
 
             If If(NumberParser.TryParse(ControlValueReader.ReadText(ScaleText4.Find(Me)), scaleValue4), 1, 0) = DataTables.GetInt(0) Then
                 SingletonHolder478.Show(StringTable.GetString(87713), CType(DataTables.GetInt(0), MsgBoxStyle), StringTable.GetString(88067))

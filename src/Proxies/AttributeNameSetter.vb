@@ -5,4 +5,7 @@ Friend NotInheritable Class AttributeNameSetter
     Friend Shared Sub tou(attributes As Rhino.DocObjects.ObjectAttributes, name As String)
         attributes.Name = name
     End Sub
+    Friend Shared Sub Apply(attributes As Rhino.DocObjects.ObjectAttributes, name As String)
+        attributes.Name = name
+    End Sub
 End Class

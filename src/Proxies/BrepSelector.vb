@@ -9,3 +9,8 @@ Friend NotInheritable Class BrepSelector2
         Return Rhino.Geometry.Brep.CreateFromSurface(surface)
     End Function
 End Class
+Friend NotInheritable Class BrepSelector
+    Friend Shared Function Read(ByVal s As DocumentSettings) As Object
+        Return s.ShowExtremesCurves
+    End Function
+End Class

@@ -11,4 +11,7 @@ Friend NotInheritable Class CurveExtender2
     Friend Shared Sub who(l As Last, value As Boolean)
         l.IncludeAnkleSection = value
     End Sub
+    Friend Shared Sub Apply(ByVal l As Last, ByVal value As Boolean)
+        l.IncludeAnkleSection = value
+    End Sub
 End Class

@@ -5,4 +5,10 @@ Friend NotInheritable Class CurveMeasurer
     Friend Shared Function HasValue(l As Last) As Boolean
         Return l.IncludeChopToe
     End Function
+    Friend Shared Function Read(ByVal l As Last) As Boolean
+        Return l.IncludeChopToe
+    End Function
+    Friend Shared Function IsActive(ByVal l As Last) As Boolean
+        Return l.IncludeChopToe
+    End Function
 End Class

@@ -2,4 +2,7 @@ Friend NotInheritable Class CurveMover
     Friend Shared Sub whm(l As Last, value As Boolean)
         l.IncludeChopToe = value
     End Sub
+    Friend Shared Sub Apply(ByVal l As Last, ByVal value As Boolean)
+        l.IncludeChopToe = value
+    End Sub
 End Class

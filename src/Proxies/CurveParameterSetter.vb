@@ -2,4 +2,7 @@ Friend NotInheritable Class CurveParameterSetter
     Friend Shared Sub wgm(l As Last, value As Double)
         l.ToeStyleNumber = value
     End Sub
+    Friend Shared Sub Apply(ByVal l As Last, ByVal value As Double)
+        l.ToeStyleNumber = value
+    End Sub
 End Class

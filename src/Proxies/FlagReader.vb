@@ -1,5 +1,5 @@
 Friend NotInheritable Class FlagReader
     Friend Shared Function Read(ByVal l As Last) As Boolean
-        Return l.IncludeAnkleSection
+        Return l.TwistLastForefootWhenTwistingOrthotic
     End Function
 End Class

@@ -13,3 +13,13 @@ Friend NotInheritable Class Holder151
         Return Rhino.Geometry.Vector3d.Multiply(a, b)
     End Function
 End Class
+Friend NotInheritable Class Holder492
+    Friend Shared Function Read(ByVal s As DocumentSettings) As Object
+        Return s.IsCLbxyEditingUpsideDown
+    End Function
+End Class
+Friend NotInheritable Class Holder533
+    Friend Shared Function Read(ByVal s As DocumentSettings) As Object
+        Return s.InPlaneEditing
+    End Function
+End Class

@@ -18,3 +18,8 @@ Friend NotInheritable Class InstanceHolder080
     End Function
 End Class
 
+Friend NotInheritable Class InstanceHolder069
+    Friend Shared Sub Release(ByVal f As Form)
+        f.Close()
+    End Sub
+End Class

@@ -16,4 +16,7 @@ Friend NotInheritable Class ObjectAddOperator
     Friend Shared Function [Select](objects As Rhino.DocObjects.Tables.ObjectTable, objectId As Guid, quiet As Boolean) As Boolean
         Return objects.Delete(objectId, quiet)
     End Function
+    Friend Shared Function Apply(objects As Rhino.DocObjects.Tables.ObjectTable, objectId As Guid, quiet As Boolean) As Boolean
+        Return objects.Delete(objectId, quiet)
+    End Function
 End Class

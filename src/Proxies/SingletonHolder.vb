@@ -784,6 +784,12 @@ Friend NotInheritable Class SingletonHolder535
     Friend Shared Function GetValue(p As BrariRex.BrariRexPlugIn) As Bottom
         Return p.BottomActive
     End Function
+    Friend Shared Function GetBottomSettings(p As BrariRex.BrariRexPlugIn) As Bottom
+        Return p.BottomActive
+    End Function
+    Friend Shared Function GetCurve(p As BrariRex.BrariRexPlugIn) As Bottom
+        Return p.BottomActive
+    End Function
 End Class
 Friend NotInheritable Class SingletonHolder465
     Friend Shared Function Round(value As Double) As Double
@@ -958,5 +964,18 @@ End Class
 Friend NotInheritable Class SingletonHolder519
     Friend Shared Function Read(ByVal l As Last) As Double
         Return l.HeelGapTotal
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder07
+    Friend Shared Sub Apply(ByVal b As Bottom, ByVal value As Boolean)
+        b.DontGradeSupportBase = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder466
+    Friend Shared Function Read(ByVal s As Insert) As Boolean
+        Return s.ArchHeightAsRatioOfArchLength
+    End Function
+    Friend Shared Function IsMarked(ByVal s As Insert) As Boolean
+        Return s.ArchHeightAsRatioOfArchLength
     End Function
 End Class

@@ -37,3 +37,53 @@ Friend NotInheritable Class SingletonSlot069
         Return Math.Round(value, digits)
     End Function
 End Class
+Friend NotInheritable Class SingletonSlot067
+    Friend Shared Function Read(ByVal s As DocumentSettings) As Object
+        Return s.ShowSurfacesWhenUpdating
+    End Function
+End Class
+Friend NotInheritable Class SingletonSlot071
+    Friend Shared Function Read(ByVal s As DocumentSettings) As Object
+        Return s.ShowLinearDimensions
+    End Function
+End Class
+Friend NotInheritable Class SingletonSlot072
+    Friend Shared Function Read(ByVal s As DocumentSettings) As Object
+        Return s.ShowAngularDimensions
+    End Function
+End Class
+Friend NotInheritable Class SingletonSlot062
+    Friend Shared Function Read(ByVal s As DocumentSettings) As Object
+        Return s.ShowRadialDimensions
+    End Function
+End Class
+Friend NotInheritable Class SingletonSlot055
+    Friend Shared Function Read(ByVal s As DocumentSettings) As Object
+        Return s.ShowControlPointSpacingDimensions
+    End Function
+End Class
+Friend NotInheritable Class SingletonSlot191
+    Friend Shared Sub Apply(ByVal l As Last, ByVal value As Rhino.Geometry.Brep)
+        l.BLTrimmedByOrthoticSubDBrep = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot194
+    Friend Shared Sub Apply(ByVal l As Last, ByVal value As Rhino.Geometry.Brep)
+        l.BLIATrimmedByOrthoticSubDBrep = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot192
+    Friend Shared Function Read(ByVal l As Last) As Rhino.Geometry.Brep
+        Return l.BLTrimmedByOrthoticSubDBrep
+    End Function
+End Class
+Friend NotInheritable Class SingletonSlot195
+    Friend Shared Function Read(ByVal l As Last) As Rhino.Geometry.Brep
+        Return l.BLIATrimmedByOrthoticSubDBrep
+    End Function
+End Class
+Friend NotInheritable Class SingletonSlot190
+    Friend Shared Function GetCutter(ByVal l As Last) As Rhino.Geometry.Brep
+        Return l.ChopToeBox
+    End Function
+End Class

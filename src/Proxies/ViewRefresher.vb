@@ -3,3 +3,8 @@ Friend NotInheritable Class ViewRefresher2
         Return doc.Save()
     End Function
 End Class
+Friend NotInheritable Class ViewRefresher
+    Friend Shared Sub Refresh(ByVal p As BrariRex.BrariRexPlugIn)
+        p.Doc.Views.Redraw()
+    End Sub
+End Class

@@ -242,4 +242,149 @@ Public Class Part43Tests
             End Sub)
     End Sub
 
+    ' The options dialog, shown, with its handlers attached as it loads.
+    Private Shared Function ShownOptions() As OptionsForm
+        Dim f As New OptionsForm()
+        f.Show()
+        Return f
+    End Function
+
+    ' A user's click on a box: it toggles the box, then the box's Click handlers run.
+    Private Shared Sub ClickOn(c As Control)
+        GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, New Object() {EventArgs.Empty})
+    End Sub
+
+    ' Choosing a page fills the fields from the stored settings: the profile and window texts
+    ' from the plug-in's settings, the insert value rounded. Every box and flag gets its state
+    ' from the table, false with the empty tables, whatever the setting.
+    <Fact>
+    Public Sub ChoosingAnOptionsPageFillsTheFieldsFromTheStoredSettings()
+        Dim p As BrariRexPlugIn = Active()
+        p.Settings.SetString("", "3")
+        p.LastActive.IncludeChopToe = True
+        p.InsertActive.MetatarsalPadLength = 7.6
+        Dim f As OptionsForm = ShownOptions()
+        Try
+            f.GrdLine_cbox.Checked = True
+            f.IncludeChopToeWasTrue = True
+            f.TabControl1.SelectedIndex = 1
+            Assert.Equal("3", f.billCancelCodeTxt.Text)
+            Assert.Equal("3", f.TextBox2.Text)
+            Assert.Equal("8", f.billCodeTxt.Text)
+            Assert.False(f.GrdLine_cbox.Checked)
+            Assert.False(f.IncludeChopToeWasTrue)
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    ' The closing button writes each field into its setting (a ticked box writes the table's
+    ' state, false with the empty tables, here too) and closes the dialog.
+    <Fact>
+    Public Sub ApplyingTheOptionsWritesEachFieldIntoItsSettingAndCloses()
+        Dim s As HostSession = BehindTheLicence.Session()
+        Dim p As BrariRexPlugIn = Active()
+        p.Doc = s.Doc
+        p.CurrentDocumentSettings.LastAttributes = New Rhino.DocObjects.ObjectAttributes()
+        p.LastActive.MakeSubD = True
+        Dim panel As BrariRexPanel = OpenedPanel()
+        Dim f As OptionsForm = ShownOptions()
+        Try
+            f.GrdLockLine_cbox.Checked = True
+            panel.OptionCheck1.Checked = True
+            f.billCodeTxt.Text = "7"
+            f.TextBox1.Text = (2.5).ToString()
+            f.SecondTextBox.Text = "12"
+            f.openOption_txt.Text = (1.5).ToString()
+            f.InputTextBox.Text = "2"
+            f.ocancel.PerformClick()
+            Assert.False(p.LastActive.MakeSubD)
+            Assert.False(panel.OptionCheck1.Checked)
+            Assert.Equal(False, p.CurrentDocumentSettings.ShowFullCrossSections)
+            Assert.Equal(2.5, p.BottomActive.SupportPlateGap)
+            Assert.Equal(7.0, p.InsertActive.MetatarsalPadLength)
+            Assert.Equal(2.0, p.InsertActive.SubDEdgeLength)
+            Assert.Equal(1.5, p.LastActive.SubDEdgeLength)
+            Assert.Equal(12, p.LastActive.PatchingUSpans)
+            Assert.Equal(False, p.CurrentDocumentSettings.Rendered)
+            Assert.True(f.IsDisposed)
+        Finally
+            f.Dispose()
+            Panels.ClosePanel(BrariRexPanel.PanelId)
+        End Try
+    End Sub
+
+    ' With the rendered view chosen, an unreadable transparency stops the apply with a message:
+    ' the dialog stays open, the settings before it are written.
+    <Fact>
+    Public Sub AnUnreadableTransparencyStopsTheApplyWithAMessage()
+        Dim s As HostSession = BehindTheLicence.Session()
+        Dim p As BrariRexPlugIn = Active()
+        Dim panel As BrariRexPanel = OpenedPanel()
+        Dim f As OptionsForm = ShownOptions()
+        Try
+            f.billCodeTxt.Text = "7"
+            f.TextBox1.Text = "1"
+            f.SecondTextBox.Text = "1"
+            f.openOption_txt.Text = "1"
+            f.InputTextBox.Text = "1"
+            f.GrdPolylineDraw_opt.Checked = True
+            f.ThirdTextBox.Text = "x"
+            Dim shown As List(Of Shown) = Closing(Sub() f.ocancel.PerformClick())
+            Assert.Single(MessageBoxes(shown))
+            Assert.Equal(False, p.CurrentDocumentSettings.Rendered)
+            Assert.Equal(7.0, p.InsertActive.MetatarsalPadLength)
+            Assert.False(f.IsDisposed)
+        Finally
+            f.Close()
+            Panels.ClosePanel(BrariRexPanel.PanelId)
+        End Try
+    End Sub
+
+    ' Ticking the insert value's box shows the stored value rounded in its field; unticking
+    ' leaves the text.
+    <Fact>
+    Public Sub TickingTheInsertValueBoxShowsTheValueRounded()
+        Dim p As BrariRexPlugIn = Active()
+        p.InsertActive.MetatarsalPadLength = 7.6
+        Dim f As OptionsForm = ShownOptions()
+        Try
+            ClickOn(f.FourteenthCheckBox)
+            Assert.True(f.FourteenthCheckBox.Checked)
+            Assert.Equal("8", f.billCodeTxt.Text)
+            p.InsertActive.MetatarsalPadLength = 3
+            ClickOn(f.FourteenthCheckBox)
+            Assert.Equal("8", f.billCodeTxt.Text)
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    ' Ticking the dimensions box takes the sock off the length and ball width of a last not yet
+    ' established, again at each tick; an established last keeps its values.
+    <Fact>
+    Public Sub TickingTheDimensionsBoxTakesTheSockOffAnUnestablishedLast()
+        Dim p As BrariRexPlugIn = Active()
+        Dim l As Last = p.LastActive
+        l.Length = 250
+        l.BallWidth = 120
+        l.SockThickness = 5
+        Dim f As OptionsForm = ShownOptions()
+        Try
+            ClickOn(f.GrdVertex_cbox)
+            Assert.Equal(245.0, l.Length)
+            Assert.Equal(115.0, l.BallWidth)
+            ClickOn(f.GrdVertex_cbox)
+            Assert.Equal(245.0, l.Length)
+            ClickOn(f.GrdVertex_cbox)
+            Assert.Equal(240.0, l.Length)
+            l.Established = True
+            ClickOn(f.GrdVertex_cbox)
+            ClickOn(f.GrdVertex_cbox)
+            Assert.Equal(240.0, l.Length)
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
 End Class

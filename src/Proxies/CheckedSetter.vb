@@ -1,0 +1,8 @@
+Friend NotInheritable Class CheckedSetter
+    Friend Shared Sub Apply(ByVal c As Object, ByVal value As Boolean)
+        c.Checked = value
+    End Sub
+    Friend Shared Sub SetChecked(ByVal c As Object, ByVal value As Boolean)
+        c.Checked = value
+    End Sub
+End Class

@@ -1,0 +1,5 @@
+Friend NotInheritable Class ControlStateSetter
+    Friend Shared Sub Apply(ByVal c As Control, ByVal value As Boolean)
+        c.Visible = value
+    End Sub
+End Class

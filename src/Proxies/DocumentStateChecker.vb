@@ -1,0 +1,5 @@
+Friend NotInheritable Class DocumentStateChecker
+    Friend Shared Function Check(ByVal value As Object) As Boolean
+        Return CBool(value)
+    End Function
+End Class

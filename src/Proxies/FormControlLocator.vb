@@ -1,0 +1,11 @@
+Friend NotInheritable Class FormControlLocator2
+    Friend Shared Function Find(ByVal f As OptionsForm) As CheckBox
+        Return f.FourteenthCheckBox
+    End Function
+    Friend Shared Function GetControl(ByVal f As OptionsForm) As CheckBox
+        Return f.FourteenthCheckBox
+    End Function
+    Friend Shared Function Locate(ByVal f As OptionsForm) As CheckBox
+        Return f.FourteenthCheckBox
+    End Function
+End Class

@@ -1,0 +1,5 @@
+Friend NotInheritable Class LastValueText
+    Friend Shared Function Find(ByVal f As OptionsForm) As TextBox
+        Return f.openOption_txt
+    End Function
+End Class

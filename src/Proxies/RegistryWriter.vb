@@ -1,0 +1,5 @@
+Friend NotInheritable Class RegistryWriter
+    Friend Shared Sub Write(ByVal s As Insert, ByVal value As Double)
+        s.MetatarsalPadLength = value
+    End Sub
+End Class

@@ -1,0 +1,5 @@
+Friend NotInheritable Class SubDReaderB
+    Friend Shared Function Read(ByVal l As Last) As Rhino.Geometry.SubD
+        Return l.BLIASubD
+    End Function
+End Class
