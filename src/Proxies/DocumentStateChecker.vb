@@ -2,4 +2,7 @@ Friend NotInheritable Class DocumentStateChecker
     Friend Shared Function Check(ByVal value As Object) As Boolean
         Return CBool(value)
     End Function
+    Friend Shared Function ToBoolean(value As Object) As Boolean
+        Return CBool(value)
+    End Function
 End Class

@@ -1,5 +1,5 @@
 Friend NotInheritable Class GeometryMeasurer
-    Friend Shared Function Measure(ByVal value As Double) As Double
-        Return Math.Abs(value)
+    Friend Shared Function Measure(angle As Double) As Double
+        Return Math.Tan(angle)
     End Function
 End Class

@@ -167,4 +167,22 @@ Friend NotInheritable Class ShellHolder013
     Friend Shared Function Duplicate(geometry As Rhino.Geometry.GeometryBase) As Rhino.Geometry.GeometryBase
         Return geometry.Duplicate()
     End Function
+    Friend Shared Function vdu(geometry As Rhino.Geometry.GeometryBase) As Rhino.Geometry.GeometryBase
+        Return geometry.Duplicate()
+    End Function
+End Class
+Friend NotInheritable Class ShellHolder007
+    Friend Shared Function vdi(o As Last) As Guid
+        Return o.CHlAID
+    End Function
+End Class
+Friend NotInheritable Class ShellHolder003
+    Friend Shared Function vda(o As Last) As Guid
+        Return o.CLtID
+    End Function
+End Class
+Friend NotInheritable Class ShellHolder001
+    Friend Shared Function vcw(o As Last) As Guid
+        Return o.CDpID
+    End Function
 End Class

@@ -16,4 +16,7 @@ Friend NotInheritable Class ValueConverter2
     Friend Shared Function Convert(ByVal text As String) As Double
         Return CDbl(text)
     End Function
+    Friend Shared Function abpi(text As String) As Double
+        Return CDbl(text)
+    End Function
 End Class
