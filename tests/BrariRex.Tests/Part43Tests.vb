@@ -15,6 +15,7 @@ Public Class Part43Tests
         BehindTheLicence.Session()
         Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
         p.CurrentDocumentSettings = New DocumentSettings()
+        p.LicenceType = Nothing
         p.LastActive = New Last()
         p.InsertActive = New Insert()
         p.BottomActive = New Bottom()
