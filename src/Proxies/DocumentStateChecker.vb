@@ -1,6 +1,6 @@
 Friend NotInheritable Class DocumentStateChecker
-    Friend Shared Function Check(value As Object) As Boolean
-        Return CompilerServices.Conversions.ToBoolean(value)
+    Friend Shared Function Check(ByVal value As Object) As Boolean
+        Return CBool(value)
     End Function
     Friend Shared Function ToBoolean(value As Object) As Boolean
         Return CompilerServices.Conversions.ToBoolean(value)

@@ -18,6 +18,12 @@ Friend NotInheritable Class InstanceHolder080
     End Function
 End Class
 
+Friend NotInheritable Class InstanceHolder069
+    Friend Shared Sub Release(ByVal f As Form)
+        f.Close()
+    End Sub
+End Class
+
 Friend NotInheritable Class InstanceHolder093
     Friend Shared Function GetValue(foot As Foot) As Rhino.Geometry.Point3d
         Return foot.MPJ1Sxy

@@ -805,6 +805,12 @@ Friend NotInheritable Class SingletonHolder535
     Friend Shared Function Invoke(p As BrariRex.BrariRexPlugIn) As Bottom
         Return p.BottomActive
     End Function
+    Friend Shared Function GetBottomSettings(p As BrariRex.BrariRexPlugIn) As Bottom
+        Return p.BottomActive
+    End Function
+    Friend Shared Function GetCurve(p As BrariRex.BrariRexPlugIn) As Bottom
+        Return p.BottomActive
+    End Function
     Friend Shared Function GetContext(p As BrariRex.BrariRexPlugIn) As Bottom
         Return p.BottomActive
     End Function
@@ -3278,6 +3284,9 @@ Friend NotInheritable Class SingletonHolder485
     End Function
 End Class
 Friend NotInheritable Class SingletonHolder07
+    Friend Shared Sub Apply(ByVal b As Bottom, ByVal value As Boolean)
+        b.DontGradeSupportBase = value
+    End Sub
     Friend Shared Sub SetFlag(o As Bottom, value As Boolean)
         o.Positioned = value
     End Sub
@@ -3488,6 +3497,14 @@ Friend NotInheritable Class SingletonHolder56
     End Function
     Friend Shared Function adpm(p As BrariRexPanel) As System.Windows.Forms.Control
         Return p.ValueBox26
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder466
+    Friend Shared Function Read(ByVal s As Insert) As Boolean
+        Return s.ArchHeightAsRatioOfArchLength
+    End Function
+    Friend Shared Function IsMarked(ByVal s As Insert) As Boolean
+        Return s.ArchHeightAsRatioOfArchLength
     End Function
 End Class
 

@@ -38,21 +38,33 @@ Friend NotInheritable Class SingletonSlot069
     End Function
 End Class
 Friend NotInheritable Class SingletonSlot055
+    Friend Shared Function Read(ByVal s As DocumentSettings) As Object
+        Return s.ShowControlPointSpacingDimensions
+    End Function
     Friend Shared Function GetValue(settings As DocumentSettings) As Object
         Return settings.ShowLinearDimensions
     End Function
 End Class
 Friend NotInheritable Class SingletonSlot062
+    Friend Shared Function Read(ByVal s As DocumentSettings) As Object
+        Return s.ShowRadialDimensions
+    End Function
     Friend Shared Function GetValue(settings As DocumentSettings) As Object
         Return settings.ShowControlPointSpacingDimensions
     End Function
 End Class
 Friend NotInheritable Class SingletonSlot067
+    Friend Shared Function Read(ByVal s As DocumentSettings) As Object
+        Return s.ShowSurfacesWhenUpdating
+    End Function
     Friend Shared Function GetValue(settings As DocumentSettings) As Object
         Return settings.ShowAngularDimensions
     End Function
 End Class
 Friend NotInheritable Class SingletonSlot071
+    Friend Shared Function Read(ByVal s As DocumentSettings) As Object
+        Return s.ShowLinearDimensions
+    End Function
     Friend Shared Function GetValue(settings As DocumentSettings) As Object
         Return settings.ShowRadialDimensions
     End Function
@@ -66,6 +78,9 @@ Friend NotInheritable Class SingletonSlot213
     End Sub
 End Class
 Friend NotInheritable Class SingletonSlot072
+    Friend Shared Function Read(ByVal s As DocumentSettings) As Object
+        Return s.ShowAngularDimensions
+    End Function
     Friend Shared Function GetValue(settings As DocumentSettings) As Object
         Return settings.ShowAnnotationDimensions
     End Function
@@ -154,25 +169,40 @@ Friend NotInheritable Class SingletonSlot190
     Friend Shared Function [Get](l As Last) As Rhino.Geometry.Brep
         Return l.ChopToeBox
     End Function
+    Friend Shared Function GetCutter(ByVal l As Last) As Rhino.Geometry.Brep
+        Return l.ChopToeBox
+    End Function
 End Class
 Friend NotInheritable Class SingletonSlot191
     Friend Shared Sub Store(l As Last, value As Rhino.Geometry.Brep)
         l.BLSubDBrep = value
+    End Sub
+    Friend Shared Sub Apply(ByVal l As Last, ByVal value As Rhino.Geometry.Brep)
+        l.BLTrimmedByOrthoticSubDBrep = value
     End Sub
 End Class
 Friend NotInheritable Class SingletonSlot192
     Friend Shared Function [Get](l As Last) As Rhino.Geometry.Brep
         Return l.BLSubDBrep
     End Function
+    Friend Shared Function Read(ByVal l As Last) As Rhino.Geometry.Brep
+        Return l.BLTrimmedByOrthoticSubDBrep
+    End Function
 End Class
 Friend NotInheritable Class SingletonSlot194
     Friend Shared Sub Store(l As Last, value As Rhino.Geometry.Brep)
         l.BLIASubDBrep = value
     End Sub
+    Friend Shared Sub Apply(ByVal l As Last, ByVal value As Rhino.Geometry.Brep)
+        l.BLIATrimmedByOrthoticSubDBrep = value
+    End Sub
 End Class
 Friend NotInheritable Class SingletonSlot195
     Friend Shared Function [Get](l As Last) As Rhino.Geometry.Brep
         Return l.BLIASubDBrep
+    End Function
+    Friend Shared Function Read(ByVal l As Last) As Rhino.Geometry.Brep
+        Return l.BLIATrimmedByOrthoticSubDBrep
     End Function
 End Class
 Friend NotInheritable Class SingletonSlot196

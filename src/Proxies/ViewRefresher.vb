@@ -7,4 +7,7 @@ Friend NotInheritable Class ViewRefresher
     Friend Shared Sub Refresh()
         Rhino.RhinoDoc.ActiveDoc.Views.Redraw()
     End Sub
+    Friend Shared Sub Refresh(ByVal p As BrariRex.BrariRexPlugIn)
+        p.Doc.Views.Redraw()
+    End Sub
 End Class
