@@ -4,73 +4,6 @@ Imports Rhino.Geometry
 Imports Rhino.DocObjects
 
 Partial Public Class Insert
-    ' Part #36 (new build)
-    ''' <summary>
-    ''' Brings back the insert's values from the copy the plug-in keeps (InsertActiveBackup, cloned when
-    ''' a new build starts) unless keepCurrent: RunBrariRexBuild reloads the stored data of a part it
-    ''' rebuilds when the caller does not keep the values.
-    ''' </summary>
-    Friend Sub LoadStoredData(keepCurrent As Boolean)
-        If Not keepCurrent Then Create(BrariRex.BrariRexPlugIn.Instance.InsertActiveBackup)
-    End Sub
-    ' Part #38 (commands that change the last)
-    ' ChangeInsertStyle: its two insert options are ChangeInsertParameterization's first two.
-    Public Property StyleOption1 As Boolean
-        Get
-            Return IncludeInsert
-        End Get
-        Set(value As Boolean)
-            IncludeInsert = value
-        End Set
-    End Property
-    Public Property StyleOption2 As Boolean
-        Get
-            Return ArchHeightAsRatioOfArchLength
-        End Get
-        Set(value As Boolean)
-            ArchHeightAsRatioOfArchLength = value
-        End Set
-    End Property
-
-    ' GradeFootwearForm: the insole is the insert; its brep the insert's body.
-    Public Property Brep As Brep
-        Get
-            Return InsertBody
-        End Get
-        Set(value As Brep)
-            InsertBody = value
-        End Set
-    End Property
-    ' Part #39 (morph): AdjustFootbedDepth's insert, valid while included, and its depths at heel, mid and toe.
-    Friend ReadOnly Property IsValid As Boolean
-        Get
-            Return IncludeInsert
-        End Get
-    End Property
-    Friend Property RearDepth As Double
-        Get
-            Return InsertDepthAtHeel
-        End Get
-        Set(value As Double)
-            InsertDepthAtHeel = value
-        End Set
-    End Property
-    Friend Property MidDepth As Double
-        Get
-            Return InsertDepth
-        End Get
-        Set(value As Double)
-            InsertDepth = value
-        End Set
-    End Property
-    Friend Property FrontDepth As Double
-        Get
-            Return InsertDepthAtToe
-        End Get
-        Set(value As Double)
-            InsertDepthAtToe = value
-        End Set
-    End Property
     ' Part #40 (feet): what lies under the 3D foot when it is placed on the insert (Foot.8).
     Public Property Enabled As Boolean
     Public Property HasShell As Boolean
@@ -143,4 +76,107 @@ Partial Public Class Insert
     End Function
     ' Part #43 (material thicknesses): MaterialThicknesses saves its box 43 here
     Public Property Thickness43 As Double
+    ' Part #43 (options): the document the options dialog binds the insert to before it rebuilds the last's shapes (not stored with the insert)
+    <NonSerialized> Private _doc As RhinoDoc
+    Public Property Doc As RhinoDoc
+        Get
+            Return _doc
+        End Get
+        Set(value As RhinoDoc)
+            _doc = value
+        End Set
+    End Property
+    ' The orthotic's build (MakeOrthotic): its scan, side, outline, base and option flags, its
+    ' parts.
+    Public Property HasScan As Boolean
+    Public Property HasSide As Boolean
+    Public Property HasOutline As Boolean
+    Public Property HasBase As Boolean
+    Public Property OptionEnabled As Boolean
+    Public Property Parts As Brep()
+    ' Part #40 (feet): the part's document objects as the edit-curve command draws, highlights,
+    ' selects, shows and hides them (PartDocumentObjects).
+    Friend Sub Draw(doc As RhinoDoc)
+        PartDocumentObjects.Draw(Me, doc)
+    End Sub
+    Friend Sub Highlight(doc As RhinoDoc)
+        PartDocumentObjects.Highlight(Me, doc)
+    End Sub
+    Friend Sub SelectObjects(doc As RhinoDoc, addToSelection As Boolean)
+        PartDocumentObjects.SelectObjects(Me, doc, addToSelection)
+    End Sub
+    Friend Sub SetObjectsVisible(doc As RhinoDoc, visible As Boolean)
+        PartDocumentObjects.SetVisible(PartDocumentObjects.DocumentObjects(Me, doc), doc, visible)
+    End Sub
+    ' The insert's outline: its curve objects.
+    Friend Sub SetOutlineVisible(doc As RhinoDoc, visible As Boolean)
+        PartDocumentObjects.SetVisible(PartDocumentObjects.DocumentObjects(Me, doc).Where(Function(o) TypeOf o.Geometry Is Rhino.Geometry.Curve), doc, visible)
+    End Sub
+    ' Part #36 (new build)
+    ''' <summary>
+    ''' Brings back the insert's values from the copy the plug-in keeps (InsertActiveBackup, cloned when
+    ''' a new build starts) unless keepCurrent: RunBrariRexBuild reloads the stored data of a part it
+    ''' rebuilds when the caller does not keep the values.
+    ''' </summary>
+    Friend Sub LoadStoredData(keepCurrent As Boolean)
+        If Not keepCurrent Then Create(BrariRex.BrariRexPlugIn.Instance.InsertActiveBackup)
+    End Sub
+    ' Part #38 (commands that change the last)
+    ' ChangeInsertStyle: its two insert options are ChangeInsertParameterization's first two.
+    Public Property StyleOption1 As Boolean
+        Get
+            Return IncludeInsert
+        End Get
+        Set(value As Boolean)
+            IncludeInsert = value
+        End Set
+    End Property
+    Public Property StyleOption2 As Boolean
+        Get
+            Return ArchHeightAsRatioOfArchLength
+        End Get
+        Set(value As Boolean)
+            ArchHeightAsRatioOfArchLength = value
+        End Set
+    End Property
+
+    ' GradeFootwearForm: the insole is the insert; its brep the insert's body.
+    Public Property Brep As Brep
+        Get
+            Return InsertBody
+        End Get
+        Set(value As Brep)
+            InsertBody = value
+        End Set
+    End Property
+    ' Part #39 (morph): AdjustFootbedDepth's insert, valid while included, and its depths at heel, mid and toe.
+    Friend ReadOnly Property IsValid As Boolean
+        Get
+            Return IncludeInsert
+        End Get
+    End Property
+    Friend Property RearDepth As Double
+        Get
+            Return InsertDepthAtHeel
+        End Get
+        Set(value As Double)
+            InsertDepthAtHeel = value
+        End Set
+    End Property
+    Friend Property MidDepth As Double
+        Get
+            Return InsertDepth
+        End Get
+        Set(value As Double)
+            InsertDepth = value
+        End Set
+    End Property
+    Friend Property FrontDepth As Double
+        Get
+            Return InsertDepthAtToe
+        End Get
+        Set(value As Double)
+            InsertDepthAtToe = value
+        End Set
+    End Property
 End Class

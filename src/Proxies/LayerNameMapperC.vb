@@ -11,6 +11,9 @@ Friend NotInheritable Class LayerNameMapperC
     Friend Shared Function MapLayerNames(s As DocumentSettings) As Rhino.DocObjects.Layer
         Return s.LayerFootSurfacesOrig
     End Function
+    Friend Shared Function GetControl(s As DocumentSettings) As Rhino.DocObjects.Layer
+        Return s.LayerFootSurfacesOrig
+    End Function
     Friend Shared Function Map(s As DocumentSettings) As Rhino.DocObjects.Layer
         Return s.LayerFootSurfacesOrig
     End Function
