@@ -12,11 +12,11 @@ Partial Friend NotInheritable Class MainForm
         If If(FeatureGate.IsEnabled(), 1, 0) = DataTables.GetInt(0) Then Return
         ' The models are fetched once here and reused below. The value blocks further down fetch
         ' the last again from the same document for each field.
-        Dim lastModel As BrariRex.Last = SingletonHolder456.GetLast(SingletonHolder455.GetDocument())
-        Dim footModel As BrariRex.Foot = SingletonHolder479.GetFoot(SingletonHolder455.GetDocument())
-        Dim bottomModel As BrariRex.Bottom = SingletonHolder535.GetBottom(SingletonHolder455.GetDocument())
-        Dim insertModel As BrariRex.Insert = SingletonHolder457.GetInsert(SingletonHolder455.GetDocument())
-        Dim settings As BrariRex.DocumentSettings = SingletonHolder476.GetSettings(SingletonHolder455.GetDocument())
+        Dim lastModel As Global.BrariRex.Last = SingletonHolder456.GetLast(SingletonHolder455.GetDocument())
+        Dim footModel As Global.BrariRex.Foot = SingletonHolder479.GetFoot(SingletonHolder455.GetDocument())
+        Dim bottomModel As Global.BrariRex.Bottom = SingletonHolder535.GetBottom(SingletonHolder455.GetDocument())
+        Dim insertModel As Global.BrariRex.Insert = SingletonHolder457.GetInsert(SingletonHolder455.GetDocument())
+        Dim settings As Global.BrariRex.DocumentSettings = SingletonHolder476.GetSettings(SingletonHolder455.GetDocument())
         ' The toggles and settings outside the name-gated block below apply on every run.
         ParameterApplier.Apply(lastModel, ControlChecker.IsChecked(ParameterToggle.GetControl(Me)))
         InsertFlagSetter.Write(insertModel, CheckedStateHelper.IsChecked(OptionSource.GetControl(Me)))
@@ -76,7 +76,7 @@ Partial Friend NotInheritable Class MainForm
         ' for unparsable text depends on what TryParse leaves in `value`. These five fields never
         ' stop the method, because their parse results are discarded.
         Dim text As String = ControlValueReader.Read(FirstChartBinder.GetControl(Me))
-        Dim target As BrariRex.Last = SingletonHolder456.GetLast(SingletonHolder455.GetDocument())
+        Dim target As Global.BrariRex.Last = SingletonHolder456.GetLast(SingletonHolder455.GetDocument())
         Dim value As Double = SingletonHolder468.Read(target)
         ValueParser.TryParse(text, value)
         PointAdder2.Add(target, value)

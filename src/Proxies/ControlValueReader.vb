@@ -2,4 +2,7 @@ Friend NotInheritable Class ControlValueReader
     Friend Shared Function ReadText(ByVal c As Control) As String
         Return c.Text
     End Function
+    Friend Shared Function Read(ByVal c As Control) As String
+        Return c.Text
+    End Function
 End Class

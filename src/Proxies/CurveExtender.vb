@@ -17,4 +17,7 @@ Friend NotInheritable Class CurveExtender2
     Friend Shared Sub SetValue(l As Last, value As Boolean)
         l.IncludeAnkleSection = value
     End Sub
+    Friend Shared Sub Write(l As Last, value As Boolean)
+        l.IncludeAnkleSection = value
+    End Sub
 End Class

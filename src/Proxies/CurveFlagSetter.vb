@@ -8,4 +8,7 @@ Friend NotInheritable Class CurveFlagSetter
     Friend Shared Sub SetFlag(ByVal b As Bottom, ByVal value As Boolean)
         b.IncludeBottom = value
     End Sub
+    Friend Shared Sub Write(o As Bottom, value As Boolean)
+        o.IncludeBottom = value
+    End Sub
 End Class

@@ -8,4 +8,7 @@ Friend NotInheritable Class CurveParameterSetter
     Friend Shared Sub Apply(ByVal l As Last, ByVal value As Double)
         l.ToeStyleNumber = value
     End Sub
+    Friend Shared Sub Write(l As Last, value As Double)
+        l.ToeStyleNumber = value
+    End Sub
 End Class

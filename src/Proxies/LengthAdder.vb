@@ -2,4 +2,7 @@ Friend NotInheritable Class LengthAdder
     Friend Shared Sub SetValue(o As Last, value As Double)
         o.WaistGirth = value
     End Sub
+    Friend Shared Sub Add(o As Last, value As Double)
+        o.WaistGirth = value
+    End Sub
 End Class

@@ -3227,14 +3227,23 @@ Friend NotInheritable Class SingletonHolder503
     Friend Shared Sub SetValue(o As Last, value As Double)
         o.BallGirth = value
     End Sub
+    Friend Shared Sub Write(o As Last, value As Double)
+        o.BallGirth = value
+    End Sub
 End Class
 Friend NotInheritable Class SingletonHolder501
     Friend Shared Sub SetValue(o As Last, value As Double)
         o.InstepGirth = value
     End Sub
+    Friend Shared Sub Write(o As Last, value As Double)
+        o.InstepGirth = value
+    End Sub
 End Class
 Friend NotInheritable Class SingletonHolder521
     Friend Shared Sub SetValue(o As Last, value As Double)
+        o.BallWidth = value
+    End Sub
+    Friend Shared Sub Write(o As Last, value As Double)
         o.BallWidth = value
     End Sub
 End Class

@@ -1,0 +1,5 @@
+Friend NotInheritable Class BaseValueReader
+    Friend Shared Function Read(o As Last) As Double
+        Return o.IntendedSockThickness
+    End Function
+End Class
