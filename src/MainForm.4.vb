@@ -8,9 +8,9 @@ Partial Friend NotInheritable Class MainForm
     ''' </summary>
     Friend Shared Function BuildState() As Object
         Dim result As Object = Nothing
-        Dim activeLast As BrariRex.Last = SingletonHolder456.GetActiveLast(SingletonHolder455.GetInstance())
-        Dim activeFoot As BrariRex.Foot = SingletonHolder479.GetActiveFoot(SingletonHolder455.GetInstance())
-        Dim activeInsert As BrariRex.Insert = SingletonHolder457.GetActiveInsert(SingletonHolder455.GetInstance())
+        Dim activeLast As Global.BrariRex.Last = SingletonHolder456.GetActiveLast(SingletonHolder455.GetInstance())
+        Dim activeFoot As Global.BrariRex.Foot = SingletonHolder479.GetActiveFoot(SingletonHolder455.GetInstance())
+        Dim activeInsert As Global.BrariRex.Insert = SingletonHolder457.GetActiveInsert(SingletonHolder455.GetInstance())
         ' Runs before any default is filled, so it uses the foot's scale value as it stands.
         PointAdder2.SetValue(activeLast, ScaleCalculator.GetValue(activeFoot) + LastValueReader01.GetValue(activeLast))
         If FootValueReader01.GetValue(activeFoot) = DataTables.GetDouble(13) Then
@@ -79,7 +79,7 @@ Partial Friend NotInheritable Class MainForm
     ''' </summary>
     Private Sub OnInputChanged01(sender As Object, e As EventArgs)
         Dim str As String = ControlValueReader.ReadText(FirstChartBinder.GetControl(Me))
-        Dim Dbl0 As BrariRex.Last
+        Dim Dbl0 As Global.BrariRex.Last
         Dbl0 = SingletonHolder456.GetActiveLast(SingletonHolder455.GetInstance())
         ' Seeds dbla with the last's current value before parsing. The setter runs whether or not
         ' parsing succeeded, so on failure it gets whatever NumberParser leaves in dbla.
@@ -100,7 +100,7 @@ Partial Friend NotInheritable Class MainForm
     ''' </summary>
     Private Sub OnInputChanged02(sender As Object, e As EventArgs)
         Dim str As String = ControlValueReader.ReadText(SecondChartBinder.GetControl(Me))
-        Dim Dbl0 As BrariRex.Last
+        Dim Dbl0 As Global.BrariRex.Last
         Dbl0 = SingletonHolder456.GetActiveLast(SingletonHolder455.GetInstance())
         Dim dbla As Double = SingletonHolder502.GetValue(Dbl0)
         Dim c As Boolean = NumberParser.TryParse(str, dbla)
@@ -117,7 +117,7 @@ Partial Friend NotInheritable Class MainForm
     ''' </summary>
     Private Sub OnInputChanged03(sender As Object, e As EventArgs)
         Dim str As String = ControlValueReader.ReadText(ShapeOffsetBinder.GetControl(Me))
-        Dim Dbl0 As BrariRex.Last
+        Dim Dbl0 As Global.BrariRex.Last
         Dbl0 = SingletonHolder456.GetActiveLast(SingletonHolder455.GetInstance())
         Dim dbla As Double = SingletonHolder500.GetValue(Dbl0)
         Dim c As Boolean = NumberParser.TryParse(str, dbla)
@@ -134,7 +134,7 @@ Partial Friend NotInheritable Class MainForm
     ''' </summary>
     Private Sub OnInputChanged04(sender As Object, e As EventArgs)
         Dim str As String = ControlValueReader.ReadText(InputFieldAccessor04.GetControl(Me))
-        Dim Dbl0 As BrariRex.Last
+        Dim Dbl0 As Global.BrariRex.Last
         Dbl0 = SingletonHolder456.GetActiveLast(SingletonHolder455.GetInstance())
         Dim dbla As Double = LastValueReader07.GetValue(Dbl0)
         Dim c As Boolean = NumberParser.TryParse(str, dbla)
@@ -151,7 +151,7 @@ Partial Friend NotInheritable Class MainForm
     ''' </summary>
     Private Sub OnInputChanged05(sender As Object, e As EventArgs)
         Dim str As String = ControlValueReader.ReadText(FourthChartBinder.GetControl(Me))
-        Dim Dbl0 As BrariRex.Last
+        Dim Dbl0 As Global.BrariRex.Last
         Dbl0 = SingletonHolder456.GetActiveLast(SingletonHolder455.GetInstance())
         Dim dbla As Double = SingletonHolder518.GetValue(Dbl0)
         Dim c As Boolean = NumberParser.TryParse(str, dbla)
@@ -167,7 +167,7 @@ Partial Friend NotInheritable Class MainForm
     ''' </summary>
     Private Sub OnInputChanged06(sender As Object, e As EventArgs)
         Dim str As String = ControlValueReader.ReadText(InputFieldAccessor06.GetControl(Me))
-        Dim Dbl0 As BrariRex.Last
+        Dim Dbl0 As Global.BrariRex.Last
         Dbl0 = SingletonHolder456.GetActiveLast(SingletonHolder455.GetInstance())
         Dim dbla As Double = LastValueReader04.GetValue(Dbl0)
         Dim c As Boolean = NumberParser.TryParse(str, dbla)
@@ -183,7 +183,7 @@ Partial Friend NotInheritable Class MainForm
     ''' </summary>
     Private Sub OnInputChanged07(sender As Object, e As EventArgs)
         Dim str As String = ControlValueReader.ReadText(InputFieldAccessor07.GetControl(Me))
-        Dim Dbl0 As BrariRex.Last
+        Dim Dbl0 As Global.BrariRex.Last
         Dbl0 = SingletonHolder456.GetActiveLast(SingletonHolder455.GetInstance())
         Dim dbla As Double = LastValueReader08.GetValue(Dbl0)
         Dim c As Boolean = NumberParser.TryParse(str, dbla)
@@ -199,7 +199,7 @@ Partial Friend NotInheritable Class MainForm
     ''' </summary>
     Private Sub OnInputChanged08(sender As Object, e As EventArgs)
         Dim str As String = ControlValueReader.ReadText(InputFieldAccessor08.GetControl(Me))
-        Dim Dbl0 As BrariRex.Last
+        Dim Dbl0 As Global.BrariRex.Last
         Dbl0 = SingletonHolder456.GetActiveLast(SingletonHolder455.GetInstance())
         Dim dbla As Double = LastValueReader09.GetValue(Dbl0)
         Dim c As Boolean = NumberParser.TryParse(str, dbla)
@@ -215,7 +215,7 @@ Partial Friend NotInheritable Class MainForm
     ''' </summary>
     Private Sub OnInputChanged09(sender As Object, e As EventArgs)
         Dim str As String = ControlValueReader.ReadText(InputFieldAccessor09.GetControl(Me))
-        Dim Dbl0 As BrariRex.Last
+        Dim Dbl0 As Global.BrariRex.Last
         Dbl0 = SingletonHolder456.GetActiveLast(SingletonHolder455.GetInstance())
         Dim dbla As Double = LastValueReader10.GetValue(Dbl0)
         Dim c As Boolean = NumberParser.TryParse(str, dbla)
@@ -231,7 +231,7 @@ Partial Friend NotInheritable Class MainForm
     ''' </summary>
     Private Sub OnInputChanged10(sender As Object, e As EventArgs)
         Dim str As String = ControlValueReader.ReadText(InputFieldAccessor10.GetControl(Me))
-        Dim Dbl0 As BrariRex.Last
+        Dim Dbl0 As Global.BrariRex.Last
         Dbl0 = SingletonHolder456.GetActiveLast(SingletonHolder455.GetInstance())
         Dim dbla As Double = LastValueReader11.GetValue(Dbl0)
         Dim c As Boolean = NumberParser.TryParse(str, dbla)
@@ -247,7 +247,7 @@ Partial Friend NotInheritable Class MainForm
     ''' </summary>
     Private Sub OnInputChanged11(sender As Object, e As EventArgs)
         Dim str As String = ControlValueReader.ReadText(InputFieldAccessor11.GetControl(Me))
-        Dim Dbl0 As BrariRex.Last
+        Dim Dbl0 As Global.BrariRex.Last
         Dbl0 = SingletonHolder456.GetActiveLast(SingletonHolder455.GetInstance())
         Dim dbla As Double = LastValueReader12.GetValue(Dbl0)
         Dim c As Boolean = NumberParser.TryParse(str, dbla)
@@ -263,7 +263,7 @@ Partial Friend NotInheritable Class MainForm
     ''' </summary>
     Private Sub OnInputChanged12(sender As Object, e As EventArgs)
         Dim str As String = ControlValueReader.ReadText(InputFieldAccessor12.GetControl(Me))
-        Dim Dbl0 As BrariRex.Last
+        Dim Dbl0 As Global.BrariRex.Last
         Dbl0 = SingletonHolder456.GetActiveLast(SingletonHolder455.GetInstance())
         Dim dbla As Double = LastValueReader13.GetValue(Dbl0)
         Dim c As Boolean = NumberParser.TryParse(str, dbla)
@@ -279,7 +279,7 @@ Partial Friend NotInheritable Class MainForm
     ''' </summary>
     Private Sub OnInputChanged13(sender As Object, e As EventArgs)
         Dim str As String = ControlValueReader.ReadText(InputFieldAccessor13.GetControl(Me))
-        Dim Dbl0 As BrariRex.Last
+        Dim Dbl0 As Global.BrariRex.Last
         Dbl0 = SingletonHolder456.GetActiveLast(SingletonHolder455.GetInstance())
         Dim dbla As Double = LastValueReader14.GetValue(Dbl0)
         Dim c As Boolean = NumberParser.TryParse(str, dbla)
@@ -295,7 +295,7 @@ Partial Friend NotInheritable Class MainForm
     ''' </summary>
     Private Sub OnInputChanged14(sender As Object, e As EventArgs)
         Dim str As String = ControlValueReader.ReadText(InputFieldAccessor14.GetControl(Me))
-        Dim Dbl0 As BrariRex.Last
+        Dim Dbl0 As Global.BrariRex.Last
         Dbl0 = SingletonHolder456.GetActiveLast(SingletonHolder455.GetInstance())
         Dim dbla As Double = LastValueReader15.GetValue(Dbl0)
         Dim c As Boolean = NumberParser.TryParse(str, dbla)
@@ -311,7 +311,7 @@ Partial Friend NotInheritable Class MainForm
     ''' </summary>
     Private Sub OnInputChanged15(sender As Object, e As EventArgs)
         Dim str As String = ControlValueReader.ReadText(InputFieldAccessor15.GetControl(Me))
-        Dim Dbl0 As BrariRex.Last
+        Dim Dbl0 As Global.BrariRex.Last
         Dbl0 = SingletonHolder456.GetActiveLast(SingletonHolder455.GetInstance())
         Dim dbla As Double = LastValueReader16.GetValue(Dbl0)
         Dim c As Boolean = NumberParser.TryParse(str, dbla)
@@ -327,7 +327,7 @@ Partial Friend NotInheritable Class MainForm
     ''' </summary>
     Private Sub OnInputChanged16(sender As Object, e As EventArgs)
         Dim str As String = ControlValueReader.ReadText(InputFieldAccessor16.GetControl(Me))
-        Dim Dbl0 As BrariRex.Last
+        Dim Dbl0 As Global.BrariRex.Last
         Dbl0 = SingletonHolder456.GetActiveLast(SingletonHolder455.GetInstance())
         Dim dbla As Double = LastValueReader17.GetValue(Dbl0)
         Dim c As Boolean = NumberParser.TryParse(str, dbla)
@@ -344,7 +344,7 @@ Partial Friend NotInheritable Class MainForm
     ''' </summary>
     Private Sub OnInputChanged17(sender As Object, e As EventArgs)
         Dim str As String = ControlValueReader.ReadText(ParentHandleProvider.GetControl(Me))
-        Dim Dbl0 As BrariRex.Last
+        Dim Dbl0 As Global.BrariRex.Last
         Dbl0 = SingletonHolder456.GetActiveLast(SingletonHolder455.GetInstance())
         Dim dbla As Double = LastValueReader18.GetValue(Dbl0)
         Dim c As Boolean = NumberParser.TryParse(str, dbla)
@@ -360,7 +360,7 @@ Partial Friend NotInheritable Class MainForm
     ''' </summary>
     Private Sub OnInputChanged18(sender As Object, e As EventArgs)
         Dim str As String = ControlValueReader.ReadText(InputFieldAccessor18.GetControl(Me))
-        Dim Dbl0 As BrariRex.Last
+        Dim Dbl0 As Global.BrariRex.Last
         Dbl0 = SingletonHolder456.GetActiveLast(SingletonHolder455.GetInstance())
         Dim dbla As Double = LastValueReader19.GetValue(Dbl0)
         Dim c As Boolean = NumberParser.TryParse(str, dbla)
@@ -376,7 +376,7 @@ Partial Friend NotInheritable Class MainForm
     ''' </summary>
     Private Sub OnInputChanged19(sender As Object, e As EventArgs)
         Dim str As String = ControlValueReader.ReadText(InputFieldAccessor19.GetControl(Me))
-        Dim Dbl0 As BrariRex.Last
+        Dim Dbl0 As Global.BrariRex.Last
         Dbl0 = SingletonHolder456.GetActiveLast(SingletonHolder455.GetInstance())
         Dim dbla As Double = LastValueReader20.GetValue(Dbl0)
         Dim c As Boolean = NumberParser.TryParse(str, dbla)

@@ -1,5 +1,5 @@
 Friend NotInheritable Class DocumentPropertySetter
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.MedialBallWidthPerp = value
+        o.HeelWidth = value
     End Sub
 End Class

@@ -790,6 +790,9 @@ Friend NotInheritable Class SingletonHolder520
     Friend Shared Function GetFactor(ByVal angle As Double) As Double
         Return Math.Sin(angle)
     End Function
+    Friend Shared Function Transform(ByVal angle As Double) As Double
+        Return Math.Sin(angle)
+    End Function
 End Class
 
 Friend NotInheritable Class SingletonHolder535
@@ -1256,14 +1259,23 @@ Friend NotInheritable Class SingletonHolder01
     Friend Shared Sub adlg(foot As Foot, value As Double)
         foot.BallGirth = value
     End Sub
+    Friend Shared Sub SetValue(foot As Foot, value As Double)
+        foot.BallGirth = value
+    End Sub
 End Class
 Friend NotInheritable Class SingletonHolder02
     Friend Shared Sub adli(foot As Foot, value As Double)
         foot.BallWidth = value
     End Sub
+    Friend Shared Sub SetValue(foot As Foot, value As Double)
+        foot.BallWidth = value
+    End Sub
 End Class
 Friend NotInheritable Class SingletonHolder03
     Friend Shared Sub adlk(foot As Foot, value As Double)
+        foot.AverageMalleolusHeight = value
+    End Sub
+    Friend Shared Sub SetValue(foot As Foot, value As Double)
         foot.AverageMalleolusHeight = value
     End Sub
 End Class
@@ -3542,5 +3554,45 @@ End Class
 Friend NotInheritable Class SingletonHolder55
     Friend Shared Sub RebuildEdge(o As Bottom, doc As Rhino.RhinoDoc)
         o.BuildSecondaryGeometry(doc)
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder04
+    Friend Shared Function GetValue(o As Foot) As Double
+        Return o.ArchLength
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder05
+    Friend Shared Sub SetValue(o As Foot, value As Double)
+        o.ArchLength = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder513
+    Friend Shared Sub SetValue(o As Last, value As Double)
+        o.MedialBallWidthPerp = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder507
+    Friend Shared Sub SetValue(o As Last, value As Double)
+        o.LateralBallWidthPerp = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder488
+    Friend Shared Sub SetValue(o As Last, value As Double)
+        o.OverallArchLength = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder493
+    Friend Shared Sub SetValue(o As Last, value As Double)
+        o.OverallHeelWidth = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder495
+    Friend Shared Sub SetValue(o As Last, value As Double)
+        o.OverallBallWidthPerp = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder06
+    Friend Shared Sub HideForm(f As Form)
+        f.Hide()
     End Sub
 End Class

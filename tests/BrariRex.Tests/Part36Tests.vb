@@ -179,4 +179,76 @@ Public Class Part36Tests
                 Assert.Null(s.LastException)
             End Sub)
     End Sub
+
+    Private Shared Sub Raise(c As System.Windows.Forms.Control, method As String)
+        c.GetType().GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+    End Sub
+
+    ' The main form's build button takes the typed allowances into the last: each section's total
+    ' is its sock part (the sock thickness times the table's factor) plus the typed space, shown
+    ' rounded beside it.
+    <Fact>
+    Public Sub MainFormBuildButtonTotalsTheTypedAllowances()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = Ready(s)
+                Using f As New MainForm()
+                    f.Show()
+                    For Each box As TextBox In New TextBox() {f._textBox11, f._textBox13, f._textBox15, f._textBox17, f._textBox19, f._textBox20, f._textBox22, f._textBox23, f._textBox24}
+                        box.Text = "0"
+                    Next
+                    f._textBox13.Text = "3.5"
+                    f._textBox19.Text = "7"
+                    f._textBox20.Text = "1.25"
+                    f._button1.PerformClick()
+                    Assert.Equal(3.5, p.LastActive.AllowanceHeelWidthSpace)
+                    Assert.Equal(3.5, p.LastActive.AllowanceHeelWidth)
+                    Assert.Equal(8.25, p.LastActive.AllowanceBallGirth)
+                    Assert.Equal("8", f._label7.Text)
+                End Using
+            End Sub)
+    End Sub
+
+    ' A section that does not parse is stored as parsing leaves it, and the build stops there: the
+    ' sections after it and all totals keep their values.
+    <Fact>
+    Public Sub MainFormBuildStopsAtASectionThatDoesNotParse()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = Ready(s)
+                p.LastActive.AllowanceLengthAnteriorSpace = 4
+                p.LastActive.AllowanceHeelWidth = 9
+                Using f As New MainForm()
+                    f.Show()
+                    f._textBox11.Text = "0"
+                    f._textBox13.Text = "2"
+                    f._textBox15.Text = "wide"
+                    f._textBox17.Text = "6"
+                    f._button1.PerformClick()
+                    Assert.Equal(2, p.LastActive.AllowanceHeelWidthSpace)
+                    Assert.Equal(0, p.LastActive.AllowanceBallWidthSpace)
+                    Assert.Equal(4, p.LastActive.AllowanceLengthAnteriorSpace)
+                    Assert.Equal(9, p.LastActive.AllowanceHeelWidth)
+                End Using
+            End Sub)
+    End Sub
+
+    ' Leaving an entry box gives its value to the last; the form then hides as its rule says.
+    <Fact>
+    Public Sub MainFormEntryBoxGivesItsValueToTheLast()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = Ready(s)
+                Using f As New MainForm()
+                    f.Show()
+                    f._textBox1.Text = "254.5"
+                    Raise(f._textBox1, "OnLeave")
+                    Assert.Equal(254.5, p.LastActive.Length)
+                    Assert.False(f.Visible)
+                End Using
+            End Sub)
+    End Sub
 End Class
