@@ -4,6 +4,54 @@ Imports Rhino.Geometry
 Imports Rhino.DocObjects
 
 Partial Public Class Bottom
+    ' Part #37 (the build buttons)
+    ' The sole's 2D curves, couplers and test curves that CommitObject (Bottom.14.vb) adds, each
+    ' with the id it keeps, and the kind and switches it reads.
+    Public Property TypeNO As Integer
+    Public Property BottomKind As Integer
+    Public Property ChangeHole As Boolean
+    Public Property Bottom2D As Curve
+    Public Property Bottom2DID As Guid
+    Public Property BottomL2D As Curve
+    Public Property BottomL2DID As Guid
+    Public Property BottomR2D As Curve
+    Public Property BottomR2DID As Guid
+    Public Property BottomD2D As Curve
+    Public Property BottomD2DID As Guid
+    Public Property Coupler2D_Upper As Curve
+    Public Property Coupler2D_UpperID As Guid
+    Public Property Coupler2D_Upper2 As Curve
+    Public Property Coupler2D_Upper2ID As Guid
+    Public Property Inner2D_U_testC As Curve
+    Public Property Inner2D_U_testCID As Guid
+    Public Property Inner2D_L_testC As Curve
+    Public Property Inner2D_L_testCID As Guid
+    Public Property TapeL_15 As Curve
+    Public Property TapeL_15ID As Guid
+    Public Property TapeR_15 As Curve
+    Public Property TapeR_15ID As Guid
+    Public Property MidU_30r As Curve
+    Public Property MidU_30rID As Guid
+    Public Property MidC As Curve
+    Public Property MidCID As Guid
+    Public Property MidD_30r As Curve
+    Public Property MidD_30rID As Guid
+    Public Property Mid2DL_testC As Curve
+    Public Property Mid2DL_testCID As Guid
+    Public Property Outer2D_U_testC As Curve
+    Public Property Outer2D_U_testCID As Guid
+    Public Property Outer2D_D_testC As Curve
+    Public Property Outer2D_D_testCID As Guid
+    Public Property Coupler2D As Rhino.DocObjects.CurveObject
+    Public Property Coupler2DID As Guid
+
+    ''' <summary>
+    ''' Commits the bottom's objects for the bottom types: the full add of CommitObject (no
+    ''' cancel), whose result it returns.
+    ''' </summary>
+    Friend Function CommitBottom(ByVal doc As RhinoDoc) As Boolean
+        Return CommitObject(doc, False)
+    End Function
     ' Part #36 (new build)
     ''' <summary>
     ''' The bottom's number parameters by name, for RunBrariRexBuild and ApplyPodSettings, which set

@@ -4,6 +4,11 @@ Imports Rhino.Geometry
 Imports Rhino.DocObjects
 
 Partial Public Class DocumentSettings
+    ' Part #37 (the build buttons)
+    ' The attributes the bottom's commit (Bottom.14.vb) gives its sole curves and its couplers,
+    ' Object-typed like the other attribute sets here.
+    Public Property BottomAttributes As Object
+    Public Property COPAttributes As Object
     ' Part #38 (commands that change the last)
     ' The state a command refuses to run in, under the names of the other versions (as
     ' SingletonHolder477 reads it).

@@ -4,6 +4,9 @@ Imports Rhino.Geometry
 Imports Rhino.DocObjects
 
 Partial Public Class Last
+    ' Part #37 (the build buttons)
+    ' Whether the last is separated from its bottom, as the bottom's commit (Bottom.14.vb) reads it.
+    Public Property IsSeparated As Boolean
     ' Part #36 (new build)
     ''' <summary>
     ''' The last's measures from the foot's and the allowances (MainForm.RunDocumentCommand writes
