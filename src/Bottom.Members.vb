@@ -42,7 +42,16 @@ Partial Public Class Bottom
     Public Property Outer2D_U_testCID As Guid
     Public Property Outer2D_D_testC As Curve
     Public Property Outer2D_D_testCID As Guid
+    ' A document object, not geometry, so the bottom's binary form leaves it out.
+    <NonSerialized> Private _Coupler2D As Rhino.DocObjects.CurveObject
     Public Property Coupler2D As Rhino.DocObjects.CurveObject
+        Get
+            Return _Coupler2D
+        End Get
+        Set(value As Rhino.DocObjects.CurveObject)
+            _Coupler2D = value
+        End Set
+    End Property
     Public Property Coupler2DID As Guid
 
     ''' <summary>
