@@ -154,4 +154,41 @@ Partial Public Class Bottom
     Public Property Thickness35 As Double
     Public Property Thickness38 As Double
     Public Property Thickness40 As Double
+    ' Part #42 (CreateTopPiece): the top piece's thickness, and where its cut lies along X (the heel
+    ' bottom's forward offset plus its width).
+    Public Property Thickness As Double
+        Get
+            Return TopPieceThickness
+        End Get
+        Set(value As Double)
+            TopPieceThickness = value
+        End Set
+    End Property
+    Public Property PositionX As Double
+        Get
+            Return HeelBottomForwardOffset
+        End Get
+        Set(value As Double)
+            HeelBottomForwardOffset = value
+        End Set
+    End Property
+    Public Property Width As Double
+        Get
+            Return HeelBottomWidth
+        End Get
+        Set(value As Double)
+            HeelBottomWidth = value
+        End Set
+    End Property
+    ' Part #40 (feet): the part's document objects as the edit-curve command draws, highlights,
+    ' selects, shows and hides them (PartDocumentObjects).
+    Friend Sub Draw(doc As RhinoDoc)
+        PartDocumentObjects.Draw(Me, doc)
+    End Sub
+    Friend Sub Highlight(doc As RhinoDoc)
+        PartDocumentObjects.Highlight(Me, doc)
+    End Sub
+    Friend Sub SelectObjects(doc As RhinoDoc, addToSelection As Boolean)
+        PartDocumentObjects.SelectObjects(Me, doc, addToSelection)
+    End Sub
 End Class

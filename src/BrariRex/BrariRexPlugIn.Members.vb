@@ -83,6 +83,8 @@ Partial Public Class BrariRexPlugIn
     Public Sub ShowLicenseForm()
         Preview()
     End Sub
+
+    ''' <summary>What a command does when the licence check fails: it shows the refusal.</summary>
     Public Sub KeyActivate()
         Preview()
     End Sub
@@ -104,6 +106,8 @@ Partial Public Class BrariRexPlugIn
             IsSuspended = value
         End Set
     End Property
+
+    ''' <summary>Sets or clears the plug-in's suspension while a command works.</summary>
     Public Sub SetBusy(value As Boolean)
         IsSuspended = value
     End Sub
@@ -141,13 +145,15 @@ Partial Public Class BrariRexPlugIn
             LastActive = value
         End Set
     End Property
-    Public Property Last As Last
+
+    ''' <summary>The gate a command passes before its work: a script run in its place.</summary>
+    Public ReadOnly Property CommandGate As New CommandGate()
+    ' Part #42 (joints, pins and the parts of a shoe)
+    ''' <summary>The active last, as the commands of the shoe parts read it.</summary>
+    Public ReadOnly Property Last As Last
         Get
             Return LastActive
         End Get
-        Set(value As Last)
-            LastActive = value
-        End Set
     End Property
     Public Property LastData As Last
         Get
@@ -157,13 +163,12 @@ Partial Public Class BrariRexPlugIn
             LastActive = value
         End Set
     End Property
-    Public Property Insert As Insert
+
+    ''' <summary>The active insert.</summary>
+    Public ReadOnly Property Insert As Insert
         Get
             Return InsertActive
         End Get
-        Set(value As Insert)
-            InsertActive = value
-        End Set
     End Property
     Public Property Foot As Foot
         Get
@@ -205,13 +210,12 @@ Partial Public Class BrariRexPlugIn
             CurrentDocumentSettings = value
         End Set
     End Property
-    Public Property DocumentSettings As DocumentSettings
+
+    ''' <summary>The settings of the current document.</summary>
+    Public ReadOnly Property DocumentSettings As DocumentSettings
         Get
             Return CurrentDocumentSettings
         End Get
-        Set(value As DocumentSettings)
-            CurrentDocumentSettings = value
-        End Set
     End Property
     Public Property LastFile As DocumentSettings
         Get
@@ -256,7 +260,10 @@ Partial Public Class BrariRexPlugIn
         End Set
     End Property
 
-    ''' <summary>AddThongSlot's prompt for a number, the stored value its default.</summary>
+    ''' <summary>
+    ''' Asks for a named number on the command line; the value passed in is the default and is
+    ''' kept when the prompt is cancelled.
+    ''' </summary>
     Public Shared Function GetParameter(prompt As String, acceptNothing As Boolean, ByRef value As Double) As Rhino.Commands.Result
         Return Rhino.Input.RhinoGet.GetNumber(prompt, acceptNothing, value)
     End Function
@@ -317,6 +324,40 @@ Partial Public Class BrariRexPlugIn
         End Get
         Set(value As Object)
             CurrentDocumentSettings.LastDimensionsAttributes = value
+        End Set
+    End Property
+
+    ''' <summary>Trims a Brep by the bounds of a cutter Brep (BrepOperations.TrimBrepByBounds).</summary>
+    Public Shared Function TrimBrep(doc As RhinoDoc, b As Brep, blocks As Brep, extend As Boolean, shortCurve As Boolean) As Brep
+        Return TrimBrepByBounds(doc, b, blocks, extend, shortCurve)
+    End Function
+    ' Part #40 (feet): the active model under the names the foot files read it by.
+    Friend ReadOnly Property FootSettings As Foot
+        Get
+            Return ForefootActive
+        End Get
+    End Property
+    ''' <summary>MorphFFD's licence argument: the settings whose editing flag its twin AdjustMaterial checks there.</summary>
+    Public ReadOnly Property License As DocumentSettings
+        Get
+            Return CurrentDocumentSettings
+        End Get
+    End Property
+    ''' <summary>The state Commands.2's commands run in: the licence check passed (StateManagement.GetState).</summary>
+    Public Const activeWithBridedor2 As Boolean = True
+    ''' <summary>The form the placement commands add to the panel: the flatten form.</summary>
+    Public Shared ReadOnly Property morphFlattenForm As Type
+        Get
+            Return GetType(FlattenForm)
+        End Get
+    End Property
+    ' Part #42: the top piece's data is the active bottom.
+    Public Property BottomData As Bottom
+        Get
+            Return BottomActive
+        End Get
+        Set(value As Bottom)
+            BottomActive = value
         End Set
     End Property
 End Class

@@ -6,4 +6,7 @@ Friend NotInheritable Class AreaCalculator
     Friend Shared Function Calculate(ByVal l As Last) As Double
         Return l.ChopToeDistance
     End Function
+    Friend Shared Function GetHeelCut(o As Last) As Double
+        Return o.HeelSeatLength
+    End Function
 End Class

@@ -5,6 +5,12 @@ Friend NotInheritable Class CurveMeasurer
     Friend Shared Function HasValue(l As Last) As Boolean
         Return l.IncludeChopToe
     End Function
+    Friend Shared Function Read(ByVal l As Last) As Boolean
+        Return l.IncludeChopToe
+    End Function
+    Friend Shared Function HasHeelCut(l As Last) As Boolean
+        Return l.IncludeChopToe
+    End Function
     Friend Shared Function IsActive(l As Last) As Boolean
         Return l.IncludeChopToe
     End Function

@@ -805,6 +805,18 @@ Friend NotInheritable Class SingletonHolder535
     Friend Shared Function Invoke(p As BrariRex.BrariRexPlugIn) As Bottom
         Return p.BottomActive
     End Function
+    Friend Shared Function GetBottomSettings(p As BrariRex.BrariRexPlugIn) As Bottom
+        Return p.BottomActive
+    End Function
+    Friend Shared Function GetCurve(p As BrariRex.BrariRexPlugIn) As Bottom
+        Return p.BottomActive
+    End Function
+    Friend Shared Function GetContext(p As BrariRex.BrariRexPlugIn) As Bottom
+        Return p.BottomActive
+    End Function
+    Friend Shared Function GetModel(p As BrariRex.BrariRexPlugIn) As Bottom
+        Return p.BottomActive
+    End Function
 End Class
 Friend NotInheritable Class SingletonHolder465
     Friend Shared Function Round(value As Double) As Double
@@ -893,6 +905,9 @@ Friend NotInheritable Class SingletonHolder518
     Friend Shared Function GetBodyY(o As Last) As Double
         Return o.BallWidth
     End Function
+    Friend Shared Function GetWallWidth(o As Last) As Double
+        Return o.BallWidth
+    End Function
 End Class
 Friend NotInheritable Class SingletonHolder529
     Friend Shared Sub AddInformationIntoRhinoDoc(p As BrariRex.BrariRexPlugIn, doc As Rhino.RhinoDoc)
@@ -911,6 +926,12 @@ Friend NotInheritable Class SingletonHolder529
         p.Doc = doc
     End Sub
     Friend Shared Sub Apply(p As BrariRex.BrariRexPlugIn, doc As Rhino.RhinoDoc)
+        p.Doc = doc
+    End Sub
+    Friend Shared Sub ClearTempLayers(p As BrariRex.BrariRexPlugIn, doc As Rhino.RhinoDoc)
+        p.Doc = doc
+    End Sub
+    Friend Shared Sub AttachDocument(p As BrariRex.BrariRexPlugIn, doc As Rhino.RhinoDoc)
         p.Doc = doc
     End Sub
 End Class
@@ -934,6 +955,9 @@ Friend NotInheritable Class SingletonHolder530
         p.PopulatePerspectiveView()
     End Sub
     Friend Shared Sub Prepare(p As BrariRex.BrariRexPlugIn)
+        p.PopulatePerspectiveView()
+    End Sub
+    Friend Shared Sub LoadSavedData(p As BrariRex.BrariRexPlugIn)
         p.PopulatePerspectiveView()
     End Sub
 End Class
@@ -987,6 +1011,12 @@ Friend NotInheritable Class SingletonHolder534
     Friend Shared Sub SetValue(p As BrariRex.BrariRexPlugIn, value As Boolean)
         p.IsInitialized = value
     End Sub
+    Friend Shared Sub SetRedraw(p As BrariRex.BrariRexPlugIn, value As Boolean)
+        p.IsInitialized = value
+    End Sub
+    Friend Shared Sub SetSuspended(p As BrariRex.BrariRexPlugIn, value As Boolean)
+        p.IsInitialized = value
+    End Sub
 End Class
 Friend NotInheritable Class SingletonHolder453
     Friend Shared Function EulerPoly(ByVal geom As Last, ByVal ParamArray p() As Rhino.Geometry.Point3d) As Rhino.Geometry.Mesh
@@ -1011,6 +1041,12 @@ Friend NotInheritable Class SingletonHolder468
     End Function
     Friend Shared Function GetBodyUpdate(o As Last) As Double
         Return o.Length
+    End Function
+    Friend Shared Function GetSize(l As Last) As Double
+        Return l.Length
+    End Function
+    Friend Shared Function GetLength(l As Last) As Double
+        Return l.Length
     End Function
 End Class
 Friend NotInheritable Class SingletonHolder492
@@ -3166,6 +3202,9 @@ Friend NotInheritable Class SingletonHolder519
     Friend Shared Function Read(ByVal l As Last) As Double
         Return l.HeelGapTotal
     End Function
+    Friend Shared Function GetAngle(o As Last) As Double
+        Return o.AllowanceBallLineAngle
+    End Function
 End Class
 Friend NotInheritable Class SingletonHolder491
     Friend Shared Sub SetValue(o As Last, value As Double)
@@ -3245,6 +3284,9 @@ Friend NotInheritable Class SingletonHolder485
     End Function
 End Class
 Friend NotInheritable Class SingletonHolder07
+    Friend Shared Sub Apply(ByVal b As Bottom, ByVal value As Boolean)
+        b.DontGradeSupportBase = value
+    End Sub
     Friend Shared Sub SetFlag(o As Bottom, value As Boolean)
         o.Positioned = value
     End Sub
@@ -3455,5 +3497,19 @@ Friend NotInheritable Class SingletonHolder56
     End Function
     Friend Shared Function adpm(p As BrariRexPanel) As System.Windows.Forms.Control
         Return p.ValueBox26
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder466
+    Friend Shared Function Read(ByVal s As Insert) As Boolean
+        Return s.ArchHeightAsRatioOfArchLength
+    End Function
+    Friend Shared Function IsMarked(ByVal s As Insert) As Boolean
+        Return s.ArchHeightAsRatioOfArchLength
+    End Function
+End Class
+
+Friend NotInheritable Class SingletonHolder46
+    Friend Shared Function RebuildLast(o As Last, doc As Rhino.RhinoDoc) As Object
+        Return o.BuildPrimaryGeometry(doc)
     End Function
 End Class

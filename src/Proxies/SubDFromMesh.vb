@@ -1,4 +1,7 @@
 Friend NotInheritable Class SubDFromMesh
+    Friend Shared Function Create(mesh As Rhino.Geometry.Mesh, options As Rhino.Geometry.SubDCreationOptions) As Rhino.Geometry.SubD
+        Return Rhino.Geometry.SubD.CreateFromMesh(mesh, options)
+    End Function
     Friend Shared Function Invoke(mesh As Rhino.Geometry.Mesh, options As Rhino.Geometry.SubDCreationOptions) As Rhino.Geometry.SubD
         Return Rhino.Geometry.SubD.CreateFromMesh(mesh, options)
     End Function
