@@ -16,4 +16,7 @@ Friend NotInheritable Class ControlPointReader3
     Friend Shared Function Read(b As Bottom) As Rhino.Geometry.Plane
         Return b.HeelQuadrantLocalPlane
     End Function
+    Friend Shared Function GetPlane(b As Bottom) As Rhino.Geometry.Plane
+        Return b.HeelQuadrantLocalPlane
+    End Function
 End Class

@@ -1279,12 +1279,18 @@ Friend NotInheritable Class SingletonHolder006
     Friend Shared Sub bafz(b As Bottom, value As Rhino.Geometry.LinearDimension)
         b.DHeelBottomLengthForHeelBottom = value
     End Sub
+    Friend Shared Sub SetDimension(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DHeelBottomLengthForHeelBottom = value
+    End Sub
 End Class
 Friend NotInheritable Class SingletonHolder007
     Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.LinearDimension
         Return b.DHeelBottomLengthForHeelBottom
     End Function
     Friend Shared Function bagb(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DHeelBottomLengthForHeelBottom
+    End Function
+    Friend Shared Function GetDimension(b As Bottom) As Rhino.Geometry.LinearDimension
         Return b.DHeelBottomLengthForHeelBottom
     End Function
 End Class
@@ -1297,6 +1303,9 @@ Friend NotInheritable Class SingletonHolder009
     Friend Shared Sub bagf(b As Bottom, value As Rhino.Geometry.LinearDimension)
         b.DHeelBottomForwardOffsetForHeelBottom = value
     End Sub
+    Friend Shared Sub SetDimension(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DHeelBottomForwardOffsetForHeelBottom = value
+    End Sub
 End Class
 Friend NotInheritable Class SingletonHolder010
     Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.LinearDimension
@@ -1305,9 +1314,15 @@ Friend NotInheritable Class SingletonHolder010
     Friend Shared Function bagh(b As Bottom) As Rhino.Geometry.LinearDimension
         Return b.DHeelBottomForwardOffsetForHeelBottom
     End Function
+    Friend Shared Function GetDimension(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DHeelBottomForwardOffsetForHeelBottom
+    End Function
 End Class
 Friend NotInheritable Class SingletonHolder011
     Friend Shared Sub bagj(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DSquareBottomMedialCornerX = value
+    End Sub
+    Friend Shared Sub SetDimension(b As Bottom, value As Rhino.Geometry.LinearDimension)
         b.DSquareBottomMedialCornerX = value
     End Sub
 End Class
@@ -1318,9 +1333,15 @@ Friend NotInheritable Class SingletonHolder012
     Friend Shared Function bagl(b As Bottom) As Rhino.Geometry.LinearDimension
         Return b.DSquareBottomMedialCornerX
     End Function
+    Friend Shared Function GetDimension(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DSquareBottomMedialCornerX
+    End Function
 End Class
 Friend NotInheritable Class SingletonHolder013
     Friend Shared Sub bagn(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DSquareBottomMedialCornerY = value
+    End Sub
+    Friend Shared Sub SetDimension(b As Bottom, value As Rhino.Geometry.LinearDimension)
         b.DSquareBottomMedialCornerY = value
     End Sub
 End Class
@@ -1331,9 +1352,15 @@ Friend NotInheritable Class SingletonHolder014
     Friend Shared Function bagp(b As Bottom) As Rhino.Geometry.LinearDimension
         Return b.DSquareBottomMedialCornerY
     End Function
+    Friend Shared Function GetDimension(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DSquareBottomMedialCornerY
+    End Function
 End Class
 Friend NotInheritable Class SingletonHolder015
     Friend Shared Sub bagr(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DSquareBottomLateralCornerX = value
+    End Sub
+    Friend Shared Sub SetDimension(b As Bottom, value As Rhino.Geometry.LinearDimension)
         b.DSquareBottomLateralCornerX = value
     End Sub
 End Class
@@ -1344,9 +1371,15 @@ Friend NotInheritable Class SingletonHolder016
     Friend Shared Function bagt(b As Bottom) As Rhino.Geometry.LinearDimension
         Return b.DSquareBottomLateralCornerX
     End Function
+    Friend Shared Function GetDimension(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DSquareBottomLateralCornerX
+    End Function
 End Class
 Friend NotInheritable Class SingletonHolder017
     Friend Shared Sub bagv(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DSquareBottomLateralCornerY = value
+    End Sub
+    Friend Shared Sub SetDimension(b As Bottom, value As Rhino.Geometry.LinearDimension)
         b.DSquareBottomLateralCornerY = value
     End Sub
 End Class
@@ -1357,9 +1390,15 @@ Friend NotInheritable Class SingletonHolder018
     Friend Shared Function bagx(b As Bottom) As Rhino.Geometry.LinearDimension
         Return b.DSquareBottomLateralCornerY
     End Function
+    Friend Shared Function GetDimension(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DSquareBottomLateralCornerY
+    End Function
 End Class
 Friend NotInheritable Class SingletonHolder019
     Friend Shared Sub bagz(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DScalpEndPointFromBallX = value
+    End Sub
+    Friend Shared Sub SetDimension(b As Bottom, value As Rhino.Geometry.LinearDimension)
         b.DScalpEndPointFromBallX = value
     End Sub
 End Class
@@ -1370,9 +1409,15 @@ Friend NotInheritable Class SingletonHolder020
     Friend Shared Function bahb(b As Bottom) As Rhino.Geometry.LinearDimension
         Return b.DScalpEndPointFromBallX
     End Function
+    Friend Shared Function GetDimension(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DScalpEndPointFromBallX
+    End Function
 End Class
 Friend NotInheritable Class SingletonHolder021
     Friend Shared Sub bahd(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DHeelBottomWidthForHeelBottom = value
+    End Sub
+    Friend Shared Sub SetDimension(b As Bottom, value As Rhino.Geometry.LinearDimension)
         b.DHeelBottomWidthForHeelBottom = value
     End Sub
 End Class
@@ -1383,9 +1428,15 @@ Friend NotInheritable Class SingletonHolder022
     Friend Shared Function bahf(b As Bottom) As Rhino.Geometry.LinearDimension
         Return b.DHeelBottomWidthForHeelBottom
     End Function
+    Friend Shared Function GetDimension(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DHeelBottomWidthForHeelBottom
+    End Function
 End Class
 Friend NotInheritable Class SingletonHolder023
     Friend Shared Sub bahh(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DSupportBottomBorderXYMedialVectorToMidPointX = value
+    End Sub
+    Friend Shared Sub SetDimension(b As Bottom, value As Rhino.Geometry.LinearDimension)
         b.DSupportBottomBorderXYMedialVectorToMidPointX = value
     End Sub
 End Class
@@ -1396,9 +1447,15 @@ Friend NotInheritable Class SingletonHolder024
     Friend Shared Function bahj(b As Bottom) As Rhino.Geometry.LinearDimension
         Return b.DSupportBottomBorderXYMedialVectorToMidPointX
     End Function
+    Friend Shared Function GetDimension(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DSupportBottomBorderXYMedialVectorToMidPointX
+    End Function
 End Class
 Friend NotInheritable Class SingletonHolder025
     Friend Shared Sub bahl(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DSupportBottomBorderXYMedialVectorToMidPointY = value
+    End Sub
+    Friend Shared Sub SetDimension(b As Bottom, value As Rhino.Geometry.LinearDimension)
         b.DSupportBottomBorderXYMedialVectorToMidPointY = value
     End Sub
 End Class
@@ -1409,9 +1466,15 @@ Friend NotInheritable Class SingletonHolder026
     Friend Shared Function bahn(b As Bottom) As Rhino.Geometry.LinearDimension
         Return b.DSupportBottomBorderXYMedialVectorToMidPointY
     End Function
+    Friend Shared Function GetDimension(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DSupportBottomBorderXYMedialVectorToMidPointY
+    End Function
 End Class
 Friend NotInheritable Class SingletonHolder027
     Friend Shared Sub bahp(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DSupportBottomBorderXYLateralVectorToMidPointX = value
+    End Sub
+    Friend Shared Sub SetDimension(b As Bottom, value As Rhino.Geometry.LinearDimension)
         b.DSupportBottomBorderXYLateralVectorToMidPointX = value
     End Sub
 End Class
@@ -1422,9 +1485,15 @@ Friend NotInheritable Class SingletonHolder028
     Friend Shared Function bahr(b As Bottom) As Rhino.Geometry.LinearDimension
         Return b.DSupportBottomBorderXYLateralVectorToMidPointX
     End Function
+    Friend Shared Function GetDimension(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DSupportBottomBorderXYLateralVectorToMidPointX
+    End Function
 End Class
 Friend NotInheritable Class SingletonHolder029
     Friend Shared Sub baht(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DSupportBottomBorderXYLateralVectorToMidPointY = value
+    End Sub
+    Friend Shared Sub SetDimension(b As Bottom, value As Rhino.Geometry.LinearDimension)
         b.DSupportBottomBorderXYLateralVectorToMidPointY = value
     End Sub
 End Class
@@ -1435,9 +1504,15 @@ Friend NotInheritable Class SingletonHolder030
     Friend Shared Function bahv(b As Bottom) As Rhino.Geometry.LinearDimension
         Return b.DSupportBottomBorderXYLateralVectorToMidPointY
     End Function
+    Friend Shared Function GetDimension(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DSupportBottomBorderXYLateralVectorToMidPointY
+    End Function
 End Class
 Friend NotInheritable Class SingletonHolder031
     Friend Shared Sub bahx(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DPosteriorMedialBorderCPp = value
+    End Sub
+    Friend Shared Sub SetDimension(b As Bottom, value As Rhino.Geometry.LinearDimension)
         b.DPosteriorMedialBorderCPp = value
     End Sub
 End Class
@@ -1448,9 +1523,15 @@ Friend NotInheritable Class SingletonHolder032
     Friend Shared Function bahz(b As Bottom) As Rhino.Geometry.LinearDimension
         Return b.DPosteriorMedialBorderCPp
     End Function
+    Friend Shared Function GetDimension(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DPosteriorMedialBorderCPp
+    End Function
 End Class
 Friend NotInheritable Class SingletonHolder033
     Friend Shared Sub baib(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DPosteriorMedialBorderCPa = value
+    End Sub
+    Friend Shared Sub SetDimension(b As Bottom, value As Rhino.Geometry.LinearDimension)
         b.DPosteriorMedialBorderCPa = value
     End Sub
 End Class
@@ -1459,6 +1540,9 @@ Friend NotInheritable Class SingletonHolder034
         Return b.DPosteriorMedialBorderCPa
     End Function
     Friend Shared Function baid(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DPosteriorMedialBorderCPa
+    End Function
+    Friend Shared Function GetDimension(b As Bottom) As Rhino.Geometry.LinearDimension
         Return b.DPosteriorMedialBorderCPa
     End Function
 End Class
@@ -1481,6 +1565,9 @@ Friend NotInheritable Class SingletonHolder038
     Friend Shared Sub bail(b As Bottom, value As Rhino.Geometry.LinearDimension)
         b.DPosteriorLateralBorderCPp = value
     End Sub
+    Friend Shared Sub SetDimension(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DPosteriorLateralBorderCPp = value
+    End Sub
 End Class
 Friend NotInheritable Class SingletonHolder039
     Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.LinearDimension
@@ -1489,9 +1576,15 @@ Friend NotInheritable Class SingletonHolder039
     Friend Shared Function bain(b As Bottom) As Rhino.Geometry.LinearDimension
         Return b.DPosteriorLateralBorderCPp
     End Function
+    Friend Shared Function GetDimension(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DPosteriorLateralBorderCPp
+    End Function
 End Class
 Friend NotInheritable Class SingletonHolder040
     Friend Shared Sub baip(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DPosteriorLateralBorderCPa = value
+    End Sub
+    Friend Shared Sub SetDimension(b As Bottom, value As Rhino.Geometry.LinearDimension)
         b.DPosteriorLateralBorderCPa = value
     End Sub
 End Class
@@ -1500,6 +1593,9 @@ Friend NotInheritable Class SingletonHolder041
         Return b.DPosteriorLateralBorderCPa
     End Function
     Friend Shared Function bair(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DPosteriorLateralBorderCPa
+    End Function
+    Friend Shared Function GetDimension(b As Bottom) As Rhino.Geometry.LinearDimension
         Return b.DPosteriorLateralBorderCPa
     End Function
 End Class
@@ -1522,6 +1618,9 @@ Friend NotInheritable Class SingletonHolder045
     Friend Shared Sub baiz(b As Bottom, value As Rhino.Geometry.LinearDimension)
         b.DSupportBottomBorderXYMedialPosteriorCPp = value
     End Sub
+    Friend Shared Sub SetDimension(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DSupportBottomBorderXYMedialPosteriorCPp = value
+    End Sub
 End Class
 Friend NotInheritable Class SingletonHolder046
     Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.LinearDimension
@@ -1530,9 +1629,15 @@ Friend NotInheritable Class SingletonHolder046
     Friend Shared Function bajb(b As Bottom) As Rhino.Geometry.LinearDimension
         Return b.DSupportBottomBorderXYMedialPosteriorCPp
     End Function
+    Friend Shared Function GetDimension(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DSupportBottomBorderXYMedialPosteriorCPp
+    End Function
 End Class
 Friend NotInheritable Class SingletonHolder047
     Friend Shared Sub bajd(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DSupportBottomBorderXYMedialPosteriorCPa = value
+    End Sub
+    Friend Shared Sub SetDimension(b As Bottom, value As Rhino.Geometry.LinearDimension)
         b.DSupportBottomBorderXYMedialPosteriorCPa = value
     End Sub
 End Class
@@ -1541,6 +1646,9 @@ Friend NotInheritable Class SingletonHolder048
         Return b.DSupportBottomBorderXYMedialPosteriorCPa
     End Function
     Friend Shared Function bajf(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DSupportBottomBorderXYMedialPosteriorCPa
+    End Function
+    Friend Shared Function GetDimension(b As Bottom) As Rhino.Geometry.LinearDimension
         Return b.DSupportBottomBorderXYMedialPosteriorCPa
     End Function
 End Class
@@ -1563,6 +1671,9 @@ Friend NotInheritable Class SingletonHolder052
     Friend Shared Sub bajn(b As Bottom, value As Rhino.Geometry.LinearDimension)
         b.DSupportBottomBorderXYLateralPosteriorCPp = value
     End Sub
+    Friend Shared Sub SetDimension(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DSupportBottomBorderXYLateralPosteriorCPp = value
+    End Sub
 End Class
 Friend NotInheritable Class SingletonHolder053
     Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.LinearDimension
@@ -1571,9 +1682,15 @@ Friend NotInheritable Class SingletonHolder053
     Friend Shared Function bajp(b As Bottom) As Rhino.Geometry.LinearDimension
         Return b.DSupportBottomBorderXYLateralPosteriorCPp
     End Function
+    Friend Shared Function GetDimension(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DSupportBottomBorderXYLateralPosteriorCPp
+    End Function
 End Class
 Friend NotInheritable Class SingletonHolder054
     Friend Shared Sub bajr(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DSupportBottomBorderXYLateralPosteriorCPa = value
+    End Sub
+    Friend Shared Sub SetDimension(b As Bottom, value As Rhino.Geometry.LinearDimension)
         b.DSupportBottomBorderXYLateralPosteriorCPa = value
     End Sub
 End Class
@@ -1582,6 +1699,9 @@ Friend NotInheritable Class SingletonHolder055
         Return b.DSupportBottomBorderXYLateralPosteriorCPa
     End Function
     Friend Shared Function bajt(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DSupportBottomBorderXYLateralPosteriorCPa
+    End Function
+    Friend Shared Function GetDimension(b As Bottom) As Rhino.Geometry.LinearDimension
         Return b.DSupportBottomBorderXYLateralPosteriorCPa
     End Function
 End Class
@@ -1604,6 +1724,9 @@ Friend NotInheritable Class SingletonHolder059
     Friend Shared Sub bakb(b As Bottom, value As Rhino.Geometry.RadialDimension)
         b.DSquareBottomMedialCornerFillet = value
     End Sub
+    Friend Shared Sub SetDimension(b As Bottom, value As Rhino.Geometry.RadialDimension)
+        b.DSquareBottomMedialCornerFillet = value
+    End Sub
 End Class
 Friend NotInheritable Class SingletonHolder060
     Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.RadialDimension
@@ -1612,9 +1735,15 @@ Friend NotInheritable Class SingletonHolder060
     Friend Shared Function bakd(b As Bottom) As Rhino.Geometry.RadialDimension
         Return b.DSquareBottomMedialCornerFillet
     End Function
+    Friend Shared Function GetDimension(b As Bottom) As Rhino.Geometry.RadialDimension
+        Return b.DSquareBottomMedialCornerFillet
+    End Function
 End Class
 Friend NotInheritable Class SingletonHolder061
     Friend Shared Sub bakf(b As Bottom, value As Rhino.Geometry.RadialDimension)
+        b.DSquareBottomLateralCornerFillet = value
+    End Sub
+    Friend Shared Sub SetDimension(b As Bottom, value As Rhino.Geometry.RadialDimension)
         b.DSquareBottomLateralCornerFillet = value
     End Sub
 End Class
@@ -1625,9 +1754,15 @@ Friend NotInheritable Class SingletonHolder062
     Friend Shared Function bakh(b As Bottom) As Rhino.Geometry.RadialDimension
         Return b.DSquareBottomLateralCornerFillet
     End Function
+    Friend Shared Function GetDimension(b As Bottom) As Rhino.Geometry.RadialDimension
+        Return b.DSquareBottomLateralCornerFillet
+    End Function
 End Class
 Friend NotInheritable Class SingletonHolder063
     Friend Shared Sub bakj(b As Bottom, value As Rhino.Geometry.RadialDimension)
+        b.DSupportToeLateralAngle = value
+    End Sub
+    Friend Shared Sub SetDimension(b As Bottom, value As Rhino.Geometry.RadialDimension)
         b.DSupportToeLateralAngle = value
     End Sub
 End Class
@@ -1638,9 +1773,15 @@ Friend NotInheritable Class SingletonHolder064
     Friend Shared Function bakl(b As Bottom) As Rhino.Geometry.RadialDimension
         Return b.DSupportToeLateralAngle
     End Function
+    Friend Shared Function GetDimension(b As Bottom) As Rhino.Geometry.RadialDimension
+        Return b.DSupportToeLateralAngle
+    End Function
 End Class
 Friend NotInheritable Class SingletonHolder065
     Friend Shared Sub bakn(b As Bottom, value As Rhino.Geometry.RadialDimension)
+        b.DSupportToeAnteriorAngle = value
+    End Sub
+    Friend Shared Sub SetDimension(b As Bottom, value As Rhino.Geometry.RadialDimension)
         b.DSupportToeAnteriorAngle = value
     End Sub
 End Class
@@ -1651,9 +1792,15 @@ Friend NotInheritable Class SingletonHolder066
     Friend Shared Function bakp(b As Bottom) As Rhino.Geometry.RadialDimension
         Return b.DSupportToeAnteriorAngle
     End Function
+    Friend Shared Function GetDimension(b As Bottom) As Rhino.Geometry.RadialDimension
+        Return b.DSupportToeAnteriorAngle
+    End Function
 End Class
 Friend NotInheritable Class SingletonHolder067
     Friend Shared Sub bakr(b As Bottom, value As Rhino.Geometry.RadialDimension)
+        b.DSupportToeMedialAngle = value
+    End Sub
+    Friend Shared Sub SetDimension(b As Bottom, value As Rhino.Geometry.RadialDimension)
         b.DSupportToeMedialAngle = value
     End Sub
 End Class
@@ -1662,6 +1809,9 @@ Friend NotInheritable Class SingletonHolder068
         Return b.DSupportToeMedialAngle
     End Function
     Friend Shared Function bakt(b As Bottom) As Rhino.Geometry.RadialDimension
+        Return b.DSupportToeMedialAngle
+    End Function
+    Friend Shared Function GetDimension(b As Bottom) As Rhino.Geometry.RadialDimension
         Return b.DSupportToeMedialAngle
     End Function
 End Class
@@ -3511,5 +3661,160 @@ End Class
 Friend NotInheritable Class SingletonHolder46
     Friend Shared Function RebuildLast(o As Last, doc As Rhino.RhinoDoc) As Object
         Return o.BuildPrimaryGeometry(doc)
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder223
+    Friend Shared Function GetId(b As Bottom) As Guid
+        Return b.DHeelBottomLengthForHeelBottomID
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder224
+    Friend Shared Function GetId(b As Bottom) As Guid
+        Return b.DHeelBottomForwardOffsetForHeelBottomID
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder225
+    Friend Shared Function GetId(b As Bottom) As Guid
+        Return b.DHeelBottomWidthForHeelBottomID
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder226
+    Friend Shared Function GetId(b As Bottom) As Guid
+        Return b.DSupportBottomBorderXYMedialVectorToMidPointXID
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder227
+    Friend Shared Function GetId(b As Bottom) As Guid
+        Return b.DSupportBottomBorderXYMedialVectorToMidPointYID
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder228
+    Friend Shared Function GetId(b As Bottom) As Guid
+        Return b.DSupportBottomBorderXYLateralVectorToMidPointXID
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder229
+    Friend Shared Function GetId(b As Bottom) As Guid
+        Return b.DSupportBottomBorderXYLateralVectorToMidPointYID
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder230
+    Friend Shared Function GetId(b As Bottom) As Guid
+        Return b.DSquareBottomMedialCornerXID
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder231
+    Friend Shared Function GetId(b As Bottom) As Guid
+        Return b.DSquareBottomMedialCornerYID
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder232
+    Friend Shared Function GetId(b As Bottom) As Guid
+        Return b.DSquareBottomLateralCornerXID
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder233
+    Friend Shared Function GetId(b As Bottom) As Guid
+        Return b.DSquareBottomLateralCornerYID
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder234
+    Friend Shared Function GetId(b As Bottom) As Guid
+        Return b.DScalpEndPointFromBallXID
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder235
+    Friend Shared Function GetId(b As Bottom) As Guid
+        Return b.DPosteriorMedialBorderCPpID
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder236
+    Friend Shared Function GetId(b As Bottom) As Guid
+        Return b.DPosteriorMedialBorderCPaID
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder237
+    Friend Shared Function GetId(b As Bottom) As Guid
+        Return b.DPosteriorLateralBorderCPpID
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder238
+    Friend Shared Function GetId(b As Bottom) As Guid
+        Return b.DPosteriorLateralBorderCPaID
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder239
+    Friend Shared Function GetId(b As Bottom) As Guid
+        Return b.DSupportBottomBorderXYMedialPosteriorCPpID
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder240
+    Friend Shared Function GetId(b As Bottom) As Guid
+        Return b.DSupportBottomBorderXYMedialPosteriorCPaID
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder241
+    Friend Shared Function GetId(b As Bottom) As Guid
+        Return b.DSupportBottomBorderXYLateralPosteriorCPpID
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder242
+    Friend Shared Function GetId(b As Bottom) As Guid
+        Return b.DSupportBottomBorderXYLateralPosteriorCPaID
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder243
+    Friend Shared Function GetId(b As Bottom) As Guid
+        Return b.DSupportToeMedialAngleID
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder244
+    Friend Shared Function GetId(b As Bottom) As Guid
+        Return b.DSupportToeAnteriorAngleID
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder245
+    Friend Shared Function GetId(b As Bottom) As Guid
+        Return b.DSupportToeLateralAngleID
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder246
+    Friend Shared Function GetId(b As Bottom) As Guid
+        Return b.DSquareBottomMedialCornerFilletID
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder247
+    Friend Shared Function GetId(b As Bottom) As Guid
+        Return b.DSquareBottomLateralCornerFilletID
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder217
+    Friend Shared Function GetPoint(b As Bottom) As Rhino.Geometry.Point3d
+        Return b.Mc
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder218
+    Friend Shared Function GetFlag(b As Bottom) As Boolean
+        Return b.MakeSubdD
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder219
+    Friend Shared Function Run(b As Bottom, doc As Rhino.RhinoDoc) As Boolean
+        Return b.BuildDrawingGeometry(doc)
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder220
+    Friend Shared Function Run(b As Bottom, doc As Rhino.RhinoDoc) As Boolean
+        Return b.CreateBottomDimensions(doc)
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder221
+    Friend Shared Function Run(b As Bottom, doc As Rhino.RhinoDoc) As Boolean
+        Return b.BuildPrimaryGeometry(doc)
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder222
+    Friend Shared Function Run(b As Bottom, doc As Rhino.RhinoDoc) As Boolean
+        Return b.BuildSecondaryGeometry(doc)
     End Function
 End Class

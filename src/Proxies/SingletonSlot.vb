@@ -2,6 +2,9 @@ Friend NotInheritable Class SingletonSlot020
     Friend Shared Function ahta(objects As Rhino.DocObjects.Tables.ObjectTable, surface As Rhino.Geometry.Surface, attributes As Rhino.DocObjects.ObjectAttributes) As Guid
         Return objects.AddSurface(surface, attributes)
     End Function
+    Friend Shared Function AddSurface(objects As Rhino.DocObjects.Tables.ObjectTable, surface As Rhino.Geometry.Surface, attributes As Rhino.DocObjects.ObjectAttributes) As Guid
+        Return objects.AddSurface(surface, attributes)
+    End Function
 End Class
 Friend NotInheritable Class SingletonSlot057
     Friend Shared Function Convert(value As Double) As Double
