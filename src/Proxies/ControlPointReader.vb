@@ -19,4 +19,7 @@ Friend NotInheritable Class ControlPointReader3
     Friend Shared Function GetPlane(b As Bottom) As Rhino.Geometry.Plane
         Return b.HeelQuadrantLocalPlane
     End Function
+    Friend Shared Function GetBottomPlane(b As Bottom) As Rhino.Geometry.Plane
+        Return b.HeelQuadrantLocalPlane
+    End Function
 End Class

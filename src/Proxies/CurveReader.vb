@@ -10,4 +10,7 @@ Friend NotInheritable Class CurveReader3
     Friend Shared Function Read(b As Bottom) As Rhino.Geometry.NurbsCurve
         Return b.MedialQuadrantCurve
     End Function
+    Friend Shared Function GetFirstRib(b As Bottom) As Rhino.Geometry.NurbsCurve
+        Return b.MedialQuadrantCurve
+    End Function
 End Class

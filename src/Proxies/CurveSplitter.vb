@@ -13,3 +13,8 @@ Friend NotInheritable Class CurveSplitter4
         Return Rhino.Geometry.Intersect.Intersection.CurveBrep(curve, brep, tolerance, overlapCurves, intersectionPoints)
     End Function
 End Class
+Friend NotInheritable Class CurveSplitter3
+    Friend Shared Function Split(curve As Rhino.Geometry.Curve, cutter As Rhino.Geometry.Surface, tolerance As Double) As Rhino.Geometry.Curve()
+        Return curve.Split(cutter, tolerance)
+    End Function
+End Class

@@ -40,3 +40,8 @@ Friend NotInheritable Class Holder077
         Return o.CASTCma
     End Function
 End Class
+Friend NotInheritable Class Holder543
+    Friend Shared Function Trim(curve As Rhino.Geometry.Curve, domain As Rhino.Geometry.Interval) As Rhino.Geometry.Curve
+        Return curve.Trim(domain)
+    End Function
+End Class
