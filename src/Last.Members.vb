@@ -4,6 +4,83 @@ Imports Rhino.Geometry
 Imports Rhino.DocObjects
 
 Partial Public Class Last
+    ' Part #37 (the build buttons)
+    ' Whether the last is separated from its bottom, as the bottom's commit (Bottom.14.vb) reads it.
+    Public Property IsSeparated As Boolean
+    ' Part #36 (new build)
+    ''' <summary>
+    ''' The last's measures from the foot's and the allowances (MainForm.RunDocumentCommand writes
+    ''' the allowance totals just before), with the insert's depths carried over: what
+    ''' MainForm, BuildDocument and the export commands call through CurveSelectionHelper.
+    ''' </summary>
+    Friend Sub FitToFoot(foot As Foot, insert As Insert)
+        Length = foot.Length + AllowanceLength
+        HeelWidth = foot.HeelWidth + AllowanceHeelWidth
+        BallWidthPerp = foot.BallWidthPerp + AllowanceBallWidthPerp
+        BallGirth = foot.BallGirth + AllowanceBallGirth
+        InstepGirth = foot.InstepGirth + AllowanceInstepGirth
+        WaistGirth = foot.WaistGirth + AllowanceWaistGirth
+        HeelHeight = foot.HeelHeight + AllowanceHeelHeight
+        ToeSpring = foot.ToeSpring + AllowanceToeSpring
+        InsertDepth = insert.InsertDepth
+        InsertDepthAtHeel = insert.InsertDepthAtHeel
+        InsertDepthAtToe = insert.InsertDepthAtToe
+    End Sub
+    ''' <summary>
+    ''' Brings back the last's values from the copy the plug-in keeps (LastActiveBackup, cloned when
+    ''' a new build starts) unless keepCurrent: RunBrariRexBuild reloads the stored data of a part it
+    ''' rebuilds when the caller does not keep the values.
+    ''' </summary>
+    Friend Sub LoadStoredData(keepCurrent As Boolean)
+        If Not keepCurrent Then Create(BrariRex.BrariRexPlugIn.Instance.LastActiveBackup)
+    End Sub
+    ' Part #38: the drawing-type settings of SetDefaultLastGeneralStyleParameters (Last.18.vb).
+    Public Property LMarkDetailsMeasureElevationTextPosition As enumVerticalTextPosition
+    Public Property LMarkDetailsMeasureElevationTextPositionOffset As Double
+    Public Property LMarkDetailsMeasureElevationValueTextPosition As enumVerticalTextPosition
+    Public Property LMarkDetailsMeasureElevationValueTextPositionOffset As Double
+    Public Property LDimEditInteriorTextPosition As enumVerticalTextPosition
+    Public Property LDimEditInteriorTextPositionOffset As Double
+    Public Property LMarkLengthTextPosition As enumVerticalTextPosition
+    Public Property LMarkLengthTextPositionOffset As Double
+    Public Property LEnumWorksLandSuitChange As eEnumWorksLandSuitChange
+    Public Property LEnumSuitChangeSubType_DRCType As eEnumSuitChangeSubTypeDRCType
+    Public Property LEnumThreeView As eEnumSlipType_3Dview
+    Public Property LEnumThreeViewStyle As eEnumSlipType_3DviewStyle
+    Public Property LEnumNotatedComment As eEnumNotatedComment
+    Public Property LEnumShowInputDimension As eEnumSlipType_ShowInputDimension
+    Public Property LEnumNotatedShowDefault As eEnumSlipType_NotatedShowDefault
+    Public Property LEnumNotatedShowSecond As eEnumSlipType_NotatedShowSecond
+    Public Property LEnumNotatedUnit As eEnumSlipType_NotatedUnit
+    Public Property CurrentCADTitle As enumCADTitle
+
+    ''' <summary>The plug-in's settings, where the last used drawing type is kept.</summary>
+    Private ReadOnly Property MySet As My.MySettings
+        Get
+            Return My.Settings
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' Reads a drawing type by its name into CurrentCADTitle; a name that is no drawing type leaves
+    ''' it NONE. With remember, the name is kept as the last used one.
+    ''' </summary>
+    Public Sub DotSuitRead(title As String, remember As Boolean)
+        Dim read As enumCADTitle
+        If Not [Enum].TryParse(title, read) Then read = enumCADTitle.NONE
+        CurrentCADTitle = read
+        If remember Then MySet.LastCADTitle = title
+    End Sub
+
+    ''' <summary>The settings common to every drawing type: the current type becomes the last used one.</summary>
+    Public Sub Last_ForAllCADTitle()
+        DotSuitRead(CurrentCADTitle.ToString(), True)
+    End Sub
+
+    ''' <summary>As Last_ForAllCADTitle, for the ARCH drawing type.</summary>
+    Public Sub Last_ForAllCADTitle_ARCH()
+        DotSuitRead(enumCADTitle.ARCH.ToString(), True)
+    End Sub
     ' Part #38 (commands that change the last)
     ' GirthCurveAveraging: the six girths' source, target, start, end, upper and lower values.
     Public Property Girth1Source As Double
@@ -774,78 +851,4 @@ Partial Public Class Last
     Public Property LastSectionCuttingTypeDual As Double
     Public Property LastSectionCuttingTypeInverted As Double
     Public Property LastSectionCuttingTypeAngle As Double
-    ' Part #36 (new build)
-    ''' <summary>
-    ''' The last's measures from the foot's and the allowances (MainForm.RunDocumentCommand writes
-    ''' the allowance totals just before), with the insert's depths carried over: what
-    ''' MainForm, BuildDocument and the export commands call through CurveSelectionHelper.
-    ''' </summary>
-    Friend Sub FitToFoot(foot As Foot, insert As Insert)
-        Length = foot.Length + AllowanceLength
-        HeelWidth = foot.HeelWidth + AllowanceHeelWidth
-        BallWidthPerp = foot.BallWidthPerp + AllowanceBallWidthPerp
-        BallGirth = foot.BallGirth + AllowanceBallGirth
-        InstepGirth = foot.InstepGirth + AllowanceInstepGirth
-        WaistGirth = foot.WaistGirth + AllowanceWaistGirth
-        HeelHeight = foot.HeelHeight + AllowanceHeelHeight
-        ToeSpring = foot.ToeSpring + AllowanceToeSpring
-        InsertDepth = insert.InsertDepth
-        InsertDepthAtHeel = insert.InsertDepthAtHeel
-        InsertDepthAtToe = insert.InsertDepthAtToe
-    End Sub
-    ''' <summary>
-    ''' Brings back the last's values from the copy the plug-in keeps (LastActiveBackup, cloned when
-    ''' a new build starts) unless keepCurrent: RunBrariRexBuild reloads the stored data of a part it
-    ''' rebuilds when the caller does not keep the values.
-    ''' </summary>
-    Friend Sub LoadStoredData(keepCurrent As Boolean)
-        If Not keepCurrent Then Create(BrariRex.BrariRexPlugIn.Instance.LastActiveBackup)
-    End Sub
-    ' Part #38: the drawing-type settings of SetDefaultLastGeneralStyleParameters (Last.18.vb).
-    Public Property LMarkDetailsMeasureElevationTextPosition As enumVerticalTextPosition
-    Public Property LMarkDetailsMeasureElevationTextPositionOffset As Double
-    Public Property LMarkDetailsMeasureElevationValueTextPosition As enumVerticalTextPosition
-    Public Property LMarkDetailsMeasureElevationValueTextPositionOffset As Double
-    Public Property LDimEditInteriorTextPosition As enumVerticalTextPosition
-    Public Property LDimEditInteriorTextPositionOffset As Double
-    Public Property LMarkLengthTextPosition As enumVerticalTextPosition
-    Public Property LMarkLengthTextPositionOffset As Double
-    Public Property LEnumWorksLandSuitChange As eEnumWorksLandSuitChange
-    Public Property LEnumSuitChangeSubType_DRCType As eEnumSuitChangeSubTypeDRCType
-    Public Property LEnumThreeView As eEnumSlipType_3Dview
-    Public Property LEnumThreeViewStyle As eEnumSlipType_3DviewStyle
-    Public Property LEnumNotatedComment As eEnumNotatedComment
-    Public Property LEnumShowInputDimension As eEnumSlipType_ShowInputDimension
-    Public Property LEnumNotatedShowDefault As eEnumSlipType_NotatedShowDefault
-    Public Property LEnumNotatedShowSecond As eEnumSlipType_NotatedShowSecond
-    Public Property LEnumNotatedUnit As eEnumSlipType_NotatedUnit
-    Public Property CurrentCADTitle As enumCADTitle
-
-    ''' <summary>The plug-in's settings, where the last used drawing type is kept.</summary>
-    Private ReadOnly Property MySet As My.MySettings
-        Get
-            Return My.Settings
-        End Get
-    End Property
-
-    ''' <summary>
-    ''' Reads a drawing type by its name into CurrentCADTitle; a name that is no drawing type leaves
-    ''' it NONE. With remember, the name is kept as the last used one.
-    ''' </summary>
-    Public Sub DotSuitRead(title As String, remember As Boolean)
-        Dim read As enumCADTitle
-        If Not [Enum].TryParse(title, read) Then read = enumCADTitle.NONE
-        CurrentCADTitle = read
-        If remember Then MySet.LastCADTitle = title
-    End Sub
-
-    ''' <summary>The settings common to every drawing type: the current type becomes the last used one.</summary>
-    Public Sub Last_ForAllCADTitle()
-        DotSuitRead(CurrentCADTitle.ToString(), True)
-    End Sub
-
-    ''' <summary>As Last_ForAllCADTitle, for the ARCH drawing type.</summary>
-    Public Sub Last_ForAllCADTitle_ARCH()
-        DotSuitRead(enumCADTitle.ARCH.ToString(), True)
-    End Sub
 End Class
