@@ -30,8 +30,8 @@ Partial Friend NotInheritable Class MainForm
         ' at 91 and 106 once values have changed.
         EntityRemover.Remove(lastModel)
         EntityHider.Hide(lastModel)
-        ' Part #38: Last.CalculateLinearMeasurementsFromMults (Last.19.vb) waits (not yet built): EntityMarker.Mark(lastModel)
-        ' Part #38: Last.CalculateTertiaryParameters (Last.19.vb) waits (not yet built): SingletonHolder504.Update(lastModel)
+        EntityMarker.Mark(lastModel)
+        SingletonHolder504.Update(lastModel)
         SectionWriter.Write(insertModel)
         ' Part #41: Insert.CalculateLinearMeasurementsFromMults (Insert.8.vb) waits (not yet built): InsertRefresher.Refresh(insertModel)
         ' Part #37: a Bottom member of the unbuilt Bottom.7-15 partials waits (not yet built): CurveWriter2.Write(bottomModel)
@@ -109,7 +109,7 @@ Partial Friend NotInheritable Class MainForm
                     End If
                 Next
             End If
-            ' Part #38: Last.CalculateLinearMeasurementsFromMults (Last.19.vb) waits (not yet built): EntityMarker.Mark(lastModel)
+            EntityMarker.Mark(lastModel)
             ' VB's And does not short-circuit, so IndexResolver, CountResolver and
             ' DimensionValueReader are all called even when OptionReader1 is not set. Use AndAlso
             ' to skip them. The same holds at 97 and 100.
@@ -130,7 +130,7 @@ Partial Friend NotInheritable Class MainForm
                 ' NaN, which is then stored.
                 SingletonHolder11.SetValue(lastModel, SingletonHolder518.GetValue(lastModel) / SingletonHolder502.GetValue(lastModel))
             End If
-            ' Part #38: Last.CalculateTertiaryParameters (Last.19.vb) waits (not yet built): SingletonHolder504.Update(lastModel)
+            SingletonHolder504.Update(lastModel)
         Else
             SingletonHolder08.SetValue(lastModel, SingletonHolder468.GetValue(lastModel) * DimensionValueReader.Read(lastModel))
         End If
@@ -160,7 +160,7 @@ Partial Friend NotInheritable Class MainForm
                     MemberInvoker.Invoke(lastModel, EntryKeyReader.GetKey(entry), CType(DataTables.GetInt(9), CallType), args)
                 End If
             Next
-            ' Part #38: Last.CalculateTertiaryParameters (Last.19.vb) waits (not yet built): SingletonHolder504.Update(lastModel)
+            SingletonHolder504.Update(lastModel)
 
         End If
 

@@ -120,8 +120,8 @@ Partial Friend NotInheritable Class MainForm
             End If
         Next
 
-        ' Part #38: Last.CalculateLinearMeasurementsFromMults (Last.19.vb) waits (not yet built): EntityMarker.Mark(SingletonHolder456.GetLast(SingletonHolder455.GetInstance()))
-        ' Part #38: Last.CalculateTertiaryParameters (Last.19.vb) waits (not yet built): SingletonHolder504.Refresh(SingletonHolder456.GetLast(SingletonHolder455.GetInstance()))
+        EntityMarker.Mark(SingletonHolder456.GetLast(SingletonHolder455.GetInstance()))
+        SingletonHolder504.Refresh(SingletonHolder456.GetLast(SingletonHolder455.GetInstance()))
         ' Part #41: Insert.CalculateLinearMeasurementsFromMults (Insert.8.vb) waits (not yet built): InsertRefresher.Refresh(SingletonHolder457.GetInsert(SingletonHolder455.GetInstance()))
         ' Part #37: Bottom.RecalculateSupportLinearMultipliers (Bottom.7.vb) waits (not yet built): BottomRefresher.Refresh(SingletonHolder535.GetBottom(SingletonHolder455.GetInstance()))
 

@@ -141,6 +141,10 @@ Partial Public Class Morph
         Return Points.Select(Function(pt) Mesh.ClosestPoint(pt)).ToArray()
     End Function
 
+    ' Part #38: the state key a table-driven state machine (Last.19) starts from: the table entry.
+    Public Shared Function ResolveStateKey(index As Integer) As Integer
+        Return DataTables.GetInt(index)
+    End Function
 End Class
 
 ''' <summary>The shared helpers of the morph files: the Bernstein terms and the cage moves that take the command.</summary>

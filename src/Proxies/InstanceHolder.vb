@@ -18,3 +18,8 @@ Friend NotInheritable Class InstanceHolder080
     End Function
 End Class
 
+Friend NotInheritable Class InstanceHolder0082
+    Friend Shared Function IsActive(o As Last) As Boolean
+        Return o.Positioned
+    End Function
+End Class

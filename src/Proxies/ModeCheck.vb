@@ -5,4 +5,7 @@ Friend NotInheritable Class ModeCheck
     Friend Shared Function IsActive(o As DocumentSettings) As Boolean
         Return o.BuildBespoke
     End Function
+    Friend Shared Function IsSet(o As DocumentSettings) As Boolean
+        Return o.BuildBespoke
+    End Function
 End Class

@@ -20,4 +20,10 @@ Friend NotInheritable Class ScaleCalculator2
     Friend Shared Function GetScale(o As Last) As Double
         Return o.Length
     End Function
+    Friend Shared Function Calculate(o As Last) As Double
+        Return o.Length
+    End Function
+    Friend Shared Function GetValue(o As Last) As Double
+        Return o.Length
+    End Function
 End Class

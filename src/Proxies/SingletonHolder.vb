@@ -790,6 +790,9 @@ Friend NotInheritable Class SingletonHolder520
     Friend Shared Function GetFactor(ByVal angle As Double) As Double
         Return Math.Sin(angle)
     End Function
+    Friend Shared Function Convert(ByVal angle As Double) As Double
+        Return Math.Sin(angle)
+    End Function
 End Class
 
 Friend NotInheritable Class SingletonHolder535
@@ -3461,5 +3464,17 @@ End Class
 Friend NotInheritable Class SingletonHolder46
     Friend Shared Function RebuildLast(o As Last, doc As Rhino.RhinoDoc) As Object
         Return o.BuildPrimaryGeometry(doc)
+    End Function
+End Class
+
+Friend NotInheritable Class SingletonHolder504
+    Friend Shared Function Update(o As Last) As Object
+        Return o.CalculateTertiaryParameters()
+    End Function
+    Friend Shared Function Refresh(o As Last) As Object
+        Return o.CalculateTertiaryParameters()
+    End Function
+    Friend Shared Function Apply(o As Last) As Object
+        Return o.CalculateTertiaryParameters()
     End Function
 End Class

@@ -1,0 +1,5 @@
+Friend NotInheritable Class ValueCountWriter
+    Friend Shared Sub Write(o As Last, value As Double)
+        o.BGCdmsCPi = value
+    End Sub
+End Class

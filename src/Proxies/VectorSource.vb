@@ -1,0 +1,5 @@
+Friend NotInheritable Class VectorSource
+    Friend Shared Function GetVector(o As Last) As Double
+        Return o.LastTopSwingAngle
+    End Function
+End Class
