@@ -88,7 +88,7 @@ Partial Friend NotInheritable Class MainForm
                 End If
                 ' The loaders must run before the cloners below. Cloning first would store backups
                 ' of the objects as they were before loading.
-                ' Part #38: LastLoader.Load(SingletonHolder456.GetLast(SingletonHolder455.GetInstance()), rhdoc) is Last.ApplyObjectFlags, in Last.20.vb (not yet built).
+                LastLoader.Load(SingletonHolder456.GetLast(SingletonHolder455.GetInstance()), rhdoc)
                 InsertLoader.Load(SingletonHolder457.GetInsert(SingletonHolder455.GetInstance()), rhdoc)
                 BottomLoader.Load(SingletonHolder535.GetBottom(SingletonHolder455.GetInstance()), rhdoc)
                 ' Each store gets a new object from its factory, while the matching backup store
@@ -502,7 +502,7 @@ Partial Friend NotInheritable Class MainForm
                 If If(FlagCheck.IsSet(settings), 1, 0) = DataTables.GetInt(0) Or If(ModeCheck.IsActive(SingletonHolder476.GetSettings(SingletonHolder455.GetInstance())), 1, 0) = DataTables.GetInt(0) Then
                     CurveSelectionHelper.Apply(currentFoot, currentLast, currentInsert)
                 Else
-                    ' Part #38: Recalculator.Run() is the last's RecalculateValues, in Last.20.vb (not yet built).
+                    Recalculator.Run()
                     ' Recalculator.Run must come before this read of LastReaderO. A zero value
                     ' from SingletonHolder520 gives Infinity or NaN, not an exception.
                     SingletonHolder521.SetValue(currentLast, FootReaderC.Read(currentFoot) + LastReaderO.GetValue(currentLast) / SingletonHolder520.GetValue(SingletonHolder519.GetValue(currentLast)))

@@ -80,7 +80,7 @@ Partial Friend NotInheritable Class MainForm
             DocumentResetter.Reset(SingletonHolder455.GetInstance(), DataTables.GetInt(2) <> 0)
             CommandPrompt2.Run(TextFormatter2.Concat(StringTable.GetString(69415), primaryFile, StringTable.GetString(69437)), DataTables.GetInt(2) <> 0)
             CurveSelectionHelper.SelectImported(masterFoot, masterLast, masterInsert)
-            ' Part #38: Last.RecalculateValues (Last.20.vb) waits (not yet built): SingletonHolder505.Update(masterLast)
+            SingletonHolder505.Update(masterLast)
             dims = DictionaryFactory.Create()
             DimensionCollector.Collect(masterLast, dims)
 
@@ -147,7 +147,7 @@ Partial Friend NotInheritable Class MainForm
                 CommandPrompt2.Run(TextFormatter2.Concat(StringTable.GetString(69415), primaryFile, StringTable.GetString(69437)), DataTables.GetInt(2) <> 0)
             End If
             CurveSelectionHelper.SelectImported(masterFoot, masterLast, masterInsert)
-            ' Part #38: Last.RecalculateValues (Last.20.vb) waits (not yet built): SingletonHolder505.Update(masterLast)
+            SingletonHolder505.Update(masterLast)
 
             blindDims = DictionaryFactory.Create()
             DocumentLookup.Fill(masterLast, blindDims)

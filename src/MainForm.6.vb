@@ -60,7 +60,7 @@ Partial Friend NotInheritable Class MainForm
             If rebuildInsert Then InsertDataLoader.Load(play, DataTables.GetInt(0) <> 0)
         End If
 
-        ' Part #38: Last.RecalculateValues (Last.20.vb) waits (not yet built): SingletonHolder505.Clean(SingletonHolder456.GetLast(SingletonHolder455.GetInstance()))
+        SingletonHolder505.Clean(SingletonHolder456.GetLast(SingletonHolder455.GetInstance()))
         ' Part #41: Insert.CalculateLinearMeasurementsFromDivisions (Insert.8.vb) waits (not yet built): InsertLinker.Link(SingletonHolder457.GetInsert(SingletonHolder455.GetInstance()), SingletonHolder456.GetLast(SingletonHolder455.GetInstance()))
         ' Part #37: Bottom.ApplyThicknessScaling (Bottom.7.vb) waits (not yet built): CurveConverter.Convert(SingletonHolder535.GetBottom(SingletonHolder455.GetInstance()), SingletonHolder456.GetLast(SingletonHolder455.GetInstance()))
 

@@ -22,4 +22,7 @@ Friend NotInheritable Class InstanceHolder0082
     Friend Shared Function IsActive(o As Last) As Boolean
         Return o.Positioned
     End Function
+    Friend Shared Function GetValue(o As Last) As Boolean
+        Return o.Positioned
+    End Function
 End Class

@@ -3478,3 +3478,12 @@ Friend NotInheritable Class SingletonHolder504
         Return o.CalculateTertiaryParameters()
     End Function
 End Class
+
+Friend NotInheritable Class SingletonHolder505
+    Friend Shared Sub Update(o As Last)
+        o.RecalculateValues()
+    End Sub
+    Friend Shared Sub Clean(o As Last)
+        o.RecalculateValues()
+    End Sub
+End Class

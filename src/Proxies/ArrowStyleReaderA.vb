@@ -1,0 +1,5 @@
+Friend NotInheritable Class ArrowStyleReaderA
+    Friend Shared Function GetValue(o As Last) As Double
+        Return o.CAmpxyCPa
+    End Function
+End Class

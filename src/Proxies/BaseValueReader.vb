@@ -1,0 +1,5 @@
+Friend NotInheritable Class BaseValueReader
+    Friend Shared Function GetValue(o As Last) As Double
+        Return o.LongHeelGirth
+    End Function
+End Class

@@ -1,0 +1,5 @@
+Friend NotInheritable Class DimensionStyleReaderA
+    Friend Shared Function GetValue(o As Last) As Double
+        Return o.W2GCdmsCPs
+    End Function
+End Class

@@ -1,0 +1,5 @@
+Friend NotInheritable Class NinthTagSource
+    Friend Shared Function GetValue(o As Last) As Double
+        Return o.CAlaxyCpa
+    End Function
+End Class

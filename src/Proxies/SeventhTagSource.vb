@@ -1,0 +1,5 @@
+Friend NotInheritable Class SeventhTagSource
+    Friend Shared Function GetValue(o As Last) As Double
+        Return o.CAmaxyCpa
+    End Function
+End Class

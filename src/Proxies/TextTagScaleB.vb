@@ -1,0 +1,5 @@
+Friend NotInheritable Class TextTagScaleB
+    Friend Shared Function GetValue(o As Last) As Double
+        Return o.CASTCmaCPa
+    End Function
+End Class

@@ -1,0 +1,5 @@
+Friend NotInheritable Class TextTagScaleC
+    Friend Shared Function GetValue(o As Last) As Double
+        Return o.CASTClpCPa
+    End Function
+End Class

@@ -1,0 +1,5 @@
+Friend NotInheritable Class TextTagScaleD
+    Friend Shared Function GetValue(o As Last) As Double
+        Return o.CLTClaCPa
+    End Function
+End Class
