@@ -345,4 +345,12 @@ Partial Public Class DocumentSettings
     Public Function SettingsInsertAttributes() As Object
         Return InsertAttributes
     End Function
+    ' Part #38: the options Last.44's saving, dimension import and layer settings read.
+    Public Property ShowMainDimensions As Boolean
+    Public Property ShowExtraDimensions As Boolean
+    Public Property UseAlternateProfile As Boolean
+    Public Property SaveConstructionCurves As Boolean
+    Public Property SelectedLayers As New List(Of String)
+    Public Property MergeLayers As Boolean
+    Public Property LockLayers As Boolean
 End Class

@@ -764,4 +764,816 @@ Partial Public Class Last
     Public Sub Last_ForAllCADTitle_ARCH()
         DotSuitRead(enumCADTitle.ARCH.ToString(), True)
     End Sub
+    ' Part #38: what SaveDocumentObjects, ImportDimensions and ApplyLayerSettings (Last.44.vb) read and
+    ' write. Its 42 parts are the last's geometry that has a document id, in declaration order.
+    Public Property Part01 As NurbsCurve
+        Get
+            Return CHmA
+        End Get
+        Set(value As NurbsCurve)
+            CHmA = value
+        End Set
+    End Property
+    Public Property Part01Id As Guid
+        Get
+            Return CHmAID
+        End Get
+        Set(value As Guid)
+            CHmAID = value
+        End Set
+    End Property
+    Public Property Part02 As NurbsCurve
+        Get
+            Return CHlA
+        End Get
+        Set(value As NurbsCurve)
+            CHlA = value
+        End Set
+    End Property
+    Public Property Part02Id As Guid
+        Get
+            Return CHlAID
+        End Get
+        Set(value As Guid)
+            CHlAID = value
+        End Set
+    End Property
+    Public Property Part03 As NurbsCurve
+        Get
+            Return CAmA
+        End Get
+        Set(value As NurbsCurve)
+            CAmA = value
+        End Set
+    End Property
+    Public Property Part03Id As Guid
+        Get
+            Return CAmAID
+        End Get
+        Set(value As Guid)
+            CAmAID = value
+        End Set
+    End Property
+    Public Property Part04 As NurbsCurve
+        Get
+            Return CAlA
+        End Get
+        Set(value As NurbsCurve)
+            CAlA = value
+        End Set
+    End Property
+    Public Property Part04Id As Guid
+        Get
+            Return CAlAID
+        End Get
+        Set(value As Guid)
+            CAlAID = value
+        End Set
+    End Property
+    Public Property Part05 As NurbsCurve
+        Get
+            Return CLb
+        End Get
+        Set(value As NurbsCurve)
+            CLb = value
+        End Set
+    End Property
+    Public Property Part05Id As Guid
+        Get
+            Return CLbID
+        End Get
+        Set(value As Guid)
+            CLbID = value
+        End Set
+    End Property
+    Public Property Part06 As NurbsCurve
+        Get
+            Return CLbm
+        End Get
+        Set(value As NurbsCurve)
+            CLbm = value
+        End Set
+    End Property
+    Public Property Part06Id As Guid
+        Get
+            Return CLbmID
+        End Get
+        Set(value As Guid)
+            CLbmID = value
+        End Set
+    End Property
+    Public Property Part07 As NurbsCurve
+        Get
+            Return CLbl
+        End Get
+        Set(value As NurbsCurve)
+            CLbl = value
+        End Set
+    End Property
+    Public Property Part07Id As Guid
+        Get
+            Return CLblID
+        End Get
+        Set(value As Guid)
+            CLblID = value
+        End Set
+    End Property
+    Public Property Part08 As NurbsCurve
+        Get
+            Return CLbf
+        End Get
+        Set(value As NurbsCurve)
+            CLbf = value
+        End Set
+    End Property
+    Public Property Part08Id As Guid
+        Get
+            Return CLbfID
+        End Get
+        Set(value As Guid)
+            CLbfID = value
+        End Set
+    End Property
+    Public Property Part09 As NurbsCurve
+        Get
+            Return CLt
+        End Get
+        Set(value As NurbsCurve)
+            CLt = value
+        End Set
+    End Property
+    Public Property Part09Id As Guid
+        Get
+            Return CLtID
+        End Get
+        Set(value As Guid)
+            CLtID = value
+        End Set
+    End Property
+    Public Property Part10 As NurbsCurve
+        Get
+            Return CDp
+        End Get
+        Set(value As NurbsCurve)
+            CDp = value
+        End Set
+    End Property
+    Public Property Part10Id As Guid
+        Get
+            Return CDpID
+        End Get
+        Set(value As Guid)
+            CDpID = value
+        End Set
+    End Property
+    Public Property Part11 As NurbsCurve
+        Get
+            Return CDpExtension
+        End Get
+        Set(value As NurbsCurve)
+            CDpExtension = value
+        End Set
+    End Property
+    Public Property Part11Id As Guid
+        Get
+            Return CDpExtensionID
+        End Get
+        Set(value As Guid)
+            CDpExtensionID = value
+        End Set
+    End Property
+    Public Property Part12 As NurbsCurve
+        Get
+            Return CHb
+        End Get
+        Set(value As NurbsCurve)
+            CHb = value
+        End Set
+    End Property
+    Public Property Part12Id As Guid
+        Get
+            Return CHbID
+        End Get
+        Set(value As Guid)
+            CHbID = value
+        End Set
+    End Property
+    Public Property Part13 As NurbsCurve
+        Get
+            Return CHp
+        End Get
+        Set(value As NurbsCurve)
+            CHp = value
+        End Set
+    End Property
+    Public Property Part13Id As Guid
+        Get
+            Return CHpID
+        End Get
+        Set(value As Guid)
+            CHpID = value
+        End Set
+    End Property
+    Public Property Part14 As NurbsCurve
+        Get
+            Return CHm
+        End Get
+        Set(value As NurbsCurve)
+            CHm = value
+        End Set
+    End Property
+    Public Property Part14Id As Guid
+        Get
+            Return CHmID
+        End Get
+        Set(value As Guid)
+            CHmID = value
+        End Set
+    End Property
+    Public Property Part15 As NurbsCurve
+        Get
+            Return CHl
+        End Get
+        Set(value As NurbsCurve)
+            CHl = value
+        End Set
+    End Property
+    Public Property Part15Id As Guid
+        Get
+            Return CHlID
+        End Get
+        Set(value As Guid)
+            CHlID = value
+        End Set
+    End Property
+    Public Property Part16 As NurbsCurve
+        Get
+            Return CAm
+        End Get
+        Set(value As NurbsCurve)
+            CAm = value
+        End Set
+    End Property
+    Public Property Part16Id As Guid
+        Get
+            Return CAmID
+        End Get
+        Set(value As Guid)
+            CAmID = value
+        End Set
+    End Property
+    Public Property Part17 As NurbsCurve
+        Get
+            Return CAl
+        End Get
+        Set(value As NurbsCurve)
+            CAl = value
+        End Set
+    End Property
+    Public Property Part17Id As Guid
+        Get
+            Return CAlID
+        End Get
+        Set(value As Guid)
+            CAlID = value
+        End Set
+    End Property
+    Public Property Part18 As NurbsCurve
+        Get
+            Return CBG
+        End Get
+        Set(value As NurbsCurve)
+            CBG = value
+        End Set
+    End Property
+    Public Property Part18Id As Guid
+        Get
+            Return CBGID
+        End Get
+        Set(value As Guid)
+            CBGID = value
+        End Set
+    End Property
+    Public Property Part19 As NurbsCurve
+        Get
+            Return CBGp
+        End Get
+        Set(value As NurbsCurve)
+            CBGp = value
+        End Set
+    End Property
+    Public Property Part19Id As Guid
+        Get
+            Return CBGpID
+        End Get
+        Set(value As Guid)
+            CBGpID = value
+        End Set
+    End Property
+    Public Property Part20 As NurbsCurve
+        Get
+            Return CLHG
+        End Get
+        Set(value As NurbsCurve)
+            CLHG = value
+        End Set
+    End Property
+    Public Property Part20Id As Guid
+        Get
+            Return CLHGID
+        End Get
+        Set(value As Guid)
+            CLHGID = value
+        End Set
+    End Property
+    Public Property Part21 As NurbsCurve
+        Get
+            Return CSHG
+        End Get
+        Set(value As NurbsCurve)
+            CSHG = value
+        End Set
+    End Property
+    Public Property Part21Id As Guid
+        Get
+            Return CSHGID
+        End Get
+        Set(value As Guid)
+            CSHGID = value
+        End Set
+    End Property
+    Public Property Part22 As NurbsCurve
+        Get
+            Return CAG
+        End Get
+        Set(value As NurbsCurve)
+            CAG = value
+        End Set
+    End Property
+    Public Property Part22Id As Guid
+        Get
+            Return CAGID
+        End Get
+        Set(value As Guid)
+            CAGID = value
+        End Set
+    End Property
+    Public Property Part23 As NurbsCurve
+        Get
+            Return CIG
+        End Get
+        Set(value As NurbsCurve)
+            CIG = value
+        End Set
+    End Property
+    Public Property Part23Id As Guid
+        Get
+            Return CIGID
+        End Get
+        Set(value As Guid)
+            CIGID = value
+        End Set
+    End Property
+    Public Property Part24 As NurbsCurve
+        Get
+            Return CIGp
+        End Get
+        Set(value As NurbsCurve)
+            CIGp = value
+        End Set
+    End Property
+    Public Property Part24Id As Guid
+        Get
+            Return CIGpID
+        End Get
+        Set(value As Guid)
+            CIGpID = value
+        End Set
+    End Property
+    Public Property Part25 As NurbsCurve
+        Get
+            Return CWG
+        End Get
+        Set(value As NurbsCurve)
+            CWG = value
+        End Set
+    End Property
+    Public Property Part25Id As Guid
+        Get
+            Return CWGID
+        End Get
+        Set(value As Guid)
+            CWGID = value
+        End Set
+    End Property
+    Public Property Part26 As NurbsCurve
+        Get
+            Return CWGp
+        End Get
+        Set(value As NurbsCurve)
+            CWGp = value
+        End Set
+    End Property
+    Public Property Part26Id As Guid
+        Get
+            Return CWGpID
+        End Get
+        Set(value As Guid)
+            CWGpID = value
+        End Set
+    End Property
+    Public Property Part27 As NurbsCurve
+        Get
+            Return CW2G
+        End Get
+        Set(value As NurbsCurve)
+            CW2G = value
+        End Set
+    End Property
+    Public Property Part27Id As Guid
+        Get
+            Return CW2GID
+        End Get
+        Set(value As Guid)
+            CW2GID = value
+        End Set
+    End Property
+    Public Property Part28 As NurbsCurve
+        Get
+            Return CW2Gp
+        End Get
+        Set(value As NurbsCurve)
+            CW2Gp = value
+        End Set
+    End Property
+    Public Property Part28Id As Guid
+        Get
+            Return CW2GpID
+        End Get
+        Set(value As Guid)
+            CW2GpID = value
+        End Set
+    End Property
+    Public Property Part29 As NurbsCurve
+        Get
+            Return CHG
+        End Get
+        Set(value As NurbsCurve)
+            CHG = value
+        End Set
+    End Property
+    Public Property Part29Id As Guid
+        Get
+            Return CHGID
+        End Get
+        Set(value As Guid)
+            CHGID = value
+        End Set
+    End Property
+    Public Property Part30 As NurbsCurve
+        Get
+            Return CHGp
+        End Get
+        Set(value As NurbsCurve)
+            CHGp = value
+        End Set
+    End Property
+    Public Property Part30Id As Guid
+        Get
+            Return CHGpID
+        End Get
+        Set(value As Guid)
+            CHGpID = value
+        End Set
+    End Property
+    Public Property Part31 As NurbsCurve
+        Get
+            Return CA1G
+        End Get
+        Set(value As NurbsCurve)
+            CA1G = value
+        End Set
+    End Property
+    Public Property Part31Id As Guid
+        Get
+            Return CA1GID
+        End Get
+        Set(value As Guid)
+            CA1GID = value
+        End Set
+    End Property
+    Public Property Part32 As NurbsCurve
+        Get
+            Return CA1Gp
+        End Get
+        Set(value As NurbsCurve)
+            CA1Gp = value
+        End Set
+    End Property
+    Public Property Part32Id As Guid
+        Get
+            Return CA1GpID
+        End Get
+        Set(value As Guid)
+            CA1GpID = value
+        End Set
+    End Property
+    Public Property Part33 As NurbsCurve
+        Get
+            Return CA2G
+        End Get
+        Set(value As NurbsCurve)
+            CA2G = value
+        End Set
+    End Property
+    Public Property Part33Id As Guid
+        Get
+            Return CA2GID
+        End Get
+        Set(value As Guid)
+            CA2GID = value
+        End Set
+    End Property
+    Public Property Part34 As NurbsCurve
+        Get
+            Return CA2Gp
+        End Get
+        Set(value As NurbsCurve)
+            CA2Gp = value
+        End Set
+    End Property
+    Public Property Part34Id As Guid
+        Get
+            Return CA2GpID
+        End Get
+        Set(value As Guid)
+            CA2GpID = value
+        End Set
+    End Property
+    Public Property Part35 As NurbsCurve
+        Get
+            Return C1C
+        End Get
+        Set(value As NurbsCurve)
+            C1C = value
+        End Set
+    End Property
+    Public Property Part35Id As Guid
+        Get
+            Return C1CID
+        End Get
+        Set(value As Guid)
+            C1CID = value
+        End Set
+    End Property
+    Public Property Part36 As NurbsCurve
+        Get
+            Return CLBW
+        End Get
+        Set(value As NurbsCurve)
+            CLBW = value
+        End Set
+    End Property
+    Public Property Part36Id As Guid
+        Get
+            Return CLBWID
+        End Get
+        Set(value As Guid)
+            CLBWID = value
+        End Set
+    End Property
+    Public Property Part37 As NurbsCurve
+        Get
+            Return CLTW
+        End Get
+        Set(value As NurbsCurve)
+            CLTW = value
+        End Set
+    End Property
+    Public Property Part37Id As Guid
+        Get
+            Return CLTWID
+        End Get
+        Set(value As Guid)
+            CLTWID = value
+        End Set
+    End Property
+    Public Property Part38 As NurbsCurve
+        Get
+            Return C1Cm
+        End Get
+        Set(value As NurbsCurve)
+            C1Cm = value
+        End Set
+    End Property
+    Public Property Part38Id As Guid
+        Get
+            Return C1CmID
+        End Get
+        Set(value As Guid)
+            C1CmID = value
+        End Set
+    End Property
+    Public Property Part39 As NurbsCurve
+        Get
+            Return C1Cl
+        End Get
+        Set(value As NurbsCurve)
+            C1Cl = value
+        End Set
+    End Property
+    Public Property Part39Id As Guid
+        Get
+            Return C1ClID
+        End Get
+        Set(value As Guid)
+            C1ClID = value
+        End Set
+    End Property
+    Public Property Part40 As NurbsCurve
+        Get
+            Return CLTWm
+        End Get
+        Set(value As NurbsCurve)
+            CLTWm = value
+        End Set
+    End Property
+    Public Property Part40Id As Guid
+        Get
+            Return CLTWmID
+        End Get
+        Set(value As Guid)
+            CLTWmID = value
+        End Set
+    End Property
+    Public Property Part41 As NurbsCurve
+        Get
+            Return CLTWl
+        End Get
+        Set(value As NurbsCurve)
+            CLTWl = value
+        End Set
+    End Property
+    Public Property Part41Id As Guid
+        Get
+            Return CLTWlID
+        End Get
+        Set(value As Guid)
+            CLTWlID = value
+        End Set
+    End Property
+    Public Property Part42 As NurbsCurve
+        Get
+            Return CLBWm
+        End Get
+        Set(value As NurbsCurve)
+            CLBWm = value
+        End Set
+    End Property
+    Public Property Part42Id As Guid
+        Get
+            Return CLBWmID
+        End Get
+        Set(value As Guid)
+            CLBWmID = value
+        End Set
+    End Property
+    Public Property Part28Alternate As GeometryBase
+    Public Property Part35Variant As GeometryBase
+    Public Property HasExtraPart As Boolean
+    Public Property IsSecondVariant As Boolean
+    Public Property IsRevised As Boolean
+    Public Property UseSubDModel As Boolean
+    Public Property CutWithBox As Boolean
+    Public Property KeepInDocument As Boolean
+    Public Property ConstructionCurves As List(Of NurbsCurve)
+    Public Property AxisCurve As Curve
+    Public Property AxisAngle As Double
+    Public Property CutOffset As Double
+    Public Property CutterBrep As Brep
+    Public Property LastBrep As Brep
+    Public Property LastBrepId As Guid
+    Public Property LastBrep2 As Brep
+    Public Property LastBrep2Id As Guid
+    Public Property RevisedBrep As Brep
+    Public Property RevisedBrepId As Guid
+    Public Property RevisedBrep2 As Brep
+    Public Property RevisedBrep2Id As Guid
+    Public Property OldBrepId As Guid
+    Public Property OldBrep2Id As Guid
+    Public Property LastSubD As SubD
+    Public Property LastSubD2 As SubD
+    Public Property ConvertedBrep As Brep
+    Public Property ConvertedBrepId As Guid
+    Public Property ConvertedBrepIdText As String
+    Public Property ConvertedBrep2 As Brep
+    Public Property ConvertedBrep2Id As Guid
+    Public Property ConvertedBrep2IdText As String
+    Public Property OldSubDId As Guid
+    Public Property OldSubDIdText As String
+    Public Property OldSubD2Id As Guid
+    Public Property OldSubD2IdText As String
+    Public Property RevisedSubD As SubD
+    Public Property RevisedSubDId As Guid
+    Public Property RevisedSubD2 As SubD
+    Public Property RevisedSubD2Id As Guid
+    Public Property Dimension1Id As Guid
+    Public Property Dimension1Value As Double
+    Public Property Dimension2Id As Guid
+    Public Property Dimension2Value As Double
+    Public Property Dimension3Id As Guid
+    Public Property Dimension3Value As Double
+    Public Property Dimension4Id As Guid
+    Public Property Dimension4Value As Double
+    Public Property Dimension5Id As Guid
+    Public Property Dimension5Value As Double
+    Public Property Dimension6Id As Guid
+    Public Property Dimension6Value As Double
+    Public Property Dimension7Id As Guid
+    Public Property Dimension7Value As Double
+    Public Property Dimension8Id As Guid
+    Public Property Dimension8Value As Double
+    Public Property Dimension9Id As Guid
+    Public Property Dimension9Value As Double
+    Public Property Dimension10Id As Guid
+    Public Property Dimension10Value As Double
+    Public Property Dimension11Id As Guid
+    Public Property Dimension11Value As Double
+    Public Property Dimension12Id As Guid
+    Public Property Dimension12Value As Double
+
+    ''' <summary>Locks or unlocks the layer of the last's part of the same number (its document object's layer).</summary>
+    Private Sub ApplyPartLayer(doc As RhinoDoc, partId As Guid, locked As Boolean)
+        Dim obj As RhinoObject = doc.Objects.Find(partId)
+        If obj Is Nothing Then Return
+        Dim layer As Layer = doc.Layers(obj.Attributes.LayerIndex)
+        layer.IsLocked = locked
+        layer.CommitChanges()
+    End Sub
+    Public Sub ApplyLayer01(doc As RhinoDoc, locked As Boolean)
+        ApplyPartLayer(doc, Part01Id, locked)
+    End Sub
+    Public Sub ApplyLayer02(doc As RhinoDoc, locked As Boolean)
+        ApplyPartLayer(doc, Part02Id, locked)
+    End Sub
+    Public Sub ApplyLayer03(doc As RhinoDoc, locked As Boolean)
+        ApplyPartLayer(doc, Part03Id, locked)
+    End Sub
+    Public Sub ApplyLayer04(doc As RhinoDoc, locked As Boolean)
+        ApplyPartLayer(doc, Part04Id, locked)
+    End Sub
+    Public Sub ApplyLayer05(doc As RhinoDoc, locked As Boolean)
+        ApplyPartLayer(doc, Part05Id, locked)
+    End Sub
+    Public Sub ApplyLayer06(doc As RhinoDoc, locked As Boolean)
+        ApplyPartLayer(doc, Part06Id, locked)
+    End Sub
+    Public Sub ApplyLayer07(doc As RhinoDoc, locked As Boolean)
+        ApplyPartLayer(doc, Part07Id, locked)
+    End Sub
+    Public Sub ApplyLayer08(doc As RhinoDoc, locked As Boolean)
+        ApplyPartLayer(doc, Part08Id, locked)
+    End Sub
+    Public Sub ApplyLayer09(doc As RhinoDoc, locked As Boolean)
+        ApplyPartLayer(doc, Part09Id, locked)
+    End Sub
+    Public Sub ApplyLayer10(doc As RhinoDoc, locked As Boolean)
+        ApplyPartLayer(doc, Part10Id, locked)
+    End Sub
+    Public Sub ApplyLayer11(doc As RhinoDoc, locked As Boolean)
+        ApplyPartLayer(doc, Part11Id, locked)
+    End Sub
+    Public Sub ApplyLayer12(doc As RhinoDoc, locked As Boolean)
+        ApplyPartLayer(doc, Part12Id, locked)
+    End Sub
+    Public Sub ApplyLayer13(doc As RhinoDoc, locked As Boolean)
+        ApplyPartLayer(doc, Part13Id, locked)
+    End Sub
+    Public Sub ApplyLayer14(doc As RhinoDoc, locked As Boolean)
+        ApplyPartLayer(doc, Part14Id, locked)
+    End Sub
+    Public Sub ApplyLayer15(doc As RhinoDoc, locked As Boolean)
+        ApplyPartLayer(doc, Part15Id, locked)
+    End Sub
+    Public Sub ApplyLayer16(doc As RhinoDoc, locked As Boolean)
+        ApplyPartLayer(doc, Part16Id, locked)
+    End Sub
+    Public Sub ApplyLayer17(doc As RhinoDoc, locked As Boolean)
+        ApplyPartLayer(doc, Part17Id, locked)
+    End Sub
+    Public Sub ApplyLayer18(doc As RhinoDoc, locked As Boolean)
+        ApplyPartLayer(doc, Part18Id, locked)
+    End Sub
+    Public Sub ApplyLayer19(doc As RhinoDoc, locked As Boolean)
+        ApplyPartLayer(doc, Part19Id, locked)
+    End Sub
+    Public Sub ApplyLayer20(doc As RhinoDoc, locked As Boolean)
+        ApplyPartLayer(doc, Part20Id, locked)
+    End Sub
+    Public Sub ApplyLayer21(doc As RhinoDoc, locked As Boolean)
+        ApplyPartLayer(doc, Part21Id, locked)
+    End Sub
+    Public Sub ApplyLayer22(doc As RhinoDoc, locked As Boolean)
+        ApplyPartLayer(doc, Part22Id, locked)
+    End Sub
 End Class

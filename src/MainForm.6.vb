@@ -235,7 +235,7 @@ Partial Friend NotInheritable Class MainForm
                     Catch ex As Exception
                         ' A flange failure is the only rebuild failure that commits the last
                         ' before returning. The commit's own result is ignored here.
-                        ' Part #38: Last.SaveDocumentObjects (Last.44.vb) waits (not yet built): LastCommitter.Commit(passend, doc, DataTables.GetInt(0) <> 0)
+                        LastCommitter.Commit(passend, doc, DataTables.GetInt(0) <> 0)
                         Return DataTables.GetInt(0) <> 0
                     End Try
                 End If
@@ -485,10 +485,10 @@ Partial Friend NotInheritable Class MainForm
             ' leaves earlier parts already written.
             If If(reuseSettings, 1, 0) = DataTables.GetInt(0) Then
                 If updateLast Then
-                    ' Part #38: Last.SaveDocumentObjects (Last.44.vb) waits (not yet built): If If(LastCommitter.Commit(passend, doc, DataTables.GetInt(0) <> 0), 1, 0) = DataTables.GetInt(0) Then
-                        ' SingletonHolder478.ShowMessage(StringTable.GetString(67620), CType(DataTables.GetInt(0), MsgBoxStyle), StringTable.GetString(68725))
-                        ' Return DataTables.GetInt(0) <> 0
-                    ' End If
+                    If If(LastCommitter.Commit(passend, doc, DataTables.GetInt(0) <> 0), 1, 0) = DataTables.GetInt(0) Then
+                        SingletonHolder478.ShowMessage(StringTable.GetString(67620), CType(DataTables.GetInt(0), MsgBoxStyle), StringTable.GetString(68725))
+                        Return DataTables.GetInt(0) <> 0
+                    End If
                 End If
                 If updateInsert Or updateInsertManual Then
                     ' Part #41/#37: Insert.AddDocumentObjects (Insert.25.vb) waits (not yet built): If If(InsertCommitter.Commit(play, doc, DataTables.GetInt(0) <> 0), 1, 0) = DataTables.GetInt(0) Then
@@ -508,10 +508,10 @@ Partial Friend NotInheritable Class MainForm
                 End If
             Else
                 If updateLast Then
-                    ' Part #38: Last.ApplyLayerSettings (Last.44.vb) waits (not yet built): If If(LastSaver.Save(passend, doc), 1, 0) = DataTables.GetInt(0) Then
-                        ' SingletonHolder478.ShowMessage(StringTable.GetString(67673), CType(DataTables.GetInt(0), MsgBoxStyle), StringTable.GetString(68725))
-                        ' Return DataTables.GetInt(0) <> 0
-                    ' End If
+                    If If(LastSaver.Save(passend, doc), 1, 0) = DataTables.GetInt(0) Then
+                        SingletonHolder478.ShowMessage(StringTable.GetString(67673), CType(DataTables.GetInt(0), MsgBoxStyle), StringTable.GetString(68725))
+                        Return DataTables.GetInt(0) <> 0
+                    End If
                 End If
                 If updateInsert Or updateInsertManual Then
                     ' Part #41: Insert.PlaceObjects (Insert.23.vb) waits (not yet built): If If(InsertSaver.Save(play, doc), 1, 0) = DataTables.GetInt(0) Then
