@@ -4,6 +4,7 @@ Imports Rhino.Geometry
 Imports Rhino.DocObjects
 
 Partial Public Class DocumentSettings
+
     ' Part #38 (commands that change the last)
     ' The state a command refuses to run in, under the names of the other versions (as
     ' SingletonHolder477 reads it).
@@ -23,6 +24,8 @@ Partial Public Class DocumentSettings
             CurrentlyEditing = value
         End Set
     End Property
+    ' Part #42 (joints, pins and the parts of a shoe)
+    ''' <summary>Whether the document is locked for editing (CurrentlyEditing).</summary>
     Public Property IsLocked As Boolean
         Get
             Return CurrentlyEditing
@@ -345,6 +348,49 @@ Partial Public Class DocumentSettings
     Public Function SettingsInsertAttributes() As Object
         Return InsertAttributes
     End Function
+    Public Property IsUpdating As Boolean
+    Public Property ManualMode As Boolean
+    Public Property ExportEnabled As Boolean
+    Public Property SplitUsingModel As Boolean
+    Public Property LayoutRotation As Double
+    ' Part #40 (feet): the 2D foot import's choices (Foot.4) and the 3D foot's (Foot.7).
+    Public Property ImageMode As Boolean
+    Public Property CalibrateScale As Boolean
+    Public Property ReduceOutline As Boolean
+    Public Property OutlineReduction As Double
+    Public Property AddAllowance As Boolean
+    Public Property Allowance As Double
+    Public Property MirrorPoints As Boolean
+    Public Property ApplyCorrection As Boolean
+    Public Property EnableSimplifiedInchUnits As Boolean
+    Public Property CurveAttributes As Object
+    ''' <summary>The layer the scan is put on.</summary>
+    Friend ReadOnly Property ScanLayer As Object
+        Get
+            Return LayerFootSurfaces
+        End Get
+    End Property
+    ' The panel controls the 2D foot import reads and switches off while it runs.
+    Friend ReadOnly Property ScanLayerName As System.Windows.Forms.Control
+        Get
+            Return BrariRex.BrariRexPlugIn.Instance.m_UserControl.ValueBox29
+        End Get
+    End Property
+    Friend ReadOnly Property CurveSelector As System.Windows.Forms.CheckBox
+        Get
+            Return BrariRex.BrariRexPlugIn.Instance.m_UserControl.cbLayerLastFavorites
+        End Get
+    End Property
+    Friend ReadOnly Property GroupSelector As System.Windows.Forms.CheckBox
+        Get
+            Return BrariRex.BrariRexPlugIn.Instance.m_UserControl.cbLayerInsert_Favorites
+        End Get
+    End Property
+    Friend ReadOnly Property LayerSelector As System.Windows.Forms.CheckBox
+        Get
+            Return BrariRex.BrariRexPlugIn.Instance.m_UserControl.cbLayerFullLast1_Favorites
+        End Get
+    End Property
     ' Part #38: the options Last.44's saving, dimension import and layer settings read.
     Public Property ShowMainDimensions As Boolean
     Public Property ShowExtraDimensions As Boolean

@@ -250,12 +250,14 @@ Partial Public Class Last
             Op = value
         End Set
     End Property
+    ' Part #42 (joints, pins and the parts of a shoe)
+    ''' <summary>The last's Brep (BL).</summary>
     Public Property Brep As Brep
         Get
-            Return BLS
+            Return BL
         End Get
         Set(value As Brep)
-            BLS = value
+            BL = value
         End Set
     End Property
     Public Property ObjectId As Guid
@@ -426,12 +428,34 @@ Partial Public Class Last
             CIG = value
         End Set
     End Property
-    Public Property CenterCurve As NurbsCurve
+
+    ''' <summary>Whether the last is mirrored (Mirrored).</summary>
+    Public Property IsMirrored As Boolean
+        Get
+            Return Mirrored
+        End Get
+        Set(value As Boolean)
+            Mirrored = value
+        End Set
+    End Property
+
+    ''' <summary>The bottom centreline (CBL).</summary>
+    Public Property BottomCurve As Curve
+        Get
+            Return CBL
+        End Get
+        Set(value As Curve)
+            CBL = If(value Is Nothing, Nothing, value.ToNurbsCurve())
+        End Set
+    End Property
+
+    ''' <summary>The centreline (CCL).</summary>
+    Public Property CenterCurve As Curve
         Get
             Return CCL
         End Get
-        Set(value As NurbsCurve)
-            CCL = value
+        Set(value As Curve)
+            CCL = If(value Is Nothing, Nothing, value.ToNurbsCurve())
         End Set
     End Property
     Public Property SoleCurve As NurbsCurve
@@ -513,6 +537,10 @@ Partial Public Class Last
     Public Property BallAngle As Double
     Public Property GradeColumn As Integer
     Public Property GradeRow As Integer
+    ' Part #40 (feet): where the 2D foot is placed against the last (Foot.4).
+    Public Property ReferencePoint As Point3d
+    Public Property Position As Double
+    Public Property Correction As Double
     ' Part #40 (feet): where the foot is placed against the last (Foot.5, Foot.8).
     Public Property HeelPoint As Point3d
     Public Property BackPoint As Rhino.Geometry.Point
@@ -583,6 +611,62 @@ Partial Public Class Last
     Public Property Thickness45 As Double
     ' Part #43 (AdjustMaterial): the last's body under the name AdjustMaterial reads it by
     Public Property StdBridge As Brep
+        Get
+            Return BL
+        End Get
+        Set(value As Brep)
+            BL = value
+        End Set
+    End Property
+
+    Public Property IsFlattened As Boolean
+    Public Property FlattenedBrep As Brep
+    Public Property MirroredBrep As Brep
+    Public Property MirroredFlattenedBrep As Brep
+    ' The flattening (FlattenLast): the curves that open the hanger hole, and the layout's offset.
+    Public Property TopOpenCurve As Curve
+    Public Property FrontOpenCurve As Curve
+    Public Property RearOpenCurve As Curve
+    Public Property SideOpenCurve As Curve
+    Public Property LayoutOffset As Double
+    ' Part #40 (feet): the part's document objects as the edit-curve command draws, highlights,
+    ' selects, shows and hides them (PartDocumentObjects).
+    Friend Sub Draw(doc As RhinoDoc)
+        PartDocumentObjects.Draw(Me, doc)
+    End Sub
+    Friend Sub Highlight(doc As RhinoDoc)
+        PartDocumentObjects.Highlight(Me, doc)
+    End Sub
+    Friend Sub SelectObjects(doc As RhinoDoc, addToSelection As Boolean)
+        PartDocumentObjects.SelectObjects(Me, doc, addToSelection)
+    End Sub
+    Friend Sub SetObjectsVisible(doc As RhinoDoc, visible As Boolean)
+        PartDocumentObjects.SetVisible(PartDocumentObjects.DocumentObjects(Me, doc), doc, visible)
+    End Sub
+    ' Part #39 (morph): MorphFFD's landmark curves of the last (no member of the last holds them),
+    ' whether the optional one is set, and the body it remeshes (the last's body BL).
+    Friend Property LowArchLandmark As NurbsCurve
+    Friend Property ExternalMedialFixedPoint As NurbsCurve
+    Friend Property MonatomicSurfaceMedial As NurbsCurve
+    Friend Property AAnterior As NurbsCurve
+    Friend Property AAnteriorPointOnGingiva As NurbsCurve
+    Friend Property AAnteriorFortuitous As NurbsCurve
+    Friend Property BImmediateToEachSide1 As NurbsCurve
+    Friend Property BImmediateToEachSideOnGingiva1 As NurbsCurve
+    Friend Property BImmediateToEachSideFortuitous1 As NurbsCurve
+    Friend Property BisectorPoint As NurbsCurve
+    Friend Property BisectorPointOnGingiva As NurbsCurve
+    Friend Property Commisure1Point As NurbsCurve
+    Friend Property Commisure1PointOnGingiva As NurbsCurve
+    Friend Property Commisure1FortuitousPoint As NurbsCurve
+    Friend Property SSImmediateToEachSide As NurbsCurve
+    Friend Property BImmediateToEachSide2 As NurbsCurve
+    Friend Property BImmediateToEachSideOnGingiva2 As NurbsCurve
+    Friend Property BImmediateToEachSideFortuitous2 As NurbsCurve
+    Friend Property ExtraLandmark As NurbsCurve
+    Friend Property OptionalLandmark As NurbsCurve
+    Friend Property HasOptionalLandmark As Boolean
+    Friend Property LastBrep As Brep
         Get
             Return BL
         End Get

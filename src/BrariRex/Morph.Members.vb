@@ -147,6 +147,13 @@ Partial Public Class Morph
     End Function
 End Class
 
+Partial Public Class NewMorphScriptable
+    ''' <summary>A hidden number table held on NewMorphScriptable (Bottom.7's state codes): no entries, every entry reads as zero.</summary>
+    Friend Shared Function MapStateCode(index As Integer) As Integer
+        Return 0
+    End Function
+End Class
+
 ''' <summary>The shared helpers of the morph files: the Bernstein terms and the cage moves that take the command.</summary>
 Public Module Command_Functions
 

@@ -5,4 +5,7 @@ Friend NotInheritable Class CountReader
     Friend Shared Function Count(items As List(Of String)) As Integer
         Return items.Count
     End Function
+    Friend Shared Function GetCount(items As List(Of String)) As Integer
+        Return items.Count
+    End Function
 End Class

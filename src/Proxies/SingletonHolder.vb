@@ -808,6 +808,18 @@ Friend NotInheritable Class SingletonHolder535
     Friend Shared Function Invoke(p As BrariRex.BrariRexPlugIn) As Bottom
         Return p.BottomActive
     End Function
+    Friend Shared Function GetBottomSettings(p As BrariRex.BrariRexPlugIn) As Bottom
+        Return p.BottomActive
+    End Function
+    Friend Shared Function GetCurve(p As BrariRex.BrariRexPlugIn) As Bottom
+        Return p.BottomActive
+    End Function
+    Friend Shared Function GetContext(p As BrariRex.BrariRexPlugIn) As Bottom
+        Return p.BottomActive
+    End Function
+    Friend Shared Function GetModel(p As BrariRex.BrariRexPlugIn) As Bottom
+        Return p.BottomActive
+    End Function
 End Class
 Friend NotInheritable Class SingletonHolder465
     Friend Shared Function Round(value As Double) As Double
@@ -896,6 +908,9 @@ Friend NotInheritable Class SingletonHolder518
     Friend Shared Function GetBodyY(o As Last) As Double
         Return o.BallWidth
     End Function
+    Friend Shared Function GetWallWidth(o As Last) As Double
+        Return o.BallWidth
+    End Function
 End Class
 Friend NotInheritable Class SingletonHolder529
     Friend Shared Sub AddInformationIntoRhinoDoc(p As BrariRex.BrariRexPlugIn, doc As Rhino.RhinoDoc)
@@ -914,6 +929,12 @@ Friend NotInheritable Class SingletonHolder529
         p.Doc = doc
     End Sub
     Friend Shared Sub Apply(p As BrariRex.BrariRexPlugIn, doc As Rhino.RhinoDoc)
+        p.Doc = doc
+    End Sub
+    Friend Shared Sub ClearTempLayers(p As BrariRex.BrariRexPlugIn, doc As Rhino.RhinoDoc)
+        p.Doc = doc
+    End Sub
+    Friend Shared Sub AttachDocument(p As BrariRex.BrariRexPlugIn, doc As Rhino.RhinoDoc)
         p.Doc = doc
     End Sub
 End Class
@@ -937,6 +958,9 @@ Friend NotInheritable Class SingletonHolder530
         p.PopulatePerspectiveView()
     End Sub
     Friend Shared Sub Prepare(p As BrariRex.BrariRexPlugIn)
+        p.PopulatePerspectiveView()
+    End Sub
+    Friend Shared Sub LoadSavedData(p As BrariRex.BrariRexPlugIn)
         p.PopulatePerspectiveView()
     End Sub
 End Class
@@ -990,6 +1014,12 @@ Friend NotInheritable Class SingletonHolder534
     Friend Shared Sub SetValue(p As BrariRex.BrariRexPlugIn, value As Boolean)
         p.IsInitialized = value
     End Sub
+    Friend Shared Sub SetRedraw(p As BrariRex.BrariRexPlugIn, value As Boolean)
+        p.IsInitialized = value
+    End Sub
+    Friend Shared Sub SetSuspended(p As BrariRex.BrariRexPlugIn, value As Boolean)
+        p.IsInitialized = value
+    End Sub
 End Class
 Friend NotInheritable Class SingletonHolder453
     Friend Shared Function EulerPoly(ByVal geom As Last, ByVal ParamArray p() As Rhino.Geometry.Point3d) As Rhino.Geometry.Mesh
@@ -1014,6 +1044,12 @@ Friend NotInheritable Class SingletonHolder468
     End Function
     Friend Shared Function GetBodyUpdate(o As Last) As Double
         Return o.Length
+    End Function
+    Friend Shared Function GetSize(l As Last) As Double
+        Return l.Length
+    End Function
+    Friend Shared Function GetLength(l As Last) As Double
+        Return l.Length
     End Function
 End Class
 Friend NotInheritable Class SingletonHolder492
@@ -3160,14 +3196,17 @@ Friend NotInheritable Class SingletonHolder1002
     End Sub
 End Class
 Friend NotInheritable Class SingletonHolder519
-    Friend Shared Function GetValue(o As Last) As Double
-        Return o.AllowanceBallLineAngle
+    Friend Shared Function GetValue(l As Last) As Double
+        Return l.FeatherEdgeType
     End Function
     Friend Shared Function GetFactorKey(o As Last) As Double
         Return o.AllowanceBallLineAngle
     End Function
     Friend Shared Function Read(ByVal l As Last) As Double
         Return l.HeelGapTotal
+    End Function
+    Friend Shared Function GetAngle(o As Last) As Double
+        Return o.AllowanceBallLineAngle
     End Function
 End Class
 Friend NotInheritable Class SingletonHolder491
@@ -3248,6 +3287,9 @@ Friend NotInheritable Class SingletonHolder485
     End Function
 End Class
 Friend NotInheritable Class SingletonHolder07
+    Friend Shared Sub Apply(ByVal b As Bottom, ByVal value As Boolean)
+        b.DontGradeSupportBase = value
+    End Sub
     Friend Shared Sub SetFlag(o As Bottom, value As Boolean)
         o.Positioned = value
     End Sub
@@ -3458,6 +3500,14 @@ Friend NotInheritable Class SingletonHolder56
     End Function
     Friend Shared Function adpm(p As BrariRexPanel) As System.Windows.Forms.Control
         Return p.ValueBox26
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder466
+    Friend Shared Function Read(ByVal s As Insert) As Boolean
+        Return s.ArchHeightAsRatioOfArchLength
+    End Function
+    Friend Shared Function IsMarked(ByVal s As Insert) As Boolean
+        Return s.ArchHeightAsRatioOfArchLength
     End Function
 End Class
 
