@@ -1535,7 +1535,6 @@ Partial Public Class Last
     Public Property AxisAngle As Double
     Public Property CutOffset As Double
     Public Property CutterBrep As Brep
-    Public Property LastBrep As Brep
     Public Property LastBrepId As Guid
     Public Property LastBrep2 As Brep
     Public Property LastBrep2Id As Guid
