@@ -396,4 +396,12 @@ Partial Public Class DocumentSettings
             Return BrariRex.BrariRexPlugIn.Instance.m_UserControl.cbLayerFullLast1_Favorites
         End Get
     End Property
+    ' Part #38: the options Last.44's saving, dimension import and layer settings read.
+    Public Property ShowMainDimensions As Boolean
+    Public Property ShowExtraDimensions As Boolean
+    Public Property UseAlternateProfile As Boolean
+    Public Property SaveConstructionCurves As Boolean
+    Public Property SelectedLayers As New List(Of String)
+    Public Property MergeLayers As Boolean
+    Public Property LockLayers As Boolean
 End Class
