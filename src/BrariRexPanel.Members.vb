@@ -37,4 +37,65 @@ Partial Public Class BrariRexPanel
     Public Sub CommandLock(enabled As Boolean)
         Parent.Enabled = enabled
     End Sub
+    ' Part #40 (feet): the panel's foot measure boxes under the import form's names.
+    Friend ReadOnly Property Measurement1Label As TextBox
+        Get
+            Return ValueBox15
+        End Get
+    End Property
+    Friend ReadOnly Property Measurement19Label As TextBox
+        Get
+            Return ValueBox16
+        End Get
+    End Property
+    Friend ReadOnly Property Measurement2Label As TextBox
+        Get
+            Return ValueBox17
+        End Get
+    End Property
+    Friend ReadOnly Property Measurement20Label As TextBox
+        Get
+            Return ValueBox18
+        End Get
+    End Property
+    Friend ReadOnly Property Measurement13Label As TextBox
+        Get
+            Return ValueBox19
+        End Get
+    End Property
+    Friend ReadOnly Property Measurement14Label As TextBox
+        Get
+            Return ValueBox20
+        End Get
+    End Property
+    Friend ReadOnly Property Measurement6Label As TextBox
+        Get
+            Return ValueBox21
+        End Get
+    End Property
+    Friend ReadOnly Property Measurement7Label As TextBox
+        Get
+            Return ValueBox22
+        End Get
+    End Property
+    Friend ReadOnly Property Measurement8Label As TextBox
+        Get
+            Return ValueBox23
+        End Get
+    End Property
+    Friend ReadOnly Property Measurement9Label As TextBox
+        Get
+            Return ValueBox24
+        End Get
+    End Property
+    Friend ReadOnly Property Measurement12Label As TextBox
+        Get
+            Return ValueBox25
+        End Get
+    End Property
+    Friend ReadOnly Property Measurement11Label As TextBox
+        Get
+            Return ValueBox26
+        End Get
+    End Property
 End Class

@@ -365,7 +365,7 @@ Partial Public Class DocumentSettings
     ' The panel controls the 2D foot import reads and switches off while it runs.
     Friend ReadOnly Property ScanLayerName As System.Windows.Forms.Control
         Get
-            Return BrariRex.BrariRexPlugIn.Instance.m_UserControl.ValueBox29
+            Return BrariRex.BrariRexPlugIn.Instance.m_UserControl.ValueBox28
         End Get
     End Property
     Friend ReadOnly Property CurveSelector As System.Windows.Forms.CheckBox
@@ -381,6 +381,72 @@ Partial Public Class DocumentSettings
     Friend ReadOnly Property LayerSelector As System.Windows.Forms.CheckBox
         Get
             Return BrariRex.BrariRexPlugIn.Instance.m_UserControl.cbLayerFullLast1_Favorites
+        End Get
+    End Property
+    ' Part #40 (feet): the import form's choices and state, and the foot layers it shows.
+    Public Property UseCustomLength As Boolean
+    Public Property IncludeFoot As Boolean
+    Public Property UseFirstDetail As Boolean
+    Public Property UseSecondDetail As Boolean
+    Public Property UseThickness As Boolean
+    Public Property UseWidth As Boolean
+    Public Property UseAngles As Boolean
+    Public Property UseSole As Boolean
+    Public Property UseArch As Boolean
+    Public Property UseCustomHeight As Boolean
+    Public Property CustomLength As Double
+    Public Property CustomHeight As Double
+    Public Property GeneralMode As Double
+    Public Property GeneralValue As Double
+    Public Property HeaderMode As Double
+    Public Property ImportMode As String
+    Public Property Status As SettingsStatus
+    Public Property History As New List(Of String)
+    Friend Property UseScale As Boolean
+        Get
+            Return FootModelScale
+        End Get
+        Set(value As Boolean)
+            FootModelScale = value
+        End Set
+    End Property
+    Friend Property ScaleValue As Double
+        Get
+            Return FootModelScaleAmountToScaleBy
+        End Get
+        Set(value As Double)
+            FootModelScaleAmountToScaleBy = value
+        End Set
+    End Property
+    Friend Property HasFoot As Boolean
+        Get
+            Return IsFootInSession
+        End Get
+        Set(value As Boolean)
+            IsFootInSession = value
+        End Set
+    End Property
+    Friend Property IsFootLoaded As Boolean
+        Get
+            Return IsFootInSession
+        End Get
+        Set(value As Boolean)
+            IsFootInSession = value
+        End Set
+    End Property
+    Friend ReadOnly Property FootLayer As Layer
+        Get
+            Return LayerFoot
+        End Get
+    End Property
+    Friend ReadOnly Property CurveLayer As Layer
+        Get
+            Return LayerFootCurves
+        End Get
+    End Property
+    Friend ReadOnly Property PointLayer As Layer
+        Get
+            Return LayerFootSurfaces
         End Get
     End Property
 End Class

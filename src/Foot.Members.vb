@@ -198,4 +198,230 @@ Partial Public Class Foot
     Public Property Landmark5XY As Point3d
     Public Property Landmark6XY As Point3d
     Public Property P_S_I_A As Point3d
+
+    ' Part #40 (feet): the import form's options on the foot, and its numbered measures, which are
+    ' the foot's measures as the measurement form shows them.
+    Public Property UseImperialUnits As Boolean
+    Public Property HeaderAdjustment As Double
+    Public Property NameAdjustment As Double
+    Public Property CodeAdjustment As Double
+    Public Property NoteAdjustment As Double
+    Public Property Parameter1 As Double
+    Public Property Parameter2 As Double
+    Public Property Parameter3 As Double
+    Public Property Parameter4 As Double
+    Friend Property MeshId As Guid
+        Get
+            Return FootID
+        End Get
+        Set(value As Guid)
+            FootID = value
+        End Set
+    End Property
+    Friend Property SizeCategory As Double
+        Get
+            Return ArchType
+        End Get
+        Set(value As Double)
+            ArchType = value
+        End Set
+    End Property
+    Friend Property Measurement1 As Double
+        Get
+            Return Length
+        End Get
+        Set(value As Double)
+            Length = value
+        End Set
+    End Property
+    Friend Property Measurement2 As Double
+        Get
+            Return BallGirth
+        End Get
+        Set(value As Double)
+            BallGirth = value
+        End Set
+    End Property
+    Friend Property Measurement3 As Double
+        Get
+            Return BallWidth
+        End Get
+        Set(value As Double)
+            BallWidth = value
+        End Set
+    End Property
+    Friend Property Measurement4 As Double
+        Get
+            Return BallWidthPerp
+        End Get
+        Set(value As Double)
+            BallWidthPerp = value
+        End Set
+    End Property
+    Friend Property Measurement5 As Double
+        Get
+            Return BallLineRatio
+        End Get
+        Set(value As Double)
+            BallLineRatio = value
+        End Set
+    End Property
+    Friend Property Measurement6 As Double
+        Get
+            Return ArchLength
+        End Get
+        Set(value As Double)
+            ArchLength = value
+        End Set
+    End Property
+    Friend Property Measurement7 As Double
+        Get
+            Return ToeSpring
+        End Get
+        Set(value As Double)
+            ToeSpring = value
+        End Set
+    End Property
+    Friend Property Measurement8 As Double
+        Get
+            Return AnkleGirth
+        End Get
+        Set(value As Double)
+            AnkleGirth = value
+        End Set
+    End Property
+    Friend Property Measurement9 As Double
+        Get
+            Return LongHeelGirth
+        End Get
+        Set(value As Double)
+            LongHeelGirth = value
+        End Set
+    End Property
+    Friend Property Measurement10 As Double
+        Get
+            Return ArchWidth
+        End Get
+        Set(value As Double)
+            ArchWidth = value
+        End Set
+    End Property
+    Friend Property Measurement11 As Double
+        Get
+            Return AverageMalleolusHeight
+        End Get
+        Set(value As Double)
+            AverageMalleolusHeight = value
+        End Set
+    End Property
+    Friend Property Measurement12 As Double
+        Get
+            Return ShortHeelGirth
+        End Get
+        Set(value As Double)
+            ShortHeelGirth = value
+        End Set
+    End Property
+    Friend Property Measurement13 As Double
+        Get
+            Return InstepGirth
+        End Get
+        Set(value As Double)
+            InstepGirth = value
+        End Set
+    End Property
+    Friend Property Measurement14 As Double
+        Get
+            Return ForeFootInversion
+        End Get
+        Set(value As Double)
+            ForeFootInversion = value
+        End Set
+    End Property
+    Friend Property Measurement15 As Double
+        Get
+            Return RearFootInversion
+        End Get
+        Set(value As Double)
+            RearFootInversion = value
+        End Set
+    End Property
+    Friend Property Measurement16 As Double
+        Get
+            Return HeelAxisAngle
+        End Get
+        Set(value As Double)
+            HeelAxisAngle = value
+        End Set
+    End Property
+    Friend Property Measurement17 As Double
+        Get
+            Return BallLineAngle
+        End Get
+        Set(value As Double)
+            BallLineAngle = value
+        End Set
+    End Property
+    Friend Property Measurement18 As Double
+        Get
+            Return WaistGirth
+        End Get
+        Set(value As Double)
+            WaistGirth = value
+        End Set
+    End Property
+    Friend Property Measurement19 As Double
+        Get
+            Return Width
+        End Get
+        Set(value As Double)
+            Width = value
+        End Set
+    End Property
+    Friend Property Measurement20 As Double
+        Get
+            Return HeelWidth
+        End Get
+        Set(value As Double)
+            HeelWidth = value
+        End Set
+    End Property
+    Friend Property Measurement21 As Double
+        Get
+            Return HeelHeight
+        End Get
+        Set(value As Double)
+            HeelHeight = value
+        End Set
+    End Property
+
+    ''' <summary>Imports a foot image or drawing as the 2D foot (Import2DFootModel).</summary>
+    Friend Function ImportFile(doc As RhinoDoc, fileName As String) As Boolean
+        Return Import2DFootModel(doc, fileName)
+    End Function
+
+    ''' <summary>
+    ''' Takes the imported 2D foot into the model: it becomes the 2D foot (with replaceFoot the one
+    ''' before is deleted), it is measured, and with alignFoot it is placed against the last.
+    ''' </summary>
+    Friend Function LoadIntoDocument(doc As RhinoDoc, alignFoot As Boolean, replaceFoot As Boolean) As Boolean
+        If replaceFoot AndAlso Foot2DID <> Guid.Empty AndAlso Foot2DID <> ScanId Then doc.Objects.Delete(Foot2DID, True)
+        Foot2DID = ScanId
+        FootObjectId = ScanId
+        OriginalFootId = ScanCopyId
+        If Not Measure2DFoot(doc) Then Return False
+        If alignFoot Then Position2DFoot(doc)
+        Return True
+    End Function
+
+    ''' <summary>Imports a foot scan as the 3D foot (Import3DFootModel).</summary>
+    Friend Function ImportScanFile(doc As RhinoDoc, fileName As String) As Boolean
+        Return Import3DFootModel(doc, fileName)
+    End Function
+
+    ''' <summary>Orients the imported scan heel to toe and measures it, girths included.</summary>
+    Friend Function LoadScanIntoDocument(doc As RhinoDoc) As Boolean
+        Orient3DFoot()
+        Return Measure3DFoot(doc, True, False)
+    End Function
 End Class

@@ -1,3 +1,4 @@
+Imports BrariRex.BrariRex
 Imports Rhino
 Imports Rhino.Geometry
 Imports Rhino.DocObjects
@@ -7,7 +8,7 @@ Public Class ImportFootForm
 
     Private Sub ScaleCheckBox_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ScaleCheckBox.CheckedChanged
 
-        Dim mySettings As DocumentSettings = BrariRexPlugIn.Instance.Settings
+        Dim mySettings As DocumentSettings = BrariRexPlugIn.Instance.DocumentSettings
 
         ' This handler writes straight into the shared plug-in settings, so the choice takes
         ' effect before OK or Width is clicked; both buttons write UseScale again from the box
@@ -23,7 +24,7 @@ Public Class ImportFootForm
 
     Private Sub GeneralOptionCheckBox_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GeneralOptionCheckBox.CheckedChanged
 
-        Dim mySettings As DocumentSettings = BrariRexPlugIn.Instance.Settings
+        Dim mySettings As DocumentSettings = BrariRexPlugIn.Instance.DocumentSettings
 
         ' UseCustomLength is also written by the Length box on the second tab; whichever button is
         ' clicked last decides its value.
@@ -38,7 +39,7 @@ Public Class ImportFootForm
 
     Private Sub GeneralCheckBox_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GeneralCheckBox.CheckedChanged
 
-        Dim mySettings As DocumentSettings = BrariRexPlugIn.Instance.Settings
+        Dim mySettings As DocumentSettings = BrariRexPlugIn.Instance.DocumentSettings
 
         If GeneralCheckBox.Checked = True Then
             ' OkButton_Click writes the same two GeneralMode codes; keep them in step when
@@ -57,7 +58,7 @@ Public Class ImportFootForm
     ''' </summary>
     Private Sub FootCheckBox_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FootCheckBox.CheckedChanged
 
-        Dim mySettings As DocumentSettings = BrariRexPlugIn.Instance.Settings
+        Dim mySettings As DocumentSettings = BrariRexPlugIn.Instance.DocumentSettings
 
         If FootCheckBox.Checked = True Then
             mySettings.IncludeFoot = True
@@ -68,7 +69,7 @@ Public Class ImportFootForm
 
     Private Sub HeaderCheckBox_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HeaderCheckBox.CheckedChanged
 
-        Dim mySettings As DocumentSettings = BrariRexPlugIn.Instance.Settings
+        Dim mySettings As DocumentSettings = BrariRexPlugIn.Instance.DocumentSettings
 
         If HeaderCheckBox.Checked = True Then
             ' HeaderMode uses the same codes as OkButton_Click, and all four adjustment boxes are
@@ -104,7 +105,7 @@ Public Class ImportFootForm
     Private Sub OkButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OkButton.Click
 
         Dim myFoot As Foot = BrariRexPlugIn.Instance.CurrentFoot
-        Dim mySettings As DocumentSettings = BrariRexPlugIn.Instance.Settings
+        Dim mySettings As DocumentSettings = BrariRexPlugIn.Instance.DocumentSettings
 
         ' Only an empty box is refused here; a path of spaces passes and fails later at the
         ' extension check.
@@ -187,7 +188,7 @@ Public Class ImportFootForm
 
         ' Settings are marked current before the file is checked, so they stay current even when
         ' the import below is refused or fails.
-        BrariRexPlugIn.Instance.Settings.Status = SettingsStatus.Current
+        BrariRexPlugIn.Instance.DocumentSettings.Status = SettingsStatus.Current
 
         Dim myPanel As BrariRexPanel
         Dim newMeasurementForm As FootMeasurementForm
@@ -195,11 +196,11 @@ Public Class ImportFootForm
         ' EndsWith(String) is case-sensitive, so an extension in another letter case goes to the
         ' "unsupported" message.
         If mySettings.FootFilePath.EndsWith(StringTable.GetString(62068)) Or mySettings.FootFilePath.EndsWith(StringTable.GetString(62025)) Or mySettings.FootFilePath.EndsWith(StringTable.GetString(35501)) Or mySettings.FootFilePath.EndsWith(StringTable.GetString(35469)) Then
-            BrariRexPlugIn.Instance.Settings.History.Add(StringTable.GetString(35550))
-            If BrariRexPlugIn.Instance.Settings.ImportMode = StringTable.GetString(35362) Then
-                BrariRexPlugIn.Instance.Settings.ImportMode = StringTable.GetString(35333)
+            BrariRexPlugIn.Instance.DocumentSettings.History.Add(StringTable.GetString(35550))
+            If BrariRexPlugIn.Instance.DocumentSettings.ImportMode = StringTable.GetString(35362) Then
+                BrariRexPlugIn.Instance.DocumentSettings.ImportMode = StringTable.GetString(35333)
             Else
-                BrariRexPlugIn.Instance.Settings.ImportMode = StringTable.GetString(35357)
+                BrariRexPlugIn.Instance.DocumentSettings.ImportMode = StringTable.GetString(35357)
             End If
             ' The document is cleared only after the extension check, so an unsupported file
             ' leaves the model untouched, but a failed ImportFile leaves it empty.
@@ -210,11 +211,11 @@ Public Class ImportFootForm
             End If
             Dim alignFoot As Boolean = True
             ' The scan is aligned only when no foot is present yet in the settings.
-            If BrariRexPlugIn.Instance.Settings.HasFoot Then alignFoot = False
+            If BrariRexPlugIn.Instance.DocumentSettings.HasFoot Then alignFoot = False
             Dim replaceFoot As Boolean = False
             ' The question is asked only in these two import modes; in any other mode replaceFoot
             ' stays False.
-            If BrariRexPlugIn.Instance.Settings.ImportMode = StringTable.GetString(35362) Or BrariRexPlugIn.Instance.Settings.ImportMode = StringTable.GetString(35333) Then
+            If BrariRexPlugIn.Instance.DocumentSettings.ImportMode = StringTable.GetString(35362) Or BrariRexPlugIn.Instance.DocumentSettings.ImportMode = StringTable.GetString(35333) Then
                 Dim myAnswer As MsgBoxResult = MsgBox(StringTable.GetString(35453), CType(NumericConstants.GetInt(5), MsgBoxStyle), StringTable.GetString(63699))
                 If CInt(myAnswer) = NumericConstants.GetInt(7) Then replaceFoot = True
             End If
@@ -229,16 +230,16 @@ Public Class ImportFootForm
 
         ' Reached only after both import steps succeed; every failure path exits first, so
         ' IsFootLoaded and IsBusy keep their old values then.
-        BrariRexPlugIn.Instance.Settings.IsFootLoaded = True
+        BrariRexPlugIn.Instance.DocumentSettings.IsFootLoaded = True
         BrariRexPlugIn.Instance.IsBusy = False
         ' Each layer change is kept only after CommitChanges, so every IsVisible assignment needs
         ' its own commit.
-        BrariRexPlugIn.Instance.Settings.FootLayer.IsVisible = True
-        BrariRexPlugIn.Instance.Settings.FootLayer.CommitChanges()
-        BrariRexPlugIn.Instance.Settings.CurveLayer.IsVisible = True
-        BrariRexPlugIn.Instance.Settings.CurveLayer.CommitChanges()
-        BrariRexPlugIn.Instance.Settings.PointLayer.IsVisible = True
-        BrariRexPlugIn.Instance.Settings.PointLayer.CommitChanges()
+        BrariRexPlugIn.Instance.DocumentSettings.FootLayer.IsVisible = True
+        BrariRexPlugIn.Instance.DocumentSettings.FootLayer.CommitChanges()
+        BrariRexPlugIn.Instance.DocumentSettings.CurveLayer.IsVisible = True
+        BrariRexPlugIn.Instance.DocumentSettings.CurveLayer.CommitChanges()
+        BrariRexPlugIn.Instance.DocumentSettings.PointLayer.IsVisible = True
+        BrariRexPlugIn.Instance.DocumentSettings.PointLayer.CommitChanges()
 
         myPanel = BrariRexPlugIn.Instance.m_UserControl
         ' Math.Round with two digits rounds halves to even, e.g. 0.125 shows as 0.12; CStr formats
@@ -311,7 +312,7 @@ Public Class ImportFootForm
     Private Sub WidthButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles WidthButton.Click
 
         Dim myFoot As Foot = BrariRexPlugIn.Instance.CurrentFoot
-        Dim mySettings As DocumentSettings = BrariRexPlugIn.Instance.Settings
+        Dim mySettings As DocumentSettings = BrariRexPlugIn.Instance.DocumentSettings
 
         If OffsetTextBox.Text = "" Then
             MsgBox(StringTable.GetString(34256), MsgBoxStyle.OkOnly, StringTable.GetString(34111))
@@ -356,14 +357,14 @@ Public Class ImportFootForm
 
         ' As in OkButton_Click, settings are marked current before the extension and import
         ' checks.
-        BrariRexPlugIn.Instance.Settings.Status = SettingsStatus.Current
+        BrariRexPlugIn.Instance.DocumentSettings.Status = SettingsStatus.Current
 
         If mySettings.FootFilePath.EndsWith(StringTable.GetString(34078)) Or mySettings.FootFilePath.EndsWith(StringTable.GetString(34067)) Or mySettings.FootFilePath.EndsWith(StringTable.GetString(34157)) Or mySettings.FootFilePath.EndsWith(StringTable.GetString(34150)) Or mySettings.FootFilePath.EndsWith(StringTable.GetString(34131)) Then
-            BrariRexPlugIn.Instance.Settings.History.Add(StringTable.GetString(33959))
-            If BrariRexPlugIn.Instance.Settings.ImportMode = StringTable.GetString(33800) Then
-                BrariRexPlugIn.Instance.Settings.ImportMode = StringTable.GetString(33798)
+            BrariRexPlugIn.Instance.DocumentSettings.History.Add(StringTable.GetString(33959))
+            If BrariRexPlugIn.Instance.DocumentSettings.ImportMode = StringTable.GetString(33800) Then
+                BrariRexPlugIn.Instance.DocumentSettings.ImportMode = StringTable.GetString(33798)
             Else
-                BrariRexPlugIn.Instance.Settings.ImportMode = StringTable.GetString(33822)
+                BrariRexPlugIn.Instance.DocumentSettings.ImportMode = StringTable.GetString(33822)
             End If
             ' Cleared after the extension check; a failed ImportScanFile leaves the document
             ' empty.
@@ -382,14 +383,14 @@ Public Class ImportFootForm
         End If
 
         ' Only reached after ImportScanFile and LoadScanIntoDocument both succeed.
-        BrariRexPlugIn.Instance.Settings.IsFootLoaded = True
+        BrariRexPlugIn.Instance.DocumentSettings.IsFootLoaded = True
         BrariRexPlugIn.Instance.IsBusy = False
-        BrariRexPlugIn.Instance.Settings.FootLayer.IsVisible = True
-        BrariRexPlugIn.Instance.Settings.FootLayer.CommitChanges()
-        BrariRexPlugIn.Instance.Settings.CurveLayer.IsVisible = True
-        BrariRexPlugIn.Instance.Settings.CurveLayer.CommitChanges()
-        BrariRexPlugIn.Instance.Settings.PointLayer.IsVisible = True
-        BrariRexPlugIn.Instance.Settings.PointLayer.CommitChanges()
+        BrariRexPlugIn.Instance.DocumentSettings.FootLayer.IsVisible = True
+        BrariRexPlugIn.Instance.DocumentSettings.FootLayer.CommitChanges()
+        BrariRexPlugIn.Instance.DocumentSettings.CurveLayer.IsVisible = True
+        BrariRexPlugIn.Instance.DocumentSettings.CurveLayer.CommitChanges()
+        BrariRexPlugIn.Instance.DocumentSettings.PointLayer.IsVisible = True
+        BrariRexPlugIn.Instance.DocumentSettings.PointLayer.CommitChanges()
 
         Dim myPanel As BrariRexPanel = BrariRexPlugIn.Instance.m_UserControl
         myPanel.Measurement1Label.Text = CStr(Math.Round(myFoot.Measurement1, 2))
@@ -476,7 +477,7 @@ Public Class ImportFootForm
         Dim footAttributes As Object
         Dim newMeasurementForm As FootMeasurementForm
         Dim myFoot As Foot = BrariRexPlugIn.Instance.CurrentFoot
-        Dim mySettings As DocumentSettings = BrariRexPlugIn.Instance.Settings
+        Dim mySettings As DocumentSettings = BrariRexPlugIn.Instance.DocumentSettings
 
         ' ImportMode is overwritten on every click, which changes the branch taken by the next OK
         ' or Width click.
@@ -490,21 +491,21 @@ Public Class ImportFootForm
         ' although no scan file is read.
         ClearDocument(RhinoDoc.ActiveDoc)
 
-        BrariRexPlugIn.Instance.Settings.IsFootLoaded = True
+        BrariRexPlugIn.Instance.DocumentSettings.IsFootLoaded = True
         BrariRexPlugIn.Instance.IsBusy = False
-        BrariRexPlugIn.Instance.Settings.FootLayer.IsVisible = True
-        BrariRexPlugIn.Instance.Settings.FootLayer.CommitChanges()
-        BrariRexPlugIn.Instance.Settings.CurveLayer.IsVisible = True
-        BrariRexPlugIn.Instance.Settings.CurveLayer.CommitChanges()
-        BrariRexPlugIn.Instance.Settings.PointLayer.IsVisible = True
-        BrariRexPlugIn.Instance.Settings.PointLayer.CommitChanges()
+        BrariRexPlugIn.Instance.DocumentSettings.FootLayer.IsVisible = True
+        BrariRexPlugIn.Instance.DocumentSettings.FootLayer.CommitChanges()
+        BrariRexPlugIn.Instance.DocumentSettings.CurveLayer.IsVisible = True
+        BrariRexPlugIn.Instance.DocumentSettings.CurveLayer.CommitChanges()
+        BrariRexPlugIn.Instance.DocumentSettings.PointLayer.IsVisible = True
+        BrariRexPlugIn.Instance.DocumentSettings.PointLayer.CommitChanges()
 
         Dim footSphere As Sphere = New Sphere(Point3d.Origin, NumericConstants.GetDouble(21))
         ' CreateFromBrep returns an array and only its first mesh is kept; indexing fails if the
         ' call returns no mesh.
         myFoot.FootMesh = Mesh.CreateFromBrep(footSphere.ToBrep())(0)
 
-        footAttributes = BrariRexPlugIn.Instance.Settings.FootAttributes
+        footAttributes = BrariRexPlugIn.Instance.DocumentSettings.FootAttributes
         ' footAttributes is typed Object, so the member named by the table string is resolved at
         ' run time; a wrong name raises MissingMemberException here rather than a build error.
         CallByName(footAttributes, StringTable.GetString(33146), CallType.Method, StringTable.GetString(33011))

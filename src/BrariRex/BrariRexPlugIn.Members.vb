@@ -325,5 +325,14 @@ Partial Public Class BrariRexPlugIn
             Return ForefootActive
         End Get
     End Property
+    ' Part #40 (feet): the active foot under the name the import form uses.
+    Friend Property CurrentFoot As Foot
+        Get
+            Return ForefootActive
+        End Get
+        Set(value As Foot)
+            ForefootActive = value
+        End Set
+    End Property
 End Class
 End Namespace

@@ -1,6 +1,6 @@
 Friend NotInheritable Class DocumentCheck
     Friend Shared Function Check(doc As Rhino.RhinoDoc) As Boolean
-        Return doc.Views.ActiveView.ActiveViewport.IsPerspectiveProjection
+        Return BrepOperations.HasSelectedSupportedObjects(doc)
     End Function
     Friend Shared Function twd(doc As Rhino.RhinoDoc) As Boolean
         Return BrepOperations.HasSelectedSupportedObjects(doc)

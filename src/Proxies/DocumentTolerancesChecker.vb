@@ -1,6 +1,6 @@
 Friend NotInheritable Class DocumentTolerancesChecker
     Friend Shared Function Check(doc As Rhino.RhinoDoc) As Boolean
-        Return doc.Views.ActiveView.ActiveViewport.IsParallelProjection
+        Return BrepOperations.HasPreviewableSelection(doc)
     End Function
     Friend Shared Function twb(doc As Rhino.RhinoDoc) As Boolean
         Return BrepOperations.HasPreviewableSelection(doc)

@@ -1,6 +1,6 @@
 Friend NotInheritable Class DocumentValidator
     Friend Shared Function Validate(doc As Rhino.RhinoDoc) As Boolean
-        Return TypeOf doc.Views.ActiveView Is Rhino.Display.RhinoPageView
+        Return BrepOperations.HasSelectedCurveObjects(doc)
     End Function
     Friend Shared Function IsValid(doc As Rhino.RhinoDoc) As Boolean
         Return BrepOperations.HasSelectedCurveObjects(doc)

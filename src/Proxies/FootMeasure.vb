@@ -80,7 +80,7 @@ Friend NotInheritable Class FootMeasure17
 End Class
 Friend NotInheritable Class FootMeasure19
     Friend Shared Function GetValue(foot As Foot) As Double
-        Return foot.HeelHeight
+        Return foot.WaistGirth
     End Function
 End Class
 Friend NotInheritable Class FootMeasure20

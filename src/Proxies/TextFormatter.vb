@@ -33,4 +33,7 @@ Friend NotInheritable Class TextFormatter
     Friend Shared Function Invoke(value As Double) As String
         Return value.ToString()
     End Function
+    Friend Shared Function tvv(value As Double) As String
+        Return value.ToString()
+    End Function
 End Class

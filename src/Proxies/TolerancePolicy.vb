@@ -1,9 +1,9 @@
 Friend NotInheritable Class TolerancePolicy
     Friend Shared Function wmw(foot As Foot) As Double
-        Return foot.WaistGirth
+        Return foot.HeelWidth
     End Function
     Friend Shared Function GetValue(foot As Foot) As Double
-        Return foot.WaistGirth
+        Return foot.HeelWidth
     End Function
     Friend Shared Function GetTolerance(o As Foot) As Double
         Return o.HeelWidth

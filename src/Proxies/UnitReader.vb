@@ -2,4 +2,7 @@ Friend NotInheritable Class UnitReader
     Friend Shared Function Read(doc As Rhino.RhinoDoc) As Rhino.UnitSystem
         Return doc.ModelUnitSystem
     End Function
+    Friend Shared Function tvp(doc As Rhino.RhinoDoc) As Rhino.UnitSystem
+        Return doc.ModelUnitSystem
+    End Function
 End Class

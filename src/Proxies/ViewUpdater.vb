@@ -3,3 +3,8 @@ Friend NotInheritable Class ViewUpdater
         p.IsRefreshing = value
     End Sub
 End Class
+Friend NotInheritable Class ViewUpdater2
+    Friend Shared Sub twp(p As BrariRex.BrariRexPlugIn, foot As Foot)
+        p.ForefootActive = foot
+    End Sub
+End Class

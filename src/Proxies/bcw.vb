@@ -1,5 +1,5 @@
 Friend NotInheritable Class bcw
     Friend Shared Function xce(foot As Foot) As Double
-        Return foot.HeelWidth
+        Return foot.HeelHeight
     End Function
 End Class

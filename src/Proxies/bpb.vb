@@ -1,5 +1,5 @@
 Friend NotInheritable Class bpb
     Friend Shared Function yao(p As BrariRexPanel) As System.Windows.Forms.Control
-        Return p.ValueBox16
+        Return p.ValueBox15
     End Function
 End Class

@@ -1,5 +1,5 @@
 Friend NotInheritable Class bpc
     Friend Shared Function yaq(p As BrariRexPanel) As System.Windows.Forms.Control
-        Return p.ValueBox17
+        Return p.ValueBox16
     End Function
 End Class

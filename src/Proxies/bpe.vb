@@ -1,5 +1,5 @@
 Friend NotInheritable Class bpe
     Friend Shared Function yau(p As BrariRexPanel) As System.Windows.Forms.Control
-        Return p.ValueBox19
+        Return p.ValueBox18
     End Function
 End Class

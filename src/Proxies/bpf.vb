@@ -1,5 +1,5 @@
 Friend NotInheritable Class bpf
     Friend Shared Function yaw(p As BrariRexPanel) As System.Windows.Forms.Control
-        Return p.ValueBox20
+        Return p.ValueBox19
     End Function
 End Class

@@ -1,5 +1,5 @@
 Friend NotInheritable Class bpg
     Friend Shared Function yay(p As BrariRexPanel) As System.Windows.Forms.Control
-        Return p.ValueBox21
+        Return p.ValueBox20
     End Function
 End Class

@@ -1,5 +1,5 @@
 Friend NotInheritable Class bpk
     Friend Shared Function ybg(p As BrariRexPanel) As System.Windows.Forms.Control
-        Return p.ValueBox25
+        Return p.ValueBox24
     End Function
 End Class

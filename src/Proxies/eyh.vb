@@ -1,5 +1,5 @@
 Friend NotInheritable Class eyh
     Friend Shared Sub aesw(foot As Foot, value As Double)
-        foot.HeelHeight = value
+        foot.WaistGirth = value
     End Sub
 End Class

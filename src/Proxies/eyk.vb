@@ -1,5 +1,5 @@
 Friend NotInheritable Class eyk
     Friend Shared Sub aetc(foot As Foot, value As Double)
-        foot.WaistGirth = value
+        foot.HeelWidth = value
     End Sub
 End Class

@@ -1,6 +1,5 @@
 ' Stand-in of the host's API (RhinoCommon), part #40 (feet): the viewport members the edit-curve
-' command calls (construction plane, zoom to a screen window), the layout view type it tests for,
-' and the animated restore of a named view (restored at once: nothing is animated here).
+' command calls (construction plane, zoom to a screen window) and the animated restore of a named view (restored at once: nothing is animated here).
 Imports System.Drawing
 Imports Rhino.Geometry
 
@@ -20,14 +19,6 @@ Namespace Rhino.Display
         Public Function ZoomWindow(rect As Rectangle) As Boolean
             Return rect.Width > 0 AndAlso rect.Height > 0
         End Function
-    End Class
-
-    ''' <summary>A layout (page) view; the stand-in's documents open none.</summary>
-    Public Class RhinoPageView
-        Inherits RhinoView
-        Friend Sub New(doc As RhinoDoc, name As String)
-            MyBase.New(doc, name)
-        End Sub
     End Class
 End Namespace
 

@@ -54,13 +54,13 @@ Public Class Part40Tests
                           form.SaveButton.PerformClick()
                       End Using
                       Assert.Equal(25.5, foot.AnkleGirth)
-                      Assert.Equal(240.0, foot.WaistGirth)
+                      Assert.Equal(240.0, foot.HeelWidth)
                       Assert.Equal(98.0, foot.Width)
                       Assert.Equal(7.0, foot.ToeSpring)
-                      Assert.Equal("26", panel.ValueBox24.Text)
-                      Assert.Equal("240", panel.ValueBox19.Text)
-                      Assert.Equal("98", panel.ValueBox17.Text)
-                      Assert.Equal("7", panel.ValueBox23.Text)
+                      Assert.Equal("26", panel.ValueBox23.Text)
+                      Assert.Equal("240", panel.ValueBox18.Text)
+                      Assert.Equal("98", panel.ValueBox16.Text)
+                      Assert.Equal("7", panel.ValueBox22.Text)
                   End Sub)
     End Sub
 
@@ -137,4 +137,49 @@ Public Class Part40Tests
                   End Sub)
     End Sub
 
+    ' Runs an action while a timer closes every new window but the import form, and gives how many
+    ' it closed (the program's message boxes).
+    Private Shared Function ClosingMessages(action As Action) As Integer
+        Dim before As List(Of System.Windows.Forms.Form) = System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().ToList()
+        Dim closed As Integer = 0
+        Dim t As New System.Windows.Forms.Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               For Each f As System.Windows.Forms.Form In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().Except(before).Where(Function(x) Not TypeOf x Is ImportFootForm).ToList()
+                                   closed += 1
+                                   f.Close()
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            action()
+        Finally
+            t.Dispose()
+        End Try
+        Return closed
+    End Function
+
+    ' OpenImportFootForm behind its licence check: a unit system other than the hidden table's
+    ' only warns; the document is attached and a model without a foot takes the prototype foot.
+    ' The import form is made last, and its button fonts are sized by hidden-table entries (zero
+    ' here), which no font accepts: making it throws.
+    <Fact>
+    Public Sub OpenImportFootFormWarnsOfTheUnitsAndTakesThePrototypeFootBeforeTheForm()
+        WithModel(Sub(s, foot)
+                      Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+                      Dim prototype As Foot = p.ForefootPrototype
+                      p.ForefootPrototype = New Foot()
+                      OpenedPanel()
+                      Try
+                          Dim r As Result
+                          Assert.Equal(1, ClosingMessages(Sub() r = s.Run("OpenImportFootForm", New String() {})))
+                          Assert.Equal(Result.Failure, r)
+                          Assert.IsType(Of ArgumentException)(s.LastException)
+                          Assert.Contains("ImportFootForm", s.LastException.StackTrace)
+                          Assert.Same(s.Doc, p.Doc)
+                          Assert.Same(p.ForefootPrototype, p.ForefootActive)
+                      Finally
+                          p.ForefootPrototype = prototype
+                      End Try
+                  End Sub)
+    End Sub
 End Class

@@ -1,0 +1,5 @@
+Friend NotInheritable Class FormRunner
+    Friend Shared Sub twv(form As Form, owner As IWin32Window)
+        form.Show(owner)
+    End Sub
+End Class
