@@ -17,4 +17,7 @@ Friend NotInheritable Class VectorAxisClassifierC
     Friend Shared Function GetAngle(vector As Rhino.Geometry.Vector3d) As Double
         Return vector.Z
     End Function
+    Friend Shared Function GetY(vector As Rhino.Geometry.Vector3d) As Double
+        Return vector.Z
+    End Function
 End Class
