@@ -457,4 +457,11 @@ Partial Public Class DocumentSettings
             Return LayerFootSurfaces
         End Get
     End Property
+    ' Part #40 (feet): the foot import command's state (ImportFoot): the inside-foot last, the points
+    ' file read, the spats and ball choices, and the heel shown.
+    Public Property InsideFootLast As Boolean
+    Public Property PointsFile As New FootPointsFile()
+    Public Property Spats As String
+    Public Property BallOption As Boolean
+    Public Property ShowHeel As Boolean
 End Class

@@ -182,4 +182,28 @@ Public Class Part40Tests
                       End Try
                   End Sub)
     End Sub
+    ' ImportFoot behind its licence check: a unit system other than the hidden table's only warns;
+    ' the plug-in is attached to the document, a model without a foot takes the prototype foot and
+    ' the file dialog opens. A dialog closed with no answer (the hidden table's result, zero) ends
+    ' the command there, before the inside-foot last is switched on.
+    <Fact>
+    Public Sub ImportFootWarnsOfTheUnitsAndEndsWhenTheFileDialogGivesNoAnswer()
+        WithModel(Sub(s, foot)
+                      Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+                      Dim prototype As Foot = p.ForefootPrototype
+                      p.ForefootPrototype = New Foot()
+                      OpenedPanel()
+                      Try
+                          Dim r As Result
+                          Assert.Equal(2, ClosingMessages(Sub() r = s.Run("ImportFoot", New String() {})))
+                          Assert.Equal(Result.Success, r)
+                          Assert.Null(s.LastException)
+                          Assert.Same(s.Doc, p.Doc)
+                          Assert.Same(p.ForefootPrototype, p.ForefootActive)
+                          Assert.False(p.CurrentDocumentSettings.InsideFootLast)
+                      Finally
+                          p.ForefootPrototype = prototype
+                      End Try
+                  End Sub)
+    End Sub
 End Class
