@@ -360,5 +360,14 @@ Partial Public Class BrariRexPlugIn
             BottomActive = value
         End Set
     End Property
+    ' Part #40 (feet): the active foot under the name the import form uses.
+    Friend Property CurrentFoot As Foot
+        Get
+            Return ForefootActive
+        End Get
+        Set(value As Foot)
+            ForefootActive = value
+        End Set
+    End Property
 End Class
 End Namespace
