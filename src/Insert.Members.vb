@@ -151,4 +151,55 @@ Partial Public Class Insert
     Public Property Enabled As Boolean
     Public Property HasShell As Boolean
     Public Property ShellCurve As Curve
+    ' The design curves (Insert.9): the base point and its offset along the guide curve, the end
+    ' heights of the heel and toe points, the top outline, and the two optional markers.
+    Public Property BasePoint As Point3d
+    Public Property CenterOffset As Double
+    Public Property StartHeight As Double
+    Public Property EndHeight As Double
+    Public Property TopOutline As NurbsCurve
+    Public Property IncludeFirstMarker As Boolean
+    Public Property FirstMarkerLongSide As Double
+    Public Property FirstMarkerShiftX As Double
+    Public Property FirstMarkerShiftY As Double
+    Public Property FirstMarkerShortSide As Double
+    Public Property FirstMarkerCenter As Point3d
+    Public Property FirstMarkerCurve As NurbsCurve
+    Public Property IncludeSecondMarker As Boolean
+    Public Property SecondMarkerShiftX As Double
+    Public Property SecondMarkerShiftY As Double
+    Public Property SecondMarkerPoint As Point3d
+    Public Property SecondMarkerBackCurve As NurbsCurve
+    Public Property SecondMarkerFrontCurve As NurbsCurve
+    Public Property SecondMarkerLine As NurbsCurve
+    ' The cross sections (Insert.10): the medial coordinate plane and the level its side curves
+    ' are offset by.
+    Public Property RFCoordinatePlane As Plane
+    Public Property Level As Double
+    ' The outline curves the orthotic's twist moves (TwistOrthotic), and its toe and lift-top offsets.
+    Public Property HalluxVertical As NurbsCurve
+    Public Property LatArchNoTop As NurbsCurve
+    Public Property PtHeel As NurbsCurve
+    Public Property LatHeelNoTop As NurbsCurve
+    Public Property MedialSutureLine As NurbsCurve
+    Public Property MedRay As NurbsCurve
+    Public Property HallPt2 As NurbsCurve
+    Public Property PtM5 As NurbsCurve
+    Public Property HallMid As NurbsCurve
+    Public Property PtDipArch As NurbsCurve
+    Public Property Ltnarch As NurbsCurve
+    Public Property LateralCurve As NurbsCurve
+    Public Property TrimToeSpline As NurbsCurve
+    ' The toe strain: the trimmed toe spline offset on the world XY plane by the front edge's bevel
+    ' distance, at the document's tolerance; the first offset replaces it.
+    Public Sub OffsetToeStrain(doc As RhinoDoc)
+        If TrimToeSpline Is Nothing Then Return
+        Dim offsets As Curve() = TrimToeSpline.Offset(Plane.WorldXY, FrontEdgeBevelDistance, doc.ModelAbsoluteTolerance, CurveOffsetCornerStyle.Sharp)
+        If offsets IsNot Nothing AndAlso offsets.Length > 0 Then TrimToeSpline = offsets(0).ToNurbsCurve()
+    End Sub
+    ' The lift top removed: the top edge lowered by the top cover's thickness.
+    Public Sub OffsetLiftTop(doc As RhinoDoc)
+        If TopEdge Is Nothing Then Return
+        TopEdge.Translate(0, 0, -TopCoverThickness)
+    End Sub
 End Class

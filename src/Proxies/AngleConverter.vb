@@ -5,4 +5,7 @@ Friend NotInheritable Class AngleConverter
     Friend Shared Function wms(l As Last) As Double
         Return l.HeelAxisAngle
     End Function
+    Friend Shared Function GetValue(l As Last) As Double
+        Return l.HeelAxisAngle
+    End Function
 End Class

@@ -2,4 +2,7 @@ Friend NotInheritable Class InteriorCreaseSetter
     Friend Shared Sub Invoke(options As Rhino.Geometry.SubDCreationOptions, value As Rhino.Geometry.SubDCreationOptions.InteriorCreaseOption)
         options.InteriorCreaseTest = value
     End Sub
+    Friend Shared Sub SetValue(options As Rhino.Geometry.SubDCreationOptions, value As Rhino.Geometry.SubDCreationOptions.InteriorCreaseOption)
+        options.InteriorCreaseTest = value
+    End Sub
 End Class

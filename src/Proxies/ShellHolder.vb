@@ -191,3 +191,8 @@ Friend NotInheritable Class ShellHolder017
         Return Rhino.Geometry.Transform.Mirror(plane)
     End Function
 End Class
+Friend NotInheritable Class ShellHolder011
+    Friend Shared Sub SetValue(parameters As Rhino.Geometry.QuadRemeshParameters, value As Double)
+        parameters.AdaptiveSize = value
+    End Sub
+End Class

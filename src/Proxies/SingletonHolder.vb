@@ -759,6 +759,9 @@ Friend NotInheritable Class SingletonHolder14
     Friend Shared Function Cosine(ByVal angle As Double) As Double
         Return Math.Cos(angle)
     End Function
+    Friend Shared Function Evaluate(ByVal angle As Double) As Double
+        Return Math.Cos(angle)
+    End Function
 End Class
 Friend NotInheritable Class SingletonHolder464
     Friend Shared Function Round(ByVal value As Double, ByVal digits As Integer) As Double
@@ -790,6 +793,9 @@ Friend NotInheritable Class SingletonHolder520
     Friend Shared Function GetFactor(ByVal angle As Double) As Double
         Return Math.Sin(angle)
     End Function
+    Friend Shared Function Evaluate(ByVal angle As Double) As Double
+        Return Math.Sin(angle)
+    End Function
 End Class
 
 Friend NotInheritable Class SingletonHolder535
@@ -817,6 +823,9 @@ Friend NotInheritable Class SingletonHolder465
         Return Math.Round(value)
     End Function
     Friend Shared Function tai(value As Double) As Double
+        Return Math.Round(value)
+    End Function
+    Friend Shared Function RoundValue(value As Double) As Double
         Return Math.Round(value)
     End Function
 End Class
@@ -1028,6 +1037,9 @@ Friend NotInheritable Class SingletonHolder468
         Return o.Length
     End Function
     Friend Shared Function GetSize(l As Last) As Double
+        Return l.Length
+    End Function
+    Friend Shared Function GetHalfWidth(l As Last) As Double
         Return l.Length
     End Function
 End Class
@@ -3430,9 +3442,15 @@ Friend NotInheritable Class SingletonHolder48
     Friend Shared Sub SetCombined(o As Last, value As Rhino.Geometry.Brep)
         o.BLJoinedWithBottom = value
     End Sub
+    Friend Shared Sub SetValue(o As Last, value As Rhino.Geometry.Brep)
+        o.BLJoinedWithBottom = value
+    End Sub
 End Class
 Friend NotInheritable Class SingletonHolder49
     Friend Shared Function GetCombined(o As Last) As Rhino.Geometry.Brep
+        Return o.BLJoinedWithBottom
+    End Function
+    Friend Shared Function GetValue(o As Last) As Rhino.Geometry.Brep
         Return o.BLJoinedWithBottom
     End Function
 End Class
@@ -3477,4 +3495,14 @@ Friend NotInheritable Class SingletonHolder521
     Friend Shared Sub SetValue(o As Last, value As Double)
         o.BallWidth = value
     End Sub
+End Class
+Friend NotInheritable Class SingletonHolder506
+    Friend Shared Function GetValue(o As Last) As Double
+        Return o.MedialBallWidthPerp
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder512
+    Friend Shared Function GetValue(o As Last) As Double
+        Return o.LateralBallWidthPerp
+    End Function
 End Class

@@ -1,5 +1,8 @@
 Friend NotInheritable Class SubDOptionSetter
     Friend Shared Sub SetInteriorCreases(options As Rhino.Geometry.SubDCreationOptions, value As Boolean)
-        options.InteriorCreaseTest = If(value, Rhino.Geometry.SubDCreationOptions.InteriorCreaseOption.AtMeshDoubleEdge, Rhino.Geometry.SubDCreationOptions.InteriorCreaseOption.None)
+        options.InterpolateMeshVertices = value
+    End Sub
+    Friend Shared Sub SetValue(options As Rhino.Geometry.SubDCreationOptions, value As Boolean)
+        options.InterpolateMeshVertices = value
     End Sub
 End Class

@@ -17,4 +17,7 @@ Friend NotInheritable Class VectorAxisClassifierB
     Friend Shared Function GetY(vector As Rhino.Geometry.Vector3d) As Double
         Return vector.Y
     End Function
+    Friend Shared Function GetValue(vector As Rhino.Geometry.Vector3d) As Double
+        Return vector.Y
+    End Function
 End Class

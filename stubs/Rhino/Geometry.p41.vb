@@ -91,3 +91,12 @@ Namespace Rhino.Geometry
         End Function
     End Class
 End Namespace
+
+Namespace Rhino.Geometry
+    Partial Public MustInherit Class Curve
+        ' Soft editing reshapes the curve, which the CAD system does: none here.
+        Public Shared Function CreateSoftEditCurve(curve As Curve, t As Double, delta As Vector3d, length As Double, fixEnds As Boolean) As Curve
+            Return Nothing
+        End Function
+    End Class
+End Namespace

@@ -366,4 +366,49 @@ Public Class Part41CommandsTests
                 End Try
             End Sub)
     End Sub
+
+    ' TwistOrthotic: while editing, a message stops it before any prompt. Otherwise it asks the
+    ' width, length, hallux cut angle and mid height, then joins the last's four layers (hallux,
+    ' arch, top, heel) for the trims; the stand-in joins nothing, so it ends there, nothing added.
+    <Fact>
+    Public Sub TwistOrthoticAsksItsFourValuesAndJoinsTheLastsLayers()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = Ready(True)
+                p.LastActive.BLH = Box(60, 90, 20)
+                p.LastActive.BLI = Box(120, 90, 20)
+                p.LastActive.BLT = Box(250, 90, 5)
+                p.LastActive.BLCW = Box(70, 90, 40)
+                ShownWindows.OpenedPanel()
+                Try
+                    Dim r As Result
+                    Dim shown As List(Of ShownWindows.Shown) = ShownWindows.Closing(Sub() r = s.Run("TwistOrthotic", New String() {"5"}))
+                    Assert.Equal(Result.Failure, r)
+                    Assert.Single(ShownWindows.MessageBoxes(shown))
+                    Assert.Equal(1, Rhino.Input.InputScript.Count)
+                    p.CurrentDocumentSettings.CurrentlyEditing = False
+                    Assert.Equal(Result.Failure, s.Run("TwistOrthotic", New String() {"5", "40", "10", "12"}))
+                    Assert.IsType(Of NullReferenceException)(s.LastException)
+                    Assert.Equal(0, Rhino.Input.InputScript.Count)
+                    Assert.Equal(0, s.Doc.Objects.Count)
+                Finally
+                    Panels.ClosePanel(BrariRexPanel.PanelId)
+                End Try
+            End Sub)
+    End Sub
+
+    ' The insert's own MorphExtendTrimCurve (Insert.10) twists the given curve in place and hands
+    ' back that same curve: a quarter turn about the X axis takes the far end of a line along Y up
+    ' onto Z.
+    <Fact>
+    Public Sub TheInsertsTwistMovesTheCurveInPlace()
+        BehindTheLicence.Session()
+        Dim insert As New Insert()
+        Dim twist As New Rhino.Geometry.Morphs.TwistSpaceMorph() With {.TwistAxis = New Line(New Point3d(0, 0, 0), New Point3d(100, 0, 0)), .TwistAngleRadians = Math.PI / 2}
+        Dim line As New LineCurve(New Point3d(100, 0, 0), New Point3d(100, 10, 0))
+        Dim twisted As Curve = insert.MorphExtendTrimCurve(twist, line, Nothing)
+        Assert.Same(line, twisted)
+        Assert.True(twisted.PointAtEnd.DistanceTo(New Point3d(100, 0, 10)) < 0.000001)
+    End Sub
 End Class

@@ -1,0 +1,5 @@
+Friend NotInheritable Class LateralCurveGetter
+    Friend Shared Function GetValue(o As Insert) As Rhino.Geometry.NurbsCurve
+        Return o.LateralCurve
+    End Function
+End Class

@@ -1,0 +1,5 @@
+Friend NotInheritable Class PlaneProvider
+    Friend Shared Function GetPlane(o As Insert) As Rhino.Geometry.Plane
+        Return o.A2LocalPlane
+    End Function
+End Class

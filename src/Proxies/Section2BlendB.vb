@@ -1,0 +1,5 @@
+Friend NotInheritable Class Section2BlendB
+    Friend Shared Function GetValue(o As Insert) As Double
+        Return o.HCSlAngle
+    End Function
+End Class

@@ -1,0 +1,5 @@
+Friend NotInheritable Class Section3BlendC
+    Friend Shared Function GetValue(o As Insert) As Double
+        Return o.A1CSmHeight
+    End Function
+End Class

@@ -1,0 +1,5 @@
+Friend NotInheritable Class Section3DepthReader
+    Friend Shared Function GetValue(o As Insert) As Double
+        Return o.A1CSCenterOffset
+    End Function
+End Class

@@ -1,0 +1,5 @@
+Friend NotInheritable Class Section3WeightReader
+    Friend Shared Function GetValue(o As Insert) As Double
+        Return o.A1Depth
+    End Function
+End Class

@@ -1,0 +1,5 @@
+Friend NotInheritable Class Section4DepthReader
+    Friend Shared Function GetValue(o As Insert) As Double
+        Return o.A2CSCenterOffset
+    End Function
+End Class

@@ -1,0 +1,5 @@
+Friend NotInheritable Class Section7ValueC
+    Friend Shared Function GetValue(o As Insert) As Double
+        Return o.MmCSlCPInner
+    End Function
+End Class

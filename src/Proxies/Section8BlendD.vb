@@ -1,0 +1,5 @@
+Friend NotInheritable Class Section8BlendD
+    Friend Shared Function GetValue(o As Insert) As Double
+        Return o.TCSlHeight
+    End Function
+End Class

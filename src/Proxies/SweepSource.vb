@@ -1,0 +1,5 @@
+Friend NotInheritable Class SweepSource
+    Friend Shared Function GetCurve(o As Insert) As Rhino.Geometry.NurbsCurve
+        Return o.SpineAnterior
+    End Function
+End Class

@@ -1,0 +1,5 @@
+Friend NotInheritable Class TwistValueSetterA
+    Friend Shared Sub SetValue(morph As Rhino.Geometry.Morphs.TwistSpaceMorph, value As Double)
+        morph.Tolerance = value
+    End Sub
+End Class

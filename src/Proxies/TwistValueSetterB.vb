@@ -1,0 +1,5 @@
+Friend NotInheritable Class TwistValueSetterB
+    Friend Shared Sub SetValue(morph As Rhino.Geometry.Morphs.TwistSpaceMorph, value As Double)
+        morph.TwistAngleRadians = value
+    End Sub
+End Class
