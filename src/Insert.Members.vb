@@ -72,6 +72,16 @@ Partial Public Class Insert
     End Function
     ' Part #43 (material thicknesses): MaterialThicknesses saves its box 43 here
     Public Property Thickness43 As Double
+    ' Part #43 (options): the document the options dialog binds the insert to before it rebuilds the last's shapes (not stored with the insert)
+    <NonSerialized> Private _doc As RhinoDoc
+    Public Property Doc As RhinoDoc
+        Get
+            Return _doc
+        End Get
+        Set(value As RhinoDoc)
+            _doc = value
+        End Set
+    End Property
     ' The orthotic's build (MakeOrthotic): its scan, side, outline, base and option flags, its
     ' parts.
     Public Property HasScan As Boolean
@@ -80,6 +90,24 @@ Partial Public Class Insert
     Public Property HasBase As Boolean
     Public Property OptionEnabled As Boolean
     Public Property Parts As Brep()
+    ' Part #40 (feet): the part's document objects as the edit-curve command draws, highlights,
+    ' selects, shows and hides them (PartDocumentObjects).
+    Friend Sub Draw(doc As RhinoDoc)
+        PartDocumentObjects.Draw(Me, doc)
+    End Sub
+    Friend Sub Highlight(doc As RhinoDoc)
+        PartDocumentObjects.Highlight(Me, doc)
+    End Sub
+    Friend Sub SelectObjects(doc As RhinoDoc, addToSelection As Boolean)
+        PartDocumentObjects.SelectObjects(Me, doc, addToSelection)
+    End Sub
+    Friend Sub SetObjectsVisible(doc As RhinoDoc, visible As Boolean)
+        PartDocumentObjects.SetVisible(PartDocumentObjects.DocumentObjects(Me, doc), doc, visible)
+    End Sub
+    ' The insert's outline: its curve objects.
+    Friend Sub SetOutlineVisible(doc As RhinoDoc, visible As Boolean)
+        PartDocumentObjects.SetVisible(PartDocumentObjects.DocumentObjects(Me, doc).Where(Function(o) TypeOf o.Geometry Is Rhino.Geometry.Curve), doc, visible)
+    End Sub
     ' Part #36 (new build)
     ''' <summary>
     ''' Brings back the insert's values from the copy the plug-in keeps (InsertActiveBackup, cloned when

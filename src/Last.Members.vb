@@ -67,12 +67,162 @@ Partial Public Class Last
             BL = value
         End Set
     End Property
+
+    Public Property IsFlattened As Boolean
+    Public Property FlattenedBrep As Brep
+    Public Property MirroredBrep As Brep
+    Public Property MirroredFlattenedBrep As Brep
     ' The flattening (FlattenLast): the curves that open the hanger hole, and the layout's offset.
     Public Property TopOpenCurve As Curve
     Public Property FrontOpenCurve As Curve
     Public Property RearOpenCurve As Curve
     Public Property SideOpenCurve As Curve
     Public Property LayoutOffset As Double
+    ' Part #40 (feet): the part's document objects as the edit-curve command draws, highlights,
+    ' selects, shows and hides them (PartDocumentObjects).
+    Friend Sub Draw(doc As RhinoDoc)
+        PartDocumentObjects.Draw(Me, doc)
+    End Sub
+    Friend Sub Highlight(doc As RhinoDoc)
+        PartDocumentObjects.Highlight(Me, doc)
+    End Sub
+    Friend Sub SelectObjects(doc As RhinoDoc, addToSelection As Boolean)
+        PartDocumentObjects.SelectObjects(Me, doc, addToSelection)
+    End Sub
+    Friend Sub SetObjectsVisible(doc As RhinoDoc, visible As Boolean)
+        PartDocumentObjects.SetVisible(PartDocumentObjects.DocumentObjects(Me, doc), doc, visible)
+    End Sub
+    ' Part #39 (morph): MorphFFD's landmark curves of the last (no member of the last holds them),
+    ' whether the optional one is set, and the body it remeshes (the last's body BL).
+    Friend Property LowArchLandmark As NurbsCurve
+    Friend Property ExternalMedialFixedPoint As NurbsCurve
+    Friend Property MonatomicSurfaceMedial As NurbsCurve
+    Friend Property AAnterior As NurbsCurve
+    Friend Property AAnteriorPointOnGingiva As NurbsCurve
+    Friend Property AAnteriorFortuitous As NurbsCurve
+    Friend Property BImmediateToEachSide1 As NurbsCurve
+    Friend Property BImmediateToEachSideOnGingiva1 As NurbsCurve
+    Friend Property BImmediateToEachSideFortuitous1 As NurbsCurve
+    Friend Property BisectorPoint As NurbsCurve
+    Friend Property BisectorPointOnGingiva As NurbsCurve
+    Friend Property Commisure1Point As NurbsCurve
+    Friend Property Commisure1PointOnGingiva As NurbsCurve
+    Friend Property Commisure1FortuitousPoint As NurbsCurve
+    Friend Property SSImmediateToEachSide As NurbsCurve
+    Friend Property BImmediateToEachSide2 As NurbsCurve
+    Friend Property BImmediateToEachSideOnGingiva2 As NurbsCurve
+    Friend Property BImmediateToEachSideFortuitous2 As NurbsCurve
+    Friend Property ExtraLandmark As NurbsCurve
+    Friend Property OptionalLandmark As NurbsCurve
+    Friend Property HasOptionalLandmark As Boolean
+    Friend Property LastBrep As Brep
+        Get
+            Return BL
+        End Get
+        Set(value As Brep)
+            BL = value
+        End Set
+    End Property
+
+    ' Part #38: the general style settings CollectLastGeneralStyleParameters (Last.3.vb) reads.
+    Public Property LastSectionAxisMultiplier As Double
+    Public Property LastSectionVerticalAxisOffset As Double
+    Public Property LastSectionShowBorderCurve As Double
+    Public Property LastSectionShowAxis As Double
+    Public Property LastSectionAutoGroupIntoLayerName As Double
+    Public Property LastSectionShowLayerNameWatermarks As Double
+    Public Property LastSectionShowSectionTitle As Double
+    Public Property LastSectionShowSmallMapMarker As Double
+    Public Property LastSectionAutoHatchContour As Double
+    Public Property LastSectionMarkerWidthMultiplier As Double
+    Public Property LastSectionGapMarksPerProductionLine As Double
+    Public Property LastSectionMainSectionMarginNorthMultiplier As Double
+    Public Property LastSectionCutbackHorizontalInverse As Double
+    Public Property LastSectionShowSketchCutbackContour As Double
+    Public Property LastSectionInvertSketchCutbackContour As Double
+    Public Property LastSectionInvertSketchCutbackDirection As Double
+    Public Property LastSectionCutbackPullCrvsAsDiv As Double
+    Public Property LastSectionUseOuterContour As Double
+    Public Property LastSectionCouterMaskAnchorPointMultiplier As Double
+    Public Property LastSectionCouterMaskPeakPointMultiplier As Double
+    Public Property LastSectionCutbackMaskTolerance As Double
+    Public Property LastSectionCutbackMaskToleranceControl As Double
+    Public Property LastSectionIsSectionContourGroup As Double
+    Public Property LastSectionIsSectionGroupLocked As Double
+    Public Property LastSectionSectionGroupSelect As Double
+    Public Property LastSectionLineGenerateStartGroupID As Double
+    Public Property LastSectionCalculateReferenceHatch As Double
+    Public Property LastSectionUseReferenceHatch As Double
+    Public Property LastSectionPullCrvsAsDiv As Double
+    Public Property LastSectionAnchorPointUIsWVertWEast As Double
+    Public Property LastSectionAnchorPointVIsWPluNWMinu As Double
+    Public Property LastSectionParentPointUIsWVertWEast As Double
+    Public Property LastSectionParentPointVIsWPluNWMinu As Double
+    Public Property LastSectionOffParamStart As Double
+    Public Property LastSectionOffsetInvert As Double
+    Public Property LastSectionEndCrvsWidthInvert As Double
+    Public Property LastSectionEndCrvsWidenIsInvert As Double
+    Public Property LastSectionMoveAttachmentSideOffset As Double
+    Public Property LastSectionExtendLinesWithAttachment As Double
+    Public Property LastSectionShiftStartWarpPreservingTangents As Double
+    Public Property LastSectionDivisionLineDirectionOpposite As Double
+    Public Property LastSectionDivisionLinesPreTransformOpen As Double
+    Public Property LastSectionExtendSketchBackgroundIgnoreOGBorders As Double
+    Public Property LastSectionIsSectionOptimizeZ As Double
+    Public Property LastSectionBlockEntities As Double
+    Public Property LastSectionConnectorFoldoutCurvesEnabled As Double
+    Public Property LastSectionConnectorFoldoutArcIndex As Double
+    Public Property LastSectionConnectorFoldoutLineStart As Double
+    Public Property LastSectionConnectorFoldoutLineEnd As Double
+    Public Property LastSectionConnectorFoldoutFlipStart As Double
+    Public Property LastSectionConnectorStartLineRoll As Double
+    Public Property LastSectionConnectorEndLineRoll As Double
+    Public Property LastSectionConnectorFoldoutToolsRotate As Double
+    Public Property LastSectionConnectorFoldoutToolsTranslate As Double
+    Public Property LastSectionConnectorPatternCurveLengthOffset As Double
+    Public Property LastSectionCorsetCrvsLengthDirectionIsHorizWidth As Double
+    Public Property LastSectionCorsetCrvsWidthDirectionIsUVertsWEast As Double
+    Public Property LastSectionCorsetCrvsLengthDirectionIsUVertsWEast As Double
+    Public Property LastSectionCorsetCrvsWidthDirectionIsHorizWidth As Double
+    Public Property LastSectionCorsetCrvsOffsetLength As Double
+    Public Property LastSectionCorsetCrvsLengthScale As Double
+    Public Property LastSectionCorsetCrvsWidthScale As Double
+    Public Property LastSectionCorsetCrvsOffsetWidth As Double
+    Public Property LastSectionCorsetCrvsRotationNorth As Double
+    Public Property LastSectionCorsetCurrentSection As Double
+    Public Property LastSectionCorsetCrvsStartCorsetChanges As Double
+    Public Property LastSectionCorsetCrvsEndCorsetChanges As Double
+    Public Property LastSectionFullPanelsCrvsOffset As Double
+    Public Property LastSectionButtonContourCrvsWidth As Double
+    Public Property LastSectionHoleRingSnapPeakDistance As Double
+    Public Property LastSectionCouterMaskAnchorPointUIsColReplace As Double
+    Public Property LastSectionCouterMaskPeakPointUIsColReplace As Double
+    Public Property LastSectionCutbackMaskAnchorPointUIsColReplace As Double
+    Public Property LastSectionCutbackMaskPeakPointUIsColReplace As Double
+    Public Property LastSectionPlaneAnchorPointUIsColReplace As Double
+    Public Property LastSectionVerticalOutlineUseFill As Double
+    Public Property LastSectionPositionOnCenterYorNOffset As Double
+    Public Property LastSectionRotationAnchorPointUIsWVertWEast As Double
+    Public Property LastSectionRotationAnchorPointVIsWPluNWMinu As Double
+    Public Property LastSectionRotationAnchorPointUIsColReplace As Double
+    Public Property LastSectionDrawWithLineStop As Double
+    Public Property LastSectionDrawWithLineShiftStart As Double
+    Public Property LastSectionDrawWithLineGrowProtrusions As Double
+    Public Property LastSectionDrawWithLineUseLines As Double
+    Public Property LastSectionDrawWithLineDirection As Double
+    Public Property LastSectionExtendLinePointToGrid As Double
+    Public Property LastSectionMSDrawWithLineToggleLine As Double
+    Public Property LastSectionMSDrawWithLineSurpressHeadline As Double
+    Public Property LastSectionPullANDWidenFlipHorizontal As Double
+    Public Property LastSectionDevIsMaster As Double
+    Public Property LastSectionDevIsSlave As Double
+    Public Property LastSectionDevSplitMaster As Double
+    Public Property LastSectionDevMarkPeakPoint As Double
+    Public Property LastSectionCuttingKnivesNumberV As Double
+    Public Property LastSectionCuttingKnivesNumberH As Double
+    Public Property LastSectionCuttingTypeDual As Double
+    Public Property LastSectionCuttingTypeInverted As Double
+    Public Property LastSectionCuttingTypeAngle As Double
     ' Part #36 (new build)
     ''' <summary>
     ''' The last's measures from the foot's and the allowances (MainForm.RunDocumentCommand writes
@@ -99,6 +249,53 @@ Partial Public Class Last
     ''' </summary>
     Friend Sub LoadStoredData(keepCurrent As Boolean)
         If Not keepCurrent Then Create(BrariRex.BrariRexPlugIn.Instance.LastActiveBackup)
+    End Sub
+    ' Part #38: the drawing-type settings of SetDefaultLastGeneralStyleParameters (Last.18.vb).
+    Public Property LMarkDetailsMeasureElevationTextPosition As enumVerticalTextPosition
+    Public Property LMarkDetailsMeasureElevationTextPositionOffset As Double
+    Public Property LMarkDetailsMeasureElevationValueTextPosition As enumVerticalTextPosition
+    Public Property LMarkDetailsMeasureElevationValueTextPositionOffset As Double
+    Public Property LDimEditInteriorTextPosition As enumVerticalTextPosition
+    Public Property LDimEditInteriorTextPositionOffset As Double
+    Public Property LMarkLengthTextPosition As enumVerticalTextPosition
+    Public Property LMarkLengthTextPositionOffset As Double
+    Public Property LEnumWorksLandSuitChange As eEnumWorksLandSuitChange
+    Public Property LEnumSuitChangeSubType_DRCType As eEnumSuitChangeSubTypeDRCType
+    Public Property LEnumThreeView As eEnumSlipType_3Dview
+    Public Property LEnumThreeViewStyle As eEnumSlipType_3DviewStyle
+    Public Property LEnumNotatedComment As eEnumNotatedComment
+    Public Property LEnumShowInputDimension As eEnumSlipType_ShowInputDimension
+    Public Property LEnumNotatedShowDefault As eEnumSlipType_NotatedShowDefault
+    Public Property LEnumNotatedShowSecond As eEnumSlipType_NotatedShowSecond
+    Public Property LEnumNotatedUnit As eEnumSlipType_NotatedUnit
+    Public Property CurrentCADTitle As enumCADTitle
+
+    ''' <summary>The plug-in's settings, where the last used drawing type is kept.</summary>
+    Private ReadOnly Property MySet As My.MySettings
+        Get
+            Return My.Settings
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' Reads a drawing type by its name into CurrentCADTitle; a name that is no drawing type leaves
+    ''' it NONE. With remember, the name is kept as the last used one.
+    ''' </summary>
+    Public Sub DotSuitRead(title As String, remember As Boolean)
+        Dim read As enumCADTitle
+        If Not [Enum].TryParse(title, read) Then read = enumCADTitle.NONE
+        CurrentCADTitle = read
+        If remember Then MySet.LastCADTitle = title
+    End Sub
+
+    ''' <summary>The settings common to every drawing type: the current type becomes the last used one.</summary>
+    Public Sub Last_ForAllCADTitle()
+        DotSuitRead(CurrentCADTitle.ToString(), True)
+    End Sub
+
+    ''' <summary>As Last_ForAllCADTitle, for the ARCH drawing type.</summary>
+    Public Sub Last_ForAllCADTitle_ARCH()
+        DotSuitRead(enumCADTitle.ARCH.ToString(), True)
     End Sub
     ' Part #38 (commands that change the last)
     ' GirthCurveAveraging: the six girths' source, target, start, end, upper and lower values.
@@ -346,12 +543,14 @@ Partial Public Class Last
             Op = value
         End Set
     End Property
+    ' Part #42 (joints, pins and the parts of a shoe)
+    ''' <summary>The last's Brep (BL).</summary>
     Public Property Brep As Brep
         Get
-            Return BLS
+            Return BL
         End Get
         Set(value As Brep)
-            BLS = value
+            BL = value
         End Set
     End Property
     Public Property ObjectId As Guid
@@ -522,12 +721,34 @@ Partial Public Class Last
             CIG = value
         End Set
     End Property
-    Public Property CenterCurve As NurbsCurve
+
+    ''' <summary>Whether the last is mirrored (Mirrored).</summary>
+    Public Property IsMirrored As Boolean
+        Get
+            Return Mirrored
+        End Get
+        Set(value As Boolean)
+            Mirrored = value
+        End Set
+    End Property
+
+    ''' <summary>The bottom centreline (CBL).</summary>
+    Public Property BottomCurve As Curve
+        Get
+            Return CBL
+        End Get
+        Set(value As Curve)
+            CBL = If(value Is Nothing, Nothing, value.ToNurbsCurve())
+        End Set
+    End Property
+
+    ''' <summary>The centreline (CCL).</summary>
+    Public Property CenterCurve As Curve
         Get
             Return CCL
         End Get
-        Set(value As NurbsCurve)
-            CCL = value
+        Set(value As Curve)
+            CCL = If(value Is Nothing, Nothing, value.ToNurbsCurve())
         End Set
     End Property
     Public Property SoleCurve As NurbsCurve
@@ -609,6 +830,10 @@ Partial Public Class Last
     Public Property BallAngle As Double
     Public Property GradeColumn As Integer
     Public Property GradeRow As Integer
+    ' Part #40 (feet): where the 2D foot is placed against the last (Foot.4).
+    Public Property ReferencePoint As Point3d
+    Public Property Position As Double
+    Public Property Correction As Double
     ' Part #40 (feet): where the foot is placed against the last (Foot.5, Foot.8).
     Public Property HeelPoint As Point3d
     Public Property BackPoint As Rhino.Geometry.Point

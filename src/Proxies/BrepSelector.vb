@@ -19,6 +19,9 @@ Friend NotInheritable Class BrepSelector2
     End Function
 End Class
 Friend NotInheritable Class BrepSelector
+    Friend Shared Function Read(ByVal s As DocumentSettings) As Object
+        Return s.ShowExtremesCurves
+    End Function
     Friend Shared Function GetStoredState(o As DocumentSettings) As Boolean
         Return o.CurrentlyEditing
     End Function

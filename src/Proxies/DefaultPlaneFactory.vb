@@ -20,4 +20,7 @@ Friend NotInheritable Class DefaultPlaneFactory
     Friend Shared Function GetNormal() As Rhino.Geometry.Vector3d
         Return Rhino.Geometry.Vector3d.XAxis
     End Function
+    Friend Shared Function GetXAxis() As Rhino.Geometry.Vector3d
+        Return Rhino.Geometry.Vector3d.XAxis
+    End Function
 End Class

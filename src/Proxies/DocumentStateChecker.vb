@@ -1,8 +1,11 @@
 Friend NotInheritable Class DocumentStateChecker
-    Friend Shared Function ToBoolean(value As Object) As Boolean
+    Friend Shared Function Check(ByVal value As Object) As Boolean
         Return CBool(value)
     End Function
-    Friend Shared Function Check(value As Object) As Boolean
+    Friend Shared Function ToBoolean(value As Object) As Boolean
+        Return CompilerServices.Conversions.ToBoolean(value)
+    End Function
+    Friend Shared Function IsTrue(value As Object) As Boolean
         Return CompilerServices.Conversions.ToBoolean(value)
     End Function
 End Class

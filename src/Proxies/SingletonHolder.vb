@@ -811,6 +811,12 @@ Friend NotInheritable Class SingletonHolder535
     Friend Shared Function Invoke(p As BrariRex.BrariRexPlugIn) As Bottom
         Return p.BottomActive
     End Function
+    Friend Shared Function GetBottomSettings(p As BrariRex.BrariRexPlugIn) As Bottom
+        Return p.BottomActive
+    End Function
+    Friend Shared Function GetCurve(p As BrariRex.BrariRexPlugIn) As Bottom
+        Return p.BottomActive
+    End Function
     Friend Shared Function GetContext(p As BrariRex.BrariRexPlugIn) As Bottom
         Return p.BottomActive
     End Function
@@ -934,6 +940,9 @@ Friend NotInheritable Class SingletonHolder529
     Friend Shared Sub ClearTempLayers(p As BrariRex.BrariRexPlugIn, doc As Rhino.RhinoDoc)
         p.Doc = doc
     End Sub
+    Friend Shared Sub AttachDocument(p As BrariRex.BrariRexPlugIn, doc As Rhino.RhinoDoc)
+        p.Doc = doc
+    End Sub
 End Class
 Friend NotInheritable Class SingletonHolder530
     Friend Shared Sub GetLastSetProperties(p As BrariRex.BrariRexPlugIn)
@@ -955,6 +964,9 @@ Friend NotInheritable Class SingletonHolder530
         p.PopulatePerspectiveView()
     End Sub
     Friend Shared Sub Prepare(p As BrariRex.BrariRexPlugIn)
+        p.PopulatePerspectiveView()
+    End Sub
+    Friend Shared Sub LoadSavedData(p As BrariRex.BrariRexPlugIn)
         p.PopulatePerspectiveView()
     End Sub
 End Class
@@ -1011,6 +1023,9 @@ Friend NotInheritable Class SingletonHolder534
     Friend Shared Sub SetRedraw(p As BrariRex.BrariRexPlugIn, value As Boolean)
         p.IsInitialized = value
     End Sub
+    Friend Shared Sub SetSuspended(p As BrariRex.BrariRexPlugIn, value As Boolean)
+        p.IsInitialized = value
+    End Sub
 End Class
 Friend NotInheritable Class SingletonHolder453
     Friend Shared Function EulerPoly(ByVal geom As Last, ByVal ParamArray p() As Rhino.Geometry.Point3d) As Rhino.Geometry.Mesh
@@ -1037,6 +1052,9 @@ Friend NotInheritable Class SingletonHolder468
         Return o.Length
     End Function
     Friend Shared Function GetSize(l As Last) As Double
+        Return l.Length
+    End Function
+    Friend Shared Function GetLength(l As Last) As Double
         Return l.Length
     End Function
     Friend Shared Function GetHalfWidth(l As Last) As Double
@@ -3244,6 +3262,9 @@ Friend NotInheritable Class SingletonHolder485
     End Function
 End Class
 Friend NotInheritable Class SingletonHolder07
+    Friend Shared Sub Apply(ByVal b As Bottom, ByVal value As Boolean)
+        b.DontGradeSupportBase = value
+    End Sub
     Friend Shared Sub SetFlag(o As Bottom, value As Boolean)
         o.Positioned = value
     End Sub
@@ -3462,18 +3483,32 @@ Friend NotInheritable Class SingletonHolder56
         Return p.ValueBox26
     End Function
 End Class
-Friend NotInheritable Class SingletonHolder519
-    Friend Shared Function GetAngle(o As Last) As Double
-        Return o.AllowanceBallLineAngle
+Friend NotInheritable Class SingletonHolder466
+    Friend Shared Function Read(ByVal s As Insert) As Boolean
+        Return s.ArchHeightAsRatioOfArchLength
     End Function
-    Friend Shared Function GetValue(o As Last) As Double
-        Return o.AllowanceBallLineAngle
+    Friend Shared Function IsMarked(ByVal s As Insert) As Boolean
+        Return s.ArchHeightAsRatioOfArchLength
+    End Function
+End Class
+
+Friend NotInheritable Class SingletonHolder46
+    Friend Shared Function RebuildLast(o As Last, doc As Rhino.RhinoDoc) As Object
+        Return o.BuildPrimaryGeometry(doc)
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder519
+    Friend Shared Function GetValue(l As Last) As Double
+        Return l.FeatherEdgeType
     End Function
     Friend Shared Function GetFactorKey(o As Last) As Double
         Return o.AllowanceBallLineAngle
     End Function
     Friend Shared Function Read(ByVal l As Last) As Double
         Return l.HeelGapTotal
+    End Function
+    Friend Shared Function GetAngle(o As Last) As Double
+        Return o.AllowanceBallLineAngle
     End Function
 End Class
 Friend NotInheritable Class SingletonHolder491
