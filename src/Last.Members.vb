@@ -849,15 +849,12 @@ Partial Public Class Last
         End Get
     End Property
     ' The cross sections (Insert.10): the last's medial and lateral side curves, and its
-    ' placement (plain and mirrored) when it has been positioned.
+    ' placement (plain and mirrored) when it has been positioned (IsMirrored stands above).
     Public Property RF As NurbsCurve
     Public Property LF As NurbsCurve
     Public Property Placement As Placement
     Public Property MirroredPlacement As Placement
     Public Function IsTransformed() As Boolean
         Return Positioned
-    End Function
-    Public Function IsMirrored() As Boolean
-        Return Mirrored
     End Function
 End Class
