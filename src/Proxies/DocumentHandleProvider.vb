@@ -1,0 +1,5 @@
+Friend NotInheritable Class DocumentHandleProvider
+    Friend Shared Function GetValue(o As Insert) As String
+        Return o.SandalGrooveStyle
+    End Function
+End Class

@@ -1,0 +1,5 @@
+Friend NotInheritable Class FirstLengthReader
+    Friend Shared Function GetValue(o As Insert) As Double
+        Return o.MedialGroove1Length
+    End Function
+End Class
