@@ -1443,6 +1443,15 @@ Partial Public Class Last
             Return Positioned
         End Get
     End Property
+    ' The cross sections (Insert.10): the last's medial and lateral side curves, and its
+    ' placement (plain and mirrored) when it has been positioned (IsMirrored stands above).
+    Public Property RF As NurbsCurve
+    Public Property LF As NurbsCurve
+    Public Property Placement As Placement
+    Public Property MirroredPlacement As Placement
+    Public Function IsTransformed() As Boolean
+        Return Positioned
+    End Function
     ' Part #41 (orthotics)
     Public Property FlattenDepth As Double
     Public Property MedialWall As String

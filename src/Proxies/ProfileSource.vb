@@ -3,3 +3,8 @@ Friend NotInheritable Class ProfileSource2
         Return b.Profile
     End Function
 End Class
+Friend NotInheritable Class ProfileSource
+    Friend Shared Function GetValue(o As Insert) As Double
+        Return o.HProfileCSHeight
+    End Function
+End Class
