@@ -4,6 +4,19 @@ Imports Rhino.Geometry
 Imports Rhino.DocObjects
 
 Partial Public Class DocumentSettings
+    ' Part #42 (CreateMetPad): the met pad's edit is refused while the document is being edited;
+    ' its attributes are the insert's, as AddMetpad takes them.
+    Public Property IsDeletePending As Boolean
+        Get
+            Return CurrentlyEditing
+        End Get
+        Set(value As Boolean)
+            CurrentlyEditing = value
+        End Set
+    End Property
+    Public Function CreateAttributes() As Object
+        Return InsertAttributes
+    End Function
     ' Part #42 (joints, pins and the parts of a shoe)
     ''' <summary>Whether the document is locked for editing (CurrentlyEditing).</summary>
     Public Property IsLocked As Boolean

@@ -4,6 +4,10 @@ Imports Rhino.Geometry
 Imports Rhino.DocObjects
 
 Partial Public Class Foot
+    ' Part #42 (CreateMetPad): the pad's scale, the foot's length, as AddMetpad scales its pad.
+    Public Function AkSpacing() As Double
+        Return Length
+    End Function
     ' Part #36 (main form): the calf and knee girths the panel shows beside the foot's other girths.
     Public Property CalfGirth As Double
     Public Property KneeGirth As Double

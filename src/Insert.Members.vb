@@ -4,6 +4,56 @@ Imports Rhino.Geometry
 Imports Rhino.DocObjects
 
 Partial Public Class Insert
+    ' Part #42 (CreateMetPad): the pad sits on the insert's top (as AddMetpad projects its pad onto
+    ' it); the pad the script makes, the prepared pad and its document object, and the two checks
+    ' that stay pending until they pass.
+    Public Property SoleBrep As Brep
+        Get
+            Return InsertTop
+        End Get
+        Set(value As Brep)
+            InsertTop = value
+        End Set
+    End Property
+    Public Property MetPadBrep As Brep
+    Public Property MetPadResultBrep As Brep
+    Public Property MetPadObjectId As Guid
+    Public Property IfContactCheckPending As Boolean
+    Public Property IfOverlapCheckPending As Boolean
+
+    ''' <summary>The prepared pad is a copy of the pad the script made, with its planar holes capped when asked.</summary>
+    Public Sub PrepareMetPad(doc As RhinoDoc, capHoles As Boolean)
+        If MetPadBrep Is Nothing Then
+            MetPadResultBrep = Nothing
+            Return
+        End If
+        Dim pad As Brep = MetPadBrep.DuplicateBrep()
+        If capHoles Then
+            Dim capped As Brep = pad.CapPlanarHoles(doc.ModelAbsoluteTolerance)
+            If capped IsNot Nothing Then pad = capped
+        End If
+        MetPadResultBrep = pad
+    End Sub
+
+    ''' <summary>The pad (as the script made it, or as prepared) shares no volume with the sole.</summary>
+    Public Function IsOverlapFree(doc As RhinoDoc, asMade As Boolean) As Boolean
+        Dim pad As Brep = If(asMade, MetPadBrep, MetPadResultBrep)
+        If pad Is Nothing OrElse SoleBrep Is Nothing Then Return False
+        Dim common As Brep() = Brep.CreateBooleanIntersection(pad, SoleBrep, doc.ModelAbsoluteTolerance)
+        Return common Is Nothing OrElse common.Length = 0
+    End Function
+
+    ''' <summary>The pad touches the sole: their boxes meet within the document's tolerance.</summary>
+    Public Function IsContactingSole(doc As RhinoDoc) As Boolean
+        Dim pad As Brep = If(MetPadResultBrep, MetPadBrep)
+        If pad Is Nothing OrElse SoleBrep Is Nothing Then Return False
+        Dim padBox As BoundingBox = pad.GetBoundingBox(True)
+        padBox.Inflate(doc.ModelAbsoluteTolerance)
+        Dim soleBox As BoundingBox = SoleBrep.GetBoundingBox(True)
+        Return padBox.Min.X <= soleBox.Max.X AndAlso soleBox.Min.X <= padBox.Max.X AndAlso
+               padBox.Min.Y <= soleBox.Max.Y AndAlso soleBox.Min.Y <= padBox.Max.Y AndAlso
+               padBox.Min.Z <= soleBox.Max.Z AndAlso soleBox.Min.Z <= padBox.Max.Z
+    End Function
     ' Part #36 (new build)
     ''' <summary>
     ''' Brings back the insert's values from the copy the plug-in keeps (InsertActiveBackup, cloned when

@@ -5,6 +5,59 @@ Imports Rhino.DocObjects
 
 Namespace BrariRex
 Partial Public Class BrariRexPlugIn
+    ' Part #42 (CreateMetPad, another version's names, read as the twin AddMetpad and the
+    ' preamble of CreateToeCrest read them): the licence check and its refusal, the suspension,
+    ' the plug-in's document and view, and the foot whose size scales the pad.
+    Public ReadOnly Property IfBrariRexLoginBtnClicked As Boolean
+        Get
+            Return CheckLicense()
+        End Get
+    End Property
+    Public Sub ShowLoginMessage()
+        Preview()
+    End Sub
+    Public Property ifEditStarted As Boolean
+        Get
+            Return IsSuspended
+        End Get
+        Set(value As Boolean)
+            IsSuspended = value
+        End Set
+    End Property
+    Public Property ifViewChanged As Boolean
+        Get
+            Return IsInitialized
+        End Get
+        Set(value As Boolean)
+            IsInitialized = value
+        End Set
+    End Property
+    Public ReadOnly Property MetPadSettings As DocumentSettings
+        Get
+            Return CurrentDocumentSettings
+        End Get
+    End Property
+    Public ReadOnly Property CreateMetPadInstance As Insert
+        Get
+            Return InsertActive
+        End Get
+    End Property
+    Public Sub UpdatedCreateMetPadInstance(doc As RhinoDoc)
+        Me.Doc = doc
+    End Sub
+    Public Sub EditInsoleButtonClicked()
+        PopulatePerspectiveView()
+    End Sub
+    Public ReadOnly Property CreateMetPadView As Rhino.Display.RhinoView
+        Get
+            Return PerspectiveView
+        End Get
+    End Property
+    Public ReadOnly Property PeSetting As Foot
+        Get
+            Return ForefootActive
+        End Get
+    End Property
     ' Part #42: the top piece's data is the active bottom.
     Public Property BottomData As Bottom
         Get

@@ -110,4 +110,55 @@ Public Class Part42Tests
                 End Try
             End Sub)
     End Sub
+    ' The met pad is placed in the plug-in's view, named for the command and turned to a parallel
+    ' top plan; the picked point is then projected onto the insert's top, which the stand-in does
+    ' not do, so the pad's prompts are never reached and nothing is added.
+    <Fact>
+    Public Sub CreateMetPadPlacesItsViewThenProjectsThePickedPoint()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+                p.CurrentDocumentSettings = New DocumentSettings() With {.InsertAttributes = New ObjectAttributes()}
+                p.InsertActive = New Insert() With {.InsertTop = Box(0, -40, -5, 250, 40, 0)}
+                Dim panel As BrariRexPanel = OpenedPanel()
+                Try
+                    p.Settings.ViewNames = New String() {"Top"}
+                    p.IsSuspended = True
+                    Assert.Equal(Result.Failure, s.Run("CreateMetPad", New String() {"100,0,0"}))
+                    Assert.IsType(Of IndexOutOfRangeException)(s.LastException)
+                    Assert.False(p.IsSuspended)
+                    Assert.True(panel.Parent.Enabled)
+                    Assert.Same(s.Doc.Views.Find("Top", False), s.Doc.Views.ActiveView)
+                    Assert.True(s.Doc.Views.ActiveView.ActiveViewport.IsParallelProjection)
+                    Assert.True(s.Doc.NamedViews.FindByName("CreateMetPadView") >= 0)
+                    Assert.Equal(0, s.Doc.Objects.Count)
+                Finally
+                    p.Settings.ViewNames = Nothing
+                    s.Doc.Views.Find("Top", False).Maximized = False
+                    Panels.ClosePanel(BrariRexPanel.PanelId)
+                End Try
+            End Sub)
+    End Sub
+
+    ' An unfinished edit of the document stops the pad before any view changes.
+    <Fact>
+    Public Sub CreateMetPadWaitsForThePreviousOperation()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+                p.CurrentDocumentSettings = New DocumentSettings() With {.CurrentlyEditing = True}
+                OpenedPanel()
+                Try
+                    Dim r As Result
+                    Dim shown As List(Of Shown) = Closing(Sub() r = s.Run("CreateMetPad", New String() {}))
+                    Assert.Equal(Result.Failure, r)
+                    Assert.Single(MessageBoxes(shown))
+                    Assert.Equal(0, s.Doc.NamedViews.Count)
+                Finally
+                    Panels.ClosePanel(BrariRexPanel.PanelId)
+                End Try
+            End Sub)
+    End Sub
 End Class
