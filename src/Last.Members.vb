@@ -4,6 +4,252 @@ Imports Rhino.Geometry
 Imports Rhino.DocObjects
 
 Partial Public Class Last
+    ' Part #38 (commands that change the last)
+    ' GirthCurveAveraging: the six girths' source, target, start, end, upper and lower values.
+    Public Property Girth1Source As Double
+    Public Property Girth1Target As Double
+    Public Property Girth1Start As Double
+    Public Property Girth1End As Double
+    Public Property Girth1Upper As Double
+    Public Property Girth1Lower As Double
+    Public Property Girth2Source As Double
+    Public Property Girth2Target As Double
+    Public Property Girth2Start As Double
+    Public Property Girth2End As Double
+    Public Property Girth2Upper As Double
+    Public Property Girth2Lower As Double
+    Public Property Girth3Source As Double
+    Public Property Girth3Target As Double
+    Public Property Girth3Start As Double
+    Public Property Girth3End As Double
+    Public Property Girth3Upper As Double
+    Public Property Girth3Lower As Double
+    Public Property Girth4Source As Double
+    Public Property Girth4Target As Double
+    Public Property Girth4Start As Double
+    Public Property Girth4End As Double
+    Public Property Girth4Upper As Double
+    Public Property Girth4Lower As Double
+    Public Property Girth5Source As Double
+    Public Property Girth5Target As Double
+    Public Property Girth5Start As Double
+    Public Property Girth5End As Double
+    Public Property Girth5Upper As Double
+    Public Property Girth5Lower As Double
+    Public Property Girth6Source As Double
+    Public Property Girth6Target As Double
+    Public Property Girth6Start As Double
+    Public Property Girth6End As Double
+    Public Property Girth6Upper As Double
+    Public Property Girth6Lower As Double
+
+    ' AdjustSurfacingCurveControlPointPosition: the first and second surfacing-curve control points
+    ' are the medial and lateral ones (their point index and how far it moves).
+    Public Property FirstControlPointIndex As Integer
+        Get
+            Return MedialSurfacingCurvePointIndexToMove
+        End Get
+        Set(value As Integer)
+            MedialSurfacingCurvePointIndexToMove = value
+        End Set
+    End Property
+    Public Property FirstControlPointOffset As Double
+        Get
+            Return MedialSurfacingCurveMaxPercentOfBallGirthToMove
+        End Get
+        Set(value As Double)
+            MedialSurfacingCurveMaxPercentOfBallGirthToMove = value
+        End Set
+    End Property
+    Public Property SecondControlPointIndex As Integer
+        Get
+            Return LateralSurfacingCurvePointIndexToMove
+        End Get
+        Set(value As Integer)
+            LateralSurfacingCurvePointIndexToMove = value
+        End Set
+    End Property
+    Public Property SecondControlPointOffset As Double
+        Get
+            Return LateralSurfacingCurveMaxPercentOfBallGirthToMove
+        End Get
+        Set(value As Double)
+            LateralSurfacingCurveMaxPercentOfBallGirthToMove = value
+        End Set
+    End Property
+
+    ' AdjustLastDepthForFootbeds: the depths at the start (heel), mid-point and crown (toe) are the
+    ' last's insert depths; MidPoint is where the mid-point depth is taken.
+    Public Property StartDepth As Double
+        Get
+            Return InsertDepthAtHeel
+        End Get
+        Set(value As Double)
+            InsertDepthAtHeel = value
+        End Set
+    End Property
+    Public Property MidDepth As Double
+        Get
+            Return InsertDepth
+        End Get
+        Set(value As Double)
+            InsertDepth = value
+        End Set
+    End Property
+    Public Property CrownDepth As Double
+        Get
+            Return InsertDepthAtToe
+        End Get
+        Set(value As Double)
+            InsertDepthAtToe = value
+        End Set
+    End Property
+    Public Property MidPoint As Double
+
+    ''' <summary>
+    ''' Sets the three depths to their old values plus their shifts and, when rotate is True, moves
+    ''' the last's solid down by the start shift and turns it about the Y axis at its heel end so
+    ''' that the toe end moves by the crown shift.
+    ''' </summary>
+    Public Sub AdjustDepth(startShift As Double, startOld As Double, midShift As Double, midOld As Double, crownShift As Double, crownOld As Double, rotate As Boolean)
+        StartDepth = startOld + startShift
+        MidDepth = midOld + midShift
+        CrownDepth = crownOld + crownShift
+        If Not rotate OrElse BLS Is Nothing Then Return
+        Dim box As BoundingBox = BLS.GetBoundingBox(False)
+        Dim heel As New Point3d(box.Min.X, 0, box.Min.Z)
+        Dim span As Double = box.Max.X - box.Min.X
+        Dim moved As Brep = BLS.DuplicateBrep()
+        moved.Transform(Transform.Translation(0, 0, -startShift))
+        If span > 0 Then moved.Transform(Transform.Rotation(Math.Atan2(crownShift - startShift, span), Vector3d.YAxis, heel - New Vector3d(0, 0, startShift)))
+        BLS = moved
+    End Sub
+
+    ' ChangeToeStyle: the toe style is the toe style number; the three toe options are the last's
+    ' first three toe flags; the toe text is its own.
+    Public Property ToeStyle As Double
+        Get
+            Return ToeStyleNumber
+        End Get
+        Set(value As Double)
+            ToeStyleNumber = value
+        End Set
+    End Property
+    Public Property ToeOption1 As Boolean
+        Get
+            Return IncludeChopToe
+        End Get
+        Set(value As Boolean)
+            IncludeChopToe = value
+        End Set
+    End Property
+    Public Property ToeOption2 As Boolean
+        Get
+            Return GradeToeBoxHeightWithBallGirthHeight
+        End Get
+        Set(value As Boolean)
+            GradeToeBoxHeightWithBallGirthHeight = value
+        End Set
+    End Property
+    Public Property ToeOption3 As Boolean
+        Get
+            Return ManualToeWallCurveExitAngles
+        End Get
+        Set(value As Boolean)
+            ManualToeWallCurveExitAngles = value
+        End Set
+    End Property
+    Public Property ToeText As String
+
+    ' ChangeInsertStyle: the last's insert option is its trim by the insert surface
+    ' (ChangeInsertParameterization's last option).
+    Public Property InsertStyleOption As Boolean
+        Get
+            Return TrimLastByInsertSurface
+        End Get
+        Set(value As Boolean)
+            TrimLastByInsertSurface = value
+        End Set
+    End Property
+
+    ' DrawClippingPlanes: the first and second curves along the last are its centre and bottom
+    ' lines, the start and end curves the heel axis and the bottom centre line in xz, the angles its
+    ' wedge and heel-axis angles and the positive brep its solid.
+    Public Property FirstCurve As NurbsCurve
+        Get
+            Return CCL
+        End Get
+        Set(value As NurbsCurve)
+            CCL = value
+        End Set
+    End Property
+    Public Property SecondCurve As NurbsCurve
+        Get
+            Return CBL
+        End Get
+        Set(value As NurbsCurve)
+            CBL = value
+        End Set
+    End Property
+    Public Property StartCurve As NurbsCurve
+        Get
+            Return CHA
+        End Get
+        Set(value As NurbsCurve)
+            CHA = value
+        End Set
+    End Property
+    Public Property EndCurve As NurbsCurve
+        Get
+            Return CLbcxz
+        End Get
+        Set(value As NurbsCurve)
+            CLbcxz = value
+        End Set
+    End Property
+    Public Property AngleY As Double
+        Get
+            Return WedgeAngle
+        End Get
+        Set(value As Double)
+            WedgeAngle = value
+        End Set
+    End Property
+    Public Property AngleZ As Double
+        Get
+            Return HeelAxisAngle
+        End Get
+        Set(value As Double)
+            HeelAxisAngle = value
+        End Set
+    End Property
+    Public Property PositiveBrep As Brep
+        Get
+            Return BLS
+        End Get
+        Set(value As Brep)
+            BLS = value
+        End Set
+    End Property
+
+    ' AddThongSlot: the last's width is its ball width, its base point its origin point Op, its
+    ' brep the solid BLS and its object id BLSID.
+    Public Property Width As Double
+        Get
+            Return BallWidth
+        End Get
+        Set(value As Double)
+            BallWidth = value
+        End Set
+    End Property
+    Public Property BasePoint As Point3d
+        Get
+            Return Op
+        End Get
+        Set(value As Point3d)
+            Op = value
+        End Set
+    End Property
     ' Part #42 (joints, pins and the parts of a shoe)
     ''' <summary>The last's Brep (BL).</summary>
     Public Property Brep As Brep
@@ -291,6 +537,10 @@ Partial Public Class Last
     Public Property BallAngle As Double
     Public Property GradeColumn As Integer
     Public Property GradeRow As Integer
+    ' Part #40 (feet): where the 2D foot is placed against the last (Foot.4).
+    Public Property ReferencePoint As Point3d
+    Public Property Position As Double
+    Public Property Correction As Double
     ' Part #40 (feet): where the foot is placed against the last (Foot.5, Foot.8).
     Public Property HeelPoint As Point3d
     Public Property BackPoint As Rhino.Geometry.Point
@@ -373,6 +623,157 @@ Partial Public Class Last
     Public Property FlattenedBrep As Brep
     Public Property MirroredBrep As Brep
     Public Property MirroredFlattenedBrep As Brep
+    ' The flattening (FlattenLast): the curves that open the hanger hole, and the layout's offset.
+    Public Property TopOpenCurve As Curve
+    Public Property FrontOpenCurve As Curve
+    Public Property RearOpenCurve As Curve
+    Public Property SideOpenCurve As Curve
+    Public Property LayoutOffset As Double
+    ' Part #40 (feet): the part's document objects as the edit-curve command draws, highlights,
+    ' selects, shows and hides them (PartDocumentObjects).
+    Friend Sub Draw(doc As RhinoDoc)
+        PartDocumentObjects.Draw(Me, doc)
+    End Sub
+    Friend Sub Highlight(doc As RhinoDoc)
+        PartDocumentObjects.Highlight(Me, doc)
+    End Sub
+    Friend Sub SelectObjects(doc As RhinoDoc, addToSelection As Boolean)
+        PartDocumentObjects.SelectObjects(Me, doc, addToSelection)
+    End Sub
+    Friend Sub SetObjectsVisible(doc As RhinoDoc, visible As Boolean)
+        PartDocumentObjects.SetVisible(PartDocumentObjects.DocumentObjects(Me, doc), doc, visible)
+    End Sub
+    ' Part #39 (morph): MorphFFD's landmark curves of the last (no member of the last holds them),
+    ' whether the optional one is set, and the body it remeshes (the last's body BL).
+    Friend Property LowArchLandmark As NurbsCurve
+    Friend Property ExternalMedialFixedPoint As NurbsCurve
+    Friend Property MonatomicSurfaceMedial As NurbsCurve
+    Friend Property AAnterior As NurbsCurve
+    Friend Property AAnteriorPointOnGingiva As NurbsCurve
+    Friend Property AAnteriorFortuitous As NurbsCurve
+    Friend Property BImmediateToEachSide1 As NurbsCurve
+    Friend Property BImmediateToEachSideOnGingiva1 As NurbsCurve
+    Friend Property BImmediateToEachSideFortuitous1 As NurbsCurve
+    Friend Property BisectorPoint As NurbsCurve
+    Friend Property BisectorPointOnGingiva As NurbsCurve
+    Friend Property Commisure1Point As NurbsCurve
+    Friend Property Commisure1PointOnGingiva As NurbsCurve
+    Friend Property Commisure1FortuitousPoint As NurbsCurve
+    Friend Property SSImmediateToEachSide As NurbsCurve
+    Friend Property BImmediateToEachSide2 As NurbsCurve
+    Friend Property BImmediateToEachSideOnGingiva2 As NurbsCurve
+    Friend Property BImmediateToEachSideFortuitous2 As NurbsCurve
+    Friend Property ExtraLandmark As NurbsCurve
+    Friend Property OptionalLandmark As NurbsCurve
+    Friend Property HasOptionalLandmark As Boolean
+    Friend Property LastBrep As Brep
+        Get
+            Return BL
+        End Get
+        Set(value As Brep)
+            BL = value
+        End Set
+    End Property
+
+    ' Part #38: the general style settings CollectLastGeneralStyleParameters (Last.3.vb) reads.
+    Public Property LastSectionAxisMultiplier As Double
+    Public Property LastSectionVerticalAxisOffset As Double
+    Public Property LastSectionShowBorderCurve As Double
+    Public Property LastSectionShowAxis As Double
+    Public Property LastSectionAutoGroupIntoLayerName As Double
+    Public Property LastSectionShowLayerNameWatermarks As Double
+    Public Property LastSectionShowSectionTitle As Double
+    Public Property LastSectionShowSmallMapMarker As Double
+    Public Property LastSectionAutoHatchContour As Double
+    Public Property LastSectionMarkerWidthMultiplier As Double
+    Public Property LastSectionGapMarksPerProductionLine As Double
+    Public Property LastSectionMainSectionMarginNorthMultiplier As Double
+    Public Property LastSectionCutbackHorizontalInverse As Double
+    Public Property LastSectionShowSketchCutbackContour As Double
+    Public Property LastSectionInvertSketchCutbackContour As Double
+    Public Property LastSectionInvertSketchCutbackDirection As Double
+    Public Property LastSectionCutbackPullCrvsAsDiv As Double
+    Public Property LastSectionUseOuterContour As Double
+    Public Property LastSectionCouterMaskAnchorPointMultiplier As Double
+    Public Property LastSectionCouterMaskPeakPointMultiplier As Double
+    Public Property LastSectionCutbackMaskTolerance As Double
+    Public Property LastSectionCutbackMaskToleranceControl As Double
+    Public Property LastSectionIsSectionContourGroup As Double
+    Public Property LastSectionIsSectionGroupLocked As Double
+    Public Property LastSectionSectionGroupSelect As Double
+    Public Property LastSectionLineGenerateStartGroupID As Double
+    Public Property LastSectionCalculateReferenceHatch As Double
+    Public Property LastSectionUseReferenceHatch As Double
+    Public Property LastSectionPullCrvsAsDiv As Double
+    Public Property LastSectionAnchorPointUIsWVertWEast As Double
+    Public Property LastSectionAnchorPointVIsWPluNWMinu As Double
+    Public Property LastSectionParentPointUIsWVertWEast As Double
+    Public Property LastSectionParentPointVIsWPluNWMinu As Double
+    Public Property LastSectionOffParamStart As Double
+    Public Property LastSectionOffsetInvert As Double
+    Public Property LastSectionEndCrvsWidthInvert As Double
+    Public Property LastSectionEndCrvsWidenIsInvert As Double
+    Public Property LastSectionMoveAttachmentSideOffset As Double
+    Public Property LastSectionExtendLinesWithAttachment As Double
+    Public Property LastSectionShiftStartWarpPreservingTangents As Double
+    Public Property LastSectionDivisionLineDirectionOpposite As Double
+    Public Property LastSectionDivisionLinesPreTransformOpen As Double
+    Public Property LastSectionExtendSketchBackgroundIgnoreOGBorders As Double
+    Public Property LastSectionIsSectionOptimizeZ As Double
+    Public Property LastSectionBlockEntities As Double
+    Public Property LastSectionConnectorFoldoutCurvesEnabled As Double
+    Public Property LastSectionConnectorFoldoutArcIndex As Double
+    Public Property LastSectionConnectorFoldoutLineStart As Double
+    Public Property LastSectionConnectorFoldoutLineEnd As Double
+    Public Property LastSectionConnectorFoldoutFlipStart As Double
+    Public Property LastSectionConnectorStartLineRoll As Double
+    Public Property LastSectionConnectorEndLineRoll As Double
+    Public Property LastSectionConnectorFoldoutToolsRotate As Double
+    Public Property LastSectionConnectorFoldoutToolsTranslate As Double
+    Public Property LastSectionConnectorPatternCurveLengthOffset As Double
+    Public Property LastSectionCorsetCrvsLengthDirectionIsHorizWidth As Double
+    Public Property LastSectionCorsetCrvsWidthDirectionIsUVertsWEast As Double
+    Public Property LastSectionCorsetCrvsLengthDirectionIsUVertsWEast As Double
+    Public Property LastSectionCorsetCrvsWidthDirectionIsHorizWidth As Double
+    Public Property LastSectionCorsetCrvsOffsetLength As Double
+    Public Property LastSectionCorsetCrvsLengthScale As Double
+    Public Property LastSectionCorsetCrvsWidthScale As Double
+    Public Property LastSectionCorsetCrvsOffsetWidth As Double
+    Public Property LastSectionCorsetCrvsRotationNorth As Double
+    Public Property LastSectionCorsetCurrentSection As Double
+    Public Property LastSectionCorsetCrvsStartCorsetChanges As Double
+    Public Property LastSectionCorsetCrvsEndCorsetChanges As Double
+    Public Property LastSectionFullPanelsCrvsOffset As Double
+    Public Property LastSectionButtonContourCrvsWidth As Double
+    Public Property LastSectionHoleRingSnapPeakDistance As Double
+    Public Property LastSectionCouterMaskAnchorPointUIsColReplace As Double
+    Public Property LastSectionCouterMaskPeakPointUIsColReplace As Double
+    Public Property LastSectionCutbackMaskAnchorPointUIsColReplace As Double
+    Public Property LastSectionCutbackMaskPeakPointUIsColReplace As Double
+    Public Property LastSectionPlaneAnchorPointUIsColReplace As Double
+    Public Property LastSectionVerticalOutlineUseFill As Double
+    Public Property LastSectionPositionOnCenterYorNOffset As Double
+    Public Property LastSectionRotationAnchorPointUIsWVertWEast As Double
+    Public Property LastSectionRotationAnchorPointVIsWPluNWMinu As Double
+    Public Property LastSectionRotationAnchorPointUIsColReplace As Double
+    Public Property LastSectionDrawWithLineStop As Double
+    Public Property LastSectionDrawWithLineShiftStart As Double
+    Public Property LastSectionDrawWithLineGrowProtrusions As Double
+    Public Property LastSectionDrawWithLineUseLines As Double
+    Public Property LastSectionDrawWithLineDirection As Double
+    Public Property LastSectionExtendLinePointToGrid As Double
+    Public Property LastSectionMSDrawWithLineToggleLine As Double
+    Public Property LastSectionMSDrawWithLineSurpressHeadline As Double
+    Public Property LastSectionPullANDWidenFlipHorizontal As Double
+    Public Property LastSectionDevIsMaster As Double
+    Public Property LastSectionDevIsSlave As Double
+    Public Property LastSectionDevSplitMaster As Double
+    Public Property LastSectionDevMarkPeakPoint As Double
+    Public Property LastSectionCuttingKnivesNumberV As Double
+    Public Property LastSectionCuttingKnivesNumberH As Double
+    Public Property LastSectionCuttingTypeDual As Double
+    Public Property LastSectionCuttingTypeInverted As Double
+    Public Property LastSectionCuttingTypeAngle As Double
     ' Part #36 (new build)
     ''' <summary>
     ''' The last's measures from the foot's and the allowances (MainForm.RunDocumentCommand writes
@@ -400,250 +801,51 @@ Partial Public Class Last
     Friend Sub LoadStoredData(keepCurrent As Boolean)
         If Not keepCurrent Then Create(BrariRex.BrariRexPlugIn.Instance.LastActiveBackup)
     End Sub
-    ' Part #38 (commands that change the last)
-    ' GirthCurveAveraging: the six girths' source, target, start, end, upper and lower values.
-    Public Property Girth1Source As Double
-    Public Property Girth1Target As Double
-    Public Property Girth1Start As Double
-    Public Property Girth1End As Double
-    Public Property Girth1Upper As Double
-    Public Property Girth1Lower As Double
-    Public Property Girth2Source As Double
-    Public Property Girth2Target As Double
-    Public Property Girth2Start As Double
-    Public Property Girth2End As Double
-    Public Property Girth2Upper As Double
-    Public Property Girth2Lower As Double
-    Public Property Girth3Source As Double
-    Public Property Girth3Target As Double
-    Public Property Girth3Start As Double
-    Public Property Girth3End As Double
-    Public Property Girth3Upper As Double
-    Public Property Girth3Lower As Double
-    Public Property Girth4Source As Double
-    Public Property Girth4Target As Double
-    Public Property Girth4Start As Double
-    Public Property Girth4End As Double
-    Public Property Girth4Upper As Double
-    Public Property Girth4Lower As Double
-    Public Property Girth5Source As Double
-    Public Property Girth5Target As Double
-    Public Property Girth5Start As Double
-    Public Property Girth5End As Double
-    Public Property Girth5Upper As Double
-    Public Property Girth5Lower As Double
-    Public Property Girth6Source As Double
-    Public Property Girth6Target As Double
-    Public Property Girth6Start As Double
-    Public Property Girth6End As Double
-    Public Property Girth6Upper As Double
-    Public Property Girth6Lower As Double
+    ' Part #38: the drawing-type settings of SetDefaultLastGeneralStyleParameters (Last.18.vb).
+    Public Property LMarkDetailsMeasureElevationTextPosition As enumVerticalTextPosition
+    Public Property LMarkDetailsMeasureElevationTextPositionOffset As Double
+    Public Property LMarkDetailsMeasureElevationValueTextPosition As enumVerticalTextPosition
+    Public Property LMarkDetailsMeasureElevationValueTextPositionOffset As Double
+    Public Property LDimEditInteriorTextPosition As enumVerticalTextPosition
+    Public Property LDimEditInteriorTextPositionOffset As Double
+    Public Property LMarkLengthTextPosition As enumVerticalTextPosition
+    Public Property LMarkLengthTextPositionOffset As Double
+    Public Property LEnumWorksLandSuitChange As eEnumWorksLandSuitChange
+    Public Property LEnumSuitChangeSubType_DRCType As eEnumSuitChangeSubTypeDRCType
+    Public Property LEnumThreeView As eEnumSlipType_3Dview
+    Public Property LEnumThreeViewStyle As eEnumSlipType_3DviewStyle
+    Public Property LEnumNotatedComment As eEnumNotatedComment
+    Public Property LEnumShowInputDimension As eEnumSlipType_ShowInputDimension
+    Public Property LEnumNotatedShowDefault As eEnumSlipType_NotatedShowDefault
+    Public Property LEnumNotatedShowSecond As eEnumSlipType_NotatedShowSecond
+    Public Property LEnumNotatedUnit As eEnumSlipType_NotatedUnit
+    Public Property CurrentCADTitle As enumCADTitle
 
-    ' AdjustSurfacingCurveControlPointPosition: the first and second surfacing-curve control points
-    ' are the medial and lateral ones (their point index and how far it moves).
-    Public Property FirstControlPointIndex As Integer
+    ''' <summary>The plug-in's settings, where the last used drawing type is kept.</summary>
+    Private ReadOnly Property MySet As My.MySettings
         Get
-            Return MedialSurfacingCurvePointIndexToMove
+            Return My.Settings
         End Get
-        Set(value As Integer)
-            MedialSurfacingCurvePointIndexToMove = value
-        End Set
     End Property
-    Public Property FirstControlPointOffset As Double
-        Get
-            Return MedialSurfacingCurveMaxPercentOfBallGirthToMove
-        End Get
-        Set(value As Double)
-            MedialSurfacingCurveMaxPercentOfBallGirthToMove = value
-        End Set
-    End Property
-    Public Property SecondControlPointIndex As Integer
-        Get
-            Return LateralSurfacingCurvePointIndexToMove
-        End Get
-        Set(value As Integer)
-            LateralSurfacingCurvePointIndexToMove = value
-        End Set
-    End Property
-    Public Property SecondControlPointOffset As Double
-        Get
-            Return LateralSurfacingCurveMaxPercentOfBallGirthToMove
-        End Get
-        Set(value As Double)
-            LateralSurfacingCurveMaxPercentOfBallGirthToMove = value
-        End Set
-    End Property
-
-    ' AdjustLastDepthForFootbeds: the depths at the start (heel), mid-point and crown (toe) are the
-    ' last's insert depths; MidPoint is where the mid-point depth is taken.
-    Public Property StartDepth As Double
-        Get
-            Return InsertDepthAtHeel
-        End Get
-        Set(value As Double)
-            InsertDepthAtHeel = value
-        End Set
-    End Property
-    Public Property MidDepth As Double
-        Get
-            Return InsertDepth
-        End Get
-        Set(value As Double)
-            InsertDepth = value
-        End Set
-    End Property
-    Public Property CrownDepth As Double
-        Get
-            Return InsertDepthAtToe
-        End Get
-        Set(value As Double)
-            InsertDepthAtToe = value
-        End Set
-    End Property
-    Public Property MidPoint As Double
 
     ''' <summary>
-    ''' Sets the three depths to their old values plus their shifts and, when rotate is True, moves
-    ''' the last's solid down by the start shift and turns it about the Y axis at its heel end so
-    ''' that the toe end moves by the crown shift.
+    ''' Reads a drawing type by its name into CurrentCADTitle; a name that is no drawing type leaves
+    ''' it NONE. With remember, the name is kept as the last used one.
     ''' </summary>
-    Public Sub AdjustDepth(startShift As Double, startOld As Double, midShift As Double, midOld As Double, crownShift As Double, crownOld As Double, rotate As Boolean)
-        StartDepth = startOld + startShift
-        MidDepth = midOld + midShift
-        CrownDepth = crownOld + crownShift
-        If Not rotate OrElse BLS Is Nothing Then Return
-        Dim box As BoundingBox = BLS.GetBoundingBox(False)
-        Dim heel As New Point3d(box.Min.X, 0, box.Min.Z)
-        Dim span As Double = box.Max.X - box.Min.X
-        Dim moved As Brep = BLS.DuplicateBrep()
-        moved.Transform(Transform.Translation(0, 0, -startShift))
-        If span > 0 Then moved.Transform(Transform.Rotation(Math.Atan2(crownShift - startShift, span), Vector3d.YAxis, heel - New Vector3d(0, 0, startShift)))
-        BLS = moved
+    Public Sub DotSuitRead(title As String, remember As Boolean)
+        Dim read As enumCADTitle
+        If Not [Enum].TryParse(title, read) Then read = enumCADTitle.NONE
+        CurrentCADTitle = read
+        If remember Then MySet.LastCADTitle = title
     End Sub
 
-    ' ChangeToeStyle: the toe style is the toe style number; the three toe options are the last's
-    ' first three toe flags; the toe text is its own.
-    Public Property ToeStyle As Double
-        Get
-            Return ToeStyleNumber
-        End Get
-        Set(value As Double)
-            ToeStyleNumber = value
-        End Set
-    End Property
-    Public Property ToeOption1 As Boolean
-        Get
-            Return IncludeChopToe
-        End Get
-        Set(value As Boolean)
-            IncludeChopToe = value
-        End Set
-    End Property
-    Public Property ToeOption2 As Boolean
-        Get
-            Return GradeToeBoxHeightWithBallGirthHeight
-        End Get
-        Set(value As Boolean)
-            GradeToeBoxHeightWithBallGirthHeight = value
-        End Set
-    End Property
-    Public Property ToeOption3 As Boolean
-        Get
-            Return ManualToeWallCurveExitAngles
-        End Get
-        Set(value As Boolean)
-            ManualToeWallCurveExitAngles = value
-        End Set
-    End Property
-    Public Property ToeText As String
+    ''' <summary>The settings common to every drawing type: the current type becomes the last used one.</summary>
+    Public Sub Last_ForAllCADTitle()
+        DotSuitRead(CurrentCADTitle.ToString(), True)
+    End Sub
 
-    ' ChangeInsertStyle: the last's insert option is its trim by the insert surface
-    ' (ChangeInsertParameterization's last option).
-    Public Property InsertStyleOption As Boolean
-        Get
-            Return TrimLastByInsertSurface
-        End Get
-        Set(value As Boolean)
-            TrimLastByInsertSurface = value
-        End Set
-    End Property
-
-    ' DrawClippingPlanes: the first and second curves along the last are its centre and bottom
-    ' lines, the start and end curves the heel axis and the bottom centre line in xz, the angles its
-    ' wedge and heel-axis angles and the positive brep its solid.
-    Public Property FirstCurve As NurbsCurve
-        Get
-            Return CCL
-        End Get
-        Set(value As NurbsCurve)
-            CCL = value
-        End Set
-    End Property
-    Public Property SecondCurve As NurbsCurve
-        Get
-            Return CBL
-        End Get
-        Set(value As NurbsCurve)
-            CBL = value
-        End Set
-    End Property
-    Public Property StartCurve As NurbsCurve
-        Get
-            Return CHA
-        End Get
-        Set(value As NurbsCurve)
-            CHA = value
-        End Set
-    End Property
-    Public Property EndCurve As NurbsCurve
-        Get
-            Return CLbcxz
-        End Get
-        Set(value As NurbsCurve)
-            CLbcxz = value
-        End Set
-    End Property
-    Public Property AngleY As Double
-        Get
-            Return WedgeAngle
-        End Get
-        Set(value As Double)
-            WedgeAngle = value
-        End Set
-    End Property
-    Public Property AngleZ As Double
-        Get
-            Return HeelAxisAngle
-        End Get
-        Set(value As Double)
-            HeelAxisAngle = value
-        End Set
-    End Property
-    Public Property PositiveBrep As Brep
-        Get
-            Return BLS
-        End Get
-        Set(value As Brep)
-            BLS = value
-        End Set
-    End Property
-
-    ' AddThongSlot: the last's width is its ball width, its base point its origin point Op, its
-    ' brep the solid BLS and its object id BLSID.
-    Public Property Width As Double
-        Get
-            Return BallWidth
-        End Get
-        Set(value As Double)
-            BallWidth = value
-        End Set
-    End Property
-    Public Property BasePoint As Point3d
-        Get
-            Return Op
-        End Get
-        Set(value As Point3d)
-            Op = value
-        End Set
-    End Property
+    ''' <summary>As Last_ForAllCADTitle, for the ARCH drawing type.</summary>
+    Public Sub Last_ForAllCADTitle_ARCH()
+        DotSuitRead(enumCADTitle.ARCH.ToString(), True)
+    End Sub
 End Class

@@ -315,6 +315,26 @@ Partial Public Class BrariRexPlugIn
     Public Shared Function TrimBrep(doc As RhinoDoc, b As Brep, blocks As Brep, extend As Boolean, shortCurve As Boolean) As Brep
         Return TrimBrepByBounds(doc, b, blocks, extend, shortCurve)
     End Function
+    ' Part #40 (feet): the active model under the names the foot files read it by.
+    Friend ReadOnly Property FootSettings As Foot
+        Get
+            Return ForefootActive
+        End Get
+    End Property
+    ''' <summary>MorphFFD's licence argument: the settings whose editing flag its twin AdjustMaterial checks there.</summary>
+    Public ReadOnly Property License As DocumentSettings
+        Get
+            Return CurrentDocumentSettings
+        End Get
+    End Property
+    ''' <summary>The state Commands.2's commands run in: the licence check passed (StateManagement.GetState).</summary>
+    Public Const activeWithBridedor2 As Boolean = True
+    ''' <summary>The form the placement commands add to the panel: the flatten form.</summary>
+    Public Shared ReadOnly Property morphFlattenForm As Type
+        Get
+            Return GetType(FlattenForm)
+        End Get
+    End Property
     ' Part #38 (commands that change the last)
     ' The licence check and its message, under the names the other versions' commands use.
     Public ReadOnly Property IsLicensed As Boolean

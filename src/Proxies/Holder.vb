@@ -18,3 +18,25 @@ Friend NotInheritable Class Holder086
         Return l.CLb
     End Function
 End Class
+Friend NotInheritable Class Holder492
+    Friend Shared Function Read(ByVal s As DocumentSettings) As Object
+        Return s.IsCLbxyEditingUpsideDown
+    End Function
+End Class
+Friend NotInheritable Class Holder533
+    Friend Shared Function Read(ByVal s As DocumentSettings) As Object
+        Return s.InPlaneEditing
+    End Function
+End Class
+
+Friend NotInheritable Class Holder079
+    Friend Shared Function GetValue(o As Last) As Rhino.Geometry.NurbsCurve
+        Return o.CASTCmp
+    End Function
+End Class
+
+Friend NotInheritable Class Holder077
+    Friend Shared Function GetValue(o As Last) As Rhino.Geometry.NurbsCurve
+        Return o.CASTCma
+    End Function
+End Class
