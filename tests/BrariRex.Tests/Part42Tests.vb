@@ -161,4 +161,55 @@ Public Class Part42Tests
                 End Try
             End Sub)
     End Sub
+    ' The heel's plane is set from the last's centreline and length, and its section is taken
+    ' where the heel path meets the last's heel; the stand-in finds no such point, so the heel
+    ' is never built and the document stays empty. The suspension and the panel are freed first.
+    <Fact>
+    Public Sub CreateHeelLooksForTheHeelSectionOnTheLastsHeel()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+                p.CurrentDocumentSettings = New DocumentSettings()
+                Dim l As New Last() With {.Length = 250, .BallWidth = 90, .BLH = Box(0, -40, 0, 60, 40, 40)}
+                l.CCL = New LineCurve(New Point3d(0, 0, 0), New Point3d(250, 0, 0)).ToNurbsCurve()
+                p.LastActive = l
+                Dim panel As BrariRexPanel = OpenedPanel()
+                Try
+                    p.IsSuspended = True
+                    panel.Parent.Enabled = False
+                    Assert.Equal(Result.Failure, s.Run("CreateHeel", New String() {}))
+                    Assert.IsType(Of IndexOutOfRangeException)(s.LastException)
+                    Assert.False(p.IsSuspended)
+                    Assert.True(panel.Parent.Enabled)
+                    Assert.Equal(0, s.Doc.Objects.Count)
+                Finally
+                    Panels.ClosePanel(BrariRexPanel.PanelId)
+                End Try
+            End Sub)
+    End Sub
+
+    ' A document being edited stops the heel after the panel is freed, with a message.
+    <Fact>
+    Public Sub CreateHeelStopsWhileTheDocumentIsEdited()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+                p.CurrentDocumentSettings = New DocumentSettings() With {.CurrentlyEditing = True}
+                p.LastActive = Nothing
+                Dim panel As BrariRexPanel = OpenedPanel()
+                Try
+                    panel.Parent.Enabled = False
+                    Dim r As Result
+                    Dim shown As List(Of Shown) = Closing(Sub() r = s.Run("CreateHeel", New String() {}))
+                    Assert.Equal(Result.Failure, r)
+                    Assert.Null(s.LastException)
+                    Assert.Single(MessageBoxes(shown))
+                    Assert.True(panel.Parent.Enabled)
+                Finally
+                    Panels.ClosePanel(BrariRexPanel.PanelId)
+                End Try
+            End Sub)
+    End Sub
 End Class
