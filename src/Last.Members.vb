@@ -4,6 +4,8 @@ Imports Rhino.Geometry
 Imports Rhino.DocObjects
 
 Partial Public Class Last
+    ' Part #42 (CreateSole): the wedge patch the sole command stores on the last.
+    Public Property WedgeSurface As Brep
     ' Part #38 (commands that change the last)
     ' GirthCurveAveraging: the six girths' source, target, start, end, upper and lower values.
     Public Property Girth1Source As Double

@@ -5,6 +5,9 @@ Friend NotInheritable Class BrepJoiner
     Friend Shared Function Join(breps As IEnumerable(Of Rhino.Geometry.Brep), tolerance As Double) As Rhino.Geometry.Brep()
         Return Rhino.Geometry.Brep.JoinBreps(breps, tolerance)
     End Function
+    Friend Shared Function JoinBreps(breps As IEnumerable(Of Rhino.Geometry.Brep), tolerance As Double) As Rhino.Geometry.Brep()
+        Return Rhino.Geometry.Brep.JoinBreps(breps, tolerance)
+    End Function
 End Class
 Friend NotInheritable Class BrepJoiner2
     Friend Shared Function Join(breps As Rhino.Geometry.Brep(), tolerance As Double) As Rhino.Geometry.Brep()

@@ -3,4 +3,7 @@ Friend NotInheritable Class SignFlipper
     Friend Shared Function Flip(ByVal source As Bottom) As Double
         Return source.Thickness7
     End Function
+    Friend Shared Function GetLastOffset(ByVal source As Bottom) As Double
+        Return source.Thickness7
+    End Function
 End Class

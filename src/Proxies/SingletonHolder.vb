@@ -817,6 +817,9 @@ Friend NotInheritable Class SingletonHolder535
     Friend Shared Function GetModel(p As BrariRex.BrariRexPlugIn) As Bottom
         Return p.BottomActive
     End Function
+    Friend Shared Function GetLastSettings(p As BrariRex.BrariRexPlugIn) As Bottom
+        Return p.BottomActive
+    End Function
 End Class
 Friend NotInheritable Class SingletonHolder465
     Friend Shared Function Round(value As Double) As Double
@@ -1046,6 +1049,9 @@ Friend NotInheritable Class SingletonHolder468
         Return l.Length
     End Function
     Friend Shared Function GetLength(l As Last) As Double
+        Return l.Length
+    End Function
+    Friend Shared Function GetLastSVSN(l As Last) As Double
         Return l.Length
     End Function
 End Class

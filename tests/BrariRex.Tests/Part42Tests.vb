@@ -212,4 +212,35 @@ Public Class Part42Tests
                 End Try
             End Sub)
     End Sub
+    ' The sole's base surface comes from the flat-sole meshes (a support plate thickness), else
+    ' from the wedge (a front-edge thickness). Redraw is off while it is built. The stand-in
+    ' meshes no Brep, so a wedge bottom stops at its mesh; a bottom with neither leaves no base
+    ' surface and stops at its normal.
+    <Fact>
+    Public Sub CreateSoleBuildsItsBaseFromTheWedgeOrFromNothing()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+                p.CurrentDocumentSettings = New DocumentSettings()
+                p.LastActive = New Last() With {.BLBPatched = Box(0, -40, 0, 250, 40, 5)}
+                OpenedPanel()
+                Try
+                    p.IsSuspended = True
+                    p.BottomActive = New Bottom() With {.WedgeFrontEdgeThickness = 3}
+                    Assert.Equal(Result.Failure, s.Run("CreateSole", New String() {}))
+                    Assert.IsType(Of IndexOutOfRangeException)(s.LastException)
+                    Assert.False(s.Doc.Views.RedrawEnabled)
+                    Assert.False(p.IsSuspended)
+                    s.Doc.Views.RedrawEnabled = True
+                    p.BottomActive = New Bottom()
+                    Assert.Equal(Result.Failure, s.Run("CreateSole", New String() {}))
+                    Assert.IsType(Of NullReferenceException)(s.LastException)
+                    Assert.Equal(0, s.Doc.Objects.Count)
+                Finally
+                    s.Doc.Views.RedrawEnabled = True
+                    Panels.ClosePanel(BrariRexPanel.PanelId)
+                End Try
+            End Sub)
+    End Sub
 End Class

@@ -1,0 +1,5 @@
+Friend NotInheritable Class HeelOffsetReader
+    Friend Shared Function GetOffsetHL(o As Bottom) As Double
+        Return o.SoleWallHeightOffset
+    End Function
+End Class
