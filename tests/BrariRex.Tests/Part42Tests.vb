@@ -243,4 +243,48 @@ Public Class Part42Tests
                 End Try
             End Sub)
     End Sub
+    ' The shank board starts from a patch through the mesh of the last's patched bottom; the
+    ' stand-in meshes no Brep, so the board stops there with nothing added.
+    <Fact>
+    Public Sub CreateShankBoardStartsFromTheMeshOfTheLastsBottom()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+                p.CurrentDocumentSettings = New DocumentSettings()
+                p.LastActive = New Last() With {.BLBPatched = Box(0, -40, 0, 250, 40, 5)}
+                p.BottomActive = New Bottom()
+                OpenedPanel()
+                Try
+                    p.IsSuspended = True
+                    Assert.Equal(Result.Failure, s.Run("CreateShankBoard", New String() {}))
+                    Assert.IsType(Of IndexOutOfRangeException)(s.LastException)
+                    Assert.False(p.IsSuspended)
+                    Assert.Equal(0, s.Doc.Objects.Count)
+                Finally
+                    Panels.ClosePanel(BrariRexPanel.PanelId)
+                End Try
+            End Sub)
+    End Sub
+
+    ' A document being edited stops the board with a message before the last is read.
+    <Fact>
+    Public Sub CreateShankBoardStopsWhileTheDocumentIsEdited()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+                p.CurrentDocumentSettings = New DocumentSettings() With {.CurrentlyEditing = True}
+                p.LastActive = Nothing
+                OpenedPanel()
+                Try
+                    Dim r As Result
+                    Dim shown As List(Of Shown) = Closing(Sub() r = s.Run("CreateShankBoard", New String() {}))
+                    Assert.Null(s.LastException)
+                    Assert.Single(MessageBoxes(shown))
+                Finally
+                    Panels.ClosePanel(BrariRexPanel.PanelId)
+                End Try
+            End Sub)
+    End Sub
 End Class
