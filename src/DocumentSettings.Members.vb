@@ -477,4 +477,17 @@ Partial Public Class DocumentSettings
     Public Property SelectedLayers As New List(Of String)
     Public Property MergeLayers As Boolean
     Public Property LockLayers As Boolean
+    ' Part #42 (CreateMetPad): the met pad's edit is refused while the document is being edited;
+    ' its attributes are the insert's, as AddMetpad takes them.
+    Public Property IsDeletePending As Boolean
+        Get
+            Return CurrentlyEditing
+        End Get
+        Set(value As Boolean)
+            CurrentlyEditing = value
+        End Set
+    End Property
+    Public Function CreateAttributes() As Object
+        Return InsertAttributes
+    End Function
 End Class

@@ -1671,4 +1671,6 @@ Partial Public Class Last
     Public Property LastSectionCuttingTypeDual As Double
     Public Property LastSectionCuttingTypeInverted As Double
     Public Property LastSectionCuttingTypeAngle As Double
+    ' Part #42 (CreateSole): the wedge patch the sole command stores on the last.
+    Public Property WedgeSurface As Brep
 End Class
