@@ -97,4 +97,7 @@ Partial Public Class Bottom
     Public Property Thickness35 As Double
     Public Property Thickness38 As Double
     Public Property Thickness40 As Double
+    ' Part #43 (print preparation): the bottom's print value and mode
+    Public Property PrintValue As Integer
+    Public Property PrintMode As String
 End Class

@@ -345,4 +345,9 @@ Partial Public Class DocumentSettings
     Public Function SettingsInsertAttributes() As Object
         Return InsertAttributes
     End Function
+    ' Part #43 (print preparation): the print sheet's offset and tone curve choices
+    Public Property UseOffset As Boolean
+    Public Property OffsetValue As Double
+    Public Property ToneCurveManualActive As Boolean
+    Public Property ToneCurveManualNotActive As Boolean
 End Class

@@ -153,4 +153,38 @@ Partial Public Class Insert
     Public Function InsertBrep() As Brep
         Return InsertBody
     End Function
+    ' Part #43 (print preparation): the insert's print sheet values that no file declares
+    Public Property IsCustom As Boolean
+    Public Property NotFixedDotSize As Boolean
+    Public Property FixedDotSize As Boolean
+    Public Property PrintHalfTonePattern As Boolean
+    Public Property PrintHalfTonePatternNotChecked As Boolean
+    Public Property PreviewWithFlash As Boolean
+    Public Property InvertDriverSave As Boolean
+    Public Property PrinterXSim As Boolean
+    Public Property XLineHeight As Boolean
+    Public Property SavePSharp As Boolean
+    Public Property PrintExternal As Boolean
+    Public Property PrintSharpness As String
+    Public Property BrightMax As String
+    Public Property Length As Double
+    Public Property Width As Double
+    Public Property HeelHeight As Double
+    Public Property ToeSpring As Double
+    Public Property ArchHeight As Double
+    Public Property HeelCup As Double
+    Public Property Margin As Double
+    Public Property SaveKeepZ As Double
+    Public Property TextUnderlineOffset As Double
+    Public Property UnclosedLine As Double
+    Public Property ContourParameterExport2 As Double
+    Public Property ContourParameterExport3 As Double
+    Public Property ContourParameterExport4 As Double
+    Public Property SketchMode As Double
+    Public Property ClosedLine1 As Double
+    Public Property ZCutOut As Double
+    Public Property ZCutIn As Double
+    Public Property ZCutOff As Double
+    Public Property FSD As Double
+    Public Property FillSpeed As Double
 End Class

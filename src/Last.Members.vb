@@ -617,4 +617,286 @@ Partial Public Class Last
             BL = value
         End Set
     End Property
+    ' Part #43 (print preparation): PrintPrepFormUI's names of the print preparation values: Value1-7
+    ' and Parameter1-21 are the values PrintPrep presets in the same order and with the same table
+    ' presets (the thimble's six measures first), Option1-5 the five printing flags beside them.
+    Public Property Value1 As Double
+        Get
+            Return ThymbolDiameter
+        End Get
+        Set(value As Double)
+            ThymbolDiameter = value
+        End Set
+    End Property
+    Public Property Value2 As Double
+        Get
+            Return ThymbolDepth
+        End Get
+        Set(value As Double)
+            ThymbolDepth = value
+        End Set
+    End Property
+    Public Property Value3 As Double
+        Get
+            Return ThymbolHeadDiameter
+        End Get
+        Set(value As Double)
+            ThymbolHeadDiameter = value
+        End Set
+    End Property
+    Public Property Value4 As Double
+        Get
+            Return ThymbolHeadDepth
+        End Get
+        Set(value As Double)
+            ThymbolHeadDepth = value
+        End Set
+    End Property
+    Public Property Value5 As Double
+        Get
+            Return ThymbolFixingScrewHoleDiameter
+        End Get
+        Set(value As Double)
+            ThymbolFixingScrewHoleDiameter = value
+        End Set
+    End Property
+    Public Property Value6 As Double
+        Get
+            Return ThymbolFixingScrewHoleDepth
+        End Get
+        Set(value As Double)
+            ThymbolFixingScrewHoleDepth = value
+        End Set
+    End Property
+    Public Property Value7 As Double
+        Get
+            Return PercentDistanceFromBackOfLast
+        End Get
+        Set(value As Double)
+            PercentDistanceFromBackOfLast = value
+        End Set
+    End Property
+    Public Property Parameter1 As Double
+        Get
+            Return MetalSpring
+        End Get
+        Set(value As Double)
+            MetalSpring = value
+        End Set
+    End Property
+    Public Property Parameter2 As Double
+        Get
+            Return PercentAlongDorsalProfileOfAlphaCutPosition
+        End Get
+        Set(value As Double)
+            PercentAlongDorsalProfileOfAlphaCutPosition = value
+        End Set
+    End Property
+    Public Property Parameter3 As Double
+        Get
+            Return MinThimbleClearance
+        End Get
+        Set(value As Double)
+            MinThimbleClearance = value
+        End Set
+    End Property
+    Public Property Parameter4 As Double
+        Get
+            Return TiltFromInstepGirthPlaneDegrees
+        End Get
+        Set(value As Double)
+            TiltFromInstepGirthPlaneDegrees = value
+        End Set
+    End Property
+    Public Property Parameter5 As Double
+        Get
+            Return TiltFromInstepGirthPlane
+        End Get
+        Set(value As Double)
+            TiltFromInstepGirthPlane = value
+        End Set
+    End Property
+    Public Property Parameter6 As Double
+        Get
+            Return TiltFromWedgeAngleDegrees
+        End Get
+        Set(value As Double)
+            TiltFromWedgeAngleDegrees = value
+        End Set
+    End Property
+    Public Property Parameter7 As Double
+        Get
+            Return TiltFromWedgeAnglePerp
+        End Get
+        Set(value As Double)
+            TiltFromWedgeAnglePerp = value
+        End Set
+    End Property
+    Public Property Parameter8 As Double
+        Get
+            Return AlphaCutTiltFromMainPlaneDegrees
+        End Get
+        Set(value As Double)
+            AlphaCutTiltFromMainPlaneDegrees = value
+        End Set
+    End Property
+    Public Property Parameter9 As Double
+        Get
+            Return AlphaCutTiltFromMainPlane
+        End Get
+        Set(value As Double)
+            AlphaCutTiltFromMainPlane = value
+        End Set
+    End Property
+    Public Property Parameter10 As Double
+        Get
+            Return PercentDistanceOfRotationCenterFromBottom
+        End Get
+        Set(value As Double)
+            PercentDistanceOfRotationCenterFromBottom = value
+        End Set
+    End Property
+    Public Property Parameter11 As Double
+        Get
+            Return DistanceOfRotationCenterFromBottom
+        End Get
+        Set(value As Double)
+            DistanceOfRotationCenterFromBottom = value
+        End Set
+    End Property
+    Public Property Parameter12 As Double
+        Get
+            Return DiscRadius
+        End Get
+        Set(value As Double)
+            DiscRadius = value
+        End Set
+    End Property
+    Public Property Parameter13 As Double
+        Get
+            Return DistanceBetweenDiscs
+        End Get
+        Set(value As Double)
+            DistanceBetweenDiscs = value
+        End Set
+    End Property
+    Public Property Parameter14 As Double
+        Get
+            Return LateralOffsetToSpringCenter
+        End Get
+        Set(value As Double)
+            LateralOffsetToSpringCenter = value
+        End Set
+    End Property
+    Public Property Parameter15 As Double
+        Get
+            Return DiscWidth
+        End Get
+        Set(value As Double)
+            DiscWidth = value
+        End Set
+    End Property
+    Public Property Parameter16 As Double
+        Get
+            Return DiscWiggleRoom
+        End Get
+        Set(value As Double)
+            DiscWiggleRoom = value
+        End Set
+    End Property
+    Public Property Parameter17 As Double
+        Get
+            Return SpringPathRotationDegrees
+        End Get
+        Set(value As Double)
+            SpringPathRotationDegrees = value
+        End Set
+    End Property
+    Public Property Parameter18 As Double
+        Get
+            Return SpringPathRotation
+        End Get
+        Set(value As Double)
+            SpringPathRotation = value
+        End Set
+    End Property
+    Public Property Parameter19 As Double
+        Get
+            Return SpringPathRotationFromWedgeAngle
+        End Get
+        Set(value As Double)
+            SpringPathRotationFromWedgeAngle = value
+        End Set
+    End Property
+    Public Property Parameter20 As Double
+        Get
+            Return SpringPathOffset
+        End Get
+        Set(value As Double)
+            SpringPathOffset = value
+        End Set
+    End Property
+    Public Property Parameter21 As Double
+        Get
+            Return SpringPinHoleSpacing
+        End Get
+        Set(value As Double)
+            SpringPinHoleSpacing = value
+        End Set
+    End Property
+    Public Property Option1 As Boolean
+        Get
+            Return IncludeHangerPullHole
+        End Get
+        Set(value As Boolean)
+            IncludeHangerPullHole = value
+        End Set
+    End Property
+    Public Property Option2 As Boolean
+        Get
+            Return OrientFor3DPrinting
+        End Get
+        Set(value As Boolean)
+            OrientFor3DPrinting = value
+        End Set
+    End Property
+    Public Property Option3 As Boolean
+        Get
+            Return MirrorLeftRightForPrinting
+        End Get
+        Set(value As Boolean)
+            MirrorLeftRightForPrinting = value
+        End Set
+    End Property
+    Public Property Option4 As Boolean
+        Get
+            Return DetachableJoint
+        End Get
+        Set(value As Boolean)
+            DetachableJoint = value
+        End Set
+    End Property
+    Public Property Option5 As Boolean
+        Get
+            Return NonArticulatingLast
+        End Get
+        Set(value As Boolean)
+            NonArticulatingLast = value
+        End Set
+    End Property
+    ' Part #43: the print sheet's values that no file declares
+    Public Property ExtraValue1 As Double
+    Public Property ExtraValue2 As Double
+    Public Property ExtraValue3 As Double
+    Public Property ExtraValue4 As Double
+    Public Property ModeFactor As Double
+    Public Property DefaultModeFactor As Double
+    Public Property PatientName As String
+    Public Property Quantity As Integer
+    Public Property TopCover As String
+    Public Property BaseCover As String
+    Public Property Symmetric As Boolean
+    Public Property HeelPad As Boolean
+    Public Property Engrave As Boolean
+    Public Property Preview As Boolean
 End Class

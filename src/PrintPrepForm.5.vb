@@ -4,7 +4,7 @@ Partial Public Class PrintPrepForm
     Inherits Form
 
     Private Sub ValidatePrintSettings(sender As Object, e As EventArgs)
-        Dim bottomForm As Bottom = My.Forms.Bottom
+        Dim bottomForm As Bottom = SingletonHolder535.GetBottom(SingletonHolder455.GetInstance())
         ' CInt rounds to the nearest whole number, with halves going to the even one, so 2.5
         ' becomes 2 and 3.5 becomes 4.
         bottomForm.PrintValue = CInt(NumericUpDownPrintValue.Value)
@@ -24,7 +24,7 @@ Partial Public Class PrintPrepForm
         ExitHandler.Run(RhinoDoc.ActiveDoc)
         ' The script runs only when the model passes this check; otherwise the user gets a
         ' message and nothing is run.
-        If BrepExistenceCheck.Exists(My.Forms.Bottom) = False Then
+        If BrepExistenceCheck.Exists(SingletonHolder535.GetBottom(SingletonHolder455.GetInstance())) = False Then
             MsgBox("", MsgBoxStyle.OkOnly, "")
         Else
             RhinoApp.RunScript("", True)

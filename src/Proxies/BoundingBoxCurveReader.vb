@@ -17,4 +17,7 @@ Friend NotInheritable Class BoundingBoxCurveReader
     Friend Shared Function Invoke(box As Rhino.Geometry.BoundingBox) As Rhino.Geometry.Point3d
         Return box.Max
     End Function
+    Friend Shared Function GetCorner(ByVal box As Rhino.Geometry.BoundingBox) As Rhino.Geometry.Point3d
+        Return box.Max
+    End Function
 End Class

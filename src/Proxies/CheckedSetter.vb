@@ -8,4 +8,7 @@ Friend NotInheritable Class CheckedSetter
     Friend Shared Sub SetChecked(c As RadioButton, value As Boolean)
         c.Checked = value
     End Sub
+    Friend Shared Sub SetChecked(ByVal c As Object, ByVal value As Integer)
+        c.Checked = CBool(value)
+    End Sub
 End Class

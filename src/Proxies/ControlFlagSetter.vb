@@ -3,3 +3,13 @@ Friend NotInheritable Class ControlFlagSetter
         c.Visible = value
     End Sub
 End Class
+Friend NotInheritable Class ControlFlagSetter01
+    Friend Shared Sub SetFlag(ByVal c As Control, ByVal value As Boolean)
+        c.Enabled = value
+    End Sub
+End Class
+Friend NotInheritable Class ControlFlagSetter02
+    Friend Shared Sub SetFlag(ByVal c As Control, ByVal value As Boolean)
+        c.Visible = value
+    End Sub
+End Class

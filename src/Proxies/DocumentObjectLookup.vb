@@ -14,4 +14,7 @@ Friend NotInheritable Class DocumentObjectLookup
     Friend Shared Function Invoke(objects As Rhino.DocObjects.Tables.ObjectTable) As Rhino.DocObjects.RhinoObject
         Return objects.MostRecentObject()
     End Function
+    Friend Shared Function MostRecent(ByVal objects As Rhino.DocObjects.Tables.ObjectTable) As Rhino.DocObjects.RhinoObject
+        Return objects.MostRecentObject()
+    End Function
 End Class

@@ -1,5 +1,5 @@
 Friend NotInheritable Class RegistryWriter
     Friend Shared Sub Write(ByVal s As Insert, ByVal value As Double)
-        s.MetatarsalPadLength = value
+        s.PatchingUSpans = value
     End Sub
 End Class

@@ -186,3 +186,8 @@ Friend NotInheritable Class ShellHolder001
         Return o.CDpID
     End Function
 End Class
+Friend NotInheritable Class ShellHolder017
+    Friend Shared Function Mirror(ByVal plane As Rhino.Geometry.Plane) As Rhino.Geometry.Transform
+        Return Rhino.Geometry.Transform.Mirror(plane)
+    End Function
+End Class

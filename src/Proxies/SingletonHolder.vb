@@ -776,6 +776,9 @@ Friend NotInheritable Class SingletonHolder464
     Friend Shared Function RoundValue(ByVal value As Double, ByVal digits As Integer) As Double
         Return Math.Round(value, digits)
     End Function
+    Friend Shared Function RoundTo(ByVal value As Double, ByVal digits As Integer) As Double
+        Return Math.Round(value, digits)
+    End Function
 End Class
 Friend NotInheritable Class SingletonHolder520
     Friend Shared Function Apply(ByVal angle As Double) As Double

@@ -3,13 +3,16 @@ Friend NotInheritable Class ValueConverter
         Return System.Convert.ChangeType(value, t)
     End Function
     Friend Shared Function Read(ByVal s As Insert) As Double
-        Return s.MetatarsalPadLength
+        Return s.PatchingUSpans
     End Function
     Friend Shared Function ReadValue(ByVal s As Insert) As Double
-        Return s.MetatarsalPadLength
+        Return s.PatchingUSpans
     End Function
     Friend Shared Function ToDouble(ByVal s As Insert) As Double
-        Return s.MetatarsalPadLength
+        Return s.PatchingUSpans
+    End Function
+    Friend Shared Function GetValue(ByVal s As Insert) As Double
+        Return s.PatchingUSpans
     End Function
 End Class
 Friend NotInheritable Class ValueConverter2
@@ -17,6 +20,9 @@ Friend NotInheritable Class ValueConverter2
         Return CDbl(text)
     End Function
     Friend Shared Function abpi(text As String) As Double
+        Return CDbl(text)
+    End Function
+    Friend Shared Function ToDouble(ByVal text As String) As Double
         Return CDbl(text)
     End Function
 End Class

@@ -263,7 +263,7 @@ Public Class Part43Tests
         Dim p As BrariRexPlugIn = Active()
         p.Settings.SetString("", "3")
         p.LastActive.IncludeChopToe = True
-        p.InsertActive.MetatarsalPadLength = 7.6
+        p.InsertActive.PatchingUSpans = 7.6
         Dim f As OptionsForm = ShownOptions()
         Try
             f.GrdLine_cbox.Checked = True
@@ -303,7 +303,7 @@ Public Class Part43Tests
             Assert.False(panel.OptionCheck1.Checked)
             Assert.Equal(False, p.CurrentDocumentSettings.ShowFullCrossSections)
             Assert.Equal(2.5, p.BottomActive.SupportPlateGap)
-            Assert.Equal(7.0, p.InsertActive.MetatarsalPadLength)
+            Assert.Equal(7.0, p.InsertActive.PatchingUSpans)
             Assert.Equal(2.0, p.InsertActive.SubDEdgeLength)
             Assert.Equal(1.5, p.LastActive.SubDEdgeLength)
             Assert.Equal(12, p.LastActive.PatchingUSpans)
@@ -334,7 +334,7 @@ Public Class Part43Tests
             Dim shown As List(Of Shown) = Closing(Sub() f.ocancel.PerformClick())
             Assert.Single(MessageBoxes(shown))
             Assert.Equal(False, p.CurrentDocumentSettings.Rendered)
-            Assert.Equal(7.0, p.InsertActive.MetatarsalPadLength)
+            Assert.Equal(7.0, p.InsertActive.PatchingUSpans)
             Assert.False(f.IsDisposed)
         Finally
             f.Close()
@@ -347,13 +347,13 @@ Public Class Part43Tests
     <Fact>
     Public Sub TickingTheInsertValueBoxShowsTheValueRounded()
         Dim p As BrariRexPlugIn = Active()
-        p.InsertActive.MetatarsalPadLength = 7.6
+        p.InsertActive.PatchingUSpans = 7.6
         Dim f As OptionsForm = ShownOptions()
         Try
             ClickOn(f.FourteenthCheckBox)
             Assert.True(f.FourteenthCheckBox.Checked)
             Assert.Equal("8", f.billCodeTxt.Text)
-            p.InsertActive.MetatarsalPadLength = 3
+            p.InsertActive.PatchingUSpans = 3
             ClickOn(f.FourteenthCheckBox)
             Assert.Equal("8", f.billCodeTxt.Text)
         Finally

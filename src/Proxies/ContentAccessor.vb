@@ -1,0 +1,5 @@
+Friend NotInheritable Class ContentAccessor
+    Friend Shared Function GetContent(ByVal c As Control) As String
+        Return c.Text
+    End Function
+End Class

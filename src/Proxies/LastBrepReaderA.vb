@@ -1,0 +1,5 @@
+Friend NotInheritable Class LastBrepReaderA
+    Friend Shared Function Read(ByVal l As Last) As Rhino.Geometry.Brep
+        Return l.BLNoTopOrBottom
+    End Function
+End Class

@@ -1,0 +1,5 @@
+Friend NotInheritable Class LastBrepReaderB
+    Friend Shared Function Read(ByVal l As Last) As Rhino.Geometry.Brep
+        Return l.BAW
+    End Function
+End Class

@@ -1,0 +1,5 @@
+Friend NotInheritable Class LastBrepReaderC
+    Friend Shared Function Read(ByVal l As Last) As Rhino.Geometry.Brep
+        Return l.BAT
+    End Function
+End Class

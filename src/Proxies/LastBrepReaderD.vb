@@ -1,0 +1,5 @@
+Friend NotInheritable Class LastBrepReaderD
+    Friend Shared Function Read(ByVal l As Last) As Rhino.Geometry.Brep
+        Return l.BLS
+    End Function
+End Class

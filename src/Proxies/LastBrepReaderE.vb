@@ -1,0 +1,5 @@
+Friend NotInheritable Class LastBrepReaderE
+    Friend Shared Function Read(ByVal l As Last) As Rhino.Geometry.Brep
+        Return l.BLSNoTop
+    End Function
+End Class

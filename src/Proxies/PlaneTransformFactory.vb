@@ -1,0 +1,5 @@
+Friend NotInheritable Class PlaneTransformFactory
+    Friend Shared Function Create(ByVal source As Rhino.Geometry.Plane, ByVal target As Rhino.Geometry.Plane) As Rhino.Geometry.Transform
+        Return Rhino.Geometry.Transform.PlaneToPlane(source, target)
+    End Function
+End Class
