@@ -388,4 +388,173 @@ Public Class Part43Tests
         End Try
     End Sub
 
+    ' Without a used credit on the last, PrintPrep only tells so; it presets nothing and opens no
+    ' sheet.
+    <Fact>
+    Public Sub PrintPrepWithoutACreditOnlyTellsSo()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = Active()
+                p.LastActive.ThymbolDiameter = 5
+                p.IsInitialized = True
+                Dim panel As BrariRexPanel = OpenedPanel()
+                Try
+                    Dim r As Result
+                    Dim shown As List(Of Shown) = Closing(Sub() r = s.Run("PrintPrep", New String() {}))
+                    Assert.Equal(Result.Success, r)
+                    Assert.Single(MessageBoxes(shown))
+                    Assert.Equal(5.0, p.LastActive.ThymbolDiameter)
+                    Assert.Empty(Application.OpenForms.OfType(Of PrintPrepForm)().ToList())
+                Finally
+                    Panels.ClosePanel(BrariRexPanel.PanelId)
+                End Try
+            End Sub)
+    End Sub
+
+    ' With a used credit, PrintPrep presets the last's, the insert's and the bottom's print values
+    ' (the table's values, zero here) and opens the print sheet showing them; with the insert
+    ' included, the sheet's insert choice is set.
+    <Fact>
+    Public Sub PrintPrepPresetsThePrintValuesAndOpensTheSheet()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = Active()
+                p.LastActive.MorphCreditUsed = True
+                p.LastActive.ThymbolDiameter = 5
+                p.LastActive.QuadMeshCount = 9
+                p.InsertActive.IncludeInsert = True
+                p.InsertActive.PatchingUSpans = 12
+                p.BottomActive.SupportPlateGap = 3
+                p.IsInitialized = True
+                Dim panel As BrariRexPanel = OpenedPanel()
+                Try
+                    Assert.Equal(Result.Success, s.Run("PrintPrep", New String() {}))
+                    Dim f As PrintPrepForm = Assert.Single(Application.OpenForms.OfType(Of PrintPrepForm)().ToList())
+                    Assert.Equal(0.0, p.LastActive.ThymbolDiameter)
+                    Assert.Equal(0, p.LastActive.QuadMeshCount)
+                    Assert.Equal(0.0, p.InsertActive.PatchingUSpans)
+                    Assert.Equal(0.0, p.BottomActive.SupportPlateGap)
+                    Assert.Equal("0", f.PrintPrepTextBox311.Text)
+                    Assert.False(p.InsertActive.IsShell)
+                    Assert.False(p.IsSuspended)
+                Finally
+                    CloseAll(Of PrintPrepForm)()
+                    Panels.ClosePanel(BrariRexPanel.PanelId)
+                End Try
+            End Sub)
+    End Sub
+
+    ' PrintPrepOrthotic stops before anything when the last's credit is unused, and while a design
+    ' is being edited it tells so and builds nothing.
+    <Fact>
+    Public Sub PrintPrepOrthoticStopsWithoutACreditOrWhileEditing()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = Active()
+                Dim panel As BrariRexPanel = OpenedPanel()
+                Try
+                    p.IsSuspended = True
+                    Assert.Equal(Result.Success, s.Run("PrintPrepOrthotic", New String() {}))
+                    Assert.True(p.IsSuspended)
+                    p.LastActive.MorphCreditUsed = True
+                    p.CurrentDocumentSettings.CurrentlyEditing = True
+                    Dim r As Result
+                    Dim shown As List(Of Shown) = Closing(Sub() r = s.Run("PrintPrepOrthotic", New String() {}))
+                    Assert.Equal(Result.Success, r)
+                    Assert.Single(MessageBoxes(shown))
+                    Assert.False(p.IsSuspended)
+                    Assert.Equal(0, s.Doc.Objects.Count)
+                Finally
+                    Panels.ClosePanel(BrariRexPanel.PanelId)
+                End Try
+            End Sub)
+    End Sub
+
+    Private Shared Function ShownSheet() As PrintPrepForm
+        Dim f As New PrintPrepForm()
+        f.Show()
+        Return f
+    End Function
+
+    ' Applying the sheet's preferences stores each field into the last's print value and each
+    ' box into its printing flag, then refreshes the document.
+    <Fact>
+    Public Sub ApplyingThePrintPreferencesStoresTheFieldsIntoTheLast()
+        Dim s As HostSession = BehindTheLicence.Session()
+        Dim p As BrariRexPlugIn = Active()
+        Dim f As PrintPrepForm = ShownSheet()
+        Try
+            For Each t As TextBox In {f.PrintPrepTextBox311, f.PrintPrepTextBox411, f.PrintPrepTextBox73, f.PrintPrepTextBox83}
+                t.Text = "1"
+            Next
+            For Each t As TextBox In GetType(PrintPrepForm).GetFields(BindingFlags.Instance Or BindingFlags.NonPublic).Where(Function(x) x.FieldType Is GetType(TextBox) AndAlso x.Name.StartsWith("_PrintPrepTextBox")).Select(Function(x) DirectCast(x.GetValue(f), TextBox))
+                If t.Text = "" Then t.Text = "2"
+            Next
+            f.PrintPrepTextBox311.Text = (2.5).ToString()
+            f.PrintPrepTextBox73.Text = "7"
+            f.PrintPrepCheckBox62.Checked = True
+            f.PrintPrepCheckBox86.Checked = False
+            f.PrimaryButton.PerformClick()
+            Assert.Equal(2.5, p.LastActive.ThymbolDiameter)
+            Assert.Equal(1.0, p.LastActive.ThymbolDepth)
+            Assert.Equal(7.0, p.LastActive.ThymbolHeadDiameter)
+            Assert.True(p.LastActive.IncludeHangerPullHole)
+            Assert.False(p.LastActive.MirrorLeftRightForPrinting)
+            Assert.Equal(2.5, p.LastActive.Value1)
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    ' Ticking the default printer clears and locks the printer's name and locks the printer
+    ' options; the options box enables its group.
+    <Fact>
+    Public Sub TheDefaultPrinterBoxClearsAndLocksThePrinterName()
+        BehindTheLicence.Session()
+        Active()
+        Dim f As PrintPrepForm = ShownSheet()
+        Try
+            f.TextBoxPrinterName.Text = "plotter"
+            f.CheckBoxUseDefaultPrinter.Checked = True
+            Assert.Equal("", f.TextBoxPrinterName.Text)
+            Assert.False(f.TextBoxPrinterName.Enabled)
+            Assert.False(f.ButtonPrintOptions.Enabled)
+            f.CheckBoxUseDefaultPrinter.Checked = False
+            Assert.True(f.TextBoxPrinterName.Enabled)
+            Assert.True(f.ButtonPrintOptions.Enabled)
+            f.CheckBoxEnableOptions.Checked = True
+            Assert.True(f.GroupBoxOptions.Enabled)
+            f.CheckBoxEnableOptions.Checked = False
+            Assert.False(f.GroupBoxOptions.Enabled)
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    ' The sheet's settings store the patient's name, then the quantity; a quantity that is not a
+    ' number stops there, with the name already stored.
+    <Fact>
+    Public Sub ThePrintSettingsStoreThePatientThenStopAtAnUnreadableQuantity()
+        BehindTheLicence.Session()
+        Dim p As BrariRexPlugIn = Active()
+        Dim f As PrintPrepForm = ShownSheet()
+        Try
+            f.TextPatientName.Text = "A. Patient"
+            f.TextQuantity.Text = "2"
+            f.PrintPrepButton202.PerformClick()
+            Assert.Equal("A. Patient", p.LastActive.PatientName)
+            Assert.Equal(2, p.LastActive.Quantity)
+            f.TextPatientName.Text = "B. Patient"
+            f.TextQuantity.Text = "two"
+            Assert.ThrowsAny(Of InvalidCastException)(Sub() f.PrintPrepButton202.PerformClick())
+            Assert.Equal("B. Patient", p.LastActive.PatientName)
+            Assert.Equal(2, p.LastActive.Quantity)
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
 End Class
