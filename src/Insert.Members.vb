@@ -16,6 +16,32 @@ Partial Public Class Insert
             _doc = value
         End Set
     End Property
+    ' The orthotic's build (MakeOrthotic): its scan, side, outline, base and option flags, its
+    ' parts.
+    Public Property HasScan As Boolean
+    Public Property HasSide As Boolean
+    Public Property HasOutline As Boolean
+    Public Property HasBase As Boolean
+    Public Property OptionEnabled As Boolean
+    Public Property Parts As Brep()
+    ' Part #40 (feet): the part's document objects as the edit-curve command draws, highlights,
+    ' selects, shows and hides them (PartDocumentObjects).
+    Friend Sub Draw(doc As RhinoDoc)
+        PartDocumentObjects.Draw(Me, doc)
+    End Sub
+    Friend Sub Highlight(doc As RhinoDoc)
+        PartDocumentObjects.Highlight(Me, doc)
+    End Sub
+    Friend Sub SelectObjects(doc As RhinoDoc, addToSelection As Boolean)
+        PartDocumentObjects.SelectObjects(Me, doc, addToSelection)
+    End Sub
+    Friend Sub SetObjectsVisible(doc As RhinoDoc, visible As Boolean)
+        PartDocumentObjects.SetVisible(PartDocumentObjects.DocumentObjects(Me, doc), doc, visible)
+    End Sub
+    ' The insert's outline: its curve objects.
+    Friend Sub SetOutlineVisible(doc As RhinoDoc, visible As Boolean)
+        PartDocumentObjects.SetVisible(PartDocumentObjects.DocumentObjects(Me, doc).Where(Function(o) TypeOf o.Geometry Is Rhino.Geometry.Curve), doc, visible)
+    End Sub
     ' Part #36 (new build)
     ''' <summary>
     ''' Brings back the insert's values from the copy the plug-in keeps (InsertActiveBackup, cloned when

@@ -1,4 +1,7 @@
 Friend NotInheritable Class ConditionCheck
+    Friend Shared Function IsMet(l As Last) As Boolean
+        Return l.IncludeSandal
+    End Function
     Friend Shared Function Check(o As Last) As Boolean
         Return o.IncludeThongSlot
     End Function

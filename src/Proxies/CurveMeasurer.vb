@@ -8,7 +8,10 @@ Friend NotInheritable Class CurveMeasurer
     Friend Shared Function Read(ByVal l As Last) As Boolean
         Return l.IncludeChopToe
     End Function
-    Friend Shared Function IsActive(ByVal l As Last) As Boolean
+    Friend Shared Function HasHeelCut(l As Last) As Boolean
+        Return l.IncludeChopToe
+    End Function
+    Friend Shared Function IsActive(l As Last) As Boolean
         Return l.IncludeChopToe
     End Function
 End Class

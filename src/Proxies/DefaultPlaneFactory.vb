@@ -17,4 +17,10 @@ Friend NotInheritable Class DefaultPlaneFactory
     Friend Shared Function Invoke() As Rhino.Geometry.Vector3d
         Return Rhino.Geometry.Vector3d.XAxis
     End Function
+    Friend Shared Function GetNormal() As Rhino.Geometry.Vector3d
+        Return Rhino.Geometry.Vector3d.XAxis
+    End Function
+    Friend Shared Function GetXAxis() As Rhino.Geometry.Vector3d
+        Return Rhino.Geometry.Vector3d.XAxis
+    End Function
 End Class

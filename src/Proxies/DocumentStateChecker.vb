@@ -3,6 +3,9 @@ Friend NotInheritable Class DocumentStateChecker
         Return CBool(value)
     End Function
     Friend Shared Function ToBoolean(value As Object) As Boolean
-        Return CBool(value)
+        Return CompilerServices.Conversions.ToBoolean(value)
+    End Function
+    Friend Shared Function IsTrue(value As Object) As Boolean
+        Return CompilerServices.Conversions.ToBoolean(value)
     End Function
 End Class

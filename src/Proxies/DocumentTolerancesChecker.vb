@@ -1,7 +1,6 @@
 Friend NotInheritable Class DocumentTolerancesChecker
-    ' The document holds a previewable body of the design: BrepOperations' third selection test.
     Friend Shared Function Check(doc As Rhino.RhinoDoc) As Boolean
-        Return BrepOperations.HasPreviewableSelection(doc)
+        Return doc.Views.ActiveView.ActiveViewport.IsParallelProjection
     End Function
     Friend Shared Function twb(doc As Rhino.RhinoDoc) As Boolean
         Return BrepOperations.HasPreviewableSelection(doc)

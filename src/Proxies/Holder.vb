@@ -28,3 +28,15 @@ Friend NotInheritable Class Holder533
         Return s.InPlaneEditing
     End Function
 End Class
+
+Friend NotInheritable Class Holder079
+    Friend Shared Function GetValue(o As Last) As Rhino.Geometry.NurbsCurve
+        Return o.CASTCmp
+    End Function
+End Class
+
+Friend NotInheritable Class Holder077
+    Friend Shared Function GetValue(o As Last) As Rhino.Geometry.NurbsCurve
+        Return o.CASTCma
+    End Function
+End Class

@@ -5,6 +5,9 @@ Friend NotInheritable Class LastFlagSetter
     Friend Shared Sub SetValue(o As Last, value As Boolean)
         o.TrimLastByInsertSurface = value
     End Sub
+    Friend Shared Sub SetLayoutReady(o As Last, value As Boolean)
+        o.TrimLastByInsertSurface = value
+    End Sub
     Friend Shared Sub Apply(ByVal l As Last, ByVal value As Boolean)
         l.TrimLastByInsertSurface = value
     End Sub

@@ -4,6 +4,9 @@ Friend NotInheritable Class ViewRefresher2
     End Function
 End Class
 Friend NotInheritable Class ViewRefresher
+    Friend Shared Sub Refresh()
+        Rhino.RhinoDoc.ActiveDoc.Views.Redraw()
+    End Sub
     Friend Shared Sub Refresh(ByVal p As BrariRex.BrariRexPlugIn)
         p.Doc.Views.Redraw()
     End Sub
