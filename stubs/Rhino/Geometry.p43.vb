@@ -1,13 +1,6 @@
 ' Stand-in of the host's API (RhinoCommon): the members that part #43's files (AdjustMaterial,
 ' print preparation, exports, options pages) call and the stand-in did not yet have.
 Namespace Rhino.Geometry
-    Partial Public Class Surface
-        ''' <summary>Refitting a surface is modelling only the CAD system does: none here.</summary>
-        Public Function Rebuild(uDegree As Integer, vDegree As Integer, uPointCount As Integer, vPointCount As Integer) As NurbsSurface
-            Return Nothing
-        End Function
-    End Class
-
     Partial Public Class Brep
         ''' <summary>The underlying surfaces of the faces.</summary>
         Public ReadOnly Property Surfaces As Collections.BrepSurfaceList
