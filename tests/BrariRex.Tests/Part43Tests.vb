@@ -557,4 +557,58 @@ Public Class Part43Tests
         End Try
     End Sub
 
+    ' ExportLastParameters fits the last to the foot and collects its values before it asks for
+    ' the file; the dialog cancelled, nothing is written and the command succeeds.
+    <Fact>
+    Public Sub ExportLastParametersFitsTheLastThenAsksForTheFile()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = Active()
+                p.ForefootActive = New Foot()
+                p.ForefootActive.Length = 250
+                p.LastActive.AllowanceLength = 12
+                Dim panel As BrariRexPanel = OpenedPanel()
+                Try
+                    s.Doc.Views.ActiveView = s.Doc.Views.Find("Perspective", False)
+                    Dim r As Result
+                    Dim shown As List(Of Shown) = Closing(Sub() r = s.Run("ExportLastParameters", New String() {}))
+                    Assert.Equal(Result.Success, r)
+                    Assert.Equal(262.0, p.LastActive.Length)
+                    Assert.Single(shown)
+                    Assert.Empty(MessageBoxes(shown))
+                Finally
+                    Panels.ClosePanel(BrariRexPanel.PanelId)
+                End Try
+            End Sub)
+    End Sub
+
+    ' ExportSupportParameters runs only for the licence type the table names, and while a
+    ' design is being edited it tells so and fails.
+    <Fact>
+    Public Sub ExportSupportParametersEndsForAnotherLicenceTypeAndRefusesWhileEditing()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = Active()
+                Dim panel As BrariRexPanel = OpenedPanel()
+                Try
+                    p.IsSuspended = True
+                    p.LicenceType = "trial"
+                    Assert.Equal(Result.Success, s.Run("ExportSupportParameters", New String() {}))
+                    Assert.True(p.IsSuspended)
+                    p.LicenceType = Nothing
+                    p.CurrentDocumentSettings.CurrentlyEditing = True
+                    Dim r As Result
+                    Dim shown As List(Of Shown) = Closing(Sub() r = s.Run("ExportSupportParameters", New String() {}))
+                    Assert.Equal(Result.Failure, r)
+                    Assert.Single(MessageBoxes(shown))
+                    Assert.False(p.IsSuspended)
+                Finally
+                    p.LicenceType = Nothing
+                    Panels.ClosePanel(BrariRexPanel.PanelId)
+                End Try
+            End Sub)
+    End Sub
+
 End Class

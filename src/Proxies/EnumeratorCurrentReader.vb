@@ -1,0 +1,5 @@
+Friend NotInheritable Class EnumeratorCurrentReader
+    Friend Shared Function GetCurrent(ByRef entries As Dictionary(Of String, Double).Enumerator) As KeyValuePair(Of String, Double)
+        Return entries.Current
+    End Function
+End Class

@@ -1,0 +1,5 @@
+Friend NotInheritable Class FileDialogFilterSetter
+    Friend Shared Sub SetFilter(ByVal dialog As SaveFileDialog, ByVal index As Integer)
+        dialog.FilterIndex = index
+    End Sub
+End Class

@@ -1,0 +1,5 @@
+Friend NotInheritable Class StreamLineWriter
+    Friend Shared Sub WriteLine(ByVal writer As System.IO.StreamWriter, ByVal line As String)
+        writer.WriteLine(line)
+    End Sub
+End Class
