@@ -1560,4 +1560,10 @@ Partial Public Class PrintPrepForm
         MyBase.OnLoad(e)
     End Sub
 
+    ' Part #43: a hidden number table held on PrintPrepForm (the state codes of Bottom.7's and
+    ' Last.42's state machines). Like DataTables it holds no entries; every entry reads as zero.
+    Friend Shared Function MapStateCode(index As Integer) As Integer
+        Return 0
+    End Function
+
 End Class
