@@ -396,6 +396,11 @@ Partial Public Class DocumentSettings
             Return BrariRex.BrariRexPlugIn.Instance.m_UserControl.cbLayerFullLast1_Favorites
         End Get
     End Property
+    ' Part #43 (print preparation): the print sheet's offset and tone curve choices
+    Public Property UseOffset As Boolean
+    Public Property OffsetValue As Double
+    Public Property ToneCurveManualActive As Boolean
+    Public Property ToneCurveManualNotActive As Boolean
     ' Part #40 (feet): the import form's choices and state, and the foot layers it shows.
     Public Property UseCustomLength As Boolean
     Public Property IncludeFoot As Boolean

@@ -1,5 +1,5 @@
 Friend NotInheritable Class LineExtender
-    Friend Shared Function Extend(ByRef line As Rhino.Geometry.Line, startLength As Double, endLength As Double) As Boolean
+    Friend Shared Function Extend(ByRef line As Rhino.Geometry.Line, ByVal startLength As Double, ByVal endLength As Double) As Boolean
         Return line.Extend(startLength, endLength)
     End Function
 End Class
