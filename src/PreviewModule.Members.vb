@@ -1,6 +1,7 @@
 ' Members of the preview module's conduit that files of the first commit call and that no file
 ' declares (DESIGN.md, "Members that exist nowhere").
 Imports Rhino.Geometry
+Imports System.Drawing
 
 Partial Module PreviewModule
     ' Part #38: the attributes the last's parts and its preview are added with.
@@ -19,7 +20,6 @@ Partial Module PreviewModule
         End Sub
     End Class
 End Module
-Imports System.Drawing
 
 Partial Public Module PreviewModule
     Partial Public Class PreviewConduitClass

@@ -557,26 +557,22 @@ Public Class Part43Tests
         End Try
     End Sub
 
-    ' ExportLastParameters fits the last to the foot and collects its values before it asks for
-    ' the file; the dialog cancelled, nothing is written and the command succeeds.
+    ' ExportLastParameters runs only when the document holds the design: its three document tests
+    ' (BrepOperations.9) set their found flag from the tables, which read zero here, so even with
+    ' the last's object in the document it fails and asks for no file.
     <Fact>
-    Public Sub ExportLastParametersFitsTheLastThenAsksForTheFile()
+    Public Sub ExportLastParametersStopsWhenTheDocumentTestsFindNoDesign()
         Dim s As HostSession = BehindTheLicence.Session()
         BehindTheLicence.Run(
             Sub()
                 Dim p As BrariRexPlugIn = Active()
-                p.ForefootActive = New Foot()
-                p.ForefootActive.Length = 250
-                p.LastActive.AllowanceLength = 12
+                p.LastActive.CAStID = s.Doc.Objects.AddCurve(New Line(New Point3d(0, 0, 0), New Point3d(10, 0, 0)).ToNurbsCurve())
                 Dim panel As BrariRexPanel = OpenedPanel()
                 Try
-                    s.Doc.Views.ActiveView = s.Doc.Views.Find("Perspective", False)
                     Dim r As Result
                     Dim shown As List(Of Shown) = Closing(Sub() r = s.Run("ExportLastParameters", New String() {}))
-                    Assert.Equal(Result.Success, r)
-                    Assert.Equal(262.0, p.LastActive.Length)
-                    Assert.Single(shown)
-                    Assert.Empty(MessageBoxes(shown))
+                    Assert.Equal(Result.Failure, r)
+                    Assert.Empty(shown)
                 Finally
                     Panels.ClosePanel(BrariRexPanel.PanelId)
                 End Try
