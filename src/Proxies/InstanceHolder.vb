@@ -384,3 +384,12 @@ Friend NotInheritable Class InstanceHolder223
         Return line.Direction
     End Function
 End Class
+
+Friend NotInheritable Class InstanceHolder0082
+    Friend Shared Function IsActive(o As Last) As Boolean
+        Return o.Positioned
+    End Function
+    Friend Shared Function GetValue(o As Last) As Boolean
+        Return o.Positioned
+    End Function
+End Class
