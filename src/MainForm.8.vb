@@ -2,9 +2,9 @@ Partial Friend NotInheritable Class MainForm
     Inherits Form
 
     Private Sub ApplyGridButton_Click(sender As Object, e As EventArgs)
-        Dim footModel As BrariRex.Foot = SingletonHolder479.GetFoot(SingletonHolder455.Instance())
-        Dim shoeLast As BrariRex.Last = SingletonHolder456.GetLast(SingletonHolder455.Instance())
-        Dim insertModel As BrariRex.Insert = SingletonHolder457.GetInsert(SingletonHolder455.Instance())
+        Dim footModel As Global.BrariRex.Foot = SingletonHolder479.GetFoot(SingletonHolder455.Instance())
+        Dim shoeLast As Global.BrariRex.Last = SingletonHolder456.GetLast(SingletonHolder455.Instance())
+        Dim insertModel As Global.BrariRex.Insert = SingletonHolder457.GetInsert(SingletonHolder455.Instance())
         Dim offsetRows As List(Of List(Of Double)) = MatrixFactory.Create()
         Dim positionRows As List(Of List(Of Double)) = MatrixFactory.Create()
 
@@ -52,12 +52,12 @@ Partial Friend NotInheritable Class MainForm
                 LengthAdder.AddLength(shoeLast, SingletonHolder468.GetLength(shoeLast) * scale)
                 CurveSelectionHelper.Select(footModel, shoeLast, insertModel)
                 ViewRefresher.Refresh()
-                EntityRemover.Remove(shoeLast)
-                EntityHider.Hide(shoeLast)
-                EntityMarker.Mark(shoeLast)
-                SingletonHolder504.Apply(shoeLast)
+                ' Part #38: Last.SetDefaultLastToeStyleParameters (Last.17.vb) waits (not yet built): EntityRemover.Remove(shoeLast)
+                ' Part #38: Last.SetDefaultLastGeneralStyleParameters (Last.18.vb) waits (not yet built): EntityHider.Hide(shoeLast)
+                ' Part #38: Last.CalculateLinearMeasurementsFromMults (Last.19.vb) waits (not yet built): EntityMarker.Mark(shoeLast)
+                ' Part #38: Last.CalculateTertiaryParameters (Last.19.vb) waits (not yet built): SingletonHolder504.Apply(shoeLast)
                 SectionWriter.Write(SingletonHolder457.GetInsert(SingletonHolder455.Instance()))
-                CurveWriter2.Write(SingletonHolder535.GetValue(SingletonHolder455.Instance()))
+                ' Part #37: a Bottom member of the unbuilt Bottom.7-15 partials waits (not yet built): CurveWriter2.Write(SingletonHolder535.GetValue(SingletonHolder455.Instance()))
                 CurveBuilder.Build(ShapeLookup.GetShape(SingletonHolder455.Instance()), DataTables.GetInt(0) <> 0, DataTables.GetInt(2) <> 0, DataTables.GetInt(2) <> 0, DataTables.GetInt(2) <> 0, DataTables.GetInt(2) <> 0, DataTables.GetInt(2) <> 0, DataTables.GetInt(2) <> 0, DataTables.GetInt(0) <> 0, DataTables.GetInt(0) <> 0, DataTables.GetInt(0) <> 0)
                 BrepListAdder.AddRange(breps, BrepArrayConverter.ToBreps(shoeLast))
             Next

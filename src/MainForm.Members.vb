@@ -3,10 +3,19 @@ Partial Friend NotInheritable Class MainForm
     ' Part #36 (main form): no file attaches the form's handlers; they go on the controls they
     ' read when the form loads (after RunDocumentCommand has filled it). The build button takes
     ' the form back into the design (BuildDocument); each entry box gives its value to the last
-    ' when it is left (OnInputChanged01-19).
+    ' when it is left (OnInputChanged01-19); the other buttons run the grid, snap, align and
+    ' script handlers in the order the buttons are made.
     Protected Overrides Sub OnLoad(e As EventArgs)
         MyBase.OnLoad(e)
         AddHandler _button1.Click, Sub(sender, args) BuildDocument()
+        AddHandler _button2.Click, AddressOf ApplyGridButton_Click
+        AddHandler _button3.Click, AddressOf SnapWidthButton_Click
+        AddHandler _button4.Click, AddressOf AlignButton_Click
+        AddHandler _button5.Click, AddressOf ScriptButton1_Click
+        AddHandler _button6.Click, AddressOf ScriptButton2_Click
+        AddHandler _button7.Click, AddressOf ScriptButton3_Click
+        AddHandler _button8.Click, AddressOf ScriptButton4_Click
+        AddHandler _button9.Click, AddressOf ScriptButton5_Click
         AddHandler FirstChartBinder.GetControl(Me).Leave, AddressOf OnInputChanged01
         AddHandler SecondChartBinder.GetControl(Me).Leave, AddressOf OnInputChanged02
         AddHandler ShapeOffsetBinder.GetControl(Me).Leave, AddressOf OnInputChanged03

@@ -11,4 +11,7 @@ Friend NotInheritable Class ControlValueReader
     Friend Shared Function Read(ByVal c As Control) As String
         Return c.Text
     End Function
+    Friend Shared Function GetValue(ByVal c As Control) As String
+        Return c.Text
+    End Function
 End Class

@@ -8,4 +8,7 @@ Friend NotInheritable Class ExitHandler
     Friend Shared Sub Execute(ByVal doc As Rhino.RhinoDoc)
         doc.Views.Redraw()
     End Sub
+    Friend Shared Sub Complete(ByVal doc As Rhino.RhinoDoc)
+        doc.Views.Redraw()
+    End Sub
 End Class

@@ -9,3 +9,8 @@ Friend NotInheritable Class FormControlLocator2
         Return f.FourteenthCheckBox
     End Function
 End Class
+Friend NotInheritable Class FormControlLocator
+    Friend Shared Function GetControl(f As MainForm) As System.Windows.Forms.TextBox
+        Return f._textBox26
+    End Function
+End Class

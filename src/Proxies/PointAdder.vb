@@ -8,4 +8,7 @@ Friend NotInheritable Class PointAdder2
     Friend Shared Sub Add(o As Last, value As Double)
         o.Length = value
     End Sub
+    Friend Shared Sub AddPoint(o As Last, value As Double)
+        o.Length = value
+    End Sub
 End Class

@@ -3980,3 +3980,8 @@ Friend NotInheritable Class SingletonHolder06
         f.Hide()
     End Sub
 End Class
+Friend NotInheritable Class SingletonHolder57
+    Friend Shared Function Absolute(value As Integer) As Integer
+        Return Math.Abs(value)
+    End Function
+End Class

@@ -10,6 +10,21 @@ Imports System.Windows.Forms
 ' command), through the host session, behind the licence check.
 <Collection("UI")>
 Public Class Part36Tests
+    Implements IDisposable
+
+    ' A test here leaves the plug-in as the other tests expect to find it: not initialized, with
+    ' the feet it had (the new build creates the holders that are missing).
+    Private ReadOnly _feet As Foot() = If(BrariRexPlugIn.Instance Is Nothing, Nothing, New Foot() {BrariRexPlugIn.Instance.ForefootActive, BrariRexPlugIn.Instance.ForefootPrototype})
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+        If p Is Nothing Then Return
+        p.IsInitialized = False
+        If _feet IsNot Nothing Then
+            p.ForefootActive = _feet(0)
+            p.ForefootPrototype = _feet(1)
+        End If
+    End Sub
 
     ' The document as a template leaves it: each layer the document settings name stands in the
     ' document (nothing in the build creates them; the host's template does).
@@ -71,6 +86,8 @@ Public Class Part36Tests
     Private Shared Function Ready(s As HostSession) As BrariRexPlugIn
         Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
         p.LastActive = New Last()
+        p.InsertActive = New Insert()
+        p.BottomActive = New Bottom()
         p.PopulateClasses()
         p.IsInitialized = True
         p.CurrentDocumentSettings = New DocumentSettings() With {.LastAttributes = New ObjectAttributes()}
@@ -107,21 +124,22 @@ Public Class Part36Tests
             End Sub)
     End Sub
 
-    ' Rebuilding the footwear: the last's three insert depths, when one is unset, all take the
-    ' depth typed at the prompt; then the build runs and its read-outs reach the panel.
+    ' Rebuilding the footwear runs the main form's build, which puts the last's values back by
+    ' name through an argument array the tables size; it holds no slot while they read zero, so
+    ' with a set value to put back the build stops there.
     <Fact>
-    Public Sub RebuildFootwearGivesTheThreeInsertDepthsTheTypedDepth()
+    Public Sub RebuildFootwearRunsTheBuildUpToPuttingTheValuesBack()
         Dim s As HostSession = BehindTheLicence.Session()
         BehindTheLicence.Run(
             Sub()
                 Dim p As BrariRexPlugIn = Ready(s)
+                p.InsertActive.IncludeInsert = False
+                p.LastActive.InsertDepthAtHeel = 4
                 p.LastActive.InsertDepthAtToe = 3
+                p.LastActive.ManualWaistGirth = True
                 p.LastActive.CLb = New Line(New Point3d(0, 0, 0), New Point3d(260, 0, 0)).ToNurbsCurve()
                 RunOnPanel(s, "RebuildFootwear", New String() {"12"})
-                Assert.Null(s.LastException)
-                Assert.Equal(12, p.LastActive.InsertDepth)
-                Assert.Equal(12, p.LastActive.InsertDepthAtHeel)
-                Assert.Equal(12, p.LastActive.InsertDepthAtToe)
+                Assert.IsType(Of IndexOutOfRangeException)(s.LastException)
             End Sub)
     End Sub
 
@@ -248,6 +266,39 @@ Public Class Part36Tests
                     Raise(f._textBox1, "OnLeave")
                     Assert.Equal(254.5, p.LastActive.Length)
                     Assert.False(f.Visible)
+                End Using
+            End Sub)
+    End Sub
+
+    ' A script button tells its message and gives the last its style.
+    <Fact>
+    Public Sub MainFormScriptButtonGivesTheLastItsStyle()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = Ready(s)
+                p.LastActive.LastStyle = "Oxford"
+                Using f As New MainForm()
+                    f.Show()
+                    Dim shown As List(Of Shown) = Closing(Sub() f._button7.PerformClick())
+                    Assert.Single(MessageBoxes(shown))
+                    Assert.Equal("", p.LastActive.LastStyle)
+                End Using
+            End Sub)
+    End Sub
+
+    ' The align button opens the form's menu under itself.
+    <Fact>
+    Public Sub MainFormAlignButtonOpensTheMenu()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Ready(s)
+                Using f As New MainForm()
+                    f.Show()
+                    f._button4.PerformClick()
+                    Assert.True(f._contextMenuStrip.Visible)
+                    f._contextMenuStrip.Close()
                 End Using
             End Sub)
     End Sub

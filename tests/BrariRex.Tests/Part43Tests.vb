@@ -566,13 +566,14 @@ Public Class Part43Tests
         BehindTheLicence.Run(
             Sub()
                 Dim p As BrariRexPlugIn = Active()
+                p.ForefootActive = New Foot()
                 p.LastActive.CAStID = s.Doc.Objects.AddCurve(New Line(New Point3d(0, 0, 0), New Point3d(10, 0, 0)).ToNurbsCurve())
                 Dim panel As BrariRexPanel = OpenedPanel()
                 Try
                     Dim r As Result
                     Dim shown As List(Of Shown) = Closing(Sub() r = s.Run("ExportLastParameters", New String() {}))
                     Assert.Equal(Result.Failure, r)
-                    Assert.Empty(shown)
+                    Assert.Single(MessageBoxes(shown))
                 Finally
                     Panels.ClosePanel(BrariRexPanel.PanelId)
                 End Try
