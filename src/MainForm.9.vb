@@ -117,7 +117,7 @@ Partial Friend NotInheritable Class MainForm
         ' that will not convert, any values already written stay on the target. The later steps,
         ' including the final Invoke, do not run.
         Try
-            Dim target As BrariRex.Last = SingletonHolder456.GetLast(SingletonHolder455.GetInstance())
+            Dim target As Global.BrariRex.Last = SingletonHolder456.GetLast(SingletonHolder455.GetInstance())
             ' For this product type the size code is set to -1 and the method returns at once. No
             ' slot flag is written, the measurements are not refreshed, and
             ' SingletonHolder06.Invoke is not called.

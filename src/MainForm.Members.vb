@@ -4,7 +4,8 @@ Partial Friend NotInheritable Class MainForm
     ' read when the form loads (after RunDocumentCommand has filled it). The build button takes
     ' the form back into the design (BuildDocument); each entry box gives its value to the last
     ' when it is left (OnInputChanged01-19); the other buttons run the grid, snap, align and
-    ' script handlers in the order the buttons are made.
+    ' script handlers in the order the buttons are made; the first list fills the other two, which
+    ' give the last its size and width (MainForm.9).
     Protected Overrides Sub OnLoad(e As EventArgs)
         MyBase.OnLoad(e)
         AddHandler _button1.Click, Sub(sender, args) BuildDocument()
@@ -16,6 +17,9 @@ Partial Friend NotInheritable Class MainForm
         AddHandler _button7.Click, AddressOf ScriptButton3_Click
         AddHandler _button8.Click, AddressOf ScriptButton4_Click
         AddHandler _button9.Click, AddressOf ScriptButton5_Click
+        AddHandler _comboBox1.SelectedIndexChanged, AddressOf RefreshChartSeries
+        AddHandler _cacheLevelCombo.SelectedIndexChanged, AddressOf ApplyPlotValues
+        AddHandler _comboBox3.SelectedIndexChanged, AddressOf ApplyPlotValues
         AddHandler FirstChartBinder.GetControl(Me).Leave, AddressOf OnInputChanged01
         AddHandler SecondChartBinder.GetControl(Me).Leave, AddressOf OnInputChanged02
         AddHandler ShapeOffsetBinder.GetControl(Me).Leave, AddressOf OnInputChanged03

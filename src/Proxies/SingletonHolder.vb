@@ -3976,12 +3976,37 @@ Friend NotInheritable Class SingletonHolder495
     End Sub
 End Class
 Friend NotInheritable Class SingletonHolder06
-    Friend Shared Sub HideForm(f As Form)
-        f.Hide()
+    ' The form's Template (MainForm.10, the plain twin of MainForm.9, calls it so; it is declared
+    ' nowhere): the form's values taken into the design, which is the form's BuildDocument.
+    Friend Shared Sub HideForm(f As MainForm)
+        f.BuildDocument()
+    End Sub
+    Friend Shared Sub Invoke(f As MainForm)
+        f.BuildDocument()
     End Sub
 End Class
 Friend NotInheritable Class SingletonHolder57
     Friend Shared Function Absolute(value As Integer) As Integer
         Return Math.Abs(value)
     End Function
+End Class
+Friend NotInheritable Class SingletonHolder59
+    Friend Shared Sub ClearItems(items As ComboBox.ObjectCollection)
+        items.Clear()
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder60
+    Friend Shared Function AddItem(items As ComboBox.ObjectCollection, item As Object) As Integer
+        Return items.Add(item)
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder61
+    Friend Shared Function GetText(c As Control) As String
+        Return c.Text
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder62
+    Friend Shared Sub SetText(c As Control, value As String)
+        c.Text = value
+    End Sub
 End Class

@@ -253,7 +253,9 @@ Public Class Part36Tests
             End Sub)
     End Sub
 
-    ' Leaving an entry box gives its value to the last; the form then hides as its rule says.
+    ' Leaving an entry box gives its value to the last, then the form takes itself into the design
+    ' (its build): the section totals follow, and with no foot in session the last's length is
+    ' fitted to the foot's again.
     <Fact>
     Public Sub MainFormEntryBoxGivesItsValueToTheLast()
         Dim s As HostSession = BehindTheLicence.Session()
@@ -262,10 +264,15 @@ Public Class Part36Tests
                 Dim p As BrariRexPlugIn = Ready(s)
                 Using f As New MainForm()
                     f.Show()
+                    For Each box As TextBox In New TextBox() {f._textBox11, f._textBox13, f._textBox15, f._textBox17, f._textBox19, f._textBox20, f._textBox22, f._textBox23, f._textBox24}
+                        box.Text = "0"
+                    Next
+                    p.ForefootActive = New Foot() With {.Length = 250}
+                    f._textBox13.Text = "1.5"
                     f._textBox1.Text = "254.5"
                     Raise(f._textBox1, "OnLeave")
-                    Assert.Equal(254.5, p.LastActive.Length)
-                    Assert.False(f.Visible)
+                    Assert.Equal(1.5, p.LastActive.AllowanceHeelWidth)
+                    Assert.Equal(250, p.LastActive.Length)
                 End Using
             End Sub)
     End Sub
@@ -299,6 +306,24 @@ Public Class Part36Tests
                     f._button4.PerformClick()
                     Assert.True(f._contextMenuStrip.Visible)
                     f._contextMenuStrip.Close()
+                End Using
+            End Sub)
+    End Sub
+
+    ' Choosing a width in the main form gives the last its size: the type list's first entry (the
+    ' one every list starts with) means no size.
+    <Fact>
+    Public Sub MainFormWidthChoiceWithoutATypeClearsTheSize()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = Ready(s)
+                p.LastActive.SizeIndex = 7
+                Using f As New MainForm()
+                    f.Show()
+                    f._comboBox3.Items.Add("E")
+                    f._comboBox3.SelectedIndex = 0
+                    Assert.Equal(-1, p.LastActive.SizeIndex)
                 End Using
             End Sub)
     End Sub
