@@ -99,4 +99,35 @@ Public Class Part37Tests
         End Try
     End Sub
 
+    ' The bottom's commit (the sole's 2D curves): a bottom type adds its four outline curves under
+    ' their names with the bottom attributes and keeps their ids; cancelled, it stops there, and
+    ' the coupler of a last not separated is only previewed. The coupler types add nothing when
+    ' cancelled.
+    <Fact>
+    Public Sub BottomCommitAddsTheSolesOutlineAndStopsWhenCancelled()
+        HostSession.Load(GetType(BrariRexPlugIn).Assembly.Location)
+        Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+        p.LastActive = New Last()
+        p.BottomActive = New Bottom With {.TypeNO = 13, .Bottom2D = Curve(200), .BottomL2D = Curve(90), .BottomR2D = Curve(95), .BottomD2D = Curve(20)}
+        p.CurrentDocumentSettings = New DocumentSettings With {.BottomAttributes = New ObjectAttributes(), .COPAttributes = New ObjectAttributes()}
+        Dim doc As RhinoDoc = RhinoDoc.ActiveDoc
+        Dim b As Bottom = p.BottomActive
+        Assert.True(b.CommitObject(doc, True))
+        Assert.Equal("Bottom2D BottomL2D BottomR2D BottomD2D", String.Join(" ", {b.Bottom2DID, b.BottomL2DID, b.BottomR2DID, b.BottomD2DID}.Select(Function(id) doc.Objects.FindId(id).Attributes.Name)))
+        Assert.Same(b.BottomD2D, GeometryOf(doc, b.BottomD2DID))
+        ' Not cancelled, an active bottom whose last is not separated previews its coupler.
+        b.IncludeBottom = True
+        b.Coupler2D_Upper = Curve(30)
+        PreviewModule.PreviewConduit.PreviewObjects.Clear()
+        Assert.True(b.CommitObject(doc, False))
+        Assert.Equal(Guid.Empty, b.Coupler2D_UpperID)
+        Assert.Contains(PreviewModule.PreviewConduit.PreviewObjects, Function(o) o.Geometry Is b.Coupler2D_Upper AndAlso o.LayerType = "Preview")
+        ' A coupler type cancelled adds nothing.
+        Dim count As Integer = doc.Objects.Count()
+        b.TypeNO = 24
+        Assert.True(b.CommitObject(doc, True))
+        Assert.Equal(count, doc.Objects.Count())
+        PreviewModule.PreviewConduit.PreviewObjects.Clear()
+    End Sub
+
 End Class
