@@ -180,6 +180,9 @@ Partial Public Class Bottom
             HeelBottomWidth = value
         End Set
     End Property
+    ' Part #43 (print preparation): the bottom's print value and mode
+    Public Property PrintValue As Integer
+    Public Property PrintMode As String
     ' Part #40 (feet): the part's document objects as the edit-curve command draws, highlights,
     ' selects, shows and hides them (PartDocumentObjects).
     Friend Sub Draw(doc As RhinoDoc)

@@ -4,10 +4,6 @@ Imports Rhino.Geometry
 Imports Rhino.DocObjects
 
 Partial Public Class Insert
-    ' Part #40 (feet): what lies under the 3D foot when it is placed on the insert (Foot.8).
-    Public Property Enabled As Boolean
-    Public Property HasShell As Boolean
-    Public Property ShellCurve As Curve
     ' Part #41 (orthotics)
     Public Property SolidFoot As Brep
     Public Property SolePlateInsole As Brep
@@ -74,6 +70,40 @@ Partial Public Class Insert
     Public Function InsertBrep() As Brep
         Return InsertBody
     End Function
+    ' Part #43 (print preparation): the insert's print sheet values that no file declares
+    Public Property IsCustom As Boolean
+    Public Property NotFixedDotSize As Boolean
+    Public Property FixedDotSize As Boolean
+    Public Property PrintHalfTonePattern As Boolean
+    Public Property PrintHalfTonePatternNotChecked As Boolean
+    Public Property PreviewWithFlash As Boolean
+    Public Property InvertDriverSave As Boolean
+    Public Property PrinterXSim As Boolean
+    Public Property XLineHeight As Boolean
+    Public Property SavePSharp As Boolean
+    Public Property PrintExternal As Boolean
+    Public Property PrintSharpness As String
+    Public Property BrightMax As String
+    Public Property Length As Double
+    Public Property Width As Double
+    Public Property HeelHeight As Double
+    Public Property ToeSpring As Double
+    Public Property ArchHeight As Double
+    Public Property HeelCup As Double
+    Public Property Margin As Double
+    Public Property SaveKeepZ As Double
+    Public Property TextUnderlineOffset As Double
+    Public Property UnclosedLine As Double
+    Public Property ContourParameterExport2 As Double
+    Public Property ContourParameterExport3 As Double
+    Public Property ContourParameterExport4 As Double
+    Public Property SketchMode As Double
+    Public Property ClosedLine1 As Double
+    Public Property ZCutOut As Double
+    Public Property ZCutIn As Double
+    Public Property ZCutOff As Double
+    Public Property FSD As Double
+    Public Property FillSpeed As Double
     ' Part #43 (material thicknesses): MaterialThicknesses saves its box 43 here
     Public Property Thickness43 As Double
     ' Part #43 (options): the document the options dialog binds the insert to before it rebuilds the last's shapes (not stored with the insert)
@@ -179,4 +209,109 @@ Partial Public Class Insert
             InsertDepthAtToe = value
         End Set
     End Property
+    ' Part #40 (feet): what lies under the 3D foot when it is placed on the insert (Foot.8).
+    Public Property Enabled As Boolean
+    Public Property HasShell As Boolean
+    Public Property ShellCurve As Curve
+    ' The design curves (Insert.9): the base point and its offset along the guide curve, the end
+    ' heights of the heel and toe points, the top outline, and the two optional markers.
+    Public Property BasePoint As Point3d
+    Public Property CenterOffset As Double
+    Public Property StartHeight As Double
+    Public Property EndHeight As Double
+    Public Property TopOutline As NurbsCurve
+    Public Property IncludeFirstMarker As Boolean
+    Public Property FirstMarkerLongSide As Double
+    Public Property FirstMarkerShiftX As Double
+    Public Property FirstMarkerShiftY As Double
+    Public Property FirstMarkerShortSide As Double
+    Public Property FirstMarkerCenter As Point3d
+    Public Property FirstMarkerCurve As NurbsCurve
+    Public Property IncludeSecondMarker As Boolean
+    Public Property SecondMarkerShiftX As Double
+    Public Property SecondMarkerShiftY As Double
+    Public Property SecondMarkerPoint As Point3d
+    Public Property SecondMarkerBackCurve As NurbsCurve
+    Public Property SecondMarkerFrontCurve As NurbsCurve
+    Public Property SecondMarkerLine As NurbsCurve
+    ' The cross sections (Insert.10): the medial coordinate plane and the level its side curves
+    ' are offset by.
+    Public Property RFCoordinatePlane As Plane
+    Public Property Level As Double
+    ' The outline curves the orthotic's twist moves (TwistOrthotic), and its toe and lift-top offsets.
+    Public Property HalluxVertical As NurbsCurve
+    Public Property LatArchNoTop As NurbsCurve
+    Public Property PtHeel As NurbsCurve
+    Public Property LatHeelNoTop As NurbsCurve
+    Public Property MedialSutureLine As NurbsCurve
+    Public Property MedRay As NurbsCurve
+    Public Property HallPt2 As NurbsCurve
+    Public Property PtM5 As NurbsCurve
+    Public Property HallMid As NurbsCurve
+    Public Property PtDipArch As NurbsCurve
+    Public Property Ltnarch As NurbsCurve
+    Public Property LateralCurve As NurbsCurve
+    Public Property TrimToeSpline As NurbsCurve
+    ' The toe strain: the trimmed toe spline offset on the world XY plane by the front edge's bevel
+    ' distance, at the document's tolerance; the first offset replaces it.
+    Public Sub OffsetToeStrain(doc As RhinoDoc)
+        If TrimToeSpline Is Nothing Then Return
+        Dim offsets As Curve() = TrimToeSpline.Offset(Plane.WorldXY, FrontEdgeBevelDistance, doc.ModelAbsoluteTolerance, CurveOffsetCornerStyle.Sharp)
+        If offsets IsNot Nothing AndAlso offsets.Length > 0 Then TrimToeSpline = offsets(0).ToNurbsCurve()
+    End Sub
+    ' The lift top removed: the top edge lowered by the top cover's thickness.
+    Public Sub OffsetLiftTop(doc As RhinoDoc)
+        If TopEdge Is Nothing Then Return
+        TopEdge.Translate(0, 0, -TopCoverThickness)
+    End Sub
+    ' Part #42 (CreateMetPad): the pad sits on the insert's top (as AddMetpad projects its pad onto
+    ' it); the pad the script makes, the prepared pad and its document object, and the two checks
+    ' that stay pending until they pass.
+    Public Property SoleBrep As Brep
+        Get
+            Return InsertTop
+        End Get
+        Set(value As Brep)
+            InsertTop = value
+        End Set
+    End Property
+    Public Property MetPadBrep As Brep
+    Public Property MetPadResultBrep As Brep
+    Public Property MetPadObjectId As Guid
+    Public Property IfContactCheckPending As Boolean
+    Public Property IfOverlapCheckPending As Boolean
+
+    ''' <summary>The prepared pad is a copy of the pad the script made, with its planar holes capped when asked.</summary>
+    Public Sub PrepareMetPad(doc As RhinoDoc, capHoles As Boolean)
+        If MetPadBrep Is Nothing Then
+            MetPadResultBrep = Nothing
+            Return
+        End If
+        Dim pad As Brep = MetPadBrep.DuplicateBrep()
+        If capHoles Then
+            Dim capped As Brep = pad.CapPlanarHoles(doc.ModelAbsoluteTolerance)
+            If capped IsNot Nothing Then pad = capped
+        End If
+        MetPadResultBrep = pad
+    End Sub
+
+    ''' <summary>The pad (as the script made it, or as prepared) shares no volume with the sole.</summary>
+    Public Function IsOverlapFree(doc As RhinoDoc, asMade As Boolean) As Boolean
+        Dim pad As Brep = If(asMade, MetPadBrep, MetPadResultBrep)
+        If pad Is Nothing OrElse SoleBrep Is Nothing Then Return False
+        Dim common As Brep() = Brep.CreateBooleanIntersection(pad, SoleBrep, doc.ModelAbsoluteTolerance)
+        Return common Is Nothing OrElse common.Length = 0
+    End Function
+
+    ''' <summary>The pad touches the sole: their boxes meet within the document's tolerance.</summary>
+    Public Function IsContactingSole(doc As RhinoDoc) As Boolean
+        Dim pad As Brep = If(MetPadResultBrep, MetPadBrep)
+        If pad Is Nothing OrElse SoleBrep Is Nothing Then Return False
+        Dim padBox As BoundingBox = pad.GetBoundingBox(True)
+        padBox.Inflate(doc.ModelAbsoluteTolerance)
+        Dim soleBox As BoundingBox = SoleBrep.GetBoundingBox(True)
+        Return padBox.Min.X <= soleBox.Max.X AndAlso soleBox.Min.X <= padBox.Max.X AndAlso
+               padBox.Min.Y <= soleBox.Max.Y AndAlso soleBox.Min.Y <= padBox.Max.Y AndAlso
+               padBox.Min.Z <= soleBox.Max.Z AndAlso soleBox.Min.Z <= padBox.Max.Z
+    End Function
 End Class

@@ -759,6 +759,9 @@ Friend NotInheritable Class SingletonHolder14
     Friend Shared Function Cosine(ByVal angle As Double) As Double
         Return Math.Cos(angle)
     End Function
+    Friend Shared Function Evaluate(ByVal angle As Double) As Double
+        Return Math.Cos(angle)
+    End Function
 End Class
 Friend NotInheritable Class SingletonHolder464
     Friend Shared Function Round(ByVal value As Double, ByVal digits As Integer) As Double
@@ -776,6 +779,9 @@ Friend NotInheritable Class SingletonHolder464
     Friend Shared Function RoundValue(ByVal value As Double, ByVal digits As Integer) As Double
         Return Math.Round(value, digits)
     End Function
+    Friend Shared Function RoundTo(ByVal value As Double, ByVal digits As Integer) As Double
+        Return Math.Round(value, digits)
+    End Function
 End Class
 Friend NotInheritable Class SingletonHolder520
     Friend Shared Function Apply(ByVal angle As Double) As Double
@@ -788,6 +794,12 @@ Friend NotInheritable Class SingletonHolder520
         Return Math.Sin(angle)
     End Function
     Friend Shared Function GetFactor(ByVal angle As Double) As Double
+        Return Math.Sin(angle)
+    End Function
+    Friend Shared Function Evaluate(ByVal angle As Double) As Double
+        Return Math.Sin(angle)
+    End Function
+    Friend Shared Function Convert(ByVal angle As Double) As Double
         Return Math.Sin(angle)
     End Function
 End Class
@@ -817,12 +829,21 @@ Friend NotInheritable Class SingletonHolder535
     Friend Shared Function GetModel(p As BrariRex.BrariRexPlugIn) As Bottom
         Return p.BottomActive
     End Function
+    Friend Shared Function GetData(p As BrariRex.BrariRexPlugIn) As Bottom
+        Return p.BottomActive
+    End Function
+    Friend Shared Function GetLastSettings(p As BrariRex.BrariRexPlugIn) As Bottom
+        Return p.BottomActive
+    End Function
 End Class
 Friend NotInheritable Class SingletonHolder465
     Friend Shared Function Round(value As Double) As Double
         Return Math.Round(value)
     End Function
     Friend Shared Function tai(value As Double) As Double
+        Return Math.Round(value)
+    End Function
+    Friend Shared Function RoundValue(value As Double) As Double
         Return Math.Round(value)
     End Function
 End Class
@@ -845,6 +866,9 @@ Friend NotInheritable Class SingletonHolder459
         Return Rhino.Input.RhinoGet.GetNumber(prompt, acceptNothing, value)
     End Function
     Friend Shared Function szw(prompt As String, acceptNothing As Boolean, ByRef value As Double) As Rhino.Commands.Result
+        Return Rhino.Input.RhinoGet.GetNumber(prompt, acceptNothing, value)
+    End Function
+    Friend Shared Function EditNumber(prompt As String, acceptNothing As Boolean, ByRef value As Double) As Rhino.Commands.Result
         Return Rhino.Input.RhinoGet.GetNumber(prompt, acceptNothing, value)
     End Function
 End Class
@@ -934,6 +958,12 @@ Friend NotInheritable Class SingletonHolder529
     Friend Shared Sub AttachDocument(p As BrariRex.BrariRexPlugIn, doc As Rhino.RhinoDoc)
         p.Doc = doc
     End Sub
+    Friend Shared Sub tfg(p As BrariRex.BrariRexPlugIn, doc As Rhino.RhinoDoc)
+        p.Doc = doc
+    End Sub
+    Friend Shared Sub Attach(p As BrariRex.BrariRexPlugIn, doc As Rhino.RhinoDoc)
+        p.Doc = doc
+    End Sub
 End Class
 Friend NotInheritable Class SingletonHolder530
     Friend Shared Sub GetLastSetProperties(p As BrariRex.BrariRexPlugIn)
@@ -960,6 +990,12 @@ Friend NotInheritable Class SingletonHolder530
     Friend Shared Sub LoadSavedData(p As BrariRex.BrariRexPlugIn)
         p.PopulatePerspectiveView()
     End Sub
+    Friend Shared Sub tfi(p As BrariRex.BrariRexPlugIn)
+        p.PopulatePerspectiveView()
+    End Sub
+    Friend Shared Sub Reset(p As BrariRex.BrariRexPlugIn)
+        p.PopulatePerspectiveView()
+    End Sub
 End Class
 Friend NotInheritable Class SingletonHolder532
     Friend Shared Function GetView(p As BrariRex.BrariRexPlugIn) As Rhino.Display.RhinoView
@@ -974,6 +1010,12 @@ Friend NotInheritable Class SingletonHolder532
     Friend Shared Function Resolve(p As BrariRex.BrariRexPlugIn) As Rhino.Display.RhinoView
         Return p.PerspectiveView
     End Function
+    Friend Shared Function tfm(p As BrariRex.BrariRexPlugIn) As Rhino.Display.RhinoView
+        Return p.PerspectiveView
+    End Function
+    Friend Shared Function GetSettings(p As BrariRex.BrariRexPlugIn) As Rhino.Display.RhinoView
+        Return p.PerspectiveView
+    End Function
 End Class
 Friend NotInheritable Class SingletonHolder533
     Friend Shared Sub SetActiveView(views As Rhino.DocObjects.Tables.ViewTable, view As Rhino.Display.RhinoView)
@@ -986,6 +1028,9 @@ Friend NotInheritable Class SingletonHolder533
         views.ActiveView = view
     End Sub
     Friend Shared Sub SetView(views As Rhino.DocObjects.Tables.ViewTable, view As Rhino.Display.RhinoView)
+        views.ActiveView = view
+    End Sub
+    Friend Shared Sub tfo(views As Rhino.DocObjects.Tables.ViewTable, view As Rhino.Display.RhinoView)
         views.ActiveView = view
     End Sub
 End Class
@@ -1017,6 +1062,9 @@ Friend NotInheritable Class SingletonHolder534
     Friend Shared Sub SetSuspended(p As BrariRex.BrariRexPlugIn, value As Boolean)
         p.IsInitialized = value
     End Sub
+    Friend Shared Sub tfq(p As BrariRex.BrariRexPlugIn, value As Boolean)
+        p.IsInitialized = value
+    End Sub
 End Class
 Friend NotInheritable Class SingletonHolder453
     Friend Shared Function EulerPoly(ByVal geom As Last, ByVal ParamArray p() As Rhino.Geometry.Point3d) As Rhino.Geometry.Mesh
@@ -1046,6 +1094,12 @@ Friend NotInheritable Class SingletonHolder468
         Return l.Length
     End Function
     Friend Shared Function GetLength(l As Last) As Double
+        Return l.Length
+    End Function
+    Friend Shared Function GetLastSVSN(l As Last) As Double
+        Return l.Length
+    End Function
+    Friend Shared Function GetHalfWidth(l As Last) As Double
         Return l.Length
     End Function
 End Class
@@ -3376,6 +3430,16 @@ Friend NotInheritable Class SingletonHolder521
         o.BallWidth = value
     End Sub
 End Class
+Friend NotInheritable Class SingletonHolder506
+    Friend Shared Function GetValue(o As Last) As Double
+        Return o.MedialBallWidthPerp
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder512
+    Friend Shared Function GetValue(o As Last) As Double
+        Return o.LateralBallWidthPerp
+    End Function
+End Class
 Friend NotInheritable Class SingletonHolder480
     Friend Shared Sub SetCommandPrompt(g As Rhino.Input.Custom.GetOption, prompt As String)
         g.SetCommandPrompt(prompt)
@@ -3635,9 +3699,15 @@ Friend NotInheritable Class SingletonHolder48
     Friend Shared Sub SetCombined(o As Last, value As Rhino.Geometry.Brep)
         o.BLJoinedWithBottom = value
     End Sub
+    Friend Shared Sub SetValue(o As Last, value As Rhino.Geometry.Brep)
+        o.BLJoinedWithBottom = value
+    End Sub
 End Class
 Friend NotInheritable Class SingletonHolder49
     Friend Shared Function GetCombined(o As Last) As Rhino.Geometry.Brep
+        Return o.BLJoinedWithBottom
+    End Function
+    Friend Shared Function GetValue(o As Last) As Rhino.Geometry.Brep
         Return o.BLJoinedWithBottom
     End Function
 End Class
@@ -3646,7 +3716,7 @@ Friend NotInheritable Class SingletonHolder56
         Return p.ValueBox25
     End Function
     Friend Shared Function adpm(p As BrariRexPanel) As System.Windows.Forms.Control
-        Return p.ValueBox26
+        Return p.ValueBox25
     End Function
 End Class
 Friend NotInheritable Class SingletonHolder466
@@ -3662,6 +3732,27 @@ Friend NotInheritable Class SingletonHolder46
     Friend Shared Function RebuildLast(o As Last, doc As Rhino.RhinoDoc) As Object
         Return o.BuildPrimaryGeometry(doc)
     End Function
+End Class
+
+Friend NotInheritable Class SingletonHolder504
+    Friend Shared Function Update(o As Last) As Object
+        Return o.CalculateTertiaryParameters()
+    End Function
+    Friend Shared Function Refresh(o As Last) As Object
+        Return o.CalculateTertiaryParameters()
+    End Function
+    Friend Shared Function Apply(o As Last) As Object
+        Return o.CalculateTertiaryParameters()
+    End Function
+End Class
+
+Friend NotInheritable Class SingletonHolder505
+    Friend Shared Sub Update(o As Last)
+        o.RecalculateValues()
+    End Sub
+    Friend Shared Sub Clean(o As Last)
+        o.RecalculateValues()
+    End Sub
 End Class
 Friend NotInheritable Class SingletonHolder223
     Friend Shared Function GetId(b As Bottom) As Guid
@@ -3817,4 +3908,14 @@ Friend NotInheritable Class SingletonHolder222
     Friend Shared Function Run(b As Bottom, doc As Rhino.RhinoDoc) As Boolean
         Return b.BuildSecondaryGeometry(doc)
     End Function
+End Class
+Friend NotInheritable Class SingletonHolder54
+    Friend Shared Sub RebuildBottom(o As Bottom, doc As Rhino.RhinoDoc)
+        o.BuildPrimaryGeometry(doc)
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder55
+    Friend Shared Sub RebuildEdge(o As Bottom, doc As Rhino.RhinoDoc)
+        o.BuildSecondaryGeometry(doc)
+    End Sub
 End Class
