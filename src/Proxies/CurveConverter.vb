@@ -55,4 +55,7 @@ Friend NotInheritable Class CurveConverter3
     Friend Shared Function ToNurbsCurve(curve As Rhino.Geometry.Curve) As Rhino.Geometry.Curve
         Return curve.DuplicateCurve()
     End Function
+    Friend Shared Function Convert(curve As Rhino.Geometry.Curve) As Rhino.Geometry.Curve
+        Return curve.DuplicateCurve()
+    End Function
 End Class

@@ -45,3 +45,8 @@ Friend NotInheritable Class Holder543
         Return curve.Trim(domain)
     End Function
 End Class
+Friend NotInheritable Class Holder114
+    Friend Shared Function Build(startPoint As Rhino.Geometry.Point3d, endPoint As Rhino.Geometry.Point3d, direction As Rhino.Geometry.Vector3d, lengthFactor As Double) As Rhino.Geometry.NurbsCurve
+        Return BrepOperations.BuildCurveFromPlane(startPoint, endPoint, direction, lengthFactor)
+    End Function
+End Class

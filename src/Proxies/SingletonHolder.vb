@@ -835,6 +835,9 @@ Friend NotInheritable Class SingletonHolder535
     Friend Shared Function GetLastSettings(p As BrariRex.BrariRexPlugIn) As Bottom
         Return p.BottomActive
     End Function
+    Friend Shared Function Resolve(p As BrariRex.BrariRexPlugIn) As Bottom
+        Return p.BottomActive
+    End Function
 End Class
 Friend NotInheritable Class SingletonHolder465
     Friend Shared Function Round(value As Double) As Double
@@ -844,6 +847,9 @@ Friend NotInheritable Class SingletonHolder465
         Return Math.Round(value)
     End Function
     Friend Shared Function RoundValue(value As Double) As Double
+        Return Math.Round(value)
+    End Function
+    Friend Shared Function Evaluate(value As Double) As Double
         Return Math.Round(value)
     End Function
 End Class
@@ -897,6 +903,9 @@ Friend NotInheritable Class SingletonHolder500
         Return o.InstepGirth
     End Function
     Friend Shared Function GetScale(o As Last) As Double
+        Return o.InstepGirth
+    End Function
+    Friend Shared Function GetLength(o As Last) As Double
         Return o.InstepGirth
     End Function
 End Class
@@ -1100,6 +1109,9 @@ Friend NotInheritable Class SingletonHolder468
         Return l.Length
     End Function
     Friend Shared Function GetHalfWidth(l As Last) As Double
+        Return l.Length
+    End Function
+    Friend Shared Function GetFactor(l As Last) As Double
         Return l.Length
     End Function
 End Class
@@ -3918,4 +3930,9 @@ Friend NotInheritable Class SingletonHolder55
     Friend Shared Sub RebuildEdge(o As Bottom, doc As Rhino.RhinoDoc)
         o.BuildSecondaryGeometry(doc)
     End Sub
+End Class
+Friend NotInheritable Class SingletonHolder001
+    Friend Shared Function [Get](b As Bottom) As Rhino.Geometry.NurbsCurve
+        Return b.CSBToeFront
+    End Function
 End Class

@@ -1,0 +1,12 @@
+' Members of DeactivatebravoTor that files of the first commit call and that no file declares
+' (DESIGN.md, "Members that exist nowhere").
+Namespace BrariRex
+    Partial Public Class DeactivatebravoTor
+        ' Part #37 (the build buttons)
+        ' The state key a table-driven state machine (Bottom.7's ApplyThicknessScaling) takes: the
+        ' table entry, as Morph.ResolveStateKey gives it.
+        Friend Shared Function SelectConstant(index As Integer) As Integer
+            Return DataTables.GetInt(index)
+        End Function
+    End Class
+End Namespace
