@@ -130,4 +130,20 @@ Public Class Part37Tests
         PreviewModule.PreviewConduit.PreviewObjects.Clear()
     End Sub
 
+    ' The shoe's body design needs the last's SubD: a last that makes none stops it with a message;
+    ' the bottom's build flag is written (the table's value) before the check.
+    <Fact>
+    Public Sub ShoeBodyDesignStopsWhenTheLastMakesNoSubD()
+        HostSession.Load(GetType(BrariRexPlugIn).Assembly.Location)
+        Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+        p.LastActive = New Last With {.MakeSubD = False}
+        p.BottomActive = New Bottom With {.BuildBottomBody = True}
+        p.CurrentDocumentSettings = New DocumentSettings()
+        Dim result As Boolean = True
+        Dim shown As List(Of ShownWindows.Shown) = ShownWindows.Closing(Sub() result = p.BottomActive.DesignBodyForShoes(RhinoDoc.ActiveDoc))
+        Assert.False(result)
+        Assert.Single(shown)
+        Assert.False(p.BottomActive.BuildBottomBody)
+    End Sub
+
 End Class
