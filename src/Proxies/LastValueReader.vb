@@ -2,6 +2,9 @@ Friend NotInheritable Class LastValueReader
     Friend Shared Function Read(o As Last) As Double
         Return o.OverallLastLength
     End Function
+    Friend Shared Function GetValue(o As Last) As Double
+        Return o.OverallLastLength
+    End Function
 End Class
 Friend NotInheritable Class LastValueReader04
     Friend Shared Function GetValue(o As Last) As Double
