@@ -25,4 +25,7 @@ Friend NotInheritable Class BrepSelector
     Friend Shared Function GetStoredState(o As DocumentSettings) As Boolean
         Return o.CurrentlyEditing
     End Function
+    Friend Shared Function [Select](s As DocumentSettings) As Object
+        Return s.ShowSurfacesWhenUpdating
+    End Function
 End Class

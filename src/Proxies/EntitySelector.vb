@@ -11,4 +11,7 @@ Friend NotInheritable Class EntitySelector
     Friend Shared Function SelectEntities(s As DocumentSettings) As Rhino.DocObjects.Layer
         Return s.LayerLastDimensions
     End Function
+    Friend Shared Function GetControl(s As DocumentSettings) As Rhino.DocObjects.Layer
+        Return s.LayerLastDimensions
+    End Function
 End Class

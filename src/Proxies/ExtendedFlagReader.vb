@@ -8,4 +8,7 @@ Friend NotInheritable Class ExtendedFlagReader
     Friend Shared Function GetFlag(o As DocumentSettings) As Boolean
         Return o.UpdateComponentBody
     End Function
+    Friend Shared Function ReadFlag(s As DocumentSettings) As Object
+        Return s.ShowExtremesCurves
+    End Function
 End Class

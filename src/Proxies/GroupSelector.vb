@@ -11,4 +11,10 @@ Friend NotInheritable Class GroupSelector
     Friend Shared Function SelectGroups(s As DocumentSettings) As Rhino.DocObjects.Layer
         Return s.LayerInsertCurves
     End Function
+    Friend Shared Function GetControl(s As DocumentSettings) As Rhino.DocObjects.Layer
+        Return s.LayerInsertCurves
+    End Function
+    Friend Shared Function GetObjects(s As DocumentSettings) As Rhino.DocObjects.Layer
+        Return s.LayerInsertCurves
+    End Function
 End Class

@@ -11,4 +11,7 @@ Friend NotInheritable Class HatchSelector
     Friend Shared Function SelectHatches(s As DocumentSettings) As Rhino.DocObjects.Layer
         Return s.LayerInsertDimensions
     End Function
+    Friend Shared Function GetControl(s As DocumentSettings) As Rhino.DocObjects.Layer
+        Return s.LayerInsertDimensions
+    End Function
 End Class

@@ -11,4 +11,7 @@ Friend NotInheritable Class LayerNameMapperD
     Friend Shared Function MapLayerNames(s As DocumentSettings) As Rhino.DocObjects.Layer
         Return s.LayerFootSurfaces
     End Function
+    Friend Shared Function GetControl(s As DocumentSettings) As Rhino.DocObjects.Layer
+        Return s.LayerFootSurfaces
+    End Function
 End Class

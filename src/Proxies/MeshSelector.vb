@@ -11,4 +11,7 @@ Friend NotInheritable Class MeshSelector
     Friend Shared Function GetControl(s As DocumentSettings) As Rhino.DocObjects.Layer
         Return s.LayerHeelCurves
     End Function
+    Friend Shared Function GetObjects(s As DocumentSettings) As Rhino.DocObjects.Layer
+        Return s.LayerHeelCurves
+    End Function
 End Class

@@ -7,4 +7,7 @@ Friend NotInheritable Class ObjectIdReader
     Friend Shared Function GetId(attributes As Rhino.DocObjects.ObjectAttributes) As Integer
         Return attributes.LayerIndex
     End Function
+    Friend Shared Function GetIds(foot As Foot) As Guid
+        Return foot.Foot2DID
+    End Function
 End Class

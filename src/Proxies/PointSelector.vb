@@ -14,4 +14,7 @@ Friend NotInheritable Class PointSelector
     Friend Shared Function GetControl(s As DocumentSettings) As Rhino.DocObjects.Layer
         Return s.LayerInsert
     End Function
+    Friend Shared Function GetObjects(s As DocumentSettings) As Rhino.DocObjects.Layer
+        Return s.LayerInsert
+    End Function
 End Class

@@ -14,4 +14,7 @@ Friend NotInheritable Class SolidSelector
     Friend Shared Function GetControl(s As DocumentSettings) As Rhino.DocObjects.Layer
         Return s.LayerLast
     End Function
+    Friend Shared Function GetObjects(s As DocumentSettings) As Rhino.DocObjects.Layer
+        Return s.LayerLast
+    End Function
 End Class

@@ -14,4 +14,7 @@ Friend NotInheritable Class SurfaceSelector2
     Friend Shared Function GetControl(s As DocumentSettings) As Rhino.DocObjects.Layer
         Return s.LayerLastSurfaces
     End Function
+    Friend Shared Function GetObjects(s As DocumentSettings) As Rhino.DocObjects.Layer
+        Return s.LayerLastSurfaces
+    End Function
 End Class

@@ -14,4 +14,7 @@ Friend NotInheritable Class TextSelector
     Friend Shared Function GetControl(s As DocumentSettings) As Rhino.DocObjects.Layer
         Return s.LayerInsertSurfaces
     End Function
+    Friend Shared Function GetObjects(s As DocumentSettings) As Rhino.DocObjects.Layer
+        Return s.LayerInsertSurfaces
+    End Function
 End Class

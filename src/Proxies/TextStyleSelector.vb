@@ -14,4 +14,7 @@ Friend NotInheritable Class TextStyleSelector
     Friend Shared Function GetControl(s As DocumentSettings) As Rhino.DocObjects.Layer
         Return s.LayerInsertDimensionLines
     End Function
+    Friend Shared Function GetObjects(s As DocumentSettings) As Rhino.DocObjects.Layer
+        Return s.LayerInsertDimensionLines
+    End Function
 End Class

@@ -14,4 +14,7 @@ Friend NotInheritable Class ViewSelector
     Friend Shared Function GetControl(s As DocumentSettings) As Rhino.DocObjects.Layer
         Return s.LayerLastDimensionLines
     End Function
+    Friend Shared Function GetObjects(s As DocumentSettings) As Rhino.DocObjects.Layer
+        Return s.LayerLastDimensionLines
+    End Function
 End Class

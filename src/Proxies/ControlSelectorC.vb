@@ -1,0 +1,5 @@
+Friend NotInheritable Class ControlSelectorC
+    Friend Shared Function GetControl(s As DocumentSettings) As Rhino.DocObjects.Layer
+        Return s.LayerHeelDimensions
+    End Function
+End Class

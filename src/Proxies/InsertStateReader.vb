@@ -1,0 +1,5 @@
+Friend NotInheritable Class InsertStateReader
+    Friend Shared Function IsLocked(s As DocumentSettings) As Boolean
+        Return s.CurrentlyEditing
+    End Function
+End Class
