@@ -1659,4 +1659,52 @@ Partial Public Class Last
     Public Sub ApplyLayer22(doc As RhinoDoc, locked As Boolean)
         ApplyPartLayer(doc, Part22Id, locked)
     End Sub
+    ' Part #38: the construction planes and points RestoreFromDocument (Last.36.vb) moves with the
+    ' last, the copies it takes of the planes, and the steps it restores the last's place by.
+    Public Property Pt0 As Plane
+    Public Property PtL As Plane
+    Public Property PtH As Plane
+    Public Property PtB As Plane
+    Public Property PtG As Plane
+    Public Property PtIL As Plane
+    Public Property PtIH As Plane
+    Public Property PtOL As Plane
+    Public Property PtOH As Plane
+    Public Property PtDL As Plane
+    Public Property PtDH As Plane
+    Public Property PtZL As Plane
+    Public Property PtLH As Plane
+    Public Property PtRS3 As Plane
+    Public Property PtBelt As Plane
+    Public Property PtOD As Plane
+    Public Property PtCutter As Plane
+    Private _L, _H, _B, _G, _IL, _IH, _OL, _OH, _DL, _DH, _ZL, _LH, _RS3, _Belt, _OD, _Cutter As Plane
+    Public Property Pt1 As Point3d
+    Public Property Pt2 As Point3d
+    Public Property Pt3 As Point3d
+    Public Property Pt4 As Point3d
+    Public Property Pt5 As Point3d
+    Public Property Pt6 As Point3d
+    Public Property Pt7 As Point3d
+    Public Property Pt8 As Point3d
+    Public Property Pt9 As Point3d
+    Public Property Pt10 As Point3d
+    Public Property Pt11 As Point3d
+    Public Property Pt12 As Point3d
+    Public Property PtA As Point3d
+    Public Property PtB1 As Point3d
+    Public Property PtC As Point3d
+
+    ''' <summary>
+    ''' Whether a previous construction of this last stands in the document: its solid's object is
+    ''' found under its stored id.
+    ''' </summary>
+    Friend Function EvaluateAndRestorePreviousConstruction(doc As RhinoDoc) As Boolean
+        Return doc.Objects.Find(BLSID) IsNot Nothing
+    End Function
+
+    ''' <summary>The document object of this last's solid, on its own layer, in the active document.</summary>
+    Friend Function SeparateObjectByLayer() As RhinoObject
+        Return RhinoDoc.ActiveDoc.Objects.Find(BLSID)
+    End Function
 End Class

@@ -202,10 +202,10 @@ Partial Friend NotInheritable Class MainForm
         ' The pending-check flag is cleared only after validation passes. A failed check aborts
         ' before any rebuild and stays pending for the next run.
         If SingletonHolder42.NeedsCheck(SingletonHolder456.GetLast(SingletonHolder455.GetInstance())) Then
-            ' Part #38: Last.RestoreFromDocument (Last.36.vb) waits (not yet built): If If(SingletonHolder43.Validate(passend, doc), 1, 0) = DataTables.GetInt(0) Then
-                ' SingletonHolder478.ShowMessage(StringTable.GetString(68713), CType(DataTables.GetInt(0), MsgBoxStyle), StringTable.GetString(68725))
-                ' Return DataTables.GetInt(0) <> 0
-            ' End If
+            If If(SingletonHolder43.Validate(passend, doc), 1, 0) = DataTables.GetInt(0) Then
+                SingletonHolder478.ShowMessage(StringTable.GetString(68713), CType(DataTables.GetInt(0), MsgBoxStyle), StringTable.GetString(68725))
+                Return DataTables.GetInt(0) <> 0
+            End If
             SingletonHolder44.SetNeedsCheck(SingletonHolder456.GetLast(SingletonHolder455.GetInstance()), DataTables.GetInt(0) <> 0)
         End If
 
@@ -407,10 +407,10 @@ Partial Friend NotInheritable Class MainForm
 
         ' The last is always validated here, even when nothing was updated. The insert and bottom
         ' are validated only when they were updated, and all three failures show the same message.
-        ' Part #38: Last.RestoreFromDocument (Last.36.vb) waits (not yet built): If If(SingletonHolder43.Validate(passend, doc), 1, 0) = DataTables.GetInt(0) Then
-            ' SingletonHolder478.ShowMessage(StringTable.GetString(67799), CType(DataTables.GetInt(0), MsgBoxStyle), StringTable.GetString(68725))
-            ' Return DataTables.GetInt(0) <> 0
-        ' Else
+        If If(SingletonHolder43.Validate(passend, doc), 1, 0) = DataTables.GetInt(0) Then
+            SingletonHolder478.ShowMessage(StringTable.GetString(67799), CType(DataTables.GetInt(0), MsgBoxStyle), StringTable.GetString(68725))
+            Return DataTables.GetInt(0) <> 0
+        Else
             If updateInsert Then
                 ' Part #41: an Insert member of the unbuilt Insert.NN partials waits (not yet built): If If(ConflictChecker.Validate(play, doc), 1, 0) = DataTables.GetInt(0) Then
                     ' SingletonHolder478.ShowMessage(StringTable.GetString(67799), CType(DataTables.GetInt(0), MsgBoxStyle), StringTable.GetString(68725))
@@ -529,7 +529,7 @@ Partial Friend NotInheritable Class MainForm
             ' This is the only return with DataTables.GetInt(2). Every other return uses the
             ' failure value.
             Return DataTables.GetInt(2) <> 0
-        ' End If
+        End If
     End Function
 
 End Class

@@ -3567,3 +3567,9 @@ Friend NotInheritable Class SingletonHolder505
         o.RecalculateValues()
     End Sub
 End Class
+
+Friend NotInheritable Class SingletonHolder43
+    Friend Shared Function Validate(o As Last, doc As Rhino.RhinoDoc) As Boolean
+        Return o.RestoreFromDocument(doc)
+    End Function
+End Class
