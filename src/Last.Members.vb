@@ -1661,39 +1661,39 @@ Partial Public Class Last
     End Sub
     ' Part #38: the construction planes and points RestoreFromDocument (Last.36.vb) moves with the
     ' last, the copies it takes of the planes, and the steps it restores the last's place by.
-    Public Property Pt0 As Plane
-    Public Property PtL As Plane
-    Public Property PtH As Plane
-    Public Property PtB As Plane
-    Public Property PtG As Plane
-    Public Property PtIL As Plane
-    Public Property PtIH As Plane
-    Public Property PtOL As Plane
-    Public Property PtOH As Plane
-    Public Property PtDL As Plane
-    Public Property PtDH As Plane
-    Public Property PtZL As Plane
-    Public Property PtLH As Plane
-    Public Property PtRS3 As Plane
-    Public Property PtBelt As Plane
-    Public Property PtOD As Plane
-    Public Property PtCutter As Plane
+    Friend Property Pt0 As Plane
+    Friend Property PtL As Plane
+    Friend Property PtH As Plane
+    Friend Property PtB As Plane
+    Friend Property PtG As Plane
+    Friend Property PtIL As Plane
+    Friend Property PtIH As Plane
+    Friend Property PtOL As Plane
+    Friend Property PtOH As Plane
+    Friend Property PtDL As Plane
+    Friend Property PtDH As Plane
+    Friend Property PtZL As Plane
+    Friend Property PtLH As Plane
+    Friend Property PtRS3 As Plane
+    Friend Property PtBelt As Plane
+    Friend Property PtOD As Plane
+    Friend Property PtCutter As Plane
     Private _L, _H, _B, _G, _IL, _IH, _OL, _OH, _DL, _DH, _ZL, _LH, _RS3, _Belt, _OD, _Cutter As Plane
-    Public Property Pt1 As Point3d
-    Public Property Pt2 As Point3d
-    Public Property Pt3 As Point3d
-    Public Property Pt4 As Point3d
-    Public Property Pt5 As Point3d
-    Public Property Pt6 As Point3d
-    Public Property Pt7 As Point3d
-    Public Property Pt8 As Point3d
-    Public Property Pt9 As Point3d
-    Public Property Pt10 As Point3d
-    Public Property Pt11 As Point3d
-    Public Property Pt12 As Point3d
-    Public Property PtA As Point3d
-    Public Property PtB1 As Point3d
-    Public Property PtC As Point3d
+    Friend Property Pt1 As Point3d
+    Friend Property Pt2 As Point3d
+    Friend Property Pt3 As Point3d
+    Friend Property Pt4 As Point3d
+    Friend Property Pt5 As Point3d
+    Friend Property Pt6 As Point3d
+    Friend Property Pt7 As Point3d
+    Friend Property Pt8 As Point3d
+    Friend Property Pt9 As Point3d
+    Friend Property Pt10 As Point3d
+    Friend Property Pt11 As Point3d
+    Friend Property Pt12 As Point3d
+    Friend Property PtA As Point3d
+    Friend Property PtB1 As Point3d
+    Friend Property PtC As Point3d
 
     ''' <summary>
     ''' Whether a previous construction of this last stands in the document: its solid's object is
