@@ -1,5 +1,5 @@
 Friend NotInheritable Class EnumeratorMoveChecker
-    Friend Shared Function MoveNext(ByRef entries As Dictionary(Of String, Double).Enumerator) As Boolean
-        Return entries.MoveNext()
+    Friend Shared Function MoveNext(ByRef e As Dictionary(Of String, Double).Enumerator) As Boolean
+        Return e.MoveNext()
     End Function
 End Class

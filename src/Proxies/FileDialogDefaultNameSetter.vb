@@ -1,5 +1,5 @@
 Friend NotInheritable Class FileDialogDefaultNameSetter
-    Friend Shared Sub SetFileName(ByVal dialog As SaveFileDialog, ByVal name As String)
-        dialog.FileName = name
+    Friend Shared Sub SetFileName(d As System.Windows.Forms.SaveFileDialog, name As String)
+        d.FileName = name
     End Sub
 End Class

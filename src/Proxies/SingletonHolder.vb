@@ -838,6 +838,12 @@ Friend NotInheritable Class SingletonHolder535
     Friend Shared Function GetLastSettings(p As BrariRex.BrariRexPlugIn) As Bottom
         Return p.BottomActive
     End Function
+    Friend Shared Function BottomPart(p As BrariRex.BrariRexPlugIn) As Bottom
+        Return p.BottomActive
+    End Function
+    Friend Shared Function GetShapeParameters(p As BrariRex.BrariRexPlugIn) As Bottom
+        Return p.BottomActive
+    End Function
     Friend Shared Function Resolve(p As BrariRex.BrariRexPlugIn) As Bottom
         Return p.BottomActive
     End Function
@@ -976,6 +982,9 @@ Friend NotInheritable Class SingletonHolder529
     Friend Shared Sub Attach(p As BrariRex.BrariRexPlugIn, doc As Rhino.RhinoDoc)
         p.Doc = doc
     End Sub
+    Friend Shared Sub CreateM2D(p As BrariRex.BrariRexPlugIn, doc As Rhino.RhinoDoc)
+        p.Doc = doc
+    End Sub
 End Class
 Friend NotInheritable Class SingletonHolder530
     Friend Shared Sub GetLastSetProperties(p As BrariRex.BrariRexPlugIn)
@@ -1005,6 +1014,9 @@ Friend NotInheritable Class SingletonHolder530
     Friend Shared Sub tfi(p As BrariRex.BrariRexPlugIn)
         p.PopulatePerspectiveView()
     End Sub
+    Friend Shared Sub RemoveSingleBoard(p As BrariRex.BrariRexPlugIn)
+        p.PopulatePerspectiveView()
+    End Sub
     Friend Shared Sub Reset(p As BrariRex.BrariRexPlugIn)
         p.PopulatePerspectiveView()
     End Sub
@@ -1028,6 +1040,12 @@ Friend NotInheritable Class SingletonHolder532
     Friend Shared Function GetSettings(p As BrariRex.BrariRexPlugIn) As Rhino.Display.RhinoView
         Return p.PerspectiveView
     End Function
+    Friend Shared Function GetMainPanel(p As BrariRex.BrariRexPlugIn) As Rhino.Display.RhinoView
+        Return p.PerspectiveView
+    End Function
+    Friend Shared Function GetTarget(p As BrariRex.BrariRexPlugIn) As Rhino.Display.RhinoView
+        Return p.PerspectiveView
+    End Function
 End Class
 Friend NotInheritable Class SingletonHolder533
     Friend Shared Sub SetActiveView(views As Rhino.DocObjects.Tables.ViewTable, view As Rhino.Display.RhinoView)
@@ -1043,6 +1061,9 @@ Friend NotInheritable Class SingletonHolder533
         views.ActiveView = view
     End Sub
     Friend Shared Sub tfo(views As Rhino.DocObjects.Tables.ViewTable, view As Rhino.Display.RhinoView)
+        views.ActiveView = view
+    End Sub
+    Friend Shared Sub CloseTextEditPanel(views As Rhino.DocObjects.Tables.ViewTable, view As Rhino.Display.RhinoView)
         views.ActiveView = view
     End Sub
 End Class
@@ -1075,6 +1096,12 @@ Friend NotInheritable Class SingletonHolder534
         p.IsInitialized = value
     End Sub
     Friend Shared Sub tfq(p As BrariRex.BrariRexPlugIn, value As Boolean)
+        p.IsInitialized = value
+    End Sub
+    Friend Shared Sub SetEditMode(p As BrariRex.BrariRexPlugIn, value As Boolean)
+        p.IsInitialized = value
+    End Sub
+    Friend Shared Sub Updates(p As BrariRex.BrariRexPlugIn, value As Boolean)
         p.IsInitialized = value
     End Sub
 End Class
@@ -3951,6 +3978,12 @@ Friend NotInheritable Class SingletonHolder55
     Friend Shared Sub RebuildEdge(o As Bottom, doc As Rhino.RhinoDoc)
         o.BuildSecondaryGeometry(doc)
     End Sub
+End Class
+
+Friend NotInheritable Class SingletonHolder43
+    Friend Shared Function Validate(o As Last, doc As Rhino.RhinoDoc) As Boolean
+        Return o.RestoreFromDocument(doc)
+    End Function
 End Class
 Friend NotInheritable Class SingletonHolder001
     Friend Shared Function [Get](b As Bottom) As Rhino.Geometry.NurbsCurve

@@ -1,5 +1,5 @@
 Friend NotInheritable Class StreamCloser
-    Friend Shared Sub Close(ByVal writer As System.IO.StreamWriter)
+    Friend Shared Sub Close(writer As System.IO.StreamWriter)
         writer.Close()
     End Sub
 End Class

@@ -1,5 +1,5 @@
 Friend NotInheritable Class StreamFactory
-    Friend Shared Function Open(ByVal dialog As SaveFileDialog) As System.IO.Stream
-        Return dialog.OpenFile()
+    Friend Shared Function Open(d As System.Windows.Forms.SaveFileDialog) As System.IO.Stream
+        Return d.OpenFile()
     End Function
 End Class
