@@ -207,3 +207,45 @@ Public Class Part40Tests
                   End Sub)
     End Sub
 End Class
+
+' The foot's own steps that need no document: the 3D foot's orientation and the plan and side
+' versions of its landmarks.
+Public Class Part40FootTests
+    ' Orient3DFoot re-expresses the mesh and every reference point in a frame at the heel whose
+    ' X axis runs to the toe: the heel becomes the origin and the toe lies on +X.
+    <Fact>
+    Public Sub Orient3DFootPutsTheHeelAtTheOriginAndTheToeOnX()
+        Dim foot As New Foot()
+        Dim mesh As New Mesh()
+        mesh.Vertices.Add(1, 1, 0)
+        mesh.Vertices.Add(1, 11, 0)
+        mesh.Vertices.Add(3, 6, 0)
+        mesh.Faces.AddFace(0, 1, 2)
+        foot.PodologyMesh = mesh
+        foot.HeelPoint = New Point3d(1, 1, 0)
+        foot.ToePoint = New Point3d(1, 11, 0)
+        foot.MF1Point = New Point3d(3, 6, 2)
+        Assert.False(foot.Orient3DFoot())
+        Assert.True(foot.HeelPoint.DistanceTo(Point3d.Origin) < 0.000001)
+        Assert.True(foot.ToePoint.DistanceTo(New Point3d(10, 0, 0)) < 0.000001)
+        Assert.Equal(2.0, foot.MF1Point.Z, 6)
+        Assert.Equal(5.0, foot.MF1Point.X, 6)
+        Assert.Equal(2.0, Math.Abs(foot.MF1Point.Y), 6)
+        Assert.True(New Point3d(foot.PodologyMesh.Vertices(1)).DistanceTo(New Point3d(10, 0, 0)) < 0.00001)
+    End Sub
+
+    ' The plan versions keep X and Y and drop Z; the side version of landmark 3 keeps Y and Z.
+    <Fact>
+    Public Sub CalculateXYVersionsOfLandmarksDropsTheThirdCoordinate()
+        Dim foot As New Foot()
+        foot.Landmark1 = New Point3d(1, 2, 3)
+        foot.Landmark3 = New Point3d(4, 5, 6)
+        foot.Landmark6 = New Point3d(7, 8, 9)
+        foot.PointAtInsertion = New Point3d(10, 11, 12)
+        foot.CalculateXYVersionsOfLandmarks()
+        Assert.Equal(New Point3d(1, 2, 0), foot.Landmark1XY)
+        Assert.Equal(New Point3d(0, 5, 6), foot.Landmark3YZ)
+        Assert.Equal(New Point3d(7, 8, 0), foot.Landmark6XY)
+        Assert.Equal(New Point3d(10, 11, 0), foot.P_S_I_A)
+    End Sub
+End Class
