@@ -119,4 +119,10 @@ Partial Public Class BrariRexPanel
             Return ValueBox26
         End Get
     End Property
+    ' Part #42 (CreateMetPad)
+    Public ReadOnly Property EditButton As Control
+        Get
+            Return Parent
+        End Get
+    End Property
 End Class

@@ -4,6 +4,11 @@ Imports Rhino.Geometry
 Imports Rhino.DocObjects
 
 Partial Public Class DocumentSettings
+    ' Part #37 (the build buttons)
+    ' The attributes the bottom's commit (Bottom.14.vb) gives its sole curves and its couplers,
+    ' Object-typed like the other attribute sets here.
+    Public Property BottomAttributes As Object
+    Public Property COPAttributes As Object
 
     ' Part #38 (commands that change the last)
     ' The state a command refuses to run in, under the names of the other versions (as
@@ -391,6 +396,11 @@ Partial Public Class DocumentSettings
             Return BrariRex.BrariRexPlugIn.Instance.m_UserControl.cbLayerFullLast1_Favorites
         End Get
     End Property
+    ' Part #43 (print preparation): the print sheet's offset and tone curve choices
+    Public Property UseOffset As Boolean
+    Public Property OffsetValue As Double
+    Public Property ToneCurveManualActive As Boolean
+    Public Property ToneCurveManualNotActive As Boolean
     ' Part #40 (feet): the import form's choices and state, and the foot layers it shows.
     Public Property UseCustomLength As Boolean
     Public Property IncludeFoot As Boolean
@@ -464,4 +474,25 @@ Partial Public Class DocumentSettings
     Public Property Spats As String
     Public Property BallOption As Boolean
     Public Property ShowHeel As Boolean
+    ' Part #38: the options Last.44's saving, dimension import and layer settings read.
+    Public Property ShowMainDimensions As Boolean
+    Public Property ShowExtraDimensions As Boolean
+    Public Property UseAlternateProfile As Boolean
+    Public Property SaveConstructionCurves As Boolean
+    Public Property SelectedLayers As New List(Of String)
+    Public Property MergeLayers As Boolean
+    Public Property LockLayers As Boolean
+    ' Part #42 (CreateMetPad): the met pad's edit is refused while the document is being edited;
+    ' its attributes are the insert's, as AddMetpad takes them.
+    Public Property IsDeletePending As Boolean
+        Get
+            Return CurrentlyEditing
+        End Get
+        Set(value As Boolean)
+            CurrentlyEditing = value
+        End Set
+    End Property
+    Public Function CreateAttributes() As Object
+        Return InsertAttributes
+    End Function
 End Class

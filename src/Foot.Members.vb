@@ -424,4 +424,8 @@ Partial Public Class Foot
         Orient3DFoot()
         Return Measure3DFoot(doc, True, False)
     End Function
+    ' Part #42 (CreateMetPad): the pad's scale, the foot's length, as AddMetpad scales its pad.
+    Public Function AkSpacing() As Double
+        Return Length
+    End Function
 End Class

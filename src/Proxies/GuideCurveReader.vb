@@ -1,0 +1,8 @@
+Friend NotInheritable Class GuideCurveReader
+    Friend Shared Function GetGuideCurve(b As Bottom) As Rhino.Geometry.NurbsCurve
+        Return b.HeelFrontProfileLine
+    End Function
+    Friend Shared Function GetCurve(o As Insert) As Rhino.Geometry.NurbsCurve
+        Return o.Spine
+    End Function
+End Class

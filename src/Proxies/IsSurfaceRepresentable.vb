@@ -1,0 +1,8 @@
+Friend NotInheritable Class IsSurfaceRepresentable
+    Friend Shared Function GetValue(o As Last) As Boolean
+        Return o.ManualEstablishSelection
+    End Function
+    Friend Shared Function Evaluate(ByVal l As Last) As Boolean
+        Return l.MakeSubD
+    End Function
+End Class
