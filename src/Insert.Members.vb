@@ -230,4 +230,24 @@ Partial Public Class Insert
         If TopEdge Is Nothing Then Return
         TopEdge.Translate(0, 0, -TopCoverThickness)
     End Sub
+    ' The scan's sections (Insert.23): the lowest outline of the foot scan, the scan cut by the
+    ' base and side planes, and the last cut by the side planes.
+    Public Property ScanOutline As Curve
+    Public Property ScanSectionHProfile As Curve
+    Public Property ScanSectionHContact As Curve
+    Public Property ScanSectionH As Curve
+    Public Property ScanSectionA1 As Curve
+    Public Property ScanSectionA2 As Curve
+    Public Property ScanSectionA3 As Curve
+    Public Property ScanSectionMl As Curve
+    Public Property ScanSectionMm As Curve
+    Public Property ScanSectionT As Curve
+    Public Property LastSectionHContact As Curve
+    Public Property LastSectionH As Curve
+    Public Property LastSectionA1 As Curve
+    Public Property LastSectionA2 As Curve
+    Public Property LastSectionA3 As Curve
+    Public Property LastSectionMl As Curve
+    Public Property LastSectionMm As Curve
+    Public Property LastSectionT As Curve
 End Class

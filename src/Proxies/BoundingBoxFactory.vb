@@ -11,4 +11,7 @@ Friend NotInheritable Class BoundingBoxFactory
     Friend Shared Function Invoke(geometry As Rhino.Geometry.GeometryBase, accurate As Boolean) As Rhino.Geometry.BoundingBox
         Return geometry.GetBoundingBox(accurate)
     End Function
+    Friend Shared Function GetBounds(geometry As Rhino.Geometry.GeometryBase, accurate As Boolean) As Rhino.Geometry.BoundingBox
+        Return geometry.GetBoundingBox(accurate)
+    End Function
 End Class

@@ -14,4 +14,7 @@ Friend NotInheritable Class CurveAnalyzer
     Friend Shared Function IsReversed(last As Last) As Boolean
         Return last.IsLeft
     End Function
+    Friend Shared Function IsValid(last As Last) As Boolean
+        Return last.IsLeft
+    End Function
 End Class

@@ -14,4 +14,7 @@ Friend NotInheritable Class ObjectKindResolver
     Friend Shared Function GetKeys(s As DocumentSettings) As List(Of String)
         Return s.ObjectsBeingEdited
     End Function
+    Friend Shared Function GetSelection(s As DocumentSettings) As List(Of String)
+        Return s.ObjectsBeingEdited
+    End Function
 End Class

@@ -2,6 +2,9 @@ Friend NotInheritable Class SingletonSlot020
     Friend Shared Function ahta(objects As Rhino.DocObjects.Tables.ObjectTable, surface As Rhino.Geometry.Surface, attributes As Rhino.DocObjects.ObjectAttributes) As Guid
         Return objects.AddSurface(surface, attributes)
     End Function
+    Friend Shared Function Add(objects As Rhino.DocObjects.Tables.ObjectTable, surface As Rhino.Geometry.Surface, attributes As Rhino.DocObjects.ObjectAttributes) As Guid
+        Return objects.AddSurface(surface, attributes)
+    End Function
 End Class
 Friend NotInheritable Class SingletonSlot057
     Friend Shared Function Convert(value As Double) As Double
@@ -228,5 +231,100 @@ End Class
 Friend NotInheritable Class SingletonSlot193
     Friend Shared Sub Show(conduit As PreviewModule.PreviewConduitClass, geometry As Rhino.Geometry.GeometryBase, layerType As String, color As System.Drawing.Color)
         conduit.AddPreviewObject(geometry, layerType, color)
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot025
+    Friend Shared Function CreateSection(mesh As Rhino.Geometry.Mesh, plane As Rhino.Geometry.Plane) As Rhino.Geometry.Curve
+        Return Rhino.Geometry.Mesh.CreateContourCurves(mesh, plane)(0)
+    End Function
+End Class
+Friend NotInheritable Class SingletonSlot024
+    Friend Shared Sub SetSection(o As Insert, value As Rhino.Geometry.Curve)
+        o.ScanOutline = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot026
+    Friend Shared Sub SetSection(o As Insert, value As Rhino.Geometry.Curve)
+        o.ScanSectionHProfile = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot027
+    Friend Shared Sub SetSection(o As Insert, value As Rhino.Geometry.Curve)
+        o.ScanSectionHContact = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot028
+    Friend Shared Sub SetSection(o As Insert, value As Rhino.Geometry.Curve)
+        o.ScanSectionH = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot029
+    Friend Shared Sub SetSection(o As Insert, value As Rhino.Geometry.Curve)
+        o.ScanSectionA1 = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot030
+    Friend Shared Sub SetSection(o As Insert, value As Rhino.Geometry.Curve)
+        o.ScanSectionA2 = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot031
+    Friend Shared Sub SetSection(o As Insert, value As Rhino.Geometry.Curve)
+        o.ScanSectionA3 = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot032
+    Friend Shared Sub SetSection(o As Insert, value As Rhino.Geometry.Curve)
+        o.ScanSectionMl = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot033
+    Friend Shared Sub SetSection(o As Insert, value As Rhino.Geometry.Curve)
+        o.ScanSectionMm = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot034
+    Friend Shared Sub SetSection(o As Insert, value As Rhino.Geometry.Curve)
+        o.ScanSectionT = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot035
+    Friend Shared Sub SetSection(o As Insert, value As Rhino.Geometry.Curve)
+        o.LastSectionHContact = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot036
+    Friend Shared Sub SetSection(o As Insert, value As Rhino.Geometry.Curve)
+        o.LastSectionH = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot037
+    Friend Shared Sub SetSection(o As Insert, value As Rhino.Geometry.Curve)
+        o.LastSectionA1 = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot038
+    Friend Shared Sub SetSection(o As Insert, value As Rhino.Geometry.Curve)
+        o.LastSectionA2 = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot039
+    Friend Shared Sub SetSection(o As Insert, value As Rhino.Geometry.Curve)
+        o.LastSectionA3 = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot040
+    Friend Shared Sub SetSection(o As Insert, value As Rhino.Geometry.Curve)
+        o.LastSectionMl = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot041
+    Friend Shared Sub SetSection(o As Insert, value As Rhino.Geometry.Curve)
+        o.LastSectionMm = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot042
+    Friend Shared Sub SetSection(o As Insert, value As Rhino.Geometry.Curve)
+        o.LastSectionT = value
     End Sub
 End Class

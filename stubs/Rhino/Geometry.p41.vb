@@ -100,3 +100,12 @@ Namespace Rhino.Geometry
         End Function
     End Class
 End Namespace
+
+Namespace Rhino.Geometry
+    Partial Public Class Mesh
+        ' Contouring a mesh is an intersection the CAD system does: none here.
+        Public Shared Function CreateContourCurves(meshToContour As Mesh, sectionPlane As Plane) As Curve()
+            Return New Curve() {}
+        End Function
+    End Class
+End Namespace

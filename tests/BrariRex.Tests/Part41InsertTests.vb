@@ -20,4 +20,23 @@ Public Class Part41InsertTests
         Assert.Null(insert.SandalBackProfile)
         Assert.Equal(0, s.Doc.Objects.Count)
     End Sub
+
+    ' PlaceObjects acts only for a left last: it marks the insert positioned, mirrors its base and
+    ' side planes across the world ZX plane and negates its base point's Y; a right last leaves
+    ' all as it was. (Its read of every property then uses a hidden-table call type, none here.)
+    <Fact>
+    Public Sub PlaceObjectsMirrorsTheInsertOfALeftLast()
+        Dim s As HostSession = BehindTheLicence.Session()
+        Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+        Dim insert As New Insert() With {.BasePoint = New Point3d(10, 25, 3), .HLocalPlane = New Plane(New Point3d(0, 30, 0), Vector3d.XAxis, Vector3d.ZAxis)}
+        p.LastActive = New Last() With {.IsLeft = False}
+        Assert.True(insert.PlaceObjects(s.Doc))
+        Assert.False(insert.Positioned)
+        Assert.Equal(New Point3d(10, 25, 3), insert.BasePoint)
+        p.LastActive.IsLeft = True
+        Assert.ThrowsAny(Of Exception)(Sub() insert.PlaceObjects(s.Doc))
+        Assert.True(insert.Positioned)
+        Assert.Equal(New Point3d(10, -25, 3), insert.BasePoint)
+        Assert.Equal(-30.0, insert.HLocalPlane.Origin.Y, 6)
+    End Sub
 End Class
