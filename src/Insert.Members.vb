@@ -250,4 +250,40 @@ Partial Public Class Insert
     Public Property LastSectionMl As Curve
     Public Property LastSectionMm As Curve
     Public Property LastSectionT As Curve
+    ' The ring surfaces (Insert.12): their curves, splines, breps, SubD, surface, sweep, bottom and
+    ' side curves, and the flags and values that shape them.
+    Public Property RingCurve1 As NurbsCurve
+    Public Property RingCurve2 As NurbsCurve
+    Public Property RingCurve3 As NurbsCurve
+    Public Property RingCurve5 As NurbsCurve
+    Public Property RingCurve6 As NurbsCurve
+    Public Property RingCurve7 As NurbsCurve
+    Public Property RingCurve8 As NurbsCurve
+    Public Property RingCenterCurve As NurbsCurve
+    Public Property RingElongateCurve As NurbsCurve
+    Public Property RingSplineB As NurbsCurve
+    Public Property RingSplineC As NurbsCurve
+    Public Property RingSplineD As NurbsCurve
+    Public Property ElongateCurve1 As Curve
+    Public Property ElongateCurve2 As Curve
+    Public Property ElongateCurve3 As Curve
+    Public Property ElongateCurve4 As Curve
+    Public Property RingBrep As Brep
+    Public Property RingTrimBrep As Brep
+    Public Property RingSubD As SubD
+    Public Property RingSurface As Surface
+    Public Property SweepResult As Brep()
+    Public Property BottomCurveEnabled As Boolean
+    Public Property BottomCurve As Curve
+    Public Property BottomOffset As Double
+    Public Property BottomPoint As Point3d
+    Public Property ProfileOffsetA As Double
+    Public Property ProfileOffsetB As Double
+    Public Property SideCurve1 As Curve
+    Public Property SideCurve2 As Curve
+    Public Property SideCurve3 As Curve
+    Public Property SideCurvesEnabled As Boolean
+    Public Property SideCurveLift As Double
+    Public Property SingleLevel As Boolean
+    Public Property TubeRadius As Double
 End Class

@@ -17,3 +17,8 @@ Friend NotInheritable Class ControlPointReader3
         Return b.HeelQuadrantLocalPlane
     End Function
 End Class
+Friend NotInheritable Class ControlPointReader
+    Friend Shared Function GetPoint(points As Rhino.Geometry.Collections.NurbsSurfacePointList, u As Integer, v As Integer, ByRef point As Rhino.Geometry.Point3d) As Boolean
+        Return points.GetPoint(u, v, point)
+    End Function
+End Class

@@ -779,6 +779,9 @@ Friend NotInheritable Class SingletonHolder464
     Friend Shared Function RoundValue(ByVal value As Double, ByVal digits As Integer) As Double
         Return Math.Round(value, digits)
     End Function
+    Friend Shared Function RoundTo(ByVal value As Double, ByVal digits As Integer) As Double
+        Return Math.Round(value, digits)
+    End Function
 End Class
 Friend NotInheritable Class SingletonHolder520
     Friend Shared Function Apply(ByVal angle As Double) As Double
@@ -3509,6 +3512,9 @@ Friend NotInheritable Class SingletonHolder519
     End Function
     Friend Shared Function GetAngle(o As Last) As Double
         Return o.AllowanceBallLineAngle
+    End Function
+    Friend Shared Function GetJewelType(l As Last) As Double
+        Return l.FeatherEdgeType
     End Function
 End Class
 Friend NotInheritable Class SingletonHolder491

@@ -8,4 +8,7 @@ Friend NotInheritable Class VectorUnitizer
     Friend Shared Function Apply(v As Rhino.Geometry.Vector3d) As Rhino.Geometry.Vector3d
         Return If(v.Unitize(), v, v)
     End Function
+    Friend Shared Function Reverse(ByVal vector As Rhino.Geometry.Vector3d) As Rhino.Geometry.Vector3d
+        Return If(vector.Unitize(), vector, vector)
+    End Function
 End Class

@@ -109,3 +109,57 @@ Namespace Rhino.Geometry
         End Function
     End Class
 End Namespace
+
+Namespace Rhino.Geometry
+    Public Enum BrepSolidOrientation
+        Unknown = 0
+        Outward = 1
+        Inward = -1
+        None = 2
+    End Enum
+
+    Partial Public Class Brep
+        ' A closed box of the stand-in faces outward; an open brep has no solid orientation.
+        Public ReadOnly Property SolidOrientation As BrepSolidOrientation
+            Get
+                Return If(m_solid, BrepSolidOrientation.Outward, BrepSolidOrientation.None)
+            End Get
+        End Property
+    End Class
+End Namespace
+
+Namespace Rhino.Geometry
+    Partial Public MustInherit Class Surface
+        ' Lofting a curve to a point is surface modelling the CAD system does: none here.
+        Public Shared Function CreateExtrusionToPoint(profile As Curve, apexPoint As Point3d) As Surface
+            Return Nothing
+        End Function
+    End Class
+
+    Partial Public Class Brep
+        ' Sweeps are surface modelling the CAD system does: none here.
+        Public Shared Function CreateFromSweep(rail As Curve, shape As Curve, closed As Boolean, tolerance As Double) As Brep()
+            Return New Brep() {}
+        End Function
+        Public Shared Function CreateFromSweep(rail As Curve, shapes As IEnumerable(Of Curve), closed As Boolean, tolerance As Double) As Brep()
+            Return New Brep() {}
+        End Function
+    End Class
+
+    Partial Public Class SubD
+        ' The stand-in keeps no SubD face orientation: there is nothing to turn.
+        Public Function Flip() As Boolean
+            Return True
+        End Function
+    End Class
+End Namespace
+
+Namespace Rhino.Geometry.Collections
+    Partial Public Class NurbsSurfacePointList
+        Public Function GetPoint(u As Integer, v As Integer, ByRef point As Point3d) As Boolean
+            If u < 0 OrElse v < 0 OrElse u >= CountU OrElse v >= CountV Then Return False
+            point = GetControlPoint(u, v).Location
+            Return True
+        End Function
+    End Class
+End Namespace

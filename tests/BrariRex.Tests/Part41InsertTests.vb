@@ -39,4 +39,17 @@ Public Class Part41InsertTests
         Assert.Equal(New Point3d(10, -25, 3), insert.BasePoint)
         Assert.Equal(-30.0, insert.HLocalPlane.Origin.Y, 6)
     End Sub
+
+    ' DesignSurfaces sizes its list of ring curves from a hidden-table count (zero here), so it
+    ' stops at the first curve it stores, before it builds or writes any surface.
+    <Fact>
+    Public Sub DesignSurfacesSizesItsCurveListFromTheTables()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BrariRexPlugIn.Instance.LastActive = New Last()
+        BrariRexPlugIn.Instance.CurrentDocumentSettings = New DocumentSettings()
+        Dim insert As New Insert() With {.RingCurve1 = New LineCurve(New Point3d(0, 0, 0), New Point3d(10, 0, 0)).ToNurbsCurve()}
+        Assert.Throws(Of IndexOutOfRangeException)(Sub() insert.DesignSurfaces(s.Doc))
+        Assert.Null(insert.RingSurface)
+        Assert.Null(insert.RingBrep)
+    End Sub
 End Class

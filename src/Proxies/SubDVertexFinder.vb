@@ -1,0 +1,5 @@
+Friend NotInheritable Class SubDVertexFinder
+    Friend Shared Function Find(vertices As Rhino.Geometry.Collections.SubDVertexList, index As Integer) As Rhino.Geometry.SubDVertex
+        Return vertices.Find(CUInt(index))
+    End Function
+End Class
