@@ -70,6 +70,40 @@ Partial Public Class Insert
     Public Function InsertBrep() As Brep
         Return InsertBody
     End Function
+    ' Part #43 (print preparation): the insert's print sheet values that no file declares
+    Public Property IsCustom As Boolean
+    Public Property NotFixedDotSize As Boolean
+    Public Property FixedDotSize As Boolean
+    Public Property PrintHalfTonePattern As Boolean
+    Public Property PrintHalfTonePatternNotChecked As Boolean
+    Public Property PreviewWithFlash As Boolean
+    Public Property InvertDriverSave As Boolean
+    Public Property PrinterXSim As Boolean
+    Public Property XLineHeight As Boolean
+    Public Property SavePSharp As Boolean
+    Public Property PrintExternal As Boolean
+    Public Property PrintSharpness As String
+    Public Property BrightMax As String
+    Public Property Length As Double
+    Public Property Width As Double
+    Public Property HeelHeight As Double
+    Public Property ToeSpring As Double
+    Public Property ArchHeight As Double
+    Public Property HeelCup As Double
+    Public Property Margin As Double
+    Public Property SaveKeepZ As Double
+    Public Property TextUnderlineOffset As Double
+    Public Property UnclosedLine As Double
+    Public Property ContourParameterExport2 As Double
+    Public Property ContourParameterExport3 As Double
+    Public Property ContourParameterExport4 As Double
+    Public Property SketchMode As Double
+    Public Property ClosedLine1 As Double
+    Public Property ZCutOut As Double
+    Public Property ZCutIn As Double
+    Public Property ZCutOff As Double
+    Public Property FSD As Double
+    Public Property FillSpeed As Double
     ' Part #43 (material thicknesses): MaterialThicknesses saves its box 43 here
     Public Property Thickness43 As Double
     ' Part #43 (options): the document the options dialog binds the insert to before it rebuilds the last's shapes (not stored with the insert)
@@ -230,6 +264,56 @@ Partial Public Class Insert
         If TopEdge Is Nothing Then Return
         TopEdge.Translate(0, 0, -TopCoverThickness)
     End Sub
+    ' Part #42 (CreateMetPad): the pad sits on the insert's top (as AddMetpad projects its pad onto
+    ' it); the pad the script makes, the prepared pad and its document object, and the two checks
+    ' that stay pending until they pass.
+    Public Property SoleBrep As Brep
+        Get
+            Return InsertTop
+        End Get
+        Set(value As Brep)
+            InsertTop = value
+        End Set
+    End Property
+    Public Property MetPadBrep As Brep
+    Public Property MetPadResultBrep As Brep
+    Public Property MetPadObjectId As Guid
+    Public Property IfContactCheckPending As Boolean
+    Public Property IfOverlapCheckPending As Boolean
+
+    ''' <summary>The prepared pad is a copy of the pad the script made, with its planar holes capped when asked.</summary>
+    Public Sub PrepareMetPad(doc As RhinoDoc, capHoles As Boolean)
+        If MetPadBrep Is Nothing Then
+            MetPadResultBrep = Nothing
+            Return
+        End If
+        Dim pad As Brep = MetPadBrep.DuplicateBrep()
+        If capHoles Then
+            Dim capped As Brep = pad.CapPlanarHoles(doc.ModelAbsoluteTolerance)
+            If capped IsNot Nothing Then pad = capped
+        End If
+        MetPadResultBrep = pad
+    End Sub
+
+    ''' <summary>The pad (as the script made it, or as prepared) shares no volume with the sole.</summary>
+    Public Function IsOverlapFree(doc As RhinoDoc, asMade As Boolean) As Boolean
+        Dim pad As Brep = If(asMade, MetPadBrep, MetPadResultBrep)
+        If pad Is Nothing OrElse SoleBrep Is Nothing Then Return False
+        Dim common As Brep() = Brep.CreateBooleanIntersection(pad, SoleBrep, doc.ModelAbsoluteTolerance)
+        Return common Is Nothing OrElse common.Length = 0
+    End Function
+
+    ''' <summary>The pad touches the sole: their boxes meet within the document's tolerance.</summary>
+    Public Function IsContactingSole(doc As RhinoDoc) As Boolean
+        Dim pad As Brep = If(MetPadResultBrep, MetPadBrep)
+        If pad Is Nothing OrElse SoleBrep Is Nothing Then Return False
+        Dim padBox As BoundingBox = pad.GetBoundingBox(True)
+        padBox.Inflate(doc.ModelAbsoluteTolerance)
+        Dim soleBox As BoundingBox = SoleBrep.GetBoundingBox(True)
+        Return padBox.Min.X <= soleBox.Max.X AndAlso soleBox.Min.X <= padBox.Max.X AndAlso
+               padBox.Min.Y <= soleBox.Max.Y AndAlso soleBox.Min.Y <= padBox.Max.Y AndAlso
+               padBox.Min.Z <= soleBox.Max.Z AndAlso soleBox.Min.Z <= padBox.Max.Z
+    End Function
     ' The scan's sections (Insert.23): the lowest outline of the foot scan, the scan cut by the
     ' base and side planes, and the last cut by the side planes.
     Public Property ScanOutline As Curve

@@ -136,19 +136,15 @@ Partial Public Class Morph
         Return FFD(NurbsSurface, P, BoundingBox)
     End Function
 
-    ''' <summary>
-    ''' A hidden number table held on Morph: the keys the state machines of Bottom.7, Last.19 and
-    ''' Last.42 start from. Like DataTables it holds no entries; every entry reads as zero.
-    ''' </summary>
-    Friend Shared Function ResolveStateKey(index As Integer) As Integer
-        Return 0
-    End Function
-
     ''' <summary>Each point's closest point on the mesh, in the points' order.</summary>
     Function BringOntoMesh(Mesh As Mesh, Points As List(Of Point3d)) As Point3d()
         Return Points.Select(Function(pt) Mesh.ClosestPoint(pt)).ToArray()
     End Function
 
+    ' Part #38: the state key a table-driven state machine (Last.19) starts from: the table entry.
+    Public Shared Function ResolveStateKey(index As Integer) As Integer
+        Return DataTables.GetInt(index)
+    End Function
 End Class
 
 Partial Public Class NewMorphScriptable

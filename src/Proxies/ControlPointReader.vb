@@ -16,6 +16,12 @@ Friend NotInheritable Class ControlPointReader3
     Friend Shared Function Read(b As Bottom) As Rhino.Geometry.Plane
         Return b.HeelQuadrantLocalPlane
     End Function
+    Friend Shared Function GetPlane(b As Bottom) As Rhino.Geometry.Plane
+        Return b.HeelQuadrantLocalPlane
+    End Function
+    Friend Shared Function GetBottomPlane(b As Bottom) As Rhino.Geometry.Plane
+        Return b.HeelQuadrantLocalPlane
+    End Function
 End Class
 Friend NotInheritable Class ControlPointReader
     Friend Shared Function GetPoint(points As Rhino.Geometry.Collections.NurbsSurfacePointList, u As Integer, v As Integer, ByRef point As Rhino.Geometry.Point3d) As Boolean

@@ -14,6 +14,9 @@ Friend NotInheritable Class CurveAnalyzer
     Friend Shared Function IsReversed(last As Last) As Boolean
         Return last.IsLeft
     End Function
+    Friend Shared Function Evaluate(last As Last) As Boolean
+        Return last.IsLeft
+    End Function
     Friend Shared Function IsValid(last As Last) As Boolean
         Return last.IsLeft
     End Function

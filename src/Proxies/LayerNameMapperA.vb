@@ -14,4 +14,7 @@ Friend NotInheritable Class LayerNameMapperA
     Friend Shared Function GetControl(s As DocumentSettings) As Rhino.DocObjects.Layer
         Return s.LayerFoot
     End Function
+    Friend Shared Function Map(s As DocumentSettings) As Rhino.DocObjects.Layer
+        Return s.LayerFoot
+    End Function
 End Class

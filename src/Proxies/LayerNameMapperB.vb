@@ -14,4 +14,7 @@ Friend NotInheritable Class LayerNameMapperB
     Friend Shared Function GetControl(s As DocumentSettings) As Rhino.DocObjects.Layer
         Return s.LayerFootCurves
     End Function
+    Friend Shared Function Map(s As DocumentSettings) As Rhino.DocObjects.Layer
+        Return s.LayerFootCurves
+    End Function
 End Class
