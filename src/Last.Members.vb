@@ -1955,4 +1955,6 @@ Partial Public Class Last
     Public Property Preview As Boolean
     ' Part #42 (CreateSole): the wedge patch the sole command stores on the last.
     Public Property WedgeSurface As Brep
+    ' The lap's height, which the insert's measurements (Insert.8) set on the last.
+    Public Property LapSizeZ As Double
 End Class

@@ -3922,3 +3922,8 @@ Friend NotInheritable Class SingletonHolder512
         Return o.LateralBallWidthPerp
     End Function
 End Class
+Friend NotInheritable Class SingletonHolder487
+    Friend Shared Function Invoke(o As Last) As Double
+        Return o.InstepLength
+    End Function
+End Class

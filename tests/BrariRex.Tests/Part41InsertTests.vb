@@ -52,4 +52,19 @@ Public Class Part41InsertTests
         Assert.Null(insert.RingSurface)
         Assert.Null(insert.RingBrep)
     End Sub
+
+    ' CalculateLinearMeasurementsFromMults rebuilds each size from its multiplier and the active
+    ' last: the vault's X by the ball width, its Y by the last's length; and it sets the last's lap
+    ' height from its instep girth (scaled by hidden-table numbers, zero here).
+    <Fact>
+    Public Sub LinearMeasurementsComeFromTheMultipliersAndTheLast()
+        BehindTheLicence.Session()
+        Dim last As New Last() With {.BallWidth = 100, .Length = 250, .InstepGirth = 240, .LapSizeZ = 7}
+        BrariRexPlugIn.Instance.LastActive = last
+        Dim insert As New Insert() With {.VaoMultX = 0.5, .VaoMultY = 0.2}
+        insert.CalculateLinearMeasurementsFromMults()
+        Assert.Equal(50.0, insert.VaoSizeX)
+        Assert.Equal(50.0, insert.VaoSizeY)
+        Assert.Equal(0.0, last.LapSizeZ)
+    End Sub
 End Class

@@ -1,0 +1,5 @@
+Friend NotInheritable Class BaseAngleSetter
+    Friend Shared Sub Invoke(o As Insert, value As Double)
+        o.BaseAngle = value
+    End Sub
+End Class

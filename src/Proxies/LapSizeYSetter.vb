@@ -1,0 +1,5 @@
+Friend NotInheritable Class LapSizeYSetter
+    Friend Shared Sub Invoke(o As Insert, value As Double)
+        o.LapSizeY = value
+    End Sub
+End Class
