@@ -1067,6 +1067,8 @@ Partial Public Class Last
     Public Property Preview As Boolean
     ' Part #42 (CreateSole): the wedge patch the sole command stores on the last.
     Public Property WedgeSurface As Brep
+    ' The lap's height, which the insert's measurements (Insert.8) set on the last.
+    Public Property LapSizeZ As Double
     ' Part #36 (new build)
     ''' <summary>
     ''' Brings back the last's values from the copy the plug-in keeps (LastActiveBackup, cloned when

@@ -3460,6 +3460,9 @@ Friend NotInheritable Class SingletonHolder519
     Friend Shared Function GetAngle(o As Last) As Double
         Return o.AllowanceBallLineAngle
     End Function
+    Friend Shared Function GetJewelType(l As Last) As Double
+        Return l.FeatherEdgeType
+    End Function
 End Class
 Friend NotInheritable Class SingletonHolder491
     Friend Shared Sub SetValue(o As Last, value As Double)
@@ -3498,6 +3501,11 @@ End Class
 Friend NotInheritable Class SingletonHolder512
     Friend Shared Function GetValue(o As Last) As Double
         Return o.LateralBallWidthPerp
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder487
+    Friend Shared Function Invoke(o As Last) As Double
+        Return o.InstepLength
     End Function
 End Class
 Friend NotInheritable Class SingletonHolder480
