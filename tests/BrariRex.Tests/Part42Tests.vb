@@ -287,4 +287,95 @@ Public Class Part42Tests
                 End Try
             End Sub)
     End Sub
+    Private Shared Function MockupLast(withPin As Boolean) As Last
+        Dim l As New Last() With {.MakeSubD = True, .IncludeHangerPullHole = withPin, .HeelHeight = 30, .BLSubD = New SubD()}
+        l.CCL = New LineCurve(New Point3d(0, 0, 0), New Point3d(100, 0, 0)).ToNurbsCurve()
+        l.CHp = New LineCurve(New Point3d(0, 0, 0), New Point3d(0, 0, 60)).ToNurbsCurve()
+        Return l
+    End Function
+
+    ' A SubD last with a hanger hole gets a cylinder under its centreline, merged with the bottom
+    ' and with the last's part for its side and flag (here the first: no ankle, not trimmed); the
+    ' one result is added with the support's attributes.
+    <Fact>
+    Public Sub CreateMockupMergesACylinderWithTheBottomAndTheLastsPart()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+                p.CurrentDocumentSettings = New DocumentSettings() With {.SupportAttributes = New ObjectAttributes()}
+                p.LastActive = MockupLast(True)
+                p.BottomActive = New Bottom() With {.IncludeBottom = True, .BodyMain = Box(0, -40, -20, 250, 40, 0)}
+                p.LicenceType = "Pro"
+                Dim panel As BrariRexPanel = OpenedPanel()
+                Try
+                    p.IsSuspended = True
+                    panel.Parent.Enabled = False
+                    Assert.Equal(Result.Success, s.Run("CreateMockup", New String() {}))
+                    Assert.Null(s.LastException)
+                    Assert.False(p.IsSuspended)
+                    Assert.True(panel.Parent.Enabled)
+                    Assert.Equal(1, s.Doc.Objects.Count)
+                Finally
+                    p.LicenceType = Nothing
+                    Panels.ClosePanel(BrariRexPanel.PanelId)
+                End Try
+            End Sub)
+    End Sub
+
+    ' Without the hanger hole a block is extruded from a plane under the heel profile's end; the
+    ' stand-in extrudes no face, so the block cannot be turned.
+    <Fact>
+    Public Sub CreateMockupExtrudesABlockWithoutAHangerHole()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+                p.CurrentDocumentSettings = New DocumentSettings() With {.SupportAttributes = New ObjectAttributes()}
+                p.LastActive = MockupLast(False)
+                p.BottomActive = New Bottom() With {.IncludeBottom = True, .BodyMain = Box(0, -40, -20, 250, 40, 0)}
+                p.LicenceType = "Pro"
+                OpenedPanel()
+                Try
+                    Assert.Equal(Result.Failure, s.Run("CreateMockup", New String() {}))
+                    Assert.IsType(Of NullReferenceException)(s.LastException)
+                    Assert.Equal(0, s.Doc.Objects.Count)
+                Finally
+                    p.LicenceType = Nothing
+                    Panels.ClosePanel(BrariRexPanel.PanelId)
+                End Try
+            End Sub)
+    End Sub
+
+    ' The mock-up stops quietly for a licence of the table's type whose last has used no credit
+    ' (before the plug-in is resumed), and with a message when the last is no SubD or the bottom
+    ' is not included; each stop ends as a success with nothing added.
+    <Fact>
+    Public Sub CreateMockupStopsForTheLicenceTypeAndForAnUnreadyLast()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+                p.CurrentDocumentSettings = New DocumentSettings()
+                p.LastActive = MockupLast(True)
+                p.BottomActive = New Bottom()
+                OpenedPanel()
+                Try
+                    p.IsSuspended = True
+                    p.LicenceType = Nothing
+                    Assert.Equal(Result.Success, s.Run("CreateMockup", New String() {}))
+                    Assert.True(p.IsSuspended)
+                    p.LicenceType = "Pro"
+                    Dim r As Result
+                    Dim shown As List(Of Shown) = Closing(Sub() r = s.Run("CreateMockup", New String() {}))
+                    Assert.Equal(Result.Success, r)
+                    Assert.Single(MessageBoxes(shown))
+                    Assert.False(p.IsSuspended)
+                    Assert.Equal(0, s.Doc.Objects.Count)
+                Finally
+                    p.LicenceType = Nothing
+                    Panels.ClosePanel(BrariRexPanel.PanelId)
+                End Try
+            End Sub)
+    End Sub
 End Class
