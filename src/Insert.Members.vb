@@ -4,56 +4,144 @@ Imports Rhino.Geometry
 Imports Rhino.DocObjects
 
 Partial Public Class Insert
-    ' Part #42 (CreateMetPad): the pad sits on the insert's top (as AddMetpad projects its pad onto
-    ' it); the pad the script makes, the prepared pad and its document object, and the two checks
-    ' that stay pending until they pass.
-    Public Property SoleBrep As Brep
+    ' Part #41 (orthotics)
+    Public Property SolidFoot As Brep
+    Public Property SolePlateInsole As Brep
+    ' The insole's thickness: the insert's shell.
+    Public Property Thickness As Double
         Get
-            Return InsertTop
+            Return ShellThickness
         End Get
-        Set(value As Brep)
-            InsertTop = value
+        Set(value As Double)
+            ShellThickness = value
         End Set
     End Property
-    Public Property MetPadBrep As Brep
-    Public Property MetPadResultBrep As Brep
-    Public Property MetPadObjectId As Guid
-    Public Property IfContactCheckPending As Boolean
-    Public Property IfOverlapCheckPending As Boolean
-
-    ''' <summary>The prepared pad is a copy of the pad the script made, with its planar holes capped when asked.</summary>
-    Public Sub PrepareMetPad(doc As RhinoDoc, capHoles As Boolean)
-        If MetPadBrep Is Nothing Then
-            MetPadResultBrep = Nothing
-            Return
-        End If
-        Dim pad As Brep = MetPadBrep.DuplicateBrep()
-        If capHoles Then
-            Dim capped As Brep = pad.CapPlanarHoles(doc.ModelAbsoluteTolerance)
-            If capped IsNot Nothing Then pad = capped
-        End If
-        MetPadResultBrep = pad
+    ' The orthotic feature's size, place and display (AdjustOrthoticFeature), and its channel.
+    Public Property InsertWidth As Double
+    Public Property InsertLength As Double
+    Public Property InsertHeight As Double
+    Public Property InsertXDistance As Double
+    Public Property InsertZDistance As Double
+    Public Property InsertVisible As Boolean
+    Public Property ChannelVisible As Boolean
+    Public Property LeftFormFactor As Double
+    Public Property RightFormFactor As Double
+    Public Property ChannelDepth As Double
+    Public Property ChannelWidth As Double
+    ' The arch's segments (AdjustOrthoticArchHeightAndLength): segment 1 has one length and angle, segments 2 to 8 a
+    ' length and angle on each side (A, B) and an offset.
+    Public Property Segment1Length As Double
+    Public Property Segment1Angle As Double
+    Public Property Segment2LengthA As Double
+    Public Property Segment2LengthB As Double
+    Public Property Segment2AngleA As Double
+    Public Property Segment2AngleB As Double
+    Public Property Segment2Offset As Double
+    Public Property Segment3LengthA As Double
+    Public Property Segment3LengthB As Double
+    Public Property Segment3AngleA As Double
+    Public Property Segment3AngleB As Double
+    Public Property Segment3Offset As Double
+    Public Property Segment4LengthA As Double
+    Public Property Segment4LengthB As Double
+    Public Property Segment4AngleA As Double
+    Public Property Segment4AngleB As Double
+    Public Property Segment4Offset As Double
+    Public Property Segment5LengthA As Double
+    Public Property Segment5LengthB As Double
+    Public Property Segment5AngleA As Double
+    Public Property Segment5AngleB As Double
+    Public Property Segment5Offset As Double
+    Public Property Segment6LengthA As Double
+    Public Property Segment6LengthB As Double
+    Public Property Segment6AngleA As Double
+    Public Property Segment6AngleB As Double
+    Public Property Segment6Offset As Double
+    Public Property Segment7LengthA As Double
+    Public Property Segment7LengthB As Double
+    Public Property Segment7AngleA As Double
+    Public Property Segment7AngleB As Double
+    Public Property Segment7Offset As Double
+    Public Property Segment8LengthA As Double
+    Public Property Segment8LengthB As Double
+    Public Property Segment8AngleA As Double
+    Public Property Segment8AngleB As Double
+    Public Property Segment8Offset As Double
+    Public Function InsertBrep() As Brep
+        Return InsertBody
+    End Function
+    ' Part #43 (print preparation): the insert's print sheet values that no file declares
+    Public Property IsCustom As Boolean
+    Public Property NotFixedDotSize As Boolean
+    Public Property FixedDotSize As Boolean
+    Public Property PrintHalfTonePattern As Boolean
+    Public Property PrintHalfTonePatternNotChecked As Boolean
+    Public Property PreviewWithFlash As Boolean
+    Public Property InvertDriverSave As Boolean
+    Public Property PrinterXSim As Boolean
+    Public Property XLineHeight As Boolean
+    Public Property SavePSharp As Boolean
+    Public Property PrintExternal As Boolean
+    Public Property PrintSharpness As String
+    Public Property BrightMax As String
+    Public Property Length As Double
+    Public Property Width As Double
+    Public Property HeelHeight As Double
+    Public Property ToeSpring As Double
+    Public Property ArchHeight As Double
+    Public Property HeelCup As Double
+    Public Property Margin As Double
+    Public Property SaveKeepZ As Double
+    Public Property TextUnderlineOffset As Double
+    Public Property UnclosedLine As Double
+    Public Property ContourParameterExport2 As Double
+    Public Property ContourParameterExport3 As Double
+    Public Property ContourParameterExport4 As Double
+    Public Property SketchMode As Double
+    Public Property ClosedLine1 As Double
+    Public Property ZCutOut As Double
+    Public Property ZCutIn As Double
+    Public Property ZCutOff As Double
+    Public Property FSD As Double
+    Public Property FillSpeed As Double
+    ' Part #43 (material thicknesses): MaterialThicknesses saves its box 43 here
+    Public Property Thickness43 As Double
+    ' Part #43 (options): the document the options dialog binds the insert to before it rebuilds the last's shapes (not stored with the insert)
+    <NonSerialized> Private _doc As RhinoDoc
+    Public Property Doc As RhinoDoc
+        Get
+            Return _doc
+        End Get
+        Set(value As RhinoDoc)
+            _doc = value
+        End Set
+    End Property
+    ' The orthotic's build (MakeOrthotic): its scan, side, outline, base and option flags, its
+    ' parts.
+    Public Property HasScan As Boolean
+    Public Property HasSide As Boolean
+    Public Property HasOutline As Boolean
+    Public Property HasBase As Boolean
+    Public Property OptionEnabled As Boolean
+    Public Property Parts As Brep()
+    ' Part #40 (feet): the part's document objects as the edit-curve command draws, highlights,
+    ' selects, shows and hides them (PartDocumentObjects).
+    Friend Sub Draw(doc As RhinoDoc)
+        PartDocumentObjects.Draw(Me, doc)
     End Sub
-
-    ''' <summary>The pad (as the script made it, or as prepared) shares no volume with the sole.</summary>
-    Public Function IsOverlapFree(doc As RhinoDoc, asMade As Boolean) As Boolean
-        Dim pad As Brep = If(asMade, MetPadBrep, MetPadResultBrep)
-        If pad Is Nothing OrElse SoleBrep Is Nothing Then Return False
-        Dim common As Brep() = Brep.CreateBooleanIntersection(pad, SoleBrep, doc.ModelAbsoluteTolerance)
-        Return common Is Nothing OrElse common.Length = 0
-    End Function
-
-    ''' <summary>The pad touches the sole: their boxes meet within the document's tolerance.</summary>
-    Public Function IsContactingSole(doc As RhinoDoc) As Boolean
-        Dim pad As Brep = If(MetPadResultBrep, MetPadBrep)
-        If pad Is Nothing OrElse SoleBrep Is Nothing Then Return False
-        Dim padBox As BoundingBox = pad.GetBoundingBox(True)
-        padBox.Inflate(doc.ModelAbsoluteTolerance)
-        Dim soleBox As BoundingBox = SoleBrep.GetBoundingBox(True)
-        Return padBox.Min.X <= soleBox.Max.X AndAlso soleBox.Min.X <= padBox.Max.X AndAlso
-               padBox.Min.Y <= soleBox.Max.Y AndAlso soleBox.Min.Y <= padBox.Max.Y AndAlso
-               padBox.Min.Z <= soleBox.Max.Z AndAlso soleBox.Min.Z <= padBox.Max.Z
-    End Function
+    Friend Sub Highlight(doc As RhinoDoc)
+        PartDocumentObjects.Highlight(Me, doc)
+    End Sub
+    Friend Sub SelectObjects(doc As RhinoDoc, addToSelection As Boolean)
+        PartDocumentObjects.SelectObjects(Me, doc, addToSelection)
+    End Sub
+    Friend Sub SetObjectsVisible(doc As RhinoDoc, visible As Boolean)
+        PartDocumentObjects.SetVisible(PartDocumentObjects.DocumentObjects(Me, doc), doc, visible)
+    End Sub
+    ' The insert's outline: its curve objects.
+    Friend Sub SetOutlineVisible(doc As RhinoDoc, visible As Boolean)
+        PartDocumentObjects.SetVisible(PartDocumentObjects.DocumentObjects(Me, doc).Where(Function(o) TypeOf o.Geometry Is Rhino.Geometry.Curve), doc, visible)
+    End Sub
     ' Part #36 (new build)
     ''' <summary>
     ''' Brings back the insert's values from the copy the plug-in keeps (InsertActiveBackup, cloned when
@@ -125,108 +213,105 @@ Partial Public Class Insert
     Public Property Enabled As Boolean
     Public Property HasShell As Boolean
     Public Property ShellCurve As Curve
-    ' Part #41 (orthotics)
-    Public Property SolidFoot As Brep
-    Public Property SolePlateInsole As Brep
-    ' The insole's thickness: the insert's shell.
-    Public Property Thickness As Double
+    ' The design curves (Insert.9): the base point and its offset along the guide curve, the end
+    ' heights of the heel and toe points, the top outline, and the two optional markers.
+    Public Property BasePoint As Point3d
+    Public Property CenterOffset As Double
+    Public Property StartHeight As Double
+    Public Property EndHeight As Double
+    Public Property TopOutline As NurbsCurve
+    Public Property IncludeFirstMarker As Boolean
+    Public Property FirstMarkerLongSide As Double
+    Public Property FirstMarkerShiftX As Double
+    Public Property FirstMarkerShiftY As Double
+    Public Property FirstMarkerShortSide As Double
+    Public Property FirstMarkerCenter As Point3d
+    Public Property FirstMarkerCurve As NurbsCurve
+    Public Property IncludeSecondMarker As Boolean
+    Public Property SecondMarkerShiftX As Double
+    Public Property SecondMarkerShiftY As Double
+    Public Property SecondMarkerPoint As Point3d
+    Public Property SecondMarkerBackCurve As NurbsCurve
+    Public Property SecondMarkerFrontCurve As NurbsCurve
+    Public Property SecondMarkerLine As NurbsCurve
+    ' The cross sections (Insert.10): the medial coordinate plane and the level its side curves
+    ' are offset by.
+    Public Property RFCoordinatePlane As Plane
+    Public Property Level As Double
+    ' The outline curves the orthotic's twist moves (TwistOrthotic), and its toe and lift-top offsets.
+    Public Property HalluxVertical As NurbsCurve
+    Public Property LatArchNoTop As NurbsCurve
+    Public Property PtHeel As NurbsCurve
+    Public Property LatHeelNoTop As NurbsCurve
+    Public Property MedialSutureLine As NurbsCurve
+    Public Property MedRay As NurbsCurve
+    Public Property HallPt2 As NurbsCurve
+    Public Property PtM5 As NurbsCurve
+    Public Property HallMid As NurbsCurve
+    Public Property PtDipArch As NurbsCurve
+    Public Property Ltnarch As NurbsCurve
+    Public Property LateralCurve As NurbsCurve
+    Public Property TrimToeSpline As NurbsCurve
+    ' The toe strain: the trimmed toe spline offset on the world XY plane by the front edge's bevel
+    ' distance, at the document's tolerance; the first offset replaces it.
+    Public Sub OffsetToeStrain(doc As RhinoDoc)
+        If TrimToeSpline Is Nothing Then Return
+        Dim offsets As Curve() = TrimToeSpline.Offset(Plane.WorldXY, FrontEdgeBevelDistance, doc.ModelAbsoluteTolerance, CurveOffsetCornerStyle.Sharp)
+        If offsets IsNot Nothing AndAlso offsets.Length > 0 Then TrimToeSpline = offsets(0).ToNurbsCurve()
+    End Sub
+    ' The lift top removed: the top edge lowered by the top cover's thickness.
+    Public Sub OffsetLiftTop(doc As RhinoDoc)
+        If TopEdge Is Nothing Then Return
+        TopEdge.Translate(0, 0, -TopCoverThickness)
+    End Sub
+    ' Part #42 (CreateMetPad): the pad sits on the insert's top (as AddMetpad projects its pad onto
+    ' it); the pad the script makes, the prepared pad and its document object, and the two checks
+    ' that stay pending until they pass.
+    Public Property SoleBrep As Brep
         Get
-            Return ShellThickness
+            Return InsertTop
         End Get
-        Set(value As Double)
-            ShellThickness = value
+        Set(value As Brep)
+            InsertTop = value
         End Set
     End Property
-    ' The orthotic feature's size, place and display (AdjustOrthoticFeature), and its channel.
-    Public Property InsertWidth As Double
-    Public Property InsertLength As Double
-    Public Property InsertHeight As Double
-    Public Property InsertXDistance As Double
-    Public Property InsertZDistance As Double
-    Public Property InsertVisible As Boolean
-    Public Property ChannelVisible As Boolean
-    Public Property LeftFormFactor As Double
-    Public Property RightFormFactor As Double
-    Public Property ChannelDepth As Double
-    Public Property ChannelWidth As Double
-    ' The arch's segments (AdjustOrthoticArchHeightAndLength): segment 1 has one length and angle, segments 2 to 8 a
-    ' length and angle on each side (A, B) and an offset.
-    Public Property Segment1Length As Double
-    Public Property Segment1Angle As Double
-    Public Property Segment2LengthA As Double
-    Public Property Segment2LengthB As Double
-    Public Property Segment2AngleA As Double
-    Public Property Segment2AngleB As Double
-    Public Property Segment2Offset As Double
-    Public Property Segment3LengthA As Double
-    Public Property Segment3LengthB As Double
-    Public Property Segment3AngleA As Double
-    Public Property Segment3AngleB As Double
-    Public Property Segment3Offset As Double
-    Public Property Segment4LengthA As Double
-    Public Property Segment4LengthB As Double
-    Public Property Segment4AngleA As Double
-    Public Property Segment4AngleB As Double
-    Public Property Segment4Offset As Double
-    Public Property Segment5LengthA As Double
-    Public Property Segment5LengthB As Double
-    Public Property Segment5AngleA As Double
-    Public Property Segment5AngleB As Double
-    Public Property Segment5Offset As Double
-    Public Property Segment6LengthA As Double
-    Public Property Segment6LengthB As Double
-    Public Property Segment6AngleA As Double
-    Public Property Segment6AngleB As Double
-    Public Property Segment6Offset As Double
-    Public Property Segment7LengthA As Double
-    Public Property Segment7LengthB As Double
-    Public Property Segment7AngleA As Double
-    Public Property Segment7AngleB As Double
-    Public Property Segment7Offset As Double
-    Public Property Segment8LengthA As Double
-    Public Property Segment8LengthB As Double
-    Public Property Segment8AngleA As Double
-    Public Property Segment8AngleB As Double
-    Public Property Segment8Offset As Double
-    Public Function InsertBrep() As Brep
-        Return InsertBody
+    Public Property MetPadBrep As Brep
+    Public Property MetPadResultBrep As Brep
+    Public Property MetPadObjectId As Guid
+    Public Property IfContactCheckPending As Boolean
+    Public Property IfOverlapCheckPending As Boolean
+
+    ''' <summary>The prepared pad is a copy of the pad the script made, with its planar holes capped when asked.</summary>
+    Public Sub PrepareMetPad(doc As RhinoDoc, capHoles As Boolean)
+        If MetPadBrep Is Nothing Then
+            MetPadResultBrep = Nothing
+            Return
+        End If
+        Dim pad As Brep = MetPadBrep.DuplicateBrep()
+        If capHoles Then
+            Dim capped As Brep = pad.CapPlanarHoles(doc.ModelAbsoluteTolerance)
+            If capped IsNot Nothing Then pad = capped
+        End If
+        MetPadResultBrep = pad
+    End Sub
+
+    ''' <summary>The pad (as the script made it, or as prepared) shares no volume with the sole.</summary>
+    Public Function IsOverlapFree(doc As RhinoDoc, asMade As Boolean) As Boolean
+        Dim pad As Brep = If(asMade, MetPadBrep, MetPadResultBrep)
+        If pad Is Nothing OrElse SoleBrep Is Nothing Then Return False
+        Dim common As Brep() = Brep.CreateBooleanIntersection(pad, SoleBrep, doc.ModelAbsoluteTolerance)
+        Return common Is Nothing OrElse common.Length = 0
     End Function
-    ' Part #43 (material thicknesses): MaterialThicknesses saves its box 43 here
-    Public Property Thickness43 As Double
-    ' Part #43 (options): the document the options dialog binds the insert to before it rebuilds the last's shapes (not stored with the insert)
-    <NonSerialized> Private _doc As RhinoDoc
-    Public Property Doc As RhinoDoc
-        Get
-            Return _doc
-        End Get
-        Set(value As RhinoDoc)
-            _doc = value
-        End Set
-    End Property
-    ' The orthotic's build (MakeOrthotic): its scan, side, outline, base and option flags, its
-    ' parts.
-    Public Property HasScan As Boolean
-    Public Property HasSide As Boolean
-    Public Property HasOutline As Boolean
-    Public Property HasBase As Boolean
-    Public Property OptionEnabled As Boolean
-    Public Property Parts As Brep()
-    ' Part #40 (feet): the part's document objects as the edit-curve command draws, highlights,
-    ' selects, shows and hides them (PartDocumentObjects).
-    Friend Sub Draw(doc As RhinoDoc)
-        PartDocumentObjects.Draw(Me, doc)
-    End Sub
-    Friend Sub Highlight(doc As RhinoDoc)
-        PartDocumentObjects.Highlight(Me, doc)
-    End Sub
-    Friend Sub SelectObjects(doc As RhinoDoc, addToSelection As Boolean)
-        PartDocumentObjects.SelectObjects(Me, doc, addToSelection)
-    End Sub
-    Friend Sub SetObjectsVisible(doc As RhinoDoc, visible As Boolean)
-        PartDocumentObjects.SetVisible(PartDocumentObjects.DocumentObjects(Me, doc), doc, visible)
-    End Sub
-    ' The insert's outline: its curve objects.
-    Friend Sub SetOutlineVisible(doc As RhinoDoc, visible As Boolean)
-        PartDocumentObjects.SetVisible(PartDocumentObjects.DocumentObjects(Me, doc).Where(Function(o) TypeOf o.Geometry Is Rhino.Geometry.Curve), doc, visible)
-    End Sub
+
+    ''' <summary>The pad touches the sole: their boxes meet within the document's tolerance.</summary>
+    Public Function IsContactingSole(doc As RhinoDoc) As Boolean
+        Dim pad As Brep = If(MetPadResultBrep, MetPadBrep)
+        If pad Is Nothing OrElse SoleBrep Is Nothing Then Return False
+        Dim padBox As BoundingBox = pad.GetBoundingBox(True)
+        padBox.Inflate(doc.ModelAbsoluteTolerance)
+        Dim soleBox As BoundingBox = SoleBrep.GetBoundingBox(True)
+        Return padBox.Min.X <= soleBox.Max.X AndAlso soleBox.Min.X <= padBox.Max.X AndAlso
+               padBox.Min.Y <= soleBox.Max.Y AndAlso soleBox.Min.Y <= padBox.Max.Y AndAlso
+               padBox.Min.Z <= soleBox.Max.Z AndAlso soleBox.Min.Z <= padBox.Max.Z
+    End Function
 End Class

@@ -5,18 +5,55 @@ Imports Rhino.DocObjects
 
 Namespace BrariRex
 Partial Public Class BrariRexPlugIn
-    ' Part #42 (CreateMetPad, another version's names, read as the twin AddMetpad and the
-    ' preamble of CreateToeCrest read them): the licence check and its refusal, the suspension,
-    ' the plug-in's document and view, and the foot whose size scales the pad.
-    Public ReadOnly Property IfBrariRexLoginBtnClicked As Boolean
+    ' Part #38 (commands that change the last)
+    ' The licence check and its message, under the names the other versions' commands use.
+    Public ReadOnly Property IsLicensed As Boolean
         Get
             Return CheckLicense()
         End Get
     End Property
-    Public Sub ShowLoginMessage()
+    Public Sub ShowLicenseDialog()
         Preview()
     End Sub
-    Public Property ifEditStarted As Boolean
+    Public Sub ShowLicenseMessage()
+        Preview()
+    End Sub
+   Public Sub SetActiveMode(value As Boolean)
+      IsSuspended = value
+   End Sub
+   Public Property CurrentMode As String
+   ' GazeAtLast hides or shows again the pieces it then adds as meshes and breps for its views:
+   ' the bottom's objects, the last's (the trees are made from it) and the document's meshes.
+   Public Sub ToggledBottom()
+      ToggleObjects(RhinoDoc.ActiveDoc, BottomActive)
+   End Sub
+   Public Sub ToggledTrees(doc As RhinoDoc)
+      ToggleObjects(doc, LastActive)
+   End Sub
+   Public Sub ToggledMeshes()
+      Dim doc As RhinoDoc = RhinoDoc.ActiveDoc
+      For Each obj As RhinoObject In doc.Objects.Where(Function(o) TypeOf o.Geometry Is Mesh).ToList()
+         If Not obj.Visible Then doc.Objects.Show(obj, True) Else doc.Objects.Hide(obj, True)
+      Next
+   End Sub
+   Private Shared Sub ToggleObjects(doc As RhinoDoc, owner As Object)
+      If owner Is Nothing Then Return
+      For Each prop As System.Reflection.PropertyInfo In owner.GetType().GetProperties().Where(Function(pi) pi.PropertyType Is GetType(Guid) AndAlso pi.GetIndexParameters().Length = 0)
+         Dim obj As RhinoObject = doc.Objects.FindId(CType(prop.GetValue(owner), Guid))
+         If obj Is Nothing Then Continue For
+         If Not obj.Visible Then doc.Objects.Show(obj, True) Else doc.Objects.Hide(obj, True)
+      Next
+   End Sub
+    Public Sub ShowLicenceWarning()
+        Preview()
+    End Sub
+    ''' <summary>The edition text, as the twin ChangeComponentParameterization compares it.</summary>
+    Public ReadOnly Property ActiveModule As String
+        Get
+            Return LicenceType
+        End Get
+    End Property
+    Public Property CommandCanceled As Boolean
         Get
             Return IsSuspended
         End Get
@@ -24,49 +61,93 @@ Partial Public Class BrariRexPlugIn
             IsSuspended = value
         End Set
     End Property
-    Public Property ifViewChanged As Boolean
-        Get
-            Return IsInitialized
-        End Get
-        Set(value As Boolean)
-            IsInitialized = value
-        End Set
-    End Property
-    Public ReadOnly Property MetPadSettings As DocumentSettings
+    ''' <summary>The settings whose editing flag tells an operation is running (SingletonHolder476/477).</summary>
+    Public ReadOnly Property ActiveOperation As DocumentSettings
         Get
             Return CurrentDocumentSettings
         End Get
     End Property
-    Public ReadOnly Property CreateMetPadInstance As Insert
-        Get
-            Return InsertActive
-        End Get
-    End Property
-    Public Sub UpdatedCreateMetPadInstance(doc As RhinoDoc)
-        Me.Doc = doc
+   ' The insole's data (CreateInsole): the active insert, which holds the solid foot, the sole
+   ' plate and the thickness.
+   Public ReadOnly Property rvtInstance As Insert
+      Get
+         Return InsertActive
+      End Get
+   End Property
+   Public ReadOnly Property InsoleSetting As Insert
+      Get
+         Return InsertActive
+      End Get
+   End Property
+   ' The licence check and its message, the suspension and the mode, as CommandEvents names them.
+    Public Sub ShowLicenseForm()
+        Preview()
     End Sub
-    Public Sub EditInsoleButtonClicked()
-        PopulatePerspectiveView()
+
+    ''' <summary>What a command does when the licence check fails: it shows the refusal.</summary>
+    Public Sub KeyActivate()
+        Preview()
     End Sub
-    Public ReadOnly Property CreateMetPadView As Rhino.Display.RhinoView
+
+    ' The suspension a command lifts after its licence check.
+    Public Property MirrorMode As Boolean
         Get
-            Return PerspectiveView
+            Return IsSuspended
         End Get
-    End Property
-    Public ReadOnly Property PeSetting As Foot
-        Get
-            Return ForefootActive
-        End Get
-    End Property
-    ' Part #42: the top piece's data is the active bottom.
-    Public Property BottomData As Bottom
-        Get
-            Return BottomActive
-        End Get
-        Set(value As Bottom)
-            BottomActive = value
+        Set(value As Boolean)
+            IsSuspended = value
         End Set
     End Property
+    Public Property IsBusy As Boolean
+        Get
+            Return IsSuspended
+        End Get
+        Set(value As Boolean)
+            IsSuspended = value
+        End Set
+    End Property
+
+    ''' <summary>Sets or clears the plug-in's suspension while a command works.</summary>
+    Public Sub SetBusy(value As Boolean)
+        IsSuspended = value
+    End Sub
+    Public Sub UpdateFromDocument(doc As RhinoDoc)
+        Me.Doc = doc
+    End Sub
+    Public Sub SetToolMode(value As Boolean)
+        IsSuspended = value
+    End Sub
+
+    ' The work mode a command compares with its own is the licence type (as SingletonHolder573).
+    Public Property WorkMode As String
+        Get
+            Return LicenceType
+        End Get
+        Set(value As String)
+            LicenceType = value
+        End Set
+    End Property
+    Public Property ActiveTool As String
+        Get
+            Return LicenceType
+        End Get
+        Set(value As String)
+            LicenceType = value
+        End Set
+    End Property
+
+    ' The active parts and the document settings under the other versions' names.
+    Public Property CurrentLast As Last
+        Get
+            Return LastActive
+        End Get
+        Set(value As Last)
+            LastActive = value
+        End Set
+    End Property
+
+    ''' <summary>The gate a command passes before its work: a script run in its place.</summary>
+    Public ReadOnly Property CommandGate As New CommandGate()
     ' Part #42 (joints, pins and the parts of a shoe)
     ''' <summary>The active last, as the commands of the shoe parts read it.</summary>
     Public ReadOnly Property Last As Last
@@ -179,71 +260,6 @@ Partial Public Class BrariRexPlugIn
         End Set
     End Property
 
-    ''' <summary>What a command does when the licence check fails: it shows the refusal.</summary>
-    Public Sub KeyActivate()
-        Preview()
-    End Sub
-
-    ' The suspension a command lifts after its licence check.
-    Public Property MirrorMode As Boolean
-        Get
-            Return IsSuspended
-        End Get
-        Set(value As Boolean)
-            IsSuspended = value
-        End Set
-    End Property
-    Public Property IsBusy As Boolean
-        Get
-            Return IsSuspended
-        End Get
-        Set(value As Boolean)
-            IsSuspended = value
-        End Set
-    End Property
-
-    ''' <summary>Sets or clears the plug-in's suspension while a command works.</summary>
-    Public Sub SetBusy(value As Boolean)
-        IsSuspended = value
-    End Sub
-    Public Sub UpdateFromDocument(doc As RhinoDoc)
-        Me.Doc = doc
-    End Sub
-    Public Sub SetToolMode(value As Boolean)
-        IsSuspended = value
-    End Sub
-
-    ' The work mode a command compares with its own is the licence type (as SingletonHolder573).
-    Public Property WorkMode As String
-        Get
-            Return LicenceType
-        End Get
-        Set(value As String)
-            LicenceType = value
-        End Set
-    End Property
-    Public Property ActiveTool As String
-        Get
-            Return LicenceType
-        End Get
-        Set(value As String)
-            LicenceType = value
-        End Set
-    End Property
-
-    ' The active parts and the document settings under the other versions' names.
-    Public Property CurrentLast As Last
-        Get
-            Return LastActive
-        End Get
-        Set(value As Last)
-            LastActive = value
-        End Set
-    End Property
-
-    ''' <summary>The gate a command passes before its work: a script run in its place.</summary>
-    Public ReadOnly Property CommandGate As New CommandGate()
-
     ''' <summary>
     ''' Asks for a named number on the command line; the value passed in is the default and is
     ''' kept when the prompt is cancelled.
@@ -335,55 +351,36 @@ Partial Public Class BrariRexPlugIn
             Return GetType(FlattenForm)
         End Get
     End Property
-    ' Part #38 (commands that change the last)
-    ' The licence check and its message, under the names the other versions' commands use.
-    Public ReadOnly Property IsLicensed As Boolean
+    ' Part #42: the top piece's data is the active bottom.
+    Public Property BottomData As Bottom
+        Get
+            Return BottomActive
+        End Get
+        Set(value As Bottom)
+            BottomActive = value
+        End Set
+    End Property
+    ' Part #40 (feet): the active foot under the name the import form uses.
+    Friend Property CurrentFoot As Foot
+        Get
+            Return ForefootActive
+        End Get
+        Set(value As Foot)
+            ForefootActive = value
+        End Set
+    End Property
+    ' Part #42 (CreateMetPad, another version's names, read as the twin AddMetpad and the
+    ' preamble of CreateToeCrest read them): the licence check and its refusal, the suspension,
+    ' the plug-in's document and view, and the foot whose size scales the pad.
+    Public ReadOnly Property IfBrariRexLoginBtnClicked As Boolean
         Get
             Return CheckLicense()
         End Get
     End Property
-    Public Sub ShowLicenseDialog()
+    Public Sub ShowLoginMessage()
         Preview()
     End Sub
-    Public Sub ShowLicenseMessage()
-        Preview()
-    End Sub
-   Public Sub SetActiveMode(value As Boolean)
-      IsSuspended = value
-   End Sub
-   Public Property CurrentMode As String
-   ' GazeAtLast hides or shows again the pieces it then adds as meshes and breps for its views:
-   ' the bottom's objects, the last's (the trees are made from it) and the document's meshes.
-   Public Sub ToggledBottom()
-      ToggleObjects(RhinoDoc.ActiveDoc, BottomActive)
-   End Sub
-   Public Sub ToggledTrees(doc As RhinoDoc)
-      ToggleObjects(doc, LastActive)
-   End Sub
-   Public Sub ToggledMeshes()
-      Dim doc As RhinoDoc = RhinoDoc.ActiveDoc
-      For Each obj As RhinoObject In doc.Objects.Where(Function(o) TypeOf o.Geometry Is Mesh).ToList()
-         If Not obj.Visible Then doc.Objects.Show(obj, True) Else doc.Objects.Hide(obj, True)
-      Next
-   End Sub
-   Private Shared Sub ToggleObjects(doc As RhinoDoc, owner As Object)
-      If owner Is Nothing Then Return
-      For Each prop As System.Reflection.PropertyInfo In owner.GetType().GetProperties().Where(Function(pi) pi.PropertyType Is GetType(Guid) AndAlso pi.GetIndexParameters().Length = 0)
-         Dim obj As RhinoObject = doc.Objects.FindId(CType(prop.GetValue(owner), Guid))
-         If obj Is Nothing Then Continue For
-         If Not obj.Visible Then doc.Objects.Show(obj, True) Else doc.Objects.Hide(obj, True)
-      Next
-   End Sub
-    Public Sub ShowLicenceWarning()
-        Preview()
-    End Sub
-    ''' <summary>The edition text, as the twin ChangeComponentParameterization compares it.</summary>
-    Public ReadOnly Property ActiveModule As String
-        Get
-            Return LicenceType
-        End Get
-    End Property
-    Public Property CommandCanceled As Boolean
+    Public Property ifEditStarted As Boolean
         Get
             Return IsSuspended
         End Get
@@ -391,27 +388,39 @@ Partial Public Class BrariRexPlugIn
             IsSuspended = value
         End Set
     End Property
-    ''' <summary>The settings whose editing flag tells an operation is running (SingletonHolder476/477).</summary>
-    Public ReadOnly Property ActiveOperation As DocumentSettings
+    Public Property ifViewChanged As Boolean
+        Get
+            Return IsInitialized
+        End Get
+        Set(value As Boolean)
+            IsInitialized = value
+        End Set
+    End Property
+    Public ReadOnly Property MetPadSettings As DocumentSettings
         Get
             Return CurrentDocumentSettings
         End Get
     End Property
-   ' The insole's data (CreateInsole): the active insert, which holds the solid foot, the sole
-   ' plate and the thickness.
-   Public ReadOnly Property rvtInstance As Insert
-      Get
-         Return InsertActive
-      End Get
-   End Property
-   Public ReadOnly Property InsoleSetting As Insert
-      Get
-         Return InsertActive
-      End Get
-   End Property
-   ' The licence check and its message, the suspension and the mode, as CommandEvents names them.
-    Public Sub ShowLicenseForm()
-        Preview()
+    Public ReadOnly Property CreateMetPadInstance As Insert
+        Get
+            Return InsertActive
+        End Get
+    End Property
+    Public Sub UpdatedCreateMetPadInstance(doc As RhinoDoc)
+        Me.Doc = doc
     End Sub
+    Public Sub EditInsoleButtonClicked()
+        PopulatePerspectiveView()
+    End Sub
+    Public ReadOnly Property CreateMetPadView As Rhino.Display.RhinoView
+        Get
+            Return PerspectiveView
+        End Get
+    End Property
+    Public ReadOnly Property PeSetting As Foot
+        Get
+            Return ForefootActive
+        End Get
+    End Property
 End Class
 End Namespace

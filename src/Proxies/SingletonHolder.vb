@@ -759,6 +759,9 @@ Friend NotInheritable Class SingletonHolder14
     Friend Shared Function Cosine(ByVal angle As Double) As Double
         Return Math.Cos(angle)
     End Function
+    Friend Shared Function Evaluate(ByVal angle As Double) As Double
+        Return Math.Cos(angle)
+    End Function
 End Class
 Friend NotInheritable Class SingletonHolder464
     Friend Shared Function Round(ByVal value As Double, ByVal digits As Integer) As Double
@@ -776,6 +779,9 @@ Friend NotInheritable Class SingletonHolder464
     Friend Shared Function RoundValue(ByVal value As Double, ByVal digits As Integer) As Double
         Return Math.Round(value, digits)
     End Function
+    Friend Shared Function RoundTo(ByVal value As Double, ByVal digits As Integer) As Double
+        Return Math.Round(value, digits)
+    End Function
 End Class
 Friend NotInheritable Class SingletonHolder520
     Friend Shared Function Apply(ByVal angle As Double) As Double
@@ -788,6 +794,12 @@ Friend NotInheritable Class SingletonHolder520
         Return Math.Sin(angle)
     End Function
     Friend Shared Function GetFactor(ByVal angle As Double) As Double
+        Return Math.Sin(angle)
+    End Function
+    Friend Shared Function Evaluate(ByVal angle As Double) As Double
+        Return Math.Sin(angle)
+    End Function
+    Friend Shared Function Convert(ByVal angle As Double) As Double
         Return Math.Sin(angle)
     End Function
 End Class
@@ -817,6 +829,9 @@ Friend NotInheritable Class SingletonHolder535
     Friend Shared Function GetModel(p As BrariRex.BrariRexPlugIn) As Bottom
         Return p.BottomActive
     End Function
+    Friend Shared Function GetData(p As BrariRex.BrariRexPlugIn) As Bottom
+        Return p.BottomActive
+    End Function
     Friend Shared Function GetLastSettings(p As BrariRex.BrariRexPlugIn) As Bottom
         Return p.BottomActive
     End Function
@@ -826,6 +841,9 @@ Friend NotInheritable Class SingletonHolder465
         Return Math.Round(value)
     End Function
     Friend Shared Function tai(value As Double) As Double
+        Return Math.Round(value)
+    End Function
+    Friend Shared Function RoundValue(value As Double) As Double
         Return Math.Round(value)
     End Function
 End Class
@@ -848,6 +866,9 @@ Friend NotInheritable Class SingletonHolder459
         Return Rhino.Input.RhinoGet.GetNumber(prompt, acceptNothing, value)
     End Function
     Friend Shared Function szw(prompt As String, acceptNothing As Boolean, ByRef value As Double) As Rhino.Commands.Result
+        Return Rhino.Input.RhinoGet.GetNumber(prompt, acceptNothing, value)
+    End Function
+    Friend Shared Function EditNumber(prompt As String, acceptNothing As Boolean, ByRef value As Double) As Rhino.Commands.Result
         Return Rhino.Input.RhinoGet.GetNumber(prompt, acceptNothing, value)
     End Function
 End Class
@@ -937,6 +958,12 @@ Friend NotInheritable Class SingletonHolder529
     Friend Shared Sub AttachDocument(p As BrariRex.BrariRexPlugIn, doc As Rhino.RhinoDoc)
         p.Doc = doc
     End Sub
+    Friend Shared Sub tfg(p As BrariRex.BrariRexPlugIn, doc As Rhino.RhinoDoc)
+        p.Doc = doc
+    End Sub
+    Friend Shared Sub Attach(p As BrariRex.BrariRexPlugIn, doc As Rhino.RhinoDoc)
+        p.Doc = doc
+    End Sub
 End Class
 Friend NotInheritable Class SingletonHolder530
     Friend Shared Sub GetLastSetProperties(p As BrariRex.BrariRexPlugIn)
@@ -963,6 +990,12 @@ Friend NotInheritable Class SingletonHolder530
     Friend Shared Sub LoadSavedData(p As BrariRex.BrariRexPlugIn)
         p.PopulatePerspectiveView()
     End Sub
+    Friend Shared Sub tfi(p As BrariRex.BrariRexPlugIn)
+        p.PopulatePerspectiveView()
+    End Sub
+    Friend Shared Sub Reset(p As BrariRex.BrariRexPlugIn)
+        p.PopulatePerspectiveView()
+    End Sub
 End Class
 Friend NotInheritable Class SingletonHolder532
     Friend Shared Function GetView(p As BrariRex.BrariRexPlugIn) As Rhino.Display.RhinoView
@@ -977,6 +1010,12 @@ Friend NotInheritable Class SingletonHolder532
     Friend Shared Function Resolve(p As BrariRex.BrariRexPlugIn) As Rhino.Display.RhinoView
         Return p.PerspectiveView
     End Function
+    Friend Shared Function tfm(p As BrariRex.BrariRexPlugIn) As Rhino.Display.RhinoView
+        Return p.PerspectiveView
+    End Function
+    Friend Shared Function GetSettings(p As BrariRex.BrariRexPlugIn) As Rhino.Display.RhinoView
+        Return p.PerspectiveView
+    End Function
 End Class
 Friend NotInheritable Class SingletonHolder533
     Friend Shared Sub SetActiveView(views As Rhino.DocObjects.Tables.ViewTable, view As Rhino.Display.RhinoView)
@@ -989,6 +1028,9 @@ Friend NotInheritable Class SingletonHolder533
         views.ActiveView = view
     End Sub
     Friend Shared Sub SetView(views As Rhino.DocObjects.Tables.ViewTable, view As Rhino.Display.RhinoView)
+        views.ActiveView = view
+    End Sub
+    Friend Shared Sub tfo(views As Rhino.DocObjects.Tables.ViewTable, view As Rhino.Display.RhinoView)
         views.ActiveView = view
     End Sub
 End Class
@@ -1018,6 +1060,9 @@ Friend NotInheritable Class SingletonHolder534
         p.IsInitialized = value
     End Sub
     Friend Shared Sub SetSuspended(p As BrariRex.BrariRexPlugIn, value As Boolean)
+        p.IsInitialized = value
+    End Sub
+    Friend Shared Sub tfq(p As BrariRex.BrariRexPlugIn, value As Boolean)
         p.IsInitialized = value
     End Sub
 End Class
@@ -1052,6 +1097,9 @@ Friend NotInheritable Class SingletonHolder468
         Return l.Length
     End Function
     Friend Shared Function GetLastSVSN(l As Last) As Double
+        Return l.Length
+    End Function
+    Friend Shared Function GetHalfWidth(l As Last) As Double
         Return l.Length
     End Function
 End Class
@@ -1285,12 +1333,18 @@ Friend NotInheritable Class SingletonHolder006
     Friend Shared Sub bafz(b As Bottom, value As Rhino.Geometry.LinearDimension)
         b.DHeelBottomLengthForHeelBottom = value
     End Sub
+    Friend Shared Sub SetDimension(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DHeelBottomLengthForHeelBottom = value
+    End Sub
 End Class
 Friend NotInheritable Class SingletonHolder007
     Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.LinearDimension
         Return b.DHeelBottomLengthForHeelBottom
     End Function
     Friend Shared Function bagb(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DHeelBottomLengthForHeelBottom
+    End Function
+    Friend Shared Function GetDimension(b As Bottom) As Rhino.Geometry.LinearDimension
         Return b.DHeelBottomLengthForHeelBottom
     End Function
 End Class
@@ -1303,6 +1357,9 @@ Friend NotInheritable Class SingletonHolder009
     Friend Shared Sub bagf(b As Bottom, value As Rhino.Geometry.LinearDimension)
         b.DHeelBottomForwardOffsetForHeelBottom = value
     End Sub
+    Friend Shared Sub SetDimension(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DHeelBottomForwardOffsetForHeelBottom = value
+    End Sub
 End Class
 Friend NotInheritable Class SingletonHolder010
     Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.LinearDimension
@@ -1311,9 +1368,15 @@ Friend NotInheritable Class SingletonHolder010
     Friend Shared Function bagh(b As Bottom) As Rhino.Geometry.LinearDimension
         Return b.DHeelBottomForwardOffsetForHeelBottom
     End Function
+    Friend Shared Function GetDimension(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DHeelBottomForwardOffsetForHeelBottom
+    End Function
 End Class
 Friend NotInheritable Class SingletonHolder011
     Friend Shared Sub bagj(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DSquareBottomMedialCornerX = value
+    End Sub
+    Friend Shared Sub SetDimension(b As Bottom, value As Rhino.Geometry.LinearDimension)
         b.DSquareBottomMedialCornerX = value
     End Sub
 End Class
@@ -1324,9 +1387,15 @@ Friend NotInheritable Class SingletonHolder012
     Friend Shared Function bagl(b As Bottom) As Rhino.Geometry.LinearDimension
         Return b.DSquareBottomMedialCornerX
     End Function
+    Friend Shared Function GetDimension(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DSquareBottomMedialCornerX
+    End Function
 End Class
 Friend NotInheritable Class SingletonHolder013
     Friend Shared Sub bagn(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DSquareBottomMedialCornerY = value
+    End Sub
+    Friend Shared Sub SetDimension(b As Bottom, value As Rhino.Geometry.LinearDimension)
         b.DSquareBottomMedialCornerY = value
     End Sub
 End Class
@@ -1337,9 +1406,15 @@ Friend NotInheritable Class SingletonHolder014
     Friend Shared Function bagp(b As Bottom) As Rhino.Geometry.LinearDimension
         Return b.DSquareBottomMedialCornerY
     End Function
+    Friend Shared Function GetDimension(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DSquareBottomMedialCornerY
+    End Function
 End Class
 Friend NotInheritable Class SingletonHolder015
     Friend Shared Sub bagr(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DSquareBottomLateralCornerX = value
+    End Sub
+    Friend Shared Sub SetDimension(b As Bottom, value As Rhino.Geometry.LinearDimension)
         b.DSquareBottomLateralCornerX = value
     End Sub
 End Class
@@ -1350,9 +1425,15 @@ Friend NotInheritable Class SingletonHolder016
     Friend Shared Function bagt(b As Bottom) As Rhino.Geometry.LinearDimension
         Return b.DSquareBottomLateralCornerX
     End Function
+    Friend Shared Function GetDimension(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DSquareBottomLateralCornerX
+    End Function
 End Class
 Friend NotInheritable Class SingletonHolder017
     Friend Shared Sub bagv(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DSquareBottomLateralCornerY = value
+    End Sub
+    Friend Shared Sub SetDimension(b As Bottom, value As Rhino.Geometry.LinearDimension)
         b.DSquareBottomLateralCornerY = value
     End Sub
 End Class
@@ -1363,9 +1444,15 @@ Friend NotInheritable Class SingletonHolder018
     Friend Shared Function bagx(b As Bottom) As Rhino.Geometry.LinearDimension
         Return b.DSquareBottomLateralCornerY
     End Function
+    Friend Shared Function GetDimension(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DSquareBottomLateralCornerY
+    End Function
 End Class
 Friend NotInheritable Class SingletonHolder019
     Friend Shared Sub bagz(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DScalpEndPointFromBallX = value
+    End Sub
+    Friend Shared Sub SetDimension(b As Bottom, value As Rhino.Geometry.LinearDimension)
         b.DScalpEndPointFromBallX = value
     End Sub
 End Class
@@ -1376,9 +1463,15 @@ Friend NotInheritable Class SingletonHolder020
     Friend Shared Function bahb(b As Bottom) As Rhino.Geometry.LinearDimension
         Return b.DScalpEndPointFromBallX
     End Function
+    Friend Shared Function GetDimension(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DScalpEndPointFromBallX
+    End Function
 End Class
 Friend NotInheritable Class SingletonHolder021
     Friend Shared Sub bahd(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DHeelBottomWidthForHeelBottom = value
+    End Sub
+    Friend Shared Sub SetDimension(b As Bottom, value As Rhino.Geometry.LinearDimension)
         b.DHeelBottomWidthForHeelBottom = value
     End Sub
 End Class
@@ -1389,9 +1482,15 @@ Friend NotInheritable Class SingletonHolder022
     Friend Shared Function bahf(b As Bottom) As Rhino.Geometry.LinearDimension
         Return b.DHeelBottomWidthForHeelBottom
     End Function
+    Friend Shared Function GetDimension(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DHeelBottomWidthForHeelBottom
+    End Function
 End Class
 Friend NotInheritable Class SingletonHolder023
     Friend Shared Sub bahh(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DSupportBottomBorderXYMedialVectorToMidPointX = value
+    End Sub
+    Friend Shared Sub SetDimension(b As Bottom, value As Rhino.Geometry.LinearDimension)
         b.DSupportBottomBorderXYMedialVectorToMidPointX = value
     End Sub
 End Class
@@ -1402,9 +1501,15 @@ Friend NotInheritable Class SingletonHolder024
     Friend Shared Function bahj(b As Bottom) As Rhino.Geometry.LinearDimension
         Return b.DSupportBottomBorderXYMedialVectorToMidPointX
     End Function
+    Friend Shared Function GetDimension(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DSupportBottomBorderXYMedialVectorToMidPointX
+    End Function
 End Class
 Friend NotInheritable Class SingletonHolder025
     Friend Shared Sub bahl(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DSupportBottomBorderXYMedialVectorToMidPointY = value
+    End Sub
+    Friend Shared Sub SetDimension(b As Bottom, value As Rhino.Geometry.LinearDimension)
         b.DSupportBottomBorderXYMedialVectorToMidPointY = value
     End Sub
 End Class
@@ -1415,9 +1520,15 @@ Friend NotInheritable Class SingletonHolder026
     Friend Shared Function bahn(b As Bottom) As Rhino.Geometry.LinearDimension
         Return b.DSupportBottomBorderXYMedialVectorToMidPointY
     End Function
+    Friend Shared Function GetDimension(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DSupportBottomBorderXYMedialVectorToMidPointY
+    End Function
 End Class
 Friend NotInheritable Class SingletonHolder027
     Friend Shared Sub bahp(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DSupportBottomBorderXYLateralVectorToMidPointX = value
+    End Sub
+    Friend Shared Sub SetDimension(b As Bottom, value As Rhino.Geometry.LinearDimension)
         b.DSupportBottomBorderXYLateralVectorToMidPointX = value
     End Sub
 End Class
@@ -1428,9 +1539,15 @@ Friend NotInheritable Class SingletonHolder028
     Friend Shared Function bahr(b As Bottom) As Rhino.Geometry.LinearDimension
         Return b.DSupportBottomBorderXYLateralVectorToMidPointX
     End Function
+    Friend Shared Function GetDimension(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DSupportBottomBorderXYLateralVectorToMidPointX
+    End Function
 End Class
 Friend NotInheritable Class SingletonHolder029
     Friend Shared Sub baht(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DSupportBottomBorderXYLateralVectorToMidPointY = value
+    End Sub
+    Friend Shared Sub SetDimension(b As Bottom, value As Rhino.Geometry.LinearDimension)
         b.DSupportBottomBorderXYLateralVectorToMidPointY = value
     End Sub
 End Class
@@ -1441,9 +1558,15 @@ Friend NotInheritable Class SingletonHolder030
     Friend Shared Function bahv(b As Bottom) As Rhino.Geometry.LinearDimension
         Return b.DSupportBottomBorderXYLateralVectorToMidPointY
     End Function
+    Friend Shared Function GetDimension(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DSupportBottomBorderXYLateralVectorToMidPointY
+    End Function
 End Class
 Friend NotInheritable Class SingletonHolder031
     Friend Shared Sub bahx(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DPosteriorMedialBorderCPp = value
+    End Sub
+    Friend Shared Sub SetDimension(b As Bottom, value As Rhino.Geometry.LinearDimension)
         b.DPosteriorMedialBorderCPp = value
     End Sub
 End Class
@@ -1454,9 +1577,15 @@ Friend NotInheritable Class SingletonHolder032
     Friend Shared Function bahz(b As Bottom) As Rhino.Geometry.LinearDimension
         Return b.DPosteriorMedialBorderCPp
     End Function
+    Friend Shared Function GetDimension(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DPosteriorMedialBorderCPp
+    End Function
 End Class
 Friend NotInheritable Class SingletonHolder033
     Friend Shared Sub baib(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DPosteriorMedialBorderCPa = value
+    End Sub
+    Friend Shared Sub SetDimension(b As Bottom, value As Rhino.Geometry.LinearDimension)
         b.DPosteriorMedialBorderCPa = value
     End Sub
 End Class
@@ -1465,6 +1594,9 @@ Friend NotInheritable Class SingletonHolder034
         Return b.DPosteriorMedialBorderCPa
     End Function
     Friend Shared Function baid(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DPosteriorMedialBorderCPa
+    End Function
+    Friend Shared Function GetDimension(b As Bottom) As Rhino.Geometry.LinearDimension
         Return b.DPosteriorMedialBorderCPa
     End Function
 End Class
@@ -1487,6 +1619,9 @@ Friend NotInheritable Class SingletonHolder038
     Friend Shared Sub bail(b As Bottom, value As Rhino.Geometry.LinearDimension)
         b.DPosteriorLateralBorderCPp = value
     End Sub
+    Friend Shared Sub SetDimension(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DPosteriorLateralBorderCPp = value
+    End Sub
 End Class
 Friend NotInheritable Class SingletonHolder039
     Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.LinearDimension
@@ -1495,9 +1630,15 @@ Friend NotInheritable Class SingletonHolder039
     Friend Shared Function bain(b As Bottom) As Rhino.Geometry.LinearDimension
         Return b.DPosteriorLateralBorderCPp
     End Function
+    Friend Shared Function GetDimension(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DPosteriorLateralBorderCPp
+    End Function
 End Class
 Friend NotInheritable Class SingletonHolder040
     Friend Shared Sub baip(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DPosteriorLateralBorderCPa = value
+    End Sub
+    Friend Shared Sub SetDimension(b As Bottom, value As Rhino.Geometry.LinearDimension)
         b.DPosteriorLateralBorderCPa = value
     End Sub
 End Class
@@ -1506,6 +1647,9 @@ Friend NotInheritable Class SingletonHolder041
         Return b.DPosteriorLateralBorderCPa
     End Function
     Friend Shared Function bair(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DPosteriorLateralBorderCPa
+    End Function
+    Friend Shared Function GetDimension(b As Bottom) As Rhino.Geometry.LinearDimension
         Return b.DPosteriorLateralBorderCPa
     End Function
 End Class
@@ -1528,6 +1672,9 @@ Friend NotInheritable Class SingletonHolder045
     Friend Shared Sub baiz(b As Bottom, value As Rhino.Geometry.LinearDimension)
         b.DSupportBottomBorderXYMedialPosteriorCPp = value
     End Sub
+    Friend Shared Sub SetDimension(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DSupportBottomBorderXYMedialPosteriorCPp = value
+    End Sub
 End Class
 Friend NotInheritable Class SingletonHolder046
     Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.LinearDimension
@@ -1536,9 +1683,15 @@ Friend NotInheritable Class SingletonHolder046
     Friend Shared Function bajb(b As Bottom) As Rhino.Geometry.LinearDimension
         Return b.DSupportBottomBorderXYMedialPosteriorCPp
     End Function
+    Friend Shared Function GetDimension(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DSupportBottomBorderXYMedialPosteriorCPp
+    End Function
 End Class
 Friend NotInheritable Class SingletonHolder047
     Friend Shared Sub bajd(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DSupportBottomBorderXYMedialPosteriorCPa = value
+    End Sub
+    Friend Shared Sub SetDimension(b As Bottom, value As Rhino.Geometry.LinearDimension)
         b.DSupportBottomBorderXYMedialPosteriorCPa = value
     End Sub
 End Class
@@ -1547,6 +1700,9 @@ Friend NotInheritable Class SingletonHolder048
         Return b.DSupportBottomBorderXYMedialPosteriorCPa
     End Function
     Friend Shared Function bajf(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DSupportBottomBorderXYMedialPosteriorCPa
+    End Function
+    Friend Shared Function GetDimension(b As Bottom) As Rhino.Geometry.LinearDimension
         Return b.DSupportBottomBorderXYMedialPosteriorCPa
     End Function
 End Class
@@ -1569,6 +1725,9 @@ Friend NotInheritable Class SingletonHolder052
     Friend Shared Sub bajn(b As Bottom, value As Rhino.Geometry.LinearDimension)
         b.DSupportBottomBorderXYLateralPosteriorCPp = value
     End Sub
+    Friend Shared Sub SetDimension(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DSupportBottomBorderXYLateralPosteriorCPp = value
+    End Sub
 End Class
 Friend NotInheritable Class SingletonHolder053
     Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.LinearDimension
@@ -1577,9 +1736,15 @@ Friend NotInheritable Class SingletonHolder053
     Friend Shared Function bajp(b As Bottom) As Rhino.Geometry.LinearDimension
         Return b.DSupportBottomBorderXYLateralPosteriorCPp
     End Function
+    Friend Shared Function GetDimension(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DSupportBottomBorderXYLateralPosteriorCPp
+    End Function
 End Class
 Friend NotInheritable Class SingletonHolder054
     Friend Shared Sub bajr(b As Bottom, value As Rhino.Geometry.LinearDimension)
+        b.DSupportBottomBorderXYLateralPosteriorCPa = value
+    End Sub
+    Friend Shared Sub SetDimension(b As Bottom, value As Rhino.Geometry.LinearDimension)
         b.DSupportBottomBorderXYLateralPosteriorCPa = value
     End Sub
 End Class
@@ -1588,6 +1753,9 @@ Friend NotInheritable Class SingletonHolder055
         Return b.DSupportBottomBorderXYLateralPosteriorCPa
     End Function
     Friend Shared Function bajt(b As Bottom) As Rhino.Geometry.LinearDimension
+        Return b.DSupportBottomBorderXYLateralPosteriorCPa
+    End Function
+    Friend Shared Function GetDimension(b As Bottom) As Rhino.Geometry.LinearDimension
         Return b.DSupportBottomBorderXYLateralPosteriorCPa
     End Function
 End Class
@@ -1610,6 +1778,9 @@ Friend NotInheritable Class SingletonHolder059
     Friend Shared Sub bakb(b As Bottom, value As Rhino.Geometry.RadialDimension)
         b.DSquareBottomMedialCornerFillet = value
     End Sub
+    Friend Shared Sub SetDimension(b As Bottom, value As Rhino.Geometry.RadialDimension)
+        b.DSquareBottomMedialCornerFillet = value
+    End Sub
 End Class
 Friend NotInheritable Class SingletonHolder060
     Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.RadialDimension
@@ -1618,9 +1789,15 @@ Friend NotInheritable Class SingletonHolder060
     Friend Shared Function bakd(b As Bottom) As Rhino.Geometry.RadialDimension
         Return b.DSquareBottomMedialCornerFillet
     End Function
+    Friend Shared Function GetDimension(b As Bottom) As Rhino.Geometry.RadialDimension
+        Return b.DSquareBottomMedialCornerFillet
+    End Function
 End Class
 Friend NotInheritable Class SingletonHolder061
     Friend Shared Sub bakf(b As Bottom, value As Rhino.Geometry.RadialDimension)
+        b.DSquareBottomLateralCornerFillet = value
+    End Sub
+    Friend Shared Sub SetDimension(b As Bottom, value As Rhino.Geometry.RadialDimension)
         b.DSquareBottomLateralCornerFillet = value
     End Sub
 End Class
@@ -1631,9 +1808,15 @@ Friend NotInheritable Class SingletonHolder062
     Friend Shared Function bakh(b As Bottom) As Rhino.Geometry.RadialDimension
         Return b.DSquareBottomLateralCornerFillet
     End Function
+    Friend Shared Function GetDimension(b As Bottom) As Rhino.Geometry.RadialDimension
+        Return b.DSquareBottomLateralCornerFillet
+    End Function
 End Class
 Friend NotInheritable Class SingletonHolder063
     Friend Shared Sub bakj(b As Bottom, value As Rhino.Geometry.RadialDimension)
+        b.DSupportToeLateralAngle = value
+    End Sub
+    Friend Shared Sub SetDimension(b As Bottom, value As Rhino.Geometry.RadialDimension)
         b.DSupportToeLateralAngle = value
     End Sub
 End Class
@@ -1644,9 +1827,15 @@ Friend NotInheritable Class SingletonHolder064
     Friend Shared Function bakl(b As Bottom) As Rhino.Geometry.RadialDimension
         Return b.DSupportToeLateralAngle
     End Function
+    Friend Shared Function GetDimension(b As Bottom) As Rhino.Geometry.RadialDimension
+        Return b.DSupportToeLateralAngle
+    End Function
 End Class
 Friend NotInheritable Class SingletonHolder065
     Friend Shared Sub bakn(b As Bottom, value As Rhino.Geometry.RadialDimension)
+        b.DSupportToeAnteriorAngle = value
+    End Sub
+    Friend Shared Sub SetDimension(b As Bottom, value As Rhino.Geometry.RadialDimension)
         b.DSupportToeAnteriorAngle = value
     End Sub
 End Class
@@ -1657,9 +1846,15 @@ Friend NotInheritable Class SingletonHolder066
     Friend Shared Function bakp(b As Bottom) As Rhino.Geometry.RadialDimension
         Return b.DSupportToeAnteriorAngle
     End Function
+    Friend Shared Function GetDimension(b As Bottom) As Rhino.Geometry.RadialDimension
+        Return b.DSupportToeAnteriorAngle
+    End Function
 End Class
 Friend NotInheritable Class SingletonHolder067
     Friend Shared Sub bakr(b As Bottom, value As Rhino.Geometry.RadialDimension)
+        b.DSupportToeMedialAngle = value
+    End Sub
+    Friend Shared Sub SetDimension(b As Bottom, value As Rhino.Geometry.RadialDimension)
         b.DSupportToeMedialAngle = value
     End Sub
 End Class
@@ -1668,6 +1863,9 @@ Friend NotInheritable Class SingletonHolder068
         Return b.DSupportToeMedialAngle
     End Function
     Friend Shared Function bakt(b As Bottom) As Rhino.Geometry.RadialDimension
+        Return b.DSupportToeMedialAngle
+    End Function
+    Friend Shared Function GetDimension(b As Bottom) As Rhino.Geometry.RadialDimension
         Return b.DSupportToeMedialAngle
     End Function
 End Class
@@ -3232,6 +3430,16 @@ Friend NotInheritable Class SingletonHolder521
         o.BallWidth = value
     End Sub
 End Class
+Friend NotInheritable Class SingletonHolder506
+    Friend Shared Function GetValue(o As Last) As Double
+        Return o.MedialBallWidthPerp
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder512
+    Friend Shared Function GetValue(o As Last) As Double
+        Return o.LateralBallWidthPerp
+    End Function
+End Class
 Friend NotInheritable Class SingletonHolder480
     Friend Shared Sub SetCommandPrompt(g As Rhino.Input.Custom.GetOption, prompt As String)
         g.SetCommandPrompt(prompt)
@@ -3491,9 +3699,15 @@ Friend NotInheritable Class SingletonHolder48
     Friend Shared Sub SetCombined(o As Last, value As Rhino.Geometry.Brep)
         o.BLJoinedWithBottom = value
     End Sub
+    Friend Shared Sub SetValue(o As Last, value As Rhino.Geometry.Brep)
+        o.BLJoinedWithBottom = value
+    End Sub
 End Class
 Friend NotInheritable Class SingletonHolder49
     Friend Shared Function GetCombined(o As Last) As Rhino.Geometry.Brep
+        Return o.BLJoinedWithBottom
+    End Function
+    Friend Shared Function GetValue(o As Last) As Rhino.Geometry.Brep
         Return o.BLJoinedWithBottom
     End Function
 End Class
@@ -3502,7 +3716,7 @@ Friend NotInheritable Class SingletonHolder56
         Return p.ValueBox25
     End Function
     Friend Shared Function adpm(p As BrariRexPanel) As System.Windows.Forms.Control
-        Return p.ValueBox26
+        Return p.ValueBox25
     End Function
 End Class
 Friend NotInheritable Class SingletonHolder466
@@ -3518,4 +3732,190 @@ Friend NotInheritable Class SingletonHolder46
     Friend Shared Function RebuildLast(o As Last, doc As Rhino.RhinoDoc) As Object
         Return o.BuildPrimaryGeometry(doc)
     End Function
+End Class
+
+Friend NotInheritable Class SingletonHolder504
+    Friend Shared Function Update(o As Last) As Object
+        Return o.CalculateTertiaryParameters()
+    End Function
+    Friend Shared Function Refresh(o As Last) As Object
+        Return o.CalculateTertiaryParameters()
+    End Function
+    Friend Shared Function Apply(o As Last) As Object
+        Return o.CalculateTertiaryParameters()
+    End Function
+End Class
+
+Friend NotInheritable Class SingletonHolder505
+    Friend Shared Sub Update(o As Last)
+        o.RecalculateValues()
+    End Sub
+    Friend Shared Sub Clean(o As Last)
+        o.RecalculateValues()
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder223
+    Friend Shared Function GetId(b As Bottom) As Guid
+        Return b.DHeelBottomLengthForHeelBottomID
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder224
+    Friend Shared Function GetId(b As Bottom) As Guid
+        Return b.DHeelBottomForwardOffsetForHeelBottomID
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder225
+    Friend Shared Function GetId(b As Bottom) As Guid
+        Return b.DHeelBottomWidthForHeelBottomID
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder226
+    Friend Shared Function GetId(b As Bottom) As Guid
+        Return b.DSupportBottomBorderXYMedialVectorToMidPointXID
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder227
+    Friend Shared Function GetId(b As Bottom) As Guid
+        Return b.DSupportBottomBorderXYMedialVectorToMidPointYID
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder228
+    Friend Shared Function GetId(b As Bottom) As Guid
+        Return b.DSupportBottomBorderXYLateralVectorToMidPointXID
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder229
+    Friend Shared Function GetId(b As Bottom) As Guid
+        Return b.DSupportBottomBorderXYLateralVectorToMidPointYID
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder230
+    Friend Shared Function GetId(b As Bottom) As Guid
+        Return b.DSquareBottomMedialCornerXID
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder231
+    Friend Shared Function GetId(b As Bottom) As Guid
+        Return b.DSquareBottomMedialCornerYID
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder232
+    Friend Shared Function GetId(b As Bottom) As Guid
+        Return b.DSquareBottomLateralCornerXID
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder233
+    Friend Shared Function GetId(b As Bottom) As Guid
+        Return b.DSquareBottomLateralCornerYID
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder234
+    Friend Shared Function GetId(b As Bottom) As Guid
+        Return b.DScalpEndPointFromBallXID
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder235
+    Friend Shared Function GetId(b As Bottom) As Guid
+        Return b.DPosteriorMedialBorderCPpID
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder236
+    Friend Shared Function GetId(b As Bottom) As Guid
+        Return b.DPosteriorMedialBorderCPaID
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder237
+    Friend Shared Function GetId(b As Bottom) As Guid
+        Return b.DPosteriorLateralBorderCPpID
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder238
+    Friend Shared Function GetId(b As Bottom) As Guid
+        Return b.DPosteriorLateralBorderCPaID
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder239
+    Friend Shared Function GetId(b As Bottom) As Guid
+        Return b.DSupportBottomBorderXYMedialPosteriorCPpID
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder240
+    Friend Shared Function GetId(b As Bottom) As Guid
+        Return b.DSupportBottomBorderXYMedialPosteriorCPaID
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder241
+    Friend Shared Function GetId(b As Bottom) As Guid
+        Return b.DSupportBottomBorderXYLateralPosteriorCPpID
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder242
+    Friend Shared Function GetId(b As Bottom) As Guid
+        Return b.DSupportBottomBorderXYLateralPosteriorCPaID
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder243
+    Friend Shared Function GetId(b As Bottom) As Guid
+        Return b.DSupportToeMedialAngleID
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder244
+    Friend Shared Function GetId(b As Bottom) As Guid
+        Return b.DSupportToeAnteriorAngleID
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder245
+    Friend Shared Function GetId(b As Bottom) As Guid
+        Return b.DSupportToeLateralAngleID
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder246
+    Friend Shared Function GetId(b As Bottom) As Guid
+        Return b.DSquareBottomMedialCornerFilletID
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder247
+    Friend Shared Function GetId(b As Bottom) As Guid
+        Return b.DSquareBottomLateralCornerFilletID
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder217
+    Friend Shared Function GetPoint(b As Bottom) As Rhino.Geometry.Point3d
+        Return b.Mc
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder218
+    Friend Shared Function GetFlag(b As Bottom) As Boolean
+        Return b.MakeSubdD
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder219
+    Friend Shared Function Run(b As Bottom, doc As Rhino.RhinoDoc) As Boolean
+        Return b.BuildDrawingGeometry(doc)
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder220
+    Friend Shared Function Run(b As Bottom, doc As Rhino.RhinoDoc) As Boolean
+        Return b.CreateBottomDimensions(doc)
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder221
+    Friend Shared Function Run(b As Bottom, doc As Rhino.RhinoDoc) As Boolean
+        Return b.BuildPrimaryGeometry(doc)
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder222
+    Friend Shared Function Run(b As Bottom, doc As Rhino.RhinoDoc) As Boolean
+        Return b.BuildSecondaryGeometry(doc)
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder54
+    Friend Shared Sub RebuildBottom(o As Bottom, doc As Rhino.RhinoDoc)
+        o.BuildPrimaryGeometry(doc)
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder55
+    Friend Shared Sub RebuildEdge(o As Bottom, doc As Rhino.RhinoDoc)
+        o.BuildSecondaryGeometry(doc)
+    End Sub
 End Class

@@ -1,0 +1,10 @@
+Friend NotInheritable Class ProfileSource2
+    Friend Shared Function GetProfileCurve(b As Bottom) As Rhino.Geometry.NurbsCurve
+        Return b.Profile
+    End Function
+End Class
+Friend NotInheritable Class ProfileSource
+    Friend Shared Function GetValue(o As Insert) As Double
+        Return o.HProfileCSHeight
+    End Function
+End Class
