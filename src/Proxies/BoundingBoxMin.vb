@@ -11,4 +11,7 @@ Friend NotInheritable Class BoundingBoxMin
     Friend Shared Function Invoke(box As Rhino.Geometry.BoundingBox) As Rhino.Geometry.Point3d
         Return box.Min
     End Function
+    Friend Shared Function tms(box As Rhino.Geometry.BoundingBox) As Rhino.Geometry.Point3d
+        Return box.Min
+    End Function
 End Class

@@ -6,3 +6,9 @@ Friend NotInheritable Class BrepDifference
         Return Rhino.Geometry.Brep.CreateBooleanDifference(firstBrep, secondBrep, tolerance)
     End Function
 End Class
+Friend NotInheritable Class BrepDifference2
+    ' The second solid taken from the first at the document: BrepOperations.ApplyBrepOperation.
+    Friend Shared Function uqx(doc As Rhino.RhinoDoc, brep As Rhino.Geometry.Brep, block As Rhino.Geometry.Brep) As Rhino.Geometry.Brep
+        Return BrepOperations.ApplyBrepOperation(doc, brep, block)
+    End Function
+End Class

@@ -17,6 +17,9 @@ Friend NotInheritable Class BrepSelector2
     Friend Shared Function CreateBrep(surface As Rhino.Geometry.Surface) As Rhino.Geometry.Brep
         Return Rhino.Geometry.Brep.CreateFromSurface(surface)
     End Function
+    Friend Shared Function tju(surface As Rhino.Geometry.Surface) As Rhino.Geometry.Brep
+        Return Rhino.Geometry.Brep.CreateFromSurface(surface)
+    End Function
 End Class
 Friend NotInheritable Class BrepSelector
     Friend Shared Function Read(ByVal s As DocumentSettings) As Object

@@ -5,4 +5,7 @@ Friend NotInheritable Class CurveArrayFactory
     Friend Shared Function Join(curves As IEnumerable(Of Rhino.Geometry.Curve), joinTolerance As Double) As Rhino.Geometry.Curve()
         Return Rhino.Geometry.Curve.JoinCurves(curves, joinTolerance)
     End Function
+    Friend Shared Function wfa(curves As IEnumerable(Of Rhino.Geometry.Curve), joinTolerance As Double) As Rhino.Geometry.Curve()
+        Return Rhino.Geometry.Curve.JoinCurves(curves, joinTolerance)
+    End Function
 End Class

@@ -9,4 +9,7 @@ Friend NotInheritable Class CurveLengthProvider
     Friend Shared Function GetCurve(ByVal l As Last) As Double
         Return l.HeelAxisAngle
     End Function
+    Friend Shared Function tkg(ByVal l As Last) As Double
+        Return l.HeelAxisAngle
+    End Function
 End Class

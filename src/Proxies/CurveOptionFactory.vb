@@ -8,4 +8,7 @@ Friend NotInheritable Class CurveOptionFactory
     Friend Shared Function CreatePlane() As Rhino.Geometry.Plane
         Return Rhino.Geometry.Plane.WorldZX
     End Function
+    Friend Shared Function uuv() As Rhino.Geometry.Plane
+        Return Rhino.Geometry.Plane.WorldZX
+    End Function
 End Class

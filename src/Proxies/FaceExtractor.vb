@@ -14,4 +14,7 @@ Friend NotInheritable Class FaceExtractor
     Friend Shared Function Invoke(faces As Rhino.Geometry.Collections.BrepFaceList, index As Integer) As Rhino.Geometry.BrepFace
         Return faces(index)
     End Function
+    Friend Shared Function ucf(faces As Rhino.Geometry.Collections.BrepFaceList, index As Integer) As Rhino.Geometry.BrepFace
+        Return faces(index)
+    End Function
 End Class

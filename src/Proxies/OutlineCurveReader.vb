@@ -2,4 +2,7 @@ Friend NotInheritable Class OutlineCurveReader
     Friend Shared Function Invoke(o As Last) As Rhino.Geometry.NurbsCurve
         Return o.CLb
     End Function
+    Friend Shared Function ucp(o As Last) As Rhino.Geometry.NurbsCurve
+        Return o.CLb
+    End Function
 End Class

@@ -2,4 +2,7 @@ Friend NotInheritable Class PlaneRotator
     Friend Shared Function Rotate(ByRef plane As Rhino.Geometry.Plane, angleRadians As Double, rotationAxis As Rhino.Geometry.Vector3d) As Boolean
         Return plane.Rotate(angleRadians, rotationAxis)
     End Function
+    Friend Shared Function wlc(ByRef plane As Rhino.Geometry.Plane, angleRadians As Double, rotationAxis As Rhino.Geometry.Vector3d) As Boolean
+        Return plane.Rotate(angleRadians, rotationAxis)
+    End Function
 End Class

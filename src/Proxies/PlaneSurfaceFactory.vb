@@ -5,4 +5,7 @@ Friend NotInheritable Class PlaneSurfaceFactory
     Friend Shared Function CreateBrep(surface As Rhino.Geometry.Surface) As Rhino.Geometry.Brep
         Return Rhino.Geometry.Brep.CreateFromSurface(surface)
     End Function
+    Friend Shared Function wja(surface As Rhino.Geometry.Surface) As Rhino.Geometry.Brep
+        Return Rhino.Geometry.Brep.CreateFromSurface(surface)
+    End Function
 End Class

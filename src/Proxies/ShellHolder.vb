@@ -190,4 +190,7 @@ Friend NotInheritable Class ShellHolder017
     Friend Shared Function Mirror(plane As Rhino.Geometry.Plane) As Rhino.Geometry.Transform
         Return Rhino.Geometry.Transform.Mirror(plane)
     End Function
+    Friend Shared Function vec(plane As Rhino.Geometry.Plane) As Rhino.Geometry.Transform
+        Return Rhino.Geometry.Transform.Mirror(plane)
+    End Function
 End Class

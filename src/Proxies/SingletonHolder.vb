@@ -790,6 +790,9 @@ Friend NotInheritable Class SingletonHolder520
     Friend Shared Function GetFactor(ByVal angle As Double) As Double
         Return Math.Sin(angle)
     End Function
+    Friend Shared Function teo(ByVal angle As Double) As Double
+        Return Math.Sin(angle)
+    End Function
 End Class
 
 Friend NotInheritable Class SingletonHolder535

@@ -8,4 +8,7 @@ Friend NotInheritable Class SurfaceExtruder
     Friend Shared Function Invoke(profile As Rhino.Geometry.Curve, direction As Rhino.Geometry.Vector3d) As Rhino.Geometry.Surface
         Return Rhino.Geometry.Surface.CreateExtrusion(profile, direction)
     End Function
+    Friend Shared Function tnk(profile As Rhino.Geometry.Curve, direction As Rhino.Geometry.Vector3d) As Rhino.Geometry.Surface
+        Return Rhino.Geometry.Surface.CreateExtrusion(profile, direction)
+    End Function
 End Class

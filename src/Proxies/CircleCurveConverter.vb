@@ -1,0 +1,5 @@
+Friend NotInheritable Class CircleCurveConverter
+    Friend Shared Function wju(circle As Rhino.Geometry.Circle) As Rhino.Geometry.NurbsCurve
+        Return circle.ToNurbsCurve()
+    End Function
+End Class

@@ -1,0 +1,5 @@
+Friend NotInheritable Class DistanceCalculator
+    Friend Shared Function uax(a As Rhino.Geometry.Point3d, b As Rhino.Geometry.Point3d) As Double
+        Return a.DistanceTo(b)
+    End Function
+End Class

@@ -1,0 +1,5 @@
+Friend NotInheritable Class RotationAngleReader
+    Friend Shared Function wrk(o As Last) As Double
+        Return o.TiltOfCutFromInstepGirthPlane
+    End Function
+End Class

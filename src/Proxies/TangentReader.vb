@@ -1,0 +1,5 @@
+Friend NotInheritable Class TangentReader
+    Friend Shared Function wri(curve As Rhino.Geometry.Curve) As Rhino.Geometry.Vector3d
+        Return curve.TangentAtStart
+    End Function
+End Class

@@ -1,0 +1,5 @@
+Friend NotInheritable Class UnsetPointProvider
+    Friend Shared Function wjw() As Rhino.Geometry.Point3d
+        Return Rhino.Geometry.Point3d.Unset
+    End Function
+End Class
