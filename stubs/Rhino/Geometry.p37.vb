@@ -1,17 +1,7 @@
-' Stand-in of the host's API (RhinoCommon): the curve and face splits and the tween curves that the
-' bottom's body designs (Bottom.8.vb, Bottom.9.vb) call, and the offsets, pulls and SubD vertex
-' edges of the shoe body design. Splitting by a surface takes the surface's brep; a
-' face split and tween curves are modelling only the CAD system does and give nothing here.
+' Stand-in of the host's API (RhinoCommon): the face splits that the bottom's body designs
+' (Bottom.8.vb, Bottom.9.vb) call, and the offsets, pulls and SubD vertex edges of the shoe body
+' design. A face split is modelling only the CAD system does and gives nothing here.
 Namespace Rhino.Geometry
-    Partial Public Class Curve
-        Public Function Split(cutter As Surface, tolerance As Double, Optional angleToleranceRadians As Double = GeoMath.DefaultAngleTolerance) As Curve()
-            Return Split(Brep.CreateFromSurface(cutter), tolerance, angleToleranceRadians)
-        End Function
-        Public Shared Function CreateTweenCurves(curve0 As Curve, curve1 As Curve, numCurves As Integer) As Curve()
-            Return New Curve() {}
-        End Function
-    End Class
-
     Partial Public Class BrepFace
         Public Function Split(curves As IEnumerable(Of Curve), tolerance As Double) As Brep
             Return Nothing
