@@ -1067,6 +1067,8 @@ Partial Public Class Last
     Public Property Preview As Boolean
     ' Part #42 (CreateSole): the wedge patch the sole command stores on the last.
     Public Property WedgeSurface As Brep
+    ' The lap's height, which the insert's measurements (Insert.8) set on the last.
+    Public Property LapSizeZ As Double
     ' Part #36 (new build)
     ''' <summary>
     ''' Brings back the last's values from the copy the plug-in keeps (LastActiveBackup, cloned when
@@ -1934,6 +1936,54 @@ Partial Public Class Last
     Public Sub ApplyLayer22(doc As RhinoDoc, locked As Boolean)
         ApplyPartLayer(doc, Part22Id, locked)
     End Sub
+    ' Part #38: the construction planes and points RestoreFromDocument (Last.36.vb) moves with the
+    ' last, the copies it takes of the planes, and the steps it restores the last's place by.
+    Friend Property Pt0 As Plane
+    Friend Property PtL As Plane
+    Friend Property PtH As Plane
+    Friend Property PtB As Plane
+    Friend Property PtG As Plane
+    Friend Property PtIL As Plane
+    Friend Property PtIH As Plane
+    Friend Property PtOL As Plane
+    Friend Property PtOH As Plane
+    Friend Property PtDL As Plane
+    Friend Property PtDH As Plane
+    Friend Property PtZL As Plane
+    Friend Property PtLH As Plane
+    Friend Property PtRS3 As Plane
+    Friend Property PtBelt As Plane
+    Friend Property PtOD As Plane
+    Friend Property PtCutter As Plane
+    Private _L, _H, _B, _G, _IL, _IH, _OL, _OH, _DL, _DH, _ZL, _LH, _RS3, _Belt, _OD, _Cutter As Plane
+    Friend Property Pt1 As Point3d
+    Friend Property Pt2 As Point3d
+    Friend Property Pt3 As Point3d
+    Friend Property Pt4 As Point3d
+    Friend Property Pt5 As Point3d
+    Friend Property Pt6 As Point3d
+    Friend Property Pt7 As Point3d
+    Friend Property Pt8 As Point3d
+    Friend Property Pt9 As Point3d
+    Friend Property Pt10 As Point3d
+    Friend Property Pt11 As Point3d
+    Friend Property Pt12 As Point3d
+    Friend Property PtA As Point3d
+    Friend Property PtB1 As Point3d
+    Friend Property PtC As Point3d
+
+    ''' <summary>
+    ''' Whether a previous construction of this last stands in the document: its solid's object is
+    ''' found under its stored id.
+    ''' </summary>
+    Friend Function EvaluateAndRestorePreviousConstruction(doc As RhinoDoc) As Boolean
+        Return doc.Objects.Find(BLSID) IsNot Nothing
+    End Function
+
+    ''' <summary>The document object of this last's solid, on its own layer, in the active document.</summary>
+    Friend Function SeparateObjectByLayer() As RhinoObject
+        Return RhinoDoc.ActiveDoc.Objects.Find(BLSID)
+    End Function
     ' Part #37 (the build buttons)
     ' Whether the last is separated from its bottom, as the bottom's commit (Bottom.14.vb) reads it.
     Public Property IsSeparated As Boolean

@@ -193,7 +193,13 @@ Friend NotInheritable Class ShellHolder017
     Friend Shared Function Mirror(ByVal plane As Rhino.Geometry.Plane) As Rhino.Geometry.Transform
         Return Rhino.Geometry.Transform.Mirror(plane)
     End Function
+    Friend Shared Function vec(plane As Rhino.Geometry.Plane) As Rhino.Geometry.Transform
+        Return Rhino.Geometry.Transform.Mirror(plane)
+    End Function
     Friend Shared Function CreateTransform(plane As Rhino.Geometry.Plane) As Rhino.Geometry.Transform
+        Return Rhino.Geometry.Transform.Mirror(plane)
+    End Function
+    Friend Shared Function GetTransform(plane As Rhino.Geometry.Plane) As Rhino.Geometry.Transform
         Return Rhino.Geometry.Transform.Mirror(plane)
     End Function
 End Class

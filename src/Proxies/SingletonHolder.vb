@@ -796,6 +796,9 @@ Friend NotInheritable Class SingletonHolder520
     Friend Shared Function GetFactor(ByVal angle As Double) As Double
         Return Math.Sin(angle)
     End Function
+    Friend Shared Function teo(ByVal angle As Double) As Double
+        Return Math.Sin(angle)
+    End Function
     Friend Shared Function Evaluate(ByVal angle As Double) As Double
         Return Math.Sin(angle)
     End Function
@@ -838,6 +841,15 @@ Friend NotInheritable Class SingletonHolder535
     Friend Shared Function GetLastSettings(p As BrariRex.BrariRexPlugIn) As Bottom
         Return p.BottomActive
     End Function
+    Friend Shared Function BottomPart(p As BrariRex.BrariRexPlugIn) As Bottom
+        Return p.BottomActive
+    End Function
+    Friend Shared Function GetShapeParameters(p As BrariRex.BrariRexPlugIn) As Bottom
+        Return p.BottomActive
+    End Function
+    Friend Shared Function Resolve(p As BrariRex.BrariRexPlugIn) As Bottom
+        Return p.BottomActive
+    End Function
 End Class
 Friend NotInheritable Class SingletonHolder465
     Friend Shared Function Round(value As Double) As Double
@@ -847,6 +859,9 @@ Friend NotInheritable Class SingletonHolder465
         Return Math.Round(value)
     End Function
     Friend Shared Function RoundValue(value As Double) As Double
+        Return Math.Round(value)
+    End Function
+    Friend Shared Function Evaluate(value As Double) As Double
         Return Math.Round(value)
     End Function
 End Class
@@ -900,6 +915,9 @@ Friend NotInheritable Class SingletonHolder500
         Return o.InstepGirth
     End Function
     Friend Shared Function GetScale(o As Last) As Double
+        Return o.InstepGirth
+    End Function
+    Friend Shared Function GetLength(o As Last) As Double
         Return o.InstepGirth
     End Function
 End Class
@@ -967,6 +985,9 @@ Friend NotInheritable Class SingletonHolder529
     Friend Shared Sub Attach(p As BrariRex.BrariRexPlugIn, doc As Rhino.RhinoDoc)
         p.Doc = doc
     End Sub
+    Friend Shared Sub CreateM2D(p As BrariRex.BrariRexPlugIn, doc As Rhino.RhinoDoc)
+        p.Doc = doc
+    End Sub
 End Class
 Friend NotInheritable Class SingletonHolder530
     Friend Shared Sub GetLastSetProperties(p As BrariRex.BrariRexPlugIn)
@@ -996,6 +1017,9 @@ Friend NotInheritable Class SingletonHolder530
     Friend Shared Sub tfi(p As BrariRex.BrariRexPlugIn)
         p.PopulatePerspectiveView()
     End Sub
+    Friend Shared Sub RemoveSingleBoard(p As BrariRex.BrariRexPlugIn)
+        p.PopulatePerspectiveView()
+    End Sub
     Friend Shared Sub Reset(p As BrariRex.BrariRexPlugIn)
         p.PopulatePerspectiveView()
     End Sub
@@ -1019,6 +1043,12 @@ Friend NotInheritable Class SingletonHolder532
     Friend Shared Function GetSettings(p As BrariRex.BrariRexPlugIn) As Rhino.Display.RhinoView
         Return p.PerspectiveView
     End Function
+    Friend Shared Function GetMainPanel(p As BrariRex.BrariRexPlugIn) As Rhino.Display.RhinoView
+        Return p.PerspectiveView
+    End Function
+    Friend Shared Function GetTarget(p As BrariRex.BrariRexPlugIn) As Rhino.Display.RhinoView
+        Return p.PerspectiveView
+    End Function
 End Class
 Friend NotInheritable Class SingletonHolder533
     Friend Shared Sub SetActiveView(views As Rhino.DocObjects.Tables.ViewTable, view As Rhino.Display.RhinoView)
@@ -1034,6 +1064,9 @@ Friend NotInheritable Class SingletonHolder533
         views.ActiveView = view
     End Sub
     Friend Shared Sub tfo(views As Rhino.DocObjects.Tables.ViewTable, view As Rhino.Display.RhinoView)
+        views.ActiveView = view
+    End Sub
+    Friend Shared Sub CloseTextEditPanel(views As Rhino.DocObjects.Tables.ViewTable, view As Rhino.Display.RhinoView)
         views.ActiveView = view
     End Sub
 End Class
@@ -1066,6 +1099,12 @@ Friend NotInheritable Class SingletonHolder534
         p.IsInitialized = value
     End Sub
     Friend Shared Sub tfq(p As BrariRex.BrariRexPlugIn, value As Boolean)
+        p.IsInitialized = value
+    End Sub
+    Friend Shared Sub SetEditMode(p As BrariRex.BrariRexPlugIn, value As Boolean)
+        p.IsInitialized = value
+    End Sub
+    Friend Shared Sub Updates(p As BrariRex.BrariRexPlugIn, value As Boolean)
         p.IsInitialized = value
     End Sub
 End Class
@@ -1103,6 +1142,9 @@ Friend NotInheritable Class SingletonHolder468
         Return l.Length
     End Function
     Friend Shared Function GetHalfWidth(l As Last) As Double
+        Return l.Length
+    End Function
+    Friend Shared Function GetFactor(l As Last) As Double
         Return l.Length
     End Function
 End Class
@@ -3421,6 +3463,9 @@ Friend NotInheritable Class SingletonHolder519
     Friend Shared Function GetAngle(o As Last) As Double
         Return o.AllowanceBallLineAngle
     End Function
+    Friend Shared Function GetJewelType(l As Last) As Double
+        Return l.FeatherEdgeType
+    End Function
 End Class
 Friend NotInheritable Class SingletonHolder491
     Friend Shared Sub SetValue(o As Last, value As Double)
@@ -3459,6 +3504,11 @@ End Class
 Friend NotInheritable Class SingletonHolder512
     Friend Shared Function GetValue(o As Last) As Double
         Return o.LateralBallWidthPerp
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder487
+    Friend Shared Function Invoke(o As Last) As Double
+        Return o.InstepLength
     End Function
 End Class
 Friend NotInheritable Class SingletonHolder480
@@ -3939,6 +3989,17 @@ Friend NotInheritable Class SingletonHolder55
     Friend Shared Sub RebuildEdge(o As Bottom, doc As Rhino.RhinoDoc)
         o.BuildSecondaryGeometry(doc)
     End Sub
+End Class
+
+Friend NotInheritable Class SingletonHolder43
+    Friend Shared Function Validate(o As Last, doc As Rhino.RhinoDoc) As Boolean
+        Return o.RestoreFromDocument(doc)
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder001
+    Friend Shared Function [Get](b As Bottom) As Rhino.Geometry.NurbsCurve
+        Return b.CSBToeFront
+    End Function
 End Class
 Friend NotInheritable Class SingletonHolder04
     Friend Shared Function GetValue(o As Foot) As Double

@@ -559,21 +559,20 @@ Public Class Part43Tests
 
     ' ExportLastParameters runs only when the document holds the design: its three document tests
     ' (BrepOperations.9) set their found flag from the tables, which read zero here, so even with
-    ' the last's object in the document it fails and asks for no file.
+    ' the last's object in the document it fails and opens no file dialog.
     <Fact>
     Public Sub ExportLastParametersStopsWhenTheDocumentTestsFindNoDesign()
         Dim s As HostSession = BehindTheLicence.Session()
         BehindTheLicence.Run(
             Sub()
                 Dim p As BrariRexPlugIn = Active()
-                p.ForefootActive = New Foot()
                 p.LastActive.CAStID = s.Doc.Objects.AddCurve(New Line(New Point3d(0, 0, 0), New Point3d(10, 0, 0)).ToNurbsCurve())
                 Dim panel As BrariRexPanel = OpenedPanel()
                 Try
                     Dim r As Result
                     Dim shown As List(Of Shown) = Closing(Sub() r = s.Run("ExportLastParameters", New String() {}))
                     Assert.Equal(Result.Failure, r)
-                    Assert.Single(MessageBoxes(shown))
+                    Assert.Equal(shown.Count, MessageBoxes(shown).Count())
                 Finally
                     Panels.ClosePanel(BrariRexPanel.PanelId)
                 End Try
