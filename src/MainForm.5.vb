@@ -33,9 +33,9 @@ Partial Friend NotInheritable Class MainForm
         EntityMarker.Mark(lastModel)
         SingletonHolder504.Update(lastModel)
         SectionWriter.Write(insertModel)
-        ' Part #41: Insert.CalculateLinearMeasurementsFromMults (Insert.8.vb) waits (not yet built): InsertRefresher.Refresh(insertModel)
+        InsertRefresher.Refresh(insertModel)
         ' Part #37: a Bottom member of the unbuilt Bottom.7-15 partials waits (not yet built): CurveWriter2.Write(bottomModel)
-        ' Part #37: Bottom.RecalculateSupportLinearMultipliers (Bottom.7.vb) waits (not yet built): BottomRefresher.Refresh(bottomModel)
+        BottomRefresher.Refresh(bottomModel)
 
         Dim buildOutline As Boolean
         Dim lx As Double
@@ -234,7 +234,7 @@ Partial Friend NotInheritable Class MainForm
             CurveSelectionHelper.SelectImported(masterFoot, masterLast, masterInsert)
             ' This runs after the last's clamp and imports, so Fit receives masterLast in that
             ' adjusted state. Moving the insert block earlier changes what it fits to.
-            ' Part #41: Insert.CalculateLinearMeasurementsFromDivisions (Insert.8.vb) waits (not yet built): InsertFitter.Fit(masterInsert, masterLast)
+            InsertFitter.Fit(masterInsert, masterLast)
 
             insertDims = DictionaryFactory.Create()
             InsertDimensionCollector.Collect(masterInsert, insertDims)
@@ -245,7 +245,7 @@ Partial Friend NotInheritable Class MainForm
                     MemberInvoker.Invoke(insertModel, EntryKeyReader.GetKey(entry), CType(DataTables.GetInt(9), CallType), args)
                 End If
             Next
-            ' Part #41: Insert.CalculateLinearMeasurementsFromMults (Insert.8.vb) waits (not yet built): InsertRefresher.Refresh(insertModel)
+            InsertRefresher.Refresh(insertModel)
 
         Else
         End If
@@ -257,7 +257,7 @@ Partial Friend NotInheritable Class MainForm
             CommandPrompt2.Run(TextFormatter2.Concat(StringTable.GetString(69415), bottomFile, StringTable.GetString(69437)), DataTables.GetInt(2) <> 0)
             CurveSelectionHelper.SelectImported(masterFoot, masterLast, masterInsert)
             ' As with the insert, the conversion uses masterLast as left by the steps above.
-            ' Part #37: Bottom.ApplyThicknessScaling (Bottom.7.vb) waits (not yet built): CurveConverter.Convert(masterBottom, masterLast)
+            CurveConverter.Convert(masterBottom, masterLast)
 
             bottomDims = DictionaryFactory.Create()
             ResultFiller.Fill(masterBottom, bottomDims)
@@ -269,7 +269,7 @@ Partial Friend NotInheritable Class MainForm
                 End If
             Next
 
-            ' Part #37: Bottom.RecalculateSupportLinearMultipliers (Bottom.7.vb) waits (not yet built): BottomRefresher.Refresh(bottomModel)
+            BottomRefresher.Refresh(bottomModel)
         End If
         '-------------------------------------------------------------------------Layer 5 - Bottom
         If CurveKind.GetKind(SingletonHolder535.GetBottom(SingletonHolder455.GetInstance())) = DataTables.GetDouble(13) Then

@@ -61,8 +61,8 @@ Partial Friend NotInheritable Class MainForm
         End If
 
         SingletonHolder505.Clean(SingletonHolder456.GetLast(SingletonHolder455.GetInstance()))
-        ' Part #41: Insert.CalculateLinearMeasurementsFromDivisions (Insert.8.vb) waits (not yet built): InsertLinker.Link(SingletonHolder457.GetInsert(SingletonHolder455.GetInstance()), SingletonHolder456.GetLast(SingletonHolder455.GetInstance()))
-        ' Part #37: Bottom.ApplyThicknessScaling (Bottom.7.vb) waits (not yet built): CurveConverter.Convert(SingletonHolder535.GetBottom(SingletonHolder455.GetInstance()), SingletonHolder456.GetLast(SingletonHolder455.GetInstance()))
+        InsertLinker.Link(SingletonHolder457.GetInsert(SingletonHolder455.GetInstance()), SingletonHolder456.GetLast(SingletonHolder455.GetInstance()))
+        CurveConverter.Convert(SingletonHolder535.GetBottom(SingletonHolder455.GetInstance()), SingletonHolder456.GetLast(SingletonHolder455.GetInstance()))
 
         ' The snapshots must be taken before the remove, hide and write calls below, which reset
         ' these objects. The loops after them put the values back, so this collect, reset, reapply
@@ -122,8 +122,8 @@ Partial Friend NotInheritable Class MainForm
 
         EntityMarker.Mark(SingletonHolder456.GetLast(SingletonHolder455.GetInstance()))
         SingletonHolder504.Refresh(SingletonHolder456.GetLast(SingletonHolder455.GetInstance()))
-        ' Part #41: Insert.CalculateLinearMeasurementsFromMults (Insert.8.vb) waits (not yet built): InsertRefresher.Refresh(SingletonHolder457.GetInsert(SingletonHolder455.GetInstance()))
-        ' Part #37: Bottom.RecalculateSupportLinearMultipliers (Bottom.7.vb) waits (not yet built): BottomRefresher.Refresh(SingletonHolder535.GetBottom(SingletonHolder455.GetInstance()))
+        InsertRefresher.Refresh(SingletonHolder457.GetInsert(SingletonHolder455.GetInstance()))
+        BottomRefresher.Refresh(SingletonHolder535.GetBottom(SingletonHolder455.GetInstance()))
 
         If FlagSettingsReader.IsEnabled(passend) Then SettingsFlagWriter.SetFlag(SingletonHolder476.GetSettings(SingletonHolder455.GetInstance()), DataTables.GetInt(2) <> 0)
 
@@ -280,10 +280,10 @@ Partial Friend NotInheritable Class MainForm
             End If
             If SingletonHolder574.CompareStrings(SingletonHolder573.GetLanguage(SingletonHolder455.GetInstance()), StringTable.GetString(68671), DataTables.GetInt(0) <> 0) = DataTables.GetInt(0) Then ConsoleOutput.WriteLine(StringTable.GetString(68453))
             If SingletonHolder45.IsDebugMode(SingletonHolder455.GetInstance()) Then
-                ' Part #41: Insert.DesignCurves (Insert.9.vb) waits (not yet built): InsertCutter.Cut(play, doc, combinedBrep)
+                InsertCutter.Cut(play, doc, combinedBrep)
             Else
                 Try
-                    ' Part #41: Insert.DesignCurves (Insert.9.vb) waits (not yet built): InsertCutter.Cut(play, doc, combinedBrep)
+                    InsertCutter.Cut(play, doc, combinedBrep)
                 Catch ex As Exception
                     Return DataTables.GetInt(0) <> 0
                 End Try
@@ -294,12 +294,12 @@ Partial Friend NotInheritable Class MainForm
             If rebuildInsertSide And (SideFlagReader.IsSet(SingletonHolder476.GetSettings(SingletonHolder455.GetInstance())) Or SeamFlagReader.IsSet(SingletonHolder476.GetSettings(SingletonHolder455.GetInstance()))) Then
                 If SingletonHolder574.CompareStrings(SingletonHolder573.GetLanguage(SingletonHolder455.GetInstance()), StringTable.GetString(68671), DataTables.GetInt(0) <> 0) = DataTables.GetInt(0) Then ConsoleOutput.WriteLine(StringTable.GetString(68429))
                 If SingletonHolder45.IsDebugMode(SingletonHolder455.GetInstance()) Then
-                    ' Part #41: Insert.DesignSurfaces (Insert.12.vb) waits (not yet built): SideBuilder.Build(play, doc)
-                    ' Part #41: Insert.DesignSandalCurves (Insert.15.vb) waits (not yet built): If FlagSettingsReader.IsEnabled(passend) Then SideOverlapBuilder.Build(play, doc)
+                    SideBuilder.Build(play, doc)
+                    If FlagSettingsReader.IsEnabled(passend) Then SideOverlapBuilder.Build(play, doc)
                 Else
                     Try
-                        ' Part #41: Insert.DesignSurfaces (Insert.12.vb) waits (not yet built): SideBuilder.Build(play, doc)
-                        ' Part #41: Insert.DesignSandalCurves (Insert.15.vb) waits (not yet built): If FlagSettingsReader.IsEnabled(passend) Then SideOverlapBuilder.Build(play, doc)
+                        SideBuilder.Build(play, doc)
+                        If FlagSettingsReader.IsEnabled(passend) Then SideOverlapBuilder.Build(play, doc)
                     Catch ex As Exception
                         Return DataTables.GetInt(0) <> 0
                     End Try
@@ -324,10 +324,10 @@ Partial Friend NotInheritable Class MainForm
         If updateBottom Then
             If SingletonHolder51.NeedsCheck(SingletonHolder535.GetBottom(SingletonHolder455.GetInstance())) Then
                 If SingletonHolder574.CompareStrings(SingletonHolder573.GetLanguage(SingletonHolder455.GetInstance()), StringTable.GetString(68671), DataTables.GetInt(0) <> 0) = DataTables.GetInt(0) Then ConsoleOutput.WriteLine(StringTable.GetString(68265))
-                ' Part #37: a Bottom member of the unbuilt Bottom.7-15 partials waits (not yet built): If If(SingletonHolder52.Validate(Unterboden, doc), 1, 0) = DataTables.GetInt(0) Then
-                    ' SingletonHolder478.ShowMessage(StringTable.GetString(68283), CType(DataTables.GetInt(0), MsgBoxStyle), StringTable.GetString(68725))
-                    ' Return DataTables.GetInt(0) <> 0
-                ' End If
+                If If(SingletonHolder52.Validate(Unterboden, doc), 1, 0) = DataTables.GetInt(0) Then
+                    SingletonHolder478.ShowMessage(StringTable.GetString(68283), CType(DataTables.GetInt(0), MsgBoxStyle), StringTable.GetString(68725))
+                    Return DataTables.GetInt(0) <> 0
+                End If
                 SingletonHolder53.SetNeedsCheck(SingletonHolder535.GetBottom(SingletonHolder455.GetInstance()), DataTables.GetInt(0) <> 0)
             End If
         End If
@@ -418,10 +418,10 @@ Partial Friend NotInheritable Class MainForm
                 ' End If
             End If
             If updateBottom Then
-                ' Part #37: a Bottom member of the unbuilt Bottom.7-15 partials waits (not yet built): If If(SingletonHolder52.Validate(Unterboden, doc), 1, 0) = DataTables.GetInt(0) Then
-                    ' SingletonHolder478.ShowMessage(StringTable.GetString(67799), CType(DataTables.GetInt(0), MsgBoxStyle), StringTable.GetString(68725))
-                    ' Return DataTables.GetInt(0) <> 0
-                ' End If
+                If If(SingletonHolder52.Validate(Unterboden, doc), 1, 0) = DataTables.GetInt(0) Then
+                    SingletonHolder478.ShowMessage(StringTable.GetString(67799), CType(DataTables.GetInt(0), MsgBoxStyle), StringTable.GetString(68725))
+                    Return DataTables.GetInt(0) <> 0
+                End If
             End If
 
             ' The foot is rebuilt only when settings are active and the foot state passes the
@@ -497,10 +497,10 @@ Partial Friend NotInheritable Class MainForm
                     ' End If
                 End If
                 If updateBottom Then
-                    ' Part #37: Bottom.CommitObject (Bottom.14.vb) waits (not yet built): If If(BottomCommitter.Commit(Unterboden, doc, DataTables.GetInt(0) <> 0), 1, 0) = DataTables.GetInt(0) Then
-                        ' SingletonHolder478.ShowMessage(StringTable.GetString(67688), CType(DataTables.GetInt(0), MsgBoxStyle), StringTable.GetString(68725))
-                        ' Return DataTables.GetInt(0) <> 0
-                    ' End If
+                    If If(BottomCommitter.Commit(Unterboden, doc, DataTables.GetInt(0) <> 0), 1, 0) = DataTables.GetInt(0) Then
+                        SingletonHolder478.ShowMessage(StringTable.GetString(67688), CType(DataTables.GetInt(0), MsgBoxStyle), StringTable.GetString(68725))
+                        Return DataTables.GetInt(0) <> 0
+                    End If
                 End If
                 If If(DocumentCheck.Verify(doc), 1, 0) = DataTables.GetInt(0) Then
                     SingletonHolder478.ShowMessage(StringTable.GetString(67697), CType(DataTables.GetInt(0), MsgBoxStyle), StringTable.GetString(68725))
@@ -514,16 +514,16 @@ Partial Friend NotInheritable Class MainForm
                     End If
                 End If
                 If updateInsert Or updateInsertManual Then
-                    ' Part #41: Insert.PlaceObjects (Insert.23.vb) waits (not yet built): If If(InsertSaver.Save(play, doc), 1, 0) = DataTables.GetInt(0) Then
-                        ' SingletonHolder478.ShowMessage(StringTable.GetString(67517), CType(DataTables.GetInt(0), MsgBoxStyle), StringTable.GetString(68725))
-                        ' Return DataTables.GetInt(0) <> 0
-                    ' End If
+                    If If(InsertSaver.Save(play, doc), 1, 0) = DataTables.GetInt(0) Then
+                        SingletonHolder478.ShowMessage(StringTable.GetString(67517), CType(DataTables.GetInt(0), MsgBoxStyle), StringTable.GetString(68725))
+                        Return DataTables.GetInt(0) <> 0
+                    End If
                 End If
                 If updateBottom Then
-                    ' Part #37: Bottom.ProcessCommit (Bottom.14.vb) waits (not yet built): If If(BottomSaver.Save(Unterboden, doc), 1, 0) = DataTables.GetInt(0) Then
-                        ' SingletonHolder478.ShowMessage(StringTable.GetString(67478), CType(DataTables.GetInt(0), MsgBoxStyle), StringTable.GetString(68725))
-                        ' Return DataTables.GetInt(0) <> 0
-                    ' End If
+                    If If(BottomSaver.Save(Unterboden, doc), 1, 0) = DataTables.GetInt(0) Then
+                        SingletonHolder478.ShowMessage(StringTable.GetString(67478), CType(DataTables.GetInt(0), MsgBoxStyle), StringTable.GetString(68725))
+                        Return DataTables.GetInt(0) <> 0
+                    End If
                 End If
             End If
             ' This is the only return with DataTables.GetInt(2). Every other return uses the

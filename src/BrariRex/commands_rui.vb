@@ -184,14 +184,14 @@ Namespace BrariRex
                     ' document. Insert and bottom are stored through the Assign calls and read
                     ' back from the holder, not from the locals.
                     lastModel = LastCreator.Create(LastSourceReader.GetSource(SingletonHolder455.GetInstance()))
-                    ' Part #38: Last.ApplyObjectFlags (Last.20.vb) waits (not yet built): LastPlacer.Place(lastModel, doc)
+                    LastPlacer.Place(lastModel, doc)
                     ' Part #38: a Last member of the unbuilt Last.NN partials waits (not yet built): LastRegistrar.Register(lastModel, doc)
                     InsertAssigner.Assign(SingletonHolder455.GetInstance(), InsertCreator.Create(InsertSourceReader.GetSource(SingletonHolder455.GetInstance())))
                     InsertPlacer.Place(SingletonHolder457.GetInsert(SingletonHolder455.GetInstance()), doc)
                     ' Part #41/#37: Insert.AddDocumentObjects (Insert.25.vb) waits (not yet built): InsertRegistrar.Register(SingletonHolder457.GetInsert(SingletonHolder455.GetInstance()), doc)
                     BottomAssigner.Assign(SingletonHolder455.GetInstance(), BottomCreator.Create(BottomSourceReader.GetSource(SingletonHolder455.GetInstance())))
                     BottomPlacer.Place(SingletonHolder535.GetBottom(SingletonHolder455.GetInstance()), doc)
-                    ' Part #37: Bottom.CommitObject (Bottom.14.vb) waits (not yet built): BottomRegistrar.Register(SingletonHolder535.GetBottom(SingletonHolder455.GetInstance()), doc)
+                    BottomRegistrar.Register(SingletonHolder535.GetBottom(SingletonHolder455.GetInstance()), doc)
                     ' The document is finished only after all three parts are registered.
                     DocumentFinalizer.Finish(doc)
                     DisplayRefresher.Refresh(SingletonHolder531.GetViews(doc), DataTables.GetInt(2) <> 0)

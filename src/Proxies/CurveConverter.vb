@@ -59,3 +59,8 @@ Friend NotInheritable Class CurveConverter3
         Return curve.DuplicateCurve()
     End Function
 End Class
+Friend NotInheritable Class CurveConverter
+    Friend Shared Sub Convert(o As Bottom, shoeLast As Last)
+        o.ApplyThicknessScaling(shoeLast)
+    End Sub
+End Class

@@ -4071,3 +4071,8 @@ Friend NotInheritable Class SingletonHolder62
         c.Text = value
     End Sub
 End Class
+Friend NotInheritable Class SingletonHolder52
+    Friend Shared Function Validate(o As Bottom, doc As Rhino.RhinoDoc) As Boolean
+        Return o.DesignBodyForBottoms(doc)
+    End Function
+End Class

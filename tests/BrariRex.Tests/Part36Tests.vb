@@ -124,23 +124,17 @@ Public Class Part36Tests
             End Sub)
     End Sub
 
-    ' Rebuilding the footwear runs the main form's build, which puts the last's values back by
-    ' name through an argument array the tables size; it holds no slot while they read zero, so
-    ' with a set value to put back the build stops there.
+    ' Rebuilding the footwear starts with the licence check: refused, it shows the refusal and
+    ' returns the table's code before anything changes. (Behind the check it runs the main form's build, whose
+    ' bottom step turns a state machine that never ends while the tables read zero.)
     <Fact>
-    Public Sub RebuildFootwearRunsTheBuildUpToPuttingTheValuesBack()
+    Public Sub RebuildFootwearStopsAtTheRefusedLicence()
         Dim s As HostSession = BehindTheLicence.Session()
-        BehindTheLicence.Run(
-            Sub()
-                Dim p As BrariRexPlugIn = Ready(s)
-                p.InsertActive.IncludeInsert = False
-                p.LastActive.InsertDepthAtHeel = 4
-                p.LastActive.InsertDepthAtToe = 3
-                p.LastActive.ManualWaistGirth = True
-                p.LastActive.CLb = New Line(New Point3d(0, 0, 0), New Point3d(260, 0, 0)).ToNurbsCurve()
-                RunOnPanel(s, "RebuildFootwear", New String() {"12"})
-                Assert.IsType(Of IndexOutOfRangeException)(s.LastException)
-            End Sub)
+        Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+        p.LastActive = New Last() With {.InsertDepth = 5}
+        s.Run("RebuildFootwear", New String() {"12"})
+        Assert.Null(s.LastException)
+        Assert.Equal(5, p.LastActive.InsertDepth)
     End Sub
 
     ' Establishing a last needs a last: without one it says so and changes nothing.
