@@ -14,4 +14,7 @@ Friend NotInheritable Class AnnotationDocumentFactory
     Friend Shared Function agxo(ByVal doc As Rhino.RhinoDoc) As Rhino.DocObjects.Tables.DimStyleTable
         Return doc.DimStyles
     End Function
+    Friend Shared Function GetDimStyles(ByVal doc As Rhino.RhinoDoc) As Rhino.DocObjects.Tables.DimStyleTable
+        Return doc.DimStyles
+    End Function
 End Class

@@ -11,4 +11,7 @@ Friend NotInheritable Class AnnotationDocumentWrapper
     Friend Shared Function agxq(ByVal styles As Rhino.DocObjects.Tables.DimStyleTable) As Rhino.DocObjects.DimensionStyle
         Return styles.Current
     End Function
+    Friend Shared Function GetCurrentStyle(ByVal styles As Rhino.DocObjects.Tables.DimStyleTable) As Rhino.DocObjects.DimensionStyle
+        Return styles.Current
+    End Function
 End Class

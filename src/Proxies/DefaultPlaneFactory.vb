@@ -23,4 +23,7 @@ Friend NotInheritable Class DefaultPlaneFactory
     Friend Shared Function GetXAxis() As Rhino.Geometry.Vector3d
         Return Rhino.Geometry.Vector3d.XAxis
     End Function
+    Friend Shared Function GetDirection() As Rhino.Geometry.Vector3d
+        Return Rhino.Geometry.Vector3d.XAxis
+    End Function
 End Class

@@ -5,4 +5,7 @@ Friend NotInheritable Class FlagReader
     Friend Shared Function IsSet(ByVal s As Insert) As Boolean
         Return s.IncludeInsert
     End Function
+    Friend Shared Function IsEnabled(ByVal s As Insert) As Boolean
+        Return s.IncludeInsert
+    End Function
 End Class

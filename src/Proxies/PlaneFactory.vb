@@ -17,6 +17,9 @@ Friend NotInheritable Class PlaneFactory2
     Friend Shared Function WorldXY() As Rhino.Geometry.Plane
         Return Rhino.Geometry.Plane.WorldXY
     End Function
+    Friend Shared Function CreateWorldXY() As Rhino.Geometry.Plane
+        Return Rhino.Geometry.Plane.WorldXY
+    End Function
 End Class
 
 Friend NotInheritable Class PlaneFactory

@@ -331,3 +331,88 @@ Friend NotInheritable Class SingletonSlot042
         o.LastSectionT = value
     End Sub
 End Class
+Friend NotInheritable Class SingletonSlot003
+    Friend Shared Function GetValue(o As Insert) As Rhino.Geometry.NurbsCurve
+        Return o.SandalBottomEdgePosterior
+    End Function
+End Class
+Friend NotInheritable Class SingletonSlot004
+    Friend Shared Sub SetValue(o As Insert, value As Rhino.Geometry.LinearDimension)
+        o.DGrooveDepth = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot005
+    Friend Shared Function GetValue(o As Insert) As Rhino.Geometry.LinearDimension
+        Return o.DGrooveDepth
+    End Function
+End Class
+Friend NotInheritable Class SingletonSlot006
+    Friend Shared Sub SetValue(o As Insert, value As Rhino.Geometry.RadialDimension)
+        o.DMedialGroove1Length = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot007
+    Friend Shared Function GetValue(o As Insert) As Rhino.Geometry.RadialDimension
+        Return o.DMedialGroove1Length
+    End Function
+End Class
+Friend NotInheritable Class SingletonSlot008
+    Friend Shared Sub SetValue(o As Insert, value As Rhino.Geometry.RadialDimension)
+        o.DLateralGroove1Length = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot009
+    Friend Shared Function GetValue(o As Insert) As Rhino.Geometry.RadialDimension
+        Return o.DLateralGroove1Length
+    End Function
+End Class
+Friend NotInheritable Class SingletonSlot010
+    Friend Shared Sub SetValue(o As Insert, value As Double)
+        o.MedialGroove1Start = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot013
+    Friend Shared Sub SetValue(o As Insert, value As Double)
+        o.LateralGroove1Start = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot011
+    Friend Shared Sub SetValue(o As Insert, value As Rhino.Geometry.LinearDimension)
+        o.DMedialGroove1Start = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot012
+    Friend Shared Function GetValue(o As Insert) As Rhino.Geometry.LinearDimension
+        Return o.DMedialGroove1Start
+    End Function
+End Class
+Friend NotInheritable Class SingletonSlot014
+    Friend Shared Sub SetValue(o As Insert, value As Rhino.Geometry.LinearDimension)
+        o.DLateralGroove1Start = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot015
+    Friend Shared Function GetValue(o As Insert) As Rhino.Geometry.LinearDimension
+        Return o.DLateralGroove1Start
+    End Function
+End Class
+Friend NotInheritable Class SingletonSlot016
+    Friend Shared Sub SetValue(o As Insert, value As Rhino.Geometry.LinearDimension)
+        o.DSandalToeThickness = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot017
+    Friend Shared Function GetValue(o As Insert) As Rhino.Geometry.LinearDimension
+        Return o.DSandalToeThickness
+    End Function
+End Class
+Friend NotInheritable Class SingletonSlot018
+    Friend Shared Sub SetValue(o As Insert, value As Rhino.Geometry.LinearDimension)
+        o.DSandalThickness = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot019
+    Friend Shared Function GetValue(o As Insert) As Rhino.Geometry.LinearDimension
+        Return o.DSandalThickness
+    End Function
+End Class
