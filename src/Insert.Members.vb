@@ -475,4 +475,6 @@ Partial Public Class Insert
     Public Property VaoSizeX As Double
     Public Property VaoSizeY As Double
     Public Property VaoSizeZ As Double
+    ' Part #41 (Insert.17): the toe profile's height, drawn as DTProfileCSHeight beside the heel profile's HProfileCSHeight.
+    Public Property TProfileCSHeight As Double
 End Class

@@ -15,4 +15,7 @@ Friend NotInheritable Class CurveLengthProvider
     Friend Shared Function GetLength(o As Last) As Double
         Return o.HeelAxisAngle
     End Function
+    Friend Shared Function GetVector(last As Last) As Double
+        Return last.HeelAxisAngle
+    End Function
 End Class

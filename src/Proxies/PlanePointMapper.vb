@@ -4,4 +4,7 @@ Friend NotInheritable Class PlanePointMapper
     Friend Shared Function PointAt(brep As Rhino.Geometry.Brep, testPoint As Rhino.Geometry.Point3d) As Rhino.Geometry.Point3d
         Return brep.ClosestPoint(testPoint)
     End Function
+    Friend Shared Function ClosestPoint(plane As Rhino.Geometry.Plane, testPoint As Rhino.Geometry.Point3d) As Rhino.Geometry.Point3d
+        Return plane.ClosestPoint(testPoint)
+    End Function
 End Class

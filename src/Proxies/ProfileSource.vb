@@ -7,4 +7,7 @@ Friend NotInheritable Class ProfileSource
     Friend Shared Function GetValue(o As Insert) As Double
         Return o.HProfileCSHeight
     End Function
+    Friend Shared Function GetOffset(o As Insert) As Double
+        Return o.HProfileCSHeight
+    End Function
 End Class

@@ -762,6 +762,9 @@ Friend NotInheritable Class SingletonHolder14
     Friend Shared Function Evaluate(ByVal angle As Double) As Double
         Return Math.Cos(angle)
     End Function
+    Friend Shared Function GetSecond(ByVal angle As Double) As Double
+        Return Math.Cos(angle)
+    End Function
 End Class
 Friend NotInheritable Class SingletonHolder464
     Friend Shared Function Round(ByVal value As Double, ByVal digits As Integer) As Double
@@ -806,6 +809,9 @@ Friend NotInheritable Class SingletonHolder520
         Return Math.Sin(angle)
     End Function
     Friend Shared Function Transform(ByVal angle As Double) As Double
+        Return Math.Sin(angle)
+    End Function
+    Friend Shared Function GetFirst(ByVal angle As Double) As Double
         Return Math.Sin(angle)
     End Function
 End Class

@@ -1,0 +1,5 @@
+Friend NotInheritable Class BrepLookup
+    Friend Shared Function GetBrep(o As Insert) As Rhino.Geometry.Brep
+        Return o.InsertBody
+    End Function
+End Class
