@@ -222,6 +222,80 @@ Friend Module ImportFootSteps
     Friend Sub RedrawMeasureForm(form As FootMeasurementForm, owner As IWin32Window)
         form.Show(owner)
     End Sub
+    ' ImportParameters' steps (the twins of MainForm.5's parameter import and ExportLastParameters'
+    ' export): the licence type it runs under, its selection check, the import mode and script, and
+    ' the models whose parameters it reads and writes.
+    Friend Function GetUnit(p As BrariRexPlugIn) As String
+        Return p.LicenceType
+    End Function
+    Friend Function DetailHuntingLastGeneration(doc As RhinoDoc) As Boolean
+        Return BrepOperations.HasSelectedCurveObjects(doc)
+    End Function
+    Friend Sub SetRedrawEnabled(views As ViewTable, enabled As Boolean)
+        views.RedrawEnabled = enabled
+    End Sub
+    Friend Sub SetImportMode(p As BrariRexPlugIn, importing As Boolean)
+        p.ImportingParameters = importing
+    End Sub
+    Friend Function RunScriptCommand(script As String, echo As Boolean) As Boolean
+        Return RhinoApp.RunScript(script, echo)
+    End Function
+    Friend Function GetImportSource(p As BrariRexPlugIn) As Foot
+        Return p.ForefootPrototype
+    End Function
+    Friend Function GetImportedLast(p As BrariRexPlugIn) As Last
+        Return p.LastPrototype
+    End Function
+    Friend Function GetImportedInsert(p As BrariRexPlugIn) As Insert
+        Return p.InsertPrototype
+    End Function
+    Friend Function GetImportedBottom(p As BrariRexPlugIn) As Bottom
+        Return p.BottomPrototype
+    End Function
+    Friend Function GetLastShape(p As BrariRexPlugIn) As Last
+        Return p.LastActive
+    End Function
+    Friend Function GetInsert(p As BrariRexPlugIn) As Insert
+        Return p.InsertActive
+    End Function
+    Friend Function GetBottom(p As BrariRexPlugIn) As Bottom
+        Return p.BottomActive
+    End Function
+    ' The main form's BuildState: the last's values from the foot; it reads the plug-in's foot, last
+    ' and insert, which the caller passes here.
+    Friend Sub PointsSearch(foot As Foot, last As Last, insert As Insert)
+        MainForm.BuildState()
+    End Sub
+    Friend Sub PrepareImportedLast(last As Last)
+        last.RecalculateValues()
+    End Sub
+    Friend Sub CollectDimensions(last As Last, ByRef values As Dictionary(Of String, Double))
+        last.CollectLastToeStyleParameters(values)
+    End Sub
+    Friend Sub LookupParameters(last As Last, ByRef values As Dictionary(Of String, Double))
+        last.CollectLastGeneralStyleParameters(values)
+    End Sub
+    Friend Sub CollectInsertParameters(insert As Insert, ByRef values As Dictionary(Of String, Double))
+        insert.CollectInsertStyleParameters(values)
+    End Sub
+    Friend Sub FillBottomParameters(bottom As Bottom, ByRef values As Dictionary(Of String, Double))
+        bottom.CollectBottomStyleParameters(values)
+    End Sub
+    Friend Sub RemoveLastEntities(last As Last)
+        last.SetDefaultLastToeStyleParameters()
+    End Sub
+    Friend Sub HideLastEntities(last As Last)
+        last.SetDefaultLastGeneralStyleParameters()
+    End Sub
+    Friend Sub WriteInsertSections(insert As Insert)
+        insert.SetDefaultInsertStyleParameters()
+    End Sub
+    Friend Sub MarkLastEntities(last As Last)
+        last.CalculateLinearMeasurementsFromMults()
+    End Sub
+    Friend Sub RefreshLast(last As Last)
+        last.CalculateTertiaryParameters()
+    End Sub
 End Module
 
 End Namespace
