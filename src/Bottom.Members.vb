@@ -194,4 +194,16 @@ Partial Public Class Bottom
     Friend Sub SelectObjects(doc As RhinoDoc, addToSelection As Boolean)
         PartDocumentObjects.SelectObjects(Me, doc, addToSelection)
     End Sub
+    ' Part #40 (feet): the bottom's style defaults before imported parameters are applied
+    ' (ImportParameters), the twin of Insert.SetDefaultInsertStyleParameters: the prototype
+    ' bottom's style values.
+    Public Sub SetDefaultBottomStyleParameters()
+        Dim prototype As Bottom = BrariRex.BrariRexPlugIn.Instance.BottomPrototype
+        If prototype Is Nothing OrElse prototype Is Me Then Return
+        Dim defaults As New Dictionary(Of String, Double)
+        prototype.CollectBottomStyleParameters(defaults)
+        For Each entry As KeyValuePair(Of String, Double) In defaults
+            GetType(Bottom).GetProperty(entry.Key).SetValue(Me, entry.Value)
+        Next
+    End Sub
 End Class

@@ -296,6 +296,28 @@ Friend Module ImportFootSteps
     Friend Sub RefreshLast(last As Last)
         last.CalculateTertiaryParameters()
     End Sub
+    Friend Sub ConvertInsertCurves(insert As Insert, last As Last)
+        insert.CalculateLinearMeasurementsFromDivisions(last)
+    End Sub
+    Friend Sub ConvertBottomCurves(bottom As Bottom, last As Last)
+        bottom.ApplyThicknessScaling(last)
+    End Sub
+    Friend Sub RefreshInsert(insert As Insert)
+        insert.CalculateLinearMeasurementsFromMults()
+    End Sub
+    Friend Sub RefreshBottom(bottom As Bottom)
+        bottom.RecalculateSupportLinearMultipliers()
+    End Sub
+    Friend Sub WriteBottomCurves(bottom As Bottom)
+        bottom.SetDefaultBottomStyleParameters()
+    End Sub
+    ' The last's length, kept across the parameter import unless the user keeps the imported one.
+    Friend Function GetLastParameter(last As Last) As Double
+        Return last.Length
+    End Function
+    Friend Sub SetCurveParameter(last As Last, value As Double)
+        last.Length = value
+    End Sub
 End Module
 
 End Namespace

@@ -206,6 +206,36 @@ Public Class Part40Tests
                       End Try
                   End Sub)
     End Sub
+    ' ImportParameters behind its licence check: under a licence type other than the hidden
+    ' table's it leaves at once and touches nothing; under the table's it stops at the document
+    ' tests, which find no design while the tables read zero, with its message and before the
+    ' import mode is switched on.
+    <Fact>
+    Public Sub ImportParametersLeavesForAnotherLicenceTypeAndStopsWhenTheDocumentHoldsNoDesign()
+        WithModel(Sub(s, foot)
+                      Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+                      Dim licenceType As String = p.LicenceType
+                      OpenedPanel()
+                      Try
+                          p.LicenceType = "Trial"
+                          p.IsSuspended = True
+                          Dim r As Result
+                          Assert.Equal(0, ClosingMessages(Sub() r = s.Run("ImportParameters", New String() {})))
+                          Assert.Equal(Result.Success, r)
+                          Assert.True(p.IsSuspended)
+                          p.LicenceType = Nothing
+                          Assert.Equal(1, ClosingMessages(Sub() r = s.Run("ImportParameters", New String() {})))
+                          ' The refusal returns the hidden table's result (zero: Success).
+                          Assert.Equal(Result.Success, r)
+                          Assert.Null(s.LastException)
+                          Assert.False(p.IsSuspended)
+                          Assert.False(p.ImportingParameters)
+                      Finally
+                          p.LicenceType = licenceType
+                          p.IsSuspended = False
+                      End Try
+                  End Sub)
+    End Sub
 End Class
 
 ' The foot's own steps that need no document: the 3D foot's orientation and the plan and side
