@@ -17,4 +17,7 @@ Friend NotInheritable Class CurveParameterFinder
     Friend Shared Function Invoke(curve As Rhino.Geometry.Curve, testPoint As Rhino.Geometry.Point3d, ByRef t As Double) As Boolean
         Return curve.ClosestPoint(testPoint, t)
     End Function
+    Friend Shared Function FindParameter(curve As Rhino.Geometry.Curve, testPoint As Rhino.Geometry.Point3d, ByRef t As Double) As Boolean
+        Return curve.ClosestPoint(testPoint, t)
+    End Function
 End Class

@@ -5,4 +5,7 @@ Friend NotInheritable Class IsSurfaceRepresentable
     Friend Shared Function Evaluate(ByVal l As Last) As Boolean
         Return l.MakeSubD
     End Function
+    Friend Shared Function Check(o As Last) As Boolean
+        Return o.ManualEstablishSelection
+    End Function
 End Class

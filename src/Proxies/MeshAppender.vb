@@ -2,4 +2,7 @@ Friend NotInheritable Class MeshAppender
     Friend Shared Sub Append(mesh As Rhino.Geometry.Mesh, other As Rhino.Geometry.Mesh)
         mesh.Append(other)
     End Sub
+    Friend Shared Sub Append(mesh As Rhino.Geometry.Mesh, others As Rhino.Geometry.Mesh())
+        mesh.Append(others)
+    End Sub
 End Class

@@ -11,6 +11,9 @@ Friend NotInheritable Class VectorScaler3
     Friend Shared Function Invoke(factor As Double, vector As Rhino.Geometry.Vector3d) As Rhino.Geometry.Vector3d
         Return factor * vector
     End Function
+    Friend Shared Function Translation(distance As Double, direction As Rhino.Geometry.Vector3d) As Rhino.Geometry.Vector3d
+        Return distance * direction
+    End Function
 End Class
 Friend NotInheritable Class VectorScaler
     Friend Shared Function vpa(vector As Rhino.Geometry.Vector3d, factor As Double) As Rhino.Geometry.Vector3d

@@ -378,4 +378,69 @@ Public Class Part42Tests
                 End Try
             End Sub)
     End Sub
+    Private Shared Function PinLast(s As HostSession) As Last
+        Dim l As New Last() With {.BL = Box(-10, -40, 0, 250, 40, 80)}
+        l.BLSID = s.Doc.Objects.AddBrep(Box(-10, -40, 0, 250, 40, 80))
+        l.CHp = New LineCurve(New Point3d(0, 0, -10), New Point3d(0, 0, 60)).ToNurbsCurve()
+        l.CBL = New LineCurve(New Point3d(-10, 0, 0), New Point3d(250, 0, 0)).ToNurbsCurve()
+        l.CDp = New LineCurve(New Point3d(0, 0, 80), New Point3d(100, 0, 80)).ToNurbsCurve()
+        Return l
+    End Function
+
+    ' From the frame, the pin's line runs from the outer curve's point beside the top curve's
+    ' end to where the bottom centre curve crosses the outer curve, and is pulled onto the frame's
+    ' first face; the stand-in pulls no curve, so the pin point is never set.
+    <Fact>
+    Public Sub CreatePinHolePullsThePinsLineOntoTheFrame()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+                p.CurrentDocumentSettings = New DocumentSettings() With {.LastAttributes = New ObjectAttributes()}
+                Dim l As Last = PinLast(s)
+                p.LastActive = l
+                p.LicenceType = "Pro"
+                OpenedPanel()
+                Try
+                    p.IsSuspended = True
+                    Assert.Equal(Result.Failure, s.Run("CreatePinHole", New String() {}))
+                    Assert.IsType(Of IndexOutOfRangeException)(s.LastException)
+                    Assert.False(p.IsSuspended)
+                    Assert.Equal(Point3d.Origin, l.ThymbolHoleCenter)
+                    Assert.Equal(1, s.Doc.Objects.Count)
+                Finally
+                    p.LicenceType = Nothing
+                    Panels.ClosePanel(BrariRexPanel.PanelId)
+                End Try
+            End Sub)
+    End Sub
+
+    ' Placed by hand, the pin is picked on a mesh of the model and each pick is marked until it is
+    ' accepted; a refused pick's marker goes, the accepted point is the pin point, and the mesh and
+    ' the last marker are removed. The nearest face is then sought below the table's starting
+    ' distance (zero), so none is found.
+    <Fact>
+    Public Sub CreatePinHoleByHandKeepsTheAcceptedPick()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+                p.CurrentDocumentSettings = New DocumentSettings() With {.LastAttributes = New ObjectAttributes()}
+                Dim l As Last = PinLast(s)
+                l.ManualEstablishSelection = True
+                p.LastActive = l
+                p.LicenceType = "Pro"
+                OpenedPanel()
+                Try
+                    Assert.Equal(Result.Failure, s.Run("CreatePinHole", New String() {"10,0,80", "no", "12,0,80", "yes"}))
+                    Assert.IsType(Of NullReferenceException)(s.LastException)
+                    Assert.Equal(New Point3d(12, 0, 80), l.ThymbolHoleCenter)
+                    Assert.Equal(1, s.Doc.Objects.Count)
+                    Assert.False(s.Doc.Objects.Any(Function(o) TypeOf o.Geometry Is Rhino.Geometry.Point OrElse TypeOf o.Geometry Is Mesh))
+                Finally
+                    p.LicenceType = Nothing
+                    Panels.ClosePanel(BrariRexPanel.PanelId)
+                End Try
+            End Sub)
+    End Sub
 End Class

@@ -1,0 +1,5 @@
+Friend NotInheritable Class CylinderToBrep
+    Friend Shared Function ToBrep(cylinder As Rhino.Geometry.Cylinder, capBottom As Boolean, capTop As Boolean) As Rhino.Geometry.Brep
+        Return cylinder.ToBrep(capBottom, capTop)
+    End Function
+End Class
