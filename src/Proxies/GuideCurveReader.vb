@@ -5,4 +5,7 @@ Friend NotInheritable Class GuideCurveReader
     Friend Shared Function GetCurve(o As Insert) As Rhino.Geometry.NurbsCurve
         Return o.Spine
     End Function
+    Friend Shared Function wre(o As Last) As Rhino.Geometry.NurbsCurve
+        Return o.CIG
+    End Function
 End Class

@@ -14,4 +14,7 @@ Friend NotInheritable Class LayerNameMapperD
     Friend Shared Function Map(s As DocumentSettings) As Rhino.DocObjects.Layer
         Return s.LayerFootSurfaces
     End Function
+    Friend Shared Function GetControl(s As DocumentSettings) As Rhino.DocObjects.Layer
+        Return s.LayerFootSurfaces
+    End Function
 End Class

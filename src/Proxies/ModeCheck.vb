@@ -8,4 +8,7 @@ Friend NotInheritable Class ModeCheck
     Friend Shared Function IsSet(o As DocumentSettings) As Boolean
         Return o.BuildBespoke
     End Function
+    Friend Shared Function Check(o As DocumentSettings) As Boolean
+        Return o.BuildBespoke
+    End Function
 End Class
