@@ -20,4 +20,7 @@ Friend NotInheritable Class CurveAnalyzer
     Friend Shared Function IsValid(last As Last) As Boolean
         Return last.IsLeft
     End Function
+    Friend Shared Function IsFlipped(last As Last) As Boolean
+        Return last.IsLeft
+    End Function
 End Class

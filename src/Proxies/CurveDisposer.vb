@@ -14,4 +14,7 @@ Friend NotInheritable Class CurveDisposer
     Friend Shared Function Handle(curve As Rhino.Geometry.Curve) As Boolean
         Return curve.Reverse()
     End Function
+    Friend Shared Function Prepare(curve As Rhino.Geometry.Curve) As Boolean
+        Return curve.Reverse()
+    End Function
 End Class

@@ -2,4 +2,7 @@ Friend NotInheritable Class LineObjectAdder
     Friend Shared Function AddLine(objects As Rhino.DocObjects.Tables.ObjectTable, line As Rhino.Geometry.Line, attributes As Rhino.DocObjects.ObjectAttributes) As Guid
         Return objects.AddLine(line, attributes)
     End Function
+    Friend Shared Function Add(objects As Rhino.DocObjects.Tables.ObjectTable, line As Rhino.Geometry.Line, attributes As Rhino.DocObjects.ObjectAttributes) As Guid
+        Return objects.AddLine(line, attributes)
+    End Function
 End Class

@@ -21,4 +21,7 @@ Friend NotInheritable Class ObjectPicker2
     Friend Shared Function wig(doc As Rhino.RhinoDoc, meshObjectId As Guid, prompt As String, acceptNothing As Boolean, ByRef point As Rhino.Geometry.Point3d) As Rhino.Commands.Result
         Return Rhino.Input.RhinoGet.GetPointOnMesh(meshObjectId, prompt, acceptNothing, point)
     End Function
+    Friend Shared Function GetPoint(doc As Rhino.RhinoDoc, meshObjectId As Guid, prompt As String, acceptNothing As Boolean, ByRef point As Rhino.Geometry.Point3d) As Rhino.Commands.Result
+        Return Rhino.Input.RhinoGet.GetPointOnMesh(meshObjectId, prompt, acceptNothing, point)
+    End Function
 End Class

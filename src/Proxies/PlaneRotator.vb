@@ -6,3 +6,8 @@ Friend NotInheritable Class PlaneRotator
         Return plane.Rotate(angleRadians, rotationAxis)
     End Function
 End Class
+Friend NotInheritable Class PlaneRotator2
+    Friend Shared Function Rotate(ByRef plane As Rhino.Geometry.Plane, angle As Double, axis As Rhino.Geometry.Vector3d, center As Rhino.Geometry.Point3d) As Boolean
+        Return plane.Rotate(angle, axis, center)
+    End Function
+End Class

@@ -202,6 +202,9 @@ Friend NotInheritable Class ShellHolder017
     Friend Shared Function GetTransform(plane As Rhino.Geometry.Plane) As Rhino.Geometry.Transform
         Return Rhino.Geometry.Transform.Mirror(plane)
     End Function
+    Friend Shared Function MirrorTransform(ByVal plane As Rhino.Geometry.Plane) As Rhino.Geometry.Transform
+        Return Rhino.Geometry.Transform.Mirror(plane)
+    End Function
 End Class
 Friend NotInheritable Class ShellHolder011
     Friend Shared Sub SetValue(parameters As Rhino.Geometry.QuadRemeshParameters, value As Double)

@@ -5,4 +5,7 @@ Friend NotInheritable Class ShellThicknessReader
     Friend Shared Function wuk(o As Last) As Double
         Return o.MovingScrewHoleSetBack
     End Function
+    Friend Shared Function Read(o As Last) As Double
+        Return o.MovingScrewHoleSetBack
+    End Function
 End Class

@@ -28,4 +28,7 @@ Friend NotInheritable Class UnitVectorProvider
     Friend Shared Function GetUnit() As Rhino.Geometry.Vector3d
         Return Rhino.Geometry.Vector3d.YAxis
     End Function
+    Friend Shared Function GetUnitZ() As Rhino.Geometry.Vector3d
+        Return Rhino.Geometry.Vector3d.YAxis
+    End Function
 End Class

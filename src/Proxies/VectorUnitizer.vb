@@ -11,4 +11,7 @@ Friend NotInheritable Class VectorUnitizer
     Friend Shared Function Reverse(ByVal vector As Rhino.Geometry.Vector3d) As Rhino.Geometry.Vector3d
         Return If(vector.Unitize(), vector, vector)
     End Function
+    Friend Shared Function Invert(ByVal vector As Rhino.Geometry.Vector3d) As Rhino.Geometry.Vector3d
+        Return If(vector.Unitize(), vector, vector)
+    End Function
 End Class

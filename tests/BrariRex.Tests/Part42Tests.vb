@@ -443,4 +443,62 @@ Public Class Part42Tests
                 End Try
             End Sub)
     End Sub
+    Private Shared Function AlphaLast(s As HostSession) As Last
+        Dim l As New Last() With {.BL = Box(-10, -40, 0, 250, 40, 80), .BLBPatched = Box(-10, -40, 0, 250, 40, 5)}
+        l.CLb = New LineCurve(New Point3d(0, 0, 0), New Point3d(250, 0, 0)).ToNurbsCurve()
+        l.CLt = New LineCurve(New Point3d(0, 0, 80), New Point3d(100, 0, 80)).ToNurbsCurve()
+        l.BLID = s.Doc.Objects.AddBrep(l.BL)
+        Return l
+    End Function
+
+    ' The joint's first point lies along the bottom ring; the last's object for its side and flag
+    ' is deleted before the halves are cut, and the cutting plane's normal is then sent to the
+    ' last's patched bottom, which the stand-in does not meet.
+    <Fact>
+    Public Sub CreateAlphaJointDeletesTheLastsObjectThenSeeksTheBottomUnderTheCut()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+                p.CurrentDocumentSettings = New DocumentSettings() With {.LastAttributes = New ObjectAttributes()}
+                p.LastActive = AlphaLast(s)
+                p.IsInitialized = True
+                p.LicenceType = "Pro"
+                OpenedPanel()
+                Try
+                    p.IsSuspended = True
+                    Assert.Equal(Result.Failure, s.Run("CreateAlphaJoint", New String() {}))
+                    Assert.IsType(Of IndexOutOfRangeException)(s.LastException)
+                    Assert.False(p.IsSuspended)
+                    Assert.Equal(0, s.Doc.Objects.Count)
+                Finally
+                    p.LicenceType = Nothing
+                    Panels.ClosePanel(BrariRexPanel.PanelId)
+                End Try
+            End Sub)
+    End Sub
+
+    ' A licence of the table's type whose last has used no credit skips all the work: success,
+    ' the last's object kept, the plug-in left as it was.
+    <Fact>
+    Public Sub CreateAlphaJointSkipsEverythingForTheLicenceType()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+                p.CurrentDocumentSettings = New DocumentSettings()
+                p.LastActive = AlphaLast(s)
+                p.IsInitialized = True
+                p.LicenceType = Nothing
+                OpenedPanel()
+                Try
+                    p.IsSuspended = True
+                    Assert.Equal(Result.Success, s.Run("CreateAlphaJoint", New String() {}))
+                    Assert.True(p.IsSuspended)
+                    Assert.Equal(1, s.Doc.Objects.Count)
+                Finally
+                    Panels.ClosePanel(BrariRexPanel.PanelId)
+                End Try
+            End Sub)
+    End Sub
 End Class
