@@ -9,4 +9,7 @@ Friend NotInheritable Class IsSurfaceRepresentable
     Friend Shared Function why(o As Last) As Boolean
         Return o.ManualEstablishSelection
     End Function
+    Friend Shared Function Check(o As Last) As Boolean
+        Return o.ManualEstablishSelection
+    End Function
 End Class
