@@ -110,4 +110,181 @@ Public Class Part42Tests
                 End Try
             End Sub)
     End Sub
+    ' The met pad is placed in the plug-in's view, named for the command and turned to a parallel
+    ' top plan; the picked point is then projected onto the insert's top, which the stand-in does
+    ' not do, so the pad's prompts are never reached and nothing is added.
+    <Fact>
+    Public Sub CreateMetPadPlacesItsViewThenProjectsThePickedPoint()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+                p.CurrentDocumentSettings = New DocumentSettings() With {.InsertAttributes = New ObjectAttributes()}
+                p.InsertActive = New Insert() With {.InsertTop = Box(0, -40, -5, 250, 40, 0)}
+                Dim panel As BrariRexPanel = OpenedPanel()
+                Try
+                    p.Settings.ViewNames = New String() {"Top"}
+                    p.IsSuspended = True
+                    Assert.Equal(Result.Failure, s.Run("CreateMetPad", New String() {"100,0,0"}))
+                    Assert.IsType(Of IndexOutOfRangeException)(s.LastException)
+                    Assert.False(p.IsSuspended)
+                    Assert.True(panel.Parent.Enabled)
+                    Assert.Same(s.Doc.Views.Find("Top", False), s.Doc.Views.ActiveView)
+                    Assert.True(s.Doc.Views.ActiveView.ActiveViewport.IsParallelProjection)
+                    Assert.True(s.Doc.NamedViews.FindByName("CreateMetPadView") >= 0)
+                    Assert.Equal(0, s.Doc.Objects.Count)
+                Finally
+                    p.Settings.ViewNames = Nothing
+                    s.Doc.Views.Find("Top", False).Maximized = False
+                    Panels.ClosePanel(BrariRexPanel.PanelId)
+                End Try
+            End Sub)
+    End Sub
+
+    ' An unfinished edit of the document stops the pad before any view changes.
+    <Fact>
+    Public Sub CreateMetPadWaitsForThePreviousOperation()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+                p.CurrentDocumentSettings = New DocumentSettings() With {.CurrentlyEditing = True}
+                OpenedPanel()
+                Try
+                    Dim r As Result
+                    Dim shown As List(Of Shown) = Closing(Sub() r = s.Run("CreateMetPad", New String() {}))
+                    Assert.Equal(Result.Failure, r)
+                    Assert.Single(MessageBoxes(shown))
+                    Assert.Equal(0, s.Doc.NamedViews.Count)
+                Finally
+                    Panels.ClosePanel(BrariRexPanel.PanelId)
+                End Try
+            End Sub)
+    End Sub
+    ' The heel's plane is set from the last's centreline and length, and its section is taken
+    ' where the heel path meets the last's heel; the stand-in finds no such point, so the heel
+    ' is never built and the document stays empty. The suspension and the panel are freed first.
+    <Fact>
+    Public Sub CreateHeelLooksForTheHeelSectionOnTheLastsHeel()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+                p.CurrentDocumentSettings = New DocumentSettings()
+                Dim l As New Last() With {.Length = 250, .BallWidth = 90, .BLH = Box(0, -40, 0, 60, 40, 40)}
+                l.CCL = New LineCurve(New Point3d(0, 0, 0), New Point3d(250, 0, 0)).ToNurbsCurve()
+                p.LastActive = l
+                Dim panel As BrariRexPanel = OpenedPanel()
+                Try
+                    p.IsSuspended = True
+                    panel.Parent.Enabled = False
+                    Assert.Equal(Result.Failure, s.Run("CreateHeel", New String() {}))
+                    Assert.IsType(Of IndexOutOfRangeException)(s.LastException)
+                    Assert.False(p.IsSuspended)
+                    Assert.True(panel.Parent.Enabled)
+                    Assert.Equal(0, s.Doc.Objects.Count)
+                Finally
+                    Panels.ClosePanel(BrariRexPanel.PanelId)
+                End Try
+            End Sub)
+    End Sub
+
+    ' A document being edited stops the heel after the panel is freed, with a message.
+    <Fact>
+    Public Sub CreateHeelStopsWhileTheDocumentIsEdited()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+                p.CurrentDocumentSettings = New DocumentSettings() With {.CurrentlyEditing = True}
+                p.LastActive = Nothing
+                Dim panel As BrariRexPanel = OpenedPanel()
+                Try
+                    panel.Parent.Enabled = False
+                    Dim r As Result
+                    Dim shown As List(Of Shown) = Closing(Sub() r = s.Run("CreateHeel", New String() {}))
+                    Assert.Equal(Result.Failure, r)
+                    Assert.Null(s.LastException)
+                    Assert.Single(MessageBoxes(shown))
+                    Assert.True(panel.Parent.Enabled)
+                Finally
+                    Panels.ClosePanel(BrariRexPanel.PanelId)
+                End Try
+            End Sub)
+    End Sub
+    ' The sole's base surface comes from the flat-sole meshes (a support plate thickness), else
+    ' from the wedge (a front-edge thickness). Redraw is off while it is built. The stand-in
+    ' meshes no Brep, so a wedge bottom stops at its mesh; a bottom with neither leaves no base
+    ' surface and stops at its normal.
+    <Fact>
+    Public Sub CreateSoleBuildsItsBaseFromTheWedgeOrFromNothing()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+                p.CurrentDocumentSettings = New DocumentSettings()
+                p.LastActive = New Last() With {.BLBPatched = Box(0, -40, 0, 250, 40, 5)}
+                OpenedPanel()
+                Try
+                    p.IsSuspended = True
+                    p.BottomActive = New Bottom() With {.WedgeFrontEdgeThickness = 3}
+                    Assert.Equal(Result.Failure, s.Run("CreateSole", New String() {}))
+                    Assert.IsType(Of IndexOutOfRangeException)(s.LastException)
+                    Assert.False(s.Doc.Views.RedrawEnabled)
+                    Assert.False(p.IsSuspended)
+                    s.Doc.Views.RedrawEnabled = True
+                    p.BottomActive = New Bottom()
+                    Assert.Equal(Result.Failure, s.Run("CreateSole", New String() {}))
+                    Assert.IsType(Of NullReferenceException)(s.LastException)
+                    Assert.Equal(0, s.Doc.Objects.Count)
+                Finally
+                    s.Doc.Views.RedrawEnabled = True
+                    Panels.ClosePanel(BrariRexPanel.PanelId)
+                End Try
+            End Sub)
+    End Sub
+    ' The shank board starts from a patch through the mesh of the last's patched bottom; the
+    ' stand-in meshes no Brep, so the board stops there with nothing added.
+    <Fact>
+    Public Sub CreateShankBoardStartsFromTheMeshOfTheLastsBottom()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+                p.CurrentDocumentSettings = New DocumentSettings()
+                p.LastActive = New Last() With {.BLBPatched = Box(0, -40, 0, 250, 40, 5)}
+                p.BottomActive = New Bottom()
+                OpenedPanel()
+                Try
+                    p.IsSuspended = True
+                    Assert.Equal(Result.Failure, s.Run("CreateShankBoard", New String() {}))
+                    Assert.IsType(Of IndexOutOfRangeException)(s.LastException)
+                    Assert.False(p.IsSuspended)
+                    Assert.Equal(0, s.Doc.Objects.Count)
+                Finally
+                    Panels.ClosePanel(BrariRexPanel.PanelId)
+                End Try
+            End Sub)
+    End Sub
+
+    ' A document being edited stops the board with a message before the last is read.
+    <Fact>
+    Public Sub CreateShankBoardStopsWhileTheDocumentIsEdited()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+                p.CurrentDocumentSettings = New DocumentSettings() With {.CurrentlyEditing = True}
+                p.LastActive = Nothing
+                OpenedPanel()
+                Try
+                    Dim r As Result
+                    Dim shown As List(Of Shown) = Closing(Sub() r = s.Run("CreateShankBoard", New String() {}))
+                    Assert.Null(s.LastException)
+                    Assert.Single(MessageBoxes(shown))
+                Finally
+                    Panels.ClosePanel(BrariRexPanel.PanelId)
+                End Try
+            End Sub)
+    End Sub
 End Class
