@@ -31,4 +31,7 @@ Friend NotInheritable Class BrepSelector
     Friend Shared Function [Select](s As DocumentSettings) As Object
         Return s.ShowSurfacesWhenUpdating
     End Function
+    Friend Shared Function Pick(s As DocumentSettings) As Object
+        Return s.ShowSurfacesWhenUpdating
+    End Function
 End Class

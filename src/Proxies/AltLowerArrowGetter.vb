@@ -1,0 +1,5 @@
+Friend NotInheritable Class AltLowerArrowGetter
+    Friend Shared Function GetValue(o As Insert) As Rhino.Geometry.LinearDimension
+        Return o.DA1CSmHeight
+    End Function
+End Class

@@ -1,0 +1,5 @@
+Friend NotInheritable Class FiberLeftSizeSetter
+    Friend Shared Sub Apply(o As Insert, value As Double)
+        o.HCSmAngle = value
+    End Sub
+End Class
