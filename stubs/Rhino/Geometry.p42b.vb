@@ -1,0 +1,14 @@
+' Stand-in for RhinoCommon's curve members that the rail-guide joint (CreateRailGuideJoint) calls:
+' splitting by a surface (as by the brep made of it) and the tween curves without a tolerance.
+Namespace Rhino.Geometry
+
+    Partial Public Class Curve
+        Public Function Split(cutter As Surface, tolerance As Double, Optional angleToleranceRadians As Double = GeoMath.DefaultAngleTolerance) As Curve()
+            Return Split(Brep.CreateFromSurface(cutter), tolerance, angleToleranceRadians)
+        End Function
+        Public Shared Function CreateTweenCurves(curve0 As Curve, curve1 As Curve, numCurves As Integer) As Curve()
+            Return CreateTweenCurves(curve0, curve1, numCurves, GeoMath.ZeroTolerance)
+        End Function
+    End Class
+
+End Namespace
