@@ -1,6 +1,7 @@
 Friend NotInheritable Class IntFormatter
-    Friend Shared Function Format(value As Object) As Integer
-        Return CInt(value)
+    ' The labels take the number as text (Insert.19 builds under Option Strict On).
+    Friend Shared Function Format(value As Object) As String
+        Return CStr(CInt(value))
     End Function
     Friend Shared Function ToInteger(value As Object) As Integer
         Return CInt(value)

@@ -10,4 +10,7 @@ Friend NotInheritable Class ProfileSource
     Friend Shared Function GetOffset(o As Insert) As Double
         Return o.HProfileCSHeight
     End Function
+    Friend Shared Function GetDirection(o As Insert) As Double
+        Return o.HProfileCSHeight
+    End Function
 End Class
