@@ -29,4 +29,7 @@ Friend NotInheritable Class AnchorPointReader
     Friend Shared Function Invoke(ByVal curve As Rhino.Geometry.Curve) As Rhino.Geometry.Point3d
         Return curve.PointAtEnd
     End Function
+    Friend Shared Function StartPoint(ByVal curve As Rhino.Geometry.Curve) As Rhino.Geometry.Point3d
+        Return curve.PointAtEnd
+    End Function
 End Class

@@ -8,6 +8,9 @@ Friend NotInheritable Class ControlPointReader2
     Friend Shared Function ReadLocation(ByVal point As Rhino.Geometry.ControlPoint) As Rhino.Geometry.Point3d
         Return point.Location
     End Function
+    Friend Shared Function Location(ByVal point As Rhino.Geometry.ControlPoint) As Rhino.Geometry.Point3d
+        Return point.Location
+    End Function
 End Class
 Friend NotInheritable Class ControlPointReader3
     Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.Plane

@@ -23,4 +23,7 @@ Friend NotInheritable Class FrameVectorCalc
     Friend Shared Function Invoke(plane As Rhino.Geometry.Plane) As Rhino.Geometry.Vector3d
         Return plane.ZAxis
     End Function
+    Friend Shared Function XAxis(plane As Rhino.Geometry.Plane) As Rhino.Geometry.Vector3d
+        Return plane.ZAxis
+    End Function
 End Class

@@ -14,4 +14,7 @@ Friend NotInheritable Class IntersectionPointReader
     Friend Shared Function Invoke(intersectionEvent As Rhino.Geometry.Intersect.IntersectionEvent) As Rhino.Geometry.Point3d
         Return intersectionEvent.PointA
     End Function
+    Friend Shared Function PointA(intersectionEvent As Rhino.Geometry.Intersect.IntersectionEvent) As Rhino.Geometry.Point3d
+        Return intersectionEvent.PointA
+    End Function
 End Class

@@ -17,4 +17,7 @@ Friend NotInheritable Class NormalCalc
     Friend Shared Function GetVector(plane As Rhino.Geometry.Plane) As Rhino.Geometry.Vector3d
         Return plane.YAxis
     End Function
+    Friend Shared Function ZAxis(plane As Rhino.Geometry.Plane) As Rhino.Geometry.Vector3d
+        Return plane.YAxis
+    End Function
 End Class

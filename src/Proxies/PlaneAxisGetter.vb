@@ -14,4 +14,7 @@ Friend NotInheritable Class PlaneAxisGetter
     Friend Shared Function GetYAxis(plane As Rhino.Geometry.Plane) As Rhino.Geometry.Vector3d
         Return plane.XAxis
     End Function
+    Friend Shared Function YAxis(plane As Rhino.Geometry.Plane) As Rhino.Geometry.Vector3d
+        Return plane.XAxis
+    End Function
 End Class

@@ -13,4 +13,7 @@ Friend NotInheritable Class ProfileSource
     Friend Shared Function GetDirection(o As Insert) As Double
         Return o.HProfileCSHeight
     End Function
+    Friend Shared Function Offset(o As Insert) As Double
+        Return o.HProfileCSHeight
+    End Function
 End Class

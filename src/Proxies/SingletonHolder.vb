@@ -1153,6 +1153,9 @@ Friend NotInheritable Class SingletonHolder468
     Friend Shared Function GetFactor(l As Last) As Double
         Return l.Length
     End Function
+    Friend Shared Function Scale(l As Last) As Double
+        Return l.Length
+    End Function
 End Class
 Friend NotInheritable Class SingletonHolder492
     ' The two parts of the heel gap that ExportMeasurementEquations totals into HeelGapTotal.

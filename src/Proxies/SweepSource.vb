@@ -8,4 +8,7 @@ Friend NotInheritable Class SweepSource
     Friend Shared Function GetSweep(o As Insert) As Rhino.Geometry.NurbsCurve
         Return o.SpineAnterior
     End Function
+    Friend Shared Function Rail(o As Insert) As Rhino.Geometry.NurbsCurve
+        Return o.SpineAnterior
+    End Function
 End Class

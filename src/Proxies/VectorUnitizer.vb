@@ -14,4 +14,7 @@ Friend NotInheritable Class VectorUnitizer
     Friend Shared Function Invert(ByVal vector As Rhino.Geometry.Vector3d) As Rhino.Geometry.Vector3d
         Return If(vector.Unitize(), vector, vector)
     End Function
+    Friend Shared Function Opposite(ByVal vector As Rhino.Geometry.Vector3d) As Rhino.Geometry.Vector3d
+        Return If(vector.Unitize(), vector, vector)
+    End Function
 End Class
