@@ -79,7 +79,7 @@ Partial Public Class Insert
         CurveParameterFinder.uah(nc, vertexPointA, t1)
         Dim ProjectCenter As Point3d = CurvePointEvaluator.uaj(nc, t1)
 
-        Dim circle As Arc = ArrowGeometryFactory.aezy(ProjectCenter, vertexPointA, xAxis, DataTables.GetDouble(13), zAxis)
+        Dim circle As LinearDimension = ArrowGeometryFactory.aezy(ProjectCenter, vertexPointA, xAxis, DataTables.GetDouble(13), zAxis)
 
         giv.ahns(Me, circle)
         ' Each label is rounded by SingletonHolder464.tag with the same GetInt(2) argument, so all
@@ -88,11 +88,11 @@ Partial Public Class Insert
 
         ' circle_x1_plus and circle_x2_minus use the same magnitude with opposite signs, so the
         ' two arcs lie on opposite sides. A product of 10 gives +10 here and -10 below.
-        Dim circle_x1_plus As Arc = ArrowGeometryFactory.aezy(AnchorPointReader.tji(fuy.agmc(Me)), lineStartPoint, xAxis, SingletonHolder468.tao(lastrec) * DataTables.GetDouble(263), zAxis)
+        Dim circle_x1_plus As LinearDimension = ArrowGeometryFactory.aezy(AnchorPointReader.tji(fuy.agmc(Me)), lineStartPoint, xAxis, SingletonHolder468.tao(lastrec) * DataTables.GetDouble(263), zAxis)
         gix.ahnw(Me, circle_x1_plus)
         DrawingAttributeSetter.afaa(giy.ahny(Me), NumberFormatter.ufj(SingletonHolder464.tag(ftd.agim(Me), DataTables.GetInt(2))))
 
-        Dim circle_x2_minus As Arc = ArrowGeometryFactory.aezy(PointReader.uqj(fuy.agmc(Me)), lineEndPoint, xAxis, -SingletonHolder468.tao(lastrec) * DataTables.GetDouble(263), zAxis)
+        Dim circle_x2_minus As LinearDimension = ArrowGeometryFactory.aezy(PointReader.uqj(fuy.agmc(Me)), lineEndPoint, xAxis, -SingletonHolder468.tao(lastrec) * DataTables.GetDouble(263), zAxis)
         giz.ahoa(Me, circle_x2_minus)
         DrawingAttributeSetter.afaa(gja.ahoc(Me), NumberFormatter.ufj(SingletonHolder464.tag(fte.agio(Me), DataTables.GetInt(2))))
 
@@ -101,7 +101,7 @@ Partial Public Class Insert
         ' vertexPointB is the first crossing of the plane by a line held at the Y of GetDouble(13)
         ' and the Z of vertexPointA. The line has to cross the plane within the GetDouble(16)
         ' tolerance. Unlike the x arcs, this arc takes yAxis as its last argument.
-        Dim circle_y1_plus As Arc = ArrowGeometryFactory.aezy(vertexPointA, vertexPointB, xAxis, SingletonHolder468.tao(lastrec) * DataTables.GetDouble(92), yAxis)
+        Dim circle_y1_plus As LinearDimension = ArrowGeometryFactory.aezy(vertexPointA, vertexPointB, xAxis, SingletonHolder468.tao(lastrec) * DataTables.GetDouble(92), yAxis)
         gjb.ahoe(Me, circle_y1_plus)
         DrawingAttributeSetter.afaa(gjc.ahog(Me), NumberFormatter.ufj(SingletonHolder464.tag(ftf.agiq(Me), DataTables.GetInt(2))))
 
@@ -214,22 +214,22 @@ Partial Public Class Insert
         CurveParameterFinder.uah(nc, vertexPointA, t1)
         Dim ProjectCenter As Point3d = CurvePointEvaluator.uaj(nc, t1)
 
-        Dim circle As Arc = ArrowGeometryFactory.aezy(ProjectCenter, vertexPointA, xAxis, DataTables.GetDouble(13), zAxis)
+        Dim circle As LinearDimension = ArrowGeometryFactory.aezy(ProjectCenter, vertexPointA, xAxis, DataTables.GetDouble(13), zAxis)
 
         gjv.ahps(Me, circle)
         DrawingAttributeSetter.afaa(gjw.ahpu(Me), NumberFormatter.ufj(SingletonHolder464.tag(frt.agfs(Me), DataTables.GetInt(2))))
 
-        Dim circle_x1_plus As Arc = ArrowGeometryFactory.aezy(AnchorPointReader.tji(fva.agmg(Me)), lineStartPoint, xAxis, SingletonHolder468.tao(lastrec) * DataTables.GetDouble(263), zAxis)
+        Dim circle_x1_plus As LinearDimension = ArrowGeometryFactory.aezy(AnchorPointReader.tji(fva.agmg(Me)), lineStartPoint, xAxis, SingletonHolder468.tao(lastrec) * DataTables.GetDouble(263), zAxis)
         gjx.ahpw(Me, circle_x1_plus)
         DrawingAttributeSetter.afaa(gjy.ahpy(Me), NumberFormatter.ufj(SingletonHolder464.tag(fti.agiw(Me), DataTables.GetInt(2))))
 
-        Dim circle_x2_minus As Arc = ArrowGeometryFactory.aezy(PointReader.uqj(fva.agmg(Me)), lineEndPoint, xAxis, -SingletonHolder468.tao(lastrec) * DataTables.GetDouble(263), zAxis)
+        Dim circle_x2_minus As LinearDimension = ArrowGeometryFactory.aezy(PointReader.uqj(fva.agmg(Me)), lineEndPoint, xAxis, -SingletonHolder468.tao(lastrec) * DataTables.GetDouble(263), zAxis)
         gjz.ahqa(Me, circle_x2_minus)
         DrawingAttributeSetter.afaa(gka.ahqc(Me), NumberFormatter.ufj(SingletonHolder464.tag(ftj.agiy(Me), DataTables.GetInt(2))))
 
         ' hier fehl noch kein Kreis oder so
         Dim vertexPointB As Point3d = IntersectionPointReader.upn(CurveIntersectionAccess.upl(CurvePlaneIntersector.weu(CurveConverter2.tkc(New Line(DataTables.GetDouble(51), DataTables.GetDouble(13), CoordinateZ.tjo(vertexPointA), DataTables.GetDouble(20), DataTables.GetDouble(13), CoordinateZ.tjo(vertexPointA))), plane, DataTables.GetDouble(16)), DataTables.GetInt(0)))
-        Dim circle_y1_plus As Arc = ArrowGeometryFactory.aezy(vertexPointA, vertexPointB, xAxis, SingletonHolder468.tao(lastrec) * DataTables.GetDouble(92), yAxis)
+        Dim circle_y1_plus As LinearDimension = ArrowGeometryFactory.aezy(vertexPointA, vertexPointB, xAxis, SingletonHolder468.tao(lastrec) * DataTables.GetDouble(92), yAxis)
         gkb.ahqe(Me, circle_y1_plus)
         DrawingAttributeSetter.afaa(gkc.ahqg(Me), NumberFormatter.ufj(SingletonHolder464.tag(ftk.agja(Me), DataTables.GetInt(2))))
 

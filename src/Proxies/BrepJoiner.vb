@@ -23,4 +23,7 @@ Friend NotInheritable Class BrepJoiner2
     Friend Shared Function Project(breps As Rhino.Geometry.Brep(), plane As Rhino.Geometry.Plane) As List(Of Rhino.Geometry.NurbsCurve)
         Return BrepOperations.ExtractNurbsCurves(breps, plane)
     End Function
+    Friend Shared Function ahay(breps As Rhino.Geometry.Brep(), plane As Rhino.Geometry.Plane) As List(Of Rhino.Geometry.NurbsCurve)
+        Return BrepOperations.ExtractNurbsCurves(breps, plane)
+    End Function
 End Class

@@ -34,4 +34,7 @@ Friend NotInheritable Class BrepSelector
     Friend Shared Function Pick(s As DocumentSettings) As Object
         Return s.ShowSurfacesWhenUpdating
     End Function
+    Friend Shared Function abcm(s As DocumentSettings) As Object
+        Return s.ShowSurfacesWhenUpdating
+    End Function
 End Class

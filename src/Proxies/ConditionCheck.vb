@@ -8,4 +8,7 @@ Friend NotInheritable Class ConditionCheck
     Friend Shared Function IsManual(o As Last) As Boolean
         Return o.IncludeThongSlot
     End Function
+    Friend Shared Function adjm(o As Last) As Boolean
+        Return o.IncludeThongSlot
+    End Function
 End Class

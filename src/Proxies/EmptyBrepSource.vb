@@ -8,4 +8,7 @@ Friend NotInheritable Class EmptyBrepSource
     Friend Shared Function GetDefault() As List(Of Rhino.Geometry.NurbsCurve)
         Return New List(Of Rhino.Geometry.NurbsCurve)()
     End Function
+    Friend Shared Function xsc() As List(Of Rhino.Geometry.NurbsCurve)
+        Return New List(Of Rhino.Geometry.NurbsCurve)()
+    End Function
 End Class

@@ -16,4 +16,7 @@ Friend NotInheritable Class ProfileSource
     Friend Shared Function Offset(o As Insert) As Double
         Return o.HProfileCSHeight
     End Function
+    Friend Shared Function affw(o As Insert) As Double
+        Return o.HProfileCSHeight
+    End Function
 End Class

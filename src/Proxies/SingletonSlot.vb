@@ -416,3 +416,13 @@ Friend NotInheritable Class SingletonSlot019
         Return o.DSandalThickness
     End Function
 End Class
+Friend NotInheritable Class SingletonSlot001
+    Friend Shared Sub ahro(o As Insert, value As Rhino.Geometry.AngularDimension)
+        o.DMmCSlAngle = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot002
+    Friend Shared Function ahrq(o As Insert) As Rhino.Geometry.AngularDimension
+        Return o.DMmCSlAngle
+    End Function
+End Class

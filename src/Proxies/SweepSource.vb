@@ -11,4 +11,7 @@ Friend NotInheritable Class SweepSource
     Friend Shared Function Rail(o As Insert) As Rhino.Geometry.NurbsCurve
         Return o.SpineAnterior
     End Function
+    Friend Shared Function agmy(o As Insert) As Rhino.Geometry.NurbsCurve
+        Return o.SpineAnterior
+    End Function
 End Class

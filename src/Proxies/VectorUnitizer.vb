@@ -17,4 +17,7 @@ Friend NotInheritable Class VectorUnitizer
     Friend Shared Function Opposite(ByVal vector As Rhino.Geometry.Vector3d) As Rhino.Geometry.Vector3d
         Return If(vector.Unitize(), vector, vector)
     End Function
+    Friend Shared Function upz(ByVal vector As Rhino.Geometry.Vector3d) As Rhino.Geometry.Vector3d
+        Return If(vector.Unitize(), vector, vector)
+    End Function
 End Class

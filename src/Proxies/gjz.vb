@@ -1,0 +1,5 @@
+Friend NotInheritable Class gjz
+    Friend Shared Sub ahqa(o As Insert, value As Rhino.Geometry.LinearDimension)
+        o.DMmCSlHeight = value
+    End Sub
+End Class
