@@ -4,6 +4,15 @@ Imports Rhino.Geometry
 Imports Rhino.DocObjects
 
 Partial Public Class Bottom
+    ' Part #42 (AdjustOrthoticToBlank): the bottom's plane is its heel profile's local plane.
+    Public Property Plane As Plane
+        Get
+            Return HeelProfileLocalPlane
+        End Get
+        Set(value As Plane)
+            HeelProfileLocalPlane = value
+        End Set
+    End Property
     ' Part #37 (the build buttons)
     ' The sole's 2D curves, couplers and test curves that CommitObject (Bottom.14.vb) adds, each
     ' with the id it keeps, and the kind and switches it reads.

@@ -4,6 +4,12 @@ Imports Rhino.Geometry
 Imports Rhino.DocObjects
 
 Partial Public Class BrariRexPanel
+    ' Part #42 (the fit commands): the button they switch off while they run, the panel's window.
+    Public ReadOnly Property CheckableButton3 As Control
+        Get
+            Return Parent
+        End Get
+    End Property
     ' Part #38 (commands that change the last)
     ' The panel's host window, which a command enables or shows after its licence check.
     Public ReadOnly Property MirrorButton As Control

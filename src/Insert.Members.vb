@@ -4,6 +4,21 @@ Imports Rhino.Geometry
 Imports Rhino.DocObjects
 
 Partial Public Class Insert
+    ' Part #42 (the fit commands, Commands.vb): the insert's variant slot and its named parameters,
+    ' and its height at a length position.
+    Public Property SlotID As Integer
+    Public Property Info As Dictionary(Of String, String) = New Dictionary(Of String, String)()
+    ''' <summary>The highest point of the insert's top (else its body) straight above the given X on the centre line; 0 where it has none.</summary>
+    Public Function HeightAtPos(x As Double) As Double
+        Dim body As Brep = If(InsertTop, InsertBody)
+        If body Is Nothing Then Return 0
+        Dim box As BoundingBox = body.GetBoundingBox(True)
+        Dim probe As New LineCurve(New Point3d(x, 0, box.Min.Z - 1), New Point3d(x, 0, box.Max.Z + 1))
+        Dim overlaps As Curve() = Nothing, hits As Point3d() = Nothing
+        Rhino.Geometry.Intersect.Intersection.CurveBrep(probe, body, 0.001, overlaps, hits)
+        If hits Is Nothing OrElse hits.Length = 0 Then Return 0
+        Return hits.Max(Function(h) h.Z)
+    End Function
     ' Part #41 (orthotics)
     Public Property SolidFoot As Brep
     Public Property SolePlateInsole As Brep

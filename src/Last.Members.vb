@@ -4,6 +4,8 @@ Imports Rhino.Geometry
 Imports Rhino.DocObjects
 
 Partial Public Class Last
+    ' Part #42 (the fit commands, Commands.vb): the last's size number the fit maps to a foot length.
+    Public Property IpsLast As Double
     ' Part #38 (commands that change the last)
     ' GirthCurveAveraging: the six girths' source, target, start, end, upper and lower values.
     Public Property Girth1Source As Double

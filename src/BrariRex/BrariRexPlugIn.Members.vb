@@ -5,6 +5,14 @@ Imports Rhino.DocObjects
 
 Namespace BrariRex
 Partial Public Class BrariRexPlugIn
+    ' Part #42 (the fit commands): whether the 3D mouse library started; a parameter by group and
+    ' name from a part's named parameters, or the default.
+    Public Property blnNavLibSuccessfullyInitialized As Boolean
+    Public Shared Function GetParameter(group As String, name As String, info As Dictionary(Of String, String), defaultValue As String) As String
+        Dim value As String = Nothing
+        If info IsNot Nothing AndAlso info.TryGetValue(group & name, value) Then Return value
+        Return defaultValue
+    End Function
     ' Part #38 (commands that change the last)
     ' The licence check and its message, under the names the other versions' commands use.
     Public ReadOnly Property IsLicensed As Boolean

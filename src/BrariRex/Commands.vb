@@ -107,7 +107,7 @@ Namespace BrariRex
 
             ' When commands cannot start, the command cancels before CheckableButton3 is touched.
             ' Otherwise that button is disabled for the run.
-            If (BrariRex.BrariRex.Test_if_commands_can_be_started_NEW()) = False Then
+            If (Test_if_commands_can_be_started_NEW()) = False Then
                 Return Result.Cancel
             Else
                 Dim BrariRexCommand As BrariRexPlugIn = BrariRexPlugIn.Instance
@@ -495,7 +495,7 @@ Namespace BrariRex
 
             Dim usingEnterKeyToSubmitAnswer As Boolean = (GetHardCodedSettingsBoolean("MainCommands.watch3DMouseInSolnetiaScript"))
 
-            If (BrariRex.BrariRex.Test_if_commands_can_be_started_NEW()) = False Then
+            If (Test_if_commands_can_be_started_NEW()) = False Then
                 Return Result.Cancel
             Else
                 Dim BrariRexCommand As BrariRexPlugIn = BrariRexPlugIn.Instance
@@ -635,7 +635,7 @@ Namespace BrariRex
             'Test that anything is loaded into the work area to adjust? If we require Right shoe is loaded to run this command then this would be the place to
             'test and stop if it's not ready to go.
 
-            If (BrariRex.BrariRex.Test_if_commands_can_be_started_NEW()) = False Then
+            If (Test_if_commands_can_be_started_NEW()) = False Then
                 Return Result.Cancel
             Else
                 Dim BrariRexCommand As BrariRexPlugIn = BrariRexPlugIn.Instance

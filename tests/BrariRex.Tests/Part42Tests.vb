@@ -501,4 +501,132 @@ Public Class Part42Tests
                 End Try
             End Sub)
     End Sub
+    ' The insert's forefoot and heel CS offsets, read from its named parameters, become the
+    ' defaults of its variant slot (the slot's sign dropped); an insert with no body is left alone.
+    <Fact>
+    Public Sub AdjustCSPlanePositionsStoresTheOffsetsAsTheSlotsDefaults()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+                Dim ins As New Insert() With {.SlotID = -3}
+                ins.Info("CSOffset Forefoot") = "4"
+                ins.Info("CSOffset Heel") = "2.5"
+                p.InsertActive = ins
+                Assert.Equal(Result.Success, s.Run("AdjustCSPlanePositions", New String() {}))
+                Assert.Equal(0.0, p.Settings.GetDouble("CSOffset Forefoot.3", 0))
+                ins.InsertBody = Box(0, -40, 0, 250, 40, 10)
+                Assert.Equal(Result.Success, s.Run("AdjustCSPlanePositions", New String() {}))
+                Assert.Equal(4.0, p.Settings.GetDouble("CSOffset Forefoot.3", 0))
+                Assert.Equal(2.5, p.Settings.GetDouble("CSOffset Heel.3", 0))
+            End Sub)
+    End Sub
+
+    ' The fit takes its slider step from the settings and, for a blank whose size number maps to
+    ' a foot of 258 or more, clears the fit-rate limit. Its option loop asks the prompt's result
+    ' before any answer, which the host gives as no result, so no correction is applied.
+    <Fact>
+    Public Sub AdjustFitCustomizationSetsUpItsSlidersFromTheBlank()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+                p.CurrentDocumentSettings = New DocumentSettings()
+                Dim l As New Last() With {.Length = 250, .IpsLast = 100, .BL = Box(0, -40, 0, 250, 40, 80)}
+                p.LastActive = l
+                p.InsertActive = New Insert() With {.InsertBody = Box(0, -40, 0, 250, 40, 10)}
+                p.Settings.SetDouble("Slider.mmPerTick", 2)
+                Dim panel As BrariRexPanel = OpenedPanel()
+                Try
+                    panel.Parent.Enabled = True
+                    FitCommands.gblnLimitFitRateChange = True
+                    Assert.Equal(Result.Success, s.Run("AdjustFitCustomization", New String() {}))
+                    Assert.False(panel.Parent.Enabled)
+                    Assert.Equal(2.0, FitCommands.mmPerTick)
+                    Assert.True(FitCommands.gblnLimitFitRateChange)
+                    l.IpsLast = 200
+                    Assert.Equal(Result.Success, s.Run("AdjustFitCustomization", New String() {}))
+                    Assert.False(FitCommands.gblnLimitFitRateChange)
+                    Assert.Equal(250.0, l.BL.GetBoundingBox(True).Max.X)
+                Finally
+                    p.Settings.SetDouble("Slider.mmPerTick", 0)
+                    Panels.ClosePanel(BrariRexPanel.PanelId)
+                End Try
+            End Sub)
+    End Sub
+
+    ' Without fit data (no insert) the fit says so and cancels.
+    <Fact>
+    Public Sub AdjustFitCustomizationNeedsFitData()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+                p.LastActive = New Last()
+                p.InsertActive = Nothing
+                OpenedPanel()
+                Try
+                    Dim r As Result
+                    Dim shown As List(Of Shown) = Closing(Sub() r = s.Run("AdjustFitCustomization", New String() {}))
+                    Assert.Equal(Result.Cancel, r)
+                    Assert.Single(MessageBoxes(shown))
+                Finally
+                    Panels.ClosePanel(BrariRexPanel.PanelId)
+                End Try
+            End Sub)
+    End Sub
+
+    ' Without the 3D mouse the orthotic fit first offers a rescan; declining it, the width
+    ' percentages are read and the command succeeds. With the 3D mouse no rescan is offered.
+    <Fact>
+    Public Sub AdjustOrthoticToBlankOffersARescanWithoutThe3DMouse()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+                p.CurrentDocumentSettings = New DocumentSettings()
+                p.LastActive = New Last() With {.Length = 250}
+                p.InsertActive = New Insert()
+                p.BottomActive = New Bottom()
+                OpenedPanel()
+                Try
+                    p.blnNavLibSuccessfullyInitialized = False
+                    Dim r As Result
+                    Dim shown As List(Of Shown) = Closing(Sub() r = s.Run("AdjustOrthoticToBlank", New String() {}))
+                    Assert.Equal(Result.Success, r)
+                    Assert.Single(MessageBoxes(shown))
+                    p.blnNavLibSuccessfullyInitialized = True
+                    shown = Closing(Sub() r = s.Run("AdjustOrthoticToBlank", New String() {}))
+                    Assert.Equal(Result.Success, r)
+                    Assert.Empty(shown)
+                Finally
+                    p.blnNavLibSuccessfullyInitialized = False
+                    Panels.ClosePanel(BrariRexPanel.PanelId)
+                End Try
+            End Sub)
+    End Sub
+
+    ' The copies are placed from the second of the support points saved in the document's
+    ' settings; with fewer saved, there is no place to read.
+    <Fact>
+    Public Sub CopyObjectToMultiplePointsReadsTheSavedSupportPoints()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+                Dim settings As New DocumentSettings()
+                p.CurrentDocumentSettings = settings
+                p.BottomActive = New Bottom()
+                OpenedPanel()
+                Try
+                    Assert.Equal(Result.Failure, s.Run("CopyObjectToMultiplePoints", New String() {}))
+                    Assert.IsType(Of ArgumentOutOfRangeException)(s.LastException)
+                    settings.SupportSavedPoints.AddRange({New Vector3d(1, 0, 0), New Vector3d(0, 1, 0)})
+                    Assert.Equal(Result.Success, s.Run("CopyObjectToMultiplePoints", New String() {}))
+                    Assert.Null(s.LastException)
+                Finally
+                    Panels.ClosePanel(BrariRexPanel.PanelId)
+                End Try
+            End Sub)
+    End Sub
 End Class
