@@ -31,12 +31,6 @@ Namespace BrariRex
             Return False
         End Function
 
-        Friend Function GetInsert(foot As Integer) As Insert
-            Return BrariRexPlugIn.Instance.InsertActive
-        End Function
-        Friend Function GetBottom(foot As Integer) As Bottom
-            Return BrariRexPlugIn.Instance.BottomActive
-        End Function
         Friend Function CurrentPCADSettings(doc As RhinoDoc) As DocumentSettings
             Return BrariRexPlugIn.Instance.CurrentDocumentSettings
         End Function
