@@ -194,4 +194,44 @@ Partial Public Class Bottom
     Friend Sub SelectObjects(doc As RhinoDoc, addToSelection As Boolean)
         PartDocumentObjects.SelectObjects(Me, doc, addToSelection)
     End Sub
+    ' Part #42 (VacuumForm): the bottom the vacuum form fits to the new form.
+    ''' <summary>The bottom exists when it is included (as BrepExistenceCheck reads it).</summary>
+    Public Function Exists() As Boolean
+        Return IncludeBottom
+    End Function
+    ''' <summary>The bottom's body as a SubD (BodyMainSubD).</summary>
+    Public Property SubD As Rhino.Geometry.SubD
+        Get
+            Return BodyMainSubD
+        End Get
+        Set(value As Rhino.Geometry.SubD)
+            BodyMainSubD = value
+        End Set
+    End Property
+    Public Property SubDID As Guid
+        Get
+            Return BodyMainSubDID
+        End Get
+        Set(value As Guid)
+            BodyMainSubDID = value
+        End Set
+    End Property
+    ''' <summary>The bottom's body (BodyMain).</summary>
+    Public Property Brep As Rhino.Geometry.Brep
+        Get
+            Return BodyMain
+        End Get
+        Set(value As Rhino.Geometry.Brep)
+            BodyMain = value
+        End Set
+    End Property
+    Public Property Kind As Integer
+        Get
+            Return BottomKind
+        End Get
+        Set(value As Integer)
+            BottomKind = value
+        End Set
+    End Property
+    Public Property AutoFit As Boolean
 End Class

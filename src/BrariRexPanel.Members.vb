@@ -125,4 +125,57 @@ Partial Public Class BrariRexPanel
             Return Parent
         End Get
     End Property
+    ' Part #42 (VacuumForm): the boxes the vacuum form writes its measures and sections to; the
+    ' measures the panel already shows are its measurement boxes.
+    Friend ReadOnly Property txtMeasure1 As TextBox
+        Get
+            Return Measurement1Label
+        End Get
+    End Property
+    Friend ReadOnly Property txtMeasure2 As TextBox
+        Get
+            Return Measurement2Label
+        End Get
+    End Property
+    Friend Property txtMeasure3 As New TextBox()
+    Friend Property txtMeasure4 As New TextBox()
+    Friend Property txtMeasure5 As New TextBox()
+    Friend ReadOnly Property txtMeasure6 As TextBox
+        Get
+            Return Measurement6Label
+        End Get
+    End Property
+    Friend ReadOnly Property txtMeasure7 As TextBox
+        Get
+            Return Measurement7Label
+        End Get
+    End Property
+    Friend ReadOnly Property txtMeasure8 As TextBox
+        Get
+            Return Measurement8Label
+        End Get
+    End Property
+    Friend ReadOnly Property txtMeasure9 As TextBox
+        Get
+            Return Measurement9Label
+        End Get
+    End Property
+    Friend Property txtMeasure10 As New TextBox()
+    Friend ReadOnly Property txtMeasure11 As TextBox
+        Get
+            Return Measurement11Label
+        End Get
+    End Property
+    Friend ReadOnly Property txtMeasure12 As TextBox
+        Get
+            Return Measurement12Label
+        End Get
+    End Property
+    Friend Property txtOutlineLength As New TextBox()
+    Friend Property txtSection1 As New TextBox()
+    Friend Property txtSection2 As New TextBox()
+    Friend Property txtSection3 As New TextBox()
+    Friend Property txtSection4 As New TextBox()
+    Friend Property txtSection6 As New TextBox()
+    Friend Property txtSection7 As New TextBox()
 End Class

@@ -495,4 +495,12 @@ Partial Public Class DocumentSettings
     Public Function CreateAttributes() As Object
         Return InsertAttributes
     End Function
+    ' Part #42 (VacuumForm): its choices (measure, trim the insert, fit the bottom), the attributes
+    ' of the vacuum object and the form, and the surface loft in progress.
+    Public Property VacuumMeasure As Boolean
+    Public Property VacuumTrimInsert As Boolean
+    Public Property VacuumFitBottom As Boolean
+    Public Property VacuumAttributes As Object
+    Public Property FormAttributes As Object
+    Public Property SurfaceLoftActive As Boolean
 End Class

@@ -428,4 +428,13 @@ Partial Public Class Foot
     Public Function AkSpacing() As Double
         Return Length
     End Function
+    ' Part #42 (VacuumForm): the foot's mesh the vacuum form drops onto (FootMesh).
+    Public Property Mesh As Rhino.Geometry.Mesh
+        Get
+            Return FootMesh
+        End Get
+        Set(value As Rhino.Geometry.Mesh)
+            FootMesh = value
+        End Set
+    End Property
 End Class

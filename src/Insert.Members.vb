@@ -314,4 +314,38 @@ Partial Public Class Insert
                padBox.Min.Y <= soleBox.Max.Y AndAlso soleBox.Min.Y <= padBox.Max.Y AndAlso
                padBox.Min.Z <= soleBox.Max.Z AndAlso soleBox.Min.Z <= padBox.Max.Z
     End Function
+    ' Part #42 (VacuumForm): the insert the vacuum form drops onto the foot, its outline and guide.
+    ''' <summary>The insert exists when it is included (as InsertExistenceCheck reads it).</summary>
+    Public Function Exists() As Boolean
+        Return IncludeInsert
+    End Function
+    Public Property SubD As Rhino.Geometry.SubD
+    Public Property SubDID As Guid
+    Public Property TrimSubD As Rhino.Geometry.SubD
+    Public Property OutlineCurve As NurbsCurve
+    Public Property GuideCurve As NurbsCurve
+    Public Property AnchorPoint As Rhino.Geometry.Point
+
+    ''' <summary>
+    ''' Makes the SubD the vacuum form drops: a copy of the insert's top SubD (InsertTopSubD). One
+    ''' already made is kept unless fresh is set.
+    ''' </summary>
+    Public Sub Build(fresh As Boolean)
+        If InsertTopSubD Is Nothing Then Exit Sub
+        If fresh OrElse SubD Is Nothing Then SubD = DirectCast(InsertTopSubD.Duplicate(), Rhino.Geometry.SubD)
+    End Sub
+
+    ''' <summary>Adds the insert's SubD to the document with the insert's attributes and keeps its id.</summary>
+    Public Sub AddToDocument(doc As Rhino.RhinoDoc)
+        If SubD Is Nothing Then Exit Sub
+        Dim settings As DocumentSettings = BrariRex.BrariRexPlugIn.Instance.CurrentDocumentSettings
+        Dim attributes As Rhino.DocObjects.ObjectAttributes = If(settings Is Nothing, Nothing, TryCast(settings.InsertAttributes, Rhino.DocObjects.ObjectAttributes))
+        SubDID = If(attributes Is Nothing, doc.Objects.AddSubD(SubD), doc.Objects.AddSubD(SubD, attributes))
+    End Sub
+
+    ''' <summary>Redraws the document's views, first zooming the active view to its extents if asked.</summary>
+    Public Sub UpdateView(doc As Rhino.RhinoDoc, zoomExtents As Boolean)
+        If zoomExtents AndAlso doc.Views.ActiveView IsNot Nothing Then doc.Views.ActiveView.ActiveViewport.ZoomExtents()
+        doc.Views.Redraw()
+    End Sub
 End Class

@@ -1955,4 +1955,98 @@ Partial Public Class Last
     Public Property Preview As Boolean
     ' Part #42 (CreateSole): the wedge patch the sole command stores on the last.
     Public Property WedgeSurface As Brep
+    ' Part #42 (VacuumForm): the form the vacuum form pulls onto the foot (open pipe or closed, SubD
+    ' or form), its guide curves, planes and breps, its thicknesses and the measures and sections it
+    ' shows on the panel.
+    ''' <summary>The last exists once it is established.</summary>
+    Public Function Exists() As Boolean
+        Return Established
+    End Function
+    ''' <summary>The last is modelled as a SubD (its MakeSubD choice).</summary>
+    Public Function IsSubD() As Boolean
+        Return MakeSubD
+    End Function
+    ''' <summary>The last has a SubD body (BLSubD) to make its forms from.</summary>
+    Public Function HasSubD() As Boolean
+        Return BLSubD IsNot Nothing
+    End Function
+    Public Property IsOpenPipe As Boolean
+    Public Property OpenPipeSubD As SubD
+    Public Property OpenPipeSubDBrep As Brep
+    Public Property OpenPipeSubDID As Guid
+    Public Property OpenPipeForm As SubD
+    Public Property OpenPipeFormBrep As Brep
+    Public Property OpenPipeFormID As Guid
+    Public Property ClosedSubD As SubD
+    Public Property ClosedSubDBrep As Brep
+    Public Property ClosedSubDID As Guid
+    Public Property ClosedForm As SubD
+    Public Property ClosedFormBrep As Brep
+    Public Property ClosedFormID As Guid
+    Public Property OpenPipeBrep As Brep
+    Public Property OpenPipeCurve As NurbsCurve
+    Public Property ClosedBrep As Brep
+    Public Property ClosedCurve As NurbsCurve
+    Public Property EdgeCurve As NurbsCurve
+    Public Property OpenEdgeCurve As NurbsCurve
+    Public Property BottomLine As NurbsCurve
+    Public Property BaseBrep As Brep
+    Public Property SidePlane As Plane
+    Public Property BasePlane As Plane
+    Public Property SectionPlane1 As Plane
+    Public Property SectionPlane3 As Plane
+    Public Property SectionPlane4 As Plane
+    Public Property SectionPlane5 As Plane
+    Public Property SectionPlane6 As Plane
+    Public Property Thickness As Double
+    Public Property FlangeThickness As Double
+    Public Property Measure1 As Double
+    Public Property Measure2 As Double
+    Public Property Measure3 As Double
+    Public Property Measure4 As Double
+    Public Property Measure5 As Double
+    Public Property Measure6 As Double
+    Public Property Measure7 As Double
+    Public Property Measure8 As Double
+    Public Property Measure9 As Double
+    Public Property Measure10 As Double
+    Public Property Measure11 As Double
+    Public Property Measure12 As Double
+    Public Property SectionCurve1 As NurbsCurve
+    Public Property SectionCurve2 As NurbsCurve
+    Public Property SectionCurve3 As NurbsCurve
+    Public Property SectionCurve4 As NurbsCurve
+    Public Property SectionCurve5 As NurbsCurve
+    Public Property SectionCurve6 As NurbsCurve
+    Public Property SectionCurve7 As NurbsCurve
+    Public Property SectionLength1 As Double
+    Public Property SectionLength2 As Double
+    Public Property SectionLength3 As Double
+    Public Property SectionLength4 As Double
+    Public Property SectionLength5 As Double
+    Public Property SectionLength6 As Double
+    Public Property SectionLength7 As Double
+
+    ''' <summary>
+    ''' Makes the form the vacuum form pulls: a copy of the last's SubD body (BLSubD) in the slot
+    ''' its open-pipe and SubD choices name, with its brep. A form already made is kept unless
+    ''' fresh is set; without a SubD body nothing is made.
+    ''' </summary>
+    Public Sub Build(fresh As Boolean)
+        If BLSubD Is Nothing Then Exit Sub
+        Dim form As SubD = DirectCast(BLSubD.Duplicate(), SubD)
+        If IsOpenPipe Then
+            If IsSubD Then
+                If fresh OrElse OpenPipeSubD Is Nothing Then OpenPipeSubD = form : OpenPipeSubDBrep = form.ToBrep()
+            Else
+                If fresh OrElse OpenPipeForm Is Nothing Then OpenPipeForm = form : OpenPipeFormBrep = form.ToBrep()
+            End If
+        Else
+            If IsSubD Then
+                If fresh OrElse ClosedSubD Is Nothing Then ClosedSubD = form : ClosedSubDBrep = form.ToBrep()
+            Else
+                If fresh OrElse ClosedForm Is Nothing Then ClosedForm = form : ClosedFormBrep = form.ToBrep()
+            End If
+        End If
+    End Sub
 End Class

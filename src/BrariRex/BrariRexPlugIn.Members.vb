@@ -422,5 +422,12 @@ Partial Public Class BrariRexPlugIn
             Return ForefootActive
         End Get
     End Property
+    ' Part #42 (VacuumForm): the document load under the names the vacuum form uses.
+    Public Function IsDocumentLoaded() As Boolean
+        Return IsInitialized
+    End Function
+    Public Sub LoadDocument(doc As RhinoDoc, deleteObjects As Boolean, addObjects As Boolean, scriptable As Boolean)
+        Initialize(doc, deleteObjects, addObjects, scriptable)
+    End Sub
 End Class
 End Namespace

@@ -19,5 +19,8 @@ Public Class PlugInSettings
             Return BrariRexPlugIn.Instance.CurrentDocumentSettings.CurrentlyEditing
         End Get
     End Property
+
+    ' Part #42 (VacuumForm): whether a bottom has been added, which stops the vacuum form.
+    Public Property BottomAdded As Boolean
 End Class
 End Namespace

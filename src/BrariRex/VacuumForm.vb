@@ -86,7 +86,7 @@ Namespace BrariRex
             Dim Insert3d As Insert = BrariRexPlugIn.Instance.Insert
             Dim Bottom3d As Bottom = BrariRexPlugIn.Instance.Bottom
             Dim Foot3d As Foot = BrariRexPlugIn.Instance.Foot
-            Dim settings As DocumentSettings = BrariRexPlugIn.Instance.Settings
+            Dim settings As DocumentSettings = BrariRexPlugIn.Instance.CurrentDocumentSettings
             Dim plugin As BrariRexPlugIn = BrariRexPlugIn.Instance
 
             ' Both the Form and Insert paths read the Last's side plane, length and sections, so a

@@ -123,4 +123,121 @@ Public Class Part42bTests
                 End Try
             End Sub)
     End Sub
+    ' A flat quad at the height given, as a mesh.
+    Private Shared Function Quad(z As Double) As Mesh
+        Dim m As New Mesh()
+        m.Vertices.Add(0, 0, z) : m.Vertices.Add(100, 0, z) : m.Vertices.Add(100, 50, z) : m.Vertices.Add(0, 50, z)
+        m.Faces.AddFace(0, 1, 2, 3)
+        Return m
+    End Function
+
+    ' An established last with a SubD body 10 above a flat foot, its closed form's brep and curves,
+    ' the side plane beyond the form and a first measure; an insert whose top SubD lies as high.
+    Private Shared Function VacuumLast(p As BrariRexPlugIn) As Last
+        p.IsInitialized = True
+        p.CurrentDocumentSettings = New DocumentSettings() With {.FormAttributes = New ObjectAttributes(), .VacuumAttributes = New ObjectAttributes(), .InsertAttributes = New ObjectAttributes()}
+        Dim l As New Last() With {.Established = True, .BLSubD = SubD.CreateFromMesh(Quad(10)), .Length = 250, .Measure1 = 12.34}
+        l.ClosedBrep = Box(0, 0, 0, 100, 50, 10)
+        l.ClosedCurve = New LineCurve(New Point3d(0, 0, 0), New Point3d(100, 0, 0)).ToNurbsCurve()
+        l.EdgeCurve = l.ClosedCurve
+        l.OpenPipeCurve = New LineCurve(New Point3d(0, 0, 0), New Point3d(0, 120, 0)).ToNurbsCurve()
+        l.BaseBrep = Box(0, 0, -5, 100, 50, 0)
+        l.SidePlane = New Plane(New Point3d(200, 0, 0), Vector3d.XAxis)
+        p.LastActive = l
+        p.InsertActive = New Insert() With {.InsertTopSubD = SubD.CreateFromMesh(Quad(10))}
+        p.BottomActive = New Bottom()
+        p.ForefootActive = New Foot() With {.FootMesh = Quad(0)}
+        p.Settings.BottomAdded = False
+        Return l
+    End Function
+
+    Private Shared Function Heights(form As SubD) As Double()
+        Return Enumerable.Range(1, 4).Select(Function(i) form.Vertices.Find(CUInt(i)).ControlNetPoint.Z).ToArray()
+    End Function
+
+    ' The closed form, made afresh from the last's SubD, is pulled onto the foot: every vertex
+    ' snaps to the foot's mesh (no blend: the table's zero limits blend nothing back). Measuring
+    ' turned off (the first option), the panel shows the measures and the pipe curve's length.
+    <Fact>
+    Public Sub VacuumFormPullsTheClosedFormOntoTheFoot()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+                Dim l As Last = VacuumLast(p)
+                Dim panel As BrariRexPanel = OpenedPanel()
+                Try
+                    Assert.Equal(Result.Success, s.Run("VacuumForm", New String() {"#1", ""}))
+                    Assert.Null(s.LastException)
+                    Assert.False(p.CurrentDocumentSettings.VacuumMeasure)
+                    Assert.Equal(New Double() {0, 0, 0, 0}, Heights(l.ClosedForm))
+                    Assert.Equal(New Double() {10, 10, 10, 10}, Heights(l.BLSubD))
+                    Assert.Same(l.ClosedForm, s.Doc.Objects.Find(l.ClosedFormID).Geometry)
+                    Assert.Equal(1, s.Doc.Objects.Count)
+                    Assert.Equal("12.3", panel.txtMeasure1.Text)
+                    Assert.Equal("120", panel.txtOutlineLength.Text)
+                    Assert.True(s.Doc.Views.RedrawEnabled)
+                Finally
+                    Panels.ClosePanel(BrariRexPanel.PanelId)
+                End Try
+            End Sub)
+    End Sub
+
+    ' With an included insert and a last that is not a SubD, the insert is offered and chosen: its
+    ' SubD, a copy of its top, is dropped along vertical rays of the table's zero length, which
+    ' meet no foot, so it stays where it was and is added as the insert's vacuum object.
+    <Fact>
+    Public Sub VacuumFormOnTheInsertDropsAlongRaysOfNoLength()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+                Dim l As Last = VacuumLast(p)
+                p.InsertActive.IncludeInsert = True
+                OpenedPanel()
+                Try
+                    Assert.Equal(Result.Success, s.Run("VacuumForm", New String() {"Insert", ""}))
+                    Assert.Null(s.LastException)
+                    Assert.Null(l.ClosedForm)
+                    Assert.Equal(New Double() {10, 10, 10, 10}, Heights(p.InsertActive.SubD))
+                    Assert.NotSame(p.InsertActive.InsertTopSubD, p.InsertActive.SubD)
+                    Assert.Same(p.InsertActive.SubD, s.Doc.Objects.Find(p.InsertActive.SubDID).Geometry)
+                    Assert.Equal(1, s.Doc.Objects.Count)
+                Finally
+                    Panels.ClosePanel(BrariRexPanel.PanelId)
+                End Try
+            End Sub)
+    End Sub
+
+    ' Its stops, each with a message and nothing made: a last not yet established (with no licence
+    ' type), a bottom already added (a failure) and a last without a SubD body.
+    <Fact>
+    Public Sub VacuumFormStopsWithoutALastABodyOrWithABottomAdded()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+                Dim l As Last = VacuumLast(p)
+                OpenedPanel()
+                Try
+                    Dim r As Result
+                    l.Established = False
+                    Assert.Single(MessageBoxes(Closing(Sub() r = s.Run("VacuumForm", New String() {}))))
+                    Assert.Equal(Result.Success, r)
+                    l.Established = True
+                    p.Settings.BottomAdded = True
+                    Assert.Single(MessageBoxes(Closing(Sub() r = s.Run("VacuumForm", New String() {}))))
+                    Assert.Equal(Result.Failure, r)
+                    p.Settings.BottomAdded = False
+                    l.BLSubD = Nothing
+                    Assert.Single(MessageBoxes(Closing(Sub() r = s.Run("VacuumForm", New String() {}))))
+                    Assert.Equal(Result.Success, r)
+                    Assert.Null(l.ClosedForm)
+                    Assert.Equal(0, s.Doc.Objects.Count)
+                Finally
+                    p.Settings.BottomAdded = False
+                    Panels.ClosePanel(BrariRexPanel.PanelId)
+                End Try
+            End Sub)
+    End Sub
 End Class
