@@ -12,4 +12,7 @@ Friend NotInheritable Class CurveLengthProvider
     Friend Shared Function tkg(ByVal l As Last) As Double
         Return l.HeelAxisAngle
     End Function
+    Friend Shared Function GetLength(o As Last) As Double
+        Return o.HeelAxisAngle
+    End Function
 End Class

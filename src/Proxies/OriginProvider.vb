@@ -11,4 +11,7 @@ Friend NotInheritable Class OriginProvider
     Friend Shared Function tom() As Rhino.Geometry.Point3d
         Return Rhino.Geometry.Point3d.Origin
     End Function
+    Friend Shared Function Origin() As Rhino.Geometry.Point3d
+        Return Rhino.Geometry.Point3d.Origin
+    End Function
 End Class

@@ -796,13 +796,16 @@ Friend NotInheritable Class SingletonHolder520
     Friend Shared Function GetFactor(ByVal angle As Double) As Double
         Return Math.Sin(angle)
     End Function
+    Friend Shared Function teo(ByVal angle As Double) As Double
+        Return Math.Sin(angle)
+    End Function
     Friend Shared Function Evaluate(ByVal angle As Double) As Double
         Return Math.Sin(angle)
     End Function
     Friend Shared Function Convert(ByVal angle As Double) As Double
         Return Math.Sin(angle)
     End Function
-    Friend Shared Function teo(ByVal angle As Double) As Double
+    Friend Shared Function Transform(ByVal angle As Double) As Double
         Return Math.Sin(angle)
     End Function
 End Class
@@ -838,6 +841,15 @@ Friend NotInheritable Class SingletonHolder535
     Friend Shared Function GetLastSettings(p As BrariRex.BrariRexPlugIn) As Bottom
         Return p.BottomActive
     End Function
+    Friend Shared Function BottomPart(p As BrariRex.BrariRexPlugIn) As Bottom
+        Return p.BottomActive
+    End Function
+    Friend Shared Function GetShapeParameters(p As BrariRex.BrariRexPlugIn) As Bottom
+        Return p.BottomActive
+    End Function
+    Friend Shared Function Resolve(p As BrariRex.BrariRexPlugIn) As Bottom
+        Return p.BottomActive
+    End Function
 End Class
 Friend NotInheritable Class SingletonHolder465
     Friend Shared Function Round(value As Double) As Double
@@ -847,6 +859,9 @@ Friend NotInheritable Class SingletonHolder465
         Return Math.Round(value)
     End Function
     Friend Shared Function RoundValue(value As Double) As Double
+        Return Math.Round(value)
+    End Function
+    Friend Shared Function Evaluate(value As Double) As Double
         Return Math.Round(value)
     End Function
 End Class
@@ -900,6 +915,9 @@ Friend NotInheritable Class SingletonHolder500
         Return o.InstepGirth
     End Function
     Friend Shared Function GetScale(o As Last) As Double
+        Return o.InstepGirth
+    End Function
+    Friend Shared Function GetLength(o As Last) As Double
         Return o.InstepGirth
     End Function
 End Class
@@ -967,6 +985,9 @@ Friend NotInheritable Class SingletonHolder529
     Friend Shared Sub Attach(p As BrariRex.BrariRexPlugIn, doc As Rhino.RhinoDoc)
         p.Doc = doc
     End Sub
+    Friend Shared Sub CreateM2D(p As BrariRex.BrariRexPlugIn, doc As Rhino.RhinoDoc)
+        p.Doc = doc
+    End Sub
 End Class
 Friend NotInheritable Class SingletonHolder530
     Friend Shared Sub GetLastSetProperties(p As BrariRex.BrariRexPlugIn)
@@ -996,6 +1017,9 @@ Friend NotInheritable Class SingletonHolder530
     Friend Shared Sub tfi(p As BrariRex.BrariRexPlugIn)
         p.PopulatePerspectiveView()
     End Sub
+    Friend Shared Sub RemoveSingleBoard(p As BrariRex.BrariRexPlugIn)
+        p.PopulatePerspectiveView()
+    End Sub
     Friend Shared Sub Reset(p As BrariRex.BrariRexPlugIn)
         p.PopulatePerspectiveView()
     End Sub
@@ -1019,6 +1043,12 @@ Friend NotInheritable Class SingletonHolder532
     Friend Shared Function GetSettings(p As BrariRex.BrariRexPlugIn) As Rhino.Display.RhinoView
         Return p.PerspectiveView
     End Function
+    Friend Shared Function GetMainPanel(p As BrariRex.BrariRexPlugIn) As Rhino.Display.RhinoView
+        Return p.PerspectiveView
+    End Function
+    Friend Shared Function GetTarget(p As BrariRex.BrariRexPlugIn) As Rhino.Display.RhinoView
+        Return p.PerspectiveView
+    End Function
 End Class
 Friend NotInheritable Class SingletonHolder533
     Friend Shared Sub SetActiveView(views As Rhino.DocObjects.Tables.ViewTable, view As Rhino.Display.RhinoView)
@@ -1034,6 +1064,9 @@ Friend NotInheritable Class SingletonHolder533
         views.ActiveView = view
     End Sub
     Friend Shared Sub tfo(views As Rhino.DocObjects.Tables.ViewTable, view As Rhino.Display.RhinoView)
+        views.ActiveView = view
+    End Sub
+    Friend Shared Sub CloseTextEditPanel(views As Rhino.DocObjects.Tables.ViewTable, view As Rhino.Display.RhinoView)
         views.ActiveView = view
     End Sub
 End Class
@@ -1066,6 +1099,12 @@ Friend NotInheritable Class SingletonHolder534
         p.IsInitialized = value
     End Sub
     Friend Shared Sub tfq(p As BrariRex.BrariRexPlugIn, value As Boolean)
+        p.IsInitialized = value
+    End Sub
+    Friend Shared Sub SetEditMode(p As BrariRex.BrariRexPlugIn, value As Boolean)
+        p.IsInitialized = value
+    End Sub
+    Friend Shared Sub Updates(p As BrariRex.BrariRexPlugIn, value As Boolean)
         p.IsInitialized = value
     End Sub
 End Class
@@ -1103,6 +1142,9 @@ Friend NotInheritable Class SingletonHolder468
         Return l.Length
     End Function
     Friend Shared Function GetHalfWidth(l As Last) As Double
+        Return l.Length
+    End Function
+    Friend Shared Function GetFactor(l As Last) As Double
         Return l.Length
     End Function
 End Class
@@ -1301,14 +1343,23 @@ Friend NotInheritable Class SingletonHolder01
     Friend Shared Sub adlg(foot As Foot, value As Double)
         foot.BallGirth = value
     End Sub
+    Friend Shared Sub SetValue(foot As Foot, value As Double)
+        foot.BallGirth = value
+    End Sub
 End Class
 Friend NotInheritable Class SingletonHolder02
     Friend Shared Sub adli(foot As Foot, value As Double)
         foot.BallWidth = value
     End Sub
+    Friend Shared Sub SetValue(foot As Foot, value As Double)
+        foot.BallWidth = value
+    End Sub
 End Class
 Friend NotInheritable Class SingletonHolder03
     Friend Shared Sub adlk(foot As Foot, value As Double)
+        foot.AverageMalleolusHeight = value
+    End Sub
+    Friend Shared Sub SetValue(foot As Foot, value As Double)
         foot.AverageMalleolusHeight = value
     End Sub
 End Class
@@ -3412,6 +3463,9 @@ Friend NotInheritable Class SingletonHolder519
     Friend Shared Function GetAngle(o As Last) As Double
         Return o.AllowanceBallLineAngle
     End Function
+    Friend Shared Function GetJewelType(l As Last) As Double
+        Return l.FeatherEdgeType
+    End Function
 End Class
 Friend NotInheritable Class SingletonHolder491
     Friend Shared Sub SetValue(o As Last, value As Double)
@@ -3422,14 +3476,23 @@ Friend NotInheritable Class SingletonHolder503
     Friend Shared Sub SetValue(o As Last, value As Double)
         o.BallGirth = value
     End Sub
+    Friend Shared Sub Write(o As Last, value As Double)
+        o.BallGirth = value
+    End Sub
 End Class
 Friend NotInheritable Class SingletonHolder501
     Friend Shared Sub SetValue(o As Last, value As Double)
         o.InstepGirth = value
     End Sub
+    Friend Shared Sub Write(o As Last, value As Double)
+        o.InstepGirth = value
+    End Sub
 End Class
 Friend NotInheritable Class SingletonHolder521
     Friend Shared Sub SetValue(o As Last, value As Double)
+        o.BallWidth = value
+    End Sub
+    Friend Shared Sub Write(o As Last, value As Double)
         o.BallWidth = value
     End Sub
 End Class
@@ -3441,6 +3504,11 @@ End Class
 Friend NotInheritable Class SingletonHolder512
     Friend Shared Function GetValue(o As Last) As Double
         Return o.LateralBallWidthPerp
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder487
+    Friend Shared Function Invoke(o As Last) As Double
+        Return o.InstepLength
     End Function
 End Class
 Friend NotInheritable Class SingletonHolder480
@@ -3920,5 +3988,86 @@ End Class
 Friend NotInheritable Class SingletonHolder55
     Friend Shared Sub RebuildEdge(o As Bottom, doc As Rhino.RhinoDoc)
         o.BuildSecondaryGeometry(doc)
+    End Sub
+End Class
+
+Friend NotInheritable Class SingletonHolder43
+    Friend Shared Function Validate(o As Last, doc As Rhino.RhinoDoc) As Boolean
+        Return o.RestoreFromDocument(doc)
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder001
+    Friend Shared Function [Get](b As Bottom) As Rhino.Geometry.NurbsCurve
+        Return b.CSBToeFront
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder04
+    Friend Shared Function GetValue(o As Foot) As Double
+        Return o.ArchLength
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder05
+    Friend Shared Sub SetValue(o As Foot, value As Double)
+        o.ArchLength = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder513
+    Friend Shared Sub SetValue(o As Last, value As Double)
+        o.MedialBallWidthPerp = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder507
+    Friend Shared Sub SetValue(o As Last, value As Double)
+        o.LateralBallWidthPerp = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder488
+    Friend Shared Sub SetValue(o As Last, value As Double)
+        o.OverallArchLength = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder493
+    Friend Shared Sub SetValue(o As Last, value As Double)
+        o.OverallHeelWidth = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder495
+    Friend Shared Sub SetValue(o As Last, value As Double)
+        o.OverallBallWidthPerp = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder06
+    ' The form's Template (MainForm.10, the plain twin of MainForm.9, calls it so; it is declared
+    ' nowhere): the form's values taken into the design, which is the form's BuildDocument.
+    Friend Shared Sub HideForm(f As MainForm)
+        f.BuildDocument()
+    End Sub
+    Friend Shared Sub Invoke(f As MainForm)
+        f.BuildDocument()
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder57
+    Friend Shared Function Absolute(value As Integer) As Integer
+        Return Math.Abs(value)
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder59
+    Friend Shared Sub ClearItems(items As ComboBox.ObjectCollection)
+        items.Clear()
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder60
+    Friend Shared Function AddItem(items As ComboBox.ObjectCollection, item As Object) As Integer
+        Return items.Add(item)
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder61
+    Friend Shared Function GetText(c As Control) As String
+        Return c.Text
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder62
+    Friend Shared Sub SetText(c As Control, value As String)
+        c.Text = value
     End Sub
 End Class

@@ -1,5 +1,5 @@
 Friend NotInheritable Class StreamLineWriter
-    Friend Shared Sub WriteLine(ByVal writer As System.IO.StreamWriter, ByVal line As String)
-        writer.WriteLine(line)
+    Friend Shared Sub WriteLine(writer As System.IO.StreamWriter, text As String)
+        writer.WriteLine(text)
     End Sub
 End Class

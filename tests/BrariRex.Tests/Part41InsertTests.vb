@@ -20,4 +20,51 @@ Public Class Part41InsertTests
         Assert.Null(insert.SandalBackProfile)
         Assert.Equal(0, s.Doc.Objects.Count)
     End Sub
+
+    ' PlaceObjects acts only for a left last: it marks the insert positioned, mirrors its base and
+    ' side planes across the world ZX plane and negates its base point's Y; a right last leaves
+    ' all as it was. (Its read of every property then uses a hidden-table call type, none here.)
+    <Fact>
+    Public Sub PlaceObjectsMirrorsTheInsertOfALeftLast()
+        Dim s As HostSession = BehindTheLicence.Session()
+        Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+        Dim insert As New Insert() With {.BasePoint = New Point3d(10, 25, 3), .HLocalPlane = New Plane(New Point3d(0, 30, 0), Vector3d.XAxis, Vector3d.ZAxis)}
+        p.LastActive = New Last() With {.IsLeft = False}
+        Assert.True(insert.PlaceObjects(s.Doc))
+        Assert.False(insert.Positioned)
+        Assert.Equal(New Point3d(10, 25, 3), insert.BasePoint)
+        p.LastActive.IsLeft = True
+        Assert.ThrowsAny(Of Exception)(Sub() insert.PlaceObjects(s.Doc))
+        Assert.True(insert.Positioned)
+        Assert.Equal(New Point3d(10, -25, 3), insert.BasePoint)
+        Assert.Equal(-30.0, insert.HLocalPlane.Origin.Y, 6)
+    End Sub
+
+    ' DesignSurfaces sizes its list of ring curves from a hidden-table count (zero here), so it
+    ' stops at the first curve it stores, before it builds or writes any surface.
+    <Fact>
+    Public Sub DesignSurfacesSizesItsCurveListFromTheTables()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BrariRexPlugIn.Instance.LastActive = New Last()
+        BrariRexPlugIn.Instance.CurrentDocumentSettings = New DocumentSettings()
+        Dim insert As New Insert() With {.RingCurve1 = New LineCurve(New Point3d(0, 0, 0), New Point3d(10, 0, 0)).ToNurbsCurve()}
+        Assert.Throws(Of IndexOutOfRangeException)(Sub() insert.DesignSurfaces(s.Doc))
+        Assert.Null(insert.RingSurface)
+        Assert.Null(insert.RingBrep)
+    End Sub
+
+    ' CalculateLinearMeasurementsFromMults rebuilds each size from its multiplier and the active
+    ' last: the vault's X by the ball width, its Y by the last's length; and it sets the last's lap
+    ' height from its instep girth (scaled by hidden-table numbers, zero here).
+    <Fact>
+    Public Sub LinearMeasurementsComeFromTheMultipliersAndTheLast()
+        BehindTheLicence.Session()
+        Dim last As New Last() With {.BallWidth = 100, .Length = 250, .InstepGirth = 240, .LapSizeZ = 7}
+        BrariRexPlugIn.Instance.LastActive = last
+        Dim insert As New Insert() With {.VaoMultX = 0.5, .VaoMultY = 0.2}
+        insert.CalculateLinearMeasurementsFromMults()
+        Assert.Equal(50.0, insert.VaoSizeX)
+        Assert.Equal(50.0, insert.VaoSizeY)
+        Assert.Equal(0.0, last.LapSizeZ)
+    End Sub
 End Class
