@@ -31,4 +31,7 @@ Friend NotInheritable Class BrepSelector
     Friend Shared Function [Select](s As DocumentSettings) As Object
         Return s.ShowSurfacesWhenUpdating
     End Function
+    Friend Shared Function abcm(o As DocumentSettings) As Boolean
+        Return o.CurrentlyEditing
+    End Function
 End Class

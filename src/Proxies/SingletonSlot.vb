@@ -50,6 +50,9 @@ Friend NotInheritable Class SingletonSlot055
     Friend Shared Function GetValue(settings As DocumentSettings) As Object
         Return settings.ShowLinearDimensions
     End Function
+    Friend Shared Function ahvs(settings As DocumentSettings) As Object
+        Return settings.ShowLinearDimensions
+    End Function
 End Class
 Friend NotInheritable Class SingletonSlot062
     Friend Shared Function Read(ByVal s As DocumentSettings) As Object
@@ -58,12 +61,18 @@ Friend NotInheritable Class SingletonSlot062
     Friend Shared Function GetValue(settings As DocumentSettings) As Object
         Return settings.ShowControlPointSpacingDimensions
     End Function
+    Friend Shared Function ahwg(settings As DocumentSettings) As Object
+        Return settings.ShowControlPointSpacingDimensions
+    End Function
 End Class
 Friend NotInheritable Class SingletonSlot067
     Friend Shared Function Read(ByVal s As DocumentSettings) As Object
         Return s.ShowSurfacesWhenUpdating
     End Function
     Friend Shared Function GetValue(settings As DocumentSettings) As Object
+        Return settings.ShowAngularDimensions
+    End Function
+    Friend Shared Function ahwq(settings As DocumentSettings) As Object
         Return settings.ShowAngularDimensions
     End Function
 End Class
@@ -82,12 +91,18 @@ Friend NotInheritable Class SingletonSlot213
     Friend Shared Sub SetValue(settings As DocumentSettings, plane As Rhino.Geometry.Plane)
         settings.PlaneBeingEdited = plane
     End Sub
+    Friend Shared Sub aihw(settings As DocumentSettings, plane As Rhino.Geometry.Plane)
+        settings.PlaneBeingEdited = plane
+    End Sub
 End Class
 Friend NotInheritable Class SingletonSlot072
     Friend Shared Function Read(ByVal s As DocumentSettings) As Object
         Return s.ShowAngularDimensions
     End Function
     Friend Shared Function GetValue(settings As DocumentSettings) As Object
+        Return settings.ShowAnnotationDimensions
+    End Function
+    Friend Shared Function ahxa(settings As DocumentSettings) As Object
         Return settings.ShowAnnotationDimensions
     End Function
 End Class
@@ -100,14 +115,23 @@ Friend NotInheritable Class SingletonSlot175
     Friend Shared Sub Store(o As Insert, value As Guid)
         o.HProfileCSID = value
     End Sub
+    Friend Shared Sub aiey(o As Insert, value As Guid)
+        o.HProfileCSID = value
+    End Sub
 End Class
 Friend NotInheritable Class SingletonSlot176
     Friend Shared Sub Store(o As Insert, value As Guid)
         o.HContactCSID = value
     End Sub
+    Friend Shared Sub aifa(o As Insert, value As Guid)
+        o.HContactCSID = value
+    End Sub
 End Class
 Friend NotInheritable Class SingletonSlot177
     Friend Shared Sub Store(o As Insert, value As Guid)
+        o.HCSID = value
+    End Sub
+    Friend Shared Sub aifc(o As Insert, value As Guid)
         o.HCSID = value
     End Sub
 End Class
@@ -143,6 +167,9 @@ Friend NotInheritable Class SingletonSlot183
 End Class
 Friend NotInheritable Class SingletonSlot184
     Friend Shared Sub Store(o As Insert, value As Guid)
+        o.TProfileCSID = value
+    End Sub
+    Friend Shared Sub aifq(o As Insert, value As Guid)
         o.TProfileCSID = value
     End Sub
 End Class
@@ -329,5 +356,453 @@ End Class
 Friend NotInheritable Class SingletonSlot042
     Friend Shared Sub SetSection(o As Insert, value As Rhino.Geometry.Curve)
         o.LastSectionT = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot214
+    Friend Shared Function aihy(o As Insert) As Rhino.Geometry.NurbsCurve
+        Return o.FootCurveHProfileCS
+    End Function
+End Class
+Friend NotInheritable Class SingletonSlot215
+    Friend Shared Sub aiia(o As Insert, value As Guid)
+        o.FootCurveHProfileCSID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot216
+    Friend Shared Sub aiic(o As Insert, value As Guid)
+        o.LastCurveCLbcxzID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot217
+    Friend Shared Sub aiie(o As Insert, value As Guid)
+        o.LastCurveCHpID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot218
+    Friend Shared Sub aiig(o As Insert, value As Guid)
+        o.LastCurveCLtID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot219
+    Friend Shared Sub aiii(o As Insert, value As Guid)
+        o.LastCurveCDpID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot220
+    Friend Shared Sub aiik(o As Insert, value As Guid)
+        o.DArchLengthID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot221
+    Friend Shared Sub aiim(o As Insert, value As Guid)
+        o.DInstepLengthID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot222
+    Friend Shared Sub aiio(o As Insert, value As Guid)
+        o.DHPosteriorDepthID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot223
+    Friend Shared Sub aiiq(o As Insert, value As Guid)
+        o.DHContactDepthID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot224
+    Friend Shared Sub aiis(o As Insert, value As Guid)
+        o.DTAnteriorDepthID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot225
+    Friend Shared Sub aiiu(o As Insert, value As Guid)
+        o.DTProfileCSCPPosteriorID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot226
+    Friend Shared Sub aiiw(o As Insert, value As Guid)
+        o.DTProfileCSCPAnteriorID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot227
+    Friend Shared Function aiiy(o As Insert) As Rhino.Geometry.Curve
+        Return o.DTProfileCS1
+    End Function
+End Class
+Friend NotInheritable Class SingletonSlot228
+    Friend Shared Sub aija(o As Insert, value As Guid)
+        o.DTProfileCS1ID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot229
+    Friend Shared Function aijc(o As Insert) As Rhino.Geometry.Curve
+        Return o.DTProfileCS2
+    End Function
+End Class
+Friend NotInheritable Class SingletonSlot230
+    Friend Shared Sub aije(o As Insert, value As Guid)
+        o.DTProfileCS2ID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot231
+    Friend Shared Function aijg(o As Insert) As Rhino.Geometry.Curve
+        Return o.DTProfileCS3
+    End Function
+End Class
+Friend NotInheritable Class SingletonSlot232
+    Friend Shared Sub aiji(o As Insert, value As Guid)
+        o.DTProfileCS3ID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot233
+    Friend Shared Sub aijk(o As Insert, value As Guid)
+        o.DHProfileCSCPInnerID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot234
+    Friend Shared Sub aijm(o As Insert, value As Guid)
+        o.DHProfileCSCPOuterID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot235
+    Friend Shared Function aijo(o As Insert) As Rhino.Geometry.Curve
+        Return o.DHProfileCS1
+    End Function
+End Class
+Friend NotInheritable Class SingletonSlot236
+    Friend Shared Sub aijq(o As Insert, value As Guid)
+        o.DHProfileCS1ID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot237
+    Friend Shared Function aijs(o As Insert) As Rhino.Geometry.Curve
+        Return o.DHProfileCS2
+    End Function
+End Class
+Friend NotInheritable Class SingletonSlot238
+    Friend Shared Sub aiju(o As Insert, value As Guid)
+        o.DHProfileCS2ID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot239
+    Friend Shared Function aijw(o As Insert) As Rhino.Geometry.Curve
+        Return o.DHProfileCS3
+    End Function
+End Class
+Friend NotInheritable Class SingletonSlot240
+    Friend Shared Sub aijy(o As Insert, value As Guid)
+        o.DHProfileCS3ID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot241
+    Friend Shared Sub aika(o As Insert, value As Guid)
+        o.DTProfileCSAngleID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot242
+    Friend Shared Sub aikc(o As Insert, value As Guid)
+        o.DHProfileCSAngleID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot243
+    Friend Shared Sub aike(o As Insert, value As Guid)
+        o.DForeFootTwistAngleID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot244
+    Friend Shared Sub aikg(o As Insert, value As Guid)
+        o.DForeFootTwistLengthAsPercentLastLengthID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot245
+    Friend Shared Sub aiki(o As Insert, value As Guid)
+        o.DRearFootTwistAngleID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot246
+    Friend Shared Sub aikk(o As Insert, value As Guid)
+        o.DRearFootTwistLengthAsPercentLastLengthID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot247
+    Friend Shared Sub aikm(o As Insert, value As Guid)
+        o.DThreeQuarterOrthoticRotationFromBallLineID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot248
+    Friend Shared Sub aiko(o As Insert, value As Guid)
+        o.DThreeQuarterOrthoticPercentDistanceBehindBallLineID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot249
+    Friend Shared Function aikq(o As Insert) As List(Of Rhino.Geometry.NurbsCurve)
+        Return o.HContactCrossSections
+    End Function
+End Class
+Friend NotInheritable Class SingletonSlot250
+    Friend Shared Function aiks(curves As List(Of Rhino.Geometry.NurbsCurve)) As Integer
+        Return curves.Count
+    End Function
+    Friend Shared Function Count(curves As List(Of Rhino.Geometry.NurbsCurve)) As Integer
+        Return curves.Count
+    End Function
+End Class
+Friend NotInheritable Class SingletonSlot251
+    Friend Shared Sub aiku(o As Insert, value As Guid)
+        o.HContactCrossSectionsID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot252
+    Friend Shared Function aikw(o As Insert) As Rhino.Geometry.NurbsCurve
+        Return o.FootCurveHContactCS
+    End Function
+End Class
+Friend NotInheritable Class SingletonSlot253
+    Friend Shared Sub aiky(o As Insert, value As Guid)
+        o.FootCurveHContactCSID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot254
+    Friend Shared Function aila(o As Insert) As Rhino.Geometry.NurbsCurve
+        Return o.LastCurveHContactCS
+    End Function
+End Class
+Friend NotInheritable Class SingletonSlot255
+    Friend Shared Sub ailc(o As Insert, value As Guid)
+        o.LastCurveHContactCSID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot256
+    Friend Shared Sub aile(o As Insert, value As Guid)
+        o.DHContactCSmHeightID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot257
+    Friend Shared Sub ailg(o As Insert, value As Guid)
+        o.DHContactCSlHeightID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot258
+    Friend Shared Sub aili(o As Insert, value As Guid)
+        o.DHContactCSmCPInnerID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot259
+    Friend Shared Sub ailk(o As Insert, value As Guid)
+        o.DHContactCSmCPOuterID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot260
+    Friend Shared Function ailm(o As Insert) As Rhino.Geometry.Curve
+        Return o.DHContactCSm1
+    End Function
+End Class
+Friend NotInheritable Class SingletonSlot261
+    Friend Shared Sub ailo(o As Insert, value As Guid)
+        o.DHContactCSm1ID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot262
+    Friend Shared Function ailq(o As Insert) As Rhino.Geometry.Curve
+        Return o.DHContactCSm2
+    End Function
+End Class
+Friend NotInheritable Class SingletonSlot263
+    Friend Shared Sub ails(o As Insert, value As Guid)
+        o.DHContactCSm2ID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot264
+    Friend Shared Function ailu(o As Insert) As Rhino.Geometry.Curve
+        Return o.DHContactCSm3
+    End Function
+End Class
+Friend NotInheritable Class SingletonSlot265
+    Friend Shared Sub ailw(o As Insert, value As Guid)
+        o.DHContactCSm3ID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot266
+    Friend Shared Sub aily(o As Insert, value As Guid)
+        o.DHContactCSlCPInnerID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot267
+    Friend Shared Sub aima(o As Insert, value As Guid)
+        o.DHContactCSlCPOuterID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot268
+    Friend Shared Function aimc(o As Insert) As Rhino.Geometry.Curve
+        Return o.DHContactCSl1
+    End Function
+End Class
+Friend NotInheritable Class SingletonSlot269
+    Friend Shared Sub aime(o As Insert, value As Guid)
+        o.DHContactCSl1ID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot270
+    Friend Shared Function aimg(o As Insert) As Rhino.Geometry.Curve
+        Return o.DHContactCSl2
+    End Function
+End Class
+Friend NotInheritable Class SingletonSlot271
+    Friend Shared Sub aimi(o As Insert, value As Guid)
+        o.DHContactCSl2ID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot272
+    Friend Shared Function aimk(o As Insert) As Rhino.Geometry.Curve
+        Return o.DHContactCSl3
+    End Function
+End Class
+Friend NotInheritable Class SingletonSlot273
+    Friend Shared Sub aimm(o As Insert, value As Guid)
+        o.DHContactCSl3ID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot274
+    Friend Shared Sub aimo(o As Insert, value As Guid)
+        o.DHContactCSmAngleID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot275
+    Friend Shared Sub aimq(o As Insert, value As Guid)
+        o.DHContactCSlAngleID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot276
+    Friend Shared Function aims(o As Insert) As List(Of Rhino.Geometry.NurbsCurve)
+        Return o.HCSCrossSections
+    End Function
+End Class
+Friend NotInheritable Class SingletonSlot277
+    Friend Shared Sub aimu(o As Insert, value As Guid)
+        o.HCSCrossSectionsID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot278
+    Friend Shared Function aimw(o As Insert) As Rhino.Geometry.NurbsCurve
+        Return o.FootCurveHCS
+    End Function
+End Class
+Friend NotInheritable Class SingletonSlot279
+    Friend Shared Sub aimy(o As Insert, value As Guid)
+        o.FootCurveHCSID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot280
+    Friend Shared Function aina(o As Insert) As Rhino.Geometry.NurbsCurve
+        Return o.LastCurveHCS
+    End Function
+End Class
+Friend NotInheritable Class SingletonSlot281
+    Friend Shared Sub ainc(o As Insert, value As Guid)
+        o.LastCurveHCSID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot282
+    Friend Shared Sub aine(o As Insert, value As Guid)
+        o.DHCSmHeightID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot283
+    Friend Shared Sub aing(o As Insert, value As Guid)
+        o.DHCSlHeightID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot284
+    Friend Shared Sub aini(o As Insert, value As Guid)
+        o.DHDepthID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot285
+    Friend Shared Sub aink(o As Insert, value As Guid)
+        o.DHCSmCPInnerID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot286
+    Friend Shared Sub ainm(o As Insert, value As Guid)
+        o.DHCSmCPOuterID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot287
+    Friend Shared Function aino(o As Insert) As Rhino.Geometry.Curve
+        Return o.DHCSm1
+    End Function
+End Class
+Friend NotInheritable Class SingletonSlot288
+    Friend Shared Sub ainq(o As Insert, value As Guid)
+        o.DHCSm1ID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot289
+    Friend Shared Function ains(o As Insert) As Rhino.Geometry.Curve
+        Return o.DHCSm2
+    End Function
+End Class
+Friend NotInheritable Class SingletonSlot290
+    Friend Shared Sub ainu(o As Insert, value As Guid)
+        o.DHCSm2ID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot291
+    Friend Shared Function ainw(o As Insert) As Rhino.Geometry.Curve
+        Return o.DHCSm3
+    End Function
+End Class
+Friend NotInheritable Class SingletonSlot292
+    Friend Shared Sub ainy(o As Insert, value As Guid)
+        o.DHCSm3ID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot293
+    Friend Shared Sub aioa(o As Insert, value As Guid)
+        o.DHCSlCPInnerID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot294
+    Friend Shared Sub aioc(o As Insert, value As Guid)
+        o.DHCSlCPOuterID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot295
+    Friend Shared Function aioe(o As Insert) As Rhino.Geometry.Curve
+        Return o.DHCSl1
+    End Function
+End Class
+Friend NotInheritable Class SingletonSlot296
+    Friend Shared Sub aiog(o As Insert, value As Guid)
+        o.DHCSl1ID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot297
+    Friend Shared Function aioi(o As Insert) As Rhino.Geometry.Curve
+        Return o.DHCSl2
+    End Function
+End Class
+Friend NotInheritable Class SingletonSlot298
+    Friend Shared Sub aiok(o As Insert, value As Guid)
+        o.DHCSl2ID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot299
+    Friend Shared Function aiom(o As Insert) As Rhino.Geometry.Curve
+        Return o.DHCSl3
+    End Function
+End Class
+Friend NotInheritable Class SingletonSlot300
+    Friend Shared Sub aioo(o As Insert, value As Guid)
+        o.DHCSl3ID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot301
+    Friend Shared Sub aioq(o As Insert, value As Guid)
+        o.DHCSmAngleID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot302
+    Friend Shared Sub aios(o As Insert, value As Guid)
+        o.DHCSlAngleID = value
     End Sub
 End Class
