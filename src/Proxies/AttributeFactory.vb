@@ -20,3 +20,8 @@ Friend NotInheritable Class AttributeFactory2
         Return objects.AddLinearDimension(dimension, attributes)
     End Function
 End Class
+Friend NotInheritable Class AttributeFactory3
+    Friend Shared Function Create(settings As DocumentSettings) As Rhino.DocObjects.ObjectAttributes
+        Return CType(settings.FootCurveAttributes, Rhino.DocObjects.ObjectAttributes)
+    End Function
+End Class

@@ -5,4 +5,7 @@ Friend NotInheritable Class AttributeReaderShort
     Friend Shared Function aaeq(settings As DocumentSettings) As Rhino.DocObjects.ObjectAttributes
         Return CType(settings.SupportCurveAttributes, Rhino.DocObjects.ObjectAttributes)
     End Function
+    Friend Shared Function Create(settings As DocumentSettings) As Rhino.DocObjects.ObjectAttributes
+        Return CType(settings.SupportCurveAttributes, Rhino.DocObjects.ObjectAttributes)
+    End Function
 End Class

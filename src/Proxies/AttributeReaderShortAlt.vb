@@ -5,4 +5,7 @@ Friend NotInheritable Class AttributeReaderShortAlt
     Friend Shared Function aaes(settings As DocumentSettings) As Rhino.DocObjects.ObjectAttributes
         Return CType(settings.SupportSurfaceAttributes, Rhino.DocObjects.ObjectAttributes)
     End Function
+    Friend Shared Function Create(settings As DocumentSettings) As Rhino.DocObjects.ObjectAttributes
+        Return CType(settings.SupportSurfaceAttributes, Rhino.DocObjects.ObjectAttributes)
+    End Function
 End Class

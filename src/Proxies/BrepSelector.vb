@@ -34,4 +34,7 @@ Friend NotInheritable Class BrepSelector
     Friend Shared Function abcm(o As DocumentSettings) As Boolean
         Return o.CurrentlyEditing
     End Function
+    Friend Shared Function GetValue(o As DocumentSettings) As Object
+        Return o.CurrentlyEditing
+    End Function
 End Class

@@ -18,3 +18,8 @@ Friend NotInheritable Class ObjectFactory
         Return objects.AddCurve(curve, attributes)
     End Function
 End Class
+Friend NotInheritable Class ObjectFactory2
+    Friend Shared Function AddObject(objects As Rhino.DocObjects.Tables.ObjectTable, dimension As Rhino.Geometry.AngularDimension, attributes As Rhino.DocObjects.ObjectAttributes) As Guid
+        Return objects.AddAngularDimension(dimension, attributes)
+    End Function
+End Class

@@ -118,6 +118,9 @@ Friend NotInheritable Class SingletonSlot175
     Friend Shared Sub aiey(o As Insert, value As Guid)
         o.HProfileCSID = value
     End Sub
+    Friend Shared Sub SetValue(o As Insert, value As Guid)
+        o.HProfileCSID = value
+    End Sub
 End Class
 Friend NotInheritable Class SingletonSlot176
     Friend Shared Sub Store(o As Insert, value As Guid)
@@ -159,9 +162,15 @@ Friend NotInheritable Class SingletonSlot182
     Friend Shared Sub Store(o As Insert, value As Guid)
         o.MmCSID = value
     End Sub
+    Friend Shared Sub SetValue(o As Insert, value As Guid)
+        o.MmCSID = value
+    End Sub
 End Class
 Friend NotInheritable Class SingletonSlot183
     Friend Shared Sub Store(o As Insert, value As Guid)
+        o.TCSID = value
+    End Sub
+    Friend Shared Sub SetValue(o As Insert, value As Guid)
         o.TCSID = value
     End Sub
 End Class
@@ -170,6 +179,9 @@ Friend NotInheritable Class SingletonSlot184
         o.TProfileCSID = value
     End Sub
     Friend Shared Sub aifq(o As Insert, value As Guid)
+        o.TProfileCSID = value
+    End Sub
+    Friend Shared Sub SetValue(o As Insert, value As Guid)
         o.TProfileCSID = value
     End Sub
 End Class
@@ -889,5 +901,320 @@ End Class
 Friend NotInheritable Class SingletonSlot302
     Friend Shared Sub aios(o As Insert, value As Guid)
         o.DHCSlAngleID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot002
+    Friend Shared Function GetValue(o As Insert) As Rhino.Geometry.AngularDimension
+        Return o.DTCSlAngle
+    End Function
+End Class
+Friend NotInheritable Class SingletonSlot312
+    Friend Shared Sub SetValue(o As Insert, value As Guid)
+        o.DA1DepthID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot344
+    Friend Shared Sub SetValue(o As Insert, value As Guid)
+        o.DA2DepthID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot376
+    Friend Shared Sub SetValue(o As Insert, value As Guid)
+        o.DA3DepthID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot408
+    Friend Shared Sub SetValue(o As Insert, value As Guid)
+        o.DMlDepthID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot427
+    Friend Shared Function GetValue(o As Insert) As List(Of Rhino.Geometry.NurbsCurve)
+        Return o.MmCSCrossSections
+    End Function
+End Class
+Friend NotInheritable Class SingletonSlot428
+    Friend Shared Sub SetValue(o As Insert, value As Guid)
+        o.MmCSCrossSectionsID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot429
+    Friend Shared Function GetValue(o As Insert) As Rhino.Geometry.NurbsCurve
+        Return o.FootCurveMmCS
+    End Function
+End Class
+Friend NotInheritable Class SingletonSlot430
+    Friend Shared Sub SetValue(o As Insert, value As Guid)
+        o.FootCurveMmCSID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot431
+    Friend Shared Function GetValue(o As Insert) As Rhino.Geometry.NurbsCurve
+        Return o.LastCurveMmCS
+    End Function
+End Class
+Friend NotInheritable Class SingletonSlot432
+    Friend Shared Sub SetValue(o As Insert, value As Guid)
+        o.LastCurveMmCSID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot433
+    Friend Shared Sub SetValue(o As Insert, value As Guid)
+        o.DMmCSmHeightID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot434
+    Friend Shared Sub SetValue(o As Insert, value As Guid)
+        o.DMmCSlHeightID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot435
+    Friend Shared Sub SetValue(o As Insert, value As Guid)
+        o.DMmCSCenterOffsetID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot436
+    Friend Shared Sub SetValue(o As Insert, value As Guid)
+        o.DMmDepthID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot437
+    Friend Shared Sub SetValue(o As Insert, value As Guid)
+        o.DMmCSmCPInnerID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot438
+    Friend Shared Sub SetValue(o As Insert, value As Guid)
+        o.DMmCSmCPOuterID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot439
+    Friend Shared Function GetValue(o As Insert) As Rhino.Geometry.Curve
+        Return o.DMmCSm1
+    End Function
+End Class
+Friend NotInheritable Class SingletonSlot440
+    Friend Shared Sub SetValue(o As Insert, value As Guid)
+        o.DMmCSm1ID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot441
+    Friend Shared Function GetValue(o As Insert) As Rhino.Geometry.Curve
+        Return o.DMmCSm2
+    End Function
+End Class
+Friend NotInheritable Class SingletonSlot442
+    Friend Shared Sub SetValue(o As Insert, value As Guid)
+        o.DMmCSm2ID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot443
+    Friend Shared Function GetValue(o As Insert) As Rhino.Geometry.Curve
+        Return o.DMmCSm3
+    End Function
+End Class
+Friend NotInheritable Class SingletonSlot444
+    Friend Shared Sub SetValue(o As Insert, value As Guid)
+        o.DMmCSm3ID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot445
+    Friend Shared Sub SetValue(o As Insert, value As Guid)
+        o.DMmCSlCPInnerID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot446
+    Friend Shared Sub SetValue(o As Insert, value As Guid)
+        o.DMmCSlCPOuterID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot447
+    Friend Shared Function GetValue(o As Insert) As Rhino.Geometry.Curve
+        Return o.DMmCSl1
+    End Function
+End Class
+Friend NotInheritable Class SingletonSlot448
+    Friend Shared Sub SetValue(o As Insert, value As Guid)
+        o.DMmCSl1ID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot449
+    Friend Shared Function GetValue(o As Insert) As Rhino.Geometry.Curve
+        Return o.DMmCSl2
+    End Function
+End Class
+Friend NotInheritable Class SingletonSlot450
+    Friend Shared Sub SetValue(o As Insert, value As Guid)
+        o.DMmCSl2ID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot451
+    Friend Shared Function GetValue(o As Insert) As Rhino.Geometry.Curve
+        Return o.DMmCSl3
+    End Function
+End Class
+Friend NotInheritable Class SingletonSlot452
+    Friend Shared Sub SetValue(o As Insert, value As Guid)
+        o.DMmCSl3ID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot453
+    Friend Shared Sub SetValue(o As Insert, value As Guid)
+        o.DMmCSmAngleID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot454
+    Friend Shared Sub SetValue(o As Insert, value As Guid)
+        o.DMmCSlAngleID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot455
+    Friend Shared Function GetValue(o As Insert) As List(Of Rhino.Geometry.NurbsCurve)
+        Return o.TCSCrossSections
+    End Function
+End Class
+Friend NotInheritable Class SingletonSlot456
+    Friend Shared Sub SetValue(o As Insert, value As Guid)
+        o.TCSCrossSectionsID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot457
+    Friend Shared Function GetValue(o As Insert) As Rhino.Geometry.NurbsCurve
+        Return o.FootCurveTCS
+    End Function
+End Class
+Friend NotInheritable Class SingletonSlot458
+    Friend Shared Sub SetValue(o As Insert, value As Guid)
+        o.FootCurveTCSID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot459
+    Friend Shared Function GetValue(o As Insert) As Rhino.Geometry.NurbsCurve
+        Return o.LastCurveTCS
+    End Function
+End Class
+Friend NotInheritable Class SingletonSlot460
+    Friend Shared Sub SetValue(o As Insert, value As Guid)
+        o.LastCurveTCSID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot461
+    Friend Shared Sub SetValue(o As Insert, value As Guid)
+        o.DTCSmHeightID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot462
+    Friend Shared Sub SetValue(o As Insert, value As Guid)
+        o.DTCSlHeightID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot463
+    Friend Shared Sub SetValue(o As Insert, value As Guid)
+        o.DTCSCenterOffsetID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot464
+    Friend Shared Sub SetValue(o As Insert, value As Guid)
+        o.DTDepthID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot465
+    Friend Shared Sub SetValue(o As Insert, value As Guid)
+        o.DTCSmCPInnerID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot466
+    Friend Shared Sub SetValue(o As Insert, value As Guid)
+        o.DTCSmCPOuterID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot467
+    Friend Shared Function GetValue(o As Insert) As Rhino.Geometry.Curve
+        Return o.DTCSm1
+    End Function
+End Class
+Friend NotInheritable Class SingletonSlot468
+    Friend Shared Sub SetValue(o As Insert, value As Guid)
+        o.DTCSm1ID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot469
+    Friend Shared Function GetValue(o As Insert) As Rhino.Geometry.Curve
+        Return o.DTCSm2
+    End Function
+End Class
+Friend NotInheritable Class SingletonSlot470
+    Friend Shared Sub SetValue(o As Insert, value As Guid)
+        o.DTCSm2ID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot471
+    Friend Shared Function GetValue(o As Insert) As Rhino.Geometry.Curve
+        Return o.DTCSm3
+    End Function
+End Class
+Friend NotInheritable Class SingletonSlot472
+    Friend Shared Sub SetValue(o As Insert, value As Guid)
+        o.DTCSm3ID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot473
+    Friend Shared Sub SetValue(o As Insert, value As Guid)
+        o.DTCSlCPInnerID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot474
+    Friend Shared Sub SetValue(o As Insert, value As Guid)
+        o.DTCSlCPOuterID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot475
+    Friend Shared Function GetValue(o As Insert) As Rhino.Geometry.Curve
+        Return o.DTCSl1
+    End Function
+End Class
+Friend NotInheritable Class SingletonSlot476
+    Friend Shared Sub SetValue(o As Insert, value As Guid)
+        o.DTCSl1ID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot477
+    Friend Shared Function GetValue(o As Insert) As Rhino.Geometry.Curve
+        Return o.DTCSl2
+    End Function
+End Class
+Friend NotInheritable Class SingletonSlot478
+    Friend Shared Sub SetValue(o As Insert, value As Guid)
+        o.DTCSl2ID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot479
+    Friend Shared Function GetValue(o As Insert) As Rhino.Geometry.Curve
+        Return o.DTCSl3
+    End Function
+End Class
+Friend NotInheritable Class SingletonSlot480
+    Friend Shared Sub SetValue(o As Insert, value As Guid)
+        o.DTCSl3ID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot481
+    Friend Shared Sub SetValue(o As Insert, value As Guid)
+        o.DTCSmAngleID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot482
+    Friend Shared Sub SetValue(o As Insert, value As Guid)
+        o.DTCSlAngleID = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot483
+    Friend Shared Function GetValue(o As Insert) As Rhino.Geometry.NurbsCurve
+        Return o.FootCurveSpineAnterior
+    End Function
+End Class
+Friend NotInheritable Class SingletonSlot484
+    Friend Shared Sub SetValue(o As Insert, value As Guid)
+        o.FootCurveSpineAnteriorID = value
     End Sub
 End Class
