@@ -37,4 +37,7 @@ Friend NotInheritable Class BrepSelector
     Friend Shared Function abcm(s As DocumentSettings) As Object
         Return s.ShowSurfacesWhenUpdating
     End Function
+    Friend Shared Function GetValue(o As DocumentSettings) As Object
+        Return o.CurrentlyEditing
+    End Function
 End Class
