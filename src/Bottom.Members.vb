@@ -4,6 +4,15 @@ Imports Rhino.Geometry
 Imports Rhino.DocObjects
 
 Partial Public Class Bottom
+    ' Part #42 (AdjustOrthoticToBlank): the bottom's plane is its heel profile's local plane.
+    Public Property Plane As Plane
+        Get
+            Return HeelProfileLocalPlane
+        End Get
+        Set(value As Plane)
+            HeelProfileLocalPlane = value
+        End Set
+    End Property
     ' Part #37 (the build buttons)
     ' The sole's 2D curves, couplers and test curves that CommitObject (Bottom.14.vb) adds, each
     ' with the id it keeps, and the kind and switches it reads.
@@ -194,4 +203,56 @@ Partial Public Class Bottom
     Friend Sub SelectObjects(doc As RhinoDoc, addToSelection As Boolean)
         PartDocumentObjects.SelectObjects(Me, doc, addToSelection)
     End Sub
+    ' Part #40 (feet): the bottom's style defaults before imported parameters are applied
+    ' (ImportParameters), the twin of Insert.SetDefaultInsertStyleParameters: the prototype
+    ' bottom's style values.
+    Public Sub SetDefaultBottomStyleParameters()
+        Dim prototype As Bottom = BrariRex.BrariRexPlugIn.Instance.BottomPrototype
+        If prototype Is Nothing OrElse prototype Is Me Then Return
+        Dim defaults As New Dictionary(Of String, Double)
+        prototype.CollectBottomStyleParameters(defaults)
+        For Each entry As KeyValuePair(Of String, Double) In defaults
+            GetType(Bottom).GetProperty(entry.Key).SetValue(Me, entry.Value)
+        Next
+    End Sub
+    ' Part #42 (VacuumForm): the bottom the vacuum form fits to the new form.
+    ''' <summary>The bottom exists when it is included (as BrepExistenceCheck reads it).</summary>
+    Public Function Exists() As Boolean
+        Return IncludeBottom
+    End Function
+    ''' <summary>The bottom's body as a SubD (BodyMainSubD).</summary>
+    Public Property SubD As Rhino.Geometry.SubD
+        Get
+            Return BodyMainSubD
+        End Get
+        Set(value As Rhino.Geometry.SubD)
+            BodyMainSubD = value
+        End Set
+    End Property
+    Public Property SubDID As Guid
+        Get
+            Return BodyMainSubDID
+        End Get
+        Set(value As Guid)
+            BodyMainSubDID = value
+        End Set
+    End Property
+    ''' <summary>The bottom's body (BodyMain).</summary>
+    Public Property Brep As Rhino.Geometry.Brep
+        Get
+            Return BodyMain
+        End Get
+        Set(value As Rhino.Geometry.Brep)
+            BodyMain = value
+        End Set
+    End Property
+    Public Property Kind As Integer
+        Get
+            Return BottomKind
+        End Get
+        Set(value As Integer)
+            BottomKind = value
+        End Set
+    End Property
+    Public Property AutoFit As Boolean
 End Class

@@ -20,10 +20,10 @@ Friend NotInheritable Class CurveSplitter4
     End Function
 End Class
 Friend NotInheritable Class CurveSplitter3
-    Friend Shared Function Split(curve As Rhino.Geometry.Curve, cutter As Rhino.Geometry.Surface, tolerance As Double) As Rhino.Geometry.Curve()
+    Friend Shared Function wsa(curve As Rhino.Geometry.Curve, cutter As Rhino.Geometry.Surface, tolerance As Double) As Rhino.Geometry.Curve()
         Return curve.Split(cutter, tolerance)
     End Function
-    Friend Shared Function wsa(curve As Rhino.Geometry.Curve, cutter As Rhino.Geometry.Surface, tolerance As Double) As Rhino.Geometry.Curve()
+    Friend Shared Function Split(curve As Rhino.Geometry.Curve, cutter As Rhino.Geometry.Surface, tolerance As Double) As Rhino.Geometry.Curve()
         Return curve.Split(cutter, tolerance)
     End Function
 End Class

@@ -7,4 +7,16 @@ Friend NotInheritable Class ProfileSource
     Friend Shared Function GetValue(o As Insert) As Double
         Return o.HProfileCSHeight
     End Function
+    Friend Shared Function GetOffset(o As Insert) As Double
+        Return o.HProfileCSHeight
+    End Function
+    Friend Shared Function GetDirection(o As Insert) As Double
+        Return o.HProfileCSHeight
+    End Function
+    Friend Shared Function Offset(o As Insert) As Double
+        Return o.HProfileCSHeight
+    End Function
+    Friend Shared Function affw(o As Insert) As Double
+        Return o.HProfileCSHeight
+    End Function
 End Class
