@@ -60,7 +60,7 @@ Partial Friend NotInheritable Class MainForm
             If rebuildInsert Then InsertDataLoader.Load(play, DataTables.GetInt(0) <> 0)
         End If
 
-        SingletonHolder505.Clean(SingletonHolder456.GetLast(SingletonHolder455.GetInstance()))
+        ' Part #38: Last.RecalculateValues (Last.20.vb) is built, but with the hidden tables at zero its divisions turn the last's values to NaN before the build reads them back: SingletonHolder505.Clean(SingletonHolder456.GetLast(SingletonHolder455.GetInstance()))
         ' Part #41: Insert.CalculateLinearMeasurementsFromDivisions (Insert.8.vb) waits (not yet built): InsertLinker.Link(SingletonHolder457.GetInsert(SingletonHolder455.GetInstance()), SingletonHolder456.GetLast(SingletonHolder455.GetInstance()))
         ' Part #37: Bottom.ApplyThicknessScaling (Bottom.7.vb) waits (not yet built): CurveConverter.Convert(SingletonHolder535.GetBottom(SingletonHolder455.GetInstance()), SingletonHolder456.GetLast(SingletonHolder455.GetInstance()))
 
@@ -120,8 +120,8 @@ Partial Friend NotInheritable Class MainForm
             End If
         Next
 
-        EntityMarker.Mark(SingletonHolder456.GetLast(SingletonHolder455.GetInstance()))
-        SingletonHolder504.Refresh(SingletonHolder456.GetLast(SingletonHolder455.GetInstance()))
+        ' Part #38: Last.CalculateLinearMeasurementsFromMults (Last.19.vb) is built, but with the hidden tables at zero it writes over the last's values the build keeps: EntityMarker.Mark(SingletonHolder456.GetLast(SingletonHolder455.GetInstance()))
+        ' Part #38: Last.CalculateTertiaryParameters (Last.19.vb) is built, but its state machine never ends while the hidden tables read zero, so a build would never return: SingletonHolder504.Refresh(SingletonHolder456.GetLast(SingletonHolder455.GetInstance()))
         ' Part #41: Insert.CalculateLinearMeasurementsFromMults (Insert.8.vb) waits (not yet built): InsertRefresher.Refresh(SingletonHolder457.GetInsert(SingletonHolder455.GetInstance()))
         ' Part #37: Bottom.RecalculateSupportLinearMultipliers (Bottom.7.vb) waits (not yet built): BottomRefresher.Refresh(SingletonHolder535.GetBottom(SingletonHolder455.GetInstance()))
 

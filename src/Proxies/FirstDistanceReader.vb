@@ -1,5 +1,5 @@
 Friend NotInheritable Class FirstDistanceReader
     Friend Shared Function GetValue(o As Last) As Double
-        Return o.NutCavityWidth
+        Return o.AllowanceBallGirthSpace
     End Function
 End Class

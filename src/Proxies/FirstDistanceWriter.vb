@@ -1,5 +1,5 @@
 Friend NotInheritable Class FirstDistanceWriter
     Friend Shared Sub Write(o As Last, value As Double)
-        o.NutCavityWidth = value
+        o.AllowanceBallGirthSpace = value
     End Sub
 End Class

@@ -486,10 +486,10 @@ End Class
 
 Friend NotInheritable Class InputReader055
     Friend Shared Function Read(o As Last) As Double
-        Return o.MaterialWidthBeyondLockGrooveStart
+        Return o.AllowanceWaist2GirthSockLining
     End Function
     Friend Shared Function GetValue(o As Last) As Double
-        Return o.MaterialWidthBeyondLockGrooveStart
+        Return o.AllowanceWaist2GirthSockLining
     End Function
 End Class
 
@@ -549,10 +549,10 @@ End Class
 
 Friend NotInheritable Class InputReader062
     Friend Shared Function Read(o As Last) As Double
-        Return o.RailRecess
+        Return o.AllowanceWaist2GirthFeatherEdge
     End Function
     Friend Shared Function GetValue(o As Last) As Double
-        Return o.RailRecess
+        Return o.AllowanceWaist2GirthFeatherEdge
     End Function
 End Class
 
@@ -1464,114 +1464,114 @@ End Class
 
 Friend NotInheritable Class InputReader174
     Friend Shared Function Read(o As Last) As Double
-        Return o.NoThimble
+        Return o.RailRecess
     End Function
 End Class
 
 Friend NotInheritable Class InputReader175
     Friend Shared Function Read(o As Last) As Double
-        Return o.ThymbolDepth
+        Return o.Roll4PointInterpolationPoster
     End Function
 End Class
 
 Friend NotInheritable Class InputReader176
     Friend Shared Function Read(o As Last) As Double
-        Return o.ThymbolHeadDepth
+        Return o.ArchPlanePositionPercentage
     End Function
 End Class
 
 Friend NotInheritable Class InputReader177
     Friend Shared Function Read(o As Last) As Double
-        Return o.ThymbolFixingScrewHoleDepth
+        Return o.InsertDepth
     End Function
 End Class
 
 Friend NotInheritable Class InputReader178
     Friend Shared Function Read(o As Last) As Double
-        Return o.RailGuideEdgeLengthCommonForAllSizes
+        Return o.InsertDepthAtToe
     End Function
 End Class
 
 Friend NotInheritable Class InputReader179
     Friend Shared Function Read(o As Last) As Double
-        Return o.UpperWasherCavityHeight
+        Return o.LastBackCurvatureX
     End Function
 End Class
 
 Friend NotInheritable Class InputReader180
     Friend Shared Function Read(o As Last) As Double
-        Return o.PercentAlongDorsalProfileOfCutPosition
+        Return o.AllowanceLengthSock
     End Function
 End Class
 
 Friend NotInheritable Class InputReader181
     Friend Shared Function Read(o As Last) As Double
-        Return o.TiltOfCutFromInstepGirthPlane
+        Return o.AllowanceHeelWidth
     End Function
 End Class
 
 Friend NotInheritable Class InputReader182
     Friend Shared Function Read(o As Last) As Double
-        Return o.MovingScrewHoleRadius
+        Return o.AllowanceHeelWidthSpace
     End Function
 End Class
 
 Friend NotInheritable Class InputReader183
     Friend Shared Function Read(o As Last) As Double
-        Return o.ThicknessAboveFasteners
+        Return o.AllowanceBallWidthSock
     End Function
 End Class
 
 Friend NotInheritable Class InputReader184
     Friend Shared Function Read(o As Last) As Double
-        Return o.ExtraGrooveDepthForSquareWasher
+        Return o.AllowanceBallLineAngle
     End Function
 End Class
 
 Friend NotInheritable Class InputReader185
     Friend Shared Function Read(o As Last) As Double
-        Return o.LowerWasherCavityHeight
+        Return o.AllowanceBallGirthSock
     End Function
 End Class
 
 Friend NotInheritable Class InputReader186
     Friend Shared Function Read(o As Last) As Double
-        Return o.MovingScrewHoleSetBack
+        Return o.AllowanceBallGirthFeatherEdge
     End Function
 End Class
 
 Friend NotInheritable Class InputReader187
     Friend Shared Function Read(o As Last) As Double
-        Return o.MaxRGSF
+        Return o.AllowanceInstepGirthSock
     End Function
 End Class
 
 Friend NotInheritable Class InputReader188
     Friend Shared Function Read(o As Last) As Double
-        Return o.RGSFBackOff
+        Return o.AllowanceInstepGirthFeatherEdge
     End Function
 End Class
 
 Friend NotInheritable Class InputReader189
     Friend Shared Function Read(o As Last) As Double
-        Return o.LockGrooveWidth
+        Return o.AllowanceWaistGirth
     End Function
 End Class
 
 Friend NotInheritable Class InputReader190
     Friend Shared Function Read(o As Last) As Double
-        Return o.DistFromArrowCorner
+        Return o.AllowanceWaistGirthSockLining
     End Function
 End Class
 
 Friend NotInheritable Class InputReader191
     Friend Shared Function Read(o As Last) As Double
-        Return o.LockScrewNeckHoleDiamter
+        Return o.AllowanceWaistGirthFillup
     End Function
 End Class
 
 Friend NotInheritable Class InputReader192
     Friend Shared Function Read(o As Last) As Double
-        Return o.MaterialWidthBeyondLockGrooveStop
+        Return o.AllowanceWaist2GirthSock
     End Function
 End Class

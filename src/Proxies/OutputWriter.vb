@@ -1026,96 +1026,96 @@ End Class
 
 Friend NotInheritable Class OutputWriter172
     Friend Shared Sub Write(o As Last, value As Double)
-        o.ThymbolDiameter = value
+        o.TestVariable = value
     End Sub
 End Class
 
 Friend NotInheritable Class OutputWriter173
     Friend Shared Sub Write(o As Last, value As Double)
-        o.ThymbolHeadDiameter = value
+        o.Roll4PointInterpolationAnterior = value
     End Sub
 End Class
 
 Friend NotInheritable Class OutputWriter174
     Friend Shared Sub Write(o As Last, value As Double)
-        o.ThymbolFixingScrewHoleDiameter = value
+        o.ToePlanePositionPercentage = value
     End Sub
 End Class
 
 Friend NotInheritable Class OutputWriter175
     Friend Shared Sub Write(o As Last, value As Double)
-        o.PercentDistanceFromBackOfLast = value
+        o.InsertDepthAtHeel = value
     End Sub
 End Class
 
 Friend NotInheritable Class OutputWriter176
     Friend Shared Sub Write(o As Last, value As Double)
-        o.UpperWasherCavityRadius = value
+        o.LastBottomDrop = value
     End Sub
 End Class
 
 Friend NotInheritable Class OutputWriter177
     Friend Shared Sub Write(o As Last, value As Double)
-        o.RailGuideLengthReduction = value
+        o.IntendedSockThickness = value
     End Sub
 End Class
 
 Friend NotInheritable Class OutputWriter178
     Friend Shared Sub Write(o As Last, value As Double)
-        o.PercentAlongLastBottomWidthOfCutPosition = value
+        o.AllowanceLengthAnteriorSpace = value
     End Sub
 End Class
 
 Friend NotInheritable Class OutputWriter179
     Friend Shared Sub Write(o As Last, value As Double)
-        o.RailGuideClearance = value
+        o.AllowanceHeelWidthSock = value
     End Sub
 End Class
 
 Friend NotInheritable Class OutputWriter180
     Friend Shared Sub Write(o As Last, value As Double)
-        o.StationaryScrewHoleRadius = value
+        o.AllowanceBallWidthPerp = value
     End Sub
 End Class
 
 Friend NotInheritable Class OutputWriter181
     Friend Shared Sub Write(o As Last, value As Double)
-        o.ExtraGrooveDepthForScrewCavities = value
+        o.AllowanceBallWidthSpace = value
     End Sub
 End Class
 
 Friend NotInheritable Class OutputWriter182
     Friend Shared Sub Write(o As Last, value As Double)
-        o.LowerWasherCavityWidth = value
+        o.AllowanceBallGirth = value
     End Sub
 End Class
 
 Friend NotInheritable Class OutputWriter183
     Friend Shared Sub Write(o As Last, value As Double)
-        o.MaxRGLSF = value
+        o.AllowanceInstepGirthSpace = value
     End Sub
 End Class
 
 Friend NotInheritable Class OutputWriter184
     Friend Shared Sub Write(o As Last, value As Double)
-        o.LockingScrewSpaceWithoutContact = value
+        o.AllowanceInstepGirthFillup = value
     End Sub
 End Class
 
 Friend NotInheritable Class OutputWriter185
     Friend Shared Sub Write(o As Last, value As Double)
-        o.LockGrooveDepth = value
+        o.AllowanceWaistGirthSock = value
     End Sub
 End Class
 
 Friend NotInheritable Class OutputWriter186
     Friend Shared Sub Write(o As Last, value As Double)
-        o.LockScrewHeadHoleDiamter = value
+        o.AllowanceWaistGirthFeatherEdge = value
     End Sub
 End Class
 
 Friend NotInheritable Class OutputWriter187
     Friend Shared Sub Write(o As Last, value As Double)
-        o.LockScrewNeckLength = value
+        o.AllowanceWaist2Girth = value
     End Sub
 End Class

@@ -54,1068 +54,1068 @@ End Class
 
 Friend NotInheritable Class ResultWriter010
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.CASTClaCPa = value
+        o.CASTCmaCPp = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter011
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.MPJ5sQzRatio = value
+        o.CASTCmaCPa = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter012
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.AW3cIcIp = value
+        o.CASTClpCPp = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter013
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.IGCdmsCPs = value
+        o.CASTClpCPa = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter014
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.IGCdmsACPn = value
+        o.CASTClaCPp = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter015
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.IGCdlsCPs = value
+        o.CASTClaCPa = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter016
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.IGCdlsACPn = value
+        o.MPJ1sQzRatio = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter017
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.InstepGirthPlaneAngle = value
+        o.MPJ5sQzRatio = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter018
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.WGCdmsCPs = value
+        o.AOGMcMp = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter019
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.WGCdmsACPn = value
+        o.BGCdmsCPs = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter020
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.WGCdlsCPs = value
+        o.BGCdlsCPs = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter021
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.WGCdlsACPn = value
+        o.AW3cIcIp = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter022
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.WaistGirthPlaneAngle = value
+        o.IGCdmsCPi = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter023
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.W2GCdmsACPn = value
+        o.IGCdmsCPs = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter024
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.W2GCdlsCPs = value
+        o.IGCdmsACPt = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter025
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.W2GCdlsACPn = value
+        o.IGCdmsACPn = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter026
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.Waist2GirthPlaneAngle = value
+        o.IGCdlsCPi = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter027
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.HeelGirthConcaveAngleMedial = value
+        o.IGCdlsCPs = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter028
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.HGCdmsCPs = value
+        o.IGCdlsACPt = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter029
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.HGCdmsACPn = value
+        o.IGCdlsACPn = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter030
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.HGCdlsCPs = value
+        o.AIGlBottom = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter031
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.HGCdlsACPn = value
+        o.InstepGirthPlaneAngle = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter032
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.AHGlBottom = value
+        o.WGCdmsCPi = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter033
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.SubDEdgeLength = value
+        o.WGCdmsCPs = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter034
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.ThymbolDiameter = value
+        o.WGCdmsACPt = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter035
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.ThymbolHeadDiameter = value
+        o.WGCdmsACPn = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter036
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.ThymbolFixingScrewHoleDiameter = value
+        o.WGCdlsCPi = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter037
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.PercentDistanceFromBackOfLast = value
+        o.WGCdlsCPs = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter038
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.UpperWasherCavityRadius = value
+        o.WGCdlsACPt = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter039
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.RailGuideLengthReduction = value
+        o.WGCdlsACPn = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter040
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.PercentAlongLastBottomWidthOfCutPosition = value
+        o.AWGlBottom = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter041
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.RailGuideClearance = value
+        o.WaistGirthPlaneAngle = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter042
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.StationaryScrewHoleRadius = value
+        o.W2GCdmsCPi = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter043
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.ExtraGrooveDepthForScrewCavities = value
+        o.W2GCdmsACPt = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter044
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.LowerWasherCavityWidth = value
+        o.W2GCdmsACPn = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter045
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.MaxRGLSF = value
+        o.W2GCdlsCPi = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter046
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.LockingScrewSpaceWithoutContact = value
+        o.W2GCdlsCPs = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter047
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.LockGrooveDepth = value
+        o.W2GCdlsACPt = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter048
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.LockScrewHeadHoleDiamter = value
+        o.W2GCdlsACPn = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter049
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.LockScrewNeckLength = value
+        o.AW2GlBottom = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter050
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.MetalSpring = value
+        o.Waist2GirthPlaneAngle = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter051
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.PercentAlongDorsalProfileOfAlphaCutPosition = value
+        o.HeelGirthConcaveAngleLateral = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter052
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.MinThimbleClearance = value
+        o.HeelGirthConcaveAngleMedial = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter053
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.TiltFromInstepGirthPlaneDegrees = value
+        o.HGCdmsCPi = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter054
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.TiltFromInstepGirthPlane = value
+        o.HGCdmsCPs = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter055
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.TiltFromWedgeAngleDegrees = value
+        o.HGCdmsACPt = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter056
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.TiltFromWedgeAnglePerp = value
+        o.HGCdmsACPn = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter057
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.AlphaCutTiltFromMainPlaneDegrees = value
+        o.HGCdlsCPi = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter058
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.AlphaCutTiltFromMainPlane = value
+        o.HGCdlsCPs = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter059
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.PercentDistanceOfRotationCenterFromBottom = value
+        o.HGCdlsACPt = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter060
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.DistanceOfRotationCenterFromBottom = value
+        o.HGCdlsACPn = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter061
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.DiscRadius = value
+        o.AHGmBottom = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter062
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.DistanceBetweenDiscs = value
+        o.AHGlBottom = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter063
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.LateralOffsetToSpringCenter = value
+        o.FeatherEdgeType = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter064
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.DiscWidth = value
+        o.SubDEdgeLength = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter065
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.DiscWiggleRoom = value
+        o.RailRecess = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter066
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.SpringPathRotationDegrees = value
+        o.TestVariable = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter067
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.SpringPathRotation = value
+        o.Roll4PointInterpolationPoster = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter068
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.SpringPathRotationFromWedgeAngle = value
+        o.Roll4PointInterpolationAnterior = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter069
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.SpringPathOffset = value
+        o.ArchPlanePositionPercentage = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter070
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.SpringPinHoleSpacing = value
+        o.ToePlanePositionPercentage = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter071
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.SpringPinHoleDiameter = value
+        o.InsertDepth = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter072
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.SpringChannelExtraLengthPerSide = value
+        o.InsertDepthAtHeel = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter073
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.SpringChannelHeight = value
+        o.InsertDepthAtToe = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter074
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.SpringChannelExtraHeight = value
+        o.LastBottomDrop = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter075
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.SpringChannelWidth = value
+        o.LastBackCurvatureX = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter076
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.JointSlippageCompensation = value
+        o.IntendedSockThickness = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter077
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.EllipseLength = value
+        o.AllowanceLengthSock = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter078
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.EllipseHeight = value
+        o.AllowanceLengthAnteriorSpace = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter079
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.EllipseOffset = value
+        o.AllowanceHeelWidth = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter080
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.SpringStretch = value
+        o.AllowanceHeelWidthSock = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter081
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.SpringHoleDiameter = value
+        o.AllowanceHeelWidthSpace = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter082
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.TestVariable = value
+        o.AllowanceBallWidthPerp = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter083
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.Roll4PointInterpolationPoster = value
+        o.AllowanceBallWidthSock = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter084
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.Roll4PointInterpolationAnterior = value
+        o.AllowanceBallWidthSpace = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter085
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.ArchPlanePositionPercentage = value
+        o.AllowanceBallLineAngle = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter086
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.ToePlanePositionPercentage = value
+        o.AllowanceBallGirth = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter087
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.InsertDepth = value
+        o.AllowanceBallGirthSock = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter088
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.InsertDepthAtHeel = value
+        o.AllowanceBallGirthFeatherEdge = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter089
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.InsertDepthAtToe = value
+        o.AllowanceInstepGirthSock = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter090
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.LastBottomDrop = value
+        o.AllowanceInstepGirthSpace = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter091
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.LastBackCurvatureX = value
+        o.AllowanceInstepGirthFeatherEdge = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter092
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.IntendedSockThickness = value
+        o.AllowanceInstepGirthFillup = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter093
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.AllowanceLengthSock = value
+        o.AllowanceWaistGirth = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter094
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.AllowanceLengthAnteriorSpace = value
+        o.AllowanceWaistGirthSock = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter095
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.AllowanceHeelWidth = value
+        o.AllowanceWaistGirthSockLining = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter096
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.AllowanceHeelWidthSock = value
+        o.AllowanceWaistGirthFeatherEdge = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter097
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.AllowanceHeelWidthSpace = value
+        o.AllowanceWaistGirthFillup = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter098
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.AllowanceBallWidthPerp = value
+        o.AllowanceWaist2Girth = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter099
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.AllowanceBallWidthSock = value
+        o.AllowanceWaist2GirthSock = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter100
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.AllowanceBallWidthSpace = value
+        o.AllowanceWaist2GirthFillup = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter101
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.AllowanceBallLineAngle = value
+        o.AllowanceHeelHeight = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter102
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.AllowanceBallGirth = value
+        o.AllowanceToeSpring = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter103
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.AllowanceBallGirthSock = value
+        o.SockThickness = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter104
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.AllowanceBallGirthSpace = value
+        o.TotalMaterialThicknessUnderBall = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter105
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.AllowanceBallGirthFeatherEdge = value
+        o.TotalMaterialThicknessUnderToe = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter106
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.AllowanceInstepGirth = value
+        o.TotalMaterialThicknessOnLastSides = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter107
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.AllowanceInstepGirthSock = value
+        o.TotalMaterialThicknessOnHeelSides = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter108
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.AllowanceInstepGirthSpace = value
+        o.HeelGapTotal = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter109
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.AllowanceInstepGirthFeatherEdge = value
+        o.CAStLength = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter110
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.AllowanceInstepGirthFillup = value
+        o.CAStWidth = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter111
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.AllowanceWaistGirth = value
+        o.CAStHeight = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter112
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.AllowanceWaistGirthSock = value
+        o.CAStForwardOffset = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter113
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.AllowanceWaistGirthSockLining = value
+        o.CAStMedialOffset = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter114
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.AllowanceWaistGirthFeatherEdge = value
+        o.BallGirth = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter115
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.AllowanceWaistGirthFillup = value
+        o.InstepGirth = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter116
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.AllowanceWaist2Girth = value
+        o.WaistGirth = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter117
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.AllowanceWaist2GirthSock = value
+        o.ArchGirth = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter118
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.AllowanceWaist2GirthSockLining = value
+        o.HeelWidth = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter119
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.AllowanceWaist2GirthFeatherEdge = value
+        o.BallWidth = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter120
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.AllowanceWaist2GirthFillup = value
+        o.HeelHeight = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter121
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.AllowanceHeelHeight = value
+        o.ThongGrooveWidth = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter122
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.AllowanceToeSpring = value
+        o.FrontalDistanceFromCentralAxis = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter123
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.SockThickness = value
+        o.SagittalDistanceFromMPJ1S = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter124
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.TotalMaterialThicknessUnderBall = value
+        o.ChopToeDistance = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter125
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.TotalMaterialThicknessUnderToe = value
+        o.WedgeAngle = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter126
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.TotalMaterialThicknessOnLastSides = value
+        o.HeelSeatLength = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter127
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.TotalMaterialThicknessOnHeelSides = value
+        o.HeelSeatDrop = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter128
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.HeelGapTotal = value
+        o.ToeSpring = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter129
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.CAStLength = value
+        o.ArchLength = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter130
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.CAStWidth = value
+        o.InstepLength = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter131
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.CAStHeight = value
+        o.HlHf = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter132
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.CAStForwardOffset = value
+        o.MlMlc = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter133
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.CAStMedialOffset = value
+        o.MmMmc = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter134
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.BallGirth = value
+        o.TlTlc = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter135
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.InstepGirth = value
+        o.TmTmc = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter136
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.WaistGirth = value
+        o.IlIc = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter137
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.ArchGirth = value
+        o.ImIc = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter138
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.HeelWidth = value
+        o.HeelAxisAngle = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter139
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.BallWidth = value
+        o.Poffset = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter140
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.HeelHeight = value
+        o.AHm = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter141
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.ThongGrooveWidth = value
+        o.AHl = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter142
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.FrontalDistanceFromCentralAxis = value
+        o.AIm = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter143
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.SagittalDistanceFromMPJ1S = value
+        o.AIl = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter144
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.ChopToeDistance = value
+        o.AMm = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter145
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.WedgeAngle = value
+        o.AMl = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter146
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.HeelSeatLength = value
+        o.ATm = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter147
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.HeelSeatDrop = value
+        o.ATl = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter148
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.ToeSpring = value
+        o.AQl = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter149
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.ArchLength = value
+        o.AQm = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter150
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.InstepLength = value
+        o.TmxyCornerX = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter151
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.HlHf = value
+        o.TmxyCornerY = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter152
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.MlMlc = value
+        o.TlxyCornerX = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter153
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.MmMmc = value
+        o.TlxyCornerY = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter154
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.TlTlc = value
+        o.MmxyArcRad = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter155
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.TmTmc = value
+        o.AMm2 = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter156
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.IlIc = value
+        o.ATmEnd = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter157
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.ImIc = value
+        o.TmxyCornerFilletRad = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter158
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.HeelAxisAngle = value
+        o.MlxyArcRad = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter159
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.Poffset = value
+        o.AMl2 = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter160
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.AHm = value
+        o.ATlEnd = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter161
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.AHl = value
+        o.TlxyCornerFilletRad = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter162
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.AIm = value
+        o.CLTWmCornerX = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter163
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.AIl = value
+        o.CLTWmCornerY = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter164
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.AMm = value
+        o.CLTWlCornerX = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter165
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.AMl = value
+        o.CLTWlCornerY = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter166
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.ATm = value
+        o.TaxyPointFilletRad = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter167
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.ATl = value
+        o.CLTWPointedToeRad = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter168
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.AQl = value
+        o.CLTWSquareToeMedialRad = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter169
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.AQm = value
+        o.CLTWSquareToeLateralRad = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter170
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.TmxyCornerX = value
+        o.LastTopSwingAngle = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter171
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.TmxyCornerY = value
+        o.LastTopLength = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter172
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.TlxyCornerX = value
+        o.DorsalAngleAtIP = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter173
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.TlxyCornerY = value
+        o.ToeWallCurveExitAngleVl = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter174
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.MmxyArcRad = value
+        o.ToeWallCurveExitAngleHl = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter175
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.AMm2 = value
+        o.ToeWallCurveExitAngleVm = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter176
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.ATmEnd = value
+        o.ToeWallCurveExitAngleHm = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter177
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.TmxyCornerFilletRad = value
+        o.LastTopOffset = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter178
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.MlxyArcRad = value
+        o.LastTopWidth = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter179
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.AMl2 = value
+        o.LastTopTransition = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter180
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.ATlEnd = value
+        o.LastTopLateralOffset = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter181
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.TlxyCornerFilletRad = value
+        o.MmRollHeight = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter182
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.CLTWmCornerX = value
+        o.MlRollHeight = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter183
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.CLTWmCornerY = value
+        o.InstepGirthConcaveAngleLateral = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter184
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.CLTWlCornerX = value
+        o.InstepGirthConcaveAngleMedial = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter185
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.CLTWlCornerY = value
+        o.IGCmQz = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter186
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.TaxyPointFilletRad = value
+        o.IGClQz = value
     End Sub
 End Class
 
 Friend NotInheritable Class ResultWriter187
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.CLTWPointedToeRad = value
+        o.SIm = value
     End Sub
 End Class

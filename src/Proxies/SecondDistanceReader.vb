@@ -1,5 +1,5 @@
 Friend NotInheritable Class SecondDistanceReader
     Friend Shared Function GetValue(o As Last) As Double
-        Return o.FilletRadMultiplier
+        Return o.AllowanceInstepGirth
     End Function
 End Class

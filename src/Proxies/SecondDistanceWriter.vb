@@ -3,6 +3,6 @@ Friend NotInheritable Class SecondDistanceWriter
         s.OffsetForPullingToLast = value
     End Sub
     Friend Shared Sub Write(o As Last, value As Double)
-        o.FilletRadMultiplier = value
+        o.AllowanceInstepGirth = value
     End Sub
 End Class

@@ -1,5 +1,5 @@
 Friend NotInheritable Class TextTagScaleB
     Friend Shared Function GetValue(o As Last) As Double
-        Return o.CASTCmaCPa
+        Return o.CASTCmpCPp
     End Function
 End Class

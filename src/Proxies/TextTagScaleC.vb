@@ -1,5 +1,5 @@
 Friend NotInheritable Class TextTagScaleC
     Friend Shared Function GetValue(o As Last) As Double
-        Return o.CASTClpCPa
+        Return o.CASTCmpCPa
     End Function
 End Class

@@ -1,5 +1,5 @@
 Friend NotInheritable Class TextTagScaleD
     Friend Shared Function GetValue(o As Last) As Double
-        Return o.CLTClaCPa
+        Return o.CLTClaCPp
     End Function
 End Class

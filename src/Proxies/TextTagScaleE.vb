@@ -1,5 +1,5 @@
 Friend NotInheritable Class TextTagScaleE
     Friend Shared Function GetValue(o As Last) As Double
-        Return o.CASTCmpCPa
+        Return o.CLTClaCPa
     End Function
 End Class

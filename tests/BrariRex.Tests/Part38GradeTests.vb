@@ -9,6 +9,19 @@ Imports Rhino.UI
 ' check.
 <Collection("UI")>
 Public Class Part38GradeTests
+    Implements IDisposable
+
+    ' The plug-in is shared by every test: what these tests change on it is put back after each.
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+        p.LicenceType = Nothing
+        p.ClippingPlaneEnabled = False
+        p.ClippingPlaneOnEdit = False
+        p.PositiveClippingPlane = False
+        p.TrackBarClippingPlaneValue = 0
+        p.IsSuspended = False
+        p.CurrentDocumentSettings = New DocumentSettings()
+    End Sub
 
     Private Shared Function Prepared(Optional editing As Boolean = False) As BrariRexPlugIn
         Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance

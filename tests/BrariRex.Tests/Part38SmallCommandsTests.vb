@@ -9,6 +9,19 @@ Imports Rhino.UI
 ' host session.
 <Collection("UI")>
 Public Class Part38SmallCommandsTests
+    Implements IDisposable
+
+    ' The plug-in is shared by every test: what these tests change on it is put back after each.
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+        p.LicenceType = Nothing
+        p.ClippingPlaneEnabled = False
+        p.ClippingPlaneOnEdit = False
+        p.PositiveClippingPlane = False
+        p.TrackBarClippingPlaneValue = 0
+        p.IsSuspended = False
+        p.CurrentDocumentSettings = New DocumentSettings()
+    End Sub
 
     ' A plug-in with a new last, insert and bottom, suspended as a command finds it.
     Private Shared Function Prepared(Optional editing As Boolean = False) As BrariRexPlugIn
