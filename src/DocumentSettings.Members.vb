@@ -4,6 +4,8 @@ Imports Rhino.Geometry
 Imports Rhino.DocObjects
 
 Partial Public Class DocumentSettings
+    ' Part #42 (CopyObjectToMultiplePoints): the support points saved for placing copies.
+    Public Property SupportSavedPoints As List(Of Vector3d) = New List(Of Vector3d)()
     ' Part #37 (the build buttons)
     ' The attributes the bottom's commit (Bottom.14.vb) gives its sole curves and its couplers,
     ' Object-typed like the other attribute sets here.
@@ -495,4 +497,12 @@ Partial Public Class DocumentSettings
     Public Function CreateAttributes() As Object
         Return InsertAttributes
     End Function
+    ' Part #42 (VacuumForm): its choices (measure, trim the insert, fit the bottom), the attributes
+    ' of the vacuum object and the form, and the surface loft in progress.
+    Public Property VacuumMeasure As Boolean
+    Public Property VacuumTrimInsert As Boolean
+    Public Property VacuumFitBottom As Boolean
+    Public Property VacuumAttributes As Object
+    Public Property FormAttributes As Object
+    Public Property SurfaceLoftActive As Boolean
 End Class

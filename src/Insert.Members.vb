@@ -314,4 +314,216 @@ Partial Public Class Insert
                padBox.Min.Y <= soleBox.Max.Y AndAlso soleBox.Min.Y <= padBox.Max.Y AndAlso
                padBox.Min.Z <= soleBox.Max.Z AndAlso soleBox.Min.Z <= padBox.Max.Z
     End Function
+    ' The scan's sections (Insert.23): the lowest outline of the foot scan, the scan cut by the
+    ' base and side planes, and the last cut by the side planes.
+    Public Property ScanOutline As Curve
+    Public Property ScanSectionHProfile As Curve
+    Public Property ScanSectionHContact As Curve
+    Public Property ScanSectionH As Curve
+    Public Property ScanSectionA1 As Curve
+    Public Property ScanSectionA2 As Curve
+    Public Property ScanSectionA3 As Curve
+    Public Property ScanSectionMl As Curve
+    Public Property ScanSectionMm As Curve
+    Public Property ScanSectionT As Curve
+    Public Property LastSectionHContact As Curve
+    Public Property LastSectionH As Curve
+    Public Property LastSectionA1 As Curve
+    Public Property LastSectionA2 As Curve
+    Public Property LastSectionA3 As Curve
+    Public Property LastSectionMl As Curve
+    Public Property LastSectionMm As Curve
+    Public Property LastSectionT As Curve
+    ' The ring surfaces (Insert.12): their curves, splines, breps, SubD, surface, sweep, bottom and
+    ' side curves, and the flags and values that shape them.
+    Public Property RingCurve1 As NurbsCurve
+    Public Property RingCurve2 As NurbsCurve
+    Public Property RingCurve3 As NurbsCurve
+    Public Property RingCurve5 As NurbsCurve
+    Public Property RingCurve6 As NurbsCurve
+    Public Property RingCurve7 As NurbsCurve
+    Public Property RingCurve8 As NurbsCurve
+    Public Property RingCenterCurve As NurbsCurve
+    Public Property RingElongateCurve As NurbsCurve
+    Public Property RingSplineB As NurbsCurve
+    Public Property RingSplineC As NurbsCurve
+    Public Property RingSplineD As NurbsCurve
+    Public Property ElongateCurve1 As Curve
+    Public Property ElongateCurve2 As Curve
+    Public Property ElongateCurve3 As Curve
+    Public Property ElongateCurve4 As Curve
+    Public Property RingBrep As Brep
+    Public Property RingTrimBrep As Brep
+    Public Property RingSubD As SubD
+    Public Property RingSurface As Surface
+    Public Property SweepResult As Brep()
+    Public Property BottomCurveEnabled As Boolean
+    Public Property BottomCurve As Curve
+    Public Property BottomOffset As Double
+    Public Property BottomPoint As Point3d
+    Public Property ProfileOffsetA As Double
+    Public Property ProfileOffsetB As Double
+    Public Property SideCurve1 As Curve
+    Public Property SideCurve2 As Curve
+    Public Property SideCurve3 As Curve
+    Public Property SideCurvesEnabled As Boolean
+    Public Property SideCurveLift As Double
+    Public Property SingleLevel As Boolean
+    Public Property TubeRadius As Double
+    ' The linear measurements and their multipliers (Insert.8): the vault, the heel arch, the lap, the
+    ' cusp and apex, the base, the slope, the joints, segment 1's two sides and the two factors.
+    Public Property ApexHeight As Double
+    Public Property ApexMult As Double
+    Public Property BaseAngle As Double
+    Public Property BaseAngleMult As Double
+    Public Property BaseHeight As Double
+    Public Property BaseHeightMult As Double
+    Public Property BaseLength As Double
+    Public Property BaseLengthMult As Double
+    Public Property CuspMultX As Double
+    Public Property CuspMultXe As Double
+    Public Property CuspMultXi As Double
+    Public Property CuspMultY As Double
+    Public Property CuspMultYe As Double
+    Public Property CuspMultYi As Double
+    Public Property CuspMultZ As Double
+    Public Property CuspMultZe As Double
+    Public Property CuspMultZi As Double
+    Public Property CuspX As Double
+    Public Property CuspXe As Double
+    Public Property CuspXi As Double
+    Public Property CuspY As Double
+    Public Property CuspYe As Double
+    Public Property CuspYi As Double
+    Public Property CuspZ As Double
+    Public Property CuspZe As Double
+    Public Property CuspZi As Double
+    Public Property CustomFactor As Double
+    Public Property CustomFactorMult As Double
+    Public Property HaoMultH As Double
+    Public Property HaoMultR As Double
+    Public Property HaoMultX As Double
+    Public Property HaoMultY As Double
+    Public Property HaoMultZ As Double
+    Public Property HaoSizeH As Double
+    Public Property HaoSizeR As Double
+    Public Property HaoSizeX As Double
+    Public Property HaoSizeY As Double
+    Public Property HaoSizeZ As Double
+    Public Property IsSetToDeparture As Boolean
+    Public Property Joint1Length As Double
+    Public Property Joint1LengthMult As Double
+    Public Property Joint2Length As Double
+    Public Property Joint2LengthMult As Double
+    Public Property Joint3Length As Double
+    Public Property Joint3LengthMult As Double
+    Public Property Joint4Length As Double
+    Public Property Joint4LengthMult As Double
+    Public Property Joint5Length As Double
+    Public Property Joint5LengthMult As Double
+    Public Property Joint6Length As Double
+    Public Property Joint6LengthMult As Double
+    Public Property LapMultX As Double
+    Public Property LapMultY As Double
+    Public Property LapSizeX As Double
+    Public Property LapSizeY As Double
+    Public Property SecondaryFactor As Double
+    Public Property SecondaryFactorMult As Double
+    Public Property Segment1AngleA As Double
+    Public Property Segment1AngleAMult As Double
+    Public Property Segment1AngleB As Double
+    Public Property Segment1AngleBMult As Double
+    Public Property Segment1LengthA As Double
+    Public Property Segment1LengthAMult As Double
+    Public Property Segment1LengthB As Double
+    Public Property Segment1LengthBMult As Double
+    Public Property Segment2AngleAMult As Double
+    Public Property Segment2AngleBMult As Double
+    Public Property Segment2LengthAMult As Double
+    Public Property Segment2LengthBMult As Double
+    Public Property Segment3AngleAMult As Double
+    Public Property Segment3AngleBMult As Double
+    Public Property Segment3LengthAMult As Double
+    Public Property Segment3LengthBMult As Double
+    Public Property Segment4AngleAMult As Double
+    Public Property Segment4AngleBMult As Double
+    Public Property Segment4LengthAMult As Double
+    Public Property Segment4LengthBMult As Double
+    Public Property Segment5AngleAMult As Double
+    Public Property Segment5AngleBMult As Double
+    Public Property Segment5LengthAMult As Double
+    Public Property Segment5LengthBMult As Double
+    Public Property Segment6AngleAMult As Double
+    Public Property Segment6AngleBMult As Double
+    Public Property Segment6LengthAMult As Double
+    Public Property Segment6LengthBMult As Double
+    Public Property Segment7AngleAMult As Double
+    Public Property Segment7AngleBMult As Double
+    Public Property Segment7LengthAMult As Double
+    Public Property Segment7LengthBMult As Double
+    Public Property Segment8AngleAMult As Double
+    Public Property Segment8AngleBMult As Double
+    Public Property Segment8LengthAMult As Double
+    Public Property Segment8LengthBMult As Double
+    Public Property Slope As Double
+    Public Property SlopeMult As Double
+    Public Property VaoMultR As Double
+    Public Property VaoMultX As Double
+    Public Property VaoMultY As Double
+    Public Property VaoMultZ As Double
+    Public Property VaoSizeR As Double
+    Public Property VaoSizeX As Double
+    Public Property VaoSizeY As Double
+    Public Property VaoSizeZ As Double
+    ' Part #42 (VacuumForm): the insert the vacuum form drops onto the foot, its outline and guide.
+    ''' <summary>The insert exists when it is included (as InsertExistenceCheck reads it).</summary>
+    Public Function Exists() As Boolean
+        Return IncludeInsert
+    End Function
+    Public Property SubD As Rhino.Geometry.SubD
+    Public Property SubDID As Guid
+    Public Property TrimSubD As Rhino.Geometry.SubD
+    Public Property OutlineCurve As NurbsCurve
+    Public Property GuideCurve As NurbsCurve
+    Public Property AnchorPoint As Rhino.Geometry.Point
+
+    ''' <summary>
+    ''' Makes the SubD the vacuum form drops: a copy of the insert's top SubD (InsertTopSubD). One
+    ''' already made is kept unless fresh is set.
+    ''' </summary>
+    Public Sub Build(fresh As Boolean)
+        If InsertTopSubD Is Nothing Then Exit Sub
+        If fresh OrElse SubD Is Nothing Then SubD = DirectCast(InsertTopSubD.Duplicate(), Rhino.Geometry.SubD)
+    End Sub
+
+    ''' <summary>Adds the insert's SubD to the document with the insert's attributes and keeps its id.</summary>
+    Public Sub AddToDocument(doc As Rhino.RhinoDoc)
+        If SubD Is Nothing Then Exit Sub
+        Dim settings As DocumentSettings = BrariRex.BrariRexPlugIn.Instance.CurrentDocumentSettings
+        Dim attributes As Rhino.DocObjects.ObjectAttributes = If(settings Is Nothing, Nothing, TryCast(settings.InsertAttributes, Rhino.DocObjects.ObjectAttributes))
+        SubDID = If(attributes Is Nothing, doc.Objects.AddSubD(SubD), doc.Objects.AddSubD(SubD, attributes))
+    End Sub
+
+    ''' <summary>Redraws the document's views, first zooming the active view to its extents if asked.</summary>
+    Public Sub UpdateView(doc As Rhino.RhinoDoc, zoomExtents As Boolean)
+        If zoomExtents AndAlso doc.Views.ActiveView IsNot Nothing Then doc.Views.ActiveView.ActiveViewport.ZoomExtents()
+        doc.Views.Redraw()
+    End Sub
+    ' Part #41 (Insert.17): the toe profile's height, drawn as DTProfileCSHeight beside the heel profile's HProfileCSHeight.
+    Public Property TProfileCSHeight As Double
+    ' Part #42 (the fit commands, Commands.vb): the insert's variant slot and its named parameters,
+    ' and its height at a length position.
+    Public Property SlotID As Integer
+    Public Property Info As Dictionary(Of String, String) = New Dictionary(Of String, String)()
+    ''' <summary>The highest point of the insert's top (else its body) straight above the given X on the centre line; 0 where it has none.</summary>
+    Public Function HeightAtPos(x As Double) As Double
+        Dim body As Brep = If(InsertTop, InsertBody)
+        If body Is Nothing Then Return 0
+        Dim box As BoundingBox = body.GetBoundingBox(True)
+        Dim probe As New LineCurve(New Point3d(x, 0, box.Min.Z - 1), New Point3d(x, 0, box.Max.Z + 1))
+        Dim overlaps As Curve() = Nothing, hits As Point3d() = Nothing
+        Rhino.Geometry.Intersect.Intersection.CurveBrep(probe, body, 0.001, overlaps, hits)
+        If hits Is Nothing OrElse hits.Length = 0 Then Return 0
+        Return hits.Max(Function(h) h.Z)
+    End Function
 End Class

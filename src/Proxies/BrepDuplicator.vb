@@ -1,8 +1,11 @@
 Friend NotInheritable Class BrepDuplicator
+    Friend Shared Function Duplicate(ByVal brep As Rhino.Geometry.Brep) As Rhino.Geometry.Brep
+        Return brep.DuplicateBrep()
+    End Function
     Friend Shared Function Invoke(brep As Rhino.Geometry.Brep) As Rhino.Geometry.Brep
         Return brep.DuplicateBrep()
     End Function
-    Friend Shared Function Duplicate(ByVal brep As Rhino.Geometry.Brep) As Rhino.Geometry.Brep
+    Friend Shared Function uqd(brep As Rhino.Geometry.Brep) As Rhino.Geometry.Brep
         Return brep.DuplicateBrep()
     End Function
 End Class

@@ -17,6 +17,9 @@ Friend NotInheritable Class BrepSelector2
     Friend Shared Function CreateBrep(surface As Rhino.Geometry.Surface) As Rhino.Geometry.Brep
         Return Rhino.Geometry.Brep.CreateFromSurface(surface)
     End Function
+    Friend Shared Function tju(surface As Rhino.Geometry.Surface) As Rhino.Geometry.Brep
+        Return Rhino.Geometry.Brep.CreateFromSurface(surface)
+    End Function
 End Class
 Friend NotInheritable Class BrepSelector
     Friend Shared Function Read(ByVal s As DocumentSettings) As Object
@@ -27,5 +30,14 @@ Friend NotInheritable Class BrepSelector
     End Function
     Friend Shared Function [Select](s As DocumentSettings) As Object
         Return s.ShowSurfacesWhenUpdating
+    End Function
+    Friend Shared Function Pick(s As DocumentSettings) As Object
+        Return s.ShowSurfacesWhenUpdating
+    End Function
+    Friend Shared Function abcm(s As DocumentSettings) As Object
+        Return s.ShowSurfacesWhenUpdating
+    End Function
+    Friend Shared Function GetValue(o As DocumentSettings) As Object
+        Return o.CurrentlyEditing
     End Function
 End Class

@@ -8,6 +8,9 @@ Friend NotInheritable Class ControlPointReader2
     Friend Shared Function ReadLocation(ByVal point As Rhino.Geometry.ControlPoint) As Rhino.Geometry.Point3d
         Return point.Location
     End Function
+    Friend Shared Function Location(ByVal point As Rhino.Geometry.ControlPoint) As Rhino.Geometry.Point3d
+        Return point.Location
+    End Function
 End Class
 Friend NotInheritable Class ControlPointReader3
     Friend Shared Function GetValue(b As Bottom) As Rhino.Geometry.Plane
@@ -21,5 +24,10 @@ Friend NotInheritable Class ControlPointReader3
     End Function
     Friend Shared Function GetBottomPlane(b As Bottom) As Rhino.Geometry.Plane
         Return b.HeelQuadrantLocalPlane
+    End Function
+End Class
+Friend NotInheritable Class ControlPointReader
+    Friend Shared Function GetPoint(points As Rhino.Geometry.Collections.NurbsSurfacePointList, u As Integer, v As Integer, ByRef point As Rhino.Geometry.Point3d) As Boolean
+        Return points.GetPoint(u, v, point)
     End Function
 End Class

@@ -9,4 +9,13 @@ Friend NotInheritable Class CurveLengthProvider
     Friend Shared Function GetCurve(ByVal l As Last) As Double
         Return l.HeelAxisAngle
     End Function
+    Friend Shared Function tkg(ByVal l As Last) As Double
+        Return l.HeelAxisAngle
+    End Function
+    Friend Shared Function GetLength(o As Last) As Double
+        Return o.HeelAxisAngle
+    End Function
+    Friend Shared Function GetVector(last As Last) As Double
+        Return last.HeelAxisAngle
+    End Function
 End Class

@@ -5,4 +5,11 @@ Friend NotInheritable Class IsSurfaceRepresentable
     Friend Shared Function Evaluate(ByVal l As Last) As Boolean
         Return l.MakeSubD
     End Function
+    ' The last's manual-selection choice, which Establish asks for by a toggle: picks on a mesh when set.
+    Friend Shared Function why(o As Last) As Boolean
+        Return o.ManualEstablishSelection
+    End Function
+    Friend Shared Function Check(o As Last) As Boolean
+        Return o.ManualEstablishSelection
+    End Function
 End Class

@@ -762,6 +762,9 @@ Friend NotInheritable Class SingletonHolder14
     Friend Shared Function Evaluate(ByVal angle As Double) As Double
         Return Math.Cos(angle)
     End Function
+    Friend Shared Function GetSecond(ByVal angle As Double) As Double
+        Return Math.Cos(angle)
+    End Function
 End Class
 Friend NotInheritable Class SingletonHolder464
     Friend Shared Function Round(ByVal value As Double, ByVal digits As Integer) As Double
@@ -796,10 +799,19 @@ Friend NotInheritable Class SingletonHolder520
     Friend Shared Function GetFactor(ByVal angle As Double) As Double
         Return Math.Sin(angle)
     End Function
+    Friend Shared Function teo(ByVal angle As Double) As Double
+        Return Math.Sin(angle)
+    End Function
     Friend Shared Function Evaluate(ByVal angle As Double) As Double
         Return Math.Sin(angle)
     End Function
     Friend Shared Function Convert(ByVal angle As Double) As Double
+        Return Math.Sin(angle)
+    End Function
+    Friend Shared Function Transform(ByVal angle As Double) As Double
+        Return Math.Sin(angle)
+    End Function
+    Friend Shared Function GetFirst(ByVal angle As Double) As Double
         Return Math.Sin(angle)
     End Function
 End Class
@@ -841,6 +853,9 @@ Friend NotInheritable Class SingletonHolder535
     Friend Shared Function GetShapeParameters(p As BrariRex.BrariRexPlugIn) As Bottom
         Return p.BottomActive
     End Function
+    Friend Shared Function Resolve(p As BrariRex.BrariRexPlugIn) As Bottom
+        Return p.BottomActive
+    End Function
 End Class
 Friend NotInheritable Class SingletonHolder465
     Friend Shared Function Round(value As Double) As Double
@@ -850,6 +865,9 @@ Friend NotInheritable Class SingletonHolder465
         Return Math.Round(value)
     End Function
     Friend Shared Function RoundValue(value As Double) As Double
+        Return Math.Round(value)
+    End Function
+    Friend Shared Function Evaluate(value As Double) As Double
         Return Math.Round(value)
     End Function
 End Class
@@ -903,6 +921,9 @@ Friend NotInheritable Class SingletonHolder500
         Return o.InstepGirth
     End Function
     Friend Shared Function GetScale(o As Last) As Double
+        Return o.InstepGirth
+    End Function
+    Friend Shared Function GetLength(o As Last) As Double
         Return o.InstepGirth
     End Function
 End Class
@@ -1129,6 +1150,12 @@ Friend NotInheritable Class SingletonHolder468
     Friend Shared Function GetHalfWidth(l As Last) As Double
         Return l.Length
     End Function
+    Friend Shared Function GetFactor(l As Last) As Double
+        Return l.Length
+    End Function
+    Friend Shared Function Scale(l As Last) As Double
+        Return l.Length
+    End Function
 End Class
 Friend NotInheritable Class SingletonHolder492
     ' The two parts of the heel gap that ExportMeasurementEquations totals into HeelGapTotal.
@@ -1325,14 +1352,23 @@ Friend NotInheritable Class SingletonHolder01
     Friend Shared Sub adlg(foot As Foot, value As Double)
         foot.BallGirth = value
     End Sub
+    Friend Shared Sub SetValue(foot As Foot, value As Double)
+        foot.BallGirth = value
+    End Sub
 End Class
 Friend NotInheritable Class SingletonHolder02
     Friend Shared Sub adli(foot As Foot, value As Double)
         foot.BallWidth = value
     End Sub
+    Friend Shared Sub SetValue(foot As Foot, value As Double)
+        foot.BallWidth = value
+    End Sub
 End Class
 Friend NotInheritable Class SingletonHolder03
     Friend Shared Sub adlk(foot As Foot, value As Double)
+        foot.AverageMalleolusHeight = value
+    End Sub
+    Friend Shared Sub SetValue(foot As Foot, value As Double)
         foot.AverageMalleolusHeight = value
     End Sub
 End Class
@@ -3436,6 +3472,9 @@ Friend NotInheritable Class SingletonHolder519
     Friend Shared Function GetAngle(o As Last) As Double
         Return o.AllowanceBallLineAngle
     End Function
+    Friend Shared Function GetJewelType(l As Last) As Double
+        Return l.FeatherEdgeType
+    End Function
 End Class
 Friend NotInheritable Class SingletonHolder491
     Friend Shared Sub SetValue(o As Last, value As Double)
@@ -3446,14 +3485,23 @@ Friend NotInheritable Class SingletonHolder503
     Friend Shared Sub SetValue(o As Last, value As Double)
         o.BallGirth = value
     End Sub
+    Friend Shared Sub Write(o As Last, value As Double)
+        o.BallGirth = value
+    End Sub
 End Class
 Friend NotInheritable Class SingletonHolder501
     Friend Shared Sub SetValue(o As Last, value As Double)
         o.InstepGirth = value
     End Sub
+    Friend Shared Sub Write(o As Last, value As Double)
+        o.InstepGirth = value
+    End Sub
 End Class
 Friend NotInheritable Class SingletonHolder521
     Friend Shared Sub SetValue(o As Last, value As Double)
+        o.BallWidth = value
+    End Sub
+    Friend Shared Sub Write(o As Last, value As Double)
         o.BallWidth = value
     End Sub
 End Class
@@ -3465,6 +3513,11 @@ End Class
 Friend NotInheritable Class SingletonHolder512
     Friend Shared Function GetValue(o As Last) As Double
         Return o.LateralBallWidthPerp
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder487
+    Friend Shared Function Invoke(o As Last) As Double
+        Return o.InstepLength
     End Function
 End Class
 Friend NotInheritable Class SingletonHolder480
@@ -3951,4 +4004,79 @@ Friend NotInheritable Class SingletonHolder43
     Friend Shared Function Validate(o As Last, doc As Rhino.RhinoDoc) As Boolean
         Return o.RestoreFromDocument(doc)
     End Function
+End Class
+Friend NotInheritable Class SingletonHolder001
+    Friend Shared Function [Get](b As Bottom) As Rhino.Geometry.NurbsCurve
+        Return b.CSBToeFront
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder04
+    Friend Shared Function GetValue(o As Foot) As Double
+        Return o.ArchLength
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder05
+    Friend Shared Sub SetValue(o As Foot, value As Double)
+        o.ArchLength = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder513
+    Friend Shared Sub SetValue(o As Last, value As Double)
+        o.MedialBallWidthPerp = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder507
+    Friend Shared Sub SetValue(o As Last, value As Double)
+        o.LateralBallWidthPerp = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder488
+    Friend Shared Sub SetValue(o As Last, value As Double)
+        o.OverallArchLength = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder493
+    Friend Shared Sub SetValue(o As Last, value As Double)
+        o.OverallHeelWidth = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder495
+    Friend Shared Sub SetValue(o As Last, value As Double)
+        o.OverallBallWidthPerp = value
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder06
+    ' The form's Template (MainForm.10, the plain twin of MainForm.9, calls it so; it is declared
+    ' nowhere): the form's values taken into the design, which is the form's BuildDocument.
+    Friend Shared Sub HideForm(f As MainForm)
+        f.BuildDocument()
+    End Sub
+    Friend Shared Sub Invoke(f As MainForm)
+        f.BuildDocument()
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder57
+    Friend Shared Function Absolute(value As Integer) As Integer
+        Return Math.Abs(value)
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder59
+    Friend Shared Sub ClearItems(items As ComboBox.ObjectCollection)
+        items.Clear()
+    End Sub
+End Class
+Friend NotInheritable Class SingletonHolder60
+    Friend Shared Function AddItem(items As ComboBox.ObjectCollection, item As Object) As Integer
+        Return items.Add(item)
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder61
+    Friend Shared Function GetText(c As Control) As String
+        Return c.Text
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder62
+    Friend Shared Sub SetText(c As Control, value As String)
+        c.Text = value
+    End Sub
 End Class

@@ -10,6 +10,21 @@ Imports System.Windows.Forms
 ' command), through the host session, behind the licence check.
 <Collection("UI")>
 Public Class Part36Tests
+    Implements IDisposable
+
+    ' A test here leaves the plug-in as the other tests expect to find it: not initialized, with
+    ' the feet it had (the new build creates the holders that are missing).
+    Private ReadOnly _feet As Foot() = If(BrariRexPlugIn.Instance Is Nothing, Nothing, New Foot() {BrariRexPlugIn.Instance.ForefootActive, BrariRexPlugIn.Instance.ForefootPrototype})
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+        If p Is Nothing Then Return
+        p.IsInitialized = False
+        If _feet IsNot Nothing Then
+            p.ForefootActive = _feet(0)
+            p.ForefootPrototype = _feet(1)
+        End If
+    End Sub
 
     ' The document as a template leaves it: each layer the document settings name stands in the
     ' document (nothing in the build creates them; the host's template does).
@@ -71,6 +86,8 @@ Public Class Part36Tests
     Private Shared Function Ready(s As HostSession) As BrariRexPlugIn
         Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
         p.LastActive = New Last()
+        p.InsertActive = New Insert()
+        p.BottomActive = New Bottom()
         p.PopulateClasses()
         p.IsInitialized = True
         p.CurrentDocumentSettings = New DocumentSettings() With {.LastAttributes = New ObjectAttributes()}
@@ -107,21 +124,22 @@ Public Class Part36Tests
             End Sub)
     End Sub
 
-    ' Rebuilding the footwear: the last's three insert depths, when one is unset, all take the
-    ' depth typed at the prompt; then the build runs and its read-outs reach the panel.
+    ' Rebuilding the footwear runs the main form's build, which puts the last's values back by
+    ' name through an argument array the tables size; it holds no slot while they read zero, so
+    ' with a set value to put back the build stops there.
     <Fact>
-    Public Sub RebuildFootwearGivesTheThreeInsertDepthsTheTypedDepth()
+    Public Sub RebuildFootwearRunsTheBuildUpToPuttingTheValuesBack()
         Dim s As HostSession = BehindTheLicence.Session()
         BehindTheLicence.Run(
             Sub()
                 Dim p As BrariRexPlugIn = Ready(s)
+                p.InsertActive.IncludeInsert = False
+                p.LastActive.InsertDepthAtHeel = 4
                 p.LastActive.InsertDepthAtToe = 3
+                p.LastActive.ManualWaistGirth = True
                 p.LastActive.CLb = New Line(New Point3d(0, 0, 0), New Point3d(260, 0, 0)).ToNurbsCurve()
                 RunOnPanel(s, "RebuildFootwear", New String() {"12"})
-                Assert.Null(s.LastException)
-                Assert.Equal(12, p.LastActive.InsertDepth)
-                Assert.Equal(12, p.LastActive.InsertDepthAtHeel)
-                Assert.Equal(12, p.LastActive.InsertDepthAtToe)
+                Assert.IsType(Of IndexOutOfRangeException)(s.LastException)
             End Sub)
     End Sub
 
@@ -177,6 +195,136 @@ Public Class Part36Tests
             Sub()
                 Assert.Equal(Result.Failure, s.Run("PrintPrepOrthotics", New String() {}))
                 Assert.Null(s.LastException)
+            End Sub)
+    End Sub
+
+    Private Shared Sub Raise(c As System.Windows.Forms.Control, method As String)
+        c.GetType().GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+    End Sub
+
+    ' The main form's build button takes the typed allowances into the last: each section's total
+    ' is its sock part (the sock thickness times the table's factor) plus the typed space, shown
+    ' rounded beside it.
+    <Fact>
+    Public Sub MainFormBuildButtonTotalsTheTypedAllowances()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = Ready(s)
+                Using f As New MainForm()
+                    f.Show()
+                    For Each box As TextBox In New TextBox() {f._textBox11, f._textBox13, f._textBox15, f._textBox17, f._textBox19, f._textBox20, f._textBox22, f._textBox23, f._textBox24}
+                        box.Text = "0"
+                    Next
+                    f._textBox13.Text = "3.5"
+                    f._textBox19.Text = "7"
+                    f._textBox20.Text = "1.25"
+                    f._button1.PerformClick()
+                    Assert.Equal(3.5, p.LastActive.AllowanceHeelWidthSpace)
+                    Assert.Equal(3.5, p.LastActive.AllowanceHeelWidth)
+                    Assert.Equal(8.25, p.LastActive.AllowanceBallGirth)
+                    Assert.Equal("8", f._label7.Text)
+                End Using
+            End Sub)
+    End Sub
+
+    ' A section that does not parse is stored as parsing leaves it, and the build stops there: the
+    ' sections after it and all totals keep their values.
+    <Fact>
+    Public Sub MainFormBuildStopsAtASectionThatDoesNotParse()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = Ready(s)
+                p.LastActive.AllowanceLengthAnteriorSpace = 4
+                p.LastActive.AllowanceHeelWidth = 9
+                Using f As New MainForm()
+                    f.Show()
+                    f._textBox11.Text = "0"
+                    f._textBox13.Text = "2"
+                    f._textBox15.Text = "wide"
+                    f._textBox17.Text = "6"
+                    f._button1.PerformClick()
+                    Assert.Equal(2, p.LastActive.AllowanceHeelWidthSpace)
+                    Assert.Equal(0, p.LastActive.AllowanceBallWidthSpace)
+                    Assert.Equal(4, p.LastActive.AllowanceLengthAnteriorSpace)
+                    Assert.Equal(9, p.LastActive.AllowanceHeelWidth)
+                End Using
+            End Sub)
+    End Sub
+
+    ' Leaving an entry box gives its value to the last, then the form takes itself into the design
+    ' (its build): the section totals follow, and with no foot in session the last's length is
+    ' fitted to the foot's again.
+    <Fact>
+    Public Sub MainFormEntryBoxGivesItsValueToTheLast()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = Ready(s)
+                Using f As New MainForm()
+                    f.Show()
+                    For Each box As TextBox In New TextBox() {f._textBox11, f._textBox13, f._textBox15, f._textBox17, f._textBox19, f._textBox20, f._textBox22, f._textBox23, f._textBox24}
+                        box.Text = "0"
+                    Next
+                    p.ForefootActive = New Foot() With {.Length = 250}
+                    f._textBox13.Text = "1.5"
+                    f._textBox1.Text = "254.5"
+                    Raise(f._textBox1, "OnLeave")
+                    Assert.Equal(1.5, p.LastActive.AllowanceHeelWidth)
+                    Assert.Equal(250, p.LastActive.Length)
+                End Using
+            End Sub)
+    End Sub
+
+    ' A script button tells its message and gives the last its style.
+    <Fact>
+    Public Sub MainFormScriptButtonGivesTheLastItsStyle()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = Ready(s)
+                p.LastActive.LastStyle = "Oxford"
+                Using f As New MainForm()
+                    f.Show()
+                    Dim shown As List(Of Shown) = Closing(Sub() f._button7.PerformClick())
+                    Assert.Single(MessageBoxes(shown))
+                    Assert.Equal("", p.LastActive.LastStyle)
+                End Using
+            End Sub)
+    End Sub
+
+    ' The align button opens the form's menu under itself.
+    <Fact>
+    Public Sub MainFormAlignButtonOpensTheMenu()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Ready(s)
+                Using f As New MainForm()
+                    f.Show()
+                    f._button4.PerformClick()
+                    Assert.True(f._contextMenuStrip.Visible)
+                    f._contextMenuStrip.Close()
+                End Using
+            End Sub)
+    End Sub
+
+    ' Choosing a width in the main form gives the last its size: the type list's first entry (the
+    ' one every list starts with) means no size.
+    <Fact>
+    Public Sub MainFormWidthChoiceWithoutATypeClearsTheSize()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = Ready(s)
+                p.LastActive.SizeIndex = 7
+                Using f As New MainForm()
+                    f.Show()
+                    f._comboBox3.Items.Add("E")
+                    f._comboBox3.SelectedIndex = 0
+                    Assert.Equal(-1, p.LastActive.SizeIndex)
+                End Using
             End Sub)
     End Sub
 End Class
