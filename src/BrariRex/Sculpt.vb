@@ -425,9 +425,9 @@ Namespace BrariRex
                     closestUpper = BrepClosestPoint.Invoke(upperBoundary, pickedPoint)
                     ' A pick closer than the scaled tolerance, SingletonHolder468 of the last
                     ' times a table value, to either boundary counts as on it.
-                    If PointDistance(closestUpper, pickedPoint) < SingletonHolder468.Invoke(lastModel) * DataTables.GetDouble(16) Then nearUpper = True
+                    If PointDistance.Invoke(closestUpper, pickedPoint) < SingletonHolder468.Invoke(lastModel) * DataTables.GetDouble(16) Then nearUpper = True
                     closestLower = BrepClosestPoint.Invoke(lowerBoundary, pickedPoint)
-                    If PointDistance(closestLower, pickedPoint) < SingletonHolder468.Invoke(lastModel) * DataTables.GetDouble(16) Then nearLower = True
+                    If PointDistance.Invoke(closestLower, pickedPoint) < SingletonHolder468.Invoke(lastModel) * DataTables.GetDouble(16) Then nearLower = True
                     ' With the boundary option on, a pick on either boundary skips the whole edit
                     ' for this pass; the SubD is still put back below.
                     If (nearLower Or nearUpper) AndAlso BoundarySetting.Invoke(docSettings) Then skipEdit = True
@@ -446,7 +446,7 @@ Namespace BrariRex
                                 ' Distance is measured from the vertex's surface point, not its
                                 ' control point, while the move below starts from the control
                                 ' point.
-                                Dim distance As Double = PointDistance(surfacePoint, pickedPoint)
+                                Dim distance As Double = PointDistance.Invoke(surfacePoint, pickedPoint)
                                 If distance < RadiusSetting.Invoke(docSettings) Then
                                     Dim isCrease As Boolean = False
                                     ' With the crease option on, crease vertices are never moved
@@ -462,9 +462,9 @@ Namespace BrariRex
                                         nearLower = False
                                         nearUpper = False
                                         closestUpper = BrepClosestPoint.Invoke(upperBoundary, surfacePoint)
-                                        If PointDistance(closestUpper, surfacePoint) < SingletonHolder468.Invoke(lastModel) * DataTables.GetDouble(16) Then nearUpper = True
+                                        If PointDistance.Invoke(closestUpper, surfacePoint) < SingletonHolder468.Invoke(lastModel) * DataTables.GetDouble(16) Then nearUpper = True
                                         closestLower = BrepClosestPoint.Invoke(lowerBoundary, surfacePoint)
-                                        If PointDistance(closestLower, surfacePoint) < SingletonHolder468.Invoke(lastModel) * DataTables.GetDouble(16) Then nearLower = True
+                                        If PointDistance.Invoke(closestLower, surfacePoint) < SingletonHolder468.Invoke(lastModel) * DataTables.GetDouble(16) Then nearLower = True
                                         If nearLower Or nearUpper Then
                                             ' A vertex on a boundary is left alone here only when
                                             ' both the boundary and crease options are on. Other
@@ -495,7 +495,7 @@ Namespace BrariRex
                                         Dim normal As Vector3d = MeshNormalEvaluator.Invoke(previewMesh, meshPoint)
                                         Dim offsetPoint As Point3d = MeshClosestPoint.Invoke(offsetMesh, surfacePoint)
                                         Dim offsetDirection As Vector3d = CurveFactory2.Invoke(offsetPoint, MeshPointLocation.Invoke(meshPoint))
-                                        Dim gap As Double = PointDistance(offsetPoint, MeshPointLocation.Invoke(meshPoint))
+                                        Dim gap As Double = PointDistance.Invoke(offsetPoint, MeshPointLocation.Invoke(meshPoint))
                                         ' The offset depth is the gap to the offset mesh, scaled
                                         ' by the factor as a share of the factor option's upper
                                         ' bound, then negated. With the factor at half that bound
@@ -999,7 +999,7 @@ Namespace BrariRex
                                 VertexMover.Invoke(bottomVertex, meshPoint, True)
                             Else
                                 Dim boundaryPoint As Point3d = BrepClosestPoint.Invoke(BottomUpperSurfaceReader.Invoke(bottomModel), bottomSurfacePoint)
-                                Dim gap As Double = PointDistance(boundaryPoint, bottomSurfacePoint)
+                                Dim gap As Double = PointDistance.Invoke(boundaryPoint, bottomSurfacePoint)
                                 Dim tag As SubDVertexTag = VertexTagReader.Invoke(bottomVertex)
                                 Dim isSharp As Boolean = False
                                 If tag = SubDVertexTag.Crease OrElse tag = SubDVertexTag.Corner Then isSharp = True

@@ -1,0 +1,5 @@
+Friend NotInheritable Class BottomRefresher
+    Friend Shared Function Refresh(o As Bottom, doc As Rhino.RhinoDoc, cancel As Boolean) As Boolean
+        Return o.CommitObject(doc, cancel)
+    End Function
+End Class

@@ -1,0 +1,8 @@
+Friend NotInheritable Class InsertRefresher
+    Friend Shared Function Invoke(o As Insert, doc As Rhino.RhinoDoc) As Boolean
+        Return o.DesignSurfaces(doc)
+    End Function
+    Friend Shared Sub Refresh(o As Insert, doc As Rhino.RhinoDoc, flag As Boolean)
+        o.AddGeometryObjects(doc, flag)
+    End Sub
+End Class
