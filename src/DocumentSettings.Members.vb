@@ -505,4 +505,27 @@ Partial Public Class DocumentSettings
     Public Property VacuumAttributes As Object
     Public Property FormAttributes As Object
     Public Property SurfaceLoftActive As Boolean
+    ' Part #38: the attribute sets of the sketch's layers that Last.BakeGeometry (Last.54.vb) adds its curves with.
+    Public Property Ec As ObjectAttributes
+    Public Property Ed As ObjectAttributes
+    Public Property Ee As ObjectAttributes
+    Public Property Ef As ObjectAttributes
+    Public Property Eg As ObjectAttributes
+    Public Property Eh As ObjectAttributes
+    Public Property Ei As ObjectAttributes
+    Public Property Ej As ObjectAttributes
+    Public Property Ep As ObjectAttributes
+    Public Property ic As ObjectAttributes
+    Public Property id As ObjectAttributes
+    Public Property ie As ObjectAttributes
+    Public Property ig As ObjectAttributes
+    Public Property ij As ObjectAttributes
+    Public Property index3d As ObjectAttributes
+    Public Property index3df As ObjectAttributes
+    Public Property index3dh As ObjectAttributes
+    Public Property index3e As ObjectAttributes
+    Public Property index3f As ObjectAttributes
+    Public Property index3g As ObjectAttributes
+    Public Property index3h As ObjectAttributes
+    Public Property re As ObjectAttributes
 End Class

@@ -149,12 +149,12 @@ Partial Public Class Last
                 If Ac_Script_Name_New.StartsWith("SF0") = True Then
 
                 Else
-                    stl = doc.Objects.AddCurve(Last_stl, dic.Ei)
+                    stlId = doc.Objects.AddCurve(Last_stl, dic.Ei)
                     str = doc.Objects.AddCurve(Last_str, dic.Ei)
 
                 End If
             Else
-                stl = doc.Objects.AddCurve(Last_stl, dic.Ei)
+                stlId = doc.Objects.AddCurve(Last_stl, dic.Ei)
                 str = doc.Objects.AddCurve(Last_str, dic.Ei)
 
             End If
@@ -166,7 +166,7 @@ Partial Public Class Last
 
 
                 Else
-                    stl = doc.Objects.AddCurve(sd_text, dic.Ei)
+                    stlId = doc.Objects.AddCurve(sd_text, dic.Ei)
                     ' VB names ignore case, so sd_text is the same member tested as Sd_text above.
                     ' stl and str become two separate document objects built from that one curve.
                     str = doc.Objects.AddCurve(sd_text, dic.Ei)
@@ -174,7 +174,7 @@ Partial Public Class Last
                 End If
             Else
 
-                stl = doc.Objects.AddCurve(sd_text, dic.Ei)
+                stlId = doc.Objects.AddCurve(sd_text, dic.Ei)
                 str = doc.Objects.AddCurve(sd_text, dic.Ei)
 
             End If

@@ -2083,4 +2083,185 @@ Partial Public Class Last
     ' Part #37 (the build buttons)
     ' Whether the last is separated from its bottom, as the bottom's commit (Bottom.14.vb) reads it.
     Public Property IsSeparated As Boolean
+    ' Part #38: what BakeGeometry and UpdateDimensions (Last.54.vb) read and write: the sketch
+    ' curves the drawing adds to the document (Last_...), the ids the document gives them back,
+    ' the sketch's switches and names, and the heights, levels and tilts that UpdateDimensions
+    ' moves.
+    Public Property Ac_Script_Kind As Integer
+    Public Property Ac_Script_Name_New As String
+    Public Property BackAngle As Double
+    Public Property BaseHeight As Double
+    Public Property BaseLevel As Double
+    Public Property BlendHeight As Double
+    Public Property BlendLevel As Double
+    Public Property BlendRatio As Double
+    Public Property Chair_Tri_Str_G As List(Of Curve)
+    Public Property Con_index As Integer
+    Public Property Confirm As Boolean
+    Public Property CurveTilt As Double
+    Public Property Footrest_New_index As Boolean
+    Public Property FrontAngle As Double
+    Public Property FrontTilt As Double
+    Public Property Front_back As Guid
+    Public Property GuideWidth As Double
+    Public Property Hinge_h As Guid
+    Public Property Last_Front_back As Curve
+    Public Property Last_Hinge_h As Curve
+    Public Property Last_LD As Curve
+    Public Property Last_Ldh As Curve
+    Public Property Last_Lgc As Curve
+    Public Property Last_Lrc As Curve
+    Public Property Last_Lrc_text As Curve
+    Public Property Last_Ls_arm As Curve
+    Public Property Last_Lsl As Curve
+    Public Property Last_Lslg As Curve
+    Public Property Last_Lsp1 As Curve
+    Public Property Last_Lsp2 As Curve
+    Public Property Last_Lsrc As Curve
+    Public Property Last_Lsrg As Curve
+    Public Property Last_Lst_gc As Curve
+    Public Property Last_Lst_gc_R As Curve
+    Public Property Last_Modify_Mirror_Base_Crv As Curve
+    Public Property Last_NLr_cushion_h As Curve
+    Public Property Last_NLr_support_line_1 As Curve
+    Public Property Last_Rdh As Curve
+    Public Property Last_Rear_S_Guid As Curve
+    Public Property Last_Rear_S_back_D As Curve
+    Public Property Last_Rear_back As Curve
+    Public Property Last_Rear_back_D As Curve
+    Public Property Last_Rear_lower As Curve
+    Public Property Last_Rear_rap_l As Curve
+    Public Property Last_Rear_up_line As Curve
+    Public Property Last_Rest_back As Curve
+    Public Property Last_Rest_lower As Curve
+    Public Property Last_Rest_rap As Curve
+    Public Property Last_Rest_up_line As Curve
+    Public Property Last_S_Screen_Line As Curve
+    Public Property Last_Seat_S_back_D As Curve
+    Public Property Last_Seat_back As Curve
+    Public Property Last_Seat_back_D As Curve
+    Public Property Last_Seat_rap As Curve
+    Public Property Last_Seat_upper As Curve
+    Public Property Last_Sketch_Base As Curve
+    Public Property Last_Str_2 As Curve
+    Public Property Last_Upper_h As Curve
+    Public Property Last_cr_text As Curve
+    Public Property Last_modify_mirror_yn As Boolean
+    Public Property Last_off As Double
+    Public Property Last_stl As Curve
+    Public Property Last_stl_2 As Curve
+    Public Property Last_str As Curve
+    Public Property Ldh As Guid
+    Public Property Lgc As Guid
+    Public Property LowerY1 As Double
+    Public Property LowerY2 As Double
+    Public Property LowerY3 As Double
+    Public Property LowerY4 As Double
+    Public Property Lrc As Guid
+    Public Property Lrc_text As Guid
+    Public Property Ls_arm As Guid
+    Public Property Lsl As Guid
+    Public Property Lslg As Guid
+    Public Property Lsp1 As Guid
+    Public Property Lsp2 As Guid
+    Public Property Lsrc As Guid
+    Public Property Lsrg As Guid
+    Public Property Lst_gc As Guid
+    Public Property Lst_gc_R As Guid
+    Public Property MidHeight As Double
+    Public Property Modify_Mirror_Base As Guid
+    Public Property NLr_cushion_h As Guid
+    Public Property NLr_support_line_1 As Guid
+    Public Property NewOff As Double
+    Public Property Pc_Name As String
+    Public Property Rdh As Guid
+    Public Property RearTilt As Double
+    Public Property Rear_S_back_D As Guid
+    Public Property Rear_S_guide As Guid
+    Public Property Rear_back As Guid
+    Public Property Rear_back_D As Guid
+    Public Property Rear_lower As Guid
+    Public Property Rear_plus As Boolean
+    Public Property Rear_rap_l As Guid
+    Public Property Rear_thick_merge As Boolean
+    Public Property Rear_up_line As Guid
+    Public Property Rest_back As Guid
+    Public Property Rest_lower As Guid
+    Public Property Rest_rap As Guid
+    Public Property Rest_up_line As Guid
+    Public Property S_Screen_Line As Guid
+    Public Property SeatAngle As Double
+    Public Property SeatTilt As Double
+    Public Property Seat_S_back_D As Guid
+    Public Property Seat_back As Guid
+    Public Property Seat_back_D As Guid
+    Public Property Seat_rap As Guid
+    Public Property Seat_upper As Guid
+    Public Property SectionPlane2 As Plane
+    Public Property SectionPlane7 As Plane
+    Public Property Sketch_Base As List(Of Curve)
+    Public Property Sketch_Front As List(Of Curve)
+    Public Property Sketch_Rear As List(Of Curve)
+    Public Property Sketch_Seat As List(Of Curve)
+    Public Property Sketch_Upper As List(Of Curve)
+    Public Property Stool_Con_Index As Integer
+    Public Property TopHeight As Double
+    Public Property TopLevel As Double
+    Public Property UpperY1 As Double
+    Public Property UpperY2 As Double
+    Public Property UpperY3 As Double
+    Public Property UpperY4 As Double
+    Public Property Upper_h As Guid
+    Public Property UseBackAngle As Boolean
+    Public Property UseSeatAngle As Boolean
+    Public Property [_text] As Curve
+    Public Property add_chstr As Boolean
+    Public Property cr_text As Curve
+    Public Property lcc As Guid
+    Public Property lcd As Guid
+    Public Property lct As Guid
+    Public Property rc_text As Curve
+    Public Property rz As Integer
+    Public Property sd_text As Curve
+    Public Property stl_2 As Guid
+    Public Property str_2 As Guid
+    Public Property type_Interlocking As Integer
+    Public Property LD As Guid
+    Public Property str As Guid
+    ''' <summary>
+    ''' The id of the sketch's stl curve. BakeGeometry wrote it to stl, which in this class is the
+    ''' last's STl measurement (a Double; VB names ignore case), so it is kept under this name.
+    ''' </summary>
+    Public Property stlId As Guid
+    ''' <summary>The footrest type of each configuration, indexed by Con_index.</summary>
+    Public Property rf_type As New List(Of Integer)
+    ''' <summary>The ids of each part's triangle stretcher curve once added to the document.</summary>
+    Public Property lst As New List(Of LastSketchPartIds)
+    ''' <summary>Each part's triangle stretcher curve, in the order of lst.</summary>
+    Public Property Last_lst As New List(Of LastSketchPartCurves)
+
+    ''' <summary>
+    ''' The document settings that hold the attribute sets of the sketch's layers: those of the
+    ''' active design. The unit system is the one the caller works in; the settings do not
+    ''' change with it.
+    ''' </summary>
+    Friend Function GetStorageDocumentSettings(unitSystem As UnitSystem) As DocumentSettings
+        Return BrariRex.BrariRexPlugIn.Instance.CurrentDocumentSettings
+    End Function
+
+    ''' <summary>
+    ''' Whether model-space distances change with the unit system: True for every unit system
+    ''' but millimetres, the one the sketch's sizes are given in.
+    ''' </summary>
+    Friend Function ModelSpace_Dis_Change(unitSystem As UnitSystem) As Boolean
+        Return unitSystem <> UnitSystem.Millimeters
+    End Function
+
+    ''' <summary>
+    ''' The factor that turns a height change into a tilt change at the given angle (degrees):
+    ''' the tangent of the angle. At zero degrees it is zero.
+    ''' </summary>
+    Friend Function AngleFactor(angle As Double) As Double
+        Return Math.Tan(angle * Math.PI / 180.0)
+    End Function
 End Class

@@ -56,3 +56,15 @@ Public Enum eEnumSlipType_NotatedUnit
     NULL
     mmcm
 End Enum
+
+' Part #38: one part of the sketch that Last.BakeGeometry (Last.54.vb) adds: its triangle
+' stretcher curve, and the id the document gives it.
+<Serializable>
+Public Class LastSketchPartCurves
+    Public Property Chair_Tri_Str_G As Rhino.Geometry.Curve
+End Class
+
+<Serializable>
+Public Class LastSketchPartIds
+    Public Property Chair_Tri_Str_G As Guid
+End Class

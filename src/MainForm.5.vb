@@ -44,7 +44,7 @@ Partial Friend NotInheritable Class MainForm
         ' Only the X slot receives it; the Y and Z slots get the table-13 value.
         If SizeXReader.GetSizeX(masterLast) > DataTables.GetDouble(28) Then
             lx = DataTables.GetDouble(28) - SizeXReader.GetSizeX(masterLast)
-            ' Part #38: Last.UpdateDimensions (Last.54.vb) waits (not yet built): ObjectScaler.Scale(masterLast, lx, SizeXReader.GetSizeX(masterLast), DataTables.GetDouble(13), SizeYReader.GetSizeY(masterLast), DataTables.GetDouble(13), SizeZReader.GetSizeZ(masterLast), DataTables.GetInt(2) <> 0)
+            ObjectScaler.Scale(masterLast, lx, SizeXReader.GetSizeX(masterLast), DataTables.GetDouble(13), SizeYReader.GetSizeY(masterLast), DataTables.GetDouble(13), SizeZReader.GetSizeZ(masterLast), DataTables.GetInt(2) <> 0)
             SizeXWriter.SetSizeX(masterLast, DataTables.GetDouble(28))
         ElseIf SizeXReader.GetSizeX(masterLast) = DataTables.GetDouble(13) Then
             SizeXWriter.SetSizeX(masterLast, DataTables.GetDouble(28))
@@ -55,7 +55,7 @@ Partial Friend NotInheritable Class MainForm
         ' one. Reordering the axes changes what each Scale call receives.
         If SizeYReader.GetSizeY(masterLast) > DataTables.GetDouble(28) Then
             ly = DataTables.GetDouble(28) - SizeYReader.GetSizeY(masterLast)
-            ' Part #38: Last.UpdateDimensions (Last.54.vb) waits (not yet built): ObjectScaler.Scale(masterLast, DataTables.GetDouble(13), SizeXReader.GetSizeX(masterLast), ly, SizeYReader.GetSizeY(masterLast), DataTables.GetDouble(13), SizeZReader.GetSizeZ(masterLast), DataTables.GetInt(2) <> 0)
+            ObjectScaler.Scale(masterLast, DataTables.GetDouble(13), SizeXReader.GetSizeX(masterLast), ly, SizeYReader.GetSizeY(masterLast), DataTables.GetDouble(13), SizeZReader.GetSizeZ(masterLast), DataTables.GetInt(2) <> 0)
             SizeYWriter.SetSizeY(masterLast, DataTables.GetDouble(28))
         ElseIf SizeYReader.GetSizeY(masterLast) = DataTables.GetDouble(13) Then
             SizeYWriter.SetSizeY(masterLast, DataTables.GetDouble(28))
@@ -64,7 +64,7 @@ Partial Friend NotInheritable Class MainForm
         Dim lz As Double
         If SizeZReader.GetSizeZ(masterLast) > DataTables.GetDouble(28) Then
             lz = DataTables.GetDouble(28) - SizeZReader.GetSizeZ(masterLast)
-            ' Part #38: Last.UpdateDimensions (Last.54.vb) waits (not yet built): ObjectScaler.Scale(masterLast, DataTables.GetDouble(13), SizeXReader.GetSizeX(masterLast), DataTables.GetDouble(13), SizeYReader.GetSizeY(masterLast), lz, SizeZReader.GetSizeZ(masterLast), DataTables.GetInt(2) <> 0)
+            ObjectScaler.Scale(masterLast, DataTables.GetDouble(13), SizeXReader.GetSizeX(masterLast), DataTables.GetDouble(13), SizeYReader.GetSizeY(masterLast), lz, SizeZReader.GetSizeZ(masterLast), DataTables.GetInt(2) <> 0)
             SizeZWriter.SetSizeZ(masterLast, DataTables.GetDouble(28))
         ElseIf SizeZReader.GetSizeZ(masterLast) = DataTables.GetDouble(13) Then
             SizeZWriter.SetSizeZ(masterLast, DataTables.GetDouble(28))
