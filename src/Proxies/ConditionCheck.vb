@@ -11,4 +11,7 @@ Friend NotInheritable Class ConditionCheck
     Friend Shared Function adjm(o As Last) As Boolean
         Return o.IncludeThongSlot
     End Function
+    Friend Shared Function Evaluate(l As Last) As Boolean
+        Return l.IncludeSandal
+    End Function
 End Class

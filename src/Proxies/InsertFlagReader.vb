@@ -6,4 +6,7 @@ Friend NotInheritable Class InsertFlagReader
     Friend Shared Function IsSet(b As Bottom) As Boolean
         Return b.IncludeBottom
     End Function
+    Friend Shared Function GetFlag(ByVal s As Insert) As Boolean
+        Return s.IncludeInsert
+    End Function
 End Class

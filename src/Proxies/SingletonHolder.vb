@@ -4080,3 +4080,8 @@ Friend NotInheritable Class SingletonHolder62
         c.Text = value
     End Sub
 End Class
+Friend NotInheritable Class SingletonHolder50
+    Friend Shared Function BuildSide(o As Insert, doc As Rhino.RhinoDoc, forPostProcessing As Boolean) As Boolean
+        Return o.DesignSandalBody(doc, forPostProcessing)
+    End Function
+End Class
