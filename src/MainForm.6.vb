@@ -246,10 +246,10 @@ Partial Friend NotInheritable Class MainForm
         ' below runs only when updateBottom is set.
         If FlagChecker.NeedsCheck(SingletonHolder457.GetInsert(SingletonHolder455.GetInstance())) Then
             If SingletonHolder574.CompareStrings(SingletonHolder573.GetLanguage(SingletonHolder455.GetInstance()), StringTable.GetString(68671), DataTables.GetInt(0) <> 0) = DataTables.GetInt(0) Then ConsoleOutput.WriteLine(StringTable.GetString(68539))
-            ' Part #41: an Insert member of the unbuilt Insert.NN partials waits (not yet built): If If(ConflictChecker.Validate(play, doc), 1, 0) = DataTables.GetInt(0) Then
-                ' SingletonHolder478.ShowMessage(StringTable.GetString(68487), CType(DataTables.GetInt(0), MsgBoxStyle), StringTable.GetString(68725))
-                ' Return DataTables.GetInt(0) <> 0
-            ' End If
+            If If(ConflictChecker.Validate(play, doc), 1, 0) = DataTables.GetInt(0) Then
+                SingletonHolder478.ShowMessage(StringTable.GetString(68487), CType(DataTables.GetInt(0), MsgBoxStyle), StringTable.GetString(68725))
+                Return DataTables.GetInt(0) <> 0
+            End If
             ConflictResolver.SetNeedsCheck(SingletonHolder457.GetInsert(SingletonHolder455.GetInstance()), DataTables.GetInt(0) <> 0)
         End If
 
@@ -310,10 +310,10 @@ Partial Friend NotInheritable Class MainForm
             If SideFlagReader.IsSet(SingletonHolder476.GetSettings(SingletonHolder455.GetInstance())) Then
                 If SingletonHolder574.CompareStrings(SingletonHolder573.GetLanguage(SingletonHolder455.GetInstance()), StringTable.GetString(68671), DataTables.GetInt(0) <> 0) = DataTables.GetInt(0) Then ConsoleOutput.WriteLine(StringTable.GetString(68429))
                 If SingletonHolder45.IsDebugMode(SingletonHolder455.GetInstance()) Then
-                    ' Part #41: Insert.DesignSandalBody (Insert.16.vb) waits (not yet built): SingletonHolder50.BuildSide(play, doc, insertOption)
+                    SingletonHolder50.BuildSide(play, doc, insertOption)
                 Else
                     Try
-                        ' Part #41: Insert.DesignSandalBody (Insert.16.vb) waits (not yet built): SingletonHolder50.BuildSide(play, doc, insertOption)
+                        SingletonHolder50.BuildSide(play, doc, insertOption)
                     Catch ex As Exception
                         Return DataTables.GetInt(0) <> 0
                     End Try
@@ -387,10 +387,10 @@ Partial Friend NotInheritable Class MainForm
             ' A manual-only insert update skips finishing but is still validated and saved or
             ' committed below.
             If updateInsert Then
-                ' Part #41: Insert.ApplyOptions (Insert.16.vb) waits (not yet built): If If(InsertFinisher.Finish(play, doc, showBase), 1, 0) = DataTables.GetInt(0) Then
-                    ' SingletonHolder478.ShowMessage(StringTable.GetString(67717), CType(DataTables.GetInt(0), MsgBoxStyle), StringTable.GetString(68725))
-                    ' Return DataTables.GetInt(0) <> 0
-                ' End If
+                If If(InsertFinisher.Finish(play, doc, showBase), 1, 0) = DataTables.GetInt(0) Then
+                    SingletonHolder478.ShowMessage(StringTable.GetString(67717), CType(DataTables.GetInt(0), MsgBoxStyle), StringTable.GetString(68725))
+                    Return DataTables.GetInt(0) <> 0
+                End If
             End If
         End If
 
@@ -412,10 +412,10 @@ Partial Friend NotInheritable Class MainForm
             Return DataTables.GetInt(0) <> 0
         Else
             If updateInsert Then
-                ' Part #41: an Insert member of the unbuilt Insert.NN partials waits (not yet built): If If(ConflictChecker.Validate(play, doc), 1, 0) = DataTables.GetInt(0) Then
-                    ' SingletonHolder478.ShowMessage(StringTable.GetString(67799), CType(DataTables.GetInt(0), MsgBoxStyle), StringTable.GetString(68725))
-                    ' Return DataTables.GetInt(0) <> 0
-                ' End If
+                If If(ConflictChecker.Validate(play, doc), 1, 0) = DataTables.GetInt(0) Then
+                    SingletonHolder478.ShowMessage(StringTable.GetString(67799), CType(DataTables.GetInt(0), MsgBoxStyle), StringTable.GetString(68725))
+                    Return DataTables.GetInt(0) <> 0
+                End If
             End If
             If updateBottom Then
                 ' Part #37: a Bottom member of the unbuilt Bottom.7-15 partials waits (not yet built): If If(SingletonHolder52.Validate(Unterboden, doc), 1, 0) = DataTables.GetInt(0) Then
