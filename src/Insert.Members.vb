@@ -475,6 +475,55 @@ Partial Public Class Insert
     Public Property VaoSizeX As Double
     Public Property VaoSizeY As Double
     Public Property VaoSizeZ As Double
+    ' Part #42 (VacuumForm): the insert the vacuum form drops onto the foot, its outline and guide.
+    ''' <summary>The insert exists when it is included (as InsertExistenceCheck reads it).</summary>
+    Public Function Exists() As Boolean
+        Return IncludeInsert
+    End Function
+    Public Property SubD As Rhino.Geometry.SubD
+    Public Property SubDID As Guid
+    Public Property TrimSubD As Rhino.Geometry.SubD
+    Public Property OutlineCurve As NurbsCurve
+    Public Property GuideCurve As NurbsCurve
+    Public Property AnchorPoint As Rhino.Geometry.Point
+
+    ''' <summary>
+    ''' Makes the SubD the vacuum form drops: a copy of the insert's top SubD (InsertTopSubD). One
+    ''' already made is kept unless fresh is set.
+    ''' </summary>
+    Public Sub Build(fresh As Boolean)
+        If InsertTopSubD Is Nothing Then Exit Sub
+        If fresh OrElse SubD Is Nothing Then SubD = DirectCast(InsertTopSubD.Duplicate(), Rhino.Geometry.SubD)
+    End Sub
+
+    ''' <summary>Adds the insert's SubD to the document with the insert's attributes and keeps its id.</summary>
+    Public Sub AddToDocument(doc As Rhino.RhinoDoc)
+        If SubD Is Nothing Then Exit Sub
+        Dim settings As DocumentSettings = BrariRex.BrariRexPlugIn.Instance.CurrentDocumentSettings
+        Dim attributes As Rhino.DocObjects.ObjectAttributes = If(settings Is Nothing, Nothing, TryCast(settings.InsertAttributes, Rhino.DocObjects.ObjectAttributes))
+        SubDID = If(attributes Is Nothing, doc.Objects.AddSubD(SubD), doc.Objects.AddSubD(SubD, attributes))
+    End Sub
+
+    ''' <summary>Redraws the document's views, first zooming the active view to its extents if asked.</summary>
+    Public Sub UpdateView(doc As Rhino.RhinoDoc, zoomExtents As Boolean)
+        If zoomExtents AndAlso doc.Views.ActiveView IsNot Nothing Then doc.Views.ActiveView.ActiveViewport.ZoomExtents()
+        doc.Views.Redraw()
+    End Sub
     ' Part #41 (Insert.17): the toe profile's height, drawn as DTProfileCSHeight beside the heel profile's HProfileCSHeight.
     Public Property TProfileCSHeight As Double
+    ' Part #42 (the fit commands, Commands.vb): the insert's variant slot and its named parameters,
+    ' and its height at a length position.
+    Public Property SlotID As Integer
+    Public Property Info As Dictionary(Of String, String) = New Dictionary(Of String, String)()
+    ''' <summary>The highest point of the insert's top (else its body) straight above the given X on the centre line; 0 where it has none.</summary>
+    Public Function HeightAtPos(x As Double) As Double
+        Dim body As Brep = If(InsertTop, InsertBody)
+        If body Is Nothing Then Return 0
+        Dim box As BoundingBox = body.GetBoundingBox(True)
+        Dim probe As New LineCurve(New Point3d(x, 0, box.Min.Z - 1), New Point3d(x, 0, box.Max.Z + 1))
+        Dim overlaps As Curve() = Nothing, hits As Point3d() = Nothing
+        Rhino.Geometry.Intersect.Intersection.CurveBrep(probe, body, 0.001, overlaps, hits)
+        If hits Is Nothing OrElse hits.Length = 0 Then Return 0
+        Return hits.Max(Function(h) h.Z)
+    End Function
 End Class
