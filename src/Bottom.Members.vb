@@ -4,6 +4,43 @@ Imports Rhino.Geometry
 Imports Rhino.DocObjects
 
 Partial Public Class Bottom
+    ' Part #42 (VacuumForm): the bottom's SubD body and id, its type number, its body; built when it has one.
+    Public Property SubD As SubD
+        Get
+            Return BodyMainSubD
+        End Get
+        Set(value As SubD)
+            BodyMainSubD = value
+        End Set
+    End Property
+    Public Property SubDID As Guid
+        Get
+            Return BodyMainSubDID
+        End Get
+        Set(value As Guid)
+            BodyMainSubDID = value
+        End Set
+    End Property
+    Public Property Kind As Double
+        Get
+            Return BottomTypeByNumber
+        End Get
+        Set(value As Double)
+            BottomTypeByNumber = value
+        End Set
+    End Property
+    Public Property Brep As Brep
+        Get
+            Return BodyMain
+        End Get
+        Set(value As Brep)
+            BodyMain = value
+        End Set
+    End Property
+    Public Property AutoFit As Boolean
+    Public Function Exists() As Boolean
+        Return BodyMain IsNot Nothing
+    End Function
     ' Part #42 (AdjustOrthoticToBlank): the bottom's plane is its heel profile's local plane.
     Public Property Plane As Plane
         Get

@@ -4,6 +4,108 @@ Imports Rhino.Geometry
 Imports Rhino.DocObjects
 
 Partial Public Class BrariRexPanel
+    ' Part #42 (VacuumForm): its measure, outline and section boxes are the panel's value boxes in
+    ' declaration order (measures 1-12, outline, sections 1-7).
+    Public ReadOnly Property txtMeasure1 As TextBox
+        Get
+            Return ValueBox1
+        End Get
+    End Property
+    Public ReadOnly Property txtMeasure2 As TextBox
+        Get
+            Return ValueBox2
+        End Get
+    End Property
+    Public ReadOnly Property txtMeasure3 As TextBox
+        Get
+            Return ValueBox3
+        End Get
+    End Property
+    Public ReadOnly Property txtMeasure4 As TextBox
+        Get
+            Return ValueBox4
+        End Get
+    End Property
+    Public ReadOnly Property txtMeasure5 As TextBox
+        Get
+            Return ValueBox5
+        End Get
+    End Property
+    Public ReadOnly Property txtMeasure6 As TextBox
+        Get
+            Return ValueBox6
+        End Get
+    End Property
+    Public ReadOnly Property txtMeasure7 As TextBox
+        Get
+            Return ValueBox7
+        End Get
+    End Property
+    Public ReadOnly Property txtMeasure8 As TextBox
+        Get
+            Return ValueBox8
+        End Get
+    End Property
+    Public ReadOnly Property txtMeasure9 As TextBox
+        Get
+            Return ValueBox9
+        End Get
+    End Property
+    Public ReadOnly Property txtMeasure10 As TextBox
+        Get
+            Return ValueBox10
+        End Get
+    End Property
+    Public ReadOnly Property txtMeasure11 As TextBox
+        Get
+            Return ValueBox11
+        End Get
+    End Property
+    Public ReadOnly Property txtMeasure12 As TextBox
+        Get
+            Return ValueBox12
+        End Get
+    End Property
+    Public ReadOnly Property txtOutlineLength As TextBox
+        Get
+            Return ValueBox13
+        End Get
+    End Property
+    Public ReadOnly Property txtSection1 As TextBox
+        Get
+            Return ValueBox14
+        End Get
+    End Property
+    Public ReadOnly Property txtSection2 As TextBox
+        Get
+            Return ValueBox15
+        End Get
+    End Property
+    Public ReadOnly Property txtSection3 As TextBox
+        Get
+            Return ValueBox16
+        End Get
+    End Property
+    Public ReadOnly Property txtSection4 As TextBox
+        Get
+            Return ValueBox17
+        End Get
+    End Property
+    Public ReadOnly Property txtSection5 As TextBox
+        Get
+            Return ValueBox18
+        End Get
+    End Property
+    Public ReadOnly Property txtSection6 As TextBox
+        Get
+            Return ValueBox19
+        End Get
+    End Property
+    Public ReadOnly Property txtSection7 As TextBox
+        Get
+            Return ValueBox20
+        End Get
+    End Property
     ' Part #42 (the fit commands): the button they switch off while they run, the panel's window.
     Public ReadOnly Property CheckableButton3 As Control
         Get

@@ -4,6 +4,13 @@ Imports Rhino.Geometry
 Imports Rhino.DocObjects
 
 Partial Public Class DocumentSettings
+    ' Part #42 (VacuumForm): the vacuum form's settings.
+    Public Property FormAttributes As Object
+    Public Property VacuumAttributes As Object
+    Public Property SurfaceLoftActive As Boolean
+    Public Property VacuumMeasure As Boolean
+    Public Property VacuumTrimInsert As Boolean
+    Public Property VacuumFitBottom As Boolean
     ' Part #42 (CopyObjectToMultiplePoints): the support points saved for placing copies.
     Public Property SupportSavedPoints As List(Of Vector3d) = New List(Of Vector3d)()
     ' Part #37 (the build buttons)

@@ -4,6 +4,15 @@ Imports Rhino.Geometry
 Imports Rhino.DocObjects
 
 Partial Public Class Foot
+    ' Part #42 (VacuumForm): the foot's mesh (its object is MeshId).
+    Public Property Mesh As Mesh
+        Get
+            Return FootMesh
+        End Get
+        Set(value As Mesh)
+            FootMesh = value
+        End Set
+    End Property
     ' Part #36 (main form): the calf and knee girths the panel shows beside the foot's other girths.
     Public Property CalfGirth As Double
     Public Property KneeGirth As Double

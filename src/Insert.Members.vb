@@ -4,6 +4,58 @@ Imports Rhino.Geometry
 Imports Rhino.DocObjects
 
 Partial Public Class Insert
+    ' Part #42 (VacuumForm): the insert's SubD top and id, its inclusion, its outline, and the trim
+    ' SubD, anchor and guide the vacuum form keeps on it.
+    Public Property Exists As Boolean
+        Get
+            Return IncludeInsert
+        End Get
+        Set(value As Boolean)
+            IncludeInsert = value
+        End Set
+    End Property
+    Public Property SubD As SubD
+        Get
+            Return InsertTopSubD
+        End Get
+        Set(value As SubD)
+            InsertTopSubD = value
+        End Set
+    End Property
+    Public Property SubDID As Guid
+        Get
+            Return InsertTopSubDID
+        End Get
+        Set(value As Guid)
+            InsertTopSubDID = value
+        End Set
+    End Property
+    Public Property OutlineCurve As NurbsCurve
+        Get
+            Return TopOutline
+        End Get
+        Set(value As NurbsCurve)
+            TopOutline = value
+        End Set
+    End Property
+    Public Property TrimSubD As SubD
+    Public Property AnchorPoint As Point
+    Public Property GuideCurve As Curve
+    ''' <summary>Rebuilds the insert in the active document as the build does (MainForm.RunBrariRexBuild), keeping its values, with or without the stored settings.</summary>
+    Public Sub Build(reuseSettings As Boolean)
+        MainForm.RunBrariRexBuild(RhinoDoc.ActiveDoc, reuseSettings, False, False, True, False, False, False, False, True, False)
+    End Sub
+    ''' <summary>Adds the insert's SubD to the document under the insert's attributes and keeps its id.</summary>
+    Public Sub AddToDocument(doc As RhinoDoc)
+        If InsertTopSubD Is Nothing Then Return
+        Dim attributes As ObjectAttributes = TryCast(BrariRex.BrariRexPlugIn.Instance.CurrentDocumentSettings?.InsertAttributes, ObjectAttributes)
+        InsertTopSubDID = doc.Objects.AddSubD(InsertTopSubD, attributes)
+    End Sub
+    ''' <summary>Redraws the views, zooming the active view to the model when asked.</summary>
+    Public Sub UpdateView(doc As RhinoDoc, zoomExtents As Boolean)
+        If zoomExtents AndAlso doc.Views.ActiveView IsNot Nothing Then doc.Views.ActiveView.ActiveViewport.ZoomExtents()
+        doc.Views.Redraw()
+    End Sub
     ' Part #42 (the fit commands, Commands.vb): the insert's variant slot and its named parameters,
     ' and its height at a length position.
     Public Property SlotID As Integer

@@ -4,6 +4,244 @@ Imports Rhino.Geometry
 Imports Rhino.DocObjects
 
 Partial Public Class Last
+    ' Part #42 (VacuumForm, another version's names): the last's four SubD bodies by open pipe
+    ' (trimmed by the orthotic) and SubD flag, with their breps and ids; its solid with and without
+    ' top, bottom, centre lines and top curves; the planes, sections and measures the vacuum form
+    ' reads and writes, which no other member holds (its quad count is QuadCount()).
+    Public Property Exists As Boolean
+        Get
+            Return Established
+        End Get
+        Set(value As Boolean)
+            Established = value
+        End Set
+    End Property
+    Public Property IsSubD As Boolean
+        Get
+            Return MakeSubD
+        End Get
+        Set(value As Boolean)
+            MakeSubD = value
+        End Set
+    End Property
+    Public Property IsOpenPipe As Boolean
+        Get
+            Return TrimLastByInsertSurface
+        End Get
+        Set(value As Boolean)
+            TrimLastByInsertSurface = value
+        End Set
+    End Property
+    Public Property ClosedSubD As SubD
+        Get
+            Return BLSubD
+        End Get
+        Set(value As SubD)
+            BLSubD = value
+        End Set
+    End Property
+    Public Property ClosedSubDBrep As Brep
+        Get
+            Return BLSubDBrep
+        End Get
+        Set(value As Brep)
+            BLSubDBrep = value
+        End Set
+    End Property
+    Public Property ClosedSubDID As Guid
+        Get
+            Return BLSubDID
+        End Get
+        Set(value As Guid)
+            BLSubDID = value
+        End Set
+    End Property
+    Public Property ClosedForm As SubD
+        Get
+            Return BLIASubD
+        End Get
+        Set(value As SubD)
+            BLIASubD = value
+        End Set
+    End Property
+    Public Property ClosedFormBrep As Brep
+        Get
+            Return BLIASubDBrep
+        End Get
+        Set(value As Brep)
+            BLIASubDBrep = value
+        End Set
+    End Property
+    Public Property ClosedFormID As Guid
+        Get
+            Return BLIASubDID
+        End Get
+        Set(value As Guid)
+            BLIASubDID = value
+        End Set
+    End Property
+    Public Property OpenPipeSubD As SubD
+        Get
+            Return BLTrimmedByOrthoticSubD
+        End Get
+        Set(value As SubD)
+            BLTrimmedByOrthoticSubD = value
+        End Set
+    End Property
+    Public Property OpenPipeSubDBrep As Brep
+        Get
+            Return BLTrimmedByOrthoticSubDBrep
+        End Get
+        Set(value As Brep)
+            BLTrimmedByOrthoticSubDBrep = value
+        End Set
+    End Property
+    Public Property OpenPipeSubDID As Guid
+        Get
+            Return BLTrimmedByOrthoticSubDID
+        End Get
+        Set(value As Guid)
+            BLTrimmedByOrthoticSubDID = value
+        End Set
+    End Property
+    Public Property OpenPipeForm As SubD
+        Get
+            Return BLIATrimmedByOrthoticSubD
+        End Get
+        Set(value As SubD)
+            BLIATrimmedByOrthoticSubD = value
+        End Set
+    End Property
+    Public Property OpenPipeFormBrep As Brep
+        Get
+            Return BLIATrimmedByOrthoticSubDBrep
+        End Get
+        Set(value As Brep)
+            BLIATrimmedByOrthoticSubDBrep = value
+        End Set
+    End Property
+    Public Property OpenPipeFormID As Guid
+        Get
+            Return BLIATrimmedByOrthoticSubDID
+        End Get
+        Set(value As Guid)
+            BLIATrimmedByOrthoticSubDID = value
+        End Set
+    End Property
+    Public Property ClosedBrep As Brep
+        Get
+            Return BLS
+        End Get
+        Set(value As Brep)
+            BLS = value
+        End Set
+    End Property
+    Public Property OpenPipeBrep As Brep
+        Get
+            Return BLSNoTop
+        End Get
+        Set(value As Brep)
+            BLSNoTop = value
+        End Set
+    End Property
+    Public Property BaseBrep As Brep
+        Get
+            Return BLB
+        End Get
+        Set(value As Brep)
+            BLB = value
+        End Set
+    End Property
+    Public Property SidePlane As Plane
+        Get
+            Return ProfileViewingPlane
+        End Get
+        Set(value As Plane)
+            ProfileViewingPlane = value
+        End Set
+    End Property
+    Public Property BottomLine As NurbsCurve
+        Get
+            Return CBL
+        End Get
+        Set(value As NurbsCurve)
+            CBL = value
+        End Set
+    End Property
+    Public Property ClosedCurve As NurbsCurve
+        Get
+            Return CLt
+        End Get
+        Set(value As NurbsCurve)
+            CLt = value
+        End Set
+    End Property
+    Public Property OpenPipeCurve As NurbsCurve
+        Get
+            Return CLTW
+        End Get
+        Set(value As NurbsCurve)
+            CLTW = value
+        End Set
+    End Property
+    Public Property EdgeCurve As NurbsCurve
+        Get
+            Return CLb
+        End Get
+        Set(value As NurbsCurve)
+            CLb = value
+        End Set
+    End Property
+    Public Property OpenEdgeCurve As NurbsCurve
+        Get
+            Return CLBW
+        End Get
+        Set(value As NurbsCurve)
+            CLBW = value
+        End Set
+    End Property
+    ''' <summary>Whether the last has a SubD body.</summary>
+    Public Function HasSubD() As Boolean
+        Return BLSubD IsNot Nothing
+    End Function
+    ''' <summary>Rebuilds the last in the active document as the build does (MainForm.RunBrariRexBuild), keeping its values, with or without the stored settings.</summary>
+    Public Sub Build(reuseSettings As Boolean)
+        MainForm.RunBrariRexBuild(RhinoDoc.ActiveDoc, reuseSettings, True, False, False, False, False, False, False, True, False)
+    End Sub
+    Public Property Thickness As Double
+    Public Property FlangeThickness As Double
+    Public Property BasePlane As Plane
+    Public Property SectionPlane1 As Plane
+    Public Property SectionPlane3 As Plane
+    Public Property SectionPlane4 As Plane
+    Public Property SectionPlane5 As Plane
+    Public Property SectionPlane6 As Plane
+    Public Property SectionCurve1 As NurbsCurve
+    Public Property SectionCurve2 As NurbsCurve
+    Public Property SectionCurve3 As NurbsCurve
+    Public Property SectionCurve4 As NurbsCurve
+    Public Property SectionCurve5 As NurbsCurve
+    Public Property SectionCurve6 As NurbsCurve
+    Public Property SectionCurve7 As NurbsCurve
+    Public Property SectionLength1 As Double
+    Public Property SectionLength2 As Double
+    Public Property SectionLength3 As Double
+    Public Property SectionLength4 As Double
+    Public Property SectionLength5 As Double
+    Public Property SectionLength6 As Double
+    Public Property SectionLength7 As Double
+    Public Property Measure1 As Double
+    Public Property Measure2 As Double
+    Public Property Measure3 As Double
+    Public Property Measure4 As Double
+    Public Property Measure5 As Double
+    Public Property Measure6 As Double
+    Public Property Measure7 As Double
+    Public Property Measure8 As Double
+    Public Property Measure9 As Double
+    Public Property Measure10 As Double
+    Public Property Measure11 As Double
+    Public Property Measure12 As Double
     ' Part #42 (the fit commands, Commands.vb): the last's size number the fit maps to a foot length.
     Public Property IpsLast As Double
     ' Part #38 (commands that change the last)

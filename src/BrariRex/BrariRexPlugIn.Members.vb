@@ -5,6 +5,13 @@ Imports Rhino.DocObjects
 
 Namespace BrariRex
 Partial Public Class BrariRexPlugIn
+    ' Part #42 (VacuumForm): the document's state (IsInitialized, Initialize).
+    Public Function IsDocumentLoaded() As Boolean
+        Return IsInitialized
+    End Function
+    Public Sub LoadDocument(doc As RhinoDoc, deleteObjects As Boolean, addObjects As Boolean, scriptable As Boolean)
+        Initialize(doc, deleteObjects, addObjects, scriptable)
+    End Sub
     ' Part #42 (the fit commands): whether the 3D mouse library started; a parameter by group and
     ' name from a part's named parameters, or the default.
     Public Property blnNavLibSuccessfullyInitialized As Boolean

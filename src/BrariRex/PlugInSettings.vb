@@ -19,5 +19,18 @@ Public Class PlugInSettings
             Return BrariRexPlugIn.Instance.CurrentDocumentSettings.CurrentlyEditing
         End Get
     End Property
+
+    ''' <summary>Whether a bottom has been built (the active bottom has a body).</summary>
+    Public ReadOnly Property BottomAdded As Boolean
+        Get
+            Dim b As Bottom = BrariRexPlugIn.Instance.BottomActive
+            Return b IsNot Nothing AndAlso b.Exists()
+        End Get
+    End Property
+
+    ''' <summary>The plug-in's settings read where a command takes them as the document's settings.</summary>
+    Public Shared Widening Operator CType(settings As PlugInSettings) As DocumentSettings
+        Return BrariRexPlugIn.Instance.CurrentDocumentSettings
+    End Operator
 End Class
 End Namespace

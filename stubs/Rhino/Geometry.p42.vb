@@ -8,4 +8,11 @@ Namespace Rhino.Geometry
         End Function
     End Class
 
+    Partial Public Class Curve
+        ''' <summary>Joins as the two-argument join does; the stand-in keeps each piece's direction either way.</summary>
+        Public Shared Function JoinCurves(inputCurves As IEnumerable(Of Curve), joinTolerance As Double, preserveDirection As Boolean) As Curve()
+            Return JoinCurves(inputCurves, joinTolerance)
+        End Function
+    End Class
+
 End Namespace

@@ -629,4 +629,84 @@ Public Class Part42Tests
                 End Try
             End Sub)
     End Sub
+    Private Shared Function VacuumSetup(p As BrariRexPlugIn, l As Last) As Last
+        p.CurrentDocumentSettings = New DocumentSettings() With {.LastAttributes = New ObjectAttributes(), .FormAttributes = New ObjectAttributes()}
+        p.LastActive = l
+        p.InsertActive = New Insert()
+        p.BottomActive = New Bottom()
+        p.ForefootActive = New Foot()
+        p.IsInitialized = True
+        Return l
+    End Function
+
+    ' The vacuum form frees the plug-in and its panel, then needs a last with a SubD body: without
+    ' one it says so and ends; a bottom already built stops it with a message before that.
+    <Fact>
+    Public Sub VacuumFormNeedsALastWithASubDAndNoBottomYet()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+                VacuumSetup(p, New Last() With {.Established = True})
+                Dim panel As BrariRexPanel = OpenedPanel()
+                Try
+                    p.IsSuspended = True
+                    panel.Enabled = False
+                    Dim r As Result
+                    Dim shown As List(Of Shown) = Closing(Sub() r = s.Run("VacuumForm", New String() {}))
+                    Assert.Equal(Result.Success, r)
+                    Assert.Single(MessageBoxes(shown))
+                    Assert.False(p.IsSuspended)
+                    Assert.True(panel.Enabled)
+                    p.BottomActive = New Bottom() With {.BodyMain = Box(0, -40, -20, 250, 40, 0)}
+                    shown = Closing(Sub() r = s.Run("VacuumForm", New String() {}))
+                    Assert.Equal(Result.Failure, r)
+                    Assert.Single(MessageBoxes(shown))
+                Finally
+                    Panels.ClosePanel(BrariRexPanel.PanelId)
+                End Try
+            End Sub)
+    End Sub
+
+    ' With an included insert and a last that is not made as a SubD, the form or the insert is
+    ' chosen from a list; cancelling the list ends the command before anything is built.
+    <Fact>
+    Public Sub VacuumFormOffersTheInsertAndStopsWhenTheChoiceIsCancelled()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+                VacuumSetup(p, New Last() With {.Established = True, .BLSubD = New SubD()})
+                p.InsertActive.IncludeInsert = True
+                OpenedPanel()
+                Try
+                    Assert.Equal(Result.Success, s.Run("VacuumForm", New String() {}))
+                    Assert.Null(s.LastException)
+                    Assert.True(s.Doc.Views.RedrawEnabled)
+                Finally
+                    Panels.ClosePanel(BrariRexPanel.PanelId)
+                End Try
+            End Sub)
+    End Sub
+
+    ' The chosen form is rebuilt (the build of the main form) before its SubD is read; with the
+    ' hidden tables empty the build stops at its first table-sized list.
+    <Fact>
+    Public Sub VacuumFormRebuildsTheFormFirst()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+                VacuumSetup(p, New Last() With {.Established = True, .BLSubD = New SubD()})
+                OpenedPanel()
+                Try
+                    Assert.Equal(Result.Failure, s.Run("VacuumForm", New String() {}))
+                    Assert.IsType(Of IndexOutOfRangeException)(s.LastException)
+                    Assert.Contains("RunBrariRexBuild", s.LastException.StackTrace)
+                Finally
+                    s.Doc.Views.RedrawEnabled = True
+                    Panels.ClosePanel(BrariRexPanel.PanelId)
+                End Try
+            End Sub)
+    End Sub
 End Class
