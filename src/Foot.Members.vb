@@ -4,15 +4,6 @@ Imports Rhino.Geometry
 Imports Rhino.DocObjects
 
 Partial Public Class Foot
-    ' Part #42 (VacuumForm): the foot's mesh (its object is MeshId).
-    Public Property Mesh As Mesh
-        Get
-            Return FootMesh
-        End Get
-        Set(value As Mesh)
-            FootMesh = value
-        End Set
-    End Property
     ' Part #36 (main form): the calf and knee girths the panel shows beside the foot's other girths.
     Public Property CalfGirth As Double
     Public Property KneeGirth As Double
@@ -437,4 +428,13 @@ Partial Public Class Foot
     Public Function AkSpacing() As Double
         Return Length
     End Function
+    ' Part #42 (VacuumForm): the foot's mesh the vacuum form drops onto (FootMesh).
+    Public Property Mesh As Rhino.Geometry.Mesh
+        Get
+            Return FootMesh
+        End Get
+        Set(value As Rhino.Geometry.Mesh)
+            FootMesh = value
+        End Set
+    End Property
 End Class

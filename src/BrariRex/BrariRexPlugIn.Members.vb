@@ -5,13 +5,6 @@ Imports Rhino.DocObjects
 
 Namespace BrariRex
 Partial Public Class BrariRexPlugIn
-    ' Part #42 (VacuumForm): the document's state (IsInitialized, Initialize).
-    Public Function IsDocumentLoaded() As Boolean
-        Return IsInitialized
-    End Function
-    Public Sub LoadDocument(doc As RhinoDoc, deleteObjects As Boolean, addObjects As Boolean, scriptable As Boolean)
-        Initialize(doc, deleteObjects, addObjects, scriptable)
-    End Sub
     ' Part #42 (the fit commands): whether the 3D mouse library started; a parameter by group and
     ' name from a part's named parameters, or the default.
     Public Property blnNavLibSuccessfullyInitialized As Boolean
@@ -437,5 +430,12 @@ Partial Public Class BrariRexPlugIn
             Return ForefootActive
         End Get
     End Property
+    ' Part #42 (VacuumForm): the document load under the names the vacuum form uses.
+    Public Function IsDocumentLoaded() As Boolean
+        Return IsInitialized
+    End Function
+    Public Sub LoadDocument(doc As RhinoDoc, deleteObjects As Boolean, addObjects As Boolean, scriptable As Boolean)
+        Initialize(doc, deleteObjects, addObjects, scriptable)
+    End Sub
 End Class
 End Namespace

@@ -20,17 +20,7 @@ Public Class PlugInSettings
         End Get
     End Property
 
-    ''' <summary>Whether a bottom has been built (the active bottom has a body).</summary>
-    Public ReadOnly Property BottomAdded As Boolean
-        Get
-            Dim b As Bottom = BrariRexPlugIn.Instance.BottomActive
-            Return b IsNot Nothing AndAlso b.Exists()
-        End Get
-    End Property
-
-    ''' <summary>The plug-in's settings read where a command takes them as the document's settings.</summary>
-    Public Shared Widening Operator CType(settings As PlugInSettings) As DocumentSettings
-        Return BrariRexPlugIn.Instance.CurrentDocumentSettings
-    End Operator
+    ' Part #42 (VacuumForm): whether a bottom has been added, which stops the vacuum form.
+    Public Property BottomAdded As Boolean
 End Class
 End Namespace
