@@ -495,4 +495,22 @@ Partial Public Class DocumentSettings
     Public Function CreateAttributes() As Object
         Return InsertAttributes
     End Function
+    ' Part #37 (the build buttons): the choices and attributes the insert's morphed-curve add steps
+    ' (Insert.27.vb) read; Plane is the plane being edited, which they set before adding.
+    Public Property Plane As Plane
+        Get
+            Return PlaneBeingEdited
+        End Get
+        Set(value As Plane)
+            PlaneBeingEdited = value
+        End Set
+    End Property
+    Public Property ImportBackCurve As Boolean
+    Public Property ImportSurfaces As Boolean
+    Public Property ImportSides As Boolean
+    Public Property ImportProjections As Boolean
+    Public Property BackCurveAttributes As ObjectAttributes
+    Public Property EdgeAttributes As ObjectAttributes
+    Public Property MiddleAttributes As ObjectAttributes
+    Public Property SurfaceAttributes As ObjectAttributes
 End Class

@@ -475,4 +475,93 @@ Partial Public Class Insert
     Public Property VaoSizeX As Double
     Public Property VaoSizeY As Double
     Public Property VaoSizeZ As Double
+    ' Part #37 (the build buttons): the morphed design's curves, surfaces and plane, main and
+    ' alternate, that the insert's morphed-curve add steps (Insert.27.vb) add, and their ids.
+    Public Property HasAngle As Boolean
+    Public Property MorphPlane As Plane
+    Public Property ToCurveList As List(Of NurbsCurve)
+    Public Property BacktoCurve As Curve
+    Public Property BacktoSurface As Brep
+    Public Property FronttoSurface As Brep
+    Public Property TopToSurface As Brep
+    Public Property BottomToSurface As Brep
+    Public Property LeftToSurface As Brep
+    Public Property RightToSurface As Brep
+    Public Property AngleToSurface As Brep
+    Public Property AngleToSurface2 As Brep
+    Public Property UpperOffsetSurface As Brep
+    Public Property LowerOffsetSurface As Brep
+    Public Property EnvelopeSideClipCrv1 As Curve
+    Public Property EnvelopeSideClipCrv2 As Curve
+    Public Property EnvelopeFrontClipCurve As Curve
+    Public Property AngleCurve As Curve
+    Public Property UpperOffsetCurve As Curve
+    Public Property LowerOffsetCurve As Curve
+    Public Property NestingWire As Curve
+    Public Property EnvelopeProjectionBottom As Surface
+    Public Property EnvelopeProjectionTop As Surface
+    Public Property MaxBackPart As Guid
+    Public Property MaxBack As Guid
+    Public Property MaxBackSrf As Guid
+    Public Property MaxFrontSrf As Guid
+    Public Property MaxTopSrf As Guid
+    Public Property MaxBottomSrf As Guid
+    Public Property MaxLeftSrf As Guid
+    Public Property MaxRightSrf As Guid
+    Public Property EnvelopeSideClipCrv1Ob As Guid
+    Public Property EnvelopeSideClipCrv2Ob As Guid
+    Public Property EnvelopeFrontClipCurveOb As Guid
+    Public Property MaxAngleSrf As Guid
+    Public Property MaxAngleSrf2 As Guid
+    Public Property AngleCurveOb As Guid
+    Public Property UpperOffsetSrfOb As Guid
+    Public Property LowerOffsetSrfOb As Guid
+    Public Property UpperOffsetCurveOb As Guid
+    Public Property LowerOffsetCurveOb As Guid
+    Public Property NestingWireOb As Guid
+    Public Property EnvelopeProjectionBottomOb As Guid
+    Public Property EnvelopeProjectionTopOb As Guid
+    Public Property MorphPlaneAlt As Plane
+    Public Property ToCurveListAlt As List(Of NurbsCurve)
+    Public Property BacktoCurveAlt As Curve
+    Public Property BacktoSurfaceAlt As Brep
+    Public Property FronttoSurfaceAlt As Brep
+    Public Property TopToSurfaceAlt As Brep
+    Public Property BottomToSurfaceAlt As Brep
+    Public Property LeftToSurfaceAlt As Brep
+    Public Property RightToSurfaceAlt As Brep
+    Public Property AngleToSurfaceAlt As Brep
+    Public Property AngleToSurface2Alt As Brep
+    Public Property UpperOffsetSurfaceAlt As Brep
+    Public Property LowerOffsetSurfaceAlt As Brep
+    Public Property EnvelopeSideClipCrv1Alt As Curve
+    Public Property EnvelopeSideClipCrv2Alt As Curve
+    Public Property EnvelopeFrontClipCurveAlt As Curve
+    Public Property AngleCurveAlt As Curve
+    Public Property UpperOffsetCurveAlt As Curve
+    Public Property LowerOffsetCurveAlt As Curve
+    Public Property NestingWireAlt As Curve
+    Public Property EnvelopeProjectionBottomAlt As Surface
+    Public Property EnvelopeProjectionTopAlt As Surface
+    Public Property MaxBackPartAlt As Guid
+    Public Property MaxBackAlt As Guid
+    Public Property MaxBackSrfAlt As Guid
+    Public Property MaxFrontSrfAlt As Guid
+    Public Property MaxTopSrfAlt As Guid
+    Public Property MaxBottomSrfAlt As Guid
+    Public Property MaxLeftSrfAlt As Guid
+    Public Property MaxRightSrfAlt As Guid
+    Public Property EnvelopeSideClipCrv1AltOb As Guid
+    Public Property EnvelopeSideClipCrv2AltOb As Guid
+    Public Property EnvelopeFrontClipCurveAltOb As Guid
+    Public Property MaxAngleSrfAlt As Guid
+    Public Property MaxAngleSrf2Alt As Guid
+    Public Property AngleCurveAltOb As Guid
+    Public Property UpperOffsetSrfAltOb As Guid
+    Public Property LowerOffsetSrfAltOb As Guid
+    Public Property UpperOffsetCurveAltOb As Guid
+    Public Property LowerOffsetCurveAltOb As Guid
+    Public Property NestingWireAltOb As Guid
+    Public Property EnvelopeProjectionBottomAltOb As Guid
+    Public Property EnvelopeProjectionTopAltOb As Guid
 End Class

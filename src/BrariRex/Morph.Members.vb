@@ -145,6 +145,17 @@ Partial Public Class Morph
     Public Shared Function ResolveStateKey(index As Integer) As Integer
         Return DataTables.GetInt(index)
     End Function
+
+    ' Part #37 (the build buttons): the morph's back continuation edges and middle curves, main and
+    ' alternate, that the insert's morphed-curve add steps (Insert.27.vb) add, and their ids.
+    Public Property BackContinueEdge As Curve
+    Public Property BackContinueEdgeId As Guid
+    Public Property CMid As Curve
+    Public Property CMidId As Guid
+    Public Property BackContinueEdgeAlt As Curve
+    Public Property BackContinueEdgeAltId As Guid
+    Public Property CMidAlt As Curve
+    Public Property CMidAltId As Guid
 End Class
 
 Partial Public Class NewMorphScriptable
