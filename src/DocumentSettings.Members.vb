@@ -495,6 +495,14 @@ Partial Public Class DocumentSettings
     Public Function CreateAttributes() As Object
         Return InsertAttributes
     End Function
+    ' Part #42 (VacuumForm): its choices (measure, trim the insert, fit the bottom), the attributes
+    ' of the vacuum object and the form, and the surface loft in progress.
+    Public Property VacuumMeasure As Boolean
+    Public Property VacuumTrimInsert As Boolean
+    Public Property VacuumFitBottom As Boolean
+    Public Property VacuumAttributes As Object
+    Public Property FormAttributes As Object
+    Public Property SurfaceLoftActive As Boolean
     ' Part #37 (the build buttons): the choices and attributes the insert's morphed-curve add steps
     ' (Insert.27.vb) read; Plane is the plane being edited, which they set before adding.
     Public Property Plane As Plane
@@ -513,4 +521,6 @@ Partial Public Class DocumentSettings
     Public Property EdgeAttributes As ObjectAttributes
     Public Property MiddleAttributes As ObjectAttributes
     Public Property SurfaceAttributes As ObjectAttributes
+    ' Part #42 (CopyObjectToMultiplePoints): the support points saved for placing copies.
+    Public Property SupportSavedPoints As List(Of Vector3d) = New List(Of Vector3d)()
 End Class

@@ -31,8 +31,11 @@ Friend NotInheritable Class BrepSelector
     Friend Shared Function [Select](s As DocumentSettings) As Object
         Return s.ShowSurfacesWhenUpdating
     End Function
-    Friend Shared Function abcm(o As DocumentSettings) As Boolean
-        Return o.CurrentlyEditing
+    Friend Shared Function Pick(s As DocumentSettings) As Object
+        Return s.ShowSurfacesWhenUpdating
+    End Function
+    Friend Shared Function abcm(s As DocumentSettings) As Object
+        Return s.ShowSurfacesWhenUpdating
     End Function
     Friend Shared Function GetValue(o As DocumentSettings) As Object
         Return o.CurrentlyEditing

@@ -903,7 +903,15 @@ Friend NotInheritable Class SingletonSlot302
         o.DHCSlAngleID = value
     End Sub
 End Class
+Friend NotInheritable Class SingletonSlot001
+    Friend Shared Sub ahro(o As Insert, value As Rhino.Geometry.AngularDimension)
+        o.DMmCSlAngle = value
+    End Sub
+End Class
 Friend NotInheritable Class SingletonSlot002
+    Friend Shared Function ahrq(o As Insert) As Rhino.Geometry.AngularDimension
+        Return o.DMmCSlAngle
+    End Function
     Friend Shared Function GetValue(o As Insert) As Rhino.Geometry.AngularDimension
         Return o.DTCSlAngle
     End Function
