@@ -61,7 +61,7 @@ Public Class ExportSupportParameters
     CurveSelectionHelper.Update(SingletonHolder479.GetTarget(SingletonHolder455.GetPlugIn()), SingletonHolder456.GetLast(SingletonHolder455.GetPlugIn()), SingletonHolder457.GetModel(SingletonHolder455.GetPlugIn()))
     ' Converting the support data must come before ResultFiller reads that same data into the
     ' dictionary.
-    ' Part #37: Bottom.ApplyThicknessScaling (Bottom.7.vb) waits (not yet built): CurveConverter.Convert(SingletonHolder535.GetData(SingletonHolder455.GetPlugIn()), SingletonHolder456.GetLast(SingletonHolder455.GetPlugIn()))
+    CurveConverter.Convert(SingletonHolder535.GetData(SingletonHolder455.GetPlugIn()), SingletonHolder456.GetLast(SingletonHolder455.GetPlugIn()))
     Meh_Save_Parameter_Dictionary = DictionaryFactory.Create()
     ResultFiller.Fill(SingletonHolder535.GetData(SingletonHolder455.GetPlugIn()), Meh_Save_Parameter_Dictionary)
     Measurement_To_Export_File = FileDialogFactory.Create()
