@@ -3461,19 +3461,19 @@ Friend NotInheritable Class SingletonHolder1002
 End Class
 Friend NotInheritable Class SingletonHolder519
     Friend Shared Function GetValue(l As Last) As Double
-        Return l.FeatherEdgeType
+        Return l.AllowanceBallLineAngle
     End Function
     Friend Shared Function GetFactorKey(o As Last) As Double
         Return o.AllowanceBallLineAngle
     End Function
     Friend Shared Function Read(ByVal l As Last) As Double
-        Return l.HeelGapTotal
+        Return l.AllowanceBallLineAngle
     End Function
     Friend Shared Function GetAngle(o As Last) As Double
         Return o.AllowanceBallLineAngle
     End Function
     Friend Shared Function GetJewelType(l As Last) As Double
-        Return l.FeatherEdgeType
+        Return l.AllowanceBallLineAngle
     End Function
 End Class
 Friend NotInheritable Class SingletonHolder491
@@ -3582,7 +3582,7 @@ Friend NotInheritable Class SingletonHolder07
         b.DontGradeSupportBase = value
     End Sub
     Friend Shared Sub SetFlag(o As Bottom, value As Boolean)
-        o.Positioned = value
+        o.DontGradeSupportBase = value
     End Sub
 End Class
 Friend NotInheritable Class SingletonHolder09

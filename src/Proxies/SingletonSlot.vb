@@ -45,7 +45,7 @@ Friend NotInheritable Class SingletonSlot069
 End Class
 Friend NotInheritable Class SingletonSlot055
     Friend Shared Function Read(ByVal s As DocumentSettings) As Object
-        Return s.ShowControlPointSpacingDimensions
+        Return s.ShowLinearDimensions
     End Function
     Friend Shared Function GetValue(settings As DocumentSettings) As Object
         Return settings.ShowLinearDimensions
@@ -56,7 +56,7 @@ Friend NotInheritable Class SingletonSlot055
 End Class
 Friend NotInheritable Class SingletonSlot062
     Friend Shared Function Read(ByVal s As DocumentSettings) As Object
-        Return s.ShowRadialDimensions
+        Return s.ShowControlPointSpacingDimensions
     End Function
     Friend Shared Function GetValue(settings As DocumentSettings) As Object
         Return settings.ShowControlPointSpacingDimensions
@@ -67,7 +67,7 @@ Friend NotInheritable Class SingletonSlot062
 End Class
 Friend NotInheritable Class SingletonSlot067
     Friend Shared Function Read(ByVal s As DocumentSettings) As Object
-        Return s.ShowSurfacesWhenUpdating
+        Return s.ShowAngularDimensions
     End Function
     Friend Shared Function GetValue(settings As DocumentSettings) As Object
         Return settings.ShowAngularDimensions
@@ -78,7 +78,7 @@ Friend NotInheritable Class SingletonSlot067
 End Class
 Friend NotInheritable Class SingletonSlot071
     Friend Shared Function Read(ByVal s As DocumentSettings) As Object
-        Return s.ShowLinearDimensions
+        Return s.ShowRadialDimensions
     End Function
     Friend Shared Function GetValue(settings As DocumentSettings) As Object
         Return settings.ShowRadialDimensions
@@ -97,7 +97,7 @@ Friend NotInheritable Class SingletonSlot213
 End Class
 Friend NotInheritable Class SingletonSlot072
     Friend Shared Function Read(ByVal s As DocumentSettings) As Object
-        Return s.ShowAngularDimensions
+        Return s.ShowAnnotationDimensions
     End Function
     Friend Shared Function GetValue(settings As DocumentSettings) As Object
         Return settings.ShowAnnotationDimensions
@@ -220,7 +220,7 @@ Friend NotInheritable Class SingletonSlot190
 End Class
 Friend NotInheritable Class SingletonSlot191
     Friend Shared Sub Store(l As Last, value As Rhino.Geometry.Brep)
-        l.BLSubDBrep = value
+        l.BLTrimmedByOrthoticSubDBrep = value
     End Sub
     Friend Shared Sub Apply(ByVal l As Last, ByVal value As Rhino.Geometry.Brep)
         l.BLTrimmedByOrthoticSubDBrep = value
@@ -228,7 +228,7 @@ Friend NotInheritable Class SingletonSlot191
 End Class
 Friend NotInheritable Class SingletonSlot192
     Friend Shared Function [Get](l As Last) As Rhino.Geometry.Brep
-        Return l.BLSubDBrep
+        Return l.BLTrimmedByOrthoticSubDBrep
     End Function
     Friend Shared Function Read(ByVal l As Last) As Rhino.Geometry.Brep
         Return l.BLTrimmedByOrthoticSubDBrep
@@ -236,7 +236,7 @@ Friend NotInheritable Class SingletonSlot192
 End Class
 Friend NotInheritable Class SingletonSlot194
     Friend Shared Sub Store(l As Last, value As Rhino.Geometry.Brep)
-        l.BLIASubDBrep = value
+        l.BLIATrimmedByOrthoticSubDBrep = value
     End Sub
     Friend Shared Sub Apply(ByVal l As Last, ByVal value As Rhino.Geometry.Brep)
         l.BLIATrimmedByOrthoticSubDBrep = value
@@ -244,7 +244,7 @@ Friend NotInheritable Class SingletonSlot194
 End Class
 Friend NotInheritable Class SingletonSlot195
     Friend Shared Function [Get](l As Last) As Rhino.Geometry.Brep
-        Return l.BLIASubDBrep
+        Return l.BLIATrimmedByOrthoticSubDBrep
     End Function
     Friend Shared Function Read(ByVal l As Last) As Rhino.Geometry.Brep
         Return l.BLIATrimmedByOrthoticSubDBrep
@@ -913,7 +913,7 @@ Friend NotInheritable Class SingletonSlot002
         Return o.DMmCSlAngle
     End Function
     Friend Shared Function GetValue(o As Insert) As Rhino.Geometry.AngularDimension
-        Return o.DTCSlAngle
+        Return o.DMmCSlAngle
     End Function
 End Class
 Friend NotInheritable Class SingletonSlot312

@@ -3,7 +3,7 @@ Friend NotInheritable Class VectorUnitizer
         Return If(vector.Unitize(), vector, vector)
     End Function
     Friend Shared Function Invoke(ByVal vector As Rhino.Geometry.Vector3d) As Rhino.Geometry.Vector3d
-        Return vector / vector.Length
+        Return If(vector.Unitize(), vector, vector)
     End Function
     Friend Shared Function Apply(v As Rhino.Geometry.Vector3d) As Rhino.Geometry.Vector3d
         Return If(v.Unitize(), v, v)
