@@ -491,10 +491,10 @@ Partial Friend NotInheritable Class MainForm
                     End If
                 End If
                 If updateInsert Or updateInsertManual Then
-                    ' Part #41/#37: Insert.AddDocumentObjects (Insert.25.vb) waits (not yet built): If If(InsertCommitter.Commit(play, doc, DataTables.GetInt(0) <> 0), 1, 0) = DataTables.GetInt(0) Then
-                        ' SingletonHolder478.ShowMessage(StringTable.GetString(67597), CType(DataTables.GetInt(0), MsgBoxStyle), StringTable.GetString(68725))
-                        ' Return DataTables.GetInt(0) <> 0
-                    ' End If
+                    If If(InsertCommitter.Commit(play, doc, DataTables.GetInt(0) <> 0), 1, 0) = DataTables.GetInt(0) Then
+                        SingletonHolder478.ShowMessage(StringTable.GetString(67597), CType(DataTables.GetInt(0), MsgBoxStyle), StringTable.GetString(68725))
+                        Return DataTables.GetInt(0) <> 0
+                    End If
                 End If
                 If updateBottom Then
                     If If(BottomCommitter.Commit(Unterboden, doc, DataTables.GetInt(0) <> 0), 1, 0) = DataTables.GetInt(0) Then

@@ -188,7 +188,7 @@ Namespace BrariRex
                     ' Part #38: a Last member of the unbuilt Last.NN partials waits (not yet built): LastRegistrar.Register(lastModel, doc)
                     InsertAssigner.Assign(SingletonHolder455.GetInstance(), InsertCreator.Create(InsertSourceReader.GetSource(SingletonHolder455.GetInstance())))
                     InsertPlacer.Place(SingletonHolder457.GetInsert(SingletonHolder455.GetInstance()), doc)
-                    ' Part #41/#37: Insert.AddDocumentObjects (Insert.25.vb) waits (not yet built): InsertRegistrar.Register(SingletonHolder457.GetInsert(SingletonHolder455.GetInstance()), doc)
+                    InsertRegistrar.Register(SingletonHolder457.GetInsert(SingletonHolder455.GetInstance()), doc)
                     BottomAssigner.Assign(SingletonHolder455.GetInstance(), BottomCreator.Create(BottomSourceReader.GetSource(SingletonHolder455.GetInstance())))
                     BottomPlacer.Place(SingletonHolder535.GetBottom(SingletonHolder455.GetInstance()), doc)
                     BottomRegistrar.Register(SingletonHolder535.GetBottom(SingletonHolder455.GetInstance()), doc)

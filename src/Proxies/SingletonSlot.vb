@@ -1226,3 +1226,68 @@ Friend NotInheritable Class SingletonSlot484
         o.FootCurveSpineAnteriorID = value
     End Sub
 End Class
+Friend NotInheritable Class SingletonSlot200
+    Friend Shared Sub Apply(o As Insert, doc As Rhino.RhinoDoc, flag As Boolean)
+        o.AddGeometryObjects(doc, flag)
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot201
+    Friend Shared Sub Apply(o As Insert, doc As Rhino.RhinoDoc, flag As Boolean)
+        o.AddNurbsCurves(doc, flag)
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot202
+    Friend Shared Sub Apply(o As Insert, doc As Rhino.RhinoDoc, flag As Boolean)
+        o.AddPlanarCurves(doc, flag)
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot203
+    Friend Shared Sub Apply(o As Insert, doc As Rhino.RhinoDoc, flag As Boolean)
+        o.DesignSandalBody(doc, flag)
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot204
+    Friend Shared Sub Apply(o As Insert, doc As Rhino.RhinoDoc, flag As Boolean)
+        o.CheckObjectProperties(doc, flag)
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot205
+    Friend Shared Sub Apply(o As Insert, doc As Rhino.RhinoDoc, flag As Boolean)
+        o.AddSlicedMeshes(doc, flag)
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot206
+    Friend Shared Sub Apply(o As Insert, doc As Rhino.RhinoDoc, flag As Boolean)
+        o.AddBrepSections(doc, flag)
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot207
+    Friend Shared Sub Apply(o As Insert, doc As Rhino.RhinoDoc, flag As Boolean)
+        o.AddCurvesToDocument(doc, flag)
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot208
+    Friend Shared Sub Apply(o As Insert, doc As Rhino.RhinoDoc, flag As Boolean)
+        o.AddCurvesWithDocumentPlane(doc, flag)
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot209
+    Friend Shared Sub Apply(o As Insert, doc As Rhino.RhinoDoc, flag As Boolean)
+        o.AddPageObjectsToDocument(doc, flag)
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot210
+    Friend Shared Sub Apply(o As Insert, doc As Rhino.RhinoDoc, flag As Boolean)
+        o.AddMorphedCurves(doc, flag)
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot211
+    Friend Shared Sub Apply(o As Insert, doc As Rhino.RhinoDoc, flag As Boolean)
+        o.AddMorphedCurvesAlt(doc, flag)
+    End Sub
+End Class
+Friend NotInheritable Class SingletonSlot212
+    Friend Shared Sub Apply(o As Insert, doc As Rhino.RhinoDoc, flag As Boolean)
+        o.ApplyOptions(doc, flag)
+    End Sub
+End Class
