@@ -38,6 +38,6 @@ Friend NotInheritable Class BrepSelector
         Return s.ShowSurfacesWhenUpdating
     End Function
     Friend Shared Function GetValue(o As DocumentSettings) As Object
-        Return o.CurrentlyEditing
+        Return o.ShowSurfacesWhenUpdating
     End Function
 End Class
