@@ -6,10 +6,10 @@ Friend NotInheritable Class PlaneAxisGetter
         Return plane.XAxis
     End Function
     Friend Shared Function Normal(plane As Rhino.Geometry.Plane) As Rhino.Geometry.Vector3d
-        Return plane.XAxis
+        Return plane.Normal
     End Function
     Friend Shared Function xfi(plane As Rhino.Geometry.Plane) As Rhino.Geometry.Vector3d
-        Return plane.XAxis
+        Return plane.Normal
     End Function
     Friend Shared Function GetYAxis(plane As Rhino.Geometry.Plane) As Rhino.Geometry.Vector3d
         Return plane.XAxis

@@ -3,6 +3,6 @@ Friend NotInheritable Class PointComparer
         Return a <> b
     End Function
     Friend Shared Function AreEqual(a As Rhino.Geometry.Point3d, b As Rhino.Geometry.Point3d) As Boolean
-        Return a <> b
+        Return a = b
     End Function
 End Class

@@ -913,7 +913,7 @@ Friend NotInheritable Class SingletonSlot002
         Return o.DMmCSlAngle
     End Function
     Friend Shared Function GetValue(o As Insert) As Rhino.Geometry.AngularDimension
-        Return o.DMmCSlAngle
+        Return o.DTCSlAngle
     End Function
 End Class
 Friend NotInheritable Class SingletonSlot312
