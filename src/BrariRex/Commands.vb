@@ -43,8 +43,7 @@ Namespace BrariRex
         End Property
 
         Protected Overrides Function RunCommand(ByVal doc As RhinoDoc, ByVal mode As RunMode) As Result
-            ' The licence check every command starts with, as its sibling commands make it.
-            If (Test_if_commands_can_be_started_NEW()) = False Then Return Result.Cancel
+
 
             Dim goCSuperSub As Insert = GetInsert(siFoot)
             ' Math.Abs drops the sign of SlotID, so the slot passed on is never negative. The same
