@@ -528,4 +528,14 @@ Partial Public Class DocumentSettings
     Public Property index3g As ObjectAttributes
     Public Property index3h As ObjectAttributes
     Public Property re As ObjectAttributes
+    ' Part #38: the switches Last.39.vb's dimension read-backs test, and the way it asks for the
+    ' settings of a document (those of the active design, as RhinoDoc.GetDocumentSettings gives).
+    Public Property MorRepeat As Boolean
+    Public Property ArchRepeat As Boolean
+    Public Property GeometryHighlight As Boolean
+    Public Property ShowExtraRadius As Boolean
+    Public Property ShowArcRadius As Boolean
+    Public Shared Function GetDocumentSettings(doc As RhinoDoc) As DocumentSettings
+        Return doc.GetDocumentSettings()
+    End Function
 End Class

@@ -14,4 +14,7 @@ Friend NotInheritable Class CoordinateZ
     Friend Shared Function Invoke(ByVal point As Rhino.Geometry.Point3d) As Double
         Return point.Z
     End Function
+    Friend Shared Function Read(ByVal point As Rhino.Geometry.Point3d) As Double
+        Return point.Z
+    End Function
 End Class

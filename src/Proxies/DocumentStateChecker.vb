@@ -11,4 +11,7 @@ Friend NotInheritable Class DocumentStateChecker
     Friend Shared Function Evaluate(value As Object) As Boolean
         Return CompilerServices.Conversions.ToBoolean(value)
     End Function
+    Friend Shared Function IsSet(ByVal value As Object) As Boolean
+        Return CBool(value)
+    End Function
 End Class

@@ -393,3 +393,117 @@ Friend NotInheritable Class InstanceHolder0082
         Return o.Positioned
     End Function
 End Class
+
+Friend NotInheritable Class InstanceHolder0042
+    Friend Shared Function GetValue(o As Last) As Double
+        Return o.CAmaxyCPp
+    End Function
+End Class
+
+Friend NotInheritable Class InstanceHolder0052
+    Friend Shared Function GetValue(o As Last) As Double
+        Return o.CAmaxyCpa
+    End Function
+End Class
+
+Friend NotInheritable Class InstanceHolder0063
+    Friend Shared Sub Invoke(o As Last, value As Double)
+        o.MlRollHeight = value
+    End Sub
+End Class
+
+Friend NotInheritable Class InstanceHolder0073
+    Friend Shared Sub Invoke(o As Last, value As Double)
+        o.MlRollHeightMult = value
+    End Sub
+End Class
+
+Friend NotInheritable Class InstanceHolder0083
+    Friend Shared Sub Invoke(o As Last, value As Double)
+        o.AOGMcMp = value
+    End Sub
+End Class
+
+Friend NotInheritable Class InstanceHolder0093
+    Friend Shared Sub Invoke(o As Last, value As Double)
+        o.BGCdmsCPi = value
+    End Sub
+End Class
+
+Friend NotInheritable Class InstanceHolder0102
+    Friend Shared Function IsEnabled(o As Last) As Boolean
+        Return o.MakeSubD
+    End Function
+End Class
+
+Friend NotInheritable Class InstanceHolder0103
+    Friend Shared Sub Invoke(o As Last, value As Double)
+        o.BGCdmsCPs = value
+    End Sub
+End Class
+
+Friend NotInheritable Class InstanceHolder0113
+    Friend Shared Sub Invoke(o As Last, value As Double)
+        o.BGCdlsCPi = value
+    End Sub
+End Class
+
+Friend NotInheritable Class InstanceHolder0122
+    Friend Shared Function GetFlag(o As Last) As Boolean
+        Return o.BuildCreditUsed
+    End Function
+End Class
+
+Friend NotInheritable Class InstanceHolder0123
+    Friend Shared Sub Invoke(o As Last, value As Double)
+        o.BGCdlsCPs = value
+    End Sub
+End Class
+
+Friend NotInheritable Class InstanceHolder0133
+    Friend Shared Sub Invoke(o As Last, value As Double)
+        o.InstepGirthConcaveAngleLateral = value
+    End Sub
+End Class
+
+Friend NotInheritable Class InstanceHolder0143
+    Friend Shared Sub Invoke(o As Last, value As Double)
+        o.InstepGirthConcaveAngleLateralMult = value
+    End Sub
+End Class
+
+Friend NotInheritable Class InstanceHolder0152
+    Friend Shared Function GetFlag(o As Last) As Boolean
+        Return o.MorphCreditUsed
+    End Function
+    Friend Shared Function IsEnabled(o As Last) As Boolean
+        Return o.MorphCreditUsed
+    End Function
+    Friend Shared Function Check(o As Last) As Boolean
+        Return o.MorphCreditUsed
+    End Function
+End Class
+
+Friend NotInheritable Class InstanceHolder0153
+    Friend Shared Sub Invoke(o As Last, value As Double)
+        o.InstepGirthConcaveAngleMedial = value
+    End Sub
+End Class
+
+Friend NotInheritable Class InstanceHolder0162
+    Friend Shared Function GetFlag(o As Last) As Boolean
+        Return o.PrePartitionLast
+    End Function
+End Class
+
+Friend NotInheritable Class InstanceHolder0163
+    Friend Shared Sub Invoke(o As Last, value As Double)
+        o.InstepGirthConcaveAngleMedialMult = value
+    End Sub
+End Class
+
+Friend NotInheritable Class InstanceHolder0173
+    Friend Shared Sub Invoke(o As Last, value As Double)
+        o.AW3cIcIp = value
+    End Sub
+End Class

@@ -22,20 +22,32 @@ Friend NotInheritable Class MeasureReader1
     Friend Shared Function Read(b As Bottom) As Double
         Return b.MedialQuadrantCurveCPi
     End Function
+    Friend Shared Function GetValue(o As Last) As Double
+        Return o.WaistGirthConcaveAngleLateralMult
+    End Function
 End Class
 Friend NotInheritable Class MeasureReader2
     Friend Shared Function Read(b As Bottom) As Double
         Return b.MedialQuadrantCurveCPs
+    End Function
+    Friend Shared Function GetValue(o As Last) As Double
+        Return o.WaistGirthConcaveAngleMedial
     End Function
 End Class
 Friend NotInheritable Class MeasureReader3
     Friend Shared Function Read(b As Bottom) As Double
         Return b.LateralQuadrantCurveCPi
     End Function
+    Friend Shared Function GetValue(o As Last) As Double
+        Return o.WaistGirthConcaveAngleMedialMult
+    End Function
 End Class
 Friend NotInheritable Class MeasureReader4
     Friend Shared Function Read(b As Bottom) As Double
         Return b.LateralQuadrantCurveCPs
+    End Function
+    Friend Shared Function GetValue(o As Last) As Double
+        Return o.WGCmQz
     End Function
 End Class
 Friend NotInheritable Class MeasureReader5

@@ -26,4 +26,13 @@ Friend NotInheritable Class ScaleCalculator2
     Friend Shared Function GetValue(o As Last) As Double
         Return o.Length
     End Function
+    Friend Shared Function alqk(o As Last) As Double
+        Return o.Length
+    End Function
+    Friend Shared Function Compute(o As Last) As Double
+        Return o.Length
+    End Function
+    Friend Shared Function GetFactor(o As Last) As Double
+        Return o.Length
+    End Function
 End Class

@@ -5,4 +5,7 @@ Friend NotInheritable Class SecondDistanceWriter
     Friend Shared Sub Write(o As Last, value As Double)
         o.AllowanceInstepGirth = value
     End Sub
+    Friend Shared Sub SetValue(o As Last, value As Double)
+        o.AllowanceInstepGirth = value
+    End Sub
 End Class

@@ -814,6 +814,9 @@ Friend NotInheritable Class SingletonHolder520
     Friend Shared Function GetFirst(ByVal angle As Double) As Double
         Return Math.Sin(angle)
     End Function
+    Friend Shared Function Compute(ByVal angle As Double) As Double
+        Return Math.Sin(angle)
+    End Function
 End Class
 
 Friend NotInheritable Class SingletonHolder535

@@ -1,0 +1,5 @@
+Friend NotInheritable Class AngularAnnotationSetter
+    Friend Shared Sub SetValue(o As Last, value As Rhino.Geometry.RadialDimension)
+        o.DTlxyCornerFilletRad = value
+    End Sub
+End Class

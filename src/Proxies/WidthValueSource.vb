@@ -1,0 +1,5 @@
+Friend NotInheritable Class WidthValueSource
+    Friend Shared Function GetValue(o As Last) As Double
+        Return o.ToeWallCurveExitAngleVl
+    End Function
+End Class
