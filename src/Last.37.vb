@@ -33,7 +33,9 @@ Partial Public Class Last
                 ' of 2k + 5. Resizing the last moves this cut with it.
                 Dim PrPlaneDo As New Rhino.Geometry.Plane(New Rhino.Geometry.Point3d(DataTables.GetDouble(13), DataTables.GetDouble(13), ScaleCalculator2.GetScale(Me) * DataTables.GetDouble(271) + OffsetCalculator.GetOffset(Me)), New Rhino.Geometry.Vector3d(DataTables.GetDouble(13), DataTables.GetDouble(13), DataTables.GetDouble(21)))
                 ' The slice may give several pieces. The loop below keeps only one of them.
-                Dim prBrepB() As Rhino.Geometry.Mesh = MeshSlicer.Slice(MeshSource.GetMesh(SingletonHolder479.GetModel(SingletonHolder455.GetInstance())), PrPlaneDo)
+                ' (MeshSlicer.Slice is the mesh's plane sections, polylines, as Foot.6.vb reads them; the
+                ' pieces here are the mesh split by the plane, MeshSlicer.Split.)
+                Dim prBrepB() As Rhino.Geometry.Mesh = MeshSlicer.Split(MeshSource.GetMesh(SingletonHolder479.GetModel(SingletonHolder455.GetInstance())), PrPlaneDo)
 
                 Dim a1 As Double
                 ' This start value is a ceiling. A piece is chosen only if its lowest Z is below

@@ -228,10 +228,10 @@ Partial Friend NotInheritable Class MainForm
             If rebuildFlange Then
                 If SingletonHolder574.CompareStrings(SingletonHolder573.GetLanguage(SingletonHolder455.GetInstance()), StringTable.GetString(68671), DataTables.GetInt(0) <> 0) = DataTables.GetInt(0) Then ConsoleOutput.WriteLine(StringTable.GetString(68525))
                 If SingletonHolder45.IsDebugMode(SingletonHolder455.GetInstance()) Then
-                    ' Part #38: Last.UpdateGeometry (Last.37.vb) waits (not yet built): SingletonHolder47.RebuildFlange(passend, doc, keepFlange)
+                    SingletonHolder47.RebuildFlange(passend, doc, keepFlange)
                 Else
                     Try
-                        ' Part #38: Last.UpdateGeometry (Last.37.vb) waits (not yet built): SingletonHolder47.RebuildFlange(passend, doc, keepFlange)
+                        SingletonHolder47.RebuildFlange(passend, doc, keepFlange)
                     Catch ex As Exception
                         ' A flange failure is the only rebuild failure that commits the last
                         ' before returning. The commit's own result is ignored here.

@@ -196,6 +196,9 @@ Friend NotInheritable Class Holder155
     Friend Shared Function GetPlane(o As Last) As Rhino.Geometry.Plane
         Return o.BallGirthLocalPlane
     End Function
+    Friend Shared Function GetValue(o As Last) As Rhino.Geometry.Plane
+        Return o.BallGirthLocalPlane
+    End Function
 End Class
 
 Friend NotInheritable Class Holder159
@@ -792,5 +795,29 @@ End Class
 Friend NotInheritable Class Holder573
     Friend Shared Function GetValue(o As Last) As Rhino.Geometry.NurbsCurve
         Return o.CW2Gp
+    End Function
+End Class
+
+Friend NotInheritable Class Holder311
+    Friend Shared Function GetValue(o As Last) As Rhino.Geometry.Plane
+        Return o.Arch1GirthLocalPlane
+    End Function
+End Class
+
+Friend NotInheritable Class Holder193
+    Friend Shared Function GetValue(o As Last) As Rhino.Geometry.Plane
+        Return o.Arch2GirthLocalPlane
+    End Function
+End Class
+
+Friend NotInheritable Class Holder453
+    Friend Shared Function GetValue(o As Last) As Rhino.Geometry.Plane
+        Return o.TmCSLocalPlane
+    End Function
+End Class
+
+Friend NotInheritable Class Holder485
+    Friend Shared Function GetValue(o As Last) As Rhino.Geometry.Plane
+        Return o.TlCSLocalPlane
     End Function
 End Class

@@ -17,4 +17,7 @@ Friend NotInheritable Class ObjectKindResolver
     Friend Shared Function GetSelection(s As DocumentSettings) As List(Of String)
         Return s.ObjectsBeingEdited
     End Function
+    Friend Shared Function GetKind(s As DocumentSettings) As List(Of String)
+        Return s.ObjectsBeingEdited
+    End Function
 End Class

@@ -2457,3 +2457,225 @@ Friend NotInheritable Class SelfHolder516
         Return Math.Round(value)
     End Function
 End Class
+
+Friend NotInheritable Class SelfHolder379
+    Friend Shared Sub Apply(o As Last, curve As Rhino.Geometry.Curve)
+        o.FootCurveCLbxy = If(curve Is Nothing, Nothing, curve.ToNurbsCurve())
+    End Sub
+End Class
+
+Friend NotInheritable Class SelfHolder380
+    Friend Shared Sub Apply(o As Last, curve As Rhino.Geometry.Curve)
+        o.FootCurveProfile = If(curve Is Nothing, Nothing, curve.ToNurbsCurve())
+    End Sub
+End Class
+
+Friend NotInheritable Class SelfHolder381
+    Friend Shared Sub Apply(o As Last, curve As Rhino.Geometry.Curve)
+        o.FootCurveMmCS = If(curve Is Nothing, Nothing, curve.ToNurbsCurve())
+    End Sub
+End Class
+
+Friend NotInheritable Class SelfHolder382
+    Friend Shared Sub Apply(o As Last, curve As Rhino.Geometry.Curve)
+        o.FootCurveCLt = If(curve Is Nothing, Nothing, curve.ToNurbsCurve())
+    End Sub
+End Class
+
+Friend NotInheritable Class SelfHolder383
+    Friend Shared Sub Apply(o As Last, curve As Rhino.Geometry.Curve)
+        o.FootCurveMlCS = If(curve Is Nothing, Nothing, curve.ToNurbsCurve())
+    End Sub
+End Class
+
+Friend NotInheritable Class SelfHolder384
+    Friend Shared Sub Apply(o As Last, curve As Rhino.Geometry.Curve)
+        o.FootCurveCH = If(curve Is Nothing, Nothing, curve.ToNurbsCurve())
+    End Sub
+End Class
+
+Friend NotInheritable Class SelfHolder385
+    Friend Shared Sub Apply(o As Last, curve As Rhino.Geometry.Curve)
+        o.FootCurveCA1G = If(curve Is Nothing, Nothing, curve.ToNurbsCurve())
+    End Sub
+End Class
+
+Friend NotInheritable Class SelfHolder386
+    Friend Shared Sub Apply(o As Last, curve As Rhino.Geometry.Curve)
+        o.FootCurveCA2G = If(curve Is Nothing, Nothing, curve.ToNurbsCurve())
+    End Sub
+End Class
+
+Friend NotInheritable Class SelfHolder387
+    Friend Shared Sub Apply(o As Last, curve As Rhino.Geometry.Curve)
+        o.FootCurveCHG = If(curve Is Nothing, Nothing, curve.ToNurbsCurve())
+    End Sub
+End Class
+
+Friend NotInheritable Class SelfHolder388
+    Friend Shared Sub Apply(o As Last, curve As Rhino.Geometry.Curve)
+        o.FootCurveCWG = If(curve Is Nothing, Nothing, curve.ToNurbsCurve())
+    End Sub
+End Class
+
+Friend NotInheritable Class SelfHolder389
+    Friend Shared Sub Apply(o As Last, curve As Rhino.Geometry.Curve)
+        o.FootCurveCIG = If(curve Is Nothing, Nothing, curve.ToNurbsCurve())
+    End Sub
+End Class
+
+Friend NotInheritable Class SelfHolder390
+    Friend Shared Sub Apply(o As Last, curve As Rhino.Geometry.Curve)
+        o.FootCurveCW2G = If(curve Is Nothing, Nothing, curve.ToNurbsCurve())
+    End Sub
+End Class
+
+Friend NotInheritable Class SelfHolder391
+    Friend Shared Sub Apply(o As Last, curve As Rhino.Geometry.Curve)
+        o.FootCurveCBG = If(curve Is Nothing, Nothing, curve.ToNurbsCurve())
+    End Sub
+End Class
+
+Friend NotInheritable Class SelfHolder392
+    Friend Shared Sub Apply(o As Last, curve As Rhino.Geometry.Curve)
+        o.FootCurveTmCS = If(curve Is Nothing, Nothing, curve.ToNurbsCurve())
+    End Sub
+End Class
+
+Friend NotInheritable Class SelfHolder393
+    Friend Shared Sub Apply(o As Last, curve As Rhino.Geometry.Curve)
+        o.FootCurveTlCS = If(curve Is Nothing, Nothing, curve.ToNurbsCurve())
+    End Sub
+End Class
+
+Friend NotInheritable Class SelfHolder394
+    Friend Shared Sub Apply(o As Last, curve As Rhino.Geometry.Curve)
+        o.FootCurveCA = If(curve Is Nothing, Nothing, curve.ToNurbsCurve())
+    End Sub
+End Class
+
+Friend NotInheritable Class SelfHolder395
+    Friend Shared Sub Apply(o As Last, doc As Rhino.RhinoDoc)
+        o.CreateDrawing(doc)
+    End Sub
+End Class
+
+Friend NotInheritable Class SelfHolder396
+    Friend Shared Sub Apply(o As Last, doc As Rhino.RhinoDoc)
+        o.ApplyPrimaryEdits(doc)
+    End Sub
+End Class
+
+Friend NotInheritable Class SelfHolder397
+    Friend Shared Sub Apply(o As Last, doc As Rhino.RhinoDoc)
+        o.ApplySecondaryEdits(doc)
+    End Sub
+End Class
+
+Friend NotInheritable Class SelfHolder398
+    Friend Shared Sub Apply(o As Last, doc As Rhino.RhinoDoc)
+        o.CreateDimensions(doc)
+    End Sub
+End Class
+
+Friend NotInheritable Class SelfHolder399
+    Friend Shared Sub Apply(o As Last, doc As Rhino.RhinoDoc)
+        o.BuildAnnotation(doc)
+    End Sub
+End Class
+
+Friend NotInheritable Class SelfHolder400
+    Friend Shared Sub Apply(o As Last, doc As Rhino.RhinoDoc)
+        o.CreateAnnotations(doc)
+    End Sub
+End Class
+
+Friend NotInheritable Class SelfHolder401
+    Friend Shared Sub Apply(o As Last, doc As Rhino.RhinoDoc)
+        o.CreateDimensions2(doc)
+    End Sub
+End Class
+
+Friend NotInheritable Class SelfHolder402
+    Friend Shared Sub Apply(o As Last, doc As Rhino.RhinoDoc)
+        o.BuildLowerGeometry(doc)
+    End Sub
+End Class
+
+Friend NotInheritable Class SelfHolder403
+    Friend Shared Sub Apply(o As Last, doc As Rhino.RhinoDoc)
+        o.BuildUpperGeometry(doc)
+    End Sub
+End Class
+
+Friend NotInheritable Class SelfHolder404
+    Friend Shared Sub Apply(o As Last, doc As Rhino.RhinoDoc)
+        o.AddDimensions(doc)
+    End Sub
+End Class
+
+Friend NotInheritable Class SelfHolder405
+    Friend Shared Sub Apply(o As Last, doc As Rhino.RhinoDoc)
+        o.BuildGeometry(doc)
+    End Sub
+End Class
+
+Friend NotInheritable Class SelfHolder406
+    Friend Shared Sub Apply(o As Last, doc As Rhino.RhinoDoc)
+        o.BuildGeometry2(doc)
+    End Sub
+End Class
+
+Friend NotInheritable Class SelfHolder407
+    Friend Shared Sub Apply(o As Last, doc As Rhino.RhinoDoc)
+        o.CreateTopDimensions(doc)
+    End Sub
+End Class
+
+Friend NotInheritable Class SelfHolder408
+    Friend Shared Sub Apply(o As Last, doc As Rhino.RhinoDoc)
+        o.CreateBottomDimensions(doc)
+    End Sub
+End Class
+
+Friend NotInheritable Class SelfHolder409
+    Friend Shared Sub Apply(o As Last, doc As Rhino.RhinoDoc)
+        o.CreateCornerDimensions(doc)
+    End Sub
+End Class
+
+Friend NotInheritable Class SelfHolder410
+    Friend Shared Sub Apply(o As Last, doc As Rhino.RhinoDoc)
+        o.BuildCurveFeatures(doc)
+    End Sub
+End Class
+
+Friend NotInheritable Class SelfHolder411
+    Friend Shared Sub Apply(o As Last, doc As Rhino.RhinoDoc)
+        o.BuildPlanarFeatures(doc)
+    End Sub
+End Class
+
+Friend NotInheritable Class SelfHolder412
+    Friend Shared Sub Apply(o As Last, doc As Rhino.RhinoDoc)
+        o.CreateDimensions3(doc)
+    End Sub
+End Class
+
+Friend NotInheritable Class SelfHolder413
+    Friend Shared Sub Apply(o As Last, doc As Rhino.RhinoDoc)
+        o.LoadDimensions(doc)
+    End Sub
+End Class
+
+Friend NotInheritable Class SelfHolder414
+    Friend Shared Sub Apply(o As Last, doc As Rhino.RhinoDoc)
+        o.ApplyLinearDimensions(doc)
+    End Sub
+End Class
+
+Friend NotInheritable Class SelfHolder415
+    Friend Shared Sub Apply(o As Last, doc As Rhino.RhinoDoc)
+        o.ApplyLinearDimensionsAlt(doc)
+    End Sub
+End Class

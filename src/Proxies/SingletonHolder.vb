@@ -4083,3 +4083,9 @@ Friend NotInheritable Class SingletonHolder62
         c.Text = value
     End Sub
 End Class
+
+Friend NotInheritable Class SingletonHolder47
+    Friend Shared Function RebuildFlange(o As Last, doc As Rhino.RhinoDoc, keepFlange As Boolean) As Boolean
+        Return o.UpdateGeometry(doc, keepFlange)
+    End Function
+End Class
