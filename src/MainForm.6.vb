@@ -375,10 +375,10 @@ Partial Friend NotInheritable Class MainForm
         Dim showBase As Boolean = DataTables.GetInt(2) <> 0
         If reuseSettings Then showBase = DataTables.GetInt(0) <> 0
         If updateLast Then
-            ' Part #38: a Last member of the unbuilt Last.NN partials waits (not yet built): If If(LastFinisher.Finish(passend, doc, showBase), 1, 0) = DataTables.GetInt(0) Then
-                ' SingletonHolder478.ShowMessage(StringTable.GetString(67747), CType(DataTables.GetInt(0), MsgBoxStyle), StringTable.GetString(68725))
-                ' Return DataTables.GetInt(0) <> 0
-            ' End If
+            If If(LastFinisher.Finish(passend, doc, showBase), 1, 0) = DataTables.GetInt(0) Then
+                SingletonHolder478.ShowMessage(StringTable.GetString(67747), CType(DataTables.GetInt(0), MsgBoxStyle), StringTable.GetString(68725))
+                Return DataTables.GetInt(0) <> 0
+            End If
         End If
 
         If updateInsert Or updateInsertManual Then
