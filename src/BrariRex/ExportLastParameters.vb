@@ -58,7 +58,7 @@ Public Class ExportLastParameters
 
     ' These updates run before the dialog opens, so they take effect even if the user cancels.
     CurveSelectionHelper.Update(SingletonHolder479.GetTarget(SingletonHolder455.GetPlugIn()), SingletonHolder456.GetLast(SingletonHolder455.GetPlugIn()), SingletonHolder457.GetModel(SingletonHolder455.GetPlugIn()))
-    ' Part #38: Last.RecalculateValues (Last.20.vb) waits (not yet built): SingletonHolder505.Update(SingletonHolder456.GetLast(SingletonHolder455.GetPlugIn()))
+    SingletonHolder505.Update(SingletonHolder456.GetLast(SingletonHolder455.GetPlugIn()))
     Measurement_To_Export_Parameters = DictionaryFactory.Create()
     DimensionCollector.Collect(SingletonHolder456.GetLast(SingletonHolder455.GetPlugIn()), Measurement_To_Export_Parameters)
     Document_To_Export_Parameters = DictionaryFactory.Create()

@@ -184,8 +184,8 @@ Namespace BrariRex
                     ' document. Insert and bottom are stored through the Assign calls and read
                     ' back from the holder, not from the locals.
                     lastModel = LastCreator.Create(LastSourceReader.GetSource(SingletonHolder455.GetInstance()))
-                    ' Part #38: Last.ApplyObjectFlags (Last.20.vb) waits (not yet built): LastPlacer.Place(lastModel, doc)
-                    ' Part #38: a Last member of the unbuilt Last.NN partials waits (not yet built): LastRegistrar.Register(lastModel, doc)
+                    LastPlacer.Place(lastModel, doc)
+                    LastRegistrar.Register(lastModel, doc)
                     InsertAssigner.Assign(SingletonHolder455.GetInstance(), InsertCreator.Create(InsertSourceReader.GetSource(SingletonHolder455.GetInstance())))
                     InsertPlacer.Place(SingletonHolder457.GetInsert(SingletonHolder455.GetInstance()), doc)
                     ' Part #41/#37: Insert.AddDocumentObjects (Insert.25.vb) waits (not yet built): InsertRegistrar.Register(SingletonHolder457.GetInsert(SingletonHolder455.GetInstance()), doc)
