@@ -505,6 +505,24 @@ Partial Public Class DocumentSettings
     Public Property VacuumAttributes As Object
     Public Property FormAttributes As Object
     Public Property SurfaceLoftActive As Boolean
+    ' Part #37 (the build buttons): the choices and attributes the insert's morphed-curve add steps
+    ' (Insert.27.vb) read; Plane is the plane being edited, which they set before adding.
+    Public Property Plane As Plane
+        Get
+            Return PlaneBeingEdited
+        End Get
+        Set(value As Plane)
+            PlaneBeingEdited = value
+        End Set
+    End Property
+    Public Property ImportBackCurve As Boolean
+    Public Property ImportSurfaces As Boolean
+    Public Property ImportSides As Boolean
+    Public Property ImportProjections As Boolean
+    Public Property BackCurveAttributes As ObjectAttributes
+    Public Property EdgeAttributes As ObjectAttributes
+    Public Property MiddleAttributes As ObjectAttributes
+    Public Property SurfaceAttributes As ObjectAttributes
     ' Part #38: the attribute sets of the sketch's layers that Last.BakeGeometry (Last.54.vb) adds its curves with.
     Public Property Ec As ObjectAttributes
     Public Property Ed As ObjectAttributes

@@ -191,7 +191,7 @@ Namespace BrariRex
                     ' Part #41/#37: Insert.AddDocumentObjects (Insert.25.vb) waits (not yet built): InsertRegistrar.Register(SingletonHolder457.GetInsert(SingletonHolder455.GetInstance()), doc)
                     BottomAssigner.Assign(SingletonHolder455.GetInstance(), BottomCreator.Create(BottomSourceReader.GetSource(SingletonHolder455.GetInstance())))
                     BottomPlacer.Place(SingletonHolder535.GetBottom(SingletonHolder455.GetInstance()), doc)
-                    ' Part #37: Bottom.CommitObject (Bottom.14.vb) waits (not yet built): BottomRegistrar.Register(SingletonHolder535.GetBottom(SingletonHolder455.GetInstance()), doc)
+                    BottomRegistrar.Register(SingletonHolder535.GetBottom(SingletonHolder455.GetInstance()), doc)
                     ' The document is finished only after all three parts are registered.
                     DocumentFinalizer.Finish(doc)
                     DisplayRefresher.Refresh(SingletonHolder531.GetViews(doc), DataTables.GetInt(2) <> 0)

@@ -1,5 +1,5 @@
 Friend NotInheritable Class LastPlacer
-    Friend Shared Sub Place(o As Last, doc As Rhino.RhinoDoc)
-        o.ApplyObjectFlags(doc)
-    End Sub
+    Friend Shared Function Place(o As Last, doc As Rhino.RhinoDoc) As Object
+        Return o.ApplyObjectFlags(doc)
+    End Function
 End Class

@@ -3464,19 +3464,19 @@ Friend NotInheritable Class SingletonHolder1002
 End Class
 Friend NotInheritable Class SingletonHolder519
     Friend Shared Function GetValue(l As Last) As Double
-        Return l.FeatherEdgeType
+        Return l.AllowanceBallLineAngle
     End Function
     Friend Shared Function GetFactorKey(o As Last) As Double
         Return o.AllowanceBallLineAngle
     End Function
     Friend Shared Function Read(ByVal l As Last) As Double
-        Return l.HeelGapTotal
+        Return l.AllowanceBallLineAngle
     End Function
     Friend Shared Function GetAngle(o As Last) As Double
         Return o.AllowanceBallLineAngle
     End Function
     Friend Shared Function GetJewelType(l As Last) As Double
-        Return l.FeatherEdgeType
+        Return l.AllowanceBallLineAngle
     End Function
 End Class
 Friend NotInheritable Class SingletonHolder491
@@ -3585,7 +3585,7 @@ Friend NotInheritable Class SingletonHolder07
         b.DontGradeSupportBase = value
     End Sub
     Friend Shared Sub SetFlag(o As Bottom, value As Boolean)
-        o.Positioned = value
+        o.DontGradeSupportBase = value
     End Sub
 End Class
 Friend NotInheritable Class SingletonHolder09
@@ -4082,6 +4082,16 @@ Friend NotInheritable Class SingletonHolder62
     Friend Shared Sub SetText(c As Control, value As String)
         c.Text = value
     End Sub
+End Class
+Friend NotInheritable Class SingletonHolder50
+    Friend Shared Function BuildSide(o As Insert, doc As Rhino.RhinoDoc, forPostProcessing As Boolean) As Boolean
+        Return o.DesignSandalBody(doc, forPostProcessing)
+    End Function
+End Class
+Friend NotInheritable Class SingletonHolder52
+    Friend Shared Function Validate(o As Bottom, doc As Rhino.RhinoDoc) As Boolean
+        Return o.DesignBodyForBottoms(doc)
+    End Function
 End Class
 
 Friend NotInheritable Class SingletonHolder47
