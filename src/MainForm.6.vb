@@ -228,10 +228,10 @@ Partial Friend NotInheritable Class MainForm
             If rebuildFlange Then
                 If SingletonHolder574.CompareStrings(SingletonHolder573.GetLanguage(SingletonHolder455.GetInstance()), StringTable.GetString(68671), DataTables.GetInt(0) <> 0) = DataTables.GetInt(0) Then ConsoleOutput.WriteLine(StringTable.GetString(68525))
                 If SingletonHolder45.IsDebugMode(SingletonHolder455.GetInstance()) Then
-                    ' Part #38: Last.UpdateGeometry (Last.37.vb) waits (not yet built): SingletonHolder47.RebuildFlange(passend, doc, keepFlange)
+                    SingletonHolder47.RebuildFlange(passend, doc, keepFlange)
                 Else
                     Try
-                        ' Part #38: Last.UpdateGeometry (Last.37.vb) waits (not yet built): SingletonHolder47.RebuildFlange(passend, doc, keepFlange)
+                        SingletonHolder47.RebuildFlange(passend, doc, keepFlange)
                     Catch ex As Exception
                         ' A flange failure is the only rebuild failure that commits the last
                         ' before returning. The commit's own result is ignored here.
@@ -375,10 +375,10 @@ Partial Friend NotInheritable Class MainForm
         Dim showBase As Boolean = DataTables.GetInt(2) <> 0
         If reuseSettings Then showBase = DataTables.GetInt(0) <> 0
         If updateLast Then
-            ' Part #38: a Last member of the unbuilt Last.NN partials waits (not yet built): If If(LastFinisher.Finish(passend, doc, showBase), 1, 0) = DataTables.GetInt(0) Then
-                ' SingletonHolder478.ShowMessage(StringTable.GetString(67747), CType(DataTables.GetInt(0), MsgBoxStyle), StringTable.GetString(68725))
-                ' Return DataTables.GetInt(0) <> 0
-            ' End If
+            If If(LastFinisher.Finish(passend, doc, showBase), 1, 0) = DataTables.GetInt(0) Then
+                SingletonHolder478.ShowMessage(StringTable.GetString(67747), CType(DataTables.GetInt(0), MsgBoxStyle), StringTable.GetString(68725))
+                Return DataTables.GetInt(0) <> 0
+            End If
         End If
 
         If updateInsert Or updateInsertManual Then

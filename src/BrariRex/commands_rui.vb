@@ -185,7 +185,7 @@ Namespace BrariRex
                     ' back from the holder, not from the locals.
                     lastModel = LastCreator.Create(LastSourceReader.GetSource(SingletonHolder455.GetInstance()))
                     LastPlacer.Place(lastModel, doc)
-                    ' Part #38: a Last member of the unbuilt Last.NN partials waits (not yet built): LastRegistrar.Register(lastModel, doc)
+                    LastRegistrar.Register(lastModel, doc)
                     InsertAssigner.Assign(SingletonHolder455.GetInstance(), InsertCreator.Create(InsertSourceReader.GetSource(SingletonHolder455.GetInstance())))
                     InsertPlacer.Place(SingletonHolder457.GetInsert(SingletonHolder455.GetInstance()), doc)
                     InsertRegistrar.Register(SingletonHolder457.GetInsert(SingletonHolder455.GetInstance()), doc)

@@ -814,6 +814,9 @@ Friend NotInheritable Class SingletonHolder520
     Friend Shared Function GetFirst(ByVal angle As Double) As Double
         Return Math.Sin(angle)
     End Function
+    Friend Shared Function Compute(ByVal angle As Double) As Double
+        Return Math.Sin(angle)
+    End Function
 End Class
 
 Friend NotInheritable Class SingletonHolder535
@@ -4088,5 +4091,11 @@ End Class
 Friend NotInheritable Class SingletonHolder52
     Friend Shared Function Validate(o As Bottom, doc As Rhino.RhinoDoc) As Boolean
         Return o.DesignBodyForBottoms(doc)
+    End Function
+End Class
+
+Friend NotInheritable Class SingletonHolder47
+    Friend Shared Function RebuildFlange(o As Last, doc As Rhino.RhinoDoc, keepFlange As Boolean) As Boolean
+        Return o.UpdateGeometry(doc, keepFlange)
     End Function
 End Class
