@@ -34,7 +34,7 @@ Partial Friend NotInheritable Class MainForm
         SingletonHolder504.Update(lastModel)
         SectionWriter.Write(insertModel)
         InsertRefresher.Refresh(insertModel)
-        ' Part #37: a Bottom member of the unbuilt Bottom.7-15 partials waits (not yet built): CurveWriter2.Write(bottomModel)
+        CurveWriter2.Write(bottomModel)
         BottomRefresher.Refresh(bottomModel)
 
         Dim buildOutline As Boolean

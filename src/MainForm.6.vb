@@ -79,7 +79,7 @@ Partial Friend NotInheritable Class MainForm
         EntityRemover.Remove(passend)
         EntityHider.Hide(passend)
         SectionWriter.Write(play)
-        ' Part #37: a Bottom member of the unbuilt Bottom.7-15 partials waits (not yet built): CurveWriter2.Write(Unterboden)
+        CurveWriter2.Write(Unterboden)
 
         ' Each snapshot entry is written back by using its key as a member name on the target
         ' object through a late-bound call. Keys must therefore match settable member names.

@@ -57,7 +57,7 @@ Partial Friend NotInheritable Class MainForm
                 EntityMarker.Mark(shoeLast)
                 SingletonHolder504.Apply(shoeLast)
                 SectionWriter.Write(SingletonHolder457.GetInsert(SingletonHolder455.Instance()))
-                ' Part #37: a Bottom member of the unbuilt Bottom.7-15 partials waits (not yet built): CurveWriter2.Write(SingletonHolder535.GetValue(SingletonHolder455.Instance()))
+                CurveWriter2.Write(SingletonHolder535.GetValue(SingletonHolder455.Instance()))
                 CurveBuilder.Build(ShapeLookup.GetShape(SingletonHolder455.Instance()), DataTables.GetInt(0) <> 0, DataTables.GetInt(2) <> 0, DataTables.GetInt(2) <> 0, DataTables.GetInt(2) <> 0, DataTables.GetInt(2) <> 0, DataTables.GetInt(2) <> 0, DataTables.GetInt(2) <> 0, DataTables.GetInt(0) <> 0, DataTables.GetInt(0) <> 0, DataTables.GetInt(0) <> 0)
                 BrepListAdder.AddRange(breps, BrepArrayConverter.ToBreps(shoeLast))
             Next

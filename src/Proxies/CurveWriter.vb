@@ -6,3 +6,10 @@ Friend NotInheritable Class CurveWriter
         l.IncludeShapeFactorAnkleSection = value
     End Sub
 End Class
+Friend NotInheritable Class CurveWriter2
+    ' The bottom's style defaults, beside the last's (EntityRemover, EntityHider) and the insert's
+    ' (SectionWriter) in MainForm.5/.6.
+    Friend Shared Sub Write(o As Bottom)
+        o.SetDefaultBottomStyleParameters()
+    End Sub
+End Class
