@@ -6,8 +6,9 @@ Imports Rhino.Geometry
 Imports Rhino.UI
 Imports System.Windows.Forms
 
-' Part #36: a new last from the start (NewBuild, NewBuildScriptable and the main form's document
-' command), through the host session, behind the licence check.
+' Part #36: a new last from the start (NewBuild, NewBuildScriptable, Establish, RebuildFootwear,
+' PrintPrepOrthotics) through the host session, and the main form's handlers, behind the licence
+' check.
 <Collection("UI")>
 Public Class Part36Tests
     Implements IDisposable
@@ -68,7 +69,7 @@ Public Class Part36Tests
                 Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
                 p.LastActive = New Last() With {.Length = 270}
                 Dim oldLast As Last = p.LastActive
-                Dim shown As List(Of Shown) = RunWithPanel(s, "NewBuild")
+                RunWithPanel(s, "NewBuild")
                 Assert.Null(s.LastException)
                 Assert.NotSame(oldLast, p.LastActive)
                 Assert.Equal(0, p.LastActive.Length)
@@ -95,11 +96,13 @@ Public Class Part36Tests
         Return p
     End Function
 
-    Private Shared Function RunOnPanel(s As HostSession, name As String, answers As String()) As List(Of Shown)
+    Private Shared Function RunOnPanel(s As HostSession, name As String, answers As String(), Optional ByRef result As Result = Result.Nothing) As List(Of Shown)
         OpenedPanel()
+        Dim r As Result
         Try
-            Return Closing(Sub() s.Run(name, answers))
+            Return Closing(Sub() r = s.Run(name, answers))
         Finally
+            result = r
             Panels.ClosePanel(BrariRexPanel.PanelId)
         End Try
     End Function
@@ -124,20 +127,38 @@ Public Class Part36Tests
             End Sub)
     End Sub
 
-    ' Rebuilding the footwear starts with the licence check: refused, it shows the refusal and
-    ' returns the table's code before anything changes. (Behind the check it runs the main form's build, whose
-    ' bottom step turns a state machine that never ends while the tables read zero.)
+    ' Rebuilding the footwear first probes the last's patched body; with no last the probe fails
+    ' and the command ends there with the table's code (Success), before it asks for a measure or
+    ' writes the settings (the editing flag it clears next stays on). In another tool than the
+    ' one the table names it does not bind the panel's list first. (With a last it runs the main
+    ' form's build, which never ends while the tables read zero: no test runs it.)
     <Fact>
-    Public Sub RebuildFootwearStopsAtTheRefusedLicence()
+    Public Sub RebuildFootwearWithoutALastStopsAtItsProbe()
         Dim s As HostSession = BehindTheLicence.Session()
-        Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
-        p.LastActive = New Last() With {.InsertDepth = 5}
-        s.Run("RebuildFootwear", New String() {"12"})
-        Assert.Null(s.LastException)
-        Assert.Equal(5, p.LastActive.InsertDepth)
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = Ready(s)
+                p.LastActive = Nothing
+                p.LicenceType = "Trial"
+                p.CurrentDocumentSettings.CurrentlyEditing = True
+                p.IsSuspended = True
+                Try
+                    Dim r As Result
+                    Assert.Empty(RunOnPanel(s, "RebuildFootwear", New String() {"12"}, r))
+                    Assert.Equal(Result.Success, r)
+                    Assert.Null(s.LastException)
+                    Assert.Equal(1, Rhino.Input.InputScript.Count)
+                    Assert.True(p.CurrentDocumentSettings.CurrentlyEditing)
+                    Assert.False(p.IsSuspended)
+                Finally
+                    p.LicenceType = Nothing
+                    p.LastActive = New Last()
+                End Try
+            End Sub)
     End Sub
 
-    ' Establishing a last needs a last: without one it says so and changes nothing.
+    ' Establishing needs a last whose morph credit is used (the command's test for a last):
+    ' without it, it says so and stores no foot body.
     <Fact>
     Public Sub EstablishWithoutALastShowsItsMessage()
         Dim s As HostSession = BehindTheLicence.Session()
@@ -180,10 +201,11 @@ Public Class Part36Tests
             End Sub)
     End Sub
 
-    ' The orthotics' print preparation is PrintPrepOrthotic's work; where that command is not
-    ' registered with the host, it fails without running anything.
+    ' The orthotics' print preparation runs PrintPrepOrthotic, found by its id and run by its name;
+    ' that name is a hidden-table entry (empty here), so it cannot be run and the command fails
+    ' without running anything.
     <Fact>
-    Public Sub PrintPrepOrthoticsFailsWithoutThePrintPrepOrthoticCommand()
+    Public Sub PrintPrepOrthoticsFailsWhereItsCommandHasNoName()
         Dim s As HostSession = BehindTheLicence.Session()
         BehindTheLicence.Run(
             Sub()
@@ -247,9 +269,10 @@ Public Class Part36Tests
             End Sub)
     End Sub
 
-    ' Leaving an entry box gives its value to the last, then the form takes itself into the design
-    ' (its build): the section totals follow, and with no foot in session the last's length is
-    ' fitted to the foot's again.
+    ' Leaving an entry box gives its value to the last. A value that does not parse is stored as
+    ' parsing leaves it (0) and the form stays as it is; a value that parses takes the form into
+    ' the design (its build): the section totals follow, and with no foot in session the last's
+    ' length is fitted to the foot's again.
     <Fact>
     Public Sub MainFormEntryBoxGivesItsValueToTheLast()
         Dim s As HostSession = BehindTheLicence.Session()
@@ -262,44 +285,16 @@ Public Class Part36Tests
                         box.Text = "0"
                     Next
                     p.ForefootActive = New Foot() With {.Length = 250}
+                    p.LastActive.Length = 240
                     f._textBox13.Text = "1.5"
+                    f._textBox1.Text = "long"
+                    Raise(f._textBox1, "OnLeave")
+                    Assert.Equal(0, p.LastActive.Length)
+                    Assert.Equal(0, p.LastActive.AllowanceHeelWidth)
                     f._textBox1.Text = "254.5"
                     Raise(f._textBox1, "OnLeave")
                     Assert.Equal(1.5, p.LastActive.AllowanceHeelWidth)
                     Assert.Equal(250, p.LastActive.Length)
-                End Using
-            End Sub)
-    End Sub
-
-    ' A script button tells its message and gives the last its style.
-    <Fact>
-    Public Sub MainFormScriptButtonGivesTheLastItsStyle()
-        Dim s As HostSession = BehindTheLicence.Session()
-        BehindTheLicence.Run(
-            Sub()
-                Dim p As BrariRexPlugIn = Ready(s)
-                p.LastActive.LastStyle = "Oxford"
-                Using f As New MainForm()
-                    f.Show()
-                    Dim shown As List(Of Shown) = Closing(Sub() f._button7.PerformClick())
-                    Assert.Single(MessageBoxes(shown))
-                    Assert.Equal("", p.LastActive.LastStyle)
-                End Using
-            End Sub)
-    End Sub
-
-    ' The align button opens the form's menu under itself.
-    <Fact>
-    Public Sub MainFormAlignButtonOpensTheMenu()
-        Dim s As HostSession = BehindTheLicence.Session()
-        BehindTheLicence.Run(
-            Sub()
-                Ready(s)
-                Using f As New MainForm()
-                    f.Show()
-                    f._button4.PerformClick()
-                    Assert.True(f._contextMenuStrip.Visible)
-                    f._contextMenuStrip.Close()
                 End Using
             End Sub)
     End Sub

@@ -83,7 +83,6 @@ Public Class Part37Tests
             Assert.Same(l.DAHm, GeometryOf(doc, l.DAHmID))
             ' The square toe's radii belong to one toe style; the table's style matches another.
             Assert.Equal(Guid.Empty, l.DCLTWSquareToeMedialRadID)
-            ' The dimensions are drawn on the plane the last is viewed in from below.
             Assert.Same(b.CSB, GeometryOf(doc, b.CSBID))
             Assert.Same(b.DHeelBottomLengthForHeelBottom, GeometryOf(doc, b.DHeelBottomLengthForHeelBottomID))
             Assert.Same(b.DPosteriorMedialBorderCPp, GeometryOf(doc, b.DPosteriorMedialBorderCPpID))

@@ -52,7 +52,8 @@ Public Class Part38EditTests
     End Function
 
     ' EndEdit works only while a design is being edited: outside an edit it tells so and stops
-    ' before comparing anything, leaving the parts as they are.
+    ' before comparing anything, leaving the parts as they are. (In an edit it compares the parts
+    ' in loops that step by a table entry, zero here, and never end: no test runs them.)
     <Fact>
     Public Sub EndEditOutsideAnEditTellsSoAndStops()
         Dim s As HostSession = BehindTheLicence.Session()

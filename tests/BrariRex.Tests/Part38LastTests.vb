@@ -26,27 +26,24 @@ Public Class Part38LastTests
         Return ds
     End Function
 
-    ' UpdateGeometry does nothing while the foot has no mesh: no foot curve is touched, and it
-    ' answers the table value (zero: False) whatever it did.
+    ' UpdateGeometry does nothing while the foot has no mesh, even forced and for its kind: no foot
+    ' curve is touched, and it answers the table value (zero: False) whatever it did. With a foot
+    ' mesh and no design kind listed, only the forced run (b True) cuts; the cut's lowest piece
+    ' comes from splitting the mesh, which the stand-in cannot do, so the forced run stops at the
+    ' first section. Unforced, no branch runs and no foot curve changes.
     <Fact>
-    Public Sub FlangeCutLeavesTheLastAloneWithoutAFootMesh()
-        Settings("")
+    Public Sub FlangeCutNeedsAFootMeshAndRunsOnlyForItsKindsOrWhenForced()
+        Dim ds As DocumentSettings = Settings("")
         BrariRexPlugIn.Instance.ForefootActive = New Foot()
-        Dim last As New Last()
+        Dim bare As New Last()
         Dim profile As NurbsCurve = New LineCurve(New Point3d(0, 0, 0), New Point3d(10, 0, 0)).ToNurbsCurve()
-        last.FootCurveProfile = profile
-        BrariRexPlugIn.Instance.LastActive = last
-        Assert.False(last.UpdateGeometry(_session.Doc, True))
-        Assert.Same(profile, last.FootCurveProfile)
-        Assert.Null(last.FootCurveCLbxy)
-    End Sub
+        bare.FootCurveProfile = profile
+        BrariRexPlugIn.Instance.LastActive = bare
+        Assert.False(bare.UpdateGeometry(_session.Doc, True))
+        Assert.Same(profile, bare.FootCurveProfile)
+        Assert.Null(bare.FootCurveCLbxy)
 
-    ' With a foot mesh and no design kind listed, only the forced run (b True) cuts; the cut's
-    ' lowest piece comes from splitting the mesh, which the stand-in cannot do, so the forced run
-    ' stops at the first section. Unforced, no branch runs and no foot curve changes.
-    <Fact>
-    Public Sub FlangeCutRunsOnlyForItsKindsOrWhenForced()
-        Settings()
+        ds.ObjectsBeingEdited.Clear()
         Dim box As New Mesh()
         For Each v As Point3d In New BoundingBox(New Point3d(0, -40, 0), New Point3d(250, 40, 80)).GetCorners()
             box.Vertices.Add(v)
@@ -63,16 +60,20 @@ Public Class Part38LastTests
         Assert.ThrowsAny(Of Exception)(Sub() last.UpdateGeometry(_session.Doc, True))
     End Sub
 
-    ' The finishing step answers False by its own text, whether it runs the routines the design's
-    ' name picks or all of them. A name that picks none runs none.
+    ' The finishing step answers False by its own text. Scaled, it runs only the routines the
+    ' design's body template names: a name that picks none runs none (the last's dimension factor
+    ' stays), "Swan 3.0" runs the dimension read-back, which resets the factor from the table.
     <Fact>
-    Public Sub FinishingStepAnswersFalseAndRunsNoRoutineForAnUnknownName()
+    Public Sub FinishingStepRunsOnlyTheRoutinesTheNamePicks()
         Dim ds As DocumentSettings = Settings()
         ds.LastBodyTemplate = "none of the models"
-        Dim last As New Last()
+        Dim last As New Last() With {.DimensionFactorA = 3}
         BrariRexPlugIn.Instance.LastActive = last
         Assert.False(last.RunUpgrades(_session.Doc, True))
-        Assert.Equal(0, _session.Doc.Objects.Count)
+        Assert.Equal(3.0, last.DimensionFactorA)
+        ds.LastBodyTemplate = "Swan 3.0"
+        Assert.False(last.RunUpgrades(_session.Doc, True))
+        Assert.Equal(0.0, last.DimensionFactorA)
     End Sub
 
     ' The kind-keyed drawings run only for the kinds the document lists: none listed, none runs

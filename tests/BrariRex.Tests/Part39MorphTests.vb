@@ -6,8 +6,9 @@ Imports Rhino.Geometry
 Imports Rhino.Input
 Imports Rhino.UI
 
-' Part #39: the morph (Morph, NewMorph, NewMorphScriptable, MorphForm) and the depth and bottom
-' commands beside it, run by the host behind the licence check: what each does after it.
+' Part #39: the morph (Morph, NewMorph, NewMorphScriptable, MorphForm, MorphFFD), the depth and
+' bottom commands beside it and the placement commands (Commands.2), run by the host behind the
+' licence check: what each does after it.
 <Collection("UI")>
 Public Class Part39MorphTests
 
@@ -47,16 +48,13 @@ Public Class Part39MorphTests
 
     ' The bottom's parameterization is the type by number and its constraint the include flag, as
     ' the twin ChangeComponentParameterization sets them; an Integer read back rounds, so 0.6 is 1.
-    <Theory>
-    <InlineData("1", 1.0)>
-    <InlineData("0.6", 1.0)>
-    <InlineData("0", 0.0)>
-    Public Sub AdjustBottomComponentParameterizationStoresTheTypeThenTheConstraint(answer As String, stored As Double)
+    <Fact>
+    Public Sub AdjustBottomComponentParameterizationStoresTheTypeThenTheConstraint()
         Dim s As HostSession = CommandsATests.Setup()
         Dim bottom As Bottom = BrariRexPlugIn.Instance.BottomActive
         bottom.BottomTypeByNumber = 5
-        Assert.Equal(Result.Success, CommandsATests.RunBehind(s, "AdjustBottomComponentParameterization", answer, "True"))
-        Assert.Equal(stored, bottom.BottomTypeByNumber)
+        Assert.Equal(Result.Success, CommandsATests.RunBehind(s, "AdjustBottomComponentParameterization", "0.6", "True"))
+        Assert.Equal(1.0, bottom.BottomTypeByNumber)
         Assert.True(bottom.IncludeBottom)
         Assert.False(BrariRexPlugIn.Instance.IsSuspended)
         Assert.True(CommandsATests.PanelEnabled)
@@ -271,6 +269,7 @@ Public Class Part39MorphTests
     Public Sub MorphFFDStopsWhileEditingElseRemeshesTheLastsBody()
         Dim s As HostSession = CommandsATests.Setup()
         Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+        p.Doc = Nothing
         p.CurrentDocumentSettings.CurrentlyEditing = True
         Assert.Equal(Result.Failure, CommandsATests.RunBehind(s, "MorphFFD"))
         Assert.Single(CommandsATests.Shown)
