@@ -102,25 +102,25 @@ Public Class Part40Tests
                       Assert.Equal(0.0, foot.AverageMalleolusHeight)
                   End Sub)
     End Sub
-    ' The settings' layers, each added to the document: Layer(name) gives it back.
-    Private Shared Function WithLayers(doc As RhinoDoc, settings As DocumentSettings) As Dictionary(Of String, Layer)
-        Dim layers As New Dictionary(Of String, Layer)
-        For Each name As String In {"LayerLast", "LayerLastSurfaces", "LayerLastCurves", "LayerLastDimensionLines", "LayerInsert", "LayerInsertSurfaces", "LayerInsertDimensionLines", "LayerBottom", "LayerHeelCurves", "LayerFoot", "LayerFootCurves", "LayerFootSurfacesOrig"}
-            Dim l As Layer = doc.Layers(doc.Layers.Add(name, System.Drawing.Color.Black))
-            CallByName(settings, name, CallType.Let, l)
-            layers(name) = l
-        Next
-        Return layers
-    End Function
 
-    ' EditCurve behind its licence check: the command attaches the document, backs the parts up and
-    ' starts a fresh list for the picked names; nothing picked ends it there. (With a pick, its loops
-    ' step by a hidden-table entry, zero here, and never end: no test runs them.)
+    ' Every layer of the settings, each added to the document.
+    Private Shared Sub WithLayers(doc As RhinoDoc, settings As DocumentSettings)
+        For Each prop As Reflection.PropertyInfo In GetType(DocumentSettings).GetProperties().Where(Function(x) x.PropertyType Is GetType(Layer) AndAlso x.CanWrite)
+            prop.SetValue(settings, doc.Layers(doc.Layers.Add(prop.Name, System.Drawing.Color.Black)))
+        Next
+    End Sub
+
+    ' EditCurve behind its licence check: the command attaches the document, backs the last up (a
+    ' new copy where there was none) and replaces the list of edited names with a fresh one for the
+    ' pick; nothing picked ends it there. (With a pick, its loops step by a hidden-table entry, zero
+    ' here, and never end: no test runs them.)
     <Fact>
     Public Sub EditCurveWithNothingPickedBacksThePartsUpAndStartsAnEmptyNameList()
         WithModel(Sub(s, foot)
                       Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
                       WithLayers(s.Doc, p.CurrentDocumentSettings)
+                      p.CurrentDocumentSettings.ObjectsBeingEdited = New List(Of String) From {"CLb"}
+                      p.LastActiveBackup = Nothing
                       Dim initialized As Boolean = p.IsInitialized, licenceType As String = p.LicenceType
                       p.IsInitialized = True : p.LicenceType = "Full"
                       OpenedPanel()
@@ -182,6 +182,63 @@ Public Class Part40Tests
                       End Try
                   End Sub)
     End Sub
+
+    ' The import form without its designer, whose button fonts no font accepts (above): each box and
+    ' button its handlers read, new; a handler runs as its button's click runs it.
+    Private Shared Function DesignerlessImportForm() As ImportFootForm
+        Dim form As ImportFootForm = CType(System.Runtime.Serialization.FormatterServices.GetUninitializedObject(GetType(ImportFootForm)), ImportFootForm)
+        For Each f As Reflection.FieldInfo In GetType(ImportFootForm).GetFields(Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Where(Function(x) GetType(System.Windows.Forms.Control).IsAssignableFrom(x.FieldType) AndAlso Not x.FieldType.IsAbstract)
+            f.SetValue(form, Activator.CreateInstance(f.FieldType))
+        Next
+        Return form
+    End Function
+
+    Private Shared Sub Click(form As ImportFootForm, handler As String)
+        Try
+            GetType(ImportFootForm).GetMethod(handler, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(form, {form, EventArgs.Empty})
+        Catch ex As Reflection.TargetInvocationException
+            Throw ex.InnerException
+        End Try
+    End Sub
+
+    ' The import form's two import buttons. OK refuses a path that sorts after the hidden table's
+    ' (empty) text with its message, before it stores anything. The scan button stores the path
+    ' and its options, clears the document and runs the host's import of the file; the scan is
+    ' then taken as the newest object, which a missing file leaves none of: the lookup throws
+    ' before the foot is marked loaded.
+    <Fact>
+    Public Sub ImportFootFormOkRefusesThePathAndTheScanButtonStoresItsOptionsBeforeTheImport()
+        WithModel(Sub(s, foot)
+                      Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+                      Dim settings As DocumentSettings = p.CurrentDocumentSettings
+                      WithLayers(s.Doc, settings)
+                      Dim form As ImportFootForm = DesignerlessImportForm()
+                      Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), "no-such-foot.stl")
+                      form.OffsetTextBox.Text = file
+                      Assert.Equal(1, ClosingMessages(Sub() Click(form, "OkButton_Click")))
+                      Assert.Null(settings.FootFilePath)
+
+                      s.Doc.Objects.AddPoint(New Point3d(1, 2, 3))
+                      p.Settings.ViewNames = New String() {"Top"}
+                      form.ArchCheckBox.Checked = True
+                      form.HeightCheckBox.Checked = True
+                      form.HeightTextBox.Text = "42"
+                      Try
+                          Assert.Equal(0, ClosingMessages(Sub() Assert.Throws(Of NullReferenceException)(Sub() Click(form, "WidthButton_Click"))))
+                      Finally
+                          p.Settings.ViewNames = Nothing
+                          s.Doc.Views.Find("Top", False).Maximized = False
+                      End Try
+                      Assert.Equal(file, settings.FootFilePath)
+                      Assert.True(settings.UseArch)
+                      Assert.False(settings.UseSole)
+                      Assert.True(settings.UseCustomHeight)
+                      Assert.Equal(42.0, settings.CustomHeight)
+                      Assert.Equal(0, s.Doc.Objects.Count)
+                      Assert.False(settings.IsFootLoaded)
+                  End Sub)
+    End Sub
+
     ' ImportFoot behind its licence check: a unit system other than the hidden table's only warns;
     ' the plug-in is attached to the document, a model without a foot takes the prototype foot and
     ' the file dialog opens. A dialog closed with no answer (the hidden table's result, zero) ends

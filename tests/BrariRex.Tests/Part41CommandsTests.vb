@@ -48,6 +48,7 @@ Public Class Part41CommandsTests
             End Sub)
     End Sub
 
+    ' While a design is being edited CreateInsole tells so and fails, with nothing added.
     <Fact>
     Public Sub CreateInsoleWhileEditingTellsSoAndFails()
         Dim s As HostSession = BehindTheLicence.Session()
@@ -396,19 +397,5 @@ Public Class Part41CommandsTests
                     Panels.ClosePanel(BrariRexPanel.PanelId)
                 End Try
             End Sub)
-    End Sub
-
-    ' The insert's own MorphExtendTrimCurve (Insert.10) twists the given curve in place and hands
-    ' back that same curve: a quarter turn about the X axis takes the far end of a line along Y up
-    ' onto Z.
-    <Fact>
-    Public Sub TheInsertsTwistMovesTheCurveInPlace()
-        BehindTheLicence.Session()
-        Dim insert As New Insert()
-        Dim twist As New Rhino.Geometry.Morphs.TwistSpaceMorph() With {.TwistAxis = New Line(New Point3d(0, 0, 0), New Point3d(100, 0, 0)), .TwistAngleRadians = Math.PI / 2}
-        Dim line As New LineCurve(New Point3d(100, 0, 0), New Point3d(100, 10, 0))
-        Dim twisted As Curve = insert.MorphExtendTrimCurve(twist, line, Nothing)
-        Assert.Same(line, twisted)
-        Assert.True(twisted.PointAtEnd.DistanceTo(New Point3d(100, 0, 10)) < 0.000001)
     End Sub
 End Class

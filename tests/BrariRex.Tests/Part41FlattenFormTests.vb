@@ -16,6 +16,9 @@ Public Class Part41FlattenFormTests
         End Try
     End Sub
 
+    ' OK gives the last the typed depth and the wall styles checked (first those checked as the form
+    ' opens, then others) and records that it was applied; a depth that is no number stops it
+    ' before anything is set or recorded.
     <Fact>
     Public Sub OkGivesTheLastItsDepthAndTheCheckedWallStyles()
         BehindTheLicence.Session()
@@ -23,9 +26,13 @@ Public Class Part41FlattenFormTests
         p.LastActive = New Last()
         p.Settings.SetBool("FlattenWindowPos", False)
         Using form As New FlattenForm()
+            form.TextBox1.Text = "deep"
+            Assert.Throws(Of InvalidCastException)(Sub() Click(form, "Button_OK_Click"))
+            Assert.Null(p.LastActive.MedialWall)
+            Assert.Equal(0.0, p.LastActive.FlattenDepth)
+            Assert.False(p.Settings.GetBool("FlattenWindowPos", False))
             form.TextBox1.Text = "4.5"
             Click(form, "Button_OK_Click")
-            ' The styles checked when the form opens.
             Assert.Equal("TopHat", p.LastActive.MedialWall)
             Assert.Equal("Varus", p.LastActive.LateralWall)
             form.RadioButton7.Checked = True
@@ -38,19 +45,9 @@ Public Class Part41FlattenFormTests
         Assert.True(p.Settings.GetBool("FlattenWindowPos", False))
     End Sub
 
-    <Fact>
-    Public Sub ADepthThatIsNoNumberSetsNothing()
-        BehindTheLicence.Session()
-        Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
-        p.LastActive = New Last()
-        Using form As New FlattenForm()
-            form.TextBox1.Text = "deep"
-            Assert.Throws(Of InvalidCastException)(Sub() Click(form, "Button_OK_Click"))
-        End Using
-        Assert.Null(p.LastActive.MedialWall)
-        Assert.Equal(0.0, p.LastActive.FlattenDepth)
-    End Sub
-
+    ' The bottom's button gives the bottom the typed depth and the checked lateral wall style; an
+    ' invalid bottom (no body) keeps them but gets a message and nothing is recorded, a valid one
+    ' records that it was applied.
     <Fact>
     Public Sub TheBottomsButtonSetsItsLateralWallAndSavesOnlyForAValidBottom()
         BehindTheLicence.Session()

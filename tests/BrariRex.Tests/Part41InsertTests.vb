@@ -23,7 +23,8 @@ Public Class Part41InsertTests
 
     ' PlaceObjects acts only for a left last: it marks the insert positioned, mirrors its base and
     ' side planes across the world ZX plane and negates its base point's Y; a right last leaves
-    ' all as it was. (Its read of every property then uses a hidden-table call type, none here.)
+    ' all as it was. (Its read of every property then uses a hidden-table call type, zero here,
+    ' which CallByName refuses.)
     <Fact>
     Public Sub PlaceObjectsMirrorsTheInsertOfALeftLast()
         Dim s As HostSession = BehindTheLicence.Session()
@@ -34,7 +35,7 @@ Public Class Part41InsertTests
         Assert.False(insert.Positioned)
         Assert.Equal(New Point3d(10, 25, 3), insert.BasePoint)
         p.LastActive.IsLeft = True
-        Assert.ThrowsAny(Of Exception)(Sub() insert.PlaceObjects(s.Doc))
+        Assert.Throws(Of ArgumentException)(Sub() insert.PlaceObjects(s.Doc))
         Assert.True(insert.Positioned)
         Assert.Equal(New Point3d(10, -25, 3), insert.BasePoint)
         Assert.Equal(-30.0, insert.HLocalPlane.Origin.Y, 6)

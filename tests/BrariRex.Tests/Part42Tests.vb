@@ -280,6 +280,8 @@ Public Class Part42Tests
                 Try
                     Dim r As Result
                     Dim shown As List(Of Shown) = Closing(Sub() r = s.Run("CreateShankBoard", New String() {}))
+                    ' The stop returns the table's result (zero: Success).
+                    Assert.Equal(Result.Success, r)
                     Assert.Null(s.LastException)
                     Assert.Single(MessageBoxes(shown))
                 Finally
@@ -576,8 +578,9 @@ Public Class Part42Tests
             End Sub)
     End Sub
 
-    ' Without the 3D mouse the orthotic fit first offers a rescan; declining it, the width
-    ' percentages are read and the command succeeds. With the 3D mouse no rescan is offered.
+    ' The orthotic fit disables the panel's fit button and takes its slider step from the settings;
+    ' without the 3D mouse it first offers a rescan, and declined, the width percentages are read
+    ' and the command succeeds. With the 3D mouse no rescan is offered.
     <Fact>
     Public Sub AdjustOrthoticToBlankOffersARescanWithoutThe3DMouse()
         Dim s As HostSession = BehindTheLicence.Session()
@@ -588,26 +591,33 @@ Public Class Part42Tests
                 p.LastActive = New Last() With {.Length = 250}
                 p.InsertActive = New Insert()
                 p.BottomActive = New Bottom()
-                OpenedPanel()
+                Dim panel As BrariRexPanel = OpenedPanel()
                 Try
+                    p.Settings.SetDouble("Slider.mmPerTick", 3)
+                    FitCommands.mmPerTick = 0
+                    panel.CheckableButton3.Enabled = True
                     p.blnNavLibSuccessfullyInitialized = False
                     Dim r As Result
                     Dim shown As List(Of Shown) = Closing(Sub() r = s.Run("AdjustOrthoticToBlank", New String() {}))
                     Assert.Equal(Result.Success, r)
                     Assert.Single(MessageBoxes(shown))
+                    Assert.Equal(3.0, FitCommands.mmPerTick)
+                    Assert.False(panel.CheckableButton3.Enabled)
                     p.blnNavLibSuccessfullyInitialized = True
                     shown = Closing(Sub() r = s.Run("AdjustOrthoticToBlank", New String() {}))
                     Assert.Equal(Result.Success, r)
                     Assert.Empty(shown)
                 Finally
+                    p.Settings.SetDouble("Slider.mmPerTick", 0)
                     p.blnNavLibSuccessfullyInitialized = False
                     Panels.ClosePanel(BrariRexPanel.PanelId)
                 End Try
             End Sub)
     End Sub
 
-    ' The copies are placed from the second of the support points saved in the document's
-    ' settings; with fewer saved, there is no place to read.
+    ' The copy disables the panel's fit button and reads the second of the support points saved in
+    ' the document's settings for the place of the bottom; with fewer saved there is no place to
+    ' read and it fails there, with both saved it notes the move and succeeds.
     <Fact>
     Public Sub CopyObjectToMultiplePointsReadsTheSavedSupportPoints()
         Dim s As HostSession = BehindTheLicence.Session()
@@ -617,13 +627,18 @@ Public Class Part42Tests
                 Dim settings As New DocumentSettings()
                 p.CurrentDocumentSettings = settings
                 p.BottomActive = New Bottom()
-                OpenedPanel()
+                Dim panel As BrariRexPanel = OpenedPanel()
                 Try
+                    panel.CheckableButton3.Enabled = True
+                    FitCommands.myMessageBoxText = Nothing
                     Assert.Equal(Result.Failure, s.Run("CopyObjectToMultiplePoints", New String() {}))
                     Assert.IsType(Of ArgumentOutOfRangeException)(s.LastException)
+                    Assert.False(panel.CheckableButton3.Enabled)
+                    Assert.Null(FitCommands.myMessageBoxText)
                     settings.SupportSavedPoints.AddRange({New Vector3d(1, 0, 0), New Vector3d(0, 1, 0)})
                     Assert.Equal(Result.Success, s.Run("CopyObjectToMultiplePoints", New String() {}))
                     Assert.Null(s.LastException)
+                    Assert.StartsWith("at start of sub", FitCommands.myMessageBoxText)
                 Finally
                     Panels.ClosePanel(BrariRexPanel.PanelId)
                 End Try

@@ -447,9 +447,11 @@ Public Class Part43Tests
     End Sub
 
     ' PrintPrepOrthotic stops before anything when the last's credit is unused, and while a design
-    ' is being edited it tells so and builds nothing.
+    ' is being edited it tells so and builds nothing. Otherwise it turns redraw off and gathers the
+    ' last's base parts for the print into an array the tables size (no slot while they read zero),
+    ' so it ends there, nothing added.
     <Fact>
-    Public Sub PrintPrepOrthoticStopsWithoutACreditOrWhileEditing()
+    Public Sub PrintPrepOrthoticStopsWithoutACreditOrWhileEditingThenGathersTheBaseParts()
         Dim s As HostSession = BehindTheLicence.Session()
         BehindTheLicence.Run(
             Sub()
@@ -466,8 +468,14 @@ Public Class Part43Tests
                     Assert.Equal(Result.Success, r)
                     Assert.Single(MessageBoxes(shown))
                     Assert.False(p.IsSuspended)
+                    Assert.True(s.Doc.Views.RedrawEnabled)
+                    p.CurrentDocumentSettings.CurrentlyEditing = False
+                    Assert.Equal(Result.Failure, s.Run("PrintPrepOrthotic", New String() {}))
+                    Assert.IsType(Of IndexOutOfRangeException)(s.LastException)
+                    Assert.False(s.Doc.Views.RedrawEnabled)
                     Assert.Equal(0, s.Doc.Objects.Count)
                 Finally
+                    s.Doc.Views.RedrawEnabled = True
                     Panels.ClosePanel(BrariRexPanel.PanelId)
                 End Try
             End Sub)
@@ -557,36 +565,44 @@ Public Class Part43Tests
         End Try
     End Sub
 
-    ' ExportLastParameters runs only when the document holds the design: its three document tests
-    ' (BrepOperations.9) set their found flag from the tables, which read zero here, so even with
-    ' the last's object in the document it fails and opens no file dialog.
+    ' ExportLastParameters resumes the plug-in (a table flag, off), then runs only when the document
+    ' holds the design: its three document tests (BrepOperations.9) set their found flag from the
+    ' tables, which read zero here, so even with the last's object in the document it fails with
+    ' its message and opens no file dialog.
     <Fact>
     Public Sub ExportLastParametersStopsWhenTheDocumentTestsFindNoDesign()
         Dim s As HostSession = BehindTheLicence.Session()
         BehindTheLicence.Run(
             Sub()
                 Dim p As BrariRexPlugIn = Active()
+                p.ForefootActive = New Foot()
                 p.LastActive.CAStID = s.Doc.Objects.AddCurve(New Line(New Point3d(0, 0, 0), New Point3d(10, 0, 0)).ToNurbsCurve())
                 Dim panel As BrariRexPanel = OpenedPanel()
                 Try
+                    p.IsSuspended = True
                     Dim r As Result
                     Dim shown As List(Of Shown) = Closing(Sub() r = s.Run("ExportLastParameters", New String() {}))
                     Assert.Equal(Result.Failure, r)
-                    Assert.Equal(shown.Count, MessageBoxes(shown).Count())
+                    Assert.Null(s.LastException)
+                    Assert.Single(MessageBoxes(shown))
+                    Assert.Single(shown)
+                    Assert.False(p.IsSuspended)
                 Finally
                     Panels.ClosePanel(BrariRexPanel.PanelId)
                 End Try
             End Sub)
     End Sub
 
-    ' ExportSupportParameters runs only for the licence type the table names, and while a
-    ' design is being edited it tells so and fails.
+    ' ExportSupportParameters runs only for the licence type the table names; while a design is
+    ' being edited it tells so and fails; otherwise, as ExportLastParameters, its document tests
+    ' find no design while the tables read zero, and it fails with that message, no file dialog.
     <Fact>
-    Public Sub ExportSupportParametersEndsForAnotherLicenceTypeAndRefusesWhileEditing()
+    Public Sub ExportSupportParametersEndsForAnotherLicenceTypeAndRefusesWhileEditingOrWithoutTheDesign()
         Dim s As HostSession = BehindTheLicence.Session()
         BehindTheLicence.Run(
             Sub()
                 Dim p As BrariRexPlugIn = Active()
+                p.ForefootActive = New Foot()
                 Dim panel As BrariRexPanel = OpenedPanel()
                 Try
                     p.IsSuspended = True
@@ -600,6 +616,12 @@ Public Class Part43Tests
                     Assert.Equal(Result.Failure, r)
                     Assert.Single(MessageBoxes(shown))
                     Assert.False(p.IsSuspended)
+                    p.CurrentDocumentSettings.CurrentlyEditing = False
+                    shown = Closing(Sub() r = s.Run("ExportSupportParameters", New String() {}))
+                    Assert.Equal(Result.Failure, r)
+                    Assert.Null(s.LastException)
+                    Assert.Single(MessageBoxes(shown))
+                    Assert.Single(shown)
                 Finally
                     p.LicenceType = Nothing
                     Panels.ClosePanel(BrariRexPanel.PanelId)
