@@ -277,7 +277,9 @@ Friend NotInheritable Class SingletonSlot193
 End Class
 Friend NotInheritable Class SingletonSlot025
     Friend Shared Function CreateSection(mesh As Rhino.Geometry.Mesh, plane As Rhino.Geometry.Plane) As Rhino.Geometry.Curve
-        Return Rhino.Geometry.Mesh.CreateContourCurves(mesh, plane)(0)
+        Dim sections As Rhino.Geometry.Curve() = Rhino.Geometry.Mesh.CreateContourCurves(mesh, plane)
+        If sections Is Nothing OrElse sections.Length = 0 Then Return Nothing
+        Return sections(0)
     End Function
     Friend Shared Function Evaluate(mesh As Rhino.Geometry.Mesh, plane As Rhino.Geometry.Plane) As Rhino.Geometry.Curve
         Dim sections As Rhino.Geometry.Curve() = Rhino.Geometry.Mesh.CreateContourCurves(mesh, plane)
