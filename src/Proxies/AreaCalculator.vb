@@ -7,6 +7,6 @@ Friend NotInheritable Class AreaCalculator
         Return l.ChopToeDistance
     End Function
     Friend Shared Function GetHeelCut(o As Last) As Double
-        Return o.HeelSeatLength
+        Return o.ChopToeDistance
     End Function
 End Class

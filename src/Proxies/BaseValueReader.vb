@@ -3,6 +3,6 @@ Friend NotInheritable Class BaseValueReader
         Return o.IntendedSockThickness
     End Function
     Friend Shared Function GetValue(o As Last) As Double
-        Return o.LongHeelGirth
+        Return o.IntendedSockThickness
     End Function
 End Class

@@ -3,6 +3,6 @@ Friend NotInheritable Class BottomFlagReader
         Return o.RetainFeatherEdge
     End Function
     Friend Shared Function Read(b As Bottom) As Boolean
-        Return b.ComponentBodyBottomFlared
+        Return b.RetainFeatherEdge
     End Function
 End Class

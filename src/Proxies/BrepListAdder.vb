@@ -4,10 +4,10 @@ Friend NotInheritable Class BrepListAdder
     End Sub
 
     Friend Shared Sub AddRange(list As System.Collections.Generic.List(Of Rhino.Geometry.Brep), brep As Rhino.Geometry.Brep)
-        Add(list, brep)
+        list.Add(brep)
     End Sub
 
     Friend Shared Sub usr(list As System.Collections.Generic.List(Of Rhino.Geometry.Brep), brep As Rhino.Geometry.Brep)
-        Add(list, brep)
+        list.Add(brep)
     End Sub
 End Class

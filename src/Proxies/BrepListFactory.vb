@@ -4,6 +4,6 @@ Friend NotInheritable Class BrepListFactory
     End Function
 
     Friend Shared Function usj() As System.Collections.Generic.List(Of Rhino.Geometry.Brep)
-        Return Create()
+        Return New System.Collections.Generic.List(Of Rhino.Geometry.Brep)()
     End Function
 End Class

@@ -23,10 +23,10 @@ Friend NotInheritable Class BrepSelector2
 End Class
 Friend NotInheritable Class BrepSelector
     Friend Shared Function Read(ByVal s As DocumentSettings) As Object
-        Return s.ShowExtremesCurves
+        Return s.ShowSurfacesWhenUpdating
     End Function
     Friend Shared Function GetStoredState(o As DocumentSettings) As Boolean
-        Return o.CurrentlyEditing
+        Return o.ShowSurfacesWhenUpdating
     End Function
     Friend Shared Function [Select](s As DocumentSettings) As Object
         Return s.ShowSurfacesWhenUpdating

@@ -3,13 +3,13 @@ Friend NotInheritable Class ConditionCheck
         Return l.IncludeSandal
     End Function
     Friend Shared Function Check(o As Last) As Boolean
-        Return o.IncludeThongSlot
+        Return o.IncludeSandal
     End Function
     Friend Shared Function IsManual(o As Last) As Boolean
-        Return o.IncludeThongSlot
+        Return o.IncludeSandal
     End Function
     Friend Shared Function adjm(o As Last) As Boolean
-        Return o.IncludeThongSlot
+        Return o.IncludeSandal
     End Function
     Friend Shared Function Evaluate(l As Last) As Boolean
         Return l.IncludeSandal

@@ -4,7 +4,7 @@ Friend NotInheritable Class CurvePuller
     End Function
 
     Friend Shared Function PullToFace(curve As Rhino.Geometry.Curve, face As Rhino.Geometry.BrepFace, tolerance As Double) As Rhino.Geometry.Curve()
-        Return Pull(curve, face, tolerance)
+        Return curve.PullToBrepFace(face, tolerance)
     End Function
     Friend Shared Function PullToMesh(mesh As Rhino.Geometry.Mesh, curve As Rhino.Geometry.Curve, tolerance As Double) As Rhino.Geometry.PolylineCurve
         Return curve.PullToMesh(mesh, tolerance)

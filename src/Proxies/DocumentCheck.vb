@@ -9,7 +9,7 @@ Friend NotInheritable Class DocumentCheck
         Return BrepOperations.HasSelectedSupportedObjects(doc)
     End Function
     Friend Shared Function HasSelection(doc As Rhino.RhinoDoc) As Boolean
-        Return BrepOperations.HasSelectedNamedObjects(doc)
+        Return BrepOperations.HasSelectedSupportedObjects(doc)
     End Function
     Friend Shared Function Verify(doc As Rhino.RhinoDoc) As Boolean
         Return BrepOperations.HasSelectedSupportedObjects(doc)

@@ -5,7 +5,8 @@ Friend NotInheritable Class DocumentReader
     Friend Shared Function GetNamedViews(doc As Rhino.RhinoDoc) As Rhino.DocObjects.Tables.NamedViewTable
         Return doc.NamedViews
     End Function
-    Friend Shared Function GetLayers(doc As Rhino.RhinoDoc) As Rhino.DocObjects.Tables.LayerTable
-        Return doc.Layers
+    ' EndEdit's view restore, the twin of EditCurve's (find by name, then restore animated or directly).
+    Friend Shared Function GetLayers(doc As Rhino.RhinoDoc) As Rhino.DocObjects.Tables.NamedViewTable
+        Return doc.NamedViews
     End Function
 End Class

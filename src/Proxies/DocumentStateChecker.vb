@@ -1,6 +1,6 @@
 Friend NotInheritable Class DocumentStateChecker
     Friend Shared Function Check(ByVal value As Object) As Boolean
-        Return CBool(value)
+        Return CompilerServices.Conversions.ToBoolean(value)
     End Function
     Friend Shared Function ToBoolean(value As Object) As Boolean
         Return CompilerServices.Conversions.ToBoolean(value)
@@ -12,6 +12,6 @@ Friend NotInheritable Class DocumentStateChecker
         Return CompilerServices.Conversions.ToBoolean(value)
     End Function
     Friend Shared Function IsSet(ByVal value As Object) As Boolean
-        Return CBool(value)
+        Return CompilerServices.Conversions.ToBoolean(value)
     End Function
 End Class

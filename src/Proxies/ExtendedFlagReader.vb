@@ -6,7 +6,7 @@ Friend NotInheritable Class ExtendedFlagReader
         Return s.ShowExtremesCurves
     End Function
     Friend Shared Function GetFlag(o As DocumentSettings) As Boolean
-        Return o.UpdateComponentBody
+        Return o.ShowExtremesCurves
     End Function
     Friend Shared Function ReadFlag(s As DocumentSettings) As Object
         Return s.ShowExtremesCurves

@@ -1,7 +1,4 @@
 Friend NotInheritable Class FormTitleProvider
-    Friend Shared Function GetTitle(f As Form) As String
-        Return f.Text
-    End Function
     Friend Shared Function GetTitle(f As MainForm) As ContextMenuStrip
         Return f._contextMenuStrip
     End Function

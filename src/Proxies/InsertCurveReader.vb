@@ -3,6 +3,6 @@ Friend NotInheritable Class InsertCurveReader
         Return o.TopEdge
     End Function
     Friend Shared Function GetCurve(o As Insert) As Rhino.Geometry.NurbsCurve
-        Return o.SandalTopEdge
+        Return o.TopEdge
     End Function
 End Class

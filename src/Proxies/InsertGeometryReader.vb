@@ -1,6 +1,6 @@
 Friend NotInheritable Class InsertGeometryReader
-    Friend Shared Function GetGeometry(o As Insert) As Rhino.Geometry.Brep
-        Return o.InsertTop
+    Friend Shared Function GetGeometry(o As Insert) As Rhino.Geometry.NurbsCurve
+        Return o.TopEdge
     End Function
     Friend Shared Function Read(ByVal s As Insert) As Rhino.Geometry.GeometryBase
         Return s.TopEdge

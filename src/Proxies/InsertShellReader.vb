@@ -3,6 +3,6 @@ Friend NotInheritable Class InsertShellReader
         Return o.InsertTopSubD
     End Function
     Friend Shared Function Invoke(o As Insert) As Rhino.Geometry.SubD
-        Return o.InsertTopSubDExtendedOffset
+        Return o.InsertTopSubD
     End Function
 End Class

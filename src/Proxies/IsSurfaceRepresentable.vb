@@ -3,7 +3,7 @@ Friend NotInheritable Class IsSurfaceRepresentable
         Return o.ManualEstablishSelection
     End Function
     Friend Shared Function Evaluate(ByVal l As Last) As Boolean
-        Return l.MakeSubD
+        Return l.ManualEstablishSelection
     End Function
     ' The last's manual-selection choice, which Establish asks for by a toggle: picks on a mesh when set.
     Friend Shared Function why(o As Last) As Boolean

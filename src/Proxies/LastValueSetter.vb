@@ -3,7 +3,7 @@ Friend NotInheritable Class LastValueSetter
         l.SubDEdgeLength = value
     End Sub
     Friend Shared Sub SetValue(o As Last, value As Double)
-        o.QuadMeshCount = CInt(value)
+        o.SubDEdgeLength = value
     End Sub
 End Class
 Friend NotInheritable Class LastValueSetter01

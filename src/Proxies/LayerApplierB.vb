@@ -1,5 +1,5 @@
 Friend NotInheritable Class LayerApplierB
-    Friend Shared Sub Apply(layers As Rhino.DocObjects.Tables.LayerTable, index As Integer, view As Rhino.Display.RhinoView, visible As Boolean)
-        layers(index).SetPerViewportVisible(view.ActiveViewportID, visible)
-    End Sub
+    Friend Shared Function Apply(views As Rhino.DocObjects.Tables.NamedViewTable, index As Integer, view As Rhino.Display.RhinoView, backgroundAnimation As Boolean) As Boolean
+        Return views.Restore(index, view, backgroundAnimation)
+    End Function
 End Class

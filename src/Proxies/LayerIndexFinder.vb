@@ -1,5 +1,5 @@
 Friend NotInheritable Class LayerIndexFinder
-    Friend Shared Function Find(layers As Rhino.DocObjects.Tables.LayerTable, name As String) As Integer
-        Return layers.Find(name, True)
+    Friend Shared Function Find(views As Rhino.DocObjects.Tables.NamedViewTable, name As String) As Integer
+        Return views.FindByName(name)
     End Function
 End Class

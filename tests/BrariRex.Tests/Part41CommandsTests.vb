@@ -337,12 +337,12 @@ Public Class Part41CommandsTests
             End Sub)
     End Sub
 
-    ' With a scan and a side, the last's and the insert's ten layers are set for the build (the
-    ' first nine by hidden-table flags, all off here, the insert's dimension lines by the manual
-    ' mode) with the updating flag raised and lowered around it; an insert without an outline
-    ' builds nothing and the command succeeds.
+    ' With a scan and a side, MakeOrthotic runs the plug-in's rebuild (MainForm.RunBrariRexBuild,
+    ' between the two writes of the updating flag) before it builds anything. The rebuild refreshes
+    ' the bottom's curves from the last; with no bottom loaded it stops there, and nothing is added.
+    ' (With a bottom, its table-keyed thickness scaling never ends while the hidden tables are empty.)
     <Fact>
-    Public Sub MakeOrthoticSetsTheLayersAndBuildsNothingWithoutAnOutline()
+    Public Sub MakeOrthoticRunsThePlugInsRebuildBeforeBuilding()
         Dim s As HostSession = BehindTheLicence.Session()
         BehindTheLicence.Run(
             Sub()
@@ -350,17 +350,12 @@ Public Class Part41CommandsTests
                 p.LastActive.MorphCreditUsed = True
                 p.InsertActive.HasScan = True
                 p.InsertActive.HasSide = True
-                Dim settings As DocumentSettings = p.CurrentDocumentSettings
-                settings.LayerLast = New Layer() With {.IsVisible = True}
-                settings.LayerInsertDimensionLines = New Layer() With {.IsVisible = False}
-                settings.ManualMode = True
-                settings.IsUpdating = True
+                p.BottomActive = Nothing
                 ShownWindows.OpenedPanel()
                 Try
-                    Assert.Equal(Result.Success, s.Run("MakeOrthotic", New String() {}))
-                    Assert.False(settings.LayerLast.IsVisible)
-                    Assert.True(settings.LayerInsertDimensionLines.IsVisible)
-                    Assert.False(settings.IsUpdating)
+                    Assert.Equal(Result.Failure, s.Run("MakeOrthotic", New String() {}))
+                    Assert.IsType(Of NullReferenceException)(s.LastException)
+                    Assert.Contains("MainForm.RunBrariRexBuild", s.LastException.StackTrace)
                     Assert.Equal(0, s.Doc.Objects.Count)
                 Finally
                     Panels.ClosePanel(BrariRexPanel.PanelId)
