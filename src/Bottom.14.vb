@@ -16,7 +16,7 @@ Partial Public Class Bottom
         Dim _Bottom As Bottom = SolnetiaGlobals.Bottom
         Dim _Last As Last = SolnetiaGlobals.Last
         Dim S As DocumentSettings = SolnetiaGlobals.DocumentSettings
-        If _Bottom.TypeNO = 13 Or _Bottom.TypeNO = 21 Or _Bottom.TypeNO = 1 Or _Bottom.TypeNO = 58 Then
+        If _Bottom.BottomTypeByNumber = 13 Or _Bottom.BottomTypeByNumber = 21 Or _Bottom.BottomTypeByNumber = 1 Or _Bottom.BottomTypeByNumber = 58 Then
             ' One attributes object is reused for every curve, so its Name must be set right
             ' before each add.
             Dim bottomAtt As Object = SolnetiaGlobals.DocumentSettings.BottomAttributes
@@ -40,17 +40,17 @@ Partial Public Class Bottom
             End If
             bottomAtt = SolnetiaGlobals.DocumentSettings.COPAttributes
             bottomAtt.Name = "Coupler2D"
-            If Not Me.ChangeHole Or _Bottom.TypeNO <> 24 Or _Bottom.TypeNO <> 9 Then
+            If Not Me.ChangeHole Or _Bottom.BottomTypeByNumber <> 24 Or _Bottom.BottomTypeByNumber <> 9 Then
                 ' The coupler is added to the document only when the last is separated or
                 ' AutoSeparate is on (False if the setting is missing). Otherwise it is only drawn
                 ' in the preview conduit and its ID is left as it was.
                 If _Last.IsSeparated Or SolnetiaGlobals.Settings.GetBool("AutoSeparate", False) Then
                     Coupler2D_UpperID = doc.Objects.Add(Coupler2D_Upper, CType(bottomAtt, ObjectAttributes))
                     ' Kind 58 has a second upper coupler.
-                    If Me.BottomKind = 58 Then Coupler2D_Upper2ID = doc.Objects.Add(Coupler2D_Upper2, CType(bottomAtt, ObjectAttributes))
+                    If Me.BottomTypeByNumber = 58 Then Coupler2D_Upper2ID = doc.Objects.Add(Coupler2D_Upper2, CType(bottomAtt, ObjectAttributes))
                 Else
                     PreviewModule.PreviewConduit.DrawObject(Coupler2D_Upper, "Preview", Color.Empty)
-                    If Me.BottomKind = 58 Then PreviewModule.PreviewConduit.DrawObject(Coupler2D_Upper2, "Preview", Color.Empty)
+                    If Me.BottomTypeByNumber = 58 Then PreviewModule.PreviewConduit.DrawObject(Coupler2D_Upper2, "Preview", Color.Empty)
                 End If
             Else
                 If _Last.IsSeparated Or SolnetiaGlobals.Settings.GetBool("AutoSeparate", False) Then
@@ -59,7 +59,7 @@ Partial Public Class Bottom
                     PreviewModule.PreviewConduit.DrawObject(Coupler2D.CurveGeometry, "Preview", Color.Empty)
                 End If
             End If
-        ElseIf _Bottom.TypeNO = 24 Or _Bottom.TypeNO = 9 Then
+        ElseIf _Bottom.BottomTypeByNumber = 24 Or _Bottom.BottomTypeByNumber = 9 Then
             '' 200707 IF 문 추가하다
             If Cancel Then Return True
             If Not SolnetiaGlobals.Bottom.IsActive Then Return True
@@ -115,7 +115,7 @@ Partial Public Class Bottom
     Friend Function ProcessCommit(ByVal doc As RhinoDoc) As Boolean
         Dim result As Boolean
         Dim _Bottom As Bottom = SolnetiaGlobals.Bottom
-        Dim isBottomType As Boolean = _Bottom.TypeNO = 13 Or _Bottom.TypeNO = 21 Or _Bottom.TypeNO = 1 Or _Bottom.TypeNO = 58
+        Dim isBottomType As Boolean = _Bottom.BottomTypeByNumber = 13 Or _Bottom.BottomTypeByNumber = 21 Or _Bottom.BottomTypeByNumber = 1 Or _Bottom.BottomTypeByNumber = 58
         If isBottomType Then
             result = Me.CommitBottom(doc)
         End If

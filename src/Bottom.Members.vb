@@ -15,9 +15,7 @@ Partial Public Class Bottom
     End Property
     ' Part #37 (the build buttons)
     ' The sole's 2D curves, couplers and test curves that CommitObject (Bottom.14.vb) adds, each
-    ' with the id it keeps, and the kind and switches it reads.
-    Public Property TypeNO As Integer
-    Public Property BottomKind As Integer
+    ' with the id it keeps, and the switch it reads.
     Public Property ChangeHole As Boolean
     Public Property Bottom2D As Curve
     Public Property Bottom2DID As Guid
@@ -107,22 +105,14 @@ Partial Public Class Bottom
             BackEdgeShapeByNumber = value
         End Set
     End Property
-    ' Part #39 (morph): AdjustBottomComponentParameterization's two settings, as its twin
-    ' ChangeComponentParameterization writes them (the type by number, then the include flag).
+    ' Part #39 (morph): AdjustBottomComponentParameterization's type by number, as its twin
+    ' ChangeComponentParameterization writes it.
     Friend Property Parameterization As Double
         Get
             Return BottomTypeByNumber
         End Get
         Set(value As Double)
             BottomTypeByNumber = value
-        End Set
-    End Property
-    Friend Property Constrained As Boolean
-        Get
-            Return IncludeBottom
-        End Get
-        Set(value As Boolean)
-            IncludeBottom = value
         End Set
     End Property
     ' Part #41 (orthotics)
@@ -163,22 +153,14 @@ Partial Public Class Bottom
     Public Property Thickness35 As Double
     Public Property Thickness38 As Double
     Public Property Thickness40 As Double
-    ' Part #42 (CreateTopPiece): the top piece's thickness, and where its cut lies along X (the heel
-    ' bottom's forward offset plus its width).
+    ' Part #42 (CreateTopPiece): the top piece's thickness, and the heel bottom's width (its cut lies
+    ' at the forward offset plus the width).
     Public Property Thickness As Double
         Get
             Return TopPieceThickness
         End Get
         Set(value As Double)
             TopPieceThickness = value
-        End Set
-    End Property
-    Public Property PositionX As Double
-        Get
-            Return HeelBottomForwardOffset
-        End Get
-        Set(value As Double)
-            HeelBottomForwardOffset = value
         End Set
     End Property
     Public Property Width As Double
@@ -244,14 +226,6 @@ Partial Public Class Bottom
         End Get
         Set(value As Rhino.Geometry.Brep)
             BodyMain = value
-        End Set
-    End Property
-    Public Property Kind As Integer
-        Get
-            Return BottomKind
-        End Get
-        Set(value As Integer)
-            BottomKind = value
         End Set
     End Property
     Public Property AutoFit As Boolean

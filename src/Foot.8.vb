@@ -322,7 +322,7 @@ Partial Public Class Foot
             ' height if there is one; else shell plus top cover over the last's mid height;
             ' else insert thickness over it. With no insert, it is heel height.
             If IsEnabled Then
-                If ThisInsert.HasShell Then
+                If ThisInsert.IsShell Then
                     If ThisInsert.ShellCurve IsNot Nothing Then
                         TempPt = ThisInsert.ShellCurve.PointAt(ThisInsert.ShellCurve.GetLength() / Constants.GetDouble(1))
                         ShellMidZ = TempPt.Z

@@ -179,39 +179,14 @@ Partial Public Class Insert
             InsertBody = value
         End Set
     End Property
-    ' Part #39 (morph): AdjustFootbedDepth's insert, valid while included, and its depths at heel, mid and toe.
+    ' Part #39 (morph): AdjustFootbedDepth's insert, valid while included.
     Friend ReadOnly Property IsValid As Boolean
         Get
             Return IncludeInsert
         End Get
     End Property
-    Friend Property RearDepth As Double
-        Get
-            Return InsertDepthAtHeel
-        End Get
-        Set(value As Double)
-            InsertDepthAtHeel = value
-        End Set
-    End Property
-    Friend Property MidDepth As Double
-        Get
-            Return InsertDepth
-        End Get
-        Set(value As Double)
-            InsertDepth = value
-        End Set
-    End Property
-    Friend Property FrontDepth As Double
-        Get
-            Return InsertDepthAtToe
-        End Get
-        Set(value As Double)
-            InsertDepthAtToe = value
-        End Set
-    End Property
     ' Part #40 (feet): what lies under the 3D foot when it is placed on the insert (Foot.8).
     Public Property Enabled As Boolean
-    Public Property HasShell As Boolean
     Public Property ShellCurve As Curve
     ' The design curves (Insert.9): the base point and its offset along the guide curve, the end
     ' heights of the heel and toe points, the top outline, and the two optional markers.
@@ -423,10 +398,6 @@ Partial Public Class Insert
     Public Property Joint5LengthMult As Double
     Public Property Joint6Length As Double
     Public Property Joint6LengthMult As Double
-    Public Property LapMultX As Double
-    Public Property LapMultY As Double
-    Public Property LapSizeX As Double
-    Public Property LapSizeY As Double
     Public Property SecondaryFactor As Double
     Public Property SecondaryFactorMult As Double
     Public Property Segment1AngleA As Double

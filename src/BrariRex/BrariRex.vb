@@ -162,8 +162,8 @@ Namespace BrariRex
 
 			bottomComponent.Parameterization = parameterization
 			' A property passed ByRef is written back after the call, so the answer lands in
-			' Constrained.
-			RhinoGet.GetBool("", False, "", "", BrariRexPlugIn.Instance.Bottom.Constrained)
+			' IncludeBottom.
+			RhinoGet.GetBool("", False, "", "", BrariRexPlugIn.Instance.Bottom.IncludeBottom)
 
 			Return Result.Success
 
@@ -218,9 +218,9 @@ Namespace BrariRex
 
 			With currentInsert
 				' Each depth property is written back after its prompt, in rear, mid, front order.
-				RhinoGet.GetNumber("", False, .RearDepth)
-				RhinoGet.GetNumber("", False, .MidDepth)
-				RhinoGet.GetNumber("", False, .FrontDepth)
+				RhinoGet.GetNumber("", False, .InsertDepthAtHeel)
+				RhinoGet.GetNumber("", False, .InsertDepth)
+				RhinoGet.GetNumber("", False, .InsertDepthAtToe)
 			End With
 
 			Return Result.Success

@@ -58,9 +58,9 @@ Public Class CreateTopPiece
         End If
 
         ' Corta a peça com uma caixa
-        Dim cutX As Double = bottomData.PositionX + bottomData.Width + DataTables.GetDouble(24)
-        ' The cutter starts as a line along Y at cutX. With PositionX 10 and Width 80, cutX is 90
-        ' plus the table offset.
+        Dim cutX As Double = bottomData.HeelBottomForwardOffset + bottomData.Width + DataTables.GetDouble(24)
+        ' The cutter starts as a line along Y at cutX. With HeelBottomForwardOffset 10 and Width 80,
+        ' cutX is 90 plus the table offset.
         Dim cutLine As New Line(New Point3d(cutX, DataTables.GetDouble(65), DataTables.GetDouble(13)), New Point3d(cutX, DataTables.GetDouble(110), DataTables.GetDouble(13)))
         Dim profileCurve As NurbsCurve = cutLine.ToNurbsCurve()
         Dim cutterBrep As Brep = Surface.CreateExtrusion(profileCurve, New Vector3d(DataTables.GetDouble(13), DataTables.GetDouble(13), DataTables.GetDouble(118))).ToBrep()

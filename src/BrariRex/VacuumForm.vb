@@ -189,7 +189,7 @@ Namespace BrariRex
             Dim optTrimInsert As New OptionToggle(settings.VacuumTrimInsert, "Off", "On")
             If SelectMethod = "Insert" Then go.AddOptionToggle(StringTable.GetString(18390), optTrimInsert)
             Dim optFitBottom As New OptionToggle(settings.VacuumFitBottom, "Off", "On")
-            If SelectMethod = "Form" And Bottom3d.Exists And Bottom3d.Kind = IntTable.GetDouble(9) Then go.AddOptionToggle(StringTable.GetString(18189), optFitBottom)
+            If SelectMethod = "Form" And Bottom3d.Exists And Bottom3d.BottomTypeByNumber = IntTable.GetDouble(9) Then go.AddOptionToggle(StringTable.GetString(18189), optFitBottom)
 
             Dim optIterations As New OptionInteger(iterations, 1, IntTable.GetInt(17))
             go.AddOptionInteger(StringTable.GetString(18285), optIterations)

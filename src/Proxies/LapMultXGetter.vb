@@ -1,5 +1,5 @@
 Friend NotInheritable Class LapMultXGetter
     Friend Shared Function Invoke(o As Insert) As Double
-        Return o.LapMultX
+        Return o.CustomFactorMult
     End Function
 End Class

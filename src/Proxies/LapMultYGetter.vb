@@ -1,5 +1,5 @@
 Friend NotInheritable Class LapMultYGetter
     Friend Shared Function Invoke(o As Insert) As Double
-        Return o.LapMultY
+        Return o.SecondaryFactorMult
     End Function
 End Class

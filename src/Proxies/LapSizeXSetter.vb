@@ -1,5 +1,5 @@
 Friend NotInheritable Class LapSizeXSetter
     Friend Shared Sub Invoke(o As Insert, value As Double)
-        o.LapSizeX = value
+        o.CustomFactor = value
     End Sub
 End Class

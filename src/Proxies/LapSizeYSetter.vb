@@ -1,5 +1,5 @@
 Friend NotInheritable Class LapSizeYSetter
     Friend Shared Sub Invoke(o As Insert, value As Double)
-        o.LapSizeY = value
+        o.SecondaryFactor = value
     End Sub
 End Class

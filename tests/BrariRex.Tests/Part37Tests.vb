@@ -107,7 +107,7 @@ Public Class Part37Tests
         HostSession.Load(GetType(BrariRexPlugIn).Assembly.Location)
         Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
         p.LastActive = New Last()
-        p.BottomActive = New Bottom With {.TypeNO = 13, .Bottom2D = Curve(200), .BottomL2D = Curve(90), .BottomR2D = Curve(95), .BottomD2D = Curve(20)}
+        p.BottomActive = New Bottom With {.BottomTypeByNumber = 13, .Bottom2D = Curve(200), .BottomL2D = Curve(90), .BottomR2D = Curve(95), .BottomD2D = Curve(20)}
         p.CurrentDocumentSettings = New DocumentSettings With {.BottomAttributes = New ObjectAttributes(), .COPAttributes = New ObjectAttributes()}
         Dim doc As RhinoDoc = RhinoDoc.ActiveDoc
         Dim b As Bottom = p.BottomActive
@@ -123,7 +123,7 @@ Public Class Part37Tests
         Assert.Contains(PreviewModule.PreviewConduit.PreviewObjects, Function(o) o.Geometry Is b.Coupler2D_Upper AndAlso o.LayerType = "Preview")
         ' A coupler type cancelled adds nothing.
         Dim count As Integer = doc.Objects.Count()
-        b.TypeNO = 24
+        b.BottomTypeByNumber = 24
         Assert.True(b.CommitObject(doc, True))
         Assert.Equal(count, doc.Objects.Count())
         PreviewModule.PreviewConduit.PreviewObjects.Clear()
