@@ -566,7 +566,7 @@ Partial Public Class Last
     Public Function IsTransformed() As Boolean
         Return Positioned
     End Function
-    ' Part #41 (orthotics)
+    ' Part #41 (orthotics): the flatten form's depth is the offset FlattenLast lays its pieces out by.
     Public Property FlattenDepth As Double
     Public Property MedialWall As String
     Public Property LateralWall As String
@@ -634,7 +634,7 @@ Partial Public Class Last
     Public Property FlattenedBrep As Brep
     Public Property MirroredBrep As Brep
     Public Property MirroredFlattenedBrep As Brep
-    ' The flattening (FlattenLast): the curves that open the hanger hole, and the layout's offset.
+    ' The flattening (FlattenLast): the curves that open the hanger hole; CreateAlphaJoint's layout offset.
     Public Property TopOpenCurve As Curve
     Public Property FrontOpenCurve As Curve
     Public Property RearOpenCurve As Curve

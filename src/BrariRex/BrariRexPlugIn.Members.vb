@@ -29,7 +29,13 @@ Partial Public Class BrariRexPlugIn
    Public Sub SetActiveMode(value As Boolean)
       IsSuspended = value
    End Sub
-   Public Property CurrentMode As String
+   ' FlattenSole's gate compares the mode as its twins (MakeOrthotic, PrintPrep, VacuumForm through
+   ' ActiveModule) compare the licence type.
+   Public ReadOnly Property CurrentMode As String
+      Get
+         Return LicenceType
+      End Get
+   End Property
    ' GazeAtLast hides or shows again the pieces it then adds as meshes and breps for its views:
    ' the bottom's objects, the last's (the trees are made from it) and the document's meshes.
    Public Sub ToggledBottom()
