@@ -196,6 +196,13 @@ Partial Class BrariRexPanel
     Friend WithEvents btnToggleBrowser As Button
     Friend WithEvents SelectPointsButton As Button
     Friend WithEvents btnResetMorph As Button
+    Friend WithEvents txtOutlineLength As TextBox
+    Friend WithEvents txtSection1 As TextBox
+    Friend WithEvents txtSection2 As TextBox
+    Friend WithEvents txtSection3 As TextBox
+    Friend WithEvents txtSection4 As TextBox
+    Friend WithEvents txtSection6 As TextBox
+    Friend WithEvents txtSection7 As TextBox
     Friend WithEvents SettingsHost As ContextMenuStrip
     Friend WithEvents favoriteListLabel As Label
     Friend WithEvents favoriteListComboBox As ComboBox
@@ -288,10 +295,31 @@ Partial Class BrariRexPanel
         ValueBox26 = New TextBox()
         ValueBox27 = New TextBox()
         ValueBox28 = New TextBox()
+        ValueBox29 = New TextBox()
+        ValueBox30 = New TextBox()
+        ValueBox31 = New TextBox()
+        ValueBox32 = New TextBox()
+        ValueBox33 = New TextBox()
+        ValueBox34 = New TextBox()
+        ValueBox35 = New TextBox()
+        ValueBox36 = New TextBox()
+        ValueBox37 = New TextBox()
+        ValueBox38 = New TextBox()
+        ValueBox39 = New TextBox()
+        ValueBox40 = New TextBox()
+        txtOutlineLength = New TextBox()
+        txtSection1 = New TextBox()
+        txtSection2 = New TextBox()
+        txtSection3 = New TextBox()
+        txtSection4 = New TextBox()
+        txtSection6 = New TextBox()
+        txtSection7 = New TextBox()
         CommandLayout = New FlowLayoutPanel() With {.Dock = DockStyle.Fill, .AutoScroll = True}
         CommandLayout.Controls.AddRange(New Control() {updimb, ReverseOnCheckBox, ReverseOffCheckBox, chkDisplayMode, chkPreviewFlag, TransitionPlanesCheckBox, GridModeFavoritesCheckBox, chkBrowser, cbLayerFullLast1_Favorites, cbLayerComponent_Favorites, cbLayerInsert_Favorites, cbLayerLastFavorites, ClippingTrackBar, trkTransparencyFullLast, trkTransparencyInsert, trkTransparencyComponent, trkTransparencyLast, OpenPanelButton, SettingsValue, btnDisplayMode, btnShoemaker, btnScan, btnInsert, btnShoemakerLayer, btnDefaultShoeMaker, btnScanLayer, btnInsertLayer, ComponentLayerButton, btnTransferLastdeltaX, btnTransferLastToInsert, btnLengthShoe, btnSectionMode, btnToggleBrowser, SelectPointsButton, btnResetMorph, favoriteListLabel, favoriteListComboBox, GroupSelectFavorites, ActionButton2, ActionButton3, OptionCheck1, OptionCheck2, OptionCheck3, OptionCheck4, OptionCheck5, OptionCheck6, OptionCheck7, OptionCheck8, OptionCheck9, OptionCheck10, OptionCheck11, StatusLabel1, ValueBox1, ValueBox2, ValueBox3, ValueBox4, ValueBox5, ValueBox6, ValueBox7, ValueBox8, ValueBox9, ValueBox10, ValueBox11, ValueBox12, ValueBox13, ValueBox14, ValueBox15})
         ' The foot's measures (ValueBox15-27), shown by the foot import and measurement steps, and the scan layer's name (ValueBox28).
         CommandLayout.Controls.AddRange(New Control() {ValueBox16, ValueBox17, ValueBox18, ValueBox19, ValueBox20, ValueBox21, ValueBox22, ValueBox23, ValueBox24, ValueBox25, ValueBox26, ValueBox27, ValueBox28})
+        ' The last's measures 1-12 (ValueBox29-40), its outline length and its sections' lengths, shown by the vacuum form.
+        CommandLayout.Controls.AddRange(New Control() {ValueBox29, ValueBox30, ValueBox31, ValueBox32, ValueBox33, ValueBox34, ValueBox35, ValueBox36, ValueBox37, ValueBox38, ValueBox39, ValueBox40, txtOutlineLength, txtSection1, txtSection2, txtSection3, txtSection4, txtSection6, txtSection7})
         ' Each remaining click handler gets a button of its own, labelled with the handler's name.
         For Each handler As EventHandler In New EventHandler() {AddressOf cmbEditCurve_Click, AddressOf OnPointCommandClick, AddressOf OnLineCommandClick, AddressOf OnArcCommandClick, AddressOf OnCircleCommandClick, AddressOf OnSplineCommandClick, AddressOf OnSettingsCommandClick, AddressOf OnMeshCommandClick, AddressOf OnSurfaceCommandClick, AddressOf OnSolidCommandClick, AddressOf OnTextCommandClick, AddressOf OnDimensionCommandClick, AddressOf OnLayerCommandClick, AddressOf OnViewCommandClick, AddressOf OnBlockCommandClick, AddressOf OnExportCommandClick, AddressOf OnImportCommandClick, AddressOf OnPrintCommandClick, AddressOf OnCloseCommandClick, AddressOf ApplyMorphLayerState, AddressOf ShutdownPreviewTools, AddressOf RaiseNotificationOne, AddressOf RaiseNotificationTwo, AddressOf RaiseNotificationThree, AddressOf ApplyMorphSettings, AddressOf RaiseNotificationFour, AddressOf RaiseNotificationFive, AddressOf RaiseNotificationSix, AddressOf ResetPanelState, AddressOf ToggleShoemakerPanelAlt, AddressOf RunFirstCommand, AddressOf RunSecondCommand, AddressOf RunThirdCommand, AddressOf RunFourthCommand, AddressOf RunFifthCommand, AddressOf RunSixthCommand, AddressOf RunSeventhCommand, AddressOf ShowFirstNotice, AddressOf ShowSecondNotice, AddressOf ValidateAndNotify, AddressOf ShowThirdNotice, AddressOf ShowFourthNotice, AddressOf ShowFifthNotice, AddressOf ShowSixthNotice, AddressOf OnNoOpClick}
             Dim commandButton As New Button() With {.Text = handler.Method.Name, .AutoSize = True}

@@ -131,57 +131,66 @@ Partial Public Class BrariRexPanel
             Return Parent
         End Get
     End Property
-    ' Part #42 (VacuumForm): the boxes the vacuum form writes its measures and sections to; the
-    ' measures the panel already shows are its measurement boxes.
+    ' Part #42 (VacuumForm): the boxes the vacuum form writes the last's measures 1-12 to, the
+    ' designer's ValueBox29-40; its outline and section boxes are the designer's by their names.
     Friend ReadOnly Property txtMeasure1 As TextBox
         Get
-            Return Measurement1Label
+            Return ValueBox29
         End Get
     End Property
     Friend ReadOnly Property txtMeasure2 As TextBox
         Get
-            Return Measurement2Label
+            Return ValueBox30
         End Get
     End Property
-    Friend Property txtMeasure3 As New TextBox()
-    Friend Property txtMeasure4 As New TextBox()
-    Friend Property txtMeasure5 As New TextBox()
+    Friend ReadOnly Property txtMeasure3 As TextBox
+        Get
+            Return ValueBox31
+        End Get
+    End Property
+    Friend ReadOnly Property txtMeasure4 As TextBox
+        Get
+            Return ValueBox32
+        End Get
+    End Property
+    Friend ReadOnly Property txtMeasure5 As TextBox
+        Get
+            Return ValueBox33
+        End Get
+    End Property
     Friend ReadOnly Property txtMeasure6 As TextBox
         Get
-            Return Measurement6Label
+            Return ValueBox34
         End Get
     End Property
     Friend ReadOnly Property txtMeasure7 As TextBox
         Get
-            Return Measurement7Label
+            Return ValueBox35
         End Get
     End Property
     Friend ReadOnly Property txtMeasure8 As TextBox
         Get
-            Return Measurement8Label
+            Return ValueBox36
         End Get
     End Property
     Friend ReadOnly Property txtMeasure9 As TextBox
         Get
-            Return Measurement9Label
+            Return ValueBox37
         End Get
     End Property
-    Friend Property txtMeasure10 As New TextBox()
+    Friend ReadOnly Property txtMeasure10 As TextBox
+        Get
+            Return ValueBox38
+        End Get
+    End Property
     Friend ReadOnly Property txtMeasure11 As TextBox
         Get
-            Return Measurement11Label
+            Return ValueBox39
         End Get
     End Property
     Friend ReadOnly Property txtMeasure12 As TextBox
         Get
-            Return Measurement12Label
+            Return ValueBox40
         End Get
     End Property
-    Friend Property txtOutlineLength As New TextBox()
-    Friend Property txtSection1 As New TextBox()
-    Friend Property txtSection2 As New TextBox()
-    Friend Property txtSection3 As New TextBox()
-    Friend Property txtSection4 As New TextBox()
-    Friend Property txtSection6 As New TextBox()
-    Friend Property txtSection7 As New TextBox()
 End Class

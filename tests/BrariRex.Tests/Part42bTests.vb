@@ -133,7 +133,7 @@ Public Class Part42bTests
 
     ' An established last with a SubD body 10 above a flat foot, its closed form's brep and curves,
     ' the side plane beyond the form and a first measure; an insert whose top SubD lies as high.
-    Private Shared Function VacuumLast(p As BrariRexPlugIn) As Last
+    Friend Shared Function VacuumLast(p As BrariRexPlugIn) As Last
         p.IsInitialized = True
         p.CurrentDocumentSettings = New DocumentSettings() With {.FormAttributes = New ObjectAttributes(), .VacuumAttributes = New ObjectAttributes(), .InsertAttributes = New ObjectAttributes()}
         Dim l As New Last() With {.Established = True, .BLSubD = SubD.CreateFromMesh(Quad(10)), .Length = 250, .Measure1 = 12.34}
