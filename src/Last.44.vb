@@ -70,86 +70,86 @@ Partial Public Class Last
         att = CType(PreviewModule.CurrentAttribute(RhinoDoc.ActiveDoc.GetDocumentSettings()), ObjectAttributes)
 
         att.Name = StringTable.sus(118391)
-        Me.Part01Id = doc.Objects.Add(Me.Part01, att)
+        Me.Part01Id = doc.Objects.Add(Me.CHmA, att)
         att.Name = StringTable.sus(118345)
-        Me.Part02Id = doc.Objects.Add(Me.Part02, att)
+        Me.Part02Id = doc.Objects.Add(Me.CHlA, att)
         att.Name = StringTable.sus(118338)
-        Me.Part03Id = doc.Objects.Add(Me.Part03, att)
+        Me.Part03Id = doc.Objects.Add(Me.CAmA, att)
         att.Name = StringTable.sus(118343)
-        Me.Part04Id = doc.Objects.Add(Me.Part04, att)
+        Me.Part04Id = doc.Objects.Add(Me.CAlA, att)
         att.Name = StringTable.sus(118360)
-        Me.Part05Id = doc.Objects.Add(Me.Part05, att)
+        Me.Part05Id = doc.Objects.Add(Me.CLb, att)
         att.Name = StringTable.sus(118364)
-        Me.Part06Id = doc.Objects.Add(Me.Part06, att)
+        Me.Part06Id = doc.Objects.Add(Me.CLbm, att)
         att.Name = StringTable.sus(118352)
-        Me.Part07Id = doc.Objects.Add(Me.Part07, att)
+        Me.Part07Id = doc.Objects.Add(Me.CLbl, att)
         att.Name = StringTable.sus(118356)
-        Me.Part08Id = doc.Objects.Add(Me.Part08, att)
+        Me.Part08Id = doc.Objects.Add(Me.CLbf, att)
         att.Name = StringTable.sus(118184)
-        Me.Part09Id = doc.Objects.Add(Me.Part09, att)
+        Me.Part09Id = doc.Objects.Add(Me.CLt, att)
         att.Name = StringTable.sus(118188)
-        Me.Part10Id = doc.Objects.Add(Me.Part10, att)
+        Me.Part10Id = doc.Objects.Add(Me.CDp, att)
         att.Name = StringTable.sus(118176)
-        Me.Part11Id = doc.Objects.Add(Me.Part11, att)
+        Me.Part11Id = doc.Objects.Add(Me.CDpExtension, att)
         att.Name = StringTable.sus(118180)
-        Me.Part12Id = doc.Objects.Add(Me.Part12, att)
+        Me.Part12Id = doc.Objects.Add(Me.CHb, att)
         att.Name = StringTable.sus(118193)
-        Me.Part13Id = doc.Objects.Add(Me.Part13, att)
+        Me.Part13Id = doc.Objects.Add(Me.CHp, att)
         att.Name = StringTable.sus(118146)
-        Me.Part14Id = doc.Objects.Add(Me.Part14, att)
+        Me.Part14Id = doc.Objects.Add(Me.CHm, att)
         att.Name = StringTable.sus(118175)
-        Me.Part15Id = doc.Objects.Add(Me.Part15, att)
+        Me.Part15Id = doc.Objects.Add(Me.CHl, att)
         att.Name = StringTable.sus(118248)
-        Me.Part16Id = doc.Objects.Add(Me.Part16, att)
+        Me.Part16Id = doc.Objects.Add(Me.CAm, att)
         att.Name = StringTable.sus(118252)
-        Me.Part17Id = doc.Objects.Add(Me.Part17, att)
+        Me.Part17Id = doc.Objects.Add(Me.CAl, att)
         att.Name = StringTable.sus(118241)
-        Me.Part18Id = doc.Objects.Add(Me.Part18, att)
+        Me.Part18Id = doc.Objects.Add(Me.CBG, att)
         att.Name = StringTable.sus(118266)
-        Me.Part19Id = doc.Objects.Add(Me.Part19, att)
+        Me.Part19Id = doc.Objects.Add(Me.CBGp, att)
         att.Name = StringTable.sus(118271)
-        Me.Part20Id = doc.Objects.Add(Me.Part20, att)
+        Me.Part20Id = doc.Objects.Add(Me.CLHG, att)
         att.Name = StringTable.sus(118256)
-        Me.Part21Id = doc.Objects.Add(Me.Part21, att)
+        Me.Part21Id = doc.Objects.Add(Me.CSHG, att)
         att.Name = StringTable.sus(118261)
-        Me.Part22Id = doc.Objects.Add(Me.Part22, att)
+        Me.Part22Id = doc.Objects.Add(Me.CAG, att)
         att.Name = StringTable.sus(118222)
-        Me.Part23Id = doc.Objects.Add(Me.Part23, att)
+        Me.Part23Id = doc.Objects.Add(Me.CIG, att)
         att.Name = StringTable.sus(118211)
-        Me.Part24Id = doc.Objects.Add(Me.Part24, att)
+        Me.Part24Id = doc.Objects.Add(Me.CIGp, att)
         att.Name = StringTable.sus(118212)
-        Me.Part25Id = doc.Objects.Add(Me.Part25, att)
+        Me.Part25Id = doc.Objects.Add(Me.CWG, att)
         att.Name = StringTable.sus(118233)
-        Me.Part26Id = doc.Objects.Add(Me.Part26, att)
+        Me.Part26Id = doc.Objects.Add(Me.CWGp, att)
         att.Name = StringTable.sus(118226)
-        Me.Part27Id = doc.Objects.Add(Me.Part27, att)
+        Me.Part27Id = doc.Objects.Add(Me.CW2G, att)
         att.Name = StringTable.sus(118231)
         ' Either profile is stored under Part28Id, so later code finds it through one id whichever
         ' profile was chosen.
         If RhinoDoc.ActiveDoc.GetDocumentSettings().UseAlternateProfile = False Then
-            Me.Part28Id = doc.Objects.Add(Me.Part28, att)
+            Me.Part28Id = doc.Objects.Add(Me.CW2Gp, att)
         Else
             Me.Part28Id = doc.Objects.Add(Me.Part28Alternate, att)
         End If
         att.Name = StringTable.sus(118063)
-        Me.Part29Id = doc.Objects.Add(Me.Part29, att)
+        Me.Part29Id = doc.Objects.Add(Me.CHG, att)
         att.Name = StringTable.sus(118049)
-        Me.Part30Id = doc.Objects.Add(Me.Part30, att)
+        Me.Part30Id = doc.Objects.Add(Me.CHGp, att)
         att.Name = StringTable.sus(118075)
-        Me.Part31Id = doc.Objects.Add(Me.Part31, att)
+        Me.Part31Id = doc.Objects.Add(Me.CA1G, att)
         att.Name = StringTable.sus(118077)
-        Me.Part32Id = doc.Objects.Add(Me.Part32, att)
+        Me.Part32Id = doc.Objects.Add(Me.CA1Gp, att)
         att.Name = StringTable.sus(118070)
-        Me.Part33Id = doc.Objects.Add(Me.Part33, att)
+        Me.Part33Id = doc.Objects.Add(Me.CA2G, att)
         att.Name = StringTable.sus(118027)
-        Me.Part34Id = doc.Objects.Add(Me.Part34, att)
+        Me.Part34Id = doc.Objects.Add(Me.CA2Gp, att)
         att.Name = StringTable.sus(118028)
-        Me.Part35Id = doc.Objects.Add(Me.Part35, att)
+        Me.Part35Id = doc.Objects.Add(Me.C1C, att)
 
         ' When HasExtraPart is False, Part36Id keeps its previous value.
         If Me.HasExtraPart Then
             att.Name = StringTable.sus(118017)
-            Me.Part36Id = doc.Objects.Add(Me.Part36, att)
+            Me.Part36Id = doc.Objects.Add(Me.CLBW, att)
         End If
 
         If Me.IsSecondVariant Then
@@ -158,17 +158,17 @@ Partial Public Class Last
             ' refers to the Part35 added above.
             Me.Part35Id = doc.Objects.Add(Me.Part35Variant, att)
             att.Name = StringTable.sus(118047)
-            Me.Part37Id = doc.Objects.Add(Me.Part37, att)
+            Me.Part37Id = doc.Objects.Add(Me.CLTW, att)
             att.Name = StringTable.sus(118032)
-            Me.Part38Id = doc.Objects.Add(Me.Part38, att)
+            Me.Part38Id = doc.Objects.Add(Me.C1Cm, att)
             att.Name = StringTable.sus(118037)
-            Me.Part39Id = doc.Objects.Add(Me.Part39, att)
+            Me.Part39Id = doc.Objects.Add(Me.C1Cl, att)
             att.Name = StringTable.sus(118126)
-            Me.Part40Id = doc.Objects.Add(Me.Part40, att)
+            Me.Part40Id = doc.Objects.Add(Me.CLTWm, att)
             att.Name = StringTable.sus(118115)
-            Me.Part41Id = doc.Objects.Add(Me.Part41, att)
+            Me.Part41Id = doc.Objects.Add(Me.CLTWl, att)
             att.Name = StringTable.sus(118140)
-            Me.Part42Id = doc.Objects.Add(Me.Part42, att)
+            Me.Part42Id = doc.Objects.Add(Me.CLBWm, att)
         End If
 
         ' Every construction curve is given the same name.
@@ -191,17 +191,17 @@ Partial Public Class Last
             End If
 
             ' Without an axis curve no cutter is built, and CutterBrep keeps whatever it held
-            ' before; the CutWithBox branches below still use it.
+            ' before; the IncludeChopToe branches below still use it.
             If Me.AxisCurve IsNot Nothing Then
                 ' Vector3d.VectorAngle is unsigned (0 to π), so the Y test on the rotated axis
                 ' supplies the side and gives a signed angle for the rotation below.
                 Dim axis As Vector3d = Me.AxisCurve.TangentAtStart
-                axis.Rotate(Me.AxisAngle, Vector3d.ZAxis)
+                axis.Rotate(Me.ChopToeAngle, Vector3d.ZAxis)
                 Dim angle As Double = Vector3d.VectorAngle(Vector3d.XAxis, axis)
                 If axis.Y < DataTables.GetDouble(13) Then angle = -angle
-                ' The cut point is measured back from the end of the axis by CutOffset along its
-                ' length: a 250 unit curve with CutOffset 30 gives the point at arc length 220.
-                Dim cutPoint As Point3d = Me.AxisCurve.PointAtLength(Me.AxisCurve.GetLength() - Me.CutOffset)
+                ' The cut point is measured back from the end of the axis by ChopToeDistance along its
+                ' length: a 250 unit curve with ChopToeDistance 30 gives the point at arc length 220.
+                Dim cutPoint As Point3d = Me.AxisCurve.PointAtLength(Me.AxisCurve.GetLength() - Me.ChopToeDistance)
                 ' Only the X of the cut point is kept; Y and Z come from the table, so the box
                 ' sits at a fixed height and depth whatever the axis shape.
                 Dim origin As New Point3d(cutPoint.X, DataTables.GetDouble(11), DataTables.GetDouble(11))
@@ -224,10 +224,10 @@ Partial Public Class Last
             ' The branches pick the Brep or SubD model, then the original or revised model, then
             ' the first or second variant. Each combination has its own geometry field and id
             ' field.
-            If Me.UseSubDModel = False Then
+            If Me.MakeSubD = False Then
                 If Me.IsRevised = False Then
                     If Me.IsSecondVariant = False Then
-                        If Me.CutWithBox Then
+                        If Me.IncludeChopToe Then
                             ' CreateBooleanDifference returns Nothing when it fails; LastBrep then
                             ' stays uncut. Only the first resulting piece is kept, and it is
                             ' duplicated.
@@ -243,7 +243,7 @@ Partial Public Class Last
                             PreviewModule.PreviewConduit.AddObject(Me.LastBrep, StringTable.sus(118104), Nothing)
                         End If
                     Else
-                        If Me.CutWithBox Then
+                        If Me.IncludeChopToe Then
                             Dim trimmed As Brep() = Brep.CreateBooleanDifference(Me.LastBrep2, Me.CutterBrep, DataTables.GetDouble(16))
                             If trimmed IsNot Nothing Then Me.LastBrep2 = trimmed(0).DuplicateBrep()
                         End If
@@ -259,7 +259,7 @@ Partial Public Class Last
                     doc.Objects.Delete(Me.OldBrepId, True)
                     doc.Objects.Delete(Me.OldBrep2Id, True)
                     If Me.IsSecondVariant = False Then
-                        If Me.CutWithBox Then
+                        If Me.IncludeChopToe Then
                             Dim trimmed As Brep() = Brep.CreateBooleanDifference(Me.RevisedBrep, Me.CutterBrep, DataTables.GetDouble(16))
                             If trimmed IsNot Nothing Then Me.RevisedBrep = trimmed(0).DuplicateBrep()
                         End If
@@ -269,7 +269,7 @@ Partial Public Class Last
                             PreviewModule.PreviewConduit.AddObject(Me.RevisedBrep, StringTable.sus(118104), Nothing)
                         End If
                     Else
-                        If Me.CutWithBox Then
+                        If Me.IncludeChopToe Then
                             Dim trimmed As Brep() = Brep.CreateBooleanDifference(Me.RevisedBrep2, Me.CutterBrep, DataTables.GetDouble(16))
                             If trimmed IsNot Nothing Then Me.RevisedBrep2 = trimmed(0).DuplicateBrep()
                         End If
@@ -283,11 +283,11 @@ Partial Public Class Last
             Else
                 ' The SubD is cut only on the original model. It is added to the document,
                 ' converted by a script, and the Brep result is then cut.
-                If Me.CutWithBox And Me.IsRevised = False Then
+                If Me.IncludeChopToe And Me.IsRevised = False Then
                     If Me.IsSecondVariant = False Then
                         Dim subDAtt = New ObjectAttributes()
                         subDAtt.Name = StringTable.sus(118109)
-                        Dim subDId As Guid = doc.Objects.AddSubD(Me.LastSubD, subDAtt)
+                        Dim subDId As Guid = doc.Objects.AddSubD(Me.BLSubD, subDAtt)
                         RhinoApp.RunScript(StringTable.sus(117928), False)
                         ' MostRecentObject is taken as the script's output, so nothing else may be
                         ' added to the document between the script run and this line.
@@ -328,11 +328,11 @@ Partial Public Class Last
                     If Me.IsRevised = False Then
                         If Me.IsSecondVariant = False Then
                             If Me.KeepInDocument Or RhinoDoc.ActiveDoc.Name <> StringTable.sus(118083) Then
-                                Me.ConvertedBrepId = doc.Objects.AddSubD(Me.LastSubD, previewAtt)
+                                Me.ConvertedBrepId = doc.Objects.AddSubD(Me.BLSubD, previewAtt)
                             Else
                                 ' The conduit is given a Brep, so a preview-only SubD is converted
                                 ' with ToBrep first.
-                                PreviewModule.PreviewConduit.AddObject(Me.LastSubD.ToBrep(), StringTable.sus(118104), Nothing)
+                                PreviewModule.PreviewConduit.AddObject(Me.BLSubD.ToBrep(), StringTable.sus(118104), Nothing)
                             End If
                             Me.ConvertedBrepIdText = Me.ConvertedBrepId.ToString()
                         Else

@@ -426,12 +426,12 @@ Partial Public Class Last
 
         ' Only the first hit on each plane is used, so every section plane must cross ProfileCurve
         ' or indexing (0) fails.
-        Dim sectionPt1 As Point3d = Intersection.CurvePlane(ProfileCurve, SectionPlane1, NumericConstants.GetDouble(16))(0).PointA
-        Dim sectionPt2 As Point3d = Intersection.CurvePlane(ProfileCurve, SectionPlane2, NumericConstants.GetDouble(16))(0).PointA
-        Dim sectionPt3 As Point3d = Intersection.CurvePlane(ProfileCurve, SectionPlane3, NumericConstants.GetDouble(16))(0).PointA
-        Dim sectionPt4 As Point3d = Intersection.CurvePlane(ProfileCurve, SectionPlane4, NumericConstants.GetDouble(16))(0).PointA
-        Dim sectionPt5 As Point3d = Intersection.CurvePlane(ProfileCurve, SectionPlane5, NumericConstants.GetDouble(16))(0).PointA
-        Dim sectionPt6 As Point3d = Intersection.CurvePlane(ProfileCurve, SectionPlane6, NumericConstants.GetDouble(16))(0).PointA
+        Dim sectionPt1 As Point3d = Intersection.CurvePlane(ProfileCurve, BallGirthLocalPlane, NumericConstants.GetDouble(16))(0).PointA
+        Dim sectionPt2 As Point3d = Intersection.CurvePlane(ProfileCurve, LongHeelGirthPlane, NumericConstants.GetDouble(16))(0).PointA
+        Dim sectionPt3 As Point3d = Intersection.CurvePlane(ProfileCurve, ShortHeelGirthPlane, NumericConstants.GetDouble(16))(0).PointA
+        Dim sectionPt4 As Point3d = Intersection.CurvePlane(ProfileCurve, ArchLocalPlane, NumericConstants.GetDouble(16))(0).PointA
+        Dim sectionPt5 As Point3d = Intersection.CurvePlane(ProfileCurve, InstepGirthLocalPlane, NumericConstants.GetDouble(16))(0).PointA
+        Dim sectionPt6 As Point3d = Intersection.CurvePlane(ProfileCurve, WaistGirthLocalPlane, NumericConstants.GetDouble(16))(0).PointA
         Dim sectionPt7 As Point3d = Intersection.CurvePlane(ProfileCurve, SectionPlane7, NumericConstants.GetDouble(16))(0).PointA
 
         Dim guidePts(1) As Point3d

@@ -1100,34 +1100,15 @@ Partial Public Class Last
     Public Property ClosedFormBrep As Brep
     Public Property ClosedFormID As Guid
     Public Property OpenPipeBrep As Brep
-    Public Property OpenPipeCurve As NurbsCurve
     Public Property ClosedBrep As Brep
     Public Property ClosedCurve As NurbsCurve
     Public Property EdgeCurve As NurbsCurve
     Public Property OpenEdgeCurve As NurbsCurve
     Public Property BottomLine As NurbsCurve
     Public Property BaseBrep As Brep
-    Public Property SidePlane As Plane
     Public Property BasePlane As Plane
-    Public Property SectionPlane1 As Plane
-    Public Property SectionPlane3 As Plane
-    Public Property SectionPlane4 As Plane
-    Public Property SectionPlane5 As Plane
-    Public Property SectionPlane6 As Plane
     Public Property Thickness As Double
     Public Property FlangeThickness As Double
-    Public Property Measure1 As Double
-    Public Property Measure2 As Double
-    Public Property Measure3 As Double
-    Public Property Measure4 As Double
-    Public Property Measure5 As Double
-    Public Property Measure6 As Double
-    Public Property Measure7 As Double
-    Public Property Measure8 As Double
-    Public Property Measure9 As Double
-    Public Property Measure10 As Double
-    Public Property Measure11 As Double
-    Public Property Measure12 As Double
     Public Property SectionCurve1 As NurbsCurve
     Public Property SectionCurve2 As NurbsCurve
     Public Property SectionCurve3 As NurbsCurve
@@ -1223,28 +1204,12 @@ Partial Public Class Last
     End Sub
     ' Part #38: what SaveDocumentObjects, ImportDimensions and ApplyLayerSettings (Last.44.vb) read and
     ' write. Its 42 parts are the last's geometry that has a document id, in declaration order.
-    Public Property Part01 As NurbsCurve
-        Get
-            Return CHmA
-        End Get
-        Set(value As NurbsCurve)
-            CHmA = value
-        End Set
-    End Property
     Public Property Part01Id As Guid
         Get
             Return CHmAID
         End Get
         Set(value As Guid)
             CHmAID = value
-        End Set
-    End Property
-    Public Property Part02 As NurbsCurve
-        Get
-            Return CHlA
-        End Get
-        Set(value As NurbsCurve)
-            CHlA = value
         End Set
     End Property
     Public Property Part02Id As Guid
@@ -1255,28 +1220,12 @@ Partial Public Class Last
             CHlAID = value
         End Set
     End Property
-    Public Property Part03 As NurbsCurve
-        Get
-            Return CAmA
-        End Get
-        Set(value As NurbsCurve)
-            CAmA = value
-        End Set
-    End Property
     Public Property Part03Id As Guid
         Get
             Return CAmAID
         End Get
         Set(value As Guid)
             CAmAID = value
-        End Set
-    End Property
-    Public Property Part04 As NurbsCurve
-        Get
-            Return CAlA
-        End Get
-        Set(value As NurbsCurve)
-            CAlA = value
         End Set
     End Property
     Public Property Part04Id As Guid
@@ -1287,28 +1236,12 @@ Partial Public Class Last
             CAlAID = value
         End Set
     End Property
-    Public Property Part05 As NurbsCurve
-        Get
-            Return CLb
-        End Get
-        Set(value As NurbsCurve)
-            CLb = value
-        End Set
-    End Property
     Public Property Part05Id As Guid
         Get
             Return CLbID
         End Get
         Set(value As Guid)
             CLbID = value
-        End Set
-    End Property
-    Public Property Part06 As NurbsCurve
-        Get
-            Return CLbm
-        End Get
-        Set(value As NurbsCurve)
-            CLbm = value
         End Set
     End Property
     Public Property Part06Id As Guid
@@ -1319,28 +1252,12 @@ Partial Public Class Last
             CLbmID = value
         End Set
     End Property
-    Public Property Part07 As NurbsCurve
-        Get
-            Return CLbl
-        End Get
-        Set(value As NurbsCurve)
-            CLbl = value
-        End Set
-    End Property
     Public Property Part07Id As Guid
         Get
             Return CLblID
         End Get
         Set(value As Guid)
             CLblID = value
-        End Set
-    End Property
-    Public Property Part08 As NurbsCurve
-        Get
-            Return CLbf
-        End Get
-        Set(value As NurbsCurve)
-            CLbf = value
         End Set
     End Property
     Public Property Part08Id As Guid
@@ -1351,28 +1268,12 @@ Partial Public Class Last
             CLbfID = value
         End Set
     End Property
-    Public Property Part09 As NurbsCurve
-        Get
-            Return CLt
-        End Get
-        Set(value As NurbsCurve)
-            CLt = value
-        End Set
-    End Property
     Public Property Part09Id As Guid
         Get
             Return CLtID
         End Get
         Set(value As Guid)
             CLtID = value
-        End Set
-    End Property
-    Public Property Part10 As NurbsCurve
-        Get
-            Return CDp
-        End Get
-        Set(value As NurbsCurve)
-            CDp = value
         End Set
     End Property
     Public Property Part10Id As Guid
@@ -1383,28 +1284,12 @@ Partial Public Class Last
             CDpID = value
         End Set
     End Property
-    Public Property Part11 As NurbsCurve
-        Get
-            Return CDpExtension
-        End Get
-        Set(value As NurbsCurve)
-            CDpExtension = value
-        End Set
-    End Property
     Public Property Part11Id As Guid
         Get
             Return CDpExtensionID
         End Get
         Set(value As Guid)
             CDpExtensionID = value
-        End Set
-    End Property
-    Public Property Part12 As NurbsCurve
-        Get
-            Return CHb
-        End Get
-        Set(value As NurbsCurve)
-            CHb = value
         End Set
     End Property
     Public Property Part12Id As Guid
@@ -1415,28 +1300,12 @@ Partial Public Class Last
             CHbID = value
         End Set
     End Property
-    Public Property Part13 As NurbsCurve
-        Get
-            Return CHp
-        End Get
-        Set(value As NurbsCurve)
-            CHp = value
-        End Set
-    End Property
     Public Property Part13Id As Guid
         Get
             Return CHpID
         End Get
         Set(value As Guid)
             CHpID = value
-        End Set
-    End Property
-    Public Property Part14 As NurbsCurve
-        Get
-            Return CHm
-        End Get
-        Set(value As NurbsCurve)
-            CHm = value
         End Set
     End Property
     Public Property Part14Id As Guid
@@ -1447,28 +1316,12 @@ Partial Public Class Last
             CHmID = value
         End Set
     End Property
-    Public Property Part15 As NurbsCurve
-        Get
-            Return CHl
-        End Get
-        Set(value As NurbsCurve)
-            CHl = value
-        End Set
-    End Property
     Public Property Part15Id As Guid
         Get
             Return CHlID
         End Get
         Set(value As Guid)
             CHlID = value
-        End Set
-    End Property
-    Public Property Part16 As NurbsCurve
-        Get
-            Return CAm
-        End Get
-        Set(value As NurbsCurve)
-            CAm = value
         End Set
     End Property
     Public Property Part16Id As Guid
@@ -1479,28 +1332,12 @@ Partial Public Class Last
             CAmID = value
         End Set
     End Property
-    Public Property Part17 As NurbsCurve
-        Get
-            Return CAl
-        End Get
-        Set(value As NurbsCurve)
-            CAl = value
-        End Set
-    End Property
     Public Property Part17Id As Guid
         Get
             Return CAlID
         End Get
         Set(value As Guid)
             CAlID = value
-        End Set
-    End Property
-    Public Property Part18 As NurbsCurve
-        Get
-            Return CBG
-        End Get
-        Set(value As NurbsCurve)
-            CBG = value
         End Set
     End Property
     Public Property Part18Id As Guid
@@ -1511,28 +1348,12 @@ Partial Public Class Last
             CBGID = value
         End Set
     End Property
-    Public Property Part19 As NurbsCurve
-        Get
-            Return CBGp
-        End Get
-        Set(value As NurbsCurve)
-            CBGp = value
-        End Set
-    End Property
     Public Property Part19Id As Guid
         Get
             Return CBGpID
         End Get
         Set(value As Guid)
             CBGpID = value
-        End Set
-    End Property
-    Public Property Part20 As NurbsCurve
-        Get
-            Return CLHG
-        End Get
-        Set(value As NurbsCurve)
-            CLHG = value
         End Set
     End Property
     Public Property Part20Id As Guid
@@ -1543,28 +1364,12 @@ Partial Public Class Last
             CLHGID = value
         End Set
     End Property
-    Public Property Part21 As NurbsCurve
-        Get
-            Return CSHG
-        End Get
-        Set(value As NurbsCurve)
-            CSHG = value
-        End Set
-    End Property
     Public Property Part21Id As Guid
         Get
             Return CSHGID
         End Get
         Set(value As Guid)
             CSHGID = value
-        End Set
-    End Property
-    Public Property Part22 As NurbsCurve
-        Get
-            Return CAG
-        End Get
-        Set(value As NurbsCurve)
-            CAG = value
         End Set
     End Property
     Public Property Part22Id As Guid
@@ -1575,28 +1380,12 @@ Partial Public Class Last
             CAGID = value
         End Set
     End Property
-    Public Property Part23 As NurbsCurve
-        Get
-            Return CIG
-        End Get
-        Set(value As NurbsCurve)
-            CIG = value
-        End Set
-    End Property
     Public Property Part23Id As Guid
         Get
             Return CIGID
         End Get
         Set(value As Guid)
             CIGID = value
-        End Set
-    End Property
-    Public Property Part24 As NurbsCurve
-        Get
-            Return CIGp
-        End Get
-        Set(value As NurbsCurve)
-            CIGp = value
         End Set
     End Property
     Public Property Part24Id As Guid
@@ -1607,28 +1396,12 @@ Partial Public Class Last
             CIGpID = value
         End Set
     End Property
-    Public Property Part25 As NurbsCurve
-        Get
-            Return CWG
-        End Get
-        Set(value As NurbsCurve)
-            CWG = value
-        End Set
-    End Property
     Public Property Part25Id As Guid
         Get
             Return CWGID
         End Get
         Set(value As Guid)
             CWGID = value
-        End Set
-    End Property
-    Public Property Part26 As NurbsCurve
-        Get
-            Return CWGp
-        End Get
-        Set(value As NurbsCurve)
-            CWGp = value
         End Set
     End Property
     Public Property Part26Id As Guid
@@ -1639,28 +1412,12 @@ Partial Public Class Last
             CWGpID = value
         End Set
     End Property
-    Public Property Part27 As NurbsCurve
-        Get
-            Return CW2G
-        End Get
-        Set(value As NurbsCurve)
-            CW2G = value
-        End Set
-    End Property
     Public Property Part27Id As Guid
         Get
             Return CW2GID
         End Get
         Set(value As Guid)
             CW2GID = value
-        End Set
-    End Property
-    Public Property Part28 As NurbsCurve
-        Get
-            Return CW2Gp
-        End Get
-        Set(value As NurbsCurve)
-            CW2Gp = value
         End Set
     End Property
     Public Property Part28Id As Guid
@@ -1671,28 +1428,12 @@ Partial Public Class Last
             CW2GpID = value
         End Set
     End Property
-    Public Property Part29 As NurbsCurve
-        Get
-            Return CHG
-        End Get
-        Set(value As NurbsCurve)
-            CHG = value
-        End Set
-    End Property
     Public Property Part29Id As Guid
         Get
             Return CHGID
         End Get
         Set(value As Guid)
             CHGID = value
-        End Set
-    End Property
-    Public Property Part30 As NurbsCurve
-        Get
-            Return CHGp
-        End Get
-        Set(value As NurbsCurve)
-            CHGp = value
         End Set
     End Property
     Public Property Part30Id As Guid
@@ -1703,28 +1444,12 @@ Partial Public Class Last
             CHGpID = value
         End Set
     End Property
-    Public Property Part31 As NurbsCurve
-        Get
-            Return CA1G
-        End Get
-        Set(value As NurbsCurve)
-            CA1G = value
-        End Set
-    End Property
     Public Property Part31Id As Guid
         Get
             Return CA1GID
         End Get
         Set(value As Guid)
             CA1GID = value
-        End Set
-    End Property
-    Public Property Part32 As NurbsCurve
-        Get
-            Return CA1Gp
-        End Get
-        Set(value As NurbsCurve)
-            CA1Gp = value
         End Set
     End Property
     Public Property Part32Id As Guid
@@ -1735,28 +1460,12 @@ Partial Public Class Last
             CA1GpID = value
         End Set
     End Property
-    Public Property Part33 As NurbsCurve
-        Get
-            Return CA2G
-        End Get
-        Set(value As NurbsCurve)
-            CA2G = value
-        End Set
-    End Property
     Public Property Part33Id As Guid
         Get
             Return CA2GID
         End Get
         Set(value As Guid)
             CA2GID = value
-        End Set
-    End Property
-    Public Property Part34 As NurbsCurve
-        Get
-            Return CA2Gp
-        End Get
-        Set(value As NurbsCurve)
-            CA2Gp = value
         End Set
     End Property
     Public Property Part34Id As Guid
@@ -1767,28 +1476,12 @@ Partial Public Class Last
             CA2GpID = value
         End Set
     End Property
-    Public Property Part35 As NurbsCurve
-        Get
-            Return C1C
-        End Get
-        Set(value As NurbsCurve)
-            C1C = value
-        End Set
-    End Property
     Public Property Part35Id As Guid
         Get
             Return C1CID
         End Get
         Set(value As Guid)
             C1CID = value
-        End Set
-    End Property
-    Public Property Part36 As NurbsCurve
-        Get
-            Return CLBW
-        End Get
-        Set(value As NurbsCurve)
-            CLBW = value
         End Set
     End Property
     Public Property Part36Id As Guid
@@ -1799,28 +1492,12 @@ Partial Public Class Last
             CLBWID = value
         End Set
     End Property
-    Public Property Part37 As NurbsCurve
-        Get
-            Return CLTW
-        End Get
-        Set(value As NurbsCurve)
-            CLTW = value
-        End Set
-    End Property
     Public Property Part37Id As Guid
         Get
             Return CLTWID
         End Get
         Set(value As Guid)
             CLTWID = value
-        End Set
-    End Property
-    Public Property Part38 As NurbsCurve
-        Get
-            Return C1Cm
-        End Get
-        Set(value As NurbsCurve)
-            C1Cm = value
         End Set
     End Property
     Public Property Part38Id As Guid
@@ -1831,28 +1508,12 @@ Partial Public Class Last
             C1CmID = value
         End Set
     End Property
-    Public Property Part39 As NurbsCurve
-        Get
-            Return C1Cl
-        End Get
-        Set(value As NurbsCurve)
-            C1Cl = value
-        End Set
-    End Property
     Public Property Part39Id As Guid
         Get
             Return C1ClID
         End Get
         Set(value As Guid)
             C1ClID = value
-        End Set
-    End Property
-    Public Property Part40 As NurbsCurve
-        Get
-            Return CLTWm
-        End Get
-        Set(value As NurbsCurve)
-            CLTWm = value
         End Set
     End Property
     Public Property Part40Id As Guid
@@ -1863,28 +1524,12 @@ Partial Public Class Last
             CLTWmID = value
         End Set
     End Property
-    Public Property Part41 As NurbsCurve
-        Get
-            Return CLTWl
-        End Get
-        Set(value As NurbsCurve)
-            CLTWl = value
-        End Set
-    End Property
     Public Property Part41Id As Guid
         Get
             Return CLTWlID
         End Get
         Set(value As Guid)
             CLTWlID = value
-        End Set
-    End Property
-    Public Property Part42 As NurbsCurve
-        Get
-            Return CLBWm
-        End Get
-        Set(value As NurbsCurve)
-            CLBWm = value
         End Set
     End Property
     Public Property Part42Id As Guid
@@ -1900,13 +1545,9 @@ Partial Public Class Last
     Public Property HasExtraPart As Boolean
     Public Property IsSecondVariant As Boolean
     Public Property IsRevised As Boolean
-    Public Property UseSubDModel As Boolean
-    Public Property CutWithBox As Boolean
     Public Property KeepInDocument As Boolean
     Public Property ConstructionCurves As List(Of NurbsCurve)
     Public Property AxisCurve As Curve
-    Public Property AxisAngle As Double
-    Public Property CutOffset As Double
     Public Property CutterBrep As Brep
     Public Property LastBrepId As Guid
     Public Property LastBrep2 As Brep
@@ -1917,7 +1558,6 @@ Partial Public Class Last
     Public Property RevisedBrep2Id As Guid
     Public Property OldBrepId As Guid
     Public Property OldBrep2Id As Guid
-    Public Property LastSubD As SubD
     Public Property LastSubD2 As SubD
     Public Property ConvertedBrep As Brep
     Public Property ConvertedBrepId As Guid
@@ -2197,7 +1837,6 @@ Partial Public Class Last
     Public Property Seat_back_D As Guid
     Public Property Seat_rap As Guid
     Public Property Seat_upper As Guid
-    Public Property SectionPlane2 As Plane
     Public Property SectionPlane7 As Plane
     Public Property Sketch_Base As List(Of Curve)
     Public Property Sketch_Front As List(Of Curve)

@@ -286,7 +286,7 @@ Namespace BrariRex
                             ' rest are listed in freeVertices: the later iterations skip them, and
                             ' the offset-ratio pass handles them.
                             If lowestPt.Z < pt.Z Then
-                                Dim planePt As Point3d = Last3d.SidePlane.ClosestPoint(lowestPt)
+                                Dim planePt As Point3d = Last3d.LongHeelGirthPlane.ClosestPoint(lowestPt)
                                 ' A vertex is moved only while its X stays below the side plane
                                 ' point plus a table fraction of the Last length. Vertices at or
                                 ' beyond that X keep their position.
@@ -361,7 +361,7 @@ Namespace BrariRex
                                         ' the table factor.
                                         Dim gap As Double = lowestPt2.Z - brepPt.Z
                                         Dim movedPt As New Point3d(pt.X, pt.Y, pt.Z + gap * IntTable.GetDouble(28))
-                                        Dim planePt As Point3d = Last3d.SidePlane.ClosestPoint(movedPt)
+                                        Dim planePt As Point3d = Last3d.LongHeelGirthPlane.ClosestPoint(movedPt)
                                         If pt.X < planePt.X + Last3d.Length * IntTable.GetDouble(25) Then mainOBJ.Vertices.Find(id).SetControlNetPoint(movedPt, True)
                                         If redrawSteps Then
                                             doc.Objects.Delete(mainID, True)
@@ -449,7 +449,7 @@ Namespace BrariRex
                                     ' to the control point. For a segment of length 10 and a ratio
                                     ' of 0.25, it lies 2.5 from crossStart.
                                     Dim blendPt As Point3d = blendCurve.PointAtLength(blendCurve.GetLength() * offsetRatio)
-                                    Dim planePt As Point3d = Last3d.SidePlane.ClosestPoint(blendPt)
+                                    Dim planePt As Point3d = Last3d.LongHeelGirthPlane.ClosestPoint(blendPt)
                                     If pt.X < planePt.X + Last3d.Length * IntTable.GetDouble(25) Then mainOBJ.Vertices.Find(freeVertices(index)).SetControlNetPoint(blendPt, True)
                                     If redrawSteps Then
                                         doc.Objects.Delete(mainID, True)
@@ -504,8 +504,8 @@ Namespace BrariRex
                         If Last3d.IsOpenPipe Then
                             Dim brepPt As Point3d = Last3d.OpenPipeBrep.ClosestPoint(pt)
                             Dim brepDist As Double = brepPt.DistanceTo(pt)
-                            Last3d.OpenPipeCurve.ClosestPoint(pt, curveParam)
-                            Dim curvePt As Point3d = Last3d.OpenPipeCurve.PointAt(curveParam)
+                            Last3d.CLb.ClosestPoint(pt, curveParam)
+                            Dim curvePt As Point3d = Last3d.CLb.PointAt(curveParam)
                             Dim curveDist As Double = curvePt.DistanceTo(pt)
                             ' Vertices far from the guide curve but close to the brep keep their
                             ' place. Both tests use the same fraction of the Last length.
@@ -547,8 +547,8 @@ Namespace BrariRex
                                 If Last3d.IsOpenPipe Then
                                     Dim brepPt As Point3d = Last3d.OpenPipeBrep.ClosestPoint(pt)
                                     Dim brepDist As Double = brepPt.DistanceTo(pt)
-                                    Last3d.OpenPipeCurve.ClosestPoint(pt, curveParam)
-                                    Dim curvePt As Point3d = Last3d.OpenPipeCurve.PointAt(curveParam)
+                                    Last3d.CLb.ClosestPoint(pt, curveParam)
+                                    Dim curvePt As Point3d = Last3d.CLb.PointAt(curveParam)
                                     Dim curveDist As Double = curvePt.DistanceTo(pt)
                                     If curveDist > Last3d.Length * IntTable.GetDouble(10) And brepDist < Last3d.Length * IntTable.GetDouble(10) Then
                                         Continue For
@@ -594,7 +594,7 @@ Namespace BrariRex
                         If vertex IsNot Nothing And originalVertex IsNot Nothing Then
                             Dim pt As Point3d = vertex.ControlNetPoint
                             Dim originalPt As Point3d = originalVertex.ControlNetPoint
-                            Dim planePt As Point3d = Last3d.SidePlane.ClosestPoint(pt)
+                            Dim planePt As Point3d = Last3d.LongHeelGirthPlane.ClosestPoint(pt)
                             If pt.X > planePt.X Then
                                 mainOBJ.Vertices.Find(id).SetControlNetPoint(originalPt, True)
                             Else
@@ -773,22 +773,22 @@ Namespace BrariRex
                 sectionPoints = Nothing
                 ' Seven sections are cut: six Last planes and a lowered base plane. Only the first
                 ' curve of each intersection is kept.
-                Intersection.BrepPlane(mainOBJ.ToBrep(), Last3d.SectionPlane1, IntTable.GetDouble(16), sectionCurves, sectionPoints)
+                Intersection.BrepPlane(mainOBJ.ToBrep(), Last3d.BallGirthLocalPlane, IntTable.GetDouble(16), sectionCurves, sectionPoints)
                 Last3d.SectionCurve1 = sectionCurves(0).ToNurbsCurve()
                 sectionPoints = Nothing
-                Intersection.BrepPlane(mainOBJ.ToBrep(), Last3d.SidePlane, IntTable.GetDouble(16), sectionCurves, sectionPoints)
+                Intersection.BrepPlane(mainOBJ.ToBrep(), Last3d.LongHeelGirthPlane, IntTable.GetDouble(16), sectionCurves, sectionPoints)
                 Last3d.SectionCurve2 = sectionCurves(0).ToNurbsCurve()
                 sectionPoints = Nothing
-                Intersection.BrepPlane(mainOBJ.ToBrep(), Last3d.SectionPlane3, IntTable.GetDouble(16), sectionCurves, sectionPoints)
+                Intersection.BrepPlane(mainOBJ.ToBrep(), Last3d.ShortHeelGirthPlane, IntTable.GetDouble(16), sectionCurves, sectionPoints)
                 Last3d.SectionCurve3 = sectionCurves(0).ToNurbsCurve()
                 sectionPoints = Nothing
-                Intersection.BrepPlane(mainOBJ.ToBrep(), Last3d.SectionPlane4, IntTable.GetDouble(16), sectionCurves, sectionPoints)
+                Intersection.BrepPlane(mainOBJ.ToBrep(), Last3d.ArchLocalPlane, IntTable.GetDouble(16), sectionCurves, sectionPoints)
                 Last3d.SectionCurve4 = sectionCurves(0).ToNurbsCurve()
                 sectionPoints = Nothing
-                Intersection.BrepPlane(mainOBJ.ToBrep(), Last3d.SectionPlane5, IntTable.GetDouble(16), sectionCurves, sectionPoints)
+                Intersection.BrepPlane(mainOBJ.ToBrep(), Last3d.InstepGirthLocalPlane, IntTable.GetDouble(16), sectionCurves, sectionPoints)
                 Last3d.SectionCurve5 = sectionCurves(0).ToNurbsCurve()
                 sectionPoints = Nothing
-                Intersection.BrepPlane(mainOBJ.ToBrep(), Last3d.SectionPlane6, IntTable.GetDouble(16), sectionCurves, sectionPoints)
+                Intersection.BrepPlane(mainOBJ.ToBrep(), Last3d.WaistGirthLocalPlane, IntTable.GetDouble(16), sectionCurves, sectionPoints)
                 Last3d.SectionCurve6 = sectionCurves(0).ToNurbsCurve()
                 ' The base plane is moved down along world Z by a table value, and its normal is
                 ' kept.
@@ -800,23 +800,23 @@ Namespace BrariRex
 
             Dim panel As BrariRexPanel = BrariRexPlugIn.Instance.m_UserControl
             ' Measures 1 to 12 are written to the panel whether or not sections were measured.
-            panel.txtMeasure1.Text = CStr(Math.Round(Last3d.Measure1, 1))
-            panel.txtMeasure2.Text = CStr(Math.Round(Last3d.Measure2, 1))
-            panel.txtMeasure3.Text = CStr(Math.Round(Last3d.Measure3, 1))
-            panel.txtMeasure4.Text = CStr(Math.Round(Last3d.Measure4, 1))
-            panel.txtMeasure5.Text = CStr(Math.Round(Last3d.Measure5, 1))
-            panel.txtMeasure6.Text = CStr(Math.Round(Last3d.Measure6, 1))
-            panel.txtMeasure7.Text = CStr(Math.Round(Last3d.Measure7, 1))
-            panel.txtMeasure8.Text = CStr(Math.Round(Last3d.Measure8, 1))
-            panel.txtMeasure9.Text = CStr(Math.Round(Last3d.Measure9, 1))
-            panel.txtMeasure10.Text = CStr(Math.Round(Last3d.Measure10, 1))
+            panel.txtMeasure1.Text = CStr(Math.Round(Last3d.OverallLastLength, 1))
+            panel.txtMeasure2.Text = CStr(Math.Round(Last3d.ArchLength, 1))
+            panel.txtMeasure3.Text = CStr(Math.Round(Last3d.BallWidth, 1))
+            panel.txtMeasure4.Text = CStr(Math.Round(Last3d.HeelWidth, 1))
+            panel.txtMeasure5.Text = CStr(Math.Round(Last3d.HeelHeight, 1))
+            panel.txtMeasure6.Text = CStr(Math.Round(Last3d.OverallBallWidth, 1))
+            panel.txtMeasure7.Text = CStr(Math.Round(Last3d.BallGirth, 1))
+            panel.txtMeasure8.Text = CStr(Math.Round(Last3d.HmHf, 1))
+            panel.txtMeasure9.Text = CStr(Math.Round(Last3d.InstepGirth, 1))
+            panel.txtMeasure10.Text = CStr(Math.Round(Last3d.InstepGirth, 1))
             If settings.VacuumMeasure Then
                 If Last3d.SectionCurve5 IsNot Nothing Then panel.txtOutlineLength.Text = CStr(Math.Round(Last3d.SectionCurve5.GetLength(), 1))
             Else
-                panel.txtOutlineLength.Text = CStr(Math.Round(Last3d.OpenPipeCurve.GetLength(), 1))
+                panel.txtOutlineLength.Text = CStr(Math.Round(Last3d.CLb.GetLength(), 1))
             End If
-            panel.txtMeasure11.Text = CStr(Math.Round(Last3d.Measure11, 1))
-            panel.txtMeasure12.Text = CStr(Math.Round(Last3d.Measure12, 1))
+            panel.txtMeasure11.Text = CStr(Math.Round(Last3d.WaistGirth, 1))
+            panel.txtMeasure12.Text = CStr(Math.Round(Last3d.ToeSpring, 1))
             If settings.VacuumMeasure Then
                 Last3d.SectionLength1 = Last3d.SectionCurve1.GetLength()
                 Last3d.SectionLength2 = Last3d.SectionCurve2.GetLength()

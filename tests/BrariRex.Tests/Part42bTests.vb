@@ -136,13 +136,13 @@ Public Class Part42bTests
     Private Shared Function VacuumLast(p As BrariRexPlugIn) As Last
         p.IsInitialized = True
         p.CurrentDocumentSettings = New DocumentSettings() With {.FormAttributes = New ObjectAttributes(), .VacuumAttributes = New ObjectAttributes(), .InsertAttributes = New ObjectAttributes()}
-        Dim l As New Last() With {.Established = True, .BLSubD = SubD.CreateFromMesh(Quad(10)), .Length = 250, .Measure1 = 12.34}
+        Dim l As New Last() With {.Established = True, .BLSubD = SubD.CreateFromMesh(Quad(10)), .Length = 250, .OverallLastLength = 12.34}
         l.ClosedBrep = Box(0, 0, 0, 100, 50, 10)
         l.ClosedCurve = New LineCurve(New Point3d(0, 0, 0), New Point3d(100, 0, 0)).ToNurbsCurve()
         l.EdgeCurve = l.ClosedCurve
-        l.OpenPipeCurve = New LineCurve(New Point3d(0, 0, 0), New Point3d(0, 120, 0)).ToNurbsCurve()
+        l.CLb = New LineCurve(New Point3d(0, 0, 0), New Point3d(0, 120, 0)).ToNurbsCurve()
         l.BaseBrep = Box(0, 0, -5, 100, 50, 0)
-        l.SidePlane = New Plane(New Point3d(200, 0, 0), Vector3d.XAxis)
+        l.LongHeelGirthPlane = New Plane(New Point3d(200, 0, 0), Vector3d.XAxis)
         p.LastActive = l
         p.InsertActive = New Insert() With {.InsertTopSubD = SubD.CreateFromMesh(Quad(10))}
         p.BottomActive = New Bottom()
