@@ -1072,7 +1072,7 @@ Partial Public Class Last
     ' The lap's height, which the insert's measurements (Insert.8) set on the last.
     Public Property LapSizeZ As Double
     ' Part #42 (VacuumForm): the form the vacuum form pulls onto the foot (open pipe or closed, SubD
-    ' or form), its guide curves, planes and breps, its thicknesses and the measures and sections it
+    ' or form), its guide curves, planes and breps, its thicknesses and the sections it
     ' shows on the panel.
     ''' <summary>The last exists once it is established.</summary>
     Public Function Exists() As Boolean
@@ -1203,7 +1203,7 @@ Partial Public Class Last
         DotSuitRead(enumCADTitle.ARCH.ToString(), True)
     End Sub
     ' Part #38: what SaveDocumentObjects, ImportDimensions and ApplyLayerSettings (Last.44.vb) read and
-    ' write. Its 42 parts are the last's geometry that has a document id, in declaration order.
+    ' write. The ids of its 42 parts, the last's geometry that has a document id, in declaration order.
     Public Property Part01Id As Guid
         Get
             Return CHmAID
