@@ -311,7 +311,7 @@ Partial Public Class Foot
             Dim FootBox As BoundingBox = FootRedMesh.GetBoundingBox(True)
             TempPt = FootBox.Min
             BottomZ = TempPt.Z
-            ProjectedPt = FootRedMesh.PullPointsToMesh(New Point3d() {ThisLast.BallPoint})(0)
+            ProjectedPt = FootRedMesh.PullPointsToMesh(New Point3d() {ThisLast.Mcxy})(0)
             ProjectedX = ProjectedPt.X
             LastLine = New Line(ThisLast.BackPoint.Location, ThisLast.FrontPoint.Location)
             TempPt = LastLine.ToNurbsCurve().PointAt(LastLine.ToNurbsCurve().GetLength() / Constants.GetDouble(1))
@@ -326,20 +326,20 @@ Partial Public Class Foot
                     If ThisInsert.ShellCurve IsNot Nothing Then
                         TempPt = ThisInsert.ShellCurve.PointAt(ThisInsert.ShellCurve.GetLength() / Constants.GetDouble(1))
                         ShellMidZ = TempPt.Z
-                        TempPt = ThisLast.BallPoint
+                        TempPt = ThisLast.Mcxy
                         ' The X target is the ball point plus the X share of the offset.
                         ' Example: OffsetDistance 10 at OffsetAngle 0 (radians) adds 10.
                         MoveVector = New Vector3d(TempPt.X - ProjectedX + ThisLast.OffsetDistance * Math.Cos(ThisLast.OffsetAngle), 0, ShellMidZ - BottomZ)
                     Else
-                        TempPt = ThisLast.BallPoint
+                        TempPt = ThisLast.Mcxy
                         MoveVector = New Vector3d(TempPt.X - ProjectedX + ThisLast.OffsetDistance * Math.Cos(ThisLast.OffsetAngle), 0, ThisInsert.ShellThickness + LastMidZ + ThisInsert.TopCoverThickness - BottomZ)
                     End If
                 Else
-                    TempPt = ThisLast.BallPoint
+                    TempPt = ThisLast.Mcxy
                     MoveVector = New Vector3d(TempPt.X - ProjectedX + ThisLast.OffsetDistance * Math.Cos(ThisLast.OffsetAngle), 0, ThisInsert.Thickness + LastMidZ - BottomZ)
                 End If
             Else
-                TempPt = ThisLast.BallPoint
+                TempPt = ThisLast.Mcxy
                 MoveVector = New Vector3d(TempPt.X - ProjectedX + ThisLast.OffsetDistance * Math.Cos(ThisLast.OffsetAngle), 0, ThisLast.HeelHeight + LastMidZ / Constants.GetDouble(1) - BottomZ)
             End If
 

@@ -98,7 +98,7 @@ Public Class GradeFootwearForm
                 ' columns because the geometry is never reset, so every row starts from the
                 ' previous row's converged or abandoned shape.
                 Do
-                    CurrentGirth = BrariRexPlugIn.Instance.Last.GirthCurve.GetLength()
+                    CurrentGirth = BrariRexPlugIn.Instance.Last.CBG.GetLength()
                     xform = Transform.Scale(Plane.WorldXY, ColumnValue / CurrentGirth, NumericConstants.GetDouble(21), NumericConstants.GetDouble(21))
                     TransformGeomtries(xform)
                     CurrentWidth = (BrariRexPlugIn.Instance.Last.MedialPoint.Y - BrariRexPlugIn.Instance.Last.LateralPoint.Y) / CurrentLast.WidthLine.Length
@@ -110,7 +110,7 @@ Public Class GradeFootwearForm
                     ' ratio. This damps or amplifies each step compared with the X and Y scales.
                     xform = Transform.Scale(Plane.WorldXY, NumericConstants.GetDouble(21), NumericConstants.GetDouble(21), Math.Pow(RowValue / CurrentLength, NumericConstants.GetDouble(58)))
                     TransformGeomtries(xform)
-                    CurrentGirth = BrariRexPlugIn.Instance.Last.GirthCurve.GetLength()
+                    CurrentGirth = BrariRexPlugIn.Instance.Last.CBG.GetLength()
                     CurrentWidth = (BrariRexPlugIn.Instance.Last.MedialPoint.Y - BrariRexPlugIn.Instance.Last.LateralPoint.Y) / CurrentLast.WidthLine.Length
                     UpdateCIG()
                     CurrentLength = BrariRexPlugIn.Instance.Last.InstepCurve.GetLength()
@@ -150,7 +150,7 @@ Public Class GradeFootwearForm
     End Sub
 
     ''' <summary>
-    ''' Rebuilds CIGCurve from the current Brep and GirthCurve. It must follow any transform,
+    ''' Rebuilds CIGCurve from the current Brep and CBG. It must follow any transform,
     ''' because CIGCurve is not moved by TransformGeomtries.
     ''' </summary>
     Public Sub UpdateCIG()
@@ -184,20 +184,20 @@ Public Class GradeFootwearForm
         CIGPlane = New Plane(LeftPoint, RightPoint, TopPoint)
         CIGSurface = New PlaneSurface(CIGPlane, New Interval(NumericConstants.GetDouble(11), NumericConstants.GetDouble(12)), New Interval(NumericConstants.GetDouble(11), NumericConstants.GetDouble(12)))
         OverlapCurves = Nothing
-        Intersection.CurveBrep(BrariRexPlugIn.Instance.Last.GirthCurve, CIGSurface.ToBrep(), NumericConstants.GetDouble(16), OverlapCurves, IntersectionPoints)
+        Intersection.CurveBrep(BrariRexPlugIn.Instance.Last.CBG, CIGSurface.ToBrep(), NumericConstants.GetDouble(16), OverlapCurves, IntersectionPoints)
         NoIntersection = IntersectionPoints.Count() < 1
         ' A missed intersection adds the plane surface and girth curve to the document so the miss
         ' can be seen.
         If NoIntersection Then
             BrariRexPlugIn.Instance.Doc.Objects.AddBrep(CIGSurface.ToBrep())
-            BrariRexPlugIn.Instance.Doc.Objects.AddCurve(BrariRexPlugIn.Instance.Last.GirthCurve)
+            BrariRexPlugIn.Instance.Doc.Objects.AddCurve(BrariRexPlugIn.Instance.Last.CBG)
         End If
 
         ' Takes the first intersection as the split point. The piece whose start has the smaller X
         ' is treated as the inner side.
         StartPoint = IntersectionPoints(0)
-        BrariRexPlugIn.Instance.Last.GirthCurve.ClosestPoint(StartPoint, SplitParameter)
-        Pieces = BrariRexPlugIn.Instance.Last.GirthCurve.Split(SplitParameter)
+        BrariRexPlugIn.Instance.Last.CBG.ClosestPoint(StartPoint, SplitParameter)
+        Pieces = BrariRexPlugIn.Instance.Last.CBG.Split(SplitParameter)
         FirstIsLower = Pieces(0).PointAtStart.X < Pieces(1).PointAtStart.X
         If FirstIsLower Then
             InnerCurve = Pieces(0)
@@ -207,9 +207,9 @@ Public Class GradeFootwearForm
         InnerLength = InnerCurve.GetLength()
 
         CutParameter = NumericConstants.GetDouble(3) * InnerLength / NumericConstants.GetDouble(130)
-        CutPoint = BrariRexPlugIn.Instance.Last.GirthCurve.PointAt(CutParameter)
+        CutPoint = BrariRexPlugIn.Instance.Last.CBG.PointAt(CutParameter)
         CutPlane = New Plane(CutPoint, New Vector3d(NumericConstants.GetDouble(13), NumericConstants.GetDouble(27), NumericConstants.GetDouble(13)), Vector3d.ZAxis)
-        StartHeight = BrariRexPlugIn.Instance.Last.GirthCurve.PointAtStart.Z
+        StartHeight = BrariRexPlugIn.Instance.Last.CBG.PointAtStart.Z
         ' The cut angle is linear in the girth curve's start height.
         Angle = (NumericConstants.GetDouble(131) * StartHeight + NumericConstants.GetDouble(132)) * NumericConstants.GetDouble(31) / NumericConstants.GetDouble(32)
         CutPlane.Rotate(NumericConstants.GetDouble(48) - Angle, New Vector3d(NumericConstants.GetDouble(13), NumericConstants.GetDouble(21), NumericConstants.GetDouble(13)), CutPoint)
@@ -235,21 +235,21 @@ Public Class GradeFootwearForm
         BrariRexPlugIn.Instance.Last.HeelHeight = NumericConstants.GetDouble(50) * BrariRexPlugIn.Instance.Last.ScaleFactor
         BrariRexPlugIn.Instance.Last.MedialFloorPoint = New Point3d(BrariRexPlugIn.Instance.Last.MedialPoint.X, BrariRexPlugIn.Instance.Last.MedialPoint.Y, BrariRexPlugIn.Instance.Last.MedialFloorHeight)
         BrariRexPlugIn.Instance.Last.LateralFloorPoint = New Point3d(BrariRexPlugIn.Instance.Last.LateralPoint.X, BrariRexPlugIn.Instance.Last.LateralPoint.Y, BrariRexPlugIn.Instance.Last.LateralFloorHeight)
-        CBGPlane = New Plane(BrariRexPlugIn.Instance.Last.PivotPoint, New Vector3d(NumericConstants.GetDouble(21), NumericConstants.GetDouble(13), NumericConstants.GetDouble(13)))
-        Dim Run As Double = -(BrariRexPlugIn.Instance.Last.PivotPoint.X - BrariRexPlugIn.Instance.Last.BallPoint.X)
-        Dim Rise As Double = BrariRexPlugIn.Instance.Last.PivotPoint.Y - BrariRexPlugIn.Instance.Last.BallPoint.Y
+        CBGPlane = New Plane(BrariRexPlugIn.Instance.Last.Hcxy, New Vector3d(NumericConstants.GetDouble(21), NumericConstants.GetDouble(13), NumericConstants.GetDouble(13)))
+        Dim Run As Double = -(BrariRexPlugIn.Instance.Last.Hcxy.X - BrariRexPlugIn.Instance.Last.Mcxy.X)
+        Dim Rise As Double = BrariRexPlugIn.Instance.Last.Hcxy.Y - BrariRexPlugIn.Instance.Last.Mcxy.Y
         ' Rise of zero gives an infinite ratio and Atan returns plus or minus pi/2. Run and Rise
         ' both zero give NaN.
-        CBGPlane.Rotate(Math.Atan(Run / Rise), New Vector3d(NumericConstants.GetDouble(13), NumericConstants.GetDouble(13), NumericConstants.GetDouble(21)), BrariRexPlugIn.Instance.Last.PivotPoint)
-        StartHeight = BrariRexPlugIn.Instance.Last.GirthCurve.PointAtStart.Z
+        CBGPlane.Rotate(Math.Atan(Run / Rise), New Vector3d(NumericConstants.GetDouble(13), NumericConstants.GetDouble(13), NumericConstants.GetDouble(21)), BrariRexPlugIn.Instance.Last.Hcxy)
+        StartHeight = BrariRexPlugIn.Instance.Last.CBG.PointAtStart.Z
         BrariRexPlugIn.Instance.Last.BallAngle = (NumericConstants.GetDouble(133) * StartHeight + NumericConstants.GetDouble(134)) * NumericConstants.GetDouble(31) / NumericConstants.GetDouble(32)
         Dim RotationAngle As Double = -(BrariRexPlugIn.Instance.Last.BallAngle - NumericConstants.GetDouble(48))
-        Dim AxisX As Double = BrariRexPlugIn.Instance.Last.BallPoint.X - BrariRexPlugIn.Instance.Last.PivotPoint.X
-        Dim AxisY As Double = BrariRexPlugIn.Instance.Last.BallPoint.Y - BrariRexPlugIn.Instance.Last.PivotPoint.Y
-        Dim AxisZ As Double = BrariRexPlugIn.Instance.Last.BallPoint.Z - BrariRexPlugIn.Instance.Last.PivotPoint.Z
+        Dim AxisX As Double = BrariRexPlugIn.Instance.Last.Mcxy.X - BrariRexPlugIn.Instance.Last.Hcxy.X
+        Dim AxisY As Double = BrariRexPlugIn.Instance.Last.Mcxy.Y - BrariRexPlugIn.Instance.Last.Hcxy.Y
+        Dim AxisZ As Double = BrariRexPlugIn.Instance.Last.Mcxy.Z - BrariRexPlugIn.Instance.Last.Hcxy.Z
         ' Second rotation turns the plane about the pivot-to-ball axis by an angle linear in the
         ' start height.
-        CBGPlane.Rotate(RotationAngle, New Vector3d(AxisX, AxisY, AxisZ), BrariRexPlugIn.Instance.Last.PivotPoint)
+        CBGPlane.Rotate(RotationAngle, New Vector3d(AxisX, AxisY, AxisZ), BrariRexPlugIn.Instance.Last.Hcxy)
         SectionPoints = Nothing
         Intersection.BrepPlane(BrariRexPlugIn.Instance.Last.Brep, CBGPlane, NumericConstants.GetDouble(16), SectionCurves, SectionPoints)
         BrariRexPlugIn.Instance.Last.CBGCurve = Curve.JoinCurves(SectionCurves)(0).ToNurbsCurve()
@@ -263,9 +263,9 @@ Public Class GradeFootwearForm
     Public Sub TransformGeomtries(xform As Transform)
         BrariRexPlugIn.Instance.Last.Brep.Transform(xform)
         BrariRexPlugIn.Instance.Last.ShellBrep.Transform(xform)
-        BrariRexPlugIn.Instance.Last.SoleCurve.Transform(xform)
+        BrariRexPlugIn.Instance.Last.CLb.Transform(xform)
         BrariRexPlugIn.Instance.Last.OutlineCurve.Transform(xform)
-        BrariRexPlugIn.Instance.Last.GirthCurve.Transform(xform)
+        BrariRexPlugIn.Instance.Last.CBG.Transform(xform)
         BrariRexPlugIn.Instance.Last.CenterCurve.Transform(xform)
         BrariRexPlugIn.Instance.Last.LateralPoint = xform * BrariRexPlugIn.Instance.Last.LateralPoint
         BrariRexPlugIn.Instance.Last.MedialPoint = xform * BrariRexPlugIn.Instance.Last.MedialPoint

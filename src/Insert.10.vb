@@ -273,7 +273,7 @@ Partial Public Class Insert
         ' Only the two side points are moved into the placement frame; the mirrored placement is
         ' used for mirrored lasts. CenterPoint and the direction vectors are left as they are.
         If CurrentLast.IsTransformed Then
-            If CurrentLast.IsMirrored = False Then
+            If CurrentLast.Mirrored = False Then
                 NewMedialPoint = CurrentLast.Placement.Xform * NewMedialPoint
                 INewLateralPoint = CurrentLast.Placement.Xform * INewLateralPoint
             Else

@@ -175,8 +175,7 @@ Partial Public Class Last
     End Property
 
     ' DrawClippingPlanes: the first and second curves along the last are its centre and bottom
-    ' lines, the start and end curves the heel axis and the bottom centre line in xz, the angles its
-    ' wedge and heel-axis angles and the positive brep its solid.
+    ' lines (it reads CHA, CLbcxz, WedgeAngle, HeelAxisAngle and BLS by their own names).
     Public Property FirstCurve As NurbsCurve
         Get
             Return CCL
@@ -191,46 +190,6 @@ Partial Public Class Last
         End Get
         Set(value As NurbsCurve)
             CBL = value
-        End Set
-    End Property
-    Public Property StartCurve As NurbsCurve
-        Get
-            Return CHA
-        End Get
-        Set(value As NurbsCurve)
-            CHA = value
-        End Set
-    End Property
-    Public Property EndCurve As NurbsCurve
-        Get
-            Return CLbcxz
-        End Get
-        Set(value As NurbsCurve)
-            CLbcxz = value
-        End Set
-    End Property
-    Public Property AngleY As Double
-        Get
-            Return WedgeAngle
-        End Get
-        Set(value As Double)
-            WedgeAngle = value
-        End Set
-    End Property
-    Public Property AngleZ As Double
-        Get
-            Return HeelAxisAngle
-        End Get
-        Set(value As Double)
-            HeelAxisAngle = value
-        End Set
-    End Property
-    Public Property PositiveBrep As Brep
-        Get
-            Return BLS
-        End Get
-        Set(value As Brep)
-            BLS = value
         End Set
     End Property
 
@@ -272,30 +231,15 @@ Partial Public Class Last
     End Property
 
     ' Reestablish: as Establish (commands_rui.vb) does, the body goes into one of the four SubD
-    ' breps, chosen by side and by the ankle flag, and the six curves are the CLTt curves and the
-    ' dorsal profile, read back from their ids.
-    Public Property IsRight As Boolean
-        Get
-            Return Not IsLeft
-        End Get
-        Set(value As Boolean)
-            IsLeft = Not value
-        End Set
-    End Property
+    ' breps, chosen by the trim flag (TrimLastByInsertSurface, Establish's FlagSettingsReader) and by
+    ' the ankle flag, and the six curves are the CLTt curves and the dorsal profile, read back from
+    ' their ids (CLbID, CLbmID, CLblID, CLbfID, CLtID, CDpID, as Establish reads them).
     Public Property IsFlat As Boolean
         Get
             Return IncludeAnkleSection
         End Get
         Set(value As Boolean)
             IncludeAnkleSection = value
-        End Set
-    End Property
-    Public Property BodyId As Guid
-        Get
-            Return BLSubDID
-        End Get
-        Set(value As Guid)
-            BLSubDID = value
         End Set
     End Property
 
@@ -329,58 +273,18 @@ Partial Public Class Last
     Public Sub SetTopLine(value As NurbsCurve)
         CLbm = value
     End Sub
-    Public Property TopLineId As Guid
-        Get
-            Return CLbmID
-        End Get
-        Set(value As Guid)
-            CLbmID = value
-        End Set
-    End Property
     Public Sub SetInsideLine(value As NurbsCurve)
         CLbl = value
     End Sub
-    Public Property InsideLineId As Guid
-        Get
-            Return CLblID
-        End Get
-        Set(value As Guid)
-            CLblID = value
-        End Set
-    End Property
     Public Sub SetOutsideLine(value As NurbsCurve)
         CLbf = value
     End Sub
-    Public Property OutsideLineId As Guid
-        Get
-            Return CLbfID
-        End Get
-        Set(value As Guid)
-            CLbfID = value
-        End Set
-    End Property
     Public Sub SetHeelCurve(value As NurbsCurve)
         CLt = value
     End Sub
-    Public Property HeelCurveId As Guid
-        Get
-            Return CLtID
-        End Get
-        Set(value As Guid)
-            CLtID = value
-        End Set
-    End Property
     Public Sub SetToeCurve(value As NurbsCurve)
         CDp = value
     End Sub
-    Public Property ToeCurveId As Guid
-        Get
-            Return CDpID
-        End Get
-        Set(value As Guid)
-            CDpID = value
-        End Set
-    End Property
     ''' <summary>The last's centre lines (Brep Centerlines), those that are set.</summary>
     Public Function AxisCurves() As List(Of Curve)
         Return New Curve() {CCL, CBL, CHA}.Where(Function(c) c IsNot Nothing).ToList()
@@ -398,14 +302,6 @@ Partial Public Class Last
     ' centre curve the centre line, the sole and outline curves the bottom line and its foot line,
     ' the shell the solid without its top; the medial, lateral and ball points the met points, their
     ' floor points the contact points, the pivot the heel centre.
-    Public Property GirthCurve As NurbsCurve
-        Get
-            Return CBG
-        End Get
-        Set(value As NurbsCurve)
-            CBG = value
-        End Set
-    End Property
     Public Property CBGCurve As NurbsCurve
         Get
             Return CBG
@@ -431,26 +327,6 @@ Partial Public Class Last
         End Set
     End Property
 
-    ''' <summary>Whether the last is mirrored (Mirrored).</summary>
-    Public Property IsMirrored As Boolean
-        Get
-            Return Mirrored
-        End Get
-        Set(value As Boolean)
-            Mirrored = value
-        End Set
-    End Property
-
-    ''' <summary>The bottom centreline (CBL).</summary>
-    Public Property BottomCurve As Curve
-        Get
-            Return CBL
-        End Get
-        Set(value As Curve)
-            CBL = If(value Is Nothing, Nothing, value.ToNurbsCurve())
-        End Set
-    End Property
-
     ''' <summary>The centreline (CCL).</summary>
     Public Property CenterCurve As Curve
         Get
@@ -458,14 +334,6 @@ Partial Public Class Last
         End Get
         Set(value As Curve)
             CCL = If(value Is Nothing, Nothing, value.ToNurbsCurve())
-        End Set
-    End Property
-    Public Property SoleCurve As NurbsCurve
-        Get
-            Return CLb
-        End Get
-        Set(value As NurbsCurve)
-            CLb = value
         End Set
     End Property
     Public Property OutlineCurve As NurbsCurve
@@ -516,22 +384,6 @@ Partial Public Class Last
             Mlcxy = value
         End Set
     End Property
-    Public Property BallPoint As Point3d
-        Get
-            Return Mcxy
-        End Get
-        Set(value As Point3d)
-            Mcxy = value
-        End Set
-    End Property
-    Public Property PivotPoint As Point3d
-        Get
-            Return Hcxy
-        End Get
-        Set(value As Point3d)
-            Hcxy = value
-        End Set
-    End Property
     Public Property WidthLine As Line
     Public Property ScaleFactor As Double
     Public Property MedialFloorHeight As Double
@@ -558,7 +410,7 @@ Partial Public Class Last
         End Get
     End Property
     ' The cross sections (Insert.10): the last's medial and lateral side curves, and its
-    ' placement (plain and mirrored) when it has been positioned (IsMirrored stands above).
+    ' placement (plain and mirrored) when it has been positioned (Mirrored, Last.vb).
     Public Property RF As NurbsCurve
     Public Property LF As NurbsCurve
     Public Property Placement As Placement
@@ -620,15 +472,6 @@ Partial Public Class Last
     Public Property SplitBackWavySurface As Surface
     ' Part #43 (material thicknesses): MaterialThicknesses saves its box 45 here
     Public Property Thickness45 As Double
-    ' Part #43 (AdjustMaterial): the last's body under the name AdjustMaterial reads it by
-    Public Property StdBridge As Brep
-        Get
-            Return BL
-        End Get
-        Set(value As Brep)
-            BL = value
-        End Set
-    End Property
 
     Public Property IsFlattened As Boolean
     Public Property FlattenedBrep As Brep

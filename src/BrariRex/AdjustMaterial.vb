@@ -89,7 +89,7 @@ Public Class AdjustMaterial
 
         ' Only a surface whose closest point lies within 0.01 of the pick is used. If none
         ' matches, MAT_OFFSET keeps its default of the origin.
-        For Each surf As Surface In Brid.StdBridge.Surfaces
+        For Each surf As Surface In Brid.BL.Surfaces
             surf.ClosestPoint(MAT_REF, u_par, v_par)
             Dim surf_pt As Point3d = surf.PointAt(u_par, v_par)
             If MAT_REF.DistanceTo(surf_pt) < 0.01 Then
@@ -100,7 +100,7 @@ Public Class AdjustMaterial
                 MAT_OFFSET = MAT_REF + offset_vect
                 ' The normal may point into the solid. This flips it so the offset always lies
                 ' outside. The test only makes sense for a closed Brep.
-                If Brid.StdBridge.IsPointInside(MAT_OFFSET, 0.001, True) Then
+                If Brid.BL.IsPointInside(MAT_OFFSET, 0.001, True) Then
                     offset_vect.Reverse()
                     MAT_OFFSET = MAT_REF + offset_vect
                 End If
@@ -142,13 +142,13 @@ Public Class AdjustMaterial
 
             Dim objs_IE As IEnumerable(Of Rhino.DocObjects.RhinoObject) = doc.Objects.GetSelectedObjects(False, True)
 
-            Dim getObj_bBoxActual As BoundingBox = Brid.StdBridge.GetBoundingBox(True)
+            Dim getObj_bBoxActual As BoundingBox = Brid.BL.GetBoundingBox(True)
 
             Dim dim_bBox_X_Actual As Double = getObj_bBoxActual.Max.X - getObj_bBoxActual.Min.X
             Dim dim_bBox_Y_Actual As Double = getObj_bBoxActual.Max.Y - getObj_bBoxActual.Min.Y
             Dim dim_bBox_Z_Actual As Double = getObj_bBoxActual.Max.Z - getObj_bBoxActual.Min.Z
 
-            Dim Obj_bBox As BoundingBox = Brid.StdBridge.GetBoundingBox(True)
+            Dim Obj_bBox As BoundingBox = Brid.BL.GetBoundingBox(True)
 
             Dim dim_bBox_X As Double = Obj_bBox.Max.X - Obj_bBox.Min.X
             Dim dim_bBox_Y As Double = Obj_bBox.Max.Y - Obj_bBox.Min.Y

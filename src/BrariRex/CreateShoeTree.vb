@@ -75,7 +75,7 @@ Public Class CreateShoeTree
         Dim ShoeTypeUpBrep As Brep
         ' The variant that matches the mirrored and flattened state is duplicated, so trimming
         ' never alters the last's stored Breps.
-        If Not shoeLast.IsMirrored Then
+        If Not shoeLast.Mirrored Then
             If Not shoeLast.IsFlattened Then
                 ShoeTypeUpBrep = shoeLast.Brep.DuplicateBrep()
             Else
@@ -91,7 +91,7 @@ Public Class CreateShoeTree
 
         ' The first intersection of the bottom and centre curves is the reference point. The toe
         ' is moved from it in -X by Length * ChaDu / a table divisor.
-        Dim pointTool As Point3d = Intersection.CurveCurve(shoeLast.BottomCurve, shoeLast.CenterCurve, DataTables.GetDouble(16), DataTables.GetDouble(16))(0).PointA
+        Dim pointTool As Point3d = Intersection.CurveCurve(shoeLast.CBL, shoeLast.CenterCurve, DataTables.GetDouble(16), DataTables.GetDouble(16))(0).PointA
         Dim toe As Point3d = New Point3d(pointTool.X - shoeLast.Length * ChaDu / DataTables.GetDouble(0), pointTool.Y, pointTool.Z)
         Dim planeTool As Plane = New Plane(toe, Vector3d.ZAxis)
         Dim boxTool As Box = New Box(planeTool, New Interval(DataTables.GetDouble(11), DataTables.GetDouble(13)), New Interval(DataTables.GetDouble(11), DataTables.GetDouble(12)), New Interval(DataTables.GetDouble(11), DataTables.GetDouble(12)))

@@ -102,9 +102,9 @@ Public Class DrawClippingPlanes
                 settings.ClippingPlaneId = doc.Objects.AddClippingPlane(New Plane(New Point3d(DataTables.GetDouble(64), BrariRexPlugIn.Instance().ClippingPosition, DataTables.GetDouble(64)), yNormal), DataTables.GetDouble(10), DataTables.GetDouble(10), activeView.ActiveViewportID)
             ElseIf BrariRexPlugIn.Instance().CurrentDocumentSettings.ClippingMode = StringTable.sus(3069) Then
                 Dim rotatedYNormal As Vector3d = Vector3d.YAxis
-                ' Vector3d.Rotate takes radians. The Y normal turns by minus AngleZ about Z, while
+                ' Vector3d.Rotate takes radians. The Y normal turns by minus HeelAxisAngle about Z, while
                 ' the origin still moves along the unrotated Y axis.
-                rotatedYNormal.Rotate(-lastData.AngleZ, Vector3d.ZAxis)
+                rotatedYNormal.Rotate(-lastData.HeelAxisAngle, Vector3d.ZAxis)
                 If BrariRexPlugIn.Instance().InvertClippingPlane Then rotatedYNormal.Reverse()
                 settings.ClippingPlaneId = doc.Objects.AddClippingPlane(New Plane(New Point3d(DataTables.GetDouble(64), BrariRexPlugIn.Instance().ClippingPosition, DataTables.GetDouble(64)), rotatedYNormal), DataTables.GetDouble(10), DataTables.GetDouble(10), activeView.ActiveViewportID)
             ElseIf BrariRexPlugIn.Instance().CurrentDocumentSettings.ClippingMode = StringTable.sus(2870) Then
@@ -113,22 +113,22 @@ Public Class DrawClippingPlanes
                 settings.ClippingPlaneId = doc.Objects.AddClippingPlane(New Plane(New Point3d(DataTables.GetDouble(64), DataTables.GetDouble(64), BrariRexPlugIn.Instance().ClippingPosition), zNormal), DataTables.GetDouble(10), DataTables.GetDouble(10), activeView.ActiveViewportID)
             ElseIf BrariRexPlugIn.Instance().CurrentDocumentSettings.ClippingMode = StringTable.sus(2829) Then
                 Dim rotatedZNormal As Vector3d = Vector3d.ZAxis
-                ' Here the turn is plus AngleY about Y.
-                rotatedZNormal.Rotate(lastData.AngleY, Vector3d.YAxis)
+                ' Here the turn is plus WedgeAngle about Y.
+                rotatedZNormal.Rotate(lastData.WedgeAngle, Vector3d.YAxis)
                 If BrariRexPlugIn.Instance().InvertClippingPlane Then rotatedZNormal.Reverse()
                 settings.ClippingPlaneId = doc.Objects.AddClippingPlane(New Plane(New Point3d(DataTables.GetDouble(64), DataTables.GetDouble(64), BrariRexPlugIn.Instance().ClippingPosition), rotatedZNormal), DataTables.GetDouble(10), DataTables.GetDouble(10), activeView.ActiveViewportID)
             ElseIf BrariRexPlugIn.Instance().CurrentDocumentSettings.ClippingMode = StringTable.sus(2845) Then
                 Dim surfaceNormal As Vector3d
-                ' The point sits on the segment joining the end points of StartCurve and EndCurve,
+                ' The point sits on the segment joining the end points of CHA and CLbcxz,
                 ' at its length divided by a table value.
-                Dim middleLine As New Line(lastData.StartCurve.PointAtEnd, lastData.EndCurve.PointAtEnd)
+                Dim middleLine As New Line(lastData.CHA.PointAtEnd, lastData.CLbcxz.PointAtEnd)
                 Dim middleCurve As NurbsCurve = middleLine.ToNurbsCurve()
                 Dim middlePoint As Point3d = middleCurve.PointAtLength(middleCurve.GetLength() / DataTables.GetDouble(1))
                 Dim u As Double, v As Double
-                lastData.PositiveBrep.Faces(0).ClosestPoint(middlePoint, u, v)
-                ' Only the normal follows the first face of PositiveBrep. The origin still sits on
+                lastData.BLS.Faces(0).ClosestPoint(middlePoint, u, v)
+                ' Only the normal follows the first face of BLS. The origin still sits on
                 ' Z at ClippingPosition.
-                surfaceNormal = lastData.PositiveBrep.Faces(0).NormalAt(u, v)
+                surfaceNormal = lastData.BLS.Faces(0).NormalAt(u, v)
                 If BrariRexPlugIn.Instance().InvertClippingPlane Then surfaceNormal.Reverse()
                 settings.ClippingPlaneId = doc.Objects.AddClippingPlane(New Plane(New Point3d(DataTables.GetDouble(64), DataTables.GetDouble(64), BrariRexPlugIn.Instance().ClippingPosition), surfaceNormal), DataTables.GetDouble(10), DataTables.GetDouble(10), activeView.ActiveViewportID)
             End If

@@ -65,19 +65,19 @@ Namespace BrariRex
             Dim useStored As Boolean = Not selectNew
 
             If useStored Then
-                If currentLast.IsRight = False Then
+                If currentLast.TrimLastByInsertSurface = False Then
                     If Not currentLast.IsFlat Then
                         ' The stored body is a SubD converted to a Brep, while a picked object is
                         ' only taken as a Brep.
-                        currentLast.SetLeftBody(TryCast(doc.Objects.Find(currentLast.BodyId).Geometry, SubD).ToBrep())
+                        currentLast.SetLeftBody(TryCast(doc.Objects.Find(currentLast.BLSubDID).Geometry, SubD).ToBrep())
                     Else
-                        currentLast.SetLeftFlatBody(TryCast(doc.Objects.Find(currentLast.BodyId).Geometry, SubD).ToBrep())
+                        currentLast.SetLeftFlatBody(TryCast(doc.Objects.Find(currentLast.BLSubDID).Geometry, SubD).ToBrep())
                     End If
                 Else
                     If Not currentLast.IsFlat Then
-                        currentLast.SetRightBody(TryCast(doc.Objects.Find(currentLast.BodyId).Geometry, SubD).ToBrep())
+                        currentLast.SetRightBody(TryCast(doc.Objects.Find(currentLast.BLSubDID).Geometry, SubD).ToBrep())
                     Else
-                        currentLast.SetRightFlatBody(TryCast(doc.Objects.Find(currentLast.BodyId).Geometry, SubD).ToBrep())
+                        currentLast.SetRightFlatBody(TryCast(doc.Objects.Find(currentLast.BLSubDID).Geometry, SubD).ToBrep())
                     End If
                 End If
             Else
@@ -86,7 +86,7 @@ Namespace BrariRex
                     Return Result.Cancel
                 End If
 
-                If currentLast.IsRight = False Then
+                If currentLast.TrimLastByInsertSurface = False Then
                     If Not currentLast.IsFlat Then
                         currentLast.SetLeftBody(TryCast(picked.Geometry(), Brep))
                     Else
@@ -102,11 +102,11 @@ Namespace BrariRex
             End If
 
             currentLast.SetOutline(CType(TryCast(doc.Objects.Find(currentLast.OutlineId).Geometry, Curve), NurbsCurve))
-            currentLast.SetTopLine(CType(TryCast(doc.Objects.Find(currentLast.TopLineId).Geometry, Curve), NurbsCurve))
-            currentLast.SetInsideLine(CType(TryCast(doc.Objects.Find(currentLast.InsideLineId).Geometry, Curve), NurbsCurve))
-            currentLast.SetOutsideLine(CType(TryCast(doc.Objects.Find(currentLast.OutsideLineId).Geometry, Curve), NurbsCurve))
-            currentLast.SetHeelCurve(TryCast(doc.Objects.Find(currentLast.HeelCurveId).Geometry, NurbsCurve))
-            currentLast.SetToeCurve(TryCast(doc.Objects.Find(currentLast.ToeCurveId).Geometry, NurbsCurve))
+            currentLast.SetTopLine(CType(TryCast(doc.Objects.Find(currentLast.CLbmID).Geometry, Curve), NurbsCurve))
+            currentLast.SetInsideLine(CType(TryCast(doc.Objects.Find(currentLast.CLblID).Geometry, Curve), NurbsCurve))
+            currentLast.SetOutsideLine(CType(TryCast(doc.Objects.Find(currentLast.CLbfID).Geometry, Curve), NurbsCurve))
+            currentLast.SetHeelCurve(TryCast(doc.Objects.Find(currentLast.CLtID).Geometry, NurbsCurve))
+            currentLast.SetToeCurve(TryCast(doc.Objects.Find(currentLast.CDpID).Geometry, NurbsCurve))
 
             ' The joined axis curves are reduced to a straight line between their end points.
             Dim axisCurve As Curve = Curve.JoinCurves(currentLast.AxisCurves)(0)

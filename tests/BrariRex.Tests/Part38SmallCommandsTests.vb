@@ -268,7 +268,7 @@ Public Class Part38SmallCommandsTests
     End Sub
 
     ' In the last's tool, the last is established again: a picked support becomes its body (the
-    ' left, not ankle, slot) and its six curves are read back from their ids; the profile's pull
+    ' untrimmed, not ankle, slot) and its six curves are read back from their ids; the profile's pull
     ' onto the ground is modelling only the CAD system does, so the command ends there. In another
     ' tool it does nothing.
     <Fact>
@@ -280,7 +280,7 @@ Public Class Part38SmallCommandsTests
                 Dim panel As BrariRexPanel = OpenedPanel()
                 Try
                     Dim l As Last = p.LastActive
-                    l.IsLeft = True
+                    l.TrimLastByInsertSurface = False
                     Assert.Equal(Result.Success, s.Run("Reestablish", New String() {"Yes"}))
                     Assert.False(l.Established)
 

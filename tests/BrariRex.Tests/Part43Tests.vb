@@ -163,7 +163,7 @@ Public Class Part43Tests
                     Dim settings As DocumentSettings = p.CurrentDocumentSettings
                     Assert.Equal({7, 4, 4, 1}, {settings.P2PItterations, settings.P2PCagePointsX, settings.P2PCagePointsY, settings.P2PCagePointsZ})
                     Assert.Null(s.Doc.Objects.Find(marker))
-                    Assert.Same(s.Doc.Objects.Find(l.BLID).Geometry, l.StdBridge)
+                    Assert.Same(s.Doc.Objects.Find(l.BLID).Geometry, l.BL)
                     Assert.False(s.Doc.Objects.Find(l.BLID).Visible)
                     For i As Integer = 0 To names.Length - 1
                         Assert.Same(s.Doc.Objects.Find(ids(i)).Geometry, GetType(Last).GetProperty(names(i)).GetValue(l))
