@@ -401,8 +401,8 @@ Public Class GradeFootwearForm
                 End If
             End If
 
-            ' Same grid as in GradeFootwear. The two must stay identical because GradeColumn and
-            ' GradeRow index into it.
+            ' Same grid as in GradeFootwear. The two must stay identical because SizeIndex and
+            ' WidthIndex (the last's size and width) index into it.
             columns = New List(Of List(Of Double))
             rows = New List(Of List(Of Double))
             multipliers = New List(Of List(Of Double))
@@ -492,13 +492,13 @@ Public Class GradeFootwearForm
 
                     ' Length comes from columns, which holds the same value on every row of a
                     ' column, so length depends only on the column. Width depends on both column
-                    ' and row. Both are taken relative to the base cell (GradeColumn, GradeRow),
+                    ' and row. Both are taken relative to the base cell (SizeIndex, WidthIndex),
                     ' so the base size scales by exactly 1. For example, a target of 270 over a
                     ' base of 260 scales X by about 1.038.
                     LengthValue = columns(ColumnNumber)(RowNumber)
                     WidthValue = multipliers(ColumnNumber)(RowNumber)
-                    BaseLength = columns(CurrentLast.GradeColumn)(CurrentLast.GradeRow)
-                    BaseWidth = multipliers(CurrentLast.GradeColumn)(CurrentLast.GradeRow)
+                    BaseLength = columns(CurrentLast.SizeIndex)(CurrentLast.WidthIndex)
+                    BaseWidth = multipliers(CurrentLast.SizeIndex)(CurrentLast.WidthIndex)
 
                     ' X is scaled first, then Y, both about the world origin. The ball, back,
                     ' front and outline curves follow only for the plug-in's own insole.
@@ -718,8 +718,8 @@ Public Class GradeFootwearForm
                     ' grid sheets share one reference shape.
                     DisplayLengthValue = DisplayLength
                     DisplayHeightValue = DisplayHeight
-                    DisplayBaseLength = columns(CurrentLast.GradeColumn)(CurrentLast.GradeRow)
-                    DisplayBaseWidth = multipliers(CurrentLast.GradeColumn)(CurrentLast.GradeRow)
+                    DisplayBaseLength = columns(CurrentLast.SizeIndex)(CurrentLast.WidthIndex)
+                    DisplayBaseWidth = multipliers(CurrentLast.SizeIndex)(CurrentLast.WidthIndex)
                     DisplayXform = Transform.Scale(Plane.WorldXY, DisplayLengthValue / DisplayBaseLength, NumericConstants.GetDouble(21), NumericConstants.GetDouble(21))
                     DisplayInsole.Transform(DisplayXform)
                     If GradeOtherPartyInsole = False Then

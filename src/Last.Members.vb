@@ -389,8 +389,6 @@ Partial Public Class Last
     Public Property MedialFloorHeight As Double
     Public Property LateralFloorHeight As Double
     Public Property BallAngle As Double
-    Public Property GradeColumn As Integer
-    Public Property GradeRow As Integer
     ' Part #40 (feet): where the 2D foot is placed against the last (Foot.4).
     Public Property ReferencePoint As Point3d
     Public Property Position As Double

@@ -60,13 +60,13 @@ End Class
 
 Friend NotInheritable Class AngleOption47
     Friend Shared Function Invoke(o As Last) As Integer
-        Return o.GradeColumn
+        Return o.SizeIndex
     End Function
 End Class
 
 Friend NotInheritable Class AngleOption48
     Friend Shared Function Invoke(o As Last) As Integer
-        Return o.GradeRow
+        Return o.WidthIndex
     End Function
 End Class
 
