@@ -299,9 +299,10 @@ Partial Public Class Last
     End Property
 
     ' GradeFootwearForm: the girth and instep curves it measures are the ball and instep girths, the
-    ' centre curve the centre line, the sole and outline curves the bottom line and its foot line,
-    ' the shell the solid without its top; the medial, lateral and ball points the met points, their
-    ' floor points the contact points, the pivot the heel centre.
+    ' centre curve the centre line, the outline curve the bottom's foot line (the bottom line CLb,
+    ' the ball point Mcxy and the pivot Hcxy it reads by their own names, and its base cell is the
+    ' last's SizeIndex and WidthIndex), the shell the solid without its top; the medial and lateral
+    ' points the met points, their floor points the contact points.
     Public Property CBGCurve As NurbsCurve
         Get
             Return CBG
