@@ -116,12 +116,15 @@ Partial Public Class Insert
             _doc = value
         End Set
     End Property
-    ' The orthotic's build (MakeOrthotic): its scan, side, outline, base and option flags, its
-    ' parts.
-    Public Property HasScan As Boolean
-    Public Property HasSide As Boolean
-    Public Property HasOutline As Boolean
-    Public Property HasBase As Boolean
+    ' The orthotic's build (MakeOrthotic): whether there is a scan, the foot's scan object whose id
+    ' the import (Foot.Import3DFootModel) and the document read keep, as the insert's scan sections
+    ' are cut from the plug-in's foot (AddSlicedMeshes); its option flag, its parts.
+    Friend ReadOnly Property HasScan As Boolean
+        Get
+            Dim foot As Foot = BrariRex.BrariRexPlugIn.Instance.ForefootActive
+            Return foot IsNot Nothing AndAlso foot.FootID <> Guid.Empty
+        End Get
+    End Property
     Public Property OptionEnabled As Boolean
     Public Property Parts As Brep()
     ' Part #40 (feet): the part's document objects as the edit-curve command draws, highlights,

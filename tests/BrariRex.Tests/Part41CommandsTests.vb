@@ -320,43 +320,18 @@ Public Class Part41CommandsTests
             Sub()
                 Dim p As BrariRexPlugIn = Ready(False)
                 p.LastActive.MorphCreditUsed = True
+                p.ForefootActive = New Foot()
                 ShownWindows.OpenedPanel()
                 Try
                     Dim r As Result
                     Dim shown As List(Of ShownWindows.Shown) = ShownWindows.Closing(Sub() r = s.Run("MakeOrthotic", New String() {}))
                     Assert.Equal(Result.Success, r)
                     Assert.Single(ShownWindows.MessageBoxes(shown))
-                    p.InsertActive.HasScan = True
+                    p.ForefootActive.FootID = s.Doc.Objects.AddMesh(New Mesh())
                     shown = ShownWindows.Closing(Sub() r = s.Run("MakeOrthotic", New String() {}))
                     Assert.Equal(Result.Success, r)
                     Assert.Single(ShownWindows.MessageBoxes(shown))
-                    Assert.Equal(0, s.Doc.Objects.Count)
-                Finally
-                    Panels.ClosePanel(BrariRexPanel.PanelId)
-                End Try
-            End Sub)
-    End Sub
-
-    ' With a scan and a side, MakeOrthotic runs the plug-in's rebuild (MainForm.RunBrariRexBuild,
-    ' between the two writes of the updating flag) before it builds anything. The rebuild refreshes
-    ' the bottom's curves from the last; with no bottom loaded it stops there, and nothing is added.
-    ' (With a bottom, its table-keyed thickness scaling never ends while the hidden tables are empty.)
-    <Fact>
-    Public Sub MakeOrthoticRunsThePlugInsRebuildBeforeBuilding()
-        Dim s As HostSession = BehindTheLicence.Session()
-        BehindTheLicence.Run(
-            Sub()
-                Dim p As BrariRexPlugIn = Ready(False)
-                p.LastActive.MorphCreditUsed = True
-                p.InsertActive.HasScan = True
-                p.InsertActive.HasSide = True
-                p.BottomActive = Nothing
-                ShownWindows.OpenedPanel()
-                Try
-                    Assert.Equal(Result.Failure, s.Run("MakeOrthotic", New String() {}))
-                    Assert.IsType(Of NullReferenceException)(s.LastException)
-                    Assert.Contains("MainForm.RunBrariRexBuild", s.LastException.StackTrace)
-                    Assert.Equal(0, s.Doc.Objects.Count)
+                    Assert.Equal(1, s.Doc.Objects.Count)
                 Finally
                     Panels.ClosePanel(BrariRexPanel.PanelId)
                 End Try
