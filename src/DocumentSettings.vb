@@ -267,6 +267,20 @@ Partial Public Class DocumentSettings
     End Sub
 
     ''' <summary>
+    ''' Makes each Layer property a layer of doc under the property's name: the layer of that name
+    ''' the document holds already, else a new plain one added to it.
+    ''' </summary>
+    Public Sub MakeLayers(ByVal doc As RhinoDoc)
+        For Each var In GetType(DocumentSettings).GetProperties()
+            If var.PropertyType Is GetType(Layer) Then
+                Dim index As Integer = doc.Layers.Find(var.Name, True)
+                If index < 0 Then index = doc.Layers.Add(New Layer() With {.Name = var.Name})
+                var.SetValue(Me, doc.Layers(index))
+            End If
+        Next
+    End Sub
+
+    ''' <summary>
     ''' Writes the message to the command line.
     ''' </summary>
     Public Sub ReportError(ByVal message As String)

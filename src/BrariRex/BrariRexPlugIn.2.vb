@@ -174,6 +174,9 @@ Partial Public Class BrariRexPlugIn
    ''' opens.
    ''' </summary>
    Protected Overrides Function OnLoad(ByRef errorMessage As String) As LoadReturnCode
+      ' The holders (the parts, their backups, blanks and prototypes, the feet, the document
+      ' settings) exist from the load on; the commands' resets keep them.
+      PopulateClasses()
       AddHandler RhinoDoc.SelectObjects, AddressOf EditSelectedDimensions
 
       Panels.RegisterPanel(Me, GetType(BrariRexPanel), PanelName, My.Resources.POCAD)
@@ -207,6 +210,7 @@ Partial Public Class BrariRexPlugIn
 
    Private Sub OnDocumentOpened(ByVal sender As Object, ByVal e As DocumentEventArgs)
       _activeState = PanelMode.Opened
+      Doc = e.Document
    End Sub
 
    Private Sub OnDocumentChanged(ByVal sender As Object, ByVal e As DocumentEventArgs)
@@ -228,9 +232,15 @@ Partial Public Class BrariRexPlugIn
       ConduitRegistry.Remove(PreviewModule.PreviewConduit)
    End Sub
 
+   ''' <summary>
+   ''' A new document is the one the plug-in works on (the panel's buttons pass it), and the
+   ''' document settings' layers are made in it.
+   ''' </summary>
    Private Sub OnDocumentActivated(ByVal sender As Object, ByVal e As DocumentEventArgs)
       ConduitRegistry.Remove(PreviewModule.PreviewConduit)
       _activeState = PanelMode.Created
+      Doc = e.Document
+      CurrentDocumentSettings.MakeLayers(Doc)
    End Sub
 
    Private Sub OnCommandEnded(ByVal sender As Object, ByVal e As CommandEventArgs)

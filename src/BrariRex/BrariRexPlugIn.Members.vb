@@ -194,13 +194,10 @@ Partial Public Class BrariRexPlugIn
             BottomActive = value
         End Set
     End Property
-    Public Property LicenseInfo As DocumentSettings
+    Public ReadOnly Property LicenseInfo As DocumentSettings
         Get
             Return CurrentDocumentSettings
         End Get
-        Set(value As DocumentSettings)
-            CurrentDocumentSettings = value
-        End Set
     End Property
     Public Property Model As DocumentSettings
         Get
@@ -225,13 +222,10 @@ Partial Public Class BrariRexPlugIn
             Return CurrentDocumentSettings
         End Get
     End Property
-    Public Property LastFile As DocumentSettings
+    Public ReadOnly Property LastFile As DocumentSettings
         Get
             Return CurrentDocumentSettings
         End Get
-        Set(value As DocumentSettings)
-            CurrentDocumentSettings = value
-        End Set
     End Property
 
     ' DrawClippingPlanes: the panel's clipping-plane state.
@@ -243,29 +237,20 @@ Partial Public Class BrariRexPlugIn
             ClippingPlaneOnEdit = value
         End Set
     End Property
-    Public Property ClippingPlanesOn As Boolean
+    Public ReadOnly Property ClippingPlanesOn As Boolean
         Get
             Return ClippingPlaneEnabled
         End Get
-        Set(value As Boolean)
-            ClippingPlaneEnabled = value
-        End Set
     End Property
-    Public Property InvertClippingPlane As Boolean
+    Public ReadOnly Property InvertClippingPlane As Boolean
         Get
             Return PositiveClippingPlane
         End Get
-        Set(value As Boolean)
-            PositiveClippingPlane = value
-        End Set
     End Property
-    Public Property ClippingPosition As Double
+    Public ReadOnly Property ClippingPosition As Double
         Get
             Return TrackBarClippingPlaneValue
         End Get
-        Set(value As Double)
-            TrackBarClippingPlaneValue = value
-        End Set
     End Property
 
     ''' <summary>
@@ -278,13 +263,10 @@ Partial Public Class BrariRexPlugIn
 
     ' GradeFootwearForm: the insole, its flattened lines and outline and their ids, the overall
     ' dimensions' ids and attributes.
-    Public Property Insole As Insert
+    Public ReadOnly Property Insole As Insert
         Get
             Return InsertActive
         End Get
-        Set(value As Insert)
-            InsertActive = value
-        End Set
     End Property
     Public Property BallLine As Line
         Get
@@ -294,21 +276,15 @@ Partial Public Class BrariRexPlugIn
             FlattenedBallLine = value
         End Set
     End Property
-    Public Property LastOutlineFlattened As Curve
+    Public ReadOnly Property LastOutlineFlattened As Curve
         Get
             Return LastCopyMeshUnrolledOutline
         End Get
-        Set(value As Curve)
-            LastCopyMeshUnrolledOutline = value
-        End Set
     End Property
-    Public Property FlattenedInsoleGuid As Guid
+    Public ReadOnly Property FlattenedInsoleGuid As Guid
         Get
             Return FlattenedInsoleDupMirroredID
         End Get
-        Set(value As Guid)
-            FlattenedInsoleDupMirroredID = value
-        End Set
     End Property
     Public Property LengthDimensionGuid As Guid
         Get

@@ -244,7 +244,6 @@ Public Class CommandsB2Tests
             Sub()
                 Dim p As BrariRexPlugIn = Editing(False)
                 p.LicenceType = "Shoemaker"
-                p.Doc = s.Doc
                 p.LastActive = New Last()
                 p.BottomActive = New Bottom With {.SupportPlateBoundaryOffset = 2, .SupportPlateGap = 1, .SupportPlateThickness = 3}
                 Dim panel As BrariRexPanel = OpenedPanel()

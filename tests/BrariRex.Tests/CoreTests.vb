@@ -17,11 +17,6 @@ Public Class CoreTests
         HostSession.Load(GetType(BrariRexPlugIn).Assembly.Location)
         Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
         p.LastActive = New Last With {.BLS = Brep.CreateFromBox(TheBox)}
-        p.InsertActive = New Insert()
-        p.BottomActive = New Bottom()
-        p.ForefootActive = New Foot()
-        p.CurrentDocumentSettings = New DocumentSettings With {.LayerFoot = New Layer, .LayerInsert = New Layer, .LayerBottom = New Layer, .LayerLast = New Layer}
-        p.Doc = RhinoDoc.ActiveDoc
         Return p
     End Function
 
@@ -392,13 +387,10 @@ Public Class CoreTests
             ' The messages Initialize reports go to the command line, not into a setting.
             p.CurrentDocumentSettings.LastGeometryType = "Brep"
             ' A licence type other than the hidden table's text, as an activation leaves it, and
-            ' the document's layers, as the document read leaves them.
+            ' the document's layers locked.
             p.LicenceType = "Trial"
-            Dim layers As New List(Of Layer)
-            For Each layerSetting In GetType(DocumentSettings).GetProperties().Where(Function(s) s.PropertyType Is GetType(Layer))
-                layers.Add(New Layer() With {.IsLocked = True})
-                layerSetting.SetValue(p.CurrentDocumentSettings, layers.Last())
-            Next
+            Dim layers As List(Of Layer) = GetType(DocumentSettings).GetProperties().Where(Function(q) q.PropertyType Is GetType(Layer)).Select(Function(q) CType(q.GetValue(p.CurrentDocumentSettings), Layer)).ToList()
+            layers.ForEach(Sub(l) l.IsLocked = True)
             ' Initialize resets these settings whatever they held before.
             Dim resets As String() = ("Direction Amount RadiusSculpt RadiusSmooth SmoothingMode EdgesConstrained TopAndBottomConstrained PullToFoot " &
                 "DesiredUpperThickness SourceUpperThickness UpdateInsert UpdateComponentBody UpdateGirths ForceForPullingToFoot OffsetForPullingToFoot " &
@@ -475,9 +467,6 @@ Public Class CoreTests
             p.LastActive.MakeSubD = True
             p.LastActive.TrimLastByInsertSurface = True
             p.LicenceType = "Trial"
-            For Each layerSetting In GetType(DocumentSettings).GetProperties().Where(Function(s) s.PropertyType Is GetType(Layer))
-                layerSetting.SetValue(p.CurrentDocumentSettings, New Layer())
-            Next
             Dim doc As RhinoDoc = p.Doc
             Dim kept As Guid = doc.Objects.AddBrep(Brep.CreateFromBox(TheBox))
             ' Only a size index and a width index that both hold the table value are cleared.
@@ -508,9 +497,6 @@ Public Class CoreTests
         Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
         Try
             p.LicenceType = ""
-            For Each layerSetting In GetType(DocumentSettings).GetProperties().Where(Function(s) s.PropertyType Is GetType(Layer))
-                layerSetting.SetValue(p.CurrentDocumentSettings, New Layer())
-            Next
             panel.OptionCheck11.Checked = True
             Closing(Sub() BehindTheLicence.Run(Sub() p.Initialize(p.Doc, False, False, False)))
             Assert.Equal("0", panel.StatusLabel1.Text)

@@ -27,25 +27,11 @@ Public Class Part36Tests
         End If
     End Sub
 
-    ' The document as a template leaves it: each layer the document settings name stands in the
-    ' document (nothing in the build creates them; the host's template does).
-    Friend Shared Sub WithLayers(s As HostSession, settings As DocumentSettings)
-        For Each prop As Reflection.PropertyInfo In GetType(DocumentSettings).GetProperties()
-            If prop.PropertyType Is GetType(Layer) Then
-                Dim index As Integer = s.Doc.Layers.Add(New Layer() With {.Name = prop.Name})
-                prop.SetValue(settings, s.Doc.Layers(index))
-            End If
-        Next
-    End Sub
-
-    ' Runs a command with the panel open and the plug-in's settings and layers in place; returns the
-    ' windows it showed (closed), the main form left open is closed too.
+    ' Runs a command with the panel open; returns the windows it showed (closed), the main form
+    ' left open is closed too.
     Private Shared OpenedForms As New List(Of MainForm)
 
     Private Shared Function RunWithPanel(s As HostSession, name As String, Optional answers As String() = Nothing) As List(Of Shown)
-        Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
-        p.CurrentDocumentSettings = New DocumentSettings()
-        WithLayers(s, p.CurrentDocumentSettings)
         OpenedPanel()
         Try
             Return Closing(Sub() If answers Is Nothing Then s.Run(name) Else s.Run(name, answers))
@@ -83,16 +69,14 @@ Public Class Part36Tests
             End Sub)
     End Sub
 
-    ' A plug-in that has already been initialized, with its holders, settings and layers.
+    ' A plug-in that has already been initialized, with new parts.
     Private Shared Function Ready(s As HostSession) As BrariRexPlugIn
         Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
         p.LastActive = New Last()
         p.InsertActive = New Insert()
         p.BottomActive = New Bottom()
-        p.PopulateClasses()
         p.IsInitialized = True
-        p.CurrentDocumentSettings = New DocumentSettings() With {.LastAttributes = New ObjectAttributes()}
-        WithLayers(s, p.CurrentDocumentSettings)
+        p.CurrentDocumentSettings.LastAttributes = New ObjectAttributes()
         Return p
     End Function
 
@@ -153,6 +137,7 @@ Public Class Part36Tests
                 Finally
                     p.LicenceType = Nothing
                     p.LastActive = New Last()
+                    p.CurrentDocumentSettings.CurrentlyEditing = False
                 End Try
             End Sub)
     End Sub

@@ -25,11 +25,6 @@ Public Class Part37Tests
         p.InsertActive = New Insert()
         p.BottomActive = New Bottom()
         p.ForefootActive = New Foot()
-        p.CurrentDocumentSettings = New DocumentSettings()
-        For Each layerSetting In GetType(DocumentSettings).GetProperties().Where(Function(s) s.PropertyType Is GetType(Layer))
-            layerSetting.SetValue(p.CurrentDocumentSettings, New Layer())
-        Next
-        p.Doc = RhinoDoc.ActiveDoc
         p.LicenceType = "Trial"
         p.IsInitialized = False
         Panels.ClosePanel(BrariRexPanel.PanelId)

@@ -28,22 +28,21 @@ Public Class Part37bTests
         Return If(o Is Nothing, Nothing, o.Geometry)
     End Function
 
-    ' The plug-in with a new last and insert, and settings whose attribute sets are all made.
+    ' The plug-in with a new last and insert, and settings whose attribute sets are all made and
+    ' whose switches this class's tests turn on are off.
     Private Shared Function Loaded() As BrariRexPlugIn
         HostSession.Load(GetType(BrariRexPlugIn).Assembly.Location)
         Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+        With p.CurrentDocumentSettings
+            .ObjectsBeingEdited = Nothing : .ShowFullCrossSections = Nothing : .ShowLinearDimensions = Nothing : .ShowSurfacesWhenUpdating = Nothing
+        End With
         p.LastActive = New Last()
         p.InsertActive = New Insert()
         p.BottomActive = New Bottom()
         p.ForefootActive = New Foot()
-        p.CurrentDocumentSettings = New DocumentSettings()
         For Each attributeSetting In GetType(DocumentSettings).GetProperties().Where(Function(s) s.Name.EndsWith("Attributes") AndAlso s.CanWrite AndAlso (s.PropertyType Is GetType(Object) OrElse s.PropertyType Is GetType(ObjectAttributes)))
             attributeSetting.SetValue(p.CurrentDocumentSettings, New ObjectAttributes())
         Next
-        For Each layerSetting In GetType(DocumentSettings).GetProperties().Where(Function(s) s.PropertyType Is GetType(Layer))
-            layerSetting.SetValue(p.CurrentDocumentSettings, New Layer())
-        Next
-        p.Doc = RhinoDoc.ActiveDoc
         Return p
     End Function
 

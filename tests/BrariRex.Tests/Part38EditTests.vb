@@ -23,15 +23,12 @@ Public Class Part38EditTests
         Panels.ClosePanel(BrariRexPanel.PanelId)
     End Sub
 
-    ' A set-up plug-in (so the commands do not set it up again) with every part, its backups, a
-    ' foot and document settings whose layers exist.
+    ' A set-up plug-in (so the commands do not set it up again) with every part, its backups and a
+    ' foot.
     Private Function Prepared(editing As Boolean, Optional licenceType As String = Nothing) As BrariRexPlugIn
         Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
-        Dim ds As New DocumentSettings With {.CurrentlyEditing = editing, .ObjectsBeingEdited = New List(Of String)}
-        For Each q In GetType(DocumentSettings).GetProperties().Where(Function(x) x.PropertyType Is GetType(Layer))
-            q.SetValue(ds, New Layer())
-        Next
-        p.CurrentDocumentSettings = ds
+        p.CurrentDocumentSettings.CurrentlyEditing = editing
+        p.CurrentDocumentSettings.ObjectsBeingEdited = New List(Of String)
         p.LicenceType = licenceType
         p.LastActive = New Last() : p.LastActiveBackup = New Last()
         p.InsertActive = New Insert() : p.InsertActiveBackup = New Insert()

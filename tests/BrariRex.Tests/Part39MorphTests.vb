@@ -207,7 +207,6 @@ Public Class Part39MorphTests
     Public Sub PrepareToMorphStopsAtASelectedObject()
         Dim s As HostSession = CommandsATests.Setup()
         Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
-        p.Doc = s.Doc
         Dim id As Guid = s.Doc.Objects.AddPoint(New Point3d(1, 2, 3))
         s.Doc.Objects.Select(id)
         Dim shown As List(Of ShownWindows.Shown) = ShownWindows.Closing(Sub() BehindTheLicence.Run(Sub() MorphForm.PrepareToMorph(False)))
@@ -222,7 +221,6 @@ Public Class Part39MorphTests
     Public Sub PrepareToMorphPutsBackCopiesOfTheGeometryAndNeedsACredit()
         Dim s As HostSession = CommandsATests.Setup()
         Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
-        p.Doc = s.Doc
         Dim body As Brep = Brep.CreateFromBox(New BoundingBox(New Point3d(0, 0, 0), New Point3d(1, 1, 1)))
         p.LastActive.BL = body
         p.BottomActive.BodyMain = body
@@ -246,7 +244,6 @@ Public Class Part39MorphTests
     Public Sub PrepareToMorphRunsTheMorphUnlessANameIsHeldMoreThanTwice()
         Dim s As HostSession = CommandsATests.Setup()
         Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
-        p.Doc = s.Doc
         p.LastActive.MorphCreditUsed = True
         s.Doc.Objects.AddCurve(New LineCurve(New Point3d(0, 0, 0), New Point3d(10, 0, 0)), Named("CLt"))
         s.Doc.Objects.AddCurve(New LineCurve(New Point3d(0, 0, 5), New Point3d(10, 0, 5)), Named("CLt"))

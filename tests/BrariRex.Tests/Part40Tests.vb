@@ -16,15 +16,12 @@ Public Class Part40Tests
         Return BrariRexPlugIn.Instance.m_UserControl
     End Function
 
-    ' Runs a test with a fresh foot, last and settings on the plug-in and the session's document,
+    ' Runs a test with a fresh foot and last on the plug-in and the session's document,
     ' then puts the plug-in's model back.
     Private Shared Sub WithModel(test As Action(Of HostSession, Foot))
         Dim s As HostSession = BehindTheLicence.Session()
         Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
         Dim last As Last = p.LastActive, insert As Insert = p.InsertActive, foot As Foot = p.ForefootActive, bottom As Bottom = p.BottomActive
-        Dim settings As DocumentSettings = p.CurrentDocumentSettings, doc As RhinoDoc = p.Doc
-        p.Doc = s.Doc
-        p.CurrentDocumentSettings = New DocumentSettings()
         p.LastActive = New Last()
         p.InsertActive = New Insert()
         p.BottomActive = New Bottom()
@@ -34,7 +31,6 @@ Public Class Part40Tests
         Finally
             Panels.ClosePanel(BrariRexPanel.PanelId)
             p.LastActive = last : p.InsertActive = insert : p.ForefootActive = foot : p.BottomActive = bottom
-            p.CurrentDocumentSettings = settings : p.Doc = doc
         End Try
     End Sub
 
@@ -103,13 +99,6 @@ Public Class Part40Tests
                   End Sub)
     End Sub
 
-    ' Every layer of the settings, each added to the document.
-    Private Shared Sub WithLayers(doc As RhinoDoc, settings As DocumentSettings)
-        For Each prop As Reflection.PropertyInfo In GetType(DocumentSettings).GetProperties().Where(Function(x) x.PropertyType Is GetType(Layer) AndAlso x.CanWrite)
-            prop.SetValue(settings, doc.Layers(doc.Layers.Add(prop.Name, System.Drawing.Color.Black)))
-        Next
-    End Sub
-
     ' EditCurve behind its licence check: the command attaches the document, backs the last up (a
     ' new copy where there was none) and replaces the list of edited names with a fresh one for the
     ' pick; nothing picked ends it there. (With a pick, its loops step by a hidden-table entry, zero
@@ -118,7 +107,6 @@ Public Class Part40Tests
     Public Sub EditCurveWithNothingPickedBacksThePartsUpAndStartsAnEmptyNameList()
         WithModel(Sub(s, foot)
                       Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
-                      WithLayers(s.Doc, p.CurrentDocumentSettings)
                       p.CurrentDocumentSettings.ObjectsBeingEdited = New List(Of String) From {"CLb"}
                       p.LastActiveBackup = Nothing
                       Dim initialized As Boolean = p.IsInitialized, licenceType As String = p.LicenceType
@@ -211,7 +199,6 @@ Public Class Part40Tests
         WithModel(Sub(s, foot)
                       Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
                       Dim settings As DocumentSettings = p.CurrentDocumentSettings
-                      WithLayers(s.Doc, settings)
                       Dim form As ImportFootForm = DesignerlessImportForm()
                       Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), "no-such-foot.stl")
                       form.OffsetTextBox.Text = file

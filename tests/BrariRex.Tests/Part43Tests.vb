@@ -285,7 +285,6 @@ Public Class Part43Tests
     Public Sub ApplyingTheOptionsWritesEachFieldIntoItsSettingAndCloses()
         Dim s As HostSession = BehindTheLicence.Session()
         Dim p As BrariRexPlugIn = Active()
-        p.Doc = s.Doc
         p.CurrentDocumentSettings.LastAttributes = New Rhino.DocObjects.ObjectAttributes()
         p.LastActive.MakeSubD = True
         Dim panel As BrariRexPanel = OpenedPanel()
