@@ -19,9 +19,6 @@ Public Class Issue48bTests
         Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
         BehindTheLicence.Run(
             Sub()
-                p.Doc = s.Doc
-                p.CurrentDocumentSettings = New DocumentSettings()
-                Part36Tests.WithLayers(s, p.CurrentDocumentSettings)
                 p.LastActive = New Last() With {.MorphCreditUsed = True, .MakeSubD = True}
                 p.InsertActive = New Insert()
                 p.BottomActive = Nothing
