@@ -373,7 +373,7 @@ Namespace Rhino.Input.Custom
 
         Public Function CommandResult() As Commands.Result
             Select Case _result
-                Case GetResult.Cancel, GetResult.NoResult : Return Commands.Result.Cancel
+                Case GetResult.Cancel : Return Commands.Result.Cancel
                 Case GetResult.Nothing : Return Commands.Result.Nothing
                 Case Else : Return Commands.Result.Success
             End Select

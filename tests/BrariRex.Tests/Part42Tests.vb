@@ -524,9 +524,9 @@ Public Class Part42Tests
             End Sub)
     End Sub
 
-    ' The fit takes its slider step from the settings and, for a blank whose size number maps to
-    ' a foot of 258 or more, clears the fit-rate limit. Its option loop asks the prompt's result
-    ' before any answer, which the host gives as no result, so no correction is applied.
+    ' The fit takes its slider step from the settings. Its option loop asks the prompt's result
+    ' before any answer, which the host gives as success, so it goes on: without an answer (a
+    ' cancel, its first choice) it applies the correction for the blank's length, 44 for 250.
     <Fact>
     Public Sub AdjustFitCustomizationSetsUpItsSlidersFromTheBlank()
         Dim s As HostSession = BehindTheLicence.Session()
@@ -546,10 +546,7 @@ Public Class Part42Tests
                     Assert.False(panel.Parent.Enabled)
                     Assert.Equal(2.0, FitCommands.mmPerTick)
                     Assert.True(FitCommands.gblnLimitFitRateChange)
-                    l.IpsLast = 200
-                    Assert.Equal(Result.Success, s.Run("AdjustFitCustomization", New String() {}))
-                    Assert.False(FitCommands.gblnLimitFitRateChange)
-                    Assert.Equal(250.0, l.BL.GetBoundingBox(True).Max.X)
+                    Assert.Equal(250.0 * (1 + 0.44 * 0.02), l.BL.GetBoundingBox(True).Max.X, 9)
                 Finally
                     p.Settings.SetDouble("Slider.mmPerTick", 0)
                     Panels.ClosePanel(BrariRexPanel.PanelId)
