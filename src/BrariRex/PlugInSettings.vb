@@ -8,7 +8,9 @@ Public Class PlugInSettings
     Inherits Rhino.PersistentSettings
 
     Public Property RenderedMode As Boolean
-    Public Property ViewNames As String()
+    ' The host's views, in the order a new document makes them; the plug-in works in the first
+    ' (PopulatePerspectiveView).
+    Public Property ViewNames As String() = {"Top", "Front", "Right", "Perspective"}
     Public Property ModelDimensionAttributes As ObjectAttributes
     Public Property ProjectDimensionAttributes As ObjectAttributes
     Public Property ItemDimensionAttributes As ObjectAttributes

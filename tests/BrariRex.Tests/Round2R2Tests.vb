@@ -1,0 +1,33 @@
+Imports BrariRex.BrariRex
+Imports Rhino
+Imports Rhino.Commands
+Imports Rhino.UI
+
+' Round two (issue 49): r2's commands, each mend's job from the start.
+<Collection("UI")>
+Public Class Round2R2Tests
+    ' The plug-in works in the view its settings name first (PopulatePerspectiveView); the settings
+    ' hold the host's views from their making, Top first. CreateMetPad names that view and turns it
+    ' to plan, then stops at the projection onto the insert, which the stand-in does not do.
+    <Fact>
+    Public Sub CreateMetPadWorksInTheFirstViewOfTheSettings()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+                p.Settings = New PlugInSettings()
+                p.CurrentDocumentSettings = New DocumentSettings()
+                p.InsertActive = New Insert()
+                OpenedPanel()
+                Try
+                    Assert.Equal(Result.Failure, s.Run("CreateMetPad", New String() {}))
+                    Assert.IsType(Of IndexOutOfRangeException)(s.LastException)
+                    Assert.Same(s.Doc.Views.Find("Top", False), p.CreateMetPadView)
+                    Assert.True(s.Doc.NamedViews.FindByName("CreateMetPadView") >= 0)
+                Finally
+                    s.Doc.Views.Find("Top", False).Maximized = False
+                    Panels.ClosePanel(BrariRexPanel.PanelId)
+                End Try
+            End Sub)
+    End Sub
+End Class
