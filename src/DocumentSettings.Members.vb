@@ -12,25 +12,6 @@ Partial Public Class DocumentSettings
     Public Property BottomAttributes As Object
     Public Property COPAttributes As Object
 
-    ' Part #38 (commands that change the last)
-    ' The state a command refuses to run in, under the names of the other versions (as
-    ' SingletonHolder477 reads it).
-    Public Property IsRestricted As Boolean
-        Get
-            Return CurrentlyEditing
-        End Get
-        Set(value As Boolean)
-            CurrentlyEditing = value
-        End Set
-    End Property
-    Public Property MorphActive As Boolean
-        Get
-            Return CurrentlyEditing
-        End Get
-        Set(value As Boolean)
-            CurrentlyEditing = value
-        End Set
-    End Property
     ' Part #42 (joints, pins and the parts of a shoe)
     ''' <summary>Whether the document is locked for editing (CurrentlyEditing).</summary>
     Public Property IsLocked As Boolean
@@ -49,30 +30,13 @@ Partial Public Class DocumentSettings
             CurrentlyEditing = value
         End Set
     End Property
-    ' DrawClippingPlanes: its mode is the panel's clipping-plane name; its reference is the plane and
-    ' the objects being edited.
-    Public Property ClippingMode As String
-        Get
-            Return ClippingPlaneName
-        End Get
-        Set(value As String)
-            ClippingPlaneName = value
-        End Set
-    End Property
+    ' DrawClippingPlanes: its reference is the objects being edited.
     Public Property ReferenceObjects As List(Of String)
         Get
             Return ObjectsBeingEdited
         End Get
         Set(value As List(Of String))
             ObjectsBeingEdited = value
-        End Set
-    End Property
-    Public Property ReferencePlane As Plane
-        Get
-            Return PlaneBeingEdited
-        End Get
-        Set(value As Plane)
-            PlaneBeingEdited = value
         End Set
     End Property
     ' AddThongSlot: the attributes of the last's object it adds.
@@ -329,7 +293,6 @@ Partial Public Class DocumentSettings
     ' Part #40 (feet): the foot's side and posture choices, the 2D foot's placing gaps, and the
     ' panel controls the foot steps switch off while they run (the panel itself, and its preview box).
     Public Property IsLeft As Boolean
-    Public Property PostureMode As Double
     Public Property Offset As Double
     Public Property Clearance As Double
     Friend ReadOnly Property FootPanel As System.Windows.Forms.Control
@@ -361,15 +324,9 @@ Partial Public Class DocumentSettings
     Public Property SplitUsingModel As Boolean
     Public Property LayoutRotation As Double
     ' Part #40 (feet): the 2D foot import's choices (Foot.4) and the 3D foot's (Foot.7).
-    Public Property ImageMode As Boolean
     Public Property CalibrateScale As Boolean
-    Public Property ReduceOutline As Boolean
-    Public Property OutlineReduction As Double
-    Public Property AddAllowance As Boolean
-    Public Property Allowance As Double
     Public Property MirrorPoints As Boolean
     Public Property ApplyCorrection As Boolean
-    Public Property EnableSimplifiedInchUnits As Boolean
     Public Property CurveAttributes As Object
     ''' <summary>The layer the scan is put on.</summary>
     Friend ReadOnly Property ScanLayer As Object
@@ -438,14 +395,6 @@ Partial Public Class DocumentSettings
             FootModelScaleAmountToScaleBy = value
         End Set
     End Property
-    Friend Property HasFoot As Boolean
-        Get
-            Return IsFootInSession
-        End Get
-        Set(value As Boolean)
-            IsFootInSession = value
-        End Set
-    End Property
     Friend Property IsFootLoaded As Boolean
         Get
             Return IsFootInSession
@@ -486,14 +435,6 @@ Partial Public Class DocumentSettings
     Public Property LockLayers As Boolean
     ' Part #42 (CreateMetPad): the met pad's edit is refused while the document is being edited;
     ' its attributes are the insert's, as AddMetpad takes them.
-    Public Property IsDeletePending As Boolean
-        Get
-            Return CurrentlyEditing
-        End Get
-        Set(value As Boolean)
-            CurrentlyEditing = value
-        End Set
-    End Property
     Public Function CreateAttributes() As Object
         Return InsertAttributes
     End Function

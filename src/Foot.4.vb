@@ -162,7 +162,7 @@ Partial Public Class Foot
         ModelAidSettings.OsnapModes = OsnapModes.None
         doc.Views.RedrawEnabled = True
 
-        If settings.ImageMode Then
+        If settings.SourceIsFlatbedScanner Then
             doc.Views.RedrawEnabled = False
             ' Mirroring across the world YZ plane negates X. The returned id is kept so later
             ' steps move the mirrored object.
@@ -192,7 +192,7 @@ Partial Public Class Foot
             settings.CalibrateScale = False
         End If
 
-        If settings.ImageMode = False Then
+        If settings.SourceIsFlatbedScanner = False Then
             If MsgBox(StringTable.GetString(51583), MsgBoxStyle.YesNo, StringTable.GetString(51370)) = MsgBoxResult.Yes Then
                 Dim realDistance As Double
                 Dim distancePoint1 As Point3d
@@ -210,7 +210,7 @@ Partial Public Class Foot
             End If
         End If
 
-        If settings.ImageMode Then
+        If settings.SourceIsFlatbedScanner Then
             RhinoGet.GetPoint(StringTable.GetString(51223), False, MedialPoint)
             RhinoGet.GetPoint(StringTable.GetString(51118), False, medialMark)
             RhinoGet.GetPoint(StringTable.GetString(51093), False, LateralPoint)
@@ -282,7 +282,7 @@ Partial Public Class Foot
         AxisPoint = TryCast(doc.Objects.Find(AxisPointId).Geometry, Rhino.Geometry.Point).Location
         ScanId = doc.Objects.Transform(ScanId, xform, True)
 
-        If settings.ImageMode = False Then
+        If settings.SourceIsFlatbedScanner = False Then
             If MsgBox(StringTable.GetString(50265), MsgBoxStyle.YesNo, StringTable.GetString(51370)) = MsgBoxResult.Yes Then
                 Dim footLength As Double
                 RhinoGet.GetNumber(StringTable.GetString(54880), False, footLength)
@@ -310,15 +310,15 @@ Partial Public Class Foot
             End If
         End If
 
-        If settings.ReduceOutline Then
+        If settings.CompensateForSockThickness Then
             Dim fullLength As Double = ToePoint.X - HeelPoint.X
             ' The same amount is taken off both length and width. If that amount is 5, a length of
             ' 250 scales by 245/250 = 0.98. The scale plane sits on the heel, so the heel does not
             ' move.
-            Dim reducedLength As Double = fullLength - settings.OutlineReduction * DataTables.GetDouble(1)
+            Dim reducedLength As Double = fullLength - settings.OffsetModelSockThickness * DataTables.GetDouble(1)
             Dim lengthRatio As Double = reducedLength / fullLength
             Dim fullWidth As Double = Math.Abs(MedialPoint.Y - LateralPoint.Y)
-            Dim reducedWidth As Double = fullWidth - settings.OutlineReduction * DataTables.GetDouble(1)
+            Dim reducedWidth As Double = fullWidth - settings.OffsetModelSockThickness * DataTables.GetDouble(1)
             Dim widthRatio As Double = reducedWidth / fullWidth
             xform = Transform.Scale(New Plane(HeelPoint, Vector3d.ZAxis), lengthRatio, widthRatio, DataTables.GetDouble(21))
 
@@ -339,7 +339,7 @@ Partial Public Class Foot
             ScanId = doc.Objects.Transform(ScanId, xform, True)
         End If
 
-        If settings.ImageMode Then
+        If settings.SourceIsFlatbedScanner Then
             ' These scripts change the document objects directly, so every landmark is read back
             ' from its object afterwards. The right-foot choice swaps between the medial and
             ' lateral edits.
@@ -366,13 +366,13 @@ Partial Public Class Foot
             HeelPoint = TryCast(doc.Objects.Find(HeelPointId).Geometry, Rhino.Geometry.Point).Location
         End If
 
-        If settings.ImageMode = False Then
-            If settings.AddAllowance Then
+        If settings.SourceIsFlatbedScanner = False Then
+            If settings.CompensateForDrawingInstrumentDiameter Then
                 ' Each factor is L/(L+A), so the outline shrinks by the allowance; for example,
                 ' 250/(250+10) is about 0.962. The scale is about the world origin, which is where
                 ' alignment put the heel.
-                Dim lengthScale As Transform = Transform.Scale(Plane.WorldXY, Math.Abs(ToePoint.X - HeelPoint.X) / (Math.Abs(ToePoint.X - HeelPoint.X) + settings.Allowance), DataTables.GetDouble(21), DataTables.GetDouble(21))
-                Dim widthScale As Transform = Transform.Scale(Plane.WorldXY, DataTables.GetDouble(21), Math.Abs(MedialPoint.Y - LateralPoint.Y) / (Math.Abs(MedialPoint.Y - LateralPoint.Y) + settings.Allowance), DataTables.GetDouble(21))
+                Dim lengthScale As Transform = Transform.Scale(Plane.WorldXY, Math.Abs(ToePoint.X - HeelPoint.X) / (Math.Abs(ToePoint.X - HeelPoint.X) + settings.DrawingInstrumentDiameter), DataTables.GetDouble(21), DataTables.GetDouble(21))
+                Dim widthScale As Transform = Transform.Scale(Plane.WorldXY, DataTables.GetDouble(21), Math.Abs(MedialPoint.Y - LateralPoint.Y) / (Math.Abs(MedialPoint.Y - LateralPoint.Y) + settings.DrawingInstrumentDiameter), DataTables.GetDouble(21))
 
                 ScanId = doc.Objects.Transform(ScanId, lengthScale, True)
                 ScanId = doc.Objects.Transform(ScanId, widthScale, True)

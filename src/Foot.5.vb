@@ -53,14 +53,14 @@ Partial Public Class Foot
         Dim settings As DocumentSettings = Session.Current.Settings
         ' Restore every point from its Original copy so repeated adjustments start from the
         ' same data instead of building on the last result.
-        Me.MedialBallPoint = New Point3d(Me.MedialBallPointOriginal)
-        Me.LateralBallPoint = New Point3d(Me.LateralBallPointOriginal)
+        Me.MedialBallPoint = New Point3d(Me.OriginalMedialPoint)
+        Me.LateralBallPoint = New Point3d(Me.OriginalLateralPoint)
         Me.ArchPoint = New Point3d(Me.ArchPointOriginal)
-        Me.HeelPoint = New Point3d(Me.HeelPointOriginal)
+        Me.HeelPoint = New Point3d(Me.OriginalHeelPoint)
         Me.ArchEndPoint = New Point3d(Me.ArchEndPointOriginal)
         Me.InstepStart = New Point3d(Me.InstepStartOriginal)
         Me.InstepEnd = New Point3d(Me.InstepEndOriginal)
-        Me.ToePoint = New Point3d(Me.ToePointOriginal)
+        Me.ToePoint = New Point3d(Me.OriginalToePoint)
         Me.AnklePoint = New Point3d(Me.AnklePointOriginal)
         Me.BallCenter = New Point3d(Me.BallCenterOriginal)
         settings.Preview.Visible = False
@@ -121,15 +121,15 @@ Partial Public Class Foot
         difference = 0
         ' This differs from the heel command in taking the point ahead of the ball
         ' (+Direction) and adding the toe's X.
-        RhinoApp.RunScript(CStr(Strings.GetString(39480) & Me.MedialBallPoint.X.ToString(Me.NumberFormat) & Strings.GetString(39593) & (Me.MedialBallPoint.X + Me.Direction * Constants.GetDouble(14)).ToString(Me.NumberFormat) & Strings.GetString(39348) & Me.ToePoint.X.ToString(Me.NumberFormat) & Strings.GetString(39215) & Me.ToeHeight.ToString(Me.NumberFormat) & Strings.GetString(39624)), False)
+        RhinoApp.RunScript(CStr(Strings.GetString(39480) & Me.MedialBallPoint.X.ToString(Me.NumberFormat) & Strings.GetString(39593) & (Me.MedialBallPoint.X + Me.Direction * Constants.GetDouble(14)).ToString(Me.NumberFormat) & Strings.GetString(39348) & Me.ToePoint.X.ToString(Me.NumberFormat) & Strings.GetString(39215) & Me.ToeSpring.ToString(Me.NumberFormat) & Strings.GetString(39624)), False)
         Me.ToePoint = TryCast(doc.Objects.FindId(Me.ToePointId).Geometry, Rhino.Geometry.Point).Location
-        difference = Me.ToeHeight - Me.ToePoint.Z
+        difference = Me.ToeSpring - Me.ToePoint.Z
         ' The toe uses the same approach as the heel, with the remaining ToeHeight difference
         ' passed on each run.
         Do Until Math.Abs(difference) < Constants.GetDouble(14)
             RhinoApp.RunScript(CStr(Strings.GetString(39480) & Me.MedialBallPoint.X.ToString(Me.NumberFormat) & Strings.GetString(39593) & (Me.MedialBallPoint.X + Me.Direction * Constants.GetDouble(14)).ToString(Me.NumberFormat) & Strings.GetString(39348) & Me.ToePoint.X.ToString(Me.NumberFormat) & Strings.GetString(39215) & difference.ToString(Me.NumberFormat) & Strings.GetString(39624)), False)
             Me.ToePoint = TryCast(doc.Objects.FindId(Me.ToePointId).Geometry, Rhino.Geometry.Point).Location
-            difference = Me.ToeHeight - Me.ToePoint.Z
+            difference = Me.ToeSpring - Me.ToePoint.Z
         Loop
         ' Final locations must be read before the helper points are deleted below.
         Me.HeelPoint = TryCast(doc.Objects.FindId(Me.HeelPointId).Geometry, Rhino.Geometry.Point).Location

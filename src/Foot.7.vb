@@ -190,11 +190,11 @@ Partial Public Class Foot
         End If
 
         'TRAUM DISTANCE
-        If RetainLinearMeasuresFrom2D = False Then Me.Traum3DDistance = Me.TraumDistance
+        If RetainLinearMeasuresFrom2D = False Then Me.Traum3DDistance = Me.TraumaLength
 
         ' In simplified inch mode only the linear measures are produced. Girths are skipped
         ' even when MeasureGirths is True.
-        If match.EnableSimplifiedInchUnits Then
+        If Me.UseImperialUnits Then
             Return True
         Else
 
@@ -316,7 +316,7 @@ Partial Public Class Foot
                 GlobalCurveObj.Name = Strings.GetString(83911)
 
                 'HORIZONTAL GIRTH
-                If match.EnableSimplifiedInchUnits = False Then
+                If Me.UseImperialUnits = False Then
                     Dim HorizontalPlane As New Plane(Me.MFC5Point, Vector3d.ZAxis)
                     Dim HorizontalCurve As NurbsCurve = Intersection.MeshPlane(Me.PodologyMesh, HorizontalPlane)(0).ToNurbsCurve()
 

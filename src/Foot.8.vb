@@ -7,7 +7,7 @@ Imports Rhino.Geometry.Intersect
 Partial Public Class Foot
 
     ''' <summary>
-    ''' Returns True only after the posture passes. When PostureMode equals
+    ''' Returns True only after the posture passes. When PosturePreadjusted equals
     ''' Constants.GetDouble(21), it only redraws and returns False.
     ''' </summary>
     Public Function Adjust3DFootPosture(doc As RhinoDoc) As Boolean
@@ -25,7 +25,7 @@ Partial Public Class Foot
         doc.Objects.Delete(FootRedMeshID, True)
         ' Each call restarts from the unmodified scan and the saved reference points, so
         ' repeated calls do not stack rotations.
-        FootRedMesh = DirectCast(FootSTLMesh.Duplicate(), Mesh)
+        FootRedMesh = DirectCast(FootOriginal.Duplicate(), Mesh)
 
         Dim attr As Object = DocumentSettingsByName(GetActiveDocName()).FootAttributes
         CallByName(attr, Strings.GetString(82846), CallType.Let, Strings.GetString(82772))
@@ -44,7 +44,7 @@ Partial Public Class Foot
 
         SortCenterlinePoints()
 
-        If DocumentSettingsByName(GetActiveDocName()).PostureMode = Constants.GetDouble(21) Then
+        If DocumentSettingsByName(GetActiveDocName()).PosturePreadjusted = Constants.GetDouble(21) Then
             doc.Views.RedrawEnabled = True
             doc.Views.Redraw()
         Else
@@ -109,7 +109,7 @@ Partial Public Class Foot
             Dim TotalAngle As Double
             ' Only the reference points turn here; the mesh gets TotalAngle in the next pass.
             ' The step keeps a fixed size and sign. When no step lands within tolerance, the
-            ' MaxIterations cap ends the loop and keeps the angle reached so far.
+            ' MaxItterations cap ends the loop and keeps the angle reached so far.
             Do Until Math.Abs(HeightDifference) < Constants.GetDouble(3)
                 Dim StepTransform As Transform = Transform.Rotation(AngleStep, RotationAxis, Ankle0)
                 SevenPoint2 = StepTransform * SevenPoint2
@@ -118,7 +118,7 @@ Partial Public Class Foot
                 TotalAngle += AngleStep
                 HeightDifference = ForefootTargetHeight - ForefootPoint.Z
                 Iteration += 1
-                If Iteration > MaxIterations Then
+                If Iteration > MaxItterations Then
                     MsgBox(Strings.GetString(82601), MsgBoxStyle.OkOnly, Strings.GetString(82667))
                     Exit Do
                 End If
@@ -171,7 +171,7 @@ Partial Public Class Foot
                 TotalAngle += AngleStep
                 HeightDifference = LateralTargetHeight - LateralForefootPoint.Z
                 Iteration += 1
-                If Iteration > MaxIterations Then
+                If Iteration > MaxItterations Then
                     MsgBox(Strings.GetString(82601), MsgBoxStyle.OkOnly, Strings.GetString(82667))
                     Exit Do
                 End If
@@ -221,7 +221,7 @@ Partial Public Class Foot
             CallByName(attr, Strings.GetString(82846), CallType.Let, Strings.GetString(82772))
             FootRedMeshID = doc.Objects.AddMesh(FootRedMesh, CType(attr, ObjectAttributes))
 
-            If ForefootRotation <> 0 And DocSet.PostureMode = 0 Then
+            If ForefootRotation <> 0 And DocSet.PosturePreadjusted = 0 Then
                 Dim RotationSteps As Integer = Constants.GetInt(54)
                 Dim StartPt As Point3d
                 Dim EndPt As Point3d
@@ -240,7 +240,7 @@ Partial Public Class Foot
             End If
 
             Dim MoveTransform As Transform
-            If ForefootTwist <> 0 And DocSet.PostureMode = 0 Then
+            If ForeFootTwistAngle <> 0 And DocSet.PosturePreadjusted = 0 Then
                 Dim TwistLength As Integer = Constants.GetInt(266)
                 ' The direction is +X. If DistanceButtomPointToGround is zero it stays a zero
                 ' vector, and the twist start and end coincide.
@@ -253,7 +253,7 @@ Partial Public Class Foot
                 Dim TwistEnd As Point3d = ForefootPoint
                 MoveTransform = Transform.Translation(DistanceButtomPointToGround * Constants.GetDouble(33) * -TwistDirection)
                 TwistEnd.Transform(MoveTransform)
-                RhinoApp.RunScript(Strings.GetString(89371) & Prefix & Strings.GetString(89427) & TwistStart.ToString() & Strings.GetString(89231) & TwistEnd.ToString() & Strings.GetString(88927) & ForefootTwist.ToString() & Strings.GetString(88637), True)
+                RhinoApp.RunScript(Strings.GetString(89371) & Prefix & Strings.GetString(89427) & TwistStart.ToString() & Strings.GetString(89231) & TwistEnd.ToString() & Strings.GetString(88927) & ForeFootTwistAngle.ToString() & Strings.GetString(88637), True)
             End If
 
             ' The mesh is reread from the document so the results of the twist and rotate

@@ -1,11 +1,11 @@
 Imports Rhino.Geometry
 Partial Public Class Foot
     Public Sub CalculateXYVersionsOfLandmarks()
-        Me.Landmark1XY = New Point3d(Me.Landmark1.X, Me.Landmark1.Y, 0)
-        P_S_I_A = New Point3d(Me.PointAtInsertion.X, Me.PointAtInsertion.Y, 0)
-        Me.Landmark3YZ = New Point3d(0, Me.Landmark3.Y, Me.Landmark3.Z)
-        Me.Landmark4XY = New Point3d(Me.Landmark4.X, Me.Landmark4.Y, 0)
-        Me.Landmark5XY = New Point3d(Me.Landmark5.X, Me.Landmark5.Y, 0)
-        Me.Landmark6XY = New Point3d(Me.Landmark6.X, Me.Landmark6.Y, 0)
+        Me.MPJ1Sxy = New Point3d(Me.MPJ1s.X, Me.MPJ1s.Y, 0)
+        HeelPosteriorxy = New Point3d(Me.HeelPosterior.X, Me.HeelPosterior.Y, 0)
+        Me.MaleolusMedialZY = New Point3d(0, Me.MaleolusMedial.Y, Me.MaleolusMedial.Z)
+        Me.Mcxy = New Point3d(Me.Mc.X, Me.Mc.Y, 0)
+        Me.MPJ5Sxy = New Point3d(Me.MPJ5s.X, Me.MPJ5s.Y, 0)
+        Me.ToeAnteriorxy = New Point3d(Me.ToeAnterior.X, Me.ToeAnterior.Y, 0)
     End Sub
 End Class

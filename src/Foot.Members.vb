@@ -42,22 +42,17 @@ Partial Public Class Foot
     Public Property ShiftD As Double
     Public Property ShiftLimit As Double
     Public Property MedialBallPoint As Point3d
-    Public Property MedialBallPointOriginal As Point3d
     Public Property MedialBallPointId As Guid
     Public Property LateralBallPoint As Point3d
-    Public Property LateralBallPointOriginal As Point3d
     Public Property LateralBallPointId As Guid
     Public Property ArchPoint As Point3d
     Public Property ArchPointOriginal As Point3d
     Public Property ArchEndPoint As Point3d
     Public Property ArchEndPointOriginal As Point3d
     Public Property HeelPoint As Point3d
-    Public Property HeelPointOriginal As Point3d
     Public Property HeelPointId As Guid
     Public Property ToePoint As Point3d
-    Public Property ToePointOriginal As Point3d
     Public Property ToePointId As Guid
-    Public Property ToeHeight As Double
     Public Property AnklePoint As Point3d
     Public Property AnklePointOriginal As Point3d
     Public Property FootObjectId As Guid
@@ -73,7 +68,6 @@ Partial Public Class Foot
     ' Part #40 (feet): the 3D foot's mesh, reference points and posture targets (Foot.8).
     Public Property FootRedMesh As Mesh
     Public Property FootRedMeshID As Guid
-    Public Property FootSTLMesh As Mesh
     Public Property Ankle0 As Point3d
     Public Property Ankle0Saved As Point3d
     Public Property Heel As Point3d
@@ -100,8 +94,6 @@ Partial Public Class Foot
     Public Property ForefootLength As Double
     Public Property DistanceButtomPointToGround As Double
     Public Property ForefootRotation As Double
-    Public Property ForefootTwist As Double
-    Public Property MaxIterations As Integer
 
     ''' <summary>
     ''' Puts the centre-line points and the three seventh points in heel-to-toe order (rising X), so
@@ -170,7 +162,6 @@ Partial Public Class Foot
     Public Property FLS As Double
     Public Property DeltaX As Double
     Public Property TraumaLength As Double
-    Public Property TraumDistance As Double
     Public Property Traum3DDistance As Double
     Public Property CBDistance As Double
     Public Property BMPDistance As Double
@@ -185,19 +176,6 @@ Partial Public Class Foot
         End Get
     End Property
 
-    ' Part #40 (feet): the landmarks and their plan and side versions (Foot.9).
-    Public Property Landmark1 As Point3d
-    Public Property Landmark3 As Point3d
-    Public Property Landmark4 As Point3d
-    Public Property Landmark5 As Point3d
-    Public Property Landmark6 As Point3d
-    Public Property PointAtInsertion As Point3d
-    Public Property Landmark1XY As Point3d
-    Public Property Landmark3YZ As Point3d
-    Public Property Landmark4XY As Point3d
-    Public Property Landmark5XY As Point3d
-    Public Property Landmark6XY As Point3d
-    Public Property P_S_I_A As Point3d
 
     ' Part #40 (feet): the import form's options on the foot, and its numbered measures, which are
     ' the foot's measures as the measurement form shows them.
@@ -216,182 +194,6 @@ Partial Public Class Foot
         End Get
         Set(value As Guid)
             FootID = value
-        End Set
-    End Property
-    Friend Property SizeCategory As Double
-        Get
-            Return ArchType
-        End Get
-        Set(value As Double)
-            ArchType = value
-        End Set
-    End Property
-    Friend Property Measurement1 As Double
-        Get
-            Return Length
-        End Get
-        Set(value As Double)
-            Length = value
-        End Set
-    End Property
-    Friend Property Measurement2 As Double
-        Get
-            Return BallGirth
-        End Get
-        Set(value As Double)
-            BallGirth = value
-        End Set
-    End Property
-    Friend Property Measurement3 As Double
-        Get
-            Return BallWidth
-        End Get
-        Set(value As Double)
-            BallWidth = value
-        End Set
-    End Property
-    Friend Property Measurement4 As Double
-        Get
-            Return BallWidthPerp
-        End Get
-        Set(value As Double)
-            BallWidthPerp = value
-        End Set
-    End Property
-    Friend Property Measurement5 As Double
-        Get
-            Return BallLineRatio
-        End Get
-        Set(value As Double)
-            BallLineRatio = value
-        End Set
-    End Property
-    Friend Property Measurement6 As Double
-        Get
-            Return ArchLength
-        End Get
-        Set(value As Double)
-            ArchLength = value
-        End Set
-    End Property
-    Friend Property Measurement7 As Double
-        Get
-            Return ToeSpring
-        End Get
-        Set(value As Double)
-            ToeSpring = value
-        End Set
-    End Property
-    Friend Property Measurement8 As Double
-        Get
-            Return AnkleGirth
-        End Get
-        Set(value As Double)
-            AnkleGirth = value
-        End Set
-    End Property
-    Friend Property Measurement9 As Double
-        Get
-            Return LongHeelGirth
-        End Get
-        Set(value As Double)
-            LongHeelGirth = value
-        End Set
-    End Property
-    Friend Property Measurement10 As Double
-        Get
-            Return ArchWidth
-        End Get
-        Set(value As Double)
-            ArchWidth = value
-        End Set
-    End Property
-    Friend Property Measurement11 As Double
-        Get
-            Return AverageMalleolusHeight
-        End Get
-        Set(value As Double)
-            AverageMalleolusHeight = value
-        End Set
-    End Property
-    Friend Property Measurement12 As Double
-        Get
-            Return ShortHeelGirth
-        End Get
-        Set(value As Double)
-            ShortHeelGirth = value
-        End Set
-    End Property
-    Friend Property Measurement13 As Double
-        Get
-            Return InstepGirth
-        End Get
-        Set(value As Double)
-            InstepGirth = value
-        End Set
-    End Property
-    Friend Property Measurement14 As Double
-        Get
-            Return ForeFootInversion
-        End Get
-        Set(value As Double)
-            ForeFootInversion = value
-        End Set
-    End Property
-    Friend Property Measurement15 As Double
-        Get
-            Return RearFootInversion
-        End Get
-        Set(value As Double)
-            RearFootInversion = value
-        End Set
-    End Property
-    Friend Property Measurement16 As Double
-        Get
-            Return HeelAxisAngle
-        End Get
-        Set(value As Double)
-            HeelAxisAngle = value
-        End Set
-    End Property
-    Friend Property Measurement17 As Double
-        Get
-            Return BallLineAngle
-        End Get
-        Set(value As Double)
-            BallLineAngle = value
-        End Set
-    End Property
-    Friend Property Measurement18 As Double
-        Get
-            Return WaistGirth
-        End Get
-        Set(value As Double)
-            WaistGirth = value
-        End Set
-    End Property
-    Friend Property Measurement19 As Double
-        Get
-            Return Width
-        End Get
-        Set(value As Double)
-            Width = value
-        End Set
-    End Property
-    Friend Property Measurement20 As Double
-        Get
-            Return HeelWidth
-        End Get
-        Set(value As Double)
-            HeelWidth = value
-        End Set
-    End Property
-    Friend Property Measurement21 As Double
-        Get
-            Return HeelHeight
-        End Get
-        Set(value As Double)
-            HeelHeight = value
         End Set
     End Property
 

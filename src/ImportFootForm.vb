@@ -211,7 +211,7 @@ Public Class ImportFootForm
             End If
             Dim alignFoot As Boolean = True
             ' The scan is aligned only when no foot is present yet in the settings.
-            If BrariRexPlugIn.Instance.DocumentSettings.HasFoot Then alignFoot = False
+            If BrariRexPlugIn.Instance.DocumentSettings.IsFootInSession Then alignFoot = False
             Dim replaceFoot As Boolean = False
             ' The question is asked only in these two import modes; in any other mode replaceFoot
             ' stays False.
@@ -244,18 +244,18 @@ Public Class ImportFootForm
         myPanel = BrariRexPlugIn.Instance.m_UserControl
         ' Math.Round with two digits rounds halves to even, e.g. 0.125 shows as 0.12; CStr formats
         ' with the current culture's decimal separator.
-        myPanel.Measurement1Label.Text = CStr(Math.Round(myFoot.Measurement1, 2))
-        myPanel.Measurement19Label.Text = CStr(Math.Round(myFoot.Measurement19, 2))
-        myPanel.Measurement2Label.Text = CStr(Math.Round(myFoot.Measurement2, 2))
-        myPanel.Measurement20Label.Text = CStr(Math.Round(myFoot.Measurement20, 2))
-        myPanel.Measurement13Label.Text = CStr(Math.Round(myFoot.Measurement13, 2))
-        myPanel.Measurement14Label.Text = CStr(Math.Round(myFoot.Measurement14, 2))
-        myPanel.Measurement6Label.Text = CStr(Math.Round(myFoot.Measurement6, 2))
-        myPanel.Measurement7Label.Text = CStr(Math.Round(myFoot.Measurement7, 2))
-        myPanel.Measurement8Label.Text = CStr(Math.Round(myFoot.Measurement8, 2))
-        myPanel.Measurement9Label.Text = CStr(Math.Round(myFoot.Measurement9, 2))
-        myPanel.Measurement12Label.Text = CStr(Math.Round(myFoot.Measurement12, 2))
-        myPanel.Measurement11Label.Text = CStr(Math.Round(myFoot.Measurement11, 2))
+        myPanel.Measurement1Label.Text = CStr(Math.Round(myFoot.Length, 2))
+        myPanel.Measurement19Label.Text = CStr(Math.Round(myFoot.Width, 2))
+        myPanel.Measurement2Label.Text = CStr(Math.Round(myFoot.BallGirth, 2))
+        myPanel.Measurement20Label.Text = CStr(Math.Round(myFoot.HeelWidth, 2))
+        myPanel.Measurement13Label.Text = CStr(Math.Round(myFoot.InstepGirth, 2))
+        myPanel.Measurement14Label.Text = CStr(Math.Round(myFoot.ForeFootInversion, 2))
+        myPanel.Measurement6Label.Text = CStr(Math.Round(myFoot.ArchLength, 2))
+        myPanel.Measurement7Label.Text = CStr(Math.Round(myFoot.ToeSpring, 2))
+        myPanel.Measurement8Label.Text = CStr(Math.Round(myFoot.AnkleGirth, 2))
+        myPanel.Measurement9Label.Text = CStr(Math.Round(myFoot.LongHeelGirth, 2))
+        myPanel.Measurement12Label.Text = CStr(Math.Round(myFoot.ShortHeelGirth, 2))
+        myPanel.Measurement11Label.Text = CStr(Math.Round(myFoot.AverageMalleolusHeight, 2))
 
         ' The layers are made visible first so that zooming to extents takes in the loaded
         ' geometry.
@@ -265,36 +265,36 @@ Public Class ImportFootForm
         'Measurements
 
         newMeasurementForm = New FootMeasurementForm()
-        newMeasurementForm.Measurement1Label.Text = CStr(Math.Round(myFoot.Measurement1, 2))
-        newMeasurementForm.Measurement2Label.Text = CStr(Math.Round(myFoot.Measurement2, 2))
-        newMeasurementForm.Measurement3Label.Text = CStr(Math.Round(myFoot.Measurement3, 2))
-        newMeasurementForm.Measurement4Label.Text = CStr(Math.Round(myFoot.Measurement4, 2))
-        newMeasurementForm.Measurement5Label.Text = CStr(Math.Round(myFoot.Measurement5 * NumericConstants.GetDouble(120), 2))
-        newMeasurementForm.Measurement6Label.Text = CStr(Math.Round(myFoot.Measurement6, 2))
-        newMeasurementForm.Measurement9Label.Text = CStr(Math.Round(myFoot.Measurement9, 2))
-        newMeasurementForm.Measurement10Label.Text = CStr(Math.Round(myFoot.Measurement10, 2))
-        newMeasurementForm.Measurement8Label.Text = CStr(Math.Round(myFoot.Measurement8, 2))
-        newMeasurementForm.Measurement7Label.Text = CStr(Math.Round(myFoot.Measurement7, 2))
-        newMeasurementForm.Measurement12Label.Text = CStr(Math.Round(myFoot.Measurement12, 2))
-        newMeasurementForm.Measurement11Label.Text = CStr(Math.Round(myFoot.Measurement11, 2))
-        newMeasurementForm.Measurement13Label.Text = CStr(Math.Round(myFoot.Measurement13, 2))
-        newMeasurementForm.Measurement2Label.Text = CStr(Math.Round(myFoot.Measurement2, 2))
-        newMeasurementForm.Measurement14Label.Text = CStr(Math.Round(myFoot.Measurement14, 2))
-        newMeasurementForm.Measurement15Label.Text = CStr(Math.Round(myFoot.Measurement15, 2))
-        newMeasurementForm.Measurement16Label.Text = CStr(Math.Round(myFoot.Measurement16, 2))
-        newMeasurementForm.Measurement17Label.Text = CStr(Math.Round(myFoot.Measurement17, 2))
-        newMeasurementForm.Measurement20Label.Text = CStr(Math.Round(myFoot.Measurement20, 2))
-        newMeasurementForm.Measurement18Label.Text = CStr(Math.Round(myFoot.Measurement18 * NumericConstants.GetDouble(32) / NumericConstants.GetDouble(31), 2))
+        newMeasurementForm.Measurement1Label.Text = CStr(Math.Round(myFoot.Length, 2))
+        newMeasurementForm.Measurement2Label.Text = CStr(Math.Round(myFoot.BallGirth, 2))
+        newMeasurementForm.Measurement3Label.Text = CStr(Math.Round(myFoot.BallWidth, 2))
+        newMeasurementForm.Measurement4Label.Text = CStr(Math.Round(myFoot.BallWidthPerp, 2))
+        newMeasurementForm.Measurement5Label.Text = CStr(Math.Round(myFoot.BallLineRatio * NumericConstants.GetDouble(120), 2))
+        newMeasurementForm.Measurement6Label.Text = CStr(Math.Round(myFoot.ArchLength, 2))
+        newMeasurementForm.Measurement9Label.Text = CStr(Math.Round(myFoot.LongHeelGirth, 2))
+        newMeasurementForm.Measurement10Label.Text = CStr(Math.Round(myFoot.ArchWidth, 2))
+        newMeasurementForm.Measurement8Label.Text = CStr(Math.Round(myFoot.AnkleGirth, 2))
+        newMeasurementForm.Measurement7Label.Text = CStr(Math.Round(myFoot.ToeSpring, 2))
+        newMeasurementForm.Measurement12Label.Text = CStr(Math.Round(myFoot.ShortHeelGirth, 2))
+        newMeasurementForm.Measurement11Label.Text = CStr(Math.Round(myFoot.AverageMalleolusHeight, 2))
+        newMeasurementForm.Measurement13Label.Text = CStr(Math.Round(myFoot.InstepGirth, 2))
+        newMeasurementForm.Measurement2Label.Text = CStr(Math.Round(myFoot.BallGirth, 2))
+        newMeasurementForm.Measurement14Label.Text = CStr(Math.Round(myFoot.ForeFootInversion, 2))
+        newMeasurementForm.Measurement15Label.Text = CStr(Math.Round(myFoot.RearFootInversion, 2))
+        newMeasurementForm.Measurement16Label.Text = CStr(Math.Round(myFoot.HeelAxisAngle, 2))
+        newMeasurementForm.Measurement17Label.Text = CStr(Math.Round(myFoot.BallLineAngle, 2))
+        newMeasurementForm.Measurement20Label.Text = CStr(Math.Round(myFoot.HeelWidth, 2))
+        newMeasurementForm.Measurement18Label.Text = CStr(Math.Round(myFoot.WaistGirth * NumericConstants.GetDouble(32) / NumericConstants.GetDouble(31), 2))
         ' Without a digit count this rounds to a whole number, halves to even: 2.5 shows as 2.
-        newMeasurementForm.Measurement19Label.Text = CStr(Math.Round(myFoot.Measurement19))
+        newMeasurementForm.Measurement19Label.Text = CStr(Math.Round(myFoot.Width))
 
-        If BrariRexPlugIn.Instance.CurrentFoot.SizeCategory = NumericConstants.GetDouble(13) Then
+        If BrariRexPlugIn.Instance.CurrentFoot.ArchType = NumericConstants.GetDouble(13) Then
             newMeasurementForm.Category1Radio.Checked = True
-        ElseIf BrariRexPlugIn.Instance.CurrentFoot.SizeCategory = NumericConstants.GetDouble(21) Then
+        ElseIf BrariRexPlugIn.Instance.CurrentFoot.ArchType = NumericConstants.GetDouble(21) Then
             newMeasurementForm.Category2Radio.Checked = True
-        ElseIf BrariRexPlugIn.Instance.CurrentFoot.SizeCategory = NumericConstants.GetDouble(1) Then
+        ElseIf BrariRexPlugIn.Instance.CurrentFoot.ArchType = NumericConstants.GetDouble(1) Then
             newMeasurementForm.Category3Radio.Checked = True
-        ElseIf BrariRexPlugIn.Instance.CurrentFoot.SizeCategory = NumericConstants.GetDouble(58) Then
+        ElseIf BrariRexPlugIn.Instance.CurrentFoot.ArchType = NumericConstants.GetDouble(58) Then
             newMeasurementForm.Category4Radio.Checked = True
         End If
         newMeasurementForm.Category3Radio.Checked = True
@@ -393,18 +393,18 @@ Public Class ImportFootForm
         BrariRexPlugIn.Instance.DocumentSettings.PointLayer.CommitChanges()
 
         Dim myPanel As BrariRexPanel = BrariRexPlugIn.Instance.m_UserControl
-        myPanel.Measurement1Label.Text = CStr(Math.Round(myFoot.Measurement1, 2))
-        myPanel.Measurement19Label.Text = CStr(Math.Round(myFoot.Measurement19, 2))
-        myPanel.Measurement2Label.Text = CStr(Math.Round(myFoot.Measurement2, 2))
-        myPanel.Measurement20Label.Text = CStr(Math.Round(myFoot.Measurement20, 2))
-        myPanel.Measurement13Label.Text = CStr(Math.Round(myFoot.Measurement13, 2))
-        myPanel.Measurement14Label.Text = CStr(Math.Round(myFoot.Measurement14, 2))
-        myPanel.Measurement6Label.Text = CStr(Math.Round(myFoot.Measurement6, 2))
-        myPanel.Measurement7Label.Text = CStr(Math.Round(myFoot.Measurement7, 2))
-        myPanel.Measurement8Label.Text = CStr(Math.Round(myFoot.Measurement8, 2))
-        myPanel.Measurement9Label.Text = CStr(Math.Round(myFoot.Measurement9, 2))
-        myPanel.Measurement12Label.Text = CStr(Math.Round(myFoot.Measurement12, 2))
-        myPanel.Measurement11Label.Text = CStr(Math.Round(myFoot.Measurement11, 2))
+        myPanel.Measurement1Label.Text = CStr(Math.Round(myFoot.Length, 2))
+        myPanel.Measurement19Label.Text = CStr(Math.Round(myFoot.Width, 2))
+        myPanel.Measurement2Label.Text = CStr(Math.Round(myFoot.BallGirth, 2))
+        myPanel.Measurement20Label.Text = CStr(Math.Round(myFoot.HeelWidth, 2))
+        myPanel.Measurement13Label.Text = CStr(Math.Round(myFoot.InstepGirth, 2))
+        myPanel.Measurement14Label.Text = CStr(Math.Round(myFoot.ForeFootInversion, 2))
+        myPanel.Measurement6Label.Text = CStr(Math.Round(myFoot.ArchLength, 2))
+        myPanel.Measurement7Label.Text = CStr(Math.Round(myFoot.ToeSpring, 2))
+        myPanel.Measurement8Label.Text = CStr(Math.Round(myFoot.AnkleGirth, 2))
+        myPanel.Measurement9Label.Text = CStr(Math.Round(myFoot.LongHeelGirth, 2))
+        myPanel.Measurement12Label.Text = CStr(Math.Round(myFoot.ShortHeelGirth, 2))
+        myPanel.Measurement11Label.Text = CStr(Math.Round(myFoot.AverageMalleolusHeight, 2))
 
         BrariRexPlugIn.Instance.Doc.Views.ActiveView.ActiveViewport.ZoomExtents()
         BrariRexPlugIn.Instance.Doc.Views.Redraw()
@@ -412,35 +412,35 @@ Public Class ImportFootForm
         'Measurements
 
         Dim newMeasurementForm As FootMeasurementForm = New FootMeasurementForm()
-        newMeasurementForm.Measurement1Label.Text = CStr(Math.Round(myFoot.Measurement1, 2))
-        newMeasurementForm.Measurement2Label.Text = CStr(Math.Round(myFoot.Measurement2, 2))
-        newMeasurementForm.Measurement3Label.Text = CStr(Math.Round(myFoot.Measurement3, 2))
-        newMeasurementForm.Measurement4Label.Text = CStr(Math.Round(myFoot.Measurement4, 2))
-        newMeasurementForm.Measurement5Label.Text = CStr(Math.Round(myFoot.Measurement5 * NumericConstants.GetDouble(120), 2))
-        newMeasurementForm.Measurement6Label.Text = CStr(Math.Round(myFoot.Measurement6, 2))
-        newMeasurementForm.Measurement9Label.Text = CStr(Math.Round(myFoot.Measurement9, 2))
-        newMeasurementForm.Measurement10Label.Text = CStr(Math.Round(myFoot.Measurement10, 2))
-        newMeasurementForm.Measurement8Label.Text = CStr(Math.Round(myFoot.Measurement8, 2))
-        newMeasurementForm.Measurement7Label.Text = CStr(Math.Round(myFoot.Measurement7, 2))
-        newMeasurementForm.Measurement12Label.Text = CStr(Math.Round(myFoot.Measurement12, 2))
-        newMeasurementForm.Measurement11Label.Text = CStr(Math.Round(myFoot.Measurement11, 2))
-        newMeasurementForm.Measurement13Label.Text = CStr(Math.Round(myFoot.Measurement13, 2))
-        newMeasurementForm.Measurement2Label.Text = CStr(Math.Round(myFoot.Measurement2, 2))
-        newMeasurementForm.Measurement14Label.Text = CStr(Math.Round(myFoot.Measurement14, 2))
-        newMeasurementForm.Measurement15Label.Text = CStr(Math.Round(myFoot.Measurement15, 2))
-        newMeasurementForm.Measurement16Label.Text = CStr(Math.Round(myFoot.Measurement16, 2))
-        newMeasurementForm.Measurement17Label.Text = CStr(Math.Round(myFoot.Measurement17, 2))
-        newMeasurementForm.Measurement20Label.Text = CStr(Math.Round(myFoot.Measurement20, 2))
-        newMeasurementForm.Measurement18Label.Text = CStr(Math.Round(myFoot.Measurement18 * NumericConstants.GetDouble(32) / NumericConstants.GetDouble(31), 2))
-        newMeasurementForm.Measurement19Label.Text = CStr(Math.Round(myFoot.Measurement19))
+        newMeasurementForm.Measurement1Label.Text = CStr(Math.Round(myFoot.Length, 2))
+        newMeasurementForm.Measurement2Label.Text = CStr(Math.Round(myFoot.BallGirth, 2))
+        newMeasurementForm.Measurement3Label.Text = CStr(Math.Round(myFoot.BallWidth, 2))
+        newMeasurementForm.Measurement4Label.Text = CStr(Math.Round(myFoot.BallWidthPerp, 2))
+        newMeasurementForm.Measurement5Label.Text = CStr(Math.Round(myFoot.BallLineRatio * NumericConstants.GetDouble(120), 2))
+        newMeasurementForm.Measurement6Label.Text = CStr(Math.Round(myFoot.ArchLength, 2))
+        newMeasurementForm.Measurement9Label.Text = CStr(Math.Round(myFoot.LongHeelGirth, 2))
+        newMeasurementForm.Measurement10Label.Text = CStr(Math.Round(myFoot.ArchWidth, 2))
+        newMeasurementForm.Measurement8Label.Text = CStr(Math.Round(myFoot.AnkleGirth, 2))
+        newMeasurementForm.Measurement7Label.Text = CStr(Math.Round(myFoot.ToeSpring, 2))
+        newMeasurementForm.Measurement12Label.Text = CStr(Math.Round(myFoot.ShortHeelGirth, 2))
+        newMeasurementForm.Measurement11Label.Text = CStr(Math.Round(myFoot.AverageMalleolusHeight, 2))
+        newMeasurementForm.Measurement13Label.Text = CStr(Math.Round(myFoot.InstepGirth, 2))
+        newMeasurementForm.Measurement2Label.Text = CStr(Math.Round(myFoot.BallGirth, 2))
+        newMeasurementForm.Measurement14Label.Text = CStr(Math.Round(myFoot.ForeFootInversion, 2))
+        newMeasurementForm.Measurement15Label.Text = CStr(Math.Round(myFoot.RearFootInversion, 2))
+        newMeasurementForm.Measurement16Label.Text = CStr(Math.Round(myFoot.HeelAxisAngle, 2))
+        newMeasurementForm.Measurement17Label.Text = CStr(Math.Round(myFoot.BallLineAngle, 2))
+        newMeasurementForm.Measurement20Label.Text = CStr(Math.Round(myFoot.HeelWidth, 2))
+        newMeasurementForm.Measurement18Label.Text = CStr(Math.Round(myFoot.WaistGirth * NumericConstants.GetDouble(32) / NumericConstants.GetDouble(31), 2))
+        newMeasurementForm.Measurement19Label.Text = CStr(Math.Round(myFoot.Width))
 
-        If BrariRexPlugIn.Instance.CurrentFoot.SizeCategory = NumericConstants.GetDouble(13) Then
+        If BrariRexPlugIn.Instance.CurrentFoot.ArchType = NumericConstants.GetDouble(13) Then
             newMeasurementForm.Category1Radio.Checked = True
-        ElseIf BrariRexPlugIn.Instance.CurrentFoot.SizeCategory = NumericConstants.GetDouble(21) Then
+        ElseIf BrariRexPlugIn.Instance.CurrentFoot.ArchType = NumericConstants.GetDouble(21) Then
             newMeasurementForm.Category2Radio.Checked = True
-        ElseIf BrariRexPlugIn.Instance.CurrentFoot.SizeCategory = NumericConstants.GetDouble(1) Then
+        ElseIf BrariRexPlugIn.Instance.CurrentFoot.ArchType = NumericConstants.GetDouble(1) Then
             newMeasurementForm.Category3Radio.Checked = True
-        ElseIf BrariRexPlugIn.Instance.CurrentFoot.SizeCategory = NumericConstants.GetDouble(58) Then
+        ElseIf BrariRexPlugIn.Instance.CurrentFoot.ArchType = NumericConstants.GetDouble(58) Then
             newMeasurementForm.Category4Radio.Checked = True
         End If
         newMeasurementForm.Category3Radio.Checked = True
@@ -531,15 +531,15 @@ Public Class ImportFootForm
         newMeasurementForm = New FootMeasurementForm()
         ' These values come from the Foot object as it stands, since nothing in this handler
         ' computes new measurements.
-        newMeasurementForm.Measurement18Label.Text = CStr(Math.Round(myFoot.Measurement18 * NumericConstants.GetDouble(32) / NumericConstants.GetDouble(31), 2))
-        newMeasurementForm.Measurement5Label.Text = CStr(Math.Round(myFoot.Measurement5 * NumericConstants.GetDouble(32) / NumericConstants.GetDouble(31), 2))
-        newMeasurementForm.Measurement15Label.Text = CStr(Math.Round(myFoot.Measurement21 * NumericConstants.GetDouble(32) / NumericConstants.GetDouble(31), 2))
-        newMeasurementForm.Measurement16Label.Text = CStr(Math.Round(myFoot.Measurement16 * NumericConstants.GetDouble(32) / NumericConstants.GetDouble(31), 2))
-        newMeasurementForm.Measurement14Label.Text = CStr(Math.Round(myFoot.Measurement14, 2))
-        newMeasurementForm.Measurement13Label.Text = CStr(Math.Round(myFoot.Measurement13, 2))
-        newMeasurementForm.Measurement14Label.Text = CStr(Math.Round(myFoot.Measurement14, 2))
-        newMeasurementForm.Measurement14Label.Text = CStr(Math.Round(myFoot.Measurement14, 2))
-        newMeasurementForm.Measurement17Label.Text = CStr(myFoot.Measurement17)
+        newMeasurementForm.Measurement18Label.Text = CStr(Math.Round(myFoot.WaistGirth * NumericConstants.GetDouble(32) / NumericConstants.GetDouble(31), 2))
+        newMeasurementForm.Measurement5Label.Text = CStr(Math.Round(myFoot.BallLineRatio * NumericConstants.GetDouble(32) / NumericConstants.GetDouble(31), 2))
+        newMeasurementForm.Measurement15Label.Text = CStr(Math.Round(myFoot.HeelHeight * NumericConstants.GetDouble(32) / NumericConstants.GetDouble(31), 2))
+        newMeasurementForm.Measurement16Label.Text = CStr(Math.Round(myFoot.HeelAxisAngle * NumericConstants.GetDouble(32) / NumericConstants.GetDouble(31), 2))
+        newMeasurementForm.Measurement14Label.Text = CStr(Math.Round(myFoot.ForeFootInversion, 2))
+        newMeasurementForm.Measurement13Label.Text = CStr(Math.Round(myFoot.InstepGirth, 2))
+        newMeasurementForm.Measurement14Label.Text = CStr(Math.Round(myFoot.ForeFootInversion, 2))
+        newMeasurementForm.Measurement14Label.Text = CStr(Math.Round(myFoot.ForeFootInversion, 2))
+        newMeasurementForm.Measurement17Label.Text = CStr(myFoot.BallLineAngle)
         newMeasurementForm.Category3Radio.Checked = True
 
         newMeasurementForm.Show(RhinoApp.MainWindow())

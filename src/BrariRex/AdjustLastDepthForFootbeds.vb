@@ -43,7 +43,7 @@ Public Class AdjustLastDepthForFootbeds
 
         BrariRexPlugIn.Instance.SetBusy(False)
         BrariRexPlugIn.Instance.m_UserControl.MainPanel.Visible = True
-        Dim MorphOpen As Boolean = BrariRexPlugIn.Instance.DocSettings.MorphActive
+        Dim MorphOpen As Boolean = BrariRexPlugIn.Instance.DocSettings.CurrentlyEditing
         If MorphOpen Then
             MsgBox("Script cancelled")
             Return Result.Failure

@@ -58,7 +58,7 @@ Namespace BrariRex
 
             BrariRexPlugIn.Instance.m_UserControl.EditButton.Enabled = True
 
-            If BrariRexPlugIn.Instance.MetPadSettings.IsDeletePending Then
+            If BrariRexPlugIn.Instance.MetPadSettings.CurrentlyEditing Then
                 MsgBox("The previous operation has not been completed.")
                 Return Result.Failure
             End If

@@ -50,16 +50,16 @@ Public Class DrawClippingPlanes
         If BrariRexPlugIn.Instance().ClippingPlanesOn Then
             ' This mode is its own If, ahead of the chain below. It needs exactly one reference
             ' object, or no plane is placed for it.
-            If BrariRexPlugIn.Instance().CurrentDocumentSettings.ReferenceObjects IsNot Nothing AndAlso BrariRexPlugIn.Instance().CurrentDocumentSettings.ReferenceObjects.Count = 1 AndAlso BrariRexPlugIn.Instance().CurrentDocumentSettings.ClippingMode = StringTable.sus(29607) Then
-                Dim planeOrigin As Point3d = BrariRexPlugIn.Instance().CurrentDocumentSettings.ReferencePlane.Origin
-                Dim planeNormal As Vector3d = BrariRexPlugIn.Instance().CurrentDocumentSettings.ReferencePlane.Normal
+            If BrariRexPlugIn.Instance().CurrentDocumentSettings.ReferenceObjects IsNot Nothing AndAlso BrariRexPlugIn.Instance().CurrentDocumentSettings.ReferenceObjects.Count = 1 AndAlso BrariRexPlugIn.Instance().CurrentDocumentSettings.ClippingPlaneName = StringTable.sus(29607) Then
+                Dim planeOrigin As Point3d = BrariRexPlugIn.Instance().CurrentDocumentSettings.PlaneBeingEdited.Origin
+                Dim planeNormal As Vector3d = BrariRexPlugIn.Instance().CurrentDocumentSettings.PlaneBeingEdited.Normal
                 If BrariRexPlugIn.Instance().InvertClippingPlane Then planeNormal.Reverse()
                 ' Each plane is a square of the same table size and clips only the active
                 ' viewport.
                 settings.ClippingPlaneId = doc.Objects.AddClippingPlane(New Plane(planeOrigin, planeNormal), DataTables.GetDouble(10), DataTables.GetDouble(10), activeView.ActiveViewportID)
             End If
 
-            If BrariRexPlugIn.Instance().CurrentDocumentSettings.ClippingMode = StringTable.sus(29667) Then
+            If BrariRexPlugIn.Instance().CurrentDocumentSettings.ClippingPlaneName = StringTable.sus(29667) Then
                 Dim firstCurve As NurbsCurve = lastData.FirstCurve
                 ' Reversing makes the curve run from high X to low X, so ClippingPosition is
                 ' measured from its high-X end.
@@ -78,7 +78,7 @@ Public Class DrawClippingPlanes
                 ' Reversing the normal flips which side is clipped, and every mode does the same.
                 If BrariRexPlugIn.Instance().InvertClippingPlane Then firstTangent.Reverse()
                 settings.ClippingPlaneId = doc.Objects.AddClippingPlane(New Plane(firstPoint, firstTangent), DataTables.GetDouble(10), DataTables.GetDouble(10), activeView.ActiveViewportID)
-            ElseIf BrariRexPlugIn.Instance().CurrentDocumentSettings.ClippingMode = StringTable.sus(2951) Then
+            ElseIf BrariRexPlugIn.Instance().CurrentDocumentSettings.ClippingPlaneName = StringTable.sus(2951) Then
                 Dim secondCurve As NurbsCurve = lastData.SecondCurve
                 If secondCurve.PointAtStart.X < secondCurve.PointAtEnd.X Then secondCurve.Reverse()
                 Dim secondLength As Double = BrariRexPlugIn.Instance().ClippingPosition
@@ -90,34 +90,34 @@ Public Class DrawClippingPlanes
                 Dim secondTangent As Vector3d = secondCurve.TangentAt(secondParameter)
                 If BrariRexPlugIn.Instance().InvertClippingPlane Then secondTangent.Reverse()
                 settings.ClippingPlaneId = doc.Objects.AddClippingPlane(New Plane(secondPoint, secondTangent), DataTables.GetDouble(10), DataTables.GetDouble(10), activeView.ActiveViewportID)
-            ElseIf BrariRexPlugIn.Instance().CurrentDocumentSettings.ClippingMode = StringTable.sus(3051) Then
+            ElseIf BrariRexPlugIn.Instance().CurrentDocumentSettings.ClippingPlaneName = StringTable.sus(3051) Then
                 Dim xNormal As Vector3d = Vector3d.XAxis
                 If BrariRexPlugIn.Instance().InvertClippingPlane Then xNormal.Reverse()
                 ' Only the coordinate along the normal comes from ClippingPosition. The other two
                 ' are a fixed table value.
                 settings.ClippingPlaneId = doc.Objects.AddClippingPlane(New Plane(New Point3d(BrariRexPlugIn.Instance().ClippingPosition, DataTables.GetDouble(64), DataTables.GetDouble(64)), xNormal), DataTables.GetDouble(10), DataTables.GetDouble(10), activeView.ActiveViewportID)
-            ElseIf BrariRexPlugIn.Instance().CurrentDocumentSettings.ClippingMode = StringTable.sus(3044) Then
+            ElseIf BrariRexPlugIn.Instance().CurrentDocumentSettings.ClippingPlaneName = StringTable.sus(3044) Then
                 Dim yNormal As Vector3d = Vector3d.YAxis
                 If BrariRexPlugIn.Instance().InvertClippingPlane Then yNormal.Reverse()
                 settings.ClippingPlaneId = doc.Objects.AddClippingPlane(New Plane(New Point3d(DataTables.GetDouble(64), BrariRexPlugIn.Instance().ClippingPosition, DataTables.GetDouble(64)), yNormal), DataTables.GetDouble(10), DataTables.GetDouble(10), activeView.ActiveViewportID)
-            ElseIf BrariRexPlugIn.Instance().CurrentDocumentSettings.ClippingMode = StringTable.sus(3069) Then
+            ElseIf BrariRexPlugIn.Instance().CurrentDocumentSettings.ClippingPlaneName = StringTable.sus(3069) Then
                 Dim rotatedYNormal As Vector3d = Vector3d.YAxis
                 ' Vector3d.Rotate takes radians. The Y normal turns by minus AngleZ about Z, while
                 ' the origin still moves along the unrotated Y axis.
                 rotatedYNormal.Rotate(-lastData.AngleZ, Vector3d.ZAxis)
                 If BrariRexPlugIn.Instance().InvertClippingPlane Then rotatedYNormal.Reverse()
                 settings.ClippingPlaneId = doc.Objects.AddClippingPlane(New Plane(New Point3d(DataTables.GetDouble(64), BrariRexPlugIn.Instance().ClippingPosition, DataTables.GetDouble(64)), rotatedYNormal), DataTables.GetDouble(10), DataTables.GetDouble(10), activeView.ActiveViewportID)
-            ElseIf BrariRexPlugIn.Instance().CurrentDocumentSettings.ClippingMode = StringTable.sus(2870) Then
+            ElseIf BrariRexPlugIn.Instance().CurrentDocumentSettings.ClippingPlaneName = StringTable.sus(2870) Then
                 Dim zNormal As Vector3d = Vector3d.ZAxis
                 If BrariRexPlugIn.Instance().InvertClippingPlane Then zNormal.Reverse()
                 settings.ClippingPlaneId = doc.Objects.AddClippingPlane(New Plane(New Point3d(DataTables.GetDouble(64), DataTables.GetDouble(64), BrariRexPlugIn.Instance().ClippingPosition), zNormal), DataTables.GetDouble(10), DataTables.GetDouble(10), activeView.ActiveViewportID)
-            ElseIf BrariRexPlugIn.Instance().CurrentDocumentSettings.ClippingMode = StringTable.sus(2829) Then
+            ElseIf BrariRexPlugIn.Instance().CurrentDocumentSettings.ClippingPlaneName = StringTable.sus(2829) Then
                 Dim rotatedZNormal As Vector3d = Vector3d.ZAxis
                 ' Here the turn is plus AngleY about Y.
                 rotatedZNormal.Rotate(lastData.AngleY, Vector3d.YAxis)
                 If BrariRexPlugIn.Instance().InvertClippingPlane Then rotatedZNormal.Reverse()
                 settings.ClippingPlaneId = doc.Objects.AddClippingPlane(New Plane(New Point3d(DataTables.GetDouble(64), DataTables.GetDouble(64), BrariRexPlugIn.Instance().ClippingPosition), rotatedZNormal), DataTables.GetDouble(10), DataTables.GetDouble(10), activeView.ActiveViewportID)
-            ElseIf BrariRexPlugIn.Instance().CurrentDocumentSettings.ClippingMode = StringTable.sus(2845) Then
+            ElseIf BrariRexPlugIn.Instance().CurrentDocumentSettings.ClippingPlaneName = StringTable.sus(2845) Then
                 Dim surfaceNormal As Vector3d
                 ' The point sits on the segment joining the end points of StartCurve and EndCurve,
                 ' at its length divided by a table value.

@@ -27,7 +27,7 @@ Public Class GirthCurveAveraging
         BrariRexPlugIn.Instance.MirrorMode = False
         BrariRexPlugIn.Instance.m_UserControl.MirrorButton.Enabled = False
         ' Restricted licences are refused before any value on the last is changed.
-        If BrariRexPlugIn.Instance.LicenseInfo.IsRestricted Then
+        If BrariRexPlugIn.Instance.LicenseInfo.CurrentlyEditing Then
             MsgBox("")
             Return Rhino.Commands.Result.Cancel
         End If

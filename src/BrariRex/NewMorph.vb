@@ -53,7 +53,7 @@ Namespace BrariRex
             BrariRexPlugIn.Instance.m_UserControl.MainPanel.Visible = True
             ' Only one morph may be open at a time. The main panel is still made visible before
             ' this check.
-            Dim MorphOpen As Boolean = BrariRexPlugIn.Instance.DocSettings.MorphActive
+            Dim MorphOpen As Boolean = BrariRexPlugIn.Instance.DocSettings.CurrentlyEditing
             If MorphOpen Then
                 MsgBox(StringTable.GetString(26290), MsgBoxStyle.OkOnly, StringTable.GetString(26278))
                 Return Rhino.Commands.Result.Failure

@@ -325,14 +325,14 @@ Public Class Part40FootTests
     <Fact>
     Public Sub CalculateXYVersionsOfLandmarksDropsTheThirdCoordinate()
         Dim foot As New Foot()
-        foot.Landmark1 = New Point3d(1, 2, 3)
-        foot.Landmark3 = New Point3d(4, 5, 6)
-        foot.Landmark6 = New Point3d(7, 8, 9)
-        foot.PointAtInsertion = New Point3d(10, 11, 12)
+        foot.MPJ1s = New Point3d(1, 2, 3)
+        foot.MaleolusMedial = New Point3d(4, 5, 6)
+        foot.ToeAnterior = New Point3d(7, 8, 9)
+        foot.HeelPosterior = New Point3d(10, 11, 12)
         foot.CalculateXYVersionsOfLandmarks()
-        Assert.Equal(New Point3d(1, 2, 0), foot.Landmark1XY)
-        Assert.Equal(New Point3d(0, 5, 6), foot.Landmark3YZ)
-        Assert.Equal(New Point3d(7, 8, 0), foot.Landmark6XY)
-        Assert.Equal(New Point3d(10, 11, 0), foot.P_S_I_A)
+        Assert.Equal(New Point3d(1, 2, 0), foot.MPJ1Sxy)
+        Assert.Equal(New Point3d(0, 5, 6), foot.MaleolusMedialZY)
+        Assert.Equal(New Point3d(7, 8, 0), foot.ToeAnteriorxy)
+        Assert.Equal(New Point3d(10, 11, 0), foot.HeelPosteriorxy)
     End Sub
 End Class
