@@ -141,13 +141,10 @@ Partial Public Class BrariRexPlugIn
             LicenceType = value
         End Set
     End Property
-    Public Property ActiveTool As String
+    Public ReadOnly Property ActiveTool As String
         Get
             Return LicenceType
         End Get
-        Set(value As String)
-            LicenceType = value
-        End Set
     End Property
 
     ' The active parts and the document settings under the other versions' names.
