@@ -83,7 +83,7 @@ Partial Public Class OptionsForm
     End Sub
 
     Private Sub SyncCheckBoxState(sender As Object, e As EventArgs)
-        ' And evaluates both sides, so E is queried even when F is unchecked.
+        ' And evaluates both sides, so E is queried even when F is disabled.
         If CheckedStateHelper.IsChecked(ControlLocatorF.GetControl(Me)) And If(CheckedStateHelper.IsChecked(ControlLocatorE.GetControl(Me)), 1, 0) = DataTables.GetInt(0) Then
             EnabledSetter.SetEnabled(ControlLocatorF.GetControl(Me), DataTables.GetInt(0) <> 0)
             SingletonHolder478.ShowMessage(StringTable.GetString(90406), CType(DataTables.GetInt(0), MsgBoxStyle), StringTable.GetString(90154))
