@@ -35,28 +35,28 @@ Partial Public Class OptionsForm
     End Sub
 
     ''' <summary>
-    ''' Both branches set the state of the same seven controls J to P, so either path leaves the
-    ''' whole group set.
+    ''' Both branches set the state of the same seven controls AG to AM (the group that .3 sets
+    ''' with C), so either path leaves the whole group set.
     ''' </summary>
     Private Sub SetControlsEnabledState(sender As Object, e As EventArgs)
         If CheckedStateHelper.IsChecked(ControlLocatorC.GetControl(Me)) Then
-            SingletonHolder475.SetState(ControlLocatorJ.GetControl(Me), DataTables.GetInt(2) <> 0)
-            SingletonHolder475.SetState(ControlLocatorK.GetControl(Me), DataTables.GetInt(2) <> 0)
-            SingletonHolder475.SetState(ControlLocatorL.GetControl(Me), DataTables.GetInt(2) <> 0)
-            SingletonHolder475.SetState(ControlLocatorM.GetControl(Me), DataTables.GetInt(2) <> 0)
-            SingletonHolder475.SetState(ControlLocatorN.GetControl(Me), DataTables.GetInt(2) <> 0)
-            SingletonHolder475.SetState(ControlLocatorO.GetControl(Me), DataTables.GetInt(2) <> 0)
-            SingletonHolder475.SetState(ControlLocatorP.GetControl(Me), DataTables.GetInt(2) <> 0)
+            SingletonHolder475.SetState(ControlLocatorAG.GetControl(Me), DataTables.GetInt(2) <> 0)
+            SingletonHolder475.SetState(ControlLocatorAH.GetControl(Me), DataTables.GetInt(2) <> 0)
+            SingletonHolder475.SetState(ControlLocatorAI.GetControl(Me), DataTables.GetInt(2) <> 0)
+            SingletonHolder475.SetState(ControlLocatorAJ.GetControl(Me), DataTables.GetInt(2) <> 0)
+            SingletonHolder475.SetState(ControlLocatorAK.GetControl(Me), DataTables.GetInt(2) <> 0)
+            SingletonHolder475.SetState(ControlLocatorAL.GetControl(Me), DataTables.GetInt(2) <> 0)
+            SingletonHolder475.SetState(ControlLocatorAM.GetControl(Me), DataTables.GetInt(2) <> 0)
         Else
-            SingletonHolder475.SetState(ControlLocatorP.GetControl(Me), DataTables.GetInt(0) <> 0)
-            ' J's checked value is changed here, before its state is set further down.
-            CheckedSetter.SetChecked(ControlLocatorJ.GetControl(Me), DataTables.GetInt(2) <> 0)
-            SingletonHolder475.SetState(ControlLocatorM.GetControl(Me), DataTables.GetInt(0) <> 0)
-            SingletonHolder475.SetState(ControlLocatorN.GetControl(Me), DataTables.GetInt(0) <> 0)
-            SingletonHolder475.SetState(ControlLocatorL.GetControl(Me), DataTables.GetInt(0) <> 0)
-            SingletonHolder475.SetState(ControlLocatorO.GetControl(Me), DataTables.GetInt(0) <> 0)
-            SingletonHolder475.SetState(ControlLocatorJ.GetControl(Me), DataTables.GetInt(0) <> 0)
-            SingletonHolder475.SetState(ControlLocatorK.GetControl(Me), DataTables.GetInt(0) <> 0)
+            SingletonHolder475.SetState(ControlLocatorAM.GetControl(Me), DataTables.GetInt(0) <> 0)
+            ' AG's checked value is changed here, before its state is set further down.
+            CheckedSetter.SetChecked(ControlLocatorAG.GetControl(Me), DataTables.GetInt(2) <> 0)
+            SingletonHolder475.SetState(ControlLocatorAJ.GetControl(Me), DataTables.GetInt(0) <> 0)
+            SingletonHolder475.SetState(ControlLocatorAK.GetControl(Me), DataTables.GetInt(0) <> 0)
+            SingletonHolder475.SetState(ControlLocatorAI.GetControl(Me), DataTables.GetInt(0) <> 0)
+            SingletonHolder475.SetState(ControlLocatorAL.GetControl(Me), DataTables.GetInt(0) <> 0)
+            SingletonHolder475.SetState(ControlLocatorAG.GetControl(Me), DataTables.GetInt(0) <> 0)
+            SingletonHolder475.SetState(ControlLocatorAH.GetControl(Me), DataTables.GetInt(0) <> 0)
         End If
     End Sub
 

@@ -15,6 +15,8 @@ Public Class OptionsFormBoxesTests
     ' F, H and I are the text fields the other pages fill with numbers: the handlers set their
     ' Enabled (the table's state, false while the tables read zero). Clicking F while E is
     ' unticked disables F with a message; unticking E disables F; clicking H disables H and I.
+    ' Ticking and unticking C sets the grid's drawing options it governs (as .3 does with C), and
+    ' unticking sets the first option's Checked to the table's state.
     <Fact>
     Public Sub TheBoxHandlersSetTheTextFieldsEnabledState()
         Dim s As HostSession = BehindTheLicence.Session()
@@ -37,6 +39,12 @@ Public Class OptionsFormBoxesTests
                     ClickOn(f.TextBox2)
                     Assert.False(f.TextBox2.Enabled)
                     Assert.False(f.balanceInfo_txt.Enabled)
+                    f.GrdLineDraw_opt.Checked = True
+                    Closing(Sub() ClickOn(f.GrdLockLine_cbox))
+                    Closing(Sub() ClickOn(f.GrdLockLine_cbox))
+                    Assert.False(f.GrdLockLine_cbox.Checked)
+                    Assert.False(f.GrdLineDraw_opt.Checked)
+                    Assert.False(f.InputTextBox.Enabled)
                 Finally
                     For Each f As OptionsForm In Application.OpenForms.OfType(Of OptionsForm)().ToList()
                         f.Close()
