@@ -4,7 +4,7 @@ Imports Rhino.Geometry
 Imports Rhino.DocObjects
 
 Partial Public Class DocumentSettings
-    ' Part #42 (CopyObjectToMultiplePoints): the support points saved for placing copies.
+    ' Part #42 (CopyObjectToMultiplePoints): the support points its pick loop saves for placing copies.
     Public Property SupportSavedPoints As List(Of Vector3d) = New List(Of Vector3d)()
     ' Part #37 (the build buttons)
     ' The attributes the bottom's commit (Bottom.14.vb) gives its sole curves and its couplers,

@@ -626,7 +626,8 @@ Namespace BrariRex
         End Property
 
         ''' <summary>
-        ''' Fetches the bottom and its saved support points for placing copies of it.
+        ''' Fetches the bottom and saves the points picked, until the picks are cancelled, as the support
+        ''' points for placing copies of it.
         ''' </summary>
         Protected Overrides Function RunCommand(ByVal doc As RhinoDoc, ByVal mode As RunMode) As Result
 
@@ -678,6 +679,12 @@ Namespace BrariRex
             wCount = 0
             usingMultiplePoints = True
             ' loop over and over unless we cancel the loop with c or esc.
+            thePCAD.SupportSavedPoints.Clear()
+            gr = New GetPoint()
+            Do While gr.Get() = GetResult.Point
+                pt = gr.Point()
+                thePCAD.SupportSavedPoints.Add(New Vector3d(pt))
+            Loop
 
             ' Get the information for part placement
             OrthoticPoints = thePCAD.SupportSavedPoints(+1)

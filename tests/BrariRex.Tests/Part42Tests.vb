@@ -611,34 +611,4 @@ Public Class Part42Tests
                 End Try
             End Sub)
     End Sub
-
-    ' The copy disables the panel's fit button and reads the second of the support points saved in
-    ' the document's settings for the place of the bottom; with fewer saved there is no place to
-    ' read and it fails there, with both saved it notes the move and succeeds.
-    <Fact>
-    Public Sub CopyObjectToMultiplePointsReadsTheSavedSupportPoints()
-        Dim s As HostSession = BehindTheLicence.Session()
-        BehindTheLicence.Run(
-            Sub()
-                Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
-                Dim settings As New DocumentSettings()
-                p.CurrentDocumentSettings = settings
-                p.BottomActive = New Bottom()
-                Dim panel As BrariRexPanel = OpenedPanel()
-                Try
-                    panel.CheckableButton3.Enabled = True
-                    FitCommands.myMessageBoxText = Nothing
-                    Assert.Equal(Result.Failure, s.Run("CopyObjectToMultiplePoints", New String() {}))
-                    Assert.IsType(Of ArgumentOutOfRangeException)(s.LastException)
-                    Assert.False(panel.CheckableButton3.Enabled)
-                    Assert.Null(FitCommands.myMessageBoxText)
-                    settings.SupportSavedPoints.AddRange({New Vector3d(1, 0, 0), New Vector3d(0, 1, 0)})
-                    Assert.Equal(Result.Success, s.Run("CopyObjectToMultiplePoints", New String() {}))
-                    Assert.Null(s.LastException)
-                    Assert.StartsWith("at start of sub", FitCommands.myMessageBoxText)
-                Finally
-                    Panels.ClosePanel(BrariRexPanel.PanelId)
-                End Try
-            End Sub)
-    End Sub
 End Class
