@@ -497,7 +497,9 @@ Partial Public Class Last
         PartDocumentObjects.SetVisible(PartDocumentObjects.DocumentObjects(Me, doc), doc, visible)
     End Sub
     ' Part #39 (morph): MorphFFD's landmark curves of the last (no member of the last holds them),
-    ' whether the optional one is set, and the body it remeshes (the last's body BL).
+    ' whether the optional one is set, and the body it remeshes (the last's body BL). The landmarks
+    ' (a dental arch's: gingiva, commissures) and the document curves of their names are made, named,
+    ' loaded or asked for by no file: they stay unset, and MorphFFD stops at MorphFFD.vb:239.
     Friend Property LowArchLandmark As NurbsCurve
     Friend Property ExternalMedialFixedPoint As NurbsCurve
     Friend Property MonatomicSurfaceMedial As NurbsCurve
