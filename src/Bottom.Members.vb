@@ -115,7 +115,8 @@ Partial Public Class Bottom
             BottomTypeByNumber = value
         End Set
     End Property
-    ' Part #41 (orthotics)
+    ' Part #41 (orthotics): the flatten form's bottom depth and wall style, read by no flattening step:
+    ' FlattenBottomSides offsets by the sole wall's offset (OffsetDistance, below), FlattenSole by none.
     Public Property FlattenDepth As Double
     Public Property LateralWall As String
     ' The bottom is valid when its main body is a valid brep.

@@ -419,6 +419,8 @@ Partial Public Class Last
     End Function
     ' Part #41 (orthotics): the flatten form's depth is the offset FlattenLast lays its pieces out by.
     Public Property FlattenDepth As Double
+    ' Its wall styles are read by no flattening step (FlattenLast, FlattenInsert, FlattenSole and
+    ' FlattenBottomSides read no wall style), nor is their namesake LastWallsFlatteningApproach.
     Public Property MedialWall As String
     Public Property LateralWall As String
     ' The last's pieces as the gaze and flatten commands (CommandEvents) name them.
