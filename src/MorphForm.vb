@@ -183,6 +183,9 @@ Public Class MorphForm
         Else
             dpp.acbm(settings, False)
         End If
+        ' The component is morphed on its layer, the document's component layer, when the morph
+        ' takes it (the form's fourth box, the scripted morph's toggle).
+        currentLast.ComponentLayerToMorph = If(settings.MorphComponent, settings.LayerBottom.Name, Nothing)
         bpn.ybm(SingletonHolder455.szo(), True)
         CommandPrompt2.tny(StringTable.sus(64627) & mf.tvj(settings) & StringTable.sus(58460), True)
 
