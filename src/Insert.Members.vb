@@ -118,15 +118,13 @@ Partial Public Class Insert
     End Property
     ' The orthotic's build (MakeOrthotic): whether there is a scan, the foot's scan object whose id
     ' the import (Foot.Import3DFootModel) and the document read keep, as the insert's scan sections
-    ' are cut from the plug-in's foot (AddSlicedMeshes); its option flag, its parts.
+    ' are cut from the plug-in's foot (AddSlicedMeshes).
     Friend ReadOnly Property HasScan As Boolean
         Get
             Dim foot As Foot = BrariRex.BrariRexPlugIn.Instance.ForefootActive
             Return foot IsNot Nothing AndAlso foot.FootID <> Guid.Empty
         End Get
     End Property
-    Public Property OptionEnabled As Boolean
-    Public Property Parts As Brep()
     ' Part #40 (feet): the part's document objects as the edit-curve command draws, highlights,
     ' selects, shows and hides them (PartDocumentObjects).
     Friend Sub Draw(doc As RhinoDoc)

@@ -1,5 +1,8 @@
 Friend NotInheritable Class InsertPartsReader
-    Friend Shared Function GetParts(o As Insert) As Rhino.Geometry.Brep()
-        Return o.Parts
+    ' The insert's parts: the breps that Insert.25's add step puts beside the body, each named by
+    ' a prefix and its index with its id kept in InsertBodyModifiersIDs, as MakeOrthotic names its
+    ' parts.
+    Friend Shared Function GetParts(o As Insert) As System.Collections.Generic.List(Of Rhino.Geometry.Brep)
+        Return o.InsertBodyModifiers
     End Function
 End Class
