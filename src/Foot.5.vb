@@ -62,7 +62,7 @@ Partial Public Class Foot
         Me.InstepEnd = New Point3d(Me.InstepEndOriginal)
         Me.ToePoint = New Point3d(Me.OriginalToePoint)
         Me.AnklePoint = New Point3d(Me.AnklePointOriginal)
-        Me.BallCenter = New Point3d(Me.BallCenterOriginal)
+        Me.BallCenter = New Point3d(Me.BallCenterStart)
         settings.Preview.Visible = False
         settings.Preview.Refresh()
         ' Drop the adjusted foot and make the original foot active again.

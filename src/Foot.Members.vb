@@ -16,7 +16,6 @@ Partial Public Class Foot
     Public Property Direction As Double
     Public Property BallCenter As Point3d
     Public Property BallCenterStart As Point3d
-    Public Property BallCenterOriginal As Point3d
     Public Property BallCenterX As Double
     Public Property BallCenterId As Guid
     Public Property InstepLength As Double
