@@ -321,7 +321,6 @@ Partial Public Class DocumentSettings
     Public Property IsUpdating As Boolean
     Public Property ManualMode As Boolean
     Public Property ExportEnabled As Boolean
-    Public Property SplitUsingModel As Boolean
     Public Property LayoutRotation As Double
     ' Part #40 (feet): the 2D foot import's choices (Foot.4) and the 3D foot's (Foot.7).
     Public Property CalibrateScale As Boolean

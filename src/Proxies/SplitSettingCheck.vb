@@ -1,5 +1,5 @@
 Friend NotInheritable Class SplitSettingCheck
     Friend Shared Function UseModel(s As DocumentSettings) As Boolean
-        Return s.SplitUsingModel
+        Return s.FlattenComponentBodyRatherThanLast
     End Function
 End Class
