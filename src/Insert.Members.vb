@@ -186,8 +186,13 @@ Partial Public Class Insert
             Return IncludeInsert
         End Get
     End Property
-    ' Part #40 (feet): what lies under the 3D foot when it is placed on the insert (Foot.8).
-    Public Property Enabled As Boolean
+    ' Part #40 (feet): what lies under the 3D foot when it is placed on the insert (Foot.8): the
+    ' insert, while it is included ("With no insert, it is heel height").
+    Friend ReadOnly Property Enabled As Boolean
+        Get
+            Return IncludeInsert
+        End Get
+    End Property
     Public Property ShellCurve As Curve
     ' The design curves (Insert.9): the base point and its offset along the guide curve, the end
     ' heights of the heel and toe points, the top outline, and the two optional markers.
