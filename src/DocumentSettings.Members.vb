@@ -8,8 +8,10 @@ Partial Public Class DocumentSettings
     Public Property SupportSavedPoints As List(Of Vector3d) = New List(Of Vector3d)()
     ' Part #37 (the build buttons)
     ' The attributes the bottom's commit (Bottom.14.vb) gives its sole curves and its couplers,
-    ' Object-typed like the other attribute sets here.
-    Public Property BottomAttributes As Object
+    ' Object-typed like the other attribute sets here. The bottom's are those of LayerBottom.
+    Public Function BottomAttributes() As Object
+        Return SupportAttributes
+    End Function
     Public Property COPAttributes As Object
 
     ' Part #42 (joints, pins and the parts of a shoe)

@@ -268,7 +268,8 @@ Partial Public Class DocumentSettings
 
     ''' <summary>
     ''' Makes each Layer property a layer of doc under the property's name: the layer of that name
-    ''' the document holds already, else a new plain one added to it.
+    ''' the document holds already, else a new plain one added to it; and each ...Attributes set
+    ''' the attributes of the layer declared in the same place of the Layer block.
     ''' </summary>
     Public Sub MakeLayers(ByVal doc As RhinoDoc)
         For Each var In GetType(DocumentSettings).GetProperties()
@@ -278,6 +279,26 @@ Partial Public Class DocumentSettings
                 var.SetValue(Me, doc.Layers(index))
             End If
         Next
+        Dim onLayer = Function(l As Layer) New ObjectAttributes() With {.LayerIndex = l.Index}
+        LastAttributes = onLayer(LayerLast)
+        LastSurfaceAttributes = onLayer(LayerLastSurfaces)
+        LastCurveAttributes = onLayer(LayerLastCurves)
+        LastDimensionsAttributes = onLayer(LayerLastDimensions)
+        LastDimensionLinesAttributes = onLayer(LayerLastDimensionLines)
+        InsertAttributes = onLayer(LayerInsert)
+        InsertSurfaceAttributes = onLayer(LayerInsertSurfaces)
+        InsertCurveAttributes = onLayer(LayerInsertCurves)
+        InsertDimensionsAttributes = onLayer(LayerInsertDimensions)
+        InsertDimensionLinesAttributes = onLayer(LayerInsertDimensionLines)
+        SupportAttributes = onLayer(LayerBottom)
+        SupportSurfaceAttributes = onLayer(LayerHeelSurfaces)
+        SupportCurveAttributes = onLayer(LayerHeelCurves)
+        SupportDimensionsAttributes = onLayer(LayerHeelDimensions)
+        SupportDimensionLinesAttributes = onLayer(LayerHeelDimensionLines)
+        FootAttributes = onLayer(LayerFoot)
+        FootSurfaceAttributes = onLayer(LayerFootSurfaces)
+        FootSurfaceOrigAttributes = onLayer(LayerFootSurfacesOrig)
+        FootCurveAttributes = onLayer(LayerFootCurves)
     End Sub
 
     ''' <summary>

@@ -17,7 +17,6 @@ Public Class Issue48OrthoticTests
                 p.InsertActive = New Insert()
                 p.BottomActive = New Bottom()
                 p.IsInitialized = True
-                p.CurrentDocumentSettings.LastAttributes = New ObjectAttributes()
                 Using f As New MainForm()
                     f.Show()
                     f._radioButton15.Checked = True

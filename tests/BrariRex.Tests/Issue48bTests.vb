@@ -29,7 +29,7 @@ Public Class Issue48bTests
                     Assert.Single(ShownWindows.MessageBoxes(ShownWindows.Closing(Sub() r = s.Run("MakeOrthotic", New String() {}))))
                     Assert.Equal(Result.Success, r)
                     Dim scanId As Guid = s.Doc.Objects.AddMesh(New Mesh())
-                    Assert.Throws(Of NullReferenceException)(Sub() p.ForefootActive.ImportScanFile(s.Doc, "scan.stl"))
+                    Assert.Throws(Of MissingMemberException)(Sub() p.ForefootActive.ImportScanFile(s.Doc, "scan.stl"))
                     Assert.Equal(scanId, p.ForefootActive.FootID)
                     Assert.Equal(Result.Failure, s.Run("MakeOrthotic", New String() {}))
                     Assert.IsType(Of NullReferenceException)(s.LastException)

@@ -76,7 +76,6 @@ Public Class Part36Tests
         p.InsertActive = New Insert()
         p.BottomActive = New Bottom()
         p.IsInitialized = True
-        p.CurrentDocumentSettings.LastAttributes = New ObjectAttributes()
         Return p
     End Function
 

@@ -103,7 +103,7 @@ Public Class Part37Tests
         Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
         p.LastActive = New Last()
         p.BottomActive = New Bottom With {.BottomTypeByNumber = 13, .Bottom2D = Curve(200), .BottomL2D = Curve(90), .BottomR2D = Curve(95), .BottomD2D = Curve(20)}
-        p.CurrentDocumentSettings = New DocumentSettings With {.BottomAttributes = New ObjectAttributes(), .COPAttributes = New ObjectAttributes()}
+        p.CurrentDocumentSettings.COPAttributes = New ObjectAttributes()
         Dim doc As RhinoDoc = RhinoDoc.ActiveDoc
         Dim b As Bottom = p.BottomActive
         Assert.True(b.CommitObject(doc, True))

@@ -40,7 +40,7 @@ Public Class Part37bTests
         p.InsertActive = New Insert()
         p.BottomActive = New Bottom()
         p.ForefootActive = New Foot()
-        For Each attributeSetting In GetType(DocumentSettings).GetProperties().Where(Function(s) s.Name.EndsWith("Attributes") AndAlso s.CanWrite AndAlso (s.PropertyType Is GetType(Object) OrElse s.PropertyType Is GetType(ObjectAttributes)))
+        For Each attributeSetting In GetType(DocumentSettings).GetProperties().Where(Function(s) s.Name.EndsWith("Attributes") AndAlso s.CanWrite AndAlso s.GetValue(p.CurrentDocumentSettings) Is Nothing AndAlso (s.PropertyType Is GetType(Object) OrElse s.PropertyType Is GetType(ObjectAttributes)))
             attributeSetting.SetValue(p.CurrentDocumentSettings, New ObjectAttributes())
         Next
         Return p

@@ -10,7 +10,7 @@ Imports Rhino.UI
 <Collection("UI")>
 Public Class Part42Tests
 
-    Private Shared Function Box(x0 As Double, y0 As Double, z0 As Double, x1 As Double, y1 As Double, z1 As Double) As Brep
+    Friend Shared Function Box(x0 As Double, y0 As Double, z0 As Double, x1 As Double, y1 As Double, z1 As Double) As Brep
         Return Brep.CreateFromBox(New BoundingBox(New Point3d(x0, y0, z0), New Point3d(x1, y1, z1)))
     End Function
 
@@ -23,7 +23,7 @@ Public Class Part42Tests
         BehindTheLicence.Run(
             Sub()
                 Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
-                p.CurrentDocumentSettings = New DocumentSettings() With {.LastAttributes = New ObjectAttributes()}
+                p.CurrentDocumentSettings.CurrentlyEditing = False
                 Dim l As New Last()
                 l.BL = Box(-10, -40, 0, 250, 40, 80)
                 l.CBL = New LineCurve(New Point3d(0, 0, 0), New Point3d(250, 0, 0)).ToNurbsCurve()
@@ -119,7 +119,7 @@ Public Class Part42Tests
         BehindTheLicence.Run(
             Sub()
                 Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
-                p.CurrentDocumentSettings = New DocumentSettings() With {.InsertAttributes = New ObjectAttributes()}
+                p.CurrentDocumentSettings.CurrentlyEditing = False
                 p.InsertActive = New Insert() With {.InsertTop = Box(0, -40, -5, 250, 40, 0)}
                 Dim panel As BrariRexPanel = OpenedPanel()
                 Try
@@ -289,7 +289,7 @@ Public Class Part42Tests
                 End Try
             End Sub)
     End Sub
-    Private Shared Function MockupLast(withPin As Boolean) As Last
+    Friend Shared Function MockupLast(withPin As Boolean) As Last
         Dim l As New Last() With {.MakeSubD = True, .IncludeHangerPullHole = withPin, .HeelHeight = 30, .BLSubD = New SubD()}
         l.CCL = New LineCurve(New Point3d(0, 0, 0), New Point3d(100, 0, 0)).ToNurbsCurve()
         l.CHp = New LineCurve(New Point3d(0, 0, 0), New Point3d(0, 0, 60)).ToNurbsCurve()
@@ -305,7 +305,7 @@ Public Class Part42Tests
         BehindTheLicence.Run(
             Sub()
                 Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
-                p.CurrentDocumentSettings = New DocumentSettings() With {.SupportAttributes = New ObjectAttributes()}
+                p.CurrentDocumentSettings.CurrentlyEditing = False
                 p.LastActive = MockupLast(True)
                 p.BottomActive = New Bottom() With {.IncludeBottom = True, .BodyMain = Box(0, -40, -20, 250, 40, 0)}
                 p.LicenceType = "Pro"
@@ -333,7 +333,7 @@ Public Class Part42Tests
         BehindTheLicence.Run(
             Sub()
                 Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
-                p.CurrentDocumentSettings = New DocumentSettings() With {.SupportAttributes = New ObjectAttributes()}
+                p.CurrentDocumentSettings.CurrentlyEditing = False
                 p.LastActive = MockupLast(False)
                 p.BottomActive = New Bottom() With {.IncludeBottom = True, .BodyMain = Box(0, -40, -20, 250, 40, 0)}
                 p.LicenceType = "Pro"
@@ -398,7 +398,7 @@ Public Class Part42Tests
         BehindTheLicence.Run(
             Sub()
                 Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
-                p.CurrentDocumentSettings = New DocumentSettings() With {.LastAttributes = New ObjectAttributes()}
+                p.CurrentDocumentSettings.CurrentlyEditing = False
                 Dim l As Last = PinLast(s)
                 p.LastActive = l
                 p.LicenceType = "Pro"
@@ -427,7 +427,7 @@ Public Class Part42Tests
         BehindTheLicence.Run(
             Sub()
                 Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
-                p.CurrentDocumentSettings = New DocumentSettings() With {.LastAttributes = New ObjectAttributes()}
+                p.CurrentDocumentSettings.CurrentlyEditing = False
                 Dim l As Last = PinLast(s)
                 l.ManualEstablishSelection = True
                 p.LastActive = l
@@ -462,7 +462,7 @@ Public Class Part42Tests
         BehindTheLicence.Run(
             Sub()
                 Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
-                p.CurrentDocumentSettings = New DocumentSettings() With {.LastAttributes = New ObjectAttributes()}
+                p.CurrentDocumentSettings.CurrentlyEditing = False
                 p.LastActive = AlphaLast(s)
                 p.IsInitialized = True
                 p.LicenceType = "Pro"

@@ -40,7 +40,7 @@ Public Class Part42bTests
             Sub()
                 Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
                 p.IsInitialized = True
-                p.CurrentDocumentSettings = New DocumentSettings() With {.LastAttributes = New ObjectAttributes()}
+                p.CurrentDocumentSettings.CurrentlyEditing = False
                 OpenedPanel()
                 Try
                     Dim plain As Last = JointLast(s)
@@ -74,7 +74,7 @@ Public Class Part42bTests
             Sub()
                 Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
                 p.IsInitialized = True
-                p.CurrentDocumentSettings = New DocumentSettings() With {.LastAttributes = New ObjectAttributes()}
+                p.CurrentDocumentSettings.CurrentlyEditing = False
                 Dim l As Last = JointLast(s)
                 l.ManualEstablishSelection = True
                 p.LastActive = l
@@ -100,7 +100,7 @@ Public Class Part42bTests
             Sub()
                 Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
                 p.IsInitialized = True
-                p.CurrentDocumentSettings = New DocumentSettings() With {.LastAttributes = New ObjectAttributes()}
+                p.CurrentDocumentSettings.CurrentlyEditing = False
                 Dim l As Last = JointLast(s)
                 p.LastActive = l
                 OpenedPanel()
@@ -135,7 +135,7 @@ Public Class Part42bTests
     ' the side plane beyond the form and a first measure; an insert whose top SubD lies as high.
     Friend Shared Function VacuumLast(p As BrariRexPlugIn) As Last
         p.IsInitialized = True
-        p.CurrentDocumentSettings = New DocumentSettings() With {.FormAttributes = New ObjectAttributes(), .VacuumAttributes = New ObjectAttributes(), .InsertAttributes = New ObjectAttributes()}
+        p.CurrentDocumentSettings.FormAttributes = New ObjectAttributes() : p.CurrentDocumentSettings.VacuumAttributes = New ObjectAttributes() : p.CurrentDocumentSettings.CurrentlyEditing = False
         Dim l As New Last() With {.Established = True, .BLSubD = SubD.CreateFromMesh(Quad(10)), .Length = 250, .OverallLastLength = 12.34}
         l.ClosedBrep = Box(0, 0, 0, 100, 50, 10)
         l.ClosedCurve = New LineCurve(New Point3d(0, 0, 0), New Point3d(100, 0, 0)).ToNurbsCurve()

@@ -15,6 +15,7 @@ Public Class Part43Tests
         BehindTheLicence.Session()
         Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
         p.CurrentDocumentSettings = New DocumentSettings()
+        BehindTheLicence.Session()
         p.LicenceType = Nothing
         p.LastActive = New Last()
         p.InsertActive = New Insert()
@@ -285,7 +286,6 @@ Public Class Part43Tests
     Public Sub ApplyingTheOptionsWritesEachFieldIntoItsSettingAndCloses()
         Dim s As HostSession = BehindTheLicence.Session()
         Dim p As BrariRexPlugIn = Active()
-        p.CurrentDocumentSettings.LastAttributes = New Rhino.DocObjects.ObjectAttributes()
         p.LastActive.MakeSubD = True
         Dim panel As BrariRexPanel = OpenedPanel()
         Dim f As OptionsForm = ShownOptions()
