@@ -40,9 +40,25 @@ Partial Public Class Foot
     Public Property ShiftC As Double
     Public Property ShiftD As Double
     Public Property ShiftLimit As Double
+    ' The ball's medial and lateral points that Measure2DFoot measures are the ones the 2D import
+    ' picks (Foot.4), as Adjust2DFootPosture restores them from the import's Original copies.
     Public Property MedialBallPoint As Point3d
+        Get
+            Return MedialPoint
+        End Get
+        Set(value As Point3d)
+            MedialPoint = value
+        End Set
+    End Property
     Public Property MedialBallPointId As Guid
     Public Property LateralBallPoint As Point3d
+        Get
+            Return LateralPoint
+        End Get
+        Set(value As Point3d)
+            LateralPoint = value
+        End Set
+    End Property
     Public Property LateralBallPointId As Guid
     Public Property ArchPoint As Point3d
     Public Property ArchPointOriginal As Point3d
