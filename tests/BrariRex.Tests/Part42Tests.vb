@@ -10,7 +10,7 @@ Imports Rhino.UI
 <Collection("UI")>
 Public Class Part42Tests
 
-    Friend Shared Function Box(x0 As Double, y0 As Double, z0 As Double, x1 As Double, y1 As Double, z1 As Double) As Brep
+    Private Shared Function Box(x0 As Double, y0 As Double, z0 As Double, x1 As Double, y1 As Double, z1 As Double) As Brep
         Return Brep.CreateFromBox(New BoundingBox(New Point3d(x0, y0, z0), New Point3d(x1, y1, z1)))
     End Function
 
@@ -289,7 +289,7 @@ Public Class Part42Tests
                 End Try
             End Sub)
     End Sub
-    Friend Shared Function MockupLast(withPin As Boolean) As Last
+    Private Shared Function MockupLast(withPin As Boolean) As Last
         Dim l As New Last() With {.MakeSubD = True, .IncludeHangerPullHole = withPin, .HeelHeight = 30, .BLSubD = New SubD()}
         l.CCL = New LineCurve(New Point3d(0, 0, 0), New Point3d(100, 0, 0)).ToNurbsCurve()
         l.CHp = New LineCurve(New Point3d(0, 0, 0), New Point3d(0, 0, 60)).ToNurbsCurve()
@@ -317,7 +317,8 @@ Public Class Part42Tests
                     Assert.Null(s.LastException)
                     Assert.False(p.IsSuspended)
                     Assert.True(panel.Parent.Enabled)
-                    Assert.Equal(1, s.Doc.Objects.Count)
+                    ' The support's attributes are the bottom layer's, made with the document's layers.
+                    Assert.Equal(p.CurrentDocumentSettings.LayerBottom.Index, s.Doc.Objects.Single().Attributes.LayerIndex)
                 Finally
                     p.LicenceType = Nothing
                     Panels.ClosePanel(BrariRexPanel.PanelId)
