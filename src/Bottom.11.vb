@@ -968,6 +968,7 @@ Partial Public Class Bottom
 
         End If
 
+        rtn = True
         Return rtn
 
     End Function
