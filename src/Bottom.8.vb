@@ -48,9 +48,8 @@ Partial Public Class Bottom
             innerSection = CurveConverter3.ToNurbsCurve(splitCurves(NumericConstants.GetInt(2)))
         End If
 
-        ' innerSection now holds the inner section joined to the outer one. The connectors and
-        ' ribs below still snap to outerSection on its own.
-        innerSection = CurveJoiner.Join(innerSection, outerSection)
+        ' innerSection stays apart from outerSection: the connectors below end on the inner
+        ' section, the ribs snap to the outer one, and each enters the first network once.
 
         Dim connectorCurves As List(Of Curve) = CurveListFactory.Create()
         Dim parameter As Double
