@@ -72,7 +72,7 @@ Partial Public Class Bottom
         End If
 
         'TOP
-        If (DatosGenerales().dimforBot = True) Then
+        If (DatosGenerales().dimforTop = True) Then
             ' The same swallow-and-skip rule as the bottom group applies, so a missing back or
             ' front dimension also skips every configuration-specific read below.
             Try
@@ -146,7 +146,7 @@ Partial Public Class Bottom
                 RechazoFanRFText = RechazoFanRF.NumericValue.ToString(RechazoFanRFFormat)
 
                 ' This branch reads only the left S1 angle.
-                If (CurrentConfiguration = Configuration.barra2) Or (CurrentConfiguration = Configuration.TripleBarra And BarSpacingLayer = False) Or (CurrentConfiguration = Configuration.V_Base) Then
+                If (CurrentConfiguration = Configuration.TripleBarra And BarSpacingLayer = False) Or (CurrentConfiguration = Configuration.V_Base) Then
                     RechazoFanLS1 = TryCast(doc.Objects.Find(angularFanLS1).Geometry, AngularDimension)
                     RechazoFanLS1Text = RechazoFanLS1.NumericValue.ToString(RechazoFanLS1Format)
                 ElseIf (CurrentConfiguration = Configuration.barra2) Or (CurrentConfiguration = Configuration.TripleBarra And BarSpacingLayer) Then
