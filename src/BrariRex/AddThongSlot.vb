@@ -61,8 +61,11 @@ Public Class AddThongSlot
 
         ' The box cut is applied to the result of the cylinder cut, and only the first piece of
         ' each difference is kept as the new last.
-        shoeLast.Brep = Brep.CreateBooleanDifference(shoeLast.Brep, slotCyli.ToBrep(True, True), DataTables.GetDouble(16))(0)
-        shoeLast.Brep = Brep.CreateBooleanDifference(shoeLast.Brep, slotBox.ToBrep(), DataTables.GetDouble(16))(0)
+        Dim cylCut As Brep() = Brep.CreateBooleanDifference(shoeLast.Brep, slotCyli.ToBrep(True, True), DataTables.GetDouble(16))
+        If cylCut Is Nothing OrElse cylCut.Length = 0 Then Return Result.Failure
+        Dim boxCut As Brep() = Brep.CreateBooleanDifference(cylCut(0), slotBox.ToBrep(), DataTables.GetDouble(16))
+        If boxCut Is Nothing OrElse boxCut.Length = 0 Then Return Result.Failure
+        shoeLast.Brep = boxCut(0)
 
         ' The document object is replaced and ObjectId is updated so that later commands refer to
         ' the new Brep.
