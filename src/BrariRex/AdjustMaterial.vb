@@ -68,15 +68,22 @@ Public Class AdjustMaterial
 
         ' With object snaps off, the picked point stays where clicked instead of jumping to nearby
         ' geometry.
+        Dim old_osnap As Rhino.ApplicationSettings.OsnapModes = Rhino.ApplicationSettings.ModelAidSettings.OsnapModes
         Rhino.ApplicationSettings.ModelAidSettings.OsnapModes = Rhino.ApplicationSettings.OsnapModes.None
 
         Rhino.RhinoApp.RunScript("Ajuste Material", True)
 
         Dim obj_ref As Rhino.DocObjects.RhinoObject = doc.Objects.MostRecentObject()
-        ' The scripted pick must leave a point as the most recent object. Any other geometry makes
-        ' the cast Nothing, and reading Location then fails. The point is only a marker and is
+        ' The scripted pick must leave a point as the most recent object. Any other geometry, or
+        ' none, cancels the command. The point is only a marker and is
         ' deleted below.
-        Dim MAT_REF As Point3d = TryCast(obj_ref.Geometry, Rhino.Geometry.Point).Location
+        Dim pick_pt As Rhino.Geometry.Point = Nothing
+        If obj_ref IsNot Nothing Then pick_pt = TryCast(obj_ref.Geometry, Rhino.Geometry.Point)
+        If pick_pt Is Nothing Then
+            Rhino.ApplicationSettings.ModelAidSettings.OsnapModes = old_osnap
+            Return Rhino.Commands.Result.Cancel
+        End If
+        Dim MAT_REF As Point3d = pick_pt.Location
 
         doc.Objects.Delete(obj_ref, True)
 
@@ -86,9 +93,10 @@ Public Class AdjustMaterial
         Dim MAT_OFFSET As Point3d
         Dim u_par As Double
         Dim v_par As Double
+        Dim found_surf As Boolean = False
 
         ' Only a surface whose closest point lies within 0.01 of the pick is used. If none
-        ' matches, MAT_OFFSET keeps its default of the origin.
+        ' matches, the command is cancelled.
         For Each surf As Surface In Brid.BL.Surfaces
             surf.ClosestPoint(MAT_REF, u_par, v_par)
             Dim surf_pt As Point3d = surf.PointAt(u_par, v_par)
@@ -104,9 +112,15 @@ Public Class AdjustMaterial
                     offset_vect.Reverse()
                     MAT_OFFSET = MAT_REF + offset_vect
                 End If
+                found_surf = True
                 Exit For
             End If
         Next
+
+        If Not found_surf Then
+            Rhino.ApplicationSettings.ModelAidSettings.OsnapModes = old_osnap
+            Return Rhino.Commands.Result.Cancel
+        End If
 
         ' Skips redraws while every layer is edited. Redraw is turned back on once the loop ends.
         doc.Views.RedrawEnabled = False
@@ -320,6 +334,8 @@ Public Class AdjustMaterial
             doc.Views.RedrawEnabled = True
 
             doc.Views.Redraw()
+
+            Rhino.ApplicationSettings.ModelAidSettings.OsnapModes = old_osnap
 
 
             Return Rhino.Commands.Result.Success
