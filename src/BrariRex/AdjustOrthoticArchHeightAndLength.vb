@@ -194,11 +194,11 @@ Public Class AdjustOrthoticArchHeightAndLength
 
             Dim ratio5A As Double = SingletonHolder558.Read(currentInsert) / GeometryMeasurer.Measure(SingletonHolder562.Read(currentInsert))
             Dim ratio5B As Double = SingletonHolder557.Read(currentInsert) / GeometryMeasurer.Measure(SingletonHolder560.Read(currentInsert))
-            ' Segment 5 lengths scale by archFactor alone, with no length option applied. Its
-            ' offset still uses offsetFactor5.
-            Segment5LengthAWriter.Write(currentInsert, SingletonHolder558.Read(currentInsert) + SingletonHolder558.Read(currentInsert) * archFactor)
+            ' Segment 5 lengths scale by archFactor × lengthFactor5. Its
+            ' offset uses offsetFactor5.
+            Segment5LengthAWriter.Write(currentInsert, SingletonHolder558.Read(currentInsert) + SingletonHolder558.Read(currentInsert) * archFactor * lengthFactor5)
             SingletonHolder559.Write(currentInsert, Segment5OffsetReader.Read(currentInsert) + Segment5OffsetReader.Read(currentInsert) * archFactor * offsetFactor5)
-            Segment5LengthBWriter.Write(currentInsert, SingletonHolder557.Read(currentInsert) + SingletonHolder557.Read(currentInsert) * archFactor)
+            Segment5LengthBWriter.Write(currentInsert, SingletonHolder557.Read(currentInsert) + SingletonHolder557.Read(currentInsert) * archFactor * lengthFactor5)
             SingletonHolder563.Write(currentInsert, ArcTangentCalculator.Calculate(SingletonHolder558.Read(currentInsert) / ratio5A))
             SingletonHolder561.Write(currentInsert, ArcTangentCalculator.Calculate(SingletonHolder557.Read(currentInsert) / ratio5B))
 
