@@ -73,19 +73,18 @@ Namespace BrariRex
                                 PP_OrthoticOptions.AcceptNothing(True)
                                 Dim PP_ShowOrthotic As New Rhino.Input.Custom.OptionToggle(InsertVisibleReader.Read(PP_Insert), StringTable.GetString(18406), StringTable.GetString(18422))
                                 PP_OrthoticOptions.AddOptionToggle(StringTable.GetString(18378), PP_ShowOrthotic)
-                                ' Values are rounded to whole numbers for display. Any later
-                                ' option pick writes the rounded value back, even for fields the
-                                ' user left alone: a width of 42.6 is shown as 43 and stored as
-                                ' 43.
-                                Dim PP_Width As New Rhino.Input.Custom.OptionDouble(Math.Round(InsertWidthReader.Read(PP_Insert), 0))
+                                ' Values are taken as stored. Any later option pick writes the
+                                ' value back, even for fields the user left alone, so their
+                                ' stored precision is kept.
+                                Dim PP_Width As New Rhino.Input.Custom.OptionDouble(InsertWidthReader.Read(PP_Insert))
                                 PP_OrthoticOptions.AddOptionDouble(StringTable.GetString(18370), PP_Width)
-                                Dim PP_Length As New Rhino.Input.Custom.OptionDouble(Math.Round(InsertLengthReader.Read(PP_Insert), 0))
+                                Dim PP_Length As New Rhino.Input.Custom.OptionDouble(InsertLengthReader.Read(PP_Insert))
                                 PP_OrthoticOptions.AddOptionDouble(StringTable.GetString(18372), PP_Length)
-                                Dim PP_Height As New Rhino.Input.Custom.OptionDouble(Math.Round(InsertHeightReader.Read(PP_Insert), 0))
+                                Dim PP_Height As New Rhino.Input.Custom.OptionDouble(InsertHeightReader.Read(PP_Insert))
                                 PP_OrthoticOptions.AddOptionDouble(StringTable.GetString(18399), PP_Height)
-                                Dim PP_DistancetoArch As New Rhino.Input.Custom.OptionDouble(Math.Round(InsertXDistanceReader.Read(PP_Insert), 0))
+                                Dim PP_DistancetoArch As New Rhino.Input.Custom.OptionDouble(InsertXDistanceReader.Read(PP_Insert))
                                 PP_OrthoticOptions.AddOptionDouble(StringTable.GetString(18211), PP_DistancetoArch)
-                                Dim PP_ZDistancetoArch As New Rhino.Input.Custom.OptionDouble(Math.Round(InsertZDistanceReader.Read(PP_Insert), 0))
+                                Dim PP_ZDistancetoArch As New Rhino.Input.Custom.OptionDouble(InsertZDistanceReader.Read(PP_Insert))
                                 PP_OrthoticOptions.AddOptionDouble(StringTable.GetString(18237), PP_ZDistancetoArch)
                                 Dim PP_Movement As Integer = PP_OrthoticOptions.AddOption(StringTable.GetString(18193))
 
@@ -140,20 +139,20 @@ Namespace BrariRex
                             Loop
                         ElseIf PP_OrthoticType = StringTable.GetString(18550) Then
                             ' The channel loop follows the same pattern, but has no movement step.
-                            ' Any option pick writes all five channel fields back.
+                            ' Any option pick writes all five channel fields back, as stored.
                             Do
                                 Dim PP_OrthoticChannelOptions As New Rhino.Input.Custom.GetOption()
                                 PP_OrthoticChannelOptions.SetCommandPrompt(StringTable.GetString(18257))
                                 PP_OrthoticChannelOptions.AcceptNothing(True)
                                 Dim PP_ShowOrthoticChannel As New Rhino.Input.Custom.OptionToggle(ChannelVisibleReader.Read(PP_Insert), StringTable.GetString(18406), StringTable.GetString(18422))
                                 PP_OrthoticChannelOptions.AddOptionToggle(StringTable.GetString(18378), PP_ShowOrthoticChannel)
-                                Dim PP_LeftFormFactor As New Rhino.Input.Custom.OptionDouble(Math.Round(LeftFormFactorReader.Read(PP_Insert), 0))
+                                Dim PP_LeftFormFactor As New Rhino.Input.Custom.OptionDouble(LeftFormFactorReader.Read(PP_Insert))
                                 PP_OrthoticChannelOptions.AddOptionDouble(StringTable.GetString(18063), PP_LeftFormFactor)
-                                Dim PP_RightFormFactor As New Rhino.Input.Custom.OptionDouble(Math.Round(RightFormFactorReader.Read(PP_Insert), 0))
+                                Dim PP_RightFormFactor As New Rhino.Input.Custom.OptionDouble(RightFormFactorReader.Read(PP_Insert))
                                 PP_OrthoticChannelOptions.AddOptionDouble(StringTable.GetString(18069), PP_RightFormFactor)
-                                Dim PP_Depth As New Rhino.Input.Custom.OptionDouble(Math.Round(ChannelDepthReader.Read(PP_Insert), 0))
+                                Dim PP_Depth As New Rhino.Input.Custom.OptionDouble(ChannelDepthReader.Read(PP_Insert))
                                 PP_OrthoticChannelOptions.AddOptionDouble(StringTable.GetString(18399), PP_Depth)
-                                Dim PP_ChannelWidth As New Rhino.Input.Custom.OptionDouble(Math.Round(ChannelWidthReader.Read(PP_Insert), 0))
+                                Dim PP_ChannelWidth As New Rhino.Input.Custom.OptionDouble(ChannelWidthReader.Read(PP_Insert))
                                 PP_OrthoticChannelOptions.AddOptionDouble(StringTable.GetString(18165), PP_ChannelWidth)
 
                                 Dim PP_OrthoticChannelResult As Rhino.Input.GetResult = PP_OrthoticChannelOptions.Get()
