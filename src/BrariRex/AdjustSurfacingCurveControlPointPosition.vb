@@ -39,20 +39,20 @@ Namespace BrariRex
 
             ' The stored setting is loaded first so the prompt offers it as the default.
             value = currentLast.FirstControlPointIndex
-            RhinoGet.GetNumber("First control point index", False, value)
+            If RhinoGet.GetNumber("First control point index", False, value) <> Result.Success Then Return Result.Cancel
             ' CInt rounds half to even, so 2.5 becomes index 2 and 3.5 becomes index 4.
             currentLast.FirstControlPointIndex = CInt(value)
 
             value = currentLast.FirstControlPointOffset
-            RhinoGet.GetNumber("Offset", False, value)
+            If RhinoGet.GetNumber("Offset", False, value) <> Result.Success Then Return Result.Cancel
             currentLast.FirstControlPointOffset = value
 
             value = currentLast.SecondControlPointIndex
-            RhinoGet.GetNumber("Second control point index", False, value)
+            If RhinoGet.GetNumber("Second control point index", False, value) <> Result.Success Then Return Result.Cancel
             currentLast.SecondControlPointIndex = CInt(value)
 
             value = currentLast.SecondControlPointOffset
-            RhinoGet.GetNumber("Offset", False, value)
+            If RhinoGet.GetNumber("Offset", False, value) <> Result.Success Then Return Result.Cancel
             currentLast.SecondControlPointOffset = value
 
             Return Result.Success
