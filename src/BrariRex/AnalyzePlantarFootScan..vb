@@ -83,15 +83,15 @@ Namespace BrariRex
             Dim theOutt As Point3d
 
             doc.Views.Redraw()
-            RhinoGet.GetPointOnMesh(id, "The toe", False, theToe)
+            If RhinoGet.GetPointOnMesh(id, "The toe", False, theToe) <> Result.Success Then Return Result.Cancel
             Dim toeid As Guid = doc.Objects.AddPoint(theToe)
 
             doc.Views.Redraw()
-            RhinoGet.GetPointOnMesh(id, "The E", False, theECHO)
+            If RhinoGet.GetPointOnMesh(id, "The E", False, theECHO) <> Result.Success Then Return Result.Cancel
             Dim Eid As Guid = doc.Objects.AddPoint(theECHO)
 
             doc.Views.Redraw()
-            RhinoGet.GetPointOnMesh(id, "The inside", False, theIn)
+            If RhinoGet.GetPointOnMesh(id, "The inside", False, theIn) <> Result.Success Then Return Result.Cancel
             Dim Iid As Guid = doc.Objects.AddPoint(theIn)
 
             doc.Views.Redraw()
@@ -170,29 +170,31 @@ Namespace BrariRex
             ' against the scan.
             shiftedAxis = New Line(vEcho, zAxis, IntTable.GetDouble(0))
 
-            ' Only hits closer than this limit are taken. The limit is an Integer, so each
-            ' accepted distance is rounded before later hits are compared with it.
-            Dim lenralgnt As Integer = IntTable.GetInt(35)
+            ' Only hits closer than this limit are taken. Each accepted distance becomes the
+            ' new limit for later hits.
+            Dim lenralgnt As Double = IntTable.GetInt(35)
             Dim faceIds As Integer() = Nothing
             Dim _meshIntPointArray() As Point3d = Rhino.Geometry.Intersect.Intersection.MeshLine(scanMesh,
                                                                                                  shiftedAxis, faceIds)
-            Dim arcPoint As Point3d
+            Dim arcPoint As Point3d = Point3d.Unset
 
-            ' With no hit inside the limit, arcPoint keeps its default of the origin.
+            ' With no hit inside the limit, arcPoint stays unset and no measurement is drawn.
             For i1 As Integer = 0 To _meshIntPointArray.Length - 1
                 If _meshIntPointArray(i1).DistanceTo(shiftedAxis.ToNurbsCurve().PointAtStart) < lenralgnt Then
-                    lenralgnt = CInt(_meshIntPointArray(i1).DistanceTo(shiftedAxis.ToNurbsCurve().PointAtStart))
+                    lenralgnt = _meshIntPointArray(i1).DistanceTo(shiftedAxis.ToNurbsCurve().PointAtStart)
                     arcPoint = _meshIntPointArray(i1)
                 End If
             Next
 
-            doc.Objects.AddPoint(arcPoint)
-            Dim angleMeasure As Line = New Line(shiftedAxis.ToNurbsCurve().PointAtStart, arcPoint)
-            doc.Objects.AddLine(angleMeasure)
+            If arcPoint.IsValid Then
+                doc.Objects.AddPoint(arcPoint)
+                Dim angleMeasure As Line = New Line(shiftedAxis.ToNurbsCurve().PointAtStart, arcPoint)
+                doc.Objects.AddLine(angleMeasure)
 
-            Dim measuredLength As Double = angleMeasure.Length
+                Dim measuredLength As Double = angleMeasure.Length
 
-            MsgBox("郭长度  " & Math.Round(measuredLength, 1), MsgBoxStyle.OkOnly, "足弓指数")
+                MsgBox("郭长度  " & Math.Round(measuredLength, 1), MsgBoxStyle.OkOnly, "足弓指数")
+            End If
 #End Region
 
 #Region "The medial arc height"
