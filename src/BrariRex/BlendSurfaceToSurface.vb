@@ -50,6 +50,7 @@ Namespace BrariRex
 
 #Region "Declare"
             Dim srcObjRef As ObjRef = Nothing
+            Dim matObjRef As ObjRef = Nothing
             Dim ptmatingsurface As Point3d
             Dim pu, pv As Double
             Dim BlendSurface As NurbsSurface
@@ -59,17 +60,17 @@ Namespace BrariRex
             Dim domain As Interval
 #End Region
 
-            RhinoGet.GetOneObject("Select the surface", False, CType(IntTable.GetInt(9), ObjectType), srcObjRef)
+            If RhinoGet.GetOneObject("Select the surface", False, CType(IntTable.GetInt(9), ObjectType), srcObjRef) <> Result.Success Then Return Result.Cancel
             doc.Objects.UnselectAll()
-            RhinoGet.GetOneObject("Select the mating surface", False, CType(IntTable.GetInt(9), ObjectType), srcObjRef)
+            If RhinoGet.GetOneObject("Select the mating surface", False, CType(IntTable.GetInt(9), ObjectType), matObjRef) <> Result.Success Then Return Result.Cancel
             doc.Views.Redraw()
 
-            MatingSurface = srcObjRef.Surface().ToNurbsSurface()
+            MatingSurface = matObjRef.Surface().ToNurbsSurface()
             doc.Objects.UnselectAll()
             doc.Views.Redraw()
 
             BlendSurface = srcObjRef.Surface().ToNurbsSurface()
-            RhinoGet.GetPoint("Pick a point near the edge", False, ptmatingsurface)
+            If RhinoGet.GetPoint("Pick a point near the edge", False, ptmatingsurface) <> Result.Success Then Return Result.Cancel
             doc.Views.Redraw()
 
             ' Get the surface's closest point to the ptMatingsurface point
