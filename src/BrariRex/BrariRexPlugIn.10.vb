@@ -17,8 +17,8 @@ Partial Public Class BrariRexPlugIn
     Inherits PlugIn
 
     ''' <summary>
-    ''' Sets up the panel, model surfaces, gaps and document settings for doc. DeleteObjects only
-    ''' gates the single cleaner call near the end. AddObjects gates both add blocks. Scriptable
+    ''' Sets up the panel, model surfaces, gaps and document settings for doc. DeleteObjects
+    ''' gates the cleaner call near the end and the second add block. AddObjects gates both add blocks. Scriptable
     ''' feeds one identical comparison that gates the main-tab change, the scripting-state writes
     ''' and the filling of the measurement fields.
     ''' </summary>
@@ -93,16 +93,21 @@ Partial Public Class BrariRexPlugIn
             LastFlagSetter.SetValid(InsertionTile, IntTable.GetInt(0) <> 0)
         End Try
 
-        ' Insert and bottom share one Try. If the insert conversion throws, the bottom conversion
-        ' is skipped as well, and nothing is reported.
+        ' Insert and bottom each have their own Try. A failed conversion is written to the
+        ' command line and the other conversion still runs.
         Try
             If InsertExistenceCheck.Exists(InsertionGrip) Then
                 InsertSubDSetter.Apply(InsertionGrip, SubDConverter.Convert(InsertSurfaceGetter.GetSurface(InsertionGrip)))
             End If
+        Catch ex As System.Exception
+            RhinoApp.WriteLine(ex.Message)
+        End Try
+        Try
             If BrepExistenceCheck.Exists(BottomTile) Then
                 BottomSubDSetter.Apply(BottomTile, SubDConverter.Convert(BottomSurfaceGetter.GetSurface(BottomTile)))
             End If
         Catch ex As System.Exception
+            RhinoApp.WriteLine(ex.Message)
         End Try
 
         Try
@@ -319,12 +324,12 @@ Partial Public Class BrariRexPlugIn
         SettingWriterY.SetValue(DocumentSettings, IntTable.GetInt(0) <> 0)
 
         ' Deletion comes after the first add block and before the second. Whatever it removes, the
-        ' model objects are added again below when AddObjects is set.
+        ' model objects are added again below when AddObjects and DeleteObjects are both set.
         If DeleteObjects Then
             DocumentCleaner.DeleteObjects(doc)
         End If
 
-        If AddObjects Then
+        If AddObjects AndAlso DeleteObjects Then
             LastObjectWriter.AddToDocument(InsertionTile, doc, IntTable.GetInt(0) <> 0)
             If InsertExistenceCheck.Exists(InsertionGrip) Then
                 InsertObjectWriter.AddToDocument(InsertionGrip, doc, IntTable.GetInt(0) <> 0)
