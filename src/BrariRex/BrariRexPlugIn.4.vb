@@ -334,8 +334,10 @@ Partial Public Class BrariRexPlugIn
             If GeometryCache31.GetValue(BottomSettingsSource.Get(Me)) IsNot Nothing Then
                 JsonString60.SetValue(BottomSettingsSource.Get(Me), GeometryJsonSerializer.Serialize(GeometryCache31.GetValue(BottomSettingsSource.Get(Me)), so))
             End If
-            If GeometryCache35.GetValue(BottomSettingsSource.Get(Me)) IsNot Nothing Then
-                JsonString64.SetValue(BottomSettingsSource.Get(Me), GeometryJsonSerializer.Serialize(GeometryCache35.GetValue(BottomSettingsSource.Get(Me)), so))
+            If SubDEnabledCheck.IsEnabled(LastSettingsSource.Get(Me)) Then
+                If GeometryCache35.GetValue(BottomSettingsSource.Get(Me)) IsNot Nothing Then
+                    JsonString64.SetValue(BottomSettingsSource.Get(Me), GeometryJsonSerializer.Serialize(GeometryCache35.GetValue(BottomSettingsSource.Get(Me)), so))
+                End If
             End If
 
             ' GeometryCache42 to 51 map to JsonString71 to 80, one slot apart for each step.
