@@ -214,6 +214,7 @@ Partial Public Class BrariRexPlugIn
             serializedSettings = archive.ReadByteArray()
             memoryStream = New System.IO.MemoryStream(serializedSettings)
             m_displaySettings = New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter()
+            m_displaySettings.Binder = New SettingsTypeBinder()
 
             ' Deserialize the settings according to the type of the object being read
             typeName = Instance.GetType() = LastSettingsSource.GetLast(Me).GetType()
@@ -264,6 +265,35 @@ Partial Public Class BrariRexPlugIn
         Return readResult
 
     End Function
+
+    ''' <summary>
+    ''' The old format holds the plug-in's modules: its own types, the host's geometry and plain
+    ''' values, and lists and dictionaries of them. Any other type in the stream is refused.
+    ''' </summary>
+    Private Class SettingsTypeBinder
+        Inherits System.Runtime.Serialization.SerializationBinder
+        Private Shared ReadOnly PlainTypes As Type() = {GetType(String), GetType(Guid), GetType(Decimal), GetType(DateTime), GetType(TimeSpan), GetType(System.Drawing.Color), GetType(System.Globalization.NumberFormatInfo),
+            GetType(ArrayList), GetType(Hashtable), GetType(List(Of )), GetType(Dictionary(Of ,)), GetType(KeyValuePair(Of ,))}
+        Private Shared ReadOnly Comparers As String() = {"System.Collections.Generic.GenericEqualityComparer`1", "System.Collections.Generic.ObjectEqualityComparer`1", "System.Collections.Generic.EnumEqualityComparer`1"}
+
+        Public Overrides Function BindToType(assemblyName As String, typeName As String) As Type
+            Dim t As Type = Type.GetType(typeName & ", " & assemblyName, AddressOf FindAssembly, Nothing, False)
+            If t Is Nothing OrElse Not IsAllowed(t) Then Throw New System.Runtime.Serialization.SerializationException(typeName)
+            Return t
+        End Function
+
+        ' The plug-in's own types are taken from this build, whatever version wrote the file.
+        Private Shared Function FindAssembly(name As AssemblyName) As Assembly
+            If name.Name = GetType(BrariRexPlugIn).Assembly.GetName().Name Then Return GetType(BrariRexPlugIn).Assembly
+            Return Assembly.Load(name)
+        End Function
+
+        Private Shared Function IsAllowed(t As Type) As Boolean
+            If t.IsArray Then Return IsAllowed(t.GetElementType())
+            If t.IsGenericType AndAlso Not t.IsGenericTypeDefinition Then Return IsAllowed(t.GetGenericTypeDefinition()) AndAlso t.GetGenericArguments().All(AddressOf IsAllowed)
+            Return t.Assembly Is GetType(BrariRexPlugIn).Assembly OrElse t.Assembly Is GetType(RhinoDoc).Assembly OrElse t.IsPrimitive OrElse t.IsEnum OrElse PlainTypes.Contains(t) OrElse Comparers.Contains(t.FullName)
+        End Function
+    End Class
 
 #End Region
 
