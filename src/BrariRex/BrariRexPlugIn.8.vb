@@ -39,6 +39,7 @@ Partial Public Class BrariRexPlugIn
         LayerTable.Delete(CurrentDoc.Layers.FindName(BrariRex.sBoundaryPolyline), True)
         LayerTable.Delete(CurrentDoc.Layers.FindName(BrariRex.sBoundaryPolyline & "_NF"), True)
         LayerTable.Delete(CurrentDoc.Layers.FindName(BrariRex.sLeftoverChannel), True)
+        LayerTable.Delete(CurrentDoc.Layers.FindName(BrariRex.sOpenExtremities), True)
         LayerTable.Delete(CurrentDoc.Layers.FindName(BrariRex.sOpenExtremities & "_NF"), True)
         LayerTable.Delete(CurrentDoc.Layers.FindName(BrariRex.sOuterBorder), True)
         LayerTable.Delete(CurrentDoc.Layers.FindName(BrariRex.sInnerBorder), True)
