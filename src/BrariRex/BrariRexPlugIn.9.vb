@@ -84,26 +84,26 @@ Partial Public Class BrariRexPlugIn
 
         Try
             ' The main view is set first so it still changes if a named view below is missing;
-            ' Find returns Nothing for an absent name, and the resulting exception skips every
-            ' later view.
+            ' Find returns Nothing for an absent name, and such a view is skipped while the
+            ' later views are still set.
             Instance.MainView.ActiveViewport.DisplayMode = RenderingMode
 
             '렌더링모드 설정
             '주심뷰
             Ption = ActiveDoc.Views.Find("Ption", False)
-            Ption.ActiveViewport.DisplayMode = RenderingMode
+            If Ption IsNot Nothing Then Ption.ActiveViewport.DisplayMode = RenderingMode
 
             '결심뷰
             Tisp = ActiveDoc.Views.Find("Tisp", False)
-            Tisp.ActiveViewport.DisplayMode = RenderingMode
+            If Tisp IsNot Nothing Then Tisp.ActiveViewport.DisplayMode = RenderingMode
 
             'Front
             Front = ActiveDoc.Views.Find("Front", False)
-            Front.ActiveViewport.DisplayMode = RenderingMode
+            If Front IsNot Nothing Then Front.ActiveViewport.DisplayMode = RenderingMode
 
             'Right
             Right = ActiveDoc.Views.Find("Right", False)
-            Right.ActiveViewport.DisplayMode = RenderingMode
+            If Right IsNot Nothing Then Right.ActiveViewport.DisplayMode = RenderingMode
 
         Catch ex As Exception
         End Try
@@ -297,10 +297,9 @@ Partial Public Class BrariRexPlugIn
                     attributes = Instance.Settings.ItemDimensionAttributes
                 End If
 
-                ' Each item in e.Selection is cast to LinearDimensionObject as it is read, so the
-                ' first object of another kind throws, the Catch below swallows it, and this pass
-                ' ends without checking the rest of the selection.
-                For Each rhObject As LinearDimensionObject In e.Selection
+                ' Only the LinearDimensionObject items of e.Selection are visited; objects of
+                ' other kinds are skipped, so the rest of the selection is still checked.
+                For Each rhObject As LinearDimensionObject In e.Selection.OfType(Of LinearDimensionObject)()
                     linearDimension = rhObject.LinearDimensionGeometry
 
                     If (Not linearDimension Is Nothing) And (Not rhObject Is Nothing) Then
@@ -322,8 +321,8 @@ Partial Public Class BrariRexPlugIn
                                         ' this pass through the Catch with nothing changed.
                                         Dim lastChar As String = DimensionText.Substring(DimensionText.Length - 1, 1)
                                         Dim unit As String = ""
-                                        If lastChar = "Capital" Then unit = "Capital"
-                                        If lastChar = "Civil" Then unit = "Civil"
+                                        If DimensionText.EndsWith("Capital") Then unit = "Capital"
+                                        If DimensionText.EndsWith("Civil") Then unit = "Civil"
 
                                         Dim dimFrm As EditDimensionForm = EditDimensionForm.GetInstance
                                         dimFrm.DimensionTextBox.Text = linearDimension.Text
@@ -359,7 +358,7 @@ Partial Public Class BrariRexPlugIn
             ' attr, proj and attributes come from the first Try of this iteration, so the angular
             ' and radial passes scan the same holder as the linear pass.
             Try
-                For Each rhObject As AngularDimensionObject In e.Selection
+                For Each rhObject As AngularDimensionObject In e.Selection.OfType(Of AngularDimensionObject)()
                     angularDimension = rhObject.AngularDimensionGeometry
 
                     If (Not angularDimension Is Nothing) And (Not rhObject Is Nothing) Then
@@ -376,8 +375,8 @@ Partial Public Class BrariRexPlugIn
                                         DimensionText = angularDimension.Text
                                         Dim lastChar As String = DimensionText.Substring(DimensionText.Length - 1, 1)
                                         Dim unit As String = ""
-                                        If lastChar = "Capital" Then unit = "Capital"
-                                        If lastChar = "Civil" Then unit = "Civil"
+                                        If DimensionText.EndsWith("Capital") Then unit = "Capital"
+                                        If DimensionText.EndsWith("Civil") Then unit = "Civil"
 
                                         Dim dimFrm As EditDimensionForm = EditDimensionForm.GetInstance
                                         dimFrm.DimensionTextBox.Text = angularDimension.Text
@@ -404,7 +403,7 @@ Partial Public Class BrariRexPlugIn
             End Try
 
             Try
-                For Each rhObject As RadialDimensionObject In e.Selection
+                For Each rhObject As RadialDimensionObject In e.Selection.OfType(Of RadialDimensionObject)()
                     radialDimension = rhObject.RadialDimensionGeometry
 
                     If (Not radialDimension Is Nothing) And (Not rhObject Is Nothing) Then
@@ -421,8 +420,8 @@ Partial Public Class BrariRexPlugIn
                                         DimensionText = radialDimension.Text
                                         Dim lastChar As String = DimensionText.Substring(DimensionText.Length - 1, 1)
                                         Dim unit As String = ""
-                                        If lastChar = "Capital" Then unit = "Capital"
-                                        If lastChar = "Civil" Then unit = "Civil"
+                                        If DimensionText.EndsWith("Capital") Then unit = "Capital"
+                                        If DimensionText.EndsWith("Civil") Then unit = "Civil"
 
                                         Dim dimFrm As EditDimensionForm = EditDimensionForm.GetInstance
                                         dimFrm.DimensionTextBox.Text = radialDimension.Text
