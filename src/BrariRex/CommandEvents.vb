@@ -205,9 +205,9 @@ Namespace BrariRex
 
             sideMeshId = doc.Objects.AddMesh(sideMesh, meshAttributes)
 
-            ' The offset distance is spliced as text between the two script parts. & formats the
-            ' Double with the current culture.
-            RhinoApp.RunScript(StringTable.GetString(1395) & bottomObject.OffsetDistance & StringTable.GetString(1262), False)
+            ' The offset distance is spliced as text between the two script parts. ToString formats the
+            ' Double with the invariant culture.
+            RhinoApp.RunScript(StringTable.GetString(1395) & bottomObject.OffsetDistance.ToString(System.Globalization.CultureInfo.InvariantCulture) & StringTable.GetString(1262), False)
 
             ' The script must leave its output as the newest object, because MostRecentObject is
             ' taken as its result.
