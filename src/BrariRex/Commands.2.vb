@@ -222,7 +222,7 @@ Namespace BrariRex
                 Return Result.Cancel
             End If
 
-            If (doc.Views.ActiveView.RealtimeDisplayMode.Name.ToUpper.Contains(("RealtimeDisplayMode".ToUpper))) Then
+            If (doc.Views.ActiveView.RealtimeDisplayMode.Name.ToUpper.Contains(("BRIDEDOR"))) Then
 
                 ' Mark the command as "has been started"
                 Command_steps.programRunning = Command_steps.statePlaySingleStep
@@ -234,10 +234,10 @@ Namespace BrariRex
 
                     If (Command_steps.lastStep) Then
 
-                        SetAttributesOnFootBottom(insert)
-
                         last = GetFirstLine(plugIn)
                         insert = CreateFoot(plugIn)
+
+                        SetAttributesOnFootBottom(insert)
 
                         saltoParallel = GetLastChoiceOnSalto(insert)
 
