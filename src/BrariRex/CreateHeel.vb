@@ -309,7 +309,7 @@ Public Class CreateHeel
             ' The Boolean result of ClosestPoint is ignored; centerParam is used as returned.
             heelCut1.ClosestPoint(FSCenterLine(FS(ObjInsoleRead())).PointAtEnd, centerParam)
             Dim heelFrameBasePointMain As Point3d = heelCut1.PointAt(centerParam)
-            Dim centerGuide As NurbsCurve = CreateBlendCurve(heelTrans.PointAtEnd, heelFrameBasePointMain, Vector3d.ZAxis, FSCenterLine(FS(ObjInsoleRead())).TangentAtStart, DataTables.GetDouble(94), DataTables.GetDouble(24))
+            Dim centerGuide As NurbsCurve = CreateBlendCurve(heelTrans.PointAtStart, heelFrameBasePointMain, Vector3d.ZAxis, FSCenterLine(FS(ObjInsoleRead())).TangentAtStart, DataTables.GetDouble(94), DataTables.GetDouble(24))
 
             ' All nine curves must meet within the edge tolerance for the network surface to close
             ' against the frame, base and top caps.
