@@ -105,7 +105,10 @@ Namespace BrariRex
             ModelAidSettings.OsnapModes = OsnapModes.None
 
             doc.Views.RedrawEnabled = True
-            Rhino.Input.RhinoGet.GetPoint("メット・パッドの水平面位置を指示してください。", False, LinePointOnBrep)
+            Dim pickResult As Result = Rhino.Input.RhinoGet.GetPoint("メット・パッドの水平面位置を指示してください。", False, LinePointOnBrep)
+            If pickResult <> Result.Success Then
+                Return pickResult
+            End If
 
             Dim mpBrepArray() As Brep = {BrariRexPlugIn.Instance.CreateMetPadInstance.SoleBrep}
             Dim mpPointArray() As Point3d = {LinePointOnBrep}
@@ -135,7 +138,7 @@ Namespace BrariRex
             GtCx = lgth
             lgth = GtCyPre
 
-            ' Redraw stays off through the script and is re-enabled only in the success branch.
+            ' Redraw stays off through the script and is re-enabled before every return below.
             doc.Views.RedrawEnabled = False
 
             ' Keywords and values are concatenated without separators in this order: spacing,
@@ -162,6 +165,7 @@ Namespace BrariRex
             If BrariRexPlugIn.Instance.CreateMetPadInstance.IfContactCheckPending Then
                 If Not BrariRexPlugIn.Instance.CreateMetPadInstance.IsContactingSole(doc) Then
                     MsgBox("MetPadがSoleと接触していません。")
+                    doc.Views.RedrawEnabled = True
                     Return Result.Success
                 End If
                 BrariRexPlugIn.Instance.CreateMetPadInstance.IfContactCheckPending = False
@@ -170,6 +174,7 @@ Namespace BrariRex
             If BrariRexPlugIn.Instance.CreateMetPadInstance.IfOverlapCheckPending Then
                 If Not BrariRexPlugIn.Instance.CreateMetPadInstance.IsOverlapFree(doc, True) Then
                     MsgBox("Failed to create sole.")
+                    doc.Views.RedrawEnabled = True
                     Return Result.Success
                 End If
                 BrariRexPlugIn.Instance.CreateMetPadInstance.IfOverlapCheckPending = False
@@ -180,9 +185,11 @@ Namespace BrariRex
 
             If Not BrariRexPlugIn.Instance.CreateMetPadInstance.IsOverlapFree(doc, False) Then
                 MsgBox("Failed to create sole.")
+                doc.Views.RedrawEnabled = True
                 Return Result.Success
             ElseIf Not BrariRexPlugIn.Instance.CreateMetPadInstance.IsContactingSole(doc) Then
                 MsgBox("MetPadがSoleと接触していません。")
+                doc.Views.RedrawEnabled = True
                 Return Result.Success
             Else
                 ' Replaces the previous pad object and stores the new id for the next run.

@@ -8,7 +8,8 @@ Imports Rhino.UI
 Public Class Round2R2Tests
     ' The plug-in works in the view its settings name first (PopulatePerspectiveView); the settings
     ' hold the host's views from their making, Top first. CreateMetPad names that view and turns it
-    ' to plan, then stops at the projection onto the insert, which the stand-in does not do.
+    ' to plan, then asks for the pad's point; with no answer the pick is cancelled and so is the
+    ' command.
     <Fact>
     Public Sub CreateMetPadWorksInTheFirstViewOfTheSettings()
         Dim s As HostSession = BehindTheLicence.Session()
@@ -20,8 +21,8 @@ Public Class Round2R2Tests
                 p.InsertActive = New Insert()
                 OpenedPanel()
                 Try
-                    Assert.Equal(Result.Failure, s.Run("CreateMetPad", New String() {}))
-                    Assert.IsType(Of IndexOutOfRangeException)(s.LastException)
+                    Assert.Equal(Result.Cancel, s.Run("CreateMetPad", New String() {}))
+                    Assert.Null(s.LastException)
                     Assert.Same(s.Doc.Views.Find("Top", False), p.CreateMetPadView)
                     Assert.True(s.Doc.NamedViews.FindByName("CreateMetPadView") >= 0)
                 Finally
