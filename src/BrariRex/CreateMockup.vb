@@ -92,7 +92,7 @@ Namespace BrariRex
             notReady = (SubDEnabledCheck.IsEnabled(lastData) And BottomEnabledCheck.IsEnabled(bottomData) And CurveKind.GetValue(bottomData) = DataTables.GetDouble(9)) = False
             If notReady Then
                 MsgBox(StringTable.GetString(28019), MsgBoxStyle.OkOnly, StringTable.GetString(28007))
-                Exit Function
+                Return Result.Failure
             End If
 
             ' When this is not set, a block is extruded from a plane surface; otherwise a cylinder

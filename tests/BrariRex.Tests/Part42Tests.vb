@@ -351,8 +351,8 @@ Public Class Part42Tests
     End Sub
 
     ' The mock-up stops quietly for a licence of the table's type whose last has used no credit
-    ' (before the plug-in is resumed), and with a message when the last is no SubD or the bottom
-    ' is not included; each stop ends as a success with nothing added.
+    ' (before the plug-in is resumed), ending as a success, and with a message and Failure when
+    ' the last is no SubD or the bottom is not included; neither stop adds anything.
     <Fact>
     Public Sub CreateMockupStopsForTheLicenceTypeAndForAnUnreadyLast()
         Dim s As HostSession = BehindTheLicence.Session()
@@ -371,7 +371,7 @@ Public Class Part42Tests
                     p.LicenceType = "Pro"
                     Dim r As Result
                     Dim shown As List(Of Shown) = Closing(Sub() r = s.Run("CreateMockup", New String() {}))
-                    Assert.Equal(Result.Success, r)
+                    Assert.Equal(Result.Failure, r)
                     Assert.Single(MessageBoxes(shown))
                     Assert.False(p.IsSuspended)
                     Assert.Equal(0, s.Doc.Objects.Count)
