@@ -221,7 +221,7 @@ Namespace BrariRex
                         Dim pointAttributes As ObjectAttributes
                         Dim pointId As Guid
                         Dim myAnswer As Boolean
-                        Dim closestDistance As Integer
+                        Dim closestDistance As Double
                         Dim faces As Rhino.Geometry.Collections.BrepFaceList
                         Dim faceNormal As Vector3d
                         Dim holeCircle As Circle
@@ -259,9 +259,9 @@ Namespace BrariRex
                         ObjectAddOperator.Delete(DocumentAccess2.GetObjects(doc), pointId, DataTables.GetInt(2) <> 0)
                         ObjectAddOperator.Delete(DocumentAccess2.GetObjects(doc), meshId, DataTables.GetInt(2) <> 0)
 
-                        ' closestDistance is an Integer, so each new closest distance is stored
-                        ' rounded and later faces are compared with that rounded value, not the
-                        ' exact one. If no face comes under the starting value, closestFace stays
+                        ' closestDistance is a Double, so each new closest distance is stored
+                        ' exactly and later faces are compared with that exact value. If no face
+                        ' comes under the starting value, closestFace stays
                         ' Nothing.
                         closestDistance = DataTables.GetInt(37)
 
@@ -287,7 +287,7 @@ Namespace BrariRex
                                 Dim facePoint As Point3d = SurfacePointEvaluator.PointAt(face, faceU, faceV)
                                 Dim distance As Double = PointDistance.GetDistance(LastPinPointReader.GetPinPoint(myLast), facePoint)
                                 If distance < closestDistance Then
-                                    closestDistance = CInt(SingletonHolder465.Round(distance))
+                                    closestDistance = distance
                                     ' The stored face is the first face of what
                                     ' FaceDuplicator.Duplicate returns, not the face being
                                     ' enumerated.
