@@ -714,10 +714,10 @@ Namespace BrariRex
                         CurveSplitter4.tzv(CurveConverter2.tkc(axisLine), BrepReaderD.uzj(currentDocument), IntTable.suz(16), Nothing, axisHits)
                     End If
                 End If
-                Dim lowestZ As Integer = IntTable.suw(37)
+                Dim lowestZ As Double = IntTable.suw(37)
                 For Each hit As Point3d In axisHits
                     If CoordinateZ.tjo(hit) < lowestZ Then
-                        lowestZ = CInt(Fix(SingletonHolder465.tai(CoordinateZ.tjo(hit))))
+                        lowestZ = CoordinateZ.tjo(hit)
                         bottomPoint = New Point3d(hit)
                     End If
                 Next
@@ -847,10 +847,10 @@ Namespace BrariRex
                         CurveSplitter4.tzv(screwLine, BrepReaderD.uzj(currentDocument), IntTable.suz(16), Nothing, screwHits)
                     End If
                 End If
-                Dim lowestScrewZ As Integer = IntTable.suw(37)
+                Dim lowestScrewZ As Double = IntTable.suw(37)
                 For Each screwHit As Point3d In screwHits
                     If CoordinateZ.tjo(screwHit) < lowestScrewZ Then
-                        lowestScrewZ = CInt(Fix(SingletonHolder465.tai(CoordinateZ.tjo(screwHit))))
+                        lowestScrewZ = CoordinateZ.tjo(screwHit)
                         screwBottom = New Point3d(screwHit)
                     End If
                 Next
