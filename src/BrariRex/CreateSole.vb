@@ -73,8 +73,8 @@ Public Class CreateSole
         Dim TopMesh, BottomMesh, SourceMesh As Mesh
         Dim Vector As Vector3d
 
-        ' If neither table comparison holds, SubdividedMesh stays Nothing and the normal
-        ' evaluation below fails.
+        ' If neither table comparison holds, SubdividedMesh stays Nothing and the command
+        ' turns redraw back on and ends before the normal evaluation below.
         If If(FlatSoleReader.GetFlatValue(SingletonHolder535.GetLastSettings(SingletonHolder455.GetInstance())) = IntTable.GetDouble(13), 1, 0) = IntTable.GetInt(0) Then
             TopMesh = MeshFactory.CreateFromBrep(TopBrepReader.GetTopBrep(SingletonHolder535.GetLastSettings(SingletonHolder455.GetInstance())))(IntTable.GetInt(0))
             BottomMesh = MeshFactory.CreateFromBrep(BottomBrepReader.GetBottomBrep(SingletonHolder535.GetLastSettings(SingletonHolder455.GetInstance())))(IntTable.GetInt(0))
@@ -108,6 +108,11 @@ Public Class CreateSole
             ' with a sole offset of 4 gives 8.
             SubdividedMesh = BrepSelector2.ToBrep(CurveOffsetter2.Offset(FaceExtractor.GetFace(BrepAccess.GetFaces(InsoleReader.GetInsole(SingletonHolder456.GetCurrentLast(SingletonHolder455.GetInstance()))), IntTable.GetInt(0)), WedgeHeightReader.GetWedgeHeight(SingletonHolder456.GetCurrentLast(SingletonHolder455.GetInstance())) - SoleOffsetReader.GetLastOffsetSole(SingletonHolder535.GetLastSettings(SingletonHolder455.GetInstance())), IntTable.GetDouble(16)))
 
+        End If
+
+        If SubdividedMesh Is Nothing Then
+            DisplayRefresher.SetRedrawEnabled(SingletonHolder531.GetViews(doc), IntTable.GetInt(2) <> 0)
+            Return CType(IntTable.GetInt(1), Result)
         End If
 
         Vector = VectorOps.NormalAt(FaceExtractor.GetFace(BrepAccess.GetFaces(SubdividedMesh), IntTable.GetInt(0)), IntTable.GetDouble(13), IntTable.GetDouble(13))

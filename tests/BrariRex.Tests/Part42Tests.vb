@@ -215,7 +215,7 @@ Public Class Part42Tests
     ' The sole's base surface comes from the flat-sole meshes (a support plate thickness), else
     ' from the wedge (a front-edge thickness). Redraw is off while it is built. The stand-in
     ' meshes no Brep, so a wedge bottom stops at its mesh; a bottom with neither leaves no base
-    ' surface and stops at its normal.
+    ' surface and ends before its normal with the table's result (zero: Success).
     <Fact>
     Public Sub CreateSoleBuildsItsBaseFromTheWedgeOrFromNothing()
         Dim s As HostSession = BehindTheLicence.Session()
@@ -234,8 +234,8 @@ Public Class Part42Tests
                     Assert.False(p.IsSuspended)
                     s.Doc.Views.RedrawEnabled = True
                     p.BottomActive = New Bottom()
-                    Assert.Equal(Result.Failure, s.Run("CreateSole", New String() {}))
-                    Assert.IsType(Of NullReferenceException)(s.LastException)
+                    Assert.Equal(Result.Success, s.Run("CreateSole", New String() {}))
+                    Assert.Null(s.LastException)
                     Assert.Equal(0, s.Doc.Objects.Count)
                 Finally
                     s.Doc.Views.RedrawEnabled = True
