@@ -110,17 +110,25 @@ Public Class CreateThongHole
         DisplayRefresher.SetRedrawEnabled(SingletonHolder531.GetViews(doc), IntTable.GetInt(2) <> 0)
 
         'Pick Center Hole
-        CommandPrompt.GetPoint(StringTable.GetString(29954), IntTable.GetInt(0) <> 0, CenterPoint)
+        If CommandPrompt.GetPoint(StringTable.GetString(29954), IntTable.GetInt(0) <> 0, CenterPoint) <> Result.Success Then
+            Return Result.Cancel
+        End If
 
         DisplayRefresher.SetRedrawEnabled(SingletonHolder531.GetViews(doc), IntTable.GetInt(0) <> 0)
 
         'Radius
         RadiusA = ScaleCalculator.GetValue(SingletonHolder479.GetScaleSettings(SingletonHolder455.GetInstance())) * IntTable.GetDouble(33)
-        SingletonHolder459.GetNumber(StringTable.GetString(29975), IntTable.GetInt(2) <> 0, RadiusA)
+        If SingletonHolder459.GetNumber(StringTable.GetString(29975), IntTable.GetInt(2) <> 0, RadiusA) = Result.Cancel Then
+            DisplayRefresher.SetRedrawEnabled(SingletonHolder531.GetViews(doc), IntTable.GetInt(2) <> 0)
+            Return Result.Cancel
+        End If
         ' Both radii start from the scale setting times the same table factor before their
         ' prompts. A scale of 1.2 with a factor of 5 gives 6.
         RadiusB = ScaleCalculator.GetValue(SingletonHolder479.GetScaleSettings(SingletonHolder455.GetInstance())) * IntTable.GetDouble(33)
-        SingletonHolder459.GetNumber(StringTable.GetString(30079), IntTable.GetInt(2) <> 0, RadiusB)
+        If SingletonHolder459.GetNumber(StringTable.GetString(30079), IntTable.GetInt(2) <> 0, RadiusB) = Result.Cancel Then
+            DisplayRefresher.SetRedrawEnabled(SingletonHolder531.GetViews(doc), IntTable.GetInt(2) <> 0)
+            Return Result.Cancel
+        End If
 
         ' The ellipse lies in a plane through the picked point. It is extruded and moved along Z,
         ' then capped so the boolean difference gets a closed solid.
@@ -160,8 +168,13 @@ Public Class CreateThongHole
 
         Next
 
-        ' Only the first brep from the difference is kept; an empty result throws here.
-        Int2 = BrepDifferencer.CreateBooleanDifference(ObjectKeyFinder.GetBrep(SingletonHolder457.GetFoot(SingletonHolder455.GetInstance())), Def, IntTable.GetDouble(16))(IntTable.GetInt(0))
+        ' Only the first brep from the difference is kept; an empty result ends the command.
+        Dim Diffs As Brep() = BrepDifferencer.CreateBooleanDifference(ObjectKeyFinder.GetBrep(SingletonHolder457.GetFoot(SingletonHolder455.GetInstance())), Def, IntTable.GetDouble(16))
+        If Diffs Is Nothing OrElse Diffs.Length = 0 Then
+            DisplayRefresher.SetRedrawEnabled(SingletonHolder531.GetViews(doc), IntTable.GetInt(2) <> 0)
+            Return Result.Failure
+        End If
+        Int2 = Diffs(IntTable.GetInt(0))
 
         ' The reference point is recomputed exactly as before, and the same orientation check is
         ' then run on the holed brep.

@@ -89,8 +89,8 @@ Public Class ToeCommandsTests
     End Sub
 
     ' The thong hole reads its centre and two radii, extrudes and caps the ellipse and cuts it
-    ' from the insert's body. The stand-in's difference gives no result, so taking its first
-    ' piece throws before the insert's body, its id or its document object change.
+    ' from the insert's body. The stand-in's difference gives no result, so the command ends
+    ' with Failure before the insert's body, its id or its document object change.
     <Fact>
     Public Sub ThongHoleKeepsTheInsertBodyWhenTheCutGivesNothing()
         Dim s As HostSession = BehindTheLicence.Session()
@@ -117,7 +117,7 @@ Public Class ToeCommandsTests
                     Assert.Equal(Rhino.ApplicationSettings.OsnapModes.None, Rhino.ApplicationSettings.ModelAidSettings.OsnapModes)
                     Assert.False(s.Doc.Views.Find("Top", False).Maximized)
                     Assert.Equal(0, Rhino.Input.InputScript.Count)
-                    Assert.IsType(Of NullReferenceException)(s.LastException)
+                    Assert.Null(s.LastException)
                     Assert.NotNull(s.Doc.Objects.Find(id))
                     Assert.False(p.IsInitialized)
                     Assert.Equal(id, p.InsertActive.InsertBodyID)
