@@ -113,9 +113,15 @@ Public Class CreateToeCrest
     ObjectAddOperator.Delete(DocumentAccess2.GetObjects(doc), endLineId, DataTables.GetInt(2) <> 0)
 
     ' Only one entry of the projection result is kept. A line that misses the insert gives an
-    ' empty array and this index fails.
-    Dim startRail As Curve = CurveProjector.Project(startLine, BrepConverter.ToBrep(SingletonHolder457.GetInsert(SingletonHolder455.GetInstance())), NullVectorSource.GetVector(), DataTables.GetDouble(16))(DataTables.GetInt(0))
-    Dim endRail As Curve = CurveProjector.Project(endLine, BrepConverter.ToBrep(SingletonHolder457.GetInsert(SingletonHolder455.GetInstance())), NullVectorSource.GetVector(), DataTables.GetDouble(16))(DataTables.GetInt(0))
+    ' empty array; the command then sets display refresh back and ends.
+    Dim startRails As Curve() = CurveProjector.Project(startLine, BrepConverter.ToBrep(SingletonHolder457.GetInsert(SingletonHolder455.GetInstance())), NullVectorSource.GetVector(), DataTables.GetDouble(16))
+    Dim endRails As Curve() = CurveProjector.Project(endLine, BrepConverter.ToBrep(SingletonHolder457.GetInsert(SingletonHolder455.GetInstance())), NullVectorSource.GetVector(), DataTables.GetDouble(16))
+    If startRails.Length = 0 OrElse endRails.Length = 0 Then
+      DisplayRefresher.SetEnabled(SingletonHolder531.GetViews(doc), DataTables.GetInt(2) <> 0)
+      Return CType(DataTables.GetInt(1), Result)
+    End If
+    Dim startRail As Curve = startRails(DataTables.GetInt(0))
+    Dim endRail As Curve = endRails(DataTables.GetInt(0))
     ' The circle placement below depends on the end rail's direction after this step.
     If VectorAngleCalculator.GetAngle(CurveTangentProvider.GetTangent(endRail), DefaultPlaneFactory.GetVector()) < DataTables.GetDouble(13) Then
       CurveDisposer.Apply(endRail)

@@ -10,8 +10,9 @@ Public Class ToeCommandsTests
 
     ' The crest sets up the plug-in's view, reads the drawn line back as the newest object and
     ' deletes it before projecting it onto the insert. The stand-in projects nothing, so the
-    ' empty projection fails the index, as a line that misses the insert would. The hidden
-    ' tables give 0, so every switch the command sets is set off.
+    ' projection is empty, as for a line that misses the insert, and the command ends with the
+    ' table's result (zero: Success). The hidden tables give 0, so every switch the command sets
+    ' is set off.
     <Fact>
     Public Sub ToeCrestDeletesTheDrawnLineBeforeItsProjectionOntoTheInsertFails()
         Dim s As HostSession = BehindTheLicence.Session()
@@ -29,9 +30,9 @@ Public Class ToeCommandsTests
                     s.Doc.Views.Find("Top", False).Maximized = True
                     Dim id As Guid = s.Doc.Objects.AddCurve(New LineCurve(New Point3d(0, 0, 0), New Point3d(10, 0, 0)))
                     Rhino.ApplicationSettings.ModelAidSettings.OsnapModes = Rhino.ApplicationSettings.OsnapModes.Near
-                    Assert.Equal(Result.Failure, s.Run("CreateToeCrest", New String() {}))
+                    Assert.Equal(Result.Success, s.Run("CreateToeCrest", New String() {}))
                     Assert.Equal(Rhino.ApplicationSettings.OsnapModes.None, Rhino.ApplicationSettings.ModelAidSettings.OsnapModes)
-                    Assert.IsType(Of IndexOutOfRangeException)(s.LastException)
+                    Assert.Null(s.LastException)
                     Assert.Null(s.Doc.Objects.Find(id))
                     Assert.False(p.IsInitialized)
                     Assert.Same(s.Doc, p.Doc)
