@@ -89,9 +89,11 @@ Public Class CreateToeRidge
 
     OsnapSettings.SetModes(CType(DataTables.GetInt(4), OsnapModes))
     Dim LinePoint1 As Point3d
-    CommandPrompt.GetPoint(StringTable.GetString(28946), DataTables.GetInt(0) <> 0, LinePoint1)
+    Dim getResult As Result = CommandPrompt.GetPoint(StringTable.GetString(28946), DataTables.GetInt(0) <> 0, LinePoint1)
+    If getResult <> Result.Success Then Return getResult
     Dim LinePoint2 As Point3d
-    CommandPrompt.GetPoint(StringTable.GetString(29010), DataTables.GetInt(0) <> 0, LinePoint2)
+    getResult = CommandPrompt.GetPoint(StringTable.GetString(29010), DataTables.GetInt(0) <> 0, LinePoint2)
+    If getResult <> Result.Success Then Return getResult
 
     Dim StartPoint As Point3d
     Dim EndPoint As Point3d
@@ -118,7 +120,8 @@ Public Class CreateToeRidge
 
     Dim NPCDepth As Double = ScaleCalculator.GetScale(SingletonHolder479.GetScaleSource(SingletonHolder455.GetInstance())) * DataTables.GetDouble(10)
     ' The scaled depth is only the default. A number entered by the user replaces it.
-    SingletonHolder459.GetNumber(StringTable.GetString(28927), DataTables.GetInt(0) <> 0, NPCDepth)
+    getResult = SingletonHolder459.GetNumber(StringTable.GetString(28927), DataTables.GetInt(0) <> 0, NPCDepth)
+    If getResult <> Result.Success Then Return getResult
 
     ' Both picks are snapped onto the edge, since the user may click off the curve.
     CurveParameterFinder.ClosestPoint(StartLinecrv, EndPoint, curveParameter)
