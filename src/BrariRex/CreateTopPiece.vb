@@ -71,6 +71,10 @@ Public Class CreateTopPiece
         ' difference.
         Dim cutterBox As Brep = cutterBrep.Faces(0).CreateExtrusion(pathCurve, True)
         Dim topBrep As Brep = BrepFunctions.BooleanDifference(doc, bottomData.SoleBrep, cutterBox, False, False)
+        ' A cut that gives no piece has no bottom edges either, and ends the command as below.
+        If topBrep Is Nothing Then
+            Return CType(DataTables.GetInt(1), Result)
+        End If
 
         ' Bordas da base
         Dim bottomEdges As New List(Of Curve)
@@ -89,6 +93,9 @@ Public Class CreateTopPiece
 
         ' At least two bottom edges are needed. Only the first two are joined, and only the first
         ' joined curve is used.
+        If bottomEdges.Count < 2 Then
+            Return CType(DataTables.GetInt(1), Result)
+        End If
         Dim edgeCurves As Curve() = New Curve() {bottomEdges(0), bottomEdges(1)}
         Dim joinedCurve As NurbsCurve = Curve.JoinCurves(edgeCurves, DataTables.GetDouble(21))(0).ToNurbsCurve()
         Dim outlineCurve As NurbsCurve
@@ -112,6 +119,9 @@ Public Class CreateTopPiece
         Dim projectedCurve As Curve = Curve.ProjectToPlane(outlineCurve, basePlane)
         Dim soleBrep As Brep = Surface.CreateExtrusion(projectedCurve, New Vector3d(DataTables.GetDouble(13), DataTables.GetDouble(13), -bottomData.Thickness)).ToBrep()
         soleBrep = soleBrep.CapPlanarHoles(DataTables.GetDouble(16))
+        If soleBrep Is Nothing Then
+            Return CType(DataTables.GetInt(1), Result)
+        End If
         doc.Objects.AddBrep(soleBrep)
         doc.Views.Redraw()
         Return Result.Success

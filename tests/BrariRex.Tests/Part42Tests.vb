@@ -89,9 +89,10 @@ Public Class Part42Tests
             End Sub)
     End Sub
 
-    ' With a thickness the sole is cut by a box swept along X. An edge counts as a bottom edge
-    ' only below the piece's lowest Z plus the table's tolerance (zero here), so none does and the
-    ' outline finds no first edge; the cut's helper objects are gone from the document.
+    ' With a thickness the sole is cut by a box swept along X. The stand-in runs no boolean script,
+    ' so the cut gives no piece with bottom edges (an edge counts only below the piece's lowest Z
+    ' plus the table's tolerance, zero here), and the command ends with the table's result (zero:
+    ' Success) before the outline; the cut's helper objects are gone from the document.
     <Fact>
     Public Sub CreateTopPieceCutsTheSoleAndLooksForItsBottomEdges()
         Dim s As HostSession = BehindTheLicence.Session()
@@ -102,8 +103,8 @@ Public Class Part42Tests
                 p.BottomActive = New Bottom() With {.TopPieceThickness = 6, .SoleBottom = Box(0, -30, -10, 80, 30, 0)}
                 OpenedPanel()
                 Try
-                    Assert.Equal(Result.Failure, s.Run("CreateTopPiece", New String() {}))
-                    Assert.IsType(Of ArgumentOutOfRangeException)(s.LastException)
+                    Assert.Equal(Result.Success, s.Run("CreateTopPiece", New String() {}))
+                    Assert.Null(s.LastException)
                     Assert.Equal(0, s.Doc.Objects.Count)
                 Finally
                     Panels.ClosePanel(BrariRexPanel.PanelId)
