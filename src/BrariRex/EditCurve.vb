@@ -95,6 +95,7 @@ Namespace BrariRex
           ' is loaded, so no model state is changed.
           If SingletonHolder477.HasUnitError(cvDocumentSettings) Then
             SingletonHolder478.ShowMessage(StringTable.GetString(29308), CType(IntTable.GetInt(0), MsgBoxStyle), StringTable.GetString(29386))
+            CommandState.SetReady(IntTable.GetInt(2) <> 0)
             commandResult = CType(IntTable.GetInt(1), Result)
           Else
             ' Order matters here: the document is attached first, then saved data is loaded into
@@ -140,9 +141,15 @@ Namespace BrariRex
             ' The current selection is stored in the settings before the picked names are read.
             SelectionStore.SetSelection(SingletonHolder476.GetSettings(SingletonHolder455.GetMainControl()), SelectionReader.GetSelection())
 
-            ' An empty pick only restores the ready state. No controls are reset and no result
-            ' value is assigned on this path.
+            ' An empty pick disables the selector controls again and restores the ready state. No
+            ' result value is assigned on this path.
             If footHalluxMeshClusterCurves Is Nothing Then
+              FlagSetter.SetEnabled(SurfaceSelector2.GetControl(SingletonHolder476.GetSettings(SingletonHolder455.GetMainControl())), IntTable.GetInt(0) <> 0)
+              ObjectSetter.Refresh(SurfaceSelector2.GetControl(SingletonHolder476.GetSettings(SingletonHolder455.GetMainControl())))
+              FlagSetter.SetEnabled(TextSelector.GetControl(SingletonHolder476.GetSettings(SingletonHolder455.GetMainControl())), IntTable.GetInt(0) <> 0)
+              ObjectSetter.Refresh(TextSelector.GetControl(SingletonHolder476.GetSettings(SingletonHolder455.GetMainControl())))
+              FlagSetter.SetEnabled(CurveSelector.GetControl(SingletonHolder476.GetSettings(SingletonHolder455.GetMainControl())), IntTable.GetInt(0) <> 0)
+              ObjectSetter.Refresh(CurveSelector.GetControl(SingletonHolder476.GetSettings(SingletonHolder455.GetMainControl())))
               CommandState.SetReady(IntTable.GetInt(2) <> 0)
             Else
               Dim crv As ObjRef() = footHalluxMeshClusterCurves
