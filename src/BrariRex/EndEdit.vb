@@ -86,9 +86,11 @@ Namespace BrariRex
                 SingletonHolder473.SetBusy(SingletonHolder455.GetPlugIn(), IntTable.GetInt(0) <> 0)
                 SingletonHolder475.SetLocked(SingletonHolder474.GetPanel(SingletonHolder455.GetPlugIn().m_UserControl), IntTable.GetInt(2) <> 0)
                 DisplayRefresher.SetRedraw(SingletonHolder531.GetViews(doc), IntTable.GetInt(0) <> 0)
-                ' Returning here leaves the busy flag, panel lock and redraw as set just above.
+                ' Returning here leaves the busy flag and panel lock as set just above, and switches
+                ' redraw back on.
                 If If(SingletonHolder477.IsEditing(SingletonHolder476.GetMainForm(SingletonHolder455.GetPlugIn())), 1, 0) = IntTable.GetInt(0) Then
                     SingletonHolder478.ShowMessage(StringTable.GetString(29403), CType(IntTable.GetInt(0), MsgBoxStyle), StringTable.GetString(29280))
+                    DisplayRefresher.SetRedraw(SingletonHolder531.GetViews(doc), IntTable.GetInt(2) <> 0)
                     Return CType(IntTable.GetInt(1), Rhino.Commands.Result)
                 Else
                     CursorState.SetState(IntTable.GetInt(0) <> 0)
