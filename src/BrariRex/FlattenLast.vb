@@ -72,7 +72,7 @@ Namespace BrariRex
       Dim WhatInsert As Insert = SingletonHolder457.GetCurrentInsert(SingletonHolder455.GetPlugin())
       Dim DocSet As DocumentSettings = SingletonHolder476.GetDocumentSettings(SingletonHolder455.GetPlugin())
       SingletonHolder529.ClearTempLayers(SingletonHolder455.GetPlugin(), doc)
-      ' Redraw is switched back on only at the end of this method.
+      ' Redraw is switched back on before every return below.
       SingletonHolder534.SetRedraw(SingletonHolder455.GetPlugin(), False)
       DisplayRefresher.SetRedrawEnabled(SingletonHolder531.GetViews(doc), False)
       ' PrepareLastWalls must run before the walls are read below. LastWallsNoAnkle and
@@ -106,6 +106,7 @@ Namespace BrariRex
         ' Without a curve on the layout layer this returns Success after the message, not Failure.
         If Not CheckCurvesOnLayoutLayer(doc) Then
           MsgBox(StringTable.GetString(2582), MsgBoxStyle.OkOnly, Nothing)
+          DisplayRefresher.SetRedrawEnabled(SingletonHolder531.GetViews(doc), True)
           Return Result.Success
         End If
       End If
@@ -210,6 +211,10 @@ Namespace BrariRex
       ' CreateMeanForm returns Nothing when either outline splits into no pieces. The transforms
       ' and add below need a curve.
       Dim MeanFormCurve As Curve = CreateMeanForm(doc, MirroredPoly, FrontUpperPoly, IntTable.GetDouble(38))
+      If MeanFormCurve Is Nothing Then
+        DisplayRefresher.SetRedrawEnabled(SingletonHolder531.GetViews(doc), True)
+        Return Result.Failure
+      End If
       Dim MeanFormXform As Transform = RotationFactory.Create(Side * IntTable.GetDouble(31) / IntTable.GetDouble(1), OriginProvider.GetOrigin())
       BrepEditor.Apply(MeanFormCurve, MeanFormXform)
       ' The mean form gets the same X shift as the upper pieces. Its Y offset is the full layout
@@ -268,8 +273,9 @@ Namespace BrariRex
         Dim FirstMaxX As Double = PointXReader2.GetX(CheckPt)
         CheckBox = BoundingBoxFactory.Create(CutPieces(1), True)
         CheckPt = BoundingBoxCurveReader.GetMax(CheckBox)
-        ' The piece whose box reaches further in +X is kept, which is the piece ahead of the cut.
-        ' Split must return two pieces.
+        ' The flag is the last's chop toe, whose plane cuts the toe off (the last's own cutter
+        ' takes all ahead of its cut point), so the piece whose box reaches less far in +X, the
+        ' one behind the cut, is kept. Split must return two pieces.
         If FirstMaxX < PointXReader2.GetX(CheckPt) Then
           WhatBrep = CutPieces(0)
         Else
@@ -729,7 +735,7 @@ Namespace BrariRex
         Dim FirstMaxX As Double = PointXReader2.GetX(ShoeStartZeroPt)
         CutPiecesBBox = BoundingBoxFactory.Create(AboutZeroRayCrv(1), True)
         ShoeStartZeroPt = BoundingBoxCurveReader.GetMax(CutPiecesBBox)
-        ' Like the insole, the piece ahead of the heel cut plane (larger max X) is kept.
+        ' Like the insole, the piece behind the chop toe's plane (smaller max X) is kept.
         If FirstMaxX < PointXReader2.GetX(ShoeStartZeroPt) Then
           MovedPiece = AboutZeroRayCrv(0)
         Else
@@ -874,9 +880,9 @@ Namespace BrariRex
         Dim LineObject As RhinoObject = ObjectLookup.Find(DocumentAccess2.GetObjects(doc), LineGuid)
         Dim FlatCrv As Curve = TryCast(DimensionCaster.GetGeometry(LineObject), Curve)
         ' The rebuild point count grows with curve length: length divided by
-        ' IntTable.GetDouble(58), rounded, at degree 3. Very short curves round toward zero
-        ' points.
-        FlatCrv = CurveOffsetter.Rebuild(FlatCrv, CInt(SingletonHolder464.Round(CurveLengthCalculator.GetLength(FlatCrv) / IntTable.GetDouble(58), 0)), 3, False)
+        ' IntTable.GetDouble(58), rounded, at degree 3. Very short curves are held at four
+        ' points, the least a degree-3 rebuild takes.
+        FlatCrv = CurveOffsetter.Rebuild(FlatCrv, Math.Max(4, CInt(SingletonHolder464.Round(CurveLengthCalculator.GetLength(FlatCrv) / IntTable.GetDouble(58), 0))), 3, False)
         Dim LineTypeIndex As Integer = LinetypeIndexGetter.GetIndex(ObjectAccessor.GetAttributes(LineObject))
         ObjectAddOperator.Select(DocumentAccess2.GetObjects(doc), LineGuid, True)
         Dim LineType As Linetype = LinetypeItem.GetLinetype(LinetypeTableAccess.GetLinetypes(doc), LineTypeIndex)
@@ -1265,7 +1271,8 @@ Namespace BrariRex
       Dim MedialCorners As List(Of Point3d) = GetSharpCorners(medialForm, thresholdDeg)
       Dim LateralCorners As List(Of Point3d) = GetSharpCorners(lateralForm, thresholdDeg)
       ' Registration is a pure translation of the lateral form. It applies only when both forms
-      ' have the same number of sharp corners; otherwise the lateral form comes back untouched.
+      ' have the same nonzero number of sharp corners; otherwise the lateral form comes back
+      ' untouched.
       Dim RegisteredLateral As Polyline = RegisterPolylines(MedialCorners, LateralCorners, lateralForm)
       ' Corners are found again on the registered copy, because the split below must use points
       ' that lie on that copy.
@@ -1411,7 +1418,7 @@ Namespace BrariRex
         Dim FirstPt As Point3d = pl(0)
         If ControlPointFinder.DistanceTo(FirstPt, pl(LastIndex)) = 0 Then LastIndex = LastIndex - 1
         Dim StartIndex As Integer = 0
-        Dim PrevIndex As Integer = LastIndex - 1
+        Dim PrevIndex As Integer = LastIndex
         Dim NextIndex As Integer = 1
         Dim InVector As Vector3d = PointDifferenceCalculator.Subtract(pl(StartIndex), pl(PrevIndex))
         Dim OutVector As Vector3d = PointDifferenceCalculator.Subtract(pl(NextIndex), pl(StartIndex))
@@ -1426,8 +1433,8 @@ Namespace BrariRex
     ''' Translates the lateral outline so its corner centroid matches the medial one.
     ''' </summary>
     Public Function RegisterPolylines(medialCorners As List(Of Point3d), lateralCorners As List(Of Point3d), lateral As Polyline) As Polyline
-      If medialCorners.Count <> lateralCorners.Count Then
-        ' The same Polyline instance is returned, not a copy, when corner counts differ.
+      If medialCorners.Count <> lateralCorners.Count OrElse medialCorners.Count = 0 Then
+        ' The same Polyline instance is returned, not a copy, when corner counts differ or are zero.
         Return lateral
       End If
       ' Corner centroid as a plain average. For example, medial corners (0,0,0) and (10,0,0)
