@@ -33,6 +33,9 @@ Namespace BrariRex
         BrariRexPlugIn.Instance.m_UserControl.Parent.Enabled = False
         Dim ObjectRef As Rhino.DocObjects.ObjRef
         ObjectPicker.SelectObject("Select Object", False, Rhino.DocObjects.ObjectType.AnyObject, ObjectRef)
+        If ObjectRef Is Nothing Then
+            Return Rhino.Commands.Result.Cancel
+        End If
         ' Shows the picked object's id as text.
         MsgBox(ObjectRef.ObjectId.ToString())
         MsgBox("")
