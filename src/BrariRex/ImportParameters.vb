@@ -70,6 +70,7 @@ Public Class ImportParameters
             Dim iOption As Rhino.Commands.Result = Rhino.Input.RhinoGet.GetInteger(StringTable.Language(181),
                 DataTables.GetInt(0) <> 0,
                 iMenu2)
+            If iOption <> Rhino.Commands.Result.Success Then Return iOption
             ' keepCurve is asked only for the two values that rewrite the last's parameters.
             ' Otherwise it stays False.
             If iMenu2 = DataTables.GetInt(2) Or iMenu2 = DataTables.GetInt(1) Then
