@@ -55,7 +55,7 @@ Public Class ChangeBottomStyle
         ' 3.5 becomes 4.
         Dim bottomStyle As Integer = 2
         Dim number As Double = bottomStyle
-        RhinoGet.GetNumber("", False, number)
+        If RhinoGet.GetNumber("", False, number) <> Result.Success Then Return Result.Cancel
         bottomStyle = CInt(number)
         ' Only 0, 1, 2 and 4 pass. Any other number shows a message and ends with Success before
         ' Bottom is touched.
@@ -87,7 +87,7 @@ Public Class ChangeBottomStyle
         ' returns after the bottom style is already applied, so that change stays.
         Dim edgeStyle As Integer = 2
         number = edgeStyle
-        RhinoGet.GetNumber("", False, number)
+        If RhinoGet.GetNumber("", False, number) <> Result.Success Then Return Result.Cancel
         edgeStyle = CInt(number)
         Dim invalidEdgeStyle As Boolean = edgeStyle <> 0 And edgeStyle <> 2 And edgeStyle <> 4 And edgeStyle <> 1
         If invalidEdgeStyle Then
@@ -154,7 +154,7 @@ Public Class ChangeToeStyle
         Dim lastModel As Last = BrariRexPlugIn.Instance.Last
         Dim toeStyle As Integer = 2
         Dim number As Double = toeStyle
-        RhinoGet.GetNumber("", False, number)
+        If RhinoGet.GetNumber("", False, number) <> Result.Success Then Return Result.Cancel
         toeStyle = CInt(number)
         ' Accepted toe styles are -1, 2, 4, 17, 18 and 19. After CInt rounding, 17.5 becomes 18.
         Dim invalidToeStyle As Boolean = toeStyle <> -1 And toeStyle <> 2 And toeStyle <> 4 And _
