@@ -4,6 +4,7 @@ Imports Rhino.DocObjects
 Imports Rhino.Geometry
 Imports Rhino.Input
 Imports Rhino.Input.Custom
+Imports System.Linq
 
 Namespace BrariRex
     <CommandStyle(Style.ScriptRunner)>
@@ -80,7 +81,7 @@ Namespace BrariRex
             Next
             If shankCurve Is Nothing Then
                 MsgBox("No shank object(s) in shoe shanks/uv layer.", MsgBoxStyle.OkOnly, "Aborting")
-                Exit Function
+                Return Result.Failure
             End If
 
             'Project the shank onto a horizontal plane and offset it.
@@ -90,9 +91,13 @@ Namespace BrariRex
             shankPlane = New Plane(New Plane(BoundingBoxMin.GetMin(bounds), NullVectorSource.GetVector()))
             projectedCurve = CurveFactory.ProjectToPlane(shankCurve, shankPlane)
             rebuiltCurve = CurveOffsetter.Rebuild(projectedCurve, DataTables.GetInt(3), DataTables.GetInt(1), True)
-            ' Only the first offset piece is kept; an empty result throws
-            ' IndexOutOfRangeException.
-            offsetCurve = CurveOffsetHelper.Offset(rebuiltCurve, shankPlane, OffsetDistanceReader.GetDistance(bottomData), DataTables.GetDouble(16), CType(DataTables.GetInt(4), CurveOffsetCornerStyle))(0)
+            ' Only the first offset piece is kept; an empty result aborts the command.
+            Dim offsetPieces = CurveOffsetHelper.Offset(rebuiltCurve, shankPlane, OffsetDistanceReader.GetDistance(bottomData), DataTables.GetDouble(16), CType(DataTables.GetInt(4), CurveOffsetCornerStyle))
+            If offsetPieces Is Nothing OrElse offsetPieces.Length = 0 Then
+                MsgBox("The shank curve could not be offset.", MsgBoxStyle.OkOnly, "Aborting")
+                Return Result.Failure
+            End If
+            offsetCurve = offsetPieces(0)
             bounds = BoundingBoxFactory.GetBoundingBox(offsetCurve, True)
             boxPoint = BoundingBoxCurveReader.GetCenter(bounds)
             Dim offsetX As Double = PointXReader2.GetX(boxPoint)
@@ -103,7 +108,12 @@ Namespace BrariRex
             ' triggers a second offset to the other side.
             isOutside = offsetX < PointXReader2.GetX(boxPoint)
             If isOutside Then
-                offsetCurve = CurveOffsetHelper.Offset(rebuiltCurve, shankPlane, -OffsetDistanceReader.GetDistance(bottomData), DataTables.GetDouble(16), CType(DataTables.GetInt(4), CurveOffsetCornerStyle))(0)
+                offsetPieces = CurveOffsetHelper.Offset(rebuiltCurve, shankPlane, -OffsetDistanceReader.GetDistance(bottomData), DataTables.GetDouble(16), CType(DataTables.GetInt(4), CurveOffsetCornerStyle))
+                If offsetPieces Is Nothing OrElse offsetPieces.Length = 0 Then
+                    MsgBox("The shank curve could not be offset.", MsgBoxStyle.OkOnly, "Aborting")
+                    Return Result.Failure
+                End If
+                offsetCurve = offsetPieces(0)
             End If
 
             'Move the offset curve down and extrude it into a closed brep.
@@ -121,16 +131,15 @@ Namespace BrariRex
                 layerIndex = LayerIndexReader.GetIndex(LayerFinder.Find(DocumentAccess3.GetLayers(doc), StringTable.GetString(18811)))
             Catch ex As Exception
                 MsgBox(StringTable.GetString(18800), MsgBoxStyle.OkOnly, "Aborting")
-                Exit Function
+                Return Result.Failure
             End Try
 
             CommandPrompt2.SetPrompt(StringTable.GetString(18591), False)
             selectedObjects = SelectedObjectsReader.GetSelected(DocumentAccess2.GetObjects(doc), False, False)
-            ' Only Nothing aborts. An empty sequence passes and leaves lowestZ at its starting
-            ' value.
-            If selectedObjects Is Nothing Then
+            ' Nothing or an empty sequence aborts.
+            If selectedObjects Is Nothing OrElse Not selectedObjects.Any() Then
                 MsgBox(StringTable.GetString(18629), MsgBoxStyle.OkOnly, "Aborting")
-                Exit Function
+                Return Result.Failure
             End If
 
             Dim objects As List(Of RhinoObject) = RhinoObjectListFactory.Create()

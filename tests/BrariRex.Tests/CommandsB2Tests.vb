@@ -254,7 +254,7 @@ Public Class CommandsB2Tests
                     Dim count As Integer = s.Doc.Objects.Count
                     Dim r As Result
                     Dim shown As List(Of Shown) = Closing(Sub() r = s.Run("MakeComponent", New String() {}))
-                    Assert.Equal(Result.Success, r)
+                    Assert.Equal(Result.Failure, r)
                     Assert.Single(MessageBoxes(shown))
                     Assert.False(p.IsSuspended)
                     Assert.True(panel.Parent.Enabled)
