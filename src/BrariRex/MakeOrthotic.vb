@@ -479,6 +479,7 @@ Public Class MakeOrthotic
                                     ' The temporary export objects are removed once their geometry
                                     ' has been read back into local variables.
                                     ObjectAddOperator.Delete(DocumentAccess2.GetObjects(doc), profileId, IntTable.GetInt(2) <> 0)
+                                    ObjectAddOperator.Delete(DocumentAccess2.GetObjects(doc), outlineId, IntTable.GetInt(2) <> 0)
                                     ObjectAddOperator.Delete(DocumentAccess2.GetObjects(doc), railId, IntTable.GetInt(2) <> 0)
                                     ObjectAddOperator.Delete(DocumentAccess2.GetObjects(doc), shellId, IntTable.GetInt(2) <> 0)
                                     For index As Integer = IntTable.GetInt(0) To GuidListCount.Count(partIds) - IntTable.GetInt(2) Step IntTable.GetInt(2)
@@ -640,7 +641,7 @@ Public Class MakeOrthotic
                                     If SubDEnabledCheck.IsEnabled(lastData) Then clippedBase = BrepSplitter.Split(clippedBase, outerBrep, IntTable.GetDouble(16))(IntTable.GetInt(0))
                                     MeshBuilder.AddBrep(DocumentAccess2.GetObjects(doc), clippedBase, attributes)
                                     ' The pad is trimmed by the same clip box as the base.
-                                    padBrep = BrepCutter.Cut(doc, padBrep, BoxConverter.ToBrep(clipBox), IntTable.GetInt(0) <> 0, IntTable.GetInt(0) <> 0)
+                                    If SubDEnabledCheck.IsEnabled(lastData) Then padBrep = BrepCutter.Cut(doc, padBrep, BoxConverter.ToBrep(clipBox), IntTable.GetInt(0) <> 0, IntTable.GetInt(0) <> 0)
                                     If SubDEnabledCheck.IsEnabled(lastData) Then
                                         MeshBuilder.AddBrep(DocumentAccess2.GetObjects(doc), padBrep, attributes)
                                         MeshBuilder.AddBrep(DocumentAccess2.GetObjects(doc), innerBrep, attributes)
@@ -686,9 +687,9 @@ Public Class MakeOrthotic
 
                                 SurfaceSetter.Translate(rimCurve, CurveFactory2.Subtract(BoundingBoxMin.GetMin(BoundingBoxFactory.GetBoundingBox(LastBodyReader.GetBody(lastData), IntTable.GetInt(2) <> 0)),
                                                                                          BoundingBoxMin.GetMin(BoundingBoxFactory.GetBoundingBox(shellBrep, IntTable.GetInt(2) <> 0))))
-                                SurfaceSetter.Translate(shellBrep, CurveFactory2.Subtract(BoundingBoxMin.GetMin(BoundingBoxFactory.GetBoundingBox(LastBodyReader.GetBody(lastData), IntTable.GetInt(2) <> 0)),
-                                                                                          BoundingBoxMin.GetMin(BoundingBoxFactory.GetBoundingBox(shellBrep, IntTable.GetInt(2) <> 0))))
                                 SurfaceSetter.Translate(blockBrep, CurveFactory2.Subtract(BoundingBoxMin.GetMin(BoundingBoxFactory.GetBoundingBox(LastBodyReader.GetBody(lastData), IntTable.GetInt(2) <> 0)),
+                                                                                          BoundingBoxMin.GetMin(BoundingBoxFactory.GetBoundingBox(shellBrep, IntTable.GetInt(2) <> 0))))
+                                SurfaceSetter.Translate(shellBrep, CurveFactory2.Subtract(BoundingBoxMin.GetMin(BoundingBoxFactory.GetBoundingBox(LastBodyReader.GetBody(lastData), IntTable.GetInt(2) <> 0)),
                                                                                           BoundingBoxMin.GetMin(BoundingBoxFactory.GetBoundingBox(shellBrep, IntTable.GetInt(2) <> 0))))
 
                                 ' With a base the pieces shift back by the full last length.
