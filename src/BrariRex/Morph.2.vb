@@ -23,7 +23,9 @@ Partial Public Class Morph
             End If
 
             CurveToDivide.ClosestPoint(FoundPoint, t)
-            For Each crv As Curve In CurveToDivide.Split(t)
+            Dim Pieces As Curve() = CurveToDivide.Split(t)
+            If Pieces Is Nothing Then Pieces = New Curve() {CurveToDivide}
+            For Each crv As Curve In Pieces
                 Dim points As Point3d() = Nothing
                 crv.DivideByCount(Divisions, True, points)
                 ' DivideByCount with ends included returns Divisions+1 points on an open piece, so
