@@ -208,7 +208,7 @@ Partial Public Class Morph
 
                 For j = 0 To vCount - 1
 
-                    DSurfacePts.Add(NurbsSurfaces.Item(k).PointAt(i, j))
+                    DSurfacePts.Add(NurbsSurfaces.Item(k).Points.GetControlPoint(i, j).Location)
 
                 Next
 
