@@ -27,7 +27,7 @@ Namespace BrariRex
       Dim CountU As Integer = NurbsSurface.Points.CountU
       Dim CountV As Integer = NurbsSurface.Points.CountV
 
-      ' U index outer and V index inner; CreateFromPoints below receives the points in this same
+      ' U index outer and V index inner; the moved points are set back below in this same
       ' order.
       For tj As Integer = 0 To CountU - 1
         For ti As Integer = 0 To CountV - 1
@@ -60,9 +60,14 @@ Namespace BrariRex
         Pt.Add(Pl)
       Next
 
-      ' Rebuilt as degree 3 in both directions from the moved control points, with the original
-      ' counts.
-      Dim NS As NurbsSurface = NurbsSurface.CreateFromPoints(Pt, CountU, CountV, 3, 3)
+      ' A copy of the original surface, keeping its degrees, knots and weights, with each control
+      ' point moved to its deformed location.
+      Dim NS As NurbsSurface = DirectCast(NurbsSurface.Duplicate(), NurbsSurface)
+      For tj As Integer = 0 To CountU - 1
+        For ti As Integer = 0 To CountV - 1
+          NS.Points.SetControlPoint(tj, ti, New ControlPoint(Pt(tj * CountV + ti), NurbsSurface.Points.GetControlPoint(tj, ti).Weight))
+        Next
+      Next
       Return NS
     End Function
 
