@@ -376,6 +376,9 @@ Namespace BrariRex
                 ' distance still left to EndPoints.
                 StartPoints = MpointsList(StartPoints, PointField, MyBBox)
                 Points = MpointsList(Points, PointField, MyBBox)
+                For i As Integer = 0 To NurbsSurfaces.Count - 1
+                    NurbsSurfaces(i) = MNurbsList(NurbsSurfaces(i), PointField, MyBBox)
+                Next
                 StartNurbsSurface = MNurbsList(StartNurbsSurface, PointField, MyBBox)
 
                 For x = 0 To l
