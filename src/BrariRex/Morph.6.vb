@@ -152,6 +152,7 @@ Partial Public Class Morph
         Next i
         doc.Objects.Hide(meshiguid, True)
 
+        newm = StartMesh
         Return newm
     End Function
 
@@ -183,7 +184,7 @@ Partial Public Class Morph
         Dim agrum, distance As Double
 
         ' No target points means nothing is morphed and Nothing is returned.
-        If Points Is Nothing Then Return Nothing
+        If Points Is Nothing OrElse Points.Count = 0 Then Return Nothing
 
         ReDim landmarkarray(Points.Count - 1)
         ptept = New List(Of Vector3d(,,))
