@@ -82,6 +82,7 @@ Public Class MorphFFD
                 ' objects fall on one side, the last one enumerated wins.
                 For Each BrepCutter As Rhino.DocObjects.RhinoObject In Data.Current.Doc.Objects.GetObjectList(ObjEnumSet)
                     CutterBrep = TryCast(BrepCutter.Geometry, Brep)
+                    If CutterBrep Is Nothing Then Continue For
                     BrepBB = CutterBrep.GetBoundingBox(True)
                     BrepMaxPoint = BrepBB.Max
 
@@ -303,10 +304,9 @@ Public Class MorphFFD
                         FFDCage = SelObj
                     Next
 
-                    RhinoApp.RunScript("Clippingplane ", True)
-                    ' The second argument includes grips, so the cage's control points come back
-                    ' as GripObject entries to be moved.
-                    Dim GripObjects As IEnumerable(Of RhinoObject) = doc.Objects.GetSelectedObjects(False, True)
+                    FFDCage.GripsOn = True
+                    ' The cage's control points come back as GripObject entries to be moved.
+                    Dim GripObjects As IEnumerable(Of RhinoObject) = FFDCage.GetGrips()
 
                     ' This box comes from ArchMesh, which is re-read after every pass, so the
                     ' spacing follows the deformed mesh.
@@ -378,6 +378,7 @@ Public Class MorphFFD
                             Dim UnDisplacement As Vector3d = ListOfTargetPoints.Item(LandMarkNumber) - ListOfSourcePoints.Item(LandMarkNumber)
 
                             Dim PointJ As GripObject = TryCast(GripRhinoObject, GripObject)
+                            If PointJ Is Nothing Then Continue For
 
                             Dim ToSource As Vector3d = ListOfSourcePoints.Item(LandMarkNumber) - PointJ.CurrentLocation
                             Dim ResultJ As Double = ToSource.Length
@@ -404,6 +405,7 @@ Public Class MorphFFD
 
                         Next
                     Next
+                    FFDCage = doc.Objects.GripUpdate(FFDCage, True)
 
                     ' Geometry is re-read by ID after the grips move, so the next pass sees the
                     ' deformed mesh and curves. Show makes each object visible.
@@ -527,6 +529,7 @@ Public Class MorphFFD
         ' When several objects fall on the same side, the last one enumerated wins.
         For Each SourceCurveRhinoObject As Rhino.DocObjects.RhinoObject In Data.Current.Doc.Objects.GetObjectList(ObjEnumSet)
             SourceCurve_Curve = TryCast(SourceCurveRhinoObject.Geometry, Curve)
+            If SourceCurve_Curve Is Nothing Then Continue For
 
             FirstObjLocation_BB = SourceCurve_Curve.GetBoundingBox(True)
             SourceCurve_Location = FirstObjLocation_BB.Max
