@@ -49,6 +49,7 @@ Public Class NameObjectsInDoc
         SingletonHolder473.SetState(SingletonHolder455.GetInstance(), False)
         SingletonHolder475.SetState(SingletonHolder474.GetValue(SingletonHolder455.GetInstance().m_UserControl), True)
         ViewUpdater.SetState(SingletonHolder455.GetInstance(), False)
+        Try
         rcref = Nothing
         rcres = ObjectPicker.Pick("Pick object to name.", False, ObjectType.AnyObject, rcref)
         ' A cancelled or failed pick returns its own result before anything is named.
@@ -140,7 +141,9 @@ Public Class NameObjectsInDoc
             End If
         Next
 
-        ViewUpdater.SetState(SingletonHolder455.GetInstance(), True)
+        Finally
+            ViewUpdater.SetState(SingletonHolder455.GetInstance(), True)
+        End Try
 
         Return Result.Success
     End Function
