@@ -42,7 +42,7 @@ Public Class NewBuild
             ' When the dialog result equals table entry 4, the command returns without starting a
             ' build.
             If CInt(MsgBox("Do you want to create a new build?", MsgBoxStyle.OkCancel, "New Build")) = DataTables.GetInt(4) Then
-                Return rcres
+                Return Result.Cancel
             End If
         End If
 
