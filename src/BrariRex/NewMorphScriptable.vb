@@ -172,13 +172,14 @@ Namespace BrariRex
                     Exit Do
                 End If
             Loop
+            If PP_DefaultOptions.CommandResult() = Result.Cancel Then Return Result.Cancel
 
             ' The stored name is passed in as the default. Whatever TextInput.Read leaves in the
-            ' variable is written back, even when the option loop was cancelled.
+            ' variable is written back.
             Dim PP_DefaultsName As String = DefaultsNameReader.Read(PP_DocumentSettings)
             TextInput.Read(StringTable.GetString(25101), False, PP_DefaultsName)
             DefaultsNameWriter.Write(PP_DocumentSettings, PP_DefaultsName)
-            ' Runs on every path that reaches here, including a cancelled option loop. The command
+            ' Runs on every path that reaches here. The command
             ' then returns Success.
             AutorunWriter.Write(True)
 
