@@ -274,7 +274,7 @@ Public Class PrintPrep
                 End If
             Else
                 ChartBinder.Bind(FormField59.GetField(pF), ParameterEncoder.Encode(InsertGetter03.GetValue(altinsert)))
-                ChartBinder.Bind(FormField59.GetField(pF), NumberFormatter.Format(InsertGetter02.GetValue(altinsert)))
+                ChartBinder.Bind(FormField58.GetField(pF), NumberFormatter.Format(InsertGetter02.GetValue(altinsert)))
                 ChartBinder.Bind(FormField57.GetField(pF), NumberFormatter.Format(InsertGetter01.GetValue(altinsert)))
 
                 SingletonHolder475.SetEnabled(FormField60.GetField(pF), IntTable.GetInt(0))
