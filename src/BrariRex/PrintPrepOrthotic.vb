@@ -40,7 +40,8 @@ Namespace BrariRex
 
         ''' <summary>
         ''' The command builds the shell and mold pieces, splits and joins them into the insert's
-        ''' brep, and then orients and mirrors the result. Early returns leave commandResult at
+        ''' brep, and then orients and mirrors the result. A failed split returns the same table
+        ''' result as a failed validity check; the other early returns leave commandResult at
         ''' whatever it held at that point.
         ''' </summary>
         Protected Overrides Function RunCommand(doc As RhinoDoc, mode As RunMode) As Result
@@ -70,7 +71,7 @@ Namespace BrariRex
                     Dim currentInsert As Insert = SingletonHolder457.GetInsert(SingletonHolder455.GetInstance())
                     Dim lastPart As Last = SingletonHolder456.GetLast(SingletonHolder455.GetInstance())
                     ' The matching SetRedraw call near the end of this branch restores this
-                    ' setting. Returns taken before that point leave it as set here.
+                    ' setting, as do the returns on a failed split before that point.
                     DisplayRefresher.SetRedraw(SingletonHolder531.GetViews(doc), IntTable.GetInt(0) <> 0)
                     ' The four readers fill fixed slots of the base array. Any slot they skip
                     ' stays Nothing when the array is joined.
@@ -122,6 +123,7 @@ Namespace BrariRex
                     ' If the mold's corner X exceeds the base's corner X, the script runs again
                     ' with a different trailing string, and its newest object replaces moldBrep.
                     If compare1 > PointXReader2.GetX(corner) Then
+                        baseId = MeshBuilder.AddBrep(DocumentAccess2.GetObjects(doc), joinedBase, attributes)
                         CommandPrompt2.RunScript(TextFormatter2.Concat(StringTable.GetString(6281), NumberFormatter.Format(InsertValueReaderA.Read(currentInsert)), StringTable.GetString(6162)), IntTable.GetInt(0) <> 0)
                         scriptObjectId = ObjectIdGetter.GetId(DocumentObjectLookup.MostRecent(DocumentAccess2.GetObjects(doc)))
                         moldBrep = TryCast(DimensionCaster.GetGeometry(DimensionFactory2.Find(DocumentAccess2.GetObjects(doc), scriptObjectId)), Brep)
@@ -209,11 +211,13 @@ Namespace BrariRex
                     If InsertFlagReaderA.Read(currentInsert) Then
                         pieces = BrepSplitter.Split(secondMold, moldBrep, IntTable.GetDouble(16))
                         ' When the split count is out of range, a message is shown, secondMold is
-                        ' placed in the document, and the command returns. commandResult keeps its
-                        ' initial value, and the SetRedraw call at the end is not reached.
-                        If pieces.Length > IntTable.GetInt(4) Or pieces.Length = IntTable.GetInt(0) Then
+                        ' placed in the document, redraw is turned back on and the command returns
+                        ' the table result of a failed validity check.
+                        If pieces.Length > IntTable.GetInt(4) Or pieces.Length < IntTable.GetInt(4) Then
                             SingletonHolder478.ShowMessage(StringTable.GetString(5040), CType(IntTable.GetInt(0), MsgBoxStyle), StringTable.GetString(6766))
                             BrepAdder.Add(DocumentAccess2.GetObjects(doc), secondMold)
+                            DisplayRefresher.SetRedraw(SingletonHolder531.GetViews(doc), IntTable.GetInt(2) <> 0)
+                            commandResult = CType(IntTable.GetInt(1), Result)
                             Return commandResult
                         End If
                         bbox = BoundingBoxFactory.Create(pieces(IntTable.GetInt(0)), IntTable.GetInt(0) <> 0)
@@ -423,6 +427,8 @@ Namespace BrariRex
                             ' command returns with a message instead.
                             If pieces.Length < IntTable.GetInt(4) Then
                                 SingletonHolder478.ShowMessage(StringTable.GetString(4205), CType(IntTable.GetInt(0), MsgBoxStyle), StringTable.GetString(6766))
+                                DisplayRefresher.SetRedraw(SingletonHolder531.GetViews(doc), IntTable.GetInt(2) <> 0)
+                                commandResult = CType(IntTable.GetInt(1), Result)
                                 Return commandResult
                             End If
                             bbox = BoundingBoxFactory.Create(pieces(IntTable.GetInt(0)), IntTable.GetInt(0) <> 0)
@@ -574,9 +580,14 @@ Namespace BrariRex
                             lastPatchInput(IntTable.GetInt(2)) = CurveCollector.GetCurve(lastPart)
                             Dim lastPatch As Brep = BrepSelector2.ToBrep(FaceExtractor.GetFace(BrepAccess.GetFaces(BrepBuilder.CreatePatch(lastPatchInput, Nothing, CInt(Fix(SingletonHolder465.Round(ValueConverter.GetValue(currentInsert)))), CInt(Fix(SingletonHolder465.Round(SingletonHolder464.RoundTo(ValueConverter.GetValue(currentInsert) / IntTable.GetDouble(58), IntTable.GetInt(0))))), IntTable.GetInt(0) <> 0, IntTable.GetInt(2) <> 0, IntTable.GetDouble(1), IntTable.GetDouble(21), IntTable.GetDouble(21), New Boolean(IntTable.GetInt(5) - 1) {}, IntTable.GetDouble(16))), IntTable.GetInt(0)))
                             Dim splitSide As Brep() = BrepSplitter.Split(sidePart, lastPatch, IntTable.GetDouble(16))
-                            ' The message does not stop the command. The two indexed reads below
-                            ' still run, so the split must yield enough pieces for both of them.
-                            If splitSide.Length < IntTable.GetInt(4) Then SingletonHolder478.ShowMessage(StringTable.GetString(12211), CType(IntTable.GetInt(0), MsgBoxStyle), StringTable.GetString(6766))
+                            ' When the split yields too few pieces for the two indexed reads below,
+                            ' a message is shown and the command ends.
+                            If splitSide.Length < IntTable.GetInt(4) Then
+                                SingletonHolder478.ShowMessage(StringTable.GetString(12211), CType(IntTable.GetInt(0), MsgBoxStyle), StringTable.GetString(6766))
+                                DisplayRefresher.SetRedraw(SingletonHolder531.GetViews(doc), IntTable.GetInt(2) <> 0)
+                                commandResult = CType(IntTable.GetInt(1), Result)
+                                Return commandResult
+                            End If
                             bbox = BoundingBoxFactory.Create(splitSide(IntTable.GetInt(0)), IntTable.GetInt(2) <> 0)
                             corner = BoundingBoxCurveReader.GetCorner(bbox)
                             Dim compare19 As Double = CoordinateZ.GetZ(corner)
@@ -595,9 +606,13 @@ Namespace BrariRex
                             Else
                                 splitTop = BrepSplitter.Split(BrepSelector2.ToBrep(trimSurface), sideBrep, IntTable.GetDouble(16))
                             End If
-                            ' As above, the message is informational only and the indexing below
-                            ' still runs.
-                            If splitTop.Length < IntTable.GetInt(4) Then SingletonHolder478.ShowMessage(StringTable.GetString(12211), CType(IntTable.GetInt(0), MsgBoxStyle), StringTable.GetString(6766))
+                            ' As above, too few pieces shows a message and ends the command.
+                            If splitTop.Length < IntTable.GetInt(4) Then
+                                SingletonHolder478.ShowMessage(StringTable.GetString(12211), CType(IntTable.GetInt(0), MsgBoxStyle), StringTable.GetString(6766))
+                                DisplayRefresher.SetRedraw(SingletonHolder531.GetViews(doc), IntTable.GetInt(2) <> 0)
+                                commandResult = CType(IntTable.GetInt(1), Result)
+                                Return commandResult
+                            End If
                             bbox = BoundingBoxFactory.Create(splitTop(IntTable.GetInt(0)), IntTable.GetInt(2) <> 0)
                             corner = BoundingBoxCurveReader.GetCorner(bbox)
                             Dim compare20 As Double = PointXReader2.GetX(corner)
@@ -612,9 +627,13 @@ Namespace BrariRex
                                 topPart = splitTop(IntTable.GetInt(2))
                             End If
                             Dim splitPatch As Brep() = BrepSplitter.Split(lastPatch, sideBrep, IntTable.GetDouble(16))
-                            ' As above, the message is informational only and the indexing below
-                            ' still runs.
-                            If splitPatch.Length < IntTable.GetInt(4) Then SingletonHolder478.ShowMessage(StringTable.GetString(12211), CType(IntTable.GetInt(0), MsgBoxStyle), StringTable.GetString(6766))
+                            ' As above, too few pieces shows a message and ends the command.
+                            If splitPatch.Length < IntTable.GetInt(4) Then
+                                SingletonHolder478.ShowMessage(StringTable.GetString(12211), CType(IntTable.GetInt(0), MsgBoxStyle), StringTable.GetString(6766))
+                                DisplayRefresher.SetRedraw(SingletonHolder531.GetViews(doc), IntTable.GetInt(2) <> 0)
+                                commandResult = CType(IntTable.GetInt(1), Result)
+                                Return commandResult
+                            End If
                             bbox = BoundingBoxFactory.Create(splitPatch(IntTable.GetInt(0)), IntTable.GetInt(2) <> 0)
                             corner = BoundingBoxCurveReader.GetCorner(bbox)
                             Dim compare21 As Double = PointXReader2.GetX(corner)
