@@ -259,7 +259,7 @@ Namespace BrariRex
                 Dim creaseToggle As New OptionToggle(CreaseSetting.Invoke(docSettings), StringTable.GetString(26996), StringTable.GetString(26952))
                 Dim boundaryToggle As New OptionToggle(BoundarySetting.Invoke(docSettings), StringTable.GetString(26996), StringTable.GetString(26952))
                 Dim offsetToggle As New OptionToggle(OffsetSetting.Invoke(docSettings), StringTable.GetString(26996), StringTable.GetString(26952))
-                Dim secondOffsetToggle As New OptionToggle(OffsetSetting.Invoke(docSettings), StringTable.GetString(26996), StringTable.GetString(26952))
+                Dim secondOffsetToggle As New OptionToggle(SecondOffsetSetting.Invoke(docSettings), StringTable.GetString(26996), StringTable.GetString(26952))
                 Dim offsetFactorOption As New OptionDouble(OffsetFactorSetting.Invoke(docSettings), DataTables.GetDouble(13), DataTables.GetDouble(0))
                 Dim offsetDistanceOption As New OptionDouble(OffsetDistanceSetting.Invoke(docSettings), DataTables.GetDouble(37), DataTables.GetDouble(36))
                 Dim secondFactorOption As New OptionDouble(OffsetFactorSetting.Invoke(docSettings), DataTables.GetDouble(13), DataTables.GetDouble(0))
@@ -288,6 +288,10 @@ Namespace BrariRex
                     SingletonHolder482.Invoke(getPoint, StringTable.GetString(25942), offsetFactorOption)
                     SingletonHolder482.Invoke(getPoint, StringTable.GetString(25611), offsetDistanceOption)
                 End If
+                If ToggleValueReader.Invoke(secondOffsetToggle) And Not ToggleValueReader.Invoke(modeToggle) Then
+                    SingletonHolder482.Invoke(getPoint, StringTable.GetString(25473), secondFactorOption)
+                    SingletonHolder482.Invoke(getPoint, StringTable.GetString(25550), secondDistanceOption)
+                End If
 
                 Dim pickedPoint As Point3d
                 Do
@@ -311,7 +315,7 @@ Namespace BrariRex
                         ' Depth is stored only in point mode, since in sphere mode the depth
                         ' option is not on the list.
                         If Not ModeSetting.Invoke(docSettings) Then DepthSettingWriter.Invoke(docSettings, SingletonHolder485.Invoke(depthOption))
-                        OffsetSettingWriter.Invoke(docSettings, ToggleValueReader.Invoke(offsetToggle))
+                        OffsetSettingWriter.Invoke(docSettings, ToggleValueReader.Invoke(offsetToggle) And FlagCheck.Invoke(docSettings) And FootMeshReader.Invoke(footModel) IsNot Nothing)
                         If OffsetSetting.Invoke(docSettings) Then
                             OffsetFactorWriter.Invoke(docSettings, SingletonHolder485.Invoke(offsetFactorOption))
                             OffsetDistanceWriter.Invoke(docSettings, SingletonHolder485.Invoke(offsetDistanceOption))
@@ -829,7 +833,10 @@ Namespace BrariRex
 
             ' The bottom choice ends here, with no section curves, panel values or dependent parts
             ' to refresh.
-            If choice = StringTable.GetString(28164) Then Return Result.Success
+            If choice = StringTable.GetString(28164) Then
+                DisplayRefresher.Invoke(SingletonHolder531.Invoke(doc), True)
+                Return Result.Success
+            End If
 
             Dim getOption As New GetOption()
             SingletonHolder480.Invoke(getOption, StringTable.GetString(3531))
