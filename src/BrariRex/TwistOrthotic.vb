@@ -208,7 +208,7 @@ Namespace BrariRex
             Dim toeTipPoint As Point3d
             Dim toeSplineCurve As Rhino.Geometry.Curve()
             Dim ToeSplineMorphCurve As Rhino.Geometry.Curve = Nothing
-            Dim ClosestParamater As Integer
+            Dim ClosestParamater As Double
             Dim ClosestDistance As Double
 
             SpaceMorphApplier.Morph(TSM, curve)
@@ -225,9 +225,8 @@ Namespace BrariRex
                 ClosestDistance = PointDistance.Distance(CurveParameterPoint.PointAt(splitCurve, CurveLengthCalculator.GetLength(splitCurve) / IntTable.GetDouble(1)), toeTipPoint)
                 If ClosestDistance < ClosestParamater Then
                     ToeSplineMorphCurve = splitCurve
-                    ' The bar is lowered to the rounded distance because ClosestParamater is an
-                    ' Integer.
-                    ClosestParamater = CInt(SingletonHolder465.RoundValue(ClosestDistance))
+                    ' The bar is lowered to this piece's distance.
+                    ClosestParamater = ClosestDistance
                 End If
             Next
             Return ToeSplineMorphCurve
