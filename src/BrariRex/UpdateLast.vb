@@ -61,16 +61,18 @@ Namespace BrariRex
             Dim CheckProcessing As Boolean = ProcessingBasic.IsProcessingDocument(LayerNameMapperD.GetLayer(dset))
             FlagSetter.SetFlag(LayerNameMapperD.GetLayer(dset), IntTable.GetInt(2) <> 0)
             DisplayRefresher.Refresh(SingletonHolder531.GetMainDocument(doc), IntTable.GetInt(0) <> 0)
-            ' Returning here asks for a layer name. The SetFlag on layer D at 54 and the refresh
-            ' at 55 stay in effect.
+            ' Returning here asks for a layer name. The SetFlag on layer D at 54 stays in
+            ' effect; the refresh switched off at 55 is switched back on.
             If If(SingletonHolder477.GoToLayerStart(dset), 1, 0) = IntTable.GetInt(0) Then
                 SingletonHolder478.ShowMessage("エラー: レイヤー名を入力してください", CType(IntTable.GetInt(0), MsgBoxStyle), StringTable.GetString(11546))
+                DisplayRefresher.Refresh(SingletonHolder531.GetMainDocument(doc), IntTable.GetInt(2) <> 0)
                 Return CType(IntTable.GetInt(1), Result)
 
             End If
             ' Every exit after this point calls SetMessage with IntTable.GetInt(2), paired with a
-            ' DisplayRefresher.Refresh using the same value. The exits at 41 and 58 come before
-            ' this line and make neither call. Keep that pairing on any new return.
+            ' DisplayRefresher.Refresh using the same value. The exit at 41 comes before this
+            ' line and makes neither call; the exit at 58 only makes the refresh call. Keep that
+            ' pairing on any new return.
             ProgressMessage.SetMessage(IntTable.GetInt(0) <> 0)
             SingletonHolder529.CreateM2D(SingletonHolder455.GetMainWindow(), doc)
             SingletonHolder530.RemoveSingleBoard(SingletonHolder455.GetMainWindow())
@@ -114,13 +116,13 @@ Namespace BrariRex
                 ' When the chosen category has no display object, the warning says its display
                 ' cannot be turned on. The last, insert and bottom parts are reloaded from the
                 ' window's sources and cleared, the display object for this category is removed,
-                ' and the command ends early. In this branch the old lastPart is cleared before
-                ' reloading. The other two branches reload first and clear after.
+                ' and the command ends early. Like the other two branches, this one reloads
+                ' first and clears after.
                 If FlagEvaluator.IsEqual(LastVisuReader.GetVisu(lastPart, doc), IntTable.GetInt(0) <> 0, IntTable.GetInt(0) <> 0) Then
 
                     SingletonHolder478.ShowMessage("エラー: 選択された挿入要素カテゴリに挿入要素が存在しない場合、挿入要素表示設定をONにすることができません。", CType(IntTable.GetInt(0), MsgBoxStyle), StringTable.GetString(11546))
-                    LastCleaner.Clear(lastPart, doc)
                     lastPart = LastLoader.Load(LastSource.GetSource(SingletonHolder455.GetMainWindow()))
+                    LastCleaner.Clear(lastPart, doc)
                     ins = InsertLoader.Load(InsertSource.GetSource(SingletonHolder455.GetMainWindow()))
                     InsertCleaner.Clear(ins, doc)
                     bot = BottomLoader.Load(BottomSource.GetSource(SingletonHolder455.GetMainWindow()))
