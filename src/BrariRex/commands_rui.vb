@@ -353,6 +353,7 @@ Namespace BrariRex
                         footAttributes = CType(AttributeFactory.Create(SingletonHolder476.GetSettings(SingletonHolder455.GetInstance())), ObjectAttributes)
                         AttributeNameSetter.SetName(footAttributes, StringTable.GetString(4329))
                         ObjectPicker.Pick(StringTable.GetString(4337), DataTables.GetInt(0) <> 0, ObjectType.AnyObject, pickedFootRef)
+                        If pickedFootRef Is Nothing Then Return Result.Cancel
                         ' The foot slot, A to D, is chosen by the last's flag and CurveClassifier.
                         ' The mapping must stay identical to the one in the mesh path at 372-424.
                         If SubDEnabledCheck.IsSubD(lastModel) Then
@@ -475,6 +476,7 @@ Namespace BrariRex
                         meshAttributes = CType(AttributeFactory.Create(SingletonHolder476.GetSettings(SingletonHolder455.GetInstance())), ObjectAttributes)
                         AttributeNameSetter.SetName(meshAttributes, StringTable.GetString(4329))
                         ObjectPicker.Pick(StringTable.GetString(4337), DataTables.GetInt(0) <> 0, ObjectType.AnyObject, pickedMeshRef)
+                        If pickedMeshRef Is Nothing Then Return Result.Cancel
                         Dim pickedMesh As Mesh = TryCast(GeometryExtractor.GetGeometry(pickedMeshRef), Mesh)
                         If pickedMesh IsNot Nothing Then
                             ' Cleaning comes before the vertex count, so reduction sees the
