@@ -259,12 +259,21 @@ Partial Module BrepOperations
         Dim xf As Rhino.Geometry.Transform
 
         ObjectPicker.wda(StringTable.sus(76353), False, Rhino.DocObjects.ObjectType.Point, basePointRef)
+        If basePointRef Is Nothing Then
+            Exit Sub
+        End If
         basePoint = PointObjectLocator.uwz(TryCast(GeometryExtractor.aazw(basePointRef), Rhino.Geometry.Point))
         DocumentSelectionClearer.wdq(DocumentAccess2.tle(doc))
         ObjectPicker.wda(StringTable.sus(76312), False, Rhino.DocObjects.ObjectType.AnyObject, sourceRef)
+        If sourceRef Is Nothing Then
+            Exit Sub
+        End If
         DocumentSelectionClearer.wdq(DocumentAccess2.tle(doc))
         MultiObjectPicker.wzc(StringTable.sus(76484), False, Rhino.DocObjects.ObjectType.AnyObject, targetRefs)
         DocumentSelectionClearer.wdq(DocumentAccess2.tle(doc))
+        If targetRefs Is Nothing Then
+            Exit Sub
+        End If
         targets = targetRefs
         otg = 0
 
@@ -272,12 +281,15 @@ Partial Module BrepOperations
             Dim target As Rhino.DocObjects.ObjRef = targets(otg)
 
             ' A target that is not a Point gives Nothing from TryCast here.
-            gt = PointObjectLocator.uwz(TryCast(GeometryExtractor.aazw(target), Rhino.Geometry.Point))
+            Dim targetPoint As Rhino.Geometry.Point = TryCast(GeometryExtractor.aazw(target), Rhino.Geometry.Point)
+            If targetPoint IsNot Nothing Then
+                gt = PointObjectLocator.uwz(targetPoint)
 
-            xf = TransformFactory.uyv(CurveFactory2.ucb(gt, basePoint))
+                xf = TransformFactory.uyv(CurveFactory2.ucb(gt, basePoint))
 
-            ' The same sourceRef is passed on every pass, once per target.
-            ObjectTransformer.aymb(DocumentAccess2.tle(doc), sourceRef, xf, False)
+                ' The same sourceRef is passed on every pass, once per target.
+                ObjectTransformer.aymb(DocumentAccess2.tle(doc), sourceRef, xf, False)
+            End If
 
             otg = otg + 1
         Loop
