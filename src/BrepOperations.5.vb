@@ -27,13 +27,12 @@ Partial Module BrepOperations
         If CurveParameterFinder.ClosestPoint(rcB, PointReader.PointAtStart(rcA), seam) Then ParameterSetter.ChangeClosedCurveSeam(rcB, seam)
 
         '向きをそろえる
-        Dim startA As Point3d = PointReader.PointAtStart(rcA)
-        Dim startB As Point3d = PointReader.PointAtStart(rcB)
         Dim domainA As Interval = DomainProvider.Domain(rcA)
-        Dim midA As Point3d = CurvePointEvaluator.PointAt(rcA, DomainHelper.Mid(domainA))
-        ' Reverses B when its start lies nearer A's midpoint than A's start, so the index-paired
-        ' samples below run the same way round both outlines.
-        If ControlPointFinder.DistanceTo(startB, midA) < ControlPointFinder.DistanceTo(startB, startA) Then CurveDisposer.Reverse(rcB)
+        ' Reverses B when its quarter point lies nearer A's three-quarter point than A's quarter
+        ' point, so the index-paired samples below run the same way round both outlines.
+        Dim domainB As Interval = DomainProvider.Domain(rcB)
+        Dim quarterB As Point3d = CurvePointEvaluator.PointAt(rcB, domainB.ParameterAt(0.25))
+        If ControlPointFinder.DistanceTo(quarterB, CurvePointEvaluator.PointAt(rcA, domainA.ParameterAt(0.75))) < ControlPointFinder.DistanceTo(quarterB, CurvePointEvaluator.PointAt(rcA, domainA.ParameterAt(0.25))) Then CurveDisposer.Reverse(rcB)
 
         'カーブの制御点の数の多い方
         Dim count As Integer = CurveDivider.Max(CurveIndexCalculator.Count(ControlPointSelector.Points(rcA)), CurveIndexCalculator.Count(ControlPointSelector.Points(rcB)))
@@ -101,8 +100,8 @@ Partial Module BrepOperations
     Public Function CreateSurfaceFromCurve(ByVal doc As RhinoDoc, ByVal curve As Curve, ByVal point As Point3d) As Surface
         ' The curve and point are added as temporary objects so their ids can be written into the
         ' command script.
-        Dim curveId As Guid = CurveAdder.AddCurve(DocumentAccess2.Objects(ActiveDocumentSource.Current()), curve)
-        Dim pointId As Guid = MorphObjectFactory.AddPoint(DocumentAccess2.Objects(ActiveDocumentSource.Current()), point)
+        Dim curveId As Guid = CurveAdder.AddCurve(DocumentAccess2.Objects(doc), curve)
+        Dim pointId As Guid = MorphObjectFactory.AddPoint(DocumentAccess2.Objects(doc), point)
         Dim script As String = TextJoiner.Concat(StringTable.GetString(66445), curveId.ToString(), StringTable.GetString(66458), pointId.ToString())
         CommandPrompt2.RunScript(script, True)
         Dim finishScript As String = StringTable.GetString(66573)
@@ -112,9 +111,11 @@ Partial Module BrepOperations
         ' between the script run and this lookup.
         Dim newId As Guid = ObjectIdGetter.Id(DocumentObjectLookup.MostRecentObject(DocumentAccess2.Objects(doc)))
         ' TryCast gives Nothing when the newest object is not a Brep.
-        Dim face As Surface = FaceExtractor.Item(BrepAccess.Faces(TryCast(DimensionCaster.Geometry(DimensionFactory2.Find(DocumentAccess2.Objects(doc), newId)), Brep)), 0)
+        Dim newBrep As Brep = TryCast(DimensionCaster.Geometry(DimensionFactory2.Find(DocumentAccess2.Objects(doc), newId)), Brep)
+        Dim face As Surface = Nothing
+        If newBrep IsNot Nothing Then face = FaceExtractor.Item(BrepAccess.Faces(newBrep), 0)
         ' All temporary objects are deleted, and only the extracted face is returned.
-        ObjectAddOperator.Delete(DocumentAccess2.Objects(doc), newId, True)
+        If newBrep IsNot Nothing Then ObjectAddOperator.Delete(DocumentAccess2.Objects(doc), newId, True)
         ObjectAddOperator.Delete(DocumentAccess2.Objects(doc), curveId, True)
         ObjectAddOperator.Delete(DocumentAccess2.Objects(doc), pointId, True)
 
@@ -136,9 +137,9 @@ Partial Module BrepOperations
         CommandPrompt2.RunScript(TextFormatter2.Concat(StringTable.GetString(66365), NumberFormatter.Format(value), StringTable.GetString(66430)), False)
 
         Dim resultId As Guid = ObjectIdGetter.Id(DocumentObjectLookup.MostRecentObject(DocumentAccess2.Objects(doc)))
-        Dim result As Brep = TryCast(DimensionCaster.Geometry(DimensionFactory2.Find(DocumentAccess2.Objects(doc), resultId)), Brep)
+        Dim result As Brep = If(resultId = brepId, Nothing, TryCast(DimensionCaster.Geometry(DimensionFactory2.Find(DocumentAccess2.Objects(doc), resultId)), Brep))
         ObjectAddOperator.Delete(DocumentAccess2.Objects(doc), brepId, True)
-        ObjectAddOperator.Delete(DocumentAccess2.Objects(doc), resultId, True)
+        If resultId <> brepId Then ObjectAddOperator.Delete(DocumentAccess2.Objects(doc), resultId, True)
 
         If redraw Then DisplayRefresher.SetRedraw(SingletonHolder531.Views(doc), True)
         Return result
@@ -162,9 +163,9 @@ Partial Module BrepOperations
         End If
 
         Dim resultId As Guid = ObjectIdGetter.Id(DocumentObjectLookup.MostRecentObject(DocumentAccess2.Objects(doc)))
-        Dim result As Brep = TryCast(DimensionCaster.Geometry(DimensionFactory2.Find(DocumentAccess2.Objects(doc), resultId)), Brep)
+        Dim result As Brep = If(resultId = brepId, Nothing, TryCast(DimensionCaster.Geometry(DimensionFactory2.Find(DocumentAccess2.Objects(doc), resultId)), Brep))
         ObjectAddOperator.Delete(DocumentAccess2.Objects(doc), brepId, True)
-        ObjectAddOperator.Delete(DocumentAccess2.Objects(doc), resultId, True)
+        If resultId <> brepId Then ObjectAddOperator.Delete(DocumentAccess2.Objects(doc), resultId, True)
 
         If redraw Then DisplayRefresher.SetRedraw(SingletonHolder531.Views(doc), True)
         Return result
