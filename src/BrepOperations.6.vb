@@ -2,7 +2,8 @@ Partial Module BrepOperations
 
     ''' <summary>
     ''' Adds b and blocks to the document under names, runs a scripted command on them and returns
-    ''' the newest object as a Brep. Returns b instead when a bound check is requested and fails.
+    ''' the newest object as a Brep. Returns b instead when the script adds no Brep, or when a
+    ''' bound check is requested and fails.
     ''' </summary>
     Public Function TrimBrepByBounds(rhdoc As Rhino.RhinoDoc, b As Rhino.Geometry.Brep, blocks As Rhino.Geometry.Brep, extend As Boolean, shortcurve As Boolean) As Rhino.Geometry.Brep
         Dim redraw As Boolean = True
@@ -21,15 +22,18 @@ Partial Module BrepOperations
         ' The result is taken as the newest object, so nothing may be added to the document
         ' between the script and this read.
         Dim resultID As Guid = rhdoc.Objects.MostRecentObject().Id
-        Dim bottombrep As Rhino.Geometry.Brep = TryCast(rhdoc.Objects.FindId(resultID).Geometry, Rhino.Geometry.Brep)
+        If resultID = brepID OrElse resultID = blocksID Then resultID = Guid.Empty
+        Dim bottombrep As Rhino.Geometry.Brep = Nothing
+        If resultID <> Guid.Empty Then bottombrep = TryCast(rhdoc.Objects.FindId(resultID).Geometry, Rhino.Geometry.Brep)
         ' The geometry is read before the result object is deleted from the document.
-        rhdoc.Objects.Delete(resultID, True)
+        If resultID <> Guid.Empty Then rhdoc.Objects.Delete(resultID, True)
         rhdoc.Objects.Delete(brepID, True)
         rhdoc.Objects.Delete(blocksID, True)
         If redraw Then rhdoc.Views.RedrawEnabled = True
+        ' When the script adds nothing or the newest object is not a Brep, b is returned as it
+        ' is, as when a bound check fails.
+        If bottombrep Is Nothing Then Return b
 
-        ' If the newest object is not a Brep, bottombrep is Nothing and GetBoundingBox throws
-        ' here.
         If extend Then
             Dim addbrepsize As Rhino.Geometry.BoundingBox = b.GetBoundingBox(True)
             Dim bottombrepsize As Rhino.Geometry.BoundingBox = bottombrep.GetBoundingBox(True)
@@ -77,8 +81,10 @@ Partial Module BrepOperations
         ' step.
         Rhino.RhinoApp.RunScript(StringTable.sus(72999) & blockNames & StringTable.sus(72981), False)
         Dim resultID As Guid = rhdoc.Objects.MostRecentObject().Id
-        Dim bottombrep As Rhino.Geometry.Brep = TryCast(rhdoc.Objects.FindId(resultID).Geometry, Rhino.Geometry.Brep)
-        rhdoc.Objects.Delete(resultID, True)
+        If resultID = brepID OrElse blockids.Contains(resultID) Then resultID = Guid.Empty
+        Dim bottombrep As Rhino.Geometry.Brep = Nothing
+        If resultID <> Guid.Empty Then bottombrep = TryCast(rhdoc.Objects.FindId(resultID).Geometry, Rhino.Geometry.Brep)
+        If resultID <> Guid.Empty Then rhdoc.Objects.Delete(resultID, True)
         rhdoc.Objects.Delete(brepID, True)
         Dim lastID As Integer = _blocks.Count - 1
         ' This relies on blockids having exactly one id per entry in _blocks.
@@ -86,6 +92,7 @@ Partial Module BrepOperations
             rhdoc.Objects.Delete(blockids(j), True)
         Next
         If redraw Then rhdoc.Views.RedrawEnabled = True
+        If bottombrep Is Nothing Then Return b
 
         If extend Then
             Dim addbrepsize As Rhino.Geometry.BoundingBox = b.GetBoundingBox(True)
