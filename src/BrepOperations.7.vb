@@ -24,11 +24,13 @@ Partial Friend Module BrepOperations
         RhinoApp.RunScript(sr, False)
         ' The joined result is taken as the newest document object after the script runs.
         walltoadd = doc.Objects.MostRecentObject().Id
-        Dim wall As Brep = TryCast(doc.Objects.Find(walltoadd).Geometry, Brep)
+        Dim joined As Boolean = Not bolted.Contains(walltoadd)
+        Dim wall As Brep = Nothing
+        If joined Then wall = TryCast(doc.Objects.Find(walltoadd).Geometry, Brep)
         For Each id As Guid In bolted
             doc.Objects.Delete(id, True)
         Next
-        doc.Objects.Delete(walltoadd, True)
+        If joined Then doc.Objects.Delete(walltoadd, True)
         v = wall
         Return v
     End Function
