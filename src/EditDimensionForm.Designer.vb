@@ -36,7 +36,7 @@ Partial Class EditDimensionForm
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(68, 58)
+        Me.ClientSize = New System.Drawing.Size(375, 58)
         Me.Controls.Add(Me.DimensionTextBox)
         Me.Name = "EditDimensionForm"
         Me.Text = "EditDimensionForm"
