@@ -23,13 +23,13 @@ Public Class EditDimensionForm
     Private Sub DimensionTextBox_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles DimensionTextBox.KeyDown
         If e.KeyCode = Keys.Enter Then
             Dim mycode As String = DimensionTextBox.Text
-            ' Substring from Length - 2 throws below two characters, so shorter text is stored as
+            ' Substring from Length - 3 throws below three characters, so shorter text is stored as
             ' typed.
-            If Len(mycode) >= 2 Then
-                Dim suffix As String = mycode.Substring(mycode.Length - 2, 2)
+            If Len(mycode) >= 3 Then
+                Dim suffix As String = mycode.Substring(mycode.Length - 3, 3)
                 Dim isEx As Boolean = (suffix = "exp") Or (suffix = "Exp")
                 If isEx Then
-                    mycode = mycode.Substring(0, mycode.Length - 2)
+                    mycode = mycode.Substring(0, mycode.Length - 3)
                 End If
             End If
             My.Settings.DimensionValue = mycode
@@ -40,11 +40,11 @@ Public Class EditDimensionForm
             Dim oldValue As String = My.Settings.DimensionValue
             ' Len returns 0 for Nothing, so an unset setting skips Substring and is written back
             ' unchanged.
-            If Len(oldValue) >= 2 Then
-                Dim oldSuffix As String = oldValue.Substring(oldValue.Length - 2, 2)
+            If Len(oldValue) >= 3 Then
+                Dim oldSuffix As String = oldValue.Substring(oldValue.Length - 3, 3)
                 Dim oldIsEx As Boolean = (oldSuffix = "exp") Or (oldSuffix = "Exp")
                 If oldIsEx Then
-                    oldValue = oldValue.Substring(0, oldValue.Length - 2)
+                    oldValue = oldValue.Substring(0, oldValue.Length - 3)
                 End If
             End If
             My.Settings.DimensionValue = oldValue
