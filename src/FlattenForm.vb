@@ -2,9 +2,14 @@ Public Class FlattenForm
     Private Sub Button_OK_Click(sender As Object, e As EventArgs) Handles Button_OK.Click
         Dim orthoLast As Last
         orthoLast = Scripts.Ortho.Last
-        ' CDbl throws on empty or non-numeric text, so nothing is set then; the depth is parsed
-        ' with the current culture.
-        orthoLast.FlattenDepth = CDbl(TextBox1.Text)
+        ' CDbl throws on empty or non-numeric text, so a message is shown and nothing is set then;
+        ' the depth is parsed with the current culture.
+        Try
+            orthoLast.FlattenDepth = CDbl(TextBox1.Text)
+        Catch ex As InvalidCastException
+            MsgBox("Error: The flatten depth must be a number.")
+            Exit Sub
+        End Try
 
         ' Buttons in one group box exclude each other and one starts checked, so exactly one
         ' branch runs.
@@ -40,8 +45,14 @@ Public Class FlattenForm
     Private Sub Button_Cancel_Click(sender As Object, e As EventArgs) Handles Button_Cancel.Click
         Dim orthoBottom As Bottom
         orthoBottom = Scripts.Ortho.Bottom
-        ' Only the lateral wall of the bottom is set, using style names ending in "Bottom".
-        orthoBottom.FlattenDepth = CDbl(TextBox2.Text)
+        ' Only the lateral wall of the bottom is set, using style names ending in "Bottom". As on
+        ' OK, a depth that is no number shows a message and sets nothing.
+        Try
+            orthoBottom.FlattenDepth = CDbl(TextBox2.Text)
+        Catch ex As InvalidCastException
+            MsgBox("Error: The flatten depth must be a number.")
+            Exit Sub
+        End Try
 
         If RadioButton13.Checked Then
             orthoBottom.LateralWall = "ValgusBottom"
