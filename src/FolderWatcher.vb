@@ -10,6 +10,10 @@ Public Class FolderWatcher
 
 		' No SynchronizingObject is set, so these handlers run on thread-pool threads, not the
 		' form's thread.
+		If watchfolder IsNot Nothing Then
+			watchfolder.EnableRaisingEvents = False
+			watchfolder.Dispose()
+		End If
 		watchfolder = New FileSystemWatcher()
 		watchfolder.Path = "C:\Users\operator\OneDrive\Documents\Simplify3D\Projects"
 
@@ -61,5 +65,13 @@ Public Class FolderWatcher
 	''' </summary>
 	Private Sub watchto(a As Object, b As FileSystemEventArgs) Handles Watcher.Changed
 		EventList.Items.Add($"{b.Name}")
+	End Sub
+
+	Private Sub FolderWatcher_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
+		If watchfolder IsNot Nothing Then
+			watchfolder.EnableRaisingEvents = False
+			watchfolder.Dispose()
+			watchfolder = Nothing
+		End If
 	End Sub
 End Class
