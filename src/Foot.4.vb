@@ -28,8 +28,8 @@ Partial Public Class Foot
 
     ''' <summary>
     ''' Imports a foot image or drawing as the scan, has the user pick landmarks, aligns heel and
-    ''' axis to world X, marks the toe-off line and places the result relative to the last. Nothing
-    ''' here returns False; it returns True whenever it completes.
+    ''' axis to world X, marks the toe-off line and places the result relative to the last. It
+    ''' returns False if a landmark pick is cancelled, and True whenever it completes.
     ''' </summary>
     Public Function Import2DFootModel(ByVal doc As RhinoDoc, ByVal FileName As String) As Boolean
         '##########################
@@ -92,10 +92,11 @@ Partial Public Class Foot
             verticalResolution = img.VerticalResolution
             pixelWidth = img.Width
             pixelHeight = img.Height
+            img.Dispose()
 
             ' Pixels divided by dots per inch give inches, then one factor turns that into model
             ' size; for example, 1200 pixels at 300 dpi is 4 inches before that factor.
-            imageWidth = pixelWidth / verticalResolution * DataTables.GetDouble(197)
+            imageWidth = pixelWidth / horizontalResolution * DataTables.GetDouble(197)
             imageHeight = pixelHeight / verticalResolution * DataTables.GetDouble(197)
 
             ScanId = doc.Objects.AddPictureFrame(Plane.WorldXY, FileName, False, imageWidth, imageHeight, True, True)
@@ -211,22 +212,22 @@ Partial Public Class Foot
         End If
 
         If settings.SourceIsFlatbedScanner Then
-            RhinoGet.GetPoint(StringTable.GetString(51223), False, MedialPoint)
-            RhinoGet.GetPoint(StringTable.GetString(51118), False, medialMark)
-            RhinoGet.GetPoint(StringTable.GetString(51093), False, LateralPoint)
-            RhinoGet.GetPoint(StringTable.GetString(50956), False, lateralMark)
+            If RhinoGet.GetPoint(StringTable.GetString(51223), False, MedialPoint) <> Result.Success Then Return False
+            If RhinoGet.GetPoint(StringTable.GetString(51118), False, medialMark) <> Result.Success Then Return False
+            If RhinoGet.GetPoint(StringTable.GetString(51093), False, LateralPoint) <> Result.Success Then Return False
+            If RhinoGet.GetPoint(StringTable.GetString(50956), False, lateralMark) <> Result.Success Then Return False
         Else
-            RhinoGet.GetPoint(StringTable.GetString(50705), False, MedialPoint)
-            RhinoGet.GetPoint(StringTable.GetString(50756), False, LateralPoint)
+            If RhinoGet.GetPoint(StringTable.GetString(50705), False, MedialPoint) <> Result.Success Then Return False
+            If RhinoGet.GetPoint(StringTable.GetString(50756), False, LateralPoint) <> Result.Success Then Return False
         End If
 
-        RhinoGet.GetPoint(StringTable.GetString(50571), False, HeelPoint)
-        RhinoGet.GetPoint(StringTable.GetString(50682), False, ToePoint)
-        ' Picking is optional here. If nothing is picked, AxisPoint stays at the origin and the
+        If RhinoGet.GetPoint(StringTable.GetString(50571), False, HeelPoint) <> Result.Success Then Return False
+        If RhinoGet.GetPoint(StringTable.GetString(50682), False, ToePoint) <> Result.Success Then Return False
+        ' Picking is optional here. If nothing is picked, AxisPoint is left unset and the
         ' next block derives it. A point picked exactly at the origin is replaced the same way.
         RhinoGet.GetPoint(StringTable.GetString(50475), True, AxisPoint)
 
-        If AxisPoint = Point3d.Origin Then
+        If AxisPoint = Point3d.Origin OrElse Not AxisPoint.IsValid Then
             Dim axisCurve As NurbsCurve = New Line(MedialPoint, LateralPoint).ToNurbsCurve()
             AxisPoint = axisCurve.PointAtLength(axisCurve.GetLength() * DataTables.GetDouble(181) / DataTables.GetDouble(21))
         End If
@@ -497,8 +498,9 @@ Partial Public Class Foot
         ' one.
         RhinoGet.GetPoint(StringTable.GetString(50571), False, HeelPoint)
 
-        ' The toe-off curve and the helper line only guide the picks and are removed before the
-        ' final transform.
+        ' The guide line, the toe-off curve and the helper line only guide the picks and are
+        ' removed before the final transform.
+        doc.Objects.Delete(guideLineId, True)
         doc.Objects.Delete(toeOffCurveId, True)
         doc.Objects.Delete(toeOffLineId, True)
 
