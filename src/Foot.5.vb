@@ -169,6 +169,8 @@ Partial Public Class Foot
         Me.InstepEnd = Me.InstepEnd + shift
         Me.ToePoint = Me.ToePoint + shift
         Me.AnklePoint = Me.AnklePoint + shift
+        Me.ArchPoint = Me.ArchPoint + shift
+        Me.ArchEndPoint = Me.ArchEndPoint + shift
     End Sub
 
     Public Function Expand2D(doc As RhinoDoc) As Boolean
