@@ -302,6 +302,7 @@ Partial Public Class Foot
             InstanceHolder197.SetValue(Me, DirectCast(InstanceHolder206.GetValue(InstanceHolder198.GetValue(Me)), Rhino.Geometry.Mesh))
             pointValue = InstanceHolder097.GetValue(Me)
             PointNudger.Transform(pointValue, alignTransform)
+            InstanceHolder098.SetValue(Me, pointValue)
             ' Every landmark must get the same transform as the mesh, or later distances and
             ' directions are measured in mixed frames.
             PointNudger.Transform(firstPoint, alignTransform)
@@ -309,6 +310,7 @@ Partial Public Class Foot
             PointNudger.Transform(thirdPoint, alignTransform)
             pointValue = InstanceHolder137.GetValue(Me)
             PointNudger.Transform(pointValue, alignTransform)
+            InstanceHolder178.SetValue(Me, pointValue)
             PointNudger.Transform(baseLinePoint, alignTransform)
 
             ' A scale about the origin is applied when the first two landmarks are closer than
@@ -320,11 +322,13 @@ Partial Public Class Foot
                 InstanceHolder197.SetValue(Me, DirectCast(InstanceHolder206.GetValue(InstanceHolder198.GetValue(Me)), Rhino.Geometry.Mesh))
                 pointValue = InstanceHolder097.GetValue(Me)
                 PointNudger.Transform(pointValue, alignTransform)
+                InstanceHolder098.SetValue(Me, pointValue)
                 PointNudger.Transform(firstPoint, alignTransform)
                 PointNudger.Transform(secondPoint, alignTransform)
                 PointNudger.Transform(thirdPoint, alignTransform)
                 pointValue = InstanceHolder137.GetValue(Me)
                 PointNudger.Transform(pointValue, alignTransform)
+                InstanceHolder178.SetValue(Me, pointValue)
                 PointNudger.Transform(baseLinePoint, alignTransform)
             End If
 
@@ -347,11 +351,13 @@ Partial Public Class Foot
                 InstanceHolder197.SetValue(Me, DirectCast(InstanceHolder206.GetValue(InstanceHolder198.GetValue(Me)), Rhino.Geometry.Mesh))
                 pointValue = InstanceHolder097.GetValue(Me)
                 PointNudger.Transform(pointValue, alignTransform)
+                InstanceHolder098.SetValue(Me, pointValue)
                 PointNudger.Transform(firstPoint, alignTransform)
                 PointNudger.Transform(secondPoint, alignTransform)
                 PointNudger.Transform(thirdPoint, alignTransform)
                 pointValue = InstanceHolder137.GetValue(Me)
                 PointNudger.Transform(pointValue, alignTransform)
+                InstanceHolder178.SetValue(Me, pointValue)
             End If
 
             If AlignmentOptions.IsEnabled(settings) Then
@@ -434,7 +440,13 @@ Partial Public Class Foot
         If If(InstanceHolder209.GetValue(settings), 1, 0) = DataTables.GetInt(0) Then
             ConsoleOutput.WriteLine(StringTable.GetString(36971))
             ' Only the first polyline of the section is used; any other loops are ignored.
-            sectionPolyline = MeshSlicer.Slice(InstanceHolder198.GetValue(Me), New Rhino.Geometry.Plane(New Rhino.Geometry.Point3d(DataTables.GetDouble(13), DataTables.GetDouble(13), DataTables.GetDouble(13)), New Rhino.Geometry.Vector3d(DataTables.GetDouble(13), DataTables.GetDouble(13), DataTables.GetDouble(21))))(DataTables.GetInt(0))
+            Dim typedSections As Rhino.Geometry.Polyline() = MeshSlicer.Slice(InstanceHolder198.GetValue(Me), New Rhino.Geometry.Plane(New Rhino.Geometry.Point3d(DataTables.GetDouble(13), DataTables.GetDouble(13), DataTables.GetDouble(13)), New Rhino.Geometry.Vector3d(DataTables.GetDouble(13), DataTables.GetDouble(13), DataTables.GetDouble(21))))
+            If typedSections Is Nothing Then
+                SingletonHolder478.Show(StringTable.GetString(42066), CType(DataTables.GetInt(0), MsgBoxStyle), StringTable.GetString(44335))
+                RestoreLayerVisibility()
+                Return DataTables.GetInt(0) <> 0
+            End If
+            sectionPolyline = typedSections(DataTables.GetInt(0))
             sectionCurveId = PolylineAdder.Add(DocumentAccess2.GetObjects(doc), sectionPolyline)
             ConsoleOutput.WriteLine(StringTable.GetString(44940))
             ObjectAddOperator.Delete(DocumentAccess2.GetObjects(doc), InstanceHolder196.GetValue(Me), DataTables.GetInt(2) <> 0)
@@ -470,6 +482,11 @@ Partial Public Class Foot
             ' import stops with a message.
             If PointComparer.AreEqual(InstanceHolder093.GetValue(Me), New Rhino.Geometry.Point3d()) Then
                 SingletonHolder478.Show(StringTable.GetString(44505), CType(DataTables.GetInt(0), MsgBoxStyle), StringTable.GetString(44335))
+                attributes = AttributeSource.GetAttributes(SingletonHolder476.GetSettings(SingletonHolder455.GetInstance()))
+                CallByName(attributes, StringTable.GetString(37635), CallType.Let, StringTable.GetString(37636))
+                InstanceHolder195.SetValue(Me, MeshAttributeAdder.AddMesh(DocumentAccess2.GetObjects(doc), InstanceHolder198.GetValue(Me), DirectCast(attributes, Rhino.DocObjects.ObjectAttributes)))
+                RestoreLayerVisibility()
+                SingletonHolder572.Redraw(SingletonHolder531.GetViews(doc))
                 Return DataTables.GetInt(0) <> 0
             End If
             InstanceHolder210.SetValue(Me, New Rhino.Geometry.Point3d(InstanceHolder093.GetValue(Me)))
@@ -479,6 +496,11 @@ Partial Public Class Foot
             InstanceHolder096.SetValue(Me, pointValue)
             If PointComparer.AreEqual(InstanceHolder095.GetValue(Me), New Rhino.Geometry.Point3d()) Then
                 SingletonHolder478.Show(StringTable.GetString(44505), CType(DataTables.GetInt(0), MsgBoxStyle), StringTable.GetString(44335))
+                attributes = AttributeSource.GetAttributes(SingletonHolder476.GetSettings(SingletonHolder455.GetInstance()))
+                CallByName(attributes, StringTable.GetString(37635), CallType.Let, StringTable.GetString(37636))
+                InstanceHolder195.SetValue(Me, MeshAttributeAdder.AddMesh(DocumentAccess2.GetObjects(doc), InstanceHolder198.GetValue(Me), DirectCast(attributes, Rhino.DocObjects.ObjectAttributes)))
+                RestoreLayerVisibility()
+                SingletonHolder572.Redraw(SingletonHolder531.GetViews(doc))
                 Return DataTables.GetInt(0) <> 0
             End If
             InstanceHolder211.SetValue(Me, New Rhino.Geometry.Point3d(InstanceHolder095.GetValue(Me)))
@@ -809,6 +831,9 @@ Partial Public Class Foot
             Dim sections As Rhino.Geometry.Polyline() = MeshSlicer.Slice(workMesh, New Rhino.Geometry.Plane(New Rhino.Geometry.Point3d(DataTables.GetDouble(13), DataTables.GetDouble(13), DataTables.GetDouble(13)), New Rhino.Geometry.Vector3d(DataTables.GetDouble(13), DataTables.GetDouble(13), DataTables.GetDouble(21))))
             If sections Is Nothing Then
                 SingletonHolder478.Show(StringTable.GetString(42066), CType(DataTables.GetInt(0), MsgBoxStyle), StringTable.GetString(44335))
+                RestoreLayerVisibility()
+                DisplayRefresher.SetRedrawEnabled(SingletonHolder531.GetViews(doc), DataTables.GetInt(2) <> 0)
+                SingletonHolder572.Redraw(SingletonHolder531.GetViews(doc))
                 Return DataTables.GetInt(0) <> 0
             End If
             sectionPolyline = sections(DataTables.GetInt(0))
@@ -947,4 +972,21 @@ Partial Public Class Foot
         If SingletonHolder574.Compare(DocumentSettingsReader.GetName(settings), StringTable.GetString(37942), DataTables.GetInt(0) <> 0) = DataTables.GetInt(0) Then CommandPrompt2.Show(StringTable.GetString(41689), DataTables.GetInt(0) <> 0)
         Return DataTables.GetInt(2) <> 0
     End Function
+
+    Private Sub RestoreLayerVisibility()
+        FlagSetter.SetVisible(LayerNameMapperD.GetLayer(SingletonHolder476.GetSettings(SingletonHolder455.GetInstance())), DataTables.GetInt(2) <> 0)
+        ObjectSetter.CommitChanges(LayerNameMapperD.GetLayer(SingletonHolder476.GetSettings(SingletonHolder455.GetInstance())))
+        ObjectFlagWriter.SetVisible(SurfaceSelector2.GetLayer(SingletonHolder476.GetSettings(SingletonHolder455.GetInstance())), DataTables.GetInt(2) <> 0)
+        ObjectSetter.CommitChanges(SurfaceSelector2.GetLayer(SingletonHolder476.GetSettings(SingletonHolder455.GetInstance())))
+        ObjectFlagWriter.SetVisible(SolidSelector.GetLayer(SingletonHolder476.GetSettings(SingletonHolder455.GetInstance())), DataTables.GetInt(2) <> 0)
+        ObjectSetter.CommitChanges(SolidSelector.GetLayer(SingletonHolder476.GetSettings(SingletonHolder455.GetInstance())))
+        ObjectFlagWriter.SetVisible(TextSelector.GetLayer(SingletonHolder476.GetSettings(SingletonHolder455.GetInstance())), DataTables.GetInt(2) <> 0)
+        ObjectSetter.CommitChanges(TextSelector.GetLayer(SingletonHolder476.GetSettings(SingletonHolder455.GetInstance())))
+        ObjectFlagWriter.SetVisible(PointSelector.GetLayer(SingletonHolder476.GetSettings(SingletonHolder455.GetInstance())), DataTables.GetInt(2) <> 0)
+        ObjectSetter.CommitChanges(PointSelector.GetLayer(SingletonHolder476.GetSettings(SingletonHolder455.GetInstance())))
+        ObjectFlagWriter.SetVisible(LayerAccessorA.GetLayer(SingletonHolder476.GetSettings(SingletonHolder455.GetInstance())), DataTables.GetInt(2) <> 0)
+        ObjectSetter.CommitChanges(LayerAccessorB.GetLayer(SingletonHolder476.GetSettings(SingletonHolder455.GetInstance())))
+        ObjectFlagWriter.SetVisible(LayerAccessorC.GetLayer(SingletonHolder476.GetSettings(SingletonHolder455.GetInstance())), DataTables.GetInt(2) <> 0)
+        ObjectSetter.CommitChanges(LayerAccessorD.GetLayer(SingletonHolder476.GetSettings(SingletonHolder455.GetInstance())))
+    End Sub
 End Class
