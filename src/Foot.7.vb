@@ -267,7 +267,7 @@ Partial Public Class Foot
                     InstepPlane = New Plane(InstepOrigin, New Vector3d(Constants.GetDouble(13), Constants.GetDouble(27), Constants.GetDouble(13)), Vector3d.ZAxis)
                 End If
 
-                InstepPlane.Rotate(Constants.GetDouble(48) - InstepAngle, New Vector3d(Constants.GetDouble(13), Constants.GetDouble(21), Constants.GetDouble(13)), Me.InstepPoint)
+                InstepPlane.Rotate(Constants.GetDouble(48) - InstepAngle, New Vector3d(Constants.GetDouble(13), Constants.GetDouble(21), Constants.GetDouble(13)), InstepPlane.Origin)
 
                 Dim InstepCurve As NurbsCurve = Intersection.MeshPlane(Me.PodologyMesh, InstepPlane)(0).ToNurbsCurve()
 
