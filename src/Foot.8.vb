@@ -365,8 +365,6 @@ Partial Public Class Foot
             AnklePoint = AnklePoint + MoveVector
             MoveHeelCenter = Not DocumentSettingsByName(GetActiveDocName()).IsLeft
 
-            If MoveHeelCenter Then HeelCenterPoint = HeelCenterPoint + MoveVector
-
             If BringAlong2DFoot Then
                 Foot2DID = Doc.Objects.Transform(Foot2DID, MoveTransform, True)
                 MedialPoint = MedialPoint + MoveVector
