@@ -56,11 +56,11 @@ Partial Public Class Foot
                 Dim cul As Integer = DirectCast(ParameterValue, Integer)
                 ' With Option Strict Off this call is late bound, so the ToString overload is
                 ' chosen at run time from whatever Tag holds.
-                ParameterOutputList.Add(PI.Name & StringTable.GetString(13493) & cul.ToString(Tag))
+                ParameterOutputList.Add(PI.Name & StringTable.GetString(13493) & If(Tag Is Nothing, cul.ToString(), cul.ToString(Tag)))
             End If
             If TypeOf (ParameterValue) Is Double Then
                 Dim culD As Double = DirectCast(ParameterValue, Double)
-                ParameterOutputList.Add(PI.Name & StringTable.GetString(13493) & culD.ToString(Tag))
+                ParameterOutputList.Add(PI.Name & StringTable.GetString(13493) & If(Tag Is Nothing, culD.ToString(), culD.ToString(Tag)))
             End If
             If TypeOf (ParameterValue) Is Boolean Then
                 Dim BoolValue As Boolean = DirectCast(ParameterValue, Boolean)
