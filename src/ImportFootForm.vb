@@ -121,6 +121,14 @@ Public Class ImportFootForm
             Exit Sub
         End If
 
+        ' A number box that is used and holds non-numeric text is refused before anything is stored.
+        If (ScaleCheckBox.Checked = True And ScaleTextBox.Text <> "" And Not IsNumeric(ScaleTextBox.Text)) Or (GeneralOptionCheckBox.Checked = True And GeneralOptionTextBox.Text <> "" And Not IsNumeric(GeneralOptionTextBox.Text)) Or
+            (GeneralCheckBox.Checked = True And GeneralTextBox.Text <> "" And Not IsNumeric(GeneralTextBox.Text)) Or
+            (HeaderCheckBox.Checked = True And ((HeaderTextBox.Text <> "" And Not IsNumeric(HeaderTextBox.Text)) Or (NameTextBox.Text <> "" And Not IsNumeric(NameTextBox.Text)) Or (CodeTextBox.Text <> "" And Not IsNumeric(CodeTextBox.Text)) Or (NoteTextBox.Text <> "" And Not IsNumeric(NoteTextBox.Text)))) Then
+            MsgBox("Please enter a number.", MsgBoxStyle.OkOnly, StringTable.GetString(63699))
+            Exit Sub
+        End If
+
         ' Every option below is stored even if the import later fails or the extension is refused.
         mySettings.FootFilePath = OffsetTextBox.Text
         If UnitImperialRadio.Checked = True Then
@@ -153,7 +161,7 @@ Public Class ImportFootForm
         Else
             mySettings.UseWidth = False
         End If
-        ' CInt rounds to even and throws InvalidCastException on non-numeric text; "2.5" gives 2
+        ' CInt rounds to even (non-numeric text was refused above); "2.5" gives 2
         ' and "3.5" gives 4.
         If ScaleCheckBox.Checked = True And ScaleTextBox.Text <> "" Then
             mySettings.UseScale = True
@@ -164,7 +172,7 @@ Public Class ImportFootForm
         If GeneralOptionCheckBox.Checked = True And GeneralOptionTextBox.Text <> "" Then
             mySettings.UseCustomLength = True
             ' CDbl parses with the current culture, so the decimal separator follows the user's
-            ' regional settings; non-numeric text throws.
+            ' regional settings; non-numeric text was refused above.
             mySettings.CustomLength = CDbl(GeneralOptionTextBox.Text)
         Else
             mySettings.UseCustomLength = False
@@ -296,8 +304,9 @@ Public Class ImportFootForm
             newMeasurementForm.Category3Radio.Checked = True
         ElseIf BrariRexPlugIn.Instance.CurrentFoot.ArchType = NumericConstants.GetDouble(58) Then
             newMeasurementForm.Category4Radio.Checked = True
+        Else
+            newMeasurementForm.Category3Radio.Checked = True
         End If
-        newMeasurementForm.Category3Radio.Checked = True
 
         ' Show with an owner opens the window modeless above Rhino's main window and returns at
         ' once; each click opens another measurement window.
@@ -316,6 +325,11 @@ Public Class ImportFootForm
 
         If OffsetTextBox.Text = "" Then
             MsgBox(StringTable.GetString(34256), MsgBoxStyle.OkOnly, StringTable.GetString(34111))
+            Exit Sub
+        End If
+
+        If (LengthCheckBox.Checked = True And LengthTextBox.Text <> "" And Not IsNumeric(LengthTextBox.Text)) Or (HeightCheckBox.Checked = True And HeightTextBox.Text <> "" And Not IsNumeric(HeightTextBox.Text)) Then
+            MsgBox("Please enter a number.", MsgBoxStyle.OkOnly, StringTable.GetString(34111))
             Exit Sub
         End If
 
@@ -442,8 +456,9 @@ Public Class ImportFootForm
             newMeasurementForm.Category3Radio.Checked = True
         ElseIf BrariRexPlugIn.Instance.CurrentFoot.ArchType = NumericConstants.GetDouble(58) Then
             newMeasurementForm.Category4Radio.Checked = True
+        Else
+            newMeasurementForm.Category3Radio.Checked = True
         End If
-        newMeasurementForm.Category3Radio.Checked = True
 
         newMeasurementForm.Show(RhinoApp.MainWindow())
 
