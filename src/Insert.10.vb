@@ -79,7 +79,7 @@ Partial Public Class Insert
 
             Dim LateralMedial As New List(Of Curve)
             ' Pieces of length 55 or less are dropped, but only when the cut gave more than one
-            ' piece. If no piece is longer than 55, the array ends up empty.
+            ' piece. If no piece is longer than 55, Nothing is returned.
             If LateralYMedialY.Length > 1 Then
                 'create a list that saves the cs curve
                 For i As Integer = 0 To (LateralYMedialY.Count - 1) Step 1
@@ -88,6 +88,9 @@ Partial Public Class Insert
                         LateralMedial.Add(LateralYMedialY(i))
                     End If
                 Next
+                If LateralMedial.Count = 0 Then
+                    Return Nothing
+                End If
                 ' The array is shrunk to the kept count and refilled, keeping the original order
                 ' of the long pieces.
                 Array.Resize(LateralYMedialY, LateralMedial.Count)
@@ -254,6 +257,7 @@ Partial Public Class Insert
             sBrariRex.Doc.Objects.AddBrep(PBrep)
 
             Dim P As New PlaneSurface(CuttingPlane2, New Interval(-25, 25), New Interval(-25, 25))
+            sBrariRex.Doc.Objects.AddSurface(P)
 
             Return Nothing
         End If
@@ -321,7 +325,12 @@ Partial Public Class Insert
 
         End If
 
-        Dim CSLateralCurveMC As NurbsCurve = CPM.CreateCrossSectionCurve(CenterPoint, INewLateralPoint, RightCSVectorLateral, CSVectorLateralMC, CSlCPInner, CSlCPOuter)
+        Dim CSLateralCurveMC As NurbsCurve
+        If CSlCPTangent = 0.0 Then
+            CSLateralCurveMC = CPM.CreateCrossSectionCurve(CenterPoint, INewLateralPoint, RightCSVectorLateral, CSVectorLateralMC, CSlCPInner, CSlCPOuter)
+        Else
+            CSLateralCurveMC = CPM.CreateCrossSectionCurve(CenterPoint, INewLateralPoint, -CSPlane.XAxis, CSVectorLateralMC, CSlCPInner, CSlCPOuter, CSlCPTangent, CSlCPNormal)
+        End If
 
 
         ' The lateral curve is reversed before joining. JoinCurves may still flip pieces, so the
