@@ -353,9 +353,11 @@ Partial Public Class Insert
             If If(ProfileOffsetSourceA.GetValue(Me) = DataTables.GetDouble(13), 1, 0) = DataTables.GetInt(0) Or If(ProfileOffsetSourceB.GetValue(Me) = DataTables.GetDouble(13), 1, 0) = DataTables.GetInt(0) Then
                 TrimBrepSetter.SetValue(Me, BrepSelector2.ToBrep(FaceExtractor.GetFace(BrepAccess.GetFaces(RingBrepSource.GetValue(Me)), DataTables.GetInt(0))))
                 splitBreps = BrepSplitter.Split(TrimBrepSource.GetValue(Me), CutterSource.GetCutter(SingletonHolder456.GetCurrent(SingletonHolder455.GetInstance())), DataTables.GetDouble(96))
-                ' The message does not end the method. With fewer pieces than the two indexes
-                ' below need, the next lines throw.
-                If splitBreps.Length < DataTables.GetInt(2) Then SingletonHolder478.ShowMessage(StringTable.GetString(89184), CType(DataTables.GetInt(0), MsgBoxStyle), StringTable.GetString(89116))
+                ' With fewer pieces than the two indexes below need, a message is shown and
+                ' the unsplit patch is kept.
+                If splitBreps.Length < DataTables.GetInt(4) Then
+                    SingletonHolder478.ShowMessage(StringTable.GetString(89184), CType(DataTables.GetInt(0), MsgBoxStyle), StringTable.GetString(89116))
+                Else
                 bbox3 = BoundingBoxFactory.GetBoundingBox(splitBreps(DataTables.GetInt(0)), DataTables.GetInt(2) <> 0)
                 Dim firstX As Double = PointXReader2.GetX(BoundingBoxCurveReader.GetCorner(bbox3))
                 bbox3 = BoundingBoxFactory.GetBoundingBox(splitBreps(DataTables.GetInt(2)), DataTables.GetInt(2) <> 0)
@@ -386,6 +388,8 @@ Partial Public Class Insert
                     patchBrep = BrepBuilder.CreatePatch(patchGeometry3, Nothing, CInt(Fix(SingletonHolder465.RoundValue(SingletonHolder464.RoundTo(PatchSpanSource.GetValue(Me) / DataTables.GetDouble(58), DataTables.GetInt(0))))), CInt(Fix(SingletonHolder465.RoundValue(PatchSpanSource.GetValue(Me)))), DataTables.GetInt(2) <> 0, DataTables.GetInt(0) <> 0, DataTables.GetDouble(21), DataTables.GetDouble(21), DataTables.GetDouble(21), New Boolean(DataTables.GetInt(5) - 1) {}, DataTables.GetDouble(16))
                     Dim pointz15 As Rhino.Geometry.Vector3d = VectorOps.NormalAt(FaceExtractor.GetFace(BrepAccess.GetFaces(patchBrep), DataTables.GetInt(0)), DataTables.GetDouble(13), DataTables.GetDouble(13))
                     If VectorAxisClassifierC.GetZ(pointz15) > DataTables.GetDouble(13) Then BrepFlipper.Flip(patchBrep)
+                End If
+                RingBrepSetter.SetValue(Me, BrepDuplicator.Duplicate(patchBrep))
                 End If
             End If
         Else
