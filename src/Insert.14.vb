@@ -39,15 +39,15 @@ Partial Public Class Insert
             Dim dist As Double = NumericConstants.GetDouble(17)
             Dim u As Double
             Dim v As Double
-            ' closestPt and its distance do not depend on face, so the value is the same on
-            ' every pass. Only a pass that beats the running minimum sets the normal, from the
-            ' UV of that point projected on the current face. If nothing beats the starting
+            ' closestPt is the plate end projected on the current face, so its distance is
+            ' measured per face. Only a pass that beats the running minimum sets the normal,
+            ' at the UV of that point on the current face. If nothing beats the starting
             ' limit, underFaceLeftRight stays a zero vector.
             For Each face As Rhino.Geometry.BrepFace In BrepFaceListReader.GetFaces(MeshBreps)
-                Dim closestPt As Point3d = BrepPointProjector.ClosestPoint(MeshBreps, AnchorPointReader.GetEnd(HandPlateReader.GetCurve(pick)))
+                SurfaceClosestPointSetter.ClosestPoint(face, AnchorPointReader.GetEnd(HandPlateReader.GetCurve(pick)), u, v)
+                Dim closestPt As Point3d = face.PointAt(u, v)
                 If PointDistanceCalculator.Distance(closestPt, AnchorPointReader.GetEnd(HandPlateReader.GetCurve(pick))) < dist Then
                     dist = PointDistanceCalculator.Distance(closestPt, AnchorPointReader.GetEnd(HandPlateReader.GetCurve(pick)))
-                    SurfaceClosestPointSetter.ClosestPoint(face, closestPt, u, v)
                     underFaceLeftRight = VectorOps.NormalAt(face, u, v)
                 End If
             Next
@@ -256,8 +256,8 @@ Partial Public Class Insert
             plusExtrudeSurface = BrepSelector2.FromSurface(CurveOffsetter2.Offset(FaceExtractor.GetItem(BrepAccess.GetSurfaces(plusExtrudeBody), 0), OffsetDistance, NumericConstants.GetDouble(21)))
 
             plusMeshBreps = BrepSplitter.Split(plusExtrudeSurface, presolidbody, NumericConstants.GetDouble(16))
-            ' More than two pieces, or none, aborts the build.
-            If plusMeshBreps.Length > 2 Or plusMeshBreps.Length = 0 Then
+            ' Anything other than exactly two pieces aborts the build.
+            If plusMeshBreps.Length <> 2 Then
                 MsgBox(StringTable.GetString(94044), MsgBoxStyle.OkOnly, StringTable.GetString(94052))
                 Return False
             End If
@@ -449,9 +449,10 @@ Partial Public Class Insert
             Dim bottomPatch As Rhino.Geometry.Brep = BrepSelector2.FromSurface(FaceExtractor.GetItem(BrepAccess.GetSurfaces(BrepBuilder.CreatePatch(New Rhino.Geometry.GeometryBase() {bottomMesh, CurveCollector.GetCurve(pick)}, Nothing, CInt(SpanCountReader.GetSpans(Me)), CInt(SingletonHolder464.Compute(SpanCountReader.GetSpans(Me) / NumericConstants.GetDouble(58), 0)), False, True, 2.0, NumericConstants.GetDouble(21), NumericConstants.GetDouble(21), New Boolean(3) {}, NumericConstants.GetDouble(16))), 0))
 
             Dim bottomSplit As Rhino.Geometry.Brep() = BrepSplitter.Split(lowerBody, bottomPatch, NumericConstants.GetDouble(16))
-            ' This only warns. The build goes on with the split result.
+            ' Fewer than two pieces warns and aborts the build.
             If bottomSplit.Length < 2 Then
                 MsgBox(StringTable.GetString(93633), MsgBoxStyle.OkOnly, StringTable.GetString(94052))
+                Return False
             End If
 
             Dim bottomPart As Rhino.Geometry.Brep
@@ -482,9 +483,10 @@ Partial Public Class Insert
             End If
 
             Dim patchSplit As Rhino.Geometry.Brep() = BrepSplitter.Split(bottomPatch, presolidbody, NumericConstants.GetDouble(16))
-            ' This also only warns and continues.
+            ' This also warns and aborts the build.
             If patchSplit.Length < 2 Then
                 MsgBox(StringTable.GetString(93633), MsgBoxStyle.OkOnly, StringTable.GetString(94052))
+                Return False
             End If
 
             Dim patchPart As Rhino.Geometry.Brep
@@ -500,7 +502,7 @@ Partial Public Class Insert
 
                 ' On the right side, the bottom, body and patch are each cut by l3, and the
                 ' lower-X piece of each is kept. The three are then joined and merged.
-                If plusMeshBreps.Length > 0 Then
+                If plusMeshBreps.Length > 1 Then
 
                     Dim cutBottom As Rhino.Geometry.Brep
                     If PointXReader2.GetX(BoundingBoxCurveReader.GetCorner(BoundingBoxFactory.Create(plusMeshBreps(0), True))) < PointXReader2.GetX(BoundingBoxCurveReader.GetCorner(BoundingBoxFactory.Create(plusMeshBreps(1), True))) Then
@@ -510,6 +512,10 @@ Partial Public Class Insert
                     End If
 
                     plusMeshBreps = BrepSplitter.Split(bodyPart, BrepSelector2.FromSurface(l3), NumericConstants.GetDouble(16))
+                    If plusMeshBreps.Length < 2 Then
+                        MsgBox(StringTable.GetString(93517), MsgBoxStyle.OkOnly, StringTable.GetString(94052))
+                        Return False
+                    End If
                     Dim cutBody As Rhino.Geometry.Brep
                     If PointXReader2.GetX(BoundingBoxCurveReader.GetCorner(BoundingBoxFactory.Create(plusMeshBreps(0), True))) < PointXReader2.GetX(BoundingBoxCurveReader.GetCorner(BoundingBoxFactory.Create(plusMeshBreps(1), True))) Then
                         cutBody = plusMeshBreps(0)
@@ -518,6 +524,10 @@ Partial Public Class Insert
                     End If
 
                     plusMeshBreps = BrepSplitter.Split(patchPart, BrepSelector2.FromSurface(l3), NumericConstants.GetDouble(16))
+                    If plusMeshBreps.Length < 2 Then
+                        MsgBox(StringTable.GetString(93517), MsgBoxStyle.OkOnly, StringTable.GetString(94052))
+                        Return False
+                    End If
                     Dim cutPatch As Rhino.Geometry.Brep
                     If PointXReader2.GetX(BoundingBoxCurveReader.GetCorner(BoundingBoxFactory.Create(plusMeshBreps(0), True))) < PointXReader2.GetX(BoundingBoxCurveReader.GetCorner(BoundingBoxFactory.Create(plusMeshBreps(1), True))) Then
                         cutPatch = plusMeshBreps(0)
@@ -528,10 +538,9 @@ Partial Public Class Insert
                     BodyBrepSetter.SetBrep(Me, BrepJoiner.Join(New Rhino.Geometry.Brep() {cutBottom, cutBody, cutPatch}, NumericConstants.GetDouble(16))(0))
                     BrepMerger.Merge(BodyBrepReader.GetBrep(Me), NumericConstants.GetDouble(21))
 
-                    ' movedSurface is not a copy. It names the same object as l3, so an
-                    ' in-place move here also shifts l3 for every later split and intersection
-                    ' that uses it.
-                    Dim movedSurface As Rhino.Geometry.Surface = l3
+                    ' movedSurface is a copy of l3, so the move here leaves l3 in place for
+                    ' every later split and intersection that uses it.
+                    Dim movedSurface As Rhino.Geometry.Surface = CType(l3.Duplicate(), Rhino.Geometry.Surface)
                     SurfaceSetter.Translate(movedSurface, New Rhino.Geometry.Vector3d(NumericConstants.GetDouble(27), 0.0, 0.0))
                     BodyBrepSetter.SetBrep(Me, BrepSweeper.Combine(BodyBrepReader.GetBrep(Me), BrepSelector2.FromSurface(movedSurface), New Rhino.Geometry.Vector3d(NumericConstants.GetDouble(27), 0.0, 0.0)))
                 Else
