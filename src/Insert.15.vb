@@ -8,8 +8,8 @@ Partial Public Class Insert
     ''' Design Sandal curves
     ''' </summary>
     Public Function DesignSandalCurves(ByVal doc As RhinoDoc) As Boolean
-        ' Any exception ends the remaining steps and skips the rest silently. Fields already
-        ' written keep their new values, and the function still returns True.
+        ' Any exception ends the remaining steps and the function returns False. Fields already
+        ' written keep their new values.
         Try
             Dim modelMesh As Mesh = MeshFactory.CreateFromBrep(BrepConverter.ToBrep(SingletonHolder457.GetModel(SingletonHolder455.GetInstance())))(0)
             ' The outline is rebuilt as a degree-3 curve, with its point count taken from the
@@ -220,10 +220,10 @@ Partial Public Class Insert
             tempLine = New Line(AnchorPointReader.GetEndPoint(AnnotationIdProvider.GetValue(Me)), AnchorPointReader.GetEndPoint(InstanceIdProvider.GetValue(Me)))
             EndLineWriter.SetValue(Me, CurveConverter2.ToNurbsCurve(tempLine))
         Catch ex As Exception
+            Return False
         End Try
 
-        ' This is reached after the catch as well, so the result is True whether or not every
-        ' step ran.
+        ' This is reached only when every step ran, so the result is True.
         Return True
 
     End Function

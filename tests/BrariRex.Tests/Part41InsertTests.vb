@@ -7,15 +7,15 @@ Imports Rhino.Geometry
 <Collection("UI")>
 Public Class Part41InsertTests
 
-    ' DesignSandalCurves catches any failure of its steps and reports success all the same; with
-    ' no sandal top to mesh (the active insert's top is missing) it writes none of its curves.
+    ' DesignSandalCurves catches any failure of its steps and reports it as False; with no sandal
+    ' top to mesh (the active insert's top is missing) it writes none of its curves.
     <Fact>
-    Public Sub DesignSandalCurvesReportsSuccessWhateverFails()
+    Public Sub DesignSandalCurvesReportsAFailedStep()
         Dim s As HostSession = BehindTheLicence.Session()
         Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
         Dim insert As New Insert()
         p.InsertActive = insert
-        Assert.True(insert.DesignSandalCurves(s.Doc))
+        Assert.False(insert.DesignSandalCurves(s.Doc))
         Assert.Null(insert.SandalBottomEdge)
         Assert.Null(insert.SandalBackProfile)
         Assert.Equal(0, s.Doc.Objects.Count)
