@@ -264,9 +264,9 @@ Partial Public Class Insert
                     BrepSlotSetter.SetBrep(Me, EmptyBrepSource.Create())
                 End If
             Else
-                ' Both branches test the looked-up brep before joining. When that brep is absent,
+                ' Both branches test the brep they join before joining. When that brep is absent,
                 ' the slot gets a freshly created empty brep instead of the previous one.
-                If BrepLookup.GetBrep(Me) IsNot Nothing Then
+                If FallbackBrepSource.GetBrep(Me) IsNot Nothing Then
                     Dim fallbackBreps(DataTables.GetInt(2) - 1) As Brep
                     fallbackBreps(DataTables.GetInt(0)) = FallbackBrepSource.GetBrep(Me)
                     BrepSlotSetter.SetBrep(Me, BrepJoiner2.Join(fallbackBreps, sectionPlane))
