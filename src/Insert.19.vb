@@ -250,5 +250,6 @@ Partial Public Class Insert
         Else
             DrawingAttributeSetter.SetText(AngleBDimGetter.Read(Me), TextFormatter3.Join(NumberFormatter.Format(SingletonHolder464.Round(AngleBValue.Read(Me) * DataTables.GetDouble(32) / DataTables.GetDouble(31), DataTables.GetInt(2))), StringTable.GetString(94725)))
         End If
+        Return True
     End Function
 End Class
