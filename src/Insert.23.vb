@@ -206,10 +206,9 @@ Partial Public Class Insert
             ConsoleOutput.WriteLine(StringTable.GetString(94305))
 
             Dim currentLast As Last = SingletonHolder456.GetLast(SingletonHolder455.GetInstance())
-            ' And binds tighter than Or, so this is (item 0 matches And count = 1) Or
-            ' includeAll. Because And does not short-circuit, item 0 is read even when the
-            ' count is not 1.
-            Dim singleSelection As Boolean = ListItemReader.GetItem(ObjectKindResolver.GetSelection(SingletonHolder476.GetSettings(SingletonHolder455.GetInstance())), 0) = StringTable.GetString(94297) And CountReader.GetCount(ObjectKindResolver.GetSelection(SingletonHolder476.GetSettings(SingletonHolder455.GetInstance()))) = 1 Or includeAll
+            ' AndAlso binds tighter than Or, so this is (count = 1 AndAlso item 0 matches) Or
+            ' includeAll. Item 0 is read only when the count is 1.
+            Dim singleSelection As Boolean = CountReader.GetCount(ObjectKindResolver.GetSelection(SingletonHolder476.GetSettings(SingletonHolder455.GetInstance()))) = 1 AndAlso ListItemReader.GetItem(ObjectKindResolver.GetSelection(SingletonHolder476.GetSettings(SingletonHolder455.GetInstance())), 0) = StringTable.GetString(94297) Or includeAll
 
             If singleSelection Then
                 ' The cutting plane's height is the last's value times table factor 271, plus
@@ -230,9 +229,13 @@ Partial Public Class Insert
                         lowestMesh = slice
                     End If
                 Next
-                ' Only the first section polyline of the lowest piece is kept. At least one
-                ' section must exist, or indexing (0) fails.
-                SingletonSlot024.SetSection(SingletonHolder457.GetTarget(SingletonHolder455.GetInstance()), CurveNurbsConverter.Convert(MeshSectioner.CreateSections(lowestMesh, New Rhino.Geometry.Plane(New Point3d(DataTables.GetDouble(13), DataTables.GetDouble(13), DataTables.GetDouble(13)), New Vector3d(DataTables.GetDouble(13), DataTables.GetDouble(13), DataTables.GetDouble(21))))(0)))
+                ' Only the first section polyline of the lowest piece is kept. Nothing is
+                ' stored when no piece was picked or it has no section.
+                Dim sections As Polyline() = Nothing
+                If lowestMesh IsNot Nothing Then sections = MeshSectioner.CreateSections(lowestMesh, New Rhino.Geometry.Plane(New Point3d(DataTables.GetDouble(13), DataTables.GetDouble(13), DataTables.GetDouble(13)), New Vector3d(DataTables.GetDouble(13), DataTables.GetDouble(13), DataTables.GetDouble(21))))
+                If sections IsNot Nothing AndAlso sections.Length > 0 Then
+                    SingletonSlot024.SetSection(SingletonHolder457.GetTarget(SingletonHolder455.GetInstance()), CurveNurbsConverter.Convert(sections(0)))
+                End If
             End If
 
             ' Each reference plane is cut only when its key is in the selection, or when
