@@ -14,7 +14,7 @@ Partial Public Class Insert
             ' The forbidden-symbol check runs only when ShowCmdDebug(CmdDebug) is true. Otherwise
             ' the default empty text is used unchecked.
             If ShowCmdDebug(CmdDebug) Then
-                Dim forbiddenSymbols As String() = {Chr(34), Chr(163), Chr(8220), Chr(8221)}
+                Dim forbiddenSymbols As String() = {Chr(34), Chr(163), ChrW(8220), ChrW(8221)}
 
                 For Each symbol In forbiddenSymbols
                     ' This is whole-string equality, not a containment test. The setting is
@@ -80,18 +80,18 @@ Partial Public Class Insert
                 ' Any exception in this block skips the remaining laser angle steps. The radial
                 ' block below still runs because it has its own Try.
                 Try
-                    ' The laser angle list is fetched once and then narrowed step by step. Each
-                    ' filter receives the output of the previous filter, not the full list. For
-                    ' example, with both the X and Y under flags on, the under-panel filter only
-                    ' sees what the left-side-panel filter kept.
+                    ' The laser angle list is fetched once and then narrowed step by step. The
+                    ' under-panel filter starts from the full list; the later filters receive the
+                    ' output of the previous filter, not the full list.
                     Dim laserAngleDimensions As List(Of AngularDimension) = CallLaserForAngularDimensions(Me, doc)
+                    Dim allLaserAngleDimensions As New List(Of AngularDimension)(laserAngleDimensions)
 
                     If GetDocSetting(settings, JVertLaserUnderXDim) = My.Resources.On Then
                         laserAngleDimensions = JFilterLaserForAngularDimensionsForLeftSidePanel(laserAngleDimensions)
                         CreateAngularDimensionsXForBilligerJakobAny(laserAngleDimensions)
                     End If
                     If GetDocSetting(settings, JHorLaserUnderYDim) = My.Resources.On Then
-                        laserAngleDimensions = JFilterLaserForAngularDimensionsForUnderPanel(laserAngleDimensions)
+                        laserAngleDimensions = JFilterLaserForAngularDimensionsForUnderPanel(allLaserAngleDimensions)
                         CreateAngularDimensionsYForBilligerJakobAny(laserAngleDimensions)
                     End If
                     If GetDocSetting(settings, JHorLaserMitteYDim) = My.Resources.On Then
