@@ -195,7 +195,6 @@ Partial Public Class Insert
                             ' This passes the command's output object by id, as is done before
                             ' each replacement elsewhere in this method.
                             ObjectAddOperator.Run(DocumentAccess2.GetObjects(doc), createdId, NumericConstants.GetInt(2) <> 0)
-                            SingletonSlot191.Store(current, BrepDifference.Compute(SingletonSlot192.Get(current), SingletonSlot190.Get(current), NumericConstants.GetDouble(16))(NumericConstants.GetInt(0)))
                             Dim trimmed As Brep() = BrepDifference.Compute(SingletonSlot192.Get(current), SingletonSlot190.Get(current), NumericConstants.GetDouble(16))
                             If trimmed IsNot Nothing Then SingletonSlot191.Store(current, BrepCleaner.Clean(trimmed(NumericConstants.GetInt(0))))
                             ' VB's Or does not short-circuit, so GetFlag is always evaluated
@@ -216,7 +215,6 @@ Partial Public Class Insert
                             Dim createdId As Guid = ObjectIdGetter.GetId(DocumentObjectLookup.MostRecent(DocumentAccess2.GetObjects(doc)))
                             SingletonSlot194.Store(current, TryCast(DimensionCaster.ToGeometry(DimensionFactory2.Find(DocumentAccess2.GetObjects(doc), createdId)), Brep))
                             ObjectAddOperator.Run(DocumentAccess2.GetObjects(doc), createdId, NumericConstants.GetInt(2) <> 0)
-                            SingletonSlot194.Store(current, BrepDifference.Compute(SingletonSlot195.Get(current), SingletonSlot190.Get(current), NumericConstants.GetDouble(16))(NumericConstants.GetInt(0)))
                             Dim trimmed As Brep() = BrepDifference.Compute(SingletonSlot195.Get(current), SingletonSlot190.Get(current), NumericConstants.GetDouble(16))
                             If trimmed IsNot Nothing Then SingletonSlot194.Store(current, BrepCleaner.Clean(trimmed(NumericConstants.GetInt(0))))
                             If ObjectTypeChecks.IsSet(current) Or SingletonHolder574.GetFlag(SingletonHolder573.GetOptions(SingletonHolder455.Instance()), StringTable.GetString(68091), NumericConstants.GetInt(0) <> 0) <> NumericConstants.GetInt(0) Then
