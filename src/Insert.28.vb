@@ -26,7 +26,7 @@ Partial Public Class Insert
         End If
 
         If Dpt.get_gs_LastLoadedItem_by_SolnetiaNaming(doc) IsNot Nothing Then
-            set_Lastloadeditem(doc.Objects.AddMesh(WrapMesh.get_gs_LastLoadedItem_by_SolnetiaNaming(doc), Atrib.NOLAY1))
+            set_Lastloadeditem(doc.Objects.AddMesh(Dpt.get_gs_LastLoadedItem_by_SolnetiaNaming(doc), Atrib.NOLAY1))
         End If
         If ThisLayerIsShoe() OrElse ThisIsYima() OrElse ReadString(Layers.CurrentLayer) Then
             set_geo_SketchXForm(doc.Objects.AddCurve(get_geo_SketchXForm(), Atrib.NOLAY1))
@@ -68,7 +68,7 @@ Partial Public Class Insert
             End If
         End If
 
-        If Utils.get_sh_siglasFT IsNot "" Then
+        If Not String.IsNullOrEmpty(Utils.get_sh_siglasFT) Then
             set_sh_FootSloganObjectId(doc.Objects.AddText(Utils.get_sh_siglasFT, TextEntity.Create(Utils.get_sh_siglasFT, doc.Layers.FindName(Layers.CurrentLayer), Nothing, False, 2, 0), Atrib.ColR))
             ' Cleared after insertion so a later call does not add the same slogan text again.
             Utils.set_sh_siglasFT("")
@@ -133,7 +133,7 @@ Partial Public Class Insert
                     set_FTCurve(doc.Objects.AddCurve(FTAlbl, Atri.Cyan))
                 Next
             End If
-            If Utils.get_sh_siglasFT IsNot "" Then
+            If Not String.IsNullOrEmpty(Utils.get_sh_siglasFT) Then
                 set_sh_FootSloganObjectId(doc.Objects.AddText(Utils.get_sh_siglasFT, TextEntity.Create(Utils.get_sh_siglasFT, doc.Layers.FindName(Layers.CurrentLayer), Nothing, False, 2, 0), Atrib.ColR))
                 ' Cleared after insertion so a later call does not add the same slogan text again.
                 Utils.set_sh_siglasFT("")
