@@ -21,7 +21,7 @@ Partial Public Class Insert
         PcCf.StringDoubleAdd(InsertStyleParameterDictionary, "PostShell", PcCf.IsTrue(PostShell))
         PcCf.StringDoubleAdd(InsertStyleParameterDictionary, "IsSeed", PcCf.IsTrue(IsSeed))
         PcCf.StringDoubleAdd(InsertStyleParameterDictionary, "PatchedFootbed", PcCf.IsTrue(PatchedFootbed))
-        PcCf.StringDoubleAdd(InsertStyleParameterDictionary, "MetatarsalPadBarType", PcCf.IsTrue(MetatarsalPadBarType))
+        PcCf.StringDoubleAdd(InsertStyleParameterDictionary, "MetatarsalPadBarType", MetatarsalPadBarType)
         ' From here on, each size or offset is added as its raw value, followed by its Mult as a
         ' separate entry. Nothing is multiplied in this method, so the table holds both halves
         ' unscaled. For example, a length of 20 with a Mult of 1.5 is stored as 20 and 1.5, not
