@@ -315,7 +315,7 @@ Partial Public Class Insert
 
         ' Only objects on the point, text, text style and hatch layers are removed. The group
         ' layer is opened like the others, but its objects are kept.
-        For Each obj As DocObjects.RhinoObject In RhinoDoc.ActiveDoc.Objects
+        For Each obj As DocObjects.RhinoObject In doc.Objects
             ' The test compares exact layer indexes, so objects on sublayers of these layers are
             ' not matched. Or evaluates all four comparisons for every object.
             If obj.Attributes.LayerIndex = LayerManager.Instance.Layers.PointLayer.Index Or obj.Attributes.LayerIndex = LayerManager.Instance.Layers.TextLayer.Index Or obj.Attributes.LayerIndex = LayerManager.Instance.Layers.TextStyleLayer.Index Or obj.Attributes.LayerIndex = LayerManager.Instance.Layers.HatchLayer.Index Then
