@@ -726,21 +726,22 @@ Partial Public Class Insert
                 End If
             Else
                 If If(InnerSideFlag.GetValue(Me), 1, 0) = NumericConstants.GetInt(0) Then
-                    ReDim outlinePoints(NumericConstants.GetInt(26) - 1)
-                    outlinePoints(NumericConstants.GetInt(0)) = AnchorPointReader.GetEnd(Section7CurveReader.GetCurve(Me))
-                    outlinePoints(NumericConstants.GetInt(2)) = AnchorPointReader.GetEnd(Section5CurveReader.GetCurve(Me))
-                    outlinePoints(NumericConstants.GetInt(4)) = AnchorPointReader.GetEnd(DocumentSource.GetCurve(Me))
-                    outlinePoints(NumericConstants.GetInt(1)) = AnchorPointReader.GetEnd(Section3CurveReader.GetCurve(Me))
-                    outlinePoints(NumericConstants.GetInt(5)) = AnchorPointReader.GetEnd(Section2CurveReader.GetCurve(Me))
-                    outlinePoints(NumericConstants.GetInt(6)) = AnchorPointReader.GetEnd(Section1CurveReader.GetCurve(Me))
-                    outlinePoints(NumericConstants.GetInt(7)) = heelPoint
-                    outlinePoints(NumericConstants.GetInt(14)) = PointReader.GetStart(Section1CurveReader.GetCurve(Me))
-                    outlinePoints(NumericConstants.GetInt(9)) = PointReader.GetStart(Section2CurveReader.GetCurve(Me))
-                    outlinePoints(NumericConstants.GetInt(23)) = PointReader.GetStart(Section3CurveReader.GetCurve(Me))
-                    outlinePoints(NumericConstants.GetInt(11)) = PointReader.GetStart(DocumentSource.GetCurve(Me))
-                    outlinePoints(NumericConstants.GetInt(24)) = PointReader.GetStart(Section5CurveReader.GetCurve(Me))
-                    outlinePoints(NumericConstants.GetInt(8)) = PointReader.GetStart(Section7CurveReader.GetCurve(Me))
-                    outlinePoints(NumericConstants.GetInt(25)) = PointReader.GetStart(Section8CurveReader.GetCurve(Me))
+                    ReDim outlinePoints(NumericConstants.GetInt(10) - 1)
+                    outlinePoints(NumericConstants.GetInt(0)) = AnchorPointReader.GetEnd(Section8CurveReader.GetCurve(Me))
+                    outlinePoints(NumericConstants.GetInt(2)) = AnchorPointReader.GetEnd(Section7CurveReader.GetCurve(Me))
+                    outlinePoints(NumericConstants.GetInt(4)) = AnchorPointReader.GetEnd(Section5CurveReader.GetCurve(Me))
+                    outlinePoints(NumericConstants.GetInt(1)) = AnchorPointReader.GetEnd(DocumentSource.GetCurve(Me))
+                    outlinePoints(NumericConstants.GetInt(5)) = AnchorPointReader.GetEnd(Section3CurveReader.GetCurve(Me))
+                    outlinePoints(NumericConstants.GetInt(6)) = AnchorPointReader.GetEnd(Section2CurveReader.GetCurve(Me))
+                    outlinePoints(NumericConstants.GetInt(7)) = AnchorPointReader.GetEnd(Section1CurveReader.GetCurve(Me))
+                    outlinePoints(NumericConstants.GetInt(14)) = heelPoint
+                    outlinePoints(NumericConstants.GetInt(9)) = PointReader.GetStart(Section1CurveReader.GetCurve(Me))
+                    outlinePoints(NumericConstants.GetInt(23)) = PointReader.GetStart(Section2CurveReader.GetCurve(Me))
+                    outlinePoints(NumericConstants.GetInt(11)) = PointReader.GetStart(Section3CurveReader.GetCurve(Me))
+                    outlinePoints(NumericConstants.GetInt(24)) = PointReader.GetStart(DocumentSource.GetCurve(Me))
+                    outlinePoints(NumericConstants.GetInt(8)) = PointReader.GetStart(Section5CurveReader.GetCurve(Me))
+                    outlinePoints(NumericConstants.GetInt(25)) = PointReader.GetStart(Section7CurveReader.GetCurve(Me))
+                    outlinePoints(NumericConstants.GetInt(26)) = PointReader.GetStart(Section8CurveReader.GetCurve(Me))
                 Else
                     ReDim outlinePoints(NumericConstants.GetInt(25) - 1)
                     outlinePoints(NumericConstants.GetInt(0)) = AnchorPointReader.GetEnd(Section8CurveReader.GetCurve(Me))
@@ -1014,12 +1015,13 @@ Partial Public Class Insert
         CommandPrompt2.RunScript(StringTable.GetString(47926), NumericConstants.GetInt(0) <> 0)
         Dim lastObjectId As Guid = ObjectIdGetter.GetId(DocumentObjectLookup.MostRecent(DocumentAccess2.GetObjects(doc)))
         ' TryCast leaves TrimBrep as Nothing when the geometry found for the most recent
-        ' object is not a Brep. Both trimming paths below intersect against TrimBrep without
-        ' testing it first.
+        ' object is not a Brep. In that case the method returns the shared failure result
+        ' once the temporary objects are deleted.
         TrimBrepWriter.SetBrep(Me, TryCast(DimensionCaster.GetGeometry(DimensionFactory2.Find(DocumentAccess2.GetObjects(doc), lastObjectId)), Brep))
-        ObjectAddOperator.Delete(DocumentAccess2.GetObjects(doc), lastObjectId, NumericConstants.GetInt(2) <> 0)
+        If lastObjectId <> curveId Then ObjectAddOperator.Delete(DocumentAccess2.GetObjects(doc), lastObjectId, NumericConstants.GetInt(2) <> 0)
         ObjectAddOperator.Delete(DocumentAccess2.GetObjects(doc), markerId, NumericConstants.GetInt(2) <> 0)
         ObjectAddOperator.Delete(DocumentAccess2.GetObjects(doc), curveId, NumericConstants.GetInt(2) <> 0)
+        If TrimBrepReader.GetBrep(Me) Is Nothing Then Return NumericConstants.GetInt(0) <> 0
 
         Dim trimBrep As Brep
         ' When SubD is disabled or the settings flag is set, the cached shell is intersected
