@@ -21,8 +21,8 @@ Partial Public Class Insert
 
     ''' <summary>
     ''' Trims the last with the insert surface, can rebuild it as a SubD with creases along two
-    ''' curves, then measures seven girths. Returns False only when the last cannot be split; other
-    ''' paths reach the end without a Return.
+    ''' curves, then measures seven girths. Returns False only when the last or the shell cannot be
+    ''' split; other paths reach the end without a Return.
     ''' </summary>
     Function TrimLastByInsertSurface(ByVal doc As RhinoDoc)
 
@@ -82,7 +82,10 @@ Partial Public Class Insert
         If Me.IsOrthosisOrShell Then
             Dim splitBrepList2() As Rhino.Geometry.Brep
             splitBrepList2 = Me.InsertSavedSolidNotMerged.Split(TempLast.LastBody, DataTables.GetDouble(96))
-            If splitBrepList2.Count < 2 Then MsgBox("Can not split brep", MsgBoxStyle.OkOnly)
+            If splitBrepList2.Count < 2 Then
+                MsgBox("Can not split brep", MsgBoxStyle.OkOnly)
+                Return False
+            End If
             Dim FoundBrepToKeep2 As Rhino.Geometry.Brep
 
             Dim distance11 As Double = splitBrepList2(0).GetBoundingBox(TestSplitedDistance).Min.X
