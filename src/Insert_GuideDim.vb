@@ -54,6 +54,7 @@ Partial Public Class Insert
 					End If
 				End If
 			Catch ex As Exception
+				RhinoApp.WriteLine(ex.Message)
 			End Try
 		End If
 		If GetDocumentSettings(RhinoDoc.ActiveDoc).ShowAngleDimensions = True Then
@@ -93,6 +94,7 @@ Partial Public Class Insert
 				dimSecondaryLength4 = TryCast(doc.Objects.FindId(idSecondaryLength4).Geometry, LinearDimension)
 				valueSecondaryLength4 = Math.Round(dimSecondaryLength4.NumericValue)
 			Catch ex As Exception
+				RhinoApp.WriteLine(ex.Message)
 			End Try
 		End If
 		If GetDocumentSettings(RhinoDoc.ActiveDoc).ShowWidthDimensions = True Then
@@ -149,6 +151,7 @@ Partial Public Class Insert
 					valueTertiaryLength4 = Math.Round(dimTertiaryLength4.NumericValue)
 				End If
 			Catch ex As Exception
+				RhinoApp.WriteLine(ex.Message)
 			End Try
 		End If
 		If GetDocumentSettings(RhinoDoc.ActiveDoc).ShowWidthDimensions = True Then
