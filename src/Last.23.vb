@@ -240,7 +240,7 @@ Partial Public Class Last
         Else
             DrawingAttributeSetter.Apply(Dimension30Getter.Read(Me), TextFormatter3.Concat(NumberFormatter.Format(SingletonHolder464.Round(TextTagScaleA.GetValue(Me) * DataTables.GetDouble(32) / DataTables.GetDouble(31), DataTables.GetInt(2))), StringTable.GetString(78238)))
         End If
-        If Parameter29.Read(Me) = DataTables.GetDouble(13) Then Parameter29Writer.Write(Me, DataTables.GetDouble(16))
+        If Parameter30.Read(Me) = DataTables.GetDouble(13) Then Parameter30Writer.Write(Me, DataTables.GetDouble(16))
         Dimension31Setter.Assign(Me, DimensionFactory.Create(PointReader.GetStart(Holder181.GetCurve(Me)), xAxis, DefaultPlaneFactory.Create(), ScaleCalculator2.GetScale(Me) * DataTables.GetDouble(16), Parameter30.Read(Me), ScaleCalculator2.GetScale(Me) * DataTables.GetDouble(228)))
         If Parameter30.Read(Me) = DataTables.GetDouble(16) Then
             DrawingAttributeSetter.Apply(Dimension31Getter.Read(Me), TextFormatter3.Concat(IntFormatter.Format(DataTables.GetInt(0)), StringTable.GetString(78238)))
@@ -248,7 +248,7 @@ Partial Public Class Last
             DrawingAttributeSetter.Apply(Dimension31Getter.Read(Me), TextFormatter3.Concat(NumberFormatter.Format(SingletonHolder464.Round(Parameter30.Read(Me) * DataTables.GetDouble(32) / DataTables.GetDouble(31), DataTables.GetInt(2))), StringTable.GetString(78238)))
         End If
         If Condition01.IsSet(Me) Then
-            If Parameter31.Read(Me) = DataTables.GetDouble(13) Then Parameter31Writer.Write(Me, DataTables.GetDouble(16))
+            If Parameter32.Read(Me) = DataTables.GetDouble(13) Then Parameter32Writer.Write(Me, DataTables.GetDouble(16))
             Dimension32Setter.Assign(Me, DimensionFactory.Create(PointReader.GetStart(CurveHolder03.GetCurve(Me)), xAxis, DefaultPlaneFactory.Create(), ScaleCalculator2.GetScale(Me) * DataTables.GetDouble(16), Parameter32.Read(Me), ScaleCalculator2.GetScale(Me) * DataTables.GetDouble(228)))
             If Parameter32.Read(Me) = DataTables.GetDouble(16) Then
                 DrawingAttributeSetter.Apply(Dimension32Getter.Read(Me), TextFormatter3.Concat(IntFormatter.Format(DataTables.GetInt(0)), StringTable.GetString(78238)))

@@ -1,5 +1,5 @@
-Friend NotInheritable Class Parameter31Writer
+Friend NotInheritable Class Parameter32Writer
     Friend Shared Sub Write(o As Last, value As Double)
-        o.ArchGirth = value
+        o.ArchGirthAlt = value
     End Sub
 End Class
