@@ -42,7 +42,7 @@ Partial Public Class Last
                 ' it.
                 Dim b1 As Double = DataTables.GetDouble(20)
                 Dim brep1 As Rhino.Geometry.Mesh
-                For Each mesh1 As Rhino.Geometry.Mesh In prBrepB
+                For Each mesh1 As Rhino.Geometry.Mesh In If(prBrepB, New Rhino.Geometry.Mesh() {})
                     Dim a4 As Rhino.Geometry.BoundingBox = BoundingBoxFactory.GetBoundingBox(mesh1, DataTables.GetInt(0) <> 0)
                     Dim minPoint As Rhino.Geometry.Point3d = BoundingBoxMin.GetMin(a4)
                     a1 = CoordinateZ.GetValue(minPoint)
@@ -54,8 +54,17 @@ Partial Public Class Last
                     End If
                 Next
                 ' The chosen piece is sectioned again with a second plane. Only the first polyline
-                ' of that section is passed on, as a curve.
-                SelfHolder379.Apply(SingletonHolder456.GetTarget(SingletonHolder455.GetInstance()), PolylineConverter.ToCurve(PlaneSectioner.Section(brep1, New Rhino.Geometry.Plane(New Rhino.Geometry.Point3d(DataTables.GetDouble(13), DataTables.GetDouble(13), DataTables.GetDouble(13)), New Rhino.Geometry.Vector3d(DataTables.GetDouble(13), DataTables.GetDouble(13), DataTables.GetDouble(21))))(DataTables.GetInt(0))))
+                ' of that section is passed on, as a curve; with no piece or no section the target
+                ' gets Nothing, as in the branch below.
+                Dim a2() As Rhino.Geometry.Polyline = Nothing
+                If brep1 IsNot Nothing Then
+                    a2 = PlaneSectioner.Section(brep1, New Rhino.Geometry.Plane(New Rhino.Geometry.Point3d(DataTables.GetDouble(13), DataTables.GetDouble(13), DataTables.GetDouble(13)), New Rhino.Geometry.Vector3d(DataTables.GetDouble(13), DataTables.GetDouble(13), DataTables.GetDouble(21))))
+                End If
+                If a2 IsNot Nothing AndAlso a2.Length > DataTables.GetInt(0) Then
+                    SelfHolder379.Apply(SingletonHolder456.GetTarget(SingletonHolder455.GetInstance()), PolylineConverter.ToCurve(a2(DataTables.GetInt(0))))
+                Else
+                    SelfHolder379.Apply(SingletonHolder456.GetTarget(SingletonHolder455.GetInstance()), Nothing)
+                End If
             End If
 
             If KeyMatcher.Contains(ObjectKindResolver.GetKind(p), StringTable.GetString(118705)) Or KeyMatcher.Contains(ObjectKindResolver.GetKind(p), StringTable.GetString(118709)) Or KeyMatcher.Contains(ObjectKindResolver.GetKind(p), StringTable.GetString(118665)) Or b = True Then

@@ -29,8 +29,8 @@ Public Class Part38LastTests
     ' UpdateGeometry does nothing while the foot has no mesh, even forced and for its kind: no foot
     ' curve is touched, and it answers the table value (zero: False) whatever it did. With a foot
     ' mesh and no design kind listed, only the forced run (b True) cuts; the cut's lowest piece
-    ' comes from splitting the mesh, which the stand-in cannot do, so the forced run stops at the
-    ' first section. Unforced, no branch runs and no foot curve changes.
+    ' comes from splitting the mesh, which the stand-in cannot do, so the forced run hands the
+    ' flange curve Nothing and goes on. Unforced, no branch runs and no foot curve changes.
     <Fact>
     Public Sub FlangeCutNeedsAFootMeshAndRunsOnlyForItsKindsOrWhenForced()
         Dim ds As DocumentSettings = Settings("")
@@ -57,7 +57,9 @@ Public Class Part38LastTests
         Assert.False(last.UpdateGeometry(_session.Doc, False))
         Assert.Null(last.FootCurveCLbxy)
         Assert.Null(last.FootCurveProfile)
-        Assert.ThrowsAny(Of Exception)(Sub() last.UpdateGeometry(_session.Doc, True))
+        last.FootCurveCLbxy = profile
+        Assert.False(last.UpdateGeometry(_session.Doc, True))
+        Assert.Null(last.FootCurveCLbxy)
     End Sub
 
     ' The finishing step answers False by its own text. Scaled, it runs only the routines the
