@@ -126,9 +126,10 @@ Partial Public Class Last
                 Dim OldCenterX As Double = CenterPositionX
                 Dim OldCenterY As Double = CenterPositionY
                 Geo_CenterX_LinearDimension = TryCast(doc.Objects.Find(Geo_CenterX_LinearDimensionID).Geometry, LinearDimension)
-                CenterPositionX = SingletonSlot057.GetValue(ObjectIdResolver.Resolve(Geo_CenterX_LinearDimension))
+                Dim NewCenterX As Double = SingletonSlot057.GetValue(ObjectIdResolver.Resolve(Geo_CenterX_LinearDimension))
                 Geo_CenterY_LinearDimension = TryCast(doc.Objects.Find(Geo_CenterY_LinearDimensionID).Geometry, LinearDimension)
                 CenterPositionY = SingletonSlot057.GetValue(ObjectIdResolver.Resolve(Geo_CenterY_LinearDimension))
+                CenterPositionX = NewCenterX
                 ' Start and end move by the same amount as the centre, so the start-to-end span
                 ' stays the same. For example, if centre X goes from 50 to 53, end X 120 becomes
                 ' 123 and start X -20 becomes -17.
