@@ -33,9 +33,14 @@ Partial Public Class Last
                 ' Each angle is formatted with its own scale field, so 1A and 1B can be scaled
                 ' differently.
                 AngularValue1A = AngleText(DimensionValue(AngularDim1A), TextTagScaleB)
+            Catch ex As Exception
+                AngularValue1A = Nothing
+            End Try
+            Try
                 AngularDim1B = TryCast(ToRhinoObject(ThisDoc(a), AngularDim1BId).Geometry, AngularDimension)
                 AngularValue1B = AngleText(DimensionValue(AngularDim1B), AngleTextScale1B)
             Catch ex As Exception
+                AngularValue1B = Nothing
             End Try
         End If
 
