@@ -296,7 +296,6 @@ Partial Public Class Last
                         ' deleted on the next line, so only the in-memory Brep survives.
                         Me.ConvertedBrep = TryCast(doc.Objects.Find(convertedId).Geometry, Brep)
                         doc.Objects.Delete(convertedId, True)
-                        Me.ConvertedBrep = Brep.CreateBooleanDifference(Me.ConvertedBrep, Me.CutterBrep, DataTables.GetDouble(16))(0)
                         Dim trimmed As Brep() = Brep.CreateBooleanDifference(Me.ConvertedBrep, Me.CutterBrep, DataTables.GetDouble(16))
                         If trimmed IsNot Nothing Then Me.ConvertedBrep = trimmed(0).DuplicateBrep()
                         If Me.KeepInDocument Or RhinoDoc.ActiveDoc.Name <> StringTable.sus(118083) Then
@@ -313,7 +312,6 @@ Partial Public Class Last
                         Dim convertedId As Guid = doc.Objects.MostRecentObject().Id
                         Me.ConvertedBrep2 = TryCast(doc.Objects.Find(convertedId).Geometry, Brep)
                         doc.Objects.Delete(convertedId, True)
-                        Me.ConvertedBrep2 = Brep.CreateBooleanDifference(Me.ConvertedBrep2, Me.CutterBrep, DataTables.GetDouble(16))(0)
                         Dim trimmed As Brep() = Brep.CreateBooleanDifference(Me.ConvertedBrep2, Me.CutterBrep, DataTables.GetDouble(16))
                         If trimmed IsNot Nothing Then Me.ConvertedBrep2 = trimmed(0).DuplicateBrep()
                         If Me.KeepInDocument Or RhinoDoc.ActiveDoc.Name <> StringTable.sus(118083) Then
@@ -321,7 +319,7 @@ Partial Public Class Last
                         Else
                             PreviewModule.PreviewConduit.AddObject(Me.ConvertedBrep2, StringTable.sus(118104), Nothing)
                         End If
-                        Me.ConvertedBrep2IdText = Me.LastSubD2.ToString()
+                        Me.ConvertedBrep2IdText = Me.ConvertedBrep2Id.ToString()
                     End If
                 Else
                     ' A SubD that is not cut is added as a SubD directly, without conversion.
