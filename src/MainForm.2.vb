@@ -77,12 +77,14 @@ Partial Friend NotInheritable Class MainForm
             ' side effects it has happen twice.
             If DocumentTolerancesChecker.Check(rhdoc) And If(DocumentCheck.Check(rhdoc), 1, 0) = DataTables.GetInt(0) Then
                 SingletonHolder478.Show(StringTable.GetString(96980), CType(DataTables.GetInt(0), MsgBoxStyle), StringTable.GetString(90410))
+                RedrawToggle.SetEnabled(DataTables.GetInt(2) <> 0)
             Else
                 If DocumentCheck.Check(rhdoc) Then
                     Dim answer As MsgBoxResult = SingletonHolder478.Show(StringTable.GetString(96795), CType(DataTables.GetInt(5), MsgBoxStyle), StringTable.GetString(96887))
                     ' Returning here skips all three loaders. The instance has already been reset
                     ' and bound to rhdoc at this point.
                     If CInt(answer) = DataTables.GetInt(14) Then
+                        RedrawToggle.SetEnabled(DataTables.GetInt(2) <> 0)
                         Return
                     End If
                 End If
@@ -231,6 +233,7 @@ Partial Friend NotInheritable Class MainForm
                             LastFeatureSetter.SetValue(SingletonHolder456.GetLast(SingletonHolder455.GetInstance()), DataTables.GetInt(2) <> 0)
                         Else
                             SingletonHolder478.Show(StringTable.GetString(95834), CType(DataTables.GetInt(0), MsgBoxStyle), StringTable.GetString(90410))
+                            RedrawToggle.SetEnabled(DataTables.GetInt(2) <> 0)
                             Return
                         End If
                     End If
@@ -600,6 +603,7 @@ Partial Friend NotInheritable Class MainForm
                         isEmpty = DataTables.GetInt(2) <> 0
                     End If
                     ReportWriter.Write(DataTables.GetInt(2) <> 0, SettingsTextReaderA.GetValue(settings), SettingsTextReaderB.GetValue(settings), SettingsTextReaderD.GetValue(settings), SettingsTextReaderC.GetValue(settings), isEmpty)
+                    RedrawToggle.SetEnabled(DataTables.GetInt(2) <> 0)
                 End If
                 ' This repeats the view setup from 47 and 48, so the view ends in the same state
                 ' on both the panel path and the report path.
