@@ -122,7 +122,7 @@ Partial Friend NotInheritable Class MainForm
             If OptionReader2.IsSet(SingletonHolder476.GetSettings(SingletonHolder455.GetInstance())) And If(IndexResolver.Resolve(lastModel) = -1, 1, 0) = DataTables.GetInt(0) And If(CountResolver.Resolve(lastModel) = -1, 1, 0) = DataTables.GetInt(0) And If(SingletonHolder09.Read(masterLast) = DataTables.GetDouble(13), 1, 0) = DataTables.GetInt(0) Then
                 SingletonHolder503.SetValue(lastModel, SingletonHolder502.GetValue(lastModel) * SingletonHolder09.Read(lastModel))
             End If
-            If OptionReader3.IsSet(SingletonHolder476.GetSettings(SingletonHolder455.GetInstance())) And If(IndexResolver.Resolve(lastModel) = -1, 1, 0) = DataTables.GetInt(0) And If(CountResolver.Resolve(lastModel) = -1, 1, 0) = DataTables.GetInt(0) And If(SingletonHolder09.Read(masterLast) = DataTables.GetDouble(13), 1, 0) = DataTables.GetInt(0) Then
+            If OptionReader3.IsSet(SingletonHolder476.GetSettings(SingletonHolder455.GetInstance())) And If(IndexResolver.Resolve(lastModel) = -1, 1, 0) = DataTables.GetInt(0) And If(CountResolver.Resolve(lastModel) = -1, 1, 0) = DataTables.GetInt(0) And If(SingletonHolder10.Read(masterLast) = DataTables.GetDouble(13), 1, 0) = DataTables.GetInt(0) Then
                 SingletonHolder501.SetValue(lastModel, SingletonHolder500.GetValue(lastModel) * SingletonHolder10.Read(lastModel))
             End If
             If If(OptionReader4.IsSet(SingletonHolder476.GetSettings(SingletonHolder455.GetInstance())), 1, 0) = DataTables.GetInt(0) Then
