@@ -137,10 +137,18 @@ Partial Class MainForm
             Return
         End If
         currentLast = BrariRexPlugIn.Instance.CurrentLast
-        ' Both boxes must hold numeric text. CInt raises on anything else and rounds fractions to
-        ' the nearest even integer.
-        currentLast.SelectedRow = CInt(Me.RowTextBox.Text)
-        currentLast.SelectedColumn = CInt(Me.ColumnTextBox.Text)
+        ' Both boxes must hold numeric text; otherwise the method returns without changing the
+        ' selection. CInt rounds fractions to the nearest even integer.
+        Dim selectedRow As Integer
+        Dim selectedColumn As Integer
+        Try
+            selectedRow = CInt(Me.RowTextBox.Text)
+            selectedColumn = CInt(Me.ColumnTextBox.Text)
+        Catch ex As InvalidCastException
+            Return
+        End Try
+        currentLast.SelectedRow = selectedRow
+        currentLast.SelectedColumn = selectedColumn
         baseValues = New List(Of List(Of Double))
         stepValues = New List(Of List(Of Double))
         scaledValues = New List(Of List(Of Double))
