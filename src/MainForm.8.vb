@@ -77,7 +77,7 @@ Partial Friend NotInheritable Class MainForm
         Dim location As Point = PointFactory.GetLocation(FormHandleProvider.GetOwner(Me))
         Dim ownerEdge As Integer = PointOffsetReader.GetX(location) + ScalarConverter.GetWidth(FormHandleProvider.GetOwner(Me)) * DataTables.GetInt(1)
         location = PointFactory.GetLocation(ParentHandleProvider.GetParent(Me))
-        Dim parentEdge As Integer = PointOffsetReader.GetX(location) + ScalarConverter.GetWidth(FormHandleProvider.GetOwner(Me)) * DataTables.GetInt(1)
+        Dim parentEdge As Integer = PointOffsetReader.GetX(location) + ScalarConverter.GetWidth(ParentHandleProvider.GetParent(Me)) * DataTables.GetInt(1)
         ' Distances are absolute, so it makes no difference which side of the document width an
         ' edge lies on.
         Dim ownerDistance As Integer = SingletonHolder57.Absolute(ScalarConverter.GetWidth(ActiveDocumentProvider.GetActive()) - ownerEdge)
