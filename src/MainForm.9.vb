@@ -113,7 +113,7 @@ Partial Friend NotInheritable Class MainForm
     ''' current target. It then shows four measurements for that target.
     ''' </summary>
     Private Sub ApplyPlotValues(sender As Object, e As EventArgs)
-        ' Every exception is caught and ignored. If a step fails partway, for example a size text
+        ' Every exception is caught and its message shown. If a step fails partway, for example a size text
         ' that will not convert, any values already written stay on the target. The later steps,
         ' including the final Invoke, do not run.
         Try
@@ -186,8 +186,8 @@ Partial Friend NotInheritable Class MainForm
                 Dim fourthTable As List(Of List(Of Double)) = MatrixFactory.Create()
                 ' Rows run from DataTables.GetInt(0) to DataTables.GetInt(59), and columns run to
                 ' DataTables.GetInt(8). The values IndexResolver and CountResolver give must lie
-                ' inside these ranges, or the lookup throws and the catch above silently skips the
-                ' display.
+                ' inside these ranges, or the lookup throws and the catch below shows the error and
+                ' skips the display.
                 Dim rowIndex As Integer = DataTables.GetInt(0)
                 Do
                     Dim firstRow As List(Of Double) = DoubleListFactory.Create()
@@ -249,6 +249,7 @@ Partial Friend NotInheritable Class MainForm
             ' type.
             SingletonHolder06.Invoke(Me)
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
