@@ -133,6 +133,10 @@ Public Class MeasureLast
             doc.Objects.AddCurve(curvaBase)
         End If
 
+        If curvaBase Is Nothing Then
+            Return Rhino.Commands.Result.Failure
+        End If
+
         Dim lunghezza As Double = curvaBase.GetLength()
         ' For example, a length of 250 and an offset of 10 give 240. A factor of 0.5 then places
         ' the point 120 along the curve.
