@@ -288,12 +288,15 @@ Public Class MorphForm
         If EnableCheckBox4.Checked = False Then
             EnableCheckBox3.Checked = True
         End If
-        ' Checking 4 only enables EnableCheckBox2; ScaleTextBox and OptionTextBox9 follow that
-        ' box's own handler.
+        ' Checking 4 enables EnableCheckBox2; ScaleTextBox and OptionTextBox9 then follow that
+        ' box's checked state.
         If EnableCheckBox4.Checked Then
             EnableCheckBox2.Enabled = True
+            ScaleTextBox.Enabled = EnableCheckBox2.Checked
+            OptionTextBox9.Enabled = EnableCheckBox2.Checked
             Return
         End If
+        ScaleTextBox.Enabled = False
         OptionTextBox9.Enabled = False
         EnableCheckBox2.Enabled = False
     End Sub
