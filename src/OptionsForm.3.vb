@@ -151,7 +151,7 @@ Partial Public Class OptionsForm
             CheckedSetter.Apply(ControlLocatorAH.GetControl(Me), NumericConstants.GetInt(2) <> 0)
         ElseIf SettingReaderU.Read(lastSettings) = NumericConstants.GetDouble(1) Then
             CheckedSetter.Apply(ControlLocatorAI.GetControl(Me), NumericConstants.GetInt(2) <> 0)
-        ElseIf CInt(CUInt(If(SettingReaderU.Read(lastSettings) = NumericConstants.GetDouble(13), 1, 0)) > CUInt(NumericConstants.GetInt(0))) = NumericConstants.GetInt(1) Then
+        ElseIf CInt(CUInt(If(SettingReaderU.Read(lastSettings) = NumericConstants.GetDouble(58), 1, 0)) > CUInt(NumericConstants.GetInt(0))) = NumericConstants.GetInt(1) Then
             CheckedSetter.Apply(ControlLocatorAJ.GetControl(Me), NumericConstants.GetInt(2) <> 0)
         End If
 
