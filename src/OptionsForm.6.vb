@@ -64,6 +64,7 @@ Partial Public Class OptionsForm
         ElseIf SingletonHolder574.Compare(SingletonHolder573.GetValue(SingletonHolder455.GetInstance()), StringTable.GetString(98085), DataTables.GetInt(0) <> 0) = DataTables.GetInt(0) Then
             targetPath = TextFormatter3.Format(StringTable.GetString(98098), DataClient.GetValue(ByteSource.GetSource(SingletonHolder455.GetInstance()), StringTable.GetString(98094)))
         End If
+        If targetPath Is Nothing Then Return
         Dim startInfo As ProcessStartInfo = ProcessStartInfoFactory.Create(targetPath)
         ' The shell setting is applied before the start, so a path is launched rather than an
         ' executable.
@@ -78,6 +79,7 @@ Partial Public Class OptionsForm
         ElseIf SingletonHolder574.Compare(SingletonHolder573.GetValue(SingletonHolder455.GetInstance()), StringTable.GetString(97614), DataTables.GetInt(0) <> 0) = DataTables.GetInt(0) Then
             targetPath = TextFormatter3.Format(StringTable.GetString(97607), DataClient.GetValue(ByteSource.GetSource(SingletonHolder455.GetInstance()), StringTable.GetString(97651)))
         End If
+        If targetPath Is Nothing Then Return
         Dim startInfo As ProcessStartInfo = ProcessStartInfoFactory.Create(targetPath)
         ShellExecuteSetter.Apply(startInfo, DataTables.GetInt(2) <> 0)
         ProcessLauncher.Start(startInfo)
