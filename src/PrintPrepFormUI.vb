@@ -120,7 +120,7 @@ Partial Public Class PrintPrepForm
 			Dim temp As Double = target.ZCutOut
 			Dim r As Boolean = Double.TryParse(zCutOutText, temp)
 
-			target.ZCutOut = temp
+			If r Then target.ZCutOut = temp
 			If r = False Then
 				' By the time this returns, every option and text field above has already been
 				' written to f and ds. A failure here therefore leaves those settings applied
@@ -133,7 +133,7 @@ Partial Public Class PrintPrepForm
 			temp = target.ZCutIn
 			r = Double.TryParse(zCutInText, temp)
 
-			target.ZCutIn = temp
+			If r Then target.ZCutIn = temp
 			If r = False Then
 				Return
 			End If
@@ -142,7 +142,7 @@ Partial Public Class PrintPrepForm
 			target = SingletonHolder457.GetInsert(SingletonHolder455.GetInstance())
 			temp = target.ZCutOff
 			r = Double.TryParse(zCutOffText, temp)
-			target.ZCutOff = temp
+			If r Then target.ZCutOff = temp
 			If r = False Then
 				Return
 			End If
@@ -151,7 +151,7 @@ Partial Public Class PrintPrepForm
 			target = SingletonHolder457.GetInsert(SingletonHolder455.GetInstance())
 			temp = target.FSD
 			r = Double.TryParse(fsdText, temp)
-			target.FSD = temp
+			If r Then target.FSD = temp
 			If r = False Then
 				Return
 			End If
@@ -160,7 +160,7 @@ Partial Public Class PrintPrepForm
 			target = SingletonHolder457.GetInsert(SingletonHolder455.GetInstance())
 			temp = target.FillSpeed
 			r = Double.TryParse(fillSpeedText, temp)
-			target.FillSpeed = temp
+			If r Then target.FillSpeed = temp
 			If r = False Then
 				Return
 			End If
@@ -271,10 +271,16 @@ Partial Public Class PrintPrepForm
 			z.Parameter19 = NumericConstants.GetDouble(150)
 			z.Parameter20 = NumericConstants.GetDouble(28)
 			If ControlChecker.IsChecked(optPrintPSharpAlg) Then
+				z.Parameter15 = NumericConstants.GetInt(5)
+				z.Parameter21 = NumericConstants.GetInt(6)
+				z.Parameter14 = NumericConstants.GetDouble(193)
 				ChartBinder.SetText(txtParameter15, IntFormatter.Format(NumericConstants.GetInt(5)))
 				ChartBinder.SetText(txtParameter21, IntFormatter.Format(NumericConstants.GetInt(6)))
 				ChartBinder.SetText(txtParameter14, NumberFormatter.Format(NumericConstants.GetDouble(193)))
 			Else
+				z.Parameter15 = NumericConstants.GetDouble(155)
+				z.Parameter21 = NumericConstants.GetInt(6)
+				z.Parameter14 = NumericConstants.GetDouble(154)
 				ChartBinder.SetText(txtParameter15, NumberFormatter.Format(NumericConstants.GetDouble(155)))
 				ChartBinder.SetText(txtParameter21, IntFormatter.Format(NumericConstants.GetInt(6)))
 				ChartBinder.SetText(txtParameter14, NumberFormatter.Format(NumericConstants.GetDouble(154)))
@@ -392,7 +398,7 @@ Partial Public Class PrintPrepForm
 			ChartBinder.SetText(txtValue6, NumberFormatter.Format(z.Value6))
 			ChartBinder.SetText(txtValue5, NumberFormatter.Format(z.Value5))
 		ElseIf ControlChecker.IsChecked(optPresetB) Then
-			' Preset B also sets Value2 and Value4, but their fields are not updated.
+			' Preset B also sets Value2 and Value4, and their fields are updated as well.
 			' SavePrintLayout later takes Value2 and Value4 from txtValue2 and txtValue4.
 			z.Value1 = NumericConstants.GetDouble(138)
 			z.Value2 = NumericConstants.GetDouble(139)
@@ -401,6 +407,8 @@ Partial Public Class PrintPrepForm
 			z.Value5 = NumericConstants.GetDouble(58)
 			z.Value6 = NumericConstants.GetDouble(23)
 			ChartBinder.SetText(txtValue1, NumberFormatter.Format(z.Value1))
+			ChartBinder.SetText(txtValue2, NumberFormatter.Format(z.Value2))
+			ChartBinder.SetText(txtValue4, NumberFormatter.Format(z.Value4))
 			ChartBinder.SetText(txtValue3, NumberFormatter.Format(z.Value3))
 			ChartBinder.SetText(txtValue6, NumberFormatter.Format(z.Value6))
 			ChartBinder.SetText(txtValue5, NumberFormatter.Format(z.Value5))
