@@ -60,7 +60,8 @@ Public Class SnapCurves
 
         ' The table value is the default shown at the prompt. The user's entry replaces it.
         Dim gapSize As Integer = DataTables.GetInt(11)
-        RhinoGet.GetInteger(StringTable.GetString(61865), False, gapSize)
+        Dim gapResult As Result = RhinoGet.GetInteger(StringTable.GetString(61865), False, gapSize)
+        If gapResult <> Result.Success Then Return gapResult
 
         Dim pointA As Point3d
         Dim pointB As Point3d
@@ -78,6 +79,7 @@ Public Class SnapCurves
 
         If snapMode = StringTable.GetString(62018) Then
             Dim pieces As Curve() = firstCurve.Split(paramA)
+            If pieces Is Nothing OrElse pieces.Length < 2 Then Return Result.Failure
             ' Both pieces are turned to start at pointA. The trimming below and the start tangents
             ' rely on the start being the end that faces the gap.
             If pieces(0).PointAtEnd.DistanceTo(pointA) < pieces(0).PointAtStart.DistanceTo(pointA) Then pieces(0).Reverse()
@@ -119,6 +121,11 @@ Public Class SnapCurves
             doc.Objects.Delete(firstId, True)
         ElseIf snapMode = StringTable.GetString(62023) Then
             Dim pieces As Curve() = firstCurve.Split(paramA)
+            If pieces Is Nothing OrElse pieces.Length < 2 Then Return Result.Failure
+            ' The second curve is split before the first is replaced, so a failed split leaves
+            ' both curves unchanged.
+            Dim otherPieces As Curve() = secondCurve.Split(paramB)
+            If otherPieces Is Nothing OrElse otherPieces.Length < 2 Then Return Result.Failure
             If pieces(0).PointAtEnd.DistanceTo(pointA) < pieces(0).PointAtStart.DistanceTo(pointA) Then pieces(0).Reverse()
             If pieces(1).PointAtEnd.DistanceTo(pointA) < pieces(1).PointAtStart.DistanceTo(pointA) Then pieces(1).Reverse()
 
@@ -147,7 +154,6 @@ Public Class SnapCurves
             doc.Objects.AddCurve(firstCurve)
             doc.Objects.Delete(firstId, True)
 
-            Dim otherPieces As Curve() = secondCurve.Split(paramB)
             If otherPieces(0).PointAtEnd.DistanceTo(pointB) < otherPieces(0).PointAtStart.DistanceTo(pointB) Then otherPieces(0).Reverse()
             If otherPieces(1).PointAtEnd.DistanceTo(pointB) < otherPieces(1).PointAtStart.DistanceTo(pointB) Then otherPieces(1).Reverse()
 
