@@ -58,7 +58,7 @@ Partial Public Class TermsDialog
     End Function
 
     Private Sub btnSave_Click(sender As Object, e As EventArgs)
-        Dim saveFileDialog As New SaveFileDialog With {
+        Using saveFileDialog As New SaveFileDialog With {
             .Title = "Save Terms of Conditions",
             .Filter = ".txt | *.txt"
         }
@@ -67,5 +67,6 @@ Partial Public Class TermsDialog
             Return
         End If
         System.IO.File.WriteAllText(saveFileDialog.FileName, _termsText.Text)
+        End Using
     End Sub
 End Class
