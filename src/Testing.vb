@@ -133,6 +133,9 @@ Public Class Testing
 
         ' The array passed here holds the same 27 points as the EulerPoly call, in slot order.
         Dim Success = SingletonHolder454.applyMorph(doc, deformedMesh, morphObjRef, args)
+        If Not Success Then
+            Return Rhino.Commands.Result.Failure
+        End If
 
         ' The document is saved after the morph, so the morphed object is stored with it.
         ViewRefresher2.SaveDoc(doc)
