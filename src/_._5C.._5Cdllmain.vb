@@ -42,8 +42,10 @@ Public Class BatchGrade
         End If
 
         Dim BrepID As Guid = ObjectPicker3.PickObject(doc, StringTable.GetString(9963), ObjectType.AnyObject)
+        If GuidComparer.AreEqual(BrepID, Guid.Empty) Then Return Result.Cancel
         ' TryCast yields Nothing when the pick is not a Brep, since any object type may be picked.
         Dim Grader As Brep = TryCast(DimensionCaster.GetGeometry(DimensionFactory2.FindById(DocumentAccess2.GetObjects(doc), BrepID)), Brep)
+        If Grader Is Nothing Then Return CType(DataTables.GetInt(1), Result)
 
         Dim Anker As New Point3d(DataTables.GetDouble(13), DataTables.GetDouble(13), DataTables.GetDouble(13))
 
@@ -72,6 +74,7 @@ Public Class BatchGrade
         Dim FromSize As Double = sx1
         Dim ToSize As Double = sx1_2
         Dim StepSize As Double = Sx2_2
+        If StepSize = DataTables.GetDouble(13) Then Return CType(DataTables.GetInt(1), Result)
         ' The sign of the step sets the direction, and the loop test flips between <= and >= to
         ' match. Both ends of the range are included.
         Dim Ascending As Boolean = If(StepSize >= DataTables.GetDouble(13), 0, 1) = DataTables.GetInt(0)
