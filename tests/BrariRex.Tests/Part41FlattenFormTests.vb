@@ -17,8 +17,8 @@ Public Class Part41FlattenFormTests
     End Sub
 
     ' OK gives the last the typed depth and the wall styles checked (first those checked as the form
-    ' opens, then others) and records that it was applied; a depth that is no number stops it
-    ' before anything is set or recorded.
+    ' opens, then others) and records that it was applied; a depth that is no number gets a message
+    ' and stops it before anything is set or recorded.
     <Fact>
     Public Sub OkGivesTheLastItsDepthAndTheCheckedWallStyles()
         BehindTheLicence.Session()
@@ -27,7 +27,7 @@ Public Class Part41FlattenFormTests
         p.Settings.SetBool("FlattenWindowPos", False)
         Using form As New FlattenForm()
             form.TextBox1.Text = "deep"
-            Assert.Throws(Of InvalidCastException)(Sub() Click(form, "Button_OK_Click"))
+            Assert.Single(ShownWindows.MessageBoxes(ShownWindows.Closing(Sub() Click(form, "Button_OK_Click"))))
             Assert.Null(p.LastActive.MedialWall)
             Assert.Equal(0.0, p.LastActive.FlattenDepth)
             Assert.False(p.Settings.GetBool("FlattenWindowPos", False))

@@ -19,6 +19,16 @@ Public Class EditDimensionFormTests
         Assert.Equal("12.5", Global.BrariRex.My.MySettings.Default.DimensionValue)
     End Sub
 
+    ' The typed "exp" suffix is taken off before the value is stored.
+    <Fact>
+    Public Sub EnterStoresTheDimensionWithoutItsExpSuffix()
+        Using form As New EditDimensionForm()
+            form.DimensionTextBox.Text = "12.5exp"
+            PressKey(form, Keys.Enter)
+        End Using
+        Assert.Equal("12.5", Global.BrariRex.My.MySettings.Default.DimensionValue)
+    End Sub
+
     <Fact>
     Public Sub EscapeKeepsTheStoredDimension()
         Global.BrariRex.My.MySettings.Default.DimensionValue = "7"
