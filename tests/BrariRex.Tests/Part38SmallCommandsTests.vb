@@ -241,7 +241,8 @@ Public Class Part38SmallCommandsTests
     End Sub
 
     ' The slot takes its radius and offsets from the prompts; cutting it from the solid is
-    ' modelling only the CAD system does (the stand-in gives no result), so the command ends there.
+    ' modelling only the CAD system does (the stand-in gives no result), so the command fails there,
+    ' with no exception.
     ' A locked document is told and refused.
     <Fact>
     Public Sub AddThongSlotAsksItsSizesThenCutsTheSolid()
@@ -252,8 +253,8 @@ Public Class Part38SmallCommandsTests
                 Dim panel As BrariRexPanel = OpenedPanel()
                 Try
                     p.LastActive.BLS = Brep.CreateFromBox(New BoundingBox(New Point3d(0, -20, 0), New Point3d(100, 20, 50)))
-                    s.Run("AddThongSlot", New String() {"4", "2", "30"})
-                    Assert.IsType(Of NullReferenceException)(s.LastException)
+                    Assert.Equal(Result.Failure, s.Run("AddThongSlot", New String() {"4", "2", "30"}))
+                    Assert.Null(s.LastException)
                     Assert.Equal(0, Rhino.Input.InputScript.Count)
                     Assert.False(p.IsSuspended)
 
