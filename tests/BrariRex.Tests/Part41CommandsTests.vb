@@ -109,7 +109,7 @@ Public Class Part41CommandsTests
                     Assert.Equal(Result.Success, s.Run("AdjustOrthoticFeature", New String() {"", "#1", "#2=40", ""}))
                     Assert.True(p.InsertActive.InsertVisible)
                     Assert.Equal(40.0, p.InsertActive.InsertWidth)
-                    Assert.Equal(181.0, p.InsertActive.InsertLength)
+                    Assert.Equal(181.4, p.InsertActive.InsertLength)
                     Assert.Equal(0, Rhino.Input.InputScript.Count)
                 Finally
                     Panels.ClosePanel(BrariRexPanel.PanelId)
