@@ -131,8 +131,8 @@ Public Class CommandsATests
 
     ' Toe (5,105,2), E (-35,5,2), inside (5,5,2): the scan is moved so the inside point is the
     ' origin, the toe lies on +X and the scan faces +Z. The table fractions are 0/0, no length
-    ' on the axis, so the measuring points are unset and both lengths read 0; only E's own
-    ' marker lies on E.
+    ' on the axis, so the measuring points are unset: the probe hits nothing, so no arch length is
+    ' drawn or told, and the foot length reads 0; only E's own marker lies on E.
     <Fact>
     Public Sub AnalyzePlantarFootScanMovesTheScanOntoItsPicksAndMeasures()
         Dim s As HostSession = Setup()
@@ -147,8 +147,8 @@ Public Class CommandsATests
         Assert.Single(pts, Function(p) p.IsValid AndAlso p.DistanceTo(New Point3d(0, 40, 0)) < 0.000001)
         ' The foot axis runs from the toe to E.
         Assert.Contains(s.Doc.Objects.Select(Function(o) TryCast(o.Geometry, LineCurve)), Function(c) c IsNot Nothing AndAlso c.PointAtStart.IsValid AndAlso c.PointAtStart.DistanceTo(New Point3d(100, 0, 0)) < 0.000001 AndAlso c.PointAtEnd.DistanceTo(New Point3d(0, 40, 0)) < 0.000001)
-        Assert.Equal(10, s.Doc.Objects.Count)
-        Assert.Equal(New String() {"足弓指数|郭长度  0", "足弓指数|足长 0"}, Shown)
+        Assert.Equal(8, s.Doc.Objects.Count)
+        Assert.Equal(New String() {"足弓指数|足长 0"}, Shown)
         Assert.False(BrariRexPlugIn.Instance.IsSuspended)
         Assert.True(PanelEnabled)
     End Sub
@@ -163,8 +163,8 @@ Public Class CommandsATests
         Assert.Equal(Result.Success, RunBehind(s, "SolnetiaAnalyzePlantarFootScan", "TE", "", scan.ToString(), "5,105,2", "-35,5,2", "5,5,2", "20,60,2"))
         Assert.Equal(-5.0, s.Doc.Objects.FindId(scan).Geometry.GetBoundingBox(True).Max.Z, 6)
         Assert.Contains(Points(s), Function(p) p.IsValid AndAlso p.DistanceTo(New Point3d(-15, 55, 0)) < 0.000001)
-        Assert.Equal(12, s.Doc.Objects.Count)
-        Assert.Equal(New String() {"足弓指数|郭长度  0", "足弓指数|足长 0", "足弓指数|内侧足弓高 0"}, Shown)
+        Assert.Equal(10, s.Doc.Objects.Count)
+        Assert.Equal(New String() {"足弓指数|足长 0", "足弓指数|内侧足弓高 0"}, Shown)
     End Sub
 
     <Fact>
