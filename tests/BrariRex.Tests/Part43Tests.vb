@@ -179,6 +179,29 @@ Public Class Part43Tests
             End Sub)
     End Sub
 
+    ' When the scripted pick leaves no point as the newest object, AdjustMaterial cancels, with the
+    ' user's object snaps as they were.
+    <Fact>
+    Public Sub AdjustMaterialCancelsWithoutAPickedPoint()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = Active()
+                Dim panel As BrariRexPanel = OpenedPanel()
+                Dim modes As Rhino.ApplicationSettings.OsnapModes = Rhino.ApplicationSettings.ModelAidSettings.OsnapModes
+                Try
+                    Rhino.ApplicationSettings.ModelAidSettings.OsnapModes = Rhino.ApplicationSettings.OsnapModes.Near
+                    p.LastActive.BLID = s.Doc.Objects.AddBrep(Brep.CreateFromBox(New BoundingBox(New Point3d(0, 0, 0), New Point3d(100, 40, 30))))
+                    Assert.Equal(Result.Cancel, s.Run("AdjustMaterial", New String() {}))
+                    Assert.Null(s.LastException)
+                    Assert.Equal(Rhino.ApplicationSettings.OsnapModes.Near, Rhino.ApplicationSettings.ModelAidSettings.OsnapModes)
+                Finally
+                    Rhino.ApplicationSettings.ModelAidSettings.OsnapModes = modes
+                    Panels.ClosePanel(BrariRexPanel.PanelId)
+                End Try
+            End Sub)
+    End Sub
+
     ' While a design is being edited AdjustMaterial tells so and stops before touching anything.
     <Fact>
     Public Sub AdjustMaterialRefusesWhileEditing()
