@@ -226,6 +226,22 @@ Public Class Part40Tests
                   End Sub)
     End Sub
 
+    ' The scan button with letters in its used length box: the import form says so and stores
+    ' nothing, where the conversion threw before.
+    <Fact>
+    Public Sub ImportFootFormScanButtonRefusesLettersInTheLengthBox()
+        WithModel(Sub(s, foot)
+                      Dim settings As DocumentSettings = BrariRexPlugIn.Instance.CurrentDocumentSettings
+                      Dim form As ImportFootForm = DesignerlessImportForm()
+                      Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), "lettered-foot.stl")
+                      form.OffsetTextBox.Text = file
+                      form.LengthCheckBox.Checked = True
+                      form.LengthTextBox.Text = "abc"
+                      Assert.Equal(1, ClosingMessages(Sub() Click(form, "WidthButton_Click")))
+                      Assert.NotEqual(file, settings.FootFilePath)
+                  End Sub)
+    End Sub
+
     ' ImportFoot behind its licence check: a unit system other than the hidden table's only warns;
     ' the plug-in is attached to the document, a model without a foot takes the prototype foot and
     ' the file dialog opens. A dialog closed with no answer (the hidden table's result, zero) ends
