@@ -83,6 +83,25 @@ Public Class CommandsB1Tests
             End Sub)
     End Sub
 
+    ' A pick that is cancelled (no answer) cancels the command: no id is read and no message shown.
+    <Fact>
+    Public Sub GetObjectIDNameCancelledPickCancelsTheCommand()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim panel As BrariRexPanel = OpenedPanel()
+                Try
+                    Dim r As Result
+                    Dim shown As List(Of Shown) = Closing(Sub() r = s.Run("GetObjectIDName", New String() {}))
+                    Assert.Equal(Result.Cancel, r)
+                    Assert.Null(s.LastException)
+                    Assert.Empty(MessageBoxes(shown))
+                Finally
+                    Panels.ClosePanel(BrariRexPanel.PanelId)
+                End Try
+            End Sub)
+    End Sub
+
     ' The grip filter of both picks is a hidden-table entry (0: any object, as in the host), so
     ' both take the point. It is no grip (the stand-in makes none), so the command moves nothing,
     ' selects no owner, redraws and succeeds.
