@@ -89,6 +89,35 @@ Public Class ToeCommandsTests
             End Sub)
     End Sub
 
+    ' A depth prompt left without an answer cancels the ridge before it is built: the insert's
+    ' body, its id and its document object stay.
+    <Fact>
+    Public Sub ToeRidgeCancelledDepthKeepsTheInsertBody()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+                p.CurrentDocumentSettings = New DocumentSettings With {.CurrentlyEditing = False}
+                OpenedPanel()
+                Try
+                    Dim body As Brep = Brep.CreateFromBox(New BoundingBox(0, 0, 0, 100, 40, 5))
+                    p.InsertActive = New Insert With {.InsertTop = Brep.CreateFromBox(New BoundingBox(0, 0, 0, 100, 40, 5)), .InsertBody = body}
+                    p.LastActive = New Last With {.CHp = NurbsCurve.CreateFromLine(New Line(New Point3d(0, 0, 5), New Point3d(100, 0, 5)))}
+                    p.Settings.ViewNames = New String() {"Top"}
+                    Dim id As Guid = s.Doc.Objects.AddBrep(body)
+                    p.InsertActive.InsertBodyID = id
+                    Assert.Equal(Result.Cancel, s.Run("CreateToeRidge", New String() {"10,0,5", "80,0,5"}))
+                    Assert.Null(s.LastException)
+                    Assert.NotNull(s.Doc.Objects.Find(id))
+                    Assert.Equal(id, p.InsertActive.InsertBodyID)
+                    Assert.Same(body, p.InsertActive.InsertBody)
+                Finally
+                    p.Settings.ViewNames = Nothing
+                    Panels.ClosePanel(BrariRexPanel.PanelId)
+                End Try
+            End Sub)
+    End Sub
+
     ' The thong hole reads its centre and two radii, extrudes and caps the ellipse and cuts it
     ' from the insert's body. The stand-in's difference gives no result, so the command ends
     ' with Failure before the insert's body, its id or its document object change.
