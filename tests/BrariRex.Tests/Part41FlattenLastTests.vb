@@ -121,4 +121,14 @@ Public Class Part41FlattenLastTests
         Assert.Equal({New Point3d(0, 0, 0), New Point3d(10, 0, 0), New Point3d(10, 10, 0)}, registered.ToArray())
         Assert.Same(outline, flatten.RegisterPolylines(medial, New List(Of Point3d) From {New Point3d(1, 1, 0)}, outline))
     End Sub
+
+    ' Two outlines without sharp corners have no corner centroid to match: the lateral outline
+    ' comes back as it was.
+    <Fact>
+    Public Sub RegisteringWithoutCornersKeepsTheLateralOutline()
+        Dim s As HostSession = BehindTheLicence.Session()
+        Dim flatten As FlattenLast = Command(s)
+        Dim outline As New Polyline(New Point3d() {New Point3d(2, 3, 0), New Point3d(12, 3, 0)})
+        Assert.Same(outline, flatten.RegisterPolylines(New List(Of Point3d), New List(Of Point3d), outline))
+    End Sub
 End Class
