@@ -202,6 +202,22 @@ Public Class Part39MorphTests
         p.IsLocked = False
     End Sub
 
+    ' Cancelling NewMorphScriptable's option prompt ends the command there: it reports Cancel and
+    ' starts no morph (the morph flag stays off).
+    <Fact>
+    Public Sub NewMorphScriptableCancelledAtItsOptionsStartsNoMorph()
+        Dim s As HostSession = CommandsATests.Setup()
+        Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+        p.IsInitialized = True
+        p.LastActive.MorphCreditUsed = True
+        p.IsLocked = False
+        Dim r As Result
+        RunShowing(s, "NewMorphScriptable", r)
+        Assert.Equal(Result.Cancel, r)
+        Assert.False(p.IsLocked)
+        p.IsLocked = False
+    End Sub
+
     ' A selected object blocks the morph before anything is touched.
     <Fact>
     Public Sub PrepareToMorphStopsAtASelectedObject()
