@@ -157,7 +157,8 @@ Public Class CommandsB2Tests
     End Sub
 
     ' The settings' properties are read late-bound with the call type from the hidden table (0),
-    ' which the call refuses: the picked object is never named.
+    ' which the call refuses: the picked object is never named, and the refresh the command
+    ' switched off is switched on again.
     <Fact>
     Public Sub NameObjectsInDocPicksAnObjectAndStopsAtTheLateBoundRead()
         Dim s As HostSession = BehindTheLicence.Session()
@@ -176,9 +177,29 @@ Public Class CommandsB2Tests
                     Assert.IsType(Of ArgumentException)(s.LastException)
                     Assert.Equal(0, Rhino.Input.InputScript.Count)
                     Assert.True(String.IsNullOrEmpty(s.Doc.Objects.FindId(id).Attributes.Name))
-                    Assert.False(p.IsRefreshing)
+                    Assert.True(p.IsRefreshing)
                     Assert.False(p.IsSuspended)
                     Assert.True(panel.Parent.Enabled)
+                Finally
+                    Panels.ClosePanel(BrariRexPanel.PanelId)
+                End Try
+            End Sub)
+    End Sub
+
+    ' A cancelled pick ends NameObjectsInDoc with Cancel and switches the refresh it switched off
+    ' on again.
+    <Fact>
+    Public Sub NameObjectsInDocCancelledAtItsPickSwitchesTheRefreshOnAgain()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+                p.IsRefreshing = True
+                Dim panel As BrariRexPanel = OpenedPanel()
+                Try
+                    Assert.Equal(Result.Cancel, s.Run("nameobjectsindoc", New String() {}))
+                    Assert.Null(s.LastException)
+                    Assert.True(p.IsRefreshing)
                 Finally
                     Panels.ClosePanel(BrariRexPanel.PanelId)
                 End Try
