@@ -133,6 +133,24 @@ Public Class SmallCommandsTests
             End Sub)
     End Sub
 
+    ' A cancelled model pick ends BatchGrade with Cancel, before it asks for a size or adds anything.
+    <Fact>
+    Public Sub BatchGradeCancelledAtTheModelPickEndsThere()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                BrariRexPlugIn.Instance.CurrentDocumentSettings = New DocumentSettings()
+                OpenedPanel()
+                Try
+                    Assert.Equal(Result.Cancel, s.Run("BatchGrade", New String() {}))
+                    Assert.Null(s.LastException)
+                    Assert.Equal(0, s.Doc.Objects.Count)
+                Finally
+                    Panels.ClosePanel(BrariRexPanel.PanelId)
+                End Try
+            End Sub)
+    End Sub
+
     ' The measurement sheet of a last (Program.vb): DrawSheet fills the members and returns Nothing.
     Private Shared Function SheetLast() As Last
         Dim last As New Last()
