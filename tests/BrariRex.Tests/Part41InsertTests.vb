@@ -68,4 +68,32 @@ Public Class Part41InsertTests
         Assert.Equal(50.0, insert.VaoSizeY)
         Assert.Equal(0.0, last.LapSizeZ)
     End Sub
+
+    ' CollectInsertStyleParameters keeps the metatarsal pad's bar type as its number, so the
+    ' snapshot that the build writes back by key restores the same type.
+    <Fact>
+    Public Sub StyleParametersKeepTheBarType()
+        BehindTheLicence.Session()
+        Dim insert As New Insert() With {.MetatarsalPadBarType = 2}
+        Dim values As New Dictionary(Of String, Double)
+        insert.CollectInsertStyleParameters(values)
+        Assert.Equal(2.0, values("MetatarsalPadBarType"))
+    End Sub
+
+    ' AddSlicedMeshes with a scan mesh and an empty edit list cuts nothing and reports success.
+    <Fact>
+    Public Sub SlicingWithNothingBeingEditedCutsNothing()
+        Dim s As HostSession = BehindTheLicence.Session()
+        Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+        Dim foot As Foot = p.ForefootActive
+        Dim settings As DocumentSettings = p.CurrentDocumentSettings
+        Try
+            p.ForefootActive = New Foot() With {.FootMesh = New Mesh()}
+            p.CurrentDocumentSettings = New DocumentSettings() With {.ObjectsBeingEdited = New List(Of String)()}
+            Assert.True(New Insert().AddSlicedMeshes(s.Doc, False))
+        Finally
+            p.ForefootActive = foot
+            p.CurrentDocumentSettings = settings
+        End Try
+    End Sub
 End Class
