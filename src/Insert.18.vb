@@ -33,9 +33,8 @@ Partial Public Class Insert
                     ProfilePlaneSetter.Apply(Me, EmptyBrepSource.Create())
                 End If
             Else
-                ' Here too, BrepLookup decides whether to join or to store an empty brep,
-                ' while the brep placed in the array comes from ParentBrepLookup.
-                If BrepLookup.GetBrep(Me) IsNot Nothing Then
+                ' Here too, the brep that is joined decides whether to join or to store an empty brep.
+                If ParentBrepLookup.GetBrep(Me) IsNot Nothing Then
                     Dim parentBreps As Rhino.Geometry.Brep() = New Rhino.Geometry.Brep(DataTables.GetInt(2) - 1) {}
                     parentBreps(DataTables.GetInt(0)) = ParentBrepLookup.GetBrep(Me)
                     ProfilePlaneSetter.Apply(Me, BrepJoiner2.Join(parentBreps, Ins_Plan))
@@ -217,7 +216,7 @@ Partial Public Class Insert
                     AlternatePlaneSetter.Apply(Me, EmptyBrepSource.Create())
                 End If
             Else
-                If BrepLookup.GetBrep(Me) IsNot Nothing Then
+                If ParentBrepLookup.GetBrep(Me) IsNot Nothing Then
                     Dim parentBreps As Rhino.Geometry.Brep() = New Rhino.Geometry.Brep(DataTables.GetInt(2) - 1) {}
                     parentBreps(DataTables.GetInt(0)) = ParentBrepLookup.GetBrep(Me)
                     AlternatePlaneSetter.Apply(Me, BrepJoiner2.Join(parentBreps, Ins_Plan))

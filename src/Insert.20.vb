@@ -37,7 +37,7 @@ Partial Public Class Insert
                     RibbonBaseSetter.SetBase(Me, EmptyBrepSource.Create())
                 End If
             Else
-                If BrepLookup.Find(Me) IsNot Nothing Then
+                If FallbackBrepLookup.Find(Me) IsNot Nothing Then
                     Dim breps(DataTables.GetInt(2) - 1) As Brep
                     breps(DataTables.GetInt(0)) = FallbackBrepLookup.Find(Me)
                     RibbonBaseSetter.SetBase(Me, BrepJoiner2.Join(breps, pln))
@@ -321,7 +321,7 @@ Partial Public Class Insert
                     MirroredRibbonBaseSetter.SetBase(Me, EmptyBrepSource.Create())
                 End If
             Else
-                If BrepLookup.Find(Me) IsNot Nothing Then
+                If FallbackBrepLookup.Find(Me) IsNot Nothing Then
                     Dim breps(DataTables.GetInt(2) - 1) As Brep
                     breps(DataTables.GetInt(0)) = FallbackBrepLookup.Find(Me)
                     MirroredRibbonBaseSetter.SetBase(Me, BrepJoiner2.Join(breps, pln))
