@@ -191,6 +191,26 @@ Public Class Part38SmallCommandsTests
             End Sub)
     End Sub
 
+    ' Cancelling ChangeBottomStyle's style prompt cancels the command and leaves the bottom as it
+    ' was; its prompt's default 2 is not applied (that would store type 18 and include the bottom).
+    <Fact>
+    Public Sub ChangeBottomStyleCancelledLeavesTheBottom()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = Prepared()
+                p.LicenceType = "Bottom"
+                Dim panel As BrariRexPanel = OpenedPanel()
+                Try
+                    Assert.Equal(Result.Cancel, s.Run("ChangeBottomStyle", New String() {}))
+                    Assert.Equal(0, p.BottomActive.BottomTypeByNumber)
+                    Assert.False(p.BottomActive.IncludeBottom)
+                Finally
+                    Panels.ClosePanel(BrariRexPanel.PanelId)
+                End Try
+            End Sub)
+    End Sub
+
     ' The toe style is kept as typed after rounding (17.5 is 18); a style not in the list is told
     ' and leaves the last as it was.
     <Fact>
