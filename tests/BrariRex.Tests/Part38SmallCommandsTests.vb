@@ -191,6 +191,26 @@ Public Class Part38SmallCommandsTests
             End Sub)
     End Sub
 
+    ' Cancelling ChangeBottomStyle's style prompt cancels the command and leaves the bottom as it
+    ' was; its prompt's default 2 is not applied (that would store type 18 and include the bottom).
+    <Fact>
+    Public Sub ChangeBottomStyleCancelledLeavesTheBottom()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = Prepared()
+                p.LicenceType = "Bottom"
+                Dim panel As BrariRexPanel = OpenedPanel()
+                Try
+                    Assert.Equal(Result.Cancel, s.Run("ChangeBottomStyle", New String() {}))
+                    Assert.Equal(0, p.BottomActive.BottomTypeByNumber)
+                    Assert.False(p.BottomActive.IncludeBottom)
+                Finally
+                    Panels.ClosePanel(BrariRexPanel.PanelId)
+                End Try
+            End Sub)
+    End Sub
+
     ' The toe style is kept as typed after rounding (17.5 is 18); a style not in the list is told
     ' and leaves the last as it was.
     <Fact>
@@ -241,7 +261,8 @@ Public Class Part38SmallCommandsTests
     End Sub
 
     ' The slot takes its radius and offsets from the prompts; cutting it from the solid is
-    ' modelling only the CAD system does (the stand-in gives no result), so the command ends there.
+    ' modelling only the CAD system does (the stand-in gives no result), so the command fails there,
+    ' with no exception.
     ' A locked document is told and refused.
     <Fact>
     Public Sub AddThongSlotAsksItsSizesThenCutsTheSolid()
@@ -252,8 +273,8 @@ Public Class Part38SmallCommandsTests
                 Dim panel As BrariRexPanel = OpenedPanel()
                 Try
                     p.LastActive.BLS = Brep.CreateFromBox(New BoundingBox(New Point3d(0, -20, 0), New Point3d(100, 20, 50)))
-                    s.Run("AddThongSlot", New String() {"4", "2", "30"})
-                    Assert.IsType(Of NullReferenceException)(s.LastException)
+                    Assert.Equal(Result.Failure, s.Run("AddThongSlot", New String() {"4", "2", "30"}))
+                    Assert.Null(s.LastException)
                     Assert.Equal(0, Rhino.Input.InputScript.Count)
                     Assert.False(p.IsSuspended)
 

@@ -89,9 +89,10 @@ Public Class Part42Tests
             End Sub)
     End Sub
 
-    ' With a thickness the sole is cut by a box swept along X. An edge counts as a bottom edge
-    ' only below the piece's lowest Z plus the table's tolerance (zero here), so none does and the
-    ' outline finds no first edge; the cut's helper objects are gone from the document.
+    ' With a thickness the sole is cut by a box swept along X. The stand-in runs no boolean script,
+    ' so the cut gives no piece with bottom edges (an edge counts only below the piece's lowest Z
+    ' plus the table's tolerance, zero here), and the command ends with the table's result (zero:
+    ' Success) before the outline; the cut's helper objects are gone from the document.
     <Fact>
     Public Sub CreateTopPieceCutsTheSoleAndLooksForItsBottomEdges()
         Dim s As HostSession = BehindTheLicence.Session()
@@ -102,8 +103,8 @@ Public Class Part42Tests
                 p.BottomActive = New Bottom() With {.TopPieceThickness = 6, .SoleBottom = Box(0, -30, -10, 80, 30, 0)}
                 OpenedPanel()
                 Try
-                    Assert.Equal(Result.Failure, s.Run("CreateTopPiece", New String() {}))
-                    Assert.IsType(Of ArgumentOutOfRangeException)(s.LastException)
+                    Assert.Equal(Result.Success, s.Run("CreateTopPiece", New String() {}))
+                    Assert.Null(s.LastException)
                     Assert.Equal(0, s.Doc.Objects.Count)
                 Finally
                     Panels.ClosePanel(BrariRexPanel.PanelId)
@@ -215,7 +216,7 @@ Public Class Part42Tests
     ' The sole's base surface comes from the flat-sole meshes (a support plate thickness), else
     ' from the wedge (a front-edge thickness). Redraw is off while it is built. The stand-in
     ' meshes no Brep, so a wedge bottom stops at its mesh; a bottom with neither leaves no base
-    ' surface and stops at its normal.
+    ' surface and ends before its normal with the table's result (zero: Success).
     <Fact>
     Public Sub CreateSoleBuildsItsBaseFromTheWedgeOrFromNothing()
         Dim s As HostSession = BehindTheLicence.Session()
@@ -234,8 +235,8 @@ Public Class Part42Tests
                     Assert.False(p.IsSuspended)
                     s.Doc.Views.RedrawEnabled = True
                     p.BottomActive = New Bottom()
-                    Assert.Equal(Result.Failure, s.Run("CreateSole", New String() {}))
-                    Assert.IsType(Of NullReferenceException)(s.LastException)
+                    Assert.Equal(Result.Success, s.Run("CreateSole", New String() {}))
+                    Assert.Null(s.LastException)
                     Assert.Equal(0, s.Doc.Objects.Count)
                 Finally
                     s.Doc.Views.RedrawEnabled = True
@@ -351,8 +352,8 @@ Public Class Part42Tests
     End Sub
 
     ' The mock-up stops quietly for a licence of the table's type whose last has used no credit
-    ' (before the plug-in is resumed), and with a message when the last is no SubD or the bottom
-    ' is not included; each stop ends as a success with nothing added.
+    ' (before the plug-in is resumed), ending as a success, and with a message and Failure when
+    ' the last is no SubD or the bottom is not included; neither stop adds anything.
     <Fact>
     Public Sub CreateMockupStopsForTheLicenceTypeAndForAnUnreadyLast()
         Dim s As HostSession = BehindTheLicence.Session()
@@ -371,7 +372,7 @@ Public Class Part42Tests
                     p.LicenceType = "Pro"
                     Dim r As Result
                     Dim shown As List(Of Shown) = Closing(Sub() r = s.Run("CreateMockup", New String() {}))
-                    Assert.Equal(Result.Success, r)
+                    Assert.Equal(Result.Failure, r)
                     Assert.Single(MessageBoxes(shown))
                     Assert.False(p.IsSuspended)
                     Assert.Equal(0, s.Doc.Objects.Count)

@@ -10,8 +10,9 @@ Public Class ToeCommandsTests
 
     ' The crest sets up the plug-in's view, reads the drawn line back as the newest object and
     ' deletes it before projecting it onto the insert. The stand-in projects nothing, so the
-    ' empty projection fails the index, as a line that misses the insert would. The hidden
-    ' tables give 0, so every switch the command sets is set off.
+    ' projection is empty, as for a line that misses the insert, and the command ends with the
+    ' table's result (zero: Success). The hidden tables give 0, so every switch the command sets
+    ' is set off.
     <Fact>
     Public Sub ToeCrestDeletesTheDrawnLineBeforeItsProjectionOntoTheInsertFails()
         Dim s As HostSession = BehindTheLicence.Session()
@@ -29,9 +30,9 @@ Public Class ToeCommandsTests
                     s.Doc.Views.Find("Top", False).Maximized = True
                     Dim id As Guid = s.Doc.Objects.AddCurve(New LineCurve(New Point3d(0, 0, 0), New Point3d(10, 0, 0)))
                     Rhino.ApplicationSettings.ModelAidSettings.OsnapModes = Rhino.ApplicationSettings.OsnapModes.Near
-                    Assert.Equal(Result.Failure, s.Run("CreateToeCrest", New String() {}))
+                    Assert.Equal(Result.Success, s.Run("CreateToeCrest", New String() {}))
                     Assert.Equal(Rhino.ApplicationSettings.OsnapModes.None, Rhino.ApplicationSettings.ModelAidSettings.OsnapModes)
-                    Assert.IsType(Of IndexOutOfRangeException)(s.LastException)
+                    Assert.Null(s.LastException)
                     Assert.Null(s.Doc.Objects.Find(id))
                     Assert.False(p.IsInitialized)
                     Assert.Same(s.Doc, p.Doc)
@@ -88,9 +89,38 @@ Public Class ToeCommandsTests
             End Sub)
     End Sub
 
+    ' A depth prompt left without an answer cancels the ridge before it is built: the insert's
+    ' body, its id and its document object stay.
+    <Fact>
+    Public Sub ToeRidgeCancelledDepthKeepsTheInsertBody()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+                p.CurrentDocumentSettings = New DocumentSettings With {.CurrentlyEditing = False}
+                OpenedPanel()
+                Try
+                    Dim body As Brep = Brep.CreateFromBox(New BoundingBox(0, 0, 0, 100, 40, 5))
+                    p.InsertActive = New Insert With {.InsertTop = Brep.CreateFromBox(New BoundingBox(0, 0, 0, 100, 40, 5)), .InsertBody = body}
+                    p.LastActive = New Last With {.CHp = NurbsCurve.CreateFromLine(New Line(New Point3d(0, 0, 5), New Point3d(100, 0, 5)))}
+                    p.Settings.ViewNames = New String() {"Top"}
+                    Dim id As Guid = s.Doc.Objects.AddBrep(body)
+                    p.InsertActive.InsertBodyID = id
+                    Assert.Equal(Result.Cancel, s.Run("CreateToeRidge", New String() {"10,0,5", "80,0,5"}))
+                    Assert.Null(s.LastException)
+                    Assert.NotNull(s.Doc.Objects.Find(id))
+                    Assert.Equal(id, p.InsertActive.InsertBodyID)
+                    Assert.Same(body, p.InsertActive.InsertBody)
+                Finally
+                    p.Settings.ViewNames = Nothing
+                    Panels.ClosePanel(BrariRexPanel.PanelId)
+                End Try
+            End Sub)
+    End Sub
+
     ' The thong hole reads its centre and two radii, extrudes and caps the ellipse and cuts it
-    ' from the insert's body. The stand-in's difference gives no result, so taking its first
-    ' piece throws before the insert's body, its id or its document object change.
+    ' from the insert's body. The stand-in's difference gives no result, so the command ends
+    ' with Failure before the insert's body, its id or its document object change.
     <Fact>
     Public Sub ThongHoleKeepsTheInsertBodyWhenTheCutGivesNothing()
         Dim s As HostSession = BehindTheLicence.Session()
@@ -117,7 +147,7 @@ Public Class ToeCommandsTests
                     Assert.Equal(Rhino.ApplicationSettings.OsnapModes.None, Rhino.ApplicationSettings.ModelAidSettings.OsnapModes)
                     Assert.False(s.Doc.Views.Find("Top", False).Maximized)
                     Assert.Equal(0, Rhino.Input.InputScript.Count)
-                    Assert.IsType(Of NullReferenceException)(s.LastException)
+                    Assert.Null(s.LastException)
                     Assert.NotNull(s.Doc.Objects.Find(id))
                     Assert.False(p.IsInitialized)
                     Assert.Equal(id, p.InsertActive.InsertBodyID)
