@@ -1,4 +1,4 @@
-' Stand-in of the host's API (RhinoCommon), part #40 (feet): the viewport members the edit-curve
+' Stand-in of the host's API (RhinoCommon): the viewport members the edit-curve
 ' command calls (construction plane, zoom to a screen window) and the animated restore of a named view (restored at once: nothing is animated here).
 Imports System.Drawing
 Imports Rhino.Geometry

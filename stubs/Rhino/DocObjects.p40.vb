@@ -1,4 +1,4 @@
-' Stand-in of the host's API (RhinoCommon), part #40 (feet): the runtime serial numbers the 3D
+' Stand-in of the host's API (RhinoCommon): the runtime serial numbers the 3D
 ' foot import uses to find the objects a script command made. Each object takes the next number
 ' when it is made.
 Namespace Rhino.DocObjects

@@ -1,4 +1,4 @@
-' Stand-in of the host's API (RhinoCommon), part #40 (feet): the mesh member the 3D foot's placing
+' Stand-in of the host's API (RhinoCommon): the mesh member the 3D foot's placing
 ' calls. Pulling points to a mesh gives each point's closest point on it, computed for real.
 Namespace Rhino.Geometry
     Partial Public Class Mesh

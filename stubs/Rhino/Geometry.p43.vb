@@ -1,5 +1,5 @@
-' Stand-in of the host's API (RhinoCommon): the members that part #43's files (AdjustMaterial,
-' print preparation, exports, options pages) call and the stand-in did not yet have.
+' Stand-in of the host's API (RhinoCommon): the members that AdjustMaterial, the print
+' preparation, the exports and the options pages call and the stand-in did not yet have.
 Namespace Rhino.Geometry
     Partial Public Class Brep
         ''' <summary>The underlying surfaces of the faces.</summary>
