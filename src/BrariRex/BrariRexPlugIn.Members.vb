@@ -5,7 +5,7 @@ Imports Rhino.DocObjects
 
 Namespace BrariRex
 Partial Public Class BrariRexPlugIn
-    ' Part #42 (the fit commands): whether the 3D mouse library started; a parameter by group and
+    ' The fit commands: whether the 3D mouse library started; a parameter by group and
     ' name from a part's named parameters, or the default.
     Public Property blnNavLibSuccessfullyInitialized As Boolean
     Public Shared Function GetParameter(group As String, name As String, info As Dictionary(Of String, String), defaultValue As String) As String
@@ -13,7 +13,7 @@ Partial Public Class BrariRexPlugIn
         If info IsNot Nothing AndAlso info.TryGetValue(group & name, value) Then Return value
         Return defaultValue
     End Function
-    ' Part #38 (commands that change the last)
+    ' Commands that change the last
     ' The licence check and its message, under the names the other versions' commands use.
     Public ReadOnly Property IsLicensed As Boolean
         Get
@@ -159,7 +159,7 @@ Partial Public Class BrariRexPlugIn
 
     ''' <summary>The gate a command passes before its work: a script run in its place.</summary>
     Public ReadOnly Property CommandGate As New CommandGate()
-    ' Part #42 (joints, pins and the parts of a shoe)
+    ' Joints, pins and the parts of a shoe
     ''' <summary>The active last, as the commands of the shoe parts read it.</summary>
     Public ReadOnly Property Last As Last
         Get
@@ -318,7 +318,7 @@ Partial Public Class BrariRexPlugIn
     Public Shared Function TrimBrep(doc As RhinoDoc, b As Brep, blocks As Brep, extend As Boolean, shortCurve As Boolean) As Brep
         Return TrimBrepByBounds(doc, b, blocks, extend, shortCurve)
     End Function
-    ' Part #40 (feet): the active model under the names the foot files read it by.
+    ' Feet: the active model under the names the foot files read it by.
     Friend ReadOnly Property FootSettings As Foot
         Get
             Return ForefootActive
@@ -338,7 +338,7 @@ Partial Public Class BrariRexPlugIn
             Return GetType(FlattenForm)
         End Get
     End Property
-    ' Part #42: the top piece's data is the active bottom.
+    ' The top piece's data is the active bottom.
     Public Property BottomData As Bottom
         Get
             Return BottomActive
@@ -347,7 +347,7 @@ Partial Public Class BrariRexPlugIn
             BottomActive = value
         End Set
     End Property
-    ' Part #40 (feet): the active foot under the name the import form uses.
+    ' Feet: the active foot under the name the import form uses.
     Friend Property CurrentFoot As Foot
         Get
             Return ForefootActive
@@ -356,7 +356,7 @@ Partial Public Class BrariRexPlugIn
             ForefootActive = value
         End Set
     End Property
-    ' Part #42 (CreateMetPad, another version's names, read as the twin AddMetpad and the
+    ' CreateMetPad (another version's names, read as the twin AddMetpad and the
     ' preamble of CreateToeCrest read them): the licence check and its refusal, the suspension,
     ' the plug-in's document and view, and the foot whose size scales the pad.
     Public ReadOnly Property IfBrariRexLoginBtnClicked As Boolean
@@ -409,7 +409,7 @@ Partial Public Class BrariRexPlugIn
             Return ForefootActive
         End Get
     End Property
-    ' Part #42 (VacuumForm): the document load under the names the vacuum form uses.
+    ' VacuumForm: the document load under the names the vacuum form uses.
     Public Function IsDocumentLoaded() As Boolean
         Return IsInitialized
     End Function

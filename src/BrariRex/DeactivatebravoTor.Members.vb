@@ -2,7 +2,7 @@
 ' (DESIGN.md, "Members that exist nowhere").
 Namespace BrariRex
     Partial Public Class DeactivatebravoTor
-        ' Part #37 (the build buttons)
+        ' The build buttons
         ' The state key a table-driven state machine (Bottom.7's ApplyThicknessScaling) takes: the
         ' table entry, as Morph.ResolveStateKey gives it.
         Friend Shared Function SelectConstant(index As Integer) As Integer

@@ -141,12 +141,12 @@ Partial Public Class Morph
         Return Points.Select(Function(pt) Mesh.ClosestPoint(pt)).ToArray()
     End Function
 
-    ' Part #38: the state key a table-driven state machine (Last.19) starts from: the table entry.
+    ' The state key a table-driven state machine (Last.19) starts from: the table entry.
     Public Shared Function ResolveStateKey(index As Integer) As Integer
         Return DataTables.GetInt(index)
     End Function
 
-    ' Part #37 (the build buttons): the morph's back continuation edges and middle curves, main and
+    ' The build buttons: the morph's back continuation edges and middle curves, main and
     ' alternate, that the insert's morphed-curve add steps (Insert.27.vb) add, and their ids.
     Public Property BackContinueEdge As Curve
     Public Property BackContinueEdgeId As Guid

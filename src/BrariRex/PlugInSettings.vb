@@ -22,7 +22,7 @@ Public Class PlugInSettings
         End Get
     End Property
 
-    ' Part #42 (VacuumForm): whether a bottom has been added, which stops the vacuum form.
+    ' VacuumForm: whether a bottom has been added, which stops the vacuum form.
     Public Property BottomAdded As Boolean
 End Class
 End Namespace
