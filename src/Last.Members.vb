@@ -4,9 +4,9 @@ Imports Rhino.Geometry
 Imports Rhino.DocObjects
 
 Partial Public Class Last
-    ' Part #42 (the fit commands, Commands.vb): the last's size number the fit maps to a foot length.
+    ' The fit commands (Commands.vb): the last's size number the fit maps to a foot length.
     Public Property IpsLast As Double
-    ' Part #38 (commands that change the last)
+    ' Commands that change the last
     ' GirthCurveAveraging: the six girths' source, target, start, end, upper and lower values.
     Public Property Girth1Source As Double
     Public Property Girth1Target As Double
@@ -211,7 +211,7 @@ Partial Public Class Last
             Op = value
         End Set
     End Property
-    ' Part #42 (joints, pins and the parts of a shoe)
+    ' Joints, pins and the parts of a shoe
     ''' <summary>The last's Brep (BL).</summary>
     Public Property Brep As Brep
         Get
@@ -390,11 +390,11 @@ Partial Public Class Last
     Public Property MedialFloorHeight As Double
     Public Property LateralFloorHeight As Double
     Public Property BallAngle As Double
-    ' Part #40 (feet): where the 2D foot is placed against the last (Foot.4).
+    ' Feet: where the 2D foot is placed against the last (Foot.4).
     Public Property ReferencePoint As Point3d
     Public Property Position As Double
     Public Property Correction As Double
-    ' Part #40 (feet): where the foot is placed against the last (Foot.5, Foot.8).
+    ' Feet: where the foot is placed against the last (Foot.5, Foot.8).
     Public Property HeelPoint As Point3d
     Public Property BackPoint As Rhino.Geometry.Point
     Public Property FrontPoint As Rhino.Geometry.Point
@@ -417,7 +417,7 @@ Partial Public Class Last
     Public Function IsTransformed() As Boolean
         Return Positioned
     End Function
-    ' Part #41 (orthotics): the flatten form's depth is the offset FlattenLast lays its pieces out by.
+    ' Orthotics: the flatten form's depth is the offset FlattenLast lays its pieces out by.
     Public Property FlattenDepth As Double
     ' Its wall styles are read by no flattening step (FlattenLast, FlattenInsert, FlattenSole and
     ' FlattenBottomSides read no wall style), nor is their namesake LastWallsFlatteningApproach.
@@ -471,7 +471,7 @@ Partial Public Class Last
     Public Property BackWavySurface As Surface
     Public Property SplitWavySurface As Surface
     Public Property SplitBackWavySurface As Surface
-    ' Part #43 (material thicknesses): MaterialThicknesses saves its box 45 here
+    ' MaterialThicknesses saves its box 45 here
     Public Property Thickness45 As Double
 
     Public Property IsFlattened As Boolean
@@ -484,7 +484,7 @@ Partial Public Class Last
     Public Property RearOpenCurve As Curve
     Public Property SideOpenCurve As Curve
     Public Property LayoutOffset As Double
-    ' Part #40 (feet): the part's document objects as the edit-curve command draws, highlights,
+    ' Feet: the part's document objects as the edit-curve command draws, highlights,
     ' selects, shows and hides them (PartDocumentObjects).
     Friend Sub Draw(doc As RhinoDoc)
         PartDocumentObjects.Draw(Me, doc)
@@ -498,7 +498,7 @@ Partial Public Class Last
     Friend Sub SetObjectsVisible(doc As RhinoDoc, visible As Boolean)
         PartDocumentObjects.SetVisible(PartDocumentObjects.DocumentObjects(Me, doc), doc, visible)
     End Sub
-    ' Part #39 (morph): MorphFFD's landmark curves of the last (no member of the last holds them),
+    ' Morph: MorphFFD's landmark curves of the last (no member of the last holds them),
     ' whether the optional one is set, and the body it remeshes (the last's body BL). The landmarks
     ' (a dental arch's: gingiva, commissures) and the document curves of their names are made, named,
     ' loaded or asked for by no file: they stay unset, and MorphFFD stops at MorphFFD.vb:239.
@@ -532,7 +532,7 @@ Partial Public Class Last
         End Set
     End Property
 
-    ' Part #38: the general style settings CollectLastGeneralStyleParameters (Last.3.vb) reads.
+    ' The general style settings CollectLastGeneralStyleParameters (Last.3.vb) reads.
     Public Property LastSectionAxisMultiplier As Double
     Public Property LastSectionVerticalAxisOffset As Double
     Public Property LastSectionShowBorderCurve As Double
@@ -631,7 +631,7 @@ Partial Public Class Last
     Public Property LastSectionCuttingTypeDual As Double
     Public Property LastSectionCuttingTypeInverted As Double
     Public Property LastSectionCuttingTypeAngle As Double
-    ' Part #43 (print preparation): PrintPrepFormUI's names of the print preparation values: Value1-7
+    ' PrintPrepFormUI's names of the print preparation values: Value1-7
     ' and Parameter1-21 are the values PrintPrep presets in the same order and with the same table
     ' presets (the thimble's six measures first), Option1-5 the five printing flags beside them.
     Public Property Value1 As Double
@@ -898,7 +898,7 @@ Partial Public Class Last
             NonArticulatingLast = value
         End Set
     End Property
-    ' Part #43: the print sheet's values that no file declares
+    ' The print sheet's values that no file declares
     Public Property ExtraValue1 As Double
     Public Property ExtraValue2 As Double
     Public Property ExtraValue3 As Double
@@ -913,11 +913,11 @@ Partial Public Class Last
     Public Property HeelPad As Boolean
     Public Property Engrave As Boolean
     Public Property Preview As Boolean
-    ' Part #42 (CreateSole): the wedge patch the sole command stores on the last.
+    ' CreateSole: the wedge patch the sole command stores on the last.
     Public Property WedgeSurface As Brep
     ' The lap's height, which the insert's measurements (Insert.8) set on the last.
     Public Property LapSizeZ As Double
-    ' Part #42 (VacuumForm): the form the vacuum form pulls onto the foot (open pipe or closed, SubD
+    ' VacuumForm: the form the vacuum form pulls onto the foot (open pipe or closed, SubD
     ' or form), its guide curves, planes and breps, its thicknesses and the sections it
     ' shows on the panel.
     ''' <summary>The last exists once it is established.</summary>
@@ -992,7 +992,7 @@ Partial Public Class Last
             End If
         End If
     End Sub
-    ' Part #36 (new build)
+    ' New build
     ''' <summary>
     ''' Brings back the last's values from the copy the plug-in keeps (LastActiveBackup, cloned when
     ''' a new build starts) unless keepCurrent: RunBrariRexBuild reloads the stored data of a part it
@@ -1001,7 +1001,7 @@ Partial Public Class Last
     Friend Sub LoadStoredData(keepCurrent As Boolean)
         If Not keepCurrent Then Create(BrariRex.BrariRexPlugIn.Instance.LastActiveBackup)
     End Sub
-    ' Part #38: the drawing-type settings of SetDefaultLastGeneralStyleParameters (Last.18.vb).
+    ' The drawing-type settings of SetDefaultLastGeneralStyleParameters (Last.18.vb).
     Public Property LMarkDetailsMeasureElevationTextPosition As enumVerticalTextPosition
     Public Property LMarkDetailsMeasureElevationTextPositionOffset As Double
     Public Property LMarkDetailsMeasureElevationValueTextPosition As enumVerticalTextPosition
@@ -1048,7 +1048,7 @@ Partial Public Class Last
     Public Sub Last_ForAllCADTitle_ARCH()
         DotSuitRead(enumCADTitle.ARCH.ToString(), True)
     End Sub
-    ' Part #38: what SaveDocumentObjects, ImportDimensions and ApplyLayerSettings (Last.44.vb) read and
+    ' What SaveDocumentObjects, ImportDimensions and ApplyLayerSettings (Last.44.vb) read and
     ' write. The ids of its 42 parts, the last's geometry that has a document id, in declaration order.
     Public Property Part01Id As Guid
         Get
@@ -1518,7 +1518,7 @@ Partial Public Class Last
     Public Sub ApplyLayer22(doc As RhinoDoc, locked As Boolean)
         ApplyPartLayer(doc, Part22Id, locked)
     End Sub
-    ' Part #38: the construction planes and points RestoreFromDocument (Last.36.vb) moves with the
+    ' The construction planes and points RestoreFromDocument (Last.36.vb) moves with the
     ' last, the copies it takes of the planes, and the steps it restores the last's place by.
     Friend Property Pt0 As Plane
     Friend Property PtL As Plane
@@ -1566,10 +1566,10 @@ Partial Public Class Last
     Friend Function SeparateObjectByLayer() As RhinoObject
         Return RhinoDoc.ActiveDoc.Objects.Find(BLSID)
     End Function
-    ' Part #37 (the build buttons)
+    ' The build buttons
     ' Whether the last is separated from its bottom, as the bottom's commit (Bottom.14.vb) reads it.
     Public Property IsSeparated As Boolean
-    ' Part #38: what BakeGeometry and UpdateDimensions (Last.54.vb) read and write: the sketch
+    ' What BakeGeometry and UpdateDimensions (Last.54.vb) read and write: the sketch
     ' curves the drawing adds to the document (Last_...), the ids the document gives them back,
     ' the sketch's switches and names, and the heights, levels and tilts that UpdateDimensions
     ' moves.
@@ -1749,7 +1749,7 @@ Partial Public Class Last
     Friend Function AngleFactor(angle As Double) As Double
         Return Math.Tan(angle * Math.PI / 180.0)
     End Function
-    ' Part #38: what ApplyLinearDimensions, ApplyLinearDimensionsAlt and ApplyAllDimensions (Last.39.vb)
+    ' What ApplyLinearDimensions, ApplyLinearDimensionsAlt and ApplyAllDimensions (Last.39.vb)
     ' read back from the drawn dimensions: each dimension, its document id and the value taken from
     ' it, the start, end and centre positions, the optional planes and arcs, and the grid cell
     ' (ExtraLayer row, ExtraShow column) the extra radius is read from.
@@ -1918,7 +1918,7 @@ Partial Public Class Last
     Public Property Ext_RadiusOffset_Param As Double
     Public Property Ext_Swing_Resize_Percent As Double
     Public Property Ext_Swing_ResizeParam As Double
-    ' Part #38: the breps BuildCurveFeatures and BuildPlanarFeatures (Last.34.vb) join their parts
+    ' The breps BuildCurveFeatures and BuildPlanarFeatures (Last.34.vb) join their parts
     ' into (Brep.JoinBreps gives an array).
     Public Property JoinedCurveFeatureBreps As Brep()
     Public Property JoinedPlanarFeatureBreps As Brep()

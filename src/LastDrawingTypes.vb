@@ -57,7 +57,7 @@ Public Enum eEnumSlipType_NotatedUnit
     mmcm
 End Enum
 
-' Part #38: one part of the sketch that Last.BakeGeometry (Last.54.vb) adds: its triangle
+' One part of the sketch that Last.BakeGeometry (Last.54.vb) adds: its triangle
 ' stretcher curve, and the id the document gives it.
 <Serializable>
 Public Class LastSketchPartCurves
