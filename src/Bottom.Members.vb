@@ -4,7 +4,7 @@ Imports Rhino.Geometry
 Imports Rhino.DocObjects
 
 Partial Public Class Bottom
-    ' Part #42 (AdjustOrthoticToBlank): the bottom's plane is its heel profile's local plane.
+    ' AdjustOrthoticToBlank: the bottom's plane is its heel profile's local plane.
     Public Property Plane As Plane
         Get
             Return HeelProfileLocalPlane
@@ -13,7 +13,7 @@ Partial Public Class Bottom
             HeelProfileLocalPlane = value
         End Set
     End Property
-    ' Part #37 (the build buttons)
+    ' The build buttons
     ' The sole's 2D curves, couplers and test curves that CommitObject (Bottom.14.vb) adds, each
     ' with the id it keeps, and the switch it reads.
     Public Property ChangeHole As Boolean
@@ -68,7 +68,7 @@ Partial Public Class Bottom
     Friend Function CommitBottom(ByVal doc As RhinoDoc) As Boolean
         Return CommitObject(doc, False)
     End Function
-    ' Part #36 (new build)
+    ' New build
     ''' <summary>
     ''' The bottom's number parameters by name, for RunBrariRexBuild and ApplyPodSettings, which set
     ''' them back by name (the twin of Last.CollectLastToeStyleParameters and
@@ -79,7 +79,7 @@ Partial Public Class Bottom
             If prop.PropertyType Is GetType(Double) AndAlso prop.CanWrite Then BottomStyleParameterDictionary(prop.Name) = CDbl(prop.GetValue(Me))
         Next
     End Sub
-    ' Part #38 (commands that change the last)
+    ' Commands that change the last
     ' ChangeBottomStyle: the bottom's inclusion, its type number and its back-edge shape number.
     Public Property IsActive As Boolean
         Get
@@ -105,7 +105,7 @@ Partial Public Class Bottom
             BackEdgeShapeByNumber = value
         End Set
     End Property
-    ' Part #39 (morph): AdjustBottomComponentParameterization's type by number, as its twin
+    ' Morph: AdjustBottomComponentParameterization's type by number, as its twin
     ' ChangeComponentParameterization writes it.
     Friend Property Parameterization As Double
         Get
@@ -115,7 +115,7 @@ Partial Public Class Bottom
             BottomTypeByNumber = value
         End Set
     End Property
-    ' Part #41 (orthotics): the flatten form's bottom depth and wall style, read by no flattening step:
+    ' Orthotics: the flatten form's bottom depth and wall style, read by no flattening step:
     ' FlattenBottomSides offsets by the sole wall's offset (OffsetDistance, below), FlattenSole by none.
     Public Property FlattenDepth As Double
     Public Property LateralWall As String
@@ -135,7 +135,7 @@ Partial Public Class Bottom
     Public Function OffsetDistance() As Double
         Return SoleWallThicknessOffset
     End Function
-    ' Part #43 (material thicknesses): the dialog MaterialThicknesses saves its boxes here, box N into ThicknessN
+    ' The dialog MaterialThicknesses saves its boxes here, box N into ThicknessN
     Public Property Thickness1 As Double
     Public Property Thickness3 As Double
     Public Property Thickness5 As Double
@@ -154,7 +154,7 @@ Partial Public Class Bottom
     Public Property Thickness35 As Double
     Public Property Thickness38 As Double
     Public Property Thickness40 As Double
-    ' Part #42 (CreateTopPiece): the top piece's thickness, and the heel bottom's width (its cut lies
+    ' CreateTopPiece: the top piece's thickness, and the heel bottom's width (its cut lies
     ' at the forward offset plus the width).
     Public Property Thickness As Double
         Get
@@ -172,10 +172,10 @@ Partial Public Class Bottom
             HeelBottomWidth = value
         End Set
     End Property
-    ' Part #43 (print preparation): the bottom's print value and mode
+    ' Print preparation: the bottom's print value and mode
     Public Property PrintValue As Integer
     Public Property PrintMode As String
-    ' Part #40 (feet): the part's document objects as the edit-curve command draws, highlights,
+    ' Feet: the part's document objects as the edit-curve command draws, highlights,
     ' selects, shows and hides them (PartDocumentObjects).
     Friend Sub Draw(doc As RhinoDoc)
         PartDocumentObjects.Draw(Me, doc)
@@ -186,7 +186,7 @@ Partial Public Class Bottom
     Friend Sub SelectObjects(doc As RhinoDoc, addToSelection As Boolean)
         PartDocumentObjects.SelectObjects(Me, doc, addToSelection)
     End Sub
-    ' Part #40 (feet): the bottom's style defaults before imported parameters are applied
+    ' Feet: the bottom's style defaults before imported parameters are applied
     ' (ImportParameters), the twin of Insert.SetDefaultInsertStyleParameters: the prototype
     ' bottom's style values.
     Public Sub SetDefaultBottomStyleParameters()
@@ -198,7 +198,7 @@ Partial Public Class Bottom
             GetType(Bottom).GetProperty(entry.Key).SetValue(Me, entry.Value)
         Next
     End Sub
-    ' Part #42 (VacuumForm): the bottom the vacuum form fits to the new form.
+    ' VacuumForm: the bottom the vacuum form fits to the new form.
     ''' <summary>The bottom exists when it is included (as BrepExistenceCheck reads it).</summary>
     Public Function Exists() As Boolean
         Return IncludeBottom

@@ -4,10 +4,10 @@ Imports Rhino.Geometry
 Imports Rhino.DocObjects
 
 Partial Public Class Foot
-    ' Part #36 (main form): the calf and knee girths the panel shows beside the foot's other girths.
+    ' Main form: the calf and knee girths the panel shows beside the foot's other girths.
     Public Property CalfGirth As Double
     Public Property KneeGirth As Double
-    ' Part #40 (feet): the 2D foot's landmarks and measures (Foot.4, Foot.5).
+    ' Feet: the 2D foot's landmarks and measures (Foot.4, Foot.5).
     Public Property FootLength As Double
     Public Property MedialBallWidth As Double
     Public Property LateralBallWidth As Double
@@ -80,7 +80,7 @@ Partial Public Class Foot
     ''' </summary>
     Public Property NumberFormat As System.Globalization.NumberFormatInfo = System.Globalization.NumberFormatInfo.InvariantInfo
 
-    ' Part #40 (feet): the 3D foot's mesh, reference points and posture targets (Foot.8).
+    ' Feet: the 3D foot's mesh, reference points and posture targets (Foot.8).
     Public Property FootRedMesh As Mesh
     Public Property FootRedMeshID As Guid
     Public Property Ankle0 As Point3d
@@ -127,7 +127,7 @@ Partial Public Class Foot
         SevenPoint2 = sevenPoints(2)
     End Sub
 
-    ' Part #40 (feet): the 2D foot's picked landmarks and their placed copies (Foot.4).
+    ' Feet: the 2D foot's picked landmarks and their placed copies (Foot.4).
     Public Property ScanId As Guid
     Public Property ScanCopyId As Guid
     Public Property MedialPointId As Guid
@@ -159,7 +159,7 @@ Partial Public Class Foot
         AxisPoint = Point3d.Origin
     End Sub
 
-    ' Part #40 (feet): the 3D foot's podology mesh, landmarks and measures (Foot.6, Foot.7).
+    ' Feet: the 3D foot's podology mesh, landmarks and measures (Foot.6, Foot.7).
     Public Property PodologyMesh As Mesh
     Public Property CBPoint As Point3d
     Public Property BMPPoint As Point3d
@@ -192,7 +192,7 @@ Partial Public Class Foot
     End Property
 
 
-    ' Part #40 (feet): the import form's options on the foot, and its numbered measures, which are
+    ' Feet: the import form's options on the foot, and its numbered measures, which are
     ' the foot's measures as the measurement form shows them.
     Public Property UseImperialUnits As Boolean
     Public Property HeaderAdjustment As Double
@@ -241,11 +241,11 @@ Partial Public Class Foot
         Orient3DFoot()
         Return Measure3DFoot(doc, True, False)
     End Function
-    ' Part #42 (CreateMetPad): the pad's scale, the foot's length, as AddMetpad scales its pad.
+    ' CreateMetPad: the pad's scale, the foot's length, as AddMetpad scales its pad.
     Public Function AkSpacing() As Double
         Return Length
     End Function
-    ' Part #42 (VacuumForm): the foot's mesh the vacuum form drops onto (FootMesh).
+    ' VacuumForm: the foot's mesh the vacuum form drops onto (FootMesh).
     Public Property Mesh As Rhino.Geometry.Mesh
         Get
             Return FootMesh

@@ -4,7 +4,7 @@ Imports Rhino.Geometry
 Imports Rhino.DocObjects
 
 Partial Public Class Insert
-    ' Part #41 (orthotics)
+    ' Orthotics
     Public Property SolidFoot As Brep
     Public Property SolePlateInsole As Brep
     ' The insole's thickness: the insert's shell.
@@ -70,7 +70,7 @@ Partial Public Class Insert
     Public Function InsertBrep() As Brep
         Return InsertBody
     End Function
-    ' Part #43 (print preparation): the insert's print sheet values that no file declares
+    ' Print preparation: the insert's print sheet values that no file declares
     Public Property IsCustom As Boolean
     Public Property NotFixedDotSize As Boolean
     Public Property FixedDotSize As Boolean
@@ -104,9 +104,9 @@ Partial Public Class Insert
     Public Property ZCutOff As Double
     Public Property FSD As Double
     Public Property FillSpeed As Double
-    ' Part #43 (material thicknesses): MaterialThicknesses saves its box 43 here
+    ' MaterialThicknesses saves its box 43 here
     Public Property Thickness43 As Double
-    ' Part #43 (options): the document the options dialog binds the insert to before it rebuilds the last's shapes (not stored with the insert)
+    ' The document the options dialog binds the insert to before it rebuilds the last's shapes (not stored with the insert)
     <NonSerialized> Private _doc As RhinoDoc
     Public Property Doc As RhinoDoc
         Get
@@ -125,7 +125,7 @@ Partial Public Class Insert
             Return foot IsNot Nothing AndAlso foot.FootID <> Guid.Empty
         End Get
     End Property
-    ' Part #40 (feet): the part's document objects as the edit-curve command draws, highlights,
+    ' Feet: the part's document objects as the edit-curve command draws, highlights,
     ' selects, shows and hides them (PartDocumentObjects).
     Friend Sub Draw(doc As RhinoDoc)
         PartDocumentObjects.Draw(Me, doc)
@@ -143,7 +143,7 @@ Partial Public Class Insert
     Friend Sub SetOutlineVisible(doc As RhinoDoc, visible As Boolean)
         PartDocumentObjects.SetVisible(PartDocumentObjects.DocumentObjects(Me, doc).Where(Function(o) TypeOf o.Geometry Is Rhino.Geometry.Curve), doc, visible)
     End Sub
-    ' Part #36 (new build)
+    ' New build
     ''' <summary>
     ''' Brings back the insert's values from the copy the plug-in keeps (InsertActiveBackup, cloned when
     ''' a new build starts) unless keepCurrent: RunBrariRexBuild reloads the stored data of a part it
@@ -152,7 +152,7 @@ Partial Public Class Insert
     Friend Sub LoadStoredData(keepCurrent As Boolean)
         If Not keepCurrent Then Create(BrariRex.BrariRexPlugIn.Instance.InsertActiveBackup)
     End Sub
-    ' Part #38 (commands that change the last)
+    ' Commands that change the last
     ' ChangeInsertStyle: its two insert options are ChangeInsertParameterization's first two.
     Public Property StyleOption1 As Boolean
         Get
@@ -180,13 +180,13 @@ Partial Public Class Insert
             InsertBody = value
         End Set
     End Property
-    ' Part #39 (morph): AdjustFootbedDepth's insert, valid while included.
+    ' Morph: AdjustFootbedDepth's insert, valid while included.
     Friend ReadOnly Property IsValid As Boolean
         Get
             Return IncludeInsert
         End Get
     End Property
-    ' Part #40 (feet): what lies under the 3D foot when it is placed on the insert (Foot.8): the
+    ' Feet: what lies under the 3D foot when it is placed on the insert (Foot.8): the
     ' insert, while it is included ("With no insert, it is heel height").
     Friend ReadOnly Property Enabled As Boolean
         Get
@@ -245,7 +245,7 @@ Partial Public Class Insert
         If TopEdge Is Nothing Then Return
         TopEdge.Translate(0, 0, -TopCoverThickness)
     End Sub
-    ' Part #42 (CreateMetPad): the pad sits on the insert's top (as AddMetpad projects its pad onto
+    ' CreateMetPad: the pad sits on the insert's top (as AddMetpad projects its pad onto
     ' it); the pad the script makes, the prepared pad and its document object, and the two checks
     ' that stay pending until they pass.
     Public Property SoleBrep As Brep
@@ -452,7 +452,7 @@ Partial Public Class Insert
     Public Property VaoSizeX As Double
     Public Property VaoSizeY As Double
     Public Property VaoSizeZ As Double
-    ' Part #42 (VacuumForm): the insert the vacuum form drops onto the foot, its outline and guide.
+    ' VacuumForm: the insert the vacuum form drops onto the foot, its outline and guide.
     ''' <summary>The insert exists when it is included (as InsertExistenceCheck reads it).</summary>
     Public Function Exists() As Boolean
         Return IncludeInsert
@@ -486,9 +486,9 @@ Partial Public Class Insert
         If zoomExtents AndAlso doc.Views.ActiveView IsNot Nothing Then doc.Views.ActiveView.ActiveViewport.ZoomExtents()
         doc.Views.Redraw()
     End Sub
-    ' Part #41 (Insert.17): the toe profile's height, drawn as DTProfileCSHeight beside the heel profile's HProfileCSHeight.
+    ' Insert.17: the toe profile's height, drawn as DTProfileCSHeight beside the heel profile's HProfileCSHeight.
     Public Property TProfileCSHeight As Double
-    ' Part #42 (the fit commands, Commands.vb): the insert's variant slot and its named parameters,
+    ' The fit commands (Commands.vb): the insert's variant slot and its named parameters,
     ' and its height at a length position.
     Public Property SlotID As Integer
     Public Property Info As Dictionary(Of String, String) = New Dictionary(Of String, String)()
@@ -503,7 +503,7 @@ Partial Public Class Insert
         If hits Is Nothing OrElse hits.Length = 0 Then Return 0
         Return hits.Max(Function(h) h.Z)
     End Function
-    ' Part #37 (the build buttons): the morphed design's curves, surfaces and plane, main and
+    ' The build buttons: the morphed design's curves, surfaces and plane, main and
     ' alternate, that the insert's morphed-curve add steps (Insert.27.vb) add, and their ids.
     Public Property HasAngle As Boolean
     Public Property MorphPlane As Plane
