@@ -4,13 +4,13 @@ Imports Rhino.Geometry
 Imports Rhino.DocObjects
 
 Partial Public Class BrariRexPanel
-    ' Part #42 (the fit commands): the button they switch off while they run, the panel's window.
+    ' The fit commands: the button they switch off while they run, the panel's window.
     Public ReadOnly Property CheckableButton3 As Control
         Get
             Return Parent
         End Get
     End Property
-    ' Part #38 (commands that change the last)
+    ' Commands that change the last
     ' The panel's host window, which a command enables or shows after its licence check.
     Public ReadOnly Property MirrorButton As Control
         Get
@@ -32,8 +32,8 @@ Partial Public Class BrariRexPanel
             Return Parent
         End Get
     End Property
-    ' Part #39 (morph): the host of the panel, which the commands enable (SingletonHolder474/475).
-    ' Part #41 (orthotics): the panel that commands lock and free (CommandEvents), as the other
+    ' Morph: the host of the panel, which the commands enable (SingletonHolder474/475).
+    ' Orthotics: the panel that commands lock and free (CommandEvents), as the other
     ' commands enable the panel's window.
     Public ReadOnly Property CommandPanel As BrariRexPanel
         Get
@@ -64,7 +64,7 @@ Partial Public Class BrariRexPanel
     Public Property lastInsert As BrariRex.docObj.Insert
     Public Property latestAbsoluteDepth As Double
     Public Property insertHeight As Double
-    ' Part #40 (feet): the panel's foot measure boxes under the import form's names.
+    ' Feet: the panel's foot measure boxes under the import form's names.
     Friend ReadOnly Property Measurement1Label As TextBox
         Get
             Return ValueBox15
@@ -125,13 +125,13 @@ Partial Public Class BrariRexPanel
             Return ValueBox26
         End Get
     End Property
-    ' Part #42 (CreateMetPad)
+    ' CreateMetPad
     Public ReadOnly Property EditButton As Control
         Get
             Return Parent
         End Get
     End Property
-    ' Part #42 (VacuumForm): the boxes the vacuum form writes the last's measures 1-12 to, the
+    ' VacuumForm: the boxes the vacuum form writes the last's measures 1-12 to, the
     ' designer's ValueBox29-40; its outline and section boxes are the designer's by their names.
     Friend ReadOnly Property txtMeasure1 As TextBox
         Get

@@ -4,9 +4,9 @@ Imports Rhino.Geometry
 Imports Rhino.DocObjects
 
 Partial Public Class DocumentSettings
-    ' Part #42 (CopyObjectToMultiplePoints): the support points its pick loop saves for placing copies.
+    ' CopyObjectToMultiplePoints: the support points its pick loop saves for placing copies.
     Public Property SupportSavedPoints As List(Of Vector3d) = New List(Of Vector3d)()
-    ' Part #37 (the build buttons)
+    ' The build buttons
     ' The attributes the bottom's commit (Bottom.14.vb) gives its sole curves and its couplers,
     ' Object-typed like the other attribute sets here. The bottom's are those of LayerBottom.
     Public Function BottomAttributes() As Object
@@ -14,7 +14,7 @@ Partial Public Class DocumentSettings
     End Function
     Public Property COPAttributes As Object
 
-    ' Part #42 (joints, pins and the parts of a shoe)
+    ' Joints, pins and the parts of a shoe
     ''' <summary>Whether the document is locked for editing (CurrentlyEditing).</summary>
     Public Property IsLocked As Boolean
         Get
@@ -50,7 +50,7 @@ Partial Public Class DocumentSettings
             LastAttributes = value
         End Set
     End Property
-    ' Part #39 (morph): NewMorph's Parameter1-18 and Value1-18 are the morph block in declaration order
+    ' Morph: NewMorph's Parameter1-18 and Value1-18 are the morph block in declaration order
     ' (its 17 numbers, then MorphLast); a running operation and an open morph are the editing flag, as
     ' the twin NewMorphScriptable and ChangeComponentParameterization read it (SingletonHolder477).
     Friend ReadOnly Property IsRunning As Boolean
@@ -292,7 +292,7 @@ Partial Public Class DocumentSettings
             Return MorphLast
         End Get
     End Property
-    ' Part #40 (feet): the foot's side and posture choices, the 2D foot's placing gaps, and the
+    ' Feet: the foot's side and posture choices, the 2D foot's placing gaps, and the
     ' panel controls the foot steps switch off while they run (the panel itself, and its preview box).
     Public Property IsLeft As Boolean
     Public Property Offset As Double
@@ -307,7 +307,7 @@ Partial Public Class DocumentSettings
             Return BrariRex.BrariRexPlugIn.Instance.m_UserControl.chkPreviewFlag
         End Get
     End Property
-    ' Part #41 (orthotics): as the gaze and flatten commands (CommandEvents) name them.
+    ' Orthotics: as the gaze and flatten commands (CommandEvents) name them.
     Public Function CloseDocument() As Boolean
         Return CurrentlyEditing
     End Function
@@ -324,7 +324,7 @@ Partial Public Class DocumentSettings
     Public Property ManualMode As Boolean
     Public Property ExportEnabled As Boolean
     Public Property LayoutRotation As Double
-    ' Part #40 (feet): the 2D foot import's choices (Foot.4) and the 3D foot's (Foot.7).
+    ' Feet: the 2D foot import's choices (Foot.4) and the 3D foot's (Foot.7).
     Public Property CalibrateScale As Boolean
     Public Property MirrorPoints As Boolean
     Public Property ApplyCorrection As Boolean
@@ -356,12 +356,12 @@ Partial Public Class DocumentSettings
             Return BrariRex.BrariRexPlugIn.Instance.m_UserControl.cbLayerFullLast1_Favorites
         End Get
     End Property
-    ' Part #43 (print preparation): the print sheet's offset and tone curve choices
+    ' Print preparation: the print sheet's offset and tone curve choices
     Public Property UseOffset As Boolean
     Public Property OffsetValue As Double
     Public Property ToneCurveManualActive As Boolean
     Public Property ToneCurveManualNotActive As Boolean
-    ' Part #40 (feet): the import form's choices and state, and the foot layers it shows.
+    ' Feet: the import form's choices and state, and the foot layers it shows.
     Public Property UseCustomLength As Boolean
     Public Property IncludeFoot As Boolean
     Public Property UseFirstDetail As Boolean
@@ -419,14 +419,14 @@ Partial Public Class DocumentSettings
             Return LayerFootSurfaces
         End Get
     End Property
-    ' Part #40 (feet): the foot import command's state (ImportFoot): the inside-foot last, the points
+    ' Feet: the foot import command's state (ImportFoot): the inside-foot last, the points
     ' file read, the spats and ball choices, and the heel shown.
     Public Property InsideFootLast As Boolean
     Public Property PointsFile As New FootPointsFile()
     Public Property Spats As String
     Public Property BallOption As Boolean
     Public Property ShowHeel As Boolean
-    ' Part #38: the options Last.44's saving, dimension import and layer settings read.
+    ' The options Last.44's saving, dimension import and layer settings read.
     Public Property ShowMainDimensions As Boolean
     Public Property ShowExtraDimensions As Boolean
     Public Property UseAlternateProfile As Boolean
@@ -434,12 +434,12 @@ Partial Public Class DocumentSettings
     Public Property SelectedLayers As New List(Of String)
     Public Property MergeLayers As Boolean
     Public Property LockLayers As Boolean
-    ' Part #42 (CreateMetPad): the met pad's edit is refused while the document is being edited;
+    ' CreateMetPad: the met pad's edit is refused while the document is being edited;
     ' its attributes are the insert's, as AddMetpad takes them.
     Public Function CreateAttributes() As Object
         Return InsertAttributes
     End Function
-    ' Part #42 (VacuumForm): its choices (measure, trim the insert, fit the bottom), the attributes
+    ' VacuumForm: its choices (measure, trim the insert, fit the bottom), the attributes
     ' of the vacuum object and the form, and the surface loft in progress.
     Public Property VacuumMeasure As Boolean
     Public Property VacuumTrimInsert As Boolean
@@ -447,7 +447,7 @@ Partial Public Class DocumentSettings
     Public Property VacuumAttributes As Object
     Public Property FormAttributes As Object
     Public Property SurfaceLoftActive As Boolean
-    ' Part #37 (the build buttons): the choices and attributes the insert's morphed-curve add steps
+    ' The build buttons: the choices and attributes the insert's morphed-curve add steps
     ' (Insert.27.vb) read; Plane is the plane being edited, which they set before adding.
     Public Property Plane As Plane
         Get
@@ -465,7 +465,7 @@ Partial Public Class DocumentSettings
     Public Property EdgeAttributes As ObjectAttributes
     Public Property MiddleAttributes As ObjectAttributes
     Public Property SurfaceAttributes As ObjectAttributes
-    ' Part #38: the attribute sets of the sketch's layers that Last.BakeGeometry (Last.54.vb) adds its curves with.
+    ' The attribute sets of the sketch's layers that Last.BakeGeometry (Last.54.vb) adds its curves with.
     Public Property Ec As ObjectAttributes
     Public Property Ed As ObjectAttributes
     Public Property Ee As ObjectAttributes
@@ -488,7 +488,7 @@ Partial Public Class DocumentSettings
     Public Property index3g As ObjectAttributes
     Public Property index3h As ObjectAttributes
     Public Property re As ObjectAttributes
-    ' Part #38: the switches Last.39.vb's dimension read-backs test, and the way it asks for the
+    ' The switches Last.39.vb's dimension read-backs test, and the way it asks for the
     ' settings of a document (those of the active design, as RhinoDoc.GetDocumentSettings gives).
     Public Property MorRepeat As Boolean
     Public Property ArchRepeat As Boolean

@@ -2,7 +2,7 @@
 Imports System.Windows.Forms
 
 Partial Class FootMeasurementForm
-    ' Part #40 (feet): the import form's names for the measure boxes and the arch-type choices.
+    ' Feet: the import form's names for the measure boxes and the arch-type choices.
     Friend ReadOnly Property Measurement1Label As TextBox
         Get
             Return ValueBox1

@@ -1,6 +1,6 @@
 ' Members of MainForm that files of the first commit call and that no file declares (DESIGN.md, "Members that exist nowhere").
 Partial Friend NotInheritable Class MainForm
-    ' Part #36 (main form): no file attaches the form's handlers; they go on the controls they
+    ' No file attaches the form's handlers; they go on the controls they
     ' read when the form loads (after RunDocumentCommand has filled it). The build button takes
     ' the form back into the design (BuildDocument); each entry box gives its value to the last
     ' when it is left (OnInputChanged01-19); the other buttons run the grid, snap, align and

@@ -4,7 +4,7 @@ Imports Rhino.Geometry
 Imports System.Drawing
 
 Partial Module PreviewModule
-    ' Part #38: the attributes the last's parts and its preview are added with.
+    ' The attributes the last's parts and its preview are added with.
     Public Function CurrentAttribute(settings As DocumentSettings) As Object
         Return settings.LastAttributes
     End Function
@@ -23,7 +23,7 @@ End Module
 
 Partial Public Module PreviewModule
     Partial Public Class PreviewConduitClass
-        ' Part #37 (the build buttons)
+        ' The build buttons
         ''' <summary>
         ''' Draws an object in the preview under the layer type given, as the bottom's commit
         ''' (Bottom.14.vb) shows a coupler it does not add to the document.

@@ -1,7 +1,7 @@
 ' Members of PrintPrepForm that no file declares (DESIGN.md, "Members that exist nowhere").
 Partial Public Class PrintPrepForm
 
-    ' Part #43 (print preparation): the controls that the handlers of PrintPrepForm.3, .4, .5 and
+    ' The controls that the handlers of PrintPrepForm.3, .4, .5 and
     ' PrintPrepFormUI use by name and that no designer file declares.
     Friend WithEvents chkUseDefaults As System.Windows.Forms.CheckBox
     Friend WithEvents chkSettings As System.Windows.Forms.CheckBox
@@ -162,7 +162,7 @@ Partial Public Class PrintPrepForm
     Friend WithEvents txtValue6 As System.Windows.Forms.TextBox
     Friend WithEvents txtValue7 As System.Windows.Forms.TextBox
 
-    ' Part #43: the form's layout, which FormLayout.Apply runs from the constructor (no designer
+    ' The form's layout, which FormLayout.Apply runs from the constructor (no designer
     ' file of the form holds one). Every control the form's files declare is made, in the order
     ' they declare them; the tab pages go on the first tab control, each group of option buttons
     ' (one name stem) in a panel of its own, everything else on one scrolling panel.
@@ -1526,7 +1526,7 @@ Partial Public Class PrintPrepForm
         panel.Controls.Add(button)
     End Sub
 
-    ' Part #43: the handlers of PrintPrepForm.2 to .5 and PrintPrepFormUI carry no Handles clause;
+    ' The handlers of PrintPrepForm.2 to .5 and PrintPrepFormUI carry no Handles clause;
     ' they are attached here, before the form loads: the insert's size fields fill on Load, each
     ' box or option runs the handler that reads it, each handler that applies or saves runs from
     ' a button of the sheet.
@@ -1560,7 +1560,7 @@ Partial Public Class PrintPrepForm
         MyBase.OnLoad(e)
     End Sub
 
-    ' Part #43: a hidden number table held on PrintPrepForm (the state codes of Bottom.7's and
+    ' A hidden number table held on PrintPrepForm (the state codes of Bottom.7's and
     ' Last.42's state machines). Like DataTables it holds no entries; every entry reads as zero.
     Friend Shared Function MapStateCode(index As Integer) As Integer
         Return 0
