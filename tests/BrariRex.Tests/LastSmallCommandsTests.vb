@@ -5,10 +5,10 @@ Imports Rhino.DocObjects
 Imports Rhino.Geometry
 Imports Rhino.UI
 
-' Part #38: the small commands that change the last, behind their licence check, run through the
+' The small commands that change the last, behind their licence check, run through the
 ' host session.
 <Collection("UI")>
-Public Class Part38SmallCommandsTests
+Public Class LastSmallCommandsTests
     Implements IDisposable
 
     ' The plug-in is shared by every test: what these tests change on it is put back after each.

@@ -2,12 +2,12 @@ Imports BrariRex.BrariRex
 Imports Rhino
 Imports Rhino.Geometry
 
-' Part #41 (second helper): the insert's sandal body, its finishing steps (the profile and section
+' The insert's sandal body, its finishing steps (the profile and section
 ' drawings of Insert.17-22, which ApplyOptions runs) and its check. The main form's build reaches
 ' them only past the values it puts back and the parts it joins, both sized by the hidden tables
 ' (zero here), so they are run on the insert itself, as the build would.
 <Collection("UI")>
-Public Class Part41bTests
+Public Class InsertSandalTests
     Implements IDisposable
 
     Private ReadOnly _foot As Foot = BrariRexPlugIn.Instance?.ForefootActive

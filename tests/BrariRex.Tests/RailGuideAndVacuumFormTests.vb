@@ -9,7 +9,7 @@ Imports Rhino.UI
 ' Commands.vb, alpha joint): the work each command does behind its licence check, run through the
 ' host session, and the rules those files hold.
 <Collection("UI")>
-Public Class Part42bTests
+Public Class RailGuideAndVacuumFormTests
 
     Private Shared Function Box(x0 As Double, y0 As Double, z0 As Double, x1 As Double, y1 As Double, z1 As Double) As Brep
         Return Brep.CreateFromBox(New BoundingBox(New Point3d(x0, y0, z0), New Point3d(x1, y1, z1)))

@@ -4,9 +4,9 @@ Imports Rhino.DocObjects
 Imports Rhino.Geometry
 Imports Rhino.UI
 
-' Issue 48: the component layer that Morph takes is the one the morph's preparation sets.
+' The component layer that Morph takes is the one the morph's preparation sets.
 <Collection("UI")>
-Public Class Issue48MorphTests
+Public Class MorphComponentLayerTests
 
     Private Shared Function RunWithThePanel(s As HostSession, name As String, ParamArray answers As String()) As Result
         Dim r As Result

@@ -6,11 +6,11 @@ Imports Rhino.Geometry
 Imports Rhino.UI
 Imports System.Windows.Forms
 
-' Part #36: a new last from the start (NewBuild, NewBuildScriptable, Establish, RebuildFootwear,
+' A new last from the start (NewBuild, NewBuildScriptable, Establish, RebuildFootwear,
 ' PrintPrepOrthotics) through the host session, and the main form's handlers, behind the licence
 ' check.
 <Collection("UI")>
-Public Class Part36Tests
+Public Class NewBuildTests
     Implements IDisposable
 
     ' A test here leaves the plug-in as the other tests expect to find it: not initialized, with

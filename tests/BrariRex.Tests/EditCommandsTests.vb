@@ -5,10 +5,10 @@ Imports Rhino.DocObjects
 Imports Rhino.Geometry
 Imports Rhino.UI
 
-' Part #38: ending an edit (EndEdit, ExportLast, ExportInsertParameters), refreshing the last
+' Ending an edit (EndEdit, ExportLast, ExportInsertParameters), refreshing the last
 ' (UpdateLast) and sculpting (Sculpt), behind their licence check.
 <Collection("UI")>
-Public Class Part38EditTests
+Public Class EditCommandsTests
     Implements IDisposable
 
     ' The plug-in is shared by every test: what these tests change on it is put back after each.

@@ -3,9 +3,9 @@ Imports Rhino
 Imports Rhino.Commands
 Imports Rhino.UI
 
-' Round two (issue 49): r2's commands, each mend's job from the start.
+' CreateMetPad's job from the start.
 <Collection("UI")>
-Public Class Round2R2Tests
+Public Class CreateMetPadTests
     ' The plug-in works in the view its settings name first (PopulatePerspectiveView); the settings
     ' hold the host's views from their making, Top first. CreateMetPad names that view and turns it
     ' to plan, then asks for the pad's point; with no answer the pick is cancelled and so is the

@@ -5,10 +5,10 @@ Imports Rhino.DocObjects
 Imports Rhino.Geometry
 Imports Rhino.UI
 
-' Part #40, feet: the measurement form, the edit-curve command, the foot import commands and the
+' Feet: the measurement form, the edit-curve command, the foot import commands and the
 ' import form, and the foot's 2D and 3D steps they run.
 <Collection("UI")>
-Public Class Part40Tests
+Public Class FeetTests
 
     Private Shared Function OpenedPanel() As BrariRexPanel
         Panels.ClosePanel(BrariRexPanel.PanelId)
@@ -300,7 +300,7 @@ End Class
 
 ' The foot's own steps that need no document: the 3D foot's orientation and the plan and side
 ' versions of its landmarks.
-Public Class Part40FootTests
+Public Class FootStepsTests
     ' Orient3DFoot re-expresses the mesh and every reference point in a frame at the heel whose
     ' X axis runs to the toe: the heel becomes the origin and the toe lies on +X.
     <Fact>

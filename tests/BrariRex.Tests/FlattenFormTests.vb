@@ -7,7 +7,7 @@ Imports Rhino.Geometry
 ' button gives the active bottom its depth and lateral wall, and each records in the plug-in's
 ' settings that its values were applied.
 <Collection("UI")>
-Public Class Part41FlattenFormTests
+Public Class FlattenFormTests
     Private Shared Sub Click(form As FlattenForm, handler As String)
         Try
             GetType(FlattenForm).GetMethod(handler, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(form, {form, EventArgs.Empty})

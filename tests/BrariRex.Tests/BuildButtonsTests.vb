@@ -8,7 +8,7 @@ Imports Rhino.UI
 ' runs Initialize with its add step, which puts the last's, the insert's and the bottom's objects
 ' into the document and keeps their ids on the designs.
 <Collection("UI")>
-Public Class Part37Tests
+Public Class BuildButtonsTests
 
     Private Shared Function Curve(length As Double) As NurbsCurve
         Return New LineCurve(Point3d.Origin, New Point3d(length, 0, 0)).ToNurbsCurve()

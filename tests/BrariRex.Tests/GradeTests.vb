@@ -5,10 +5,10 @@ Imports Rhino.DocObjects
 Imports Rhino.Geometry
 Imports Rhino.UI
 
-' Part #38: grading (GradeFootwear, its form GradeFootwearForm, GradeLast), behind the licence
+' Grading (GradeFootwear, its form GradeFootwearForm, GradeLast), behind the licence
 ' check.
 <Collection("UI")>
-Public Class Part38GradeTests
+Public Class GradeTests
     Implements IDisposable
 
     ' The plug-in is shared by every test: what these tests change on it is put back after each.

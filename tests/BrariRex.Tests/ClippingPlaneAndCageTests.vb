@@ -7,7 +7,7 @@ Imports Rhino.UI
 ' ChangeClippingPlane behind its licence check, Testing (no licence check) and Last.BuildMesh, the
 ' cage mesh's rule.
 <Collection("UI")>
-Public Class Issue14Tests
+Public Class ClippingPlaneAndCageTests
 
     ' With no clipping plane named, the command reports its settings line and then the missing
     ' name (both hidden texts, so two empty lines), resumes the plug-in and succeeds; its script is

@@ -4,9 +4,9 @@ Imports Rhino.Commands
 Imports Rhino.Geometry
 Imports Rhino.UI
 
-' Issue 48: the values the jobs read, from the member the program sets.
+' The values the jobs read, from the member the program sets.
 <Collection("UI")>
-Public Class Issue48aTests
+Public Class ValuesSetByTheProgramTests
     ' FlattenSole's gate compares the licence type, as its twins do: under the tables' edition text
     ' (empty) a last without geometry ends it at once; under another edition, which the licence
     ' check gives, it flattens the bottom's sole (a box here: the stand-in builds none) to z 0.

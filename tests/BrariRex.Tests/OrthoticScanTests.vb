@@ -3,9 +3,9 @@ Imports Rhino.Commands
 Imports Rhino.Geometry
 Imports Rhino.UI
 
-' Issue 48 (b): MakeOrthotic reads the scan that the program keeps.
+' MakeOrthotic reads the scan that the program keeps.
 <Collection("UI")>
-Public Class Issue48bTests
+Public Class OrthoticScanTests
 
     ' Without a scan MakeOrthotic gives its message. The import takes the host's newest object as
     ' the scan and keeps its id on the foot (then it stops on the settings' foot attributes, unset

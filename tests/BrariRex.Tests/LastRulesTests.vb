@@ -2,12 +2,12 @@ Imports BrariRex.BrariRex
 Imports Rhino
 Imports Rhino.Geometry
 
-' Part #38: the rules of the last's partial files that the build's last steps reach: the flange
+' The rules of the last's partial files that the build's last steps reach: the flange
 ' cut of the foot (Last.37), the finishing step (Last.21), the kind-keyed drawings, the
 ' dimension read-back (Last.39) and the size change (Last.54). The hidden tables read zero, so
 ' every kind key and model name is the empty text.
 <Collection("UI")>
-Public Class Part38LastTests
+Public Class LastRulesTests
     Implements IDisposable
 
     Private ReadOnly _session As HostSession = BehindTheLicence.Session()

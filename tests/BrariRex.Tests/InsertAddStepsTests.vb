@@ -9,7 +9,7 @@ Imports Rhino.UI
 ' dimensions into the document and keep the ids on the insert; ApplyLayerFilters runs a station
 ' only when its key is being edited.
 <Collection("UI")>
-Public Class Part37bTests
+Public Class InsertAddStepsTests
 
     Private Shared Function Curve(length As Double) As NurbsCurve
         Return New LineCurve(Point3d.Origin, New Point3d(length, 0, 0)).ToNurbsCurve()

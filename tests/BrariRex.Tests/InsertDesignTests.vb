@@ -5,7 +5,7 @@ Imports Rhino.Geometry
 ' The insert's design steps that the commands and the main form run: what each does with the
 ' pieces it is given, and how it reports.
 <Collection("UI")>
-Public Class Part41InsertTests
+Public Class InsertDesignTests
 
     ' DesignSandalCurves catches any failure of its steps and reports it as False; with no sandal
     ' top to mesh (the active insert's top is missing) it writes none of its curves.

@@ -6,11 +6,11 @@ Imports Rhino.Geometry
 Imports Rhino.Input
 Imports Rhino.UI
 
-' Part #39: the morph (Morph, NewMorph, NewMorphScriptable, MorphForm, MorphFFD), the depth and
+' The morph (Morph, NewMorph, NewMorphScriptable, MorphForm, MorphFFD), the depth and
 ' bottom commands beside it and the placement commands (Commands.2), run by the host behind the
 ' licence check: what each does after it.
 <Collection("UI")>
-Public Class Part39MorphTests
+Public Class MorphTests
 
     Private Shared Function Named(name As String) As ObjectAttributes
         Return New ObjectAttributes() With {.Name = name}

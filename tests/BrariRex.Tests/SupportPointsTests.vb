@@ -3,10 +3,10 @@ Imports Rhino.Commands
 Imports Rhino.Geometry
 Imports Rhino.UI
 
-' Issue 48: CopyObjectToMultiplePoints saves the points picked, until the picks are cancelled, as
+' CopyObjectToMultiplePoints saves the points picked, until the picks are cancelled, as
 ' the document settings' support points, and reads the second of them for the bottom's place.
 <Collection("UI")>
-Public Class Issue48SupportTests
+Public Class SupportPointsTests
     <Fact>
     Public Sub CopyObjectToMultiplePointsSavesThePicksItPlacesBy()
         Dim s As HostSession = BehindTheLicence.Session()

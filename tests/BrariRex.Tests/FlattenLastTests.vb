@@ -8,7 +8,7 @@ Imports Rhino.UI
 ' FlattenLast: the command's checks before it flattens, and the rules of its layout helpers (the
 ' layout layer, the arc-length lookup, the sharp corners and the registration of two outlines).
 <Collection("UI")>
-Public Class Part41FlattenLastTests
+Public Class FlattenLastTests
 
     Private Shared Function Command(s As HostSession) As FlattenLast
         Return DirectCast(s.FindCommand("FlattenLast"), FlattenLast)

@@ -6,10 +6,10 @@ Imports Rhino.Commands
 Imports Rhino.Geometry
 Imports Rhino.UI
 
-' Part #43: the material thicknesses, print preparation, exports and the options pages: the work
+' The material thicknesses, print preparation, exports and the options pages: the work
 ' each does behind its licence check, run through the host session, and the rules their files hold.
 <Collection("UI")>
-Public Class Part43Tests
+Public Class ThicknessesPrintAndExportTests
 
     Private Shared Function Active() As BrariRexPlugIn
         BehindTheLicence.Session()

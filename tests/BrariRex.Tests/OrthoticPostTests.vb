@@ -1,9 +1,9 @@
 Imports BrariRex.BrariRex
 Imports Rhino.DocObjects
 
-' Issue 48: the orthotic's post, which MakeOrthotic reads, is the one the main form's build keeps.
+' The orthotic's post, which MakeOrthotic reads, is the one the main form's build keeps.
 <Collection("UI")>
-Public Class Issue48OrthoticTests
+Public Class OrthoticPostTests
 
     ' The main form's build takes its post box into the insert (PostShell); MakeOrthotic's option
     ' reads that value.

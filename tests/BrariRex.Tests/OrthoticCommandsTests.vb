@@ -8,7 +8,7 @@ Imports Rhino.UI
 ' The orthotic, insole, sandal and flattening commands: the work each does behind its licence
 ' check, run through the host session.
 <Collection("UI")>
-Public Class Part41CommandsTests
+Public Class OrthoticCommandsTests
 
     ' The plug-in with an active last, insert and bottom, and the document settings; editing or not.
     Private Shared Function Ready(editing As Boolean) As BrariRexPlugIn

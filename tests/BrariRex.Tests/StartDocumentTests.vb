@@ -3,10 +3,10 @@ Imports BrariRex.BrariRex
 Imports Rhino.Commands
 Imports Rhino.UI
 
-' Issue #47: jobs run from the program's start (the panel opened first) find the document
+' Jobs run from the program's start (the panel opened first) find the document
 ' settings' layers in their document, the plug-in's document and its holders.
 <Collection("UI")>
-Public Class Issue47Tests
+Public Class StartDocumentTests
 
     ' Runs the commands in a new session behind the licence, closing the windows they open.
     Private Shared Function Started(ParamArray names As String()) As HostSession
