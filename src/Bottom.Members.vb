@@ -14,7 +14,7 @@ Partial Public Class Bottom
         End Set
     End Property
     ' The build buttons
-    ' The sole's 2D curves, couplers and test curves that CommitObject (Bottom.14.vb) adds, each
+    ' The sole's 2D curves, couplers and test curves that CommitObject (Bottom.CommitObject.vb) adds, each
     ' with the id it keeps, and the switch it reads.
     Public Property ChangeHole As Boolean
     Public Property Bottom2D As Curve

@@ -7,7 +7,7 @@ Partial Public Class DocumentSettings
     ' CopyObjectToMultiplePoints: the support points its pick loop saves for placing copies.
     Public Property SupportSavedPoints As List(Of Vector3d) = New List(Of Vector3d)()
     ' The build buttons
-    ' The attributes the bottom's commit (Bottom.14.vb) gives its sole curves and its couplers,
+    ' The attributes the bottom's commit (Bottom.CommitObject.vb) gives its sole curves and its couplers,
     ' Object-typed like the other attribute sets here. The bottom's are those of LayerBottom.
     Public Function BottomAttributes() As Object
         Return SupportAttributes
@@ -324,7 +324,7 @@ Partial Public Class DocumentSettings
     Public Property ManualMode As Boolean
     Public Property ExportEnabled As Boolean
     Public Property LayoutRotation As Double
-    ' Feet: the 2D foot import's choices (Foot.4) and the 3D foot's (Foot.7).
+    ' Feet: the 2D foot import's choices (Foot.Import2DFootModel) and the 3D foot's (Foot.Measure3DFoot).
     Public Property CalibrateScale As Boolean
     Public Property MirrorPoints As Boolean
     Public Property ApplyCorrection As Boolean
@@ -426,7 +426,7 @@ Partial Public Class DocumentSettings
     Public Property Spats As String
     Public Property BallOption As Boolean
     Public Property ShowHeel As Boolean
-    ' The options Last.44's saving, dimension import and layer settings read.
+    ' The options Last.DocumentObjects's saving, dimension import and layer settings read.
     Public Property ShowMainDimensions As Boolean
     Public Property ShowExtraDimensions As Boolean
     Public Property UseAlternateProfile As Boolean
@@ -448,7 +448,7 @@ Partial Public Class DocumentSettings
     Public Property FormAttributes As Object
     Public Property SurfaceLoftActive As Boolean
     ' The build buttons: the choices and attributes the insert's morphed-curve add steps
-    ' (Insert.27.vb) read; Plane is the plane being edited, which they set before adding.
+    ' (Insert.AddMorphedCurves.vb) read; Plane is the plane being edited, which they set before adding.
     Public Property Plane As Plane
         Get
             Return PlaneBeingEdited
@@ -465,7 +465,7 @@ Partial Public Class DocumentSettings
     Public Property EdgeAttributes As ObjectAttributes
     Public Property MiddleAttributes As ObjectAttributes
     Public Property SurfaceAttributes As ObjectAttributes
-    ' The attribute sets of the sketch's layers that Last.BakeGeometry (Last.54.vb) adds its curves with.
+    ' The attribute sets of the sketch's layers that Last.BakeGeometry (Last.BakeGeometry.vb) adds its curves with.
     Public Property Ec As ObjectAttributes
     Public Property Ed As ObjectAttributes
     Public Property Ee As ObjectAttributes
@@ -488,7 +488,7 @@ Partial Public Class DocumentSettings
     Public Property index3g As ObjectAttributes
     Public Property index3h As ObjectAttributes
     Public Property re As ObjectAttributes
-    ' The switches Last.39.vb's dimension read-backs test, and the way it asks for the
+    ' The switches Last.ApplyLinearDimensions.vb's dimension read-backs test, and the way it asks for the
     ' settings of a document (those of the active design, as RhinoDoc.GetDocumentSettings gives).
     Public Property MorRepeat As Boolean
     Public Property ArchRepeat As Boolean

@@ -7,7 +7,7 @@ Partial Public Class Foot
     ' Main form: the calf and knee girths the panel shows beside the foot's other girths.
     Public Property CalfGirth As Double
     Public Property KneeGirth As Double
-    ' Feet: the 2D foot's landmarks and measures (Foot.4, Foot.5).
+    ' Feet: the 2D foot's landmarks and measures (Foot.Import2DFootModel, Foot.Measure2DFoot).
     Public Property FootLength As Double
     Public Property MedialBallWidth As Double
     Public Property LateralBallWidth As Double
@@ -41,7 +41,7 @@ Partial Public Class Foot
     Public Property ShiftD As Double
     Public Property ShiftLimit As Double
     ' The ball's medial and lateral points that Measure2DFoot measures are the ones the 2D import
-    ' picks (Foot.4), as Adjust2DFootPosture restores them from the import's Original copies.
+    ' picks (Foot.Import2DFootModel), as Adjust2DFootPosture restores them from the import's Original copies.
     Public Property MedialBallPoint As Point3d
         Get
             Return MedialPoint
@@ -80,7 +80,7 @@ Partial Public Class Foot
     ''' </summary>
     Public Property NumberFormat As System.Globalization.NumberFormatInfo = System.Globalization.NumberFormatInfo.InvariantInfo
 
-    ' Feet: the 3D foot's mesh, reference points and posture targets (Foot.8).
+    ' Feet: the 3D foot's mesh, reference points and posture targets (Foot.Adjust3DFootPosture).
     Public Property FootRedMesh As Mesh
     Public Property FootRedMeshID As Guid
     Public Property Ankle0 As Point3d
@@ -127,7 +127,7 @@ Partial Public Class Foot
         SevenPoint2 = sevenPoints(2)
     End Sub
 
-    ' Feet: the 2D foot's picked landmarks and their placed copies (Foot.4).
+    ' Feet: the 2D foot's picked landmarks and their placed copies (Foot.Import2DFootModel).
     Public Property ScanId As Guid
     Public Property ScanCopyId As Guid
     Public Property MedialPointId As Guid
@@ -159,7 +159,7 @@ Partial Public Class Foot
         AxisPoint = Point3d.Origin
     End Sub
 
-    ' Feet: the 3D foot's podology mesh, landmarks and measures (Foot.6, Foot.7).
+    ' Feet: the 3D foot's podology mesh, landmarks and measures (Foot.Import3DFootModel, Foot.Measure3DFoot).
     Public Property PodologyMesh As Mesh
     Public Property CBPoint As Point3d
     Public Property BMPPoint As Point3d

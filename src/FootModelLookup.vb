@@ -2,8 +2,8 @@ Imports Rhino
 Imports BrariRex.BrariRex
 
 ''' <summary>
-''' The plug-in's model found by the name of its document, as the 3D foot steps (Foot.8) look it
-''' up, and the size factor of the 2D foot's placing (Foot.5). The plug-in keeps one model, for the
+''' The plug-in's model found by the name of its document, as the 3D foot steps (Foot.Adjust3DFootPosture) look it
+''' up, and the size factor of the 2D foot's placing (Foot.Measure2DFoot). The plug-in keeps one model, for the
 ''' document it is attached to; a name that is not that document's finds the active document and
 ''' no model.
 ''' </summary>

@@ -186,7 +186,7 @@ Partial Public Class Insert
             Return IncludeInsert
         End Get
     End Property
-    ' Feet: what lies under the 3D foot when it is placed on the insert (Foot.8): the
+    ' Feet: what lies under the 3D foot when it is placed on the insert (Foot.Adjust3DFootPosture): the
     ' insert, while it is included ("With no insert, it is heel height").
     Friend ReadOnly Property Enabled As Boolean
         Get
@@ -194,7 +194,7 @@ Partial Public Class Insert
         End Get
     End Property
     Public Property ShellCurve As Curve
-    ' The design curves (Insert.9): the base point and its offset along the guide curve, the end
+    ' The design curves (Insert.DesignCurves): the base point and its offset along the guide curve, the end
     ' heights of the heel and toe points, the top outline, and the two optional markers.
     Public Property BasePoint As Point3d
     Public Property CenterOffset As Double
@@ -215,7 +215,7 @@ Partial Public Class Insert
     Public Property SecondMarkerBackCurve As NurbsCurve
     Public Property SecondMarkerFrontCurve As NurbsCurve
     Public Property SecondMarkerLine As NurbsCurve
-    ' The cross sections (Insert.10): the medial coordinate plane and the level its side curves
+    ' The cross sections (Insert.DesignCrossSectionCurve): the medial coordinate plane and the level its side curves
     ' are offset by.
     Public Property RFCoordinatePlane As Plane
     Public Property Level As Double
@@ -295,7 +295,7 @@ Partial Public Class Insert
                padBox.Min.Y <= soleBox.Max.Y AndAlso soleBox.Min.Y <= padBox.Max.Y AndAlso
                padBox.Min.Z <= soleBox.Max.Z AndAlso soleBox.Min.Z <= padBox.Max.Z
     End Function
-    ' The scan's sections (Insert.23): the lowest outline of the foot scan, the scan cut by the
+    ' The scan's sections (Insert.PlaceObjects): the lowest outline of the foot scan, the scan cut by the
     ' base and side planes, and the last cut by the side planes.
     Public Property ScanOutline As Curve
     Public Property ScanSectionHProfile As Curve
@@ -315,7 +315,7 @@ Partial Public Class Insert
     Public Property LastSectionMl As Curve
     Public Property LastSectionMm As Curve
     Public Property LastSectionT As Curve
-    ' The ring surfaces (Insert.12): their curves, splines, breps, SubD, surface, sweep, bottom and
+    ' The ring surfaces (Insert.DesignSurfaces): their curves, splines, breps, SubD, surface, sweep, bottom and
     ' side curves, and the flags and values that shape them.
     Public Property RingCurve1 As NurbsCurve
     Public Property RingCurve2 As NurbsCurve
@@ -351,7 +351,7 @@ Partial Public Class Insert
     Public Property SideCurveLift As Double
     Public Property SingleLevel As Boolean
     Public Property TubeRadius As Double
-    ' The linear measurements and their multipliers (Insert.8): the vault, the heel arch, the lap, the
+    ' The linear measurements and their multipliers (Insert.CalculateLinearMeasurements): the vault, the heel arch, the lap, the
     ' cusp and apex, the base, the slope, the joints, segment 1's two sides and the two factors.
     Public Property ApexHeight As Double
     Public Property ApexMult As Double
@@ -486,7 +486,7 @@ Partial Public Class Insert
         If zoomExtents AndAlso doc.Views.ActiveView IsNot Nothing Then doc.Views.ActiveView.ActiveViewport.ZoomExtents()
         doc.Views.Redraw()
     End Sub
-    ' Insert.17: the toe profile's height, drawn as DTProfileCSHeight beside the heel profile's HProfileCSHeight.
+    ' Insert.DrawDimensions: the toe profile's height, drawn as DTProfileCSHeight beside the heel profile's HProfileCSHeight.
     Public Property TProfileCSHeight As Double
     ' The fit commands (Commands.vb): the insert's variant slot and its named parameters,
     ' and its height at a length position.
@@ -504,7 +504,7 @@ Partial Public Class Insert
         Return hits.Max(Function(h) h.Z)
     End Function
     ' The build buttons: the morphed design's curves, surfaces and plane, main and
-    ' alternate, that the insert's morphed-curve add steps (Insert.27.vb) add, and their ids.
+    ' alternate, that the insert's morphed-curve add steps (Insert.AddMorphedCurves.vb) add, and their ids.
     Public Property HasAngle As Boolean
     Public Property MorphPlane As Plane
     Public Property ToCurveList As List(Of NurbsCurve)

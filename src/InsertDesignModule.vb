@@ -1,6 +1,6 @@
 Imports Rhino.Geometry
 
-''' <summary>What the insert's cross-section design (Insert.10) calls unqualified and that no file
+''' <summary>What the insert's cross-section design (Insert.DesignCrossSectionCurve) calls unqualified and that no file
 ''' declares: the plug-in, the cross-section curve and the morphed direction.</summary>
 Friend Module InsertDesignModule
     ' The plug-in, which holds the active last and the document.

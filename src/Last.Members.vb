@@ -390,11 +390,11 @@ Partial Public Class Last
     Public Property MedialFloorHeight As Double
     Public Property LateralFloorHeight As Double
     Public Property BallAngle As Double
-    ' Feet: where the 2D foot is placed against the last (Foot.4).
+    ' Feet: where the 2D foot is placed against the last (Foot.Import2DFootModel).
     Public Property ReferencePoint As Point3d
     Public Property Position As Double
     Public Property Correction As Double
-    ' Feet: where the foot is placed against the last (Foot.5, Foot.8).
+    ' Feet: where the foot is placed against the last (Foot.Measure2DFoot, Foot.Adjust3DFootPosture).
     Public Property HeelPoint As Point3d
     Public Property BackPoint As Rhino.Geometry.Point
     Public Property FrontPoint As Rhino.Geometry.Point
@@ -408,7 +408,7 @@ Partial Public Class Last
             Return Positioned
         End Get
     End Property
-    ' The cross sections (Insert.10): the last's medial and lateral side curves, and its
+    ' The cross sections (Insert.DesignCrossSectionCurve): the last's medial and lateral side curves, and its
     ' placement (plain and mirrored) when it has been positioned (Mirrored, Last.vb).
     Public Property RF As NurbsCurve
     Public Property LF As NurbsCurve
@@ -532,7 +532,7 @@ Partial Public Class Last
         End Set
     End Property
 
-    ' The general style settings CollectLastGeneralStyleParameters (Last.3.vb) reads.
+    ' The general style settings CollectLastGeneralStyleParameters (Last.CollectGeneralStyleParameters.vb) reads.
     Public Property LastSectionAxisMultiplier As Double
     Public Property LastSectionVerticalAxisOffset As Double
     Public Property LastSectionShowBorderCurve As Double
@@ -915,7 +915,7 @@ Partial Public Class Last
     Public Property Preview As Boolean
     ' CreateSole: the wedge patch the sole command stores on the last.
     Public Property WedgeSurface As Brep
-    ' The lap's height, which the insert's measurements (Insert.8) set on the last.
+    ' The lap's height, which the insert's measurements (Insert.CalculateLinearMeasurements) set on the last.
     Public Property LapSizeZ As Double
     ' VacuumForm: the form the vacuum form pulls onto the foot (open pipe or closed, SubD
     ' or form), its guide curves, planes and breps, its thicknesses and the sections it
@@ -1001,7 +1001,7 @@ Partial Public Class Last
     Friend Sub LoadStoredData(keepCurrent As Boolean)
         If Not keepCurrent Then Create(BrariRex.BrariRexPlugIn.Instance.LastActiveBackup)
     End Sub
-    ' The drawing-type settings of SetDefaultLastGeneralStyleParameters (Last.18.vb).
+    ' The drawing-type settings of SetDefaultLastGeneralStyleParameters (Last.SetDefaultGeneralStyleParameters.vb).
     Public Property LMarkDetailsMeasureElevationTextPosition As enumVerticalTextPosition
     Public Property LMarkDetailsMeasureElevationTextPositionOffset As Double
     Public Property LMarkDetailsMeasureElevationValueTextPosition As enumVerticalTextPosition
@@ -1048,7 +1048,7 @@ Partial Public Class Last
     Public Sub Last_ForAllCADTitle_ARCH()
         DotSuitRead(enumCADTitle.ARCH.ToString(), True)
     End Sub
-    ' What SaveDocumentObjects, ImportDimensions and ApplyLayerSettings (Last.44.vb) read and
+    ' What SaveDocumentObjects, ImportDimensions and ApplyLayerSettings (Last.DocumentObjects.vb) read and
     ' write. The ids of its 42 parts, the last's geometry that has a document id, in declaration order.
     Public Property Part01Id As Guid
         Get
@@ -1518,7 +1518,7 @@ Partial Public Class Last
     Public Sub ApplyLayer22(doc As RhinoDoc, locked As Boolean)
         ApplyPartLayer(doc, Part22Id, locked)
     End Sub
-    ' The construction planes and points RestoreFromDocument (Last.36.vb) moves with the
+    ' The construction planes and points RestoreFromDocument (Last.RestoreFromDocument.vb) moves with the
     ' last, the copies it takes of the planes, and the steps it restores the last's place by.
     Friend Property Pt0 As Plane
     Friend Property PtL As Plane
@@ -1567,9 +1567,9 @@ Partial Public Class Last
         Return RhinoDoc.ActiveDoc.Objects.Find(BLSID)
     End Function
     ' The build buttons
-    ' Whether the last is separated from its bottom, as the bottom's commit (Bottom.14.vb) reads it.
+    ' Whether the last is separated from its bottom, as the bottom's commit (Bottom.CommitObject.vb) reads it.
     Public Property IsSeparated As Boolean
-    ' What BakeGeometry and UpdateDimensions (Last.54.vb) read and write: the sketch
+    ' What BakeGeometry and UpdateDimensions (Last.BakeGeometry.vb) read and write: the sketch
     ' curves the drawing adds to the document (Last_...), the ids the document gives them back,
     ' the sketch's switches and names, and the heights, levels and tilts that UpdateDimensions
     ' moves.
@@ -1749,7 +1749,7 @@ Partial Public Class Last
     Friend Function AngleFactor(angle As Double) As Double
         Return Math.Tan(angle * Math.PI / 180.0)
     End Function
-    ' What ApplyLinearDimensions, ApplyLinearDimensionsAlt and ApplyAllDimensions (Last.39.vb)
+    ' What ApplyLinearDimensions, ApplyLinearDimensionsAlt and ApplyAllDimensions (Last.ApplyLinearDimensions.vb)
     ' read back from the drawn dimensions: each dimension, its document id and the value taken from
     ' it, the start, end and centre positions, the optional planes and arcs, and the grid cell
     ' (ExtraLayer row, ExtraShow column) the extra radius is read from.
@@ -1918,7 +1918,7 @@ Partial Public Class Last
     Public Property Ext_RadiusOffset_Param As Double
     Public Property Ext_Swing_Resize_Percent As Double
     Public Property Ext_Swing_ResizeParam As Double
-    ' The breps BuildCurveFeatures and BuildPlanarFeatures (Last.34.vb) join their parts
+    ' The breps BuildCurveFeatures and BuildPlanarFeatures (Last.BuildFeatures.vb) join their parts
     ' into (Brep.JoinBreps gives an array).
     Public Property JoinedCurveFeatureBreps As Brep()
     Public Property JoinedPlanarFeatureBreps As Brep()

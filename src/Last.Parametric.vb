@@ -1,6 +1,6 @@
-' The keys of the last's general style parameters (Last.3.vb, CollectLastGeneralStyleParameters), which
-' no file declares. As in CollectLastToeStyleParameters (Last.4.vb), each key is the name of the
-' property it stands beside; MainForm.5 sets the imported values back by that name.
+' The keys of the last's general style parameters (Last.CollectGeneralStyleParameters.vb, CollectLastGeneralStyleParameters), which
+' no file declares. As in CollectLastToeStyleParameters (Last.ToeStyleParameters.vb), each key is the name of the
+' property it stands beside; MainForm.ApplyPodSettings sets the imported values back by that name.
 Namespace Parametric
     Friend Module LastStyleKeys
         Friend Const a_m_b_o As String = NameOf(Last.LastSectionAxisMultiplier)

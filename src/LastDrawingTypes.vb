@@ -1,4 +1,4 @@
-' The drawing-type settings that SetDefaultLastGeneralStyleParameters (Last.18.vb) reads and writes on
+' The drawing-type settings that SetDefaultLastGeneralStyleParameters (Last.SetDefaultGeneralStyleParameters.vb) reads and writes on
 ' the last, which no file declares: each enumeration holds the values the code names, its first the
 ' unset state.
 Public Enum enumVerticalTextPosition
@@ -57,7 +57,7 @@ Public Enum eEnumSlipType_NotatedUnit
     mmcm
 End Enum
 
-' One part of the sketch that Last.BakeGeometry (Last.54.vb) adds: its triangle
+' One part of the sketch that Last.BakeGeometry (Last.BakeGeometry.vb) adds: its triangle
 ' stretcher curve, and the id the document gives it.
 <Serializable>
 Public Class LastSketchPartCurves

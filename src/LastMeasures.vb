@@ -1,4 +1,4 @@
-' The measure of a last that AddToDocument (Last.45.vb) calls as BrariRex.Read and compares with
+' The measure of a last that AddToDocument (Last.AddToDocument.vb) calls as BrariRex.Read and compares with
 ' MeasureReader02: the medial toe corner's X offset, beside its Y offset.
 Namespace BrariRex
     Friend Module LastMeasures

@@ -1,4 +1,4 @@
-' The two functions Last.RunUpgrades (Last.21.vb) calls unqualified and no file declares: the
+' The two functions Last.RunUpgrades (Last.RunUpgrades.vb) calls unqualified and no file declares: the
 ' settings of the active design, and whether a design's name holds a model name.
 Friend Module LastUpgrades
     ''' <summary>The document settings of the design the plug-in holds active.</summary>

@@ -5,7 +5,7 @@ Partial Friend NotInheritable Class MainForm
     ' the form back into the design (BuildDocument); each entry box gives its value to the last
     ' when it is left (OnInputChanged01-19); the other buttons run the grid, snap, align and
     ' script handlers in the order the buttons are made; the first list fills the other two, which
-    ' give the last its size and width (MainForm.9).
+    ' give the last its size and width (MainForm.RefreshChartSeries).
     Protected Overrides Sub OnLoad(e As EventArgs)
         MyBase.OnLoad(e)
         AddHandler _button1.Click, Sub(sender, args) BuildDocument()

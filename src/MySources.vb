@@ -1,4 +1,4 @@
-' The program's shared sources as the insert's morphed-curve add steps (Insert.27.vb) read them: the
+' The program's shared sources as the insert's morphed-curve add steps (Insert.AddMorphedCurves.vb) read them: the
 ' plug-in's document settings and the morph command's instance.
 Friend NotInheritable Class MySources
     Friend Shared ReadOnly Property Instance As New MySources()

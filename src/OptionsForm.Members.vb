@@ -1,7 +1,7 @@
 ' Members of OptionsForm that no file declares (DESIGN.md, "Members that exist nowhere").
 Partial Public Class OptionsForm
 
-    ' Options pages: the handlers of OptionsForm.3 to .6 carry no Handles clause; they
+    ' Options pages: the handlers of OptionsForm.RefreshControlStates to .6 carry no Handles clause; they
     ' are attached here, before the form loads. The stored settings fill the controls each time
     ' a page is chosen (on Load they would stop the dialog from opening while the profile key of
     ' the hidden string table is empty, as PersistentSettings has no entry under it); the

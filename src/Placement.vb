@@ -1,6 +1,6 @@
 Imports Rhino.Geometry
 
-''' <summary>Where a positioned last stands: the transform from its design place (Insert.10 moves the
+''' <summary>Where a positioned last stands: the transform from its design place (Insert.DesignCrossSectionCurve moves the
 ''' cross sections' side points by it).</summary>
 <Serializable>
 Public Class Placement

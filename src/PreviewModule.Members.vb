@@ -26,7 +26,7 @@ Partial Public Module PreviewModule
         ' The build buttons
         ''' <summary>
         ''' Draws an object in the preview under the layer type given, as the bottom's commit
-        ''' (Bottom.14.vb) shows a coupler it does not add to the document.
+        ''' (Bottom.CommitObject.vb) shows a coupler it does not add to the document.
         ''' </summary>
         Public Sub DrawObject(ByVal geo As GeometryBase, ByVal layerType As String, ByVal color As Color)
             AddPreviewObject(geo, layerType, color)

@@ -1,7 +1,7 @@
 ' Members of PrintPrepForm that no file declares (DESIGN.md, "Members that exist nowhere").
 Partial Public Class PrintPrepForm
 
-    ' The controls that the handlers of PrintPrepForm.3, .4, .5 and
+    ' The controls that the handlers of PrintPrepForm.RunSequences, .PrintSetupHandlers, .ValidatePrintSettings and
     ' PrintPrepFormUI use by name and that no designer file declares.
     Friend WithEvents chkUseDefaults As System.Windows.Forms.CheckBox
     Friend WithEvents chkSettings As System.Windows.Forms.CheckBox
@@ -1526,7 +1526,7 @@ Partial Public Class PrintPrepForm
         panel.Controls.Add(button)
     End Sub
 
-    ' The handlers of PrintPrepForm.2 to .5 and PrintPrepFormUI carry no Handles clause;
+    ' The handlers of PrintPrepForm.ApplyPrintPreferences to .5 and PrintPrepFormUI carry no Handles clause;
     ' they are attached here, before the form loads: the insert's size fields fill on Load, each
     ' box or option runs the handler that reads it, each handler that applies or saves runs from
     ' a button of the sheet.
@@ -1560,8 +1560,8 @@ Partial Public Class PrintPrepForm
         MyBase.OnLoad(e)
     End Sub
 
-    ' A hidden number table held on PrintPrepForm (the state codes of Bottom.7's and
-    ' Last.42's state machines). Like DataTables it holds no entries; every entry reads as zero.
+    ' A hidden number table held on PrintPrepForm (the state codes of Bottom.ApplyThicknessScaling's and
+    ' Last.DimensionStylesOtherVersion's state machines). Like DataTables it holds no entries; every entry reads as zero.
     Friend Shared Function MapStateCode(index As Integer) As Integer
         Return 0
     End Function

@@ -1,4 +1,4 @@
-' The document settings of a document, as Last.44.vb asks its document for them (a member of the
+' The document settings of a document, as Last.DocumentObjects.vb asks its document for them (a member of the
 ' host's document that the program calls and no file declares): the plug-in's settings of the
 ' current document.
 Imports System.Runtime.CompilerServices

@@ -2,7 +2,7 @@ Imports Rhino.Display
 Imports BrariRex.BrariRex
 
 ''' <summary>
-''' The running plug-in's model, as the 2D foot steps (Foot.5) reach it: the active last, foot and
+''' The running plug-in's model, as the 2D foot steps (Foot.Measure2DFoot) reach it: the active last, foot and
 ''' document settings, and the perspective view the plug-in works in.
 ''' </summary>
 Friend NotInheritable Class Session

@@ -1,4 +1,4 @@
-' The program's shared state as the bottom's commit (Bottom.14.vb) reads it: the plug-in's active
+' The program's shared state as the bottom's commit (Bottom.CommitObject.vb) reads it: the plug-in's active
 ' bottom and last, its document settings and its settings.
 Friend NotInheritable Class SolnetiaGlobals
     Friend Shared ReadOnly Property Bottom As Bottom

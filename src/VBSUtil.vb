@@ -1,4 +1,4 @@
-' The point helpers RestoreFromDocument (Last.36.vb) moves the last's construction points with, which
+' The point helpers RestoreFromDocument (Last.RestoreFromDocument.vb) moves the last's construction points with, which
 ' no file declares.
 Imports Rhino.Geometry
 

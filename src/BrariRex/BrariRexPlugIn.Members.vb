@@ -330,7 +330,7 @@ Partial Public Class BrariRexPlugIn
             Return CurrentDocumentSettings
         End Get
     End Property
-    ''' <summary>The state Commands.2's commands run in: the licence check passed (StateManagement.GetState).</summary>
+    ''' <summary>The state Commands.FormAndDepthCommands's commands run in: the licence check passed (StateManagement.GetState).</summary>
     Public Const activeWithBridedor2 As Boolean = True
     ''' <summary>The form the placement commands add to the panel: the flatten form.</summary>
     Public Shared ReadOnly Property morphFlattenForm As Type

@@ -3,7 +3,7 @@
 Namespace BrariRex
     Partial Public Class DeactivatebravoTor
         ' The build buttons
-        ' The state key a table-driven state machine (Bottom.7's ApplyThicknessScaling) takes: the
+        ' The state key a table-driven state machine (Bottom.ApplyThicknessScaling's ApplyThicknessScaling) takes: the
         ' table entry, as Morph.ResolveStateKey gives it.
         Friend Shared Function SelectConstant(index As Integer) As Integer
             Return DataTables.GetInt(index)

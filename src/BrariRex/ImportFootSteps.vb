@@ -222,7 +222,7 @@ Friend Module ImportFootSteps
     Friend Sub RedrawMeasureForm(form As FootMeasurementForm, owner As IWin32Window)
         form.Show(owner)
     End Sub
-    ' ImportParameters' steps (the twins of MainForm.5's parameter import and ExportLastParameters'
+    ' ImportParameters' steps (the twins of MainForm.ApplyPodSettings's parameter import and ExportLastParameters'
     ' export): the licence type it runs under, its selection check, the import mode and script, and
     ' the models whose parameters it reads and writes.
     Friend Function GetUnit(p As BrariRexPlugIn) As String

@@ -141,13 +141,13 @@ Partial Public Class Morph
         Return Points.Select(Function(pt) Mesh.ClosestPoint(pt)).ToArray()
     End Function
 
-    ' The state key a table-driven state machine (Last.19) starts from: the table entry.
+    ' The state key a table-driven state machine (Last.CalculateLinearMeasurements) starts from: the table entry.
     Public Shared Function ResolveStateKey(index As Integer) As Integer
         Return DataTables.GetInt(index)
     End Function
 
     ' The build buttons: the morph's back continuation edges and middle curves, main and
-    ' alternate, that the insert's morphed-curve add steps (Insert.27.vb) add, and their ids.
+    ' alternate, that the insert's morphed-curve add steps (Insert.AddMorphedCurves.vb) add, and their ids.
     Public Property BackContinueEdge As Curve
     Public Property BackContinueEdgeId As Guid
     Public Property CMid As Curve
@@ -159,7 +159,7 @@ Partial Public Class Morph
 End Class
 
 Partial Public Class NewMorphScriptable
-    ''' <summary>A hidden number table held on NewMorphScriptable (Bottom.7's state codes): no entries, every entry reads as zero.</summary>
+    ''' <summary>A hidden number table held on NewMorphScriptable (Bottom.ApplyThicknessScaling's state codes): no entries, every entry reads as zero.</summary>
     Friend Shared Function MapStateCode(index As Integer) As Integer
         Return 0
     End Function

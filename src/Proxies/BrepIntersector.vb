@@ -2,7 +2,7 @@ Friend NotInheritable Class BrepIntersector
     Friend Shared Function Invoke(brep As Rhino.Geometry.Brep, cutter As Rhino.Geometry.Brep, tolerance As Double) As Rhino.Geometry.Brep()
         Return brep.Split(cutter, tolerance)
     End Function
-    ' As the bottom's body design (Bottom.8.vb) calls it:
+    ' As the bottom's body design (Bottom.DesignBodyForBottoms.vb) calls it:
     Friend Shared Function Intersect(brepA As Rhino.Geometry.Brep, brepB As Rhino.Geometry.Brep, tolerance As Double, ByRef intersectionCurves As Rhino.Geometry.Curve(), ByRef intersectionPoints As Rhino.Geometry.Point3d()) As Boolean
         Return Rhino.Geometry.Intersect.Intersection.BrepBrep(brepA, brepB, tolerance, intersectionCurves, intersectionPoints)
     End Function

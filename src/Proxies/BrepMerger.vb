@@ -8,7 +8,7 @@ Friend NotInheritable Class BrepMerger
     Friend Shared Function MergeCoplanarFaces(doc As Rhino.RhinoDoc, a As Rhino.Geometry.Brep, b As Rhino.Geometry.Brep) As Rhino.Geometry.Brep
         Return BrariRex.MakeOrthoticModule.UnionBreps(doc, a, b)
     End Function
-    ' As the bottom's body design (Bottom.8.vb) calls it:
+    ' As the bottom's body design (Bottom.DesignBodyForBottoms.vb) calls it:
     Friend Shared Function MergeCoplanarFaces(brep As Rhino.Geometry.Brep, tolerance As Double) As Boolean
         Return brep.MergeCoplanarFaces(tolerance)
     End Function

@@ -1,6 +1,6 @@
 Friend NotInheritable Class ConflictChecker
-    ' The insert's check before it is saved (MainForm.6), as the last's is its RestoreFromDocument:
-    ' Insert.22's CheckObjectProperties, asked to check.
+    ' The insert's check before it is saved (MainForm.RunBrariRexBuild), as the last's is its RestoreFromDocument:
+    ' Insert.CreateAnnotationObjects's CheckObjectProperties, asked to check.
     Friend Shared Function Validate(o As Insert, doc As Rhino.RhinoDoc) As Boolean
         Return o.CheckObjectProperties(doc, True)
     End Function

@@ -2,7 +2,7 @@ Friend NotInheritable Class CurveLengthProvider
     Friend Shared Function GetAngle(last As Last) As Double
         Return last.HeelAxisAngle
     End Function
-    ' An angle of the last: MainForm.5 turns a plane by its sine and cosine.
+    ' An angle of the last: MainForm.ApplyPodSettings turns a plane by its sine and cosine.
     Friend Shared Function GetValue(o As Last) As Double
         Return o.HeelAxisAngle
     End Function

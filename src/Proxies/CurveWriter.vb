@@ -8,7 +8,7 @@ Friend NotInheritable Class CurveWriter
 End Class
 Friend NotInheritable Class CurveWriter2
     ' The bottom's style defaults, beside the last's (EntityRemover, EntityHider) and the insert's
-    ' (SectionWriter) in MainForm.5/.6.
+    ' (SectionWriter) in MainForm.ApplyPodSettings/.RunBrariRexBuild.
     Friend Shared Sub Write(o As Bottom)
         o.SetDefaultBottomStyleParameters()
     End Sub

@@ -8,7 +8,7 @@ Friend NotInheritable Class EnabledSetter
     Friend Shared Sub SetEnabled(c As Object, value As Boolean)
         c.Checked = value
     End Sub
-    ' OptionsForm.5 also calls it on the text fields F, H and I: there it is the field's Enabled.
+    ' OptionsForm.OptionCheckBoxHandlers also calls it on the text fields F, H and I: there it is the field's Enabled.
     Friend Shared Sub SetEnabled(c As TextBox, value As Boolean)
         c.Enabled = value
     End Sub

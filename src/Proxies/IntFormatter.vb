@@ -1,5 +1,5 @@
 Friend NotInheritable Class IntFormatter
-    ' The labels take the number as text (Insert.19 builds under Option Strict On).
+    ' The labels take the number as text (Insert.BuildFeatures builds under Option Strict On).
     Friend Shared Function Format(value As Object) As String
         Return CStr(CInt(value))
     End Function

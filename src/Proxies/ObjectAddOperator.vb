@@ -12,7 +12,7 @@ Friend NotInheritable Class ObjectAddOperator
         Return objects.Delete(objectId, quiet)
     End Function
     ' Called Select by FlattenInsert and FlattenLast on the helper objects they add; the class is
-    ' ObjectTable.Delete (Foot.6's pick-again loops, Bottom.13's temporary objects).
+    ' ObjectTable.Delete (Foot.Import3DFootModel's pick-again loops, Bottom.ProcessPlanarObjects's temporary objects).
     Friend Shared Function [Select](objects As Rhino.DocObjects.Tables.ObjectTable, objectId As Guid, quiet As Boolean) As Boolean
         Return objects.Delete(objectId, quiet)
     End Function

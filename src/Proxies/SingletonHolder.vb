@@ -945,8 +945,8 @@ Friend NotInheritable Class SingletonHolder502
     End Function
 End Class
 Friend NotInheritable Class SingletonHolder518
-    ' The ball width: Insert.9 splits a line of this length medial/lateral across the ball, and
-    ' MainForm.4/.6 relate it to the perpendicular ball width through the ball angle's sine.
+    ' The ball width: Insert.DesignCurves splits a line of this length medial/lateral across the ball, and
+    ' MainForm.BuildState/.RunBrariRexBuild relate it to the perpendicular ball width through the ball angle's sine.
     Friend Shared Function GetValue(o As Last) As Double
         Return o.BallWidth
     End Function
@@ -4049,7 +4049,7 @@ Friend NotInheritable Class SingletonHolder495
     End Sub
 End Class
 Friend NotInheritable Class SingletonHolder06
-    ' The form's Template (MainForm.10, the plain twin of MainForm.9, calls it so; it is declared
+    ' The form's Template (MainForm.ApplyShapeChangesOtherVersion, the plain twin of MainForm.RefreshChartSeries, calls it so; it is declared
     ' nowhere): the form's values taken into the design, which is the form's BuildDocument.
     Friend Shared Sub HideForm(f As MainForm)
         f.BuildDocument()

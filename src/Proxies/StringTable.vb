@@ -21,7 +21,7 @@ Friend NotInheritable Class StringTable
     End Function
 End Class
 
-' The second hidden text table (Foot.5, Foot.7, Foot.8): no entries, every entry is empty.
+' The second hidden text table (Foot.Measure2DFoot, Foot.Measure3DFoot, Foot.Adjust3DFootPosture): no entries, every entry is empty.
 Friend NotInheritable Class Strings
     Friend Shared Function GetString(ByVal index As Integer) As String
         Return String.Empty

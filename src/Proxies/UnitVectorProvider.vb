@@ -1,4 +1,4 @@
-' The world Y axis under each call-site name: its obfuscated call (tki, Bottom.10) is not
+' The world Y axis under each call-site name: its obfuscated call (tki, Bottom.BuildDrawingGeometry) is not
 ' NullVectorSource's Z axis (tjs), and the sheet's vertical marker (Program.vb) runs along it.
 Friend NotInheritable Class UnitVectorProvider
     Friend Shared Function GetZAxis() As Rhino.Geometry.Vector3d

@@ -5,7 +5,7 @@ Friend NotInheritable Class WidthReader
     Friend Shared Function Read(s As DocumentSettings) As Integer
         Return s.P2PCagePointsX
     End Function
-    ' As the bottom's body design (Bottom.8.vb) calls it:
+    ' As the bottom's body design (Bottom.DesignBodyForBottoms.vb) calls it:
     Friend Shared Function GetWidth(b As Bottom) As Double
         Return b.HeelBottomWidth
     End Function

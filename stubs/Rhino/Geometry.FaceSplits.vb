@@ -1,5 +1,5 @@
 ' Stand-in of the host's API (RhinoCommon): the face splits that the bottom's body designs
-' (Bottom.8.vb, Bottom.9.vb) call, and the offsets, pulls and SubD vertex edges of the shoe body
+' (Bottom.DesignBodyForBottoms.vb, Bottom.DesignBodyForShoes.vb) call, and the offsets, pulls and SubD vertex edges of the shoe body
 ' design. A face split is modelling only the CAD system does and gives nothing here.
 Namespace Rhino.Geometry
     Partial Public Class BrepFace

@@ -5,7 +5,7 @@ Imports Rhino.Geometry
 Imports Rhino.UI
 
 ' The insert's add steps: the build button's Initialize reaches the insert's AddDocumentObjects
-' (Insert.25) after the last's; the insert's stations (Insert.26, Insert.29) put their curves and
+' (Insert.AddDocumentObjects) after the last's; the insert's stations (Insert.AddGeometryObjects, Insert.AddCurvesToDocument) put their curves and
 ' dimensions into the document and keep the ids on the insert; ApplyLayerFilters runs a station
 ' only when its key is being edited.
 <Collection("UI")>

@@ -3,7 +3,7 @@ Imports Rhino
 Imports Rhino.Geometry
 
 ' The insert's sandal body, its finishing steps (the profile and section
-' drawings of Insert.17-22, which ApplyOptions runs) and its check. The main form's build reaches
+' drawings of Insert.DrawDimensions-22, which ApplyOptions runs) and its check. The main form's build reaches
 ' them only past the values it puts back and the parts it joins, both sized by the hidden tables
 ' (zero here), so they are run on the insert itself, as the build would.
 <Collection("UI")>

@@ -3,8 +3,8 @@ Imports Rhino
 Imports Rhino.Geometry
 
 ' The rules of the last's partial files that the build's last steps reach: the flange
-' cut of the foot (Last.37), the finishing step (Last.21), the kind-keyed drawings, the
-' dimension read-back (Last.39) and the size change (Last.54). The hidden tables read zero, so
+' cut of the foot (Last.UpdateGeometry), the finishing step (Last.RunUpgrades), the kind-keyed drawings, the
+' dimension read-back (Last.ApplyLinearDimensions) and the size change (Last.BakeGeometry). The hidden tables read zero, so
 ' every kind key and model name is the empty text.
 <Collection("UI")>
 Public Class LastRulesTests

@@ -1,6 +1,6 @@
 Public Class LastTests
 
-    ' The style table a last's toe settings are copied into (Last.4).
+    ' The style table a last's toe settings are copied into (Last.ToeStyleParameters).
     <Fact>
     Public Sub ToeStyleTableHoldsFlagsAsMinusOneAndNumbersAsTheyAre()
         Dim l As New Last With {.ManualFootPositioning = True, .NoThimble = 2.5, .SharpToe = False}
@@ -20,7 +20,7 @@ Public Class LastTests
         Next
     End Sub
 
-    ' The parameter list a last writes out (Last.2).
+    ' The parameter list a last writes out (Last.CloneAndCollectParameters).
     <Fact>
     Public Sub ParameterListNamesEachTextNumberAndFlag()
         Dim l As New Last With {.LastWallsFlatteningApproach = "Mould", .PatchingUSpans = 7, .FeatherEdgeType = 1.5, .IsLeft = True}

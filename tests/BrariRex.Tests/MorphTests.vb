@@ -7,7 +7,7 @@ Imports Rhino.Input
 Imports Rhino.UI
 
 ' The morph (Morph, NewMorph, NewMorphScriptable, MorphForm, MorphFFD), the depth and
-' bottom commands beside it and the placement commands (Commands.2), run by the host behind the
+' bottom commands beside it and the placement commands (Commands.FormAndDepthCommands), run by the host behind the
 ' licence check: what each does after it.
 <Collection("UI")>
 Public Class MorphTests

@@ -3,7 +3,7 @@ Imports System.Windows.Forms
 Imports BrariRex.BrariRex
 Imports Rhino.UI
 
-' OptionsForm.5's handlers of the boxes E, F and H, on the dialog the options command opens.
+' OptionsForm.OptionCheckBoxHandlers's handlers of the boxes E, F and H, on the dialog the options command opens.
 <Collection("UI")>
 Public Class OptionsFormBoxesTests
 

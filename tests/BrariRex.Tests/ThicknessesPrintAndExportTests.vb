@@ -588,7 +588,7 @@ Public Class ThicknessesPrintAndExportTests
     End Sub
 
     ' ExportLastParameters resumes the plug-in (a table flag, off), then runs only when the document
-    ' holds the design: its three document tests (BrepOperations.9) set their found flag from the
+    ' holds the design: its three document tests (BrepOperations.SelectionChecks) set their found flag from the
     ' tables, which read zero here, so even with the last's object in the document it fails with
     ' its message and opens no file dialog.
     <Fact>

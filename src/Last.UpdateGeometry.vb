@@ -33,7 +33,7 @@ Partial Public Class Last
                 ' of 2k + 5. Resizing the last moves this cut with it.
                 Dim PrPlaneDo As New Rhino.Geometry.Plane(New Rhino.Geometry.Point3d(DataTables.GetDouble(13), DataTables.GetDouble(13), ScaleCalculator2.GetScale(Me) * DataTables.GetDouble(271) + OffsetCalculator.GetOffset(Me)), New Rhino.Geometry.Vector3d(DataTables.GetDouble(13), DataTables.GetDouble(13), DataTables.GetDouble(21)))
                 ' The slice may give several pieces. The loop below keeps only one of them.
-                ' (MeshSlicer.Slice is the mesh's plane sections, polylines, as Foot.6.vb reads them; the
+                ' (MeshSlicer.Slice is the mesh's plane sections, polylines, as Foot.Import3DFootModel.vb reads them; the
                 ' pieces here are the mesh split by the plane, MeshSlicer.Split.)
                 Dim prBrepB() As Rhino.Geometry.Mesh = MeshSlicer.Split(MeshSource.GetMesh(SingletonHolder479.GetModel(SingletonHolder455.GetInstance())), PrPlaneDo)
 

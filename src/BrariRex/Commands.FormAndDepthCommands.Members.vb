@@ -1,4 +1,4 @@
-' The types and module functions the commands of Commands.2.vb call and that no file declares
+' The types and module functions the commands of Commands.FormAndDepthCommands.vb call and that no file declares
 ' (DESIGN.md, "Members that exist nowhere"): the step flags of the foot placement, the licence state
 ' it starts from, and the steps themselves, each on the program's last, insert and bottom.
 Imports Rhino
