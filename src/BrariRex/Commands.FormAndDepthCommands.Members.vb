@@ -69,7 +69,7 @@ Namespace docObj
     End Class
 End Namespace
 
-Friend Module Commands2Functions
+Friend Module FormAndDepthCommandFunctions
 
     Friend Sub Logger(message As String)
         RhinoApp.WriteLine(message)
