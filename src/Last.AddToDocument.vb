@@ -267,7 +267,7 @@ Partial Public Class Last
             ' Each side is negated before the two measures are compared. The result becomes 1 or 0
             ' and is checked against DataTables.GetInt(0). Slot 87 depends on that check and on
             ' this flag, not on the dimension type.
-            If If(-BrariRex.Read(Me) = -MeasureReader02.Read(Me), 1, 0) = DataTables.GetInt(0) Then LastIdSlot87.Store(Me, AttributeCreatorAlt.AddGeometry(DocumentAccess2.GetObjects(doc), LastGeometrySlot86.Fetch(Me), OutlineAttributeFactory.CreateAttributes(SingletonHolder476.GetSettings(SingletonHolder455.GetInstance()))))
+            If If(-MeasureReader01.Read(Me) = -MeasureReader02.Read(Me), 1, 0) = DataTables.GetInt(0) Then LastIdSlot87.Store(Me, AttributeCreatorAlt.AddGeometry(DocumentAccess2.GetObjects(doc), LastGeometrySlot86.Fetch(Me), OutlineAttributeFactory.CreateAttributes(SingletonHolder476.GetSettings(SingletonHolder455.GetInstance()))))
             ' This is the same test for MeasureReader03 and MeasureReader04. It decides slot 88
             ' separately from slot 87.
             If If(-MeasureReader03.Read(Me) = -MeasureReader04.Read(Me), 1, 0) = DataTables.GetInt(0) Then LastIdSlot88.Store(Me, AttributeCreatorAlt.AddGeometry(DocumentAccess2.GetObjects(doc), LastGeometrySlot87.Fetch(Me), OutlineAttributeFactory.CreateAttributes(SingletonHolder476.GetSettings(SingletonHolder455.GetInstance()))))

@@ -1,3 +1,8 @@
+Friend NotInheritable Class MeasureReader01
+    Friend Shared Function Read(l As Last) As Double
+        Return l.TmxyCornerX
+    End Function
+End Class
 Friend NotInheritable Class MeasureReader02
     Friend Shared Function Read(l As Last) As Double
         Return l.TmxyCornerY
