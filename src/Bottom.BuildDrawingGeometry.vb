@@ -54,7 +54,7 @@ Partial Public Class Bottom
         Dim lastPart As Last = SingletonHolder456.szq(SingletonHolder455.szo())
         Dim basePlane As Plane = PlaneFactory2.ulr()
         Dim normal As Vector3d = FrameVectorCalc.ufd(basePlane)
-        Dim xAxis As Vector3d = PlaneAxisGetter.xfi(basePlane)
+        Dim xAxis As Vector3d = PlaneAxisGetter.Normal(basePlane)
         Dim yAxis As Vector3d = NormalCalc.wjc(basePlane)
         Dim arrowDir As Vector3d = DefaultPlaneFactory.upf()
         ' arrowDir and upDir get the same transform with the same negated angle about normal,
@@ -65,7 +65,7 @@ Partial Public Class Bottom
         Dim tiltDir, tiltDir2 As Vector3d
         Dim midPoint, anchorPoint, xPoint, yPoint, startPoint, endPoint, curveMid, basePoint As Point3d
 
-        If ObjectTypeReaderAlt.ayux(Me) = DataTables.GetDouble(13) Then
+        If ObjectTypeReaderAlt.GetKind(Me) = DataTables.GetDouble(13) Then
             ' X and Y are taken from the last part's point. Z is replaced by a table value so
             ' the arrow start lies at that fixed height.
             startPoint = New Point3d(PointXReader2.tjk(PointReader.uqj(CurveOwnerLookup.tjg(lastPart))), PointYReader2.tjm(PointReader.uqj(CurveOwnerLookup.tjg(lastPart))), DataTables.GetDouble(13))
@@ -73,40 +73,40 @@ Partial Public Class Bottom
             ' The offset argument is the scale from lastPart times a table factor. Its sign
             ' picks the side of the measured span, so paired arrows elsewhere use opposite
             ' signs.
-            SingletonHolder006.bafz(Me, ArrowGeometryFactory.aezy(startPoint, endPoint, normal, SingletonHolder468.tao(lastPart) * DataTables.GetDouble(83), arrowDir))
+            SingletonHolder006.SetDimension(Me, ArrowGeometryFactory.aezy(startPoint, endPoint, normal, SingletonHolder468.tao(lastPart) * DataTables.GetDouble(83), arrowDir))
             ' Every label is rounded by SingletonHolder464.tag to the same table precision
             ' before formatting. A change there changes all labels together.
             DrawingAttributeSetter.afaa(SingletonHolder007.bagb(Me), NumberFormatter.ufj(SingletonHolder464.tag(pje.aznz(Me), DataTables.GetInt(2))))
-            SingletonHolder009.bagf(Me, ArrowGeometryFactory.aezy(PointReader.uqj(plm.azsp(Me)), PointReader.uqj(SingletonHolder008.bagd(Me)), normal, pak.aywl(Me) / DataTables.GetDouble(1) + SingletonHolder468.tao(lastPart) * DataTables.GetDouble(33), arrowDir))
+            SingletonHolder009.SetDimension(Me, ArrowGeometryFactory.aezy(PointReader.uqj(plm.azsp(Me)), PointReader.uqj(SingletonHolder008.bagd(Me)), normal, pak.aywl(Me) / DataTables.GetDouble(1) + SingletonHolder468.tao(lastPart) * DataTables.GetDouble(33), arrowDir))
             DrawingAttributeSetter.afaa(SingletonHolder010.bagh(Me), NumberFormatter.ufj(SingletonHolder464.tag(paj.aywj(Me), DataTables.GetInt(2))))
-        ElseIf ObjectTypeReaderAlt.ayux(Me) = DataTables.GetDouble(21) Then
+        ElseIf ObjectTypeReaderAlt.GetKind(Me) = DataTables.GetDouble(21) Then
             curveMid = CurveParameterPoint.ubd(plq.azsx(Me), CurveLengthCalculator.ubb(plq.azsx(Me)) / DataTables.GetDouble(1))
             basePoint = New Point3d(PointXReader2.tjk(PointReader.uqj(CurveOwnerLookup.tjg(lastPart))), PointYReader2.tjm(PointReader.uqj(CurveOwnerLookup.tjg(lastPart))), DataTables.GetDouble(13))
-            SingletonHolder006.bafz(Me, ArrowGeometryFactory.aezy(curveMid, basePoint, normal, SingletonHolder468.tao(lastPart) * DataTables.GetDouble(15), arrowDir))
+            SingletonHolder006.SetDimension(Me, ArrowGeometryFactory.aezy(curveMid, basePoint, normal, SingletonHolder468.tao(lastPart) * DataTables.GetDouble(15), arrowDir))
             DrawingAttributeSetter.afaa(SingletonHolder007.bagb(Me), NumberFormatter.ufj(SingletonHolder464.tag(pje.aznz(Me), DataTables.GetInt(2))))
-            SingletonHolder009.bagf(Me, ArrowGeometryFactory.aezy(CurveParameterPoint.ubd(plq.azsx(Me), CurveLengthCalculator.ubb(plq.azsx(Me)) / DataTables.GetDouble(1)), PointReader.uqj(SingletonHolder008.bagd(Me)), normal, -(pak.aywl(Me) / DataTables.GetDouble(1) + SingletonHolder468.tao(lastPart) * DataTables.GetDouble(83)), arrowDir))
+            SingletonHolder009.SetDimension(Me, ArrowGeometryFactory.aezy(CurveParameterPoint.ubd(plq.azsx(Me), CurveLengthCalculator.ubb(plq.azsx(Me)) / DataTables.GetDouble(1)), PointReader.uqj(SingletonHolder008.bagd(Me)), normal, -(pak.aywl(Me) / DataTables.GetDouble(1) + SingletonHolder468.tao(lastPart) * DataTables.GetDouble(83)), arrowDir))
             DrawingAttributeSetter.afaa(SingletonHolder010.bagh(Me), NumberFormatter.ufj(SingletonHolder464.tag(paj.aywj(Me), DataTables.GetInt(2))))
-            SingletonHolder011.bagj(Me, ArrowGeometryFactory.aezy(AnchorPointReader.tji(plm.azsp(Me)), CurveParameterPoint.ubd(plq.azsx(Me), CurveLengthCalculator.ubb(plq.azsx(Me)) / DataTables.GetDouble(1)), normal, -SingletonHolder468.tao(lastPart) * DataTables.GetDouble(10), arrowDir))
+            SingletonHolder011.SetDimension(Me, ArrowGeometryFactory.aezy(AnchorPointReader.tji(plm.azsp(Me)), CurveParameterPoint.ubd(plq.azsx(Me), CurveLengthCalculator.ubb(plq.azsx(Me)) / DataTables.GetDouble(1)), normal, -SingletonHolder468.tao(lastPart) * DataTables.GetDouble(10), arrowDir))
             DrawingAttributeSetter.afaa(SingletonHolder012.bagl(Me), NumberFormatter.ufj(SingletonHolder464.tag(pbf.ayyb(Me), DataTables.GetInt(2))))
-            SingletonHolder013.bagn(Me, ArrowGeometryFactory.aezy(CurveParameterPoint.ubd(plq.azsx(Me), CurveLengthCalculator.ubb(plq.azsx(Me)) / DataTables.GetDouble(1)), AnchorPointReader.tji(plm.azsp(Me)), normal, -SingletonHolder468.tao(lastPart) * DataTables.GetDouble(33), upDir))
+            SingletonHolder013.SetDimension(Me, ArrowGeometryFactory.aezy(CurveParameterPoint.ubd(plq.azsx(Me), CurveLengthCalculator.ubb(plq.azsx(Me)) / DataTables.GetDouble(1)), AnchorPointReader.tji(plm.azsp(Me)), normal, -SingletonHolder468.tao(lastPart) * DataTables.GetDouble(33), upDir))
             DrawingAttributeSetter.afaa(SingletonHolder014.bagp(Me), NumberFormatter.ufj(SingletonHolder464.tag(pbg.ayyd(Me), DataTables.GetInt(2))))
-            SingletonHolder015.bagr(Me, ArrowGeometryFactory.aezy(AnchorPointReader.tji(pln.azsr(Me)), CurveParameterPoint.ubd(plq.azsx(Me), CurveLengthCalculator.ubb(plq.azsx(Me)) / DataTables.GetDouble(1)), normal, SingletonHolder468.tao(lastPart) * DataTables.GetDouble(10), arrowDir))
+            SingletonHolder015.SetDimension(Me, ArrowGeometryFactory.aezy(AnchorPointReader.tji(pln.azsr(Me)), CurveParameterPoint.ubd(plq.azsx(Me), CurveLengthCalculator.ubb(plq.azsx(Me)) / DataTables.GetDouble(1)), normal, SingletonHolder468.tao(lastPart) * DataTables.GetDouble(10), arrowDir))
             DrawingAttributeSetter.afaa(SingletonHolder016.bagt(Me), NumberFormatter.ufj(SingletonHolder464.tag(pbi.ayyh(Me), DataTables.GetInt(2))))
-            SingletonHolder017.bagv(Me, ArrowGeometryFactory.aezy(CurveParameterPoint.ubd(plq.azsx(Me), CurveLengthCalculator.ubb(plq.azsx(Me)) / DataTables.GetDouble(1)), AnchorPointReader.tji(pln.azsr(Me)), normal, -SingletonHolder468.tao(lastPart) * DataTables.GetDouble(33), upDir))
+            SingletonHolder017.SetDimension(Me, ArrowGeometryFactory.aezy(CurveParameterPoint.ubd(plq.azsx(Me), CurveLengthCalculator.ubb(plq.azsx(Me)) / DataTables.GetDouble(1)), AnchorPointReader.tji(pln.azsr(Me)), normal, -SingletonHolder468.tao(lastPart) * DataTables.GetDouble(33), upDir))
             DrawingAttributeSetter.afaa(SingletonHolder018.bagx(Me), NumberFormatter.ufj(SingletonHolder464.tag(pbj.ayyj(Me), DataTables.GetInt(2))))
         End If
 
         Dim offsetStart, offsetEnd As Point3d
         ' And binds tighter than Or. The flag check therefore applies only to the second kind,
         ' and the first kind enters whatever the flag is.
-        If BottomKinds.ayuv(Me) = DataTables.GetDouble(1) Or BottomKinds.ayuv(Me) = DataTables.GetDouble(58) And ObjectFlagChecker.azwv(Me) Then
+        If BottomKinds.GetKind(Me) = DataTables.GetDouble(1) Or BottomKinds.GetKind(Me) = DataTables.GetDouble(58) And ObjectFlagChecker.azwv(Me) Then
             offsetStart = pod.azxx(Me)
             offsetEnd = New Point3d(PointXReader2.tjk(pod.azxx(Me)) + pkg.azqd(Me), PointYReader2.tjm(pod.azxx(Me)), CoordinateZ.tjo(pod.azxx(Me)))
-            SingletonHolder019.bagz(Me, ArrowGeometryFactory.aezy(offsetStart, offsetEnd, normal, SingletonHolder468.tao(lastPart) * DataTables.GetDouble(83), DefaultPlaneFactory.upf()))
+            SingletonHolder019.SetDimension(Me, ArrowGeometryFactory.aezy(offsetStart, offsetEnd, normal, SingletonHolder468.tao(lastPart) * DataTables.GetDouble(83), DefaultPlaneFactory.upf()))
             DrawingAttributeSetter.afaa(SingletonHolder020.bahb(Me), NumberFormatter.ufj(SingletonHolder464.tag(pkg.azqd(Me), DataTables.GetInt(2))))
         End If
 
-        SingletonHolder021.bahd(Me, ArrowGeometryFactory.aezy(PointReader.uqj(SingletonHolder008.bagd(Me)), AnchorPointReader.tji(SingletonHolder008.bagd(Me)), normal, SingletonHolder468.tao(lastPart) * DataTables.GetDouble(33), upDir))
+        SingletonHolder021.SetDimension(Me, ArrowGeometryFactory.aezy(PointReader.uqj(SingletonHolder008.bagd(Me)), AnchorPointReader.tji(SingletonHolder008.bagd(Me)), normal, SingletonHolder468.tao(lastPart) * DataTables.GetDouble(33), upDir))
         DrawingAttributeSetter.afaa(SingletonHolder022.bahf(Me), NumberFormatter.ufj(SingletonHolder464.tag(pak.aywl(Me), DataTables.GetInt(2))))
         tiltDir = DefaultPlaneFactory.upf()
         VectorMath.wkk(tiltDir, -AngleConverter.wms(lastPart), NullVectorSource.tjs())
@@ -115,20 +115,20 @@ Partial Public Class Bottom
         ' One midpoint between the two ends of pls.aztb is shared by the four arrows below.
         ' Each pair runs from the midpoint to an anchor and back with opposite directions.
         midPoint = yg.utd(PointReader.uqj(pls.aztb(Me)), AnchorPointReader.tji(pls.aztb(Me)))
-        SingletonHolder023.bahh(Me, ArrowGeometryFactory.aezy(midPoint, AnchorPointReader.tji(pmc.aztv(Me)), normal, -SingletonHolder468.tao(lastPart) * DataTables.GetDouble(49), tiltDir))
+        SingletonHolder023.SetDimension(Me, ArrowGeometryFactory.aezy(midPoint, AnchorPointReader.tji(pmc.aztv(Me)), normal, -SingletonHolder468.tao(lastPart) * DataTables.GetDouble(49), tiltDir))
         DrawingAttributeSetter.afaa(SingletonHolder024.bahj(Me), NumberFormatter.ufj(SingletonHolder464.tag(pkj.azqj(Me), DataTables.GetInt(2))))
-        SingletonHolder025.bahl(Me, ArrowGeometryFactory.aezy(AnchorPointReader.tji(pmc.aztv(Me)), midPoint, normal, -SingletonHolder468.tao(lastPart) * DataTables.GetDouble(13), tiltDir2))
+        SingletonHolder025.SetDimension(Me, ArrowGeometryFactory.aezy(AnchorPointReader.tji(pmc.aztv(Me)), midPoint, normal, -SingletonHolder468.tao(lastPart) * DataTables.GetDouble(13), tiltDir2))
         DrawingAttributeSetter.afaa(SingletonHolder026.bahn(Me), NumberFormatter.ufj(SingletonHolder464.tag(pkk.azql(Me), DataTables.GetInt(2))))
-        SingletonHolder027.bahp(Me, ArrowGeometryFactory.aezy(midPoint, AnchorPointReader.tji(pmf.azub(Me)), normal, SingletonHolder468.tao(lastPart) * DataTables.GetDouble(49), tiltDir))
+        SingletonHolder027.SetDimension(Me, ArrowGeometryFactory.aezy(midPoint, AnchorPointReader.tji(pmf.azub(Me)), normal, SingletonHolder468.tao(lastPart) * DataTables.GetDouble(49), tiltDir))
         DrawingAttributeSetter.afaa(SingletonHolder028.bahr(Me), NumberFormatter.ufj(SingletonHolder464.tag(pkl.azqn(Me), DataTables.GetInt(2))))
-        SingletonHolder029.baht(Me, ArrowGeometryFactory.aezy(AnchorPointReader.tji(pmf.azub(Me)), midPoint, normal, -SingletonHolder468.tao(lastPart) * DataTables.GetDouble(13), tiltDir2))
+        SingletonHolder029.SetDimension(Me, ArrowGeometryFactory.aezy(AnchorPointReader.tji(pmf.azub(Me)), midPoint, normal, -SingletonHolder468.tao(lastPart) * DataTables.GetDouble(13), tiltDir2))
         DrawingAttributeSetter.afaa(SingletonHolder030.bahv(Me), NumberFormatter.ufj(SingletonHolder464.tag(pkm.azqp(Me), DataTables.GetInt(2))))
 
-        If ObjectTypeReaderAlt.ayux(Me) = DataTables.GetDouble(13) Then
+        If ObjectTypeReaderAlt.GetKind(Me) = DataTables.GetDouble(13) Then
             ' Each control-point group draws two arrows, one between points 2 and 0 and one
             ' between points 4 and 1. Each arrow's direction comes from the same two points.
             ' Guide lines then join 0-2, 2-4 and 4-1.
-            SingletonHolder031.bahx(Me, ArrowGeometryFactory.aezy(
+            SingletonHolder031.SetDimension(Me, ArrowGeometryFactory.aezy(
                 ControlPointReader2.vou(ControlPointFinder2.agzi(ControlPointSelector.wna(plm.azsp(Me)), DataTables.GetInt(2))),
                 ControlPointReader2.vou(ControlPointFinder2.agzi(ControlPointSelector.wna(plm.azsp(Me)), DataTables.GetInt(0))),
                 normal,
@@ -138,7 +138,7 @@ Partial Public Class Bottom
             ' The rounded number has the text at StringTable.sus(80415) appended. All
             ' control-point labels in this method use that same text.
             DrawingAttributeSetter.afaa(SingletonHolder032.bahz(Me), TextFormatter3.uvn(NumberFormatter.ufj(SingletonHolder464.tag(pcf.azab(Me), DataTables.GetInt(2))), StringTable.sus(80415)))
-            SingletonHolder033.baib(Me, ArrowGeometryFactory.aezy(
+            SingletonHolder033.SetDimension(Me, ArrowGeometryFactory.aezy(
                 ControlPointReader2.vou(ControlPointFinder2.agzi(ControlPointSelector.wna(plm.azsp(Me)), DataTables.GetInt(4))),
                 ControlPointReader2.vou(ControlPointFinder2.agzi(ControlPointSelector.wna(plm.azsp(Me)), DataTables.GetInt(1))),
                 normal,
@@ -157,7 +157,7 @@ Partial Public Class Bottom
                 ControlPointReader2.vou(ControlPointFinder2.agzi(ControlPointSelector.wna(plm.azsp(Me)), DataTables.GetInt(1))))))
             ' The pln group repeats the plm pattern with the offset signs swapped: positive
             ' then negative instead of negative then positive.
-            SingletonHolder038.bail(Me, ArrowGeometryFactory.aezy(
+            SingletonHolder038.SetDimension(Me, ArrowGeometryFactory.aezy(
                 ControlPointReader2.vou(ControlPointFinder2.agzi(ControlPointSelector.wna(pln.azsr(Me)), DataTables.GetInt(2))),
                 ControlPointReader2.vou(ControlPointFinder2.agzi(ControlPointSelector.wna(pln.azsr(Me)), DataTables.GetInt(0))),
                 normal,
@@ -165,7 +165,7 @@ Partial Public Class Bottom
                 CurveFactory2.ucb(ControlPointReader2.vou(ControlPointFinder2.agzi(ControlPointSelector.wna(pln.azsr(Me)), DataTables.GetInt(2))),
                                   ControlPointReader2.vou(ControlPointFinder2.agzi(ControlPointSelector.wna(pln.azsr(Me)), DataTables.GetInt(0))))))
             DrawingAttributeSetter.afaa(SingletonHolder039.bain(Me), TextFormatter3.uvn(NumberFormatter.ufj(SingletonHolder464.tag(pch.azaf(Me), DataTables.GetInt(2))), StringTable.sus(80415)))
-            SingletonHolder040.baip(Me, ArrowGeometryFactory.aezy(
+            SingletonHolder040.SetDimension(Me, ArrowGeometryFactory.aezy(
                 ControlPointReader2.vou(ControlPointFinder2.agzi(ControlPointSelector.wna(pln.azsr(Me)), DataTables.GetInt(4))),
                 ControlPointReader2.vou(ControlPointFinder2.agzi(ControlPointSelector.wna(pln.azsr(Me)), DataTables.GetInt(1))),
                 normal,
@@ -186,7 +186,7 @@ Partial Public Class Bottom
 
         ' These groups are built for every kind. The pmh group uses negative then positive
         ' offsets and the pmi group below mirrors it.
-        SingletonHolder045.baiz(Me, ArrowGeometryFactory.aezy(
+        SingletonHolder045.SetDimension(Me, ArrowGeometryFactory.aezy(
             ControlPointReader2.vou(ControlPointFinder2.agzi(ControlPointSelector.wna(pmh.azuf(Me)), DataTables.GetInt(2))),
             ControlPointReader2.vou(ControlPointFinder2.agzi(ControlPointSelector.wna(pmh.azuf(Me)), DataTables.GetInt(0))),
             normal,
@@ -194,7 +194,7 @@ Partial Public Class Bottom
             CurveFactory2.ucb(ControlPointReader2.vou(ControlPointFinder2.agzi(ControlPointSelector.wna(pmh.azuf(Me)), DataTables.GetInt(2))),
                               ControlPointReader2.vou(ControlPointFinder2.agzi(ControlPointSelector.wna(pmh.azuf(Me)), DataTables.GetInt(0))))))
         DrawingAttributeSetter.afaa(SingletonHolder046.bajb(Me), TextFormatter3.uvn(NumberFormatter.ufj(SingletonHolder464.tag(pcn.azar(Me), DataTables.GetInt(2))), StringTable.sus(80415)))
-        SingletonHolder047.bajd(Me, ArrowGeometryFactory.aezy(
+        SingletonHolder047.SetDimension(Me, ArrowGeometryFactory.aezy(
             ControlPointReader2.vou(ControlPointFinder2.agzi(ControlPointSelector.wna(pmh.azuf(Me)), DataTables.GetInt(4))),
             ControlPointReader2.vou(ControlPointFinder2.agzi(ControlPointSelector.wna(pmh.azuf(Me)), DataTables.GetInt(1))),
             normal,
@@ -211,7 +211,7 @@ Partial Public Class Bottom
         SingletonHolder051.bajl(Me, CurveConverter2.tkc(New Line(
             ControlPointReader2.vou(ControlPointFinder2.agzi(ControlPointSelector.wna(pmh.azuf(Me)), DataTables.GetInt(4))),
             ControlPointReader2.vou(ControlPointFinder2.agzi(ControlPointSelector.wna(pmh.azuf(Me)), DataTables.GetInt(1))))))
-        SingletonHolder052.bajn(Me, ArrowGeometryFactory.aezy(
+        SingletonHolder052.SetDimension(Me, ArrowGeometryFactory.aezy(
             ControlPointReader2.vou(ControlPointFinder2.agzi(ControlPointSelector.wna(pmi.azuh(Me)), DataTables.GetInt(2))),
             ControlPointReader2.vou(ControlPointFinder2.agzi(ControlPointSelector.wna(pmi.azuh(Me)), DataTables.GetInt(0))),
             normal,
@@ -219,7 +219,7 @@ Partial Public Class Bottom
             CurveFactory2.ucb(ControlPointReader2.vou(ControlPointFinder2.agzi(ControlPointSelector.wna(pmi.azuh(Me)), DataTables.GetInt(2))),
                               ControlPointReader2.vou(ControlPointFinder2.agzi(ControlPointSelector.wna(pmi.azuh(Me)), DataTables.GetInt(0))))))
         DrawingAttributeSetter.afaa(SingletonHolder053.bajp(Me), TextFormatter3.uvn(NumberFormatter.ufj(SingletonHolder464.tag(pcp.azav(Me), DataTables.GetInt(2))), StringTable.sus(80415)))
-        SingletonHolder054.bajr(Me, ArrowGeometryFactory.aezy(
+        SingletonHolder054.SetDimension(Me, ArrowGeometryFactory.aezy(
             ControlPointReader2.vou(ControlPointFinder2.agzi(ControlPointSelector.wna(pmi.azuh(Me)), DataTables.GetInt(4))),
             ControlPointReader2.vou(ControlPointFinder2.agzi(ControlPointSelector.wna(pmi.azuh(Me)), DataTables.GetInt(1))),
             normal,
@@ -239,24 +239,24 @@ Partial Public Class Bottom
 
         ' Angle annotations for the plm and pln anchors are made only for this kind. They use
         ' the same table integer and basePlane as the annotations that follow.
-        If ObjectTypeReaderAlt.ayux(Me) = DataTables.GetDouble(21) Then
+        If ObjectTypeReaderAlt.GetKind(Me) = DataTables.GetDouble(21) Then
             anchorPoint = AnchorPointReader.tji(plm.azsp(Me))
             xPoint = MidpointCalculator.ubz(AnchorPointReader.tji(plm.azsp(Me)), NormalCalc.wjc(basePlane))
-            yPoint = MidpointCalculator.ubz(AnchorPointReader.tji(plm.azsp(Me)), PlaneAxisGetter.xfi(basePlane))
-            SingletonHolder059.bakb(Me, AnnotationFactory.agxs(AnnotationDocumentWrapper.agxq(AnnotationDocumentFactory.agxo(doc)), DataTables.GetInt(5), basePlane, anchorPoint, xPoint, yPoint))
+            yPoint = MidpointCalculator.ubz(AnchorPointReader.tji(plm.azsp(Me)), PlaneAxisGetter.Normal(basePlane))
+            SingletonHolder059.SetDimension(Me, AnnotationFactory.Create(AnnotationDocumentWrapper.agxq(AnnotationDocumentFactory.agxo(doc)), DataTables.GetInt(5), basePlane, anchorPoint, xPoint, yPoint))
             DrawingAttributeSetter.afaa(SingletonHolder060.bakd(Me), NumberFormatter.ufj(SingletonHolder464.tag(pbh.ayyf(Me), DataTables.GetInt(2))))
             anchorPoint = AnchorPointReader.tji(pln.azsr(Me))
             xPoint = MidpointCalculator.ubz(AnchorPointReader.tji(pln.azsr(Me)), NormalCalc.wjc(basePlane))
-            yPoint = MidpointCalculator.ubz(AnchorPointReader.tji(pln.azsr(Me)), PlaneAxisGetter.xfi(basePlane))
-            SingletonHolder061.bakf(Me, AnnotationFactory.agxs(AnnotationDocumentWrapper.agxq(AnnotationDocumentFactory.agxo(doc)), DataTables.GetInt(5), basePlane, anchorPoint, xPoint, yPoint))
+            yPoint = MidpointCalculator.ubz(AnchorPointReader.tji(pln.azsr(Me)), PlaneAxisGetter.Normal(basePlane))
+            SingletonHolder061.SetDimension(Me, AnnotationFactory.Create(AnnotationDocumentWrapper.agxq(AnnotationDocumentFactory.agxo(doc)), DataTables.GetInt(5), basePlane, anchorPoint, xPoint, yPoint))
             DrawingAttributeSetter.afaa(SingletonHolder062.bakh(Me), NumberFormatter.ufj(SingletonHolder464.tag(pbk.ayyl(Me), DataTables.GetInt(2))))
         End If
 
         If pjz.azpp(Me) = DataTables.GetDouble(13) Then pid.azlx(Me, DataTables.GetDouble(16))
         anchorPoint = ply.aztn(Me)
         xPoint = MidpointCalculator.ubz(ply.aztn(Me), NormalCalc.wjc(basePlane))
-        yPoint = MidpointCalculator.ubz(ply.aztn(Me), PlaneAxisGetter.xfi(basePlane))
-        SingletonHolder063.bakj(Me, AnnotationFactory.agxs(AnnotationDocumentWrapper.agxq(AnnotationDocumentFactory.agxo(doc)), DataTables.GetInt(5), basePlane, anchorPoint, xPoint, yPoint))
+        yPoint = MidpointCalculator.ubz(ply.aztn(Me), PlaneAxisGetter.Normal(basePlane))
+        SingletonHolder063.SetDimension(Me, AnnotationFactory.Create(AnnotationDocumentWrapper.agxq(AnnotationDocumentFactory.agxo(doc)), DataTables.GetInt(5), basePlane, anchorPoint, xPoint, yPoint))
         If pjz.azpp(Me) = DataTables.GetDouble(16) Then
             DrawingAttributeSetter.afaa(SingletonHolder064.bakl(Me), IntFormatter.uvl(DataTables.GetInt(0)))
         Else
@@ -269,8 +269,8 @@ Partial Public Class Bottom
         ' This annotation is anchored on a point of the last part, not of this part.
         anchorPoint = PointReader.uqj(fui.agkw(lastPart))
         xPoint = MidpointCalculator.ubz(PointReader.uqj(fui.agkw(lastPart)), NormalCalc.wjc(basePlane))
-        yPoint = MidpointCalculator.ubz(PointReader.uqj(fui.agkw(lastPart)), PlaneAxisGetter.xfi(basePlane))
-        SingletonHolder065.bakn(Me, AnnotationFactory.agxs(AnnotationDocumentWrapper.agxq(AnnotationDocumentFactory.agxo(doc)), DataTables.GetInt(5), basePlane, anchorPoint, xPoint, yPoint))
+        yPoint = MidpointCalculator.ubz(PointReader.uqj(fui.agkw(lastPart)), PlaneAxisGetter.Normal(basePlane))
+        SingletonHolder065.SetDimension(Me, AnnotationFactory.Create(AnnotationDocumentWrapper.agxq(AnnotationDocumentFactory.agxo(doc)), DataTables.GetInt(5), basePlane, anchorPoint, xPoint, yPoint))
         If pjy.azpn(Me) = DataTables.GetDouble(16) Then
             DrawingAttributeSetter.afaa(SingletonHolder066.bakp(Me), IntFormatter.uvl(DataTables.GetInt(0)))
         Else
@@ -280,8 +280,8 @@ Partial Public Class Bottom
         If pjx.azpl(Me) = DataTables.GetDouble(13) Then pib.azlt(Me, DataTables.GetDouble(16))
         anchorPoint = plx.aztl(Me)
         xPoint = MidpointCalculator.ubz(plx.aztl(Me), NormalCalc.wjc(basePlane))
-        yPoint = MidpointCalculator.ubz(plx.aztl(Me), PlaneAxisGetter.xfi(basePlane))
-        SingletonHolder067.bakr(Me, AnnotationFactory.agxs(AnnotationDocumentWrapper.agxq(AnnotationDocumentFactory.agxo(doc)), DataTables.GetInt(5), basePlane, anchorPoint, xPoint, yPoint))
+        yPoint = MidpointCalculator.ubz(plx.aztl(Me), PlaneAxisGetter.Normal(basePlane))
+        SingletonHolder067.SetDimension(Me, AnnotationFactory.Create(AnnotationDocumentWrapper.agxq(AnnotationDocumentFactory.agxo(doc)), DataTables.GetInt(5), basePlane, anchorPoint, xPoint, yPoint))
         If pjx.azpl(Me) = DataTables.GetDouble(16) Then
             DrawingAttributeSetter.afaa(SingletonHolder068.bakt(Me), IntFormatter.uvl(DataTables.GetInt(0)))
         Else

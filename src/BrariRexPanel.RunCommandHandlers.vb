@@ -33,8 +33,8 @@ Partial Public Class BrariRexPanel
 			SingletonHolder475.tbc(SingletonHolder474.tba(SingletonHolder455.szo().m_UserControl), True)
 			' The message and tny run only when abou returns False for this panel's handle.
 			' Otherwise the handler ends after the panel update.
-			If Not ControlChecker.abou(HandleResolver.awlz(Me)) Then
-				MessageBoxer.abiq(FormResolver.awnx(Me), StringTable.sus(87480))
+			If Not ControlChecker.abou(HandleResolver.GetControl(Me)) Then
+				MessageBoxer.Show(FormResolver.awnx(Me), StringTable.sus(87480))
 				' This is reached only after abiq returns, and it passes False as the second
 				' argument.
 				CommandPrompt2.tny(StringTable.sus(87473), False)
@@ -57,8 +57,8 @@ Partial Public Class BrariRexPanel
 
 			ErrorReporter.aakq(SingletonHolder476.tbe(SingletonHolder455.szo()), StringTable.sus(87619))
 			SingletonHolder475.tbc(SingletonHolder474.tba(SingletonHolder455.szo().m_UserControl), True)
-			If Not ControlChecker.abou(HandleResolver.awlz(Me)) Then
-				MessageBoxer.abiq(FormResolver.awnx(Me), StringTable.sus(87664))
+			If Not ControlChecker.abou(HandleResolver.GetControl(Me)) Then
+				MessageBoxer.Show(FormResolver.awnx(Me), StringTable.sus(87664))
 				CommandPrompt2.tny(StringTable.sus(87635), False)
 			End If
 		Else
@@ -78,8 +78,8 @@ Partial Public Class BrariRexPanel
 
 			ErrorReporter.aakq(SingletonHolder476.tbe(SingletonHolder455.szo()), StringTable.sus(87442))
 			SingletonHolder475.tbc(SingletonHolder474.tba(SingletonHolder455.szo().m_UserControl), True)
-			If Not ControlChecker.abou(HandleResolver.awlz(Me)) Then
-				MessageBoxer.abiq(FormResolver.awnx(Me), StringTable.sus(87535))
+			If Not ControlChecker.abou(HandleResolver.GetControl(Me)) Then
+				MessageBoxer.Show(FormResolver.awnx(Me), StringTable.sus(87535))
 				CommandPrompt2.tny(StringTable.sus(87545), False)
 			End If
 		Else
@@ -99,8 +99,8 @@ Partial Public Class BrariRexPanel
 
 			ErrorReporter.aakq(SingletonHolder476.tbe(SingletonHolder455.szo()), StringTable.sus(87512))
 			SingletonHolder475.tbc(SingletonHolder474.tba(SingletonHolder455.szo().m_UserControl), True)
-			If Not ControlChecker.abou(HandleResolver.awlz(Me)) Then
-				MessageBoxer.abiq(FormResolver.awnx(Me), StringTable.sus(87512))
+			If Not ControlChecker.abou(HandleResolver.GetControl(Me)) Then
+				MessageBoxer.Show(FormResolver.awnx(Me), StringTable.sus(87512))
 				CommandPrompt2.tny(StringTable.sus(87509), False)
 			End If
 		Else
@@ -120,8 +120,8 @@ Partial Public Class BrariRexPanel
 
 			ErrorReporter.aakq(SingletonHolder476.tbe(SingletonHolder455.szo()), StringTable.sus(87391))
 			SingletonHolder475.tbc(SingletonHolder474.tba(SingletonHolder455.szo().m_UserControl), True)
-			If Not ControlChecker.abou(HandleResolver.awlz(Me)) Then
-				MessageBoxer.abiq(FormResolver.awnx(Me), StringTable.sus(87219))
+			If Not ControlChecker.abou(HandleResolver.GetControl(Me)) Then
+				MessageBoxer.Show(FormResolver.awnx(Me), StringTable.sus(87219))
 				CommandPrompt2.tny(StringTable.sus(87168), False)
 			End If
 		Else
@@ -141,8 +141,8 @@ Partial Public Class BrariRexPanel
 
 			ErrorReporter.aakq(SingletonHolder476.tbe(SingletonHolder455.szo()), StringTable.sus(87024))
 			SingletonHolder475.tbc(SingletonHolder474.tba(SingletonHolder455.szo().m_UserControl), True)
-			If Not ControlChecker.abou(HandleResolver.awlz(Me)) Then
-				MessageBoxer.abiq(FormResolver.awnx(Me), StringTable.sus(86847))
+			If Not ControlChecker.abou(HandleResolver.GetControl(Me)) Then
+				MessageBoxer.Show(FormResolver.awnx(Me), StringTable.sus(86847))
 				CommandPrompt2.tny(StringTable.sus(86893), False)
 			End If
 		Else
@@ -162,8 +162,8 @@ Partial Public Class BrariRexPanel
 
 			ErrorReporter.aakq(SingletonHolder476.tbe(SingletonHolder455.szo()), StringTable.sus(86684))
 			SingletonHolder475.tbc(SingletonHolder474.tba(SingletonHolder455.szo().m_UserControl), True)
-			If Not ControlChecker.abou(HandleResolver.awlz(Me)) Then
-				MessageBoxer.abiq(FormResolver.awnx(Me), StringTable.sus(86761))
+			If Not ControlChecker.abou(HandleResolver.GetControl(Me)) Then
+				MessageBoxer.Show(FormResolver.awnx(Me), StringTable.sus(86761))
 				CommandPrompt2.tny(StringTable.sus(86779), False)
 			End If
 		Else

@@ -39,13 +39,13 @@ Partial Module BrepOperations
         ' The line has a fixed length, so a plane beyond its reach gives no intersection here.
         Dim startLine As New Line(startPoint, direction, DataTables.GetDouble(20))
         Try
-            planePoint = IntersectionPointReader.upn(CurveIntersectionAccess.upl(CurvePlaneIntersector.weu(CurveConverter2.tkc(startLine), endPlane, DataTables.GetDouble(16)), 0))
+            planePoint = IntersectionPointReader.upn(CurveIntersectionAccess.upl(CurvePlaneIntersector.Intersect(CurveConverter2.tkc(startLine), endPlane, DataTables.GetDouble(16)), 0))
         Catch ex As Exception
             planePoint = ori.ayej(ShapeLookup.tma(SingletonHolder455.szo()), startLine, endPlane)
         End Try
 
         Dim distanceLine As New Line(startPoint, planePoint)
-        lineLength = LineLengthCalculator.uat(distanceLine)
+        lineLength = LineLengthCalculator.GetLength(distanceLine)
         ' Reassigning the ByVal structure leaves the caller's vector unchanged. For example,
         ' lineLength 40 and lengthFactor 50 give a scale of 2000 divided by
         ' DataTables.GetDouble(0).
@@ -85,7 +85,7 @@ Partial Module BrepOperations
 
     Public Function PointDistance(ByVal firstPoint As Point3d, ByVal secondPoint As Point3d) As Double
         Dim distance As Double
-        distance = BernsteinBasis.vng(BernsteinBasis.vng(PointXReader2.tjk(firstPoint) - PointXReader2.tjk(secondPoint), DataTables.GetDouble(1)) + BernsteinBasis.vng(PointYReader2.tjm(firstPoint) - PointYReader2.tjm(secondPoint), DataTables.GetDouble(1)) + BernsteinBasis.vng(CoordinateZ.tjo(firstPoint) - CoordinateZ.tjo(secondPoint), DataTables.GetDouble(1)), DataTables.GetDouble(28))
+        distance = BernsteinBasis.Evaluate(BernsteinBasis.Evaluate(PointXReader2.tjk(firstPoint) - PointXReader2.tjk(secondPoint), DataTables.GetDouble(1)) + BernsteinBasis.Evaluate(PointYReader2.tjm(firstPoint) - PointYReader2.tjm(secondPoint), DataTables.GetDouble(1)) + BernsteinBasis.Evaluate(CoordinateZ.tjo(firstPoint) - CoordinateZ.tjo(secondPoint), DataTables.GetDouble(1)), DataTables.GetDouble(28))
         Return distance
     End Function
 

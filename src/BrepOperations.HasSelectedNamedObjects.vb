@@ -9,7 +9,7 @@ Partial Module BrepOperations
     Public Function HasSelectedNamedObjects(doc As RhinoDoc) As Boolean
         Dim found As Boolean = DataTables.GetInt(0) <> 0
         For Each obj As RhinoObject In InstanceHolder088.adzq(DocumentAccess2.tle(doc), ObjectType.AnyObject)
-            If GuidComparer.urb(ObjectIdGetter.ujh(obj), LayerFinder.wpi(SingletonHolder457.szs(SingletonHolder455.szo()))) Or
+            If GuidComparer.urb(ObjectIdGetter.ujh(obj), LayerFinder.GetObjectId(SingletonHolder457.szs(SingletonHolder455.szo()))) Or
                GuidComparer.urb(ObjectIdGetter.ujh(obj), aay.uyn(SingletonHolder457.szs(SingletonHolder455.szo()))) Then
                 found = DataTables.GetInt(2) <> 0
             End If

@@ -157,7 +157,7 @@ Partial Friend Module BrepOperations
         sv = sdist * smag / DataTables.GetDouble(0) * sv
 
         ' end tangent length: distance along the end tangent to the plane at the start point
-        Dim startplane As New Plane(sp, PlaneAxisGetter.xfi(scrsd))
+        Dim startplane As New Plane(sp, PlaneAxisGetter.Normal(scrsd))
         Dim eline As New Line(ep, ev, DataTables.GetDouble(20))
         Dim ehit As Point3d = Intersection.CurvePlane(eline.ToNurbsCurve(), startplane, DataTables.GetDouble(16))(DataTables.GetInt(0)).PointA
         tline = New Line(ep, ehit)

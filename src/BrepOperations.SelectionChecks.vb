@@ -62,7 +62,7 @@ Partial Module BrepOperations
         For Each obj As RhinoObject In InstanceHolder088.adzq(DocumentAccess2.tle(doc), ObjectType.AnyObject)
             If GuidComparer.urb(ObjectIdGetter.ujh(obj), acg.vbe(SingletonHolder456.szq(SingletonHolder455.szo()))) Or
                GuidComparer.urb(ObjectIdGetter.ujh(obj), ack.vbm(SingletonHolder456.szq(SingletonHolder455.szo()))) Or
-               GuidComparer.urb(ObjectIdGetter.ujh(obj), ShellHolder007.vdi(SingletonHolder456.szq(SingletonHolder455.szo()))) Or
+               GuidComparer.urb(ObjectIdGetter.ujh(obj), ShellHolder007.GetId(SingletonHolder456.szq(SingletonHolder455.szo()))) Or
                GuidComparer.urb(ObjectIdGetter.ujh(obj), ace.vba(SingletonHolder456.szq(SingletonHolder455.szo()))) Or
                GuidComparer.urb(ObjectIdGetter.ujh(obj), osf.aygd(SingletonHolder456.szq(SingletonHolder455.szo()))) Or
                GuidComparer.urb(ObjectIdGetter.ujh(obj), osg.aygf(SingletonHolder456.szq(SingletonHolder455.szo()))) Or
@@ -172,7 +172,7 @@ Partial Module BrepOperations
                GuidComparer.urb(ObjectIdGetter.ujh(obj), otz.ayjr(lastPart)) Or
                GuidComparer.urb(ObjectIdGetter.ujh(obj), aay.uyn(insertPart)) Or
                GuidComparer.urb(ObjectIdGetter.ujh(obj), aay.uyn(insertPart)) Or
-               GuidComparer.urb(ObjectIdGetter.ujh(obj), LayerFinder.wpi(insertPart)) Or
+               GuidComparer.urb(ObjectIdGetter.ujh(obj), LayerFinder.GetObjectId(insertPart)) Or
                GuidComparer.urb(ObjectIdGetter.ujh(obj), ate.wiu(lastPart)) Or
                GuidComparer.urb(ObjectIdGetter.ujh(obj), atf.wiw(lastPart)) Or
                GuidComparer.urb(ObjectIdGetter.ujh(obj), oua.ayjt(lastPart)) Then

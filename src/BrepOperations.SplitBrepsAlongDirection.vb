@@ -40,12 +40,12 @@ Partial Module BrepOperations
         If isQuad Then
             Dim corners As Integer() = {MeshFaceIndexA.ayln(face), MeshFaceIndexB.aylp(face), MeshFaceIndexC.aylr(face), MeshFaceIndexD.aylt(face)}
             For i As Integer = 0 To 3
-                weight = VectorAdder.vqq(weight, VectorNormalizer2.aylz(VectorScaler2.aylx(CSng(nor(i)), VectorComponentSelector.aylv(MeshCopier.vnu(mesh), corners(i)))))
+                weight = VectorAdder.Add(weight, VectorNormalizer2.aylz(VectorScaler2.aylx(CSng(nor(i)), VectorComponentSelector.aylv(MeshCopier.vnu(mesh), corners(i)))))
             Next
         Else
             Dim corners As Integer() = {MeshFaceIndexA.ayln(face), MeshFaceIndexB.aylp(face), MeshFaceIndexC.aylr(face)}
             For i As Integer = 0 To 2
-                weight = VectorAdder.vqq(weight, VectorNormalizer2.aylz(VectorScaler2.aylx(CSng(nor(i)), VectorComponentSelector.aylv(MeshCopier.vnu(mesh), corners(i)))))
+                weight = VectorAdder.Add(weight, VectorNormalizer2.aylz(VectorScaler2.aylx(CSng(nor(i)), VectorComponentSelector.aylv(MeshCopier.vnu(mesh), corners(i)))))
             Next
         End If
 
@@ -161,18 +161,18 @@ Partial Module BrepOperations
         End If
 
         ' pieces(0) is tried first, and pieces(1) is used only if that join fails
-        ' BrepValidityChecker.agta.
+        ' BrepValidityChecker.IsValid.
         Dim mup As Rhino.Geometry.Brep() = {b1, pieces(0)}
 
         Dim brrb As Rhino.Geometry.Brep = BrepJoiner.wes(mup, DataTables.GetDouble(16))(0)
 
-        If BrepValidityChecker.agta(brrb) Then Return brrb
+        If BrepValidityChecker.IsValid(brrb) Then Return brrb
 
         mup = {b1, pieces(1)}
 
         Dim pok As Rhino.Geometry.Brep = BrepJoiner.wes(mup, DataTables.GetDouble(16))(0)
 
-        If BrepValidityChecker.agta(pok) Then Return pok
+        If BrepValidityChecker.IsValid(pok) Then Return pok
 
         Return Nothing
     End Function
@@ -200,7 +200,7 @@ Partial Module BrepOperations
 
         ncrv = CurveConverter4.uef(crv)
         ' gcv is the last control-point index, so the loop below includes it.
-        gcv = CurveIndexCalculator.wnc(ControlPointSelector.wna(ncrv)) - 1
+        gcv = CurveIndexCalculator.Count(ControlPointSelector.wna(ncrv)) - 1
         g = 0
 
         Do While g <= gcv
@@ -210,19 +210,19 @@ Partial Module BrepOperations
             ' The plane passes through the control point's X, so the hits on svr are cut at that
             ' X.
             tor = New Rhino.Geometry.Plane(New Rhino.Geometry.Point3d(PointXReader2.tjk(gpt), DataTables.GetDouble(13), DataTables.GetDouble(13)), DefaultPlaneFactory.upf())
-            crvin = CurvePlaneIntersector.weu(svr, tor, DataTables.GetDouble(16))
+            crvin = CurvePlaneIntersector.Intersect(svr, tor, DataTables.GetDouble(16))
 
-            If crvin IsNot Nothing AndAlso CurveIntersectionCounter.wci(crvin) > 0 Then
+            If crvin IsNot Nothing AndAlso CurveIntersectionCounter.Count(crvin) > 0 Then
                 ' Keeps the hit whose Y is nearest the control point. Strict < keeps the earliest
                 ' of equal distances. Example: point Y 4.0 and hit Ys 2.0, 5.0, 4.5 give distances
                 ' 2.0, 1.0 and 0.5, so the third hit is kept.
                 ptroff = IntersectionPointReader.upn(CurveIntersectionAccess.upl(crvin, 0))
-                er = AbsoluteDistanceProvider.vmi(PointYReader2.tjm(ptroff) - PointYReader2.tjm(gpt))
-                lastHit = CurveIntersectionCounter.wci(crvin) - 1
+                er = AbsoluteDistanceProvider.Abs(PointYReader2.tjm(ptroff) - PointYReader2.tjm(gpt))
+                lastHit = CurveIntersectionCounter.Count(crvin) - 1
 
                 For ix = 1 To lastHit
                     firstin = IntersectionPointReader.upn(CurveIntersectionAccess.upl(crvin, ix))
-                    inx = AbsoluteDistanceProvider.vmi(PointYReader2.tjm(firstin) - PointYReader2.tjm(gpt))
+                    inx = AbsoluteDistanceProvider.Abs(PointYReader2.tjm(firstin) - PointYReader2.tjm(gpt))
                     rx = inx < er
                     If rx = True Then
                         er = inx
@@ -234,8 +234,8 @@ Partial Module BrepOperations
 
                 ' A point already at or above hit Z plus GetDouble(1) is left unchanged.
                 If CoordinateZ.tjo(gpt) < zy Then
-                    PointOffsetter.ycw(gpt, zy)
-                    CurveSegmentDivider.aoli(ControlPointSelector.wna(ncrv), g, gpt)
+                    PointOffsetter.SetValue(gpt, zy)
+                    CurveSegmentDivider.SetPoint(ControlPointSelector.wna(ncrv), g, gpt)
                 End If
             End If
 
@@ -262,7 +262,7 @@ Partial Module BrepOperations
         If basePointRef Is Nothing Then
             Exit Sub
         End If
-        basePoint = PointObjectLocator.uwz(TryCast(GeometryExtractor.aazw(basePointRef), Rhino.Geometry.Point))
+        basePoint = PointObjectLocator.uwz(TryCast(GeometryExtractor.GetGeometry(basePointRef), Rhino.Geometry.Point))
         DocumentSelectionClearer.wdq(DocumentAccess2.tle(doc))
         ObjectPicker.wda(StringTable.sus(76312), False, Rhino.DocObjects.ObjectType.AnyObject, sourceRef)
         If sourceRef Is Nothing Then
@@ -281,14 +281,14 @@ Partial Module BrepOperations
             Dim target As Rhino.DocObjects.ObjRef = targets(otg)
 
             ' A target that is not a Point gives Nothing from TryCast here.
-            Dim targetPoint As Rhino.Geometry.Point = TryCast(GeometryExtractor.aazw(target), Rhino.Geometry.Point)
+            Dim targetPoint As Rhino.Geometry.Point = TryCast(GeometryExtractor.GetGeometry(target), Rhino.Geometry.Point)
             If targetPoint IsNot Nothing Then
                 gt = PointObjectLocator.uwz(targetPoint)
 
-                xf = TransformFactory.uyv(CurveFactory2.ucb(gt, basePoint))
+                xf = TransformFactory.Translation(CurveFactory2.ucb(gt, basePoint))
 
                 ' The same sourceRef is passed on every pass, once per target.
-                ObjectTransformer.aymb(DocumentAccess2.tle(doc), sourceRef, xf, False)
+                ObjectTransformer.Transform(DocumentAccess2.tle(doc), sourceRef, xf, False)
             End If
 
             otg = otg + 1

@@ -16,8 +16,8 @@ Public Class FootMeasurementForm
         If ValueBox9.Text <> "" Then ehe.adkq(currentFoot, CDbl(ValueBox9.Text))
         If ValueBox5.Text <> "" Then ehi.adky(currentFoot, CDbl(ValueBox5.Text))
         If ValueBox4.Text <> "" Then ehh.adkw(currentFoot, CDbl(ValueBox4.Text))
-        If ValueBox3.Text <> "" Then SingletonHolder02.adli(currentFoot, CDbl(ValueBox3.Text))
-        If ValueBox2.Text <> "" Then SingletonHolder01.adlg(currentFoot, CDbl(ValueBox2.Text))
+        If ValueBox3.Text <> "" Then SingletonHolder02.SetValue(currentFoot, CDbl(ValueBox3.Text))
+        If ValueBox2.Text <> "" Then SingletonHolder01.SetValue(currentFoot, CDbl(ValueBox2.Text))
         ' ValueBox1 and ValueBox11 are the only inputs scaled by GetDouble(31) / GetDouble(32)
         ' before storing. The Save button never writes them.
         If ValueBox1.Text <> "" Then dkc.abqo(currentFoot, CDbl(ValueBox1.Text) * DataTables.GetDouble(31) / DataTables.GetDouble(32))
@@ -40,7 +40,7 @@ Public Class FootMeasurementForm
         If eev.adfy(currentFoot) Then djr.abps(currentFoot, -bdg.xcy(currentFoot))
         If ValueBox10.Text <> "" Then djq.abpq(currentFoot, CDbl(ValueBox10.Text))
         If ValueBox13.Text <> "" Then dkb.abqm(currentFoot, CDbl(ValueBox13.Text))
-        If ValueBox12.Text <> "" Then SingletonHolder03.adlk(currentFoot, CDbl(ValueBox12.Text))
+        If ValueBox12.Text <> "" Then SingletonHolder03.SetValue(currentFoot, CDbl(ValueBox12.Text))
 
         ' If no option is checked, dke.abqs is not called and the stored type is left unchanged.
         If ChoiceRadio4.Checked Then
@@ -99,7 +99,7 @@ Public Class FootMeasurementForm
             ehe.adkq(currentFoot, CDbl(ValueBox9.Text))
         End If
         If ValueBox12.Text <> "" Then
-            SingletonHolder03.adlk(currentFoot, CDbl(ValueBox12.Text))
+            SingletonHolder03.SetValue(currentFoot, CDbl(ValueBox12.Text))
         End If
         If ValueBox4.Text <> "" Then
             ehh.adkw(currentFoot, CDbl(ValueBox4.Text))
@@ -165,7 +165,7 @@ Public Class FootMeasurementForm
         ChartBinder.ufl(bpm.ybk(panel), NumberFormatter.ufj(SingletonHolder464.tag(bcw.xce(currentFoot), DataTables.GetInt(2))))
 
         ' This runs only after every read-out has been updated.
-        PreferenceStore.yga(SingletonHolder455.szo(), True)
+        PreferenceStore.SetFlag(SingletonHolder455.szo(), True)
         ExitHandler.abqa(ActiveDocumentProvider.abpy())
 
     End Sub

@@ -126,12 +126,12 @@ Partial Class Insert
                 Next
 
             Else
-                SingletonSlot176.aifa(Me, ObjectFactory.ujl(DocumentAccess2.tle(doc), fum.agle(Me), ObjectAttributesFactory.aaeo(docSettings)))
+                SingletonSlot176.Store(Me, ObjectFactory.ujl(DocumentAccess2.tle(doc), fum.agle(Me), ObjectAttributesFactory.aaeo(docSettings)))
 
             End If
 
         Else
-            SingletonSlot176.aifa(Me, ObjectFactory.ujl(DocumentAccess2.tle(doc), fum.agle(Me), ObjectAttributesFactory.aaeo(docSettings)))
+            SingletonSlot176.Store(Me, ObjectFactory.ujl(DocumentAccess2.tle(doc), fum.agle(Me), ObjectAttributesFactory.aaeo(docSettings)))
 
         End If
 
@@ -226,13 +226,13 @@ Partial Class Insert
                 Next
 
             Else
-                SingletonSlot177.aifc(Me, ObjectFactory.ujl(DocumentAccess2.tle(doc), fuo.agli(Me), ObjectAttributesFactory.aaeo(docSettings)))
+                SingletonSlot177.Store(Me, ObjectFactory.ujl(DocumentAccess2.tle(doc), fuo.agli(Me), ObjectAttributesFactory.aaeo(docSettings)))
 
             End If
 
 
         Else
-            SingletonSlot177.aifc(Me, ObjectFactory.ujl(DocumentAccess2.tle(doc), fuo.agli(Me), ObjectAttributesFactory.aaeo(docSettings)))
+            SingletonSlot177.Store(Me, ObjectFactory.ujl(DocumentAccess2.tle(doc), fuo.agli(Me), ObjectAttributesFactory.aaeo(docSettings)))
 
         End If
 

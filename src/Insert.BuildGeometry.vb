@@ -14,7 +14,7 @@ Partial Public Class Insert
 
         ' The axes are read once so every arc and dimension in this routine shares one frame.
         Dim xAxis As Vector3d = FrameVectorCalc.ufd(plane)
-        Dim yAxis As Vector3d = PlaneAxisGetter.xfi(plane)
+        Dim yAxis As Vector3d = PlaneAxisGetter.Normal(plane)
         Dim zAxis As Vector3d = NormalCalc.wjc(plane)
 
         ' lastrec is read once here and reused for every offset below, so all arcs and dimensions
@@ -49,7 +49,7 @@ Partial Public Class Insert
 
         ' The intersection must yield entries at both indices read below. The count is not checked
         ' before they are read.
-        Dim row As Rhino.Geometry.Intersect.CurveIntersections = CurvePlaneIntersector.weu(CurveCollector.usd(lastrec), plane, DataTables.GetDouble(16))
+        Dim row As Rhino.Geometry.Intersect.CurveIntersections = CurvePlaneIntersector.Intersect(CurveCollector.usd(lastrec), plane, DataTables.GetDouble(16))
 
         Dim lineStartPoint As Point3d
         Dim lineEndPoint As Point3d
@@ -97,7 +97,7 @@ Partial Public Class Insert
         DrawingAttributeSetter.afaa(gja.ahoc(Me), NumberFormatter.ufj(SingletonHolder464.tag(fte.agio(Me), DataTables.GetInt(2))))
 
         ' hier fehl noch kein Kreis oder so
-        Dim vertexPointB As Point3d = IntersectionPointReader.upn(CurveIntersectionAccess.upl(CurvePlaneIntersector.weu(CurveConverter2.tkc(New Line(DataTables.GetDouble(51), DataTables.GetDouble(13), CoordinateZ.tjo(vertexPointA), DataTables.GetDouble(20), DataTables.GetDouble(13), CoordinateZ.tjo(vertexPointA))), plane, DataTables.GetDouble(16)), DataTables.GetInt(0)))
+        Dim vertexPointB As Point3d = IntersectionPointReader.upn(CurveIntersectionAccess.upl(CurvePlaneIntersector.Intersect(CurveConverter2.tkc(New Line(DataTables.GetDouble(51), DataTables.GetDouble(13), CoordinateZ.tjo(vertexPointA), DataTables.GetDouble(20), DataTables.GetDouble(13), CoordinateZ.tjo(vertexPointA))), plane, DataTables.GetDouble(16)), DataTables.GetInt(0)))
         ' vertexPointB is the first crossing of the plane by a line held at the Y of GetDouble(13)
         ' and the Z of vertexPointA. The line has to cross the plane within the GetDouble(16)
         ' tolerance. Unlike the x arcs, this arc takes yAxis as its last argument.
@@ -165,7 +165,7 @@ Partial Public Class Insert
         Dim plane As Plane = New Plane(fue.agko(Me))
 
         Dim xAxis As Vector3d = FrameVectorCalc.ufd(plane)
-        Dim yAxis As Vector3d = PlaneAxisGetter.xfi(plane)
+        Dim yAxis As Vector3d = PlaneAxisGetter.Normal(plane)
         Dim zAxis As Vector3d = NormalCalc.wjc(plane)
 
         Dim lastrec As Last = SingletonHolder456.szq(SingletonHolder455.szo())
@@ -190,7 +190,7 @@ Partial Public Class Insert
             End If
         End If
 
-        Dim row As Rhino.Geometry.Intersect.CurveIntersections = CurvePlaneIntersector.weu(CurveCollector.usd(lastrec), plane, DataTables.GetDouble(16))
+        Dim row As Rhino.Geometry.Intersect.CurveIntersections = CurvePlaneIntersector.Intersect(CurveCollector.usd(lastrec), plane, DataTables.GetDouble(16))
 
         Dim lineStartPoint As Point3d
         Dim lineEndPoint As Point3d
@@ -228,7 +228,7 @@ Partial Public Class Insert
         DrawingAttributeSetter.afaa(gka.ahqc(Me), NumberFormatter.ufj(SingletonHolder464.tag(ftj.agiy(Me), DataTables.GetInt(2))))
 
         ' hier fehl noch kein Kreis oder so
-        Dim vertexPointB As Point3d = IntersectionPointReader.upn(CurveIntersectionAccess.upl(CurvePlaneIntersector.weu(CurveConverter2.tkc(New Line(DataTables.GetDouble(51), DataTables.GetDouble(13), CoordinateZ.tjo(vertexPointA), DataTables.GetDouble(20), DataTables.GetDouble(13), CoordinateZ.tjo(vertexPointA))), plane, DataTables.GetDouble(16)), DataTables.GetInt(0)))
+        Dim vertexPointB As Point3d = IntersectionPointReader.upn(CurveIntersectionAccess.upl(CurvePlaneIntersector.Intersect(CurveConverter2.tkc(New Line(DataTables.GetDouble(51), DataTables.GetDouble(13), CoordinateZ.tjo(vertexPointA), DataTables.GetDouble(20), DataTables.GetDouble(13), CoordinateZ.tjo(vertexPointA))), plane, DataTables.GetDouble(16)), DataTables.GetInt(0)))
         Dim circle_y1_plus As LinearDimension = ArrowGeometryFactory.aezy(vertexPointA, vertexPointB, xAxis, SingletonHolder468.tao(lastrec) * DataTables.GetDouble(92), yAxis)
         gkb.ahqe(Me, circle_y1_plus)
         DrawingAttributeSetter.afaa(gkc.ahqg(Me), NumberFormatter.ufj(SingletonHolder464.tag(ftk.agja(Me), DataTables.GetInt(2))))

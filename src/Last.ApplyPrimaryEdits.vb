@@ -11,7 +11,7 @@ Partial Public Class Last
     Friend Function ApplyPrimaryEdits(ByVal doc As RhinoDoc) As Object
         Dim result As Object = Nothing
         Dim basePlane As Plane = kem.apey(Me)
-        Dim xAxis As Vector3d = PlaneAxisGetter.xfi(basePlane)
+        Dim xAxis As Vector3d = PlaneAxisGetter.Normal(basePlane)
         Dim normalVector As Vector3d = NormalCalc.wjc(basePlane)
         ' One direction vector is shared by every arrow and dimension below, so all annotations on
         ' this side use the frame of the plane from kem.apey.
@@ -20,18 +20,18 @@ Partial Public Class Last
         ' Each arrow is built from one holder's point and anchor, plus the vector formed from
         ' those same two points. Its size is ScaleCalculator2.alqk(Me) times table entry 83, so
         ' every arrow resizes together when the last's scale changes.
-        kiv.apnq(Me, ArrowGeometryFactory.aezy(PointReader.uqj(Holder101.anau(Me)), AnchorPointReader.tji(Holder101.anau(Me)), direction, ScaleCalculator2.alqk(Me) * DataTables.GetDouble(83), VectorBuilder.uan(VectorFromPointFactory.ual(AnchorPointReader.tji(Holder101.anau(Me))), VectorFromPointFactory.ual(PointReader.uqj(Holder101.anau(Me))))))
+        kiv.apnq(Me, ArrowGeometryFactory.aezy(PointReader.uqj(Holder101.GetValue(Me)), AnchorPointReader.tji(Holder101.GetValue(Me)), direction, ScaleCalculator2.alqk(Me) * DataTables.GetDouble(83), VectorBuilder.uan(VectorFromPointFactory.ual(AnchorPointReader.tji(Holder101.GetValue(Me))), VectorFromPointFactory.ual(PointReader.uqj(Holder101.GetValue(Me))))))
 
         ' The label paired with the arrow just above gets the measured value, formatted with the
         ' digit count from table int 2. Each arrow/label pair follows this pattern, so a new
         ' measurement needs both lines.
         DrawingAttributeSetter.afaa(kiw.apns(Me), NumberFormatter.ufj(SingletonHolder464.tag(ius.amlk(Me), DataTables.GetInt(2))))
 
-        kix.apnu(Me, ArrowGeometryFactory.aezy(PointReader.uqj(Holder196.anic(Me)), AnchorPointReader.tji(Holder196.anic(Me)), direction, ScaleCalculator2.alqk(Me) * DataTables.GetDouble(83), VectorBuilder.uan(VectorFromPointFactory.ual(AnchorPointReader.tji(Holder196.anic(Me))), VectorFromPointFactory.ual(PointReader.uqj(Holder196.anic(Me))))))
+        kix.apnu(Me, ArrowGeometryFactory.aezy(PointReader.uqj(Holder196.GetValue(Me)), AnchorPointReader.tji(Holder196.GetValue(Me)), direction, ScaleCalculator2.alqk(Me) * DataTables.GetDouble(83), VectorBuilder.uan(VectorFromPointFactory.ual(AnchorPointReader.tji(Holder196.GetValue(Me))), VectorFromPointFactory.ual(PointReader.uqj(Holder196.GetValue(Me))))))
 
         DrawingAttributeSetter.afaa(kiy.apnw(Me), NumberFormatter.ufj(SingletonHolder464.tag(ivf.ammk(Me), DataTables.GetInt(2))))
 
-        kiz.apny(Me, ArrowGeometryFactory.aezy(PointReader.uqj(Holder202.anio(Me)), AnchorPointReader.tji(Holder202.anio(Me)), direction, ScaleCalculator2.alqk(Me) * DataTables.GetDouble(83), VectorBuilder.uan(VectorFromPointFactory.ual(AnchorPointReader.tji(Holder202.anio(Me))), VectorFromPointFactory.ual(PointReader.uqj(Holder202.anio(Me))))))
+        kiz.apny(Me, ArrowGeometryFactory.aezy(PointReader.uqj(Holder202.GetValue(Me)), AnchorPointReader.tji(Holder202.GetValue(Me)), direction, ScaleCalculator2.alqk(Me) * DataTables.GetDouble(83), VectorBuilder.uan(VectorFromPointFactory.ual(AnchorPointReader.tji(Holder202.GetValue(Me))), VectorFromPointFactory.ual(PointReader.uqj(Holder202.GetValue(Me))))))
 
         DrawingAttributeSetter.afaa(kja.apoa(Me), NumberFormatter.ufj(SingletonHolder464.tag(hju.ajpq(Me), DataTables.GetInt(2))))
 
@@ -39,29 +39,29 @@ Partial Public Class Last
 
         DrawingAttributeSetter.afaa(kjc.apoe(Me), NumberFormatter.ufj(SingletonHolder464.tag(TextHeightReader.amlm(Me), DataTables.GetInt(2))))
 
-        kjd.apog(Me, ArrowGeometryFactory.aezy(PointReader.uqj(Holder214.anjm(Me)), AnchorPointReader.tji(Holder214.anjm(Me)), direction, ScaleCalculator2.alqk(Me) * DataTables.GetDouble(83), VectorBuilder.uan(VectorFromPointFactory.ual(AnchorPointReader.tji(Holder214.anjm(Me))), VectorFromPointFactory.ual(PointReader.uqj(Holder214.anjm(Me))))))
+        kjd.apog(Me, ArrowGeometryFactory.aezy(PointReader.uqj(Holder214.GetValue(Me)), AnchorPointReader.tji(Holder214.GetValue(Me)), direction, ScaleCalculator2.alqk(Me) * DataTables.GetDouble(83), VectorBuilder.uan(VectorFromPointFactory.ual(AnchorPointReader.tji(Holder214.GetValue(Me))), VectorFromPointFactory.ual(PointReader.uqj(Holder214.GetValue(Me))))))
 
         DrawingAttributeSetter.afaa(kje.apoi(Me), NumberFormatter.ufj(SingletonHolder464.tag(iuv.amlq(Me), DataTables.GetInt(2))))
 
-        kjf.apok(Me, ArrowGeometryFactory.aezy(PointReader.uqj(Holder218.anju(Me)), AnchorPointReader.tji(Holder218.anju(Me)), direction, ScaleCalculator2.alqk(Me) * DataTables.GetDouble(83), VectorBuilder.uan(VectorFromPointFactory.ual(AnchorPointReader.tji(Holder218.anju(Me))), VectorFromPointFactory.ual(PointReader.uqj(Holder218.anju(Me))))))
+        kjf.apok(Me, ArrowGeometryFactory.aezy(PointReader.uqj(Holder218.GetValue(Me)), AnchorPointReader.tji(Holder218.GetValue(Me)), direction, ScaleCalculator2.alqk(Me) * DataTables.GetDouble(83), VectorBuilder.uan(VectorFromPointFactory.ual(AnchorPointReader.tji(Holder218.GetValue(Me))), VectorFromPointFactory.ual(PointReader.uqj(Holder218.GetValue(Me))))))
 
         DrawingAttributeSetter.afaa(kjg.apom(Me), NumberFormatter.ufj(SingletonHolder464.tag(iux.amlu(Me), DataTables.GetInt(2))))
 
-        kjh.apoo(Me, ArrowGeometryFactory.aezy(PointReader.uqj(Holder435.aoam(Me)), AnchorPointReader.tji(Holder435.aoam(Me)), direction, ScaleCalculator2.alqk(Me) * DataTables.GetDouble(83), VectorBuilder.uan(VectorFromPointFactory.ual(AnchorPointReader.tji(Holder435.aoam(Me))), VectorFromPointFactory.ual(PointReader.uqj(Holder435.aoam(Me))))))
+        kjh.apoo(Me, ArrowGeometryFactory.aezy(PointReader.uqj(Holder435.GetValue(Me)), AnchorPointReader.tji(Holder435.GetValue(Me)), direction, ScaleCalculator2.alqk(Me) * DataTables.GetDouble(83), VectorBuilder.uan(VectorFromPointFactory.ual(AnchorPointReader.tji(Holder435.GetValue(Me))), VectorFromPointFactory.ual(PointReader.uqj(Holder435.GetValue(Me))))))
 
         DrawingAttributeSetter.afaa(kji.apoq(Me), NumberFormatter.ufj(SingletonHolder464.tag(ivd.ammg(Me), DataTables.GetInt(2))))
 
-        kjj.apos(Me, ArrowGeometryFactory.aezy(PointReader.uqj(Holder148.anek(Me)), AnchorPointReader.tji(Holder148.anek(Me)), direction, ScaleCalculator2.alqk(Me) * DataTables.GetDouble(83), VectorBuilder.uan(VectorFromPointFactory.ual(AnchorPointReader.tji(Holder148.anek(Me))), VectorFromPointFactory.ual(PointReader.uqj(Holder148.anek(Me))))))
+        kjj.apos(Me, ArrowGeometryFactory.aezy(PointReader.uqj(Holder148.GetValue(Me)), AnchorPointReader.tji(Holder148.GetValue(Me)), direction, ScaleCalculator2.alqk(Me) * DataTables.GetDouble(83), VectorBuilder.uan(VectorFromPointFactory.ual(AnchorPointReader.tji(Holder148.GetValue(Me))), VectorFromPointFactory.ual(PointReader.uqj(Holder148.GetValue(Me))))))
 
         DrawingAttributeSetter.afaa(kjk.apou(Me), NumberFormatter.ufj(SingletonHolder464.tag(itf.amik(Me), DataTables.GetInt(2))))
 
-        kjl.apow(Me, ArrowGeometryFactory.aezy(PointReader.uqj(Holder161.anfk(Me)), AnchorPointReader.tji(Holder161.anfk(Me)), direction, ScaleCalculator2.alqk(Me) * DataTables.GetDouble(83), VectorBuilder.uan(VectorFromPointFactory.ual(AnchorPointReader.tji(Holder161.anfk(Me))), VectorFromPointFactory.ual(PointReader.uqj(Holder161.anfk(Me))))))
+        kjl.apow(Me, ArrowGeometryFactory.aezy(PointReader.uqj(Holder161.GetValue(Me)), AnchorPointReader.tji(Holder161.GetValue(Me)), direction, ScaleCalculator2.alqk(Me) * DataTables.GetDouble(83), VectorBuilder.uan(VectorFromPointFactory.ual(AnchorPointReader.tji(Holder161.GetValue(Me))), VectorFromPointFactory.ual(PointReader.uqj(Holder161.GetValue(Me))))))
 
         DrawingAttributeSetter.afaa(kjm.apoy(Me), NumberFormatter.ufj(SingletonHolder464.tag(iry.amfw(Me), DataTables.GetInt(2))))
 
         ' Holder181 with isd.amgg, like Holder101 with ius.amlk at the top, is also used by
         ' ApplySecondaryEdits. These two measurements appear identically on both sides.
-        kjn.appa(Me, ArrowGeometryFactory.aezy(PointReader.uqj(Holder181.angy(Me)), AnchorPointReader.tji(Holder181.angy(Me)), direction, ScaleCalculator2.alqk(Me) * DataTables.GetDouble(83), VectorBuilder.uan(VectorFromPointFactory.ual(AnchorPointReader.tji(Holder181.angy(Me))), VectorFromPointFactory.ual(PointReader.uqj(Holder181.angy(Me))))))
+        kjn.appa(Me, ArrowGeometryFactory.aezy(PointReader.uqj(Holder181.GetCurve(Me)), AnchorPointReader.tji(Holder181.GetCurve(Me)), direction, ScaleCalculator2.alqk(Me) * DataTables.GetDouble(83), VectorBuilder.uan(VectorFromPointFactory.ual(AnchorPointReader.tji(Holder181.GetCurve(Me))), VectorFromPointFactory.ual(PointReader.uqj(Holder181.GetCurve(Me))))))
 
         DrawingAttributeSetter.afaa(kjo.appc(Me), NumberFormatter.ufj(SingletonHolder464.tag(isd.amgg(Me), DataTables.GetInt(2))))
 
@@ -86,7 +86,7 @@ Partial Public Class Last
                 ' The angle is negated here. ApplySecondaryEdits passes its matching angles
                 ' unnegated, which mirrors the two sides; keep both sign choices in step. The
                 ' offset is table entry 49 times the last's scale.
-                kjp.appe(Me, DimensionFactory.aham(AnchorPointReader.tji(Holder187.anhk(Me)), direction, PlaneAxisGetter.xfi(PlaneFactory2.ulr()), ScaleCalculator2.alqk(Me) * DataTables.GetDouble(16), -ixm.amqy(Me), DataTables.GetDouble(49) * ScaleCalculator2.alqk(Me)))
+                kjp.appe(Me, DimensionFactory.aham(AnchorPointReader.tji(Holder187.anhk(Me)), direction, PlaneAxisGetter.Normal(PlaneFactory2.ulr()), ScaleCalculator2.alqk(Me) * DataTables.GetDouble(16), -ixm.amqy(Me), DataTables.GetDouble(49) * ScaleCalculator2.alqk(Me)))
             Else
                 ' This vector keeps the first and third components derived from
                 ' axl.wri(Holder095.anai(Me)), with the middle component set to table entry 13.
@@ -111,7 +111,7 @@ Partial Public Class Last
             End If
 
             If If(hsj.akgu(Me), 1, 0) = DataTables.GetInt(0) Then
-                kjr.appi(Me, DimensionFactory.aham(AnchorPointReader.tji(Holder187.anhk(Me)), direction, PlaneAxisGetter.xfi(PlaneFactory2.ulr()), ScaleCalculator2.alqk(Me) * DataTables.GetDouble(16), -ixo.amrc(Me), DataTables.GetDouble(49) * ScaleCalculator2.alqk(Me)))
+                kjr.appi(Me, DimensionFactory.aham(AnchorPointReader.tji(Holder187.anhk(Me)), direction, PlaneAxisGetter.Normal(PlaneFactory2.ulr()), ScaleCalculator2.alqk(Me) * DataTables.GetDouble(16), -ixo.amrc(Me), DataTables.GetDouble(49) * ScaleCalculator2.alqk(Me)))
             Else
                 kjr.appi(Me, DimensionFactory.aham(AnchorPointReader.tji(Holder187.anhk(Me)), direction, New Rhino.Geometry.Vector3d(VectorAxisClassifierA.vpc(axl.wri(Holder095.anai(Me))), DataTables.GetDouble(13), VectorAxisClassifierC.uuj(axl.wri(Holder095.anai(Me)))), ScaleCalculator2.alqk(Me) * DataTables.GetDouble(16), -ixo.amrc(Me), DataTables.GetDouble(49) * ScaleCalculator2.alqk(Me)))
             End If
@@ -131,12 +131,12 @@ Partial Public Class Last
 
         ' The parameter is found on curve Holder084 at Holder167's point. NumberConverter.wvm
         ' receives the same curve with that parameter, and its result is passed to the dimension.
-        CurveParameterFinder.uah(Holder084.amzm(Me), PointReader.uqj(Holder167.anfw(Me)), curveParameter)
+        CurveParameterFinder.uah(Holder084.GetValue(Me), PointReader.uqj(Holder167.GetValue(Me)), curveParameter)
 
         ' The angle is not negated here, while ApplySecondaryEdits negates its counterpart. This
         ' is the reverse of the style-specific dimension above. The offset uses table entry 25
         ' instead of 49.
-        kjt.appm(Me, DimensionFactory.aham(AnchorPointReader.tji(Holder167.anfw(Me)), direction, NumberConverter.wvm(Holder084.amzm(Me), curveParameter), ScaleCalculator2.alqk(Me) * DataTables.GetDouble(16), iwd.amog(Me), DataTables.GetDouble(25) * ScaleCalculator2.alqk(Me)))
+        kjt.appm(Me, DimensionFactory.aham(AnchorPointReader.tji(Holder167.GetValue(Me)), direction, NumberConverter.wvm(Holder084.GetValue(Me), curveParameter), ScaleCalculator2.alqk(Me) * DataTables.GetDouble(16), iwd.amog(Me), DataTables.GetDouble(25) * ScaleCalculator2.alqk(Me)))
 
         If (iwd.amog(Me) = DataTables.GetDouble(16)) Then
             DrawingAttributeSetter.afaa(kju.appo(Me), TextFormatter3.uvn(IntFormatter.uvl(DataTables.GetInt(0)), StringTable.sus(78148)))
@@ -155,21 +155,21 @@ Partial Public Class Last
     Friend Function ApplySecondaryEdits(ByVal doc As RhinoDoc) As Object
         Dim result As Object = Nothing
         Dim basePlane As Plane = kjv.appq(Me)
-        Dim xAxis As Vector3d = PlaneAxisGetter.xfi(basePlane)
+        Dim xAxis As Vector3d = PlaneAxisGetter.Normal(basePlane)
         Dim normalVector As Vector3d = NormalCalc.wjc(basePlane)
         Dim direction As Vector3d = FrameVectorCalc.ufd(basePlane)
 
         ' Holder101 with ius.amlk, and Holder181 with isd.amgg further down, are shared with the
         ' primary side. The other arrows use this side's own holders.
-        kjw.apps(Me, ArrowGeometryFactory.aezy(PointReader.uqj(Holder101.anau(Me)), AnchorPointReader.tji(Holder101.anau(Me)), direction, ScaleCalculator2.alqk(Me) * DataTables.GetDouble(83), VectorBuilder.uan(VectorFromPointFactory.ual(AnchorPointReader.tji(Holder101.anau(Me))), VectorFromPointFactory.ual(PointReader.uqj(Holder101.anau(Me))))))
+        kjw.apps(Me, ArrowGeometryFactory.aezy(PointReader.uqj(Holder101.GetValue(Me)), AnchorPointReader.tji(Holder101.GetValue(Me)), direction, ScaleCalculator2.alqk(Me) * DataTables.GetDouble(83), VectorBuilder.uan(VectorFromPointFactory.ual(AnchorPointReader.tji(Holder101.GetValue(Me))), VectorFromPointFactory.ual(PointReader.uqj(Holder101.GetValue(Me))))))
 
         DrawingAttributeSetter.afaa(kjx.appu(Me), NumberFormatter.ufj(SingletonHolder464.tag(ius.amlk(Me), DataTables.GetInt(2))))
 
-        kjy.appw(Me, ArrowGeometryFactory.aezy(PointReader.uqj(Holder197.anie(Me)), AnchorPointReader.tji(Holder197.anie(Me)), direction, ScaleCalculator2.alqk(Me) * DataTables.GetDouble(83), VectorBuilder.uan(VectorFromPointFactory.ual(AnchorPointReader.tji(Holder197.anie(Me))), VectorFromPointFactory.ual(PointReader.uqj(Holder197.anie(Me))))))
+        kjy.appw(Me, ArrowGeometryFactory.aezy(PointReader.uqj(Holder197.GetValue(Me)), AnchorPointReader.tji(Holder197.GetValue(Me)), direction, ScaleCalculator2.alqk(Me) * DataTables.GetDouble(83), VectorBuilder.uan(VectorFromPointFactory.ual(AnchorPointReader.tji(Holder197.GetValue(Me))), VectorFromPointFactory.ual(PointReader.uqj(Holder197.GetValue(Me))))))
 
         DrawingAttributeSetter.afaa(kjz.appy(Me), NumberFormatter.ufj(SingletonHolder464.tag(ivg.ammm(Me), DataTables.GetInt(2))))
 
-        kka.apqa(Me, ArrowGeometryFactory.aezy(PointReader.uqj(Holder204.anis(Me)), AnchorPointReader.tji(Holder204.anis(Me)), direction, ScaleCalculator2.alqk(Me) * DataTables.GetDouble(83), VectorBuilder.uan(VectorFromPointFactory.ual(AnchorPointReader.tji(Holder204.anis(Me))), VectorFromPointFactory.ual(PointReader.uqj(Holder204.anis(Me))))))
+        kka.apqa(Me, ArrowGeometryFactory.aezy(PointReader.uqj(Holder204.GetValue(Me)), AnchorPointReader.tji(Holder204.GetValue(Me)), direction, ScaleCalculator2.alqk(Me) * DataTables.GetDouble(83), VectorBuilder.uan(VectorFromPointFactory.ual(AnchorPointReader.tji(Holder204.GetValue(Me))), VectorFromPointFactory.ual(PointReader.uqj(Holder204.GetValue(Me))))))
 
         DrawingAttributeSetter.afaa(kkb.apqc(Me), NumberFormatter.ufj(SingletonHolder464.tag(hjw.ajpu(Me), DataTables.GetInt(2))))
 
@@ -177,15 +177,15 @@ Partial Public Class Last
 
         DrawingAttributeSetter.afaa(kkd.apqg(Me), NumberFormatter.ufj(SingletonHolder464.tag(TextWidthReader.amlo(Me), DataTables.GetInt(2))))
 
-        kke.apqi(Me, ArrowGeometryFactory.aezy(PointReader.uqj(Holder216.anjq(Me)), AnchorPointReader.tji(Holder216.anjq(Me)), direction, ScaleCalculator2.alqk(Me) * DataTables.GetDouble(83), VectorBuilder.uan(VectorFromPointFactory.ual(AnchorPointReader.tji(Holder216.anjq(Me))), VectorFromPointFactory.ual(PointReader.uqj(Holder216.anjq(Me))))))
+        kke.apqi(Me, ArrowGeometryFactory.aezy(PointReader.uqj(Holder216.GetValue(Me)), AnchorPointReader.tji(Holder216.GetValue(Me)), direction, ScaleCalculator2.alqk(Me) * DataTables.GetDouble(83), VectorBuilder.uan(VectorFromPointFactory.ual(AnchorPointReader.tji(Holder216.GetValue(Me))), VectorFromPointFactory.ual(PointReader.uqj(Holder216.GetValue(Me))))))
 
         DrawingAttributeSetter.afaa(kkf.apqk(Me), NumberFormatter.ufj(SingletonHolder464.tag(iuw.amls(Me), DataTables.GetInt(2))))
 
-        kkg.apqm(Me, ArrowGeometryFactory.aezy(PointReader.uqj(Holder222.ankc(Me)), AnchorPointReader.tji(Holder222.ankc(Me)), direction, ScaleCalculator2.alqk(Me) * DataTables.GetDouble(83), VectorBuilder.uan(VectorFromPointFactory.ual(AnchorPointReader.tji(Holder222.ankc(Me))), VectorFromPointFactory.ual(PointReader.uqj(Holder222.ankc(Me))))))
+        kkg.apqm(Me, ArrowGeometryFactory.aezy(PointReader.uqj(Holder222.GetValue(Me)), AnchorPointReader.tji(Holder222.GetValue(Me)), direction, ScaleCalculator2.alqk(Me) * DataTables.GetDouble(83), VectorBuilder.uan(VectorFromPointFactory.ual(AnchorPointReader.tji(Holder222.GetValue(Me))), VectorFromPointFactory.ual(PointReader.uqj(Holder222.GetValue(Me))))))
 
         DrawingAttributeSetter.afaa(kkh.apqo(Me), NumberFormatter.ufj(SingletonHolder464.tag(iuy.amlw(Me), DataTables.GetInt(2))))
 
-        kki.apqq(Me, ArrowGeometryFactory.aezy(PointReader.uqj(Holder437.aoaq(Me)), AnchorPointReader.tji(Holder437.aoaq(Me)), direction, ScaleCalculator2.alqk(Me) * DataTables.GetDouble(83), VectorBuilder.uan(VectorFromPointFactory.ual(AnchorPointReader.tji(Holder437.aoaq(Me))), VectorFromPointFactory.ual(PointReader.uqj(Holder437.aoaq(Me))))))
+        kki.apqq(Me, ArrowGeometryFactory.aezy(PointReader.uqj(Holder437.GetValue(Me)), AnchorPointReader.tji(Holder437.GetValue(Me)), direction, ScaleCalculator2.alqk(Me) * DataTables.GetDouble(83), VectorBuilder.uan(VectorFromPointFactory.ual(AnchorPointReader.tji(Holder437.GetValue(Me))), VectorFromPointFactory.ual(PointReader.uqj(Holder437.GetValue(Me))))))
 
         DrawingAttributeSetter.afaa(kkj.apqs(Me), NumberFormatter.ufj(SingletonHolder464.tag(ive.ammi(Me), DataTables.GetInt(2))))
 
@@ -193,11 +193,11 @@ Partial Public Class Last
 
         DrawingAttributeSetter.afaa(kkl.apqw(Me), NumberFormatter.ufj(SingletonHolder464.tag(itj.amis(Me), DataTables.GetInt(2))))
 
-        kkm.apqy(Me, ArrowGeometryFactory.aezy(PointReader.uqj(Holder171.ange(Me)), AnchorPointReader.tji(Holder171.ange(Me)), direction, ScaleCalculator2.alqk(Me) * DataTables.GetDouble(83), VectorBuilder.uan(VectorFromPointFactory.ual(AnchorPointReader.tji(Holder171.ange(Me))), VectorFromPointFactory.ual(PointReader.uqj(Holder171.ange(Me))))))
+        kkm.apqy(Me, ArrowGeometryFactory.aezy(PointReader.uqj(Holder171.GetValue(Me)), AnchorPointReader.tji(Holder171.GetValue(Me)), direction, ScaleCalculator2.alqk(Me) * DataTables.GetDouble(83), VectorBuilder.uan(VectorFromPointFactory.ual(AnchorPointReader.tji(Holder171.GetValue(Me))), VectorFromPointFactory.ual(PointReader.uqj(Holder171.GetValue(Me))))))
 
         DrawingAttributeSetter.afaa(kkn.apra(Me), NumberFormatter.ufj(SingletonHolder464.tag(isa.amga(Me), DataTables.GetInt(2))))
 
-        kko.aprc(Me, ArrowGeometryFactory.aezy(PointReader.uqj(Holder181.angy(Me)), AnchorPointReader.tji(Holder181.angy(Me)), direction, ScaleCalculator2.alqk(Me) * DataTables.GetDouble(83), VectorBuilder.uan(VectorFromPointFactory.ual(AnchorPointReader.tji(Holder181.angy(Me))), VectorFromPointFactory.ual(PointReader.uqj(Holder181.angy(Me))))))
+        kko.aprc(Me, ArrowGeometryFactory.aezy(PointReader.uqj(Holder181.GetCurve(Me)), AnchorPointReader.tji(Holder181.GetCurve(Me)), direction, ScaleCalculator2.alqk(Me) * DataTables.GetDouble(83), VectorBuilder.uan(VectorFromPointFactory.ual(AnchorPointReader.tji(Holder181.GetCurve(Me))), VectorFromPointFactory.ual(PointReader.uqj(Holder181.GetCurve(Me))))))
 
         DrawingAttributeSetter.afaa(kkp.apre(Me), NumberFormatter.ufj(SingletonHolder464.tag(isd.amgg(Me), DataTables.GetInt(2))))
 
@@ -210,7 +210,7 @@ Partial Public Class Last
 
             If If(hsj.akgu(Me), 1, 0) = DataTables.GetInt(0) Then
                 ' The angle is passed unnegated, the opposite of the matching primary-side call.
-                kkq.aprg(Me, DimensionFactory.aham(AnchorPointReader.tji(Holder187.anhk(Me)), direction, PlaneAxisGetter.xfi(PlaneFactory2.ulr()), ScaleCalculator2.alqk(Me) * DataTables.GetDouble(16), ixn.amra(Me), DataTables.GetDouble(49) * ScaleCalculator2.alqk(Me)))
+                kkq.aprg(Me, DimensionFactory.aham(AnchorPointReader.tji(Holder187.anhk(Me)), direction, PlaneAxisGetter.Normal(PlaneFactory2.ulr()), ScaleCalculator2.alqk(Me) * DataTables.GetDouble(16), ixn.amra(Me), DataTables.GetDouble(49) * ScaleCalculator2.alqk(Me)))
             Else
                 kkq.aprg(Me, DimensionFactory.aham(AnchorPointReader.tji(Holder187.anhk(Me)), direction, New Rhino.Geometry.Vector3d(VectorAxisClassifierA.vpc(axl.wri(Holder095.anai(Me))), DataTables.GetDouble(13), VectorAxisClassifierC.uuj(axl.wri(Holder095.anai(Me)))), ScaleCalculator2.alqk(Me) * DataTables.GetDouble(16), ixn.amra(Me), DataTables.GetDouble(49) * ScaleCalculator2.alqk(Me)))
             End If
@@ -228,7 +228,7 @@ Partial Public Class Last
             End If
 
             If If(hsj.akgu(Me), 1, 0) = DataTables.GetInt(0) Then
-                kks.aprk(Me, DimensionFactory.aham(AnchorPointReader.tji(Holder187.anhk(Me)), direction, PlaneAxisGetter.xfi(PlaneFactory2.ulr()), ScaleCalculator2.alqk(Me) * DataTables.GetDouble(16), ixp.amre(Me), DataTables.GetDouble(49) * ScaleCalculator2.alqk(Me)))
+                kks.aprk(Me, DimensionFactory.aham(AnchorPointReader.tji(Holder187.anhk(Me)), direction, PlaneAxisGetter.Normal(PlaneFactory2.ulr()), ScaleCalculator2.alqk(Me) * DataTables.GetDouble(16), ixp.amre(Me), DataTables.GetDouble(49) * ScaleCalculator2.alqk(Me)))
             Else
                 kks.aprk(Me, DimensionFactory.aham(AnchorPointReader.tji(Holder187.anhk(Me)), direction, New Rhino.Geometry.Vector3d(VectorAxisClassifierA.vpc(axl.wri(Holder095.anai(Me))), DataTables.GetDouble(13), VectorAxisClassifierC.uuj(axl.wri(Holder095.anai(Me)))), ScaleCalculator2.alqk(Me) * DataTables.GetDouble(16), ixp.amre(Me), DataTables.GetDouble(49) * ScaleCalculator2.alqk(Me)))
             End If
@@ -244,10 +244,10 @@ Partial Public Class Last
             ipm.amay(Me, DataTables.GetDouble(16))
         End If
 
-        CurveParameterFinder.uah(Holder083.amzk(Me), PointReader.uqj(Holder177.angq(Me)), curveParameter)
+        CurveParameterFinder.uah(Holder083.GetValue(Me), PointReader.uqj(Holder177.GetValue(Me)), curveParameter)
 
         ' The angle is negated here, the opposite of the primary side's curve-based dimension.
-        kku.apro(Me, DimensionFactory.aham(AnchorPointReader.tji(Holder177.angq(Me)), direction, NumberConverter.wvm(Holder083.amzk(Me), curveParameter), ScaleCalculator2.alqk(Me) * DataTables.GetDouble(16), -iwc.amoe(Me), DataTables.GetDouble(25) * ScaleCalculator2.alqk(Me)))
+        kku.apro(Me, DimensionFactory.aham(AnchorPointReader.tji(Holder177.GetValue(Me)), direction, NumberConverter.wvm(Holder083.GetValue(Me), curveParameter), ScaleCalculator2.alqk(Me) * DataTables.GetDouble(16), -iwc.amoe(Me), DataTables.GetDouble(25) * ScaleCalculator2.alqk(Me)))
 
         If (iwc.amoe(Me) = DataTables.GetDouble(16)) Then
             DrawingAttributeSetter.afaa(kkv.aprq(Me), TextFormatter3.uvn(IntFormatter.uvl(DataTables.GetInt(0)), StringTable.sus(78171)))

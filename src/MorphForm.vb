@@ -63,25 +63,25 @@ Public Class MorphForm
         Else
             lg.ttn(settings, False)
         End If
-        ko.tsd(settings, IntegerConverter.abpe(ValueTextBox1.Text))
-        kp.tsf(settings, IntegerConverter.abpe(ValueTextBox2.Text))
-        kq.tsh(settings, IntegerConverter.abpe(ValueTextBox3.Text))
+        ko.tsd(settings, IntegerConverter.ToInteger(ValueTextBox1.Text))
+        kp.tsf(settings, IntegerConverter.ToInteger(ValueTextBox2.Text))
+        kq.tsh(settings, IntegerConverter.ToInteger(ValueTextBox3.Text))
         ' The setters follow screen columns, not control numbers: ValueTextBox9, 8 and 7 share x
         ' positions with 4, 5 and 6. Keep each box paired with its setter when reordering.
-        kr.tsj(settings, IntegerConverter.abpe(ValueTextBox9.Text))
-        ks.tsl(settings, IntegerConverter.abpe(ValueTextBox8.Text))
-        kt.tsn(settings, IntegerConverter.abpe(ValueTextBox7.Text))
-        ku.tsp(settings, IntegerConverter.abpe(ValueTextBox4.Text))
-        kv.tsr(settings, IntegerConverter.abpe(ValueTextBox5.Text))
-        kw.tst(settings, IntegerConverter.abpe(ValueTextBox6.Text))
-        kx.tsv(settings, IntegerConverter.abpe(OptionTextBox1.Text))
-        ky.tsx(settings, IntegerConverter.abpe(OptionTextBox2.Text))
-        kz.tsz(settings, IntegerConverter.abpe(OptionTextBox5.Text))
-        la.ttb(settings, IntegerConverter.abpe(OptionTextBox4.Text))
-        lb.ttd(settings, IntegerConverter.abpe(OptionTextBox3.Text))
-        lc.ttf(settings, IntegerConverter.abpe(OptionTextBox8.Text))
-        ld.tth(settings, IntegerConverter.abpe(OptionTextBox7.Text))
-        le.ttj(settings, IntegerConverter.abpe(OptionTextBox6.Text))
+        kr.tsj(settings, IntegerConverter.ToInteger(ValueTextBox9.Text))
+        ks.tsl(settings, IntegerConverter.ToInteger(ValueTextBox8.Text))
+        kt.tsn(settings, IntegerConverter.ToInteger(ValueTextBox7.Text))
+        ku.tsp(settings, IntegerConverter.ToInteger(ValueTextBox4.Text))
+        kv.tsr(settings, IntegerConverter.ToInteger(ValueTextBox5.Text))
+        kw.tst(settings, IntegerConverter.ToInteger(ValueTextBox6.Text))
+        kx.tsv(settings, IntegerConverter.ToInteger(OptionTextBox1.Text))
+        ky.tsx(settings, IntegerConverter.ToInteger(OptionTextBox2.Text))
+        kz.tsz(settings, IntegerConverter.ToInteger(OptionTextBox5.Text))
+        la.ttb(settings, IntegerConverter.ToInteger(OptionTextBox4.Text))
+        lb.ttd(settings, IntegerConverter.ToInteger(OptionTextBox3.Text))
+        lc.ttf(settings, IntegerConverter.ToInteger(OptionTextBox8.Text))
+        ld.tth(settings, IntegerConverter.ToInteger(OptionTextBox7.Text))
+        le.ttj(settings, IntegerConverter.ToInteger(OptionTextBox6.Text))
         ' These two go through ValueConverter2 instead of IntegerConverter. They are read even
         ' while disabled, so their designer text is stored unless the user changed it.
         dpl.acbe(settings, ValueConverter2.abpi(OptionTextBox9.Text))
@@ -138,25 +138,25 @@ Public Class MorphForm
         ' Geometry is captured before the bpn.ybm call below and written back after it; moving
         ' either block across that call changes what gets restored. A slot stays Nothing when its
         ' source or converted result is Nothing, and the restore skips it.
-        If gq.tkm(currentBottom) IsNot Nothing AndAlso ShellHolder013.vdu(gq.tkm(currentBottom)) IsNot Nothing Then
-            bottomBrep = DirectCast(ShellHolder013.vdu(gq.tkm(currentBottom)), Brep)
+        If gq.tkm(currentBottom) IsNot Nothing AndAlso ShellHolder013.Duplicate(gq.tkm(currentBottom)) IsNot Nothing Then
+            bottomBrep = DirectCast(ShellHolder013.Duplicate(gq.tkm(currentBottom)), Brep)
         End If
-        If BrepConverter.ukn(currentInsert) IsNot Nothing AndAlso ShellHolder013.vdu(BrepConverter.ukn(currentInsert)) IsNot Nothing Then
+        If BrepConverter.ukn(currentInsert) IsNot Nothing AndAlso ShellHolder013.Duplicate(BrepConverter.ukn(currentInsert)) IsNot Nothing Then
             ' Unlike the other Brep slots, this keeps the getter's own result rather than the vdu
             ' result.
             insertBrep = BrepConverter.ukn(currentInsert)
         End If
-        If abh.uzf(currentLast) IsNot Nothing AndAlso ShellHolder013.vdu(abh.uzf(currentLast)) IsNot Nothing Then
-            lastBrep1 = DirectCast(pg.ubh(ShellHolder013.vdu(abh.uzf(currentLast))), Brep)
+        If abh.uzf(currentLast) IsNot Nothing AndAlso ShellHolder013.Duplicate(abh.uzf(currentLast)) IsNot Nothing Then
+            lastBrep1 = DirectCast(pg.ubh(ShellHolder013.Duplicate(abh.uzf(currentLast))), Brep)
         End If
-        If zt.uwd(currentLast) IsNot Nothing AndAlso ShellHolder013.vdu(zt.uwd(currentLast)) IsNot Nothing Then
-            lastBrep2 = DirectCast(pg.ubh(ShellHolder013.vdu(zt.uwd(currentLast))), Brep)
+        If zt.uwd(currentLast) IsNot Nothing AndAlso ShellHolder013.Duplicate(zt.uwd(currentLast)) IsNot Nothing Then
+            lastBrep2 = DirectCast(pg.ubh(ShellHolder013.Duplicate(zt.uwd(currentLast))), Brep)
         End If
-        If abj.uzj(currentLast) IsNot Nothing AndAlso ShellHolder013.vdu(abj.uzj(currentLast)) IsNot Nothing Then
-            lastBrep3 = DirectCast(pg.ubh(ShellHolder013.vdu(abj.uzj(currentLast))), Brep)
+        If abj.uzj(currentLast) IsNot Nothing AndAlso ShellHolder013.Duplicate(abj.uzj(currentLast)) IsNot Nothing Then
+            lastBrep3 = DirectCast(pg.ubh(ShellHolder013.Duplicate(abj.uzj(currentLast))), Brep)
         End If
-        If abi.uzh(currentLast) IsNot Nothing AndAlso ShellHolder013.vdu(abi.uzh(currentLast)) IsNot Nothing Then
-            lastBrep4 = DirectCast(pg.ubh(ShellHolder013.vdu(abi.uzh(currentLast))), Brep)
+        If abi.uzh(currentLast) IsNot Nothing AndAlso ShellHolder013.Duplicate(abi.uzh(currentLast)) IsNot Nothing Then
+            lastBrep4 = DirectCast(pg.ubh(ShellHolder013.Duplicate(abi.uzh(currentLast))), Brep)
         End If
         If uq.ulx(currentBottom) IsNot Nothing AndAlso pg.ubh(uq.ulx(currentBottom)) IsNot Nothing Then
             bottomSubD = DirectCast(pg.ubh(uq.ulx(currentBottom)), SubD)
@@ -192,22 +192,22 @@ Public Class MorphForm
         ' Each backup passes through vdu or ubh again here, so the setter receives that call's
         ' result, not the stored backup itself.
         If bottomBrep IsNot Nothing Then
-            uv.umh(currentBottom, DirectCast(ShellHolder013.vdu(bottomBrep), Brep))
+            uv.umh(currentBottom, DirectCast(ShellHolder013.Duplicate(bottomBrep), Brep))
         End If
         If insertBrep IsNot Nothing Then
-            ObjectAttacher.udx(currentInsert, DirectCast(ShellHolder013.vdu(insertBrep), Brep))
+            ObjectAttacher.Invoke(currentInsert, DirectCast(ShellHolder013.Duplicate(insertBrep), Brep))
         End If
         If lastBrep1 IsNot Nothing Then
-            qk.udl(currentLast, DirectCast(ShellHolder013.vdu(lastBrep1), Brep))
+            qk.udl(currentLast, DirectCast(ShellHolder013.Duplicate(lastBrep1), Brep))
         End If
         If lastBrep2 IsNot Nothing Then
-            qe.ucz(currentLast, DirectCast(ShellHolder013.vdu(lastBrep2), Brep))
+            qe.ucz(currentLast, DirectCast(ShellHolder013.Duplicate(lastBrep2), Brep))
         End If
         If lastBrep3 IsNot Nothing Then
-            qn.udr(currentLast, DirectCast(ShellHolder013.vdu(lastBrep3), Brep))
+            qn.udr(currentLast, DirectCast(ShellHolder013.Duplicate(lastBrep3), Brep))
         End If
         If lastBrep4 IsNot Nothing Then
-            qh.udf(currentLast, DirectCast(ShellHolder013.vdu(lastBrep4), Brep))
+            qh.udf(currentLast, DirectCast(ShellHolder013.Duplicate(lastBrep4), Brep))
         End If
         If bottomSubD IsNot Nothing Then
             xg.urd(currentBottom, DirectCast(pg.ubh(bottomSubD), SubD))

@@ -199,7 +199,7 @@ Public Class AddMetpad
         ' The x component scales with the foot value and is negated, so the shift grows with the
         ' foot.
         SurfaceSetter.tng(metpadCurve, New Vector3d(-ScaleCalculator.uyh(SingletonHolder479.tbk(SingletonHolder455.szo())) * IntTable.suz(33), IntTable.suz(13), IntTable.suz(13)))
-        extendedCurve = CurveConverter4.uef(CurveExtender.uyj(metpadCurve, CType(IntTable.suw(1), CurveEnd), IntTable.suz(0), CType(IntTable.suw(0), CurveExtensionStyle)))
+        extendedCurve = CurveConverter4.uef(CurveExtender.Extend(metpadCurve, CType(IntTable.suw(1), CurveEnd), IntTable.suz(0), CType(IntTable.suw(0), CurveExtensionStyle)))
         ' Only the first projected curve is used. An empty projection result makes this index
         ' fail.
         projectedCurve = aax.uyl(extendedCurve, BrepConverter.ukn(SingletonHolder457.szs(SingletonHolder455.szo())), NullVectorSource.tjs(), IntTable.suz(16))(IntTable.suw(0))
@@ -215,7 +215,7 @@ Public Class AddMetpad
 
         ' The insert value passed here is passed again to the lookup below before the Brep is
         ' attached.
-        DocumentObjects.uyp(DocumentAccess2.tle(doc), aay.uyn(SingletonHolder457.szs(SingletonHolder455.szo())), CType(metpadAttributes, ObjectAttributes), IntTable.suw(2) <> 0)
+        DocumentObjects.ModifyAttributes(DocumentAccess2.tle(doc), aay.uyn(SingletonHolder457.szs(SingletonHolder455.szo())), CType(metpadAttributes, ObjectAttributes), IntTable.suw(2) <> 0)
         ' Both scales come from the same foot value times different factors and serve only the
         ' message.
         firstScale = ScaleCalculator.uyh(SingletonHolder479.tbk(SingletonHolder455.szo())) * IntTable.suz(2)
@@ -233,7 +233,7 @@ Public Class AddMetpad
 
         ' The looked-up object is cast to Brep. Any other geometry gives Nothing to the attach
         ' call.
-        ObjectAttacher.udx(SingletonHolder457.szs(SingletonHolder455.szo()), TryCast(DimensionCaster.tmi(DimensionFactory2.ujj(DocumentAccess2.tle(doc), aay.uyn(SingletonHolder457.szs(SingletonHolder455.szo())))), Brep))
+        ObjectAttacher.Invoke(SingletonHolder457.szs(SingletonHolder455.szo()), TryCast(DimensionCaster.tmi(DimensionFactory2.ujj(DocumentAccess2.tle(doc), aay.uyn(SingletonHolder457.szs(SingletonHolder455.szo())))), Brep))
         DisplayRefresher.tyd(SingletonHolder531.tfk(doc), IntTable.suw(2) <> 0)
         SingletonHolder572.tio(SingletonHolder531.tfk(doc))
 

@@ -66,7 +66,7 @@ Namespace BrariRex
             target = component
             answer = CurveAnalyzer.uzd(target)
             PromptReader.vrk(StringTable.sus(30672), DataTables.GetInt(2) <> 0, StringTable.sus(30681), StringTable.sus(30684), answer)
-            ParameterApplier.wgo(target, answer)
+            ParameterApplier.Apply(target, answer)
 
             ' Captured before the prompt so the adjustments below run only when the check goes
             ' from off to on.
@@ -106,7 +106,7 @@ Namespace BrariRex
                 target = component
                 answer = CurveReader.whq(target)
                 PromptReader.vrk(StringTable.sus(30539), DataTables.GetInt(2) <> 0, StringTable.sus(30681), StringTable.sus(30684), answer)
-                CurveWriter.whs(target, answer)
+                CurveWriter.Apply(target, answer)
             End If
 
             Dim styleText As String
@@ -114,7 +114,7 @@ Namespace BrariRex
             styleText = CurveStyleReader.whu(target)
             ' The text prompt starts from the current style text, and the result is passed to whw.
             TextInput.tow(StringTable.sus(30342), DataTables.GetInt(0) <> 0, styleText)
-            ClipboardWriter.whw(target, styleText)
+            ClipboardWriter.Write(target, styleText)
 
             Return CType(DataTables.GetInt(0), Rhino.Commands.Result)
         End Function

@@ -183,7 +183,7 @@ Namespace BrariRex
                     markerAttributes = New ObjectAttributes()
                     ColorSourceSetter.wii(markerAttributes, CType(IntTable.suw(2), ObjectColorSource))
                     ObjectColorSetter.wim(markerAttributes, ColorProvider.wik())
-                    startMarkerId = ObjectAdder.wio(DocumentAccess2.tle(doc), startPoint, markerAttributes)
+                    startMarkerId = ObjectAdder.AddPoint(DocumentAccess2.tle(doc), startPoint, markerAttributes)
                     SingletonHolder572.tio(SingletonHolder531.tfk(doc))
                     ' confirmed is reset before each prompt, so an answer that leaves it untouched
                     ' yields the same preset every time.
@@ -197,12 +197,12 @@ Namespace BrariRex
                 Dim lineId As Guid
                 Do
                     ObjectPicker2.wig(doc, meshId, StringTable.sus(30992), IntTable.suw(0) <> 0, endPoint)
-                    endMarkerId = ObjectAdder.wio(DocumentAccess2.tle(doc), endPoint, markerAttributes)
+                    endMarkerId = ObjectAdder.AddPoint(DocumentAccess2.tle(doc), endPoint, markerAttributes)
                     ' The line runs from endPoint back to startPoint and is extended at both ends
                     ' by suz(38) while the user confirms.
                     directionLine = New Line(endPoint, startPoint)
-                    LineExtender.wiq(directionLine, IntTable.suz(38), IntTable.suz(38))
-                    lineId = LineAdder.vim(DocumentAccess2.tle(doc), directionLine, markerAttributes)
+                    LineExtender.Extend(directionLine, IntTable.suz(38), IntTable.suz(38))
+                    lineId = LineAdder.AddLine(DocumentAccess2.tle(doc), directionLine, markerAttributes)
                     SingletonHolder572.tio(SingletonHolder531.tfk(doc))
                     confirmed = IntTable.suw(2) <> 0
                     PromptReader.vrk(StringTable.sus(31198), IntTable.suw(0) <> 0, StringTable.sus(31024), StringTable.sus(30977), confirmed)
@@ -233,7 +233,7 @@ Namespace BrariRex
             Dim pointA, pointB, pointD, pointE, pointF As Point3d
             Do
                 If If(IsSurfaceRepresentable.why(currentDocument), 1, 0) = IntTable.suw(0) Then
-                    Dim outlineCurve As NurbsCurve = CType(CurveConverter3.tmk(OutlineCurveReader.ucp(currentDocument)), NurbsCurve)
+                    Dim outlineCurve As NurbsCurve = CType(CurveConverter3.tmk(OutlineCurveReader.Invoke(currentDocument)), NurbsCurve)
                     CurveDisposer.uvb(outlineCurve)
                     Dim railCurve As NurbsCurve = CType(CurveConverter3.tmk(RailCurveReader.wia(currentDocument)), NurbsCurve)
                     CurveDisposer.uvb(railCurve)
@@ -242,15 +242,15 @@ Namespace BrariRex
                     ' them is what gets measured.
                     CurveParameterFinder.uah(railCurve, PointReader.uqj(railCurve), railStartParam)
                     CurveParameterFinder.uah(railCurve, PointReader.uqj(outlineCurve), railEndParam)
-                    Dim railSegment As Curve = CurveTrimmer.uvf(railCurve, railStartParam, railEndParam)
+                    Dim railSegment As Curve = CurveTrimmer.Trim(railCurve, railStartParam, railEndParam)
                     ' Example: a rail piece of 30, an outline of 100 and PositionRatioReader.wrc /
                     ' suz(0) of 0.25 give 55, the distance along the rail where startPoint is
                     ' placed.
                     Dim railLength As Double = CurveLengthCalculator.ubb(railSegment) + CurveLengthCalculator.ubb(outlineCurve) * PositionRatioReader.wrc(currentDocument) / IntTable.suz(0)
                     startPoint = CurveParameterPoint.ubd(railCurve, railLength)
                     Dim sectionPlane As Plane = ElementPlaneReader.ueb(currentDocument)
-                    PlaneTranslator.wkm(sectionPlane, CurveFactory2.ucb(startPoint, AnchorPointReader.tji(GuideCurveReader.wre(currentDocument))))
-                    Dim intersections As Rhino.Geometry.Intersect.CurveIntersections = CurvePlaneIntersector.weu(CurveCollector.usd(currentDocument), sectionPlane, IntTable.suz(10))
+                    PlaneTranslator.Translate(sectionPlane, CurveFactory2.ucb(startPoint, AnchorPointReader.tji(GuideCurveReader.wre(currentDocument))))
+                    Dim intersections As Rhino.Geometry.Intersect.CurveIntersections = CurvePlaneIntersector.Intersect(CurveCollector.usd(currentDocument), sectionPlane, IntTable.suz(10))
                     Dim highPoint, lowPoint As Point3d
                     ' High and low are decided by Y, not Z. The section plane must cut the curves
                     ' at both indices read here.
@@ -269,7 +269,7 @@ Namespace BrariRex
 
                 If If(IsSurfaceRepresentable.why(currentDocument), 1, 0) = IntTable.suw(0) Then
                     Dim elementPlane As Plane = ElementPlaneReader.ueb(currentDocument)
-                    Dim xAxis As Vector3d = CrossProductCalculator.uap(FrameVectorCalc.ufd(elementPlane), TangentReader.wri(OutlineCurveReader.ucp(currentDocument)))
+                    Dim xAxis As Vector3d = CrossProductCalculator.uap(FrameVectorCalc.ufd(elementPlane), TangentReader.GetTangent(OutlineCurveReader.Invoke(currentDocument)))
                     If VectorAxisClassifierB.vpe(xAxis) < IntTable.suz(13) Then VectorNormalizer.van(xAxis)
                     Dim yAxis As Vector3d = CurveFactory2.ucb(startPoint, endPoint)
                     If VectorAxisClassifierC.uuj(yAxis) < IntTable.suz(13) Then VectorNormalizer.van(yAxis)
@@ -278,7 +278,7 @@ Namespace BrariRex
                     xAxis = CrossProductCalculator.uap(yAxis, CrossProductCalculator.uap(xAxis, yAxis))
                     If VectorAxisClassifierB.vpe(xAxis) < IntTable.suz(13) Then VectorNormalizer.van(xAxis)
                     jointPlane = New Plane(startPoint, xAxis, yAxis)
-                    PlaneRotator.wlc(jointPlane, RotationAngleReader.wrk(currentDocument), UnitVectorProvider.tki())
+                    PlaneRotator.Rotate(jointPlane, RotationAngleReader.Read(currentDocument), UnitVectorProvider.tki())
                 Else
                     Dim fallbackX As Vector3d = UnitVectorProvider.tki()
                     Dim fallbackY As Vector3d = CurveFactory2.ucb(startPoint, endPoint)
@@ -318,7 +318,7 @@ Namespace BrariRex
                         Else
                             depthPoint = depthHits(IntTable.suw(2))
                         End If
-                        surfaceOffset = DistanceCalculator.uax(depthPoint, startPoint)
+                        surfaceOffset = DistanceCalculator.Distance(depthPoint, startPoint)
                     Else
                         surfaceOffset = IntTable.suz(13)
                     End If
@@ -373,16 +373,16 @@ Namespace BrariRex
                         End If
                         CurveParameterFinder.uah(segment1, CurveParameterPoint.ubd(segment1, CurveLengthCalculator.ubb(segment1) - filletSize), paramA)
                         CurveParameterFinder.uah(segment2, CurveParameterPoint.ubd(segment1, filletSize), paramB)
-                        Dim fillet1 As NurbsCurve = ArcBuilder.wrw(CurveBlender.wru(segment1, segment2, filletSize, paramA, paramB))
+                        Dim fillet1 As NurbsCurve = ArcBuilder.ToNurbsCurve(CurveBlender.CreateFillet(segment1, segment2, filletSize, paramA, paramB))
                         CurveParameterFinder.uah(segment1, PointReader.uqj(segment1), paramA)
                         CurveParameterFinder.uah(segment1, PointReader.uqj(fillet1), paramB)
                         ' Trims run in corner order. trimmed2 is cut again after fillet2 is built
                         ' from it, and trimmed3 after fillet3, so each fillet must exist before
                         ' the next trim of the curve it blends.
-                        Dim trimmed1 As Curve = CurveTrimmer.uvf(segment1, paramA, paramB)
+                        Dim trimmed1 As Curve = CurveTrimmer.Trim(segment1, paramA, paramB)
                         CurveParameterFinder.uah(segment2, AnchorPointReader.tji(fillet1), paramA)
                         CurveParameterFinder.uah(segment2, AnchorPointReader.tji(segment2), paramB)
-                        Dim trimmed2 As Curve = CurveTrimmer.uvf(segment2, paramA, paramB)
+                        Dim trimmed2 As Curve = CurveTrimmer.Trim(segment2, paramA, paramB)
 
                         If CurveLengthCalculator.ubb(segment2) < CurveLengthCalculator.ubb(segment3) Then
                             filletSize = CurveLengthCalculator.ubb(segment2) * FilletRatioReader.wrs(currentDocument)
@@ -391,13 +391,13 @@ Namespace BrariRex
                         End If
                         CurveParameterFinder.uah(trimmed2, CurveParameterPoint.ubd(trimmed2, CurveLengthCalculator.ubb(trimmed2) - filletSize), paramA)
                         CurveParameterFinder.uah(segment3, CurveParameterPoint.ubd(trimmed2, filletSize), paramB)
-                        Dim fillet2 As NurbsCurve = ArcBuilder.wrw(CurveBlender.wru(trimmed2, segment3, filletSize, paramA, paramB))
+                        Dim fillet2 As NurbsCurve = ArcBuilder.ToNurbsCurve(CurveBlender.CreateFillet(trimmed2, segment3, filletSize, paramA, paramB))
                         CurveParameterFinder.uah(trimmed2, PointReader.uqj(trimmed2), paramA)
                         CurveParameterFinder.uah(trimmed2, PointReader.uqj(fillet2), paramB)
-                        trimmed2 = CurveTrimmer.uvf(trimmed2, paramA, paramB)
+                        trimmed2 = CurveTrimmer.Trim(trimmed2, paramA, paramB)
                         CurveParameterFinder.uah(segment3, AnchorPointReader.tji(fillet2), paramA)
                         CurveParameterFinder.uah(segment3, AnchorPointReader.tji(segment3), paramB)
-                        Dim trimmed3 As Curve = CurveTrimmer.uvf(segment3, paramA, paramB)
+                        Dim trimmed3 As Curve = CurveTrimmer.Trim(segment3, paramA, paramB)
 
                         If CurveLengthCalculator.ubb(segment3) < CurveLengthCalculator.ubb(segment4) Then
                             filletSize = CurveLengthCalculator.ubb(segment3) * FilletRatioReader.wrs(currentDocument)
@@ -406,13 +406,13 @@ Namespace BrariRex
                         End If
                         CurveParameterFinder.uah(trimmed3, CurveParameterPoint.ubd(trimmed3, CurveLengthCalculator.ubb(trimmed3) - filletSize), paramA)
                         CurveParameterFinder.uah(segment4, CurveParameterPoint.ubd(trimmed3, filletSize), paramB)
-                        Dim fillet3 As NurbsCurve = ArcBuilder.wrw(CurveBlender.wru(trimmed3, segment4, filletSize, paramA, paramB))
+                        Dim fillet3 As NurbsCurve = ArcBuilder.ToNurbsCurve(CurveBlender.CreateFillet(trimmed3, segment4, filletSize, paramA, paramB))
                         CurveParameterFinder.uah(trimmed3, PointReader.uqj(trimmed3), paramA)
                         CurveParameterFinder.uah(trimmed3, PointReader.uqj(fillet3), paramB)
-                        trimmed3 = CurveTrimmer.uvf(trimmed3, paramA, paramB)
+                        trimmed3 = CurveTrimmer.Trim(trimmed3, paramA, paramB)
                         CurveParameterFinder.uah(segment4, AnchorPointReader.tji(fillet3), paramA)
                         CurveParameterFinder.uah(segment4, AnchorPointReader.tji(segment4), paramB)
-                        Dim trimmed4 As Curve = CurveTrimmer.uvf(segment4, paramA, paramB)
+                        Dim trimmed4 As Curve = CurveTrimmer.Trim(segment4, paramA, paramB)
 
                         Dim mirroredEnd As Curve = CurveConverter3.tmk(trimmed4)
                         Dim mirror As Transform = ShellHolder017.vec(PlaneProviderA.wry())
@@ -420,8 +420,8 @@ Namespace BrariRex
                         ' The last corner blends trimmed4 with its own mirror across
                         ' PlaneProviderA.wry(), so the end fillet is symmetric about that plane.
                         ' It is then split on the same plane and only one half is kept.
-                        Dim endFillet As NurbsCurve = ArcBuilder.wrw(CurveBlender.wru(trimmed4, mirroredEnd, filletSize * IntTable.suz(1), IntTable.suz(13), IntTable.suz(13)))
-                        Dim splitParts As Curve() = CurveSplitter3.wsa(endFillet, New PlaneSurface(PlaneProviderA.wry(), New Interval(IntTable.suz(19), IntTable.suz(20)), New Interval(IntTable.suz(19), IntTable.suz(20))), IntTable.suz(16))
+                        Dim endFillet As NurbsCurve = ArcBuilder.ToNurbsCurve(CurveBlender.CreateFillet(trimmed4, mirroredEnd, filletSize * IntTable.suz(1), IntTable.suz(13), IntTable.suz(13)))
+                        Dim splitParts As Curve() = CurveSplitter3.Split(endFillet, New PlaneSurface(PlaneProviderA.wry(), New Interval(IntTable.suz(19), IntTable.suz(20)), New Interval(IntTable.suz(19), IntTable.suz(20))), IntTable.suz(16))
                         Dim halfFillet As NurbsCurve
                         ' The kept half is the split piece whose start point has the larger X. The
                         ' next line applies CurveDisposer.uvb when that half starts at a smaller X
@@ -434,7 +434,7 @@ Namespace BrariRex
                         If PointXReader2.tjk(PointReader.uqj(halfFillet)) < PointXReader2.tjk(AnchorPointReader.tji(halfFillet)) Then CurveDisposer.uvb(halfFillet)
                         CurveParameterFinder.uah(trimmed4, PointReader.uqj(trimmed4), paramA)
                         CurveParameterFinder.uah(trimmed4, PointReader.uqj(halfFillet), paramB)
-                        Dim trimmedEnd As Curve = CurveTrimmer.uvf(trimmed4, paramA, paramB)
+                        Dim trimmedEnd As Curve = CurveTrimmer.Trim(trimmed4, paramA, paramB)
 
                         ' Only the first curve the joiner returns is kept, so these pieces must
                         ' meet end to end; any further joined curves are dropped.
@@ -473,8 +473,8 @@ Namespace BrariRex
                         End If
                         ' This uses the same end-fillet rule as the first pass, but blends the
                         ' untrimmed segment4, since the simple profile has no corner fillets.
-                        Dim endFillet2 As NurbsCurve = ArcBuilder.wrw(CurveBlender.wru(segment4, mirroredSegment, filletSize2 * IntTable.suz(1), IntTable.suz(13), IntTable.suz(13)))
-                        Dim splitParts2 As Curve() = CurveSplitter3.wsa(endFillet2, New PlaneSurface(PlaneProviderA.wry(), New Interval(IntTable.suz(19), IntTable.suz(20)), New Interval(IntTable.suz(19), IntTable.suz(20))), IntTable.suz(16))
+                        Dim endFillet2 As NurbsCurve = ArcBuilder.ToNurbsCurve(CurveBlender.CreateFillet(segment4, mirroredSegment, filletSize2 * IntTable.suz(1), IntTable.suz(13), IntTable.suz(13)))
+                        Dim splitParts2 As Curve() = CurveSplitter3.Split(endFillet2, New PlaneSurface(PlaneProviderA.wry(), New Interval(IntTable.suz(19), IntTable.suz(20)), New Interval(IntTable.suz(19), IntTable.suz(20))), IntTable.suz(16))
                         Dim halfFillet2 As NurbsCurve
                         If PointXReader2.tjk(PointReader.uqj(splitParts2(IntTable.suw(0)))) > PointXReader2.tjk(PointReader.uqj(splitParts2(IntTable.suw(2)))) Then
                             halfFillet2 = CType(splitParts2(IntTable.suw(0)), NurbsCurve)
@@ -484,7 +484,7 @@ Namespace BrariRex
                         If PointXReader2.tjk(PointReader.uqj(halfFillet2)) < PointXReader2.tjk(AnchorPointReader.tji(halfFillet2)) Then CurveDisposer.uvb(halfFillet2)
                         CurveParameterFinder.uah(segment4, PointReader.uqj(segment4), paramC)
                         CurveParameterFinder.uah(segment4, PointReader.uqj(halfFillet2), paramD)
-                        Dim trimmedEnd2 As Curve = CurveTrimmer.uvf(segment4, paramC, paramD)
+                        Dim trimmedEnd2 As Curve = CurveTrimmer.Trim(segment4, paramC, paramD)
 
                         Dim simpleParts As Curve() = New Curve(IntTable.suw(1) - 1) {}
                         simpleParts(IntTable.suw(0)) = segment1
@@ -605,7 +605,7 @@ Namespace BrariRex
                 Dim shiftedPoint As Point3d = MidpointCalculator.ubz(planeOrigin, xDirection)
                 Dim upperPoint As Point3d = MidpointCalculator.ubz(shiftedPoint, NormalCalc.wjc(jointPlane))
                 Dim probeLine As New Line(shiftedPoint, upperPoint)
-                LineExtender.wiq(probeLine, IntTable.suz(110), IntTable.suz(110))
+                LineExtender.Extend(probeLine, IntTable.suz(110), IntTable.suz(110))
                 If If(CurveClassifier.tje(currentDocument), 1, 0) = IntTable.suw(0) Then
                     If If(FlagSettingsReader.tkq(SingletonHolder456.szq(SingletonHolder455.szo())), 1, 0) = IntTable.suw(0) Then
                         CurveSplitter4.tzv(CurveConverter2.tkc(probeLine), BrepReaderA.uwd(currentDocument), IntTable.suz(16), Nothing, probeHits)
@@ -628,9 +628,9 @@ Namespace BrariRex
                     topHit = probeHits(IntTable.suw(2))
                 End If
                 Dim normalLine As New Line(topHit, FrameVectorCalc.ufd(jointPlane))
-                LineExtender.wiq(normalLine, IntTable.suz(110), IntTable.suz(110))
+                LineExtender.Extend(normalLine, IntTable.suz(110), IntTable.suz(110))
                 ' Only the first intersection of the line through topHit with jointPlane is used.
-                Dim projectedPoint As Point3d = IntersectionPointReader.upn(CurveIntersectionAccess.upl(CurvePlaneIntersector.weu(CurveConverter2.tkc(normalLine), jointPlane, IntTable.suz(16)), IntTable.suw(0)))
+                Dim projectedPoint As Point3d = IntersectionPointReader.upn(CurveIntersectionAccess.upl(CurvePlaneIntersector.Intersect(CurveConverter2.tkc(normalLine), jointPlane, IntTable.suz(16)), IntTable.suw(0)))
                 Dim normalCheck As Vector3d = NormalCalc.wjc(jointPlane)
                 If VectorAxisClassifierC.uuj(normalCheck) > IntTable.suz(13) Then VectorNormalizer.van(normalCheck)
                 normalVector = NormalCalc.wjc(jointPlane)
@@ -641,13 +641,13 @@ Namespace BrariRex
                 ' 1, layer C 1 and surfaceOffset 0.5 give 8.5. If startPoint is 1.2 above
                 ' projectedPoint in Z, the lift becomes 9.7.
                 Dim totalHeight As Double = firstHeight + LayerHeightReaderA.wsg(currentDocument) + secondHeight + LayerHeightReaderB.wsi(currentDocument) + LayerHeightReaderC.wsk(currentDocument) + surfaceOffset
-                Dim dropDistance As Double = DistanceCalculator.uax(startPoint, projectedPoint)
+                Dim dropDistance As Double = DistanceCalculator.Distance(startPoint, projectedPoint)
                 If CoordinateZ.tjo(startPoint) > CoordinateZ.tjo(projectedPoint) Then totalHeight += dropDistance
                 Dim liftVector As Vector3d = VectorScaler3.ubx(totalHeight, normalVector)
                 basePoint = MidpointCalculator.ubz(projectedPoint, liftVector)
                 ' The joint plane itself moves by liftVector. Every later use of jointPlane
                 ' (depth, axis probe, hole placement) refers to the lifted plane.
-                PlaneTranslator.wkm(jointPlane, liftVector)
+                PlaneTranslator.Translate(jointPlane, liftVector)
                 ' By use, toLocal carries geometry drawn around r_Plane onto the lifted joint
                 ' plane in model space: the profile is tested against the model after toLocal.
                 ' toWorld brings model-space results back to the r_Plane frame, as with the screw
@@ -692,7 +692,7 @@ Namespace BrariRex
             ' The axis probe starts from the lifted plane's origin. Its lowest or first hit sets
             ' bottomPoint, which sets depth for every taper.
             Dim axisLine As New Line(PointFactory2.tka(jointPlane), VectorScaler3.ubx(IntTable.suz(21), normalVector))
-            LineExtender.wiq(axisLine, IntTable.suz(52), IntTable.suz(52))
+            LineExtender.Extend(axisLine, IntTable.suz(52), IntTable.suz(52))
             If If(IsSurfaceRepresentable.why(currentDocument), 1, 0) = IntTable.suw(0) Then
                 If If(FlagSettingsReader.tkq(SingletonHolder456.szq(SingletonHolder455.szo())), 1, 0) = IntTable.suw(0) Then
                     CurveSplitter4.tzv(CurveConverter2.tkc(axisLine), BrepArrayConverter.ucv(currentDocument), IntTable.suz(16), Nothing, axisHits)
@@ -725,7 +725,7 @@ Namespace BrariRex
 
             ' depth is the distance from the lifted origin to bottomPoint, less suz(111) times
             ' SingletonHolder468.tao divided by suz(112).
-            Dim depth As Double = LineLengthCalculator.uat(New Line(PointFactory2.tka(jointPlane), bottomPoint)) - IntTable.suz(111) * SingletonHolder468.tao(currentDocument) / IntTable.suz(112)
+            Dim depth As Double = LineLengthCalculator.GetLength(New Line(PointFactory2.tka(jointPlane), bottomPoint)) - IntTable.suz(111) * SingletonHolder468.tao(currentDocument) / IntTable.suz(112)
             Dim taperSlope As Double = AngleFunction.wss(IntTable.suz(113) / depth)
 
             ' The same two-stage taper is applied to four profiles: open, closed, and both
@@ -736,7 +736,7 @@ Namespace BrariRex
             ' must not be zero. Example: pointC at Y 4 plus an added amount of 1 gives 1.25,
             ' putting it at Y 5.
             Dim scale1 As Double = (PointYReader2.tjm(pointC) + SingletonHolder520.teo(taperAngle) * depth / IntTable.suz(1)) / PointYReader2.tjm(pointC)
-            Dim scaleXform As Transform = PlaneFactory.vjk(PlaneFactory2.ulr(), scale1, IntTable.suz(21), IntTable.suz(21))
+            Dim scaleXform As Transform = PlaneFactory.Scale(PlaneFactory2.ulr(), scale1, IntTable.suz(21), IntTable.suz(21))
             Dim scaledPoint As Point3d = TransformedPoint.wdk(pointC, scaleXform)
             BrepEditor.too(taperedCurve, scaleXform)
             SurfaceSetter.tng(taperedCurve, New Vector3d(IntTable.suz(13), IntTable.suz(13), -depth * IntTable.suz(28)))
@@ -744,7 +744,7 @@ Namespace BrariRex
             ' compound. scale2 is measured from scaledPoint for that reason.
             Dim taperedCurve2 As Curve = CurveConverter3.tmk(taperedCurve)
             Dim scale2 As Double = (PointYReader2.tjm(scaledPoint) + SingletonHolder520.teo(IntTable.suz(56) * taperFactor) * depth / IntTable.suz(1)) / PointYReader2.tjm(scaledPoint)
-            scaleXform = PlaneFactory.vjk(PlaneFactory2.ulr(), scale2, IntTable.suz(21), IntTable.suz(21))
+            scaleXform = PlaneFactory.Scale(PlaneFactory2.ulr(), scale2, IntTable.suz(21), IntTable.suz(21))
             BrepEditor.too(taperedCurve2, scaleXform)
             SurfaceSetter.tng(taperedCurve2, New Vector3d(IntTable.suz(13), IntTable.suz(13), -depth / IntTable.suz(1) * IntTable.suz(56)))
             Dim loftCurves1 As Curve() = New Curve(IntTable.suw(1) - 1) {}
@@ -753,12 +753,12 @@ Namespace BrariRex
             ' end sections.
             loftCurves1(IntTable.suw(2)) = CurveTweener.wsu(openProfile, taperedCurve, IntTable.suw(2))(IntTable.suw(0))
             loftCurves1(IntTable.suw(4)) = taperedCurve
-            Dim loftA As Brep = LoftBuilder.wjy(loftCurves1, UnsetPointProvider.wjw(), UnsetPointProvider.wjw(), CType(IntTable.suw(1), LoftType), IntTable.suw(0) <> 0)(IntTable.suw(0))
+            Dim loftA As Brep = LoftBuilder.wjy(loftCurves1, UnsetPointProvider.GetPoint(), UnsetPointProvider.GetPoint(), CType(IntTable.suw(1), LoftType), IntTable.suw(0) <> 0)(IntTable.suw(0))
             Dim loftCurves2 As Curve() = New Curve(IntTable.suw(1) - 1) {}
             loftCurves2(IntTable.suw(0)) = taperedCurve
             loftCurves2(IntTable.suw(2)) = CurveTweener.wsu(taperedCurve, taperedCurve2, IntTable.suw(2))(IntTable.suw(0))
             loftCurves2(IntTable.suw(4)) = taperedCurve2
-            Dim loftB As Brep = LoftBuilder.wjy(loftCurves2, UnsetPointProvider.wjw(), UnsetPointProvider.wjw(), CType(IntTable.suw(1), LoftType), IntTable.suw(0) <> 0)(IntTable.suw(0))
+            Dim loftB As Brep = LoftBuilder.wjy(loftCurves2, UnsetPointProvider.GetPoint(), UnsetPointProvider.GetPoint(), CType(IntTable.suw(1), LoftType), IntTable.suw(0) <> 0)(IntTable.suw(0))
             Dim joinParts1 As Brep() = New Brep(IntTable.suw(4) - 1) {}
             joinParts1(IntTable.suw(0)) = loftA
             joinParts1(IntTable.suw(2)) = loftB
@@ -769,25 +769,25 @@ Namespace BrariRex
 
             Dim closedTaper As Curve = CurveConverter3.tmk(closedProfile)
             scale1 = (PointYReader2.tjm(pointC) + SingletonHolder520.teo(taperAngle) * depth / IntTable.suz(1)) / PointYReader2.tjm(pointC)
-            scaleXform = PlaneFactory.vjk(PlaneFactory2.ulr(), scale1, IntTable.suz(21), IntTable.suz(21))
+            scaleXform = PlaneFactory.Scale(PlaneFactory2.ulr(), scale1, IntTable.suz(21), IntTable.suz(21))
             scaledPoint = TransformedPoint.wdk(pointC, scaleXform)
             BrepEditor.too(closedTaper, scaleXform)
             SurfaceSetter.tng(closedTaper, New Vector3d(IntTable.suz(13), IntTable.suz(13), -depth * IntTable.suz(28)))
             Dim closedTaper2 As Curve = CurveConverter3.tmk(closedTaper)
             scale2 = (PointYReader2.tjm(scaledPoint) + SingletonHolder520.teo(IntTable.suz(56) * taperFactor) * depth / IntTable.suz(1)) / PointYReader2.tjm(scaledPoint)
-            scaleXform = PlaneFactory.vjk(PlaneFactory2.ulr(), scale2, IntTable.suz(21), IntTable.suz(21))
+            scaleXform = PlaneFactory.Scale(PlaneFactory2.ulr(), scale2, IntTable.suz(21), IntTable.suz(21))
             BrepEditor.too(closedTaper2, scaleXform)
             SurfaceSetter.tng(closedTaper2, New Vector3d(IntTable.suz(13), IntTable.suz(13), -depth / IntTable.suz(1) * IntTable.suz(56)))
             Dim loftCurves3 As Curve() = New Curve(IntTable.suw(1) - 1) {}
             loftCurves3(IntTable.suw(0)) = closedProfile
             loftCurves3(IntTable.suw(2)) = CurveTweener.wsu(closedProfile, closedTaper, IntTable.suw(2))(IntTable.suw(0))
             loftCurves3(IntTable.suw(4)) = closedTaper
-            Dim loftC As Brep = LoftBuilder.wjy(loftCurves3, UnsetPointProvider.wjw(), UnsetPointProvider.wjw(), CType(IntTable.suw(1), LoftType), IntTable.suw(0) <> 0)(IntTable.suw(0))
+            Dim loftC As Brep = LoftBuilder.wjy(loftCurves3, UnsetPointProvider.GetPoint(), UnsetPointProvider.GetPoint(), CType(IntTable.suw(1), LoftType), IntTable.suw(0) <> 0)(IntTable.suw(0))
             Dim loftCurves4 As Curve() = New Curve(IntTable.suw(1) - 1) {}
             loftCurves4(IntTable.suw(0)) = closedTaper
             loftCurves4(IntTable.suw(2)) = CurveTweener.wsu(closedTaper, closedTaper2, IntTable.suw(2))(IntTable.suw(0))
             loftCurves4(IntTable.suw(4)) = closedTaper2
-            Dim loftD As Brep = LoftBuilder.wjy(loftCurves4, UnsetPointProvider.wjw(), UnsetPointProvider.wjw(), CType(IntTable.suw(1), LoftType), IntTable.suw(0) <> 0)(IntTable.suw(0))
+            Dim loftD As Brep = LoftBuilder.wjy(loftCurves4, UnsetPointProvider.GetPoint(), UnsetPointProvider.GetPoint(), CType(IntTable.suw(1), LoftType), IntTable.suw(0) <> 0)(IntTable.suw(0))
             Dim joinParts2 As Brep() = New Brep(IntTable.suw(4) - 1) {}
             joinParts2(IntTable.suw(0)) = loftC
             joinParts2(IntTable.suw(2)) = loftD
@@ -799,10 +799,10 @@ Namespace BrariRex
             ' OriginProvider.tom() toward Y suz(110) and toward Y suz(65). splitHalfB later cuts
             ' the upper part and splitHalfA the lower part.
             Dim planeBrep As Brep = PlaneSurfaceFactory.wja(New PlaneSurface(cutPlane, New Interval(IntTable.suz(65), IntTable.suz(110)), New Interval(IntTable.suz(65), IntTable.suz(110))))
-            Dim firstFace As BrepFace = FaceIndexer.tjy(FaceListReader.tjw(planeBrep), IntTable.suw(0))
-            Dim splitHalfA As Brep = FaceSplitter.tke(firstFace, CurveConverter2.tkc(New Line(OriginProvider.tom(), New Point3d(IntTable.suz(13), IntTable.suz(110), IntTable.suz(13)))), IntTable.suw(2) <> 0)
-            Dim secondFace As BrepFace = FaceIndexer.tjy(FaceListReader.tjw(planeBrep), IntTable.suw(0))
-            Dim splitHalfB As Brep = FaceSplitter.tke(secondFace, CurveConverter2.tkc(New Line(OriginProvider.tom(), New Point3d(IntTable.suz(13), IntTable.suz(65), IntTable.suz(13)))), IntTable.suw(2) <> 0)
+            Dim firstFace As BrepFace = FaceIndexer.tjy(FaceListReader.GetFaces(planeBrep), IntTable.suw(0))
+            Dim splitHalfA As Brep = FaceSplitter.Split(firstFace, CurveConverter2.tkc(New Line(OriginProvider.tom(), New Point3d(IntTable.suz(13), IntTable.suz(110), IntTable.suz(13)))), IntTable.suw(2) <> 0)
+            Dim secondFace As BrepFace = FaceIndexer.tjy(FaceListReader.GetFaces(planeBrep), IntTable.suw(0))
+            Dim splitHalfB As Brep = FaceSplitter.Split(secondFace, CurveConverter2.tkc(New Line(OriginProvider.tom(), New Point3d(IntTable.suz(13), IntTable.suz(65), IntTable.suz(13)))), IntTable.suw(2) <> 0)
 
             Dim slotCorner1 As New Point3d(PointXReader2.tjk(pointC) - HoleOffsetXReader.wsw(currentDocument), PointYReader2.tjm(pointC) + HoleOffsetYReader.wsy(currentDocument), IntTable.suz(13))
             ' CurveAnalyzer.uzd negates X for the slot corners and the screw point, moves the
@@ -856,7 +856,7 @@ Namespace BrariRex
                 Next
             End If
 
-            Dim screwLength As Double = DistanceCalculator.uax(PointReader.uqj(screwLine), screwBottom)
+            Dim screwLength As Double = DistanceCalculator.Distance(PointReader.uqj(screwLine), screwBottom)
             Dim screwDepth As Double = screwLength - ScrewDepthReader.wtg(currentDocument)
             If screwDepth < IntTable.suz(13) Then screwDepth = IntTable.suz(13)
             Dim screwCenter As Point3d = CurveParameterPoint.ubd(screwLine, screwDepth)
@@ -886,58 +886,58 @@ Namespace BrariRex
 
             ' The offset is minus the wall thickness, on the side of the point at X suz(51). The
             ' offset curve then takes the same taper as the solid.
-            Dim offsetCurves As Curve() = CurveOffsetHelper.utf(openProfile, New Point3d(IntTable.suz(51), IntTable.suz(13), IntTable.suz(13)), NullVectorSource.tjs(), -WallThicknessReader.wse(currentDocument), IntTable.suz(16), CType(IntTable.suw(4), CurveOffsetCornerStyle))
+            Dim offsetCurves As Curve() = CurveOffsetHelper.Offset(openProfile, New Point3d(IntTable.suz(51), IntTable.suz(13), IntTable.suz(13)), NullVectorSource.tjs(), -WallThicknessReader.wse(currentDocument), IntTable.suz(16), CType(IntTable.suw(4), CurveOffsetCornerStyle))
             Dim offsetOpen As NurbsCurve = CurveConverter4.uef(CurveArrayJoiner.uvh(offsetCurves)(IntTable.suw(0)))
             Dim offsetTaper As Curve = CurveConverter3.tmk(offsetOpen)
             scale1 = (PointYReader2.tjm(pointC) + SingletonHolder520.teo(taperAngle) * depth / IntTable.suz(1)) / PointYReader2.tjm(pointC)
-            scaleXform = PlaneFactory.vjk(PlaneFactory2.ulr(), scale1, IntTable.suz(21), IntTable.suz(21))
+            scaleXform = PlaneFactory.Scale(PlaneFactory2.ulr(), scale1, IntTable.suz(21), IntTable.suz(21))
             scaledPoint = TransformedPoint.wdk(pointC, scaleXform)
             BrepEditor.too(offsetTaper, scaleXform)
             SurfaceSetter.tng(offsetTaper, New Vector3d(IntTable.suz(13), IntTable.suz(13), -depth * IntTable.suz(28)))
             Dim offsetTaper2 As Curve = CurveConverter3.tmk(offsetTaper)
             scale2 = (PointYReader2.tjm(scaledPoint) + SingletonHolder520.teo(IntTable.suz(56) * taperFactor) * depth / IntTable.suz(1)) / PointYReader2.tjm(scaledPoint)
-            scaleXform = PlaneFactory.vjk(PlaneFactory2.ulr(), scale2, IntTable.suz(21), IntTable.suz(21))
+            scaleXform = PlaneFactory.Scale(PlaneFactory2.ulr(), scale2, IntTable.suz(21), IntTable.suz(21))
             BrepEditor.too(offsetTaper2, scaleXform)
             SurfaceSetter.tng(offsetTaper2, New Vector3d(IntTable.suz(13), IntTable.suz(13), -depth / IntTable.suz(1) * IntTable.suz(56)))
             Dim loftCurves5 As Curve() = New Curve(IntTable.suw(1) - 1) {}
             loftCurves5(IntTable.suw(0)) = offsetOpen
             loftCurves5(IntTable.suw(2)) = CurveTweener.wsu(offsetOpen, offsetTaper, IntTable.suw(2))(IntTable.suw(0))
             loftCurves5(IntTable.suw(4)) = offsetTaper
-            loftA = LoftBuilder.wjy(loftCurves5, UnsetPointProvider.wjw(), UnsetPointProvider.wjw(), CType(IntTable.suw(1), LoftType), IntTable.suw(0) <> 0)(IntTable.suw(0))
+            loftA = LoftBuilder.wjy(loftCurves5, UnsetPointProvider.GetPoint(), UnsetPointProvider.GetPoint(), CType(IntTable.suw(1), LoftType), IntTable.suw(0) <> 0)(IntTable.suw(0))
             Dim loftCurves6 As Curve() = New Curve(IntTable.suw(1) - 1) {}
             loftCurves6(IntTable.suw(0)) = offsetTaper
             loftCurves6(IntTable.suw(2)) = CurveTweener.wsu(offsetTaper, offsetTaper2, IntTable.suw(2))(IntTable.suw(0))
             loftCurves6(IntTable.suw(4)) = offsetTaper2
-            loftB = LoftBuilder.wjy(loftCurves6, UnsetPointProvider.wjw(), UnsetPointProvider.wjw(), CType(IntTable.suw(1), LoftType), IntTable.suw(0) <> 0)(IntTable.suw(0))
+            loftB = LoftBuilder.wjy(loftCurves6, UnsetPointProvider.GetPoint(), UnsetPointProvider.GetPoint(), CType(IntTable.suw(1), LoftType), IntTable.suw(0) <> 0)(IntTable.suw(0))
             Dim joinParts3 As Brep() = New Brep(IntTable.suw(4) - 1) {}
             joinParts3(IntTable.suw(0)) = loftA
             joinParts3(IntTable.suw(2)) = loftB
             Dim openShell As Brep = BrepJoiner.wes(joinParts3, IntTable.suz(16))(IntTable.suw(0))
             openShell = BrepCapper.tnm(openShell, IntTable.suz(21))
 
-            Dim offsetCurves2 As Curve() = CurveOffsetHelper.utf(closedProfile, New Point3d(IntTable.suz(51), IntTable.suz(13), IntTable.suz(13)), NullVectorSource.tjs(), -WallThicknessReader.wse(currentDocument), IntTable.suz(16), CType(IntTable.suw(4), CurveOffsetCornerStyle))
+            Dim offsetCurves2 As Curve() = CurveOffsetHelper.Offset(closedProfile, New Point3d(IntTable.suz(51), IntTable.suz(13), IntTable.suz(13)), NullVectorSource.tjs(), -WallThicknessReader.wse(currentDocument), IntTable.suz(16), CType(IntTable.suw(4), CurveOffsetCornerStyle))
             Dim offsetClosed As NurbsCurve = CurveConverter4.uef(CurveArrayJoiner.uvh(offsetCurves2)(IntTable.suw(0)))
             Dim closedOffsetTaper As Curve = CurveConverter3.tmk(offsetClosed)
             scale1 = (PointYReader2.tjm(pointC) + SingletonHolder520.teo(taperAngle) * depth / IntTable.suz(1)) / PointYReader2.tjm(pointC)
-            scaleXform = PlaneFactory.vjk(PlaneFactory2.ulr(), scale1, IntTable.suz(21), IntTable.suz(21))
+            scaleXform = PlaneFactory.Scale(PlaneFactory2.ulr(), scale1, IntTable.suz(21), IntTable.suz(21))
             scaledPoint = TransformedPoint.wdk(pointC, scaleXform)
             BrepEditor.too(closedOffsetTaper, scaleXform)
             SurfaceSetter.tng(closedOffsetTaper, New Vector3d(IntTable.suz(13), IntTable.suz(13), -depth * IntTable.suz(28)))
             Dim closedOffsetTaper2 As Curve = CurveConverter3.tmk(closedOffsetTaper)
             scale2 = (PointYReader2.tjm(scaledPoint) + SingletonHolder520.teo(IntTable.suz(56) * taperFactor) * depth / IntTable.suz(1)) / PointYReader2.tjm(scaledPoint)
-            scaleXform = PlaneFactory.vjk(PlaneFactory2.ulr(), scale2, IntTable.suz(21), IntTable.suz(21))
+            scaleXform = PlaneFactory.Scale(PlaneFactory2.ulr(), scale2, IntTable.suz(21), IntTable.suz(21))
             BrepEditor.too(closedOffsetTaper2, scaleXform)
             SurfaceSetter.tng(closedOffsetTaper2, New Vector3d(IntTable.suz(13), IntTable.suz(13), -depth / IntTable.suz(1) * IntTable.suz(56)))
             Dim loftCurves7 As Curve() = New Curve(IntTable.suw(1) - 1) {}
             loftCurves7(IntTable.suw(0)) = offsetClosed
             loftCurves7(IntTable.suw(2)) = CurveTweener.wsu(offsetClosed, closedOffsetTaper, IntTable.suw(2))(IntTable.suw(0))
             loftCurves7(IntTable.suw(4)) = closedOffsetTaper
-            loftC = LoftBuilder.wjy(loftCurves7, UnsetPointProvider.wjw(), UnsetPointProvider.wjw(), CType(IntTable.suw(1), LoftType), IntTable.suw(0) <> 0)(IntTable.suw(0))
+            loftC = LoftBuilder.wjy(loftCurves7, UnsetPointProvider.GetPoint(), UnsetPointProvider.GetPoint(), CType(IntTable.suw(1), LoftType), IntTable.suw(0) <> 0)(IntTable.suw(0))
             Dim loftCurves8 As Curve() = New Curve(IntTable.suw(1) - 1) {}
             loftCurves8(IntTable.suw(0)) = closedOffsetTaper
             loftCurves8(IntTable.suw(2)) = CurveTweener.wsu(closedOffsetTaper, closedOffsetTaper2, IntTable.suw(2))(IntTable.suw(0))
             loftCurves8(IntTable.suw(4)) = closedOffsetTaper2
-            loftD = LoftBuilder.wjy(loftCurves8, UnsetPointProvider.wjw(), UnsetPointProvider.wjw(), CType(IntTable.suw(1), LoftType), IntTable.suw(0) <> 0)(IntTable.suw(0))
+            loftD = LoftBuilder.wjy(loftCurves8, UnsetPointProvider.GetPoint(), UnsetPointProvider.GetPoint(), CType(IntTable.suw(1), LoftType), IntTable.suw(0) <> 0)(IntTable.suw(0))
             Dim joinParts4 As Brep() = New Brep(IntTable.suw(4) - 1) {}
             joinParts4(IntTable.suw(0)) = loftC
             joinParts4(IntTable.suw(2)) = loftD
@@ -947,7 +947,7 @@ Namespace BrariRex
             Dim pinSolid As Brep
             If If(DoubleSidedFlag.wrm(currentDocument), 1, 0) = IntTable.suw(0) Then
                 Dim pinCenter As New Point3d(IntTable.suz(13), innerOffset, CoordinateZ.tjo(PointFactory2.tka(r_Plane)) + IntTable.suz(53))
-                Dim pinCurve As NurbsCurve = CircleCurveConverter.wju(New Circle(pinCenter, PinRadiusReader.wtq(currentDocument)))
+                Dim pinCurve As NurbsCurve = CircleCurveConverter.ToNurbs(New Circle(pinCenter, PinRadiusReader.wtq(currentDocument)))
                 ' The two pin branches differ only in extrusion length: suw(0) − extrudeLength −
                 ' suw(11) in one and suz(114) in the other.
                 pinSolid = BrepSelector2.tju(SurfaceExtruder.tnk(pinCurve, New Vector3d(IntTable.suz(13), IntTable.suz(13), CDbl(IntTable.suw(0) - extrudeLength - IntTable.suw(11)))))
@@ -955,14 +955,14 @@ Namespace BrariRex
                 SurfaceSetter.tng(pinSolid, New Vector3d(IntTable.suz(13), IntTable.suz(13), IntTable.suz(53)))
             Else
                 Dim pinCenter As New Point3d(IntTable.suz(13), innerOffset, CoordinateZ.tjo(PointFactory2.tka(r_Plane)) + IntTable.suz(53))
-                Dim pinCurve As NurbsCurve = CircleCurveConverter.wju(New Circle(pinCenter, PinRadiusReader.wtq(currentDocument)))
+                Dim pinCurve As NurbsCurve = CircleCurveConverter.ToNurbs(New Circle(pinCenter, PinRadiusReader.wtq(currentDocument)))
                 pinSolid = BrepSelector2.tju(SurfaceExtruder.tnk(pinCurve, New Vector3d(IntTable.suz(13), IntTable.suz(13), IntTable.suz(114))))
                 pinSolid = BrepCapper.tnm(pinSolid, IntTable.suz(21))
                 SurfaceSetter.tng(pinSolid, New Vector3d(IntTable.suz(13), IntTable.suz(13), IntTable.suz(53)))
             End If
 
             Dim outletCenter As New Point3d(IntTable.suz(13), -outerOffset, CoordinateZ.tjo(PointFactory2.tka(r_Plane)) + IntTable.suz(53))
-            Dim outletCurve As NurbsCurve = CircleCurveConverter.wju(New Circle(outletCenter, SecondPinRadiusReader.wts(currentDocument)))
+            Dim outletCurve As NurbsCurve = CircleCurveConverter.ToNurbs(New Circle(outletCenter, SecondPinRadiusReader.wts(currentDocument)))
             Dim outletSolid As Brep = BrepSelector2.tju(SurfaceExtruder.tnk(outletCurve, New Vector3d(IntTable.suz(13), IntTable.suz(13), CDbl(IntTable.suw(0) - extrudeLength - IntTable.suw(11)))))
             outletSolid = BrepCapper.tnm(outletSolid, IntTable.suz(21))
             SurfaceSetter.tng(outletSolid, New Vector3d(IntTable.suz(13), IntTable.suz(13), IntTable.suz(53)))
@@ -985,8 +985,8 @@ Namespace BrariRex
             Dim wedge As Brep = BrepSelector2.tju(CurveExtruder.wtu(wedgeCurve, baseHeight + IntTable.suz(0), IntTable.suw(2) <> 0))
             SurfaceSetter.tng(wedge, New Vector3d(IntTable.suz(13), IntTable.suz(13), IntTable.suz(51)))
             Dim wedgePlane As New Plane(tipPoint, NullVectorSource.tjs())
-            Dim wedgeBox As Brep = BoxBrepConverter.toq(New Box(wedgePlane, New Interval(IntTable.suz(51), IntTable.suz(0)), New Interval(IntTable.suz(13), IntTable.suz(0)), New Interval(IntTable.suz(51), IntTable.suz(13))))
-            BrepRotator.tkk(wedgeBox, IntTable.suz(115), DefaultPlaneFactory.upf(), tipPoint)
+            Dim wedgeBox As Brep = BoxBrepConverter.ToBrep(New Box(wedgePlane, New Interval(IntTable.suz(51), IntTable.suz(0)), New Interval(IntTable.suz(13), IntTable.suz(0)), New Interval(IntTable.suz(51), IntTable.suz(13))))
+            BrepRotator.Rotate(wedgeBox, IntTable.suz(115), DefaultPlaneFactory.upf(), tipPoint)
             Dim cutters As List(Of Brep) = BrepListFactory.usj()
             BrepListAdder.usr(cutters, wedgeBox)
             ' The box is rotated about tipPoint by suz(115) before subtraction, so it clips the
@@ -1030,7 +1030,7 @@ Namespace BrariRex
 
             Dim arcCenter As New Point3d(IntTable.suz(13), innerOffset, CoordinateZ.tjo(PointFactory2.tka(r_Plane)))
             Dim arcCircle As New Circle(arcCenter, firstRadius)
-            Dim arcCurve As NurbsCurve = ArcBuilder.wrw(New Arc(arcCircle, New Interval(IntTable.suz(13), IntTable.suz(31))))
+            Dim arcCurve As NurbsCurve = ArcBuilder.ToNurbsCurve(New Arc(arcCircle, New Interval(IntTable.suz(13), IntTable.suz(31))))
             arcCurve = CurveOffsetter.tmw(arcCurve, IntTable.suw(16), IntTable.suw(1), IntTable.suw(2) <> 0)
             Dim arcLeg1 As NurbsCurve = CurveConverter2.tkc(New Line(AnchorPointReader.tji(arcCurve), New Point3d(PointXReader2.tjk(AnchorPointReader.tji(arcCurve)), PointYReader2.tjm(AnchorPointReader.tji(arcCurve)) - IntTable.suz(64), CoordinateZ.tjo(AnchorPointReader.tji(arcCurve)))))
             Dim arcLeg2 As NurbsCurve = CurveConverter2.tkc(New Line(PointReader.uqj(arcCurve), New Point3d(PointXReader2.tjk(PointReader.uqj(arcCurve)), PointYReader2.tjm(PointReader.uqj(arcCurve)) - IntTable.suz(64), CoordinateZ.tjo(PointReader.uqj(arcCurve)))))
@@ -1078,7 +1078,7 @@ Namespace BrariRex
             ' secondHeight. These match the terms in totalHeight.
             Dim secondArcCenter As New Point3d(IntTable.suz(13), innerOffset, CoordinateZ.tjo(PointFactory2.tka(r_Plane)) + firstHeight + LayerHeightReaderA.wsg(currentDocument))
             Dim secondArcCircle As New Circle(secondArcCenter, secondRadius)
-            Dim secondArc As NurbsCurve = ArcBuilder.wrw(New Arc(secondArcCircle, New Interval(IntTable.suz(13), IntTable.suz(31))))
+            Dim secondArc As NurbsCurve = ArcBuilder.ToNurbsCurve(New Arc(secondArcCircle, New Interval(IntTable.suz(13), IntTable.suz(31))))
             Dim secondLeg1 As NurbsCurve = CurveConverter2.tkc(New Line(AnchorPointReader.tji(secondArc), New Point3d(PointXReader2.tjk(AnchorPointReader.tji(secondArc)), PointYReader2.tjm(AnchorPointReader.tji(secondArc)) - IntTable.suz(64), CoordinateZ.tjo(AnchorPointReader.tji(secondArc)))))
             Dim secondLeg2 As NurbsCurve = CurveConverter2.tkc(New Line(PointReader.uqj(secondArc), New Point3d(PointXReader2.tjk(PointReader.uqj(secondArc)), PointYReader2.tjm(PointReader.uqj(secondArc)) - IntTable.suz(64), CoordinateZ.tjo(PointReader.uqj(secondArc)))))
             Dim secondBase As NurbsCurve = CurveConverter2.tkc(New Line(AnchorPointReader.tji(secondLeg1), AnchorPointReader.tji(secondLeg2)))
@@ -1095,7 +1095,7 @@ Namespace BrariRex
 
             Dim thirdArcCenter As New Point3d(IntTable.suz(13), innerOffset, CoordinateZ.tjo(PointFactory2.tka(r_Plane)) + firstHeight + LayerHeightReaderA.wsg(currentDocument) + secondHeight)
             Dim thirdArcCircle As New Circle(thirdArcCenter, TopRadiusReader.wue(currentDocument))
-            Dim thirdArc As NurbsCurve = ArcBuilder.wrw(New Arc(thirdArcCircle, New Interval(IntTable.suz(13), IntTable.suz(31))))
+            Dim thirdArc As NurbsCurve = ArcBuilder.ToNurbsCurve(New Arc(thirdArcCircle, New Interval(IntTable.suz(13), IntTable.suz(31))))
             Dim thirdLeg1 As NurbsCurve = CurveConverter2.tkc(New Line(AnchorPointReader.tji(thirdArc), New Point3d(PointXReader2.tjk(AnchorPointReader.tji(thirdArc)), PointYReader2.tjm(AnchorPointReader.tji(thirdArc)) - IntTable.suz(64), CoordinateZ.tjo(AnchorPointReader.tji(thirdArc)))))
             Dim thirdLeg2 As NurbsCurve = CurveConverter2.tkc(New Line(PointReader.uqj(thirdArc), New Point3d(PointXReader2.tjk(PointReader.uqj(thirdArc)), PointYReader2.tjm(PointReader.uqj(thirdArc)) - IntTable.suz(64), CoordinateZ.tjo(PointReader.uqj(thirdArc)))))
             Dim thirdBase As NurbsCurve = CurveConverter2.tkc(New Line(AnchorPointReader.tji(thirdLeg1), AnchorPointReader.tji(thirdLeg2)))
@@ -1124,7 +1124,7 @@ Namespace BrariRex
             SurfaceSetter.tng(railHole, VectorScaler3.ubx(IntTable.suz(65), NormalCalc.wjc(jointPlane)))
 
             holeCenter = MidpointCalculator.ubz(basePoint, VectorScaler3.ubx(innerOffset, FrameVectorCalc.ufd(jointPlane)))
-            xform = TransformFactory.uyv(VectorScaler3.ubx(IntTable.suz(51), NormalCalc.wjc(jointPlane)))
+            xform = TransformFactory.Translation(VectorScaler3.ubx(IntTable.suz(51), NormalCalc.wjc(jointPlane)))
             holeCenter = TransformedPoint.wdk(holeCenter, xform)
             holePlane = New Plane(holeCenter, NormalCalc.wjc(jointPlane))
             holeCircle = New Circle(holePlane, pinRadius)
@@ -1140,7 +1140,7 @@ Namespace BrariRex
             ' markerHole is assigned only here. When MarkerFlag.wlk is false, it is still added to
             ' the cutter lists below as Nothing.
             If MarkerFlag.wlk(currentDocument) Then
-                Dim markerLine As NurbsCurve = CurveConverter2.tkc(New Line(AnchorPointReader.tji(CurveOwnerLookup.tjg(currentDocument)), MarkerPointReader.wlm(currentDocument)))
+                Dim markerLine As NurbsCurve = CurveConverter2.tkc(New Line(AnchorPointReader.tji(CurveOwnerLookup.tjg(currentDocument)), MarkerPointReader.Read(currentDocument)))
                 Dim markerMid As Point3d = CurveParameterPoint.ubd(markerLine, CurveLengthCalculator.ubb(markerLine) / IntTable.suz(1))
                 Dim markerOffset As New Vector3d(IntTable.suz(13), IntTable.suz(13), IntTable.suz(80))
                 VectorMath.wkk(markerOffset, CurveLengthProvider.tkg(currentDocument), UnitVectorProvider.tki())
@@ -1233,7 +1233,7 @@ Namespace BrariRex
                 If If(CurveClassifier.tje(currentDocument), 1, 0) = IntTable.suw(0) Then
                     ' The model brep is the first operand for the shell and the second for the
                     ' solid. Both results are then intersected with a slab that depends on
-                    ' ShellThicknessReader.wuk.
+                    ' ShellThicknessReader.Read.
                     closedShellCopy = BrepDifference2.uqx(doc, BrepReaderA.uwd(currentDocument), closedShellCopy)
                     closedSolidCopy = BrepDifference2.uqx(doc, closedSolidCopy, BrepReaderA.uwd(currentDocument))
                     If If(MeshBasedFlag.wug(SingletonHolder456.szq(SingletonHolder455.szo())), 1, 0) = IntTable.suw(0) Then
@@ -1250,11 +1250,11 @@ Namespace BrariRex
                         ' The surface is flipped when its normal at the point closest to
                         ' OriginProvider.tom() tests above suz(13), so the offset below always
                         ' goes to the same side.
-                        If VectorAxisClassifierC.uuj(faceNormal) > IntTable.suz(13) Then BrepFlipper.wui(shellSurface)
+                        If VectorAxisClassifierC.uuj(faceNormal) > IntTable.suz(13) Then BrepFlipper.Flip(shellSurface)
                         ' Both the offset distance and the thickening scale with
-                        ' ShellThicknessReader.wuk.
-                        Dim offsetSurface As Brep = BrepSelector2.tju(CurveOffsetter2.umt(FaceExtractor.ucf(BrepAccess.ucd(shellSurface), IntTable.suw(0)), -ShellThicknessReader.wuk(currentDocument), IntTable.suz(16)))
-                        Dim shellSolid As Brep = BrepOffsetter.umv(offsetSurface, ShellThicknessReader.wuk(currentDocument) * IntTable.suz(1), IntTable.suw(2) <> 0, IntTable.suw(2) <> 0, IntTable.suz(16), Nothing, Nothing)(IntTable.suw(0))
+                        ' ShellThicknessReader.Read.
+                        Dim offsetSurface As Brep = BrepSelector2.tju(CurveOffsetter2.umt(FaceExtractor.ucf(BrepAccess.ucd(shellSurface), IntTable.suw(0)), -ShellThicknessReader.Read(currentDocument), IntTable.suz(16)))
+                        Dim shellSolid As Brep = BrepOffsetter.umv(offsetSurface, ShellThicknessReader.Read(currentDocument) * IntTable.suz(1), IntTable.suw(2) <> 0, IntTable.suw(2) <> 0, IntTable.suz(16), Nothing, Nothing)(IntTable.suw(0))
                         closedShellCopy = BrepIntersector.tko(doc, closedShellCopy, shellSolid, IntTable.suw(0) <> 0, IntTable.suw(0) <> 0)
                         closedSolidCopy = BrepIntersector.tko(doc, closedSolidCopy, shellSolid, IntTable.suw(0) <> 0, IntTable.suw(0) <> 0)
                     Else
@@ -1263,7 +1263,7 @@ Namespace BrariRex
                         Dim shellCopy As Brep = BrepDuplicator.uqd(BrepReaderA.uwd(SingletonHolder456.szq(SingletonHolder455.szo())))
                         Dim shellShift As Vector3d = NullVectorSource.tjs()
                         VectorMath.wkk(shellShift, CurveLengthProvider.tkg(SingletonHolder456.szq(SingletonHolder455.szo())), UnitVectorProvider.tki())
-                        shellShift = VectorScaler3.ubx(ShellThicknessReader.wuk(currentDocument), shellShift)
+                        shellShift = VectorScaler3.ubx(ShellThicknessReader.Read(currentDocument), shellShift)
                         SurfaceSetter.tng(shellCopy, shellShift)
                         closedShellCopy = BrepDifference2.uqx(doc, shellCopy, closedShellCopy)
                         closedSolidCopy = BrepDifference2.uqx(doc, closedSolidCopy, shellCopy)
@@ -1278,9 +1278,9 @@ Namespace BrariRex
                     Dim shellSurface As Brep = BrepBuilder.weo(shellInputs, Nothing, IntTable.suw(15), IntTable.suw(15), IntTable.suw(0) <> 0, IntTable.suw(2) <> 0, IntTable.suz(1), IntTable.suz(21), IntTable.suz(21), New Boolean(IntTable.suw(5) - 1) {}, IntTable.suz(16))
                     SurfaceClosestPointSetter.uch(FaceExtractor.ucf(BrepAccess.ucd(shellSurface), IntTable.suw(0)), OriginProvider.tom(), faceU2, faceV2)
                     Dim faceNormal As Vector3d = VectorOps.uuh(FaceExtractor.ucf(BrepAccess.ucd(shellSurface), IntTable.suw(0)), faceU2, faceV2)
-                    If VectorAxisClassifierC.uuj(faceNormal) > IntTable.suz(13) Then BrepFlipper.wui(shellSurface)
-                    Dim offsetSurface As Brep = BrepSelector2.tju(CurveOffsetter2.umt(FaceExtractor.ucf(BrepAccess.ucd(shellSurface), IntTable.suw(0)), -ShellThicknessReader.wuk(currentDocument), IntTable.suz(16)))
-                    Dim shellSolid As Brep = BrepOffsetter.umv(offsetSurface, ShellThicknessReader.wuk(currentDocument) * IntTable.suz(1), IntTable.suw(2) <> 0, IntTable.suw(2) <> 0, IntTable.suz(16), Nothing, Nothing)(IntTable.suw(0))
+                    If VectorAxisClassifierC.uuj(faceNormal) > IntTable.suz(13) Then BrepFlipper.Flip(shellSurface)
+                    Dim offsetSurface As Brep = BrepSelector2.tju(CurveOffsetter2.umt(FaceExtractor.ucf(BrepAccess.ucd(shellSurface), IntTable.suw(0)), -ShellThicknessReader.Read(currentDocument), IntTable.suz(16)))
+                    Dim shellSolid As Brep = BrepOffsetter.umv(offsetSurface, ShellThicknessReader.Read(currentDocument) * IntTable.suz(1), IntTable.suw(2) <> 0, IntTable.suw(2) <> 0, IntTable.suz(16), Nothing, Nothing)(IntTable.suw(0))
                     closedShellCopy = BrepIntersector.tko(doc, closedShellCopy, shellSolid, IntTable.suw(0) <> 0, IntTable.suw(0) <> 0)
                     closedSolidCopy = BrepIntersector.tko(doc, closedSolidCopy, shellSolid, IntTable.suw(0) <> 0, IntTable.suw(0) <> 0)
                 End If
@@ -1295,9 +1295,9 @@ Namespace BrariRex
                     Dim shellSurface As Brep = BrepBuilder.weo(shellInputs, Nothing, IntTable.suw(15), IntTable.suw(15), IntTable.suw(0) <> 0, IntTable.suw(2) <> 0, IntTable.suz(1), IntTable.suz(21), IntTable.suz(21), New Boolean(IntTable.suw(5) - 1) {}, IntTable.suz(16))
                     SurfaceClosestPointSetter.uch(FaceExtractor.ucf(BrepAccess.ucd(shellSurface), IntTable.suw(0)), OriginProvider.tom(), faceU3, faceV3)
                     Dim faceNormal As Vector3d = VectorOps.uuh(FaceExtractor.ucf(BrepAccess.ucd(shellSurface), IntTable.suw(0)), faceU3, faceV3)
-                    If VectorAxisClassifierC.uuj(faceNormal) > IntTable.suz(13) Then BrepFlipper.wui(shellSurface)
-                    Dim offsetSurface As Brep = BrepSelector2.tju(CurveOffsetter2.umt(FaceExtractor.ucf(BrepAccess.ucd(shellSurface), IntTable.suw(0)), -ShellThicknessReader.wuk(currentDocument), IntTable.suz(16)))
-                    Dim shellSolid As Brep = BrepOffsetter.umv(offsetSurface, ShellThicknessReader.wuk(currentDocument) * IntTable.suz(1), IntTable.suw(2) <> 0, IntTable.suw(2) <> 0, IntTable.suz(16), Nothing, Nothing)(IntTable.suw(0))
+                    If VectorAxisClassifierC.uuj(faceNormal) > IntTable.suz(13) Then BrepFlipper.Flip(shellSurface)
+                    Dim offsetSurface As Brep = BrepSelector2.tju(CurveOffsetter2.umt(FaceExtractor.ucf(BrepAccess.ucd(shellSurface), IntTable.suw(0)), -ShellThicknessReader.Read(currentDocument), IntTable.suz(16)))
+                    Dim shellSolid As Brep = BrepOffsetter.umv(offsetSurface, ShellThicknessReader.Read(currentDocument) * IntTable.suz(1), IntTable.suw(2) <> 0, IntTable.suw(2) <> 0, IntTable.suz(16), Nothing, Nothing)(IntTable.suw(0))
                     closedShellCopy = BrepIntersector.tko(doc, closedShellCopy, shellSolid, IntTable.suw(0) <> 0, IntTable.suw(0) <> 0)
                     closedSolidCopy = BrepIntersector.tko(doc, closedSolidCopy, shellSolid, IntTable.suw(0) <> 0, IntTable.suw(0) <> 0)
                 Else
@@ -1310,9 +1310,9 @@ Namespace BrariRex
                     Dim shellSurface As Brep = BrepBuilder.weo(shellInputs, Nothing, IntTable.suw(15), IntTable.suw(15), IntTable.suw(0) <> 0, IntTable.suw(2) <> 0, IntTable.suz(1), IntTable.suz(21), IntTable.suz(21), New Boolean(IntTable.suw(5) - 1) {}, IntTable.suz(16))
                     SurfaceClosestPointSetter.uch(FaceExtractor.ucf(BrepAccess.ucd(shellSurface), IntTable.suw(0)), OriginProvider.tom(), faceU4, faceV4)
                     Dim faceNormal As Vector3d = VectorOps.uuh(FaceExtractor.ucf(BrepAccess.ucd(shellSurface), IntTable.suw(0)), faceU4, faceV4)
-                    If VectorAxisClassifierC.uuj(faceNormal) > IntTable.suz(13) Then BrepFlipper.wui(shellSurface)
-                    Dim offsetSurface As Brep = BrepSelector2.tju(CurveOffsetter2.umt(FaceExtractor.ucf(BrepAccess.ucd(shellSurface), IntTable.suw(0)), -ShellThicknessReader.wuk(currentDocument), IntTable.suz(16)))
-                    Dim shellSolid As Brep = BrepOffsetter.umv(offsetSurface, ShellThicknessReader.wuk(currentDocument) * IntTable.suz(1), IntTable.suw(2) <> 0, IntTable.suw(2) <> 0, IntTable.suz(16), Nothing, Nothing)(IntTable.suw(0))
+                    If VectorAxisClassifierC.uuj(faceNormal) > IntTable.suz(13) Then BrepFlipper.Flip(shellSurface)
+                    Dim offsetSurface As Brep = BrepSelector2.tju(CurveOffsetter2.umt(FaceExtractor.ucf(BrepAccess.ucd(shellSurface), IntTable.suw(0)), -ShellThicknessReader.Read(currentDocument), IntTable.suz(16)))
+                    Dim shellSolid As Brep = BrepOffsetter.umv(offsetSurface, ShellThicknessReader.Read(currentDocument) * IntTable.suz(1), IntTable.suw(2) <> 0, IntTable.suw(2) <> 0, IntTable.suz(16), Nothing, Nothing)(IntTable.suw(0))
                     closedShellCopy = BrepIntersector.tko(doc, closedShellCopy, shellSolid, IntTable.suw(0) <> 0, IntTable.suw(0) <> 0)
                     closedSolidCopy = BrepIntersector.tko(doc, closedSolidCopy, shellSolid, IntTable.suw(0) <> 0, IntTable.suw(0) <> 0)
                 End If
@@ -1332,10 +1332,10 @@ Namespace BrariRex
             ' The shell is split into the pieces inside two boxes on either side in Y. Each piece
             ' is shifted by half the section length toward the other, so the two trade places
             ' before the join.
-            Dim frontBox As Brep = BoxBrepConverter.toq(New Box(PlaneFactory2.ulr(), New Interval(IntTable.suz(82), IntTable.suz(64)), New Interval(IntTable.suz(51), SectionLengthReader.wum(currentDocument) / IntTable.suz(1)), New Interval(IntTable.suz(116), IntTable.suz(52))))
+            Dim frontBox As Brep = BoxBrepConverter.ToBrep(New Box(PlaneFactory2.ulr(), New Interval(IntTable.suz(82), IntTable.suz(64)), New Interval(IntTable.suz(51), SectionLengthReader.wum(currentDocument) / IntTable.suz(1)), New Interval(IntTable.suz(116), IntTable.suz(52))))
             Dim frontHalf As Brep = BrepIntersector.tko(doc, closedShell, frontBox, IntTable.suw(0) <> 0, IntTable.suw(0) <> 0)
             SurfaceSetter.tng(frontHalf, New Vector3d(IntTable.suz(13), -SectionLengthReader.wum(currentDocument) / IntTable.suz(1), IntTable.suz(13)))
-            Dim backBox As Brep = BoxBrepConverter.toq(New Box(PlaneFactory2.ulr(), New Interval(IntTable.suz(82), IntTable.suz(64)), New Interval(-SectionLengthReader.wum(currentDocument) / IntTable.suz(1), IntTable.suz(0)), New Interval(IntTable.suz(116), IntTable.suz(52))))
+            Dim backBox As Brep = BoxBrepConverter.ToBrep(New Box(PlaneFactory2.ulr(), New Interval(IntTable.suz(82), IntTable.suz(64)), New Interval(-SectionLengthReader.wum(currentDocument) / IntTable.suz(1), IntTable.suz(0)), New Interval(IntTable.suz(116), IntTable.suz(52))))
             Dim backHalf As Brep = BrepIntersector.tko(doc, closedShell, backBox, IntTable.suw(0) <> 0, IntTable.suw(0) <> 0)
             SurfaceSetter.tng(backHalf, New Vector3d(IntTable.suz(13), SectionLengthReader.wum(currentDocument) / IntTable.suz(1), IntTable.suz(13)))
             Dim halves As Brep() = New Brep(IntTable.suw(4) - 1) {}

@@ -50,13 +50,13 @@ Namespace BrariRex
                 End If
             End If
 
-            Dim units As UnitSystem = UnitReader.tvp(doc)
+            Dim units As UnitSystem = UnitReader.Read(doc)
             Dim modelUnitsDiffer As Boolean = SingletonHolder574.tis(units.ToString(), StringTable.sus(17237), False) <> 0
-            units = UnitSource.tvr(doc)
+            units = UnitSource.Read(doc)
             ' The results are combined with Or, so one warning covers any mismatch in model units,
             ' the second unit source or tolerance. The warning does not stop the command.
             Dim unitsDiffer As Boolean = modelUnitsDiffer Or SingletonHolder574.tis(units.ToString(), StringTable.sus(17237), False) <> 0
-            Dim tolerance As Double = ToleranceProvider2.tvt(doc)
+            Dim tolerance As Double = ToleranceProvider2.GetTolerance(doc)
             Dim settingsDiffer As Boolean = unitsDiffer Or SingletonHolder574.tis(TextFormatter.tvv(tolerance), StringTable.sus(16552), False) <> 0
 
             If settingsDiffer Then
@@ -65,13 +65,13 @@ Namespace BrariRex
 
             ' The reset runs before the tolerance check, so a failure at that check still leaves
             ' the state reset.
-            PlugInReset.tlu(SingletonHolder455.szo())
+            PlugInReset.Reset(SingletonHolder455.szo())
             SingletonHolder529.tfg(SingletonHolder455.szo(), doc)
             SingletonHolder530.tfi(SingletonHolder455.szo())
             SingletonHolder533.tfo(SingletonHolder531.tfk(doc), SingletonHolder532.tfm(SingletonHolder455.szo()))
             SingletonHolder534.tfq(SingletonHolder455.szo(), False)
-            CacheClearer.tvx()
-            ObjectMarker.tvz(SingletonHolder476.tbe(SingletonHolder455.szo()), DataTables.GetInt(2) <> 0)
+            CacheClearer.Clear()
+            ObjectMarker.Mark(SingletonHolder476.tbe(SingletonHolder455.szo()), DataTables.GetInt(2) <> 0)
 
             ' VB And does not short-circuit, so both checks always run.
             Dim tolerancesInvalid As Boolean = DocumentTolerancesChecker.twb(doc) And Not DocumentCheck.twd(doc)
@@ -95,19 +95,19 @@ Namespace BrariRex
             End If
 
             If Not FlagCheck.twl(SingletonHolder476.tbe(SingletonHolder455.szo())) Then
-                ViewUpdater2.twp(SingletonHolder455.szo(), ViewSource.twn())
+                ViewUpdater2.twp(SingletonHolder455.szo(), ViewSource.GetFoot())
             Else
                 Dim reply As MsgBoxResult = SingletonHolder478.tbi(StringTable.sus(22553), CType(DataTables.GetInt(5), MsgBoxStyle), StringTable.sus(17407))
                 ' Only a reply equal to GetInt(14) updates the view. Any other reply still goes on
                 ' to open the form.
                 Dim confirmed As Boolean = CInt(reply) = DataTables.GetInt(14)
                 If confirmed Then
-                    ViewUpdater2.twp(SingletonHolder455.szo(), ViewSource.twn())
+                    ViewUpdater2.twp(SingletonHolder455.szo(), ViewSource.GetFoot())
                 End If
             End If
 
             Dim importForm = FootFormFactory.twr()
-            FormRunner.twv(importForm, ColorSource.twt())
+            FormRunner.Run(importForm, ColorSource.twt())
 
             Return Result.Success
         End Function

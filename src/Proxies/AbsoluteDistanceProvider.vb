@@ -5,7 +5,4 @@ Friend NotInheritable Class AbsoluteDistanceProvider
     Friend Shared Function [Get](value As Double) As Double
         Return Math.Abs(value)
     End Function
-    Friend Shared Function vmi(value As Double) As Double
-        Return Math.Abs(value)
-    End Function
 End Class

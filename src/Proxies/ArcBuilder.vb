@@ -2,7 +2,4 @@ Friend NotInheritable Class ArcBuilder
     Friend Shared Function ToNurbsCurve(arc As Rhino.Geometry.Arc) As Rhino.Geometry.NurbsCurve
         Return arc.ToNurbsCurve()
     End Function
-    Friend Shared Function wrw(arc As Rhino.Geometry.Arc) As Rhino.Geometry.NurbsCurve
-        Return arc.ToNurbsCurve()
-    End Function
 End Class

@@ -1,7 +1,4 @@
 Friend NotInheritable Class BernsteinBasis
-    Friend Shared Function vng(x As Double, y As Double) As Double
-        Return Math.Pow(x, y)
-    End Function
     Friend Shared Function Evaluate(x As Double, y As Double) As Double
         Return Math.Pow(x, y)
     End Function

@@ -2,7 +2,4 @@ Friend NotInheritable Class BottomKinds
     Friend Shared Function GetKind(b As Bottom) As Double
         Return b.BottomTypeByNumber
     End Function
-    Friend Shared Function ayuv(b As Bottom) As Double
-        Return b.BottomTypeByNumber
-    End Function
 End Class

@@ -2,7 +2,4 @@ Friend NotInheritable Class BrepFlipper
     Friend Shared Sub Flip(brep As Rhino.Geometry.Brep)
         brep.Flip()
     End Sub
-    Friend Shared Sub wui(brep As Rhino.Geometry.Brep)
-        brep.Flip()
-    End Sub
 End Class

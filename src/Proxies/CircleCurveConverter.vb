@@ -1,7 +1,4 @@
 Friend NotInheritable Class CircleCurveConverter
-    Friend Shared Function wju(circle As Rhino.Geometry.Circle) As Rhino.Geometry.NurbsCurve
-        Return circle.ToNurbsCurve()
-    End Function
     Friend Shared Function ToNurbs(circle As Rhino.Geometry.Circle) As Rhino.Geometry.NurbsCurve
         Return circle.ToNurbsCurve()
     End Function

@@ -2,9 +2,6 @@ Friend NotInheritable Class CurveExtender
     Friend Shared Function Extend(curve As Rhino.Geometry.Curve, side As Rhino.Geometry.CurveEnd, length As Double, style As Rhino.Geometry.CurveExtensionStyle) As Rhino.Geometry.Curve
         Return curve.Extend(side, length, style)
     End Function
-    Friend Shared Function uyj(curve As Rhino.Geometry.Curve, side As Rhino.Geometry.CurveEnd, length As Double, style As Rhino.Geometry.CurveExtensionStyle) As Rhino.Geometry.Curve
-        Return curve.Extend(side, length, style)
-    End Function
 End Class
 
 Friend NotInheritable Class CurveExtender2

@@ -2,7 +2,4 @@ Friend NotInheritable Class CurveIndexCalculator
     Friend Shared Function Count(points As Rhino.Geometry.Collections.NurbsCurvePointList) As Integer
         Return points.Count
     End Function
-    Friend Shared Function wnc(points As Rhino.Geometry.Collections.NurbsCurvePointList) As Integer
-        Return points.Count
-    End Function
 End Class

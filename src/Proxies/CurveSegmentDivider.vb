@@ -1,7 +1,4 @@
 Friend NotInheritable Class CurveSegmentDivider
-    Friend Shared Function aoli(points As Rhino.Geometry.Collections.NurbsCurvePointList, index As Integer, point As Rhino.Geometry.Point3d) As Boolean
-        Return points.SetPoint(index, point)
-    End Function
     Friend Shared Function SetPoint(points As Rhino.Geometry.Collections.NurbsCurvePointList, index As Integer, point As Rhino.Geometry.Point3d) As Boolean
         Return points.SetPoint(index, point)
     End Function

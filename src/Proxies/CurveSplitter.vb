@@ -20,9 +20,6 @@ Friend NotInheritable Class CurveSplitter4
     End Function
 End Class
 Friend NotInheritable Class CurveSplitter3
-    Friend Shared Function wsa(curve As Rhino.Geometry.Curve, cutter As Rhino.Geometry.Surface, tolerance As Double) As Rhino.Geometry.Curve()
-        Return curve.Split(cutter, tolerance)
-    End Function
     Friend Shared Function Split(curve As Rhino.Geometry.Curve, cutter As Rhino.Geometry.Surface, tolerance As Double) As Rhino.Geometry.Curve()
         Return curve.Split(cutter, tolerance)
     End Function

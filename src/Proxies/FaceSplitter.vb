@@ -7,7 +7,4 @@ Friend NotInheritable Class FaceSplitter
     Friend Shared Function Split(face As Rhino.Geometry.BrepFace, direction As Integer, parameter As Double, tolerance As Double) As Rhino.Geometry.Brep
         Return face.Split(New Rhino.Geometry.Curve() {face.IsoCurve(direction, parameter)}, tolerance)
     End Function
-    Friend Shared Function tke(face As Rhino.Geometry.BrepFace, pathCurve As Rhino.Geometry.Curve, cap As Boolean) As Rhino.Geometry.Brep
-        Return face.CreateExtrusion(pathCurve, cap)
-    End Function
 End Class

@@ -1,7 +1,4 @@
 Friend NotInheritable Class GeometryExtractor
-    Friend Shared Function aazw(objref As Rhino.DocObjects.ObjRef) As Rhino.Geometry.GeometryBase
-        Return objref.Geometry()
-    End Function
     Friend Shared Function GetGeometry(objref As Rhino.DocObjects.ObjRef) As Rhino.Geometry.GeometryBase
         Return objref.Geometry()
     End Function

@@ -52,18 +52,12 @@ Friend NotInheritable Class Holder114
 End Class
 
 Friend NotInheritable Class Holder083
-    Friend Shared Function amzk(o As Last) As Rhino.Geometry.Curve
-        Return o.CHls
-    End Function
     Friend Shared Function GetValue(o As Last) As Rhino.Geometry.Curve
         Return o.CHls
     End Function
 End Class
 
 Friend NotInheritable Class Holder084
-    Friend Shared Function amzm(o As Last) As Rhino.Geometry.Curve
-        Return o.CDpForSurfacing
-    End Function
     Friend Shared Function GetValue(o As Last) As Rhino.Geometry.Curve
         Return o.CDpForSurfacing
     End Function
@@ -85,9 +79,6 @@ Friend NotInheritable Class Holder099
 End Class
 
 Friend NotInheritable Class Holder101
-    Friend Shared Function anau(o As Last) As Rhino.Geometry.Curve
-        Return o.CLtOriginal
-    End Function
     Friend Shared Function GetValue(o As Last) As Rhino.Geometry.Curve
         Return o.CLtOriginal
     End Function
@@ -166,9 +157,6 @@ Friend NotInheritable Class Holder131
 End Class
 
 Friend NotInheritable Class Holder148
-    Friend Shared Function anek(o As Last) As Rhino.Geometry.Curve
-        Return o.CDp
-    End Function
     Friend Shared Function GetValue(o As Last) As Rhino.Geometry.Curve
         Return o.CDp
     End Function
@@ -208,9 +196,6 @@ Friend NotInheritable Class Holder159
 End Class
 
 Friend NotInheritable Class Holder161
-    Friend Shared Function anfk(o As Last) As Rhino.Geometry.Curve
-        Return o.CDpExtension
-    End Function
     Friend Shared Function GetValue(o As Last) As Rhino.Geometry.Curve
         Return o.CDpExtension
     End Function
@@ -223,18 +208,12 @@ Friend NotInheritable Class Holder165
 End Class
 
 Friend NotInheritable Class Holder167
-    Friend Shared Function anfw(o As Last) As Rhino.Geometry.Curve
-        Return o.CDpExtended
-    End Function
     Friend Shared Function GetValue(o As Last) As Rhino.Geometry.Curve
         Return o.CDpExtended
     End Function
 End Class
 
 Friend NotInheritable Class Holder171
-    Friend Shared Function ange(o As Last) As Rhino.Geometry.Curve
-        Return o.CHli
-    End Function
     Friend Shared Function GetValue(o As Last) As Rhino.Geometry.Curve
         Return o.CHli
     End Function
@@ -247,9 +226,6 @@ Friend NotInheritable Class Holder175
 End Class
 
 Friend NotInheritable Class Holder177
-    Friend Shared Function angq(o As Last) As Rhino.Geometry.Curve
-        Return o.CAm
-    End Function
     Friend Shared Function GetValue(o As Last) As Rhino.Geometry.Curve
         Return o.CAm
     End Function
@@ -266,9 +242,6 @@ End Class
 
 Friend NotInheritable Class Holder181
     Friend Shared Function GetCurve(o As Last) As Rhino.Geometry.Curve
-        Return o.CAStm
-    End Function
-    Friend Shared Function angy(o As Last) As Rhino.Geometry.Curve
         Return o.CAStm
     End Function
 End Class
@@ -298,18 +271,12 @@ Friend NotInheritable Class Holder188
 End Class
 
 Friend NotInheritable Class Holder196
-    Friend Shared Function anic(o As Last) As Rhino.Geometry.Curve
-        Return o.CLtm
-    End Function
     Friend Shared Function GetValue(o As Last) As Rhino.Geometry.Curve
         Return o.CLtm
     End Function
 End Class
 
 Friend NotInheritable Class Holder197
-    Friend Shared Function anie(o As Last) As Rhino.Geometry.Curve
-        Return o.CDpB
-    End Function
     Friend Shared Function GetValue(o As Last) As Rhino.Geometry.Curve
         Return o.CDpB
     End Function
@@ -322,54 +289,36 @@ Friend NotInheritable Class Holder200
 End Class
 
 Friend NotInheritable Class Holder202
-    Friend Shared Function anio(o As Last) As Rhino.Geometry.Curve
-        Return o.CLtl
-    End Function
     Friend Shared Function GetValue(o As Last) As Rhino.Geometry.Curve
         Return o.CLtl
     End Function
 End Class
 
 Friend NotInheritable Class Holder204
-    Friend Shared Function anis(o As Last) As Rhino.Geometry.Curve
-        Return o.CHb
-    End Function
     Friend Shared Function GetValue(o As Last) As Rhino.Geometry.Curve
         Return o.CHb
     End Function
 End Class
 
 Friend NotInheritable Class Holder214
-    Friend Shared Function anjm(o As Last) As Rhino.Geometry.Curve
-        Return o.CLTCma
-    End Function
     Friend Shared Function GetValue(o As Last) As Rhino.Geometry.Curve
         Return o.CLTCma
     End Function
 End Class
 
 Friend NotInheritable Class Holder216
-    Friend Shared Function anjq(o As Last) As Rhino.Geometry.Curve
-        Return o.CHm
-    End Function
     Friend Shared Function GetValue(o As Last) As Rhino.Geometry.Curve
         Return o.CHm
     End Function
 End Class
 
 Friend NotInheritable Class Holder218
-    Friend Shared Function anju(o As Last) As Rhino.Geometry.Curve
-        Return o.CLTClp
-    End Function
     Friend Shared Function GetValue(o As Last) As Rhino.Geometry.Curve
         Return o.CLTClp
     End Function
 End Class
 
 Friend NotInheritable Class Holder222
-    Friend Shared Function ankc(o As Last) As Rhino.Geometry.Curve
-        Return o.CHmi
-    End Function
     Friend Shared Function GetValue(o As Last) As Rhino.Geometry.Curve
         Return o.CHmi
     End Function
@@ -616,18 +565,12 @@ Friend NotInheritable Class Holder434
 End Class
 
 Friend NotInheritable Class Holder435
-    Friend Shared Function aoam(o As Last) As Rhino.Geometry.Curve
-        Return o.CLTCla
-    End Function
     Friend Shared Function GetValue(o As Last) As Rhino.Geometry.Curve
         Return o.CLTCla
     End Function
 End Class
 
 Friend NotInheritable Class Holder437
-    Friend Shared Function aoaq(o As Last) As Rhino.Geometry.Curve
-        Return o.CHms
-    End Function
     Friend Shared Function GetValue(o As Last) As Rhino.Geometry.Curve
         Return o.CHms
     End Function

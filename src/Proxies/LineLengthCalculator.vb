@@ -2,7 +2,4 @@ Friend NotInheritable Class LineLengthCalculator
     Friend Shared Function GetLength(line As Rhino.Geometry.Line) As Double
         Return line.Length
     End Function
-    Friend Shared Function uat(line As Rhino.Geometry.Line) As Double
-        Return line.Length
-    End Function
 End Class

@@ -1,7 +1,4 @@
 Friend NotInheritable Class MarkerPointReader
-    Friend Shared Function wlm(o As Last) As Rhino.Geometry.Point3d
-        Return o.ThymbolHoleCenter
-    End Function
     Friend Shared Function Read(o As Last) As Rhino.Geometry.Point3d
         Return o.ThymbolHoleCenter
     End Function

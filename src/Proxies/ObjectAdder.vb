@@ -8,7 +8,4 @@ Friend NotInheritable Class ObjectAdder
     Friend Shared Function Add(objects As Rhino.DocObjects.Tables.ObjectTable, geometry As Rhino.Geometry.GeometryBase, attributes As Rhino.DocObjects.ObjectAttributes) As Guid
         Return objects.Add(geometry, attributes)
     End Function
-    Friend Shared Function wio(objects As Rhino.DocObjects.Tables.ObjectTable, point As Rhino.Geometry.Point3d, attributes As Rhino.DocObjects.ObjectAttributes) As Guid
-        Return objects.AddPoint(point, attributes)
-    End Function
 End Class

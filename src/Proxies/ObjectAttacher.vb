@@ -5,7 +5,4 @@ Friend NotInheritable Class ObjectAttacher
     Friend Shared Sub [Set](o As Insert, value As Rhino.Geometry.Brep)
         o.InsertTop = value
     End Sub
-    Friend Shared Sub udx(o As Insert, value As Rhino.Geometry.Brep)
-        o.InsertTop = value
-    End Sub
 End Class

@@ -2,7 +2,4 @@ Friend NotInheritable Class ObjectMarker
     Friend Shared Sub Mark(o As DocumentSettings, value As Boolean)
         o.UpdateGirths = value
     End Sub
-    Friend Shared Sub tvz(o As DocumentSettings, value As Boolean)
-        o.UpdateGirths = value
-    End Sub
 End Class

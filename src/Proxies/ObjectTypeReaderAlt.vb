@@ -2,7 +2,4 @@ Friend NotInheritable Class ObjectTypeReaderAlt
     Friend Shared Function GetKind(b As Bottom) As Double
         Return b.BackEdgeShapeByNumber
     End Function
-    Friend Shared Function ayux(b As Bottom) As Double
-        Return b.BackEdgeShapeByNumber
-    End Function
 End Class

@@ -5,7 +5,4 @@ Friend NotInheritable Class OutlineCurveReader
     Friend Shared Function GetCurve(o As Insert) As Rhino.Geometry.NurbsCurve
         Return o.SandalTopEdge
     End Function
-    Friend Shared Function ucp(o As Last) As Rhino.Geometry.NurbsCurve
-        Return o.CLb
-    End Function
 End Class

@@ -2,7 +2,4 @@ Friend NotInheritable Class ParameterApplier
     Friend Shared Sub Apply(l As Last, value As Boolean)
         l.IsLeft = value
     End Sub
-    Friend Shared Sub wgo(l As Last, value As Boolean)
-        l.IsLeft = value
-    End Sub
 End Class

@@ -8,9 +8,6 @@ Friend NotInheritable Class PlaneAxisGetter
     Friend Shared Function Normal(plane As Rhino.Geometry.Plane) As Rhino.Geometry.Vector3d
         Return plane.Normal
     End Function
-    Friend Shared Function xfi(plane As Rhino.Geometry.Plane) As Rhino.Geometry.Vector3d
-        Return plane.Normal
-    End Function
     Friend Shared Function GetYAxis(plane As Rhino.Geometry.Plane) As Rhino.Geometry.Vector3d
         Return plane.XAxis
     End Function

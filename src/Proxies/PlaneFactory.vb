@@ -26,7 +26,4 @@ Friend NotInheritable Class PlaneFactory
     Friend Shared Function Scale(plane As Rhino.Geometry.Plane, xScaleFactor As Double, yScaleFactor As Double, zScaleFactor As Double) As Rhino.Geometry.Transform
         Return Rhino.Geometry.Transform.Scale(plane, xScaleFactor, yScaleFactor, zScaleFactor)
     End Function
-    Friend Shared Function vjk(plane As Rhino.Geometry.Plane, xScaleFactor As Double, yScaleFactor As Double, zScaleFactor As Double) As Rhino.Geometry.Transform
-        Return Rhino.Geometry.Transform.Scale(plane, xScaleFactor, yScaleFactor, zScaleFactor)
-    End Function
 End Class

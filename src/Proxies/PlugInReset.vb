@@ -2,7 +2,4 @@ Friend NotInheritable Class PlugInReset
     Friend Shared Sub Reset(p As BrariRex.BrariRexPlugIn)
         p.PopulateClasses()
     End Sub
-    Friend Shared Sub tlu(p As BrariRex.BrariRexPlugIn)
-        p.PopulateClasses()
-    End Sub
 End Class

@@ -2,9 +2,6 @@ Friend NotInheritable Class PointOffsetter
     Friend Shared Function Offset(brep As Rhino.Geometry.Brep, testPoint As Rhino.Geometry.Point3d) As Rhino.Geometry.Point3d
         Return brep.ClosestPoint(testPoint)
     End Function
-    Friend Shared Sub ycw(ByRef point As Rhino.Geometry.Point3d, z As Double)
-        point.Z = z
-    End Sub
     Friend Shared Sub SetValue(ByRef point As Rhino.Geometry.Point3d, z As Double)
         point.Z = z
     End Sub

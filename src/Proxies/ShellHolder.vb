@@ -167,14 +167,8 @@ Friend NotInheritable Class ShellHolder013
     Friend Shared Function Duplicate(geometry As Rhino.Geometry.GeometryBase) As Rhino.Geometry.GeometryBase
         Return geometry.Duplicate()
     End Function
-    Friend Shared Function vdu(geometry As Rhino.Geometry.GeometryBase) As Rhino.Geometry.GeometryBase
-        Return geometry.Duplicate()
-    End Function
 End Class
 Friend NotInheritable Class ShellHolder007
-    Friend Shared Function vdi(o As Last) As Guid
-        Return o.CLbfID
-    End Function
     Friend Shared Function GetId(o As Last) As Guid
         Return o.CLbfID
     End Function

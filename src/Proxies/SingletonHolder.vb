@@ -1352,25 +1352,16 @@ Friend NotInheritable Class SingletonHolder470
     End Function
 End Class
 Friend NotInheritable Class SingletonHolder01
-    Friend Shared Sub adlg(foot As Foot, value As Double)
-        foot.BallGirth = value
-    End Sub
     Friend Shared Sub SetValue(foot As Foot, value As Double)
         foot.BallGirth = value
     End Sub
 End Class
 Friend NotInheritable Class SingletonHolder02
-    Friend Shared Sub adli(foot As Foot, value As Double)
-        foot.BallWidth = value
-    End Sub
     Friend Shared Sub SetValue(foot As Foot, value As Double)
         foot.BallWidth = value
     End Sub
 End Class
 Friend NotInheritable Class SingletonHolder03
-    Friend Shared Sub adlk(foot As Foot, value As Double)
-        foot.AverageMalleolusHeight = value
-    End Sub
     Friend Shared Sub SetValue(foot As Foot, value As Double)
         foot.AverageMalleolusHeight = value
     End Sub
@@ -1396,9 +1387,6 @@ Friend NotInheritable Class SingletonHolder005
     End Function
 End Class
 Friend NotInheritable Class SingletonHolder006
-    Friend Shared Sub bafz(b As Bottom, value As Rhino.Geometry.LinearDimension)
-        b.DHeelBottomLengthForHeelBottom = value
-    End Sub
     Friend Shared Sub SetDimension(b As Bottom, value As Rhino.Geometry.LinearDimension)
         b.DHeelBottomLengthForHeelBottom = value
     End Sub
@@ -1420,9 +1408,6 @@ Friend NotInheritable Class SingletonHolder008
     End Function
 End Class
 Friend NotInheritable Class SingletonHolder009
-    Friend Shared Sub bagf(b As Bottom, value As Rhino.Geometry.LinearDimension)
-        b.DHeelBottomForwardOffsetForHeelBottom = value
-    End Sub
     Friend Shared Sub SetDimension(b As Bottom, value As Rhino.Geometry.LinearDimension)
         b.DHeelBottomForwardOffsetForHeelBottom = value
     End Sub
@@ -1439,9 +1424,6 @@ Friend NotInheritable Class SingletonHolder010
     End Function
 End Class
 Friend NotInheritable Class SingletonHolder011
-    Friend Shared Sub bagj(b As Bottom, value As Rhino.Geometry.LinearDimension)
-        b.DSquareBottomMedialCornerX = value
-    End Sub
     Friend Shared Sub SetDimension(b As Bottom, value As Rhino.Geometry.LinearDimension)
         b.DSquareBottomMedialCornerX = value
     End Sub
@@ -1458,9 +1440,6 @@ Friend NotInheritable Class SingletonHolder012
     End Function
 End Class
 Friend NotInheritable Class SingletonHolder013
-    Friend Shared Sub bagn(b As Bottom, value As Rhino.Geometry.LinearDimension)
-        b.DSquareBottomMedialCornerY = value
-    End Sub
     Friend Shared Sub SetDimension(b As Bottom, value As Rhino.Geometry.LinearDimension)
         b.DSquareBottomMedialCornerY = value
     End Sub
@@ -1477,9 +1456,6 @@ Friend NotInheritable Class SingletonHolder014
     End Function
 End Class
 Friend NotInheritable Class SingletonHolder015
-    Friend Shared Sub bagr(b As Bottom, value As Rhino.Geometry.LinearDimension)
-        b.DSquareBottomLateralCornerX = value
-    End Sub
     Friend Shared Sub SetDimension(b As Bottom, value As Rhino.Geometry.LinearDimension)
         b.DSquareBottomLateralCornerX = value
     End Sub
@@ -1496,9 +1472,6 @@ Friend NotInheritable Class SingletonHolder016
     End Function
 End Class
 Friend NotInheritable Class SingletonHolder017
-    Friend Shared Sub bagv(b As Bottom, value As Rhino.Geometry.LinearDimension)
-        b.DSquareBottomLateralCornerY = value
-    End Sub
     Friend Shared Sub SetDimension(b As Bottom, value As Rhino.Geometry.LinearDimension)
         b.DSquareBottomLateralCornerY = value
     End Sub
@@ -1515,9 +1488,6 @@ Friend NotInheritable Class SingletonHolder018
     End Function
 End Class
 Friend NotInheritable Class SingletonHolder019
-    Friend Shared Sub bagz(b As Bottom, value As Rhino.Geometry.LinearDimension)
-        b.DScalpEndPointFromBallX = value
-    End Sub
     Friend Shared Sub SetDimension(b As Bottom, value As Rhino.Geometry.LinearDimension)
         b.DScalpEndPointFromBallX = value
     End Sub
@@ -1534,9 +1504,6 @@ Friend NotInheritable Class SingletonHolder020
     End Function
 End Class
 Friend NotInheritable Class SingletonHolder021
-    Friend Shared Sub bahd(b As Bottom, value As Rhino.Geometry.LinearDimension)
-        b.DHeelBottomWidthForHeelBottom = value
-    End Sub
     Friend Shared Sub SetDimension(b As Bottom, value As Rhino.Geometry.LinearDimension)
         b.DHeelBottomWidthForHeelBottom = value
     End Sub
@@ -1553,9 +1520,6 @@ Friend NotInheritable Class SingletonHolder022
     End Function
 End Class
 Friend NotInheritable Class SingletonHolder023
-    Friend Shared Sub bahh(b As Bottom, value As Rhino.Geometry.LinearDimension)
-        b.DSupportBottomBorderXYMedialVectorToMidPointX = value
-    End Sub
     Friend Shared Sub SetDimension(b As Bottom, value As Rhino.Geometry.LinearDimension)
         b.DSupportBottomBorderXYMedialVectorToMidPointX = value
     End Sub
@@ -1572,9 +1536,6 @@ Friend NotInheritable Class SingletonHolder024
     End Function
 End Class
 Friend NotInheritable Class SingletonHolder025
-    Friend Shared Sub bahl(b As Bottom, value As Rhino.Geometry.LinearDimension)
-        b.DSupportBottomBorderXYMedialVectorToMidPointY = value
-    End Sub
     Friend Shared Sub SetDimension(b As Bottom, value As Rhino.Geometry.LinearDimension)
         b.DSupportBottomBorderXYMedialVectorToMidPointY = value
     End Sub
@@ -1591,9 +1552,6 @@ Friend NotInheritable Class SingletonHolder026
     End Function
 End Class
 Friend NotInheritable Class SingletonHolder027
-    Friend Shared Sub bahp(b As Bottom, value As Rhino.Geometry.LinearDimension)
-        b.DSupportBottomBorderXYLateralVectorToMidPointX = value
-    End Sub
     Friend Shared Sub SetDimension(b As Bottom, value As Rhino.Geometry.LinearDimension)
         b.DSupportBottomBorderXYLateralVectorToMidPointX = value
     End Sub
@@ -1610,9 +1568,6 @@ Friend NotInheritable Class SingletonHolder028
     End Function
 End Class
 Friend NotInheritable Class SingletonHolder029
-    Friend Shared Sub baht(b As Bottom, value As Rhino.Geometry.LinearDimension)
-        b.DSupportBottomBorderXYLateralVectorToMidPointY = value
-    End Sub
     Friend Shared Sub SetDimension(b As Bottom, value As Rhino.Geometry.LinearDimension)
         b.DSupportBottomBorderXYLateralVectorToMidPointY = value
     End Sub
@@ -1629,9 +1584,6 @@ Friend NotInheritable Class SingletonHolder030
     End Function
 End Class
 Friend NotInheritable Class SingletonHolder031
-    Friend Shared Sub bahx(b As Bottom, value As Rhino.Geometry.LinearDimension)
-        b.DPosteriorMedialBorderCPp = value
-    End Sub
     Friend Shared Sub SetDimension(b As Bottom, value As Rhino.Geometry.LinearDimension)
         b.DPosteriorMedialBorderCPp = value
     End Sub
@@ -1648,9 +1600,6 @@ Friend NotInheritable Class SingletonHolder032
     End Function
 End Class
 Friend NotInheritable Class SingletonHolder033
-    Friend Shared Sub baib(b As Bottom, value As Rhino.Geometry.LinearDimension)
-        b.DPosteriorMedialBorderCPa = value
-    End Sub
     Friend Shared Sub SetDimension(b As Bottom, value As Rhino.Geometry.LinearDimension)
         b.DPosteriorMedialBorderCPa = value
     End Sub
@@ -1682,9 +1631,6 @@ Friend NotInheritable Class SingletonHolder037
     End Sub
 End Class
 Friend NotInheritable Class SingletonHolder038
-    Friend Shared Sub bail(b As Bottom, value As Rhino.Geometry.LinearDimension)
-        b.DPosteriorLateralBorderCPp = value
-    End Sub
     Friend Shared Sub SetDimension(b As Bottom, value As Rhino.Geometry.LinearDimension)
         b.DPosteriorLateralBorderCPp = value
     End Sub
@@ -1701,9 +1647,6 @@ Friend NotInheritable Class SingletonHolder039
     End Function
 End Class
 Friend NotInheritable Class SingletonHolder040
-    Friend Shared Sub baip(b As Bottom, value As Rhino.Geometry.LinearDimension)
-        b.DPosteriorLateralBorderCPa = value
-    End Sub
     Friend Shared Sub SetDimension(b As Bottom, value As Rhino.Geometry.LinearDimension)
         b.DPosteriorLateralBorderCPa = value
     End Sub
@@ -1735,9 +1678,6 @@ Friend NotInheritable Class SingletonHolder044
     End Sub
 End Class
 Friend NotInheritable Class SingletonHolder045
-    Friend Shared Sub baiz(b As Bottom, value As Rhino.Geometry.LinearDimension)
-        b.DSupportBottomBorderXYMedialPosteriorCPp = value
-    End Sub
     Friend Shared Sub SetDimension(b As Bottom, value As Rhino.Geometry.LinearDimension)
         b.DSupportBottomBorderXYMedialPosteriorCPp = value
     End Sub
@@ -1754,9 +1694,6 @@ Friend NotInheritable Class SingletonHolder046
     End Function
 End Class
 Friend NotInheritable Class SingletonHolder047
-    Friend Shared Sub bajd(b As Bottom, value As Rhino.Geometry.LinearDimension)
-        b.DSupportBottomBorderXYMedialPosteriorCPa = value
-    End Sub
     Friend Shared Sub SetDimension(b As Bottom, value As Rhino.Geometry.LinearDimension)
         b.DSupportBottomBorderXYMedialPosteriorCPa = value
     End Sub
@@ -1788,9 +1725,6 @@ Friend NotInheritable Class SingletonHolder051
     End Sub
 End Class
 Friend NotInheritable Class SingletonHolder052
-    Friend Shared Sub bajn(b As Bottom, value As Rhino.Geometry.LinearDimension)
-        b.DSupportBottomBorderXYLateralPosteriorCPp = value
-    End Sub
     Friend Shared Sub SetDimension(b As Bottom, value As Rhino.Geometry.LinearDimension)
         b.DSupportBottomBorderXYLateralPosteriorCPp = value
     End Sub
@@ -1807,9 +1741,6 @@ Friend NotInheritable Class SingletonHolder053
     End Function
 End Class
 Friend NotInheritable Class SingletonHolder054
-    Friend Shared Sub bajr(b As Bottom, value As Rhino.Geometry.LinearDimension)
-        b.DSupportBottomBorderXYLateralPosteriorCPa = value
-    End Sub
     Friend Shared Sub SetDimension(b As Bottom, value As Rhino.Geometry.LinearDimension)
         b.DSupportBottomBorderXYLateralPosteriorCPa = value
     End Sub
@@ -1841,9 +1772,6 @@ Friend NotInheritable Class SingletonHolder058
     End Sub
 End Class
 Friend NotInheritable Class SingletonHolder059
-    Friend Shared Sub bakb(b As Bottom, value As Rhino.Geometry.RadialDimension)
-        b.DSquareBottomMedialCornerFillet = value
-    End Sub
     Friend Shared Sub SetDimension(b As Bottom, value As Rhino.Geometry.RadialDimension)
         b.DSquareBottomMedialCornerFillet = value
     End Sub
@@ -1860,9 +1788,6 @@ Friend NotInheritable Class SingletonHolder060
     End Function
 End Class
 Friend NotInheritable Class SingletonHolder061
-    Friend Shared Sub bakf(b As Bottom, value As Rhino.Geometry.RadialDimension)
-        b.DSquareBottomLateralCornerFillet = value
-    End Sub
     Friend Shared Sub SetDimension(b As Bottom, value As Rhino.Geometry.RadialDimension)
         b.DSquareBottomLateralCornerFillet = value
     End Sub
@@ -1879,9 +1804,6 @@ Friend NotInheritable Class SingletonHolder062
     End Function
 End Class
 Friend NotInheritable Class SingletonHolder063
-    Friend Shared Sub bakj(b As Bottom, value As Rhino.Geometry.RadialDimension)
-        b.DSupportToeLateralAngle = value
-    End Sub
     Friend Shared Sub SetDimension(b As Bottom, value As Rhino.Geometry.RadialDimension)
         b.DSupportToeLateralAngle = value
     End Sub
@@ -1898,9 +1820,6 @@ Friend NotInheritable Class SingletonHolder064
     End Function
 End Class
 Friend NotInheritable Class SingletonHolder065
-    Friend Shared Sub bakn(b As Bottom, value As Rhino.Geometry.RadialDimension)
-        b.DSupportToeAnteriorAngle = value
-    End Sub
     Friend Shared Sub SetDimension(b As Bottom, value As Rhino.Geometry.RadialDimension)
         b.DSupportToeAnteriorAngle = value
     End Sub
@@ -1917,9 +1836,6 @@ Friend NotInheritable Class SingletonHolder066
     End Function
 End Class
 Friend NotInheritable Class SingletonHolder067
-    Friend Shared Sub bakr(b As Bottom, value As Rhino.Geometry.RadialDimension)
-        b.DSupportToeMedialAngle = value
-    End Sub
     Friend Shared Sub SetDimension(b As Bottom, value As Rhino.Geometry.RadialDimension)
         b.DSupportToeMedialAngle = value
     End Sub

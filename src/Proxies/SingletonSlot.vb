@@ -126,15 +126,9 @@ Friend NotInheritable Class SingletonSlot176
     Friend Shared Sub Store(o As Insert, value As Guid)
         o.HContactCSID = value
     End Sub
-    Friend Shared Sub aifa(o As Insert, value As Guid)
-        o.HContactCSID = value
-    End Sub
 End Class
 Friend NotInheritable Class SingletonSlot177
     Friend Shared Sub Store(o As Insert, value As Guid)
-        o.HCSID = value
-    End Sub
-    Friend Shared Sub aifc(o As Insert, value As Guid)
         o.HCSID = value
     End Sub
 End Class

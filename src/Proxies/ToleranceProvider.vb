@@ -7,7 +7,4 @@ Friend NotInheritable Class ToleranceProvider2
     Friend Shared Function GetTolerance(doc As Rhino.RhinoDoc) As Double
         Return doc.ModelAbsoluteTolerance
     End Function
-    Friend Shared Function tvt(doc As Rhino.RhinoDoc) As Double
-        Return doc.ModelAbsoluteTolerance
-    End Function
 End Class

@@ -10,7 +10,4 @@ Friend NotInheritable Class TransformFactory
     Friend Shared Function Translation(motion As Rhino.Geometry.Vector3d) As Rhino.Geometry.Transform
         Return Rhino.Geometry.Transform.Translation(motion)
     End Function
-    Friend Shared Function uyv(motion As Rhino.Geometry.Vector3d) As Rhino.Geometry.Transform
-        Return Rhino.Geometry.Transform.Translation(motion)
-    End Function
 End Class

@@ -2,7 +2,4 @@ Friend NotInheritable Class UnitReader
     Friend Shared Function Read(doc As Rhino.RhinoDoc) As Rhino.UnitSystem
         Return doc.ModelUnitSystem
     End Function
-    Friend Shared Function tvp(doc As Rhino.RhinoDoc) As Rhino.UnitSystem
-        Return doc.ModelUnitSystem
-    End Function
 End Class

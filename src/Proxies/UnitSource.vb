@@ -2,7 +2,4 @@ Friend NotInheritable Class UnitSource
     Friend Shared Function Read(doc As Rhino.RhinoDoc) As Rhino.UnitSystem
         Return doc.PageUnitSystem
     End Function
-    Friend Shared Function tvr(doc As Rhino.RhinoDoc) As Rhino.UnitSystem
-        Return doc.PageUnitSystem
-    End Function
 End Class

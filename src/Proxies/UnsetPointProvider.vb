@@ -1,7 +1,4 @@
 Friend NotInheritable Class UnsetPointProvider
-    Friend Shared Function wjw() As Rhino.Geometry.Point3d
-        Return Rhino.Geometry.Point3d.Unset
-    End Function
     Friend Shared Function GetPoint() As Rhino.Geometry.Point3d
         Return Rhino.Geometry.Point3d.Unset
     End Function

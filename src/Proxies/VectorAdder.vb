@@ -1,7 +1,4 @@
 Friend NotInheritable Class VectorAdder
-    Friend Shared Function vqq(a As Rhino.Geometry.Vector3d, b As Rhino.Geometry.Vector3d) As Rhino.Geometry.Vector3d
-        Return a + b
-    End Function
     Friend Shared Function Add(a As Rhino.Geometry.Vector3d, b As Rhino.Geometry.Vector3d) As Rhino.Geometry.Vector3d
         Return a + b
     End Function

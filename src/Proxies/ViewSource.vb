@@ -2,7 +2,4 @@ Friend NotInheritable Class ViewSource
     Friend Shared Function GetFoot() As Foot
         Return BrariRex.BrariRexPlugIn.Instance.ForefootPrototype
     End Function
-    Friend Shared Function twn() As Foot
-        Return BrariRex.BrariRexPlugIn.Instance.ForefootPrototype
-    End Function
 End Class
