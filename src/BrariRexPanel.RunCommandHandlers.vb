@@ -19,18 +19,18 @@ Partial Public Class BrariRexPanel
 	''' </summary>
 	Private Sub RunSecondCommand(a As Object, b As EventArgs)
 		' When tau returns False, none of the steps below run and the handler only calls taw.
-		If SingletonHolder471.tau(SingletonHolder455.szo()) Then
+		If SingletonHolder471.tau(SingletonHolder455.GetPlugIn()) Then
 			' tsb runs only when trz returns False, and always before tay.
-			If Not PluginCheckAlt.trz(SingletonHolder455.szo()) Then
-				StateApplier.tsb(SingletonHolder455.szo(), ShapeLookup.tma(SingletonHolder455.szo()), True, True, False)
+			If Not PluginCheckAlt.trz(SingletonHolder455.GetPlugIn()) Then
+				StateApplier.tsb(SingletonHolder455.GetPlugIn(), ShapeLookup.tma(SingletonHolder455.GetPlugIn()), True, True, False)
 			End If
-			SingletonHolder473.tay(SingletonHolder455.szo(), False)
+			SingletonHolder473.tay(SingletonHolder455.GetPlugIn(), False)
 
 			' The same id, 87480, goes to aakq and to the message box below, so both get the same
 			' text. RunFourthCommand does the same with 87512; the other handlers pass different
 			' ids.
-			ErrorReporter.aakq(SingletonHolder476.tbe(SingletonHolder455.szo()), StringTable.sus(87480))
-			SingletonHolder475.tbc(SingletonHolder474.tba(SingletonHolder455.szo().m_UserControl), True)
+			ErrorReporter.aakq(SingletonHolder476.GetDocumentSettings(SingletonHolder455.GetPlugIn()), StringTable.sus(87480))
+			SingletonHolder475.tbc(SingletonHolder474.tba(SingletonHolder455.GetPlugIn().m_UserControl), True)
 			' The message and tny run only when abou returns False for this panel's handle.
 			' Otherwise the handler ends after the panel update.
 			If Not ControlChecker.abou(HandleResolver.GetControl(Me)) Then
@@ -41,7 +41,7 @@ Partial Public Class BrariRexPanel
 			End If
 		Else
 			' Only the failed tau path reaches this; no message is shown and no command runs.
-			SingletonHolder472.taw(SingletonHolder455.szo())
+			SingletonHolder472.taw(SingletonHolder455.GetPlugIn())
 		End If
 	End Sub
 
@@ -49,20 +49,20 @@ Partial Public Class BrariRexPanel
 	''' Same sequence as RunSecondCommand; only the string ids differ.
 	''' </summary>
 	Private Sub RunFirstCommand(a As Object, b As EventArgs)
-		If SingletonHolder471.tau(SingletonHolder455.szo()) Then
-			If Not PluginCheckAlt.trz(SingletonHolder455.szo()) Then
-				StateApplier.tsb(SingletonHolder455.szo(), ShapeLookup.tma(SingletonHolder455.szo()), True, True, False)
+		If SingletonHolder471.tau(SingletonHolder455.GetPlugIn()) Then
+			If Not PluginCheckAlt.trz(SingletonHolder455.GetPlugIn()) Then
+				StateApplier.tsb(SingletonHolder455.GetPlugIn(), ShapeLookup.tma(SingletonHolder455.GetPlugIn()), True, True, False)
 			End If
-			SingletonHolder473.tay(SingletonHolder455.szo(), False)
+			SingletonHolder473.tay(SingletonHolder455.GetPlugIn(), False)
 
-			ErrorReporter.aakq(SingletonHolder476.tbe(SingletonHolder455.szo()), StringTable.sus(87619))
-			SingletonHolder475.tbc(SingletonHolder474.tba(SingletonHolder455.szo().m_UserControl), True)
+			ErrorReporter.aakq(SingletonHolder476.GetDocumentSettings(SingletonHolder455.GetPlugIn()), StringTable.sus(87619))
+			SingletonHolder475.tbc(SingletonHolder474.tba(SingletonHolder455.GetPlugIn().m_UserControl), True)
 			If Not ControlChecker.abou(HandleResolver.GetControl(Me)) Then
 				MessageBoxer.Show(FormResolver.awnx(Me), StringTable.sus(87664))
 				CommandPrompt2.tny(StringTable.sus(87635), False)
 			End If
 		Else
-			SingletonHolder472.taw(SingletonHolder455.szo())
+			SingletonHolder472.taw(SingletonHolder455.GetPlugIn())
 		End If
 	End Sub
 
@@ -70,20 +70,20 @@ Partial Public Class BrariRexPanel
 	''' Same sequence as RunSecondCommand; only the string ids differ.
 	''' </summary>
 	Private Sub RunThirdCommand(a As Object, b As EventArgs)
-		If SingletonHolder471.tau(SingletonHolder455.szo()) Then
-			If Not PluginCheckAlt.trz(SingletonHolder455.szo()) Then
-				StateApplier.tsb(SingletonHolder455.szo(), ShapeLookup.tma(SingletonHolder455.szo()), True, True, False)
+		If SingletonHolder471.tau(SingletonHolder455.GetPlugIn()) Then
+			If Not PluginCheckAlt.trz(SingletonHolder455.GetPlugIn()) Then
+				StateApplier.tsb(SingletonHolder455.GetPlugIn(), ShapeLookup.tma(SingletonHolder455.GetPlugIn()), True, True, False)
 			End If
-			SingletonHolder473.tay(SingletonHolder455.szo(), False)
+			SingletonHolder473.tay(SingletonHolder455.GetPlugIn(), False)
 
-			ErrorReporter.aakq(SingletonHolder476.tbe(SingletonHolder455.szo()), StringTable.sus(87442))
-			SingletonHolder475.tbc(SingletonHolder474.tba(SingletonHolder455.szo().m_UserControl), True)
+			ErrorReporter.aakq(SingletonHolder476.GetDocumentSettings(SingletonHolder455.GetPlugIn()), StringTable.sus(87442))
+			SingletonHolder475.tbc(SingletonHolder474.tba(SingletonHolder455.GetPlugIn().m_UserControl), True)
 			If Not ControlChecker.abou(HandleResolver.GetControl(Me)) Then
 				MessageBoxer.Show(FormResolver.awnx(Me), StringTable.sus(87535))
 				CommandPrompt2.tny(StringTable.sus(87545), False)
 			End If
 		Else
-			SingletonHolder472.taw(SingletonHolder455.szo())
+			SingletonHolder472.taw(SingletonHolder455.GetPlugIn())
 		End If
 	End Sub
 
@@ -91,20 +91,20 @@ Partial Public Class BrariRexPanel
 	''' Same sequence as RunSecondCommand; only the string ids differ.
 	''' </summary>
 	Private Sub RunFourthCommand(a As Object, b As EventArgs)
-		If SingletonHolder471.tau(SingletonHolder455.szo()) Then
-			If Not PluginCheckAlt.trz(SingletonHolder455.szo()) Then
-				StateApplier.tsb(SingletonHolder455.szo(), ShapeLookup.tma(SingletonHolder455.szo()), True, True, False)
+		If SingletonHolder471.tau(SingletonHolder455.GetPlugIn()) Then
+			If Not PluginCheckAlt.trz(SingletonHolder455.GetPlugIn()) Then
+				StateApplier.tsb(SingletonHolder455.GetPlugIn(), ShapeLookup.tma(SingletonHolder455.GetPlugIn()), True, True, False)
 			End If
-			SingletonHolder473.tay(SingletonHolder455.szo(), False)
+			SingletonHolder473.tay(SingletonHolder455.GetPlugIn(), False)
 
-			ErrorReporter.aakq(SingletonHolder476.tbe(SingletonHolder455.szo()), StringTable.sus(87512))
-			SingletonHolder475.tbc(SingletonHolder474.tba(SingletonHolder455.szo().m_UserControl), True)
+			ErrorReporter.aakq(SingletonHolder476.GetDocumentSettings(SingletonHolder455.GetPlugIn()), StringTable.sus(87512))
+			SingletonHolder475.tbc(SingletonHolder474.tba(SingletonHolder455.GetPlugIn().m_UserControl), True)
 			If Not ControlChecker.abou(HandleResolver.GetControl(Me)) Then
 				MessageBoxer.Show(FormResolver.awnx(Me), StringTable.sus(87512))
 				CommandPrompt2.tny(StringTable.sus(87509), False)
 			End If
 		Else
-			SingletonHolder472.taw(SingletonHolder455.szo())
+			SingletonHolder472.taw(SingletonHolder455.GetPlugIn())
 		End If
 	End Sub
 
@@ -112,20 +112,20 @@ Partial Public Class BrariRexPanel
 	''' Same sequence as RunSecondCommand; only the string ids differ.
 	''' </summary>
 	Private Sub RunFifthCommand(a As Object, b As EventArgs)
-		If SingletonHolder471.tau(SingletonHolder455.szo()) Then
-			If Not PluginCheckAlt.trz(SingletonHolder455.szo()) Then
-				StateApplier.tsb(SingletonHolder455.szo(), ShapeLookup.tma(SingletonHolder455.szo()), True, True, False)
+		If SingletonHolder471.tau(SingletonHolder455.GetPlugIn()) Then
+			If Not PluginCheckAlt.trz(SingletonHolder455.GetPlugIn()) Then
+				StateApplier.tsb(SingletonHolder455.GetPlugIn(), ShapeLookup.tma(SingletonHolder455.GetPlugIn()), True, True, False)
 			End If
-			SingletonHolder473.tay(SingletonHolder455.szo(), False)
+			SingletonHolder473.tay(SingletonHolder455.GetPlugIn(), False)
 
-			ErrorReporter.aakq(SingletonHolder476.tbe(SingletonHolder455.szo()), StringTable.sus(87391))
-			SingletonHolder475.tbc(SingletonHolder474.tba(SingletonHolder455.szo().m_UserControl), True)
+			ErrorReporter.aakq(SingletonHolder476.GetDocumentSettings(SingletonHolder455.GetPlugIn()), StringTable.sus(87391))
+			SingletonHolder475.tbc(SingletonHolder474.tba(SingletonHolder455.GetPlugIn().m_UserControl), True)
 			If Not ControlChecker.abou(HandleResolver.GetControl(Me)) Then
 				MessageBoxer.Show(FormResolver.awnx(Me), StringTable.sus(87219))
 				CommandPrompt2.tny(StringTable.sus(87168), False)
 			End If
 		Else
-			SingletonHolder472.taw(SingletonHolder455.szo())
+			SingletonHolder472.taw(SingletonHolder455.GetPlugIn())
 		End If
 	End Sub
 
@@ -133,20 +133,20 @@ Partial Public Class BrariRexPanel
 	''' Same sequence as RunSecondCommand; only the string ids differ.
 	''' </summary>
 	Private Sub RunSixthCommand(a As Object, b As EventArgs)
-		If SingletonHolder471.tau(SingletonHolder455.szo()) Then
-			If Not PluginCheckAlt.trz(SingletonHolder455.szo()) Then
-				StateApplier.tsb(SingletonHolder455.szo(), ShapeLookup.tma(SingletonHolder455.szo()), True, True, False)
+		If SingletonHolder471.tau(SingletonHolder455.GetPlugIn()) Then
+			If Not PluginCheckAlt.trz(SingletonHolder455.GetPlugIn()) Then
+				StateApplier.tsb(SingletonHolder455.GetPlugIn(), ShapeLookup.tma(SingletonHolder455.GetPlugIn()), True, True, False)
 			End If
-			SingletonHolder473.tay(SingletonHolder455.szo(), False)
+			SingletonHolder473.tay(SingletonHolder455.GetPlugIn(), False)
 
-			ErrorReporter.aakq(SingletonHolder476.tbe(SingletonHolder455.szo()), StringTable.sus(87024))
-			SingletonHolder475.tbc(SingletonHolder474.tba(SingletonHolder455.szo().m_UserControl), True)
+			ErrorReporter.aakq(SingletonHolder476.GetDocumentSettings(SingletonHolder455.GetPlugIn()), StringTable.sus(87024))
+			SingletonHolder475.tbc(SingletonHolder474.tba(SingletonHolder455.GetPlugIn().m_UserControl), True)
 			If Not ControlChecker.abou(HandleResolver.GetControl(Me)) Then
 				MessageBoxer.Show(FormResolver.awnx(Me), StringTable.sus(86847))
 				CommandPrompt2.tny(StringTable.sus(86893), False)
 			End If
 		Else
-			SingletonHolder472.taw(SingletonHolder455.szo())
+			SingletonHolder472.taw(SingletonHolder455.GetPlugIn())
 		End If
 	End Sub
 
@@ -154,20 +154,20 @@ Partial Public Class BrariRexPanel
 	''' Same sequence as RunSecondCommand; only the string ids differ.
 	''' </summary>
 	Private Sub RunSeventhCommand(a As Object, b As EventArgs)
-		If SingletonHolder471.tau(SingletonHolder455.szo()) Then
-			If Not PluginCheckAlt.trz(SingletonHolder455.szo()) Then
-				StateApplier.tsb(SingletonHolder455.szo(), ShapeLookup.tma(SingletonHolder455.szo()), True, True, False)
+		If SingletonHolder471.tau(SingletonHolder455.GetPlugIn()) Then
+			If Not PluginCheckAlt.trz(SingletonHolder455.GetPlugIn()) Then
+				StateApplier.tsb(SingletonHolder455.GetPlugIn(), ShapeLookup.tma(SingletonHolder455.GetPlugIn()), True, True, False)
 			End If
-			SingletonHolder473.tay(SingletonHolder455.szo(), False)
+			SingletonHolder473.tay(SingletonHolder455.GetPlugIn(), False)
 
-			ErrorReporter.aakq(SingletonHolder476.tbe(SingletonHolder455.szo()), StringTable.sus(86684))
-			SingletonHolder475.tbc(SingletonHolder474.tba(SingletonHolder455.szo().m_UserControl), True)
+			ErrorReporter.aakq(SingletonHolder476.GetDocumentSettings(SingletonHolder455.GetPlugIn()), StringTable.sus(86684))
+			SingletonHolder475.tbc(SingletonHolder474.tba(SingletonHolder455.GetPlugIn().m_UserControl), True)
 			If Not ControlChecker.abou(HandleResolver.GetControl(Me)) Then
 				MessageBoxer.Show(FormResolver.awnx(Me), StringTable.sus(86761))
 				CommandPrompt2.tny(StringTable.sus(86779), False)
 			End If
 		Else
-			SingletonHolder472.taw(SingletonHolder455.szo())
+			SingletonHolder472.taw(SingletonHolder455.GetPlugIn())
 		End If
 	End Sub
 End Class

@@ -16,8 +16,8 @@ Partial Module BrepOperations
             endLine = New Line(endPoint, endDirection, DataTables.GetDouble(727))
             ' Any exception from here to the curve build, including the CType cast below, sends
             ' control to the catch.
-            intersections = CurveIntersector.uzn(CurveConverter2.tkc(startLine), CurveConverter2.tkc(endLine), DataTables.GetDouble(21), DataTables.GetDouble(21))
-            cornerPoint = IntersectionPointReader.upn(CurveIntersectionAccess.upl(intersections, 0))
+            intersections = CurveIntersector.uzn(CurveConverter2.ToNurbsCurve(startLine), CurveConverter2.ToNurbsCurve(endLine), DataTables.GetDouble(21), DataTables.GetDouble(21))
+            cornerPoint = IntersectionPointReader.GetPointA(CurveIntersectionAccess.GetEvent(intersections, 0))
             curve = CType(Holder118.ancc(New Point3d() {startPoint, cornerPoint, endPoint}), NurbsCurve)
         Catch ex As Exception
             VectorNormalizer.van(endDirection)
@@ -39,9 +39,9 @@ Partial Module BrepOperations
         ' The line has a fixed length, so a plane beyond its reach gives no intersection here.
         Dim startLine As New Line(startPoint, direction, DataTables.GetDouble(20))
         Try
-            planePoint = IntersectionPointReader.upn(CurveIntersectionAccess.upl(CurvePlaneIntersector.Intersect(CurveConverter2.tkc(startLine), endPlane, DataTables.GetDouble(16)), 0))
+            planePoint = IntersectionPointReader.GetPointA(CurveIntersectionAccess.GetEvent(CurvePlaneIntersector.Intersect(CurveConverter2.ToNurbsCurve(startLine), endPlane, DataTables.GetDouble(16)), 0))
         Catch ex As Exception
-            planePoint = ori.ayej(ShapeLookup.tma(SingletonHolder455.szo()), startLine, endPlane)
+            planePoint = ori.ayej(ShapeLookup.tma(SingletonHolder455.GetPlugIn()), startLine, endPlane)
         End Try
 
         Dim distanceLine As New Line(startPoint, planePoint)
@@ -50,7 +50,7 @@ Partial Module BrepOperations
         ' lineLength 40 and lengthFactor 50 give a scale of 2000 divided by
         ' DataTables.GetDouble(0).
         direction = VectorScaler3.ubx(lineLength * lengthFactor / DataTables.GetDouble(0), direction)
-        middlePoint = MidpointCalculator.ubz(startPoint, direction)
+        middlePoint = MidpointCalculator.Add(startPoint, direction)
         curve = CType(Holder118.ancc(New Point3d() {startPoint, middlePoint, endPoint}), NurbsCurve)
         Return curve
     End Function
@@ -64,20 +64,20 @@ Partial Module BrepOperations
         Dim apexPoint As Point3d
         Dim pointCurve As Curve
         baseCurve = InnerCurveBuilder.uph(startPoint, endPoint, startDirection, endDirection, startWeight, endWeight)
-        shiftDirection = CurveFactory2.ucb(ControlPointReader2.vou(ControlPointFinder2.agzi(ControlPointSelector.wna(baseCurve), 2)), ControlPointReader2.vou(ControlPointFinder2.agzi(ControlPointSelector.wna(baseCurve), 1)))
+        shiftDirection = CurveFactory2.Subtract(ControlPointReader2.GetLocation(ControlPointFinder2.GetAt(ControlPointSelector.GetPoints(baseCurve), 2)), ControlPointReader2.GetLocation(ControlPointFinder2.GetAt(ControlPointSelector.GetPoints(baseCurve), 1)))
         VectorZeroTest.upx(shiftDirection)
         ' The shift and offset lengths below both scale with pb.uax of control points 2 and 1 of
         ' baseCurve, so they grow with that pair.
-        shiftDirection = VectorScaler.vpa(shiftDirection, shiftFactor / DataTables.GetDouble(0) * pb.uax(ControlPointReader2.vou(ControlPointFinder2.agzi(ControlPointSelector.wna(baseCurve), 2)), ControlPointReader2.vou(ControlPointFinder2.agzi(ControlPointSelector.wna(baseCurve), 1))))
-        shiftedPoint = MidpointCalculator.ubz(ControlPointReader2.vou(ControlPointFinder2.agzi(ControlPointSelector.wna(baseCurve), 1)), shiftDirection)
-        offsetDirection = CurveFactory2.ucb(ControlPointReader2.vou(ControlPointFinder2.agzi(ControlPointSelector.wna(baseCurve), 2)), ControlPointReader2.vou(ControlPointFinder2.agzi(ControlPointSelector.wna(baseCurve), 1)))
+        shiftDirection = VectorScaler.vpa(shiftDirection, shiftFactor / DataTables.GetDouble(0) * pb.uax(ControlPointReader2.GetLocation(ControlPointFinder2.GetAt(ControlPointSelector.GetPoints(baseCurve), 2)), ControlPointReader2.GetLocation(ControlPointFinder2.GetAt(ControlPointSelector.GetPoints(baseCurve), 1))))
+        shiftedPoint = MidpointCalculator.Add(ControlPointReader2.GetLocation(ControlPointFinder2.GetAt(ControlPointSelector.GetPoints(baseCurve), 1)), shiftDirection)
+        offsetDirection = CurveFactory2.Subtract(ControlPointReader2.GetLocation(ControlPointFinder2.GetAt(ControlPointSelector.GetPoints(baseCurve), 2)), ControlPointReader2.GetLocation(ControlPointFinder2.GetAt(ControlPointSelector.GetPoints(baseCurve), 1)))
         VectorZeroTest.upx(offsetDirection)
         VectorMath.wkk(offsetDirection, DataTables.GetDouble(48), CrossProductCalculator.uap(startDirection, endDirection))
-        offsetDirection = VectorScaler3.ubx(offsetFactor / DataTables.GetDouble(0) * pb.uax(ControlPointReader2.vou(ControlPointFinder2.agzi(ControlPointSelector.wna(baseCurve), 2)), ControlPointReader2.vou(ControlPointFinder2.agzi(ControlPointSelector.wna(baseCurve), 1))), offsetDirection)
-        apexPoint = MidpointCalculator.ubz(shiftedPoint, offsetDirection)
+        offsetDirection = VectorScaler3.ubx(offsetFactor / DataTables.GetDouble(0) * pb.uax(ControlPointReader2.GetLocation(ControlPointFinder2.GetAt(ControlPointSelector.GetPoints(baseCurve), 2)), ControlPointReader2.GetLocation(ControlPointFinder2.GetAt(ControlPointSelector.GetPoints(baseCurve), 1))), offsetDirection)
+        apexPoint = MidpointCalculator.Add(shiftedPoint, offsetDirection)
         ' The apex sits between control points 1 and 2. Changing the order of these five points
         ' reshapes the curve.
-        pointCurve = Holder118.ancc(New Point3d() {PointReader.uqj(baseCurve), ControlPointReader2.vou(ControlPointFinder2.agzi(ControlPointSelector.wna(baseCurve), 1)), apexPoint, ControlPointReader2.vou(ControlPointFinder2.agzi(ControlPointSelector.wna(baseCurve), 2)), AnchorPointReader.tji(baseCurve)})
+        pointCurve = Holder118.ancc(New Point3d() {PointReader.GetStartPoint(baseCurve), ControlPointReader2.GetLocation(ControlPointFinder2.GetAt(ControlPointSelector.GetPoints(baseCurve), 1)), apexPoint, ControlPointReader2.GetLocation(ControlPointFinder2.GetAt(ControlPointSelector.GetPoints(baseCurve), 2)), AnchorPointReader.GetEndPoint(baseCurve)})
         ' There is no Try here, so a failed cast throws to the caller.
         blendCurve = CType(pointCurve, NurbsCurve)
         Return blendCurve
@@ -85,7 +85,7 @@ Partial Module BrepOperations
 
     Public Function PointDistance(ByVal firstPoint As Point3d, ByVal secondPoint As Point3d) As Double
         Dim distance As Double
-        distance = BernsteinBasis.Evaluate(BernsteinBasis.Evaluate(PointXReader2.tjk(firstPoint) - PointXReader2.tjk(secondPoint), DataTables.GetDouble(1)) + BernsteinBasis.Evaluate(PointYReader2.tjm(firstPoint) - PointYReader2.tjm(secondPoint), DataTables.GetDouble(1)) + BernsteinBasis.Evaluate(CoordinateZ.tjo(firstPoint) - CoordinateZ.tjo(secondPoint), DataTables.GetDouble(1)), DataTables.GetDouble(28))
+        distance = BernsteinBasis.Evaluate(BernsteinBasis.Evaluate(PointXReader2.GetX(firstPoint) - PointXReader2.GetX(secondPoint), DataTables.GetDouble(1)) + BernsteinBasis.Evaluate(PointYReader2.GetY(firstPoint) - PointYReader2.GetY(secondPoint), DataTables.GetDouble(1)) + BernsteinBasis.Evaluate(CoordinateZ.GetZ(firstPoint) - CoordinateZ.GetZ(secondPoint), DataTables.GetDouble(1)), DataTables.GetDouble(28))
         Return distance
     End Function
 
@@ -100,9 +100,9 @@ Partial Module BrepOperations
         DisplayRefresher.tyd(SingletonHolder531.tfk(doc), False)
         attributes = New ObjectAttributes()
         AttributeNameSetter.tou(attributes, StringTable.sus(67181))
-        firstId = ObjectFactory.ujl(DocumentAccess2.tle(doc), firstCurve, attributes)
+        firstId = ObjectFactory.AddCurve(DocumentAccess2.GetObjects(doc), firstCurve, attributes)
         AttributeNameSetter.tou(attributes, StringTable.sus(67195))
-        secondId = ObjectFactory.ujl(DocumentAccess2.tle(doc), secondCurve, attributes)
+        secondId = ObjectFactory.AddCurve(DocumentAccess2.GetObjects(doc), secondCurve, attributes)
         isClosed = closeSurface
         If isClosed Then
             closeOption = StringTable.sus(67190)
@@ -114,13 +114,13 @@ Partial Module BrepOperations
         ' The command's return value is not used. The new surface's id is looked up from the
         ' document afterwards, so this lookup must directly follow the command with no other
         ' object added in between.
-        brepId = ObjectIdGetter.ujh(DocumentObjectLookup.ujf(DocumentAccess2.tle(doc)))
+        brepId = ObjectIdGetter.GetId(DocumentObjectLookup.ujf(DocumentAccess2.GetObjects(doc)))
         ' TryCast yields Nothing when the found object is not a Brep, so callers must handle a
         ' Nothing result.
-        resultBrep = TryCast(DimensionCaster.tmi(DimensionFactory2.ujj(DocumentAccess2.tle(doc), brepId)), Brep)
-        ObjectAddOperator.tyr(DocumentAccess2.tle(doc), brepId, True)
-        ObjectAddOperator.tyr(DocumentAccess2.tle(doc), secondId, True)
-        ObjectAddOperator.tyr(DocumentAccess2.tle(doc), firstId, True)
+        resultBrep = TryCast(DimensionCaster.tmi(DimensionFactory2.ujj(DocumentAccess2.GetObjects(doc), brepId)), Brep)
+        ObjectAddOperator.Delete(DocumentAccess2.GetObjects(doc), brepId, True)
+        ObjectAddOperator.Delete(DocumentAccess2.GetObjects(doc), secondId, True)
+        ObjectAddOperator.Delete(DocumentAccess2.GetObjects(doc), firstId, True)
         Return resultBrep
     End Function
 
@@ -132,22 +132,22 @@ Partial Module BrepOperations
         Dim intersectionPoint As Point3d
         attributes = New ObjectAttributes()
         AttributeNameSetter.tou(attributes, StringTable.sus(66699))
-        lineId = afy.vim(DocumentAccess2.tle(doc), inputLine, attributes)
+        lineId = afy.vim(DocumentAccess2.GetObjects(doc), inputLine, attributes)
         AttributeNameSetter.tou(attributes, StringTable.sus(66845))
         ' The plane surface is a finite patch spanning the same interval in both directions around
         ' the plane origin. The line has to cross the plane inside that patch for the command to
         ' produce a point.
-        surfaceId = SingletonSlot020.ahta(DocumentAccess2.tle(doc), New PlaneSurface(cutPlane, New Interval(DataTables.GetDouble(11), DataTables.GetDouble(12)), New Interval(DataTables.GetDouble(11), DataTables.GetDouble(12))), attributes)
+        surfaceId = SingletonSlot020.ahta(DocumentAccess2.GetObjects(doc), New PlaneSurface(cutPlane, New Interval(DataTables.GetDouble(11), DataTables.GetDouble(12)), New Interval(DataTables.GetDouble(11), DataTables.GetDouble(12))), attributes)
         CommandPrompt2.tny(StringTable.sus(66919), False)
         ' The point's id is looked up from the document after the command rather than returned by
         ' it, so this must run straight after the command.
-        pointId = ObjectIdGetter.ujh(DocumentObjectLookup.ujf(DocumentAccess2.tle(doc)))
+        pointId = ObjectIdGetter.GetId(DocumentObjectLookup.ujf(DocumentAccess2.GetObjects(doc)))
         ' TryCast gives Nothing if the found object is not a point, and that Nothing is passed on
         ' to uwz.
-        intersectionPoint = PointObjectLocator.uwz(TryCast(DimensionCaster.tmi(DimensionFactory2.ujj(DocumentAccess2.tle(doc), pointId)), Rhino.Geometry.Point))
-        ObjectAddOperator.tyr(DocumentAccess2.tle(doc), lineId, True)
-        ObjectAddOperator.tyr(DocumentAccess2.tle(doc), surfaceId, True)
-        ObjectAddOperator.tyr(DocumentAccess2.tle(doc), pointId, True)
+        intersectionPoint = PointObjectLocator.uwz(TryCast(DimensionCaster.tmi(DimensionFactory2.ujj(DocumentAccess2.GetObjects(doc), pointId)), Rhino.Geometry.Point))
+        ObjectAddOperator.Delete(DocumentAccess2.GetObjects(doc), lineId, True)
+        ObjectAddOperator.Delete(DocumentAccess2.GetObjects(doc), surfaceId, True)
+        ObjectAddOperator.Delete(DocumentAccess2.GetObjects(doc), pointId, True)
         Return intersectionPoint
     End Function
 

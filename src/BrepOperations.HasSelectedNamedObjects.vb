@@ -8,9 +8,9 @@ Partial Module BrepOperations
     ''' </summary>
     Public Function HasSelectedNamedObjects(doc As RhinoDoc) As Boolean
         Dim found As Boolean = DataTables.GetInt(0) <> 0
-        For Each obj As RhinoObject In InstanceHolder088.adzq(DocumentAccess2.tle(doc), ObjectType.AnyObject)
-            If GuidComparer.urb(ObjectIdGetter.ujh(obj), LayerFinder.GetObjectId(SingletonHolder457.szs(SingletonHolder455.szo()))) Or
-               GuidComparer.urb(ObjectIdGetter.ujh(obj), aay.uyn(SingletonHolder457.szs(SingletonHolder455.szo()))) Then
+        For Each obj As RhinoObject In InstanceHolder088.adzq(DocumentAccess2.GetObjects(doc), ObjectType.AnyObject)
+            If GuidComparer.AreEqual(ObjectIdGetter.GetId(obj), LayerFinder.GetObjectId(SingletonHolder457.GetActiveInsert(SingletonHolder455.GetPlugIn()))) Or
+               GuidComparer.AreEqual(ObjectIdGetter.GetId(obj), aay.uyn(SingletonHolder457.GetActiveInsert(SingletonHolder455.GetPlugIn()))) Then
                 found = DataTables.GetInt(2) <> 0
             End If
         Next

@@ -43,7 +43,7 @@ Partial Friend Module BrepOperations
             pi += DataTables.GetInt(2)
         End While
 
-        Return CurveConverter4.uef(PointListAccessor.uqp(ptlist, DataTables.GetInt(1)))
+        Return CurveConverter4.ToNurbsCurve(PointListAccessor.uqp(ptlist, DataTables.GetInt(1)))
 
     End Function
 
@@ -127,7 +127,7 @@ Partial Friend Module BrepOperations
         ctrlpts.Add(ep + ev)
         ctrlpts.Add(ep)
 
-        Return CurveConverter4.uef(Holder118.ancc(ctrlpts))
+        Return CurveConverter4.ToNurbsCurve(Holder118.ancc(ctrlpts))
 
     End Function
 
@@ -170,7 +170,7 @@ Partial Friend Module BrepOperations
         ctrlpts.Add(ep + ev)
         ctrlpts.Add(ep)
 
-        Return CurveConverter4.uef(Holder118.ancc(ctrlpts))
+        Return CurveConverter4.ToNurbsCurve(Holder118.ancc(ctrlpts))
 
     End Function
 

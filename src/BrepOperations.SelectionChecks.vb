@@ -44,9 +44,9 @@ Partial Module BrepOperations
     ''' </summary>
     Public Function HasSelectedCurveObjects(doc As RhinoDoc) As Boolean
         Dim found As Boolean = DataTables.GetInt(0) <> 0
-        For Each obj As RhinoObject In InstanceHolder088.adzq(DocumentAccess2.tle(doc), ObjectType.AnyObject)
-            If GuidComparer.urb(ObjectIdGetter.ujh(obj), nv.typ(SingletonHolder479.tbk(SingletonHolder455.szo()))) Or
-               GuidComparer.urb(ObjectIdGetter.ujh(obj), beh.xfa(SingletonHolder479.tbk(SingletonHolder455.szo()))) Then
+        For Each obj As RhinoObject In InstanceHolder088.adzq(DocumentAccess2.GetObjects(doc), ObjectType.AnyObject)
+            If GuidComparer.AreEqual(ObjectIdGetter.GetId(obj), nv.typ(SingletonHolder479.tbk(SingletonHolder455.GetPlugIn()))) Or
+               GuidComparer.AreEqual(ObjectIdGetter.GetId(obj), beh.xfa(SingletonHolder479.tbk(SingletonHolder455.GetPlugIn()))) Then
                 found = DataTables.GetInt(2) <> 0
             End If
         Next
@@ -59,64 +59,64 @@ Partial Module BrepOperations
     ''' </summary>
     Public Function HasSelectedSupportedObjects(doc As RhinoDoc) As Boolean
         Dim found As Boolean = DataTables.GetInt(0) <> 0
-        For Each obj As RhinoObject In InstanceHolder088.adzq(DocumentAccess2.tle(doc), ObjectType.AnyObject)
-            If GuidComparer.urb(ObjectIdGetter.ujh(obj), acg.vbe(SingletonHolder456.szq(SingletonHolder455.szo()))) Or
-               GuidComparer.urb(ObjectIdGetter.ujh(obj), ack.vbm(SingletonHolder456.szq(SingletonHolder455.szo()))) Or
-               GuidComparer.urb(ObjectIdGetter.ujh(obj), ShellHolder007.GetId(SingletonHolder456.szq(SingletonHolder455.szo()))) Or
-               GuidComparer.urb(ObjectIdGetter.ujh(obj), ace.vba(SingletonHolder456.szq(SingletonHolder455.szo()))) Or
-               GuidComparer.urb(ObjectIdGetter.ujh(obj), osf.aygd(SingletonHolder456.szq(SingletonHolder455.szo()))) Or
-               GuidComparer.urb(ObjectIdGetter.ujh(obj), osg.aygf(SingletonHolder456.szq(SingletonHolder455.szo()))) Or
-               GuidComparer.urb(ObjectIdGetter.ujh(obj), osh.aygh(SingletonHolder456.szq(SingletonHolder455.szo()))) Or
-               GuidComparer.urb(ObjectIdGetter.ujh(obj), osi.aygj(SingletonHolder456.szq(SingletonHolder455.szo()))) Or
-               GuidComparer.urb(ObjectIdGetter.ujh(obj), acm.vbq(SingletonHolder456.szq(SingletonHolder455.szo()))) Or
-               GuidComparer.urb(ObjectIdGetter.ujh(obj), acs.vcc(SingletonHolder456.szq(SingletonHolder455.szo()))) Or
-               GuidComparer.urb(ObjectIdGetter.ujh(obj), osj.aygl(SingletonHolder456.szq(SingletonHolder455.szo()))) Or
-               GuidComparer.urb(ObjectIdGetter.ujh(obj), osk.aygn(SingletonHolder456.szq(SingletonHolder455.szo()))) Or
-               GuidComparer.urb(ObjectIdGetter.ujh(obj), osl.aygp(SingletonHolder456.szq(SingletonHolder455.szo()))) Or
-               GuidComparer.urb(ObjectIdGetter.ujh(obj), acq.vby(SingletonHolder456.szq(SingletonHolder455.szo()))) Or
-               GuidComparer.urb(ObjectIdGetter.ujh(obj), aco.vbu(SingletonHolder456.szq(SingletonHolder455.szo()))) Or
-               GuidComparer.urb(ObjectIdGetter.ujh(obj), ShellHolder003.vda(SingletonHolder456.szq(SingletonHolder455.szo()))) Or
-               GuidComparer.urb(ObjectIdGetter.ujh(obj), ShellHolder001.vcw(SingletonHolder456.szq(SingletonHolder455.szo()))) Or
-               GuidComparer.urb(ObjectIdGetter.ujh(obj), acw.vck(SingletonHolder456.szq(SingletonHolder455.szo()))) Or
-               GuidComparer.urb(ObjectIdGetter.ujh(obj), acu.vcg(SingletonHolder456.szq(SingletonHolder455.szo()))) Or
-               GuidComparer.urb(ObjectIdGetter.ujh(obj), osm.aygr(SingletonHolder456.szq(SingletonHolder455.szo()))) Or
-               GuidComparer.urb(ObjectIdGetter.ujh(obj), osn.aygt(SingletonHolder456.szq(SingletonHolder455.szo()))) Or
-               GuidComparer.urb(ObjectIdGetter.ujh(obj), oso.aygv(SingletonHolder456.szq(SingletonHolder455.szo()))) Or
-               GuidComparer.urb(ObjectIdGetter.ujh(obj), osp.aygx(SingletonHolder456.szq(SingletonHolder455.szo()))) Or
-               GuidComparer.urb(ObjectIdGetter.ujh(obj), osq.aygz(SingletonHolder456.szq(SingletonHolder455.szo()))) Or
-               GuidComparer.urb(ObjectIdGetter.ujh(obj), osr.ayhb(SingletonHolder456.szq(SingletonHolder455.szo()))) Or
-               GuidComparer.urb(ObjectIdGetter.ujh(obj), oss.ayhd(SingletonHolder456.szq(SingletonHolder455.szo()))) Or
-               GuidComparer.urb(ObjectIdGetter.ujh(obj), ost.ayhf(SingletonHolder456.szq(SingletonHolder455.szo()))) Or
-               GuidComparer.urb(ObjectIdGetter.ujh(obj), osu.ayhh(SingletonHolder456.szq(SingletonHolder455.szo()))) Or
-               GuidComparer.urb(ObjectIdGetter.ujh(obj), aci.vbi(SingletonHolder456.szq(SingletonHolder455.szo()))) Or
-               GuidComparer.urb(ObjectIdGetter.ujh(obj), osv.ayhj(SingletonHolder456.szq(SingletonHolder455.szo()))) Or
-               GuidComparer.urb(ObjectIdGetter.ujh(obj), osw.ayhl(SingletonHolder457.szs(SingletonHolder455.szo()))) Or
-               GuidComparer.urb(ObjectIdGetter.ujh(obj), osx.ayhn(SingletonHolder457.szs(SingletonHolder455.szo()))) Or
-               GuidComparer.urb(ObjectIdGetter.ujh(obj), osy.ayhp(SingletonHolder457.szs(SingletonHolder455.szo()))) Or
-               GuidComparer.urb(ObjectIdGetter.ujh(obj), osz.ayhr(SingletonHolder457.szs(SingletonHolder455.szo()))) Or
-               GuidComparer.urb(ObjectIdGetter.ujh(obj), ota.ayht(SingletonHolder457.szs(SingletonHolder455.szo()))) Or
-               GuidComparer.urb(ObjectIdGetter.ujh(obj), otb.ayhv(SingletonHolder457.szs(SingletonHolder455.szo()))) Or
-               GuidComparer.urb(ObjectIdGetter.ujh(obj), otc.ayhx(SingletonHolder457.szs(SingletonHolder455.szo()))) Or
-               GuidComparer.urb(ObjectIdGetter.ujh(obj), otd.ayhz(SingletonHolder457.szs(SingletonHolder455.szo()))) Or
-               GuidComparer.urb(ObjectIdGetter.ujh(obj), ote.ayib(SingletonHolder457.szs(SingletonHolder455.szo()))) Or
-               GuidComparer.urb(ObjectIdGetter.ujh(obj), otf.ayid(SingletonHolder457.szs(SingletonHolder455.szo()))) Or
-               GuidComparer.urb(ObjectIdGetter.ujh(obj), otg.ayif(SingletonHolder457.szs(SingletonHolder455.szo()))) Or
-               GuidComparer.urb(ObjectIdGetter.ujh(obj), oth.ayih(SingletonHolder457.szs(SingletonHolder455.szo()))) Or
-               GuidComparer.urb(ObjectIdGetter.ujh(obj), oti.ayij(SingletonHolder457.szs(SingletonHolder455.szo()))) Or
-               GuidComparer.urb(ObjectIdGetter.ujh(obj), otj.ayil(SingletonHolder457.szs(SingletonHolder455.szo()))) Or
-               GuidComparer.urb(ObjectIdGetter.ujh(obj), otk.ayin(SingletonHolder457.szs(SingletonHolder455.szo()))) Or
-               GuidComparer.urb(ObjectIdGetter.ujh(obj), otl.ayip(SingletonHolder457.szs(SingletonHolder455.szo()))) Or
-               GuidComparer.urb(ObjectIdGetter.ujh(obj), otm.ayir(SingletonHolder457.szs(SingletonHolder455.szo()))) Or
-               GuidComparer.urb(ObjectIdGetter.ujh(obj), otn.ayit(SingletonHolder457.szs(SingletonHolder455.szo()))) Or
-               GuidComparer.urb(ObjectIdGetter.ujh(obj), oto.ayiv(SingletonHolder457.szs(SingletonHolder455.szo()))) Or
-               GuidComparer.urb(ObjectIdGetter.ujh(obj), otp.ayix(SingletonHolder457.szs(SingletonHolder455.szo()))) Or
-               GuidComparer.urb(ObjectIdGetter.ujh(obj), otq.ayiz(SingletonHolder457.szs(SingletonHolder455.szo()))) Or
-               GuidComparer.urb(ObjectIdGetter.ujh(obj), otr.ayjb(SingletonHolder535.tfs(SingletonHolder455.szo()))) Or
-               GuidComparer.urb(ObjectIdGetter.ujh(obj), ots.ayjd(SingletonHolder535.tfs(SingletonHolder455.szo()))) Or
-               GuidComparer.urb(ObjectIdGetter.ujh(obj), ott.ayjf(SingletonHolder535.tfs(SingletonHolder455.szo()))) Or
-               GuidComparer.urb(ObjectIdGetter.ujh(obj), otu.ayjh(SingletonHolder535.tfs(SingletonHolder455.szo()))) Or
-               GuidComparer.urb(ObjectIdGetter.ujh(obj), otv.ayjj(SingletonHolder535.tfs(SingletonHolder455.szo()))) Or
-               GuidComparer.urb(ObjectIdGetter.ujh(obj), otw.ayjl(SingletonHolder535.tfs(SingletonHolder455.szo()))) Then
+        For Each obj As RhinoObject In InstanceHolder088.adzq(DocumentAccess2.GetObjects(doc), ObjectType.AnyObject)
+            If GuidComparer.AreEqual(ObjectIdGetter.GetId(obj), acg.vbe(SingletonHolder456.GetActiveLast(SingletonHolder455.GetPlugIn()))) Or
+               GuidComparer.AreEqual(ObjectIdGetter.GetId(obj), ack.vbm(SingletonHolder456.GetActiveLast(SingletonHolder455.GetPlugIn()))) Or
+               GuidComparer.AreEqual(ObjectIdGetter.GetId(obj), ShellHolder007.GetId(SingletonHolder456.GetActiveLast(SingletonHolder455.GetPlugIn()))) Or
+               GuidComparer.AreEqual(ObjectIdGetter.GetId(obj), ace.vba(SingletonHolder456.GetActiveLast(SingletonHolder455.GetPlugIn()))) Or
+               GuidComparer.AreEqual(ObjectIdGetter.GetId(obj), osf.aygd(SingletonHolder456.GetActiveLast(SingletonHolder455.GetPlugIn()))) Or
+               GuidComparer.AreEqual(ObjectIdGetter.GetId(obj), osg.aygf(SingletonHolder456.GetActiveLast(SingletonHolder455.GetPlugIn()))) Or
+               GuidComparer.AreEqual(ObjectIdGetter.GetId(obj), osh.aygh(SingletonHolder456.GetActiveLast(SingletonHolder455.GetPlugIn()))) Or
+               GuidComparer.AreEqual(ObjectIdGetter.GetId(obj), osi.aygj(SingletonHolder456.GetActiveLast(SingletonHolder455.GetPlugIn()))) Or
+               GuidComparer.AreEqual(ObjectIdGetter.GetId(obj), acm.vbq(SingletonHolder456.GetActiveLast(SingletonHolder455.GetPlugIn()))) Or
+               GuidComparer.AreEqual(ObjectIdGetter.GetId(obj), acs.vcc(SingletonHolder456.GetActiveLast(SingletonHolder455.GetPlugIn()))) Or
+               GuidComparer.AreEqual(ObjectIdGetter.GetId(obj), osj.aygl(SingletonHolder456.GetActiveLast(SingletonHolder455.GetPlugIn()))) Or
+               GuidComparer.AreEqual(ObjectIdGetter.GetId(obj), osk.aygn(SingletonHolder456.GetActiveLast(SingletonHolder455.GetPlugIn()))) Or
+               GuidComparer.AreEqual(ObjectIdGetter.GetId(obj), osl.aygp(SingletonHolder456.GetActiveLast(SingletonHolder455.GetPlugIn()))) Or
+               GuidComparer.AreEqual(ObjectIdGetter.GetId(obj), acq.vby(SingletonHolder456.GetActiveLast(SingletonHolder455.GetPlugIn()))) Or
+               GuidComparer.AreEqual(ObjectIdGetter.GetId(obj), aco.vbu(SingletonHolder456.GetActiveLast(SingletonHolder455.GetPlugIn()))) Or
+               GuidComparer.AreEqual(ObjectIdGetter.GetId(obj), ShellHolder003.vda(SingletonHolder456.GetActiveLast(SingletonHolder455.GetPlugIn()))) Or
+               GuidComparer.AreEqual(ObjectIdGetter.GetId(obj), ShellHolder001.vcw(SingletonHolder456.GetActiveLast(SingletonHolder455.GetPlugIn()))) Or
+               GuidComparer.AreEqual(ObjectIdGetter.GetId(obj), acw.vck(SingletonHolder456.GetActiveLast(SingletonHolder455.GetPlugIn()))) Or
+               GuidComparer.AreEqual(ObjectIdGetter.GetId(obj), acu.vcg(SingletonHolder456.GetActiveLast(SingletonHolder455.GetPlugIn()))) Or
+               GuidComparer.AreEqual(ObjectIdGetter.GetId(obj), osm.aygr(SingletonHolder456.GetActiveLast(SingletonHolder455.GetPlugIn()))) Or
+               GuidComparer.AreEqual(ObjectIdGetter.GetId(obj), osn.aygt(SingletonHolder456.GetActiveLast(SingletonHolder455.GetPlugIn()))) Or
+               GuidComparer.AreEqual(ObjectIdGetter.GetId(obj), oso.aygv(SingletonHolder456.GetActiveLast(SingletonHolder455.GetPlugIn()))) Or
+               GuidComparer.AreEqual(ObjectIdGetter.GetId(obj), osp.aygx(SingletonHolder456.GetActiveLast(SingletonHolder455.GetPlugIn()))) Or
+               GuidComparer.AreEqual(ObjectIdGetter.GetId(obj), osq.aygz(SingletonHolder456.GetActiveLast(SingletonHolder455.GetPlugIn()))) Or
+               GuidComparer.AreEqual(ObjectIdGetter.GetId(obj), osr.ayhb(SingletonHolder456.GetActiveLast(SingletonHolder455.GetPlugIn()))) Or
+               GuidComparer.AreEqual(ObjectIdGetter.GetId(obj), oss.ayhd(SingletonHolder456.GetActiveLast(SingletonHolder455.GetPlugIn()))) Or
+               GuidComparer.AreEqual(ObjectIdGetter.GetId(obj), ost.ayhf(SingletonHolder456.GetActiveLast(SingletonHolder455.GetPlugIn()))) Or
+               GuidComparer.AreEqual(ObjectIdGetter.GetId(obj), osu.ayhh(SingletonHolder456.GetActiveLast(SingletonHolder455.GetPlugIn()))) Or
+               GuidComparer.AreEqual(ObjectIdGetter.GetId(obj), aci.vbi(SingletonHolder456.GetActiveLast(SingletonHolder455.GetPlugIn()))) Or
+               GuidComparer.AreEqual(ObjectIdGetter.GetId(obj), osv.ayhj(SingletonHolder456.GetActiveLast(SingletonHolder455.GetPlugIn()))) Or
+               GuidComparer.AreEqual(ObjectIdGetter.GetId(obj), osw.ayhl(SingletonHolder457.GetActiveInsert(SingletonHolder455.GetPlugIn()))) Or
+               GuidComparer.AreEqual(ObjectIdGetter.GetId(obj), osx.ayhn(SingletonHolder457.GetActiveInsert(SingletonHolder455.GetPlugIn()))) Or
+               GuidComparer.AreEqual(ObjectIdGetter.GetId(obj), osy.ayhp(SingletonHolder457.GetActiveInsert(SingletonHolder455.GetPlugIn()))) Or
+               GuidComparer.AreEqual(ObjectIdGetter.GetId(obj), osz.ayhr(SingletonHolder457.GetActiveInsert(SingletonHolder455.GetPlugIn()))) Or
+               GuidComparer.AreEqual(ObjectIdGetter.GetId(obj), ota.ayht(SingletonHolder457.GetActiveInsert(SingletonHolder455.GetPlugIn()))) Or
+               GuidComparer.AreEqual(ObjectIdGetter.GetId(obj), otb.ayhv(SingletonHolder457.GetActiveInsert(SingletonHolder455.GetPlugIn()))) Or
+               GuidComparer.AreEqual(ObjectIdGetter.GetId(obj), otc.ayhx(SingletonHolder457.GetActiveInsert(SingletonHolder455.GetPlugIn()))) Or
+               GuidComparer.AreEqual(ObjectIdGetter.GetId(obj), otd.ayhz(SingletonHolder457.GetActiveInsert(SingletonHolder455.GetPlugIn()))) Or
+               GuidComparer.AreEqual(ObjectIdGetter.GetId(obj), ote.ayib(SingletonHolder457.GetActiveInsert(SingletonHolder455.GetPlugIn()))) Or
+               GuidComparer.AreEqual(ObjectIdGetter.GetId(obj), otf.ayid(SingletonHolder457.GetActiveInsert(SingletonHolder455.GetPlugIn()))) Or
+               GuidComparer.AreEqual(ObjectIdGetter.GetId(obj), otg.ayif(SingletonHolder457.GetActiveInsert(SingletonHolder455.GetPlugIn()))) Or
+               GuidComparer.AreEqual(ObjectIdGetter.GetId(obj), oth.ayih(SingletonHolder457.GetActiveInsert(SingletonHolder455.GetPlugIn()))) Or
+               GuidComparer.AreEqual(ObjectIdGetter.GetId(obj), oti.ayij(SingletonHolder457.GetActiveInsert(SingletonHolder455.GetPlugIn()))) Or
+               GuidComparer.AreEqual(ObjectIdGetter.GetId(obj), otj.ayil(SingletonHolder457.GetActiveInsert(SingletonHolder455.GetPlugIn()))) Or
+               GuidComparer.AreEqual(ObjectIdGetter.GetId(obj), otk.ayin(SingletonHolder457.GetActiveInsert(SingletonHolder455.GetPlugIn()))) Or
+               GuidComparer.AreEqual(ObjectIdGetter.GetId(obj), otl.ayip(SingletonHolder457.GetActiveInsert(SingletonHolder455.GetPlugIn()))) Or
+               GuidComparer.AreEqual(ObjectIdGetter.GetId(obj), otm.ayir(SingletonHolder457.GetActiveInsert(SingletonHolder455.GetPlugIn()))) Or
+               GuidComparer.AreEqual(ObjectIdGetter.GetId(obj), otn.ayit(SingletonHolder457.GetActiveInsert(SingletonHolder455.GetPlugIn()))) Or
+               GuidComparer.AreEqual(ObjectIdGetter.GetId(obj), oto.ayiv(SingletonHolder457.GetActiveInsert(SingletonHolder455.GetPlugIn()))) Or
+               GuidComparer.AreEqual(ObjectIdGetter.GetId(obj), otp.ayix(SingletonHolder457.GetActiveInsert(SingletonHolder455.GetPlugIn()))) Or
+               GuidComparer.AreEqual(ObjectIdGetter.GetId(obj), otq.ayiz(SingletonHolder457.GetActiveInsert(SingletonHolder455.GetPlugIn()))) Or
+               GuidComparer.AreEqual(ObjectIdGetter.GetId(obj), otr.ayjb(SingletonHolder535.tfs(SingletonHolder455.GetPlugIn()))) Or
+               GuidComparer.AreEqual(ObjectIdGetter.GetId(obj), ots.ayjd(SingletonHolder535.tfs(SingletonHolder455.GetPlugIn()))) Or
+               GuidComparer.AreEqual(ObjectIdGetter.GetId(obj), ott.ayjf(SingletonHolder535.tfs(SingletonHolder455.GetPlugIn()))) Or
+               GuidComparer.AreEqual(ObjectIdGetter.GetId(obj), otu.ayjh(SingletonHolder535.tfs(SingletonHolder455.GetPlugIn()))) Or
+               GuidComparer.AreEqual(ObjectIdGetter.GetId(obj), otv.ayjj(SingletonHolder535.tfs(SingletonHolder455.GetPlugIn()))) Or
+               GuidComparer.AreEqual(ObjectIdGetter.GetId(obj), otw.ayjl(SingletonHolder535.tfs(SingletonHolder455.GetPlugIn()))) Then
                 found = DataTables.GetInt(2) <> 0
             End If
         Next
@@ -136,14 +136,14 @@ Partial Module BrepOperations
             ' Remainder is taken after the offset, keeping it inside the letter range.
             Dim remainder As Integer = (number - DataTables.GetInt(2)) Mod DataTables.GetInt(42)
             letter = otx.ayjn(DataTables.GetInt(66) + remainder)
-            label = TextFormatter3.uvn(oty.ayjp(letter), label)
+            label = TextFormatter3.Concat(oty.ayjp(letter), label)
             ' Subtracting the remainder first makes the division exact, so the rounding in tai
             ' does not change the quotient.
             number = CInt(SingletonHolder465.tai((number - remainder) / DataTables.GetDouble(183)))
         Loop
         ' The suffix is added only when the comparison call returns the table's start value.
         If SingletonHolder574.tis(label, StringTable.sus(76666), DataTables.GetInt(0) <> 0) = DataTables.GetInt(0) Then
-            label = TextFormatter3.uvn(label, StringTable.sus(76670))
+            label = TextFormatter3.Concat(label, StringTable.sus(76670))
         End If
         Return label
     End Function
@@ -154,28 +154,28 @@ Partial Module BrepOperations
     ''' set the flag back.
     ''' </summary>
     Public Function HasPreviewableSelection(doc As RhinoDoc) As Boolean
-        Dim insertPart As Global.BrariRex.Insert = SingletonHolder457.szs(SingletonHolder455.szo())
-        Dim bottomPart As Global.BrariRex.Bottom = SingletonHolder535.tfs(SingletonHolder455.szo())
-        Dim lastPart As Global.BrariRex.Last = SingletonHolder456.szq(SingletonHolder455.szo())
+        Dim insertPart As Global.BrariRex.Insert = SingletonHolder457.GetActiveInsert(SingletonHolder455.GetPlugIn())
+        Dim bottomPart As Global.BrariRex.Bottom = SingletonHolder535.tfs(SingletonHolder455.GetPlugIn())
+        Dim lastPart As Global.BrariRex.Last = SingletonHolder456.GetActiveLast(SingletonHolder455.GetPlugIn())
         Dim found As Boolean = DataTables.GetInt(0) <> 0
 
-        For Each obj As RhinoObject In InstanceHolder088.adzq(DocumentAccess2.tle(doc), ObjectType.AnyObject)
+        For Each obj As RhinoObject In InstanceHolder088.adzq(DocumentAccess2.GetObjects(doc), ObjectType.AnyObject)
             ' Or, not OrElse, evaluates every comparison even after one matches, so each id
             ' accessor runs once per object. Switching to OrElse would stop calling the later
             ' accessors after a match.
-            If GuidComparer.urb(ObjectIdGetter.ujh(obj), nc.txd(lastPart)) Or
-               GuidComparer.urb(ObjectIdGetter.ujh(obj), ne.txh(lastPart)) Or
-               GuidComparer.urb(ObjectIdGetter.ujh(obj), nd.txf(lastPart)) Or
-               GuidComparer.urb(ObjectIdGetter.ujh(obj), nb.txb(lastPart)) Or
-               GuidComparer.urb(ObjectIdGetter.ujh(obj), abe.uyz(lastPart)) Or
-               GuidComparer.urb(ObjectIdGetter.ujh(obj), atd.wis(lastPart)) Or
-               GuidComparer.urb(ObjectIdGetter.ujh(obj), otz.ayjr(lastPart)) Or
-               GuidComparer.urb(ObjectIdGetter.ujh(obj), aay.uyn(insertPart)) Or
-               GuidComparer.urb(ObjectIdGetter.ujh(obj), aay.uyn(insertPart)) Or
-               GuidComparer.urb(ObjectIdGetter.ujh(obj), LayerFinder.GetObjectId(insertPart)) Or
-               GuidComparer.urb(ObjectIdGetter.ujh(obj), ate.wiu(lastPart)) Or
-               GuidComparer.urb(ObjectIdGetter.ujh(obj), atf.wiw(lastPart)) Or
-               GuidComparer.urb(ObjectIdGetter.ujh(obj), oua.ayjt(lastPart)) Then
+            If GuidComparer.AreEqual(ObjectIdGetter.GetId(obj), nc.txd(lastPart)) Or
+               GuidComparer.AreEqual(ObjectIdGetter.GetId(obj), ne.txh(lastPart)) Or
+               GuidComparer.AreEqual(ObjectIdGetter.GetId(obj), nd.txf(lastPart)) Or
+               GuidComparer.AreEqual(ObjectIdGetter.GetId(obj), nb.txb(lastPart)) Or
+               GuidComparer.AreEqual(ObjectIdGetter.GetId(obj), abe.uyz(lastPart)) Or
+               GuidComparer.AreEqual(ObjectIdGetter.GetId(obj), atd.wis(lastPart)) Or
+               GuidComparer.AreEqual(ObjectIdGetter.GetId(obj), otz.ayjr(lastPart)) Or
+               GuidComparer.AreEqual(ObjectIdGetter.GetId(obj), aay.uyn(insertPart)) Or
+               GuidComparer.AreEqual(ObjectIdGetter.GetId(obj), aay.uyn(insertPart)) Or
+               GuidComparer.AreEqual(ObjectIdGetter.GetId(obj), LayerFinder.GetObjectId(insertPart)) Or
+               GuidComparer.AreEqual(ObjectIdGetter.GetId(obj), ate.wiu(lastPart)) Or
+               GuidComparer.AreEqual(ObjectIdGetter.GetId(obj), atf.wiw(lastPart)) Or
+               GuidComparer.AreEqual(ObjectIdGetter.GetId(obj), oua.ayjt(lastPart)) Then
                 found = DataTables.GetInt(2) <> 0
             End If
         Next
@@ -183,7 +183,7 @@ Partial Module BrepOperations
         Dim settings = New ObjectEnumeratorSettings
         ObjectFilterSetter.tlw(settings, StringTable.sus(76613))
         ' Any object passing this filter counts, whether or not its id matched above.
-        Dim filtered As IEnumerable(Of RhinoObject) = ObjectEnumeratorBuilder.tmc(DocumentAccess2.tle(doc), settings)
+        Dim filtered As IEnumerable(Of RhinoObject) = ObjectEnumeratorBuilder.tmc(DocumentAccess2.GetObjects(doc), settings)
         ' Count() walks the whole filtered sequence before comparing.
         If filtered.Count() > DataTables.GetInt(0) Then
             found = DataTables.GetInt(2) <> 0
@@ -192,7 +192,7 @@ Partial Module BrepOperations
         Try
             ' The conduit's preview objects are counted only when neither the Last part test nor
             ' the string comparison holds. Or evaluates both operands before that decision.
-            If Not (ObjectTypeChecks.tiu(lastPart) Or SingletonHolder574.tis(SingletonHolder573.tiq(SingletonHolder455.szo()), StringTable.sus(76625), DataTables.GetInt(0) <> 0) <> DataTables.GetInt(0)) Then
+            If Not (ObjectTypeChecks.tiu(lastPart) Or SingletonHolder574.tis(SingletonHolder573.tiq(SingletonHolder455.GetPlugIn()), StringTable.sus(76625), DataTables.GetInt(0) <> 0) <> DataTables.GetInt(0)) Then
                 If oub.ayjv(Global.BrariRex.PreviewModule.PreviewConduit.PreviewObjects) <> DataTables.GetInt(0) Then
                     found = DataTables.GetInt(2) <> 0
                 End If
@@ -218,7 +218,7 @@ Partial Module BrepOperations
     Public Function DuplicateAndPrepareCurve(source As Curve) As Curve
         Dim result, duplicate As Curve
         ' Only the copy from tmk is handed to uvb; source is not passed on after this call.
-        duplicate = CurveConverter3.tmk(source)
+        duplicate = CurveConverter3.Duplicate(source)
         CurveDisposer.uvb(duplicate)
         result = duplicate
         Return result

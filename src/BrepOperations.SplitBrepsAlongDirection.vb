@@ -80,10 +80,10 @@ Partial Module BrepOperations
         If VectorAxisClassifierA.vpc(ax) = DataTables.GetDouble(21) Then
             bb = BoundingBoxFactory.tmq(pieces(0), True)
             maxX = BoundingBoxCurveReader.tnc(bb)
-            first = PointXReader2.tjk(maxX)
+            first = PointXReader2.GetX(maxX)
             bb = BoundingBoxFactory.tmq(pieces(1), True)
             maxX = BoundingBoxCurveReader.tnc(bb)
-            If first > PointXReader2.tjk(maxX) Then
+            If first > PointXReader2.GetX(maxX) Then
                 b1 = pieces(0)
             Else
                 b1 = pieces(1)
@@ -92,10 +92,10 @@ Partial Module BrepOperations
         ElseIf VectorAxisClassifierA.vpc(ax) = DataTables.GetDouble(27) Then
             bb = BoundingBoxFactory.tmq(pieces(0), True)
             maxX = BoundingBoxCurveReader.tnc(bb)
-            first = PointXReader2.tjk(maxX)
+            first = PointXReader2.GetX(maxX)
             bb = BoundingBoxFactory.tmq(pieces(1), True)
             maxX = BoundingBoxCurveReader.tnc(bb)
-            If first < PointXReader2.tjk(maxX) Then
+            If first < PointXReader2.GetX(maxX) Then
                 b1 = pieces(0)
             Else
                 b1 = pieces(1)
@@ -105,10 +105,10 @@ Partial Module BrepOperations
             ' maxX holds the tnc point for every axis, not only X.
             bb = BoundingBoxFactory.tmq(pieces(0), True)
             maxX = BoundingBoxCurveReader.tnc(bb)
-            first = PointYReader2.tjm(maxX)
+            first = PointYReader2.GetY(maxX)
             bb = BoundingBoxFactory.tmq(pieces(1), True)
             maxX = BoundingBoxCurveReader.tnc(bb)
-            If first > PointYReader2.tjm(maxX) Then
+            If first > PointYReader2.GetY(maxX) Then
                 b1 = pieces(0)
             Else
                 b1 = pieces(1)
@@ -117,10 +117,10 @@ Partial Module BrepOperations
         ElseIf VectorAxisClassifierB.vpe(ax) = DataTables.GetDouble(27) Then
             bb = BoundingBoxFactory.tmq(pieces(0), True)
             maxX = BoundingBoxCurveReader.tnc(bb)
-            first = PointYReader2.tjm(maxX)
+            first = PointYReader2.GetY(maxX)
             bb = BoundingBoxFactory.tmq(pieces(1), True)
             maxX = BoundingBoxCurveReader.tnc(bb)
-            If first < PointYReader2.tjm(maxX) Then
+            If first < PointYReader2.GetY(maxX) Then
                 b1 = pieces(0)
             Else
                 b1 = pieces(1)
@@ -129,10 +129,10 @@ Partial Module BrepOperations
         ElseIf VectorAxisClassifierC.uuj(ax) = DataTables.GetDouble(21) Then
             bb = BoundingBoxFactory.tmq(pieces(0), True)
             maxX = BoundingBoxCurveReader.tnc(bb)
-            first = CoordinateZ.tjo(maxX)
+            first = CoordinateZ.GetZ(maxX)
             bb = BoundingBoxFactory.tmq(pieces(1), True)
             maxX = BoundingBoxCurveReader.tnc(bb)
-            If first > CoordinateZ.tjo(maxX) Then
+            If first > CoordinateZ.GetZ(maxX) Then
                 b1 = pieces(0)
             Else
                 b1 = pieces(1)
@@ -141,10 +141,10 @@ Partial Module BrepOperations
         ElseIf VectorAxisClassifierC.uuj(ax) = DataTables.GetDouble(27) Then
             bb = BoundingBoxFactory.tmq(pieces(0), True)
             maxX = BoundingBoxCurveReader.tnc(bb)
-            first = CoordinateZ.tjo(maxX)
+            first = CoordinateZ.GetZ(maxX)
             bb = BoundingBoxFactory.tmq(pieces(1), True)
             maxX = BoundingBoxCurveReader.tnc(bb)
-            If first < CoordinateZ.tjo(maxX) Then
+            If first < CoordinateZ.GetZ(maxX) Then
                 b1 = pieces(0)
             Else
                 b1 = pieces(1)
@@ -198,31 +198,31 @@ Partial Module BrepOperations
         Dim rx As Boolean
         Dim zy As Double
 
-        ncrv = CurveConverter4.uef(crv)
+        ncrv = CurveConverter4.ToNurbsCurve(crv)
         ' gcv is the last control-point index, so the loop below includes it.
-        gcv = CurveIndexCalculator.Count(ControlPointSelector.wna(ncrv)) - 1
+        gcv = CurveIndexCalculator.Count(ControlPointSelector.GetPoints(ncrv)) - 1
         g = 0
 
         Do While g <= gcv
 
-            pt = ControlPointFinder2.agzi(ControlPointSelector.wna(ncrv), g)
-            gpt = ControlPointReader2.vou(pt)
+            pt = ControlPointFinder2.GetAt(ControlPointSelector.GetPoints(ncrv), g)
+            gpt = ControlPointReader2.GetLocation(pt)
             ' The plane passes through the control point's X, so the hits on svr are cut at that
             ' X.
-            tor = New Rhino.Geometry.Plane(New Rhino.Geometry.Point3d(PointXReader2.tjk(gpt), DataTables.GetDouble(13), DataTables.GetDouble(13)), DefaultPlaneFactory.upf())
+            tor = New Rhino.Geometry.Plane(New Rhino.Geometry.Point3d(PointXReader2.GetX(gpt), DataTables.GetDouble(13), DataTables.GetDouble(13)), DefaultPlaneFactory.upf())
             crvin = CurvePlaneIntersector.Intersect(svr, tor, DataTables.GetDouble(16))
 
             If crvin IsNot Nothing AndAlso CurveIntersectionCounter.Count(crvin) > 0 Then
                 ' Keeps the hit whose Y is nearest the control point. Strict < keeps the earliest
                 ' of equal distances. Example: point Y 4.0 and hit Ys 2.0, 5.0, 4.5 give distances
                 ' 2.0, 1.0 and 0.5, so the third hit is kept.
-                ptroff = IntersectionPointReader.upn(CurveIntersectionAccess.upl(crvin, 0))
-                er = AbsoluteDistanceProvider.Abs(PointYReader2.tjm(ptroff) - PointYReader2.tjm(gpt))
+                ptroff = IntersectionPointReader.GetPointA(CurveIntersectionAccess.GetEvent(crvin, 0))
+                er = AbsoluteDistanceProvider.Abs(PointYReader2.GetY(ptroff) - PointYReader2.GetY(gpt))
                 lastHit = CurveIntersectionCounter.Count(crvin) - 1
 
                 For ix = 1 To lastHit
-                    firstin = IntersectionPointReader.upn(CurveIntersectionAccess.upl(crvin, ix))
-                    inx = AbsoluteDistanceProvider.Abs(PointYReader2.tjm(firstin) - PointYReader2.tjm(gpt))
+                    firstin = IntersectionPointReader.GetPointA(CurveIntersectionAccess.GetEvent(crvin, ix))
+                    inx = AbsoluteDistanceProvider.Abs(PointYReader2.GetY(firstin) - PointYReader2.GetY(gpt))
                     rx = inx < er
                     If rx = True Then
                         er = inx
@@ -230,12 +230,12 @@ Partial Module BrepOperations
                     End If
                 Next
 
-                zy = CoordinateZ.tjo(ptroff) + DataTables.GetDouble(1)
+                zy = CoordinateZ.GetZ(ptroff) + DataTables.GetDouble(1)
 
                 ' A point already at or above hit Z plus GetDouble(1) is left unchanged.
-                If CoordinateZ.tjo(gpt) < zy Then
+                If CoordinateZ.GetZ(gpt) < zy Then
                     PointOffsetter.SetValue(gpt, zy)
-                    CurveSegmentDivider.SetPoint(ControlPointSelector.wna(ncrv), g, gpt)
+                    CurveSegmentDivider.SetPoint(ControlPointSelector.GetPoints(ncrv), g, gpt)
                 End If
             End If
 
@@ -263,14 +263,14 @@ Partial Module BrepOperations
             Exit Sub
         End If
         basePoint = PointObjectLocator.uwz(TryCast(GeometryExtractor.GetGeometry(basePointRef), Rhino.Geometry.Point))
-        DocumentSelectionClearer.wdq(DocumentAccess2.tle(doc))
+        DocumentSelectionClearer.wdq(DocumentAccess2.GetObjects(doc))
         ObjectPicker.wda(StringTable.sus(76312), False, Rhino.DocObjects.ObjectType.AnyObject, sourceRef)
         If sourceRef Is Nothing Then
             Exit Sub
         End If
-        DocumentSelectionClearer.wdq(DocumentAccess2.tle(doc))
+        DocumentSelectionClearer.wdq(DocumentAccess2.GetObjects(doc))
         MultiObjectPicker.wzc(StringTable.sus(76484), False, Rhino.DocObjects.ObjectType.AnyObject, targetRefs)
-        DocumentSelectionClearer.wdq(DocumentAccess2.tle(doc))
+        DocumentSelectionClearer.wdq(DocumentAccess2.GetObjects(doc))
         If targetRefs Is Nothing Then
             Exit Sub
         End If
@@ -285,10 +285,10 @@ Partial Module BrepOperations
             If targetPoint IsNot Nothing Then
                 gt = PointObjectLocator.uwz(targetPoint)
 
-                xf = TransformFactory.Translation(CurveFactory2.ucb(gt, basePoint))
+                xf = TransformFactory.Translation(CurveFactory2.Subtract(gt, basePoint))
 
                 ' The same sourceRef is passed on every pass, once per target.
-                ObjectTransformer.Transform(DocumentAccess2.tle(doc), sourceRef, xf, False)
+                ObjectTransformer.Transform(DocumentAccess2.GetObjects(doc), sourceRef, xf, False)
             End If
 
             otg = otg + 1
@@ -309,14 +309,14 @@ Partial Module BrepOperations
 
         enAllign = New Rhino.DocObjects.ObjectAttributes()
         AttributeNameSetter.tou(enAllign, StringTable.sus(75256))
-        rhObjectGuid = MeshBuilder.tlg(DocumentAccess2.tle(doc), a1, enAllign)
+        rhObjectGuid = MeshBuilder.tlg(DocumentAccess2.GetObjects(doc), a1, enAllign)
         CommandPrompt2.tny(TextFormatter2.ujn(StringTable.sus(75230), IntFormatter.uvl(sta), StringTable.sus(75026)), False)
-        gg = ObjectIdGetter.ujh(DocumentObjectLookup.ujf(DocumentAccess2.tle(doc)))
-        otgh = TryCast(DimensionCaster.tmi(DimensionFactory2.ujj(DocumentAccess2.tle(doc), gg)), Rhino.Geometry.Mesh)
+        gg = ObjectIdGetter.GetId(DocumentObjectLookup.ujf(DocumentAccess2.GetObjects(doc)))
+        otgh = TryCast(DimensionCaster.tmi(DimensionFactory2.ujj(DocumentAccess2.GetObjects(doc), gg)), Rhino.Geometry.Mesh)
         ' otgh is read before both tyr calls, so the returned mesh comes from the object before
         ' those calls.
-        ObjectAddOperator.tyr(DocumentAccess2.tle(doc), rhObjectGuid, True)
-        ObjectAddOperator.tyr(DocumentAccess2.tle(doc), gg, True)
+        ObjectAddOperator.Delete(DocumentAccess2.GetObjects(doc), rhObjectGuid, True)
+        ObjectAddOperator.Delete(DocumentAccess2.GetObjects(doc), gg, True)
         Green = otgh
 
         Return Green

@@ -5,11 +5,11 @@ Public Class FootMeasurementForm
         ' The foot, last and settings are looked up at close time, so values go to whichever model
         ' is active then.
         Dim currentFoot As Foot
-        currentFoot = SingletonHolder479.tbk(SingletonHolder455.szo())
+        currentFoot = SingletonHolder479.tbk(SingletonHolder455.GetPlugIn())
         Dim currentLast As Last
-        currentLast = SingletonHolder456.szq(SingletonHolder455.szo())
+        currentLast = SingletonHolder456.GetActiveLast(SingletonHolder455.GetPlugIn())
         Dim settings As DocumentSettings
-        settings = SingletonHolder476.tbe(SingletonHolder455.szo())
+        settings = SingletonHolder476.GetDocumentSettings(SingletonHolder455.GetPlugIn())
 
         ' An empty box is skipped and the foot keeps its previous value. Any other text that is
         ' not numeric, including spaces, makes CDbl throw and stops the remaining writes.
@@ -63,17 +63,17 @@ Public Class FootMeasurementForm
                     ' The sus(62228) setting passes both this test and the next, so both eyl.aete
                     ' and eym.aetg run.
                     If DocumentSettingsReader.wyy(settings) = StringTable.sus(62218) Or DocumentSettingsReader.wyy(settings) = StringTable.sus(62228) Then
-                        eyl.aete(currentFoot, ShapeLookup.tma(SingletonHolder455.szo()))
-                        If Not bbf.wyw(currentLast) And DocumentSettingsReader.wyy(settings) = StringTable.sus(62218) Then ddd.abcq(currentFoot, ShapeLookup.tma(SingletonHolder455.szo()))
+                        eyl.aete(currentFoot, ShapeLookup.tma(SingletonHolder455.GetPlugIn()))
+                        If Not bbf.wyw(currentLast) And DocumentSettingsReader.wyy(settings) = StringTable.sus(62218) Then ddd.abcq(currentFoot, ShapeLookup.tma(SingletonHolder455.GetPlugIn()))
                     End If
                     If DocumentSettingsReader.wyy(settings) = StringTable.sus(62065) Or DocumentSettingsReader.wyy(settings) = StringTable.sus(62228) Then
-                        eym.aetg(currentFoot, ShapeLookup.tma(SingletonHolder455.szo()))
+                        eym.aetg(currentFoot, ShapeLookup.tma(SingletonHolder455.GetPlugIn()))
                         ' The flag passed to ddc.abco is True only for sus(62228). Both calls are
                         ' skipped when bbf.wyw reports true for the last.
                         If DocumentSettingsReader.wyy(settings) = StringTable.sus(62228) Then
-                            If Not bbf.wyw(currentLast) Then ddc.abco(currentFoot, True, ShapeLookup.tma(SingletonHolder455.szo()))
+                            If Not bbf.wyw(currentLast) Then ddc.abco(currentFoot, True, ShapeLookup.tma(SingletonHolder455.GetPlugIn()))
                         Else
-                            If Not bbf.wyw(currentLast) Then ddc.abco(currentFoot, False, ShapeLookup.tma(SingletonHolder455.szo()))
+                            If Not bbf.wyw(currentLast) Then ddc.abco(currentFoot, False, ShapeLookup.tma(SingletonHolder455.GetPlugIn()))
                         End If
                     End If
                 End If
@@ -81,8 +81,8 @@ Public Class FootMeasurementForm
 
         ' These refresh steps run whether or not any rebuild happened above.
         ViewControls.wzu(settings, False)
-        bbk.wzg(SingletonHolder476.tbe(SingletonHolder455.szo()), Nothing)
-        bfb.xgo(bfa.xgm(ShapeLookup.tma(SingletonHolder455.szo())), True)
+        bbk.wzg(SingletonHolder476.GetDocumentSettings(SingletonHolder455.GetPlugIn()), Nothing)
+        bfb.xgo(bfa.xgm(ShapeLookup.tma(SingletonHolder455.GetPlugIn())), True)
 
     End Sub
 
@@ -93,7 +93,7 @@ Public Class FootMeasurementForm
     Private Sub SaveButton_Click(sender As Object, e As EventArgs) Handles SaveButton.Click
 
         Dim currentFoot As Foot
-        currentFoot = SingletonHolder479.tbk(SingletonHolder455.szo())
+        currentFoot = SingletonHolder479.tbk(SingletonHolder455.GetPlugIn())
 
         If ValueBox9.Text <> "" Then
             ehe.adkq(currentFoot, CDbl(ValueBox9.Text))
@@ -136,36 +136,36 @@ Public Class FootMeasurementForm
         End If
 
         If ChoiceRadio4.Checked Then
-            dke.abqs(SingletonHolder479.tbk(SingletonHolder455.szo()), DataTables.GetDouble(13))
+            dke.abqs(SingletonHolder479.tbk(SingletonHolder455.GetPlugIn()), DataTables.GetDouble(13))
         ElseIf ChoiceRadio1.Checked Then
-            dke.abqs(SingletonHolder479.tbk(SingletonHolder455.szo()), DataTables.GetDouble(21))
+            dke.abqs(SingletonHolder479.tbk(SingletonHolder455.GetPlugIn()), DataTables.GetDouble(21))
         ElseIf ChoiceRadio2.Checked Then
-            dke.abqs(SingletonHolder479.tbk(SingletonHolder455.szo()), DataTables.GetDouble(1))
+            dke.abqs(SingletonHolder479.tbk(SingletonHolder455.GetPlugIn()), DataTables.GetDouble(1))
         ElseIf ChoiceRadio3.Checked Then
-            dke.abqs(SingletonHolder479.tbk(SingletonHolder455.szo()), DataTables.GetDouble(58))
+            dke.abqs(SingletonHolder479.tbk(SingletonHolder455.GetPlugIn()), DataTables.GetDouble(58))
         End If
 
         Dim panel As BrariRexPanel
-        panel = SingletonHolder455.szo().m_UserControl
+        panel = SingletonHolder455.GetPlugIn().m_UserControl
 
-        ' Each read-out is rounded by SingletonHolder464.tag with the same precision argument
+        ' Each read-out is rounded by SingletonHolder464.Round with the same precision argument
         ' before formatting. The read-outs are refreshed only here, not on close.
-        ChartBinder.ufl(bpb.yao(panel), NumberFormatter.ufj(SingletonHolder464.tag(ScaleCalculator.uyh(currentFoot), DataTables.GetInt(2))))
-        ChartBinder.ufl(bpc.yaq(panel), NumberFormatter.ufj(SingletonHolder464.tag(bdn.xdm(currentFoot), DataTables.GetInt(2))))
-        ChartBinder.ufl(bpd.yas(panel), NumberFormatter.ufj(SingletonHolder464.tag(bce.xau(currentFoot), DataTables.GetInt(2))))
-        ChartBinder.ufl(bpe.yau(panel), NumberFormatter.ufj(SingletonHolder464.tag(TolerancePolicy.wmw(currentFoot), DataTables.GetInt(2))))
-        ChartBinder.ufl(bpf.yaw(panel), NumberFormatter.ufj(SingletonHolder464.tag(bda.xcm(currentFoot), DataTables.GetInt(2))))
-        ChartBinder.ufl(bpg.yay(panel), NumberFormatter.ufj(SingletonHolder464.tag(bdc.xcq(currentFoot), DataTables.GetInt(2))))
-        ChartBinder.ufl(bph.yba(panel), NumberFormatter.ufj(SingletonHolder464.tag(bcm.xbk(currentFoot), DataTables.GetInt(2))))
-        ChartBinder.ufl(bpi.ybc(panel), NumberFormatter.ufj(SingletonHolder464.tag(bco.xbo(currentFoot), DataTables.GetInt(2))))
-        ChartBinder.ufl(bpj.ybe(panel), NumberFormatter.ufj(SingletonHolder464.tag(bcq.xbs(currentFoot), DataTables.GetInt(2))))
-        ChartBinder.ufl(bpk.ybg(panel), NumberFormatter.ufj(SingletonHolder464.tag(bcs.xbw(currentFoot), DataTables.GetInt(2))))
-        ChartBinder.ufl(SingletonHolder56.adpm(panel), NumberFormatter.ufj(SingletonHolder464.tag(bcu.xca(currentFoot), DataTables.GetInt(2))))
-        ChartBinder.ufl(bpl.ybi(panel), NumberFormatter.ufj(SingletonHolder464.tag(bcy.xci(currentFoot), DataTables.GetInt(2))))
-        ChartBinder.ufl(bpm.ybk(panel), NumberFormatter.ufj(SingletonHolder464.tag(bcw.xce(currentFoot), DataTables.GetInt(2))))
+        ChartBinder.ufl(bpb.yao(panel), NumberFormatter.ToText(SingletonHolder464.Round(ScaleCalculator.uyh(currentFoot), DataTables.GetInt(2))))
+        ChartBinder.ufl(bpc.yaq(panel), NumberFormatter.ToText(SingletonHolder464.Round(bdn.xdm(currentFoot), DataTables.GetInt(2))))
+        ChartBinder.ufl(bpd.yas(panel), NumberFormatter.ToText(SingletonHolder464.Round(bce.xau(currentFoot), DataTables.GetInt(2))))
+        ChartBinder.ufl(bpe.yau(panel), NumberFormatter.ToText(SingletonHolder464.Round(TolerancePolicy.wmw(currentFoot), DataTables.GetInt(2))))
+        ChartBinder.ufl(bpf.yaw(panel), NumberFormatter.ToText(SingletonHolder464.Round(bda.xcm(currentFoot), DataTables.GetInt(2))))
+        ChartBinder.ufl(bpg.yay(panel), NumberFormatter.ToText(SingletonHolder464.Round(bdc.xcq(currentFoot), DataTables.GetInt(2))))
+        ChartBinder.ufl(bph.yba(panel), NumberFormatter.ToText(SingletonHolder464.Round(bcm.xbk(currentFoot), DataTables.GetInt(2))))
+        ChartBinder.ufl(bpi.ybc(panel), NumberFormatter.ToText(SingletonHolder464.Round(bco.xbo(currentFoot), DataTables.GetInt(2))))
+        ChartBinder.ufl(bpj.ybe(panel), NumberFormatter.ToText(SingletonHolder464.Round(bcq.xbs(currentFoot), DataTables.GetInt(2))))
+        ChartBinder.ufl(bpk.ybg(panel), NumberFormatter.ToText(SingletonHolder464.Round(bcs.xbw(currentFoot), DataTables.GetInt(2))))
+        ChartBinder.ufl(SingletonHolder56.adpm(panel), NumberFormatter.ToText(SingletonHolder464.Round(bcu.xca(currentFoot), DataTables.GetInt(2))))
+        ChartBinder.ufl(bpl.ybi(panel), NumberFormatter.ToText(SingletonHolder464.Round(bcy.xci(currentFoot), DataTables.GetInt(2))))
+        ChartBinder.ufl(bpm.ybk(panel), NumberFormatter.ToText(SingletonHolder464.Round(bcw.xce(currentFoot), DataTables.GetInt(2))))
 
         ' This runs only after every read-out has been updated.
-        PreferenceStore.SetFlag(SingletonHolder455.szo(), True)
+        PreferenceStore.SetFlag(SingletonHolder455.GetPlugIn(), True)
         ExitHandler.abqa(ActiveDocumentProvider.abpy())
 
     End Sub

@@ -33,22 +33,22 @@ Partial Public Class Insert
         Dimension1Setter.SetValue(Me, ArrowGeometryFactory.CreateDimension(startPoint, endPoint, xAxis, NumericConstants.GetDouble(13), normal))
         ' The label text comes from the stored Dimension1 value, not from the two points. The
         ' displayed number follows that value even if the geometry differs.
-        DrawingAttributeSetter.SetText(Dimension1Getter.GetValue(Me), NumberFormatter.Format(SingletonHolder464.tag(Dimension1Value.GetValue(Me), NumericConstants.GetInt(2))))
+        DrawingAttributeSetter.SetText(Dimension1Getter.GetValue(Me), NumberFormatter.Format(SingletonHolder464.Round(Dimension1Value.GetValue(Me), NumericConstants.GetInt(2))))
 
         startPoint = IntersectionPointReader.GetPointA(CurveIntersectionAccess.GetEvent(CurveIntersector.Intersect(SweepSource.GetCurve(Me), DocumentSource.GetCurve(Me), NumericConstants.GetDouble(21), NumericConstants.GetDouble(14)), NumericConstants.GetInt(0)))
         endPoint = New Point3d(PointXReader2.GetX(startPoint), NumericConstants.GetDouble(13), CoordinateZ.GetZ(startPoint))
         Dimension2Setter.SetValue(Me, ArrowGeometryFactory.CreateDimension(startPoint, endPoint, xAxis, NumericConstants.GetDouble(13), normal))
-        DrawingAttributeSetter.SetText(Dimension2Getter.GetValue(Me), NumberFormatter.Format(SingletonHolder464.tag(Dimension2Value.GetValue(Me), NumericConstants.GetInt(2))))
+        DrawingAttributeSetter.SetText(Dimension2Getter.GetValue(Me), NumberFormatter.Format(SingletonHolder464.Round(Dimension2Value.GetValue(Me), NumericConstants.GetInt(2))))
 
         startPoint = IntersectionPointReader.GetPointA(CurveIntersectionAccess.GetEvent(CurveIntersector.Intersect(SweepSource.GetCurve(Me), CurveSource3.GetCurve(Me), NumericConstants.GetDouble(21), NumericConstants.GetDouble(14)), NumericConstants.GetInt(0)))
         endPoint = New Point3d(PointXReader2.GetX(startPoint), NumericConstants.GetDouble(13), CoordinateZ.GetZ(startPoint))
         Dimension3Setter.SetValue(Me, ArrowGeometryFactory.CreateDimension(startPoint, endPoint, xAxis, NumericConstants.GetDouble(13), normal))
-        DrawingAttributeSetter.SetText(Dimension3Getter.GetValue(Me), NumberFormatter.Format(SingletonHolder464.tag(Dimension3Value.GetValue(Me), NumericConstants.GetInt(2))))
+        DrawingAttributeSetter.SetText(Dimension3Getter.GetValue(Me), NumberFormatter.Format(SingletonHolder464.Round(Dimension3Value.GetValue(Me), NumericConstants.GetInt(2))))
 
         startPoint = IntersectionPointReader.GetPointA(CurveIntersectionAccess.GetEvent(CurveIntersector.Intersect(SweepSource.GetCurve(Me), CurveSource4.GetCurve(Me), NumericConstants.GetDouble(21), NumericConstants.GetDouble(14)), NumericConstants.GetInt(0)))
         endPoint = New Point3d(PointXReader2.GetX(startPoint), NumericConstants.GetDouble(13), CoordinateZ.GetZ(startPoint))
         Dimension4Setter.SetValue(Me, ArrowGeometryFactory.CreateDimension(startPoint, endPoint, xAxis, NumericConstants.GetDouble(13), normal))
-        DrawingAttributeSetter.SetText(Dimension4Getter.GetValue(Me), NumberFormatter.Format(SingletonHolder464.tag(Dimension4Value.GetValue(Me), NumericConstants.GetInt(2))))
+        DrawingAttributeSetter.SetText(Dimension4Getter.GetValue(Me), NumberFormatter.Format(SingletonHolder464.Round(Dimension4Value.GetValue(Me), NumericConstants.GetInt(2))))
 
         ' The flag is mapped to 1 or 0 and compared with a constant. Dimension5 is rebuilt only
         ' when that comparison holds; otherwise it keeps whatever it held before, while Dimension6
@@ -60,14 +60,14 @@ Partial Public Class Insert
             startPoint = IntersectionPointReader.GetPointA(CurveIntersectionAccess.GetEvent(CurveIntersector.Intersect(SweepSource.GetCurve(Me), CurveSource5.GetCurve(Me), NumericConstants.GetDouble(21), NumericConstants.GetDouble(14)), NumericConstants.GetInt(0)))
             endPoint = New Point3d(PointXReader2.GetX(startPoint), NumericConstants.GetDouble(13), CoordinateZ.GetZ(startPoint))
             Dimension5Setter.SetValue(Me, ArrowGeometryFactory.CreateDimension(startPoint, endPoint, xAxis, NumericConstants.GetDouble(13), normal))
-            DrawingAttributeSetter.SetText(Dimension5Getter.GetValue(Me), NumberFormatter.Format(SingletonHolder464.tag(Dimension5Value.GetValue(Me), NumericConstants.GetInt(2))))
+            DrawingAttributeSetter.SetText(Dimension5Getter.GetValue(Me), NumberFormatter.Format(SingletonHolder464.Round(Dimension5Value.GetValue(Me), NumericConstants.GetInt(2))))
 
         End If
 
         startPoint = IntersectionPointReader.GetPointA(CurveIntersectionAccess.GetEvent(CurveIntersector.Intersect(SweepSource.GetCurve(Me), CurveSource6.GetCurve(Me), NumericConstants.GetDouble(21), NumericConstants.GetDouble(14)), NumericConstants.GetInt(0)))
         endPoint = New Point3d(PointXReader2.GetX(startPoint), NumericConstants.GetDouble(13), CoordinateZ.GetZ(startPoint))
         Dimension6Setter.SetValue(Me, ArrowGeometryFactory.CreateDimension(startPoint, endPoint, xAxis, NumericConstants.GetDouble(13), normal))
-        DrawingAttributeSetter.SetText(Dimension6Getter.GetValue(Me), NumberFormatter.Format(SingletonHolder464.tag(Dimension6Value.GetValue(Me), NumericConstants.GetInt(2))))
+        DrawingAttributeSetter.SetText(Dimension6Getter.GetValue(Me), NumberFormatter.Format(SingletonHolder464.Round(Dimension6Value.GetValue(Me), NumericConstants.GetInt(2))))
 
         Return result
 
@@ -119,17 +119,17 @@ Partial Public Class Insert
             ' The offset is the settings scale times a constant, so doubling the scale doubles the
             ' distance. The direction is target minus anchor.
             SingletonSlot004.SetValue(Me, ArrowGeometryFactory.CreateDimension(anchorPoint, targetPoint, xAxis, ScaleCalculator.GetScale(SingletonHolder479.GetValue(SingletonHolder455.GetInstance())) * NumericConstants.GetDouble(10), VectorBuilder.Subtract(VectorFromPointFactory.FromPoint(targetPoint), VectorFromPointFactory.FromPoint(anchorPoint))))
-            DrawingAttributeSetter.SetText(SingletonSlot005.GetValue(Me), NumberFormatter.Format(SingletonHolder464.tag(LabelValueSource.GetValue(Me), NumericConstants.GetInt(2))))
+            DrawingAttributeSetter.SetText(SingletonSlot005.GetValue(Me), NumberFormatter.Format(SingletonHolder464.Round(LabelValueSource.GetValue(Me), NumericConstants.GetInt(2))))
 
             midPoint = CurveParameterPoint.PointAtLength(GuideCurveSource1.GetCurve(Me), CurveLengthCalculator.GetLength(GuideCurveSource1.GetCurve(Me)) / NumericConstants.GetDouble(1))
             labelPoint = MidpointCalculator.Add(midPoint, CurveFactory2.Subtract(midPoint, midPoint))
             SingletonSlot006.SetValue(Me, AnnotationFactory.Create(AnnotationDocumentWrapper.GetCurrentStyle(AnnotationDocumentFactory.GetDimStyles(doc)), CType(NumericConstants.GetInt(5), AnnotationType), workPlane, midPoint, midPoint, labelPoint))
-            DrawingAttributeSetter.SetText(SingletonSlot007.GetValue(Me), NumberFormatter.Format(SingletonHolder464.tag(CurveLengthCalculator.GetLength(GuideCurveSource1.GetCurve(Me)), NumericConstants.GetInt(2))))
+            DrawingAttributeSetter.SetText(SingletonSlot007.GetValue(Me), NumberFormatter.Format(SingletonHolder464.Round(CurveLengthCalculator.GetLength(GuideCurveSource1.GetCurve(Me)), NumericConstants.GetInt(2))))
 
             midPoint = CurveParameterPoint.PointAtLength(GuideCurveSource2.GetCurve(Me), CurveLengthCalculator.GetLength(GuideCurveSource2.GetCurve(Me)) / NumericConstants.GetDouble(1))
             labelPoint = MidpointCalculator.Add(midPoint, CurveFactory2.Subtract(midPoint, midPoint))
             SingletonSlot008.SetValue(Me, AnnotationFactory.Create(AnnotationDocumentWrapper.GetCurrentStyle(AnnotationDocumentFactory.GetDimStyles(doc)), CType(NumericConstants.GetInt(5), AnnotationType), workPlane, midPoint, midPoint, labelPoint))
-            DrawingAttributeSetter.SetText(SingletonSlot009.GetValue(Me), NumberFormatter.Format(SingletonHolder464.tag(CurveLengthCalculator.GetLength(GuideCurveSource2.GetCurve(Me)), NumericConstants.GetInt(2))))
+            DrawingAttributeSetter.SetText(SingletonSlot009.GetValue(Me), NumberFormatter.Format(SingletonHolder464.Round(CurveLengthCalculator.GetLength(GuideCurveSource2.GetCurve(Me)), NumericConstants.GetInt(2))))
 
             offsetIsZero = OffsetSource1.GetValue(Me) = NumericConstants.GetDouble(13)
 
@@ -140,7 +140,7 @@ Partial Public Class Insert
             ' example, anchor (10, 5, 0) with offset 3 gives target (7, 5, 0).
             targetPoint = New Point3d(PointXReader2.GetX(anchorPoint) - OffsetSource1.GetValue(Me), PointYReader2.GetY(anchorPoint), CoordinateZ.GetZ(anchorPoint))
             SingletonSlot011.SetValue(Me, ArrowGeometryFactory.CreateDimension(anchorPoint, targetPoint, xAxis, ScaleCalculator.GetScale(SingletonHolder479.GetValue(SingletonHolder455.GetInstance())) * NumericConstants.GetDouble(33), VectorBuilder.Subtract(VectorFromPointFactory.FromPoint(targetPoint), VectorFromPointFactory.FromPoint(anchorPoint))))
-            DrawingAttributeSetter.SetText(SingletonSlot012.GetValue(Me), NumberFormatter.Format(SingletonHolder464.tag(OffsetSource1.GetValue(Me), NumericConstants.GetInt(2))))
+            DrawingAttributeSetter.SetText(SingletonSlot012.GetValue(Me), NumberFormatter.Format(SingletonHolder464.Round(OffsetSource1.GetValue(Me), NumericConstants.GetInt(2))))
 
             offsetIsDefault = OffsetSource1.GetValue(Me) = NumericConstants.GetDouble(16)
 
@@ -157,7 +157,7 @@ Partial Public Class Insert
             ' dimension. Flipping either one changes how the pair is laid out relative to each
             ' other.
             SingletonSlot014.SetValue(Me, ArrowGeometryFactory.CreateDimension(anchorPoint, targetPoint, xAxis, ScaleCalculator.GetScale(SingletonHolder479.GetValue(SingletonHolder455.GetInstance())) * NumericConstants.GetDouble(33), VectorBuilder.Subtract(VectorFromPointFactory.FromPoint(anchorPoint), VectorFromPointFactory.FromPoint(targetPoint))))
-            DrawingAttributeSetter.SetText(SingletonSlot015.GetValue(Me), NumberFormatter.Format(SingletonHolder464.tag(OffsetSource2.GetValue(Me), NumericConstants.GetInt(2))))
+            DrawingAttributeSetter.SetText(SingletonSlot015.GetValue(Me), NumberFormatter.Format(SingletonHolder464.Round(OffsetSource2.GetValue(Me), NumericConstants.GetInt(2))))
 
             secondOffsetIsDefault = OffsetSource2.GetValue(Me) = NumericConstants.GetDouble(16)
 
@@ -197,7 +197,7 @@ Partial Public Class Insert
         secondPoint = AnchorPointReader.GetPoint(InstanceIdProvider.GetValue(Me))
         firstPoint = AnchorPointReader.GetPoint(AnnotationIdProvider.GetValue(Me))
         SingletonSlot016.SetValue(Me, ArrowGeometryFactory.CreateDimension(firstPoint, secondPoint, xAxis, ScaleCalculator.GetScale(SingletonHolder479.GetValue(SingletonHolder455.GetInstance())) * NumericConstants.GetDouble(10), VectorBuilder.Subtract(VectorFromPointFactory.FromPoint(secondPoint), VectorFromPointFactory.FromPoint(firstPoint))))
-        DrawingAttributeSetter.SetText(SingletonSlot017.GetValue(Me), NumberFormatter.Format(SingletonHolder464.tag(MeasureSource1.GetValue(Me), NumericConstants.GetInt(2))))
+        DrawingAttributeSetter.SetText(SingletonSlot017.GetValue(Me), NumberFormatter.Format(SingletonHolder464.Round(MeasureSource1.GetValue(Me), NumericConstants.GetInt(2))))
 
         basePoint = PointReader.GetStartPoint(CurveSource5.GetCurve(Me))
         ' This line sits at the base point's X, with fixed Y, between two constant Z values. It
@@ -225,7 +225,7 @@ Partial Public Class Insert
         End If
 
         SingletonSlot018.SetValue(Me, ArrowGeometryFactory.CreateDimension(firstPoint, secondPoint, xAxis, ScaleCalculator.GetScale(SingletonHolder479.GetValue(SingletonHolder455.GetInstance())) * NumericConstants.GetDouble(10), surfaceNormal))
-        DrawingAttributeSetter.SetText(SingletonSlot019.GetValue(Me), NumberFormatter.Format(SingletonHolder464.tag(MeasureSource2.GetValue(Me), NumericConstants.GetInt(2))))
+        DrawingAttributeSetter.SetText(SingletonSlot019.GetValue(Me), NumberFormatter.Format(SingletonHolder464.Round(MeasureSource2.GetValue(Me), NumericConstants.GetInt(2))))
 
         ' The result depends only on a constant, not on whether any of the steps above succeeded.
         result = NumericConstants.GetInt(2) <> 0

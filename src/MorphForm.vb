@@ -47,7 +47,7 @@ Public Class MorphForm
             MsgBox(StringTable.sus(54217), MsgBoxStyle.OkOnly, StringTable.sus(59332))
             Return
         End If
-        Dim settings As DocumentSettings = SingletonHolder476.tbe(SingletonHolder455.szo())
+        Dim settings As DocumentSettings = SingletonHolder476.GetDocumentSettings(SingletonHolder455.GetPlugIn())
         If EnableCheckBox1.Checked Then
             [me].tvh(settings, True)
         Else
@@ -88,22 +88,22 @@ Public Class MorphForm
         dpm.acbg(settings, ValueConverter2.abpi(ScaleTextBox.Text))
         mg.tvl(settings, NameTextBox.Text)
         ' The offsets are stored as raw text on the current last, not in the settings object.
-        dpn.acbi(SingletonHolder456.szq(SingletonHolder455.szo()), OffsetTextBox.Text)
-        dpo.acbk(SingletonHolder456.szq(SingletonHolder455.szo()), OffsetTextBox2.Text)
+        dpn.acbi(SingletonHolder456.GetActiveLast(SingletonHolder455.GetPlugIn()), OffsetTextBox.Text)
+        dpo.acbk(SingletonHolder456.GetActiveLast(SingletonHolder455.GetPlugIn()), OffsetTextBox2.Text)
         ExitHandler.abqa(ActiveDocumentProvider.abpy())
         mh.tvn(False)
     End Sub
 
     Public Shared Sub PrepareToMorph(Scripted As Boolean)
-        Dim currentLast As Last = SingletonHolder456.szq(SingletonHolder455.szo())
-        Dim currentInsert As Insert = SingletonHolder457.szs(SingletonHolder455.szo())
-        Dim currentBottom As Bottom = SingletonHolder535.tfs(SingletonHolder455.szo())
-        Dim currentFoot As Foot = SingletonHolder479.tbk(SingletonHolder455.szo())
-        Dim otherLast As Last = bpp.ybq(SingletonHolder455.szo())
-        Dim otherInsert As Insert = bpq.ybs(SingletonHolder455.szo())
-        Dim otherBottom As Bottom = bpr.ybu(SingletonHolder455.szo())
-        Dim otherFoot As Foot = bpo.ybo(SingletonHolder455.szo())
-        Dim settings As DocumentSettings = SingletonHolder476.tbe(SingletonHolder455.szo())
+        Dim currentLast As Last = SingletonHolder456.GetActiveLast(SingletonHolder455.GetPlugIn())
+        Dim currentInsert As Insert = SingletonHolder457.GetActiveInsert(SingletonHolder455.GetPlugIn())
+        Dim currentBottom As Bottom = SingletonHolder535.tfs(SingletonHolder455.GetPlugIn())
+        Dim currentFoot As Foot = SingletonHolder479.tbk(SingletonHolder455.GetPlugIn())
+        Dim otherLast As Last = bpp.ybq(SingletonHolder455.GetPlugIn())
+        Dim otherInsert As Insert = bpq.ybs(SingletonHolder455.GetPlugIn())
+        Dim otherBottom As Bottom = bpr.ybu(SingletonHolder455.GetPlugIn())
+        Dim otherFoot As Foot = bpo.ybo(SingletonHolder455.GetPlugIn())
+        Dim settings As DocumentSettings = SingletonHolder476.GetDocumentSettings(SingletonHolder455.GetPlugIn())
         CommandPrompt2.tny(StringTable.sus(58606) & afz.vio(currentLast) & StringTable.sus(58440) & aga.viq(currentLast) & StringTable.sus(58460), False)
 
         Dim bottomBrep As Brep = Nothing
@@ -124,7 +124,7 @@ Public Class MorphForm
         Try
             ' Any object returned here blocks the morph. An exception from the query is swallowed
             ' and the run continues as if nothing were selected.
-            Dim selectedObjects As IEnumerable(Of RhinoObject) = il.toa(DocumentAccess2.tle(ShapeLookup.tma(SingletonHolder455.szo())), False, False)
+            Dim selectedObjects As IEnumerable(Of RhinoObject) = il.toa(DocumentAccess2.GetObjects(ShapeLookup.tma(SingletonHolder455.GetPlugIn())), False, False)
             For Each selectedObject As RhinoObject In selectedObjects
                 selectedCount += 1
             Next
@@ -186,7 +186,7 @@ Public Class MorphForm
         ' The component is morphed on its layer, the document's component layer, when the morph
         ' takes it (the form's fourth box, the scripted morph's toggle).
         currentLast.ComponentLayerToMorph = If(settings.MorphComponent, settings.LayerBottom.Name, Nothing)
-        bpn.ybm(SingletonHolder455.szo(), True)
+        bpn.ybm(SingletonHolder455.GetPlugIn(), True)
         CommandPrompt2.tny(StringTable.sus(64627) & mf.tvj(settings) & StringTable.sus(58460), True)
 
         ' Each backup passes through vdu or ubh again here, so the setter receives that call's
@@ -233,7 +233,7 @@ Public Class MorphForm
         ' matches; zero, one or two pass.
         Dim enumeratorSettings As New ObjectEnumeratorSettings()
         ObjectFilterSetter.tlw(enumeratorSettings, StringTable.sus(64585))
-        For Each filteredObject As RhinoObject In ObjectEnumeratorBuilder.tmc(DocumentAccess2.tle(ShapeLookup.tma(SingletonHolder455.szo())), enumeratorSettings)
+        For Each filteredObject As RhinoObject In ObjectEnumeratorBuilder.tmc(DocumentAccess2.GetObjects(ShapeLookup.tma(SingletonHolder455.GetPlugIn())), enumeratorSettings)
             objectCount += 1
         Next
         If objectCount > 2 Then
@@ -243,14 +243,14 @@ Public Class MorphForm
             ' The counter is reused for the second filter, so it must be reset or the first count
             ' would carry over into the limit.
             objectCount = 0
-            For Each filteredObject As RhinoObject In ObjectEnumeratorBuilder.tmc(DocumentAccess2.tle(ShapeLookup.tma(SingletonHolder455.szo())), enumeratorSettings)
+            For Each filteredObject As RhinoObject In ObjectEnumeratorBuilder.tmc(DocumentAccess2.GetObjects(ShapeLookup.tma(SingletonHolder455.GetPlugIn())), enumeratorSettings)
                 objectCount += 1
             Next
             If objectCount > 2 Then
                 MsgBox(StringTable.sus(64592), MsgBoxStyle.OkOnly, StringTable.sus(64615))
             Else
                 CommandPrompt2.tny(StringTable.sus(63012), False)
-                Dim documentObjects As IEnumerable(Of RhinoObject) = il.toa(DocumentAccess2.tle(ShapeLookup.tma(SingletonHolder455.szo())), False, False)
+                Dim documentObjects As IEnumerable(Of RhinoObject) = il.toa(DocumentAccess2.GetObjects(ShapeLookup.tma(SingletonHolder455.GetPlugIn())), False, False)
                 ' The first PointObject found ends the whole run.
                 For Each documentObject As RhinoObject In documentObjects
                     Dim pointObject As PointObject = TryCast(documentObject, PointObject)
@@ -261,9 +261,9 @@ Public Class MorphForm
                 Next
                 ' And, not AndAlso, so both tests run every time. When dbw.abac returns False the
                 ' run stops before dpq.acbo.
-                If ObjectTypeChecks.tiu(SingletonHolder456.szq(SingletonHolder455.szo())) = False And SingletonHolder573.tiq(SingletonHolder455.szo()) = StringTable.sus(62950) Then
+                If ObjectTypeChecks.tiu(SingletonHolder456.GetActiveLast(SingletonHolder455.GetPlugIn())) = False And SingletonHolder573.tiq(SingletonHolder455.GetPlugIn()) = StringTable.sus(62950) Then
                     If dbw.abac(StringTable.sus(62960)) = False Then Return
-                    ViewSetter.twf(SingletonHolder456.szq(SingletonHolder455.szo()), True)
+                    ViewSetter.twf(SingletonHolder456.GetActiveLast(SingletonHolder455.GetPlugIn()), True)
                 End If
                 dpq.acbo()
                 CommandPrompt2.tny(StringTable.sus(62943), False)

@@ -37,11 +37,11 @@ Public Class CreateUpperBodies
 
         ' The same licence guard, state calls and busy check open every command here, and each
         ' exits before touching the document.
-        If If(SingletonHolder471.tau(SingletonHolder455.szo()), 1, 0) = IntTable.suw(0) Then
-            SingletonHolder472.taw(SingletonHolder455.szo())
+        If If(SingletonHolder471.tau(SingletonHolder455.GetPlugIn()), 1, 0) = IntTable.suw(0) Then
+            SingletonHolder472.taw(SingletonHolder455.GetPlugIn())
             Return CType(IntTable.suw(1), Rhino.Commands.Result)
         End If
-        If SingletonHolder574.tis(SingletonHolder573.tiq(SingletonHolder455.szo()), StringTable.sus(27246), IntTable.suw(0) <> 0) <> IntTable.suw(0) Then
+        If SingletonHolder574.tis(SingletonHolder573.tiq(SingletonHolder455.GetPlugIn()), StringTable.sus(27246), IntTable.suw(0) <> 0) <> IntTable.suw(0) Then
             SingletonHolder478.tbi(StringTable.sus(27109), CType(IntTable.suw(0), MsgBoxStyle), Nothing)
             ' This exit reports Success, so a calling script sees no failure even though nothing
             ' was built.
@@ -50,21 +50,21 @@ Public Class CreateUpperBodies
 
         ' These two state calls run before the busy check, so they take effect even when the
         ' command then stops as busy.
-        SingletonHolder473.tay(SingletonHolder455.szo(), IntTable.suw(0) <> 0)
-        SingletonHolder475.tbc(SingletonHolder474.tba(SingletonHolder455.szo().m_UserControl), IntTable.suw(2) <> 0)
-        Dim isBusy As Boolean = SingletonHolder477.tbg(SingletonHolder476.tbe(SingletonHolder455.szo()))
+        SingletonHolder473.tay(SingletonHolder455.GetPlugIn(), IntTable.suw(0) <> 0)
+        SingletonHolder475.tbc(SingletonHolder474.tba(SingletonHolder455.GetPlugIn().m_UserControl), IntTable.suw(2) <> 0)
+        Dim isBusy As Boolean = SingletonHolder477.tbg(SingletonHolder476.GetDocumentSettings(SingletonHolder455.GetPlugIn()))
         If isBusy Then
             SingletonHolder478.tbi(StringTable.sus(26804), CType(IntTable.suw(0), MsgBoxStyle), Nothing)
             Return CType(IntTable.suw(1), Rhino.Commands.Result)
         End If
 
-        Dim currentLast As Last = SingletonHolder456.szq(SingletonHolder455.szo())
-        Dim currentInsert As Insert = SingletonHolder457.szs(SingletonHolder455.szo())
-        Dim currentFoot As Foot = SingletonHolder479.tbk(SingletonHolder455.szo())
+        Dim currentLast As Last = SingletonHolder456.GetActiveLast(SingletonHolder455.GetPlugIn())
+        Dim currentInsert As Insert = SingletonHolder457.GetActiveInsert(SingletonHolder455.GetPlugIn())
+        Dim currentFoot As Foot = SingletonHolder479.tbk(SingletonHolder455.GetPlugIn())
         Dim shank As Integer = IntTable.suw(1)
         ' Only the current selection is read. Its objects are taken one by one, in whatever order
         ' the enumeration yields them.
-        Dim selectedObjects As IEnumerable(Of RhinoObject) = il.toa(DocumentAccess2.tle(doc), IntTable.suw(0) <> 0, IntTable.suw(0) <> 0)
+        Dim selectedObjects As IEnumerable(Of RhinoObject) = il.toa(DocumentAccess2.GetObjects(doc), IntTable.suw(0) <> 0, IntTable.suw(0) <> 0)
 
         For Each selectedObject As RhinoObject In selectedObjects
             ' TryCast gives Nothing for any selected object that is not a point.
@@ -73,7 +73,7 @@ Public Class CreateUpperBodies
             ' The radius comes from the fixed shank value divided by a table factor, so every
             ' sphere is the same size whatever is selected.
             upperSphere = New Sphere(upperLocation, shank / IntTable.suz(1))
-            aaf.uxb(DocumentAccess2.tle(doc), upperSphere)
+            aaf.uxb(DocumentAccess2.GetObjects(doc), upperSphere)
         Next
         Return CType(IntTable.suw(0), Rhino.Commands.Result)
     End Function
@@ -101,23 +101,23 @@ Public Class DeactivatebravoTor
     Protected Overrides Function RunCommand(ByVal doc As RhinoDoc, ByVal mode As RunMode) As Rhino.Commands.Result
 
         Dim lu As SKM.V3.Models.BasicResult
-        Dim licenseKey As String = DataClient.uxf(ByteSource.uxd(SingletonHolder455.szo()), StringTable.sus(19497))
+        Dim licenseKey As String = DataClient.uxf(ByteSource.uxd(SingletonHolder455.GetPlugIn()), StringTable.sus(19497))
         Dim accessToken As String = StringTable.sus(19481)
         ' The first matching check wins. Each branch builds a fresh model with the same licence
         ' key and differs only in the index passed.
-        If SingletonHolder574.tis(SingletonHolder573.tiq(SingletonHolder455.szo()), StringTable.sus(19331), IntTable.suw(0) <> 0) = IntTable.suw(0) Then
+        If SingletonHolder574.tis(SingletonHolder573.tiq(SingletonHolder455.GetPlugIn()), StringTable.sus(19331), IntTable.suw(0) <> 0) = IntTable.suw(0) Then
             Dim model As DeactivateModel = aai.uxh()
             KeyModelNameSetter.uxj(model, licenseKey)
             KeyModelIndexSetter.uxl(model, IntTable.suw(20))
             aam.uxp(model, UnitResolver.uxn(IntTable.suw(4)))
             lu = aan.uxr(accessToken, model)
-        ElseIf SingletonHolder574.tis(SingletonHolder573.tiq(SingletonHolder455.szo()), StringTable.sus(18986), IntTable.suw(0) <> 0) = IntTable.suw(0) Then
+        ElseIf SingletonHolder574.tis(SingletonHolder573.tiq(SingletonHolder455.GetPlugIn()), StringTable.sus(18986), IntTable.suw(0) <> 0) = IntTable.suw(0) Then
             Dim model As DeactivateModel = aai.uxh()
             KeyModelNameSetter.uxj(model, licenseKey)
             KeyModelIndexSetter.uxl(model, IntTable.suw(21))
             aam.uxp(model, UnitResolver.uxn(IntTable.suw(4)))
             lu = aan.uxr(accessToken, model)
-        ElseIf SingletonHolder574.tis(SingletonHolder573.tiq(SingletonHolder455.szo()), StringTable.sus(26325), IntTable.suw(0) <> 0) = IntTable.suw(0) Then
+        ElseIf SingletonHolder574.tis(SingletonHolder573.tiq(SingletonHolder455.GetPlugIn()), StringTable.sus(26325), IntTable.suw(0) <> 0) = IntTable.suw(0) Then
             Dim model As DeactivateModel = aai.uxh()
             KeyModelNameSetter.uxj(model, licenseKey)
             KeyModelIndexSetter.uxl(model, IntTable.suw(22))
@@ -132,14 +132,14 @@ Public Class DeactivatebravoTor
         ' Both outcomes reset the options and write the same value under the key entry. Only the
         ' console message tells success from failure.
         If CInt(ResponseReader.uxt(lu)) = IntTable.suw(0) Then
-            DocumentOptions.uxv(SingletonHolder455.szo(), IntTable.suw(0) <> 0)
-            MessageDialogs.uxx(SingletonHolder455.szo(), StringTable.sus(26125))
-            aar.uxz(ByteSource.uxd(SingletonHolder455.szo()), StringTable.sus(19497), StringTable.sus(26125))
+            DocumentOptions.uxv(SingletonHolder455.GetPlugIn(), IntTable.suw(0) <> 0)
+            MessageDialogs.uxx(SingletonHolder455.GetPlugIn(), StringTable.sus(26125))
+            aar.uxz(ByteSource.uxd(SingletonHolder455.GetPlugIn()), StringTable.sus(19497), StringTable.sus(26125))
             ConsoleOutput.uyb(StringTable.sus(26230))
         Else
-            DocumentOptions.uxv(SingletonHolder455.szo(), IntTable.suw(0) <> 0)
-            MessageDialogs.uxx(SingletonHolder455.szo(), StringTable.sus(26125))
-            aar.uxz(ByteSource.uxd(SingletonHolder455.szo()), StringTable.sus(19497), StringTable.sus(26125))
+            DocumentOptions.uxv(SingletonHolder455.GetPlugIn(), IntTable.suw(0) <> 0)
+            MessageDialogs.uxx(SingletonHolder455.GetPlugIn(), StringTable.sus(26125))
+            aar.uxz(ByteSource.uxd(SingletonHolder455.GetPlugIn()), StringTable.sus(19497), StringTable.sus(26125))
             ConsoleOutput.uyb(StringTable.sus(26023))
         End If
         Return CType(IntTable.suw(0), Rhino.Commands.Result)
@@ -178,14 +178,14 @@ Public Class AddMetpad
         Dim isBusy As Boolean
         Dim baseLine As Line
 
-        If If(SingletonHolder471.tau(SingletonHolder455.szo()), 1, 0) = IntTable.suw(0) Then
-            SingletonHolder472.taw(SingletonHolder455.szo())
+        If If(SingletonHolder471.tau(SingletonHolder455.GetPlugIn()), 1, 0) = IntTable.suw(0) Then
+            SingletonHolder472.taw(SingletonHolder455.GetPlugIn())
             Return CType(IntTable.suw(1), Rhino.Commands.Result)
         End If
 
-        SingletonHolder473.tay(SingletonHolder455.szo(), IntTable.suw(0) <> 0)
-        SingletonHolder475.tbc(SingletonHolder474.tba(SingletonHolder455.szo().m_UserControl), IntTable.suw(2) <> 0)
-        isBusy = SingletonHolder477.tbg(SingletonHolder476.tbe(SingletonHolder455.szo()))
+        SingletonHolder473.tay(SingletonHolder455.GetPlugIn(), IntTable.suw(0) <> 0)
+        SingletonHolder475.tbc(SingletonHolder474.tba(SingletonHolder455.GetPlugIn().m_UserControl), IntTable.suw(2) <> 0)
+        isBusy = SingletonHolder477.tbg(SingletonHolder476.GetDocumentSettings(SingletonHolder455.GetPlugIn()))
         If isBusy Then
             SingletonHolder478.tbi(StringTable.sus(18490), CType(IntTable.suw(0), MsgBoxStyle), Nothing)
             Return CType(IntTable.suw(1), Rhino.Commands.Result)
@@ -194,18 +194,18 @@ Public Class AddMetpad
         ' This is paired with the same call using the other flag once the pad is attached.
         DisplayRefresher.tyd(SingletonHolder531.tfk(doc), IntTable.suw(0) <> 0)
         ' The base line runs between two points read from the current last.
-        baseLine = New Line(PointReader.uqj(aat.uyd(SingletonHolder456.szq(SingletonHolder455.szo()))), PointReader.uqj(aau.uyf(SingletonHolder456.szq(SingletonHolder455.szo()))))
-        metpadCurve = CurveConverter2.tkc(baseLine)
+        baseLine = New Line(PointReader.GetStartPoint(aat.uyd(SingletonHolder456.GetActiveLast(SingletonHolder455.GetPlugIn()))), PointReader.GetStartPoint(aau.uyf(SingletonHolder456.GetActiveLast(SingletonHolder455.GetPlugIn()))))
+        metpadCurve = CurveConverter2.ToNurbsCurve(baseLine)
         ' The x component scales with the foot value and is negated, so the shift grows with the
         ' foot.
-        SurfaceSetter.tng(metpadCurve, New Vector3d(-ScaleCalculator.uyh(SingletonHolder479.tbk(SingletonHolder455.szo())) * IntTable.suz(33), IntTable.suz(13), IntTable.suz(13)))
-        extendedCurve = CurveConverter4.uef(CurveExtender.Extend(metpadCurve, CType(IntTable.suw(1), CurveEnd), IntTable.suz(0), CType(IntTable.suw(0), CurveExtensionStyle)))
+        SurfaceSetter.Translate(metpadCurve, New Vector3d(-ScaleCalculator.uyh(SingletonHolder479.tbk(SingletonHolder455.GetPlugIn())) * IntTable.suz(33), IntTable.suz(13), IntTable.suz(13)))
+        extendedCurve = CurveConverter4.ToNurbsCurve(CurveExtender.Extend(metpadCurve, CType(IntTable.suw(1), CurveEnd), IntTable.suz(0), CType(IntTable.suw(0), CurveExtensionStyle)))
         ' Only the first projected curve is used. An empty projection result makes this index
         ' fail.
-        projectedCurve = aax.uyl(extendedCurve, BrepConverter.ukn(SingletonHolder457.szs(SingletonHolder455.szo())), NullVectorSource.tjs(), IntTable.suz(16))(IntTable.suw(0))
+        projectedCurve = aax.uyl(extendedCurve, BrepConverter.ukn(SingletonHolder457.GetActiveInsert(SingletonHolder455.GetPlugIn())), NullVectorSource.tjs(), IntTable.suz(16))(IntTable.suw(0))
         ' This point is used only in the prompt message below.
-        midPoint = CurveParameterPoint.ubd(projectedCurve, CurveLengthCalculator.ubb(projectedCurve) / IntTable.suz(1))
-        metpadAttributes = DynamicValueHelper.tpg(AttributeBuilder.tyf(SingletonHolder476.tbe(SingletonHolder455.szo())))
+        midPoint = CurveParameterPoint.ubd(projectedCurve, CurveLengthCalculator.GetLength(projectedCurve) / IntTable.suz(1))
+        metpadAttributes = DynamicValueHelper.tpg(AttributeBuilder.tyf(SingletonHolder476.GetDocumentSettings(SingletonHolder455.GetPlugIn())))
 
         ' One argument slot is filled; the member is called late-bound, so the attributes object
         ' must expose it at run time.
@@ -215,17 +215,17 @@ Public Class AddMetpad
 
         ' The insert value passed here is passed again to the lookup below before the Brep is
         ' attached.
-        DocumentObjects.ModifyAttributes(DocumentAccess2.tle(doc), aay.uyn(SingletonHolder457.szs(SingletonHolder455.szo())), CType(metpadAttributes, ObjectAttributes), IntTable.suw(2) <> 0)
+        DocumentObjects.ModifyAttributes(DocumentAccess2.GetObjects(doc), aay.uyn(SingletonHolder457.GetActiveInsert(SingletonHolder455.GetPlugIn())), CType(metpadAttributes, ObjectAttributes), IntTable.suw(2) <> 0)
         ' Both scales come from the same foot value times different factors and serve only the
         ' message.
-        firstScale = ScaleCalculator.uyh(SingletonHolder479.tbk(SingletonHolder455.szo())) * IntTable.suz(2)
-        secondScale = ScaleCalculator.uyh(SingletonHolder479.tbk(SingletonHolder455.szo())) * IntTable.suz(49)
+        firstScale = ScaleCalculator.uyh(SingletonHolder479.tbk(SingletonHolder455.GetPlugIn())) * IntTable.suz(2)
+        secondScale = ScaleCalculator.uyh(SingletonHolder479.tbk(SingletonHolder455.GetPlugIn())) * IntTable.suz(49)
 
         Dim messageParts As String() = New String(IntTable.suw(14) - 1) {}
         messageParts(IntTable.suw(0)) = StringTable.sus(17921)
-        messageParts(IntTable.suw(2)) = NumberFormatter.ufj(firstScale)
+        messageParts(IntTable.suw(2)) = NumberFormatter.ToText(firstScale)
         messageParts(IntTable.suw(4)) = StringTable.sus(17985)
-        messageParts(IntTable.suw(1)) = NumberFormatter.ufj(secondScale)
+        messageParts(IntTable.suw(1)) = NumberFormatter.ToText(secondScale)
         messageParts(IntTable.suw(5)) = StringTable.sus(17833)
         messageParts(IntTable.suw(6)) = midPoint.ToString()
         messageParts(IntTable.suw(7)) = StringTable.sus(17808)
@@ -233,7 +233,7 @@ Public Class AddMetpad
 
         ' The looked-up object is cast to Brep. Any other geometry gives Nothing to the attach
         ' call.
-        ObjectAttacher.Invoke(SingletonHolder457.szs(SingletonHolder455.szo()), TryCast(DimensionCaster.tmi(DimensionFactory2.ujj(DocumentAccess2.tle(doc), aay.uyn(SingletonHolder457.szs(SingletonHolder455.szo())))), Brep))
+        ObjectAttacher.Invoke(SingletonHolder457.GetActiveInsert(SingletonHolder455.GetPlugIn()), TryCast(DimensionCaster.tmi(DimensionFactory2.ujj(DocumentAccess2.GetObjects(doc), aay.uyn(SingletonHolder457.GetActiveInsert(SingletonHolder455.GetPlugIn())))), Brep))
         DisplayRefresher.tyd(SingletonHolder531.tfk(doc), IntTable.suw(2) <> 0)
         SingletonHolder572.tio(SingletonHolder531.tfk(doc))
 
@@ -265,14 +265,14 @@ Public Class AddSandalGroove
     Protected Overrides Function RunCommand(ByVal doc As RhinoDoc, ByVal mode As RunMode) As Rhino.Commands.Result
         Dim isBusy As Boolean
 
-        If If(SingletonHolder471.tau(SingletonHolder455.szo()), 1, 0) = IntTable.suw(0) Then
-            SingletonHolder472.taw(SingletonHolder455.szo())
+        If If(SingletonHolder471.tau(SingletonHolder455.GetPlugIn()), 1, 0) = IntTable.suw(0) Then
+            SingletonHolder472.taw(SingletonHolder455.GetPlugIn())
             Return CType(IntTable.suw(1), Rhino.Commands.Result)
         End If
 
-        SingletonHolder473.tay(SingletonHolder455.szo(), IntTable.suw(0) <> 0)
-        SingletonHolder475.tbc(SingletonHolder474.tba(SingletonHolder455.szo().m_UserControl), IntTable.suw(2) <> 0)
-        isBusy = SingletonHolder477.tbg(SingletonHolder476.tbe(SingletonHolder455.szo()))
+        SingletonHolder473.tay(SingletonHolder455.GetPlugIn(), IntTable.suw(0) <> 0)
+        SingletonHolder475.tbc(SingletonHolder474.tba(SingletonHolder455.GetPlugIn().m_UserControl), IntTable.suw(2) <> 0)
+        isBusy = SingletonHolder477.tbg(SingletonHolder476.GetDocumentSettings(SingletonHolder455.GetPlugIn()))
 
         If isBusy Then
             SingletonHolder478.tbi(StringTable.sus(17574), CType(IntTable.suw(0), MsgBoxStyle), Nothing)

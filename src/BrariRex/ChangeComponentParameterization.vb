@@ -27,28 +27,28 @@ Namespace BrariRex
         End Property
 
         Protected Overrides Function RunCommand(doc As Rhino.RhinoDoc, mode As Rhino.Commands.RunMode) As Rhino.Commands.Result
-            Dim notReady As Boolean = Not SingletonHolder471.tau(SingletonHolder455.szo())
+            Dim notReady As Boolean = Not SingletonHolder471.tau(SingletonHolder455.GetPlugIn())
             If notReady Then
-                SingletonHolder472.taw(SingletonHolder455.szo())
+                SingletonHolder472.taw(SingletonHolder455.GetPlugIn())
                 Return CType(DataTables.GetInt(1), Rhino.Commands.Result)
             End If
 
             ' If tis returns anything other than GetInt(0), the command stops here with Success
             ' and changes nothing.
-            Dim differs As Boolean = SingletonHolder574.tis(SingletonHolder573.tiq(SingletonHolder455.szo()), StringTable.sus(25357), DataTables.GetInt(0) <> 0) <> DataTables.GetInt(0)
+            Dim differs As Boolean = SingletonHolder574.tis(SingletonHolder573.tiq(SingletonHolder455.GetPlugIn()), StringTable.sus(25357), DataTables.GetInt(0) <> 0) <> DataTables.GetInt(0)
             If differs Then
                 Return Rhino.Commands.Result.Success
             End If
 
-            SingletonHolder473.tay(SingletonHolder455.szo(), DataTables.GetInt(0) <> 0)
-            SingletonHolder475.tbc(SingletonHolder474.tba(SingletonHolder455.szo().m_UserControl), DataTables.GetInt(2) <> 0)
-            Dim busy As Boolean = SingletonHolder477.tbg(SingletonHolder476.tbe(SingletonHolder455.szo()))
+            SingletonHolder473.tay(SingletonHolder455.GetPlugIn(), DataTables.GetInt(0) <> 0)
+            SingletonHolder475.tbc(SingletonHolder474.tba(SingletonHolder455.GetPlugIn().m_UserControl), DataTables.GetInt(2) <> 0)
+            Dim busy As Boolean = SingletonHolder477.tbg(SingletonHolder476.GetDocumentSettings(SingletonHolder455.GetPlugIn()))
             If busy Then
                 SingletonHolder478.tbi(StringTable.sus(25350), CType(DataTables.GetInt(0), MsgBoxStyle), StringTable.sus(25468))
                 Return CType(DataTables.GetInt(1), Rhino.Commands.Result)
             End If
 
-            Dim component As Bottom = SingletonHolder535.tfs(SingletonHolder455.szo())
+            Dim component As Bottom = SingletonHolder535.tfs(SingletonHolder455.GetPlugIn())
             Dim style As Integer = DataTables.GetInt(2)
             Dim value As Double = style
             ParameterPrompt.wgg(StringTable.sus(25425), DataTables.GetInt(0) <> 0, value, DataTables.GetDouble(43), DataTables.GetDouble(29))

@@ -28,21 +28,21 @@ Namespace BrariRex
         Protected Overrides Function RunCommand(doc As Rhino.RhinoDoc, mode As Rhino.Commands.RunMode) As Rhino.Commands.Result
             ' Uses the same readiness and busy guards as the component command, but without the
             ' tis early exit.
-            Dim notReady As Boolean = Not SingletonHolder471.tau(SingletonHolder455.szo())
+            Dim notReady As Boolean = Not SingletonHolder471.tau(SingletonHolder455.GetPlugIn())
             If notReady Then
-                SingletonHolder472.taw(SingletonHolder455.szo())
+                SingletonHolder472.taw(SingletonHolder455.GetPlugIn())
                 Return CType(DataTables.GetInt(1), Rhino.Commands.Result)
             End If
 
-            SingletonHolder473.tay(SingletonHolder455.szo(), DataTables.GetInt(0) <> 0)
-            Dim userButton As System.Windows.Forms.Control = SingletonHolder474.tba(SingletonHolder455.szo().m_UserControl)
+            SingletonHolder473.tay(SingletonHolder455.GetPlugIn(), DataTables.GetInt(0) <> 0)
+            Dim userButton As System.Windows.Forms.Control = SingletonHolder474.tba(SingletonHolder455.GetPlugIn().m_UserControl)
             SingletonHolder475.tbc(userButton, DataTables.GetInt(2) <> 0)
-            If SingletonHolder477.tbg(SingletonHolder476.tbe(SingletonHolder455.szo())) Then
+            If SingletonHolder477.tbg(SingletonHolder476.GetDocumentSettings(SingletonHolder455.GetPlugIn())) Then
                 SingletonHolder478.tbi(StringTable.sus(24755), CType(DataTables.GetInt(0), MsgBoxStyle), StringTable.sus(24769))
                 Return CType(DataTables.GetInt(1), Rhino.Commands.Result)
             End If
 
-            Dim component As Last = SingletonHolder456.szq(SingletonHolder455.szo())
+            Dim component As Last = SingletonHolder456.GetActiveLast(SingletonHolder455.GetPlugIn())
             Dim style As Integer = DataTables.GetInt(2)
             Dim value As Double = style
             SingletonHolder459.szw(StringTable.sus(30939), DataTables.GetInt(0) <> 0, value)
@@ -77,16 +77,16 @@ Namespace BrariRex
             ParameterWriter.vvw(target, answer)
 
             ' And does not short-circuit, so tis is called even when wasChecked is True.
-            Dim adjust As Boolean = Not wasChecked And CurveCheck.wgq(component) And SingletonHolder574.tis(SingletonHolder573.tiq(SingletonHolder455.szo()), StringTable.sus(30496), DataTables.GetInt(0) <> 0) = DataTables.GetInt(0)
+            Dim adjust As Boolean = Not wasChecked And CurveCheck.wgq(component) And SingletonHolder574.tis(SingletonHolder573.tiq(SingletonHolder455.GetPlugIn()), StringTable.sus(30496), DataTables.GetInt(0) <> 0) = DataTables.GetInt(0)
             If adjust Then
                 CurveNameSetter.wgs(component, DataTables.GetDouble(69))
                 CurveLabelSetter.wgu(component, DataTables.GetDouble(70))
                 CurveTagSetter.wgw(component, DataTables.GetDouble(71))
                 ' Each value is scaled from its current reading. For example, a domain of 5 with a
                 ' factor of 2 becomes 10.
-                CurveDomainSetter.wha(component, CurveDomainReader.wgy(component) * SingletonHolder468.tao(component))
+                CurveDomainSetter.wha(component, CurveDomainReader.wgy(component) * SingletonHolder468.GetLength(component))
                 CurveLengthSetter.whe(component, CurveLengthReader.whc(component) * CurveScaleReader.uyr(component))
-                CurveWeightSetter.whi(component, CurveWeightReader.whg(component) * SingletonHolder468.tao(component))
+                CurveWeightSetter.whi(component, CurveWeightReader.whg(component) * SingletonHolder468.GetLength(component))
             End If
 
             target = component

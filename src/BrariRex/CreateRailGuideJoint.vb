@@ -64,33 +64,33 @@ Namespace BrariRex
             Dim paramA, paramB, paramC, paramD As Double
             Dim faceU1, faceV1, faceU2, faceV2, faceU3, faceV3, faceU4, faceV4 As Double
 
-            If If(SingletonHolder471.tau(SingletonHolder455.szo()), 1, 0) = IntTable.suw(0) Then
-                SingletonHolder472.taw(SingletonHolder455.szo())
+            If If(SingletonHolder471.tau(SingletonHolder455.GetPlugIn()), 1, 0) = IntTable.suw(0) Then
+                SingletonHolder472.taw(SingletonHolder455.GetPlugIn())
                 Return CType(IntTable.suw(1), Result)
             End If
 
-            If If(PluginCheckAlt.trz(SingletonHolder455.szo()), 1, 0) = IntTable.suw(0) Then
-                StateApplier.tsb(SingletonHolder455.szo(), doc, IntTable.suw(2) <> 0, IntTable.suw(2) <> 0, IntTable.suw(0) <> 0)
+            If If(PluginCheckAlt.trz(SingletonHolder455.GetPlugIn()), 1, 0) = IntTable.suw(0) Then
+                StateApplier.tsb(SingletonHolder455.GetPlugIn(), doc, IntTable.suw(2) <> 0, IntTable.suw(2) <> 0, IntTable.suw(0) <> 0)
             End If
 
             ' VB's And evaluates both calls here, whatever the first one returns.
-            If If(ObjectTypeChecks.tiu(SingletonHolder456.szq(SingletonHolder455.szo())), 1, 0) = IntTable.suw(0) And SingletonHolder574.tis(SingletonHolder573.tiq(SingletonHolder455.szo()), StringTable.sus(31320), IntTable.suw(0) <> 0) = IntTable.suw(0) Then
+            If If(ObjectTypeChecks.tiu(SingletonHolder456.GetActiveLast(SingletonHolder455.GetPlugIn())), 1, 0) = IntTable.suw(0) And SingletonHolder574.tis(SingletonHolder573.tiq(SingletonHolder455.GetPlugIn()), StringTable.sus(31320), IntTable.suw(0) <> 0) = IntTable.suw(0) Then
                 Return Result.Success
             End If
 
-            SingletonHolder473.tay(SingletonHolder455.szo(), IntTable.suw(0) <> 0)
-            SingletonHolder475.tbc(SingletonHolder474.tba(SingletonHolder455.szo().m_UserControl), IntTable.suw(2) <> 0)
+            SingletonHolder473.tay(SingletonHolder455.GetPlugIn(), IntTable.suw(0) <> 0)
+            SingletonHolder475.tbc(SingletonHolder474.tba(SingletonHolder455.GetPlugIn().m_UserControl), IntTable.suw(2) <> 0)
 
-            If SingletonHolder477.tbg(SingletonHolder476.tbe(SingletonHolder455.szo())) Then
+            If SingletonHolder477.tbg(SingletonHolder476.GetDocumentSettings(SingletonHolder455.GetPlugIn())) Then
                 SingletonHolder478.tbi(StringTable.sus(31151), CType(IntTable.suw(0), MsgBoxStyle), StringTable.sus(31201))
                 Return CType(IntTable.suw(1), Result)
             End If
 
             ' currentDocument is read once. Later tests re-read it through the same
-            ' SingletonHolder456.szq(SingletonHolder455.szo()) expression.
-            Dim currentDocument As Last = SingletonHolder456.szq(SingletonHolder455.szo())
-            Dim mainElement As Insert = SingletonHolder457.szs(SingletonHolder455.szo())
-            Dim unitTolerance As DocumentSettings = SingletonHolder476.tbe(SingletonHolder455.szo())
+            ' SingletonHolder456.GetActiveLast(SingletonHolder455.GetPlugIn()) expression.
+            Dim currentDocument As Last = SingletonHolder456.GetActiveLast(SingletonHolder455.GetPlugIn())
+            Dim mainElement As Insert = SingletonHolder457.GetActiveInsert(SingletonHolder455.GetPlugIn())
+            Dim unitTolerance As DocumentSettings = SingletonHolder476.GetDocumentSettings(SingletonHolder455.GetPlugIn())
 
             ' The same two tests select the model source throughout. Use A when both the
             ' FlagSettingsReader.tkq and CurveClassifier.tje comparisons match, B when only the
@@ -99,15 +99,15 @@ Namespace BrariRex
             If If(IsSurfaceRepresentable.why(currentDocument), 1, 0) = IntTable.suw(0) Then
                 If If(FlagSettingsReader.tkq(currentDocument), 1, 0) = IntTable.suw(0) Then
                     If If(CurveClassifier.tje(currentDocument), 1, 0) = IntTable.suw(0) Then
-                        ObjectAddOperator.tyr(DocumentAccess2.tle(doc), ElementIdReaderA.uyz(currentDocument), IntTable.suw(2) <> 0)
+                        ObjectAddOperator.Delete(DocumentAccess2.GetObjects(doc), ElementIdReaderA.uyz(currentDocument), IntTable.suw(2) <> 0)
                     Else
-                        ObjectAddOperator.tyr(DocumentAccess2.tle(doc), ElementIdReaderB.wis(currentDocument), IntTable.suw(2) <> 0)
+                        ObjectAddOperator.Delete(DocumentAccess2.GetObjects(doc), ElementIdReaderB.wis(currentDocument), IntTable.suw(2) <> 0)
                     End If
                 Else
                     If If(CurveClassifier.tje(currentDocument), 1, 0) = IntTable.suw(0) Then
-                        ObjectAddOperator.tyr(DocumentAccess2.tle(doc), ElementIdReaderC.wiu(currentDocument), IntTable.suw(2) <> 0)
+                        ObjectAddOperator.Delete(DocumentAccess2.GetObjects(doc), ElementIdReaderC.wiu(currentDocument), IntTable.suw(2) <> 0)
                     Else
-                        ObjectAddOperator.tyr(DocumentAccess2.tle(doc), ElementIdReaderD.wiw(currentDocument), IntTable.suw(2) <> 0)
+                        ObjectAddOperator.Delete(DocumentAccess2.GetObjects(doc), ElementIdReaderD.wiw(currentDocument), IntTable.suw(2) <> 0)
                     End If
                 End If
             End If
@@ -149,7 +149,7 @@ Namespace BrariRex
 
             If IsSurfaceRepresentable.why(currentDocument) Then
                 Dim meshAttributes As New ObjectAttributes()
-                meshAttributes = CType(AttributesFactory.ubf(SingletonHolder476.tbe(SingletonHolder455.szo())), ObjectAttributes)
+                meshAttributes = CType(AttributesFactory.ubf(SingletonHolder476.GetDocumentSettings(SingletonHolder455.GetPlugIn())), ObjectAttributes)
                 Dim meshes As Mesh()
                 If If(FlagSettingsReader.tkq(currentDocument), 1, 0) = IntTable.suw(0) Then
                     If If(CurveClassifier.tje(currentDocument), 1, 0) = IntTable.suw(0) Then
@@ -168,13 +168,13 @@ Namespace BrariRex
                 ' object id.
                 Dim joinedMesh As New Mesh()
                 MeshAppender.wie(joinedMesh, meshes)
-                Dim meshId As Guid = MeshAdder.tyt(DocumentAccess2.tle(doc), joinedMesh, meshAttributes)
+                Dim meshId As Guid = MeshAdder.tyt(DocumentAccess2.GetObjects(doc), joinedMesh, meshAttributes)
                 Dim markerAttributes As ObjectAttributes
                 Dim startMarkerId As Guid
                 Dim confirmed As Boolean
                 ' The start pick repeats until confirmed, taken as 0 or 1, differs from
                 ' IntTable.suw(0). Each rejected pass hands the marker id to
-                ' ObjectAddOperator.tyr, the same call that handles the picking objects
+                ' ObjectAddOperator.Delete, the same call that handles the picking objects
                 ' afterwards.
                 Do
                     ObjectPicker2.wig(doc, meshId, StringTable.sus(31229), IntTable.suw(0) <> 0, startPoint)
@@ -183,39 +183,39 @@ Namespace BrariRex
                     markerAttributes = New ObjectAttributes()
                     ColorSourceSetter.wii(markerAttributes, CType(IntTable.suw(2), ObjectColorSource))
                     ObjectColorSetter.wim(markerAttributes, ColorProvider.wik())
-                    startMarkerId = ObjectAdder.AddPoint(DocumentAccess2.tle(doc), startPoint, markerAttributes)
+                    startMarkerId = ObjectAdder.AddPoint(DocumentAccess2.GetObjects(doc), startPoint, markerAttributes)
                     SingletonHolder572.tio(SingletonHolder531.tfk(doc))
                     ' confirmed is reset before each prompt, so an answer that leaves it untouched
                     ' yields the same preset every time.
                     confirmed = IntTable.suw(2) <> 0
                     PromptReader.vrk(StringTable.sus(31198), IntTable.suw(0) <> 0, StringTable.sus(31024), StringTable.sus(30977), confirmed)
                     If Not (If(confirmed, 1, 0) = IntTable.suw(0)) Then Exit Do
-                    ObjectAddOperator.tyr(DocumentAccess2.tle(doc), startMarkerId, IntTable.suw(2) <> 0)
+                    ObjectAddOperator.Delete(DocumentAccess2.GetObjects(doc), startMarkerId, IntTable.suw(2) <> 0)
                 Loop
                 Dim endMarkerId As Guid
                 Dim directionLine As Line
                 Dim lineId As Guid
                 Do
                     ObjectPicker2.wig(doc, meshId, StringTable.sus(30992), IntTable.suw(0) <> 0, endPoint)
-                    endMarkerId = ObjectAdder.AddPoint(DocumentAccess2.tle(doc), endPoint, markerAttributes)
+                    endMarkerId = ObjectAdder.AddPoint(DocumentAccess2.GetObjects(doc), endPoint, markerAttributes)
                     ' The line runs from endPoint back to startPoint and is extended at both ends
                     ' by suz(38) while the user confirms.
                     directionLine = New Line(endPoint, startPoint)
                     LineExtender.Extend(directionLine, IntTable.suz(38), IntTable.suz(38))
-                    lineId = LineAdder.AddLine(DocumentAccess2.tle(doc), directionLine, markerAttributes)
+                    lineId = LineAdder.AddLine(DocumentAccess2.GetObjects(doc), directionLine, markerAttributes)
                     SingletonHolder572.tio(SingletonHolder531.tfk(doc))
                     confirmed = IntTable.suw(2) <> 0
                     PromptReader.vrk(StringTable.sus(31198), IntTable.suw(0) <> 0, StringTable.sus(31024), StringTable.sus(30977), confirmed)
                     If Not (If(confirmed, 1, 0) = IntTable.suw(0)) Then Exit Do
-                    ObjectAddOperator.tyr(DocumentAccess2.tle(doc), endMarkerId, IntTable.suw(2) <> 0)
-                    ObjectAddOperator.tyr(DocumentAccess2.tle(doc), lineId, IntTable.suw(2) <> 0)
+                    ObjectAddOperator.Delete(DocumentAccess2.GetObjects(doc), endMarkerId, IntTable.suw(2) <> 0)
+                    ObjectAddOperator.Delete(DocumentAccess2.GetObjects(doc), lineId, IntTable.suw(2) <> 0)
                 Loop
                 ' Once both picks are confirmed, the line, both markers and the pick mesh go to
-                ' ObjectAddOperator.tyr. Only startPoint and endPoint carry forward.
-                ObjectAddOperator.tyr(DocumentAccess2.tle(doc), lineId, IntTable.suw(2) <> 0)
-                ObjectAddOperator.tyr(DocumentAccess2.tle(doc), endMarkerId, IntTable.suw(2) <> 0)
-                ObjectAddOperator.tyr(DocumentAccess2.tle(doc), startMarkerId, IntTable.suw(2) <> 0)
-                ObjectAddOperator.tyr(DocumentAccess2.tle(doc), meshId, IntTable.suw(2) <> 0)
+                ' ObjectAddOperator.Delete. Only startPoint and endPoint carry forward.
+                ObjectAddOperator.Delete(DocumentAccess2.GetObjects(doc), lineId, IntTable.suw(2) <> 0)
+                ObjectAddOperator.Delete(DocumentAccess2.GetObjects(doc), endMarkerId, IntTable.suw(2) <> 0)
+                ObjectAddOperator.Delete(DocumentAccess2.GetObjects(doc), startMarkerId, IntTable.suw(2) <> 0)
+                ObjectAddOperator.Delete(DocumentAccess2.GetObjects(doc), meshId, IntTable.suw(2) <> 0)
                 ' In pick mode, geo and vol both restart from WidthLimitReader.wra, the same bound
                 ' geo is clamped to later.
                 geo = WidthLimitReader.wra(currentDocument)
@@ -233,45 +233,45 @@ Namespace BrariRex
             Dim pointA, pointB, pointD, pointE, pointF As Point3d
             Do
                 If If(IsSurfaceRepresentable.why(currentDocument), 1, 0) = IntTable.suw(0) Then
-                    Dim outlineCurve As NurbsCurve = CType(CurveConverter3.tmk(OutlineCurveReader.Invoke(currentDocument)), NurbsCurve)
+                    Dim outlineCurve As NurbsCurve = CType(CurveConverter3.Duplicate(OutlineCurveReader.Invoke(currentDocument)), NurbsCurve)
                     CurveDisposer.uvb(outlineCurve)
-                    Dim railCurve As NurbsCurve = CType(CurveConverter3.tmk(RailCurveReader.wia(currentDocument)), NurbsCurve)
+                    Dim railCurve As NurbsCurve = CType(CurveConverter3.Duplicate(RailCurveReader.wia(currentDocument)), NurbsCurve)
                     CurveDisposer.uvb(railCurve)
-                    ' railStartParam is the rail parameter of the rail's own PointReader.uqj
+                    ' railStartParam is the rail parameter of the rail's own PointReader.GetStartPoint
                     ' point, and railEndParam that of the outline's point. The rail piece between
                     ' them is what gets measured.
-                    CurveParameterFinder.uah(railCurve, PointReader.uqj(railCurve), railStartParam)
-                    CurveParameterFinder.uah(railCurve, PointReader.uqj(outlineCurve), railEndParam)
+                    CurveParameterFinder.ClosestPoint(railCurve, PointReader.GetStartPoint(railCurve), railStartParam)
+                    CurveParameterFinder.ClosestPoint(railCurve, PointReader.GetStartPoint(outlineCurve), railEndParam)
                     Dim railSegment As Curve = CurveTrimmer.Trim(railCurve, railStartParam, railEndParam)
                     ' Example: a rail piece of 30, an outline of 100 and PositionRatioReader.wrc /
                     ' suz(0) of 0.25 give 55, the distance along the rail where startPoint is
                     ' placed.
-                    Dim railLength As Double = CurveLengthCalculator.ubb(railSegment) + CurveLengthCalculator.ubb(outlineCurve) * PositionRatioReader.wrc(currentDocument) / IntTable.suz(0)
+                    Dim railLength As Double = CurveLengthCalculator.GetLength(railSegment) + CurveLengthCalculator.GetLength(outlineCurve) * PositionRatioReader.wrc(currentDocument) / IntTable.suz(0)
                     startPoint = CurveParameterPoint.ubd(railCurve, railLength)
                     Dim sectionPlane As Plane = ElementPlaneReader.ueb(currentDocument)
-                    PlaneTranslator.Translate(sectionPlane, CurveFactory2.ucb(startPoint, AnchorPointReader.tji(GuideCurveReader.wre(currentDocument))))
+                    PlaneTranslator.Translate(sectionPlane, CurveFactory2.Subtract(startPoint, AnchorPointReader.GetEndPoint(GuideCurveReader.wre(currentDocument))))
                     Dim intersections As Rhino.Geometry.Intersect.CurveIntersections = CurvePlaneIntersector.Intersect(CurveCollector.usd(currentDocument), sectionPlane, IntTable.suz(10))
                     Dim highPoint, lowPoint As Point3d
                     ' High and low are decided by Y, not Z. The section plane must cut the curves
                     ' at both indices read here.
-                    If PointYReader2.tjm(IntersectionPointReader.upn(CurveIntersectionAccess.upl(intersections, IntTable.suw(0)))) > PointYReader2.tjm(IntersectionPointReader.upn(CurveIntersectionAccess.upl(intersections, IntTable.suw(2)))) Then
-                        highPoint = IntersectionPointReader.upn(CurveIntersectionAccess.upl(intersections, IntTable.suw(0)))
-                        lowPoint = IntersectionPointReader.upn(CurveIntersectionAccess.upl(intersections, IntTable.suw(2)))
+                    If PointYReader2.GetY(IntersectionPointReader.GetPointA(CurveIntersectionAccess.GetEvent(intersections, IntTable.suw(0)))) > PointYReader2.GetY(IntersectionPointReader.GetPointA(CurveIntersectionAccess.GetEvent(intersections, IntTable.suw(2)))) Then
+                        highPoint = IntersectionPointReader.GetPointA(CurveIntersectionAccess.GetEvent(intersections, IntTable.suw(0)))
+                        lowPoint = IntersectionPointReader.GetPointA(CurveIntersectionAccess.GetEvent(intersections, IntTable.suw(2)))
                     Else
-                        highPoint = IntersectionPointReader.upn(CurveIntersectionAccess.upl(intersections, IntTable.suw(2)))
-                        lowPoint = IntersectionPointReader.upn(CurveIntersectionAccess.upl(intersections, IntTable.suw(0)))
+                        highPoint = IntersectionPointReader.GetPointA(CurveIntersectionAccess.GetEvent(intersections, IntTable.suw(2)))
+                        lowPoint = IntersectionPointReader.GetPointA(CurveIntersectionAccess.GetEvent(intersections, IntTable.suw(0)))
                     End If
-                    Dim sectionLine As NurbsCurve = CurveConverter2.tkc(New Line(highPoint, lowPoint))
+                    Dim sectionLine As NurbsCurve = CurveConverter2.ToNurbsCurve(New Line(highPoint, lowPoint))
                     ' endPoint lies at the fraction SecondRatioReader.wrg / suz(0) of the section
                     ' line's length. That line starts at highPoint.
-                    endPoint = CurveParameterPoint.ubd(sectionLine, CurveLengthCalculator.ubb(sectionLine) * SecondRatioReader.wrg(currentDocument) / IntTable.suz(0))
+                    endPoint = CurveParameterPoint.ubd(sectionLine, CurveLengthCalculator.GetLength(sectionLine) * SecondRatioReader.wrg(currentDocument) / IntTable.suz(0))
                 End If
 
                 If If(IsSurfaceRepresentable.why(currentDocument), 1, 0) = IntTable.suw(0) Then
                     Dim elementPlane As Plane = ElementPlaneReader.ueb(currentDocument)
                     Dim xAxis As Vector3d = CrossProductCalculator.uap(FrameVectorCalc.ufd(elementPlane), TangentReader.GetTangent(OutlineCurveReader.Invoke(currentDocument)))
                     If VectorAxisClassifierB.vpe(xAxis) < IntTable.suz(13) Then VectorNormalizer.van(xAxis)
-                    Dim yAxis As Vector3d = CurveFactory2.ucb(startPoint, endPoint)
+                    Dim yAxis As Vector3d = CurveFactory2.Subtract(startPoint, endPoint)
                     If VectorAxisClassifierC.uuj(yAxis) < IntTable.suz(13) Then VectorNormalizer.van(yAxis)
                     ' y × (x × y) equals x·|y|² − y·(x·y). The new X keeps only the part of the
                     ' old X perpendicular to yAxis, so jointPlane gets orthogonal axes.
@@ -281,7 +281,7 @@ Namespace BrariRex
                     PlaneRotator.Rotate(jointPlane, RotationAngleReader.Read(currentDocument), UnitVectorProvider.tki())
                 Else
                     Dim fallbackX As Vector3d = UnitVectorProvider.tki()
-                    Dim fallbackY As Vector3d = CurveFactory2.ucb(startPoint, endPoint)
+                    Dim fallbackY As Vector3d = CurveFactory2.Subtract(startPoint, endPoint)
                     jointPlane = New Plane(startPoint, fallbackX, fallbackY)
                     ' The first plane only supplies a vector. The rebuilt X is a cross product
                     ' with fallbackY, so it is perpendicular to Y.
@@ -292,20 +292,20 @@ Namespace BrariRex
                 If If(IsSurfaceRepresentable.why(currentDocument), 1, 0) = IntTable.suw(0) Then
                     ' RhinoCommon's Line(Point3d, Vector3d) spans from startPoint by the vector,
                     ' here suz(20) times the plane normal.
-                    Dim depthLine As New Line(startPoint, VectorScaler3.ubx(IntTable.suz(20), NormalCalc.wjc(jointPlane)))
+                    Dim depthLine As New Line(startPoint, VectorScaler3.ubx(IntTable.suz(20), NormalCalc.GetYAxis(jointPlane)))
                     ' The nesting order of the two tests is reversed here, but the mapping to
                     ' readers A–D is the same as above.
                     If If(CurveClassifier.tje(currentDocument), 1, 0) = IntTable.suw(0) Then
-                        If If(FlagSettingsReader.tkq(SingletonHolder456.szq(SingletonHolder455.szo())), 1, 0) = IntTable.suw(0) Then
-                            CurveSplitter4.tzv(CurveConverter2.tkc(depthLine), BrepReaderA.uwd(currentDocument), IntTable.suz(16), Nothing, depthHits)
+                        If If(FlagSettingsReader.tkq(SingletonHolder456.GetActiveLast(SingletonHolder455.GetPlugIn())), 1, 0) = IntTable.suw(0) Then
+                            CurveSplitter4.tzv(CurveConverter2.ToNurbsCurve(depthLine), BrepReaderA.uwd(currentDocument), IntTable.suz(16), Nothing, depthHits)
                         Else
-                            CurveSplitter4.tzv(CurveConverter2.tkc(depthLine), BrepReaderC.uzh(currentDocument), IntTable.suz(16), Nothing, depthHits)
+                            CurveSplitter4.tzv(CurveConverter2.ToNurbsCurve(depthLine), BrepReaderC.uzh(currentDocument), IntTable.suz(16), Nothing, depthHits)
                         End If
                     Else
-                        If If(FlagSettingsReader.tkq(SingletonHolder456.szq(SingletonHolder455.szo())), 1, 0) = IntTable.suw(0) Then
-                            CurveSplitter4.tzv(CurveConverter2.tkc(depthLine), BrepReaderB.uzf(currentDocument), IntTable.suz(16), Nothing, depthHits)
+                        If If(FlagSettingsReader.tkq(SingletonHolder456.GetActiveLast(SingletonHolder455.GetPlugIn())), 1, 0) = IntTable.suw(0) Then
+                            CurveSplitter4.tzv(CurveConverter2.ToNurbsCurve(depthLine), BrepReaderB.uzf(currentDocument), IntTable.suz(16), Nothing, depthHits)
                         Else
-                            CurveSplitter4.tzv(CurveConverter2.tkc(depthLine), BrepReaderD.uzj(currentDocument), IntTable.suz(16), Nothing, depthHits)
+                            CurveSplitter4.tzv(CurveConverter2.ToNurbsCurve(depthLine), BrepReaderD.uzj(currentDocument), IntTable.suz(16), Nothing, depthHits)
                         End If
                     End If
                     ' With more than suw(2) hits, the higher of the first two by Z sets
@@ -313,7 +313,7 @@ Namespace BrariRex
                     ' falls back to suz(13).
                     If depthHits.Length > IntTable.suw(2) Then
                         Dim depthPoint As Point3d
-                        If CoordinateZ.tjo(depthHits(IntTable.suw(0))) > CoordinateZ.tjo(depthHits(IntTable.suw(2))) Then
+                        If CoordinateZ.GetZ(depthHits(IntTable.suw(0))) > CoordinateZ.GetZ(depthHits(IntTable.suw(2))) Then
                             depthPoint = depthHits(IntTable.suw(0))
                         Else
                             depthPoint = depthHits(IntTable.suw(2))
@@ -351,72 +351,72 @@ Namespace BrariRex
                     End If
                     ' pointE's Y is pointD's Y plus pointD's X. For example, pointD at X 3, Y 5
                     ' gives pointE a Y of 8.
-                    pointE = New Point3d(IntTable.suz(13), PointYReader2.tjm(pointD) + PointXReader2.tjk(pointD), IntTable.suz(13))
+                    pointE = New Point3d(IntTable.suz(13), PointYReader2.GetY(pointD) + PointXReader2.GetX(pointD), IntTable.suz(13))
                     ' pointF sits below pointE by suz(108) times the joint width. Both offsets
                     ' below derive from its Y.
-                    pointF = New Point3d(IntTable.suz(13), PointYReader2.tjm(pointE) - IntTable.suz(108) * JointWidthReader.wrq(currentDocument), IntTable.suz(13))
+                    pointF = New Point3d(IntTable.suz(13), PointYReader2.GetY(pointE) - IntTable.suz(108) * JointWidthReader.wrq(currentDocument), IntTable.suz(13))
 
-                    Dim segment1 As NurbsCurve = CurveConverter2.tkc(New Line(pointA, pointB))
-                    Dim segment2 As NurbsCurve = CurveConverter2.tkc(New Line(pointB, pointC))
-                    Dim segment3 As NurbsCurve = CurveConverter2.tkc(New Line(pointC, pointD))
-                    Dim segment4 As NurbsCurve = CurveConverter2.tkc(New Line(pointD, pointE))
+                    Dim segment1 As NurbsCurve = CurveConverter2.ToNurbsCurve(New Line(pointA, pointB))
+                    Dim segment2 As NurbsCurve = CurveConverter2.ToNurbsCurve(New Line(pointB, pointC))
+                    Dim segment3 As NurbsCurve = CurveConverter2.ToNurbsCurve(New Line(pointC, pointD))
+                    Dim segment4 As NurbsCurve = CurveConverter2.ToNurbsCurve(New Line(pointD, pointE))
 
                     If side = IntTable.suw(0) Then
                         Dim filletSize As Double
                         ' The fillet size is the shorter adjoining segment length times
                         ' FilletRatioReader.wrs; for example, lengths 4 and 6 with a ratio of 0.25
                         ' give 1. The same rule repeats at every corner.
-                        If CurveLengthCalculator.ubb(segment1) < CurveLengthCalculator.ubb(segment2) Then
-                            filletSize = CurveLengthCalculator.ubb(segment1) * FilletRatioReader.wrs(currentDocument)
+                        If CurveLengthCalculator.GetLength(segment1) < CurveLengthCalculator.GetLength(segment2) Then
+                            filletSize = CurveLengthCalculator.GetLength(segment1) * FilletRatioReader.wrs(currentDocument)
                         Else
-                            filletSize = CurveLengthCalculator.ubb(segment2) * FilletRatioReader.wrs(currentDocument)
+                            filletSize = CurveLengthCalculator.GetLength(segment2) * FilletRatioReader.wrs(currentDocument)
                         End If
-                        CurveParameterFinder.uah(segment1, CurveParameterPoint.ubd(segment1, CurveLengthCalculator.ubb(segment1) - filletSize), paramA)
-                        CurveParameterFinder.uah(segment2, CurveParameterPoint.ubd(segment1, filletSize), paramB)
+                        CurveParameterFinder.ClosestPoint(segment1, CurveParameterPoint.ubd(segment1, CurveLengthCalculator.GetLength(segment1) - filletSize), paramA)
+                        CurveParameterFinder.ClosestPoint(segment2, CurveParameterPoint.ubd(segment1, filletSize), paramB)
                         Dim fillet1 As NurbsCurve = ArcBuilder.ToNurbsCurve(CurveBlender.CreateFillet(segment1, segment2, filletSize, paramA, paramB))
-                        CurveParameterFinder.uah(segment1, PointReader.uqj(segment1), paramA)
-                        CurveParameterFinder.uah(segment1, PointReader.uqj(fillet1), paramB)
+                        CurveParameterFinder.ClosestPoint(segment1, PointReader.GetStartPoint(segment1), paramA)
+                        CurveParameterFinder.ClosestPoint(segment1, PointReader.GetStartPoint(fillet1), paramB)
                         ' Trims run in corner order. trimmed2 is cut again after fillet2 is built
                         ' from it, and trimmed3 after fillet3, so each fillet must exist before
                         ' the next trim of the curve it blends.
                         Dim trimmed1 As Curve = CurveTrimmer.Trim(segment1, paramA, paramB)
-                        CurveParameterFinder.uah(segment2, AnchorPointReader.tji(fillet1), paramA)
-                        CurveParameterFinder.uah(segment2, AnchorPointReader.tji(segment2), paramB)
+                        CurveParameterFinder.ClosestPoint(segment2, AnchorPointReader.GetEndPoint(fillet1), paramA)
+                        CurveParameterFinder.ClosestPoint(segment2, AnchorPointReader.GetEndPoint(segment2), paramB)
                         Dim trimmed2 As Curve = CurveTrimmer.Trim(segment2, paramA, paramB)
 
-                        If CurveLengthCalculator.ubb(segment2) < CurveLengthCalculator.ubb(segment3) Then
-                            filletSize = CurveLengthCalculator.ubb(segment2) * FilletRatioReader.wrs(currentDocument)
+                        If CurveLengthCalculator.GetLength(segment2) < CurveLengthCalculator.GetLength(segment3) Then
+                            filletSize = CurveLengthCalculator.GetLength(segment2) * FilletRatioReader.wrs(currentDocument)
                         Else
-                            filletSize = CurveLengthCalculator.ubb(segment3) * FilletRatioReader.wrs(currentDocument)
+                            filletSize = CurveLengthCalculator.GetLength(segment3) * FilletRatioReader.wrs(currentDocument)
                         End If
-                        CurveParameterFinder.uah(trimmed2, CurveParameterPoint.ubd(trimmed2, CurveLengthCalculator.ubb(trimmed2) - filletSize), paramA)
-                        CurveParameterFinder.uah(segment3, CurveParameterPoint.ubd(trimmed2, filletSize), paramB)
+                        CurveParameterFinder.ClosestPoint(trimmed2, CurveParameterPoint.ubd(trimmed2, CurveLengthCalculator.GetLength(trimmed2) - filletSize), paramA)
+                        CurveParameterFinder.ClosestPoint(segment3, CurveParameterPoint.ubd(trimmed2, filletSize), paramB)
                         Dim fillet2 As NurbsCurve = ArcBuilder.ToNurbsCurve(CurveBlender.CreateFillet(trimmed2, segment3, filletSize, paramA, paramB))
-                        CurveParameterFinder.uah(trimmed2, PointReader.uqj(trimmed2), paramA)
-                        CurveParameterFinder.uah(trimmed2, PointReader.uqj(fillet2), paramB)
+                        CurveParameterFinder.ClosestPoint(trimmed2, PointReader.GetStartPoint(trimmed2), paramA)
+                        CurveParameterFinder.ClosestPoint(trimmed2, PointReader.GetStartPoint(fillet2), paramB)
                         trimmed2 = CurveTrimmer.Trim(trimmed2, paramA, paramB)
-                        CurveParameterFinder.uah(segment3, AnchorPointReader.tji(fillet2), paramA)
-                        CurveParameterFinder.uah(segment3, AnchorPointReader.tji(segment3), paramB)
+                        CurveParameterFinder.ClosestPoint(segment3, AnchorPointReader.GetEndPoint(fillet2), paramA)
+                        CurveParameterFinder.ClosestPoint(segment3, AnchorPointReader.GetEndPoint(segment3), paramB)
                         Dim trimmed3 As Curve = CurveTrimmer.Trim(segment3, paramA, paramB)
 
-                        If CurveLengthCalculator.ubb(segment3) < CurveLengthCalculator.ubb(segment4) Then
-                            filletSize = CurveLengthCalculator.ubb(segment3) * FilletRatioReader.wrs(currentDocument)
+                        If CurveLengthCalculator.GetLength(segment3) < CurveLengthCalculator.GetLength(segment4) Then
+                            filletSize = CurveLengthCalculator.GetLength(segment3) * FilletRatioReader.wrs(currentDocument)
                         Else
-                            filletSize = CurveLengthCalculator.ubb(segment4) * FilletRatioReader.wrs(currentDocument)
+                            filletSize = CurveLengthCalculator.GetLength(segment4) * FilletRatioReader.wrs(currentDocument)
                         End If
-                        CurveParameterFinder.uah(trimmed3, CurveParameterPoint.ubd(trimmed3, CurveLengthCalculator.ubb(trimmed3) - filletSize), paramA)
-                        CurveParameterFinder.uah(segment4, CurveParameterPoint.ubd(trimmed3, filletSize), paramB)
+                        CurveParameterFinder.ClosestPoint(trimmed3, CurveParameterPoint.ubd(trimmed3, CurveLengthCalculator.GetLength(trimmed3) - filletSize), paramA)
+                        CurveParameterFinder.ClosestPoint(segment4, CurveParameterPoint.ubd(trimmed3, filletSize), paramB)
                         Dim fillet3 As NurbsCurve = ArcBuilder.ToNurbsCurve(CurveBlender.CreateFillet(trimmed3, segment4, filletSize, paramA, paramB))
-                        CurveParameterFinder.uah(trimmed3, PointReader.uqj(trimmed3), paramA)
-                        CurveParameterFinder.uah(trimmed3, PointReader.uqj(fillet3), paramB)
+                        CurveParameterFinder.ClosestPoint(trimmed3, PointReader.GetStartPoint(trimmed3), paramA)
+                        CurveParameterFinder.ClosestPoint(trimmed3, PointReader.GetStartPoint(fillet3), paramB)
                         trimmed3 = CurveTrimmer.Trim(trimmed3, paramA, paramB)
-                        CurveParameterFinder.uah(segment4, AnchorPointReader.tji(fillet3), paramA)
-                        CurveParameterFinder.uah(segment4, AnchorPointReader.tji(segment4), paramB)
+                        CurveParameterFinder.ClosestPoint(segment4, AnchorPointReader.GetEndPoint(fillet3), paramA)
+                        CurveParameterFinder.ClosestPoint(segment4, AnchorPointReader.GetEndPoint(segment4), paramB)
                         Dim trimmed4 As Curve = CurveTrimmer.Trim(segment4, paramA, paramB)
 
-                        Dim mirroredEnd As Curve = CurveConverter3.tmk(trimmed4)
+                        Dim mirroredEnd As Curve = CurveConverter3.Duplicate(trimmed4)
                         Dim mirror As Transform = ShellHolder017.vec(PlaneProviderA.wry())
-                        BrepEditor.too(mirroredEnd, mirror)
+                        BrepEditor.Transform(mirroredEnd, mirror)
                         ' The last corner blends trimmed4 with its own mirror across
                         ' PlaneProviderA.wry(), so the end fillet is symmetric about that plane.
                         ' It is then split on the same plane and only one half is kept.
@@ -426,14 +426,14 @@ Namespace BrariRex
                         ' The kept half is the split piece whose start point has the larger X. The
                         ' next line applies CurveDisposer.uvb when that half starts at a smaller X
                         ' than it ends.
-                        If PointXReader2.tjk(PointReader.uqj(splitParts(IntTable.suw(0)))) > PointXReader2.tjk(PointReader.uqj(splitParts(IntTable.suw(2)))) Then
+                        If PointXReader2.GetX(PointReader.GetStartPoint(splitParts(IntTable.suw(0)))) > PointXReader2.GetX(PointReader.GetStartPoint(splitParts(IntTable.suw(2)))) Then
                             halfFillet = CType(splitParts(IntTable.suw(0)), NurbsCurve)
                         Else
                             halfFillet = CType(splitParts(IntTable.suw(2)), NurbsCurve)
                         End If
-                        If PointXReader2.tjk(PointReader.uqj(halfFillet)) < PointXReader2.tjk(AnchorPointReader.tji(halfFillet)) Then CurveDisposer.uvb(halfFillet)
-                        CurveParameterFinder.uah(trimmed4, PointReader.uqj(trimmed4), paramA)
-                        CurveParameterFinder.uah(trimmed4, PointReader.uqj(halfFillet), paramB)
+                        If PointXReader2.GetX(PointReader.GetStartPoint(halfFillet)) < PointXReader2.GetX(AnchorPointReader.GetEndPoint(halfFillet)) Then CurveDisposer.uvb(halfFillet)
+                        CurveParameterFinder.ClosestPoint(trimmed4, PointReader.GetStartPoint(trimmed4), paramA)
+                        CurveParameterFinder.ClosestPoint(trimmed4, PointReader.GetStartPoint(halfFillet), paramB)
                         Dim trimmedEnd As Curve = CurveTrimmer.Trim(trimmed4, paramA, paramB)
 
                         ' Only the first curve the joiner returns is kept, so these pieces must
@@ -449,7 +449,7 @@ Namespace BrariRex
                         ' roundedOpen ends with the full trimmed4. roundedClosed instead ends with
                         ' the end trimmed at the half fillet plus the half fillet, so it finishes
                         ' on the mirror plane.
-                        roundedOpen = CurveConverter4.uef(CurveArrayJoiner.uvh(roundedParts)(IntTable.suw(0)))
+                        roundedOpen = CurveConverter4.ToNurbsCurve(CurveArrayJoiner.uvh(roundedParts)(IntTable.suw(0)))
 
                         Dim closedParts As Curve() = New Curve(IntTable.suw(9) - 1) {}
                         closedParts(IntTable.suw(0)) = trimmed1
@@ -460,44 +460,44 @@ Namespace BrariRex
                         closedParts(IntTable.suw(6)) = fillet3
                         closedParts(IntTable.suw(7)) = trimmedEnd
                         closedParts(IntTable.suw(14)) = halfFillet
-                        roundedClosed = CurveConverter4.uef(CurveArrayJoiner.uvh(closedParts)(IntTable.suw(0)))
+                        roundedClosed = CurveConverter4.ToNurbsCurve(CurveArrayJoiner.uvh(closedParts)(IntTable.suw(0)))
                     Else
-                        Dim mirroredSegment As Curve = CurveConverter3.tmk(segment4)
+                        Dim mirroredSegment As Curve = CurveConverter3.Duplicate(segment4)
                         Dim segmentMirror As Transform = ShellHolder017.vec(PlaneProviderA.wry())
-                        BrepEditor.too(mirroredSegment, segmentMirror)
+                        BrepEditor.Transform(mirroredSegment, segmentMirror)
                         Dim filletSize2 As Double
-                        If CurveLengthCalculator.ubb(segment3) < CurveLengthCalculator.ubb(segment4) Then
-                            filletSize2 = CurveLengthCalculator.ubb(segment3) * FilletRatioReader.wrs(currentDocument)
+                        If CurveLengthCalculator.GetLength(segment3) < CurveLengthCalculator.GetLength(segment4) Then
+                            filletSize2 = CurveLengthCalculator.GetLength(segment3) * FilletRatioReader.wrs(currentDocument)
                         Else
-                            filletSize2 = CurveLengthCalculator.ubb(segment4) * FilletRatioReader.wrs(currentDocument)
+                            filletSize2 = CurveLengthCalculator.GetLength(segment4) * FilletRatioReader.wrs(currentDocument)
                         End If
                         ' This uses the same end-fillet rule as the first pass, but blends the
                         ' untrimmed segment4, since the simple profile has no corner fillets.
                         Dim endFillet2 As NurbsCurve = ArcBuilder.ToNurbsCurve(CurveBlender.CreateFillet(segment4, mirroredSegment, filletSize2 * IntTable.suz(1), IntTable.suz(13), IntTable.suz(13)))
                         Dim splitParts2 As Curve() = CurveSplitter3.Split(endFillet2, New PlaneSurface(PlaneProviderA.wry(), New Interval(IntTable.suz(19), IntTable.suz(20)), New Interval(IntTable.suz(19), IntTable.suz(20))), IntTable.suz(16))
                         Dim halfFillet2 As NurbsCurve
-                        If PointXReader2.tjk(PointReader.uqj(splitParts2(IntTable.suw(0)))) > PointXReader2.tjk(PointReader.uqj(splitParts2(IntTable.suw(2)))) Then
+                        If PointXReader2.GetX(PointReader.GetStartPoint(splitParts2(IntTable.suw(0)))) > PointXReader2.GetX(PointReader.GetStartPoint(splitParts2(IntTable.suw(2)))) Then
                             halfFillet2 = CType(splitParts2(IntTable.suw(0)), NurbsCurve)
                         Else
                             halfFillet2 = CType(splitParts2(IntTable.suw(2)), NurbsCurve)
                         End If
-                        If PointXReader2.tjk(PointReader.uqj(halfFillet2)) < PointXReader2.tjk(AnchorPointReader.tji(halfFillet2)) Then CurveDisposer.uvb(halfFillet2)
-                        CurveParameterFinder.uah(segment4, PointReader.uqj(segment4), paramC)
-                        CurveParameterFinder.uah(segment4, PointReader.uqj(halfFillet2), paramD)
+                        If PointXReader2.GetX(PointReader.GetStartPoint(halfFillet2)) < PointXReader2.GetX(AnchorPointReader.GetEndPoint(halfFillet2)) Then CurveDisposer.uvb(halfFillet2)
+                        CurveParameterFinder.ClosestPoint(segment4, PointReader.GetStartPoint(segment4), paramC)
+                        CurveParameterFinder.ClosestPoint(segment4, PointReader.GetStartPoint(halfFillet2), paramD)
                         Dim trimmedEnd2 As Curve = CurveTrimmer.Trim(segment4, paramC, paramD)
 
                         Dim simpleParts As Curve() = New Curve(IntTable.suw(1) - 1) {}
                         simpleParts(IntTable.suw(0)) = segment1
                         simpleParts(IntTable.suw(2)) = segment3
                         simpleParts(IntTable.suw(4)) = segment4
-                        simpleOpen = CurveConverter4.uef(CurveArrayJoiner.uvh(simpleParts)(IntTable.suw(0)))
+                        simpleOpen = CurveConverter4.ToNurbsCurve(CurveArrayJoiner.uvh(simpleParts)(IntTable.suw(0)))
 
                         Dim openParts As Curve() = New Curve(IntTable.suw(5) - 1) {}
                         openParts(IntTable.suw(0)) = segment1
                         openParts(IntTable.suw(2)) = segment3
                         openParts(IntTable.suw(4)) = trimmedEnd2
                         openParts(IntTable.suw(1)) = halfFillet2
-                        simpleClosed = CurveConverter4.uef(CurveArrayJoiner.uvh(openParts)(IntTable.suw(0)))
+                        simpleClosed = CurveConverter4.ToNurbsCurve(CurveArrayJoiner.uvh(openParts)(IntTable.suw(0)))
                     End If
 
                     Dim slotDepth As Double = IntTable.suz(109) * JointWidthReader.wrq(currentDocument)
@@ -505,68 +505,68 @@ Namespace BrariRex
                     ' pointD's X. In double-sided mode, the last pass's values feed the pins,
                     ' holes, wedge and blocks below. Example: pointF Y 10, cutter offset 1 and
                     ' wall 2 give innerOffset 7; with slotDepth 1.5, outerOffset is 6.5.
-                    innerOffset = PointYReader2.tjm(pointF) - CutterOffsetReader.wsc(currentDocument) - WallThicknessReader.wse(currentDocument)
-                    outerOffset = PointYReader2.tjm(pointF) - slotDepth - WallThicknessReader.wse(currentDocument)
+                    innerOffset = PointYReader2.GetY(pointF) - CutterOffsetReader.wsc(currentDocument) - WallThicknessReader.wse(currentDocument)
+                    outerOffset = PointYReader2.GetY(pointF) - slotDepth - WallThicknessReader.wse(currentDocument)
 
                     If side = IntTable.suw(2) Then
-                        Dim halfA As Curve = CurveConverter3.tmk(simpleOpen)
-                        Dim halfB As Curve = CurveConverter3.tmk(simpleOpen)
+                        Dim halfA As Curve = CurveConverter3.Duplicate(simpleOpen)
+                        Dim halfB As Curve = CurveConverter3.Duplicate(simpleOpen)
                         Dim mirrorA As Transform = ShellHolder017.vec(PlaneProviderA.wry())
                         Dim mirrorB As Transform = ShellHolder017.vec(CurveOptionFactory.uuv())
-                        BrepEditor.too(halfB, mirrorA)
+                        BrepEditor.Transform(halfB, mirrorA)
                         Dim pairA As Curve() = New Curve(IntTable.suw(4) - 1) {}
                         pairA(IntTable.suw(0)) = halfA
                         pairA(IntTable.suw(2)) = halfB
-                        openHalfA = CurveConverter4.uef(CurveArrayJoiner.uvh(pairA)(IntTable.suw(0)))
+                        openHalfA = CurveConverter4.ToNurbsCurve(CurveArrayJoiner.uvh(pairA)(IntTable.suw(0)))
                         ' Each joined half is shifted by the offset between r_Plane's origin and
                         ' OriginProvider.tom(). Every half gets the same shift, so they stay
                         ' aligned for the join below.
-                        SurfaceSetter.tng(openHalfA, CurveFactory2.ucb(PointFactory2.tka(r_Plane), OriginProvider.tom()))
+                        SurfaceSetter.Translate(openHalfA, CurveFactory2.Subtract(PointFactory2.GetOrigin(r_Plane), OriginProvider.tom()))
 
-                        Dim halfC As Curve = CurveConverter3.tmk(simpleClosed)
-                        Dim halfD As Curve = CurveConverter3.tmk(simpleClosed)
+                        Dim halfC As Curve = CurveConverter3.Duplicate(simpleClosed)
+                        Dim halfD As Curve = CurveConverter3.Duplicate(simpleClosed)
                         mirrorA = ShellHolder017.vec(PlaneProviderA.wry())
                         mirrorB = ShellHolder017.vec(CurveOptionFactory.uuv())
-                        BrepEditor.too(halfD, mirrorA)
+                        BrepEditor.Transform(halfD, mirrorA)
                         Dim pairB As Curve() = New Curve(IntTable.suw(4) - 1) {}
                         pairB(IntTable.suw(0)) = halfC
                         pairB(IntTable.suw(2)) = halfD
-                        closedHalfA = CurveConverter4.uef(CurveArrayJoiner.uvh(pairB)(IntTable.suw(0)))
-                        SurfaceSetter.tng(closedHalfA, CurveFactory2.ucb(PointFactory2.tka(r_Plane), OriginProvider.tom()))
+                        closedHalfA = CurveConverter4.ToNurbsCurve(CurveArrayJoiner.uvh(pairB)(IntTable.suw(0)))
+                        SurfaceSetter.Translate(closedHalfA, CurveFactory2.Subtract(PointFactory2.GetOrigin(r_Plane), OriginProvider.tom()))
                     Else
-                        Dim partA As Curve = CurveConverter3.tmk(roundedOpen)
+                        Dim partA As Curve = CurveConverter3.Duplicate(roundedOpen)
                         ' Only partC and partD are joined; partC takes both mirrors and partD only
                         ' mirrorD.
-                        Dim partB As Curve = CurveConverter3.tmk(roundedOpen)
-                        Dim partC As Curve = CurveConverter3.tmk(roundedOpen)
-                        Dim partD As Curve = CurveConverter3.tmk(roundedOpen)
+                        Dim partB As Curve = CurveConverter3.Duplicate(roundedOpen)
+                        Dim partC As Curve = CurveConverter3.Duplicate(roundedOpen)
+                        Dim partD As Curve = CurveConverter3.Duplicate(roundedOpen)
                         Dim mirrorC As Transform = ShellHolder017.vec(PlaneProviderA.wry())
                         Dim mirrorD As Transform = ShellHolder017.vec(CurveOptionFactory.uuv())
-                        BrepEditor.too(partB, mirrorC)
-                        BrepEditor.too(partC, mirrorD)
-                        BrepEditor.too(partC, mirrorC)
-                        BrepEditor.too(partD, mirrorD)
+                        BrepEditor.Transform(partB, mirrorC)
+                        BrepEditor.Transform(partC, mirrorD)
+                        BrepEditor.Transform(partC, mirrorC)
+                        BrepEditor.Transform(partD, mirrorD)
                         Dim pairC As Curve() = New Curve(IntTable.suw(4) - 1) {}
                         pairC(IntTable.suw(0)) = partC
                         pairC(IntTable.suw(2)) = partD
-                        openHalfB = CurveConverter4.uef(CurveArrayJoiner.uvh(pairC)(IntTable.suw(0)))
-                        SurfaceSetter.tng(openHalfB, CurveFactory2.ucb(PointFactory2.tka(r_Plane), OriginProvider.tom()))
+                        openHalfB = CurveConverter4.ToNurbsCurve(CurveArrayJoiner.uvh(pairC)(IntTable.suw(0)))
+                        SurfaceSetter.Translate(openHalfB, CurveFactory2.Subtract(PointFactory2.GetOrigin(r_Plane), OriginProvider.tom()))
 
-                        Dim partE As Curve = CurveConverter3.tmk(roundedClosed)
-                        Dim partF As Curve = CurveConverter3.tmk(roundedClosed)
-                        Dim partG As Curve = CurveConverter3.tmk(roundedClosed)
-                        Dim partH As Curve = CurveConverter3.tmk(roundedClosed)
+                        Dim partE As Curve = CurveConverter3.Duplicate(roundedClosed)
+                        Dim partF As Curve = CurveConverter3.Duplicate(roundedClosed)
+                        Dim partG As Curve = CurveConverter3.Duplicate(roundedClosed)
+                        Dim partH As Curve = CurveConverter3.Duplicate(roundedClosed)
                         mirrorC = ShellHolder017.vec(PlaneProviderA.wry())
                         mirrorD = ShellHolder017.vec(CurveOptionFactory.uuv())
-                        BrepEditor.too(partF, mirrorC)
-                        BrepEditor.too(partG, mirrorD)
-                        BrepEditor.too(partG, mirrorC)
-                        BrepEditor.too(partH, mirrorD)
+                        BrepEditor.Transform(partF, mirrorC)
+                        BrepEditor.Transform(partG, mirrorD)
+                        BrepEditor.Transform(partG, mirrorC)
+                        BrepEditor.Transform(partH, mirrorD)
                         Dim pairD As Curve() = New Curve(IntTable.suw(4) - 1) {}
                         pairD(IntTable.suw(0)) = partG
                         pairD(IntTable.suw(2)) = partH
-                        closedHalfB = CurveConverter4.uef(CurveArrayJoiner.uvh(pairD)(IntTable.suw(0)))
-                        SurfaceSetter.tng(closedHalfB, CurveFactory2.ucb(PointFactory2.tka(r_Plane), OriginProvider.tom()))
+                        closedHalfB = CurveConverter4.ToNurbsCurve(CurveArrayJoiner.uvh(pairD)(IntTable.suw(0)))
+                        SurfaceSetter.Translate(closedHalfB, CurveFactory2.Subtract(PointFactory2.GetOrigin(r_Plane), OriginProvider.tom()))
                     End If
                 Next
 
@@ -577,52 +577,52 @@ Namespace BrariRex
                     Dim joinOpen As Curve() = New Curve(IntTable.suw(4) - 1) {}
                     joinOpen(IntTable.suw(0)) = openHalfA
                     joinOpen(IntTable.suw(2)) = openHalfB
-                    openProfile = CurveConverter4.uef(CurveArrayJoiner.uvh(joinOpen)(IntTable.suw(0)))
+                    openProfile = CurveConverter4.ToNurbsCurve(CurveArrayJoiner.uvh(joinOpen)(IntTable.suw(0)))
                     Dim joinClosed As Curve() = New Curve(IntTable.suw(4) - 1) {}
                     joinClosed(IntTable.suw(0)) = closedHalfA
                     joinClosed(IntTable.suw(2)) = closedHalfB
-                    closedProfile = CurveConverter4.uef(CurveArrayJoiner.uvh(joinClosed)(IntTable.suw(0)))
+                    closedProfile = CurveConverter4.ToNurbsCurve(CurveArrayJoiner.uvh(joinClosed)(IntTable.suw(0)))
                 Else
                     Dim mirrorY As Transform = ShellHolder017.vec(CurveOptionFactory.uuv())
-                    openHalfA = CType(CurveConverter3.tmk(openHalfB), NurbsCurve)
-                    closedHalfA = CType(CurveConverter3.tmk(closedHalfB), NurbsCurve)
-                    BrepEditor.too(openHalfA, mirrorY)
-                    BrepEditor.too(closedHalfA, mirrorY)
+                    openHalfA = CType(CurveConverter3.Duplicate(openHalfB), NurbsCurve)
+                    closedHalfA = CType(CurveConverter3.Duplicate(closedHalfB), NurbsCurve)
+                    BrepEditor.Transform(openHalfA, mirrorY)
+                    BrepEditor.Transform(closedHalfA, mirrorY)
                     Dim joinOpen As Curve() = New Curve(IntTable.suw(4) - 1) {}
                     joinOpen(IntTable.suw(0)) = openHalfA
                     joinOpen(IntTable.suw(2)) = openHalfB
-                    openProfile = CurveConverter4.uef(CurveArrayJoiner.uvh(joinOpen)(IntTable.suw(0)))
+                    openProfile = CurveConverter4.ToNurbsCurve(CurveArrayJoiner.uvh(joinOpen)(IntTable.suw(0)))
                     Dim joinClosed As Curve() = New Curve(IntTable.suw(4) - 1) {}
                     joinClosed(IntTable.suw(0)) = closedHalfA
                     joinClosed(IntTable.suw(2)) = closedHalfB
-                    closedProfile = CurveConverter4.uef(CurveArrayJoiner.uvh(joinClosed)(IntTable.suw(0)))
+                    closedProfile = CurveConverter4.ToNurbsCurve(CurveArrayJoiner.uvh(joinClosed)(IntTable.suw(0)))
                 End If
 
-                Dim planeOrigin As Point3d = PointFactory2.tka(jointPlane)
+                Dim planeOrigin As Point3d = PointFactory2.GetOrigin(jointPlane)
                 Dim xDirection As Vector3d = FrameVectorCalc.ufd(jointPlane)
                 If VectorAxisClassifierA.vpc(xDirection) > IntTable.suz(13) Then VectorNormalizer.van(xDirection)
                 xDirection = VectorScaler.vpa(xDirection, innerOffset)
-                Dim shiftedPoint As Point3d = MidpointCalculator.ubz(planeOrigin, xDirection)
-                Dim upperPoint As Point3d = MidpointCalculator.ubz(shiftedPoint, NormalCalc.wjc(jointPlane))
+                Dim shiftedPoint As Point3d = MidpointCalculator.Add(planeOrigin, xDirection)
+                Dim upperPoint As Point3d = MidpointCalculator.Add(shiftedPoint, NormalCalc.GetYAxis(jointPlane))
                 Dim probeLine As New Line(shiftedPoint, upperPoint)
                 LineExtender.Extend(probeLine, IntTable.suz(110), IntTable.suz(110))
                 If If(CurveClassifier.tje(currentDocument), 1, 0) = IntTable.suw(0) Then
-                    If If(FlagSettingsReader.tkq(SingletonHolder456.szq(SingletonHolder455.szo())), 1, 0) = IntTable.suw(0) Then
-                        CurveSplitter4.tzv(CurveConverter2.tkc(probeLine), BrepReaderA.uwd(currentDocument), IntTable.suz(16), Nothing, probeHits)
+                    If If(FlagSettingsReader.tkq(SingletonHolder456.GetActiveLast(SingletonHolder455.GetPlugIn())), 1, 0) = IntTable.suw(0) Then
+                        CurveSplitter4.tzv(CurveConverter2.ToNurbsCurve(probeLine), BrepReaderA.uwd(currentDocument), IntTable.suz(16), Nothing, probeHits)
                     Else
-                        CurveSplitter4.tzv(CurveConverter2.tkc(probeLine), BrepReaderC.uzh(currentDocument), IntTable.suz(16), Nothing, probeHits)
+                        CurveSplitter4.tzv(CurveConverter2.ToNurbsCurve(probeLine), BrepReaderC.uzh(currentDocument), IntTable.suz(16), Nothing, probeHits)
                     End If
                 Else
-                    If If(FlagSettingsReader.tkq(SingletonHolder456.szq(SingletonHolder455.szo())), 1, 0) = IntTable.suw(0) Then
-                        CurveSplitter4.tzv(CurveConverter2.tkc(probeLine), BrepReaderB.uzf(currentDocument), IntTable.suz(16), Nothing, probeHits)
+                    If If(FlagSettingsReader.tkq(SingletonHolder456.GetActiveLast(SingletonHolder455.GetPlugIn())), 1, 0) = IntTable.suw(0) Then
+                        CurveSplitter4.tzv(CurveConverter2.ToNurbsCurve(probeLine), BrepReaderB.uzf(currentDocument), IntTable.suz(16), Nothing, probeHits)
                     Else
-                        CurveSplitter4.tzv(CurveConverter2.tkc(probeLine), BrepReaderD.uzj(currentDocument), IntTable.suz(16), Nothing, probeHits)
+                        CurveSplitter4.tzv(CurveConverter2.ToNurbsCurve(probeLine), BrepReaderD.uzj(currentDocument), IntTable.suz(16), Nothing, probeHits)
                     End If
                 End If
                 Dim topHit As Point3d
                 ' The higher by Z of the first two probe hits is taken as the surface point over
                 ' the shifted origin.
-                If CoordinateZ.tjo(probeHits(IntTable.suw(0))) > CoordinateZ.tjo(probeHits(IntTable.suw(2))) Then
+                If CoordinateZ.GetZ(probeHits(IntTable.suw(0))) > CoordinateZ.GetZ(probeHits(IntTable.suw(2))) Then
                     topHit = probeHits(IntTable.suw(0))
                 Else
                     topHit = probeHits(IntTable.suw(2))
@@ -630,10 +630,10 @@ Namespace BrariRex
                 Dim normalLine As New Line(topHit, FrameVectorCalc.ufd(jointPlane))
                 LineExtender.Extend(normalLine, IntTable.suz(110), IntTable.suz(110))
                 ' Only the first intersection of the line through topHit with jointPlane is used.
-                Dim projectedPoint As Point3d = IntersectionPointReader.upn(CurveIntersectionAccess.upl(CurvePlaneIntersector.Intersect(CurveConverter2.tkc(normalLine), jointPlane, IntTable.suz(16)), IntTable.suw(0)))
-                Dim normalCheck As Vector3d = NormalCalc.wjc(jointPlane)
+                Dim projectedPoint As Point3d = IntersectionPointReader.GetPointA(CurveIntersectionAccess.GetEvent(CurvePlaneIntersector.Intersect(CurveConverter2.ToNurbsCurve(normalLine), jointPlane, IntTable.suz(16)), IntTable.suw(0)))
+                Dim normalCheck As Vector3d = NormalCalc.GetYAxis(jointPlane)
                 If VectorAxisClassifierC.uuj(normalCheck) > IntTable.suz(13) Then VectorNormalizer.van(normalCheck)
-                normalVector = NormalCalc.wjc(jointPlane)
+                normalVector = NormalCalc.GetYAxis(jointPlane)
                 VectorNormalizer.van(normalVector)
                 ' This is the sum of the stacked layer heights plus surfaceOffset. The first,
                 ' slot, second and third blocks below sit at these same cumulative heights, so
@@ -642,9 +642,9 @@ Namespace BrariRex
                 ' projectedPoint in Z, the lift becomes 9.7.
                 Dim totalHeight As Double = firstHeight + LayerHeightReaderA.wsg(currentDocument) + secondHeight + LayerHeightReaderB.wsi(currentDocument) + LayerHeightReaderC.wsk(currentDocument) + surfaceOffset
                 Dim dropDistance As Double = DistanceCalculator.Distance(startPoint, projectedPoint)
-                If CoordinateZ.tjo(startPoint) > CoordinateZ.tjo(projectedPoint) Then totalHeight += dropDistance
+                If CoordinateZ.GetZ(startPoint) > CoordinateZ.GetZ(projectedPoint) Then totalHeight += dropDistance
                 Dim liftVector As Vector3d = VectorScaler3.ubx(totalHeight, normalVector)
-                basePoint = MidpointCalculator.ubz(projectedPoint, liftVector)
+                basePoint = MidpointCalculator.Add(projectedPoint, liftVector)
                 ' The joint plane itself moves by liftVector. Every later use of jointPlane
                 ' (depth, axis probe, hole placement) refers to the lifted plane.
                 PlaneTranslator.Translate(jointPlane, liftVector)
@@ -658,8 +658,8 @@ Namespace BrariRex
                 ' no overlap fitting against TargetBrepReader.wsm's brep is done.
                 If IsSurfaceRepresentable.why(currentDocument) Then Exit Do
 
-                profileCopy = CType(CurveConverter3.tmk(openProfile), NurbsCurve)
-                BrepEditor.too(profileCopy, toLocal)
+                profileCopy = CType(CurveConverter3.Duplicate(openProfile), NurbsCurve)
+                BrepEditor.Transform(profileCopy, toLocal)
                 Dim targetBrep As Brep = TargetBrepReader.wsm(currentDocument)
                 CurveSplitter4.tzv(profileCopy, targetBrep, IntTable.suz(16), overlapCurves, overlapPoints)
                 ' After a shrink, the next pass rebuilds the profile at the reduced geo and vol
@@ -691,62 +691,62 @@ Namespace BrariRex
 
             ' The axis probe starts from the lifted plane's origin. Its lowest or first hit sets
             ' bottomPoint, which sets depth for every taper.
-            Dim axisLine As New Line(PointFactory2.tka(jointPlane), VectorScaler3.ubx(IntTable.suz(21), normalVector))
+            Dim axisLine As New Line(PointFactory2.GetOrigin(jointPlane), VectorScaler3.ubx(IntTable.suz(21), normalVector))
             LineExtender.Extend(axisLine, IntTable.suz(52), IntTable.suz(52))
             If If(IsSurfaceRepresentable.why(currentDocument), 1, 0) = IntTable.suw(0) Then
-                If If(FlagSettingsReader.tkq(SingletonHolder456.szq(SingletonHolder455.szo())), 1, 0) = IntTable.suw(0) Then
-                    CurveSplitter4.tzv(CurveConverter2.tkc(axisLine), BrepArrayConverter.ucv(currentDocument), IntTable.suz(16), Nothing, axisHits)
+                If If(FlagSettingsReader.tkq(SingletonHolder456.GetActiveLast(SingletonHolder455.GetPlugIn())), 1, 0) = IntTable.suw(0) Then
+                    CurveSplitter4.tzv(CurveConverter2.ToNurbsCurve(axisLine), BrepArrayConverter.ucv(currentDocument), IntTable.suz(16), Nothing, axisHits)
                 Else
-                    CurveSplitter4.tzv(CurveConverter2.tkc(axisLine), BrepConverter.ukn(mainElement), IntTable.suz(16), Nothing, axisHits)
+                    CurveSplitter4.tzv(CurveConverter2.ToNurbsCurve(axisLine), BrepConverter.ukn(mainElement), IntTable.suz(16), Nothing, axisHits)
                 End If
                 bottomPoint = axisHits(IntTable.suw(0))
             Else
                 If If(FlagSettingsReader.tkq(currentDocument), 1, 0) = IntTable.suw(0) Then
                     If If(CurveClassifier.tje(currentDocument), 1, 0) = IntTable.suw(0) Then
-                        CurveSplitter4.tzv(CurveConverter2.tkc(axisLine), BrepReaderA.uwd(currentDocument), IntTable.suz(16), Nothing, axisHits)
+                        CurveSplitter4.tzv(CurveConverter2.ToNurbsCurve(axisLine), BrepReaderA.uwd(currentDocument), IntTable.suz(16), Nothing, axisHits)
                     Else
-                        CurveSplitter4.tzv(CurveConverter2.tkc(axisLine), BrepReaderB.uzf(currentDocument), IntTable.suz(16), Nothing, axisHits)
+                        CurveSplitter4.tzv(CurveConverter2.ToNurbsCurve(axisLine), BrepReaderB.uzf(currentDocument), IntTable.suz(16), Nothing, axisHits)
                     End If
                 Else
                     If If(CurveClassifier.tje(currentDocument), 1, 0) = IntTable.suw(0) Then
-                        CurveSplitter4.tzv(CurveConverter2.tkc(axisLine), BrepReaderC.uzh(currentDocument), IntTable.suz(16), Nothing, axisHits)
+                        CurveSplitter4.tzv(CurveConverter2.ToNurbsCurve(axisLine), BrepReaderC.uzh(currentDocument), IntTable.suz(16), Nothing, axisHits)
                     Else
-                        CurveSplitter4.tzv(CurveConverter2.tkc(axisLine), BrepReaderD.uzj(currentDocument), IntTable.suz(16), Nothing, axisHits)
+                        CurveSplitter4.tzv(CurveConverter2.ToNurbsCurve(axisLine), BrepReaderD.uzj(currentDocument), IntTable.suz(16), Nothing, axisHits)
                     End If
                 End If
                 Dim lowestZ As Double = IntTable.suw(37)
                 For Each hit As Point3d In axisHits
-                    If CoordinateZ.tjo(hit) < lowestZ Then
-                        lowestZ = CoordinateZ.tjo(hit)
+                    If CoordinateZ.GetZ(hit) < lowestZ Then
+                        lowestZ = CoordinateZ.GetZ(hit)
                         bottomPoint = New Point3d(hit)
                     End If
                 Next
             End If
 
             ' depth is the distance from the lifted origin to bottomPoint, less suz(111) times
-            ' SingletonHolder468.tao divided by suz(112).
-            Dim depth As Double = LineLengthCalculator.GetLength(New Line(PointFactory2.tka(jointPlane), bottomPoint)) - IntTable.suz(111) * SingletonHolder468.tao(currentDocument) / IntTable.suz(112)
+            ' SingletonHolder468.GetLength divided by suz(112).
+            Dim depth As Double = LineLengthCalculator.GetLength(New Line(PointFactory2.GetOrigin(jointPlane), bottomPoint)) - IntTable.suz(111) * SingletonHolder468.GetLength(currentDocument) / IntTable.suz(112)
             Dim taperSlope As Double = AngleFunction.wss(IntTable.suz(113) / depth)
 
             ' The same two-stage taper is applied to four profiles: open, closed, and both
             ' offsets. Solids and shells must use identical factors, or the wall between them
             ' changes thickness along the depth.
-            Dim taperedCurve As Curve = CurveConverter3.tmk(openProfile)
+            Dim taperedCurve As Curve = CurveConverter3.Duplicate(openProfile)
             ' scale1 grows pointC's Y by the taper term, which scales with depth, so pointC's Y
             ' must not be zero. Example: pointC at Y 4 plus an added amount of 1 gives 1.25,
             ' putting it at Y 5.
-            Dim scale1 As Double = (PointYReader2.tjm(pointC) + SingletonHolder520.teo(taperAngle) * depth / IntTable.suz(1)) / PointYReader2.tjm(pointC)
-            Dim scaleXform As Transform = PlaneFactory.Scale(PlaneFactory2.ulr(), scale1, IntTable.suz(21), IntTable.suz(21))
+            Dim scale1 As Double = (PointYReader2.GetY(pointC) + SingletonHolder520.teo(taperAngle) * depth / IntTable.suz(1)) / PointYReader2.GetY(pointC)
+            Dim scaleXform As Transform = PlaneFactory.Scale(PlaneFactory2.WorldXY(), scale1, IntTable.suz(21), IntTable.suz(21))
             Dim scaledPoint As Point3d = TransformedPoint.wdk(pointC, scaleXform)
-            BrepEditor.too(taperedCurve, scaleXform)
-            SurfaceSetter.tng(taperedCurve, New Vector3d(IntTable.suz(13), IntTable.suz(13), -depth * IntTable.suz(28)))
+            BrepEditor.Transform(taperedCurve, scaleXform)
+            SurfaceSetter.Translate(taperedCurve, New Vector3d(IntTable.suz(13), IntTable.suz(13), -depth * IntTable.suz(28)))
             ' The second stage copies the curve after the first stage's scale and move, so the two
             ' compound. scale2 is measured from scaledPoint for that reason.
-            Dim taperedCurve2 As Curve = CurveConverter3.tmk(taperedCurve)
-            Dim scale2 As Double = (PointYReader2.tjm(scaledPoint) + SingletonHolder520.teo(IntTable.suz(56) * taperFactor) * depth / IntTable.suz(1)) / PointYReader2.tjm(scaledPoint)
-            scaleXform = PlaneFactory.Scale(PlaneFactory2.ulr(), scale2, IntTable.suz(21), IntTable.suz(21))
-            BrepEditor.too(taperedCurve2, scaleXform)
-            SurfaceSetter.tng(taperedCurve2, New Vector3d(IntTable.suz(13), IntTable.suz(13), -depth / IntTable.suz(1) * IntTable.suz(56)))
+            Dim taperedCurve2 As Curve = CurveConverter3.Duplicate(taperedCurve)
+            Dim scale2 As Double = (PointYReader2.GetY(scaledPoint) + SingletonHolder520.teo(IntTable.suz(56) * taperFactor) * depth / IntTable.suz(1)) / PointYReader2.GetY(scaledPoint)
+            scaleXform = PlaneFactory.Scale(PlaneFactory2.WorldXY(), scale2, IntTable.suz(21), IntTable.suz(21))
+            BrepEditor.Transform(taperedCurve2, scaleXform)
+            SurfaceSetter.Translate(taperedCurve2, New Vector3d(IntTable.suz(13), IntTable.suz(13), -depth / IntTable.suz(1) * IntTable.suz(56)))
             Dim loftCurves1 As Curve() = New Curve(IntTable.suw(1) - 1) {}
             loftCurves1(IntTable.suw(0)) = openProfile
             ' The middle loft section is the first curve CurveTweener.wsu returns between the two
@@ -767,17 +767,17 @@ Namespace BrariRex
             Dim openSolid As Brep = BrepJoiner.wes(joinParts1, IntTable.suz(16))(IntTable.suw(0))
             openSolid = BrepCapper.tnm(openSolid, IntTable.suz(21))
 
-            Dim closedTaper As Curve = CurveConverter3.tmk(closedProfile)
-            scale1 = (PointYReader2.tjm(pointC) + SingletonHolder520.teo(taperAngle) * depth / IntTable.suz(1)) / PointYReader2.tjm(pointC)
-            scaleXform = PlaneFactory.Scale(PlaneFactory2.ulr(), scale1, IntTable.suz(21), IntTable.suz(21))
+            Dim closedTaper As Curve = CurveConverter3.Duplicate(closedProfile)
+            scale1 = (PointYReader2.GetY(pointC) + SingletonHolder520.teo(taperAngle) * depth / IntTable.suz(1)) / PointYReader2.GetY(pointC)
+            scaleXform = PlaneFactory.Scale(PlaneFactory2.WorldXY(), scale1, IntTable.suz(21), IntTable.suz(21))
             scaledPoint = TransformedPoint.wdk(pointC, scaleXform)
-            BrepEditor.too(closedTaper, scaleXform)
-            SurfaceSetter.tng(closedTaper, New Vector3d(IntTable.suz(13), IntTable.suz(13), -depth * IntTable.suz(28)))
-            Dim closedTaper2 As Curve = CurveConverter3.tmk(closedTaper)
-            scale2 = (PointYReader2.tjm(scaledPoint) + SingletonHolder520.teo(IntTable.suz(56) * taperFactor) * depth / IntTable.suz(1)) / PointYReader2.tjm(scaledPoint)
-            scaleXform = PlaneFactory.Scale(PlaneFactory2.ulr(), scale2, IntTable.suz(21), IntTable.suz(21))
-            BrepEditor.too(closedTaper2, scaleXform)
-            SurfaceSetter.tng(closedTaper2, New Vector3d(IntTable.suz(13), IntTable.suz(13), -depth / IntTable.suz(1) * IntTable.suz(56)))
+            BrepEditor.Transform(closedTaper, scaleXform)
+            SurfaceSetter.Translate(closedTaper, New Vector3d(IntTable.suz(13), IntTable.suz(13), -depth * IntTable.suz(28)))
+            Dim closedTaper2 As Curve = CurveConverter3.Duplicate(closedTaper)
+            scale2 = (PointYReader2.GetY(scaledPoint) + SingletonHolder520.teo(IntTable.suz(56) * taperFactor) * depth / IntTable.suz(1)) / PointYReader2.GetY(scaledPoint)
+            scaleXform = PlaneFactory.Scale(PlaneFactory2.WorldXY(), scale2, IntTable.suz(21), IntTable.suz(21))
+            BrepEditor.Transform(closedTaper2, scaleXform)
+            SurfaceSetter.Translate(closedTaper2, New Vector3d(IntTable.suz(13), IntTable.suz(13), -depth / IntTable.suz(1) * IntTable.suz(56)))
             Dim loftCurves3 As Curve() = New Curve(IntTable.suw(1) - 1) {}
             loftCurves3(IntTable.suw(0)) = closedProfile
             loftCurves3(IntTable.suw(2)) = CurveTweener.wsu(closedProfile, closedTaper, IntTable.suw(2))(IntTable.suw(0))
@@ -800,34 +800,34 @@ Namespace BrariRex
             ' the upper part and splitHalfA the lower part.
             Dim planeBrep As Brep = PlaneSurfaceFactory.wja(New PlaneSurface(cutPlane, New Interval(IntTable.suz(65), IntTable.suz(110)), New Interval(IntTable.suz(65), IntTable.suz(110))))
             Dim firstFace As BrepFace = FaceIndexer.tjy(FaceListReader.GetFaces(planeBrep), IntTable.suw(0))
-            Dim splitHalfA As Brep = FaceSplitter.Split(firstFace, CurveConverter2.tkc(New Line(OriginProvider.tom(), New Point3d(IntTable.suz(13), IntTable.suz(110), IntTable.suz(13)))), IntTable.suw(2) <> 0)
+            Dim splitHalfA As Brep = FaceSplitter.Split(firstFace, CurveConverter2.ToNurbsCurve(New Line(OriginProvider.tom(), New Point3d(IntTable.suz(13), IntTable.suz(110), IntTable.suz(13)))), IntTable.suw(2) <> 0)
             Dim secondFace As BrepFace = FaceIndexer.tjy(FaceListReader.GetFaces(planeBrep), IntTable.suw(0))
-            Dim splitHalfB As Brep = FaceSplitter.Split(secondFace, CurveConverter2.tkc(New Line(OriginProvider.tom(), New Point3d(IntTable.suz(13), IntTable.suz(65), IntTable.suz(13)))), IntTable.suw(2) <> 0)
+            Dim splitHalfB As Brep = FaceSplitter.Split(secondFace, CurveConverter2.ToNurbsCurve(New Line(OriginProvider.tom(), New Point3d(IntTable.suz(13), IntTable.suz(65), IntTable.suz(13)))), IntTable.suw(2) <> 0)
 
-            Dim slotCorner1 As New Point3d(PointXReader2.tjk(pointC) - HoleOffsetXReader.wsw(currentDocument), PointYReader2.tjm(pointC) + HoleOffsetYReader.wsy(currentDocument), IntTable.suz(13))
+            Dim slotCorner1 As New Point3d(PointXReader2.GetX(pointC) - HoleOffsetXReader.wsw(currentDocument), PointYReader2.GetY(pointC) + HoleOffsetYReader.wsy(currentDocument), IntTable.suz(13))
             ' CurveAnalyzer.uzd negates X for the slot corners and the screw point, moves the
             ' second hole to the other side and changes the cylinder height. Any new hole position
             ' must follow the same flag.
-            If CurveAnalyzer.uzd(currentDocument) Then slotCorner1 = New Point3d(-PointXReader2.tjk(slotCorner1), PointYReader2.tjm(slotCorner1), CoordinateZ.tjo(slotCorner1))
-            Dim slotCorner2 As New Point3d(PointXReader2.tjk(pointC) + HoleOffsetXReader.wsw(currentDocument), PointYReader2.tjm(pointC) + (HoleOffsetYReader.wsy(currentDocument) + HoleLengthReader.wta(currentDocument)), IntTable.suz(13))
-            If CurveAnalyzer.uzd(currentDocument) Then slotCorner2 = New Point3d(-PointXReader2.tjk(slotCorner2), PointYReader2.tjm(slotCorner2), CoordinateZ.tjo(slotCorner2))
-            Dim slotCurve As NurbsCurve = RectangleCurveConverter.wtc(New Rectangle3d(PlaneFactory2.ulr(), slotCorner1, slotCorner2))
-            SurfaceSetter.tng(slotCurve, CurveFactory2.ucb(PointFactory2.tka(r_Plane), OriginProvider.tom()))
-            SurfaceSetter.tng(slotCurve, New Vector3d(IntTable.suz(13), IntTable.suz(13), -HoleDepthReader.wte(currentDocument)))
+            If CurveAnalyzer.uzd(currentDocument) Then slotCorner1 = New Point3d(-PointXReader2.GetX(slotCorner1), PointYReader2.GetY(slotCorner1), CoordinateZ.GetZ(slotCorner1))
+            Dim slotCorner2 As New Point3d(PointXReader2.GetX(pointC) + HoleOffsetXReader.wsw(currentDocument), PointYReader2.GetY(pointC) + (HoleOffsetYReader.wsy(currentDocument) + HoleLengthReader.wta(currentDocument)), IntTable.suz(13))
+            If CurveAnalyzer.uzd(currentDocument) Then slotCorner2 = New Point3d(-PointXReader2.GetX(slotCorner2), PointYReader2.GetY(slotCorner2), CoordinateZ.GetZ(slotCorner2))
+            Dim slotCurve As NurbsCurve = RectangleCurveConverter.wtc(New Rectangle3d(PlaneFactory2.WorldXY(), slotCorner1, slotCorner2))
+            SurfaceSetter.Translate(slotCurve, CurveFactory2.Subtract(PointFactory2.GetOrigin(r_Plane), OriginProvider.tom()))
+            SurfaceSetter.Translate(slotCurve, New Vector3d(IntTable.suz(13), IntTable.suz(13), -HoleDepthReader.wte(currentDocument)))
             Dim slotMirror As Transform = ShellHolder017.vec(PlaneProviderA.wry())
             ' slotCurve and screwLine get the same mirror so the screw stays in line with the
             ' slot. Only screwLine is then moved by toLocal, because it is probed against the
             ' model, while slotCurve stays in the r_Plane frame with the shell it cuts.
-            BrepEditor.too(slotCurve, slotMirror)
+            BrepEditor.Transform(slotCurve, slotMirror)
 
-            Dim screwPoint As New Point3d(PointXReader2.tjk(pointC) - HoleOffsetXReader.wsw(currentDocument), PointYReader2.tjm(pointC) + HoleOffsetYReader.wsy(currentDocument) + HoleLengthReader.wta(currentDocument) / IntTable.suz(1), CoordinateZ.tjo(PointFactory2.tka(r_Plane)) - HoleDepthReader.wte(currentDocument))
-            If CurveAnalyzer.uzd(currentDocument) Then screwPoint = New Point3d(-PointXReader2.tjk(screwPoint), PointYReader2.tjm(screwPoint), CoordinateZ.tjo(screwPoint))
-            Dim screwLine As NurbsCurve = CurveConverter2.tkc(New Line(screwPoint, New Point3d(PointXReader2.tjk(screwPoint), PointYReader2.tjm(screwPoint), CoordinateZ.tjo(screwPoint) - IntTable.suz(52))))
-            BrepEditor.too(screwLine, slotMirror)
-            BrepEditor.too(screwLine, toLocal)
+            Dim screwPoint As New Point3d(PointXReader2.GetX(pointC) - HoleOffsetXReader.wsw(currentDocument), PointYReader2.GetY(pointC) + HoleOffsetYReader.wsy(currentDocument) + HoleLengthReader.wta(currentDocument) / IntTable.suz(1), CoordinateZ.GetZ(PointFactory2.GetOrigin(r_Plane)) - HoleDepthReader.wte(currentDocument))
+            If CurveAnalyzer.uzd(currentDocument) Then screwPoint = New Point3d(-PointXReader2.GetX(screwPoint), PointYReader2.GetY(screwPoint), CoordinateZ.GetZ(screwPoint))
+            Dim screwLine As NurbsCurve = CurveConverter2.ToNurbsCurve(New Line(screwPoint, New Point3d(PointXReader2.GetX(screwPoint), PointYReader2.GetY(screwPoint), CoordinateZ.GetZ(screwPoint) - IntTable.suz(52))))
+            BrepEditor.Transform(screwLine, slotMirror)
+            BrepEditor.Transform(screwLine, toLocal)
 
             If If(IsSurfaceRepresentable.why(currentDocument), 1, 0) = IntTable.suw(0) Then
-                If If(FlagSettingsReader.tkq(SingletonHolder456.szq(SingletonHolder455.szo())), 1, 0) = IntTable.suw(0) Then
+                If If(FlagSettingsReader.tkq(SingletonHolder456.GetActiveLast(SingletonHolder455.GetPlugIn())), 1, 0) = IntTable.suw(0) Then
                     CurveSplitter4.tzv(screwLine, BrepArrayConverter.ucv(currentDocument), IntTable.suz(16), Nothing, screwHits)
                 Else
                     CurveSplitter4.tzv(screwLine, BrepConverter.ukn(mainElement), IntTable.suz(16), Nothing, screwHits)
@@ -849,14 +849,14 @@ Namespace BrariRex
                 End If
                 Dim lowestScrewZ As Double = IntTable.suw(37)
                 For Each screwHit As Point3d In screwHits
-                    If CoordinateZ.tjo(screwHit) < lowestScrewZ Then
-                        lowestScrewZ = CoordinateZ.tjo(screwHit)
+                    If CoordinateZ.GetZ(screwHit) < lowestScrewZ Then
+                        lowestScrewZ = CoordinateZ.GetZ(screwHit)
                         screwBottom = New Point3d(screwHit)
                     End If
                 Next
             End If
 
-            Dim screwLength As Double = DistanceCalculator.Distance(PointReader.uqj(screwLine), screwBottom)
+            Dim screwLength As Double = DistanceCalculator.Distance(PointReader.GetStartPoint(screwLine), screwBottom)
             Dim screwDepth As Double = screwLength - ScrewDepthReader.wtg(currentDocument)
             If screwDepth < IntTable.suz(13) Then screwDepth = IntTable.suz(13)
             Dim screwCenter As Point3d = CurveParameterPoint.ubd(screwLine, screwDepth)
@@ -875,30 +875,30 @@ Namespace BrariRex
             Dim screwHole As Brep = CylinderBrepFactory.tls(New Cylinder(screwCircle, cylinderHeight), IntTable.suw(2) <> 0, IntTable.suw(2) <> 0)
             Dim secondCenter As Point3d
             If If(CurveAnalyzer.uzd(currentDocument), 1, 0) = IntTable.suw(0) Then
-                secondCenter = New Point3d(PointXReader2.tjk(screwCenter) - SecondHoleOffsetReader.wtk(currentDocument) - SecondHoleSpacingReader.wtm(currentDocument), PointYReader2.tjm(screwCenter), CoordinateZ.tjo(screwCenter))
+                secondCenter = New Point3d(PointXReader2.GetX(screwCenter) - SecondHoleOffsetReader.wtk(currentDocument) - SecondHoleSpacingReader.wtm(currentDocument), PointYReader2.GetY(screwCenter), CoordinateZ.GetZ(screwCenter))
             Else
-                secondCenter = New Point3d(PointXReader2.tjk(screwCenter) + SecondHoleOffsetReader.wtk(currentDocument) + SecondHoleSpacingReader.wtm(currentDocument), PointYReader2.tjm(screwCenter), CoordinateZ.tjo(screwCenter))
+                secondCenter = New Point3d(PointXReader2.GetX(screwCenter) + SecondHoleOffsetReader.wtk(currentDocument) + SecondHoleSpacingReader.wtm(currentDocument), PointYReader2.GetY(screwCenter), CoordinateZ.GetZ(screwCenter))
             End If
             Dim secondCircle As New Circle(PlaneProviderA.wry(), secondCenter, SecondHoleDiameterReader.wto(currentDocument) / IntTable.suz(1))
             Dim secondHole As Brep = CylinderBrepFactory.tls(New Cylinder(secondCircle, cylinderHeight), IntTable.suw(2) <> 0, IntTable.suw(2) <> 0)
-            BrepEditor.too(screwHole, toLocal)
-            BrepEditor.too(secondHole, toLocal)
+            BrepEditor.Transform(screwHole, toLocal)
+            BrepEditor.Transform(secondHole, toLocal)
 
             ' The offset is minus the wall thickness, on the side of the point at X suz(51). The
             ' offset curve then takes the same taper as the solid.
             Dim offsetCurves As Curve() = CurveOffsetHelper.Offset(openProfile, New Point3d(IntTable.suz(51), IntTable.suz(13), IntTable.suz(13)), NullVectorSource.tjs(), -WallThicknessReader.wse(currentDocument), IntTable.suz(16), CType(IntTable.suw(4), CurveOffsetCornerStyle))
-            Dim offsetOpen As NurbsCurve = CurveConverter4.uef(CurveArrayJoiner.uvh(offsetCurves)(IntTable.suw(0)))
-            Dim offsetTaper As Curve = CurveConverter3.tmk(offsetOpen)
-            scale1 = (PointYReader2.tjm(pointC) + SingletonHolder520.teo(taperAngle) * depth / IntTable.suz(1)) / PointYReader2.tjm(pointC)
-            scaleXform = PlaneFactory.Scale(PlaneFactory2.ulr(), scale1, IntTable.suz(21), IntTable.suz(21))
+            Dim offsetOpen As NurbsCurve = CurveConverter4.ToNurbsCurve(CurveArrayJoiner.uvh(offsetCurves)(IntTable.suw(0)))
+            Dim offsetTaper As Curve = CurveConverter3.Duplicate(offsetOpen)
+            scale1 = (PointYReader2.GetY(pointC) + SingletonHolder520.teo(taperAngle) * depth / IntTable.suz(1)) / PointYReader2.GetY(pointC)
+            scaleXform = PlaneFactory.Scale(PlaneFactory2.WorldXY(), scale1, IntTable.suz(21), IntTable.suz(21))
             scaledPoint = TransformedPoint.wdk(pointC, scaleXform)
-            BrepEditor.too(offsetTaper, scaleXform)
-            SurfaceSetter.tng(offsetTaper, New Vector3d(IntTable.suz(13), IntTable.suz(13), -depth * IntTable.suz(28)))
-            Dim offsetTaper2 As Curve = CurveConverter3.tmk(offsetTaper)
-            scale2 = (PointYReader2.tjm(scaledPoint) + SingletonHolder520.teo(IntTable.suz(56) * taperFactor) * depth / IntTable.suz(1)) / PointYReader2.tjm(scaledPoint)
-            scaleXform = PlaneFactory.Scale(PlaneFactory2.ulr(), scale2, IntTable.suz(21), IntTable.suz(21))
-            BrepEditor.too(offsetTaper2, scaleXform)
-            SurfaceSetter.tng(offsetTaper2, New Vector3d(IntTable.suz(13), IntTable.suz(13), -depth / IntTable.suz(1) * IntTable.suz(56)))
+            BrepEditor.Transform(offsetTaper, scaleXform)
+            SurfaceSetter.Translate(offsetTaper, New Vector3d(IntTable.suz(13), IntTable.suz(13), -depth * IntTable.suz(28)))
+            Dim offsetTaper2 As Curve = CurveConverter3.Duplicate(offsetTaper)
+            scale2 = (PointYReader2.GetY(scaledPoint) + SingletonHolder520.teo(IntTable.suz(56) * taperFactor) * depth / IntTable.suz(1)) / PointYReader2.GetY(scaledPoint)
+            scaleXform = PlaneFactory.Scale(PlaneFactory2.WorldXY(), scale2, IntTable.suz(21), IntTable.suz(21))
+            BrepEditor.Transform(offsetTaper2, scaleXform)
+            SurfaceSetter.Translate(offsetTaper2, New Vector3d(IntTable.suz(13), IntTable.suz(13), -depth / IntTable.suz(1) * IntTable.suz(56)))
             Dim loftCurves5 As Curve() = New Curve(IntTable.suw(1) - 1) {}
             loftCurves5(IntTable.suw(0)) = offsetOpen
             loftCurves5(IntTable.suw(2)) = CurveTweener.wsu(offsetOpen, offsetTaper, IntTable.suw(2))(IntTable.suw(0))
@@ -916,18 +916,18 @@ Namespace BrariRex
             openShell = BrepCapper.tnm(openShell, IntTable.suz(21))
 
             Dim offsetCurves2 As Curve() = CurveOffsetHelper.Offset(closedProfile, New Point3d(IntTable.suz(51), IntTable.suz(13), IntTable.suz(13)), NullVectorSource.tjs(), -WallThicknessReader.wse(currentDocument), IntTable.suz(16), CType(IntTable.suw(4), CurveOffsetCornerStyle))
-            Dim offsetClosed As NurbsCurve = CurveConverter4.uef(CurveArrayJoiner.uvh(offsetCurves2)(IntTable.suw(0)))
-            Dim closedOffsetTaper As Curve = CurveConverter3.tmk(offsetClosed)
-            scale1 = (PointYReader2.tjm(pointC) + SingletonHolder520.teo(taperAngle) * depth / IntTable.suz(1)) / PointYReader2.tjm(pointC)
-            scaleXform = PlaneFactory.Scale(PlaneFactory2.ulr(), scale1, IntTable.suz(21), IntTable.suz(21))
+            Dim offsetClosed As NurbsCurve = CurveConverter4.ToNurbsCurve(CurveArrayJoiner.uvh(offsetCurves2)(IntTable.suw(0)))
+            Dim closedOffsetTaper As Curve = CurveConverter3.Duplicate(offsetClosed)
+            scale1 = (PointYReader2.GetY(pointC) + SingletonHolder520.teo(taperAngle) * depth / IntTable.suz(1)) / PointYReader2.GetY(pointC)
+            scaleXform = PlaneFactory.Scale(PlaneFactory2.WorldXY(), scale1, IntTable.suz(21), IntTable.suz(21))
             scaledPoint = TransformedPoint.wdk(pointC, scaleXform)
-            BrepEditor.too(closedOffsetTaper, scaleXform)
-            SurfaceSetter.tng(closedOffsetTaper, New Vector3d(IntTable.suz(13), IntTable.suz(13), -depth * IntTable.suz(28)))
-            Dim closedOffsetTaper2 As Curve = CurveConverter3.tmk(closedOffsetTaper)
-            scale2 = (PointYReader2.tjm(scaledPoint) + SingletonHolder520.teo(IntTable.suz(56) * taperFactor) * depth / IntTable.suz(1)) / PointYReader2.tjm(scaledPoint)
-            scaleXform = PlaneFactory.Scale(PlaneFactory2.ulr(), scale2, IntTable.suz(21), IntTable.suz(21))
-            BrepEditor.too(closedOffsetTaper2, scaleXform)
-            SurfaceSetter.tng(closedOffsetTaper2, New Vector3d(IntTable.suz(13), IntTable.suz(13), -depth / IntTable.suz(1) * IntTable.suz(56)))
+            BrepEditor.Transform(closedOffsetTaper, scaleXform)
+            SurfaceSetter.Translate(closedOffsetTaper, New Vector3d(IntTable.suz(13), IntTable.suz(13), -depth * IntTable.suz(28)))
+            Dim closedOffsetTaper2 As Curve = CurveConverter3.Duplicate(closedOffsetTaper)
+            scale2 = (PointYReader2.GetY(scaledPoint) + SingletonHolder520.teo(IntTable.suz(56) * taperFactor) * depth / IntTable.suz(1)) / PointYReader2.GetY(scaledPoint)
+            scaleXform = PlaneFactory.Scale(PlaneFactory2.WorldXY(), scale2, IntTable.suz(21), IntTable.suz(21))
+            BrepEditor.Transform(closedOffsetTaper2, scaleXform)
+            SurfaceSetter.Translate(closedOffsetTaper2, New Vector3d(IntTable.suz(13), IntTable.suz(13), -depth / IntTable.suz(1) * IntTable.suz(56)))
             Dim loftCurves7 As Curve() = New Curve(IntTable.suw(1) - 1) {}
             loftCurves7(IntTable.suw(0)) = offsetClosed
             loftCurves7(IntTable.suw(2)) = CurveTweener.wsu(offsetClosed, closedOffsetTaper, IntTable.suw(2))(IntTable.suw(0))
@@ -946,44 +946,44 @@ Namespace BrariRex
 
             Dim pinSolid As Brep
             If If(DoubleSidedFlag.wrm(currentDocument), 1, 0) = IntTable.suw(0) Then
-                Dim pinCenter As New Point3d(IntTable.suz(13), innerOffset, CoordinateZ.tjo(PointFactory2.tka(r_Plane)) + IntTable.suz(53))
+                Dim pinCenter As New Point3d(IntTable.suz(13), innerOffset, CoordinateZ.GetZ(PointFactory2.GetOrigin(r_Plane)) + IntTable.suz(53))
                 Dim pinCurve As NurbsCurve = CircleCurveConverter.ToNurbs(New Circle(pinCenter, PinRadiusReader.wtq(currentDocument)))
                 ' The two pin branches differ only in extrusion length: suw(0) − extrudeLength −
                 ' suw(11) in one and suz(114) in the other.
                 pinSolid = BrepSelector2.tju(SurfaceExtruder.tnk(pinCurve, New Vector3d(IntTable.suz(13), IntTable.suz(13), CDbl(IntTable.suw(0) - extrudeLength - IntTable.suw(11)))))
                 pinSolid = BrepCapper.tnm(pinSolid, IntTable.suz(21))
-                SurfaceSetter.tng(pinSolid, New Vector3d(IntTable.suz(13), IntTable.suz(13), IntTable.suz(53)))
+                SurfaceSetter.Translate(pinSolid, New Vector3d(IntTable.suz(13), IntTable.suz(13), IntTable.suz(53)))
             Else
-                Dim pinCenter As New Point3d(IntTable.suz(13), innerOffset, CoordinateZ.tjo(PointFactory2.tka(r_Plane)) + IntTable.suz(53))
+                Dim pinCenter As New Point3d(IntTable.suz(13), innerOffset, CoordinateZ.GetZ(PointFactory2.GetOrigin(r_Plane)) + IntTable.suz(53))
                 Dim pinCurve As NurbsCurve = CircleCurveConverter.ToNurbs(New Circle(pinCenter, PinRadiusReader.wtq(currentDocument)))
                 pinSolid = BrepSelector2.tju(SurfaceExtruder.tnk(pinCurve, New Vector3d(IntTable.suz(13), IntTable.suz(13), IntTable.suz(114))))
                 pinSolid = BrepCapper.tnm(pinSolid, IntTable.suz(21))
-                SurfaceSetter.tng(pinSolid, New Vector3d(IntTable.suz(13), IntTable.suz(13), IntTable.suz(53)))
+                SurfaceSetter.Translate(pinSolid, New Vector3d(IntTable.suz(13), IntTable.suz(13), IntTable.suz(53)))
             End If
 
-            Dim outletCenter As New Point3d(IntTable.suz(13), -outerOffset, CoordinateZ.tjo(PointFactory2.tka(r_Plane)) + IntTable.suz(53))
+            Dim outletCenter As New Point3d(IntTable.suz(13), -outerOffset, CoordinateZ.GetZ(PointFactory2.GetOrigin(r_Plane)) + IntTable.suz(53))
             Dim outletCurve As NurbsCurve = CircleCurveConverter.ToNurbs(New Circle(outletCenter, SecondPinRadiusReader.wts(currentDocument)))
             Dim outletSolid As Brep = BrepSelector2.tju(SurfaceExtruder.tnk(outletCurve, New Vector3d(IntTable.suz(13), IntTable.suz(13), CDbl(IntTable.suw(0) - extrudeLength - IntTable.suw(11)))))
             outletSolid = BrepCapper.tnm(outletSolid, IntTable.suz(21))
-            SurfaceSetter.tng(outletSolid, New Vector3d(IntTable.suz(13), IntTable.suz(13), IntTable.suz(53)))
+            SurfaceSetter.Translate(outletSolid, New Vector3d(IntTable.suz(13), IntTable.suz(13), IntTable.suz(53)))
 
             Dim wedgeWidth As Double = IntTable.suz(109) * JointWidthReader.wrq(currentDocument)
-            Dim leftEdge As NurbsCurve = CurveConverter2.tkc(New Line(New Point3d(-JointWidthReader.wrq(currentDocument) / IntTable.suz(1), innerOffset - wedgeWidth / IntTable.suz(1), CoordinateZ.tjo(PointFactory2.tka(r_Plane)) - baseHeight - baseOffset), New Point3d(-JointWidthReader.wrq(currentDocument) / IntTable.suz(1), outerOffset * vol + IntTable.suz(0), CoordinateZ.tjo(PointFactory2.tka(r_Plane)) - baseHeight - baseOffset)))
-            Dim rightEdge As NurbsCurve = CurveConverter2.tkc(New Line(New Point3d(JointWidthReader.wrq(currentDocument) / IntTable.suz(1), innerOffset - wedgeWidth / IntTable.suz(1), CoordinateZ.tjo(PointFactory2.tka(r_Plane)) - baseHeight - baseOffset), New Point3d(JointWidthReader.wrq(currentDocument) / IntTable.suz(1), outerOffset * vol + IntTable.suz(0), CoordinateZ.tjo(PointFactory2.tka(r_Plane)) - baseHeight - baseOffset)))
-            Dim tipPoint As New Point3d(IntTable.suz(13), innerOffset - wedgeWidth, CoordinateZ.tjo(PointFactory2.tka(r_Plane)) - baseHeight - baseOffset)
-            Dim tipEdge1 As NurbsCurve = CurveConverter2.tkc(New Line(PointReader.uqj(leftEdge), tipPoint))
-            Dim tipEdge2 As NurbsCurve = CurveConverter2.tkc(New Line(PointReader.uqj(rightEdge), tipPoint))
-            Dim backEdge As NurbsCurve = CurveConverter2.tkc(New Line(AnchorPointReader.tji(rightEdge), AnchorPointReader.tji(leftEdge)))
+            Dim leftEdge As NurbsCurve = CurveConverter2.ToNurbsCurve(New Line(New Point3d(-JointWidthReader.wrq(currentDocument) / IntTable.suz(1), innerOffset - wedgeWidth / IntTable.suz(1), CoordinateZ.GetZ(PointFactory2.GetOrigin(r_Plane)) - baseHeight - baseOffset), New Point3d(-JointWidthReader.wrq(currentDocument) / IntTable.suz(1), outerOffset * vol + IntTable.suz(0), CoordinateZ.GetZ(PointFactory2.GetOrigin(r_Plane)) - baseHeight - baseOffset)))
+            Dim rightEdge As NurbsCurve = CurveConverter2.ToNurbsCurve(New Line(New Point3d(JointWidthReader.wrq(currentDocument) / IntTable.suz(1), innerOffset - wedgeWidth / IntTable.suz(1), CoordinateZ.GetZ(PointFactory2.GetOrigin(r_Plane)) - baseHeight - baseOffset), New Point3d(JointWidthReader.wrq(currentDocument) / IntTable.suz(1), outerOffset * vol + IntTable.suz(0), CoordinateZ.GetZ(PointFactory2.GetOrigin(r_Plane)) - baseHeight - baseOffset)))
+            Dim tipPoint As New Point3d(IntTable.suz(13), innerOffset - wedgeWidth, CoordinateZ.GetZ(PointFactory2.GetOrigin(r_Plane)) - baseHeight - baseOffset)
+            Dim tipEdge1 As NurbsCurve = CurveConverter2.ToNurbsCurve(New Line(PointReader.GetStartPoint(leftEdge), tipPoint))
+            Dim tipEdge2 As NurbsCurve = CurveConverter2.ToNurbsCurve(New Line(PointReader.GetStartPoint(rightEdge), tipPoint))
+            Dim backEdge As NurbsCurve = CurveConverter2.ToNurbsCurve(New Line(AnchorPointReader.GetEndPoint(rightEdge), AnchorPointReader.GetEndPoint(leftEdge)))
             Dim wedgeParts As Curve() = New Curve(IntTable.suw(6) - 1) {}
             wedgeParts(IntTable.suw(0)) = leftEdge
             wedgeParts(IntTable.suw(2)) = rightEdge
             wedgeParts(IntTable.suw(4)) = tipEdge1
             wedgeParts(IntTable.suw(1)) = tipEdge2
             wedgeParts(IntTable.suw(5)) = backEdge
-            Dim wedgeCurve As NurbsCurve = CurveConverter4.uef(CurveArrayJoiner.uvh(wedgeParts)(IntTable.suw(0)))
-            SurfaceSetter.tng(wedgeCurve, New Vector3d(IntTable.suz(13), -baseShift, IntTable.suz(13)))
+            Dim wedgeCurve As NurbsCurve = CurveConverter4.ToNurbsCurve(CurveArrayJoiner.uvh(wedgeParts)(IntTable.suw(0)))
+            SurfaceSetter.Translate(wedgeCurve, New Vector3d(IntTable.suz(13), -baseShift, IntTable.suz(13)))
             Dim wedge As Brep = BrepSelector2.tju(CurveExtruder.wtu(wedgeCurve, baseHeight + IntTable.suz(0), IntTable.suw(2) <> 0))
-            SurfaceSetter.tng(wedge, New Vector3d(IntTable.suz(13), IntTable.suz(13), IntTable.suz(51)))
+            SurfaceSetter.Translate(wedge, New Vector3d(IntTable.suz(13), IntTable.suz(13), IntTable.suz(51)))
             Dim wedgePlane As New Plane(tipPoint, NullVectorSource.tjs())
             Dim wedgeBox As Brep = BoxBrepConverter.ToBrep(New Box(wedgePlane, New Interval(IntTable.suz(51), IntTable.suz(0)), New Interval(IntTable.suz(13), IntTable.suz(0)), New Interval(IntTable.suz(51), IntTable.suz(13))))
             BrepRotator.Rotate(wedgeBox, IntTable.suz(115), DefaultPlaneFactory.upf(), tipPoint)
@@ -1004,9 +1004,9 @@ Namespace BrariRex
                 If If(DoubleSidedFlag.wrm(currentDocument), 1, 0) = IntTable.suw(0) Then BrepListAdder.usr(cutters, slotSolid)
             Else
                 BrepListAdder.usr(cutters, outletSolid)
-                Dim mirroredOutlet As Brep = BrepDuplicator.uqd(outletSolid)
+                Dim mirroredOutlet As Brep = BrepDuplicator.Duplicate(outletSolid)
                 Dim outletMirror As Transform = ShellHolder017.vec(CurveOptionFactory.uuv())
-                BrepEditor.too(mirroredOutlet, outletMirror)
+                BrepEditor.Transform(mirroredOutlet, outletMirror)
                 BrepListAdder.usr(cutters, mirroredOutlet)
             End If
             ' closedShell is cut here, in the r_Plane frame, before its model-space copy is made,
@@ -1015,26 +1015,26 @@ Namespace BrariRex
 
             ' Solids and shells are duplicated before toLocal, so the originals stay in the
             ' r_Plane frame. splitHalfA, splitHalfB and cutPlane are moved in place instead.
-            Dim openSolidCopy As Brep = BrepDuplicator.uqd(openSolid)
-            BrepEditor.too(openSolidCopy, toLocal)
-            Dim closedSolidCopy As Brep = BrepDuplicator.uqd(closedSolid)
-            BrepEditor.too(closedSolidCopy, toLocal)
-            Dim openShellCopy As Brep = BrepDuplicator.uqd(openShell)
-            BrepEditor.too(openShellCopy, toLocal)
-            Dim closedShellCopy As Brep = BrepDuplicator.uqd(closedShell)
-            BrepEditor.too(closedShellCopy, toLocal)
-            BrepEditor.too(splitHalfA, toLocal)
-            BrepEditor.too(splitHalfB, toLocal)
+            Dim openSolidCopy As Brep = BrepDuplicator.Duplicate(openSolid)
+            BrepEditor.Transform(openSolidCopy, toLocal)
+            Dim closedSolidCopy As Brep = BrepDuplicator.Duplicate(closedSolid)
+            BrepEditor.Transform(closedSolidCopy, toLocal)
+            Dim openShellCopy As Brep = BrepDuplicator.Duplicate(openShell)
+            BrepEditor.Transform(openShellCopy, toLocal)
+            Dim closedShellCopy As Brep = BrepDuplicator.Duplicate(closedShell)
+            BrepEditor.Transform(closedShellCopy, toLocal)
+            BrepEditor.Transform(splitHalfA, toLocal)
+            BrepEditor.Transform(splitHalfB, toLocal)
             ' cutPlane moves with the parts because it later maps them back flat for the layout.
             PlaneTransformer.wdi(cutPlane, toLocal)
 
-            Dim arcCenter As New Point3d(IntTable.suz(13), innerOffset, CoordinateZ.tjo(PointFactory2.tka(r_Plane)))
+            Dim arcCenter As New Point3d(IntTable.suz(13), innerOffset, CoordinateZ.GetZ(PointFactory2.GetOrigin(r_Plane)))
             Dim arcCircle As New Circle(arcCenter, firstRadius)
             Dim arcCurve As NurbsCurve = ArcBuilder.ToNurbsCurve(New Arc(arcCircle, New Interval(IntTable.suz(13), IntTable.suz(31))))
             arcCurve = CurveOffsetter.tmw(arcCurve, IntTable.suw(16), IntTable.suw(1), IntTable.suw(2) <> 0)
-            Dim arcLeg1 As NurbsCurve = CurveConverter2.tkc(New Line(AnchorPointReader.tji(arcCurve), New Point3d(PointXReader2.tjk(AnchorPointReader.tji(arcCurve)), PointYReader2.tjm(AnchorPointReader.tji(arcCurve)) - IntTable.suz(64), CoordinateZ.tjo(AnchorPointReader.tji(arcCurve)))))
-            Dim arcLeg2 As NurbsCurve = CurveConverter2.tkc(New Line(PointReader.uqj(arcCurve), New Point3d(PointXReader2.tjk(PointReader.uqj(arcCurve)), PointYReader2.tjm(PointReader.uqj(arcCurve)) - IntTable.suz(64), CoordinateZ.tjo(PointReader.uqj(arcCurve)))))
-            Dim arcBase As NurbsCurve = CurveConverter2.tkc(New Line(AnchorPointReader.tji(arcLeg1), AnchorPointReader.tji(arcLeg2)))
+            Dim arcLeg1 As NurbsCurve = CurveConverter2.ToNurbsCurve(New Line(AnchorPointReader.GetEndPoint(arcCurve), New Point3d(PointXReader2.GetX(AnchorPointReader.GetEndPoint(arcCurve)), PointYReader2.GetY(AnchorPointReader.GetEndPoint(arcCurve)) - IntTable.suz(64), CoordinateZ.GetZ(AnchorPointReader.GetEndPoint(arcCurve)))))
+            Dim arcLeg2 As NurbsCurve = CurveConverter2.ToNurbsCurve(New Line(PointReader.GetStartPoint(arcCurve), New Point3d(PointXReader2.GetX(PointReader.GetStartPoint(arcCurve)), PointYReader2.GetY(PointReader.GetStartPoint(arcCurve)) - IntTable.suz(64), CoordinateZ.GetZ(PointReader.GetStartPoint(arcCurve)))))
+            Dim arcBase As NurbsCurve = CurveConverter2.ToNurbsCurve(New Line(AnchorPointReader.GetEndPoint(arcLeg1), AnchorPointReader.GetEndPoint(arcLeg2)))
             Dim firstParts As Curve() = New Curve(IntTable.suw(5) - 1) {}
             firstParts(IntTable.suw(0)) = arcCurve
             firstParts(IntTable.suw(2)) = arcLeg1
@@ -1042,27 +1042,27 @@ Namespace BrariRex
             firstParts(IntTable.suw(1)) = arcBase
             Dim firstProfile As Curve = CurveArrayFactory.wfa(firstParts, IntTable.suz(16))(IntTable.suw(0))
             Dim firstBlock As Brep = BrepSelector2.tju(CurveExtruder.wtu(firstProfile, firstHeight, IntTable.suw(2) <> 0))
-            SurfaceSetter.tng(firstBlock, New Vector3d(IntTable.suz(13), ProfileShiftReader.wty(currentDocument), IntTable.suz(13)))
-            Dim firstBlockCopy As Brep = BrepDuplicator.uqd(firstBlock)
-            BrepEditor.too(firstBlockCopy, toLocal)
+            SurfaceSetter.Translate(firstBlock, New Vector3d(IntTable.suz(13), ProfileShiftReader.wty(currentDocument), IntTable.suz(13)))
+            Dim firstBlockCopy As Brep = BrepDuplicator.Duplicate(firstBlock)
+            BrepEditor.Transform(firstBlockCopy, toLocal)
 
-            Dim baseCenter As New Point3d(IntTable.suz(13), innerOffset, CoordinateZ.tjo(PointFactory2.tka(r_Plane)))
+            Dim baseCenter As New Point3d(IntTable.suz(13), innerOffset, CoordinateZ.GetZ(PointFactory2.GetOrigin(r_Plane)))
             Dim baseCircle As New Circle(arcCenter, firstRadius)
             Dim baseCylinder As New Cylinder(baseCircle, IntTable.suz(20))
             Dim baseBlock As Brep = CylinderBrepFactory.tls(baseCylinder, IntTable.suw(2) <> 0, IntTable.suw(2) <> 0)
-            SurfaceSetter.tng(baseBlock, New Vector3d(IntTable.suz(13), IntTable.suz(13), IntTable.suz(65)))
-            Dim baseBlockCopy As Brep = BrepDuplicator.uqd(baseBlock)
-            BrepEditor.too(baseBlockCopy, toLocal)
+            SurfaceSetter.Translate(baseBlock, New Vector3d(IntTable.suz(13), IntTable.suz(13), IntTable.suz(65)))
+            Dim baseBlockCopy As Brep = BrepDuplicator.Duplicate(baseBlock)
+            BrepEditor.Transform(baseBlockCopy, toLocal)
 
-            Dim slotBase As New Point3d(IntTable.suz(13), innerOffset, CoordinateZ.tjo(PointFactory2.tka(r_Plane)) + firstHeight)
-            Dim slotPoint1 As New Point3d(PointXReader2.tjk(slotBase) - SlotWidthReader.wua(currentDocument) / IntTable.suz(1), PointYReader2.tjm(slotBase) + SlotWidthReader.wua(currentDocument) / IntTable.suz(1) + SlotOffsetReader.wuc(currentDocument), CoordinateZ.tjo(slotBase))
-            Dim slotPoint2 As New Point3d(PointXReader2.tjk(slotBase) + SlotWidthReader.wua(currentDocument) / IntTable.suz(1), PointYReader2.tjm(slotBase) + SlotWidthReader.wua(currentDocument) / IntTable.suz(1) + SlotOffsetReader.wuc(currentDocument), CoordinateZ.tjo(slotBase))
-            Dim slotPoint3 As New Point3d(PointXReader2.tjk(slotPoint1), PointYReader2.tjm(slotPoint1) - IntTable.suz(0), CoordinateZ.tjo(slotPoint1))
-            Dim slotPoint4 As New Point3d(PointXReader2.tjk(slotPoint2), PointYReader2.tjm(slotPoint2) - IntTable.suz(0), CoordinateZ.tjo(slotPoint2))
-            Dim slotEdge1 As NurbsCurve = CurveConverter2.tkc(New Line(slotPoint1, slotPoint2))
-            Dim slotEdge2 As NurbsCurve = CurveConverter2.tkc(New Line(slotPoint1, slotPoint3))
-            Dim slotEdge3 As NurbsCurve = CurveConverter2.tkc(New Line(slotPoint2, slotPoint4))
-            Dim slotEdge4 As NurbsCurve = CurveConverter2.tkc(New Line(slotPoint3, slotPoint4))
+            Dim slotBase As New Point3d(IntTable.suz(13), innerOffset, CoordinateZ.GetZ(PointFactory2.GetOrigin(r_Plane)) + firstHeight)
+            Dim slotPoint1 As New Point3d(PointXReader2.GetX(slotBase) - SlotWidthReader.wua(currentDocument) / IntTable.suz(1), PointYReader2.GetY(slotBase) + SlotWidthReader.wua(currentDocument) / IntTable.suz(1) + SlotOffsetReader.wuc(currentDocument), CoordinateZ.GetZ(slotBase))
+            Dim slotPoint2 As New Point3d(PointXReader2.GetX(slotBase) + SlotWidthReader.wua(currentDocument) / IntTable.suz(1), PointYReader2.GetY(slotBase) + SlotWidthReader.wua(currentDocument) / IntTable.suz(1) + SlotOffsetReader.wuc(currentDocument), CoordinateZ.GetZ(slotBase))
+            Dim slotPoint3 As New Point3d(PointXReader2.GetX(slotPoint1), PointYReader2.GetY(slotPoint1) - IntTable.suz(0), CoordinateZ.GetZ(slotPoint1))
+            Dim slotPoint4 As New Point3d(PointXReader2.GetX(slotPoint2), PointYReader2.GetY(slotPoint2) - IntTable.suz(0), CoordinateZ.GetZ(slotPoint2))
+            Dim slotEdge1 As NurbsCurve = CurveConverter2.ToNurbsCurve(New Line(slotPoint1, slotPoint2))
+            Dim slotEdge2 As NurbsCurve = CurveConverter2.ToNurbsCurve(New Line(slotPoint1, slotPoint3))
+            Dim slotEdge3 As NurbsCurve = CurveConverter2.ToNurbsCurve(New Line(slotPoint2, slotPoint4))
+            Dim slotEdge4 As NurbsCurve = CurveConverter2.ToNurbsCurve(New Line(slotPoint3, slotPoint4))
             Dim slotParts As Curve() = New Curve(IntTable.suw(5) - 1) {}
             slotParts(IntTable.suw(0)) = slotEdge1
             slotParts(IntTable.suw(2)) = slotEdge2
@@ -1070,18 +1070,18 @@ Namespace BrariRex
             slotParts(IntTable.suw(1)) = slotEdge4
             Dim slotProfile As Curve = CurveArrayFactory.wfa(slotParts, IntTable.suz(16))(IntTable.suw(0))
             Dim slotBlock As Brep = BrepSelector2.tju(CurveExtruder.wtu(slotProfile, LayerHeightReaderA.wsg(currentDocument), IntTable.suw(2) <> 0))
-            Dim slotBlockCopy As Brep = BrepDuplicator.uqd(slotBlock)
-            BrepEditor.too(slotBlockCopy, toLocal)
+            Dim slotBlockCopy As Brep = BrepDuplicator.Duplicate(slotBlock)
+            BrepEditor.Transform(slotBlockCopy, toLocal)
 
             ' The stacked profiles sit at cumulative heights: the first block at the plane's Z,
             ' the slot block on firstHeight, the second block above layer A, and the third above
             ' secondHeight. These match the terms in totalHeight.
-            Dim secondArcCenter As New Point3d(IntTable.suz(13), innerOffset, CoordinateZ.tjo(PointFactory2.tka(r_Plane)) + firstHeight + LayerHeightReaderA.wsg(currentDocument))
+            Dim secondArcCenter As New Point3d(IntTable.suz(13), innerOffset, CoordinateZ.GetZ(PointFactory2.GetOrigin(r_Plane)) + firstHeight + LayerHeightReaderA.wsg(currentDocument))
             Dim secondArcCircle As New Circle(secondArcCenter, secondRadius)
             Dim secondArc As NurbsCurve = ArcBuilder.ToNurbsCurve(New Arc(secondArcCircle, New Interval(IntTable.suz(13), IntTable.suz(31))))
-            Dim secondLeg1 As NurbsCurve = CurveConverter2.tkc(New Line(AnchorPointReader.tji(secondArc), New Point3d(PointXReader2.tjk(AnchorPointReader.tji(secondArc)), PointYReader2.tjm(AnchorPointReader.tji(secondArc)) - IntTable.suz(64), CoordinateZ.tjo(AnchorPointReader.tji(secondArc)))))
-            Dim secondLeg2 As NurbsCurve = CurveConverter2.tkc(New Line(PointReader.uqj(secondArc), New Point3d(PointXReader2.tjk(PointReader.uqj(secondArc)), PointYReader2.tjm(PointReader.uqj(secondArc)) - IntTable.suz(64), CoordinateZ.tjo(PointReader.uqj(secondArc)))))
-            Dim secondBase As NurbsCurve = CurveConverter2.tkc(New Line(AnchorPointReader.tji(secondLeg1), AnchorPointReader.tji(secondLeg2)))
+            Dim secondLeg1 As NurbsCurve = CurveConverter2.ToNurbsCurve(New Line(AnchorPointReader.GetEndPoint(secondArc), New Point3d(PointXReader2.GetX(AnchorPointReader.GetEndPoint(secondArc)), PointYReader2.GetY(AnchorPointReader.GetEndPoint(secondArc)) - IntTable.suz(64), CoordinateZ.GetZ(AnchorPointReader.GetEndPoint(secondArc)))))
+            Dim secondLeg2 As NurbsCurve = CurveConverter2.ToNurbsCurve(New Line(PointReader.GetStartPoint(secondArc), New Point3d(PointXReader2.GetX(PointReader.GetStartPoint(secondArc)), PointYReader2.GetY(PointReader.GetStartPoint(secondArc)) - IntTable.suz(64), CoordinateZ.GetZ(PointReader.GetStartPoint(secondArc)))))
+            Dim secondBase As NurbsCurve = CurveConverter2.ToNurbsCurve(New Line(AnchorPointReader.GetEndPoint(secondLeg1), AnchorPointReader.GetEndPoint(secondLeg2)))
             Dim secondParts As Curve() = New Curve(IntTable.suw(5) - 1) {}
             secondParts(IntTable.suw(0)) = secondArc
             secondParts(IntTable.suw(2)) = secondLeg1
@@ -1089,16 +1089,16 @@ Namespace BrariRex
             secondParts(IntTable.suw(1)) = secondBase
             Dim secondProfile As Curve = CurveArrayFactory.wfa(secondParts, IntTable.suz(16))(IntTable.suw(0))
             Dim secondBlock As Brep = BrepSelector2.tju(CurveExtruder.wtu(secondProfile, secondHeight, IntTable.suw(2) <> 0))
-            SurfaceSetter.tng(secondBlock, New Vector3d(IntTable.suz(13), ProfileShiftReader.wty(currentDocument), IntTable.suz(13)))
-            Dim secondBlockCopy As Brep = BrepDuplicator.uqd(secondBlock)
-            BrepEditor.too(secondBlockCopy, toLocal)
+            SurfaceSetter.Translate(secondBlock, New Vector3d(IntTable.suz(13), ProfileShiftReader.wty(currentDocument), IntTable.suz(13)))
+            Dim secondBlockCopy As Brep = BrepDuplicator.Duplicate(secondBlock)
+            BrepEditor.Transform(secondBlockCopy, toLocal)
 
-            Dim thirdArcCenter As New Point3d(IntTable.suz(13), innerOffset, CoordinateZ.tjo(PointFactory2.tka(r_Plane)) + firstHeight + LayerHeightReaderA.wsg(currentDocument) + secondHeight)
+            Dim thirdArcCenter As New Point3d(IntTable.suz(13), innerOffset, CoordinateZ.GetZ(PointFactory2.GetOrigin(r_Plane)) + firstHeight + LayerHeightReaderA.wsg(currentDocument) + secondHeight)
             Dim thirdArcCircle As New Circle(thirdArcCenter, TopRadiusReader.wue(currentDocument))
             Dim thirdArc As NurbsCurve = ArcBuilder.ToNurbsCurve(New Arc(thirdArcCircle, New Interval(IntTable.suz(13), IntTable.suz(31))))
-            Dim thirdLeg1 As NurbsCurve = CurveConverter2.tkc(New Line(AnchorPointReader.tji(thirdArc), New Point3d(PointXReader2.tjk(AnchorPointReader.tji(thirdArc)), PointYReader2.tjm(AnchorPointReader.tji(thirdArc)) - IntTable.suz(64), CoordinateZ.tjo(AnchorPointReader.tji(thirdArc)))))
-            Dim thirdLeg2 As NurbsCurve = CurveConverter2.tkc(New Line(PointReader.uqj(thirdArc), New Point3d(PointXReader2.tjk(PointReader.uqj(thirdArc)), PointYReader2.tjm(PointReader.uqj(thirdArc)) - IntTable.suz(64), CoordinateZ.tjo(PointReader.uqj(thirdArc)))))
-            Dim thirdBase As NurbsCurve = CurveConverter2.tkc(New Line(AnchorPointReader.tji(thirdLeg1), AnchorPointReader.tji(thirdLeg2)))
+            Dim thirdLeg1 As NurbsCurve = CurveConverter2.ToNurbsCurve(New Line(AnchorPointReader.GetEndPoint(thirdArc), New Point3d(PointXReader2.GetX(AnchorPointReader.GetEndPoint(thirdArc)), PointYReader2.GetY(AnchorPointReader.GetEndPoint(thirdArc)) - IntTable.suz(64), CoordinateZ.GetZ(AnchorPointReader.GetEndPoint(thirdArc)))))
+            Dim thirdLeg2 As NurbsCurve = CurveConverter2.ToNurbsCurve(New Line(PointReader.GetStartPoint(thirdArc), New Point3d(PointXReader2.GetX(PointReader.GetStartPoint(thirdArc)), PointYReader2.GetY(PointReader.GetStartPoint(thirdArc)) - IntTable.suz(64), CoordinateZ.GetZ(PointReader.GetStartPoint(thirdArc)))))
+            Dim thirdBase As NurbsCurve = CurveConverter2.ToNurbsCurve(New Line(AnchorPointReader.GetEndPoint(thirdLeg1), AnchorPointReader.GetEndPoint(thirdLeg2)))
             Dim thirdParts As Curve() = New Curve(IntTable.suw(5) - 1) {}
             thirdParts(IntTable.suw(0)) = thirdArc
             thirdParts(IntTable.suw(2)) = thirdLeg1
@@ -1106,48 +1106,48 @@ Namespace BrariRex
             thirdParts(IntTable.suw(1)) = thirdBase
             Dim thirdProfile As Curve = CurveArrayFactory.wfa(thirdParts, IntTable.suz(16))(IntTable.suw(0))
             Dim thirdBlock As Brep = BrepSelector2.tju(CurveExtruder.wtu(thirdProfile, LayerHeightReaderB.wsi(currentDocument), IntTable.suw(2) <> 0))
-            SurfaceSetter.tng(thirdBlock, New Vector3d(IntTable.suz(13), ProfileShiftReader.wty(currentDocument), IntTable.suz(13)))
-            Dim thirdBlockCopy As Brep = BrepDuplicator.uqd(thirdBlock)
-            BrepEditor.too(thirdBlockCopy, toLocal)
-            Dim thirdProfileCopy As Curve = CurveConverter3.tmk(thirdProfile)
-            BrepEditor.too(thirdProfileCopy, toLocal)
+            SurfaceSetter.Translate(thirdBlock, New Vector3d(IntTable.suz(13), ProfileShiftReader.wty(currentDocument), IntTable.suz(13)))
+            Dim thirdBlockCopy As Brep = BrepDuplicator.Duplicate(thirdBlock)
+            BrepEditor.Transform(thirdBlockCopy, toLocal)
+            Dim thirdProfileCopy As Curve = CurveConverter3.Duplicate(thirdProfile)
+            BrepEditor.Transform(thirdProfileCopy, toLocal)
 
             ' The rail hole sits at minus outerOffset along the plane's X axis, raised from
             ' basePoint by the four layer heights below layer C.
-            Dim holeCenter As Point3d = MidpointCalculator.ubz(basePoint, VectorScaler3.ubx(-outerOffset, FrameVectorCalc.ufd(jointPlane)))
-            holeCenter = MidpointCalculator.ubz(holeCenter, VectorScaler3.ubx(firstHeight + LayerHeightReaderA.wsg(currentDocument) + secondHeight + LayerHeightReaderB.wsi(currentDocument), NormalCalc.wjc(jointPlane)))
-            Dim holePlane As New Plane(holeCenter, NormalCalc.wjc(jointPlane))
+            Dim holeCenter As Point3d = MidpointCalculator.Add(basePoint, VectorScaler3.ubx(-outerOffset, FrameVectorCalc.ufd(jointPlane)))
+            holeCenter = MidpointCalculator.Add(holeCenter, VectorScaler3.ubx(firstHeight + LayerHeightReaderA.wsg(currentDocument) + secondHeight + LayerHeightReaderB.wsi(currentDocument), NormalCalc.GetYAxis(jointPlane)))
+            Dim holePlane As New Plane(holeCenter, NormalCalc.GetYAxis(jointPlane))
             Dim holeCircle As New Circle(holePlane, holeRadius)
             ' Double-sided mode sizes the rail hole with secondRadius instead of holeRadius.
             If DoubleSidedFlag.wrm(currentDocument) Then holeCircle = New Circle(holePlane, secondRadius)
             Dim railHole As Brep = CylinderBrepFactory.tls(New Cylinder(holeCircle, IntTable.suz(20)), IntTable.suw(2) <> 0, IntTable.suw(2) <> 0)
-            SurfaceSetter.tng(railHole, VectorScaler3.ubx(IntTable.suz(65), NormalCalc.wjc(jointPlane)))
+            SurfaceSetter.Translate(railHole, VectorScaler3.ubx(IntTable.suz(65), NormalCalc.GetYAxis(jointPlane)))
 
-            holeCenter = MidpointCalculator.ubz(basePoint, VectorScaler3.ubx(innerOffset, FrameVectorCalc.ufd(jointPlane)))
-            xform = TransformFactory.Translation(VectorScaler3.ubx(IntTable.suz(51), NormalCalc.wjc(jointPlane)))
+            holeCenter = MidpointCalculator.Add(basePoint, VectorScaler3.ubx(innerOffset, FrameVectorCalc.ufd(jointPlane)))
+            xform = TransformFactory.Translation(VectorScaler3.ubx(IntTable.suz(51), NormalCalc.GetYAxis(jointPlane)))
             holeCenter = TransformedPoint.wdk(holeCenter, xform)
-            holePlane = New Plane(holeCenter, NormalCalc.wjc(jointPlane))
+            holePlane = New Plane(holeCenter, NormalCalc.GetYAxis(jointPlane))
             holeCircle = New Circle(holePlane, pinRadius)
             Dim pinHole As Brep = CylinderBrepFactory.tls(New Cylinder(holeCircle, IntTable.suz(52)), IntTable.suw(2) <> 0, IntTable.suw(2) <> 0)
 
             ' The outlet hole is measured from the lifted plane's origin, not from basePoint.
-            holeCenter = MidpointCalculator.ubz(PointFactory2.tka(jointPlane), VectorScaler3.ubx(outerOffset, FrameVectorCalc.ufd(jointPlane)))
-            holeCenter = MidpointCalculator.ubz(holeCenter, VectorScaler3.ubx(pinOffset, NormalCalc.wjc(jointPlane)))
-            holePlane = New Plane(holeCenter, NormalCalc.wjc(jointPlane))
+            holeCenter = MidpointCalculator.Add(PointFactory2.GetOrigin(jointPlane), VectorScaler3.ubx(outerOffset, FrameVectorCalc.ufd(jointPlane)))
+            holeCenter = MidpointCalculator.Add(holeCenter, VectorScaler3.ubx(pinOffset, NormalCalc.GetYAxis(jointPlane)))
+            holePlane = New Plane(holeCenter, NormalCalc.GetYAxis(jointPlane))
             holeCircle = New Circle(holePlane, pinHoleRadius)
             Dim outletHole As Brep = CylinderBrepFactory.tls(New Cylinder(holeCircle, IntTable.suz(0)), IntTable.suw(2) <> 0, IntTable.suw(2) <> 0)
 
             ' markerHole is assigned only here. When MarkerFlag.wlk is false, it is still added to
             ' the cutter lists below as Nothing.
             If MarkerFlag.wlk(currentDocument) Then
-                Dim markerLine As NurbsCurve = CurveConverter2.tkc(New Line(AnchorPointReader.tji(CurveOwnerLookup.tjg(currentDocument)), MarkerPointReader.Read(currentDocument)))
-                Dim markerMid As Point3d = CurveParameterPoint.ubd(markerLine, CurveLengthCalculator.ubb(markerLine) / IntTable.suz(1))
+                Dim markerLine As NurbsCurve = CurveConverter2.ToNurbsCurve(New Line(AnchorPointReader.GetEndPoint(CurveOwnerLookup.tjg(currentDocument)), MarkerPointReader.Read(currentDocument)))
+                Dim markerMid As Point3d = CurveParameterPoint.ubd(markerLine, CurveLengthCalculator.GetLength(markerLine) / IntTable.suz(1))
                 Dim markerOffset As New Vector3d(IntTable.suz(13), IntTable.suz(13), IntTable.suz(80))
                 VectorMath.wkk(markerOffset, CurveLengthProvider.tkg(currentDocument), UnitVectorProvider.tki())
-                Dim markerCenter As Point3d = MidpointCalculator.ubz(markerMid, markerOffset)
+                Dim markerCenter As Point3d = MidpointCalculator.Add(markerMid, markerOffset)
                 Dim markerCircle As New Circle(CurveOptionFactory.uuv(), markerCenter, IntTable.suz(81))
                 markerHole = CylinderBrepFactory.tls(New Cylinder(markerCircle, IntTable.suz(0)), IntTable.suw(2) <> 0, IntTable.suw(2) <> 0)
-                SurfaceSetter.tng(markerHole, New Vector3d(IntTable.suz(13), IntTable.suz(82), IntTable.suz(13)))
+                SurfaceSetter.Translate(markerHole, New Vector3d(IntTable.suz(13), IntTable.suz(82), IntTable.suz(13)))
             End If
 
             cutters = BrepListFactory.usj()
@@ -1175,11 +1175,11 @@ Namespace BrariRex
                 BrepListAdder.usr(cutters, openSolidCopy)
                 ' The upper part gets copies of the pin and outlet holes mirrored across
                 ' jointPlane. The lower part uses the unmirrored originals.
-                Dim pinHoleCopy As Brep = BrepDuplicator.uqd(pinHole)
-                Dim outletHoleCopy As Brep = BrepDuplicator.uqd(outletHole)
+                Dim pinHoleCopy As Brep = BrepDuplicator.Duplicate(pinHole)
+                Dim outletHoleCopy As Brep = BrepDuplicator.Duplicate(outletHole)
                 Dim planeXform As Transform = ShellHolder017.vec(jointPlane)
-                BrepEditor.too(pinHoleCopy, planeXform)
-                BrepEditor.too(outletHoleCopy, planeXform)
+                BrepEditor.Transform(pinHoleCopy, planeXform)
+                BrepEditor.Transform(outletHoleCopy, planeXform)
                 BrepListAdder.usr(cutters, pinHoleCopy)
                 BrepListAdder.usr(cutters, outletHoleCopy)
             End If
@@ -1187,7 +1187,7 @@ Namespace BrariRex
             ' Both parts are cut from the same model brep, chosen by the two-test rule. The upper
             ' part uses splitHalfB and the lower part splitHalfA.
             Dim upperPart As Brep
-            If If(FlagSettingsReader.tkq(SingletonHolder456.szq(SingletonHolder455.szo())), 1, 0) = IntTable.suw(0) Then
+            If If(FlagSettingsReader.tkq(SingletonHolder456.GetActiveLast(SingletonHolder455.GetPlugIn())), 1, 0) = IntTable.suw(0) Then
                 If If(CurveClassifier.tje(currentDocument), 1, 0) = IntTable.suw(0) Then
                     upperPart = BooleanDifference.wmi(doc, BrepReaderA.uwd(currentDocument), cutters, IntTable.suw(0) <> 0, IntTable.suw(0) <> 0)
                 Else
@@ -1215,7 +1215,7 @@ Namespace BrariRex
             BrepListAdder.usr(cutters, pinHole)
             BrepListAdder.usr(cutters, outletHole)
             Dim lowerPart As Brep
-            If If(FlagSettingsReader.tkq(SingletonHolder456.szq(SingletonHolder455.szo())), 1, 0) = IntTable.suw(0) Then
+            If If(FlagSettingsReader.tkq(SingletonHolder456.GetActiveLast(SingletonHolder455.GetPlugIn())), 1, 0) = IntTable.suw(0) Then
                 If If(CurveClassifier.tje(currentDocument), 1, 0) = IntTable.suw(0) Then
                     lowerPart = BooleanDifference.wmi(doc, BrepReaderA.uwd(currentDocument), cutters, IntTable.suw(0) <> 0, IntTable.suw(0) <> 0)
                 Else
@@ -1229,14 +1229,14 @@ Namespace BrariRex
                 End If
             End If
 
-            If If(FlagSettingsReader.tkq(SingletonHolder456.szq(SingletonHolder455.szo())), 1, 0) = IntTable.suw(0) Then
+            If If(FlagSettingsReader.tkq(SingletonHolder456.GetActiveLast(SingletonHolder455.GetPlugIn())), 1, 0) = IntTable.suw(0) Then
                 If If(CurveClassifier.tje(currentDocument), 1, 0) = IntTable.suw(0) Then
                     ' The model brep is the first operand for the shell and the second for the
                     ' solid. Both results are then intersected with a slab that depends on
                     ' ShellThicknessReader.Read.
                     closedShellCopy = BrepDifference2.uqx(doc, BrepReaderA.uwd(currentDocument), closedShellCopy)
                     closedSolidCopy = BrepDifference2.uqx(doc, closedSolidCopy, BrepReaderA.uwd(currentDocument))
-                    If If(MeshBasedFlag.wug(SingletonHolder456.szq(SingletonHolder455.szo())), 1, 0) = IntTable.suw(0) Then
+                    If If(MeshBasedFlag.wug(SingletonHolder456.GetActiveLast(SingletonHolder455.GetPlugIn())), 1, 0) = IntTable.suw(0) Then
                         ' The four branches repeat one shell construction and differ only in the
                         ' model brep and the mesh and curve inputs. Each branch keeps its own
                         ' faceU and faceV pair.
@@ -1260,11 +1260,11 @@ Namespace BrariRex
                     Else
                         ' Without the mesh-based surface, the slab is a copy of the model shifted
                         ' by the shell thickness along the vector from VectorMath.wkk.
-                        Dim shellCopy As Brep = BrepDuplicator.uqd(BrepReaderA.uwd(SingletonHolder456.szq(SingletonHolder455.szo())))
+                        Dim shellCopy As Brep = BrepDuplicator.Duplicate(BrepReaderA.uwd(SingletonHolder456.GetActiveLast(SingletonHolder455.GetPlugIn())))
                         Dim shellShift As Vector3d = NullVectorSource.tjs()
-                        VectorMath.wkk(shellShift, CurveLengthProvider.tkg(SingletonHolder456.szq(SingletonHolder455.szo())), UnitVectorProvider.tki())
+                        VectorMath.wkk(shellShift, CurveLengthProvider.tkg(SingletonHolder456.GetActiveLast(SingletonHolder455.GetPlugIn())), UnitVectorProvider.tki())
                         shellShift = VectorScaler3.ubx(ShellThicknessReader.Read(currentDocument), shellShift)
-                        SurfaceSetter.tng(shellCopy, shellShift)
+                        SurfaceSetter.Translate(shellCopy, shellShift)
                         closedShellCopy = BrepDifference2.uqx(doc, shellCopy, closedShellCopy)
                         closedSolidCopy = BrepDifference2.uqx(doc, closedSolidCopy, shellCopy)
                     End If
@@ -1319,25 +1319,25 @@ Namespace BrariRex
             End If
 
             ' The final shell is rebuilt from the model-space copy. It is moved back with toWorld,
-            ' mirrored across PlaneFactory2.ulr() and CurveOptionFactory.uuv(), then shifted in Z
+            ' mirrored across PlaneFactory2.WorldXY() and CurveOptionFactory.uuv(), then shifted in Z
             ' by the negative of its bounding-box minimum.
-            closedShell = BrepDuplicator.uqd(closedShellCopy)
-            BrepEditor.too(closedShell, toWorld)
-            xform = ShellHolder017.vec(PlaneFactory2.ulr())
-            BrepEditor.too(closedShell, xform)
+            closedShell = BrepDuplicator.Duplicate(closedShellCopy)
+            BrepEditor.Transform(closedShell, toWorld)
+            xform = ShellHolder017.vec(PlaneFactory2.WorldXY())
+            BrepEditor.Transform(closedShell, xform)
             xform = ShellHolder017.vec(CurveOptionFactory.uuv())
-            BrepEditor.too(closedShell, xform)
-            SurfaceSetter.tng(closedShell, New Vector3d(IntTable.suz(13), IntTable.suz(13), -CoordinateZ.tjo(BoundingBoxMin.tms(BoundingBoxFactory.tmq(closedShell, IntTable.suw(2) <> 0)))))
+            BrepEditor.Transform(closedShell, xform)
+            SurfaceSetter.Translate(closedShell, New Vector3d(IntTable.suz(13), IntTable.suz(13), -CoordinateZ.GetZ(BoundingBoxMin.tms(BoundingBoxFactory.tmq(closedShell, IntTable.suw(2) <> 0)))))
 
             ' The shell is split into the pieces inside two boxes on either side in Y. Each piece
             ' is shifted by half the section length toward the other, so the two trade places
             ' before the join.
-            Dim frontBox As Brep = BoxBrepConverter.ToBrep(New Box(PlaneFactory2.ulr(), New Interval(IntTable.suz(82), IntTable.suz(64)), New Interval(IntTable.suz(51), SectionLengthReader.wum(currentDocument) / IntTable.suz(1)), New Interval(IntTable.suz(116), IntTable.suz(52))))
+            Dim frontBox As Brep = BoxBrepConverter.ToBrep(New Box(PlaneFactory2.WorldXY(), New Interval(IntTable.suz(82), IntTable.suz(64)), New Interval(IntTable.suz(51), SectionLengthReader.wum(currentDocument) / IntTable.suz(1)), New Interval(IntTable.suz(116), IntTable.suz(52))))
             Dim frontHalf As Brep = BrepIntersector.tko(doc, closedShell, frontBox, IntTable.suw(0) <> 0, IntTable.suw(0) <> 0)
-            SurfaceSetter.tng(frontHalf, New Vector3d(IntTable.suz(13), -SectionLengthReader.wum(currentDocument) / IntTable.suz(1), IntTable.suz(13)))
-            Dim backBox As Brep = BoxBrepConverter.ToBrep(New Box(PlaneFactory2.ulr(), New Interval(IntTable.suz(82), IntTable.suz(64)), New Interval(-SectionLengthReader.wum(currentDocument) / IntTable.suz(1), IntTable.suz(0)), New Interval(IntTable.suz(116), IntTable.suz(52))))
+            SurfaceSetter.Translate(frontHalf, New Vector3d(IntTable.suz(13), -SectionLengthReader.wum(currentDocument) / IntTable.suz(1), IntTable.suz(13)))
+            Dim backBox As Brep = BoxBrepConverter.ToBrep(New Box(PlaneFactory2.WorldXY(), New Interval(IntTable.suz(82), IntTable.suz(64)), New Interval(-SectionLengthReader.wum(currentDocument) / IntTable.suz(1), IntTable.suz(0)), New Interval(IntTable.suz(116), IntTable.suz(52))))
             Dim backHalf As Brep = BrepIntersector.tko(doc, closedShell, backBox, IntTable.suw(0) <> 0, IntTable.suw(0) <> 0)
-            SurfaceSetter.tng(backHalf, New Vector3d(IntTable.suz(13), SectionLengthReader.wum(currentDocument) / IntTable.suz(1), IntTable.suz(13)))
+            SurfaceSetter.Translate(backHalf, New Vector3d(IntTable.suz(13), SectionLengthReader.wum(currentDocument) / IntTable.suz(1), IntTable.suz(13)))
             Dim halves As Brep() = New Brep(IntTable.suw(4) - 1) {}
             halves(IntTable.suw(0)) = frontHalf
             halves(IntTable.suw(2)) = backHalf
@@ -1346,42 +1346,42 @@ Namespace BrariRex
 
             ' Both parts are laid out by mapping cutPlane onto a fixed plane and then offsetting
             ' them in X, by suz(117) for the upper part and suz(82) for the lower.
-            Dim upperXform As Transform = PlaneToPlaneTransform.wdg(cutPlane, PlaneFactory2.ulr())
-            Dim upperLayout As Brep = BrepDuplicator.uqd(upperPart)
-            BrepEditor.too(upperLayout, upperXform)
-            SurfaceSetter.tng(upperLayout, New Vector3d(IntTable.suz(117), IntTable.suz(13), IntTable.suz(13)))
+            Dim upperXform As Transform = PlaneToPlaneTransform.wdg(cutPlane, PlaneFactory2.WorldXY())
+            Dim upperLayout As Brep = BrepDuplicator.Duplicate(upperPart)
+            BrepEditor.Transform(upperLayout, upperXform)
+            SurfaceSetter.Translate(upperLayout, New Vector3d(IntTable.suz(117), IntTable.suz(13), IntTable.suz(13)))
             Dim lowerXform As Transform = PlaneToPlaneTransform.wdg(cutPlane, New Plane(OriginProvider.tom(), New Vector3d(IntTable.suz(13), IntTable.suz(13), IntTable.suz(27))))
-            Dim lowerLayout As Brep = BrepDuplicator.uqd(lowerPart)
-            BrepEditor.too(lowerLayout, lowerXform)
-            SurfaceSetter.tng(lowerLayout, New Vector3d(IntTable.suz(82), IntTable.suz(13), IntTable.suz(13)))
+            Dim lowerLayout As Brep = BrepDuplicator.Duplicate(lowerPart)
+            BrepEditor.Transform(lowerLayout, lowerXform)
+            SurfaceSetter.Translate(lowerLayout, New Vector3d(IntTable.suz(82), IntTable.suz(13), IntTable.suz(13)))
             Dim mirrorXform As Transform = ShellHolder017.vec(New Plane(New Point3d(IntTable.suz(13), IntTable.suz(64), IntTable.suz(13)), UnitVectorProvider.tki()))
-            Dim upperMirror As Brep = BrepDuplicator.uqd(upperLayout)
-            BrepEditor.too(upperMirror, mirrorXform)
-            Dim lowerMirror As Brep = BrepDuplicator.uqd(lowerLayout)
-            BrepEditor.too(lowerMirror, mirrorXform)
-            Dim shellMirror As Brep = BrepDuplicator.uqd(closedShell)
-            BrepEditor.too(shellMirror, mirrorXform)
+            Dim upperMirror As Brep = BrepDuplicator.Duplicate(upperLayout)
+            BrepEditor.Transform(upperMirror, mirrorXform)
+            Dim lowerMirror As Brep = BrepDuplicator.Duplicate(lowerLayout)
+            BrepEditor.Transform(lowerMirror, mirrorXform)
+            Dim shellMirror As Brep = BrepDuplicator.Duplicate(closedShell)
+            BrepEditor.Transform(shellMirror, mirrorXform)
 
             Dim resultAttributes As New ObjectAttributes()
-            resultAttributes = CType(AttributesFactory.ubf(SingletonHolder476.tbe(SingletonHolder455.szo())), ObjectAttributes)
+            resultAttributes = CType(AttributesFactory.ubf(SingletonHolder476.GetDocumentSettings(SingletonHolder455.GetPlugIn())), ObjectAttributes)
             ' Layout copies and their mirrors are added only when the preview flags are set. The
             ' model-space shell, upper part and lower part below are added in every case.
             If PreviewFlag.wmm(currentDocument) Then
-                MeshBuilder.tlg(DocumentAccess2.tle(doc), upperLayout, resultAttributes)
-                MeshBuilder.tlg(DocumentAccess2.tle(doc), lowerLayout, resultAttributes)
-                MeshBuilder.tlg(DocumentAccess2.tle(doc), closedShell, resultAttributes)
+                MeshBuilder.tlg(DocumentAccess2.GetObjects(doc), upperLayout, resultAttributes)
+                MeshBuilder.tlg(DocumentAccess2.GetObjects(doc), lowerLayout, resultAttributes)
+                MeshBuilder.tlg(DocumentAccess2.GetObjects(doc), closedShell, resultAttributes)
                 If MirrorPreviewFlag.wmq(currentDocument) Then
-                    MeshBuilder.tlg(DocumentAccess2.tle(doc), upperMirror, resultAttributes)
-                    MeshBuilder.tlg(DocumentAccess2.tle(doc), lowerMirror, resultAttributes)
-                    MeshBuilder.tlg(DocumentAccess2.tle(doc), shellMirror, resultAttributes)
+                    MeshBuilder.tlg(DocumentAccess2.GetObjects(doc), upperMirror, resultAttributes)
+                    MeshBuilder.tlg(DocumentAccess2.GetObjects(doc), lowerMirror, resultAttributes)
+                    MeshBuilder.tlg(DocumentAccess2.GetObjects(doc), shellMirror, resultAttributes)
                 End If
             End If
-            MeshBuilder.tlg(DocumentAccess2.tle(doc), closedShellCopy, resultAttributes)
-            MeshBuilder.tlg(DocumentAccess2.tle(doc), upperPart, resultAttributes)
-            MeshBuilder.tlg(DocumentAccess2.tle(doc), lowerPart, resultAttributes)
+            MeshBuilder.tlg(DocumentAccess2.GetObjects(doc), closedShellCopy, resultAttributes)
+            MeshBuilder.tlg(DocumentAccess2.GetObjects(doc), upperPart, resultAttributes)
+            MeshBuilder.tlg(DocumentAccess2.GetObjects(doc), lowerPart, resultAttributes)
 
             ' This reports the final geo and vol, after fitting, clamping and any shrink.
-            ConsoleOutput.uyb(StringJoiner.uvt(StringTable.sus(30955), NumberFormatter.ufj(geo), StringTable.sus(29528), NumberFormatter.ufj(vol)))
+            ConsoleOutput.uyb(StringJoiner.uvt(StringTable.sus(30955), NumberFormatter.ToText(geo), StringTable.sus(29528), NumberFormatter.ToText(vol)))
             SingletonHolder572.tio(SingletonHolder531.tfk(doc))
             Return CType(IntTable.suw(0), Result)
         End Function

@@ -35,16 +35,16 @@ Namespace BrariRex
 
             ' This check runs before any state is touched, so a failure here leaves everything
             ' unchanged.
-            If Not SingletonHolder471.tau(SingletonHolder455.szo()) Then
-                SingletonHolder472.taw(SingletonHolder455.szo())
+            If Not SingletonHolder471.tau(SingletonHolder455.GetPlugIn()) Then
+                SingletonHolder472.taw(SingletonHolder455.GetPlugIn())
                 Return Result.Failure
             End If
 
-            SingletonHolder473.tay(SingletonHolder455.szo(), False)
-            SingletonHolder475.tbc(SingletonHolder474.tba(SingletonHolder455.szo().m_UserControl), DataTables.GetInt(2) <> 0)
+            SingletonHolder473.tay(SingletonHolder455.GetPlugIn(), False)
+            SingletonHolder475.tbc(SingletonHolder474.tba(SingletonHolder455.GetPlugIn().m_UserControl), DataTables.GetInt(2) <> 0)
 
-            If SingletonHolder476.tbe(SingletonHolder455.szo()) IsNot Nothing Then
-                If SingletonHolder477.tbg(SingletonHolder476.tbe(SingletonHolder455.szo())) Then
+            If SingletonHolder476.GetDocumentSettings(SingletonHolder455.GetPlugIn()) IsNot Nothing Then
+                If SingletonHolder477.tbg(SingletonHolder476.GetDocumentSettings(SingletonHolder455.GetPlugIn())) Then
                     SingletonHolder478.tbi(StringTable.sus(20165), MsgBoxStyle.OkOnly, StringTable.sus(17407))
                     Return Result.Failure
                 End If
@@ -65,13 +65,13 @@ Namespace BrariRex
 
             ' The reset runs before the tolerance check, so a failure at that check still leaves
             ' the state reset.
-            PlugInReset.Reset(SingletonHolder455.szo())
-            SingletonHolder529.tfg(SingletonHolder455.szo(), doc)
-            SingletonHolder530.tfi(SingletonHolder455.szo())
-            SingletonHolder533.tfo(SingletonHolder531.tfk(doc), SingletonHolder532.tfm(SingletonHolder455.szo()))
-            SingletonHolder534.tfq(SingletonHolder455.szo(), False)
+            PlugInReset.Reset(SingletonHolder455.GetPlugIn())
+            SingletonHolder529.tfg(SingletonHolder455.GetPlugIn(), doc)
+            SingletonHolder530.tfi(SingletonHolder455.GetPlugIn())
+            SingletonHolder533.tfo(SingletonHolder531.tfk(doc), SingletonHolder532.tfm(SingletonHolder455.GetPlugIn()))
+            SingletonHolder534.tfq(SingletonHolder455.GetPlugIn(), False)
             CacheClearer.Clear()
-            ObjectMarker.Mark(SingletonHolder476.tbe(SingletonHolder455.szo()), DataTables.GetInt(2) <> 0)
+            ObjectMarker.Mark(SingletonHolder476.GetDocumentSettings(SingletonHolder455.GetPlugIn()), DataTables.GetInt(2) <> 0)
 
             ' VB And does not short-circuit, so both checks always run.
             Dim tolerancesInvalid As Boolean = DocumentTolerancesChecker.twb(doc) And Not DocumentCheck.twd(doc)
@@ -81,28 +81,28 @@ Namespace BrariRex
                 Return Result.Failure
             End If
 
-            If SingletonHolder574.tis(SingletonHolder573.tiq(SingletonHolder455.szo()), StringTable.sus(22793), False) = 0 Then
-                If ObjectTypeChecks.tiu(SingletonHolder456.szq(SingletonHolder455.szo())) Then
+            If SingletonHolder574.tis(SingletonHolder573.tiq(SingletonHolder455.GetPlugIn()), StringTable.sus(22793), False) = 0 Then
+                If ObjectTypeChecks.tiu(SingletonHolder456.GetActiveLast(SingletonHolder455.GetPlugIn())) Then
                     Dim answer As MsgBoxResult = SingletonHolder478.tbi(StringTable.sus(22848), CType(DataTables.GetInt(5), MsgBoxStyle), StringTable.sus(17407))
                     ' A reply equal to GetInt(14) cancels before the view and panel are changed.
                     If CInt(answer) = DataTables.GetInt(14) Then
                         Return Result.Failure
                     End If
 
-                    ViewSetter.twf(SingletonHolder456.szq(SingletonHolder455.szo()), False)
-                    EnabledSetter.twj(PanelReader.twh(SingletonHolder455.szo().m_UserControl), False)
+                    ViewSetter.twf(SingletonHolder456.GetActiveLast(SingletonHolder455.GetPlugIn()), False)
+                    EnabledSetter.twj(PanelReader.twh(SingletonHolder455.GetPlugIn().m_UserControl), False)
                 End If
             End If
 
-            If Not FlagCheck.twl(SingletonHolder476.tbe(SingletonHolder455.szo())) Then
-                ViewUpdater2.twp(SingletonHolder455.szo(), ViewSource.GetFoot())
+            If Not FlagCheck.twl(SingletonHolder476.GetDocumentSettings(SingletonHolder455.GetPlugIn())) Then
+                ViewUpdater2.twp(SingletonHolder455.GetPlugIn(), ViewSource.GetFoot())
             Else
                 Dim reply As MsgBoxResult = SingletonHolder478.tbi(StringTable.sus(22553), CType(DataTables.GetInt(5), MsgBoxStyle), StringTable.sus(17407))
                 ' Only a reply equal to GetInt(14) updates the view. Any other reply still goes on
                 ' to open the form.
                 Dim confirmed As Boolean = CInt(reply) = DataTables.GetInt(14)
                 If confirmed Then
-                    ViewUpdater2.twp(SingletonHolder455.szo(), ViewSource.GetFoot())
+                    ViewUpdater2.twp(SingletonHolder455.GetPlugIn(), ViewSource.GetFoot())
                 End If
             End If
 

@@ -2,9 +2,6 @@ Friend NotInheritable Class AnchorPointReader
     Friend Shared Function Read(ByVal curve As Rhino.Geometry.Curve) As Rhino.Geometry.Point3d
         Return curve.PointAtEnd
     End Function
-    Friend Shared Function tji(ByVal curve As Rhino.Geometry.Curve) As Rhino.Geometry.Point3d
-        Return curve.PointAtEnd
-    End Function
     Friend Shared Function GetAnchor(ByVal curve As Rhino.Geometry.Curve) As Rhino.Geometry.Point3d
         Return curve.PointAtEnd
     End Function

@@ -5,9 +5,6 @@ Friend NotInheritable Class ArrowGeometryFactory
     Friend Shared Function CreateArrow(ByVal pointA As Rhino.Geometry.Point3d, ByVal pointB As Rhino.Geometry.Point3d, ByVal normal As Rhino.Geometry.Vector3d, ByVal offset As Double, ByVal direction As Rhino.Geometry.Vector3d) As Rhino.Geometry.LinearDimension
         Return BrepOperations.CreateLinearDimension(pointA, pointB, normal, offset, direction)
     End Function
-    Friend Shared Function aezy(ByVal pointA As Rhino.Geometry.Point3d, ByVal pointB As Rhino.Geometry.Point3d, ByVal normal As Rhino.Geometry.Vector3d, ByVal offset As Double, ByVal direction As Rhino.Geometry.Vector3d) As Rhino.Geometry.LinearDimension
-        Return BrepOperations.CreateLinearDimension(pointA, pointB, normal, offset, direction)
-    End Function
     Friend Shared Function CreateDimension(ByVal pointA As Rhino.Geometry.Point3d, ByVal pointB As Rhino.Geometry.Point3d, ByVal normal As Rhino.Geometry.Vector3d, ByVal offset As Double, ByVal direction As Rhino.Geometry.Vector3d) As Rhino.Geometry.LinearDimension
         Return BrepOperations.CreateLinearDimension(pointA, pointB, normal, offset, direction)
     End Function

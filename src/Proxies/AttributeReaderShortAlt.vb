@@ -2,9 +2,6 @@ Friend NotInheritable Class AttributeReaderShortAlt
     Friend Shared Function GetAttributes(settings As DocumentSettings) As Rhino.DocObjects.ObjectAttributes
         Return CType(settings.SupportSurfaceAttributes, Rhino.DocObjects.ObjectAttributes)
     End Function
-    Friend Shared Function aaes(settings As DocumentSettings) As Rhino.DocObjects.ObjectAttributes
-        Return CType(settings.SupportSurfaceAttributes, Rhino.DocObjects.ObjectAttributes)
-    End Function
     Friend Shared Function Create(settings As DocumentSettings) As Rhino.DocObjects.ObjectAttributes
         Return CType(settings.SupportSurfaceAttributes, Rhino.DocObjects.ObjectAttributes)
     End Function

@@ -2,9 +2,6 @@ Friend NotInheritable Class ControlPointFinder2
     Friend Shared Function GetAt(ByVal points As Rhino.Geometry.Collections.NurbsCurvePointList, ByVal index As Integer) As Rhino.Geometry.ControlPoint
         Return points(index)
     End Function
-    Friend Shared Function agzi(ByVal points As Rhino.Geometry.Collections.NurbsCurvePointList, ByVal index As Integer) As Rhino.Geometry.ControlPoint
-        Return points(index)
-    End Function
     Friend Shared Function Find(ByVal points As Rhino.Geometry.Collections.NurbsCurvePointList, ByVal index As Integer) As Rhino.Geometry.ControlPoint
         Return points(index)
     End Function

@@ -5,9 +5,6 @@ Friend NotInheritable Class CoordinateZ
     Friend Shared Function GetValue(ByVal point As Rhino.Geometry.Point3d) As Double
         Return point.Z
     End Function
-    Friend Shared Function tjo(ByVal point As Rhino.Geometry.Point3d) As Double
-        Return point.Z
-    End Function
     Friend Shared Function Z(ByVal point As Rhino.Geometry.Point3d) As Double
         Return point.Z
     End Function

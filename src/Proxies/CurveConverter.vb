@@ -2,9 +2,6 @@ Friend NotInheritable Class CurveConverter2
     Friend Shared Function ToCurve(ByVal line As Rhino.Geometry.Line) As Rhino.Geometry.NurbsCurve
         Return line.ToNurbsCurve()
     End Function
-    Friend Shared Function tkc(ByVal line As Rhino.Geometry.Line) As Rhino.Geometry.NurbsCurve
-        Return line.ToNurbsCurve()
-    End Function
     Friend Shared Function FromLine(ByVal line As Rhino.Geometry.Line) As Rhino.Geometry.NurbsCurve
         Return line.ToNurbsCurve()
     End Function
@@ -34,16 +31,10 @@ Friend NotInheritable Class CurveConverter4
     Friend Shared Function ToNurbsCurve(curve As Rhino.Geometry.Curve) As Rhino.Geometry.NurbsCurve
         Return curve.ToNurbsCurve()
     End Function
-    Friend Shared Function uef(curve As Rhino.Geometry.Curve) As Rhino.Geometry.NurbsCurve
-        Return curve.ToNurbsCurve()
-    End Function
 End Class
 
 Friend NotInheritable Class CurveConverter3
     Friend Shared Function Duplicate(curve As Rhino.Geometry.Curve) As Rhino.Geometry.Curve
-        Return curve.DuplicateCurve()
-    End Function
-    Friend Shared Function tmk(curve As Rhino.Geometry.Curve) As Rhino.Geometry.Curve
         Return curve.DuplicateCurve()
     End Function
     Friend Shared Function ToCurve(curve As Rhino.Geometry.Curve) As Rhino.Geometry.Curve

@@ -2,9 +2,6 @@ Friend NotInheritable Class CurveFactory2
     Friend Shared Function Create(ByVal a As Rhino.Geometry.Point3d, ByVal b As Rhino.Geometry.Point3d) As Rhino.Geometry.Vector3d
         Return a - b
     End Function
-    Friend Shared Function ucb(ByVal a As Rhino.Geometry.Point3d, ByVal b As Rhino.Geometry.Point3d) As Rhino.Geometry.Vector3d
-        Return a - b
-    End Function
     Friend Shared Function Between(ByVal a As Rhino.Geometry.Point3d, ByVal b As Rhino.Geometry.Point3d) As Rhino.Geometry.Vector3d
         Return a - b
     End Function

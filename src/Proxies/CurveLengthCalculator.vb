@@ -11,7 +11,4 @@ Friend NotInheritable Class CurveLengthCalculator
     Friend Shared Function Invoke(curve As Rhino.Geometry.Curve) As Double
         Return curve.GetLength()
     End Function
-    Friend Shared Function ubb(curve As Rhino.Geometry.Curve) As Double
-        Return curve.GetLength()
-    End Function
 End Class

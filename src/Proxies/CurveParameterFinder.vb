@@ -11,9 +11,6 @@ Friend NotInheritable Class CurveParameterFinder
     Friend Shared Function ClosestParameter(curve As Rhino.Geometry.Curve, testPoint As Rhino.Geometry.Point3d, ByRef t As Double) As Boolean
         Return curve.ClosestPoint(testPoint, t)
     End Function
-    Friend Shared Function uah(curve As Rhino.Geometry.Curve, testPoint As Rhino.Geometry.Point3d, ByRef t As Double) As Boolean
-        Return curve.ClosestPoint(testPoint, t)
-    End Function
     Friend Shared Function Invoke(curve As Rhino.Geometry.Curve, testPoint As Rhino.Geometry.Point3d, ByRef t As Double) As Boolean
         Return curve.ClosestPoint(testPoint, t)
     End Function

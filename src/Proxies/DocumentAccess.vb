@@ -23,8 +23,5 @@ Friend NotInheritable Class DocumentAccess2
     Friend Shared Function Objects(doc As Rhino.RhinoDoc) As Rhino.DocObjects.Tables.ObjectTable
         Return doc.Objects
     End Function
-    Friend Shared Function tle(doc As Rhino.RhinoDoc) As Rhino.DocObjects.Tables.ObjectTable
-        Return doc.Objects
-    End Function
 End Class
 

@@ -5,9 +5,6 @@ Friend NotInheritable Class IntersectionPointReader
     Friend Shared Function GetPoint(e As Rhino.Geometry.Intersect.IntersectionEvent) As Rhino.Geometry.Point3d
         Return e.PointA
     End Function
-    Friend Shared Function upn(e As Rhino.Geometry.Intersect.IntersectionEvent) As Rhino.Geometry.Point3d
-        Return e.PointA
-    End Function
     Friend Shared Function Read(e As Rhino.Geometry.Intersect.IntersectionEvent) As Rhino.Geometry.Point3d
         Return e.PointA
     End Function

@@ -5,9 +5,6 @@ Friend NotInheritable Class MidpointCalculator
     Friend Shared Function Add(ByVal point As Rhino.Geometry.Point3d, ByVal vector As Rhino.Geometry.Vector3d) As Rhino.Geometry.Point3d
         Return point + vector
     End Function
-    Friend Shared Function ubz(ByVal point As Rhino.Geometry.Point3d, ByVal vector As Rhino.Geometry.Vector3d) As Rhino.Geometry.Point3d
-        Return point + vector
-    End Function
     Friend Shared Function Compute(ByVal point As Rhino.Geometry.Point3d, ByVal vector As Rhino.Geometry.Vector3d) As Rhino.Geometry.Point3d
         Return point + vector
     End Function

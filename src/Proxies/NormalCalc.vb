@@ -8,9 +8,6 @@ Friend NotInheritable Class NormalCalc
     Friend Shared Function GetZAxis(plane As Rhino.Geometry.Plane) As Rhino.Geometry.Vector3d
         Return plane.YAxis
     End Function
-    Friend Shared Function wjc(plane As Rhino.Geometry.Plane) As Rhino.Geometry.Vector3d
-        Return plane.YAxis
-    End Function
     Friend Shared Function GetYAxis(plane As Rhino.Geometry.Plane) As Rhino.Geometry.Vector3d
         Return plane.YAxis
     End Function

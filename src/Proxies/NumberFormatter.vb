@@ -2,9 +2,6 @@ Friend NotInheritable Class NumberFormatter
     Friend Shared Function Format(ByVal value As Double) As String
         Return value.ToString()
     End Function
-    Friend Shared Function ufj(ByVal value As Double) As String
-        Return value.ToString()
-    End Function
     Friend Shared Function FormatValue(ByVal value As Double) As String
         Return value.ToString()
     End Function

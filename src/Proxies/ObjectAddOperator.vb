@@ -8,9 +8,6 @@ Friend NotInheritable Class ObjectAddOperator
     Friend Shared Function AddObjects(objects As Rhino.DocObjects.Tables.ObjectTable, objectId As Guid, quiet As Boolean) As Boolean
         Return objects.Delete(objectId, quiet)
     End Function
-    Friend Shared Function tyr(objects As Rhino.DocObjects.Tables.ObjectTable, objectId As Guid, quiet As Boolean) As Boolean
-        Return objects.Delete(objectId, quiet)
-    End Function
     ' Called Select by FlattenInsert and FlattenLast on the helper objects they add; the class is
     ' ObjectTable.Delete (Foot.Import3DFootModel's pick-again loops, Bottom.ProcessPlanarObjects's temporary objects).
     Friend Shared Function [Select](objects As Rhino.DocObjects.Tables.ObjectTable, objectId As Guid, quiet As Boolean) As Boolean

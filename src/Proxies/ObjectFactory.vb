@@ -2,9 +2,6 @@ Friend NotInheritable Class ObjectFactory
     Friend Shared Function AddCurve(objects As Rhino.DocObjects.Tables.ObjectTable, curve As Rhino.Geometry.Curve, attributes As Rhino.DocObjects.ObjectAttributes) As Guid
         Return objects.AddCurve(curve, attributes)
     End Function
-    Friend Shared Function ujl(objects As Rhino.DocObjects.Tables.ObjectTable, curve As Rhino.Geometry.Curve, attributes As Rhino.DocObjects.ObjectAttributes) As Guid
-        Return objects.AddCurve(curve, attributes)
-    End Function
     Friend Shared Function Invoke(objects As Rhino.DocObjects.Tables.ObjectTable, curve As Rhino.Geometry.Curve, attributes As Rhino.DocObjects.ObjectAttributes) As Guid
         Return objects.AddCurve(curve, attributes)
     End Function

@@ -11,9 +11,6 @@ Friend NotInheritable Class PlaneFactory2
     Friend Shared Function Invoke() As Rhino.Geometry.Plane
         Return Rhino.Geometry.Plane.WorldXY
     End Function
-    Friend Shared Function ulr() As Rhino.Geometry.Plane
-        Return Rhino.Geometry.Plane.WorldXY
-    End Function
     Friend Shared Function WorldXY() As Rhino.Geometry.Plane
         Return Rhino.Geometry.Plane.WorldXY
     End Function

@@ -5,9 +5,6 @@ Friend NotInheritable Class PointFactory2
     Friend Shared Function Invoke(plane As Rhino.Geometry.Plane) As Rhino.Geometry.Point3d
         Return plane.Origin
     End Function
-    Friend Shared Function tka(plane As Rhino.Geometry.Plane) As Rhino.Geometry.Point3d
-        Return plane.Origin
-    End Function
 End Class
 Friend NotInheritable Class PointFactory
     Friend Shared Function GetLocation(c As Control) As System.Drawing.Point

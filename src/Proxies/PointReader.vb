@@ -29,8 +29,5 @@ Friend NotInheritable Class PointReader
     Friend Shared Function ReadPoint(curve As Rhino.Geometry.Curve) As Rhino.Geometry.Point3d
         Return curve.PointAtStart
     End Function
-    Friend Shared Function uqj(curve As Rhino.Geometry.Curve) As Rhino.Geometry.Point3d
-        Return curve.PointAtStart
-    End Function
 End Class
 

@@ -2,9 +2,6 @@ Friend NotInheritable Class PointXReader2
     Friend Shared Function GetX(ByVal point As Rhino.Geometry.Point3d) As Double
         Return point.X
     End Function
-    Friend Shared Function tjk(ByVal point As Rhino.Geometry.Point3d) As Double
-        Return point.X
-    End Function
     Friend Shared Function X(ByVal point As Rhino.Geometry.Point3d) As Double
         Return point.X
     End Function

@@ -2,9 +2,6 @@ Friend NotInheritable Class PointYReader2
     Friend Shared Function GetY(ByVal point As Rhino.Geometry.Point3d) As Double
         Return point.Y
     End Function
-    Friend Shared Function tjm(ByVal point As Rhino.Geometry.Point3d) As Double
-        Return point.Y
-    End Function
     Friend Shared Function Y(ByVal point As Rhino.Geometry.Point3d) As Double
         Return point.Y
     End Function

@@ -47,9 +47,6 @@ Friend NotInheritable Class SingletonHolder455
     Friend Shared Function Invoke() As BrariRex.BrariRexPlugIn
         Return BrariRex.BrariRexPlugIn.Instance
     End Function
-    Friend Shared Function szo() As BrariRex.BrariRexPlugIn
-        Return BrariRex.BrariRexPlugIn.Instance
-    End Function
 End Class
 
 Friend NotInheritable Class SingletonHolder456
@@ -113,9 +110,6 @@ Friend NotInheritable Class SingletonHolder456
     Friend Shared Function Resolve(p As BrariRex.BrariRexPlugIn) As Last
         Return p.LastActive
     End Function
-    Friend Shared Function szq(p As BrariRex.BrariRexPlugIn) As Last
-        Return p.LastActive
-    End Function
 End Class
 
 Friend NotInheritable Class SingletonHolder457
@@ -162,9 +156,6 @@ Friend NotInheritable Class SingletonHolder457
         Return p.InsertActive
     End Function
     Friend Shared Function Invoke(p As BrariRex.BrariRexPlugIn) As Insert
-        Return p.InsertActive
-    End Function
-    Friend Shared Function szs(p As BrariRex.BrariRexPlugIn) As Insert
         Return p.InsertActive
     End Function
 End Class
@@ -497,9 +488,6 @@ Friend NotInheritable Class SingletonHolder476
     Friend Shared Function Resolve(p As BrariRex.BrariRexPlugIn) As DocumentSettings
         Return p.CurrentDocumentSettings
     End Function
-    Friend Shared Function tbe(p As BrariRex.BrariRexPlugIn) As DocumentSettings
-        Return p.CurrentDocumentSettings
-    End Function
 End Class
 
 Friend NotInheritable Class SingletonHolder477
@@ -771,9 +759,6 @@ Friend NotInheritable Class SingletonHolder464
         Return Math.Round(value, digits)
     End Function
     Friend Shared Function Compute(ByVal value As Double, ByVal digits As Integer) As Double
-        Return Math.Round(value, digits)
-    End Function
-    Friend Shared Function tag(ByVal value As Double, ByVal digits As Integer) As Double
         Return Math.Round(value, digits)
     End Function
     Friend Shared Function Invoke(ByVal value As Double, ByVal digits As Integer) As Double
@@ -1123,9 +1108,6 @@ Friend NotInheritable Class SingletonHolder453
     End Function
 End Class
 Friend NotInheritable Class SingletonHolder468
-    Friend Shared Function tao(l As Last) As Double
-        Return l.Length
-    End Function
     Friend Shared Function Read(l As Last) As Double
         Return l.Length
     End Function

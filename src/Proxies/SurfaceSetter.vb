@@ -14,8 +14,5 @@ Friend NotInheritable Class SurfaceSetter
     Friend Shared Function Translate(geometry As Rhino.Geometry.GeometryBase, translation As Rhino.Geometry.Vector3d) As Boolean
         Return geometry.Translate(translation)
     End Function
-    Friend Shared Function tng(geometry As Rhino.Geometry.GeometryBase, translation As Rhino.Geometry.Vector3d) As Boolean
-        Return geometry.Translate(translation)
-    End Function
 End Class
 

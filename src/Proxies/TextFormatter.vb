@@ -11,9 +11,6 @@ Friend NotInheritable Class TextFormatter3
     Friend Shared Function Join(ByVal first As String, ByVal second As String) As String
         Return String.Concat(first, second)
     End Function
-    Friend Shared Function uvn(ByVal first As String, ByVal second As String) As String
-        Return String.Concat(first, second)
-    End Function
 End Class
 Friend NotInheritable Class TextFormatter2
     Friend Shared Function Concat(a As String, b As String, c As String) As String

@@ -5,9 +5,6 @@ Friend NotInheritable Class VectorBuilder
     Friend Shared Function Subtract(a As Rhino.Geometry.Vector3d, b As Rhino.Geometry.Vector3d) As Rhino.Geometry.Vector3d
         Return Rhino.Geometry.Vector3d.Subtract(a, b)
     End Function
-    Friend Shared Function uan(a As Rhino.Geometry.Vector3d, b As Rhino.Geometry.Vector3d) As Rhino.Geometry.Vector3d
-        Return Rhino.Geometry.Vector3d.Subtract(a, b)
-    End Function
     Friend Shared Function Create(a As Rhino.Geometry.Vector3d, b As Rhino.Geometry.Vector3d) As Rhino.Geometry.Vector3d
         Return Rhino.Geometry.Vector3d.Subtract(a, b)
     End Function
