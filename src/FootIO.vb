@@ -45,6 +45,7 @@ Partial Public Class Foot
                 Dim buffer As Byte() = archive.ReadByteArray()
                 stream = New MemoryStream(buffer)
                 formatter = New BinaryFormatter()
+                formatter.Binder = New BrariRex.BrariRexPlugIn.SettingsTypeBinder()
                 FootObject = CType(formatter.Deserialize(stream), Foot)
                 If FootObject IsNot Nothing Then
                     Me.Create(FootObject)

@@ -270,7 +270,7 @@ Partial Public Class BrariRexPlugIn
     ''' The old format holds the plug-in's modules: its own types, the host's geometry and plain
     ''' values, and lists and dictionaries of them. Any other type in the stream is refused.
     ''' </summary>
-    Private Class SettingsTypeBinder
+    Friend Class SettingsTypeBinder
         Inherits System.Runtime.Serialization.SerializationBinder
         Private Shared ReadOnly PlainTypes As Type() = {GetType(String), GetType(Guid), GetType(Decimal), GetType(DateTime), GetType(TimeSpan), GetType(System.Drawing.Color), GetType(System.Globalization.NumberFormatInfo),
             GetType(ArrayList), GetType(Hashtable), GetType(List(Of )), GetType(Dictionary(Of ,)), GetType(KeyValuePair(Of ,))}
