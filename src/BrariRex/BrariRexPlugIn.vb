@@ -67,8 +67,9 @@ Public Class CreateUpperBodies
         Dim selectedObjects As IEnumerable(Of RhinoObject) = il.toa(DocumentAccess2.GetObjects(doc), IntTable.suw(0) <> 0, IntTable.suw(0) <> 0)
 
         For Each selectedObject As RhinoObject In selectedObjects
-            ' TryCast gives Nothing for any selected object that is not a point.
+            ' TryCast gives Nothing for any selected object that is not a point; such objects are passed over.
             upperPoint = TryCast(DimensionCaster.tmi(selectedObject), Rhino.Geometry.Point)
+            If upperPoint Is Nothing Then Continue For
             upperLocation = PointObjectLocator.uwz(upperPoint)
             ' The radius comes from the fixed shank value divided by a table factor, so every
             ' sphere is the same size whatever is selected.

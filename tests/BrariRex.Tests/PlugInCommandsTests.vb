@@ -93,10 +93,10 @@ Public Class PlugInCommandsTests
                    Assert.Equal(2, s.Doc.Objects.Count)
                    Assert.False(p.IsSuspended)
                    Assert.False(window.Enabled)
-                   ' Each selected object is read as a point: a selected line fails the loop.
+                   ' A selected line is not a point and is passed over.
                    s.Doc.Objects.Select(s.Doc.Objects.AddLine(New Point3d(0, 0, 0), New Point3d(5, 0, 0)))
-                   Assert.Equal(Result.Failure, s.Run("CreateUpperBodies", New String() {}))
-                   Assert.IsType(Of NullReferenceException)(s.LastException)
+                   Assert.Equal(Result.Success, s.Run("CreateUpperBodies", New String() {}))
+                   Assert.Null(s.LastException)
                    Assert.Equal(3, s.Doc.Objects.Count)
                End Sub)
     End Sub
@@ -110,7 +110,7 @@ Public Class PlugInCommandsTests
                    s.Doc.Objects.Select(s.Doc.Objects.AddLine(New Point3d(0, 0, 0), New Point3d(5, 0, 0)))
                    Dim r As Result
                    Assert.Equal(1, RunClosingMessages(s, "CreateUpperBodies", r))
-                   ' It stops before the selection, so the line (which would fail the loop) is not read.
+                   ' It stops before the selection, so the line is not read.
                    Assert.Equal(Result.Success, r)
                    Assert.Null(s.LastException)
                    ' The two state calls run before the busy check.
