@@ -201,9 +201,14 @@ Public Class AddMetpad
         ' foot.
         SurfaceSetter.Translate(metpadCurve, New Vector3d(-ScaleCalculator.uyh(SingletonHolder479.tbk(SingletonHolder455.GetPlugIn())) * IntTable.suz(33), IntTable.suz(13), IntTable.suz(13)))
         extendedCurve = CurveConverter4.ToNurbsCurve(CurveExtender.Extend(metpadCurve, CType(IntTable.suw(1), CurveEnd), IntTable.suz(0), CType(IntTable.suw(0), CurveExtensionStyle)))
-        ' Only the first projected curve is used. An empty projection result makes this index
-        ' fail.
-        projectedCurve = aax.uyl(extendedCurve, BrepConverter.ukn(SingletonHolder457.GetActiveInsert(SingletonHolder455.GetPlugIn())), NullVectorSource.tjs(), IntTable.suz(16))(IntTable.suw(0))
+        ' Only the first projected curve is used. An empty projection result ends the command,
+        ' with the paired redraw call made first.
+        Dim projectedCurves As Curve() = aax.uyl(extendedCurve, BrepConverter.ukn(SingletonHolder457.GetActiveInsert(SingletonHolder455.GetPlugIn())), NullVectorSource.tjs(), IntTable.suz(16))
+        If projectedCurves.Length = 0 Then
+            DisplayRefresher.tyd(SingletonHolder531.tfk(doc), IntTable.suw(2) <> 0)
+            Return Rhino.Commands.Result.Failure
+        End If
+        projectedCurve = projectedCurves(IntTable.suw(0))
         ' This point is used only in the prompt message below.
         midPoint = CurveParameterPoint.ubd(projectedCurve, CurveLengthCalculator.GetLength(projectedCurve) / IntTable.suz(1))
         metpadAttributes = DynamicValueHelper.tpg(AttributeBuilder.tyf(SingletonHolder476.GetDocumentSettings(SingletonHolder455.GetPlugIn())))

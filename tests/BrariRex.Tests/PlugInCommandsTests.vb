@@ -170,10 +170,10 @@ Public Class PlugInCommandsTests
                    p.ForefootActive = New Foot With {.Length = 250}
                    ' Projecting onto the insert is the host's modelling: the stand-in finds no curve.
                    Assert.Equal(Result.Failure, s.Run("AddMetpad", New String() {}))
-                   Assert.IsType(Of IndexOutOfRangeException)(s.LastException)
+                   Assert.Null(s.LastException)
                    Assert.Same(top, p.InsertActive.InsertTop)
                    Assert.Equal(1, s.Doc.Objects.Count)
-                   ' Redraw was turned off before the pad and is not turned on again.
+                   ' Redraw is set back by the paired call, whose flag is hidden in the table (False here).
                    Assert.False(s.Doc.Views.RedrawEnabled)
                    Assert.False(p.IsSuspended)
                    Assert.False(window.Enabled)
