@@ -120,7 +120,7 @@ Public Class CreateAlphaJoint
             Dim previewMesh As New Mesh()
             MeshAppender.Append(previewMesh, meshes)
             ' The preview mesh is added to the document only so points can be picked on it. It is
-            ' deleted once both points are confirmed.
+            ' deleted once both points are confirmed, or when a pick is cancelled.
             Dim meshId As Guid = MeshObjectAdder.Add(DocumentAccess2.GetObjects(doc), previewMesh, meshAttributes)
             SingletonHolder572.Redraw(SingletonHolder531.GetViews(doc))
 
@@ -130,7 +130,10 @@ Public Class CreateAlphaJoint
             ' Picking repeats until the prompt is answered to leave the loop. A rejected point is
             ' deleted before the next try, so only one marker stays visible.
             Do
-                ObjectPicker2.GetPoint(doc, meshId, StringTable.GetString(31689), IntTable.GetInt(0) <> 0, firstPoint)
+                If ObjectPicker2.GetPoint(doc, meshId, StringTable.GetString(31689), IntTable.GetInt(0) <> 0, firstPoint) = Result.Cancel Then
+                    ObjectAddOperator.Delete(DocumentAccess2.GetObjects(doc), meshId, IntTable.GetInt(2) <> 0)
+                    Return Result.Cancel
+                End If
                 pointAttributes = New ObjectAttributes()
                 ColorSourceSetter.Apply(pointAttributes, CType(IntTable.GetInt(2), ObjectColorSource))
                 ObjectColorSetter.Apply(pointAttributes, HighlightColorProvider.GetColor())
@@ -146,7 +149,11 @@ Public Class CreateAlphaJoint
 
             Dim secondPointId, guideLineId As Guid
             Do
-                ObjectPicker2.GetPoint(doc, meshId, StringTable.GetString(31104), IntTable.GetInt(0) <> 0, secondPoint)
+                If ObjectPicker2.GetPoint(doc, meshId, StringTable.GetString(31104), IntTable.GetInt(0) <> 0, secondPoint) = Result.Cancel Then
+                    ObjectAddOperator.Delete(DocumentAccess2.GetObjects(doc), firstPointId, IntTable.GetInt(2) <> 0)
+                    ObjectAddOperator.Delete(DocumentAccess2.GetObjects(doc), meshId, IntTable.GetInt(2) <> 0)
+                    Return Result.Cancel
+                End If
                 ' The second point and guide line reuse the first point's highlight attributes.
                 ' The guide runs from the second point to the first and is extended at both ends
                 ' by IntTable.GetDouble(38).

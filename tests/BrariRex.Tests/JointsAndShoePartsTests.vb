@@ -482,6 +482,32 @@ Public Class JointsAndShoePartsTests
             End Sub)
     End Sub
 
+    ' Placed by hand, a cancelled pick of the first point ends the command: the preview mesh goes
+    ' and the last's object stays.
+    <Fact>
+    Public Sub CreateAlphaJointByHandStopsOnACancelledPick()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+                p.CurrentDocumentSettings.CurrentlyEditing = False
+                Dim l As Last = AlphaLast(s)
+                l.ManualEstablishSelection = True
+                p.LastActive = l
+                p.IsInitialized = True
+                p.LicenceType = "Pro"
+                OpenedPanel()
+                Try
+                    Assert.Equal(Result.Cancel, s.Run("CreateAlphaJoint", New String() {"cancel", "yes", "cancel", "yes"}))
+                    Assert.Null(s.LastException)
+                    Assert.Equal(1, s.Doc.Objects.Count)
+                Finally
+                    p.LicenceType = Nothing
+                    Panels.ClosePanel(BrariRexPanel.PanelId)
+                End Try
+            End Sub)
+    End Sub
+
     ' A licence of the table's type whose last has used no credit skips all the work: success,
     ' the last's object kept, the plug-in left as it was.
     <Fact>
