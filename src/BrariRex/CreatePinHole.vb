@@ -42,7 +42,8 @@ Namespace BrariRex
         End Property
 
         ''' <summary>
-        ''' Every path assigns commandResult before it is returned.
+        ''' Every path assigns commandResult before it is returned, except a cancelled pick or
+        ''' answer, which removes the temporary objects and returns Cancel at once.
         ''' </summary>
         Protected Overrides Function RunCommand(doc As RhinoDoc, mode As RunMode) As Result
             Dim commandResult As Result
@@ -235,7 +236,10 @@ Namespace BrariRex
                         ' the marker is deleted and the pick is repeated.
                         Do
                             Dim pickedPoint As Point3d = LastPinPointReader.GetPinPoint(myLast)
-                            ObjectPicker2.PickPoint(doc, meshId, StringTable.GetString(30109), DataTables.GetInt(0) <> 0, pickedPoint)
+                            If ObjectPicker2.PickPoint(doc, meshId, StringTable.GetString(30109), DataTables.GetInt(0) <> 0, pickedPoint) = Result.Cancel Then
+                                ObjectAddOperator.Delete(DocumentAccess2.GetObjects(doc), meshId, DataTables.GetInt(2) <> 0)
+                                Return Result.Cancel
+                            End If
                             LastPinPointSetter.SetPinPoint(myLast, pickedPoint)
 
                             pointAttributes = New ObjectAttributes()
@@ -247,7 +251,11 @@ Namespace BrariRex
                             ' myAnswer is preset so the prompt has a value to return if it leaves
                             ' the answer unchanged.
                             myAnswer = DataTables.GetInt(2) <> 0
-                            PromptReader.GetBool(StringTable.GetString(30172), DataTables.GetInt(0) <> 0, StringTable.GetString(29938), StringTable.GetString(29821), myAnswer)
+                            If PromptReader.GetBool(StringTable.GetString(30172), DataTables.GetInt(0) <> 0, StringTable.GetString(29938), StringTable.GetString(29821), myAnswer) = Result.Cancel Then
+                                ObjectAddOperator.Delete(DocumentAccess2.GetObjects(doc), pointId, DataTables.GetInt(2) <> 0)
+                                ObjectAddOperator.Delete(DocumentAccess2.GetObjects(doc), meshId, DataTables.GetInt(2) <> 0)
+                                Return Result.Cancel
+                            End If
                             If Not (If(myAnswer, 1, 0) = DataTables.GetInt(0)) Then
                                 Exit Do
                             End If

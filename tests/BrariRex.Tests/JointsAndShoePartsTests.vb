@@ -447,6 +447,30 @@ Public Class JointsAndShoePartsTests
                 End Try
             End Sub)
     End Sub
+    ' A cancelled pick ends the command: the temporary mesh goes, the pin point and the model stay.
+    <Fact>
+    Public Sub CreatePinHoleByHandStopsOnACancelledPick()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+                p.CurrentDocumentSettings.CurrentlyEditing = False
+                Dim l As Last = PinLast(s)
+                l.ManualEstablishSelection = True
+                p.LastActive = l
+                p.LicenceType = "Pro"
+                OpenedPanel()
+                Try
+                    Assert.Equal(Result.Cancel, s.Run("CreatePinHole", New String() {"cancel", "yes"}))
+                    Assert.Null(s.LastException)
+                    Assert.Equal(Point3d.Origin, l.ThymbolHoleCenter)
+                    Assert.Equal(1, s.Doc.Objects.Count)
+                Finally
+                    p.LicenceType = Nothing
+                    Panels.ClosePanel(BrariRexPanel.PanelId)
+                End Try
+            End Sub)
+    End Sub
     Private Shared Function AlphaLast(s As HostSession) As Last
         Dim l As New Last() With {.BL = Box(-10, -40, 0, 250, 40, 80), .BLBPatched = Box(-10, -40, 0, 250, 40, 5)}
         l.CLb = New LineCurve(New Point3d(0, 0, 0), New Point3d(250, 0, 0)).ToNurbsCurve()
