@@ -67,8 +67,7 @@ Namespace BrariRex
             If useStored Then
                 If currentLast.TrimLastByInsertSurface = False Then
                     If Not currentLast.IsFlat Then
-                        ' The stored body is a SubD converted to a Brep, while a picked object is
-                        ' only taken as a Brep.
+                        ' The stored body is a SubD converted to a Brep, and so is a picked SubD.
                         currentLast.SetLeftBody(TryCast(doc.Objects.Find(currentLast.BLSubDID).Geometry, SubD).ToBrep())
                     Else
                         currentLast.SetLeftFlatBody(TryCast(doc.Objects.Find(currentLast.BLSubDID).Geometry, SubD).ToBrep())
@@ -82,21 +81,22 @@ Namespace BrariRex
                 End If
             Else
                 Dim picked As ObjRef = Nothing
-                If RhinoGet.GetOneObject("Select a new support", False, ObjectType.AnyObject, picked) <> Result.Success Then
+                If RhinoGet.GetOneObject("Select a new support", False, ObjectType.Brep Or ObjectType.SubD, picked) <> Result.Success Then
                     Return Result.Cancel
                 End If
+                Dim pickedBody As Brep = If(picked.Brep(), TryCast(picked.Geometry(), SubD)?.ToBrep())
 
                 If currentLast.TrimLastByInsertSurface = False Then
                     If Not currentLast.IsFlat Then
-                        currentLast.SetLeftBody(TryCast(picked.Geometry(), Brep))
+                        currentLast.SetLeftBody(pickedBody)
                     Else
-                        currentLast.SetLeftFlatBody(TryCast(picked.Geometry(), Brep))
+                        currentLast.SetLeftFlatBody(pickedBody)
                     End If
                 Else
                     If Not currentLast.IsFlat Then
-                        currentLast.SetRightBody(TryCast(picked.Geometry(), Brep))
+                        currentLast.SetRightBody(pickedBody)
                     Else
-                        currentLast.SetRightFlatBody(TryCast(picked.Geometry(), Brep))
+                        currentLast.SetRightFlatBody(pickedBody)
                     End If
                 End If
             End If

@@ -327,4 +327,24 @@ Public Class LastSmallCommandsTests
             End Sub)
     End Sub
 
+    ' A mesh is no support: its pick is refused, so the last keeps its body.
+    <Fact>
+    Public Sub ReestablishRefusesAMeshAsTheSupport()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = Prepared()
+                Dim panel As BrariRexPanel = OpenedPanel()
+                Try
+                    Dim body As Brep = Brep.CreateFromBox(New BoundingBox(New Point3d(0, -20, 0), New Point3d(100, 20, 50)))
+                    p.LastActive.BLSubDBrep = body
+                    p.LicenceType = "Last"
+                    s.Doc.Objects.AddMesh(New Mesh(), New ObjectAttributes With {.Name = "support"})
+                    Assert.Equal(Result.Cancel, s.Run("Reestablish", New String() {"Yes", "support"}))
+                    Assert.Same(body, p.LastActive.BLSubDBrep)
+                Finally
+                    Panels.ClosePanel(BrariRexPanel.PanelId)
+                End Try
+            End Sub)
+    End Sub
 End Class
