@@ -262,8 +262,8 @@ Namespace BrariRex
                 Dim secondOffsetToggle As New OptionToggle(SecondOffsetSetting.Invoke(docSettings), StringTable.GetString(26996), StringTable.GetString(26952))
                 Dim offsetFactorOption As New OptionDouble(OffsetFactorSetting.Invoke(docSettings), DataTables.GetDouble(13), DataTables.GetDouble(0))
                 Dim offsetDistanceOption As New OptionDouble(OffsetDistanceSetting.Invoke(docSettings), DataTables.GetDouble(37), DataTables.GetDouble(36))
-                Dim secondFactorOption As New OptionDouble(OffsetFactorSetting.Invoke(docSettings), DataTables.GetDouble(13), DataTables.GetDouble(0))
-                Dim secondDistanceOption As New OptionDouble(OffsetDistanceSetting.Invoke(docSettings), DataTables.GetDouble(37), DataTables.GetDouble(36))
+                Dim secondFactorOption As New OptionDouble(docSettings.ForceForPullingToLast, DataTables.GetDouble(13), DataTables.GetDouble(0))
+                Dim secondDistanceOption As New OptionDouble(docSettings.OffsetForPullingToLast, DataTables.GetDouble(37), DataTables.GetDouble(36))
 
                 ' Which options appear depends on the current toggle values. The same list is
                 ' rebuilt whenever an option changes, so keep the two builds in step.
