@@ -202,7 +202,7 @@ Namespace BrariRex
         ''' <summary>
         ''' Twists the curve, extends both ends, splits it on the brep, and returns the piece whose
         ''' sample point lies nearest the sample taken before extension. Returns Nothing when no
-        ''' piece is within the starting threshold.
+        ''' piece is within the starting threshold, or when the curve is Nothing.
         ''' </summary>
         Public Function MorphExtendTrimCurve(TSM As TwistSpaceMorph, curve As Rhino.Geometry.Curve, BLNoTopOrBottom As Brep) As Rhino.Geometry.Curve
             Dim toeTipPoint As Point3d
@@ -211,6 +211,7 @@ Namespace BrariRex
             Dim ClosestParamater As Double
             Dim ClosestDistance As Double
 
+            If curve Is Nothing Then Return Nothing
             SpaceMorphApplier.Morph(TSM, curve)
             ' The sample is taken before extending, so the selection favours the original span
             ' over the added ends.

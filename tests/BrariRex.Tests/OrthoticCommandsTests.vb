@@ -369,4 +369,19 @@ Public Class OrthoticCommandsTests
                 End Try
             End Sub)
     End Sub
+
+    ' TwistOrthotic's trim: a curve with no piece near enough comes back as Nothing from the first
+    ' twist, and the second twist passes that Nothing on.
+    <Fact>
+    Public Sub TwistOrthoticsSecondTwistPassesOnACurveTheFirstLeftAsNothing()
+        BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = Ready(False)
+                p.ForefootActive = New Foot()
+                Dim first As Curve = TwistOrthotic.Instance.MorphExtendTrimCurve(New Morphs.TwistSpaceMorph(), New LineCurve(New Point3d(-10, 45, 10), New Point3d(70, 45, 10)), Box(60, 90, 20))
+                Assert.Null(first)
+                Assert.Null(TwistOrthotic.Instance.MorphExtendTrimCurve(New Morphs.TwistSpaceMorph(), first, Box(60, 90, 20)))
+            End Sub)
+    End Sub
 End Class
