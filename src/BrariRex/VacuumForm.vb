@@ -772,30 +772,31 @@ Namespace BrariRex
             If settings.VacuumMeasure Then
                 sectionPoints = Nothing
                 ' Seven sections are cut: six Last planes and a lowered base plane. Only the first
-                ' curve of each intersection is kept.
+                ' curve of each intersection is kept; a plane that misses the form keeps none, and
+                ' its length below is zero.
                 Intersection.BrepPlane(mainOBJ.ToBrep(), Last3d.BallGirthLocalPlane, IntTable.GetDouble(16), sectionCurves, sectionPoints)
-                Last3d.SectionCurve1 = sectionCurves(0).ToNurbsCurve()
+                Last3d.SectionCurve1 = If(sectionCurves.Length > 0, sectionCurves(0).ToNurbsCurve(), Nothing)
                 sectionPoints = Nothing
                 Intersection.BrepPlane(mainOBJ.ToBrep(), Last3d.LongHeelGirthPlane, IntTable.GetDouble(16), sectionCurves, sectionPoints)
-                Last3d.SectionCurve2 = sectionCurves(0).ToNurbsCurve()
+                Last3d.SectionCurve2 = If(sectionCurves.Length > 0, sectionCurves(0).ToNurbsCurve(), Nothing)
                 sectionPoints = Nothing
                 Intersection.BrepPlane(mainOBJ.ToBrep(), Last3d.ShortHeelGirthPlane, IntTable.GetDouble(16), sectionCurves, sectionPoints)
-                Last3d.SectionCurve3 = sectionCurves(0).ToNurbsCurve()
+                Last3d.SectionCurve3 = If(sectionCurves.Length > 0, sectionCurves(0).ToNurbsCurve(), Nothing)
                 sectionPoints = Nothing
                 Intersection.BrepPlane(mainOBJ.ToBrep(), Last3d.ArchLocalPlane, IntTable.GetDouble(16), sectionCurves, sectionPoints)
-                Last3d.SectionCurve4 = sectionCurves(0).ToNurbsCurve()
+                Last3d.SectionCurve4 = If(sectionCurves.Length > 0, sectionCurves(0).ToNurbsCurve(), Nothing)
                 sectionPoints = Nothing
                 Intersection.BrepPlane(mainOBJ.ToBrep(), Last3d.InstepGirthLocalPlane, IntTable.GetDouble(16), sectionCurves, sectionPoints)
-                Last3d.SectionCurve5 = sectionCurves(0).ToNurbsCurve()
+                Last3d.SectionCurve5 = If(sectionCurves.Length > 0, sectionCurves(0).ToNurbsCurve(), Nothing)
                 sectionPoints = Nothing
                 Intersection.BrepPlane(mainOBJ.ToBrep(), Last3d.WaistGirthLocalPlane, IntTable.GetDouble(16), sectionCurves, sectionPoints)
-                Last3d.SectionCurve6 = sectionCurves(0).ToNurbsCurve()
+                Last3d.SectionCurve6 = If(sectionCurves.Length > 0, sectionCurves(0).ToNurbsCurve(), Nothing)
                 ' The base plane is moved down along world Z by a table value, and its normal is
                 ' kept.
                 basePlane = New Plane(New Point3d(Last3d.BasePlane.Origin.X, Last3d.BasePlane.Origin.Y, Last3d.BasePlane.Origin.Z - IntTable.GetDouble(14)), Last3d.BasePlane.Normal)
                 sectionPoints = Nothing
                 Intersection.BrepPlane(mainOBJ.ToBrep(), basePlane, IntTable.GetDouble(16), sectionCurves, sectionPoints)
-                Last3d.SectionCurve7 = sectionCurves(0).ToNurbsCurve()
+                Last3d.SectionCurve7 = If(sectionCurves.Length > 0, sectionCurves(0).ToNurbsCurve(), Nothing)
             End If
 
             Dim panel As BrariRexPanel = BrariRexPlugIn.Instance.m_UserControl
@@ -818,13 +819,13 @@ Namespace BrariRex
             panel.txtMeasure11.Text = CStr(Math.Round(Last3d.WaistGirth, 1))
             panel.txtMeasure12.Text = CStr(Math.Round(Last3d.ToeSpring, 1))
             If settings.VacuumMeasure Then
-                Last3d.SectionLength1 = Last3d.SectionCurve1.GetLength()
-                Last3d.SectionLength2 = Last3d.SectionCurve2.GetLength()
-                Last3d.SectionLength3 = Last3d.SectionCurve3.GetLength()
-                Last3d.SectionLength4 = Last3d.SectionCurve4.GetLength()
-                Last3d.SectionLength5 = Last3d.SectionCurve5.GetLength()
-                Last3d.SectionLength6 = Last3d.SectionCurve6.GetLength()
-                Last3d.SectionLength7 = Last3d.SectionCurve7.GetLength()
+                Last3d.SectionLength1 = If(Last3d.SectionCurve1 Is Nothing, 0, Last3d.SectionCurve1.GetLength())
+                Last3d.SectionLength2 = If(Last3d.SectionCurve2 Is Nothing, 0, Last3d.SectionCurve2.GetLength())
+                Last3d.SectionLength3 = If(Last3d.SectionCurve3 Is Nothing, 0, Last3d.SectionCurve3.GetLength())
+                Last3d.SectionLength4 = If(Last3d.SectionCurve4 Is Nothing, 0, Last3d.SectionCurve4.GetLength())
+                Last3d.SectionLength5 = If(Last3d.SectionCurve5 Is Nothing, 0, Last3d.SectionCurve5.GetLength())
+                Last3d.SectionLength6 = If(Last3d.SectionCurve6 Is Nothing, 0, Last3d.SectionCurve6.GetLength())
+                Last3d.SectionLength7 = If(Last3d.SectionCurve7 Is Nothing, 0, Last3d.SectionCurve7.GetLength())
                 panel.txtSection1.Text = CStr(Math.Round(Last3d.SectionLength1, 1))
                 panel.txtSection2.Text = CStr(Math.Round(Last3d.SectionLength2, 1))
                 panel.txtSection3.Text = CStr(Math.Round(Last3d.SectionLength3, 1))

@@ -183,6 +183,28 @@ Public Class RailGuideAndVacuumFormTests
             End Sub)
     End Sub
 
+    ' Measuring on, as it starts for a form: a section plane that misses the form (the stand-in
+    ' cuts nothing) keeps no curve and shows a zero length, and redraw is back on at the end.
+    <Fact>
+    Public Sub VacuumFormMeasuresASectionThatMissesTheFormAsZero()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = BrariRexPlugIn.Instance
+                Dim l As Last = VacuumLast(p)
+                Dim panel As BrariRexPanel = OpenedPanel()
+                Try
+                    Assert.Equal(Result.Success, s.Run("VacuumForm", New String() {""}))
+                    Assert.Null(s.LastException)
+                    Assert.Null(l.SectionCurve7)
+                    Assert.Equal("0", panel.txtSection7.Text)
+                    Assert.True(s.Doc.Views.RedrawEnabled)
+                Finally
+                    Panels.ClosePanel(BrariRexPanel.PanelId)
+                End Try
+            End Sub)
+    End Sub
+
     ' With an included insert and a last that is not a SubD, the insert is offered and chosen: its
     ' SubD, a copy of its top, is dropped along vertical rays of the table's zero length, which
     ' meet no foot, so it stays where it was and is added as the insert's vacuum object.
