@@ -232,8 +232,8 @@ Namespace BrariRex
             If Insert3d.Exists Then insertBlend = optInsertBlend.CurrentValue
             offsetDistance = optOffsetDistance.CurrentValue
             rebuildInsert = optRebuildInsert.CurrentValue
-            ' Redraw stays off through all edits. No return comes after this point until the end,
-            ' where it is turned back on.
+            ' Redraw stays off through all edits. Only the end and the stop of a trim that finds
+            ' nothing to cut return after this point, and both turn it back on.
             doc.Views.RedrawEnabled = False
 
             ' Insert: drop the vertices onto the foot mesh
@@ -868,6 +868,13 @@ Namespace BrariRex
                     Intersection.BrepBrep(Insert3d.TrimSubD.ToBrep(), Last3d.ClosedSubD.ToBrep(), IntTable.GetDouble(16), trimCurves, sectionPoints)
                     pieces = Insert3d.TrimSubD.ToBrep().Split(Last3d.ClosedSubD.ToBrep(), IntTable.GetDouble(16))
                 End If
+                ' A trim solid that does not cross the form leaves no outline and no two pieces, so
+                ' the command stops here, with redraw turned back on as at the end.
+                If trimCurves.Length = 0 Or pieces.Length < 2 Then
+                    doc.Views.RedrawEnabled = True
+                    doc.Views.Redraw()
+                    Return Result.Failure
+                End If
                 ' The first intersection curve becomes the outline, rebuilt to a table point count
                 ' at degree 3.
                 Insert3d.OutlineCurve = trimCurves(0).ToNurbsCurve()
@@ -1001,8 +1008,8 @@ Namespace BrariRex
                 Bottom3d.Brep = Bottom3d.SubD.ToBrep()
             End If
 
-            ' Every path past the option loop reaches this line, so redraw is always turned back
-            ' on.
+            ' Every path past the option loop but the stop of a failed trim reaches this line, so
+            ' redraw is always turned back on.
             doc.Views.RedrawEnabled = True
             doc.Views.Redraw()
             Return Result.Success
