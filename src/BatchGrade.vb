@@ -53,21 +53,21 @@ Public Class BatchGrade
 
         ' sx1 and sx1_2 bound the size range. Sx2 is the base size, and Sx2_2 is both the loop
         ' step and the divisor in the grading formula.
-        SingletonHolder459.GetNumber(StringTable.GetString(9970), DataTables.GetInt(0) <> 0, sx1)
-        SingletonHolder459.GetNumber(StringTable.GetString(9946), DataTables.GetInt(0) <> 0, sx1_2)
-        SingletonHolder459.GetNumber(StringTable.GetString(9795), DataTables.GetInt(0) <> 0, Sx2)
-        SingletonHolder459.GetNumber(StringTable.GetString(9652), DataTables.GetInt(0) <> 0, Sx2_2)
+        If SingletonHolder459.GetNumber(StringTable.GetString(9970), DataTables.GetInt(0) <> 0, sx1) <> Result.Success Then Return Result.Cancel
+        If SingletonHolder459.GetNumber(StringTable.GetString(9946), DataTables.GetInt(0) <> 0, sx1_2) <> Result.Success Then Return Result.Cancel
+        If SingletonHolder459.GetNumber(StringTable.GetString(9795), DataTables.GetInt(0) <> 0, Sx2) <> Result.Success Then Return Result.Cancel
+        If SingletonHolder459.GetNumber(StringTable.GetString(9652), DataTables.GetInt(0) <> 0, Sx2_2) <> Result.Success Then Return Result.Cancel
 
         ' Dx1, Dx1_2 and Dx2 are the base model's dimensions. Dx2_2, Dy and Dy_2 are the amounts
         ' each dimension changes per step of Sx2_2.
-        SingletonHolder459.GetNumber(StringTable.GetString(9603), DataTables.GetInt(0) <> 0, Dx1)
-        SingletonHolder459.GetNumber(StringTable.GetString(9625), DataTables.GetInt(0) <> 0, Dx1_2)
-        SingletonHolder459.GetNumber(StringTable.GetString(15630), DataTables.GetInt(0) <> 0, Dx2)
-        SingletonHolder459.GetNumber(StringTable.GetString(14169), DataTables.GetInt(0) <> 0, Dx2_2)
-        SingletonHolder459.GetNumber(StringTable.GetString(13824), DataTables.GetInt(0) <> 0, Dy)
-        SingletonHolder459.GetNumber(StringTable.GetString(13848), DataTables.GetInt(0) <> 0, Dy_2)
+        If SingletonHolder459.GetNumber(StringTable.GetString(9603), DataTables.GetInt(0) <> 0, Dx1) <> Result.Success Then Return Result.Cancel
+        If SingletonHolder459.GetNumber(StringTable.GetString(9625), DataTables.GetInt(0) <> 0, Dx1_2) <> Result.Success Then Return Result.Cancel
+        If SingletonHolder459.GetNumber(StringTable.GetString(15630), DataTables.GetInt(0) <> 0, Dx2) <> Result.Success Then Return Result.Cancel
+        If SingletonHolder459.GetNumber(StringTable.GetString(14169), DataTables.GetInt(0) <> 0, Dx2_2) <> Result.Success Then Return Result.Cancel
+        If SingletonHolder459.GetNumber(StringTable.GetString(13824), DataTables.GetInt(0) <> 0, Dy) <> Result.Success Then Return Result.Cancel
+        If SingletonHolder459.GetNumber(StringTable.GetString(13848), DataTables.GetInt(0) <> 0, Dy_2) <> Result.Success Then Return Result.Cancel
 
-        TextInput.GetText(StringTable.GetString(13216), DataTables.GetInt(0) <> 0, Domain)
+        If TextInput.GetText(StringTable.GetString(13216), DataTables.GetInt(0) <> 0, Domain) <> Result.Success Then Return Result.Cancel
 
         Dim X As Double
         Dim Rx, Ry, Rz As Double

@@ -151,6 +151,25 @@ Public Class SmallCommandsTests
             End Sub)
     End Sub
 
+    ' A cancelled size prompt ends BatchGrade with Cancel too, with no size graded or added.
+    <Fact>
+    Public Sub BatchGradeCancelledAtASizePromptEndsThere()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                BrariRexPlugIn.Instance.CurrentDocumentSettings = New DocumentSettings()
+                OpenedPanel()
+                Try
+                    Dim id As Guid = s.Doc.Objects.AddBrep(Brep.CreateFromBox(New BoundingBox(New Point3d(10, 5, 0), New Point3d(100, 50, 30))))
+                    Assert.Equal(Result.Cancel, s.Run("BatchGrade", New String() {id.ToString(), "40"}))
+                    Assert.Null(s.LastException)
+                    Assert.Equal(1, s.Doc.Objects.Count)
+                Finally
+                    Panels.ClosePanel(BrariRexPanel.PanelId)
+                End Try
+            End Sub)
+    End Sub
+
     ' The measurement sheet of a last (Program.vb): DrawSheet fills the members and returns Nothing.
     Private Shared Function SheetLast() As Last
         Dim last As New Last()
