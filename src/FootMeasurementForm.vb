@@ -11,36 +11,35 @@ Public Class FootMeasurementForm
         Dim settings As DocumentSettings
         settings = SingletonHolder476.GetDocumentSettings(SingletonHolder455.GetPlugIn())
 
-        ' An empty box is skipped and the foot keeps its previous value. Any other text that is
-        ' not numeric, including spaces, makes CDbl throw and stops the remaining writes.
-        If ValueBox9.Text <> "" Then ehe.adkq(currentFoot, CDbl(ValueBox9.Text))
-        If ValueBox5.Text <> "" Then ehi.adky(currentFoot, CDbl(ValueBox5.Text))
-        If ValueBox4.Text <> "" Then ehh.adkw(currentFoot, CDbl(ValueBox4.Text))
-        If ValueBox3.Text <> "" Then SingletonHolder02.SetValue(currentFoot, CDbl(ValueBox3.Text))
-        If ValueBox2.Text <> "" Then SingletonHolder01.SetValue(currentFoot, CDbl(ValueBox2.Text))
+        ' A box that is empty or not a number is skipped and the foot keeps its previous value.
+        If IsNumeric(ValueBox9.Text) Then ehe.adkq(currentFoot, CDbl(ValueBox9.Text))
+        If IsNumeric(ValueBox5.Text) Then ehi.adky(currentFoot, CDbl(ValueBox5.Text))
+        If IsNumeric(ValueBox4.Text) Then ehh.adkw(currentFoot, CDbl(ValueBox4.Text))
+        If IsNumeric(ValueBox3.Text) Then SingletonHolder02.SetValue(currentFoot, CDbl(ValueBox3.Text))
+        If IsNumeric(ValueBox2.Text) Then SingletonHolder01.SetValue(currentFoot, CDbl(ValueBox2.Text))
         ' ValueBox1 and ValueBox11 are the only inputs scaled by GetDouble(31) / GetDouble(32)
         ' before storing. The Save button never writes them.
-        If ValueBox1.Text <> "" Then dkc.abqo(currentFoot, CDbl(ValueBox1.Text) * DataTables.GetDouble(31) / DataTables.GetDouble(32))
-        If ValueBox8.Text <> "" Then ehf.adks(currentFoot, CDbl(ValueBox8.Text))
-        If ValueBox7.Text <> "" Then ehg.adku(currentFoot, CDbl(ValueBox7.Text))
-        If ValueBox20.Text <> "" Then eyi.aesy(currentFoot, CDbl(ValueBox20.Text))
-        If ValueBox19.Text <> "" Then eyh.aesw(currentFoot, CDbl(ValueBox19.Text))
-        If ValueBox16.Text <> "" Then eyg.aesu(currentFoot, CDbl(ValueBox16.Text))
-        If ValueBox18.Text <> "" Then eyk.aetc(currentFoot, CDbl(ValueBox18.Text))
-        If ValueBox17.Text <> "" Then eyj.aeta(currentFoot, CDbl(ValueBox17.Text))
-        If ValueBox11.Text <> "" Then dkd.abqq(currentFoot, CDbl(ValueBox11.Text) * DataTables.GetDouble(31) / DataTables.GetDouble(32))
-        If ValueBox6.Text <> "" Then djp.abpo(currentFoot, CDbl(ValueBox6.Text))
-        If ValueBox15.Text <> "" Then djs.abpu(currentFoot, CDbl(ValueBox15.Text))
+        If IsNumeric(ValueBox1.Text) Then dkc.abqo(currentFoot, CDbl(ValueBox1.Text) * DataTables.GetDouble(31) / DataTables.GetDouble(32))
+        If IsNumeric(ValueBox8.Text) Then ehf.adks(currentFoot, CDbl(ValueBox8.Text))
+        If IsNumeric(ValueBox7.Text) Then ehg.adku(currentFoot, CDbl(ValueBox7.Text))
+        If IsNumeric(ValueBox20.Text) Then eyi.aesy(currentFoot, CDbl(ValueBox20.Text))
+        If IsNumeric(ValueBox19.Text) Then eyh.aesw(currentFoot, CDbl(ValueBox19.Text))
+        If IsNumeric(ValueBox16.Text) Then eyg.aesu(currentFoot, CDbl(ValueBox16.Text))
+        If IsNumeric(ValueBox18.Text) Then eyk.aetc(currentFoot, CDbl(ValueBox18.Text))
+        If IsNumeric(ValueBox17.Text) Then eyj.aeta(currentFoot, CDbl(ValueBox17.Text))
+        If IsNumeric(ValueBox11.Text) Then dkd.abqq(currentFoot, CDbl(ValueBox11.Text) * DataTables.GetDouble(31) / DataTables.GetDouble(32))
+        If IsNumeric(ValueBox6.Text) Then djp.abpo(currentFoot, CDbl(ValueBox6.Text))
+        If IsNumeric(ValueBox15.Text) Then djs.abpu(currentFoot, CDbl(ValueBox15.Text))
         ' The measured value overrides the typed one only because this check runs after the
         ' ValueBox15 write. Moving it above would let the typed value win.
         If eev.adfy(currentFoot) Then djs.abpu(currentFoot, -bde.xcu(currentFoot))
-        If ValueBox14.Text <> "" Then djr.abps(currentFoot, CDbl(ValueBox14.Text))
+        If IsNumeric(ValueBox14.Text) Then djr.abps(currentFoot, CDbl(ValueBox14.Text))
         ' This has the same order rule as ValueBox15: the negated xcy value replaces whatever
         ' ValueBox14 just stored.
         If eev.adfy(currentFoot) Then djr.abps(currentFoot, -bdg.xcy(currentFoot))
-        If ValueBox10.Text <> "" Then djq.abpq(currentFoot, CDbl(ValueBox10.Text))
-        If ValueBox13.Text <> "" Then dkb.abqm(currentFoot, CDbl(ValueBox13.Text))
-        If ValueBox12.Text <> "" Then SingletonHolder03.SetValue(currentFoot, CDbl(ValueBox12.Text))
+        If IsNumeric(ValueBox10.Text) Then djq.abpq(currentFoot, CDbl(ValueBox10.Text))
+        If IsNumeric(ValueBox13.Text) Then dkb.abqm(currentFoot, CDbl(ValueBox13.Text))
+        If IsNumeric(ValueBox12.Text) Then SingletonHolder03.SetValue(currentFoot, CDbl(ValueBox12.Text))
 
         ' If no option is checked, dke.abqs is not called and the stored type is left unchanged.
         If ChoiceRadio4.Checked Then

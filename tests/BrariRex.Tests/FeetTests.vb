@@ -81,21 +81,22 @@ Public Class FeetTests
                   End Sub)
     End Sub
 
-    ' Text that is not a number stops the close at that box: the boxes written before it keep
-    ' their values, the ones after it are not stored.
+    ' On close a box whose text is not a number is skipped like an empty one: its measure stays
+    ' as it was and the boxes after it are still stored.
     <Fact>
-    Public Sub MeasurementFormCloseStopsAtABoxThatIsNotANumber()
+    Public Sub MeasurementFormCloseSkipsABoxThatIsNotANumber()
         WithModel(Sub(s, foot)
+                      foot.BallWidthPerp = 5
                       Using form As New FootMeasurementForm()
                           form.ValueBox9.Text = "30"
                           form.ValueBox4.Text = "wide"
                           form.ValueBox12.Text = "80"
                           Dim closed As Reflection.MethodInfo = GetType(FootMeasurementForm).GetMethod("FootMeasurementForm_FormClosed", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
-                          Dim e As Reflection.TargetInvocationException = Assert.Throws(Of Reflection.TargetInvocationException)(Sub() closed.Invoke(form, {form, EventArgs.Empty}))
-                          Assert.IsType(Of InvalidCastException)(e.InnerException)
+                          closed.Invoke(form, {form, EventArgs.Empty})
                       End Using
                       Assert.Equal(30.0, foot.AnkleGirth)
-                      Assert.Equal(0.0, foot.AverageMalleolusHeight)
+                      Assert.Equal(5.0, foot.BallWidthPerp)
+                      Assert.Equal(80.0, foot.AverageMalleolusHeight)
                   End Sub)
     End Sub
 
