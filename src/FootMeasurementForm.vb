@@ -87,50 +87,50 @@ Public Class FootMeasurementForm
 
     ''' <summary>
     ''' Save writes only a subset of the boxes and skips ValueBox1, 2, 3, 11, 13, 14 and 15. Those
-    ''' are stored only when the form closes.
+    ''' are stored only when the form closes. A box that is empty or not a number is skipped.
     ''' </summary>
     Private Sub SaveButton_Click(sender As Object, e As EventArgs) Handles SaveButton.Click
 
         Dim currentFoot As Foot
         currentFoot = SingletonHolder479.tbk(SingletonHolder455.GetPlugIn())
 
-        If ValueBox9.Text <> "" Then
+        If IsNumeric(ValueBox9.Text) Then
             ehe.adkq(currentFoot, CDbl(ValueBox9.Text))
         End If
-        If ValueBox12.Text <> "" Then
+        If IsNumeric(ValueBox12.Text) Then
             SingletonHolder03.SetValue(currentFoot, CDbl(ValueBox12.Text))
         End If
-        If ValueBox4.Text <> "" Then
+        If IsNumeric(ValueBox4.Text) Then
             ehh.adkw(currentFoot, CDbl(ValueBox4.Text))
         End If
-        If ValueBox5.Text <> "" Then
+        If IsNumeric(ValueBox5.Text) Then
             ehi.adky(currentFoot, CDbl(ValueBox5.Text))
         End If
-        If ValueBox6.Text <> "" Then
+        If IsNumeric(ValueBox6.Text) Then
             djp.abpo(currentFoot, CDbl(ValueBox6.Text))
         End If
-        If ValueBox10.Text <> "" Then
+        If IsNumeric(ValueBox10.Text) Then
             djq.abpq(currentFoot, CDbl(ValueBox10.Text))
         End If
-        If ValueBox8.Text <> "" Then
+        If IsNumeric(ValueBox8.Text) Then
             ehf.adks(currentFoot, CDbl(ValueBox8.Text))
         End If
-        If ValueBox16.Text <> "" Then
+        If IsNumeric(ValueBox16.Text) Then
             eyg.aesu(currentFoot, CDbl(ValueBox16.Text))
         End If
-        If ValueBox19.Text <> "" Then
+        If IsNumeric(ValueBox19.Text) Then
             eyh.aesw(currentFoot, CDbl(ValueBox19.Text))
         End If
-        If ValueBox7.Text <> "" Then
+        If IsNumeric(ValueBox7.Text) Then
             ehg.adku(currentFoot, CDbl(ValueBox7.Text))
         End If
-        If ValueBox20.Text <> "" Then
+        If IsNumeric(ValueBox20.Text) Then
             eyi.aesy(currentFoot, CDbl(ValueBox20.Text))
         End If
-        If ValueBox17.Text <> "" Then
+        If IsNumeric(ValueBox17.Text) Then
             eyj.aeta(currentFoot, CDbl(ValueBox17.Text))
         End If
-        If ValueBox18.Text <> "" Then
+        If IsNumeric(ValueBox18.Text) Then
             eyk.aetc(currentFoot, CDbl(ValueBox18.Text))
         End If
 

@@ -60,6 +60,23 @@ Public Class FeetTests
                   End Sub)
     End Sub
 
+    ' Save skips a box whose text is not a number; the boxes after it are stored and the panel
+    ' shows them.
+    <Fact>
+    Public Sub MeasurementFormSaveSkipsABoxThatIsNotANumber()
+        WithModel(Sub(s, foot)
+                      Dim panel As BrariRexPanel = OpenedPanel()
+                      Using form As New FootMeasurementForm()
+                          form.ValueBox9.Text = "wide"
+                          form.ValueBox18.Text = "240"
+                          form.Show()
+                          form.SaveButton.PerformClick()
+                      End Using
+                      Assert.Equal(240.0, foot.HeelWidth)
+                      Assert.Equal("240", panel.ValueBox18.Text)
+                  End Sub)
+    End Sub
+
     ' On close every box is stored; for a left foot the two inversions are the foot's twist
     ' angles negated, whatever was typed.
     <Fact>
