@@ -873,7 +873,6 @@ Partial Public Class Foot
                 End If
                 angle += DataTables.GetDouble(14)
             Loop While angle <= DataTables.GetDouble(121)
-            If SideFlagReader.IsSet(SingletonHolder479.GetValue(SingletonHolder455.GetInstance())) Then InstanceHolder118.SetValue(Me, -InstanceHolder119.GetValue(Me))
             ' Runs only when the heel point was missing on the typed-point path. A line
             ' through the narrowest section, turned by a table angle and extended both ways,
             ' is cut against the outline, and the hit with the smallest X becomes the heel
