@@ -452,9 +452,9 @@ Public Class GradeFootwearForm
             For ColumnNumber As Integer = FromColumn To ToColumn
                 For RowNumber As Integer = FromRow To ToRow
                     If InsoleRadio.Checked Then
-                        ' Applies only when InsoleRadio is checked. The Or chain is evaluated row
-                        ' by row before any geometry is built.
-                        If (RowNumber = 4) = False Or (RowNumber = 5) = False Or (RowNumber = 8) = False Then
+                        ' Applies only when InsoleRadio is checked: only rows 4, 5 and 8 are
+                        ' graded, and the others are skipped before any geometry is built.
+                        If (RowNumber = 4) = False And (RowNumber = 5) = False And (RowNumber = 8) = False Then
                             Continue For
                         End If
                     End If

@@ -21,6 +21,7 @@ Public Class GradeTests
         p.TrackBarClippingPlaneValue = 0
         p.IsSuspended = False
         p.CurrentDocumentSettings = New DocumentSettings()
+        p.FlattenedInsole = Nothing
     End Sub
 
     Private Shared Function Prepared(Optional editing As Boolean = False) As BrariRexPlugIn
@@ -67,6 +68,36 @@ Public Class GradeTests
                 Finally
                     Panels.ClosePanel(BrariRexPanel.PanelId)
                 End Try
+            End Sub)
+    End Sub
+
+    ' The grading form without its designer, whose fonts no font accepts (above): each box and
+    ' button, new.
+    Private Shared Function DesignerlessForm() As GradeFootwearForm
+        Dim form As GradeFootwearForm = CType(System.Runtime.Serialization.FormatterServices.GetUninitializedObject(GetType(GradeFootwearForm)), GradeFootwearForm)
+        For Each f As Reflection.FieldInfo In GetType(GradeFootwearForm).GetFields(Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Where(Function(x) GetType(System.Windows.Forms.Control).IsAssignableFrom(x.FieldType))
+            f.SetValue(form, Activator.CreateInstance(f.FieldType))
+        Next
+        Return form
+    End Function
+
+    ' With the insole option, row 4 is one of the rows graded: its insole and ball line are put
+    ' in the document before the sheet's view is sized from hidden-table entries (zero here),
+    ' which no size accepts.
+    <Fact>
+    Public Sub InsoleGradingGradesRowFour()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = Prepared()
+                p.Doc = s.Doc
+                p.FlattenedInsole = New LineCurve(New Point3d(0, 0, 0), New Point3d(250, 0, 0))
+                Dim form As GradeFootwearForm = DesignerlessForm()
+                form.WidthBox.Text = "0" : form.HeightBox.Text = "0" : form.InsoleNameBox.Text = "4" : form.LengthBox.Text = "4"
+                form.InsoleRadio.Checked = True
+                Dim before As Integer = s.Doc.Objects.Count
+                Assert.Throws(Of OverflowException)(Sub() form.GradeInsole(False, False))
+                Assert.Equal(before + 2, s.Doc.Objects.Count)
             End Sub)
     End Sub
 
