@@ -16,6 +16,7 @@ Public Class GradeFootwearForm
     Private Property LastOutlineFlattenedGuid As Guid
     Private Property BackLineCurveGuid As Guid
     Private Property FrontLineCurveGuid As Guid
+    Private Property InsoleCurveGuid As Guid
 
     Private _curveChangedFromOtherParty As Boolean
     Private WriteOnly Property CurveChangedFromOtherParty As Boolean
@@ -816,6 +817,7 @@ Public Class GradeFootwearForm
         ' Deletes the curves added by the previous call, tracked in the Guid properties, so only
         ' one set is on screen per capture.
         doc.Objects.Delete(BallLineCurveGuid, True)
+        doc.Objects.Delete(InsoleCurveGuid, True)
         If GradeOutline Then
             doc.Objects.Delete(LastOutlineFlattenedGuid, True)
             doc.Objects.Delete(BackLineCurveGuid, True)
@@ -825,7 +827,7 @@ Public Class GradeFootwearForm
         ' box and capture.
         If GradeOtherParty = False Then
             If GradeOutline = False Then
-                doc.Objects.AddCurve(FlattenedInsoleDup)
+                InsoleCurveGuid = doc.Objects.AddCurve(FlattenedInsoleDup)
                 doc.Views.Redraw()
                 RhinoApp.RunScript(StringTable.GetString(41047), False)
                 BallLineCurveGuid = doc.Objects.AddCurve(FlattenedBallLineCurveDup, ObjectAtts)

@@ -101,4 +101,22 @@ Public Class GradeTests
             End Sub)
     End Sub
 
+    ' Each size's sheet replaces the insole and ball line of the size before it, so two sizes
+    ' leave one of each in the document (each stops at the view's size, as above).
+    <Fact>
+    Public Sub EachSizeReplacesTheInsoleCurveOfTheSizeBefore()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim form As GradeFootwearForm = DesignerlessForm()
+                Dim box As BoundingBox, centre As Point3d, settings As Display.ViewCaptureSettings = Nothing
+                For size As Integer = 1 To 2
+                    Dim insole As Curve = New LineCurve(New Point3d(0, 0, 0), New Point3d(250 + size, 0, 0))
+                    Dim ball As Curve = New LineCurve(New Point3d(150, -40, 0), New Point3d(150, 40, 0))
+                    Assert.Throws(Of OverflowException)(Sub() form.OrientationAndSettings(box, centre, settings, insole, ball, Nothing, Nothing, Nothing, s.Doc, False, False))
+                Next
+                Assert.Equal(2, s.Doc.Objects.Count)
+            End Sub)
+    End Sub
+
 End Class
