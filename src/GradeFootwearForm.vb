@@ -477,7 +477,7 @@ Public Class GradeFootwearForm
                         ' plane before scaling.
                         If Redraw And GradeOutline Then
                             Dim OutlineMax As Point3d = InsoleCurve.GetBoundingBox(True).Max
-                            CenterPoint = Point3d.Add(OutlineMax, InsoleCurve.GetBoundingBox(True).Min)
+                            CenterPoint = Point3d.Add(OutlineMax, InsoleCurve.GetBoundingBox(True).Min) / 2
                             ProjectionPlane = New Plane(CenterPoint, Vector3d.ZAxis)
                             ProjectionXform = Transform.PlanarProjection(ProjectionPlane)
                             InsoleCurve.Transform(ProjectionXform)
@@ -699,7 +699,7 @@ Public Class GradeFootwearForm
                         End If
                         If Redraw And GradeOutline Then
                             Dim DisplayMax As Point3d = DisplayInsole.GetBoundingBox(True).Max
-                            DisplayCenter = Point3d.Add(DisplayMax, DisplayInsole.GetBoundingBox(True).Min)
+                            DisplayCenter = Point3d.Add(DisplayMax, DisplayInsole.GetBoundingBox(True).Min) / 2
                             DisplayPlane = New Plane(DisplayCenter, Vector3d.ZAxis)
                             DisplayProjection = Transform.PlanarProjection(DisplayPlane)
                             DisplayInsole.Transform(DisplayProjection)
@@ -859,7 +859,7 @@ Public Class GradeFootwearForm
         rhinoView.Size = WindowSize
         doc.Views.ActiveView.ActiveViewport.Size = rhinoView.Size
         BB = FlattenedInsoleDup.GetBoundingBox(True)
-        Centroid = Point3d.Add(BB.Max, BB.Min)
+        Centroid = Point3d.Add(BB.Max, BB.Min) / 2
 
         ' The zoom box is built around Centroid from ExtendedMPLength and MPStatic, not from the
         ' insole's own size, so every sheet shares one frame.
