@@ -59,7 +59,7 @@ Partial Public Class Last
             MorphIdSlot18.Store(Me, ObjectFactory.Add(DocumentAccess2.GetObjects(doc), MorphGeometrySlot09.Fetch(Me), AttributeSource2.GetAttributes(SingletonHolder476.GetSettings(SingletonHolder455.GetInstance()))))
             MorphIdSlot19.Store(Me, AttributeFactory2.Add(DocumentAccess2.GetObjects(doc), SelfHolder099.GetValue(Me), AttributeSource1.GetAttributes(SingletonHolder476.GetSettings(SingletonHolder455.GetInstance()))))
             MorphIdSlot20.Store(Me, AttributeFactory2.Add(DocumentAccess2.GetObjects(doc), SelfHolder101.GetValue(Me), AttributeSource1.GetAttributes(SingletonHolder476.GetSettings(SingletonHolder455.GetInstance()))))
-            MorphIdSlot04.Store(Me, ObjectFactory.Add(DocumentAccess2.GetObjects(doc), MorphGeometrySlot06.Fetch(Me), AttributeSource2.GetAttributes(SingletonHolder476.GetSettings(SingletonHolder455.GetInstance()))))
+            MorphIdSlot24.Store(Me, ObjectFactory.Add(DocumentAccess2.GetObjects(doc), MorphGeometrySlot06.Fetch(Me), AttributeSource2.GetAttributes(SingletonHolder476.GetSettings(SingletonHolder455.GetInstance()))))
             MorphIdSlot21.Store(Me, ObjectFactory.Add(DocumentAccess2.GetObjects(doc), MorphGeometrySlot07.Fetch(Me), AttributeSource2.GetAttributes(SingletonHolder476.GetSettings(SingletonHolder455.GetInstance()))))
             MorphIdSlot22.Store(Me, ObjectFactory.Add(DocumentAccess2.GetObjects(doc), MorphGeometrySlot08.Fetch(Me), AttributeSource2.GetAttributes(SingletonHolder476.GetSettings(SingletonHolder455.GetInstance()))))
         End If
