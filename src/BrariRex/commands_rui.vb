@@ -443,6 +443,10 @@ Namespace BrariRex
                         ' = 120.
                         Dim toeLength As Double = (curveLength - heelLength) / DataTables.GetDouble(1) + heelLength
                         Dim toePoint As Point3d = CurveParameterPoint.PointAtLength(projectedCurve, toeLength)
+                        ' They are kept as the last's back and front points, which the 3D foot's
+                        ' posture step (Foot.Adjust3DFootPosture) reads.
+                        lastModel.BackPoint = New Rhino.Geometry.Point(heelPoint)
+                        lastModel.FrontPoint = New Rhino.Geometry.Point(toePoint)
                     Else
                         If SingletonHolder574.Compare(SingletonHolder573.GetMode(SingletonHolder455.GetInstance()), StringTable.GetString(4269), DataTables.GetInt(0) <> 0) = DataTables.GetInt(0) Then
                             ' The answer is compared with table entry 4. On a match the command
