@@ -65,9 +65,11 @@ Public Class GradeFootwearForm
             multipliers.Add(multipliersRow)
         Next
 
-        ' The picked object must be a mesh. Anything else leaves ThirdPartyLast as Nothing.
+        ' The picked object must be a mesh. Anything else leaves ThirdPartyLast as Nothing, and
+        ' grading ends here before anything is moved.
         Dim ThirdPartyGuid As Guid = Util.AddCommandLineString(BrariRexPlugIn.Instance.Doc, StringTable.GetString(60042))
         ThirdPartyLast = TryCast(BrariRexPlugIn.Instance.Doc.Objects.FindId(ThirdPartyGuid).Geometry, Mesh)
+        If ThirdPartyLast Is Nothing Then Exit Sub
         ' Columns come from WidthBox and HeightBox, rows from InsoleNameBox and LengthBox. Both
         ' ranges are inclusive and must lie within the grid. Non-numeric text makes CInt throw.
         Dim FromColumn As Integer = CInt(WidthBox.Text)

@@ -101,6 +101,25 @@ Public Class GradeTests
             End Sub)
     End Sub
 
+    ' Grading asks for the other maker's last, a mesh: a picked curve ends grading there, before
+    ' the last is moved.
+    <Fact>
+    Public Sub GradingStopsWhereThePickedLastIsNotAMesh()
+        Dim s As HostSession = BehindTheLicence.Session()
+        BehindTheLicence.Run(
+            Sub()
+                Dim p As BrariRexPlugIn = Prepared()
+                p.Doc = s.Doc
+                p.LastActive.CLb = New LineCurve(New Point3d(0, 0, 0), New Point3d(250, 0, 0)).ToNurbsCurve()
+                Dim form As GradeFootwearForm = DesignerlessForm()
+                form.WidthBox.Text = "0" : form.HeightBox.Text = "0" : form.InsoleNameBox.Text = "0" : form.LengthBox.Text = "0"
+                Rhino.Input.InputScript.Load({s.Doc.Objects.AddCurve(New LineCurve(New Point3d(0, 0, 0), New Point3d(0, 80, 0))).ToString()})
+                GetType(GradeFootwearForm).GetMethod("GradeFootwear", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form, {Nothing, EventArgs.Empty})
+                Assert.Null(form.ThirdPartyLast)
+                Assert.Equal(New Point3d(250, 0, 0), p.LastActive.CLb.PointAtEnd)
+            End Sub)
+    End Sub
+
     ' Each size's sheet replaces the insole and ball line of the size before it, so two sizes
     ' leave one of each in the document (each stops at the view's size, as above).
     <Fact>
