@@ -480,18 +480,18 @@ Namespace BrariRex
                 Dim copy As GeometryBase = mainOBJ.Duplicate()
                 Dim originalSubD As SubD = TryCast(copy, SubD)
                 Dim offsetMesh As Mesh = Foot3d.Mesh.DuplicateMesh()
-                ' The first offset uses a table distance, and the max X of the result is then
-                ' compared with the foot's. If the result lies on the wrong side for the sign of
-                ' offsetDistance, the mesh is offset again from the foot: by -offsetDistance in
-                ' the positive case and by offsetDistance in the negative case.
+                ' The first offset, by a table distance, shows which way the mesh offsets: when the
+                ' max X of the result is below the foot's, it offsets inward. The foot is then
+                ' offset by offsetDistance, its sign turned when the mesh offsets inward, so a
+                ' positive distance goes outward and a negative one inward.
                 If offsetDistance <> IntTable.GetDouble(13) Then
                     offsetMesh = offsetMesh.Offset(IntTable.GetDouble(21))
                     If offsetDistance > IntTable.GetDouble(13) Then
                         Dim footMaxX As Double = Foot3d.Mesh.GetBoundingBox(True).Max.X
-                        If footMaxX > offsetMesh.GetBoundingBox(True).Max.X Then offsetMesh = Foot3d.Mesh.Offset(-offsetDistance)
+                        If footMaxX > offsetMesh.GetBoundingBox(True).Max.X Then offsetMesh = Foot3d.Mesh.Offset(-offsetDistance) Else offsetMesh = Foot3d.Mesh.Offset(offsetDistance)
                     Else
                         Dim footMaxX As Double = Foot3d.Mesh.GetBoundingBox(True).Max.X
-                        If footMaxX < offsetMesh.GetBoundingBox(True).Max.X Then offsetMesh = Foot3d.Mesh.Offset(offsetDistance)
+                        If footMaxX < offsetMesh.GetBoundingBox(True).Max.X Then offsetMesh = Foot3d.Mesh.Offset(offsetDistance) Else offsetMesh = Foot3d.Mesh.Offset(-offsetDistance)
                     End If
                 End If
 
